@@ -1,0 +1,13 @@
+Public Class ClassNodoDetalleXML
+    Inherits ClassNodoDocumentoXML
+
+    Public Sub New(ByVal pTitulo As String, ByVal pFormula As String, ByVal pFormato As String, ByVal pLongitud As Short, ByVal pAlineado As String, ByVal px As Single)
+        tipo = "FORMULA"
+        Titulo = pTitulo
+        Formula = pFormula
+        Formato = pFormato
+        Longitud = pLongitud
+        Alineado = pAlineado
+        x = px
+    End Sub
+End Class

@@ -1,0 +1,15 @@
+Public Class ClassNodoTotalesXML
+    Inherits ClassNodoDocumentoXML
+
+    Public Sub New(ByVal pTitulo As String, ByVal pLugart_titulo As Byte, ByVal pFormula As String, ByVal pFormato As String, ByVal pLongitud As Short, ByVal pAlineado As String, ByVal px As Single, ByVal py As Single)
+        tipo = "FORMULA"
+        Titulo = pTitulo
+        lugar_titulo = pLugart_titulo
+        Formula = pFormula
+        Formato = pFormato
+        Longitud = pLongitud
+        Alineado = pAlineado
+        x = px
+        y = py
+    End Sub
+End Class

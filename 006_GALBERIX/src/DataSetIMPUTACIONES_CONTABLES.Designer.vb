@@ -1,0 +1,2 @@
+Public Class DataSetIMPUTACIONES_CONTABLES
+End Class

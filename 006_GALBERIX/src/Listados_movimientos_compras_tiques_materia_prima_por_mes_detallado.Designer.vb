@@ -1,0 +1,197 @@
+Public Class cListados_movimientos_compras_tiques_materia_prima_por_mes_detallado
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String 
+        Get
+            Return "cListados_movimientos_compras_tiques_materia_prima_por_mes_detallado.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() as Boolean 
+        Get
+            Return true
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String 
+        Get
+            Return "GALBERIX.cListados_movimientos_compras_tiques_materia_prima_por_mes_detallado.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+ 
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(0)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(1)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property GroupHeaderSection1() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(2)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(3)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property GroupFooterSection1() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(4)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(5)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(6)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Parameter_NOMBRE_SOFTWARE() As CrystalDecisions.Shared.IParameterField
+    Get
+        Return Me.DataDefinition.ParameterFields(0)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Parameter_TITULO() As CrystalDecisions.Shared.IParameterField
+    Get
+        Return Me.DataDefinition.ParameterFields(1)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Parameter_NOMBRE_EMPRESA() As CrystalDecisions.Shared.IParameterField
+    Get
+        Return Me.DataDefinition.ParameterFields(2)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Parameter_REGISTRO_CUIT() As CrystalDecisions.Shared.IParameterField
+    Get
+        Return Me.DataDefinition.ParameterFields(3)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Parameter_DIRECCION_EMPRESA() As CrystalDecisions.Shared.IParameterField
+    Get
+        Return Me.DataDefinition.ParameterFields(4)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Parameter_CUIT_EMPRESA() As CrystalDecisions.Shared.IParameterField
+    Get
+        Return Me.DataDefinition.ParameterFields(5)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Parameter_FECHA_DESDE() As CrystalDecisions.Shared.IParameterField
+    Get
+        Return Me.DataDefinition.ParameterFields(6)
+    End Get
+End Property
+    
+    <Global.System.ComponentModel.Browsable(false), _
+        Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+Public ReadOnly Property Parameter_FECHA_HASTA() As CrystalDecisions.Shared.IParameterField
+    Get
+        Return Me.DataDefinition.ParameterFields(7)
+    End Get
+End Property
+    
+End Class
+
+
+<Global.System.Drawing.ToolboxBitmap(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
+Public Class CachedcListados_movimientos_compras_tiques_materia_prima_por_mes_detallado
+    Inherits Global.System.ComponentModel.Component
+    Implements CrystalDecisions.ReportSource.ICachedReport
+
+    Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+        Get
+            Return true
+        End Get
+        Set
+            '' Do nothing
+        End Set
+    End Property
+
+     Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+         Get
+             Return false
+         End Get
+         Set
+            '' Do nothing
+         End Set
+     End Property
+
+     Public  Overridable Property CacheTimeOut() as TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+         Get
+             Return CrystalDecisions.ReportSource.CachedReportConstants.DEFAULT_TIMEOUT
+         End Get
+         Set
+                '' Do nothing
+         End Set
+     End Property
+
+     Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+         Dim rpt As cListados_movimientos_compras_tiques_materia_prima_por_mes_detallado = New cListados_movimientos_compras_tiques_materia_prima_por_mes_detallado()
+         rpt.Site = Me.Site
+         Return rpt
+     End Function
+
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+        Return Nothing
+    End Function
+
+End Class

@@ -1,0 +1,26 @@
+Imports Sylania_Datos_GT
+
+Module VERSION1076
+
+    ''' <summary>
+    ''' Upgrade step 1076, run inside trs.
+    ''' </summary>
+    Public Sub ActualizaVersionBase1076(trs As SqlClient.SqlTransaction)
+
+        Dim cVersionBase As Integer = 1076
+        Dim dFechaVersion As Date = #11/7/2018#
+        Dim cDetalleVersion As String = ""
+
+        ' No schema change. This only stamps TIPOS_COMPROBANTE at 1076, so step 1078 still runs
+        ' its block for the table.
+        If oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_COMPROBANTE") < cVersionBase Then
+            oGT_TABLAS.UPDATE(trs, "TIPOS_COMPROBANTE", cVersionBase, dFechaVersion)
+        End If
+
+        '   Actualizo los datos de la versión de la base.
+        oVERSION.UPDATE_VERSION(trs, cVersionBase, dFechaVersion)
+        oVERSION.INSERT_HISTORIAL_VERSION(trs, cVersionBase, Application.ProductVersion, dFechaVersion, cDetalleVersion)
+
+    End Sub
+
+End Module

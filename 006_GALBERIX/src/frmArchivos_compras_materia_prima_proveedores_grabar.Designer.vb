@@ -1,0 +1,247 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmArchivos_compras_materia_prima_proveedores_grabar
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmArchivos_compras_materia_prima_proveedores_grabar))
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.cmdCancelar = New System.Windows.Forms.Button()
+        Me.cmdGrabar = New System.Windows.Forms.Button()
+        Me.txtTitulo = New System.Windows.Forms.Label()
+        Me.txtPrecio = New System.Windows.Forms.TextBox()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.txtFecha_precio = New System.Windows.Forms.MaskedTextBox()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.txtNombre = New System.Windows.Forms.Label()
+        Me.txtNumero_proveedor = New System.Windows.Forms.TextBox()
+        Me.lblProveedor = New System.Windows.Forms.Label()
+        Me.cmdBuscarProveedor = New System.Windows.Forms.Button()
+        Me.StatusStrip1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.ToolStripStatusLabel2})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 198)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(611, 24)
+        Me.StatusStrip1.TabIndex = 10071
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.BackColor = System.Drawing.Color.Transparent
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(68, 19)
+        Me.ToolStripStatusLabel1.Text = "ESC -> Salir"
+        '
+        'ToolStripStatusLabel2
+        '
+        Me.ToolStripStatusLabel2.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel2.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.ToolStripStatusLabel2.Name = "ToolStripStatusLabel2"
+        Me.ToolStripStatusLabel2.Size = New System.Drawing.Size(95, 19)
+        Me.ToolStripStatusLabel2.Text = "F12 -> Terminar"
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.SystemColors.Control
+        Me.Panel1.Controls.Add(Me.cmdCancelar)
+        Me.Panel1.Controls.Add(Me.cmdGrabar)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel1.Location = New System.Drawing.Point(0, 151)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(611, 47)
+        Me.Panel1.TabIndex = 10072
+        '
+        'cmdCancelar
+        '
+        Me.cmdCancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdCancelar.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdCancelar.Location = New System.Drawing.Point(488, 10)
+        Me.cmdCancelar.Name = "cmdCancelar"
+        Me.cmdCancelar.Size = New System.Drawing.Size(105, 28)
+        Me.cmdCancelar.TabIndex = 11
+        Me.cmdCancelar.Text = "&Cancelar"
+        Me.cmdCancelar.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.cmdCancelar.UseVisualStyleBackColor = True
+        '
+        'cmdGrabar
+        '
+        Me.cmdGrabar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdGrabar.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdGrabar.Location = New System.Drawing.Point(377, 10)
+        Me.cmdGrabar.Name = "cmdGrabar"
+        Me.cmdGrabar.Size = New System.Drawing.Size(105, 28)
+        Me.cmdGrabar.TabIndex = 10
+        Me.cmdGrabar.Text = "&Grabar"
+        Me.cmdGrabar.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.cmdGrabar.UseVisualStyleBackColor = True
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.BackColor = System.Drawing.Color.SteelBlue
+        Me.txtTitulo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.txtTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.txtTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTitulo.ForeColor = System.Drawing.Color.White
+        Me.txtTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New System.Drawing.Size(611, 30)
+        Me.txtTitulo.TabIndex = 10108
+        Me.txtTitulo.Text = "PRECIO POR PRODUCTOR"
+        Me.txtTitulo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'txtPrecio
+        '
+        Me.txtPrecio.Location = New System.Drawing.Point(140, 79)
+        Me.txtPrecio.Name = "txtPrecio"
+        Me.txtPrecio.Size = New System.Drawing.Size(106, 20)
+        Me.txtPrecio.TabIndex = 2
+        Me.txtPrecio.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label19
+        '
+        Me.Label19.AutoSize = True
+        Me.Label19.ForeColor = System.Drawing.Color.Navy
+        Me.Label19.Location = New System.Drawing.Point(12, 82)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(47, 13)
+        Me.Label19.TabIndex = 10244
+        Me.Label19.Text = "PRECIO"
+        '
+        'txtFecha_precio
+        '
+        Me.txtFecha_precio.Location = New System.Drawing.Point(140, 111)
+        Me.txtFecha_precio.Mask = "00/00/0000"
+        Me.txtFecha_precio.Name = "txtFecha_precio"
+        Me.txtFecha_precio.Size = New System.Drawing.Size(80, 20)
+        Me.txtFecha_precio.TabIndex = 3
+        '
+        'Label18
+        '
+        Me.Label18.AutoSize = True
+        Me.Label18.BackColor = System.Drawing.Color.Transparent
+        Me.Label18.ForeColor = System.Drawing.Color.Navy
+        Me.Label18.Location = New System.Drawing.Point(12, 117)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(42, 13)
+        Me.Label18.TabIndex = 10245
+        Me.Label18.Text = "FECHA"
+        '
+        'txtNombre
+        '
+        Me.txtNombre.BackColor = System.Drawing.Color.White
+        Me.txtNombre.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.txtNombre.Location = New System.Drawing.Point(252, 43)
+        Me.txtNombre.Name = "txtNombre"
+        Me.txtNombre.Size = New System.Drawing.Size(347, 20)
+        Me.txtNombre.TabIndex = 10259
+        Me.txtNombre.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtNumero_proveedor
+        '
+        Me.txtNumero_proveedor.Location = New System.Drawing.Point(140, 44)
+        Me.txtNumero_proveedor.Name = "txtNumero_proveedor"
+        Me.txtNumero_proveedor.Size = New System.Drawing.Size(80, 20)
+        Me.txtNumero_proveedor.TabIndex = 0
+        '
+        'lblProveedor
+        '
+        Me.lblProveedor.AutoSize = True
+        Me.lblProveedor.BackColor = System.Drawing.Color.Transparent
+        Me.lblProveedor.ForeColor = System.Drawing.Color.Navy
+        Me.lblProveedor.Location = New System.Drawing.Point(12, 47)
+        Me.lblProveedor.Name = "lblProveedor"
+        Me.lblProveedor.Size = New System.Drawing.Size(108, 13)
+        Me.lblProveedor.TabIndex = 10257
+        Me.lblProveedor.Text = "Nº DE PROVEEDOR"
+        '
+        'cmdBuscarProveedor
+        '
+        Me.cmdBuscarProveedor.BackColor = System.Drawing.Color.Transparent
+        Me.cmdBuscarProveedor.BackgroundImage = CType(resources.GetObject("cmdBuscarProveedor.BackgroundImage"), System.Drawing.Image)
+        Me.cmdBuscarProveedor.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.cmdBuscarProveedor.FlatAppearance.BorderSize = 0
+        Me.cmdBuscarProveedor.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdBuscarProveedor.ImageKey = "(ninguno)"
+        Me.cmdBuscarProveedor.Location = New System.Drawing.Point(226, 45)
+        Me.cmdBuscarProveedor.Name = "cmdBuscarProveedor"
+        Me.cmdBuscarProveedor.Size = New System.Drawing.Size(20, 18)
+        Me.cmdBuscarProveedor.TabIndex = 10258
+        Me.cmdBuscarProveedor.TabStop = False
+        Me.cmdBuscarProveedor.UseVisualStyleBackColor = False
+        '
+        'frmArchivos_compras_materia_prima_proveedores_grabar
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.CancelButton = Me.cmdCancelar
+        Me.ClientSize = New System.Drawing.Size(611, 222)
+        Me.Controls.Add(Me.txtPrecio)
+        Me.Controls.Add(Me.txtNombre)
+        Me.Controls.Add(Me.Label19)
+        Me.Controls.Add(Me.cmdBuscarProveedor)
+        Me.Controls.Add(Me.txtFecha_precio)
+        Me.Controls.Add(Me.txtNumero_proveedor)
+        Me.Controls.Add(Me.Label18)
+        Me.Controls.Add(Me.lblProveedor)
+        Me.Controls.Add(Me.txtTitulo)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmArchivos_compras_materia_prima_proveedores_grabar"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Precio por productor"
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdGrabar As System.Windows.Forms.Button
+    Friend WithEvents txtTitulo As System.Windows.Forms.Label
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtFecha_precio As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtPrecio As System.Windows.Forms.TextBox
+    Friend WithEvents txtNombre As System.Windows.Forms.Label
+    Friend WithEvents cmdBuscarProveedor As System.Windows.Forms.Button
+    Friend WithEvents txtNumero_proveedor As System.Windows.Forms.TextBox
+    Friend WithEvents lblProveedor As System.Windows.Forms.Label
+End Class

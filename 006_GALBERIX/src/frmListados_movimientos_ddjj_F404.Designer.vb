@@ -1,0 +1,482 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmListados_movimientos_ddjj_F404
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.dg = New System.Windows.Forms.DataGridView()
+        Me.txtTotal = New System.Windows.Forms.Label()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.CargarToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripDropDownButton()
+        Me.SolicitarReintegroToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExcluirDeLaSolicitudToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ExportarToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SalirToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.cmdSalir = New System.Windows.Forms.Button()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ESCToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.RegistrosToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.ProcesandoToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.txtPeriodo = New System.Windows.Forms.MaskedTextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.dgcRegistro = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcSolicitar_reintegro_iva = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.dgc2Renglon = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcFecha = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcComprobantes_tipo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcComprobantes_numero1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcComprobante_numero2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero_documento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcImporte = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ToolStrip1.SuspendLayout()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.SteelBlue
+        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(0, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(984, 33)
+        Me.Label1.TabIndex = 10081
+        Me.Label1.Text = "DDJJ F404 - SOLICITUD DE REINTEGRO DE IMPUESTOS"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'dg
+        '
+        Me.dg.AllowUserToAddRows = False
+        Me.dg.AllowUserToDeleteRows = False
+        Me.dg.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg.BackgroundColor = System.Drawing.Color.White
+        Me.dg.BorderStyle = System.Windows.Forms.BorderStyle.None
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dg.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dg.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcRegistro, Me.dgcSolicitar_reintegro_iva, Me.dgc2Renglon, Me.dgcFecha, Me.dgcComprobantes_tipo, Me.dgcComprobantes_numero1, Me.dgcComprobante_numero2, Me.dgcNumero_documento, Me.dgcNombre, Me.Column3, Me.Column1, Me.dgcImporte, Me.Column7})
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dg.Location = New System.Drawing.Point(0, 115)
+        Me.dg.Name = "dg"
+        Me.dg.ReadOnly = True
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dg.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+        Me.dg.Size = New System.Drawing.Size(984, 355)
+        Me.dg.TabIndex = 1
+        '
+        'txtTotal
+        '
+        Me.txtTotal.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtTotal.BackColor = System.Drawing.Color.SteelBlue
+        Me.txtTotal.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.txtTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTotal.ForeColor = System.Drawing.Color.White
+        Me.txtTotal.Location = New System.Drawing.Point(839, 474)
+        Me.txtTotal.Name = "txtTotal"
+        Me.txtTotal.Size = New System.Drawing.Size(142, 34)
+        Me.txtTotal.TabIndex = 10090
+        Me.txtTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label11
+        '
+        Me.Label11.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label11.BackColor = System.Drawing.Color.White
+        Me.Label11.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label11.ForeColor = System.Drawing.Color.Navy
+        Me.Label11.Location = New System.Drawing.Point(677, 473)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(304, 35)
+        Me.Label11.TabIndex = 10091
+        Me.Label11.Text = "TOTAL IVA COMPUTABLE"
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ToolStrip1.AutoSize = False
+        Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CargarToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripButton1, Me.ToolStripSeparator4, Me.ExportarToolStripButton1, Me.ToolStripSeparator2, Me.SalirToolStripButton, Me.ToolStripSeparator3})
+        Me.ToolStrip1.Location = New System.Drawing.Point(1, 33)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(1335, 25)
+        Me.ToolStrip1.TabIndex = 10092
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'CargarToolStripButton1
+        '
+        Me.CargarToolStripButton1.Image = Global.GALBERIX.My.Resources.Resources.Media01
+        Me.CargarToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.CargarToolStripButton1.Name = "CargarToolStripButton1"
+        Me.CargarToolStripButton1.Size = New System.Drawing.Size(81, 22)
+        Me.CargarToolStripButton1.Text = "&Calculos..."
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButton1
+        '
+        Me.ToolStripButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SolicitarReintegroToolStripMenuItem, Me.ExcluirDeLaSolicitudToolStripMenuItem})
+        Me.ToolStripButton1.Image = Global.GALBERIX.My.Resources.Resources.pencil
+        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Size = New System.Drawing.Size(88, 22)
+        Me.ToolStripButton1.Text = "&Actualizar"
+        '
+        'SolicitarReintegroToolStripMenuItem
+        '
+        Me.SolicitarReintegroToolStripMenuItem.Image = Global.GALBERIX.My.Resources.Resources.Ok
+        Me.SolicitarReintegroToolStripMenuItem.Name = "SolicitarReintegroToolStripMenuItem"
+        Me.SolicitarReintegroToolStripMenuItem.Size = New System.Drawing.Size(184, 22)
+        Me.SolicitarReintegroToolStripMenuItem.Text = "&Solicitar reintegro"
+        '
+        'ExcluirDeLaSolicitudToolStripMenuItem
+        '
+        Me.ExcluirDeLaSolicitudToolStripMenuItem.Image = Global.GALBERIX.My.Resources.Resources.selection
+        Me.ExcluirDeLaSolicitudToolStripMenuItem.Name = "ExcluirDeLaSolicitudToolStripMenuItem"
+        Me.ExcluirDeLaSolicitudToolStripMenuItem.Size = New System.Drawing.Size(184, 22)
+        Me.ExcluirDeLaSolicitudToolStripMenuItem.Text = "Excluir de la solicitud"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 25)
+        '
+        'ExportarToolStripButton1
+        '
+        Me.ExportarToolStripButton1.Image = Global.GALBERIX.My.Resources.Resources.data_disk
+        Me.ExportarToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ExportarToolStripButton1.Name = "ExportarToolStripButton1"
+        Me.ExportarToolStripButton1.Size = New System.Drawing.Size(82, 22)
+        Me.ExportarToolStripButton1.Text = "Exportar ..."
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        'SalirToolStripButton
+        '
+        Me.SalirToolStripButton.Image = Global.GALBERIX.My.Resources.Resources.shell32_221
+        Me.SalirToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SalirToolStripButton.Name = "SalirToolStripButton"
+        Me.SalirToolStripButton.Size = New System.Drawing.Size(49, 22)
+        Me.SalirToolStripButton.Text = "&Salir"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 25)
+        '
+        'cmdSalir
+        '
+        Me.cmdSalir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdSalir.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdSalir.Location = New System.Drawing.Point(0, 700)
+        Me.cmdSalir.Name = "cmdSalir"
+        Me.cmdSalir.Size = New System.Drawing.Size(100, 27)
+        Me.cmdSalir.TabIndex = 10093
+        Me.cmdSalir.Text = "&Salir                "
+        Me.cmdSalir.UseVisualStyleBackColor = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.AutoSize = False
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ESCToolStripStatusLabel, Me.RegistrosToolStripStatusLabel, Me.ProcesandoToolStripStatusLabel})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 508)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(984, 24)
+        Me.StatusStrip1.TabIndex = 10120
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ESCToolStripStatusLabel
+        '
+        Me.ESCToolStripStatusLabel.AutoSize = False
+        Me.ESCToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.ESCToolStripStatusLabel.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Right
+        Me.ESCToolStripStatusLabel.Name = "ESCToolStripStatusLabel"
+        Me.ESCToolStripStatusLabel.Size = New System.Drawing.Size(72, 19)
+        Me.ESCToolStripStatusLabel.Text = "ESC -> Salir"
+        '
+        'RegistrosToolStripStatusLabel
+        '
+        Me.RegistrosToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.RegistrosToolStripStatusLabel.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Right
+        Me.RegistrosToolStripStatusLabel.Name = "RegistrosToolStripStatusLabel"
+        Me.RegistrosToolStripStatusLabel.Size = New System.Drawing.Size(163, 19)
+        Me.RegistrosToolStripStatusLabel.Text = "REGISTROS:                              "
+        '
+        'ProcesandoToolStripStatusLabel
+        '
+        Me.ProcesandoToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.ProcesandoToolStripStatusLabel.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Right
+        Me.ProcesandoToolStripStatusLabel.Name = "ProcesandoToolStripStatusLabel"
+        Me.ProcesandoToolStripStatusLabel.Size = New System.Drawing.Size(101, 19)
+        Me.ProcesandoToolStripStatusLabel.Text = "                              "
+        '
+        'txtPeriodo
+        '
+        Me.txtPeriodo.Location = New System.Drawing.Point(82, 76)
+        Me.txtPeriodo.Mask = "00/0000"
+        Me.txtPeriodo.Name = "txtPeriodo"
+        Me.txtPeriodo.Size = New System.Drawing.Size(54, 20)
+        Me.txtPeriodo.TabIndex = 10121
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.ForeColor = System.Drawing.Color.Navy
+        Me.Label4.Location = New System.Drawing.Point(15, 79)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(56, 13)
+        Me.Label4.TabIndex = 10122
+        Me.Label4.Text = "PERIODO"
+        '
+        'dgcRegistro
+        '
+        Me.dgcRegistro.DataPropertyName = "REGISTRO"
+        Me.dgcRegistro.HeaderText = "REGISTRO"
+        Me.dgcRegistro.Name = "dgcRegistro"
+        Me.dgcRegistro.ReadOnly = True
+        Me.dgcRegistro.Width = 5
+        '
+        'dgcSolicitar_reintegro_iva
+        '
+        Me.dgcSolicitar_reintegro_iva.DataPropertyName = "SOLICITAR_REINTEGRO_IVA"
+        Me.dgcSolicitar_reintegro_iva.HeaderText = "SOLICITAR REINTEGRO"
+        Me.dgcSolicitar_reintegro_iva.Name = "dgcSolicitar_reintegro_iva"
+        Me.dgcSolicitar_reintegro_iva.ReadOnly = True
+        Me.dgcSolicitar_reintegro_iva.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgcSolicitar_reintegro_iva.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        '
+        'dgc2Renglon
+        '
+        Me.dgc2Renglon.DataPropertyName = "RENGLON"
+        Me.dgc2Renglon.HeaderText = "RENGLON"
+        Me.dgc2Renglon.Name = "dgc2Renglon"
+        Me.dgc2Renglon.ReadOnly = True
+        Me.dgc2Renglon.Width = 80
+        '
+        'dgcFecha
+        '
+        Me.dgcFecha.DataPropertyName = "FECHA_CONTABLE"
+        DataGridViewCellStyle4.Format = "d"
+        DataGridViewCellStyle4.NullValue = Nothing
+        Me.dgcFecha.DefaultCellStyle = DataGridViewCellStyle4
+        Me.dgcFecha.HeaderText = "FECHA CONTABLE"
+        Me.dgcFecha.Name = "dgcFecha"
+        Me.dgcFecha.ReadOnly = True
+        Me.dgcFecha.Width = 130
+        '
+        'dgcComprobantes_tipo
+        '
+        Me.dgcComprobantes_tipo.DataPropertyName = "DESCRIPCION_TIPO_COMPROBANTE"
+        Me.dgcComprobantes_tipo.HeaderText = "TIPO COMPROBANTE"
+        Me.dgcComprobantes_tipo.Name = "dgcComprobantes_tipo"
+        Me.dgcComprobantes_tipo.ReadOnly = True
+        Me.dgcComprobantes_tipo.Width = 150
+        '
+        'dgcComprobantes_numero1
+        '
+        Me.dgcComprobantes_numero1.DataPropertyName = "NUMERO1"
+        DataGridViewCellStyle5.Format = "00000"
+        Me.dgcComprobantes_numero1.DefaultCellStyle = DataGridViewCellStyle5
+        Me.dgcComprobantes_numero1.HeaderText = "PUNTO DE VENTA"
+        Me.dgcComprobantes_numero1.Name = "dgcComprobantes_numero1"
+        Me.dgcComprobantes_numero1.ReadOnly = True
+        Me.dgcComprobantes_numero1.Width = 110
+        '
+        'dgcComprobante_numero2
+        '
+        Me.dgcComprobante_numero2.DataPropertyName = "NUMERO2"
+        DataGridViewCellStyle6.Format = "00000000"
+        Me.dgcComprobante_numero2.DefaultCellStyle = DataGridViewCellStyle6
+        Me.dgcComprobante_numero2.HeaderText = "NUMERO"
+        Me.dgcComprobante_numero2.Name = "dgcComprobante_numero2"
+        Me.dgcComprobante_numero2.ReadOnly = True
+        '
+        'dgcNumero_documento
+        '
+        Me.dgcNumero_documento.DataPropertyName = "NUMERO_DOCUMENTO"
+        Me.dgcNumero_documento.FillWeight = 130.0!
+        Me.dgcNumero_documento.HeaderText = "CUIT VENDEDOR"
+        Me.dgcNumero_documento.Name = "dgcNumero_documento"
+        Me.dgcNumero_documento.ReadOnly = True
+        Me.dgcNumero_documento.Width = 160
+        '
+        'dgcNombre
+        '
+        Me.dgcNombre.DataPropertyName = "NOMBRE"
+        Me.dgcNombre.HeaderText = "NOMBRE VENDEDOR"
+        Me.dgcNombre.Name = "dgcNombre"
+        Me.dgcNombre.ReadOnly = True
+        Me.dgcNombre.Width = 200
+        '
+        'Column3
+        '
+        Me.Column3.DataPropertyName = "DESCRIPCION"
+        Me.Column3.HeaderText = "DESCRIPCION DEL BIEN"
+        Me.Column3.Name = "Column3"
+        Me.Column3.ReadOnly = True
+        Me.Column3.Width = 200
+        '
+        'Column1
+        '
+        Me.Column1.DataPropertyName = "IMPORTE_GRAVADO"
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle7.Format = "#,###,##0.00"
+        Me.Column1.DefaultCellStyle = DataGridViewCellStyle7
+        Me.Column1.HeaderText = "IMPORTE NETO"
+        Me.Column1.Name = "Column1"
+        Me.Column1.ReadOnly = True
+        Me.Column1.Width = 120
+        '
+        'dgcImporte
+        '
+        Me.dgcImporte.DataPropertyName = "IMPORTE_IVA"
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        DataGridViewCellStyle8.Format = "#,###,##0.00"
+        Me.dgcImporte.DefaultCellStyle = DataGridViewCellStyle8
+        Me.dgcImporte.HeaderText = "IVA FACTURADO"
+        Me.dgcImporte.Name = "dgcImporte"
+        Me.dgcImporte.ReadOnly = True
+        Me.dgcImporte.Width = 120
+        '
+        'Column7
+        '
+        Me.Column7.DataPropertyName = "FECHA_ORDEN_PAGO"
+        DataGridViewCellStyle9.Format = "MM/yyyy"
+        Me.Column7.DefaultCellStyle = DataGridViewCellStyle9
+        Me.Column7.HeaderText = "FECHA PAGO"
+        Me.Column7.Name = "Column7"
+        Me.Column7.ReadOnly = True
+        '
+        'frmListados_movimientos_ddjj_F404
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.CancelButton = Me.cmdSalir
+        Me.ClientSize = New System.Drawing.Size(984, 532)
+        Me.Controls.Add(Me.txtPeriodo)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.cmdSalir)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.txtTotal)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.dg)
+        Me.MinimizeBox = False
+        Me.Name = "frmListados_movimientos_ddjj_F404"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "DDJJ F.404 - Solicitud de reintegro de impuestos"
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents txtTotal As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents SalirToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ESCToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents RegistrosToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ProcesandoToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtPeriodo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ExportarToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CargarToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents SolicitarReintegroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExcluirDeLaSolicitudToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents dgcRegistro As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcSolicitar_reintegro_iva As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents dgc2Renglon As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcFecha As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcComprobantes_tipo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcComprobantes_numero1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcComprobante_numero2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero_documento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

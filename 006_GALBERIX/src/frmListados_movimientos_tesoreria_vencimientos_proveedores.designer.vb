@@ -1,0 +1,358 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmListados_movimientos_tesoreria_vencimientos_proveedores
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmListados_movimientos_tesoreria_vencimientos_proveedores))
+        Me.cmdSalir = New System.Windows.Forms.Button()
+        Me.SaveDlg = New System.Windows.Forms.SaveFileDialog()
+        Me.dtpDesde = New System.Windows.Forms.DateTimePicker()
+        Me.dtpHasta = New System.Windows.Forms.DateTimePicker()
+        Me.txtFecha_vencimiento_hasta = New System.Windows.Forms.MaskedTextBox()
+        Me.txtFecha_vencimiento_desde = New System.Windows.Forms.MaskedTextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TituloToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.ProcesandoToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.PantallaToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ImpresoraToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SeleccionarTodoToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.DeseleccionarTodoToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.SalirToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.lvProveedores = New System.Windows.Forms.ListView()
+        Me.ColumnHeader8 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.lvcNumero_proveedor = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.lvcNombre = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader7 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader5 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader4 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.StatusStrip1.SuspendLayout()
+        Me.ToolStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'cmdSalir
+        '
+        Me.cmdSalir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdSalir.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdSalir.Location = New System.Drawing.Point(256, 785)
+        Me.cmdSalir.Name = "cmdSalir"
+        Me.cmdSalir.Size = New System.Drawing.Size(100, 27)
+        Me.cmdSalir.TabIndex = 91
+        Me.cmdSalir.Text = "&Salir                "
+        Me.cmdSalir.UseVisualStyleBackColor = True
+        '
+        'dtpDesde
+        '
+        Me.dtpDesde.CustomFormat = "dd/MM/yyyy"
+        Me.dtpDesde.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpDesde.Location = New System.Drawing.Point(141, 108)
+        Me.dtpDesde.Name = "dtpDesde"
+        Me.dtpDesde.Size = New System.Drawing.Size(19, 20)
+        Me.dtpDesde.TabIndex = 3
+        '
+        'dtpHasta
+        '
+        Me.dtpHasta.CustomFormat = "dd/MM/yyyy"
+        Me.dtpHasta.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpHasta.Location = New System.Drawing.Point(390, 108)
+        Me.dtpHasta.Name = "dtpHasta"
+        Me.dtpHasta.Size = New System.Drawing.Size(19, 20)
+        Me.dtpHasta.TabIndex = 2
+        '
+        'txtFecha_vencimiento_hasta
+        '
+        Me.txtFecha_vencimiento_hasta.Location = New System.Drawing.Point(324, 108)
+        Me.txtFecha_vencimiento_hasta.Mask = "00/00/0000"
+        Me.txtFecha_vencimiento_hasta.Name = "txtFecha_vencimiento_hasta"
+        Me.txtFecha_vencimiento_hasta.Size = New System.Drawing.Size(85, 20)
+        Me.txtFecha_vencimiento_hasta.TabIndex = 1
+        '
+        'txtFecha_vencimiento_desde
+        '
+        Me.txtFecha_vencimiento_desde.Location = New System.Drawing.Point(75, 108)
+        Me.txtFecha_vencimiento_desde.Mask = "00/00/0000"
+        Me.txtFecha_vencimiento_desde.Name = "txtFecha_vencimiento_desde"
+        Me.txtFecha_vencimiento_desde.Size = New System.Drawing.Size(85, 20)
+        Me.txtFecha_vencimiento_desde.TabIndex = 0
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Navy
+        Me.Label1.Location = New System.Drawing.Point(262, 111)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(43, 13)
+        Me.Label1.TabIndex = 1
+        Me.Label1.Text = "HASTA"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.ForeColor = System.Drawing.Color.Navy
+        Me.Label4.Location = New System.Drawing.Point(8, 111)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(44, 13)
+        Me.Label4.TabIndex = 0
+        Me.Label4.Text = "DESDE"
+        '
+        'Label19
+        '
+        Me.Label19.BackColor = System.Drawing.Color.SteelBlue
+        Me.Label19.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label19.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label19.ForeColor = System.Drawing.Color.White
+        Me.Label19.Location = New System.Drawing.Point(0, 0)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(984, 33)
+        Me.Label19.TabIndex = 10075
+        Me.Label19.Text = "LISTADO DE VENCIMIENTOS DE PROVEEDORES"
+        Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel, Me.TituloToolStripStatusLabel, Me.ProcesandoToolStripStatusLabel})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 508)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(984, 24)
+        Me.StatusStrip1.TabIndex = 10133
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel
+        '
+        Me.ToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel.Name = "ToolStripStatusLabel"
+        Me.ToolStripStatusLabel.Size = New System.Drawing.Size(62, 19)
+        Me.ToolStripStatusLabel.Text = "ESC->Salir"
+        '
+        'TituloToolStripStatusLabel
+        '
+        Me.TituloToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.TituloToolStripStatusLabel.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.TituloToolStripStatusLabel.Name = "TituloToolStripStatusLabel"
+        Me.TituloToolStripStatusLabel.Size = New System.Drawing.Size(260, 19)
+        Me.TituloToolStripStatusLabel.Text = "                                                                                   "
+        '
+        'ProcesandoToolStripStatusLabel
+        '
+        Me.ProcesandoToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.ProcesandoToolStripStatusLabel.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.ProcesandoToolStripStatusLabel.Name = "ProcesandoToolStripStatusLabel"
+        Me.ProcesandoToolStripStatusLabel.Size = New System.Drawing.Size(101, 19)
+        Me.ProcesandoToolStripStatusLabel.Text = "                              "
+        '
+        'Label3
+        '
+        Me.Label3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label3.BackColor = System.Drawing.SystemColors.Control
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.Black
+        Me.Label3.Location = New System.Drawing.Point(8, 69)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(964, 24)
+        Me.Label3.TabIndex = 10134
+        Me.Label3.Text = "Fecha de vencimiento"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.AutoSize = False
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PantallaToolStripButton, Me.ToolStripSeparator10, Me.ImpresoraToolStripButton, Me.ToolStripSeparator1, Me.SeleccionarTodoToolStripButton, Me.ToolStripSeparator3, Me.DeseleccionarTodoToolStripButton, Me.SalirToolStripButton})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 33)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(984, 25)
+        Me.ToolStrip1.TabIndex = 10142
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'PantallaToolStripButton
+        '
+        Me.PantallaToolStripButton.Image = CType(resources.GetObject("PantallaToolStripButton.Image"), System.Drawing.Image)
+        Me.PantallaToolStripButton.ImageTransparentColor = System.Drawing.Color.Linen
+        Me.PantallaToolStripButton.Name = "PantallaToolStripButton"
+        Me.PantallaToolStripButton.Size = New System.Drawing.Size(69, 22)
+        Me.PantallaToolStripButton.Text = "&Pantalla"
+        Me.PantallaToolStripButton.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'ToolStripSeparator10
+        '
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripSeparator10.Size = New System.Drawing.Size(6, 25)
+        '
+        'ImpresoraToolStripButton
+        '
+        Me.ImpresoraToolStripButton.Image = CType(resources.GetObject("ImpresoraToolStripButton.Image"), System.Drawing.Image)
+        Me.ImpresoraToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ImpresoraToolStripButton.Name = "ImpresoraToolStripButton"
+        Me.ImpresoraToolStripButton.Size = New System.Drawing.Size(80, 22)
+        Me.ImpresoraToolStripButton.Text = "&Impresora"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'SeleccionarTodoToolStripButton
+        '
+        Me.SeleccionarTodoToolStripButton.Image = My.Resources.Resources.check
+        Me.SeleccionarTodoToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SeleccionarTodoToolStripButton.Name = "SeleccionarTodoToolStripButton"
+        Me.SeleccionarTodoToolStripButton.Size = New System.Drawing.Size(115, 22)
+        Me.SeleccionarTodoToolStripButton.Text = "Seleccionar todo"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 25)
+        '
+        'DeseleccionarTodoToolStripButton
+        '
+        Me.DeseleccionarTodoToolStripButton.Image = My.Resources.Resources.selection
+        Me.DeseleccionarTodoToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.DeseleccionarTodoToolStripButton.Name = "DeseleccionarTodoToolStripButton"
+        Me.DeseleccionarTodoToolStripButton.Size = New System.Drawing.Size(135, 22)
+        Me.DeseleccionarTodoToolStripButton.Text = "Seleccionar ninguno"
+        '
+        'SalirToolStripButton
+        '
+        Me.SalirToolStripButton.Image = My.Resources.Resources.shell32_221
+        Me.SalirToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SalirToolStripButton.Name = "SalirToolStripButton"
+        Me.SalirToolStripButton.Size = New System.Drawing.Size(49, 22)
+        Me.SalirToolStripButton.Text = "&Salir"
+        '
+        'lvProveedores
+        '
+        Me.lvProveedores.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lvProveedores.CheckBoxes = True
+        Me.lvProveedores.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader8, Me.lvcNumero_proveedor, Me.lvcNombre, Me.ColumnHeader7, Me.ColumnHeader5, Me.ColumnHeader4})
+        Me.lvProveedores.FullRowSelect = True
+        Me.lvProveedores.GridLines = True
+        Me.lvProveedores.HideSelection = False
+        Me.lvProveedores.Location = New System.Drawing.Point(11, 157)
+        Me.lvProveedores.Name = "lvProveedores"
+        Me.lvProveedores.Size = New System.Drawing.Size(961, 339)
+        Me.lvProveedores.TabIndex = 10143
+        Me.lvProveedores.UseCompatibleStateImageBehavior = False
+        Me.lvProveedores.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader8
+        '
+        Me.ColumnHeader8.Text = ""
+        Me.ColumnHeader8.Width = 30
+        '
+        'lvcNumero_proveedor
+        '
+        Me.lvcNumero_proveedor.Text = "Nº DE PROVEEDOR"
+        Me.lvcNumero_proveedor.Width = 120
+        '
+        'lvcNombre
+        '
+        Me.lvcNombre.Text = "NOMBRE"
+        Me.lvcNombre.Width = 400
+        '
+        'ColumnHeader7
+        '
+        Me.ColumnHeader7.Text = "TIPO_DOCUMENTO"
+        Me.ColumnHeader7.Width = 0
+        '
+        'ColumnHeader5
+        '
+        Me.ColumnHeader5.Text = "TIPO DOCUMENTO"
+        Me.ColumnHeader5.Width = 150
+        '
+        'ColumnHeader4
+        '
+        Me.ColumnHeader4.Text = "NUMERO DE DOCUMENTO"
+        Me.ColumnHeader4.Width = 200
+        '
+        'frmListados_movimientos_tesoreria_vencimientos_proveedores
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.CancelButton = Me.cmdSalir
+        Me.ClientSize = New System.Drawing.Size(984, 532)
+        Me.Controls.Add(Me.lvProveedores)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.dtpDesde)
+        Me.Controls.Add(Me.Label19)
+        Me.Controls.Add(Me.dtpHasta)
+        Me.Controls.Add(Me.txtFecha_vencimiento_hasta)
+        Me.Controls.Add(Me.txtFecha_vencimiento_desde)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.cmdSalir)
+        Me.Controls.Add(Me.Label4)
+        Me.Name = "frmListados_movimientos_tesoreria_vencimientos_proveedores"
+        Me.ShowInTaskbar = False
+        Me.Text = "Listado de vencimientos de proveedores"
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents SaveDlg As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents txtFecha_vencimiento_hasta As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtFecha_vencimiento_desde As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents dtpHasta As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpDesde As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TituloToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ProcesandoToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents PantallaToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImpresoraToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalirToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lvProveedores As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcNumero_proveedor As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcNombre As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeleccionarTodoToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DeseleccionarTodoToolStripButton As System.Windows.Forms.ToolStripButton
+End Class

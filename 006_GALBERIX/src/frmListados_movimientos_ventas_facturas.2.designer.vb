@@ -1,0 +1,4 @@
+Partial Class frmListados_movimientos_ventas_facturas
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,838 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmListados_movimientos_ventas_facturas_pantalla_por_condicion_iva
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle19 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle21 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle22 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle23 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle24 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle25 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle26 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle27 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle28 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle29 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle30 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle31 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle32 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle33 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle34 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle35 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle36 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle37 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.cmdSalir = New System.Windows.Forms.Button()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dg2 = New System.Windows.Forms.DataGridView()
+        Me.dg1 = New System.Windows.Forms.DataGridView()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.RegistrosToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TituloToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.dgc1Tipo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Descripcion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_gravado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_exento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_no_gravado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_percepcion_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_percepcion_iibb = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column15 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_total = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcRegistro = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcAnulado = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.dgcFecha = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcTipo_comprobante = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero_cliente = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcTipo_documento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero_documento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcTipo_condicion_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcCondicion_venta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcDescripcion_tipo_concepto = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column13 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column14 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2_importe_gravado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2_importe_exento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2_importe_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2_importe_no_gravado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcPercepcion_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcPercepcion_iibb = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column12 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column16 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2_importe_total = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcDescripcion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Fe_fecha_mail = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        CType(Me.dg2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dg1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'cmdSalir
+        '
+        Me.cmdSalir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.cmdSalir.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdSalir.Location = New System.Drawing.Point(51, 600)
+        Me.cmdSalir.Name = "cmdSalir"
+        Me.cmdSalir.Size = New System.Drawing.Size(75, 23)
+        Me.cmdSalir.TabIndex = 138
+        Me.cmdSalir.Text = "Button1"
+        Me.cmdSalir.UseVisualStyleBackColor = True
+        '
+        'Label8
+        '
+        Me.Label8.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label8.BackColor = System.Drawing.SystemColors.Control
+        Me.Label8.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.ForeColor = System.Drawing.Color.Black
+        Me.Label8.Location = New System.Drawing.Point(0, 232)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(982, 23)
+        Me.Label8.TabIndex = 177
+        Me.Label8.Text = "COMPROBANTES"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label2
+        '
+        Me.Label2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label2.BackColor = System.Drawing.SystemColors.Control
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.Black
+        Me.Label2.Location = New System.Drawing.Point(0, 33)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(982, 23)
+        Me.Label2.TabIndex = 181
+        Me.Label2.Text = "CONDICION IVA"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'dg2
+        '
+        Me.dg2.AllowUserToAddRows = False
+        Me.dg2.AllowUserToDeleteRows = False
+        Me.dg2.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg2.BackgroundColor = System.Drawing.Color.White
+        Me.dg2.BorderStyle = System.Windows.Forms.BorderStyle.None
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg2.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dg2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcRegistro, Me.dgcAnulado, Me.dgcFecha, Me.dgcTipo_comprobante, Me.dgcNumero1, Me.dgcNumero2, Me.dgcNombre, Me.dgcNumero_cliente, Me.dgcTipo_documento, Me.dgcNumero_documento, Me.dgcTipo_condicion_iva, Me.dgcCondicion_venta, Me.dgcDescripcion_tipo_concepto, Me.Column13, Me.Column14, Me.dgc2_importe_gravado, Me.dgc2_importe_exento, Me.dgc2_importe_iva, Me.dgc2_importe_no_gravado, Me.dgcPercepcion_iva, Me.dgcPercepcion_iibb, Me.Column3, Me.Column4, Me.Column9, Me.Column10, Me.Column6, Me.Column12, Me.Column16, Me.dgc2_importe_total, Me.dgcDescripcion, Me.dgc2Fe_fecha_mail})
+        Me.dg2.Cursor = System.Windows.Forms.Cursors.Default
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg2.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dg2.EnableHeadersVisualStyles = False
+        Me.dg2.Location = New System.Drawing.Point(0, 257)
+        Me.dg2.Name = "dg2"
+        Me.dg2.ReadOnly = True
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dg2.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+        Me.dg2.Size = New System.Drawing.Size(982, 278)
+        Me.dg2.TabIndex = 1
+        '
+        'dg1
+        '
+        Me.dg1.AllowDrop = True
+        Me.dg1.AllowUserToAddRows = False
+        Me.dg1.AllowUserToDeleteRows = False
+        Me.dg1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg1.BackgroundColor = System.Drawing.Color.White
+        Me.dg1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
+        DataGridViewCellStyle4.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle4.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle4.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle4.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg1.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
+        Me.dg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgc1Tipo, Me.dgc1Descripcion, Me.dgc1Importe_gravado, Me.dgc1Importe_exento, Me.dgc1Importe_iva, Me.dgc1Importe_no_gravado, Me.dgc1Importe_percepcion_iva, Me.dgc1Importe_percepcion_iibb, Me.Column1, Me.Column2, Me.Column7, Me.Column8, Me.Column5, Me.Column11, Me.Column15, Me.dgc1Importe_total})
+        Me.dg1.Cursor = System.Windows.Forms.Cursors.Default
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle5.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg1.DefaultCellStyle = DataGridViewCellStyle5
+        Me.dg1.EnableHeadersVisualStyles = False
+        Me.dg1.Location = New System.Drawing.Point(0, 57)
+        Me.dg1.Name = "dg1"
+        Me.dg1.ReadOnly = True
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle6.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dg1.RowHeadersDefaultCellStyle = DataGridViewCellStyle6
+        Me.dg1.Size = New System.Drawing.Size(982, 172)
+        Me.dg1.TabIndex = 0
+        '
+        'Label19
+        '
+        Me.Label19.BackColor = System.Drawing.Color.SteelBlue
+        Me.Label19.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label19.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label19.ForeColor = System.Drawing.Color.White
+        Me.Label19.Location = New System.Drawing.Point(0, 0)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(984, 33)
+        Me.Label19.TabIndex = 10077
+        Me.Label19.Text = "LISTADOS DE COMPROBANTES DE VENTA AGRUPADO POR CONDICION EN IVA"
+        Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.RegistrosToolStripStatusLabel2, Me.TituloToolStripStatusLabel2})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 538)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(984, 24)
+        Me.StatusStrip1.TabIndex = 10078
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel1.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Right
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(66, 19)
+        Me.ToolStripStatusLabel1.Text = "ESC->Salir"
+        '
+        'RegistrosToolStripStatusLabel2
+        '
+        Me.RegistrosToolStripStatusLabel2.BackColor = System.Drawing.SystemColors.Control
+        Me.RegistrosToolStripStatusLabel2.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Right
+        Me.RegistrosToolStripStatusLabel2.Name = "RegistrosToolStripStatusLabel2"
+        Me.RegistrosToolStripStatusLabel2.Size = New System.Drawing.Size(132, 19)
+        Me.RegistrosToolStripStatusLabel2.Text = "REGISTROS:                    "
+        '
+        'TituloToolStripStatusLabel2
+        '
+        Me.TituloToolStripStatusLabel2.BackColor = System.Drawing.SystemColors.Control
+        Me.TituloToolStripStatusLabel2.Name = "TituloToolStripStatusLabel2"
+        Me.TituloToolStripStatusLabel2.Size = New System.Drawing.Size(256, 19)
+        Me.TituloToolStripStatusLabel2.Text = "                                                                                   "
+        '
+        'dgc1Tipo
+        '
+        Me.dgc1Tipo.DataPropertyName = "TIPO"
+        Me.dgc1Tipo.Frozen = True
+        Me.dgc1Tipo.HeaderText = "TIPO"
+        Me.dgc1Tipo.Name = "dgc1Tipo"
+        Me.dgc1Tipo.ReadOnly = True
+        Me.dgc1Tipo.Width = 50
+        '
+        'dgc1Descripcion
+        '
+        Me.dgc1Descripcion.DataPropertyName = "DESCRIPCION"
+        Me.dgc1Descripcion.FillWeight = 130.0!
+        Me.dgc1Descripcion.Frozen = True
+        Me.dgc1Descripcion.HeaderText = "DESCRIPCION"
+        Me.dgc1Descripcion.Name = "dgc1Descripcion"
+        Me.dgc1Descripcion.ReadOnly = True
+        Me.dgc1Descripcion.Width = 250
+        '
+        'dgc1Importe_gravado
+        '
+        Me.dgc1Importe_gravado.DataPropertyName = "SUM_GRAVADO"
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle7.Format = "#,###,##0.00"
+        Me.dgc1Importe_gravado.DefaultCellStyle = DataGridViewCellStyle7
+        Me.dgc1Importe_gravado.HeaderText = "GRAVADO"
+        Me.dgc1Importe_gravado.Name = "dgc1Importe_gravado"
+        Me.dgc1Importe_gravado.ReadOnly = True
+        '
+        'dgc1Importe_exento
+        '
+        Me.dgc1Importe_exento.DataPropertyName = "SUM_EXENTO"
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle8.Format = "#,###,##0.00"
+        Me.dgc1Importe_exento.DefaultCellStyle = DataGridViewCellStyle8
+        Me.dgc1Importe_exento.HeaderText = "EXENTO"
+        Me.dgc1Importe_exento.Name = "dgc1Importe_exento"
+        Me.dgc1Importe_exento.ReadOnly = True
+        '
+        'dgc1Importe_iva
+        '
+        Me.dgc1Importe_iva.DataPropertyName = "SUM_IVA"
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle9.Format = "#,###,##0.00"
+        Me.dgc1Importe_iva.DefaultCellStyle = DataGridViewCellStyle9
+        Me.dgc1Importe_iva.HeaderText = "IVA"
+        Me.dgc1Importe_iva.Name = "dgc1Importe_iva"
+        Me.dgc1Importe_iva.ReadOnly = True
+        '
+        'dgc1Importe_no_gravado
+        '
+        Me.dgc1Importe_no_gravado.DataPropertyName = "SUM_NO_GRAVADO"
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle10.Format = "#,###,##0.00"
+        Me.dgc1Importe_no_gravado.DefaultCellStyle = DataGridViewCellStyle10
+        Me.dgc1Importe_no_gravado.HeaderText = "NO GRAVADO"
+        Me.dgc1Importe_no_gravado.Name = "dgc1Importe_no_gravado"
+        Me.dgc1Importe_no_gravado.ReadOnly = True
+        '
+        'dgc1Importe_percepcion_iva
+        '
+        Me.dgc1Importe_percepcion_iva.DataPropertyName = "SUM_PERCEPCION_IVA"
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle11.Format = "#,###,##0.00"
+        Me.dgc1Importe_percepcion_iva.DefaultCellStyle = DataGridViewCellStyle11
+        Me.dgc1Importe_percepcion_iva.FillWeight = 120.0!
+        Me.dgc1Importe_percepcion_iva.HeaderText = "PERCEPCION IVA"
+        Me.dgc1Importe_percepcion_iva.Name = "dgc1Importe_percepcion_iva"
+        Me.dgc1Importe_percepcion_iva.ReadOnly = True
+        Me.dgc1Importe_percepcion_iva.Width = 110
+        '
+        'dgc1Importe_percepcion_iibb
+        '
+        Me.dgc1Importe_percepcion_iibb.DataPropertyName = "SUM_PERCEPCION_IIBB"
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle12.Format = "#,###,##0.00"
+        Me.dgc1Importe_percepcion_iibb.DefaultCellStyle = DataGridViewCellStyle12
+        Me.dgc1Importe_percepcion_iibb.FillWeight = 120.0!
+        Me.dgc1Importe_percepcion_iibb.HeaderText = "PERCEPCION IIBB"
+        Me.dgc1Importe_percepcion_iibb.Name = "dgc1Importe_percepcion_iibb"
+        Me.dgc1Importe_percepcion_iibb.ReadOnly = True
+        Me.dgc1Importe_percepcion_iibb.Width = 110
+        '
+        'Column1
+        '
+        Me.Column1.DataPropertyName = "SUM_PERCEPCION_MUNICIPAL"
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle13.Format = "#,###,##0.00"
+        Me.Column1.DefaultCellStyle = DataGridViewCellStyle13
+        Me.Column1.HeaderText = "PERCEPCION MUNICIPAL"
+        Me.Column1.Name = "Column1"
+        Me.Column1.ReadOnly = True
+        Me.Column1.Width = 120
+        '
+        'Column2
+        '
+        Me.Column2.DataPropertyName = "SUM_IMPUESTO_INTERNO"
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle14.Format = "#,###,##0.00"
+        Me.Column2.DefaultCellStyle = DataGridViewCellStyle14
+        Me.Column2.HeaderText = "IMPUESTOS INTERNOS"
+        Me.Column2.Name = "Column2"
+        Me.Column2.ReadOnly = True
+        Me.Column2.Width = 120
+        '
+        'Column7
+        '
+        Me.Column7.DataPropertyName = "SUM_IMPUESTO_ICLYGN"
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle15.Format = "#,###,##0.00"
+        Me.Column7.DefaultCellStyle = DataGridViewCellStyle15
+        Me.Column7.HeaderText = "IMPUESTO ITC"
+        Me.Column7.Name = "Column7"
+        Me.Column7.ReadOnly = True
+        '
+        'Column8
+        '
+        Me.Column8.DataPropertyName = "SUM_IMPUESTO_TH"
+        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle16.Format = "#,###,##0.00"
+        Me.Column8.DefaultCellStyle = DataGridViewCellStyle16
+        Me.Column8.HeaderText = "DIOXIDO CARBONO"
+        Me.Column8.Name = "Column8"
+        Me.Column8.ReadOnly = True
+        Me.Column8.Width = 120
+        '
+        'Column5
+        '
+        Me.Column5.DataPropertyName = "SUM_PERCEPCION_IVA_NO_CATEGORIZADO"
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle17.Format = "#,###,##0.00"
+        Me.Column5.DefaultCellStyle = DataGridViewCellStyle17
+        Me.Column5.HeaderText = "PERC. IVA NO CATEGORIZADO"
+        Me.Column5.Name = "Column5"
+        Me.Column5.ReadOnly = True
+        '
+        'Column11
+        '
+        Me.Column11.DataPropertyName = "SUM_TASA_FORESTAL"
+        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle18.Format = "###,###,##0.00"
+        Me.Column11.DefaultCellStyle = DataGridViewCellStyle18
+        Me.Column11.HeaderText = "TASA FORESTAL"
+        Me.Column11.Name = "Column11"
+        Me.Column11.ReadOnly = True
+        Me.Column11.Width = 160
+        '
+        'Column15
+        '
+        Me.Column15.DataPropertyName = "MONTO_OTROS_TRIBUTOS"
+        DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle19.Format = "###,###,##0.00"
+        Me.Column15.DefaultCellStyle = DataGridViewCellStyle19
+        Me.Column15.HeaderText = "OTROS TRIBUTOS"
+        Me.Column15.Name = "Column15"
+        Me.Column15.ReadOnly = True
+        Me.Column15.Width = 160
+        '
+        'dgc1Importe_total
+        '
+        Me.dgc1Importe_total.DataPropertyName = "SUM_TOTAL"
+        DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle20.Format = "#,###,##0.00"
+        Me.dgc1Importe_total.DefaultCellStyle = DataGridViewCellStyle20
+        Me.dgc1Importe_total.HeaderText = "TOTAL"
+        Me.dgc1Importe_total.Name = "dgc1Importe_total"
+        Me.dgc1Importe_total.ReadOnly = True
+        '
+        'dgcRegistro
+        '
+        Me.dgcRegistro.DataPropertyName = "REGISTRO"
+        Me.dgcRegistro.HeaderText = "REGISTRO"
+        Me.dgcRegistro.Name = "dgcRegistro"
+        Me.dgcRegistro.ReadOnly = True
+        Me.dgcRegistro.Visible = False
+        '
+        'dgcAnulado
+        '
+        Me.dgcAnulado.DataPropertyName = "ANULADO"
+        Me.dgcAnulado.HeaderText = "ANULADO"
+        Me.dgcAnulado.Name = "dgcAnulado"
+        Me.dgcAnulado.ReadOnly = True
+        Me.dgcAnulado.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgcAnulado.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dgcAnulado.Width = 70
+        '
+        'dgcFecha
+        '
+        Me.dgcFecha.DataPropertyName = "FECHA"
+        DataGridViewCellStyle21.Format = "d"
+        DataGridViewCellStyle21.NullValue = Nothing
+        Me.dgcFecha.DefaultCellStyle = DataGridViewCellStyle21
+        Me.dgcFecha.HeaderText = "FECHA"
+        Me.dgcFecha.Name = "dgcFecha"
+        Me.dgcFecha.ReadOnly = True
+        '
+        'dgcTipo_comprobante
+        '
+        Me.dgcTipo_comprobante.DataPropertyName = "DESCRIPCION_CORTA_TIPO_COMPROBANTE"
+        Me.dgcTipo_comprobante.HeaderText = "COMPROBANTE"
+        Me.dgcTipo_comprobante.Name = "dgcTipo_comprobante"
+        Me.dgcTipo_comprobante.ReadOnly = True
+        Me.dgcTipo_comprobante.Width = 200
+        '
+        'dgcNumero1
+        '
+        Me.dgcNumero1.DataPropertyName = "NUMERO1"
+        DataGridViewCellStyle22.Format = "00000"
+        Me.dgcNumero1.DefaultCellStyle = DataGridViewCellStyle22
+        Me.dgcNumero1.HeaderText = "PUNTO DE VENTA"
+        Me.dgcNumero1.Name = "dgcNumero1"
+        Me.dgcNumero1.ReadOnly = True
+        Me.dgcNumero1.Width = 110
+        '
+        'dgcNumero2
+        '
+        Me.dgcNumero2.DataPropertyName = "NUMERO2"
+        DataGridViewCellStyle23.Format = "00000000"
+        Me.dgcNumero2.DefaultCellStyle = DataGridViewCellStyle23
+        Me.dgcNumero2.HeaderText = "NUMERO"
+        Me.dgcNumero2.Name = "dgcNumero2"
+        Me.dgcNumero2.ReadOnly = True
+        Me.dgcNumero2.Width = 80
+        '
+        'dgcNombre
+        '
+        Me.dgcNombre.DataPropertyName = "NOMBRE"
+        Me.dgcNombre.HeaderText = "NOMBRE"
+        Me.dgcNombre.Name = "dgcNombre"
+        Me.dgcNombre.ReadOnly = True
+        Me.dgcNombre.Width = 200
+        '
+        'dgcNumero_cliente
+        '
+        Me.dgcNumero_cliente.DataPropertyName = "NUMERO_CLIENTE"
+        Me.dgcNumero_cliente.HeaderText = "Nº CLIENTE"
+        Me.dgcNumero_cliente.Name = "dgcNumero_cliente"
+        Me.dgcNumero_cliente.ReadOnly = True
+        '
+        'dgcTipo_documento
+        '
+        Me.dgcTipo_documento.DataPropertyName = "DESCRIPCION_TIPO_DOCUMENTO"
+        Me.dgcTipo_documento.HeaderText = "TIPO DOCUMENTO"
+        Me.dgcTipo_documento.Name = "dgcTipo_documento"
+        Me.dgcTipo_documento.ReadOnly = True
+        Me.dgcTipo_documento.Width = 130
+        '
+        'dgcNumero_documento
+        '
+        Me.dgcNumero_documento.DataPropertyName = "NUMERO_DOCUMENTO"
+        Me.dgcNumero_documento.FillWeight = 130.0!
+        Me.dgcNumero_documento.HeaderText = "Nº DE DOCUMENTO"
+        Me.dgcNumero_documento.Name = "dgcNumero_documento"
+        Me.dgcNumero_documento.ReadOnly = True
+        Me.dgcNumero_documento.Width = 160
+        '
+        'dgcTipo_condicion_iva
+        '
+        Me.dgcTipo_condicion_iva.DataPropertyName = "DESCRIPCION_CONDICION_IVA"
+        Me.dgcTipo_condicion_iva.HeaderText = "CONDICION IVA"
+        Me.dgcTipo_condicion_iva.Name = "dgcTipo_condicion_iva"
+        Me.dgcTipo_condicion_iva.ReadOnly = True
+        Me.dgcTipo_condicion_iva.Width = 200
+        '
+        'dgcCondicion_venta
+        '
+        Me.dgcCondicion_venta.DataPropertyName = "DESCRIPCION_CONDICION_VENTA"
+        Me.dgcCondicion_venta.HeaderText = "CONDICION VENTA"
+        Me.dgcCondicion_venta.Name = "dgcCondicion_venta"
+        Me.dgcCondicion_venta.ReadOnly = True
+        Me.dgcCondicion_venta.Width = 130
+        '
+        'dgcDescripcion_tipo_concepto
+        '
+        Me.dgcDescripcion_tipo_concepto.DataPropertyName = "DESCRIPCION_TIPO_CONCEPTO_FE"
+        Me.dgcDescripcion_tipo_concepto.HeaderText = "CONCEPTO"
+        Me.dgcDescripcion_tipo_concepto.Name = "dgcDescripcion_tipo_concepto"
+        Me.dgcDescripcion_tipo_concepto.ReadOnly = True
+        Me.dgcDescripcion_tipo_concepto.Width = 150
+        '
+        'Column13
+        '
+        Me.Column13.DataPropertyName = "SIGNO_MONEDA"
+        Me.Column13.HeaderText = "MONEDA"
+        Me.Column13.Name = "Column13"
+        Me.Column13.ReadOnly = True
+        Me.Column13.Width = 60
+        '
+        'Column14
+        '
+        Me.Column14.DataPropertyName = "COTIZACION_MONEDA"
+        Me.Column14.HeaderText = "COTIZA"
+        Me.Column14.Name = "Column14"
+        Me.Column14.ReadOnly = True
+        '
+        'dgc2_importe_gravado
+        '
+        Me.dgc2_importe_gravado.DataPropertyName = "MONTO_GRAVADO"
+        DataGridViewCellStyle24.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle24.Format = "#,###,##0.00"
+        Me.dgc2_importe_gravado.DefaultCellStyle = DataGridViewCellStyle24
+        Me.dgc2_importe_gravado.HeaderText = "GRAVADO"
+        Me.dgc2_importe_gravado.Name = "dgc2_importe_gravado"
+        Me.dgc2_importe_gravado.ReadOnly = True
+        '
+        'dgc2_importe_exento
+        '
+        Me.dgc2_importe_exento.DataPropertyName = "MONTO_EXENTO"
+        DataGridViewCellStyle25.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle25.Format = "#,###,##0.00"
+        Me.dgc2_importe_exento.DefaultCellStyle = DataGridViewCellStyle25
+        Me.dgc2_importe_exento.HeaderText = "EXENTO"
+        Me.dgc2_importe_exento.Name = "dgc2_importe_exento"
+        Me.dgc2_importe_exento.ReadOnly = True
+        '
+        'dgc2_importe_iva
+        '
+        Me.dgc2_importe_iva.DataPropertyName = "MONTO_IVA"
+        DataGridViewCellStyle26.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle26.Format = "#,###,##0.00"
+        Me.dgc2_importe_iva.DefaultCellStyle = DataGridViewCellStyle26
+        Me.dgc2_importe_iva.HeaderText = "IVA"
+        Me.dgc2_importe_iva.Name = "dgc2_importe_iva"
+        Me.dgc2_importe_iva.ReadOnly = True
+        '
+        'dgc2_importe_no_gravado
+        '
+        Me.dgc2_importe_no_gravado.DataPropertyName = "MONTO_NO_GRAVADO"
+        DataGridViewCellStyle27.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle27.Format = "#,###,##0.00"
+        Me.dgc2_importe_no_gravado.DefaultCellStyle = DataGridViewCellStyle27
+        Me.dgc2_importe_no_gravado.HeaderText = "NO GRAVADO"
+        Me.dgc2_importe_no_gravado.Name = "dgc2_importe_no_gravado"
+        Me.dgc2_importe_no_gravado.ReadOnly = True
+        '
+        'dgcPercepcion_iva
+        '
+        Me.dgcPercepcion_iva.DataPropertyName = "MONTO_PERCEPCION_IVA"
+        DataGridViewCellStyle28.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle28.Format = "#,###,##0.00"
+        Me.dgcPercepcion_iva.DefaultCellStyle = DataGridViewCellStyle28
+        Me.dgcPercepcion_iva.HeaderText = "PERCEPCION IVA"
+        Me.dgcPercepcion_iva.Name = "dgcPercepcion_iva"
+        Me.dgcPercepcion_iva.ReadOnly = True
+        Me.dgcPercepcion_iva.Width = 110
+        '
+        'dgcPercepcion_iibb
+        '
+        Me.dgcPercepcion_iibb.DataPropertyName = "MONTO_PERCEPCION_IIBB"
+        DataGridViewCellStyle29.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle29.Format = "#,###,##0.00"
+        Me.dgcPercepcion_iibb.DefaultCellStyle = DataGridViewCellStyle29
+        Me.dgcPercepcion_iibb.HeaderText = "PERCEPCION IIBB"
+        Me.dgcPercepcion_iibb.Name = "dgcPercepcion_iibb"
+        Me.dgcPercepcion_iibb.ReadOnly = True
+        Me.dgcPercepcion_iibb.Width = 110
+        '
+        'Column3
+        '
+        Me.Column3.DataPropertyName = "MONTO_PERCEPCION_MUNICIPAL"
+        DataGridViewCellStyle30.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle30.Format = "#,###,##0.00"
+        Me.Column3.DefaultCellStyle = DataGridViewCellStyle30
+        Me.Column3.HeaderText = "PERCEPCION MUNICIPAL"
+        Me.Column3.Name = "Column3"
+        Me.Column3.ReadOnly = True
+        Me.Column3.Width = 120
+        '
+        'Column4
+        '
+        Me.Column4.DataPropertyName = "MONTO_IMPUESTOS_INTERNOS"
+        DataGridViewCellStyle31.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle31.Format = "#,###,##0.00"
+        Me.Column4.DefaultCellStyle = DataGridViewCellStyle31
+        Me.Column4.HeaderText = "IMPUESTOS INTERNOS"
+        Me.Column4.Name = "Column4"
+        Me.Column4.ReadOnly = True
+        Me.Column4.Width = 120
+        '
+        'Column9
+        '
+        Me.Column9.DataPropertyName = "MONTO_IMPUESTO_ICLYGN"
+        DataGridViewCellStyle32.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle32.Format = "#,###,##0.00"
+        Me.Column9.DefaultCellStyle = DataGridViewCellStyle32
+        Me.Column9.HeaderText = "IMPUESTO ITC"
+        Me.Column9.Name = "Column9"
+        Me.Column9.ReadOnly = True
+        '
+        'Column10
+        '
+        Me.Column10.DataPropertyName = "MONTO_IMPUESTO_TH"
+        DataGridViewCellStyle33.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle33.Format = "#,###,##0.00"
+        Me.Column10.DefaultCellStyle = DataGridViewCellStyle33
+        Me.Column10.HeaderText = "DIOXIDO CARBONO"
+        Me.Column10.Name = "Column10"
+        Me.Column10.ReadOnly = True
+        Me.Column10.Width = 120
+        '
+        'Column6
+        '
+        Me.Column6.DataPropertyName = "MONTO_PERCEPCION_IVA_NO_CATEGORIZADO"
+        DataGridViewCellStyle34.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle34.Format = "#,###,##0.00"
+        Me.Column6.DefaultCellStyle = DataGridViewCellStyle34
+        Me.Column6.HeaderText = "PERC. IVA NO CATEGORIZADO"
+        Me.Column6.Name = "Column6"
+        Me.Column6.ReadOnly = True
+        '
+        'Column12
+        '
+        Me.Column12.DataPropertyName = "MONTO_TASA_FORESTAL"
+        DataGridViewCellStyle35.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle35.Format = "###,###,##0.00"
+        Me.Column12.DefaultCellStyle = DataGridViewCellStyle35
+        Me.Column12.HeaderText = "TASA FORESTAL"
+        Me.Column12.Name = "Column12"
+        Me.Column12.ReadOnly = True
+        Me.Column12.Width = 160
+        '
+        'Column16
+        '
+        Me.Column16.DataPropertyName = "MONTO_OTROS_TRIBUTOS"
+        DataGridViewCellStyle36.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle36.Format = "###,###,##0.00"
+        Me.Column16.DefaultCellStyle = DataGridViewCellStyle36
+        Me.Column16.HeaderText = "OTROS TRIBUTOS"
+        Me.Column16.Name = "Column16"
+        Me.Column16.ReadOnly = True
+        Me.Column16.Width = 160
+        '
+        'dgc2_importe_total
+        '
+        Me.dgc2_importe_total.DataPropertyName = "MONTO_TOTAL"
+        DataGridViewCellStyle37.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle37.Format = "#,###,##0.00"
+        Me.dgc2_importe_total.DefaultCellStyle = DataGridViewCellStyle37
+        Me.dgc2_importe_total.HeaderText = "TOTAL"
+        Me.dgc2_importe_total.Name = "dgc2_importe_total"
+        Me.dgc2_importe_total.ReadOnly = True
+        '
+        'dgcDescripcion
+        '
+        Me.dgcDescripcion.DataPropertyName = "DESCRIPCION"
+        Me.dgcDescripcion.HeaderText = "DESCRIPCION"
+        Me.dgcDescripcion.Name = "dgcDescripcion"
+        Me.dgcDescripcion.ReadOnly = True
+        Me.dgcDescripcion.Width = 300
+        '
+        'dgc2Fe_fecha_mail
+        '
+        Me.dgc2Fe_fecha_mail.DataPropertyName = "FE_FECHA_MAIL"
+        Me.dgc2Fe_fecha_mail.HeaderText = "MAIL"
+        Me.dgc2Fe_fecha_mail.Name = "dgc2Fe_fecha_mail"
+        Me.dgc2Fe_fecha_mail.ReadOnly = True
+        '
+        'frmListados_movimientos_ventas_facturas_pantalla_por_condicion_iva
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.CancelButton = Me.cmdSalir
+        Me.ClientSize = New System.Drawing.Size(984, 562)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.Label19)
+        Me.Controls.Add(Me.dg2)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.cmdSalir)
+        Me.Controls.Add(Me.dg1)
+        Me.Name = "frmListados_movimientos_ventas_facturas_pantalla_por_condicion_iva"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Listado de comprobantes de venta agrupado por condición en IVA"
+        CType(Me.dg2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dg1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dg2 As System.Windows.Forms.DataGridView
+    Friend WithEvents dg1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents RegistrosToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TituloToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents dgcRegistro As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAnulado As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents dgcFecha As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcTipo_comprobante As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero_cliente As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcTipo_documento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero_documento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcTipo_condicion_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCondicion_venta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion_tipo_concepto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2_importe_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2_importe_exento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2_importe_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2_importe_no_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPercepcion_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPercepcion_iibb As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2_importe_total As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Fe_fecha_mail As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Tipo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Descripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_exento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_no_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_percepcion_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_percepcion_iibb As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_total As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class

@@ -1,0 +1,324 @@
+Imports System.Data.SqlClient
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Seguridad_SQLServer_GT.oSeguridad
+Imports ZenlaNix.oConfiguracionLocal
+Imports Fenix_Datos_GT.oSEGURIDAD_USUARIOS_GRUPOS
+Imports Fenix_Datos_GT.oSQLServerManagement
+Imports Fenix_Mensajes_Pantalla
+Imports System.Management
+Partial Public Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Sets PORCENTAJE_RECARGO_CTACTE to 5 and stamps F_MODI on every client row of the current
+    ''' REGISTRO_CUIT, then reports how many rows changed.
+    ''' </summary>
+    Private Sub HerramientasBrimeRexEstablecerRecargoCilentesToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasBrimeRexEstablecerRecargoCilentesToolStripMenuItem7.Click
+
+        ' Button2 (No) is the default, so pressing Enter cancels the bulk update.
+        If oMessageBox.MostrarPregunta("Está por estalbecer el recargo de 5% y habilitar la cuenta corriente en todos y cada uno de los clientes." & vbCrLf & vbCrLf & "Está seguro?", "HERRAMIENTAS > BRIMEREX > Establecer recargo de 5%", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+
+        Dim regs As Integer = 0
+        Using oc As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            oc.Open()
+            Dim tx = oc.BeginTransaction()
+            ' The only filter is REGISTRO_CUIT, so every client of the current company is updated,
+            ' whatever its current surcharge.
+            Using ord As New SqlCommand("UPDATE TABLA_CLIENTES SET PORCENTAJE_RECARGO_CTACTE = 5, F_MODI = GETDATE() WHERE REGISTRO_CUIT = @REGISTRO_CUIT", tx.Connection, tx)
+                ord.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                ' ExecuteNonQuery returns the affected row count; 0 means the company has no
+                ' clients.
+                regs = ord.ExecuteNonQuery()
+            End Using
+            ' If ExecuteNonQuery throws, Commit is skipped and the update is not committed.
+            tx.Commit()
+            oMessageBox.MostrarInformacion("La operación devolvio " & regs.ToString & " registros.")
+        End Using
+
+    End Sub
+
+    ''' <summary>
+    ''' Sets the surcharge to 0 and TIPO_CUENTA_CORRIENTE to 2 on every client of the current
+    ''' REGISTRO_CUIT.
+    ''' </summary>
+    Private Sub HerramientasBrimeRexDeshacerRecargoCilentesToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasBrimeRexDeshacerRecargoCilentesToolStripMenuItem7.Click
+
+        If oMessageBox.MostrarPregunta("Está por estalbecer el recargo de 0% en todos y cada uno de los clientes sin tocar el tipo de cuenta corriente." & vbCrLf & vbCrLf & "Está seguro?", "HERRAMIENTAS > BRIMEREX > Establecer recargo de 5%", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+
+        Dim regs As Integer = 0
+        Using oc As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            oc.Open()
+            Dim tx = oc.BeginTransaction()
+            Using ord As New SqlCommand("UPDATE TABLA_CLIENTES SET PORCENTAJE_RECARGO_CTACTE = 0, TIPO_CUENTA_CORRIENTE = 2, F_MODI = GETDATE() WHERE REGISTRO_CUIT = @REGISTRO_CUIT", tx.Connection, tx)
+                ord.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                regs = ord.ExecuteNonQuery()
+            End Using
+            tx.Commit()
+            oMessageBox.MostrarInformacion("La operación devolvio " & regs.ToString & " registros.")
+        End Using
+
+    End Sub
+
+    ''' <summary>
+    ''' Calls the menu handler so the toolbar button and the menu item behave the same.
+    ''' </summary>
+    Private Sub PuntoVentaConsumidorFinalToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PuntoVentaConsumidorFinalToolStripButton1.Click
+        CajaConsumidorFinalToolStripMenuItem8_Click(sender, e)
+    End Sub
+
+    Private Sub AuditoriaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub HerramientasRecuperarComprobanteFiscalToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasRecuperarComprobanteFiscalToolStripMenuItem7.Click
+        ' Permission is checked before the form is referenced, so a denied user never gets an
+        ' instance created.
+        If Not INGRESO(USUARIO, "GESTION", "HERRAMIENTAS", "COLA DE FACTURAS") Then
+            Exit Sub
+        End If
+
+        ' This uses the form's default instance, so clicking again reshows the same open window
+        ' instead of opening a second one.
+        With frmHerramientas_recuperar_tique_fiscal
+            ' Without INTERFAZ_MDI the screen opens as a separate top-level window.
+            If INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub PedidosToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PedidosToolStripButton1.Click
+        MovimientosPedidosVentaToolStripMenuItem1_Click(sender, e)
+    End Sub
+
+    Private Sub PresupuestosToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresupuestosToolStripButton1.Click
+        MovimientosPresupuestosToolStripMenuItem1_Click(sender, e)
+    End Sub
+
+    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasVentasControlCorrelatividadToolStripMenuItem7.Click
+        With frmHerramientasVentasCorrelatividadComprobanes
+            If INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+
+    Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasVentasVentasCanceladasToolStripMenuItem8.Click
+
+
+        If Not INGRESO(USUARIO, "GESTION", "HERRAMIENTAS", "VENTAS CANCELADAS") Then
+            Exit Sub
+        End If
+
+        With frmHerramientas_ventas_canceladas
+            If INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub HerramientasVentasVentasPorItemToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasVentasVentasPorItemToolStripMenuItem7.Click
+
+        ' Opening this screen needs the AUDITORIA permission.
+        If Not INGRESO(USUARIO, "GESTION", "HERRAMIENTAS", "AUDITORIA") Then
+            Exit Sub
+        End If
+
+        With frmHerramientas_auditoria_ventas_facturas
+            If INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub ALTERINDEXREBUILDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasAlterIndexAllRebuildToolStripMenuItem.Click
+        If oMessageBox.MostrarPregunta("Se va a reconstruir los índices de toda la base de datos.", "ATENCION", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+
+        ' The rebuild runs on the UI thread, so the window does not repaint until it returns.
+        Me.Cursor = Cursors.WaitCursor
+        Call ALTER_INDEX_ALL_REBUILD()
+        Me.Cursor = Cursors.Default
+        oMessageBox.MostrarInformacion("El proceso ha concluído.", "HERRAMIENTAS > Reconstruir índices.")
+    End Sub
+
+    Private Sub ListadoDeControlDiarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadoDeControlStockDiarioToolStripMenuItem.Click
+        With frmListados_movimientos_control_diario_stock
+            If INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub HerramientasSETCOMPATIBILITYLEVEL100ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasSETCOMPATIBILITYLEVEL100ToolStripMenuItem.Click
+        ' Compatibility level 100 is the SQL Server 2008 level. It is applied to
+        ' NOMBRE_BASE_DATOS.
+        COMPATIBILITY_LEVEL(NOMBRE_BASE_DATOS, 100)
+        oMessageBox.MostrarInformacion("El proceso ha concluído.", "HERRAMIENTAS > Compatibilidad con SQL Server 2008.")
+    End Sub
+
+    Private Sub ArchivosParametrosLocalesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosParametrosLocalesToolStripMenuItem1.Click
+
+        If Not INGRESO(USUARIO, "GESTION", "ARCHIVOS", "PARAMETROS") Then
+            Exit Sub
+        End If
+
+        ' Disposing after the modal close means the next click builds a new form that loads the
+        ' stored parameters again.
+        With frmArchivos_parametros_local
+            .ShowDialog()
+            .Dispose()
+            ' Runs only once the dialog has closed, after any parameter changes.
+            Call RefreshBarraEstado()
+        End With
+    End Sub
+    Private Sub ArchivosParametrosPuntoVentaConsumidorFinalToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosParametrosPuntoVentaConsumidorFinalToolStripMenuItem7.Click
+
+        ' All three parameter screens share the same PARAMETROS permission.
+        If Not INGRESO(USUARIO, "GESTION", "ARCHIVOS", "PARAMETROS") Then
+            Exit Sub
+        End If
+
+        With frmPV_Archivos_parametros
+            .ShowDialog()
+            .Dispose()
+            Call RefreshBarraEstado()
+        End With
+    End Sub
+
+    Private Sub ArchivosParametrosGeneralesToolStripMenuItemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosParametrosGeneralesToolStripMenuItem.Click
+
+        If Not INGRESO(USUARIO, "GESTION", "ARCHIVOS", "PARAMETROS") Then Exit Sub
+
+        With frmArchivos_parametros_generales
+            .ShowDialog()
+            .Dispose()
+            Call RefreshBarraEstado()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Stops at the first active item whose CODIGO_FAMILIA has no row in TABLA_FAMILIAS_ITEMS.
+    ''' Because the rows are ordered by CODIGO, it reports the lowest such code.
+    ''' </summary>
+    Private Sub VerificarIntegridadDeCódigosDeFamiliaEnItemsDeVentaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerificarIntegridadDeCódigosDeFamiliaEnItemsDeVentaToolStripMenuItem.Click
+
+        Dim dt As New DataTable
+        ' The adapter opens and closes its own connection for Fill.
+        Using oda As New SqlClient.SqlDataAdapter("SELECT CODIGO, CODIGO_FAMILIA FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ACTIVO = 1 ORDER BY CODIGO", CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            oda.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+            oda.Fill(dt)
+        End Using
+
+        ' One connection serves every lookup, but each item still costs one round trip: 500 items
+        ' means 500 COUNT queries.
+        Using oc As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            oc.Open()
+            For a = 0 To dt.Rows.Count - 1
+                Dim drv As DataRow = dt.Rows(a)
+                Using ordr As New SqlCommand("SELECT COUNT(*) FROM TABLA_FAMILIAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", oc)
+                    ordr.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    ordr.Parameters.AddWithValue("@CODIGO", drv("CODIGO_FAMILIA").ToString)
+                    Dim registros As Integer = CInt(ordr.ExecuteScalar)
+                    If registros = 0 Then
+                        oMessageBox.MostrarExclamacion("El código de familia del Item de venta código " & drv("CODIGO").ToString & " no se encuentra.", "HERRAMIENTAS > VENTAS > Integridad de código de familia.")
+                        ' Leaving from inside the Using blocks still disposes the command and the
+                        ' connection.
+                        Exit Sub
+                    End If
+                End Using
+            Next
+        End Using
+
+        ' Reached when every family was found, or when there are no active items at all.
+        oMessageBox.MostrarExclamacion("No se encontraron inconsitencias.", "HERRAMIENTAS > VENTAS > Integridad de código de familia.")
+
+    End Sub
+
+    Private Sub ArchivosSupermercadosToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosSupermercadosToolStripMenuItem2.Click
+
+    End Sub
+
+    Private Sub WelrazoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WelrazoToolStripMenuItem1.Click
+        With frmHerramientasWelrazo
+            .ShowDialog()
+            .Dispose()
+        End With
+    End Sub
+
+    Private Sub JalnevikDiegoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JalnevikDiegoToolStripMenuItem.Click
+        ' Access here depends on membership in the SUPERVISORES group, not on an INGRESO
+        ' permission.
+        If Not EXISTE(USUARIO, "SUPERVISORES") Then
+            oMessageBox.MostrarError("Acceso solo para usuarios SUPERVISORES", "HERRAMIENTAS > ESPECIALES CLIENTES > JALNEVIK DIEGO > Establecer el código de lista de pecios inicial 0.", "", Nothing)
+            Exit Sub
+        End If
+
+        If MessageBox.Show("Está seguro que quiere ejecutar establecer el código de lista de precios cero para campos nulos?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
+
+        Using oc As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            oc.Open()
+            ' There is no REGISTRO_CUIT filter, so NULL rows of every company are set to 1. A
+            ' second run changes nothing because no NULL rows remain.
+            Using ord As New SqlCommand("UPDATE VENTAS_FACTURAS_ITEMS SET CODIGO_LISTA_PRECIOS = 1 WHERE CODIGO_LISTA_PRECIOS IS NULL", oc)
+                ord.ExecuteNonQuery()
+            End Using
+        End Using
+
+        oMessageBox.MostrarInformacion("Proceso concluido." & vbCrLf & "El sistema será cerrado, vuelva a ingresar.", "HERRAMIENTAS > ESPECIALES CLIENTES > JALNEVIK DIEGO > Establecer el código de lista de pecios inicial 0.")
+    End Sub
+
+    Private Sub HerramientasFingerprintToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasFingerprintToolStripMenuItem1.Click
+        With frmAyudaFingerprint
+            .ShowDialog()
+            .Dispose()
+        End With
+    End Sub
+
+    Private Sub ArchviosYerbaMateOperadoresProductorToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchviosYerbaMateOperadoresProductorToolStripMenuItem1.Click
+        ' When permission is denied, nothing happens and no message is shown.
+        If INGRESO(USUARIO, "GESTION", "ARCHIVOS", "OPERADORES PRODUCTOR") Then
+            With frmArchivos_operadores_productor
+                ' This screen always opens as an MDI child, whatever INTERFAZ_MDI is set to.
+                .MdiParent = Me
+                .Show()
+                .Focus()
+            End With
+        End If
+    End Sub
+
+    Private Sub ImportarProductosDesdeCsvToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportarProductosDesdeCsvToolStripMenuItem.Click
+        If INGRESO(USUARIO, "GESTION", "HERRAMIENTAS", "IMPORTAR DESDE TABLA PROVEEDOR") Then
+            With frmHerramientasImportarIProductosProveedorCSV
+                .MdiParent = Me
+                .Show()
+                .Focus()
+            End With
+        End If
+    End Sub
+
+    Private Sub ListadosGenerarArchivosQendraDeSystelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosGenerarArchivosQendraDeSystelToolStripMenuItem.Click
+        If Not INGRESO(USUARIO, "GESTION", "LISTADOS", "GENERAR ARCHIVOS ITEGRA") Then
+            Exit Sub
+        End If
+
+        With frmListados_archivos_generar_qendra
+            If INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub ListadosStockValorizadoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosStockValorizadoToolStripMenuItem.Click
+        ' This listing is gated by the IMPRIMIR (print) permission rather than by INGRESO.
+        If Not IMPRIMIR(USUARIO, "GESTION", "LISTADOS", "LISTADO DE STOCK VALORIZADO") Then
+            Exit Sub
+        End If
+
+        With frmListados_archivos_stock_valorizado_por_almacen
+            If INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+End Class

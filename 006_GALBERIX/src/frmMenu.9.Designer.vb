@@ -1,0 +1,49 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TablaDeBancosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListadosDeStockPorAlmacenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator89 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MovimientosPedidosDesdeAppToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator90 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator91 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator56 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ReporteSemanalEpsonToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator92 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TestMelriliaDriverIFToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HerramientasActualizarBaseDatosLocalesToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator93 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CajaConsumidorFinalToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NumeroAlmacenToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NumeroCajaToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents CTRLALTNSToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents CTRLALTINIToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents AyudaExtenderLicenciaDeUsoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator94 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HerramientasBrimeRexEstablecerRecargoCilentesToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HerramientasBrimeRexDeshacerRecargoCilentesToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator42 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LicenciaToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents PuntoVentaConsumidorFinalToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator95 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HerramientasRecuperarComprobanteFiscalToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PedidosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator96 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PresupuestosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator97 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ColaVentasFacturasToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents HerramientasVentasControlCorrelatividadToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator99 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HerramientasVentasVentasCanceladasToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HerramientasVentasVentasPorItemToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator76 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolsBaseDeDatosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HerramientasAlterIndexAllRebuildToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListadoDeControlStockDiarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator98 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HerramientasSETCOMPATIBILITYLEVEL100ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivosParametrosLocalesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmMovimientos_compras_facturas_A
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtNombre As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_impuestos_internos As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtFecha_contable As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtTipo_aduana As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo_destinacion As System.Windows.Forms.TextBox
+    Friend WithEvents txtNumero_despacho As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_no_gravado As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo_jurisdiccion As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents txtNumero_insciibb As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents dtpFecha_contable As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmdNuevo_proveedor As System.Windows.Forms.Button
+    Friend WithEvents txtTipo_documento As System.Windows.Forms.ComboBox
+    Friend WithEvents txtImporte_percepcion_nacional As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_pago_a_cuenta_iva As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents ImputarOrdenesCompraToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtImporte_otros_tributos As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_impuesto_iclygn As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_impuesto_th As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImputarRecepcionToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtImporte_pagado As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtImporte_saldo_ctacte As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtCodigo_regimen_percepcion_iva As System.Windows.Forms.TextBox
+    Friend WithEvents dgcRenglon As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion_tipo_item As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUnidad_medida_compra As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecio As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmMovimientos_compras_facturas_CB
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtImporte_otros_tributos As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtFecha_contable As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo_jurisdiccion As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtNumero_despacho As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo_destinacion As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtTipo_aduana As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtNumero_insciibb As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents dtpFecha_contable As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdNuevo_proveedor As System.Windows.Forms.Button
+    Friend WithEvents txtTipo_documento As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ImputarOrdenesCompraToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImputarRecepcionToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtImporte_pagado As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtImporte_saldo_ctacte As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cmdBuscarTipoComprobante As System.Windows.Forms.Button
+    Friend WithEvents txtTipo_comprobante_afip As System.Windows.Forms.TextBox
+    Friend WithEvents txtTipo_comprobante As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents AlmacenToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents dgcRenglon As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcTipo_concepto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion_tipo_item As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUnidad_medida_compra As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_total As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDetalle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImpuestosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtImporte_percepcion_municipal As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_percepcion_iibb As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CodigoItemProveedorToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel7 As System.Windows.Forms.ToolStripStatusLabel
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmMovimientos_ventas_facturas_A
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdSolicitarCAE As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtDescripcion As System.Windows.Forms.TextBox
+    Friend WithEvents txtNombre As System.Windows.Forms.TextBox
+    Friend WithEvents txtImporte_otros_impuestos As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdNuevo_cliente As System.Windows.Forms.Button
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtImporte_descuento As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtPorcentaje_descuento As System.Windows.Forms.TextBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AsociarComprobantesToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ClientesToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgregarClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesdeServidorAFIPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BuscarItemVentaToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ModificarToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents QuitarToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ImputacionPedidosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PanelEscaner As System.Windows.Forms.Panel
+    Friend WithEvents txtEscaner As System.Windows.Forms.TextBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents DataSetORDENES_PAGO1 As Fenix_Datos_GT.DataSetORDENES_PAGO
+    Friend WithEvents txtImporte_impuesto_th As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_impuesto_iclygn As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImputarRemitosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ImpuestosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents StatusStrip2 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NumeroVendedorToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel10 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents PuntoVentaToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NumeroCajaToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ResumenCuentaToolStripStatusLabel2_titulo As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ResumenCuentaToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents CantidadEscaner2ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents CantidadEscaner1ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+End Class

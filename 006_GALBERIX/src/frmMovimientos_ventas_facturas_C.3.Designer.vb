@@ -1,0 +1,53 @@
+Partial Class frmMovimientos_ventas_facturas_C
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdNuevo_cliente As System.Windows.Forms.Button
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents opConsumidor_final As System.Windows.Forms.RadioButton
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtPorcentaje_descuento As System.Windows.Forms.TextBox
+    Friend WithEvents txtImporte_subtotal As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_descuento As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmdGrabarTipo1001 As System.Windows.Forms.Button
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ClientesToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents PadrónDeClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgregarClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesdeServidorAFIPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AsociarComprobantesToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PanelEscaner As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents txtEscaner As System.Windows.Forms.TextBox
+    Friend WithEvents BuscarItemVentaToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ModificarToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents QuitarToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ImputarRemitosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ImputacionPedidosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents StatusStrip2 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NumeroVendedorToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents PuntoVentaToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ResumenCuentaToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents CantidadEscaner2ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NumeroCajaToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel8 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel9 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtSigno_moneda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtTipo_moneda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel10 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtCotizacion_moneda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents MonedaToolStripButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents TipoMonedaExtranjeraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmMovimientos_ventas_facturas_manual_B
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTipo_documento As System.Windows.Forms.ComboBox
+    Friend WithEvents txtTipo_condicion_iva As System.Windows.Forms.ComboBox
+    Friend WithEvents txtNumero_documento As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents txtTipo_condicion_venta As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtCalle As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtLocalidad As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtCP As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents opClienteEventual As System.Windows.Forms.RadioButton
+    Friend WithEvents opCliente_registrado As System.Windows.Forms.RadioButton
+    Friend WithEvents txtNumero_cliente As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents cmdBuscarCliente As System.Windows.Forms.Button
+    Friend WithEvents txtTitulo As System.Windows.Forms.Label
+    Friend WithEvents txtFecha_hasta As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtFecha_vencimiento_pago As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtConcepto As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtFecha_desde As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtDescripcion As System.Windows.Forms.TextBox
+    Friend WithEvents PanelCargaManual As System.Windows.Forms.Panel
+    Friend WithEvents cmdGrabar As System.Windows.Forms.Button
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents dtpFecha As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtFecha As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtNumero1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtNumero2 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents ContextMenuStrip2 As ContextMenuStrip
+    Friend WithEvents AgregarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ModificarImporteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents QuitarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents txtTipo_regimen As ComboBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmMovimientos_ventas_facturas_manual_C
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTipo_regimen As System.Windows.Forms.ComboBox
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents txtNombre As System.Windows.Forms.ComboBox
+    Friend WithEvents txtTipo_comprobante As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtPiso As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtNumero_casa As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtDpto As System.Windows.Forms.TextBox
+    Friend WithEvents txtCodigo_provincia As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtNumero_vendedor As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents dgcRenglon As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion_tipo_um As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentaje_bonificacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_total As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcRelleno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmdNuevo_cliente As System.Windows.Forms.Button
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtImporte_subtotal As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_descuento As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ClientesToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents PadrónDeClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgregarClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesdeServidorAFIPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AsociarComprobantesToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AgregarToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ModificarToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents QuitarToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdBuscarTipoComprobante As System.Windows.Forms.Button
+    Friend WithEvents txtTipo_comprobante_afip As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtSigno_moneda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtTipo_moneda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtCotizacion_moneda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents MonedaToolStripButton1 As System.Windows.Forms.ToolStripDropDownButton
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmMovimientos_ventas_pedidos_grabar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtMail As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtDescripcion As System.Windows.Forms.TextBox
+    Friend WithEvents BuscarItemVentaToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtImporte_otros_impuestos As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents PuntoVentaToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdNuevo_cliente As System.Windows.Forms.Button
+    Friend WithEvents ErrorDatosToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtImporte_descuento As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtPorcentaje_descuento As System.Windows.Forms.TextBox
+    Friend WithEvents cmdGrabar As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents txtFecha As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents dtpFecha As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtNumero1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtNumero2 As System.Windows.Forms.TextBox
+    Friend WithEvents PanelNumero As System.Windows.Forms.Panel
+    Friend WithEvents txtFecha_vencimiento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents dpFecha_vencimiento As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtImporte_impuesto_th As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_impuesto_iclygn As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents PanelEscaner As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents txtEscaner As System.Windows.Forms.TextBox
+    Friend WithEvents CantidadEscaner1ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents CantidadEscaner2ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ResumenCuentaToolStripStatusLabel2_titulo As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ResumenCuentaToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ClientesToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents PadrónDeClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgregarClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesdeServidorAFIPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtNombre As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BeneficioDto5672019ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents dgcValido As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcRenglon As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmMovimientos_ventas_presupuestos_grabar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtMail As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txtDescripcion As TextBox
+    Friend WithEvents BuscarItemVentaToolStripButton1 As ToolStripButton
+    Friend WithEvents txtImporte_otros_impuestos As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents PuntoVentaToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents dg As DataGridView
+    Friend WithEvents cmdNuevo_cliente As Button
+    Friend WithEvents ErrorDatosToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents txtImporte_descuento As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtPorcentaje_descuento As TextBox
+    Friend WithEvents cmdGrabar As Button
+    Friend WithEvents ImageList1 As ImageList
+    Friend WithEvents txtFecha As MaskedTextBox
+    Friend WithEvents dtpFecha As DateTimePicker
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents txtNumero1 As TextBox
+    Friend WithEvents txtNumero2 As TextBox
+    Friend WithEvents PanelNumero As Panel
+    Friend WithEvents txtFecha_vigencia As MaskedTextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents dpFecha_vigencia As DateTimePicker
+    Friend WithEvents txtImporte_impuesto_th As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents txtImporte_impuesto_iclygn As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents PanelEscaner As Panel
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents txtEscaner As TextBox
+    Friend WithEvents CantidadEscaner1ToolStripStatusLabel As ToolStripStatusLabel
+    Friend WithEvents CantidadEscaner2ToolStripStatusLabel As ToolStripStatusLabel
+    Friend WithEvents ResumenCuentaToolStripStatusLabel2_titulo As ToolStripStatusLabel
+    Friend WithEvents ResumenCuentaToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents ClientesToolStripDropDownButton1 As ToolStripDropDownButton
+    Friend WithEvents PadrónDeClientesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AgregarClienteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DesdeServidorAFIPToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents txtNombre As ComboBox
+    Friend WithEvents ToolStripStatusLabel3 As ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents BeneficioDto5672019ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents TipoMonedaPesosToolStripMenuItem As ToolStripMenuItem
+End Class

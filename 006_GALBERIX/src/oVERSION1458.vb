@@ -1,0 +1,39 @@
+Imports System.Data.SqlClient
+Imports Sylania_Datos_GT
+
+Public Class oVERSION1458
+
+    Private Shared trs As SqlTransaction
+    Private Shared numero_version As Int32 = 1458
+    Private Shared fecha_version As Date = #5/17/2023#
+    Private Shared comentarios As String = ""
+
+
+    Public Shared Sub ACTUALIZAR(ByVal cnn As SqlConnection)
+        trs = cnn.BeginTransaction
+
+        SEGURIDAD_MODULOS(trs)
+
+        oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
+        oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, Application.ProductVersion, fecha_version, comentarios)
+
+        trs.Commit()
+
+    End Sub
+
+
+    Private Shared Sub SEGURIDAD_MODULOS(ByVal trs As SqlClient.SqlTransaction)
+        If oGT_TABLAS.SELECT_VERSION(trs, "SEGURIDAD_MODULOS") < numero_version Then
+
+            ' Inserted only when missing, so a module already present is not duplicated even when
+            ' SEGURIDAD_MODULOS is behind 1458. The table version is raised either way.
+            If Not oSEGURIDAD_MODULOS.EXISTE("GESTION", "HERRAMIENTAS", "CAMBIAR CODIGO DE ITEM") Then
+                oSEGURIDAD_MODULOS.INSERT(trs, "GESTION", "HERRAMIENTAS", "CAMBIAR CODIGO DE ITEM", True, False, False, False, False)
+            End If
+
+            oGT_TABLAS.UPDATE(trs, "SEGURIDAD_MODULOS", numero_version, fecha_version)
+        End If
+    End Sub
+
+
+End Class
