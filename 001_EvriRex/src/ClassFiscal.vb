@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 
 ''' <summary>
 ''' Base for fiscal-printer drivers. It holds the buyer and receipt data and maps the receipt type

@@ -1,7 +1,7 @@
 Imports EvriRex.Module1
 Imports hfl.argentina
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Driver for the Hasar RG3561 library. Every document command first checks the printer state, then
@@ -159,7 +159,7 @@ Public Class ClassHASAR_NT_DLL
 
     End Sub
 
-    Public Overrides Sub DatosComprobante(ByVal Nombre As String, ByVal tipo_documento As Short, ByVal numero_documento As String, ByVal condicion_iva As Short, ByVal direccion1 As String, ByVal direccion2 As String, ByVal direccion3 As String, ByVal tipo_comprobante As Sylania_Datos_GT.mTiposGeneral.TiposComprobanteENUM)
+    Public Overrides Sub DatosComprobante(ByVal Nombre As String, ByVal tipo_documento As Short, ByVal numero_documento As String, ByVal condicion_iva As Short, ByVal direccion1 As String, ByVal direccion2 As String, ByVal direccion3 As String, ByVal tipo_comprobante As Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM)
         GrabarArchivoLogComando("DatosComprobante()")
 
         AbortarSiHayError = False
@@ -1136,7 +1136,7 @@ Public Class ClassHASAR_NT_DLL
     ''' Any type not listed returns the enum's zero value, because the Function ends without a
     ''' Return.
     ''' </summary>
-    Private Shared Function CodigoComprobante(ByVal tipo_comprobante As Sylania_Datos_GT.mTiposGeneral.TiposComprobanteENUM) As HasarImpresoraFiscalRG3561.TiposComprobante
+    Private Shared Function CodigoComprobante(ByVal tipo_comprobante As Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM) As HasarImpresoraFiscalRG3561.TiposComprobante
 
         Select Case tipo_comprobante
             Case TiposComprobanteENUM.FACTURA_A : Return HasarImpresoraFiscalRG3561.TiposComprobante.FacturaA

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports FiscalPrinterLib
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 ''' <summary>
 ''' Adapter between the invoicing layer and the Hasar COM object. Every device call goes through
 ''' pHasar, so no member may be used after Dispose.
@@ -103,7 +103,7 @@ Public Class ClassHasar
 
     Public Overrides Sub DatosComprobante(ByVal Nombre As String, ByVal tipo_documento As Short, ByVal numero_documento As String, _
                                             ByVal condicion_iva As Short, ByVal direccion1 As String, ByVal direccion2 As String, ByVal direccion3 As String, _
-                                            ByVal tipo_comprobante As Sylania_Datos_GT.mTiposGeneral.TiposComprobanteENUM)
+                                            ByVal tipo_comprobante As Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM)
         MyBase.DatosComprobante(Nombre, tipo_documento, numero_documento, condicion_iva, direccion1, direccion2, direccion3, tipo_comprobante)
         ' PrecioBase is true only for letters A and M. It is set after the base call has received
         ' this document's data.

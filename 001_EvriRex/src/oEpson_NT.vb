@@ -1,7 +1,7 @@
 Imports System.Text
 Imports System.Windows.Forms
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Driver for the fiscal printer on top of ClassFiscal. Item and open commands first poll status,

@@ -26,12 +26,12 @@ Public Class oExportaDataTableExcel
 
         oSheet = oBook.Sheets(1)
         ' The three header rows come from the record selected by
-        ' Sylania_Datos_GT.mDB.REGISTRO_CUIT, so that must be set before exporting.
-        oSheet.Cells(1, 1) = Sylania_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
-        oSheet.Cells(2, 1) = Sylania_Datos_GT.oTABLA_CUITS.SELECT_CALLE(Sylania_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Sylania_Datos_GT.oTABLA_CUITS.SELECT_LOCALIDAD(Sylania_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Sylania_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(Sylania_Datos_GT.oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(Sylania_Datos_GT.mDB.REGISTRO_CUIT))
+        ' Fenix_Datos_GT.mDB.REGISTRO_CUIT, so that must be set before exporting.
+        oSheet.Cells(1, 1) = Fenix_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
+        oSheet.Cells(2, 1) = Fenix_Datos_GT.oTABLA_CUITS.SELECT_CALLE(Fenix_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Fenix_Datos_GT.oTABLA_CUITS.SELECT_LOCALIDAD(Fenix_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Fenix_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(Fenix_Datos_GT.oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(Fenix_Datos_GT.mDB.REGISTRO_CUIT))
         ' The leading apostrophe makes Excel store the cell as text and it is not shown in the
         ' cell.
-        oSheet.Cells(3, 1) = "'CUIT: " & Sylania_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+        oSheet.Cells(3, 1) = "'CUIT: " & Fenix_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
         oSheet.Cells(5, 1) = Titulo1
         CType(oSheet.Range(oSheet.Cells(5, 1), oSheet.Cells(5, 1)), Excel.Range).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
         oSheet.Cells(6, 1) = Titulo2
@@ -154,9 +154,9 @@ Public Class oExportaDataTableExcel
         Dim oSheet As Excel.Worksheet
 
         oSheet = oBook.Sheets(1)
-        oSheet.Cells(1, 1) = Sylania_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
-        oSheet.Cells(2, 1) = Sylania_Datos_GT.oTABLA_CUITS.SELECT_CALLE(Sylania_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Sylania_Datos_GT.oTABLA_CUITS.SELECT_LOCALIDAD(Sylania_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Sylania_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(Sylania_Datos_GT.oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(Sylania_Datos_GT.mDB.REGISTRO_CUIT))
-        oSheet.Cells(3, 1) = "'CUIT: " & Sylania_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+        oSheet.Cells(1, 1) = Fenix_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
+        oSheet.Cells(2, 1) = Fenix_Datos_GT.oTABLA_CUITS.SELECT_CALLE(Fenix_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Fenix_Datos_GT.oTABLA_CUITS.SELECT_LOCALIDAD(Fenix_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Fenix_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(Fenix_Datos_GT.oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(Fenix_Datos_GT.mDB.REGISTRO_CUIT))
+        oSheet.Cells(3, 1) = "'CUIT: " & Fenix_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
         oSheet.Cells(5, 1) = Titulo1
         CType(oSheet.Range(oSheet.Cells(5, 1), oSheet.Cells(5, 1)), Excel.Range).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
         oSheet.Cells(6, 1) = "MAESTRO"
@@ -275,9 +275,9 @@ Public Class oExportaDataTableExcel
     ''' </summary>
     Private Shared Sub ExportarDetalle(ByVal oSheet As Excel.Worksheet, ByVal dtDetalles As DataTable, ByVal Titulo1 As String, ByVal Titulo2 As String, ByVal agregar_fila_totales As Boolean)
 
-        oSheet.Cells(1, 1) = Sylania_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
-        oSheet.Cells(2, 1) = Sylania_Datos_GT.oTABLA_CUITS.SELECT_CALLE(Sylania_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Sylania_Datos_GT.oTABLA_CUITS.SELECT_LOCALIDAD(Sylania_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Sylania_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(Sylania_Datos_GT.oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(Sylania_Datos_GT.mDB.REGISTRO_CUIT))
-        oSheet.Cells(3, 1) = "'CUIT: " & Sylania_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+        oSheet.Cells(1, 1) = Fenix_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
+        oSheet.Cells(2, 1) = Fenix_Datos_GT.oTABLA_CUITS.SELECT_CALLE(Fenix_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Fenix_Datos_GT.oTABLA_CUITS.SELECT_LOCALIDAD(Fenix_Datos_GT.mDB.REGISTRO_CUIT) & " - " & Fenix_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(Fenix_Datos_GT.oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(Fenix_Datos_GT.mDB.REGISTRO_CUIT))
+        oSheet.Cells(3, 1) = "'CUIT: " & Fenix_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
         oSheet.Cells(5, 1) = Titulo1
         CType(oSheet.Range(oSheet.Cells(5, 1), oSheet.Cells(5, 1)), Excel.Range).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
         oSheet.Cells(6, 1) = Titulo2

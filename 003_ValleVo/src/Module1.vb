@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 
 ''' <summary>
 ''' Every accessor reads module-wide fields that the caller fills before printing, so all callers

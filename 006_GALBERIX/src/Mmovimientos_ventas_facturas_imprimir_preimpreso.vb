@@ -4,7 +4,7 @@ Option Explicit On
 Imports ValleVo.Module1
 Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Module mMovimientos_ventas_facturas_imprimir_preimpreso
 

@@ -24,14 +24,14 @@ Module Module1
         ' Numbers and amounts are formatted and parsed with one decimal separator, so
         ' differing number and currency separators would make amounts ambiguous.
         If Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator <> Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Los separadores deicmales numéricos y monetarios no coinciden.", "Main()", "Rectifique el error y reintente.", Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Los separadores deicmales numéricos y monetarios no coinciden.", "Main()", "Rectifique el error y reintente.", Nothing)
             End
         End If
 
         ' When the decimal and thousands separators are the same, a value such as 1.234 cannot
         ' be parsed unambiguously.
         If Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator = Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyGroupSeparator Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Error en la configuración numérca de Windows, el serparador decimal es idéntico al separador de miles.", "Main()", "Rectifique el error y reintente.", Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Error en la configuración numérca de Windows, el serparador decimal es idéntico al separador de miles.", "Main()", "Rectifique el error y reintente.", Nothing)
             End
         End If
 
@@ -39,12 +39,12 @@ Module Module1
 
         ' Sizes come from the primary monitor's maximized area. For example, 1920x1040 gives a
         ' menu of 1905x920 and windows of 1905x910.
-        Sylania_Datos_GT.mCONSTANTES._WIDTH_MENU = SystemInformation.PrimaryMonitorMaximizedWindowSize.Width - 15
-        Sylania_Datos_GT.mCONSTANTES._HEIGHT_MENU = SystemInformation.PrimaryMonitorMaximizedWindowSize.Height - 120
-        Sylania_Datos_GT.mCONSTANTES._WIDTH_VENTANA = SystemInformation.PrimaryMonitorMaximizedWindowSize.Width - 15
-        Sylania_Datos_GT.mCONSTANTES._HEIGHT_VENTANA = SystemInformation.PrimaryMonitorMaximizedWindowSize.Height - 130
+        Fenix_Datos_GT.mCONSTANTES._WIDTH_MENU = SystemInformation.PrimaryMonitorMaximizedWindowSize.Width - 15
+        Fenix_Datos_GT.mCONSTANTES._HEIGHT_MENU = SystemInformation.PrimaryMonitorMaximizedWindowSize.Height - 120
+        Fenix_Datos_GT.mCONSTANTES._WIDTH_VENTANA = SystemInformation.PrimaryMonitorMaximizedWindowSize.Width - 15
+        Fenix_Datos_GT.mCONSTANTES._HEIGHT_VENTANA = SystemInformation.PrimaryMonitorMaximizedWindowSize.Height - 130
 
-        Sylania_Datos_GT.mDB.PATH_ARCHIVOS_DE_PROGRAMA = Application.StartupPath
+        Fenix_Datos_GT.mDB.PATH_ARCHIVOS_DE_PROGRAMA = Application.StartupPath
 
         ZenlaNix.oConfiguracionPATHs.Init()
 
@@ -71,7 +71,7 @@ Module Module1
 
         ' The logger and the local configuration both depend on PATH_ACTUAL, so they must
         ' follow the path selection.
-        Sylania_Logger_GT.oLogger.PathLog = ZenlaNix.oConfiguracionPATHs.PATH_ACTUAL
+        Fenix_Logger_GT.oLogger.PathLog = ZenlaNix.oConfiguracionPATHs.PATH_ACTUAL
 
         ZenlaNix.oConfiguracionLocal.Init()
 
@@ -85,7 +85,7 @@ Module Module1
         ' With no server configured, the database form is mandatory, and cancelling it ends
         ' the process.
         If ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER = "" Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No se ha configurado la ubicación de la base de datos " & Sylania_Datos_GT.mDB.NOMBRE_BASE_DATOS, "Iniciando aplicacion.", "A continuación establezca la ubicación de la base de datos " & Sylania_Datos_GT.mDB.NOMBRE_BASE_DATOS, Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No se ha configurado la ubicación de la base de datos " & Fenix_Datos_GT.mDB.NOMBRE_BASE_DATOS, "Iniciando aplicacion.", "A continuación establezca la ubicación de la base de datos " & Fenix_Datos_GT.mDB.NOMBRE_BASE_DATOS, Nothing)
             Dim frmBaseDatos As frmBase_datos = My.Forms.frmBase_datos
             frmBaseDatos.ShowDialog()
             Dim canceladoBaseDatos As Boolean
@@ -100,9 +100,9 @@ Module Module1
             End If
         End If
 
-        Sylania_Datos_GT.mDB.ParametrosConexionBaseDatos(ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER, ZenlaNix.oConfiguracionLocal.INSTANCIA_SQLSERVER, ZenlaNix.oConfiguracionLocal.LOGIN_NAME_SQLSERVER, ZenlaNix.oConfiguracionLocal.PASSWORD_SQLSERVER, ZenlaNix.oConfiguracionLocal.NOMBRE_BASE_DATOS)
+        Fenix_Datos_GT.mDB.ParametrosConexionBaseDatos(ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER, ZenlaNix.oConfiguracionLocal.INSTANCIA_SQLSERVER, ZenlaNix.oConfiguracionLocal.LOGIN_NAME_SQLSERVER, ZenlaNix.oConfiguracionLocal.PASSWORD_SQLSERVER, ZenlaNix.oConfiguracionLocal.NOMBRE_BASE_DATOS)
 
-        Using cn As New System.Data.SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cn As New System.Data.SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Try
                 cn.Open()
             Catch ex As Exception
@@ -131,48 +131,48 @@ Module Module1
 
         ' Restores the local record number from the stored CUIT when the record number is 0
         ' but the CUIT is still known. Nothing is saved if the lookup returns 0.
-        If ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = 0 AndAlso ZenlaNix.oConfiguracionLocal.CUIT <> "" AndAlso Sylania_Datos_GT.oTABLA_CUITS.SELECT_REGISTRO_CUIT(ZenlaNix.oConfiguracionLocal.CUIT) <> 0 Then
-            ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = Sylania_Datos_GT.oTABLA_CUITS.SELECT_REGISTRO_CUIT(ZenlaNix.oConfiguracionLocal.CUIT)
+        If ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = 0 AndAlso ZenlaNix.oConfiguracionLocal.CUIT <> "" AndAlso Fenix_Datos_GT.oTABLA_CUITS.SELECT_REGISTRO_CUIT(ZenlaNix.oConfiguracionLocal.CUIT) <> 0 Then
+            ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = Fenix_Datos_GT.oTABLA_CUITS.SELECT_REGISTRO_CUIT(ZenlaNix.oConfiguracionLocal.CUIT)
             ZenlaNix.oConfiguracionLocal.Grabar()
         End If
 
         ' Runs before the version check so that an older database is upgraded first.
         VERSION.ACTUALIZA_BASE_DATOS()
 
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.Login(ZenlaNix.oConfiguracionLocal.USUARIO) Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.Login(ZenlaNix.oConfiguracionLocal.USUARIO) Then
 
             ' Saves the user name as it stands after login, so the next start offers it again.
-            ZenlaNix.oConfiguracionLocal.USUARIO = Sylania_Datos_GT.mDB.USUARIO
+            ZenlaNix.oConfiguracionLocal.USUARIO = Fenix_Datos_GT.mDB.USUARIO
             ZenlaNix.oConfiguracionLocal.Grabar()
 
             ' If the database still reports a version below the one this executable expects,
             ' startup ends.
-            If Sylania_Datos_GT.oVERSION.SELECT_VERSION() < Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El ejecutable (GT.EXE) corresponde a una versión de base de datos anterior.", "Main()", "Pongase en contacto con su administrador de sistemas.", Nothing)
+            If Fenix_Datos_GT.oVERSION.SELECT_VERSION() < Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE Then
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El ejecutable (GT.EXE) corresponde a una versión de base de datos anterior.", "Main()", "Pongase en contacto con su administrador de sistemas.", Nothing)
                 End
             End If
 
-            Sylania_Datos_GT.mDB.P_NUMERO_LOCAL = Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL()
+            Fenix_Datos_GT.mDB.P_NUMERO_LOCAL = Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL()
 
             ' Local number 0 means the central connection reuses this same server and
             ' database. A nonzero number uses the separately configured central server, and
             ' only if one is set.
-            If Sylania_Datos_GT.mDB.P_NUMERO_LOCAL = 0 Then
-                Sylania_Datos_GT.oDBCentral.ParametrosConexionBaseDatosCentral(ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER, ZenlaNix.oConfiguracionLocal.INSTANCIA_SQLSERVER, ZenlaNix.oConfiguracionLocal.LOGIN_NAME_SQLSERVER, ZenlaNix.oConfiguracionLocal.PASSWORD_SQLSERVER, ZenlaNix.oConfiguracionLocal.NOMBRE_BASE_DATOS)
+            If Fenix_Datos_GT.mDB.P_NUMERO_LOCAL = 0 Then
+                Fenix_Datos_GT.oDBCentral.ParametrosConexionBaseDatosCentral(ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER, ZenlaNix.oConfiguracionLocal.INSTANCIA_SQLSERVER, ZenlaNix.oConfiguracionLocal.LOGIN_NAME_SQLSERVER, ZenlaNix.oConfiguracionLocal.PASSWORD_SQLSERVER, ZenlaNix.oConfiguracionLocal.NOMBRE_BASE_DATOS)
             ElseIf ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER_CENTRAL <> "" Then
-                Sylania_Datos_GT.oDBCentral.ParametrosConexionBaseDatosCentral(ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER_CENTRAL, ZenlaNix.oConfiguracionLocal.INSTANCIA_SQLSERVER_CENTRAL, ZenlaNix.oConfiguracionLocal.LOGIN_NAME_SQLSERVER_CENTRAL, ZenlaNix.oConfiguracionLocal.PASSWORD_SQLSERVER_CENTRAL, ZenlaNix.oConfiguracionLocal.NOMBRE_BASE_DATOS_CENTRAL)
+                Fenix_Datos_GT.oDBCentral.ParametrosConexionBaseDatosCentral(ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER_CENTRAL, ZenlaNix.oConfiguracionLocal.INSTANCIA_SQLSERVER_CENTRAL, ZenlaNix.oConfiguracionLocal.LOGIN_NAME_SQLSERVER_CENTRAL, ZenlaNix.oConfiguracionLocal.PASSWORD_SQLSERVER_CENTRAL, ZenlaNix.oConfiguracionLocal.NOMBRE_BASE_DATOS_CENTRAL)
             End If
 
             ' No is the default. The typed CUIT is stored even when the form is cancelled, but
             ' cancelling then ends the process.
-            If Sylania_Datos_GT.oTABLA_CUITS.SELECT_COUNT() = 0 AndAlso MessageBox.Show("La base de datos está vacía. Desea inicar ahora ingresando la CUIT?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+            If Fenix_Datos_GT.oTABLA_CUITS.SELECT_COUNT() = 0 AndAlso MessageBox.Show("La base de datos está vacía. Desea inicar ahora ingresando la CUIT?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 Dim frmCuit As frmArchivos_admin_cuits_grabar = My.Forms.frmArchivos_admin_cuits_grabar
                 frmCuit.StartPosition = FormStartPosition.CenterScreen
                 frmCuit.PARAMETRO_REGISTRO = 0
                 frmCuit.ShowDialog()
                 Dim canceladoCuit As Boolean = frmCuit.CANCELADO
                 ZenlaNix.oConfiguracionLocal.CUIT = frmCuit.txtCuit.Text
-                ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = Sylania_Datos_GT.oTABLA_CUITS.SELECT_REGISTRO_CUIT(frmCuit.txtCuit.Text)
+                ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = Fenix_Datos_GT.oTABLA_CUITS.SELECT_REGISTRO_CUIT(frmCuit.txtCuit.Text)
                 ZenlaNix.oConfiguracionLocal.Grabar()
                 frmCuit.Dispose()
                 If canceladoCuit Then
@@ -182,12 +182,12 @@ Module Module1
 
             ' Cancelling this search leaves the configuration unchanged; the checks at the
             ' start screen below deal with it.
-            If ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = 0 Or Not Sylania_Datos_GT.oTABLA_CUITS.EXISTE(ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT) Then
+            If ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = 0 Or Not Fenix_Datos_GT.oTABLA_CUITS.EXISTE(ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT) Then
                 MessageBox.Show("Aún no se ha configurado el establecimiento de inicio." & vbCrLf & vbCrLf & "Haga click en aceptar y seleccione el registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Dim frmBuscar As frmBuscar_cuit = My.Forms.frmBuscar_cuit
                 frmBuscar.ShowDialog()
                 If Not frmBuscar.CANCELADO Then
-                    ZenlaNix.oConfiguracionLocal.CUIT = Sylania_Datos_GT.oTABLA_CUITS.SELECT_CUIT(frmBuscar.PARAMETRO_REGISTRO)
+                    ZenlaNix.oConfiguracionLocal.CUIT = Fenix_Datos_GT.oTABLA_CUITS.SELECT_CUIT(frmBuscar.PARAMETRO_REGISTRO)
                     ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT = frmBuscar.PARAMETRO_REGISTRO
                     ZenlaNix.oConfiguracionLocal.Grabar()
                 End If
@@ -203,11 +203,11 @@ Module Module1
                     ' Tolerance is 15 minutes in either direction. A PC at 10:00 against a
                     ' server at 10:16 triggers the question, and answering No leaves Main
                     ' without opening a menu.
-                    If Math.Abs(DateDiff(DateInterval.Minute, Now, fechaServidor)) > 15 AndAlso Sylania_Mensajes_Pantalla.oMessageBox.MostrarPregunta("La fecha y hora de su PC " & Format(Now, "dd/MM/yyyy HH:mm") & " comparada con " & vbCrLf & "la fecha y hora de su servidor de red " & ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER_CENTRAL & " " & Format(fechaServidor, "dd/MM/yyyy HH:mm") & vbCrLf & "no coinciden." & vbCrLf & vbCrLf & "Se sugiere cerrar el sistema y corregir el problema antes de continuar.", "Control de hora de PC" & vbCrLf & vbCrLf & "Ignorar y continuar?", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = DialogResult.No Then
+                    If Math.Abs(DateDiff(DateInterval.Minute, Now, fechaServidor)) > 15 AndAlso Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("La fecha y hora de su PC " & Format(Now, "dd/MM/yyyy HH:mm") & " comparada con " & vbCrLf & "la fecha y hora de su servidor de red " & ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER_CENTRAL & " " & Format(fechaServidor, "dd/MM/yyyy HH:mm") & vbCrLf & "no coinciden." & vbCrLf & vbCrLf & "Se sugiere cerrar el sistema y corregir el problema antes de continuar.", "Control de hora de PC" & vbCrLf & vbCrLf & "Ignorar y continuar?", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = DialogResult.No Then
                         Exit Sub
                     End If
                 Else
-                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No fue posible obtener la hora del Servidor de red " & Sylania_Datos_GT.mDB.SERVIDOR_SQLSERVER & ".", "Control de hora de PC", "", Nothing)
+                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No fue posible obtener la hora del Servidor de red " & Fenix_Datos_GT.mDB.SERVIDOR_SQLSERVER & ".", "Control de hora de PC", "", Nothing)
                 End If
             End If
 
@@ -220,27 +220,27 @@ Module Module1
 
                 ' A stored record that no longer exists in the CUIT table brings up the start
                 ' screen again. Startup continues only if that screen is accepted.
-                If Sylania_Datos_GT.oTABLA_CUITS.EXISTE(ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT) OrElse PantallaIicial() Then
+                If Fenix_Datos_GT.oTABLA_CUITS.EXISTE(ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT) OrElse PantallaIicial() Then
 
                     ' mDB.REGISTRO_CUIT is set only here, after the record has been confirmed.
                     ' All per-company lookups below depend on it.
-                    Sylania_Datos_GT.mDB.REGISTRO_CUIT = ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT
+                    Fenix_Datos_GT.mDB.REGISTRO_CUIT = ZenlaNix.oConfiguracionLocal.REGISTRO_CUIT
 
                     Try
                         ' Without the company configuration startup cannot continue, so any
                         ' error ends the process.
-                        ZenlaNix.oConfiguracionLocalEmpresa.Init(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                        ZenlaNix.oConfiguracionLocalEmpresa.Init(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                     Catch ex As Exception
-                        Sylania_Mensajes_Pantalla.oMessageBox.MostrarError(ex.Message, "Inicio", "", Nothing)
+                        Fenix_Mensajes_Pantalla.oMessageBox.MostrarError(ex.Message, "Inicio", "", Nothing)
                         End
                     End Try
 
                     If ZenlaNix.oConfiguracionLocal.COMPROBANTES_1001 Then
-                        Sylania_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001 = True
+                        Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001 = True
                     End If
 
                     EvriRex.Module1.NOMBRE_ARCHIVO_DIALOGOS_FISCAL_LOG = ZenlaNix.oConfiguracionPATHs.PATH_ACTUAL & "\FISCAL.LOG"
-                    Sylania_Mensajes_Pantalla.oMessageBox.NOMBRE_ARCHVIVO_DIALOGOS_LOG = ZenlaNix.oConfiguracionPATHs.PATH_ACTUAL & "\GT.LOG"
+                    Fenix_Mensajes_Pantalla.oMessageBox.NOMBRE_ARCHVIVO_DIALOGOS_LOG = ZenlaNix.oConfiguracionPATHs.PATH_ACTUAL & "\GT.LOG"
 
                     ' The web service clients are initialised before the menu runs and
                     ' terminated after Application.Run returns.
@@ -249,23 +249,23 @@ Module Module1
                     oWSPadronA5.Init()
                     oWSFECred.Init()
 
-                    Sylania_Datos_GT.mVariablesGlobales.DECIMALES_CANTIDAD = Sylania_Datos_GT.oTABLA_CUITS.SELECT_DECIMALES_CANTIDAD(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
-                    Sylania_Datos_GT.mVariablesGlobales.DECIMALES_PRECIO = Sylania_Datos_GT.oTABLA_CUITS.SELECT_DECIMALES_PRECIO(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                    Fenix_Datos_GT.mVariablesGlobales.DECIMALES_CANTIDAD = Fenix_Datos_GT.oTABLA_CUITS.SELECT_DECIMALES_CANTIDAD(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
+                    Fenix_Datos_GT.mVariablesGlobales.DECIMALES_PRECIO = Fenix_Datos_GT.oTABLA_CUITS.SELECT_DECIMALES_PRECIO(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
 
                     ' These globals stay 0 or empty until this point; weighed-barcode handling
                     ' depends on the company record being loaded.
-                    LONGITUD_PLU_BARRAS_PESABLES = Sylania_Datos_GT.oTABLA_CUITS.SELECT_LONGITUD_CODIGO_PESABLES(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                    LONGITUD_PLU_BARRAS_PESABLES = Fenix_Datos_GT.oTABLA_CUITS.SELECT_LONGITUD_CODIGO_PESABLES(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                     ' The PLU and the amount share 10 digits of the weighed-item barcode, so
                     ' the amount length is whatever the PLU leaves. For example, a PLU length
                     ' of 4 leaves 6 digits for the amount.
                     LONGITUD_IMPORTE_BARRAS_PESABLES = 10 - LONGITUD_PLU_BARRAS_PESABLES
-                    PREFIJO_CODIGO_BARRA_PESABLES = Sylania_Datos_GT.oTABLA_CUITS.SELECT_PREFIJO_CODIGO_PESABLES(Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                    PREFIJO_CODIGO_BARRA_PESABLES = Fenix_Datos_GT.oTABLA_CUITS.SELECT_PREFIJO_CODIGO_PESABLES(Fenix_Datos_GT.mDB.REGISTRO_CUIT)
 
                     ' An empty VENTANA_INICIO chooses the menu from the local number. "1"
                     ' forces the central menu, "2" opens the point-of-sale menu, and any other
                     ' value opens no window and goes straight to shutdown.
                     If ZenlaNix.oConfiguracionLocal.VENTANA_INICIO = "" Then
-                        If Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() = 0 Then
+                        If Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() = 0 Then
                             If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
                                 My.Forms.frmMenu.IsMdiContainer = True
                             Else
@@ -284,8 +284,8 @@ Module Module1
                     ElseIf ZenlaNix.oConfiguracionLocal.VENTANA_INICIO = "1" Then
                         ' The central menu is refused for a database with a nonzero local
                         ' number.
-                        If Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
-                            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Las bases de dato de sucursal no puede abrirse en modo GT Central.", "Main()", "", Nothing)
+                        If Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
+                            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Las bases de dato de sucursal no puede abrirse en modo GT Central.", "Main()", "", Nothing)
                             Exit Sub
                         End If
                         If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -305,8 +305,8 @@ Module Module1
                     oWSFEV1.Terminar()
                     oWSPadronA5.Terminar()
 
-                    If Sylania_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "HARDKEY" Then
-                        Sylania_Driver_HARDKey.oHARDKEY.FinConexionHARDKey(10)
+                    If Fenix_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "HARDKEY" Then
+                        Fenix_Driver_HARDKey_GT.oHARDKEY.FinConexionHARDKey(10)
                     End If
 
                 End If
@@ -338,16 +338,16 @@ Module Module1
         ' The order of choice matters. A preset CONSTANTE type wins; otherwise a subscriber
         ' number that is neither blank nor "000000" selects the fingerprint check; everything
         ' else falls back to the HARDKey.
-        If Sylania_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "CONSTANTE" Then
+        If Fenix_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "CONSTANTE" Then
             resultado = CONTROL_LICENCIA_TIPO_CONSTANTE()
         ElseIf ZenlaNix.oConfiguracionLocal.NUMERO_ABONADO.Trim() <> "" And ZenlaNix.oConfiguracionLocal.NUMERO_ABONADO <> "000000" Then
             resultado = CONTROL_LICENCIA_TIPO_FINGERPRINT()
             ' The chosen type is recorded because shutdown closes the HARDKey connection only
             ' when this value is "HARDKEY".
-            Sylania_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "FINGERPRINT"
+            Fenix_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "FINGERPRINT"
         Else
             resultado = CONTROL_LICENCIA_TIPO_HARDKEY()
-            Sylania_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "HARDKEY"
+            Fenix_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "HARDKEY"
         End If
         Return resultado
     End Function
@@ -357,13 +357,13 @@ Module Module1
     ''' </summary>
     Private Function CONTROL_LICENCIA_TIPO_CONSTANTE() As Boolean
         Dim resultado As Boolean
-        If Today <= Sylania_Datos_GT.oDatosLicencia.CONST_FECHA_VENCE_CONSTANTE Then
+        If Today <= Fenix_Datos_GT.oDatosLicencia.CONST_FECHA_VENCE_CONSTANTE Then
             resultado = True
         Else
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("La encia está vencida.", "ERROR", "Contacte de inmediato al soporte del Software pare extender su licencia.", Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("La encia está vencida.", "ERROR", "Contacte de inmediato al soporte del Software pare extender su licencia.", Nothing)
             ' Grace period for a fixed-date licence. With expiry on day D, days D+1 to D+90
             ' show the error but still start, and from D+91 on startup is refused.
-            If Today > Sylania_Datos_GT.oDatosLicencia.CONST_FECHA_VENCE_CONSTANTE.AddDays(90) Then
+            If Today > Fenix_Datos_GT.oDatosLicencia.CONST_FECHA_VENCE_CONSTANTE.AddDays(90) Then
                 resultado = False
             Else
                 resultado = True
@@ -387,7 +387,7 @@ Module Module1
             cancelado = frmConfiguracion.cancelado
             frmConfiguracion.Dispose()
             If cancelado Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No podrá continuar hasta configurar la llave.", "CONTROL DE LICENCIA", "", Nothing)
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No podrá continuar hasta configurar la llave.", "CONTROL DE LICENCIA", "", Nothing)
                 Return False
             End If
         End If
@@ -395,13 +395,13 @@ Module Module1
         ' Retries until the key reports state "00000". The only other way out is cancelling
         ' the error form, which fails the licence check.
         Do
-            Sylania_Driver_HARDKey.mHARDKEY.HARDKeyIniciar(ZenlaNix.oConfiguracionLocal.HARDKEY_CONEXION)
-            Sylania_Driver_HARDKey.mHARDKEY.HARDKeyIniciarConexion(21)
-            If Sylania_Driver_HARDKey.mHARDKEY.HARDKeyEstado = "00000" Then
+            Fenix_Driver_HARDKey_GT.mHARDKEY.HARDKeyIniciar(ZenlaNix.oConfiguracionLocal.HARDKEY_CONEXION)
+            Fenix_Driver_HARDKey_GT.mHARDKEY.HARDKeyIniciarConexion(21)
+            If Fenix_Driver_HARDKey_GT.mHARDKEY.HARDKeyEstado = "00000" Then
                 Exit Do
             End If
             Dim frmError As frmErrorHARDKey = My.Forms.frmErrorHARDKey
-            frmError.txtDescripcionError.Text = Sylania_Driver_HARDKey.oHARDKEY.HARDKEY_MENSAJE_ERROR
+            frmError.txtDescripcionError.Text = Fenix_Driver_HARDKey_GT.oHARDKEY.HARDKEY_MENSAJE_ERROR
             frmError.ShowDialog()
             If frmError.CANCELADO Then
                 cancelado = True
@@ -414,36 +414,36 @@ Module Module1
             End If
         Loop
 
-        If Not Sylania_Driver_HARDKey.mHARDKEY.HARDKeyModuloHabilitado(10) Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El módulo Fénix Gestión Total no está habilitado.", "Verificar Licencia de uso.", "", Nothing)
+        If Not Fenix_Driver_HARDKey_GT.mHARDKEY.HARDKeyModuloHabilitado(10) Then
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El módulo Fénix Gestión Total no está habilitado.", "Verificar Licencia de uso.", "", Nothing)
             resultado = False
         Else
             Try
-                Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Sylania_Driver_HARDKey.oHARDKEY.FechaVencimientoLicenciaUsoHARDKey()
+                Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Fenix_Driver_HARDKey_GT.oHARDKEY.FechaVencimientoLicenciaUsoHARDKey()
             Catch ex As Exception
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error durante la lectura de la llave.", "CONTROL DE LICENCIA", ex, "Comuníquese con el soporte técnico de Fénix Software.")
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error durante la lectura de la llave.", "CONTROL DE LICENCIA", ex, "Comuníquese con el soporte técnico de Fénix Software.")
                 Return False
             End Try
 
             ' A Date.MinValue expiry is only reported here. It then fails the date comparison
             ' below and goes through the renewal path.
-            If Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError(Sylania_Driver_HARDKey.mHARDKEY.HARDKEY_MENSAJE_ERROR, "VerificarLicenciaDeUso", "Comuníquese con el soporte técnico de Fénix Software.", Nothing)
+            If Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue Then
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError(Fenix_Driver_HARDKey_GT.mHARDKEY.HARDKEY_MENSAJE_ERROR, "VerificarLicenciaDeUso", "Comuníquese con el soporte técnico de Fénix Software.", Nothing)
             End If
 
-            If Today <= Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE Then
+            If Today <= Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE Then
                 resultado = True
             Else
                 ' Tries an automatic remote renewal first and rereads the expiry from the key
                 ' only when that renewal reports success.
                 If oHabilitacionLicenciaUsoRemotaHardkey.HbilitacionRemotaAutomatica(10000) Then
-                    Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Sylania_Driver_HARDKey.oHARDKEY.FechaVencimientoLicenciaUsoHARDKey()
+                    Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Fenix_Driver_HARDKey_GT.oHARDKEY.FechaVencimientoLicenciaUsoHARDKey()
                 End If
 
-                If Today <= Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE Then
+                If Today <= Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE Then
                     resultado = True
                 Else
-                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Licencia vencida." & vbCrLf & "A continuación podrá solicitar la renovación remota." & vbCrLf & vbCrLf & "En caso de no ser posible renovar cancele para iniciar de todas formas y comuníquelo a su soporte técnico de Sistema.", "HARDKEY.", "A continuación siga el asistente para renovar el período de licencia.", Nothing)
+                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Licencia vencida." & vbCrLf & "A continuación podrá solicitar la renovación remota." & vbCrLf & vbCrLf & "En caso de no ser posible renovar cancele para iniciar de todas formas y comuníquelo a su soporte técnico de Sistema.", "HARDKEY.", "A continuación siga el asistente para renovar el período de licencia.", Nothing)
                     Dim frmHabilitacion As frmHabilitacionLicenciaUso = My.Forms.frmHabilitacionLicenciaUso
                     frmHabilitacion.ShowDialog()
                     If Not frmHabilitacion.cancelado Then
@@ -456,19 +456,19 @@ Module Module1
                     ' If rereading the key fails, the date read earlier is kept and the grace
                     ' check below uses it.
                     Try
-                        Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Sylania_Driver_HARDKey.oHARDKEY.FechaVencimientoLicenciaUsoHARDKey()
+                        Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Fenix_Driver_HARDKey_GT.oHARDKEY.FechaVencimientoLicenciaUsoHARDKey()
                     Catch ex As Exception
-                        Sylania_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error interceptable.", "VerificarLicenciaDeUso", ex, "Comuníquese con el soporte técnico de Fénix Software.")
+                        Fenix_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error interceptable.", "VerificarLicenciaDeUso", ex, "Comuníquese con el soporte técnico de Fénix Software.")
                     End Try
 
                     ' Same 90-day grace as the fixed licence. Past the expiry but within 90
                     ' days only a warning is shown; beyond that startup is refused.
-                    If Today > Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE.AddDays(90) Then
-                        Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Plazo de habilitación excedido.", "CONTROL LICENCIA", "", Nothing)
+                    If Today > Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE.AddDays(90) Then
+                        Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Plazo de habilitación excedido.", "CONTROL LICENCIA", "", Nothing)
                         resultado = False
                     Else
-                        If Today > Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE Then
-                            Sylania_Mensajes_Pantalla.oMessageBox.MostrarExclamacion("Actualice a la brevedad...", "CONTROL DE LICENCIA HK")
+                        If Today > Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE Then
+                            Fenix_Mensajes_Pantalla.oMessageBox.MostrarExclamacion("Actualice a la brevedad...", "CONTROL DE LICENCIA HK")
                         End If
                         resultado = True
                     End If
@@ -486,35 +486,35 @@ Module Module1
     Private Function CONTROL_LICENCIA_TIPO_FINGERPRINT() As Boolean
         Dim resultado As Boolean
         If ZenlaNix.oConfiguracionLocal.NUMERO_ABONADO = "" Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El parámetro número de abonado no ha sido hallado.", "Control de licencia por Fingerprint de Hardware.", "Comuníquese con el soporte técnico.", Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El parámetro número de abonado no ha sido hallado.", "Control de licencia por Fingerprint de Hardware.", "Comuníquese con el soporte técnico.", Nothing)
             resultado = False
         Else
             ' A proactive remote update runs before the expiry is read, so a licence renewed
             ' on the remote side is picked up without the wizard.
             oHabilitacionLicenciaUsoRemotaFingerprint.ActualizacionRemotaLicenciaFingerPrintProactiva(5000)
             If Today <= oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint() Then
-                Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint()
+                Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint()
                 resultado = True
             Else
                 oHabilitacionLicenciaUsoRemotaFingerprint.HbilitacionRemotaAutomatica(10000)
                 If Today <= oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint() Then
-                    Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint()
+                    Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint()
                     resultado = True
                 Else
-                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Licencia Número " & ZenlaNix.oConfiguracionLocal.NUMERO_ABONADO & " está vencida desde el " & oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint().ToString("dd/MM/yyyy"), "Control por Fingerprint de Hardware.", "A continuación siga el asistente para renovar el período de licencia.", Nothing)
+                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Licencia Número " & ZenlaNix.oConfiguracionLocal.NUMERO_ABONADO & " está vencida desde el " & oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint().ToString("dd/MM/yyyy"), "Control por Fingerprint de Hardware.", "A continuación siga el asistente para renovar el período de licencia.", Nothing)
                     Dim frmHabilitacion As frmHabilitacionLicenciaUsoFingerprint = My.Forms.frmHabilitacionLicenciaUsoFingerprint
                     frmHabilitacion.ShowDialog()
                     frmHabilitacion.Dispose()
                     ' The expiry is read again after the wizard, so a renewal made there lets
                     ' startup continue.
                     If Today <= oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint() Then
-                        Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint()
+                        Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint()
                         resultado = True
-                    ElseIf Today > Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE.AddDays(90) Then
-                        Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El período de gracia ha vencido. Solicite la extensión de la licencia.", "CONTROL LICENCIA", "", Nothing)
+                    ElseIf Today > Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE.AddDays(90) Then
+                        Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El período de gracia ha vencido. Solicite la extensión de la licencia.", "CONTROL LICENCIA", "", Nothing)
                         resultado = False
                     Else
-                        Sylania_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint()
+                        Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = oHabilitacionLicenciaUsoRemotaFingerprint.FechaVencidaFingerprint()
                         resultado = True
                     End If
                 End If
@@ -526,7 +526,7 @@ Module Module1
     ''' <summary>
     ''' e is passed ByRef so that changes to Handled and KeyChar reach the caller's event.
     ''' </summary>
-    Public Sub KeyPressed(ByRef e As KeyPressEventArgs, ByVal Tipo As Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM)
+    Public Sub KeyPressed(ByRef e As KeyPressEventArgs, ByVal Tipo As Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM)
         ' Enter is consumed and turned into Tab, so Enter moves focus to the next control in
         ' every form that uses this handler.
         If e.KeyChar = ControlChars.Cr Then
@@ -535,7 +535,7 @@ Module Module1
             Exit Sub
         End If
         Select Case Tipo
-            Case Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.DECIMALES
+            Case Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.DECIMALES
                 ' Format(0, ".0") yields the current culture's decimal separator as its first
                 ' character, e.g. "," under a comma-decimal culture. In that case a typed "."
                 ' is swallowed and the culture's separator is sent instead, so keypad dots
@@ -545,14 +545,14 @@ Module Module1
                     SendKeys.Send(Left(Format(0, ".0"), 1))
                     Exit Sub
                 End If
-            Case Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.ENTEROS
+            Case Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.ENTEROS
                 ' In integer-only fields "." is dropped. Other characters pass through
                 ' unchanged.
                 If e.KeyChar = "." Then
                     e.Handled = True
                     Exit Sub
                 End If
-            Case Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.MAYUSCULAS
+            Case Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.MAYUSCULAS
                 e.KeyChar = UCase(e.KeyChar)
         End Select
     End Sub
@@ -560,7 +560,7 @@ Module Module1
     Public Sub DeleteMialFacturasElectronicas()
         ' Deletes every file directly in that folder, not in subfolders. A file that cannot be
         ' deleted throws and the remaining files are left in place.
-        Dim archivos() As String = IO.Directory.GetFiles(Sylania_Datos_GT.mCONSTANTES.CONST_CARPETA_APPLICATION_DATA)
+        Dim archivos() As String = IO.Directory.GetFiles(Fenix_Datos_GT.mCONSTANTES.CONST_CARPETA_APPLICATION_DATA)
         For Each archivo As String In archivos
             IO.File.Delete(archivo)
         Next
@@ -574,14 +574,14 @@ Module Module1
 
         Dim tabla As New DataSetERRORES_PARAMETROS.ERRORESDataTable
 
-        If Sylania_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_COUNT() = 0 Then
+        If Fenix_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_COUNT() = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "PARAMETRO GLOBAL"
             fila.DESCRIPCION = "No hay puntos de venta"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_CAJAS.SELECT_COUNT() = 0 Then
+        If Fenix_Datos_GT.oTABLA_CAJAS.SELECT_COUNT() = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "ARCHIVOS"
             fila.DESCRIPCION = "No hay cajas definidas"
@@ -597,32 +597,32 @@ Module Module1
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FE_CERTIFICADO_X509(Sylania_Datos_GT.mDB.REGISTRO_CUIT) Is Nothing Then
+        If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FE_CERTIFICADO_X509(Fenix_Datos_GT.mDB.REGISTRO_CUIT) Is Nothing Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "PARAMETRO GLOBAL"
             fila.DESCRIPCION = "No está cargado el certificado digital X509 para facturación electrónica"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FE_CERTIFICADO_X509(Sylania_Datos_GT.mDB.REGISTRO_CUIT) IsNot Nothing Then
-            Dim vence As Date = Sylania_Datos_GT.oTABLA_CUITS.SELECT_FE_CERTIFICADO_X509(Sylania_Datos_GT.mDB.REGISTRO_CUIT).NotAfter
+        If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FE_CERTIFICADO_X509(Fenix_Datos_GT.mDB.REGISTRO_CUIT) IsNot Nothing Then
+            Dim vence As Date = Fenix_Datos_GT.oTABLA_CUITS.SELECT_FE_CERTIFICADO_X509(Fenix_Datos_GT.mDB.REGISTRO_CUIT).NotAfter
             ' Both dates are reduced to day precision, so a certificate that expires later
             ' today still counts as valid.
             If DateSerial(vence.Year, vence.Month, vence.Day) < DateSerial(Today.Year, Today.Month, Today.Day) Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El certificado digital está vencido desde " & Format(vence, "dd/MM/yyyy") & " y deberá renovarlo antes de emitir comprobantes Facturas electrónicas." & vbCrLf & vbCrLf & "Haga click en Aceptar para continuar.", "MOVIMIENTOS > VENTAS > FACTURACION", "", Nothing)
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El certificado digital está vencido desde " & Format(vence, "dd/MM/yyyy") & " y deberá renovarlo antes de emitir comprobantes Facturas electrónicas." & vbCrLf & vbCrLf & "Haga click en Aceptar para continuar.", "MOVIMIENTOS > VENTAS > FACTURACION", "", Nothing)
             ElseIf DateDiff(DateInterval.Day, DateSerial(Today.Year, Today.Month, Today.Day), DateSerial(vence.Year, vence.Month, vence.Day)) <= 30 Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El día " & Format(vence, "dd/MM/yyyy") & " vence su certificado digital. Pasados el día de vencimiento el sistema de autorización de CAE de Afip rechazará cualquier solicitud.", "Iniciando...")
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El día " & Format(vence, "dd/MM/yyyy") & " vence su certificado digital. Pasados el día de vencimiento el sistema de autorización de CAE de Afip rechazará cualquier solicitud.", "Iniciando...")
             End If
         End If
 
-        If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FE_TIPO_WEBSERVICE(Sylania_Datos_GT.mDB.REGISTRO_CUIT) = Sylania_Datos_GT.mTiposGeneral.TiposWebServicesEnum.NINGUNO Then
+        If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FE_TIPO_WEBSERVICE(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = Fenix_Datos_GT.mTiposGeneral.TiposWebServicesEnum.NINGUNO Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "PARAMETRO GLOBAL"
             fila.DESCRIPCION = "No ha definido la URL del Web Service"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FE_MAIL_SMTP_MAIL(Sylania_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
+        If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FE_MAIL_SMTP_MAIL(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "PARAMETRO GLOBAL"
             fila.DESCRIPCION = "No ha definido parametros de Envío de e-mails (SMTP)"
@@ -631,41 +631,41 @@ Module Module1
 
         ' A RESPONSABLE_INSCRIPTO company needs both the A and B formats; any other IVA
         ' condition needs only the C format.
-        If Sylania_Datos_GT.oTABLA_CUITS.SELECT_CONDICION_IVA(Sylania_Datos_GT.mDB.REGISTRO_CUIT) = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO Then
-            If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_COMPROBANTES_A(Sylania_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
+        If Fenix_Datos_GT.oTABLA_CUITS.SELECT_CONDICION_IVA(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO Then
+            If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_COMPROBANTES_A(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
                 Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
                 fila.TIPO = "PARAMETRO GLOBAL"
                 fila.DESCRIPCION = "No ha definido el formato de comprobants A"
                 tabla.Rows.Add(fila)
             End If
-            If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_COMPROBANTES_B(Sylania_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
+            If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_COMPROBANTES_B(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
                 Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
                 fila.TIPO = "PARAMETRO GLOBAL"
                 fila.DESCRIPCION = "No ha definido el formato de comprobants B"
                 tabla.Rows.Add(fila)
             End If
-        ElseIf Sylania_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_COMPROBANTES_C(Sylania_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
+        ElseIf Fenix_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_COMPROBANTES_C(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "PARAMETRO GLOBAL"
             fila.DESCRIPCION = "No ha definido el formato de comprobants C"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_PERFILES_VENTA.SELECT_COUNT() = 0 Then
+        If Fenix_Datos_GT.oTABLA_PERFILES_VENTA.SELECT_COUNT() = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "PARAMETRO GLOBAL"
             fila.DESCRIPCION = "No ha definido Perfiles de venta"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_REMITOS_R(Sylania_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
+        If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_REMITOS_R(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "PARAMETRO GLOBAL"
             fila.DESCRIPCION = "No ha definido el formato de remitos R"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_REMITOS_X(Sylania_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
+        If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FORMATO_REMITOS_X(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = "" Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "PARAMETRO GLOBAL"
             fila.DESCRIPCION = "No ha definido el formato de remitos X"
@@ -707,49 +707,49 @@ Module Module1
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_COUNT() = 0 Then
+        If Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_COUNT() = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "ARCHIVOS"
             fila.DESCRIPCION = "No hay registro en la tabla de cuentas de tesorería"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_FAMILIAS_ITEMS.SELECT_COUNT() = 0 Then
+        If Fenix_Datos_GT.oTABLA_FAMILIAS_ITEMS.SELECT_COUNT() = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "ARCHIVOS"
             fila.DESCRIPCION = "No hay registro en la tabla de familia de ítems"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_ACTIVIDADES.SELECT_COUNT() = 0 Then
+        If Fenix_Datos_GT.oTABLA_ACTIVIDADES.SELECT_COUNT() = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "ARCHIVOS"
             fila.DESCRIPCION = "No hay registro en la tabla de actividades"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_VENDEDORES.SELECT_COUNT() = 0 Then
+        If Fenix_Datos_GT.oTABLA_VENDEDORES.SELECT_COUNT() = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "ARCHIVOS"
             fila.DESCRIPCION = "No hay registro en la tabla de vendedores"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_TRANSPORTISTAS.SELECT_COUNT() = 0 Then
+        If Fenix_Datos_GT.oTABLA_TRANSPORTISTAS.SELECT_COUNT() = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "ARCHIVOS"
             fila.DESCRIPCION = "No hay registro en la tabla de transportistas"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oTABLA_CAJAS_MEDIOS_PAGO.SELECT_COUNT(1) = 0 Then
+        If Fenix_Datos_GT.oTABLA_CAJAS_MEDIOS_PAGO.SELECT_COUNT(1) = 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "ARCHIVOS"
             fila.DESCRIPCION = "No hay registro en la tabla de medios de pago"
             tabla.Rows.Add(fila)
         End If
 
-        If Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES() > 0 Then
+        If Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES() > 0 Then
             Dim fila As DataSetERRORES_PARAMETROS.ERRORESRow = tabla.NewERRORESRow()
             fila.TIPO = "VENTAS"
             fila.DESCRIPCION = "Hay registros en la cola de comprobantes que requieren ser resueltos"
@@ -766,18 +766,18 @@ Module Module1
     Public Function ValidaCertificadoX509(ByVal modulo As String) As Boolean
         Dim resultado As Boolean
         If FE.Module1.CERTIFICADO_X509 Is Nothing Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No cuenta con un certificado instalado.", modulo, "", Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No cuenta con un certificado instalado.", modulo, "", Nothing)
             resultado = False
         Else
             Dim vence As Date = FE.Module1.CERTIFICADO_X509.NotAfter
             If DateSerial(vence.Year, vence.Month, vence.Day) < DateSerial(Today.Year, Today.Month, Today.Day) Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El día " & Format(vence, "dd/MM/yyyy") & " vencio su certificado digital." & vbCrLf & "Haga click en aceptar para continuar...", modulo, "", Nothing)
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El día " & Format(vence, "dd/MM/yyyy") & " vencio su certificado digital." & vbCrLf & "Haga click en aceptar para continuar...", modulo, "", Nothing)
                 resultado = False
             Else
                 ' Near expiry only informs; the certificate is still accepted, so the result
                 ' stays True.
                 If DateDiff(DateInterval.Day, DateSerial(Today.Year, Today.Month, Today.Day), DateSerial(vence.Year, vence.Month, vence.Day)) <= 30 Then
-                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El día " & Format(vence, "dd/MM/yyyy") & " vence su certificado digital. Pasados el día de vencimiento el sistema de autorización de CAE de Afip rechazará cualquier solicitud.", modulo)
+                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El día " & Format(vence, "dd/MM/yyyy") & " vence su certificado digital. Pasados el día de vencimiento el sistema de autorización de CAE de Afip rechazará cualquier solicitud.", modulo)
                 End If
                 resultado = True
             End If
@@ -806,10 +806,10 @@ Module Module1
         Dim servidor As String
         ' "(LOCAL)" is a SQL Server alias rather than a network host name, so the current PC's
         ' name is used for the time query. The comparison is case-insensitive.
-        If Sylania_Datos_GT.oDBCentral.SERVIDOR_SQLSERVER_CENTRAL.ToUpper() = "(LOCAL)" Then
+        If Fenix_Datos_GT.oDBCentral.SERVIDOR_SQLSERVER_CENTRAL.ToUpper() = "(LOCAL)" Then
             servidor = My.Computer.Name
         Else
-            servidor = Sylania_Datos_GT.oDBCentral.SERVIDOR_SQLSERVER_CENTRAL
+            servidor = Fenix_Datos_GT.oDBCentral.SERVIDOR_SQLSERVER_CENTRAL
         End If
         Return mHora.GetNetRemoteTOD(servidor)
     End Function
@@ -823,7 +823,7 @@ Module Module1
             ' A thrown object that is not an Exception makes this cast fail and takes the
             ' fallback path below.
             Dim exError As Exception = CType(e.ExceptionObject, Exception)
-            Sylania_Logger_GT.oLogger.e("Error", exError, New StackFrame(True))
+            Fenix_Logger_GT.oLogger.e("Error", exError, New StackFrame(True))
         Catch exLog As Exception
             Try
                 MessageBox.Show("Fatal Non-UI Error. No se pudo registrar un error en el registro de errores no controlados. Razón: " & exLog.Message, "Fatal Non-UI Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -838,14 +838,14 @@ Module Module1
     ''' keyed by DataPropertyName.
     ''' </summary>
     Public Sub GuardarVista(ByVal dg As DataGridView, ByVal nombre As String, ByVal usuario As String)
-        Using cn As New System.Data.SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cn As New System.Data.SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             ' Delete and inserts share one transaction. If any insert throws, the uncommitted
             ' transaction is disposed and the previously saved layout stays intact.
             Using tr As System.Data.SqlClient.SqlTransaction = cn.BeginTransaction()
-                Sylania_Datos_GT.oGT_DATAGRIDVIEWS.DELETE(tr, nombre, usuario)
+                Fenix_Datos_GT.oGT_DATAGRIDVIEWS.DELETE(tr, nombre, usuario)
                 For i As Integer = 0 To dg.ColumnCount - 1
-                    Sylania_Datos_GT.oGT_DATAGRIDVIEWS.INSERT(tr, nombre, usuario, dg.Columns(i).DataPropertyName, dg.Columns(i).Width)
+                    Fenix_Datos_GT.oGT_DATAGRIDVIEWS.INSERT(tr, nombre, usuario, dg.Columns(i).DataPropertyName, dg.Columns(i).Width)
                 Next
                 tr.Commit()
             End Using
@@ -853,7 +853,7 @@ Module Module1
     End Sub
 
     Public Sub RestablecerVista(ByVal dg As DataGridView, ByVal nombre As String, ByVal usuario As String)
-        Dim tabla As DataTable = Sylania_Datos_GT.oGT_DATAGRIDVIEWS.SELECT_DATAGRIDVIEW(nombre, usuario)
+        Dim tabla As DataTable = Fenix_Datos_GT.oGT_DATAGRIDVIEWS.SELECT_DATAGRIDVIEW(nombre, usuario)
         For i As Integer = 0 To dg.ColumnCount - 1
             ' Columns are matched by DataPropertyName. Single quotes are doubled because the
             ' value is embedded in a DataTable.Select filter string.
@@ -952,7 +952,7 @@ Module Module1
             ' Errors are reported only when called from the menu; at startup a failed check is
             ' silent so an offline PC still starts.
             If menu Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarExepcion("No se pudo obtener datos de la versión más reciente.", "Mostrar la versión más reciente.", ex, Nothing)
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarExepcion("No se pudo obtener datos de la versión más reciente.", "Mostrar la versión más reciente.", ex, Nothing)
             End If
         End Try
 

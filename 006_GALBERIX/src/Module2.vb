@@ -5,7 +5,7 @@ Imports System.Globalization
 Imports Gma.QrCodeNet.Encoding
 Imports Gma.QrCodeNet.Encoding.Windows.Forms
 Imports System.Drawing.Printing
-Imports GT.oBarcode
+Imports GALBERIX.oBarcode
 Imports CrystalDecisions.CrystalReports.Engine
 Imports Fenix_Datos_GT
 Imports System.Runtime.InteropServices

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports GT.VERSION0100
+Imports Fenix_Datos_GT
+Imports GALBERIX.VERSION0100
 Partial Public Module VERSION0100
 
     ''' <summary>

@@ -19,11 +19,11 @@ Partial Public Module VERSION0100
 
         ' These type-table initialisations take trs, so they commit or roll back together with the
         ' schema changes below.
-        Sylania_Datos_GT.oTIPOS_MOVIMIENTO_TESORERIA.INICIALIZA(trs)
-        Sylania_Datos_GT.oTIPOS_FORMA_EMISION_FACTURAS.INICIALIZA(trs)
-        Sylania_Datos_GT.oTIPOS_MOVIMIENTO_STOCK.INICIALIZA(trs)
-        Sylania_Datos_GT.oTIPOS_MOVIMIENTO_ASIENTOS_COSTOS_CONCEPTOS.INICIALIZA(trs)
-        Sylania_Datos_GT.oTIPOS_IMPUTACION_CONTABLE_VENTAS.INICIALIZA(trs)
+        Fenix_Datos_GT.oTIPOS_MOVIMIENTO_TESORERIA.INICIALIZA(trs)
+        Fenix_Datos_GT.oTIPOS_FORMA_EMISION_FACTURAS.INICIALIZA(trs)
+        Fenix_Datos_GT.oTIPOS_MOVIMIENTO_STOCK.INICIALIZA(trs)
+        Fenix_Datos_GT.oTIPOS_MOVIMIENTO_ASIENTOS_COSTOS_CONCEPTOS.INICIALIZA(trs)
+        Fenix_Datos_GT.oTIPOS_IMPUTACION_CONTABLE_VENTAS.INICIALIZA(trs)
 
         ' Each ADD and the UPDATE that fills it are separate commands. SQL Server compiles a whole
         ' batch before running it, so one batch cannot add a column and also reference it. Filling
@@ -429,10 +429,10 @@ Partial Public Module VERSION0100
         End Using
 
         ' CREATE must come before INICIALIZA, which fills the new table.
-        Sylania_Datos_GT.oTABLA_ALMACENES.CREATE(trs)
-        Sylania_Datos_GT.oTABLA_ALMACENES.INICIALIZA(trs)
+        Fenix_Datos_GT.oTABLA_ALMACENES.CREATE(trs)
+        Fenix_Datos_GT.oTABLA_ALMACENES.INICIALIZA(trs)
 
-        Sylania_Datos_GT.oTABLA_CAJAS_MEDIOS_PAGO.CREATE(trs)
+        Fenix_Datos_GT.oTABLA_CAJAS_MEDIOS_PAGO.CREATE(trs)
         ' Pairs every caja with every payment method of the same REGISTRO_CUIT. For example, a
         ' CUIT with 2 cajas and 3 payment methods gets 6 rows, and a CUIT with no payment methods
         ' gets none. This must run after the CREATE above.
@@ -444,10 +444,10 @@ Partial Public Module VERSION0100
             oCommand.ExecuteNonQuery()
         End Using
 
-        Sylania_Datos_GT.oTABLA_DEPARTAMENTOS_ITEMS.CREATE(trs)
+        Fenix_Datos_GT.oTABLA_DEPARTAMENTOS_ITEMS.CREATE(trs)
 
         ' Passes trs, so the new imputation row is added in the same transaction.
-        Sylania_Datos_GT.oTABLA_IMPUTACIONES_CONTABLES_VENTAS.INSERT(trs, Sylania_Datos_GT.mTiposGeneral.TiposImputacionContableVentasENUM.MODIFICACION_SUCURSAL_DESTINO_REMITO, Nothing)
+        Fenix_Datos_GT.oTABLA_IMPUTACIONES_CONTABLES_VENTAS.INSERT(trs, Fenix_Datos_GT.mTiposGeneral.TiposImputacionContableVentasENUM.MODIFICACION_SUCURSAL_DESTINO_REMITO, Nothing)
 
         ' TIPO_CODIGO_BARRA and CODIGO_DEPARTAMENTO stay NULL on existing items; only
         ' ACTUALIZA_BALANZAS is filled.
@@ -473,7 +473,7 @@ Partial Public Module VERSION0100
         End Using
         ' Visual Basic's & turns the enum into its numeric value, not its name, so the SQL
         ' receives a number. Every existing price is marked MANUAL.
-        Using oCommand As New SqlClient.SqlCommand("UPDATE TABLA_ITEMS_VENTA_PRECIOS SET TIPO_ACTUALIZACION_PRECIO = " & Sylania_Datos_GT.mTiposGeneral.TiposTipoAltaPrecioVenta.MANUAL, trs.Connection, trs)
+        Using oCommand As New SqlClient.SqlCommand("UPDATE TABLA_ITEMS_VENTA_PRECIOS SET TIPO_ACTUALIZACION_PRECIO = " & Fenix_Datos_GT.mTiposGeneral.TiposTipoAltaPrecioVenta.MANUAL, trs.Connection, trs)
             oCommand.ExecuteScalar()
         End Using
         ' PORCENTAJE_DIFERENCIAL is left NULL on existing prices, as TIPO_FORMULA_MEDIO_PAGO is
@@ -550,14 +550,14 @@ Partial Public Module VERSION0100
         Using oCommand As New SqlClient.SqlCommand("ALTER TABLE TABLA_ITEMS_VENTA ADD TIPO_ACTUALIZACION_PRECIOS_VENTA TINYINT", trs.Connection, trs)
             oCommand.ExecuteScalar()
         End Using
-        Using oCommand As New SqlClient.SqlCommand("UPDATE TABLA_ITEMS_VENTA SET TIPO_ACTUALIZACION_PRECIOS_VENTA = " & Sylania_Datos_GT.mTiposGeneral.TiposTipoActualizacionPrecioVenta.ACTUALIZACION_MANUAL, trs.Connection, trs)
+        Using oCommand As New SqlClient.SqlCommand("UPDATE TABLA_ITEMS_VENTA SET TIPO_ACTUALIZACION_PRECIOS_VENTA = " & Fenix_Datos_GT.mTiposGeneral.TiposTipoActualizacionPrecioVenta.ACTUALIZACION_MANUAL, trs.Connection, trs)
             oCommand.ExecuteScalar()
         End Using
 
         Using oCommand As New SqlClient.SqlCommand("ALTER TABLE TABLA_ITEMS_VENTA ADD TIPO_IMPRESION_TIQUE TINYINT", trs.Connection, trs)
             oCommand.ExecuteScalar()
         End Using
-        Using oCommand As New SqlClient.SqlCommand("UPDATE TABLA_ITEMS_VENTA SET TIPO_IMPRESION_TIQUE = " & Sylania_Datos_GT.mTiposGeneral.TiposTipoActualizacionPrecioVenta.ACTUALIZACION_MANUAL, trs.Connection, trs)
+        Using oCommand As New SqlClient.SqlCommand("UPDATE TABLA_ITEMS_VENTA SET TIPO_IMPRESION_TIQUE = " & Fenix_Datos_GT.mTiposGeneral.TiposTipoActualizacionPrecioVenta.ACTUALIZACION_MANUAL, trs.Connection, trs)
             oCommand.ExecuteScalar()
         End Using
         Using oCommand As New SqlClient.SqlCommand("ALTER TABLE TABLA_ITEMS_VENTA ADD DESCRIPCION_COMPLEMENTARIA NVARCHAR(50)", trs.Connection, trs)
@@ -582,17 +582,17 @@ Partial Public Module VERSION0100
             oCommand.ExecuteNonQuery()
         End Using
 
-        Sylania_Datos_GT.oTECLAS_FUNCION_PUNTO_VENTA.CREATE(trs)
+        Fenix_Datos_GT.oTECLAS_FUNCION_PUNTO_VENTA.CREATE(trs)
 
-        Sylania_Datos_GT.oTIPOS_ACTUALIZACION_PRECIOS_VENTA.CREATE(trs)
+        Fenix_Datos_GT.oTIPOS_ACTUALIZACION_PRECIOS_VENTA.CREATE(trs)
 
-        Sylania_Datos_GT.oTIPOS_ALTA_CIERRE_Z.CREATE(trs)
+        Fenix_Datos_GT.oTIPOS_ALTA_CIERRE_Z.CREATE(trs)
 
-        Sylania_Datos_GT.oTIPOS_CODIGO_BARRA.CREATE(trs)
+        Fenix_Datos_GT.oTIPOS_CODIGO_BARRA.CREATE(trs)
 
-        Sylania_Datos_GT.oTIPOS_COMPROBANTE.INICIALIZA(trs)
+        Fenix_Datos_GT.oTIPOS_COMPROBANTE.INICIALIZA(trs)
 
-        Sylania_Datos_GT.oTIPOS_CONCEPTO_COSTO.INICIALIZA(trs)
+        Fenix_Datos_GT.oTIPOS_CONCEPTO_COSTO.INICIALIZA(trs)
 
         Using oCommand As New SqlClient.SqlCommand("ALTER TABLE TRANSACCIONES_STOCK ADD FLAG_ARCHIVAR BIT", trs.Connection, trs)
             oCommand.ExecuteScalar()
@@ -808,7 +808,7 @@ Partial Public Module VERSION0100
             oCommand.ExecuteScalar()
         End Using
         ' Every existing remito is marked as addressed to CLIENTE, stored as the enum's number.
-        Using oCommand As New SqlClient.SqlCommand("UPDATE VENTAS_REMITOS SET TIPO_DESTINATARIO = " & Sylania_Datos_GT.mTiposGeneral.TiposTipoDestinatarioRemitos.CLIENTE, trs.Connection, trs)
+        Using oCommand As New SqlClient.SqlCommand("UPDATE VENTAS_REMITOS SET TIPO_DESTINATARIO = " & Fenix_Datos_GT.mTiposGeneral.TiposTipoDestinatarioRemitos.CLIENTE, trs.Connection, trs)
             oCommand.ExecuteScalar()
         End Using
 
@@ -858,8 +858,8 @@ Partial Public Module VERSION0100
         ' This is the last step, so the new version is recorded only when every change above has
         ' run without raising. Application.ProductVersion records the version of the running
         ' executable in the history, alongside mDetalleVersion.
-        Sylania_Datos_GT.oVERSION.UPDATE_VERSION(trs, mNuevoNumero, mNuevaFecha)
-        Sylania_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, mNuevoNumero, Application.ProductVersion, mNuevaFecha, mDetalleVersion)
+        Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, mNuevoNumero, mNuevaFecha)
+        Fenix_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, mNuevoNumero, Application.ProductVersion, mNuevaFecha, mDetalleVersion)
 
     End Sub
 

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Schema step 802 adds lookup indexes on CODIGO. Every command runs on trs, so the step commits or

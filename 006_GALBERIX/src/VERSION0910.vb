@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
 
 Public Module VERSION0910
 

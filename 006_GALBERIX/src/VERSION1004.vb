@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Module VERSION1004
     ''' <summary>
     ''' Schema step 1004 adds the VALES_COMPRA table, its treasury entries and its permission

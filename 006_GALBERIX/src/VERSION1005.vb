@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Module VERSION1005
     ''' <summary>
     ''' Schema step 1005 runs the payment method type initialization. It sets no schema columns of

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Module VERSION1006
     ''' <summary>
     ''' Schema step 1006 adds last-ticket registers to points of sale and Z closes.

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Module VERSION1007
     ''' <summary>
     ''' Schema step 1007 adds a logo column to TABLA_CUITS and the permission module for generating

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Module VERSION1009
     ''' <summary>
     ''' Schema step 1009 changes TABLA_ITEMS_VENTA_PRECIOS.FECHA to DATETIME.

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Module VERSION1012
     ''' <summary>
     ''' Schema step 1012 runs the initialization of purchase invoice issue form types. It makes no

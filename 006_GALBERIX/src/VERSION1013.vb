@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Module VERSION1013
     ''' <summary>
     ''' Schema step 1013 drops two columns. Their data is lost, and they are not checked for

@@ -1,6 +1,6 @@
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Seguridad_SQLServer_GT
 
 Public Class frmArchivos_basculas
 

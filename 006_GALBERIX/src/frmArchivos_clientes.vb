@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports FE
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmArchivos_clientes
     Private bsClientes As New BindingSource
@@ -41,11 +41,11 @@ Public Class frmArchivos_clientes
     End Sub
 
     Private Sub NuevoToolStripButton_Click(sender As Object, e As EventArgs) Handles NuevoToolStripButton.Click
-        If Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
+        If Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
             oMessageBox.MostrarError("La actualización de estos registros deben ser realizadas en GT Central.", "PUNTOS DE VENTA > ARCHIVOS > CLIENTES", "", Nothing)
             Exit Sub
         End If
-        If (Sylania_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "CLIENTES")) Then
+        If (Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "CLIENTES")) Then
             With frmArchivos_clientes_grabar
                 .ShowDialog()
                 If Not .CANCELADO Then
@@ -68,11 +68,11 @@ Public Class frmArchivos_clientes
     End Sub
 
     Private Sub ModificarToolStripButton_Click(sender As Object, e As EventArgs) Handles ModificarToolStripButton.Click
-        If Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
+        If Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
             oMessageBox.MostrarError("La actualización de estos registros deben ser realizadas en GT Central.", "PUNTOS DE VENTA > ARCHIVOS > CLIENTES", "", Nothing)
             Exit Sub
         End If
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "CLIENTES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "CLIENTES") Then
             If IsNothing(dg.CurrentRow) Then
                 MessageBox.Show("Seleccione un cliente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -103,12 +103,12 @@ Public Class frmArchivos_clientes
     End Sub
 
     Private Sub BorrarToolStripButton_Click(sender As Object, e As EventArgs) Handles BorrarToolStripButton.Click
-        If Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
+        If Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
             oMessageBox.MostrarError("La actualización de estos registros deben ser realizadas en GT Central.", "PUNTOS DE VENTA > ARCHIVOS > CLIENTES", "", Nothing)
             Exit Sub
         End If
         'CONSULTAR EL PERMISO SOBRE LA TABLA PERMISOS
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.BORRAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "CLIENTES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.BORRAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "CLIENTES") Then
             If IsNothing(dg.CurrentRow) Then
                 MessageBox.Show("No seleccionó el registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -275,9 +275,9 @@ Public Class frmArchivos_clientes
                                 If Not padron.datosRegimenGeneral.impuesto Is Nothing Then
                                     For Each imp As WSPadronA5.impuesto In padron.datosRegimenGeneral.impuesto
                                         If imp.idImpuesto = 30 Then
-                                            .txtCondicion_iva.SelectedValue = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_INSCRIPTO
+                                            .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_INSCRIPTO
                                         ElseIf imp.idImpuesto = 20 Then
-                                            .txtCondicion_iva.SelectedValue = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_NO_ALCANZADO
+                                            .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_NO_ALCANZADO
                                         End If
                                     Next
                                 Else
@@ -287,7 +287,7 @@ Public Class frmArchivos_clientes
                         Else
                             For Each imp As WSPadronA5.impuesto In padron.datosMonotributo.impuesto
                                 If imp.idImpuesto = 20 Then
-                                    .txtCondicion_iva.SelectedValue = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.IVA_NO_ALCANZADO
+                                    .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.IVA_NO_ALCANZADO
                                 End If
                             Next
                         End If
@@ -331,9 +331,9 @@ Public Class frmArchivos_clientes
                                 If Not padron.datosRegimenGeneral.impuesto Is Nothing Then
                                     For Each imp As WSPadronA5.impuesto In padron.datosRegimenGeneral.impuesto
                                         If imp.idImpuesto = 30 Then
-                                            .txtCondicion_iva.SelectedValue = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_INSCRIPTO
+                                            .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_INSCRIPTO
                                         ElseIf imp.idImpuesto = 20 Then
-                                            .txtCondicion_iva.SelectedValue = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_NO_ALCANZADO
+                                            .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_NO_ALCANZADO
                                         End If
                                     Next
                                 Else
@@ -343,7 +343,7 @@ Public Class frmArchivos_clientes
                         Else
                             For Each imp As WSPadronA5.impuesto In padron.datosMonotributo.impuesto
                                 If imp.idImpuesto = 20 Then
-                                    .txtCondicion_iva.SelectedValue = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.IVA_NO_ALCANZADO
+                                    .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.IVA_NO_ALCANZADO
                                 End If
                             Next
                         End If

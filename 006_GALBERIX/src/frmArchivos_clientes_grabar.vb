@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 
 ''' <summary>
 ''' Creates or edits one client of the current REGISTRO_CUIT. Lookup combos are filled in the
@@ -30,7 +30,7 @@ Public Class frmArchivos_clientes_grabar
         ' SelectedIndex -1 leaves no choice, and the save then finds SelectedValue Nothing and
         ' asks for one.
         Using oAdapter As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_DOCUMENTO ORDER BY TIPO",
-                                                       Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                                                       Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim oDataTable As New DataTable
             oAdapter.Fill(oDataTable)
             Me.txtTipo_documento.DataSource = oDataTable
@@ -39,7 +39,7 @@ Public Class frmArchivos_clientes_grabar
             Me.txtTipo_documento.SelectedIndex = -1
         End Using
         Using oAdapter As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_CONDICION_IVA_CLIENTES ORDER BY TIPO",
-                                                       Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                                                       Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim oDataTable As New DataTable
             oAdapter.Fill(oDataTable)
             ' ValueMember is set before DataSource because binding fires SelectedIndexChanged, and
@@ -53,7 +53,7 @@ Public Class frmArchivos_clientes_grabar
             Me.txtCondicion_iva.SelectedIndex = -1
         End Using
         Using oAdapter As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_CONDICION_IIBB_CLIENTES ORDER BY TIPO",
-                                                       Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                                                       Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim oDataTable As New DataTable
             oAdapter.Fill(oDataTable)
             Me.txtTipo_condicion_iibb.DataSource = oDataTable
@@ -62,7 +62,7 @@ Public Class frmArchivos_clientes_grabar
             Me.txtTipo_condicion_iibb.SelectedIndex = -1
         End Using
         Using oAdapter As New SqlClient.SqlDataAdapter("SELECT CODIGO, NOMBRE FROM TIPOS_PROVINCIA ORDER BY NOMBRE",
-                                                           Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                                                           Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
 
             Dim oDATATABLE As New DataTable
@@ -84,7 +84,7 @@ Public Class frmArchivos_clientes_grabar
 
         End Using
         Using oAdapter As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_CONDICION_VENTA",
-                                                           Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                                                           Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
 
             Dim oDataTable As New DataTable
@@ -106,7 +106,7 @@ Public Class frmArchivos_clientes_grabar
         ' STR right-aligns the number in a fixed width, so LTRIM strips the padding. TIPO 2
         ' displays as "2 - " followed by the description.
         Using oAdapter As New SqlClient.SqlDataAdapter("SELECT TIPO, LTRIM(STR(TIPO)) + ' - ' + DESCRIPCION AS DESCRIPCION FROM TIPOS_CUENTA_CORRIENTE ORDER BY TIPO",
-                                                           Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                                                           Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
 
             Dim oDataTable As New DataTable
@@ -134,8 +134,8 @@ Public Class frmArchivos_clientes_grabar
         ' and the save reads its Text, so typing a new name creates a new group. SelectedIndex -1
         ' leaves it empty.
         Using oAdapter As New SqlClient.SqlDataAdapter("SELECT NOMBRE_GRUPO1 FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @REGISTRO_CUIT GROUP BY NOMBRE_GRUPO1",
-                                                           Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            oAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                                                           Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            oAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
             Dim oDataTable As New DataTable
             oAdapter.Fill(oDataTable)
 
@@ -164,7 +164,7 @@ Public Class frmArchivos_clientes_grabar
 
         ' Saving stays available only when SELECT_NUMERO_LOCAL returns 0. Any other value disables
         ' the Grabar button.
-        If Not Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() = 0 Then
+        If Not Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() = 0 Then
             Me.cmdGrabar.Enabled = False
         End If
         Me.txtImporte_credito.Text = Format(0, "###,###,##0.00")
@@ -180,7 +180,7 @@ Public Class frmArchivos_clientes_grabar
         Else
             ' The suggested number is one past the last one, and the user may type another. The
             ' save rejects a number that already exists.
-            Me.txtNumero.Text = Sylania_Datos_GT.oTABLA_CLIENTES.SELECT_ULTIMO_NUMERO + 1
+            Me.txtNumero.Text = Fenix_Datos_GT.oTABLA_CLIENTES.SELECT_ULTIMO_NUMERO + 1
         End If
     End Sub
 
@@ -265,8 +265,8 @@ Public Class frmArchivos_clientes_grabar
     End Sub
     Private Sub Mostrar()
 
-        With Sylania_Datos_GT.mDB
-            Using oConnection As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        With Fenix_Datos_GT.mDB
+            Using oConnection As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 oConnection.Open()
                 Using oCommand As New SqlClient.SqlCommand("SELECT * " & _
                                                            "FROM TABLA_CLIENTES " & _
@@ -305,7 +305,7 @@ Public Class frmArchivos_clientes_grabar
                     ' turns that back into Integer.MinValue.
                     If Not oReader.Item("codigo_lista_precios") Is DBNull.Value Then
                         Me.txtCodigo_lista_precios.Text = oReader.Item("codigo_lista_precios").ToString
-                        Me.txtDescripcion_lista_precios.Text = Sylania_Datos_GT.oTABLA_LISTAS_PRECIOS.SELECT_DESCRIPCION(oReader.Item("codigo_lista_precios"))
+                        Me.txtDescripcion_lista_precios.Text = Fenix_Datos_GT.oTABLA_LISTAS_PRECIOS.SELECT_DESCRIPCION(oReader.Item("codigo_lista_precios"))
                     End If
 
                     Me.txtPorcentaje_descuento.Text = Format(oReader.Item("porcentaje_descuento"), "###,###,##0.00")
@@ -342,7 +342,7 @@ Public Class frmArchivos_clientes_grabar
     ''' message and focuses the field. Nothing is written until every check has passed.
     ''' </summary>
     Private Sub cmdGrabar_Click(sender As System.Object, e As System.EventArgs) Handles cmdGrabar.Click
-        Dim TIPO_CONDICION_IVA As Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM
+        Dim TIPO_CONDICION_IVA As Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM
 
         Dim NUMERO As Integer
         If Not Integer.TryParse(Me.txtNumero.Text, NUMERO) Then
@@ -381,16 +381,16 @@ Public Class frmArchivos_clientes_grabar
         ' nor CUIL. Any other condition falls through with no document rule here.
         Select Case TIPO_CONDICION_IVA
 
-            Case Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.EXENTO, _
-                 Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.MONOTRIBUTO, _
-                 Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.RESPONSABLE_DE_INSCRIPCION, _
-                 Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.NO_CATEGORIZADOS, _
-                 Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.AFIP_RS, _
-                 Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.AUTOMONOTRIBUTO
+            Case Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.EXENTO, _
+                 Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.MONOTRIBUTO, _
+                 Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.RESPONSABLE_DE_INSCRIPCION, _
+                 Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.NO_CATEGORIZADOS, _
+                 Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.AFIP_RS, _
+                 Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.AUTOMONOTRIBUTO
 
-                If CShort(Me.txtTipo_documento.SelectedValue) <> Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Then
+                If CShort(Me.txtTipo_documento.SelectedValue) <> Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Then
                     Me.TabControl1.SelectTab(Me.TabPageGeneral)
-                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Tipo de documento incompatible para la condición en IVA.",
+                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Tipo de documento incompatible para la condición en IVA.",
                                                                      "Grabar cliente.",
                                                                      "",
                                                                      Nothing)
@@ -398,11 +398,11 @@ Public Class frmArchivos_clientes_grabar
                     Exit Sub
                 End If
 
-            Case Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL
-                If CShort(Me.txtTipo_documento.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Or
-                    CShort(Me.txtTipo_documento.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIL Then
+            Case Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL
+                If CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Or
+                    CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIL Then
                     Me.TabControl1.SelectTab(Me.TabPageGeneral)
-                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Tipo de documento incompatible para consumidor final.",
+                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Tipo de documento incompatible para consumidor final.",
                                                                      "Grabar cliente.",
                                                                      "",
                                                                      Nothing)
@@ -412,7 +412,7 @@ Public Class frmArchivos_clientes_grabar
 
         ' An unidentified document type must carry no number. Entering one stops the save, so the
         ' user has to clear the field or pick another type.
-        If CShort(Me.txtTipo_documento.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.SIN_IDENTIFICAR And CStr(Me.txtNumero_documento.Text) <> "" Then
+        If CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.SIN_IDENTIFICAR And CStr(Me.txtNumero_documento.Text) <> "" Then
             Me.TabControl1.SelectTab(Me.TabPageGeneral)
             MessageBox.Show("No puede indicar un número de documento para tipos de documento sin identificar.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Me.txtNumero_documento.Focus()
@@ -424,11 +424,11 @@ Public Class frmArchivos_clientes_grabar
         ' SIN_IDENTIFICAR, whose number must be empty. SELECT_NUMERO returning Integer.MinValue is
         ' treated as no match. A match equal to PARAMETRO_NUMERO is the record being edited, so it
         ' is not a clash.
-        If Not Me.chkAdmite_documento_repetido.Checked And Not CShort(Me.txtTipo_documento.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.SIN_IDENTIFICAR Then
-            Dim CLIENTE_REPETIDO As Long = Sylania_Datos_GT.oTABLA_CLIENTES.SELECT_NUMERO(CShort(Me.txtTipo_documento.SelectedValue), Me.txtNumero_documento.Text)
+        If Not Me.chkAdmite_documento_repetido.Checked And Not CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.SIN_IDENTIFICAR Then
+            Dim CLIENTE_REPETIDO As Long = Fenix_Datos_GT.oTABLA_CLIENTES.SELECT_NUMERO(CShort(Me.txtTipo_documento.SelectedValue), Me.txtNumero_documento.Text)
             If Not CLIENTE_REPETIDO = Integer.MinValue And Not CLIENTE_REPETIDO = Me.PARAMETRO_NUMERO Then
                 Me.TabControl1.SelectTab(Me.TabPageGeneral)
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El número de documento pertenece al cliente registrado con el Nº de cliente " & CLIENTE_REPETIDO.ToString,
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El número de documento pertenece al cliente registrado con el Nº de cliente " & CLIENTE_REPETIDO.ToString,
                                                                  "ARCHIVOS > CLIENTES > Grabar",
                                                                  "Si desea repetir el mismo número que tienen otros clientes indique Admitir número de documento repetido.",
                                                                  Nothing)
@@ -437,9 +437,9 @@ Public Class frmArchivos_clientes_grabar
             End If
         End If
 
-        If CShort(Me.txtTipo_documento.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Or
-                    CShort(Me.txtTipo_documento.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIL Then
-            If Not Sylania_Datos_GT.mDB.CuitValido(Me.txtNumero_documento.Text) Then
+        If CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Or
+                    CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIL Then
+            If Not Fenix_Datos_GT.mDB.CuitValido(Me.txtNumero_documento.Text) Then
                 Me.TabControl1.SelectTab(Me.TabPageGeneral)
                 MessageBox.Show("CUIT/CUIL inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.txtNumero_documento.Focus()
@@ -454,20 +454,20 @@ Public Class frmArchivos_clientes_grabar
             Exit Sub
         End If
 
-        If CByte(Me.txtCondicion_iva.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL And _
-            CShort(Me.txtTipo_documento.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Then
+        If CByte(Me.txtCondicion_iva.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL And _
+            CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Then
             Me.TabControl1.SelectTab(Me.TabPageGeneral)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Tipo de documento incompatible con la condición frente al IVA.",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Tipo de documento incompatible con la condición frente al IVA.",
                                                              "Grabar cliente.",
                                                              "Para consumidores finales debe elegir un tipo de documento distinto a CUIT.",
                                                              Nothing)
             Me.txtTipo_documento.Focus()
             Exit Sub
         End If
-        If CByte(Me.txtCondicion_iva.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.RESPONSABLE_DE_INSCRIPCION And _
-                    CShort(Me.txtTipo_documento.SelectedValue) <> Sylania_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Then
+        If CByte(Me.txtCondicion_iva.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.RESPONSABLE_DE_INSCRIPCION And _
+                    CShort(Me.txtTipo_documento.SelectedValue) <> Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.CUIT Then
             Me.TabControl1.SelectTab(Me.TabPageGeneral)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Tipo de documento incompatible con la condición frente al IVA.",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Tipo de documento incompatible con la condición frente al IVA.",
                                                              "Grabar cliente.",
                                                              "Para responsables inscriptos escoja tipo de documento CUIT.",
                                                              Nothing)
@@ -484,7 +484,7 @@ Public Class frmArchivos_clientes_grabar
                 Me.txtCodigo_lista_precios.Focus()
                 Exit Sub
             End If
-            If Not Sylania_Datos_GT.oTABLA_LISTAS_PRECIOS.EXISTE(CODIGO_LISTA_PRECIOS) Then
+            If Not Fenix_Datos_GT.oTABLA_LISTAS_PRECIOS.EXISTE(CODIGO_LISTA_PRECIOS) Then
                 Me.TabControl1.SelectTab(Me.TabPageGeneral)
                 MessageBox.Show("Código de lista de precios inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.txtCodigo_lista_precios.Focus()
@@ -503,7 +503,7 @@ Public Class frmArchivos_clientes_grabar
         ' parsable value, signed or not, is saved.
         If Not Decimal.TryParse(Me.txtPorcentaje_descuento.Text, PORCENTAJE_DESCUENTO) Then
             Me.TabControl1.SelectTab(Me.TabPageGeneral)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Porcentaje de descuento inválido .",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Porcentaje de descuento inválido .",
                                                              "Grabar cliente.",
                                                              "",
                                                              Nothing)
@@ -513,7 +513,7 @@ Public Class frmArchivos_clientes_grabar
         ' Uniqueness of the client number is checked only when creating. When editing, txtNumero
         ' is disabled, so the key cannot change.
         If Me.PARAMETRO_NUMERO = Nothing Then
-            If Sylania_Datos_GT.oTABLA_CLIENTES.EXISTE(NUMERO) Then
+            If Fenix_Datos_GT.oTABLA_CLIENTES.EXISTE(NUMERO) Then
 
 
                     Me.TabControl1.SelectTab(Me.TabPageGeneral)
@@ -540,7 +540,7 @@ Public Class frmArchivos_clientes_grabar
 
 
         ' Nothing leaves the enum at 0, the value sent when no sale condition is chosen.
-        Dim TIPO_CONDICION_VENTA As Sylania_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM
+        Dim TIPO_CONDICION_VENTA As Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM
         If IsDBNull(Me.txtTipo_condicion_venta.SelectedValue) = False Then
             TIPO_CONDICION_VENTA = CByte(Me.txtTipo_condicion_venta.SelectedValue)
         Else
@@ -549,10 +549,10 @@ Public Class frmArchivos_clientes_grabar
 
         ' Only ticked taxes become rows. The complete set goes to INSERT or UPDATE, so an unticked
         ' tax produces no exclusion row.
-        Dim tdExclusion_impuestos As New Sylania_Datos_GT.DataSetTABLA_CLIENTES.TABLA_CLIENTES_EXCLUSION_IMPUESTOSDataTable
+        Dim tdExclusion_impuestos As New Fenix_Datos_GT.DataSetTABLA_CLIENTES.TABLA_CLIENTES_EXCLUSION_IMPUESTOSDataTable
         For Each fila As DataSetArchivos_clientes_datagrid_impuestos.IMPUESTOSRow In Me.dtDATAGRID_IMPUESTOS.Rows
             If fila.EXCLUIR Then
-                Dim filaDestino As Sylania_Datos_GT.DataSetTABLA_CLIENTES.TABLA_CLIENTES_EXCLUSION_IMPUESTOSRow = tdExclusion_impuestos.NewTABLA_CLIENTES_EXCLUSION_IMPUESTOSRow
+                Dim filaDestino As Fenix_Datos_GT.DataSetTABLA_CLIENTES.TABLA_CLIENTES_EXCLUSION_IMPUESTOSRow = tdExclusion_impuestos.NewTABLA_CLIENTES_EXCLUSION_IMPUESTOSRow
                 filaDestino.CODIGO_IMPUESTO = fila.CODIGO
                 tdExclusion_impuestos.Rows.Add(filaDestino)
             End If
@@ -560,7 +560,7 @@ Public Class frmArchivos_clientes_grabar
 
         If Me.txtCalle.Text.Length > 50 Then
             Me.TabControl1.SelectTab(Me.TabPageGeneral)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El campo calle supera los 50 lugares.",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El campo calle supera los 50 lugares.",
                                                              "Clientes.",
                                                              "",
                                                              Nothing)
@@ -575,20 +575,20 @@ Public Class frmArchivos_clientes_grabar
         If Me.txtTipo_cuenta_corriente.SelectedValue Is DBNull.Value Then
             Me.TabControl1.SelectTab(Me.TabPageTipoCuentaCorriente)
             Me.txtTipo_cuenta_corriente.Focus()
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El tipo de cuenta corriente es inválido.",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El tipo de cuenta corriente es inválido.",
                                                              "ARCHIVOS > CLIENTES > Grabar.",
                                                              "",
                                                              Nothing)
             Exit Sub
         Else
-            If CByte(Me.txtTipo_cuenta_corriente.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.ILIMITADA Then
+            If CByte(Me.txtTipo_cuenta_corriente.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.ILIMITADA Then
                 Me.txtImporte_credito.Text = Format(0, "###,###,##0.00")
             End If
         End If
         Dim IMPORTE_CREDITO As Decimal
         If Not Decimal.TryParse(Me.txtImporte_credito.Text, IMPORTE_CREDITO) Then
             Me.TabControl1.SelectTab(Me.TabPageTipoCuentaCorriente)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Importe del crédito inválido.",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Importe del crédito inválido.",
                                                              "ARCHIVOS > ITEMS > Grabar",
                                                              "",
                                                              Nothing)
@@ -598,10 +598,10 @@ Public Class frmArchivos_clientes_grabar
             ' On the limit panel, zero means no limit. The question offers a way back, and its
             ' second button is the default, so pressing Enter does not accept the unlimited credit
             ' by accident.
-            If CByte(Me.txtTipo_cuenta_corriente.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.LIMITE Then
+            If CByte(Me.txtTipo_cuenta_corriente.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.LIMITE Then
                 If IMPORTE_CREDITO = 0 Then
                     Me.TabControl1.SelectTab(Me.TabPageTipoCuentaCorriente)
-                    If Sylania_Mensajes_Pantalla.oMessageBox.MostrarPregunta("El importe máximo del crédito no fue establecido y no habrá límite.",
+                    If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("El importe máximo del crédito no fue establecido y no habrá límite.",
                                                                            "ARCHIVOS > CLIENTES > Grabar",
                                                                            MessageBoxDefaultButton.Button2,
                                                                            MessageBoxIcon.Question) = DialogResult.No Then
@@ -617,7 +617,7 @@ Public Class frmArchivos_clientes_grabar
         Dim PORCENTAJE_RECARGO_VENTA_CTACTE As Decimal
         If Not Decimal.TryParse(Me.txtPorcentaje_recargo_ctacte.Text, PORCENTAJE_RECARGO_VENTA_CTACTE) Then
             Me.TabControl1.SelectTab(Me.TabPageTipoCuentaCorriente)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Porcentaje de recargo venta en ctacte inválido.",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Porcentaje de recargo venta en ctacte inválido.",
                                                              "Grabar cliente.",
                                                              "",
                                                              Nothing)
@@ -629,7 +629,7 @@ Public Class frmArchivos_clientes_grabar
         ' spaces alone do not count.
         If Me.txtCalle.Text.Trim = "" Then
             Me.TabControl1.SelectTab(Me.TabPageGeneral)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Indique la calle/lote u otro.",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Indique la calle/lote u otro.",
                                                              "Grabar cliente.",
                                                              "",
                                                              Nothing)
@@ -639,7 +639,7 @@ Public Class frmArchivos_clientes_grabar
 
             If Me.txtLocalidad.Text.Trim = "" Then
                 Me.TabControl1.SelectTab(Me.TabPageGeneral)
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Indique la localidad.",
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Indique la localidad.",
                                                              "Grabar cliente.",
                                                              "",
                                                              Nothing)
@@ -648,7 +648,7 @@ Public Class frmArchivos_clientes_grabar
             End If
             If Me.txtCP.Text.Trim = "" Then
                 Me.TabControl1.SelectTab(Me.TabPageGeneral)
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Indique el código postal.",
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Indique el código postal.",
                                                              "Grabar cliente.",
                                                              "",
                                                              Nothing)
@@ -658,7 +658,7 @@ Public Class frmArchivos_clientes_grabar
 
         If Me.txtCodigo_provincia.SelectedValue Is DBNull.Value Then
             Me.TabControl1.SelectTab(Me.TabPageGeneral)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Indique la provincia.",
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Indique la provincia.",
                                                              "Grabar cliente.",
                                                              "",
                                                              Nothing)
@@ -669,12 +669,12 @@ Public Class frmArchivos_clientes_grabar
         ' Both the client row and its exclusion set are written under one transaction. If INSERT
         ' or UPDATE throws, Commit is never reached and disposing the connection rolls the work
         ' back. The exception leaves this handler, the form stays open, and CANCELADO stays True.
-        Using oConnection As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using oConnection As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oConnection.Open()
             Dim oTransaction As SqlClient.SqlTransaction = oConnection.BeginTransaction
 
             If Me.PARAMETRO_NUMERO = Nothing Then
-                Sylania_Datos_GT.oTABLA_CLIENTES.INSERT(oTransaction,
+                Fenix_Datos_GT.oTABLA_CLIENTES.INSERT(oTransaction,
                                                       Integer.Parse(Me.txtNumero.Text),
                                                       Me.txtNombre.Text,
                                                       CByte(Me.txtCondicion_iva.SelectedValue),
@@ -704,7 +704,7 @@ Public Class frmArchivos_clientes_grabar
                                                       Me.txtObservaciones.Text,
                                                       tdExclusion_impuestos)
             Else
-                Sylania_Datos_GT.oTABLA_CLIENTES.UPDATE(oTransaction,
+                Fenix_Datos_GT.oTABLA_CLIENTES.UPDATE(oTransaction,
                                                      Integer.Parse(Me.txtNumero.Text),
                                                       Me.txtNombre.Text,
                                                       CByte(Me.txtCondicion_iva.SelectedValue),
@@ -798,7 +798,7 @@ Public Class frmArchivos_clientes_grabar
         ' kept.
         If Not oBuscar_listas_precio.CODIGO = Nothing Then
             Me.txtCodigo_lista_precios.Text = oBuscar_listas_precio.CODIGO.ToString
-            Me.txtDescripcion_lista_precios.Text = Sylania_Datos_GT.oTABLA_LISTAS_PRECIOS.SELECT_DESCRIPCION(oBuscar_listas_precio.CODIGO)
+            Me.txtDescripcion_lista_precios.Text = Fenix_Datos_GT.oTABLA_LISTAS_PRECIOS.SELECT_DESCRIPCION(oBuscar_listas_precio.CODIGO)
         End If
     End Sub
 
@@ -823,7 +823,7 @@ Public Class frmArchivos_clientes_grabar
         Me.txtDescripcion_lista_precios.Text = ""
         Dim CODIGO_LISTA_PRECIOS As Integer
         If Integer.TryParse(Me.txtCodigo_lista_precios.Text, CODIGO_LISTA_PRECIOS) Then
-            Me.txtDescripcion_lista_precios.Text = Sylania_Datos_GT.oTABLA_LISTAS_PRECIOS.SELECT_DESCRIPCION(CODIGO_LISTA_PRECIOS)
+            Me.txtDescripcion_lista_precios.Text = Fenix_Datos_GT.oTABLA_LISTAS_PRECIOS.SELECT_DESCRIPCION(CODIGO_LISTA_PRECIOS)
         End If
     End Sub
 
@@ -833,8 +833,8 @@ Public Class frmArchivos_clientes_grabar
     ''' </summary>
     Private Sub txtCondicion_iva_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles txtCondicion_iva.SelectedIndexChanged
         If Not Me.txtCondicion_iva.SelectedValue Is Nothing Then
-            If CByte(Me.txtCondicion_iva.SelectedValue) = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL Then
-                Me.txtTipo_condicion_iibb.SelectedValue = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIIBBClientesEnum.CONSUMIDOR_FINAL
+            If CByte(Me.txtCondicion_iva.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL Then
+                Me.txtTipo_condicion_iibb.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIIBBClientesEnum.CONSUMIDOR_FINAL
                 Me.txtTipo_condicion_iibb.Enabled = False
             Else
                 Me.txtTipo_condicion_iibb.Enabled = True
@@ -918,10 +918,10 @@ Public Class frmArchivos_clientes_grabar
         End If
 
         Select Case CByte(Me.txtTipo_cuenta_corriente.SelectedValue)
-            Case Sylania_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.ILIMITADA
+            Case Fenix_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.ILIMITADA
                 Me.txtImporte_credito.Enabled = False
                 Me.txtImporte_credito.Text = Format(0, "###,###,##0.00")
-            Case Sylania_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.LIMITE
+            Case Fenix_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.LIMITE
                 Me.txtImporte_credito.Enabled = True
         End Select
     End Sub

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmArchivos_clientes_lista_precios1
     Public numero_cliente As Integer

@@ -1,9 +1,9 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports System.Data.SqlClient
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Seguridad_SQLServer_GT
 
 
 Public Class frmArchivos_compras_materia_prima_cuadrilleros

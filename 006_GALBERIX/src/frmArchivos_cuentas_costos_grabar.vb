@@ -4,11 +4,11 @@ Imports System.Data.SqlClient
 Imports System.Drawing
 Imports System.Windows.Forms
 
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.oTABLA_CUENTAS_COSTOS
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.oTABLA_CUENTAS_COSTOS
+Imports Fenix_Mensajes_Pantalla
 
 #End Region
 

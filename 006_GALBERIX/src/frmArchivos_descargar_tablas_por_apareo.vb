@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Downloads the master tables picked in the menu dialog from the central database into the local
@@ -13,11 +13,11 @@ Public Class frmArchivos_descargar_tablas_por_apareo
     Private Sub frmArchivos_descargar_tablas_por_apareo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         TipoActualizacionToolStripDropDownButton1.SelectedIndex = 0 '"1 - Actualización rápida"
 
-        If Sylania_Datos_GT.oTABLA_LOCALES.SELECT_FECHA_ACTUALIZACION_TABLAS(Sylania_Datos_GT.mDB.P_NUMERO_LOCAL) <> Nothing Then
-            txtFecha_actualizacion.Text = Sylania_Datos_GT.oTABLA_LOCALES.SELECT_FECHA_ACTUALIZACION_TABLAS(Sylania_Datos_GT.mDB.P_NUMERO_LOCAL).ToString
+        If Fenix_Datos_GT.oTABLA_LOCALES.SELECT_FECHA_ACTUALIZACION_TABLAS(Fenix_Datos_GT.mDB.P_NUMERO_LOCAL) <> Nothing Then
+            txtFecha_actualizacion.Text = Fenix_Datos_GT.oTABLA_LOCALES.SELECT_FECHA_ACTUALIZACION_TABLAS(Fenix_Datos_GT.mDB.P_NUMERO_LOCAL).ToString
             ' Counts whole days from the last recorded update to now. The stored date is read
             ' three times here.
-            txtHace_tantos_dias.Text = (DateDiff(DateInterval.Day, Sylania_Datos_GT.oTABLA_LOCALES.SELECT_FECHA_ACTUALIZACION_TABLAS(Sylania_Datos_GT.mDB.P_NUMERO_LOCAL), Date.Now)).ToString + " días."
+            txtHace_tantos_dias.Text = (DateDiff(DateInterval.Day, Fenix_Datos_GT.oTABLA_LOCALES.SELECT_FECHA_ACTUALIZACION_TABLAS(Fenix_Datos_GT.mDB.P_NUMERO_LOCAL), Date.Now)).ToString + " días."
         Else
             txtFecha_actualizacion.Text = "No disponible o nunca actualizado"
             txtHace_tantos_dias.Text = "? días"
@@ -169,10 +169,10 @@ Public Class frmArchivos_descargar_tablas_por_apareo
                             Next
 
                             ' tomo la fecha y hora del servidor local (porque el server central podria estar en otro huso horario o sobre otro sistema que no sea windows...)
-                            oTABLA_LOCALES.UPDATE_FECHA_ACTUALIZACION_TABLAS(Sylania_Datos_GT.mDB.P_NUMERO_LOCAL, Date.Now)
+                            oTABLA_LOCALES.UPDATE_FECHA_ACTUALIZACION_TABLAS(Fenix_Datos_GT.mDB.P_NUMERO_LOCAL, Date.Now)
                             ' The central record gets the value read back from the local record
                             ' just written, so both databases hold the same timestamp.
-                            oSERVIDOR_CENTRAL_TABLA_LOCALES.UPDATE_FECHA_ACTUALIZACION_TABLAS(Sylania_Datos_GT.mDB.P_NUMERO_LOCAL, Sylania_Datos_GT.oTABLA_LOCALES.SELECT_FECHA_ACTUALIZACION_TABLAS(Sylania_Datos_GT.mDB.P_NUMERO_LOCAL))
+                            oSERVIDOR_CENTRAL_TABLA_LOCALES.UPDATE_FECHA_ACTUALIZACION_TABLAS(Fenix_Datos_GT.mDB.P_NUMERO_LOCAL, Fenix_Datos_GT.oTABLA_LOCALES.SELECT_FECHA_ACTUALIZACION_TABLAS(Fenix_Datos_GT.mDB.P_NUMERO_LOCAL))
 
                             ' The local transaction commits before the central one, so if the
                             ' central commit throws, the local changes are already committed.

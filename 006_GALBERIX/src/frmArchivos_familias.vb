@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Seguridad_SQLServer_GT
 Public Class frmArchivos_familias
     Dim dtFAMILIAS As New DataTable
     Dim bsFAMILIAS As New BindingSource

@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Facturacion_Electronica_GT
-Imports Sylania_Datos_GT.mImpresoraMatricialTexto
-Imports Sylania_Datos_GT.mTiposMatricialTexto
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Facturacion_Electronica
+Imports Fenix_Datos_GT.mImpresoraMatricialTexto
+Imports Fenix_Datos_GT.mTiposMatricialTexto
 
 Public Class frmArchivos_formato_factura_formula_detalle
 

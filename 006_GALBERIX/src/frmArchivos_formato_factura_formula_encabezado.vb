@@ -1,7 +1,7 @@
 Option Explicit On
 Option Strict On
 
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 
 Public Class frmArchivos_formato_factura_formula_encabezado
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 
 ''' <summary>
 ''' Dialog for one total line. It hides instead of closing, so the caller reads cancelado and the

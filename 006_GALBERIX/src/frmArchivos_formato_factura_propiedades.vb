@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla.oMessageBox
 
 Public Class frmArchivos_formato_factura_propiedades
 

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT, Sylania_Datos_GT.mTiposGeneral, Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT, Fenix_Datos_GT.mTiposGeneral, Fenix_Mensajes_Pantalla
 
 Public Class frmArchivos_formato_preimpreso
 

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Mensajes_Pantalla
 Imports ZenlaNix
 
 Public Class frmArchivos_items_venta

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.oTABLA_ITEMS_VENTA_ESTRUCTURA
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.oTABLA_ITEMS_VENTA_ESTRUCTURA
 
 Public Class frmArchivos_items_venta_estructura
     Public PARAMETRO_CODIGO As String

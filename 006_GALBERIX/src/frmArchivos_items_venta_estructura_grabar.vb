@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Dialog for one kit component of the item PARAMETRO_CODIGO; the caller reads CANCELADO, the code

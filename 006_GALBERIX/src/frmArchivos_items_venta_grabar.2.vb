@@ -2,11 +2,11 @@ Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
 Imports System.Windows.Forms.Integration
 Imports Fenix_Datos_GT.ModuleTABLAS
-Imports Fenix_Generador_Listados_GT.Modulo
+Imports Fenix_Generador_Listados.Modulo
 Imports Gma.QrCodeNet.Encoding
-Imports GT.frmArchivos_items_venta_grabar
+Imports GALBERIX.frmArchivos_items_venta_grabar
 Imports System.ServiceModel
-Imports Fenix_Generacion_Facturas_Borrador
+Imports Fenix_Generacion_Factuas_Borrador_GT
 Imports System.Data.Common
 Imports System.Data.SqlTypes
 
@@ -19,7 +19,7 @@ Imports CrystalDecisions.CrystalReports
 Imports CrystalDecisions.ReportSource
 Imports System.Web.UI.WebControls
 Imports Fenix_Datos_GT
-Imports Fenix_Generacion_Facturas_Borrador_GT.Module_FACTURAS_BORRADOR
+Imports Fenix_Generacion_Factuas_Borrador_GT.Module_FACTURAS_BORRADOR
 Imports Fenix_Encripta_Lib.Module1
 Partial Public Class frmArchivos_items_venta_grabar
     Inherits System.Windows.Forms.Form

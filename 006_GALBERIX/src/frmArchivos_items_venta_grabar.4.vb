@@ -2,9 +2,9 @@ Option Explicit On
 Option Strict On
 
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
-Imports GT.DataSetArchivos_items_venta
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
+Imports GALBERIX.DataSetArchivos_items_venta
 Partial Public Class frmArchivos_items_venta_grabar
     Inherits Form
 

@@ -1,4 +1,4 @@
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmArchivos_items_venta_precios_escalas_datos
     ''' <summary>

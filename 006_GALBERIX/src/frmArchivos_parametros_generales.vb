@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Seguridad_SQLServer_GT.oSeguridad
-Imports Sylania_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Seguridad_SQLServer_GT.oSeguridad
+Imports Fenix_Mensajes_Pantalla.oMessageBox
 
 ''' <summary>
 ''' Settings screen that lists every configuration area in a tree. Icons show which areas have
@@ -27,7 +27,7 @@ Public Class frmArchivos_parametros_generales
     Private Sub tv_NodeMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles tv.NodeMouseDoubleClick
         ' Without modify permission on GESTION > ARCHIVOS > PARAMETROS, the double-click does
         ' nothing, and the icons are not refreshed either.
-        If Not MODIFICAR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PARAMETROS") Then
+        If Not MODIFICAR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PARAMETROS") Then
             Exit Sub
         End If
         ' Dispatch uses the node Name set in the designer. A renamed node matches no Case and

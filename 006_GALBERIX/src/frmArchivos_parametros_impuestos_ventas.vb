@@ -4,7 +4,7 @@ Public Class frmArchivos_parametros_impuestos_ventas
     ''' </summary>
     Public cancelado As Boolean = True
 
-    Private dtTABLA_IMPUESTOS As Sylania_Datos_GT.DataSetTABLA_IMPUESTOS_VENTAS.TABLA_IMPUESTOS_VENTASDataTable
+    Private dtTABLA_IMPUESTOS As Fenix_Datos_GT.DataSetTABLA_IMPUESTOS_VENTAS.TABLA_IMPUESTOS_VENTASDataTable
     Private bsTABLA_IMPUESTOS As New BindingSource
 
     Public Sub New()
@@ -15,7 +15,7 @@ Public Class frmArchivos_parametros_impuestos_ventas
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
 
-        dtTABLA_IMPUESTOS = New Sylania_Datos_GT.DataSetTABLA_IMPUESTOS_VENTAS.TABLA_IMPUESTOS_VENTASDataTable
+        dtTABLA_IMPUESTOS = New Fenix_Datos_GT.DataSetTABLA_IMPUESTOS_VENTAS.TABLA_IMPUESTOS_VENTASDataTable
 
         bsTABLA_IMPUESTOS.DataSource = dtTABLA_IMPUESTOS
         ' Keeps rows ordered by code, so imported rows fall into place and Find returns their
@@ -32,11 +32,11 @@ Public Class frmArchivos_parametros_impuestos_ventas
     Private Sub frmArchivos_parametros_impuestos_ventas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Loads only the rows of the current REGISTRO_CUIT. Every refetch after a save uses the
         ' same filter, plus the code.
-        Using conn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using conn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             conn.Open()
 
-            Using adt As New SqlClient.SqlDataAdapter(Sylania_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SQL & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT", conn)
-                adt.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+            Using adt As New SqlClient.SqlDataAdapter(Fenix_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SQL & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT", conn)
+                adt.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
 
                 adt.Fill(dtTABLA_IMPUESTOS)
 
@@ -48,12 +48,12 @@ Public Class frmArchivos_parametros_impuestos_ventas
 
     Private Sub NuevoToolStripButton_Click(sender As Object, e As EventArgs) Handles NuevoToolStripButton.Click
 
-        If Not Sylania_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
+        If Not Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
 
         ' A nonzero local number makes this installation an outlet. Adding is refused there, and
         ' the message sends the change to GT Central.
-        If Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("La tabla de Impuestos debe ser actualizada en GT Central y luego actualizar tablas en el punto de venta.", "ARCHIVOS > PARAMETROS > IMPUESTOS VENTAS", "", Nothing)
+        If Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("La tabla de Impuestos debe ser actualizada en GT Central y luego actualizar tablas en el punto de venta.", "ARCHIVOS > PARAMETROS > IMPUESTOS VENTAS", "", Nothing)
             Exit Sub
 
         End If
@@ -66,16 +66,16 @@ Public Class frmArchivos_parametros_impuestos_ventas
 
                 dtTABLA_IMPUESTOS.NewTABLA_IMPUESTOS_VENTASRow()
 
-                Using conn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conn.Open()
 
-                    Dim sSQL As String = Sylania_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SQL
+                    Dim sSQL As String = Fenix_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SQL
                     sSQL &= " WHERE TABLA_IMPUESTOS_VENTAS.REGISTRO_CUIT = @REGISTRO_CUIT"
 
                     sSQL &= " AND TABLA_IMPUESTOS_VENTAS.CODIGO = @CODIGO"
 
                     Using adt As New SqlClient.SqlDataAdapter(sSQL, conn)
-                        adt.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                        adt.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                         ' Throws unless the code in the dialog parses as a Short, in the range
                         ' -32768 to 32767.
                         adt.SelectCommand.Parameters.AddWithValue("@CODIGO", Short.Parse(.txtCodigo.Text))
@@ -106,10 +106,10 @@ Public Class frmArchivos_parametros_impuestos_ventas
     Private Sub ModificarToolStripButton_Click(sender As Object, e As EventArgs) Handles ModificarToolStripButton.Click
         Dim cod As Short
 
-        If Not Sylania_Seguridad_SQLServer_GT.oSeguridad.MODIFICAR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
+        If Not Fenix_Seguridad_SQLServer_GT.oSeguridad.MODIFICAR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
 
-        If Sylania_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("La tabla de Impuestos debe ser actualizada en GT Central y luego actualizar tablas en el punto de venta.", "ARCHIVOS > PARAMETROS > IMPUESTOS VENTAS", "", Nothing)
+        If Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("La tabla de Impuestos debe ser actualizada en GT Central y luego actualizar tablas en el punto de venta.", "ARCHIVOS > PARAMETROS > IMPUESTOS VENTAS", "", Nothing)
 
         End If
 
@@ -133,16 +133,16 @@ Public Class frmArchivos_parametros_impuestos_ventas
                 ' not list the code twice.
                 dg.Rows.Remove(dg.CurrentRow)
 
-                Using conn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conn.Open()
 
-                    Dim sSQL As String = Sylania_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SQL
+                    Dim sSQL As String = Fenix_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SQL
                     sSQL &= " WHERE TABLA_IMPUESTOS_VENTAS.REGISTRO_CUIT = @REGISTRO_CUIT"
 
                     sSQL &= " AND TABLA_IMPUESTOS_VENTAS.CODIGO = @CODIGO"
 
                     Using adt As New SqlClient.SqlDataAdapter(sSQL, conn)
-                        adt.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                        adt.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                         adt.SelectCommand.Parameters.AddWithValue("@CODIGO", Short.Parse(.txtCodigo.Text))
 
                         Dim t As New DataTable
@@ -170,7 +170,7 @@ Public Class frmArchivos_parametros_impuestos_ventas
     Private Sub BorrarToolStripButton_Click(sender As Object, e As EventArgs) Handles BorrarToolStripButton.Click
         Dim cod As Short
 
-        If Not Sylania_Seguridad_SQLServer_GT.oSeguridad.BORRAR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
+        If Not Fenix_Seguridad_SQLServer_GT.oSeguridad.BORRAR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
 
         If IsNothing(dg.CurrentRow) Then
             System.Windows.Forms.MessageBox.Show("No seleccionó el registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -187,7 +187,7 @@ Public Class frmArchivos_parametros_impuestos_ventas
         If System.Windows.Forms.MessageBox.Show("Ha seleccionado Borrar el registro. Está seguro?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
 
         ' The database delete runs first. If it throws, the grid still shows the row.
-        Sylania_Datos_GT.oTABLA_IMPUESTOS_VENTAS.DELETE(cod)
+        Fenix_Datos_GT.oTABLA_IMPUESTOS_VENTAS.DELETE(cod)
 
         dg.Rows.Remove(dg.CurrentRow)
 
@@ -203,7 +203,7 @@ Public Class frmArchivos_parametros_impuestos_ventas
 
     End Sub
 
-    Private Sub AgregarPorPlantilla(descripcion As String, tipo_impuesto As Sylania_Datos_GT.mTiposGeneral.TiposImpuestosENUM,
+    Private Sub AgregarPorPlantilla(descripcion As String, tipo_impuesto As Fenix_Datos_GT.mTiposGeneral.TiposImpuestosENUM,
                                     tipo_jurisdiccion As Short,
                                     formula_poriva As String,
                                     formula_base As String,
@@ -218,7 +218,7 @@ Public Class frmArchivos_parametros_impuestos_ventas
         With frmArchivos_parametros_impuestos_ventas_grabar
 
             ' The proposed code is the highest existing code plus one, e.g. 14 becomes 15.
-            .txtCodigo.Text = Sylania_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SELECT_MAX_CODIGO() + 1
+            .txtCodigo.Text = Fenix_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SELECT_MAX_CODIGO() + 1
             .txtDescripcion.Text = descripcion
             .txtTipo_impuesto.SelectedValue = tipo_impuesto
             .txtCodigo_jurisdiccion_iibb.SelectedValue = tipo_jurisdiccion
@@ -235,16 +235,16 @@ Public Class frmArchivos_parametros_impuestos_ventas
 
                 dtTABLA_IMPUESTOS.NewTABLA_IMPUESTOS_VENTASRow()
 
-                Using conn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conn.Open()
 
-                    Dim sSQL As String = Sylania_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SQL
+                    Dim sSQL As String = Fenix_Datos_GT.oTABLA_IMPUESTOS_VENTAS.SQL
                     sSQL &= " WHERE TABLA_IMPUESTOS_VENTAS.REGISTRO_CUIT = @REGISTRO_CUIT"
 
                     sSQL &= " AND TABLA_IMPUESTOS_VENTAS.CODIGO = @CODIGO"
 
                     Using adt As New SqlClient.SqlDataAdapter(sSQL, conn)
-                        adt.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                        adt.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                         adt.SelectCommand.Parameters.AddWithValue("@CODIGO", Short.Parse(.txtCodigo.Text))
 
                         Dim t As New DataTable
@@ -284,14 +284,14 @@ Public Class frmArchivos_parametros_impuestos_ventas
     End Sub
 
     Private Sub PERCIIBBMISIONESRG393ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PERCIIBBMISIONESRG393ToolStripMenuItem.Click
-        If Not Sylania_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
+        If Not Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
 
         ' Strings.Left caps the description at 20 characters. This text has 17, so it passes
         ' unchanged.
         Dim sItem As String = Strings.Left("PERC.IIBB RG 3/93", 20)
 
         ' With BASE = NETO and ALIC = 3.31, a net of 1000 gives 1000 * 3.31 / 100 = 33.10.
-        AgregarPorPlantilla(sItem, Sylania_Datos_GT.mTiposGeneral.TiposImpuestosENUM.IIBB, 914,
+        AgregarPorPlantilla(sItem, Fenix_Datos_GT.mTiposGeneral.TiposImpuestosENUM.IIBB, 914,
                             "0.00",
                             "NETO",
                             "3.31",
@@ -301,20 +301,20 @@ Public Class frmArchivos_parametros_impuestos_ventas
     End Sub
 
     Private Sub RGIVA2408ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles RGIVA2408ToolStripMenuItem1.Click
-        If Not Sylania_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
+        If Not Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
 
         Dim sItem As String = Strings.Left("PERC.IVA RG 2408", 20)
 
         ' A base of 1000 at ALIC 3 gives 30. It is only included when IMPORTE exceeds 21.30 and
         ' LETRA is "A".
-        AgregarPorPlantilla(sItem, Sylania_Datos_GT.mTiposGeneral.TiposImpuestosENUM.IVA, Short.MinValue, "21.00",
+        AgregarPorPlantilla(sItem, Fenix_Datos_GT.mTiposGeneral.TiposImpuestosENUM.IVA, Short.MinValue, "21.00",
                             "GRIVA(21)",
                             "3", "BASE * ALIC / 100", "IMPORTE > 21.30 AND LETRA = ""A""")
 
     End Sub
 
     Private Sub RGIVA2408_105ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles RGIVA2408_50ToolStripMenuItem1.Click
-        If Not Sylania_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
+        If Not Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
 
         ' This text is exactly 20 characters, the same length the other templates cap with
         ' Strings.Left.
@@ -322,19 +322,19 @@ Public Class frmArchivos_parametros_impuestos_ventas
 
         ' Half of the 2408 template: the 10.5 rate is half of 21 and ALIC 1.5 is half of 3. A base
         ' of 1000 gives 15.
-        AgregarPorPlantilla(sItem, Sylania_Datos_GT.mTiposGeneral.TiposImpuestosENUM.IVA, Short.MinValue, "10.5",
+        AgregarPorPlantilla(sItem, Fenix_Datos_GT.mTiposGeneral.TiposImpuestosENUM.IVA, Short.MinValue, "10.5",
                             "GRIVA(10.5)",
                             "1.5", "BASE * ALIC / 100", "IMPORTE > 21.30 AND LETRA = ""A""")
 
     End Sub
 
     Private Sub TASAFORESTAL2ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TASAFORESTAL2ToolStripMenuItem.Click
-        If Not Sylania_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
+        If Not Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA") Then Exit Sub
 
         Dim sItem As String = "TASA FORESTAL 2%"
 
         ' "<codigo actividad>" is a placeholder that must be replaced in the dialog before saving.
-        AgregarPorPlantilla(sItem, Sylania_Datos_GT.mTiposGeneral.TiposImpuestosENUM.OTROS, Short.MaxValue, "0.00",
+        AgregarPorPlantilla(sItem, Fenix_Datos_GT.mTiposGeneral.TiposImpuestosENUM.OTROS, Short.MaxValue, "0.00",
                             "NEAC(<codigo actividad>)",
                             "2.00", "BASE * ALIC / 100", "SI")
 

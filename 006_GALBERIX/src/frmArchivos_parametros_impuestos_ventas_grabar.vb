@@ -1,10 +1,10 @@
 Imports System.Windows.Forms
-Imports Sylania_Datos_GT.DataSetTABLA_IMPUESTOS_VENTAS
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos
+Imports Fenix_Datos_GT.DataSetTABLA_IMPUESTOS_VENTAS
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos
 ''' <summary>
 ''' Dialog to create or edit one sales tax. A PARAMETRO_CODIGO of 0 means insert and any other value
 ''' means edit. The form hides instead of closing, so the caller can read cancelado and
@@ -444,8 +444,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
         ' Each check calls IniciaCompilador and then generates a class in which only the formula
         ' under test is real. The other slots get the literals "0" and "False", so a reported
         ' error comes from this field.
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
       "",
       txtFormula_porciva.Text,
       "0",
@@ -456,8 +456,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
       Short.MinValue,
       "",
        "")
-        If Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
-            MessageBox.Show("La fórmula PORCIVA está incorrecta." & vbNewLine & vbNewLine & Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
+            MessageBox.Show("La fórmula PORCIVA está incorrecta." & vbNewLine & vbNewLine & Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         Else
             Return True
@@ -466,8 +466,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
     End Function
 
     Private Function Valida_base() As Boolean
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
        "",
        txtFormula_base.Text,
        "0",
@@ -478,8 +478,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
        Short.MinValue,
        "",
        "")
-        If Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
-            MessageBox.Show("La fórmula BASE está incorrecta." & vbNewLine & vbNewLine & Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
+            MessageBox.Show("La fórmula BASE está incorrecta." & vbNewLine & vbNewLine & Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         Else
 
@@ -490,8 +490,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
     End Function
 
     Private Function Valida_alicuota() As Boolean
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
             "",
             "0",
             "0",
@@ -503,8 +503,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
             "",
        "")
 
-        If Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
-            MessageBox.Show("La fórmula ALICUOTA está incorrecta." & vbNewLine & vbNewLine & Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
+            MessageBox.Show("La fórmula ALICUOTA está incorrecta." & vbNewLine & vbNewLine & Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         Else
 
@@ -514,8 +514,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
     End Function
 
     Private Function Valida_importe() As Boolean
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
            "",
            "0",
            "0",
@@ -526,8 +526,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
            Short.MinValue,
            "",
        "")
-        If Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
-            MessageBox.Show("La fórmula IMPORTE está incorrecta." & vbNewLine & vbNewLine & Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
+            MessageBox.Show("La fórmula IMPORTE está incorrecta." & vbNewLine & vbNewLine & Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         Else
             Return True
@@ -540,8 +540,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
     ''' The INCLUIR formula goes in the seventh slot, where the other checks pass "False".
     ''' </summary>
     Private Function Valida_incluir() As Boolean
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
-        Call Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.IniciaCompilador()
+        Call Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.GeneraClaseImpuestoDinamica(0,
            "",
            "0",
            "0",
@@ -552,8 +552,8 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
            Short.MinValue,
            "",
        "")
-        If Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
-            MessageBox.Show("La fórmula INCLUIR está incorrecta." & vbNewLine & vbNewLine & Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.CompilarCodigoDinamico = False Then
+            MessageBox.Show("La fórmula INCLUIR está incorrecta." & vbNewLine & vbNewLine & Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos.sbErroresCompilacion.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         Else
             Return True
@@ -612,7 +612,7 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
     ''' </summary>
     Private Sub cmdFuncionesBase_Click(sender As Object, e As EventArgs) Handles cmdFuncionesBase.Click
         Dim frmBuscar As frmBuscarFuncion = frmBuscarFuncion
-        frmBuscar.parametro_modulo = Sylania_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
+        frmBuscar.parametro_modulo = Fenix_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
         frmBuscar.ShowDialog()
         If frmBuscar.funcion <> "" Then
             Me.txtFormula_base.Text = frmBuscar.funcion
@@ -624,7 +624,7 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
 
     Private Sub cmdFuncionesAlic_Click(sender As Object, e As EventArgs) Handles cmdFuncionesAlic.Click
         Dim frmBuscar As frmBuscarFuncion = frmBuscarFuncion
-        frmBuscar.parametro_modulo = Sylania_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
+        frmBuscar.parametro_modulo = Fenix_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
         frmBuscar.ShowDialog()
         If frmBuscar.funcion <> "" Then
             Me.txtFormula_alicuota.Text = frmBuscar.funcion
@@ -635,7 +635,7 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
 
     Private Sub cmdFuncionesImporte_Click(sender As Object, e As EventArgs) Handles cmdFuncionesImporte.Click
         Dim frmBuscar As frmBuscarFuncion = frmBuscarFuncion
-        frmBuscar.parametro_modulo = Sylania_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
+        frmBuscar.parametro_modulo = Fenix_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
         frmBuscar.ShowDialog()
         If frmBuscar.funcion <> "" Then
             Me.txtFormula_importe.Text = frmBuscar.funcion
@@ -646,7 +646,7 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
 
     Private Sub cmdFuncionesIncluir_Click(sender As Object, e As EventArgs) Handles cmdFuncionesIncluir.Click
         Dim frmBuscar As frmBuscarFuncion = frmBuscarFuncion
-        frmBuscar.parametro_modulo = Sylania_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
+        frmBuscar.parametro_modulo = Fenix_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
         frmBuscar.ShowDialog()
         If frmBuscar.funcion <> "" Then
             Me.txtFormula_incluir.Text = frmBuscar.funcion
@@ -657,7 +657,7 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
 
     Private Sub cmdFuncionesPorciva_Click(sender As Object, e As EventArgs) Handles cmdFuncionesPorciva.Click
         Dim frmBuscar As frmBuscarFuncion = frmBuscarFuncion
-        frmBuscar.parametro_modulo = Sylania_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
+        frmBuscar.parametro_modulo = Fenix_Datos_GT.mTiposGeneral.CONST_FUNCIONES_IMPUESTOS
         frmBuscar.ShowDialog()
         If frmBuscar.funcion <> "" Then
             Me.txtFormula_porciva.Text = frmBuscar.funcion

@@ -1,6 +1,6 @@
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmArchivos_parametros_local_impresora_fiscal1
     ''' <summary>

@@ -1,6 +1,6 @@
 Imports Fenix_Datos_GT
 Imports System.Data.SqlClient
-Imports GT.Module1
+Imports GALBERIX.Module1
 Imports Fenix_Mensajes_Pantalla
 Imports ZenlaNix
 

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Mensajes_Pantalla
 Public Class frmArchivos_parametros_local_tipo_validar_cuit_padron_afip
     ''' <summary>
     ''' Stays True unless the save succeeds; the form is hidden, not closed, so the caller can still
@@ -47,7 +47,7 @@ Public Class frmArchivos_parametros_local_tipo_validar_cuit_padron_afip
 
         ' CByte throws if a TIPO value falls outside 0 to 255, and this line sits outside the Try,
         ' so the error is not reported to the user.
-        ZenlaNix.oConfiguracionLocalEmpresa.TIPO_VALIDACION_DOCUMENTOS_AFIP = CType(CByte(txtTipo_validacion_documentos_afip.SelectedValue), Sylania_Datos_GT.mTiposGeneral.TiposValidacionDOCUMENTOS_AFIP)
+        ZenlaNix.oConfiguracionLocalEmpresa.TIPO_VALIDACION_DOCUMENTOS_AFIP = CType(CByte(txtTipo_validacion_documentos_afip.SelectedValue), Fenix_Datos_GT.mTiposGeneral.TiposValidacionDOCUMENTOS_AFIP)
 
         Try
             ' The setting is already changed in memory, so it stays changed if saving fails.

@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports System.Data.SqlClient
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Encripta_Lib.Module1
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Encripta_Lib.Module1
 
 Public Class frmArchivos_parametros_locales
     Private bsLocales As BindingSource = New BindingSource()
@@ -11,7 +11,7 @@ Public Class frmArchivos_parametros_locales
     Private Sub frmArchivos_parametros_locales_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Using cn = New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            Dim sql As String = Sylania_Datos_GT.oTABLA_LOCALES.SQL & " ORDER BY TABLA_LOCALES.NUMERO"
+            Dim sql As String = Fenix_Datos_GT.oTABLA_LOCALES.SQL & " ORDER BY TABLA_LOCALES.NUMERO"
             Using da = New SqlDataAdapter(sql, cn)
                 da.Fill(dtLocales)
                 Me.dtLocales.PrimaryKey = New DataColumn() {dtLocales.Columns("numero")}
@@ -38,7 +38,7 @@ Public Class frmArchivos_parametros_locales
                 '**** cargar el registro en la table local
                 Using cn = New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
-                    Dim sql = Sylania_Datos_GT.oTABLA_LOCALES.SQL & " WHERE TABLA_LOCALES.NUMERO = @numero"
+                    Dim sql = Fenix_Datos_GT.oTABLA_LOCALES.SQL & " WHERE TABLA_LOCALES.NUMERO = @numero"
                     Using da = New SqlDataAdapter(sql, cn)
                         da.SelectCommand.Parameters.AddWithValue("@numero", Integer.Parse(.txtNumero.Text))
                         '*** cargo el registro en una tabla temporal
@@ -75,7 +75,7 @@ Public Class frmArchivos_parametros_locales
                 '**** cargar el registro en la table local
                 Using cn = New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
-                    Dim sql = Sylania_Datos_GT.oTABLA_LOCALES.SQL & " WHERE TABLA_LOCALES.NUMERO = @numero"
+                    Dim sql = Fenix_Datos_GT.oTABLA_LOCALES.SQL & " WHERE TABLA_LOCALES.NUMERO = @numero"
                     Using da = New SqlDataAdapter(sql, cn)
                         da.SelectCommand.Parameters.AddWithValue("@numero", Integer.Parse(.txtNumero.Text))
                         '*** cargo el registro en una tabla temporal

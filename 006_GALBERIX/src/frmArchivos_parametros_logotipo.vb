@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.IO
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmArchivos_parametros_logotipo
 

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmArchivos_parametros_ventas_cuenta_corriente
     ''' <summary>

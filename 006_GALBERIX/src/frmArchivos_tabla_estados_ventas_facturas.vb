@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 Imports ZenlaNix
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Logger_GT
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Logger_GT
 Imports System.Linq
 
 ''' <summary>

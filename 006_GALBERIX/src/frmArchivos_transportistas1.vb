@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Seguridad_SQLServer_GT
 
 
 Public Class frmArchivos_transportistas1

@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
 Imports System.ComponentModel
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports ZenlaNix
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmArchivos_ventas_actualizacion_precios
     Private bsTABLA_ITEMS_VENTA_PRECIOS As New BindingSource
@@ -17,12 +17,12 @@ Public Class frmArchivos_ventas_actualizacion_precios
 
         'PARA CARGAR EL COMBOBOX
         Using da As New SqlClient.SqlDataAdapter("SELECT CODIGO, DESCRIPCION FROM TABLA_LISTAS_PRECIOS " _
-                   & "WHERE REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER())
+                   & "WHERE REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER())
             Dim dt As New DataTable
             da.Fill(dt)
             For i As Integer = 0 To dt.Rows.Count - 1
                 Me.txtCodigo_lista_precios.Items.Add(dt.Rows(i)("CODIGO").ToString + " - " + dt.Rows(i)("DESCRIPCION").ToString)
-                If dt.Rows(i)("CODIGO").ToString = oTABLA_CUITS.SELECT_CODIGO_LISTA_PRECIOS_TIQUES(Sylania_Datos_GT.mDB.REGISTRO_CUIT).ToString Then
+                If dt.Rows(i)("CODIGO").ToString = oTABLA_CUITS.SELECT_CODIGO_LISTA_PRECIOS_TIQUES(Fenix_Datos_GT.mDB.REGISTRO_CUIT).ToString Then
                     Me.txtCodigo_lista_precios.SelectedIndex = Me.txtCodigo_lista_precios.Items.Count - 1
                 End If
             Next
@@ -596,7 +596,7 @@ Public Class frmArchivos_ventas_actualizacion_precios
     Private Sub txtCodigo_barras_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigo_barras.KeyDown
         If e.KeyCode = Keys.Enter Then
             Using CN As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
-                Dim SQL As String = Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SQL & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & _
+                Dim SQL As String = Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SQL & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & _
                     " AND CODIGO_BARRAS = @CODIGO_BARRAS"
                 Using DA As New SqlClient.SqlDataAdapter(SQL, CN)
                     DA.SelectCommand.Parameters.AddWithValue("@CODIGO_BARRAS", txtCodigo_barras.Text)
@@ -888,7 +888,7 @@ Public Class frmArchivos_ventas_actualizacion_precios
 
                 Dim TR As SqlTransaction = cn.BeginTransaction
 
-                Sylania_Datos_GT.oTABLA_ITEMS_VENTA.UPDATE_PRECIO_COSTO(TR, _
+                Fenix_Datos_GT.oTABLA_ITEMS_VENTA.UPDATE_PRECIO_COSTO(TR, _
                                                               CODIGO, _
                                                               PRECIO_COMPRA, _
                                                               PORCENTAJE_COSTO, _

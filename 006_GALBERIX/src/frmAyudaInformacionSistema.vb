@@ -112,14 +112,14 @@ Public Class frmAyudaInformacionSistema
             If mHARDKeyGT.VerificarConexionHARDKey() Then
 
                 txtEstado_conexion_hardkey.Text = "Ok"
-                txtSerial.Text = Fenix_Driver_HARDKey.oHARDKEY.LeerNumeSerieHARDKey
+                txtSerial.Text = Fenix_Driver_HARDKey_GT.oHARDKEY.LeerNumeSerieHARDKey
 
-                fecha_vence = Fenix_Driver_HARDKey.oHARDKEY.FechaVencimientoLicenciaUsoHARDKey
+                fecha_vence = Fenix_Driver_HARDKey_GT.oHARDKEY.FechaVencimientoLicenciaUsoHARDKey
 
                 If fecha_vence <> #12:00:00 AM# Then
                     txtFecha_vence_licencia_uso.Text = Format(fecha_vence, "dd/MM/yyyy")
                 Else
-                    txtFecha_vence_licencia_uso.Text = Fenix_Driver_HARDKey.mHARDKEY.HARDKEY_MENSAJE_ERROR
+                    txtFecha_vence_licencia_uso.Text = Fenix_Driver_HARDKey_GT.mHARDKEY.HARDKEY_MENSAJE_ERROR
                 End If
 
                 chkOpcionalCompras.Checked = mHARDKeyGT.LeerOpcionalCOMPRASHARDKey() = 1 And oGT_MODULOS_HABILITADOS.COMPRAS
@@ -190,7 +190,7 @@ Public Class frmAyudaInformacionSistema
         If fecha_vence <> #12:00:00 AM# Then
             txtFecha_vence_licencia_uso.Text = Format(fecha_vence, "dd/MM/yyyy")
         Else
-            txtFecha_vence_licencia_uso.Text = Fenix_Driver_HARDKey.mHARDKEY.HARDKEY_MENSAJE_ERROR
+            txtFecha_vence_licencia_uso.Text = Fenix_Driver_HARDKey_GT.mHARDKEY.HARDKEY_MENSAJE_ERROR
         End If
 
         chkOpcionalCompras.Checked = oGT_MODULOS_HABILITADOS.COMPRAS

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 Imports System.Data.SqlClient
 
 Public Class frmBuscarFuncion

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mCONSTANTES
 
 Public Class frmBuscar_cierre_z1
     Public CANCELADO As Boolean = True
@@ -9,7 +9,7 @@ Public Class frmBuscar_cierre_z1
         InitializeComponent()
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-        Using ADAPTADOR As New SqlClient.SqlDataAdapter("SELECT NUMERO, DESCRIPCION FROM TABLA_LOCALES", Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using ADAPTADOR As New SqlClient.SqlDataAdapter("SELECT NUMERO, DESCRIPCION FROM TABLA_LOCALES", Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim DATASET As New DataTable
 
             ADAPTADOR.Fill(DATASET)
@@ -31,11 +31,11 @@ Public Class frmBuscar_cierre_z1
     End Sub
 
     Private Sub txtNumero_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNumero2.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
     End Sub
 
     Private Sub txtPunto_de_venta_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNumero1.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
     End Sub
 
     Private Sub cmdAceptar_Click(sender As System.Object, e As System.EventArgs) Handles cmdAceptar.Click
@@ -117,11 +117,11 @@ Public Class frmBuscar_cierre_z1
     End Sub
 
     Private Sub txtFecha_desde_KeyPress1(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_desde.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
     End Sub
 
     Private Sub txtFecha_hasta_KeyPress1(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_hasta.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
     End Sub
 
     Private Sub frmBuscar_ventas_factura1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

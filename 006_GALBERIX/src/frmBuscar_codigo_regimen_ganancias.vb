@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT
 Imports Fenix_Mensajes_Pantalla
-Imports Fenix_Seguridad_SQL_Server_GT
+Imports Fenix_Seguridad_SQLServer_GT
 Imports System.Data.Common
 Imports System.Security.Cryptography
 Public Class frmBuscar_codigo_regimen_ganancias

@@ -10,7 +10,7 @@ Public Class frmBuscar_compras_ordenes_compra1
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-        Using oAdapter As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_CONDICION_IVA_EMPRESA", Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using oAdapter As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_CONDICION_IVA_EMPRESA", Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim miDaTiposCondicionIvaEmpresa As New DataTable
             oAdapter.Fill(miDaTiposCondicionIvaEmpresa)
             ' The blank row added here has a DBNull TIPO and acts as the "any VAT condition"
@@ -30,15 +30,15 @@ Public Class frmBuscar_compras_ordenes_compra1
     End Sub
 
     Private Sub txtCondicion_iva_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCondicion_iva.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.LISTAS)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.LISTAS)
     End Sub
 
     Private Sub txtDescripcion_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescripcion.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.TEXTO)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.TEXTO)
     End Sub
 
     Private Sub txtNumero_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNumero2.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
     End Sub
 
     ''' <summary>
@@ -51,15 +51,15 @@ Public Class frmBuscar_compras_ordenes_compra1
     End Sub
 
     Private Sub txtNumero_cliente_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNumero_proveedor.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
     End Sub
 
     Private Sub txtNumero_documento_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNumero_documento.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
     End Sub
 
     Private Sub txtPunto_de_venta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNumero1.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
     End Sub
 
     Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
@@ -193,7 +193,7 @@ Public Class frmBuscar_compras_ordenes_compra1
         Else
             ' With no filter entered, the caller gets this constant instead of an empty string, so
             ' SQL_WHERE is never empty after Aceptar.
-            SQL_WHERE = Sylania_Datos_GT.mCONSTANTES.CONST_FILTRO_NULO
+            SQL_WHERE = Fenix_Datos_GT.mCONSTANTES.CONST_FILTRO_NULO
         End If
 
         CANCELADO = False
@@ -208,7 +208,7 @@ Public Class frmBuscar_compras_ordenes_compra1
         ' For an Integer, Nothing is 0, so a result of 0 leaves the supplier fields unchanged.
         If NUMERO_CLIENTE <> Nothing Then
             txtNumero_proveedor.Text = NUMERO_CLIENTE.ToString
-            txtNombre_proveedor.Text = Sylania_Datos_GT.oTABLA_CLIENTES.SELECT_NOMBRE(NUMERO_CLIENTE)
+            txtNombre_proveedor.Text = Fenix_Datos_GT.oTABLA_CLIENTES.SELECT_NOMBRE(NUMERO_CLIENTE)
         End If
     End Sub
 
@@ -218,11 +218,11 @@ Public Class frmBuscar_compras_ordenes_compra1
     End Sub
 
     Private Sub txtFecha_desde_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_desde.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
     End Sub
 
     Private Sub txtFecha_hasta_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_hasta.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMEROS)
     End Sub
 
     ''' <summary>

@@ -9,7 +9,7 @@ Public Class frmBuscar_items_venta_sin_precio2
 
         Dim dgvCellStyle As New DataGridViewCellStyle
         dgvCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgvCellStyle.Format = Sylania_Datos_GT.mVariablesGlobales.FORMATO_PRECIO
+        dgvCellStyle.Format = Fenix_Datos_GT.mVariablesGlobales.FORMATO_PRECIO
 
     End Sub
 

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmBuscar_numero_generico
     Public Cancelado As Boolean = False

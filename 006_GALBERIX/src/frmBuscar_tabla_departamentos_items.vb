@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Data
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 
 
 Public Class frmBuscar_tabla_departamentos_items

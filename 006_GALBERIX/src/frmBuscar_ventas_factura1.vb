@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Search dialog for sales invoices. The caller shows it, then reads CANCELADO and SQL_WHERE after
@@ -555,7 +555,7 @@ Public Class frmBuscar_ventas_factura1
             ' prefix.
             SQL_WHERE = SQL_WHERE.Substring(5)
         Else
-            SQL_WHERE = Sylania_Datos_GT.mCONSTANTES.CONST_FILTRO_NULO
+            SQL_WHERE = Fenix_Datos_GT.mCONSTANTES.CONST_FILTRO_NULO
         End If
 
         CANCELADO = False

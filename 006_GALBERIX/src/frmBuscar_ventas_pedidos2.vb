@@ -11,7 +11,7 @@ Public Class frmBuscar_ventas_pedidos2
 
 
         If dg.CurrentRow Is Nothing Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Seleccione un registro.", "Seleccionar un pedido, en facturación.", "", Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Seleccione un registro.", "Seleccionar un pedido, en facturación.", "", Nothing)
             Exit Sub
 
         End If

@@ -1,4 +1,4 @@
-Imports Sylania_Driver_HARDKey
+Imports Fenix_Driver_HARDKey_GT
 Imports ZenlaNix
 
 Public Class frmErrorHARDKey

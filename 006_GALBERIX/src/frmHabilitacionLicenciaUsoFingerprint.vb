@@ -1,5 +1,5 @@
 Imports ZenlaNix
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmHabilitacionLicenciaUsoFingerprint
     ''' <summary>

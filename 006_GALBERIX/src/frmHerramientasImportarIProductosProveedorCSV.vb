@@ -1,8 +1,8 @@
-Imports GT.DataSetHerramientasImportarProductos
+Imports GALBERIX.DataSetHerramientasImportarProductos
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Imports a semicolon-separated supplier file, matches it by barcode against TABLA_ITEMS_VENTA,

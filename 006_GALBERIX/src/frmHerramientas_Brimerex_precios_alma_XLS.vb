@@ -61,7 +61,7 @@ Public Class frmHerramientas_Brimerex_precios_alma_XLS
         ' An empty result stops here, before the save dialog or Excel are opened.
         If dt.Rows.Count = 0 Then
             Call _
-               FENIX_Mensajes_Pantalla.oMessageBox.MostrarError("No se encontraron registros.", "HERRAMIENTAS > EXPORTAR PRECIOS A EXCEL",
+               Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No se encontraron registros.", "HERRAMIENTAS > EXPORTAR PRECIOS A EXCEL",
                                                           "Puede que en las fechas desde y hasta indicadas no hubieron actualizaciones de precio.",
                                                                 Nothing)
             Exit Sub

@@ -8,8 +8,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
 
-        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Sylania_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) = '" & Format(Date.Today, "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
-        Using da As New SqlClient.SqlDataAdapter(cSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) = '" & Format(Date.Today, "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
+        Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dtRegistros.Rows.Clear()
             da.Fill(dtRegistros)
         End Using
@@ -35,8 +35,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
                 Me.WindowState = FormWindowState.Maximized
             End If
         Else
-            Me.Height = Sylania_Datos_GT.mCONSTANTES._HEIGHT_VENTANA
-            Me.Width = Sylania_Datos_GT.mCONSTANTES._WIDTH_VENTANA
+            Me.Height = Fenix_Datos_GT.mCONSTANTES._HEIGHT_VENTANA
+            Me.Width = Fenix_Datos_GT.mCONSTANTES._WIDTH_VENTANA
             Me.Top = frmMenu.Top + 110
             Me.Left = frmMenu.Left
         End If
@@ -46,8 +46,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
     Private Sub FiltroHoyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltroHoyToolStripMenuItem.Click
         txtTopToolStripTextBox1_LostFocus(sender, e)
 
-        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Sylania_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) = '" & Format(Date.Today, "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
-        Using da As New SqlClient.SqlDataAdapter(cSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) = '" & Format(Date.Today, "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
+        Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dtRegistros.Rows.Clear()
             da.Fill(dtRegistros)
         End Using
@@ -63,8 +63,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
 
         If oBusqueda.CANCELADO = False Then
             dtRegistros.Rows.Clear()
-            Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Sylania_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) " & oBusqueda.SQL_WHERE
-            Using da As New SqlClient.SqlDataAdapter(cSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) " & oBusqueda.SQL_WHERE
+            Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 dtRegistros.Rows.Clear()
                 da.Fill(dtRegistros)
             End Using
@@ -85,8 +85,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
 
         If oBusqueda.CANCELADO = False Then
             dtRegistros.Clear()
-            Dim cSQL As String = SQL_VIEW() & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND " & oBusqueda.SQL_WHERE
-            Using da As New SqlClient.SqlDataAdapter(cSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Dim cSQL As String = SQL_VIEW() & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND " & oBusqueda.SQL_WHERE
+            Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 da.Fill(dtRegistros)
             End Using
             oBusqueda.Dispose()
@@ -100,8 +100,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
         txtTopToolStripTextBox1_LostFocus(sender, e)
 
         dtRegistros.Rows.Clear()
-        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Sylania_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
-        Using da As New SqlClient.SqlDataAdapter(cSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
+        Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dtRegistros.Rows.Clear()
             da.Fill(dtRegistros)
         End Using
@@ -113,8 +113,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
         txtTopToolStripTextBox1_LostFocus(sender, e)
 
         dtRegistros.Rows.Clear()
-        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Sylania_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, 1), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month + 1, 0), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
-        Using da As New SqlClient.SqlDataAdapter(cSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, 1), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month + 1, 0), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
+        Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dtRegistros.Rows.Clear()
             da.Fill(dtRegistros)
         End Using
@@ -126,8 +126,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
         txtTopToolStripTextBox1_LostFocus(sender, e)
 
         dtRegistros.Rows.Clear()
-        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Sylania_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, 1, 1), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, 12, 31), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
-        Using da As New SqlClient.SqlDataAdapter(cSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, 1, 1), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, 12, 31), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
+        Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dtRegistros.Rows.Clear()
             da.Fill(dtRegistros)
         End Using
@@ -139,8 +139,8 @@ Public Class frmHerramientas_auditoria_compras_facturas
         txtTopToolStripTextBox1_LostFocus(sender, e)
 
         dtRegistros.Rows.Clear()
-        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Sylania_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month - 1, 1), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, 0), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
-        Using da As New SqlClient.SqlDataAdapter(cSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month - 1, 1), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, 0), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
+        Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dtRegistros.Rows.Clear()
             da.Fill(dtRegistros)
         End Using

@@ -2,8 +2,8 @@ Public Class frmHerramientas_consultas_WS_MiPyME
 
     Private Sub frmHerramientas_consultas_web_service_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
-        Me.Width = Sylania_Datos_GT.mCONSTANTES._WIDTH_VENTANA
-        Me.Height = Sylania_Datos_GT.mCONSTANTES._HEIGHT_VENTANA
+        Me.Width = Fenix_Datos_GT.mCONSTANTES._WIDTH_VENTANA
+        Me.Height = Fenix_Datos_GT.mCONSTANTES._HEIGHT_VENTANA
     End Sub
 
     Private Sub FEDummyAuthServerToolStripButton2_Click(sender As Object, e As EventArgs) Handles FEDummyAuthServerToolStripButton2.Click
@@ -60,7 +60,7 @@ Public Class frmHerramientas_consultas_WS_MiPyME
             Catch ex As Exception
                 ' Unlike the dummy checks, errors go to a dialog, and the text box keeps its
                 ' previous content.
-                Call Sylania_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error ejecutar el método.", "HERRAMIENTAS > CONSULTAS WS MIPYME", ex, Nothing)
+                Call Fenix_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error ejecutar el método.", "HERRAMIENTAS > CONSULTAS WS MIPYME", ex, Nothing)
             End Try
         End If
     End Sub

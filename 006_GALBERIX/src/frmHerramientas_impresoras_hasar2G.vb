@@ -1,5 +1,5 @@
 Imports ZenlaNix
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Maintenance window for the fiscal printer. Every command handler runs on the single driver

@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmHerramientas_recuperar_fe
 

@@ -1,10 +1,10 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.oTABLA_CUITS
-Imports Sylania_Datos_GT.oTABLA_PERSONAS
-Imports Sylania_Datos_GT.oTIPOS_PROVINCIA
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.oTABLA_CUITS
+Imports Fenix_Datos_GT.oTABLA_PERSONAS
+Imports Fenix_Datos_GT.oTIPOS_PROVINCIA
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.oTABLA_CONCEPTOS_GASTOS
+Imports Fenix_Datos_GT.oTABLA_CONCEPTOS_GASTOS
 
 Public Class frmListados_archivos_conceptos_gasto
 
@@ -68,8 +68,8 @@ Public Class frmListados_archivos_conceptos_gasto
             Me.Left = 0
             If ZenlaNix.oConfiguracionLocal.FORMS_MAXIMIZED Then Me.WindowState = FormWindowState.Maximized
         Else
-            Me.Height = Sylania_Datos_GT.mCONSTANTES._HEIGHT_VENTANA
-            Me.Width = Sylania_Datos_GT.mCONSTANTES._WIDTH_VENTANA
+            Me.Height = Fenix_Datos_GT.mCONSTANTES._HEIGHT_VENTANA
+            Me.Width = Fenix_Datos_GT.mCONSTANTES._WIDTH_VENTANA
             Me.Top = frmMenu.Top + 110
             Me.Left = frmMenu.Left
         End If

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmListados_archivos_items_listas_precio_pantalla_no_agrupado
 

@@ -4,7 +4,7 @@ Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.mDB
 Imports Fenix_Mensajes_Pantalla.mMensajeria
 Imports Fenix_Datos_GT.mVariablesGlobales
-Imports GT.mCadenas_Conexion
+Imports GALBERIX.mCadenas_Conexion
 Imports ZenlaNix.oConfiguracionLocalEmpresa
 Imports Fenix_Datos_GT.oTABLA_CONFIGURACION_PREIMPRESO
 Imports Fenix_Datos_GT.mGC_ITEMS

@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports ZenlaNix
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 Public Class frmListados_archivos_items_venta_etiquetas_producto
 
 #Region "PROPIEDADES"

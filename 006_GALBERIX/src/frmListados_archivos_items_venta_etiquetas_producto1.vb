@@ -1,9 +1,9 @@
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla.oMessageBox
 
 Imports System.Drawing.Printing
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports System.Data.SqlClient
 
 

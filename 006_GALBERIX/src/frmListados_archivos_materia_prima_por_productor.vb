@@ -1,12 +1,12 @@
-Imports GT.UTILIDADES
+Imports GALBERIX.UTILIDADES
 Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.mDB
 Imports ZenlaNix
 Imports Fenix_Seguridad_SQLServer_GT
 Imports System.Data.SqlClient
-Imports GT.DataSetLISTADOS_ENCABEZADOS
-Imports GT.UTILIDADES_PRINT_GT
-Imports GT.DataSetLISTADOS_ENCABEZADOS_XLSX
+Imports GALBERIX.DataSetLISTADOS_ENCABEZADOS
+Imports GALBERIX.UTILIDADES_PRINT_GT
+Imports GALBERIX.DataSetLISTADOS_ENCABEZADOS_XLSX
 
 Public Class frmListados_archivos_materia_prima_por_productor
 

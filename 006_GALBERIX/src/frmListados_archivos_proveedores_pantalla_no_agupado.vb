@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
 
 Public Class frmListados_archivos_proveedores_pantalla_no_agupado
 

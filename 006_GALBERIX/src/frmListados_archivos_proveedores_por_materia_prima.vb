@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
 Imports ZenlaNix.oConfiguracionLocal
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mCONSTANTES
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Seguridad_SQLServer_GT
 
 Public Class frmListados_archivos_proveedores_por_materia_prima
 

@@ -43,15 +43,15 @@ Public Class frmListados_archivos_proveedores_por_materia_prima_pantalla
 
         If dg1.Rows.Count > 0 Then
 
-            sSQL = Sylania_Datos_GT.oTABLA_ITEMS_VENTA_PROVEEDORES.SQL & " WHERE " _
+            sSQL = Fenix_Datos_GT.oTABLA_ITEMS_VENTA_PROVEEDORES.SQL & " WHERE " _
                    & "TABLA_ITEMS_VENTA_PROVEEDORES.REGISTRO_CUIT = @REGISTRO_CUIT" _
                    & " AND TABLA_ITEMS_VENTA_PROVEEDORES.CODIGO = @CODIGO" _
                    & " ORDER BY " _
                    & "TABLA_ITEMS_VENTA_PROVEEDORES.CODIGO"
 
-            Using da As New SqlClient.SqlDataAdapter(sSQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using da As New SqlClient.SqlDataAdapter(sSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
-                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg1.Rows(e.RowIndex).Cells(dgcCodigo.Name).Value)
 
                 ' Fill appends to existing rows, so without this clear the previous material's

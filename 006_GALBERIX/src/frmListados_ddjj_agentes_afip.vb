@@ -2,8 +2,8 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports System.Data.SqlClient
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Entry form for the agent tax listings. A double-click on one of the three report nodes validates

@@ -31,7 +31,7 @@ Public Class frmListados_ddjj_agentes_iva_retenciones
 
         If s.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             oListados_movimientos_afip_agentes.GrabarTXT(s.FileName)
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El archivo ha sido grabaro.", "LISTADOS > MOVIMIENTOS > DDJJ SICORE F744")
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El archivo ha sido grabaro.", "LISTADOS > MOVIMIENTOS > DDJJ SICORE F744")
         End If
 
     End Sub

@@ -12,7 +12,7 @@ Public Class frmListados_movimientos_DDJJ_SF160_pagos
         ' The export reads the period's payments again instead of using the grid, and stops with
         ' an error when none are found.
         oListados_movimientos_DDJJ_SF160.LEER_PAGOS(GetAnioPeriodo(PARAMETRO_PERIODO), GetMesPeriodo(PARAMETRO_PERIODO))
-        If oListados_movimientos_DDJJ_SF160.dtPAGOS.Rows.Count = 0 Then Call Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No se encontraron registros.", "LISTADOS > MOVIMIENTOS > DDJJ SF160 COMPRA DE HOJA VERDE", "", Nothing) : Exit Sub
+        If oListados_movimientos_DDJJ_SF160.dtPAGOS.Rows.Count = 0 Then Call Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No se encontraron registros.", "LISTADOS > MOVIMIENTOS > DDJJ SF160 COMPRA DE HOJA VERDE", "", Nothing) : Exit Sub
 
         Dim oFileBrowserDialog As New FolderBrowserDialog
         With oFileBrowserDialog
@@ -27,11 +27,11 @@ Public Class frmListados_movimientos_DDJJ_SF160_pagos
                 Try
                     oListados_movimientos_DDJJ_SF160.EXPORTAR_PAGOS(.SelectedPath & "\" & oListados_movimientos_DDJJ_SF160.NOMBRE_ARCHIVO_PAGOS_TXT(PARAMETRO_PERIODO), PARAMETRO_PERIODO)
                 Catch ex As Exception
-                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error al grabar el archivo.", "DDJJ - SF 160 Pagos.", ex, "")
+                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error al grabar el archivo.", "DDJJ - SF 160 Pagos.", ex, "")
                     ' Leaving here skips the success message when writing the file fails.
                     Exit Sub
                 End Try
-                Call Sylania_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El archivo " & .SelectedPath & "\" & oListados_movimientos_DDJJ_SF160.NOMBRE_ARCHIVO_PAGOS_TXT(PARAMETRO_PERIODO) & " ha sido generado." & vbCrLf & vbCrLf & "Proceso concluído.", "LISTADOS > MOVIMIENTOS > DDJJ SF160 Pagos")
+                Call Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El archivo " & .SelectedPath & "\" & oListados_movimientos_DDJJ_SF160.NOMBRE_ARCHIVO_PAGOS_TXT(PARAMETRO_PERIODO) & " ha sido generado." & vbCrLf & vbCrLf & "Proceso concluído.", "LISTADOS > MOVIMIENTOS > DDJJ SF160 Pagos")
             End If
         End With
     End Sub

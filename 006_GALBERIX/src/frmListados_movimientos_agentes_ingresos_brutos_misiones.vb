@@ -12,8 +12,8 @@ Public Class frmListados_movimientos_agentes_ingresos_brutos_misiones
                 Me.WindowState = FormWindowState.Maximized
             End If
         Else
-            Me.Height = Sylania_Datos_GT.mCONSTANTES._HEIGHT_VENTANA
-            Me.Width = Sylania_Datos_GT.mCONSTANTES._WIDTH_VENTANA
+            Me.Height = Fenix_Datos_GT.mCONSTANTES._HEIGHT_VENTANA
+            Me.Width = Fenix_Datos_GT.mCONSTANTES._WIDTH_VENTANA
             Me.Top = frmMenu.Top + 110
             Me.Left = frmMenu.Left
         End If
@@ -81,7 +81,7 @@ Public Class frmListados_movimientos_agentes_ingresos_brutos_misiones
     'PRESIONAR ENTER EQUIVALE A PRESIONAR TAB, ESC PARA CANCELAR LA CARGA
     Private Sub txtPeriodo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPeriodo.KeyPress
 
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.TAB_ENTER_ESC_DECIMAL_NUMERO)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.TAB_ENTER_ESC_DECIMAL_NUMERO)
 
     End Sub
 

@@ -8,8 +8,8 @@ Imports System.Data.OleDb
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Generador_Listados.mGeneradorListados
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Generador_Listados.mGeneradorListados
 
 Partial Public Class frmListados_movimientos_compras_facturas
     Inherits System.Windows.Forms.Form

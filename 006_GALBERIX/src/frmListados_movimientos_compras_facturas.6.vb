@@ -1,7 +1,7 @@
 Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Partial Public Class frmListados_movimientos_compras_facturas
     Inherits System.Windows.Forms.Form

@@ -29,7 +29,7 @@ Public Class frmListados_movimientos_compras_facturas_por_condicion_iva
             Dim dt As New System.Data.DataTable
 
             Dim dr As System.Data.DataRow
-            Using cn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 Dim strSQL As String = "SELECT " & _
                     "COUNT(*) AS CANTIDAD_REGISTROS, " & _
                     "ISNULL(SUM(IMPORTE_GRAVADO), 0) AS SUM_GRAVADO, " & _
@@ -108,8 +108,8 @@ Public Class frmListados_movimientos_compras_facturas_por_condicion_iva
             dgcColumn.SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
-        dg1.Rows.Item(dg1.Rows.Count - 1).DefaultCellStyle.BackColor = Sylania_Datos_GT.mCONSTANTES.CONST_COLOR_BACKCOLOR_TOTAL
-        dg1.Rows.Item(dg1.Rows.Count - 1).DefaultCellStyle.ForeColor = Sylania_Datos_GT.mCONSTANTES.CONST_COLOR_FORECOLOR_TOTAL
+        dg1.Rows.Item(dg1.Rows.Count - 1).DefaultCellStyle.BackColor = Fenix_Datos_GT.mCONSTANTES.CONST_COLOR_BACKCOLOR_TOTAL
+        dg1.Rows.Item(dg1.Rows.Count - 1).DefaultCellStyle.ForeColor = Fenix_Datos_GT.mCONSTANTES.CONST_COLOR_FORECOLOR_TOTAL
 
         ' Selects the first row so the detail grid opens showing that condition's vouchers.
         dg1.CurrentCell = dg1.Rows.Item(0).Cells(0)
@@ -127,7 +127,7 @@ Public Class frmListados_movimientos_compras_facturas_por_condicion_iva
         If dg1.Rows.Count > 1 Then
             ' The total row has no TIPO to filter by, so it shows no vouchers.
             If e.RowIndex < dg1.Rows.Count - 1 Then
-                Using cn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
 
                     Dim strSQL As String = "SELECT * " & _

@@ -52,7 +52,7 @@ Public Class frmListados_movimientos_compras_facturas_por_proveedor
                         " FROM (" & PARAMETRO_SUBCONSULTASQL & ")" &
                         " AS COMPRAS_FACTURAS" &
                         " WHERE NUMERO_PROVEEDOR = @NUMERO_PROVEEDOR"
-            Using adp1 = New SqlClient.SqlDataAdapter(sSQL1, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using adp1 = New SqlClient.SqlDataAdapter(sSQL1, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 adp1.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", fila_Proveedores.NUMERO_PROVEEDOR)
                 adp1.Fill(dt1)
                 fila_proveedor = dt1.Rows(0)
@@ -124,8 +124,8 @@ Public Class frmListados_movimientos_compras_facturas_por_proveedor
         Next clmn
         ' AllowUserToAddRows is False, so the last grid row is the totals row and not a new-row
         ' placeholder.
-        dg1.Rows.Item(dg1.Rows.Count - 1).DefaultCellStyle.BackColor = Sylania_Datos_GT.mCONSTANTES.CONST_COLOR_BACKCOLOR_TOTAL
-        dg1.Rows.Item(dg1.Rows.Count - 1).DefaultCellStyle.ForeColor = Sylania_Datos_GT.mCONSTANTES.CONST_COLOR_FORECOLOR_TOTAL
+        dg1.Rows.Item(dg1.Rows.Count - 1).DefaultCellStyle.BackColor = Fenix_Datos_GT.mCONSTANTES.CONST_COLOR_BACKCOLOR_TOTAL
+        dg1.Rows.Item(dg1.Rows.Count - 1).DefaultCellStyle.ForeColor = Fenix_Datos_GT.mCONSTANTES.CONST_COLOR_FORECOLOR_TOTAL
 
         'Seleccion de la primer fila de la grilla para que por evento se carguen las facturas
         '   del primer proveedor
@@ -142,7 +142,7 @@ Public Class frmListados_movimientos_compras_facturas_por_proveedor
             ' The last row is the totals row, whose NUMERO is never set, so no voucher query is
             ' run for it.
             If e.RowIndex < dg1.Rows.Count - 1 Then
-                Using cn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
 
                     Dim sSQL = "SELECT * FROM (" & PARAMETRO_SUBCONSULTASQL & ")" &

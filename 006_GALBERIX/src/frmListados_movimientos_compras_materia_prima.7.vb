@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports Microsoft.Office.Interop
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Partial Public Class frmListados_movimientos_compras_materia_prima
     Inherits System.Windows.Forms.Form

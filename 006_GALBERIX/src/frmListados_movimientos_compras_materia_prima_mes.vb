@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports System.Data.SqlClient
 
 Public Class frmListados_movimientos_compras_materia_prima_mes

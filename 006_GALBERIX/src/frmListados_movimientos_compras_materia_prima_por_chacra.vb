@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mCONSTANTES
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mDB
 Imports System.Data.SqlClient
 
 ''' <summary>

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mCONSTANTES
 
 Public Class frmListados_movimientos_compras_materia_prima_por_proveedores
     '---------------------------------------------------------------------------------------------------
@@ -34,7 +34,7 @@ Public Class frmListados_movimientos_compras_materia_prima_por_proveedores
             Sql = "SELECT ISNULL(SUM(PESO_NETO2), 0) AS PESO_NETO2, " & _
                         "ISNULL(SUM(IMPORTE_TOTAL), 0) AS IMPORTE_TOTAL " & _
                         "FROM (" & SQL_TIQUES_BASCULA & ") AS TIQUES_BASCULA WHERE TIQUES_BASCULA.TIPO_PRODUCTOR = 1 AND TIQUES_BASCULA.NUMERO_PROVEEDOR = @NUMERO_PROVEEDOR"
-            Using cn As SqlClient.SqlConnection = New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using cn As SqlClient.SqlConnection = New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 ' ** 04 **
                 cn.Open()
                 Using cm As SqlClient.SqlCommand = New SqlClient.SqlCommand(Sql, cn)
@@ -53,7 +53,7 @@ Public Class frmListados_movimientos_compras_materia_prima_por_proveedores
 
             ' The unit depends only on PARAMETRO_CODIGO_MATERIA_PRIMA, so every producer gets the
             ' same value. The total row is left without one.
-            r.UNIDAD_MEDIDA = Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(PARAMETRO_CODIGO_MATERIA_PRIMA, Nothing)
+            r.UNIDAD_MEDIDA = Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(PARAMETRO_CODIGO_MATERIA_PRIMA, Nothing)
             r.PESO_NETO2 = CANTIDAD
             r.IMPORTE_TOTAL = IMPORTE_TOTAL
             ' Producers with 1,200.50 and 800.00 give a total row of 2,000.50.
@@ -98,7 +98,7 @@ Public Class frmListados_movimientos_compras_materia_prima_por_proveedores
                 ' Uses the same TIPO_PRODUCTOR = 1 filter as the totals query in Load, so a
                 ' producer's tickets add up to its row.
                 Dim Sql = "SELECT * FROM (" & SQL_TIQUES_BASCULA & ") AS TIQUES_BASCULA WHERE TIQUES_BASCULA.TIPO_PRODUCTOR = 1 AND TIQUES_BASCULA.NUMERO_PROVEEDOR = @NUMERO_PROVEEDOR"
-                Using da As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(Sql, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using da As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(Sql, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     da.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", dg1.Rows(e.RowIndex).Cells("dgc1Numero_proveedor").Value.ToString)
                     da.Fill(dt)
                     Dim bs As BindingSource = New BindingSource

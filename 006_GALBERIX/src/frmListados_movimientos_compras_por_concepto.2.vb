@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Partial Public Class frmListados_movimientos_compras_por_concepto
     Inherits System.Windows.Forms.Form
 

@@ -1,15 +1,15 @@
-Imports Sylania_Datos_GT.mSylaniaNumero
-Imports Sylania_Datos_GT.mSQL_SERVER
+Imports Fenix_Datos_GT.mSylaniaNumero
+Imports Fenix_Datos_GT.mSQL_SERVER
 
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mVariablesGlobales
-Imports Sylania_Datos_GT.mMensajes
-Imports Sylania_Datos_GT.mArchivosINI
-Imports Sylania_Datos_GT.mExcel
-Imports Sylania_Datos_GT.mPrecios
-Imports Sylania_Datos_GT.mCopias_de_seguridad
-Imports Sylania_Datos_GT.mSylaniaFecha
-Imports Sylania_Datos_GT.mFiltros
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT.mMensajes
+Imports Fenix_Datos_GT.mArchivosINI
+Imports Fenix_Datos_GT.mExcel
+Imports Fenix_Datos_GT.mPrecios
+Imports Fenix_Datos_GT.mCopias_de_seguridad
+Imports Fenix_Datos_GT.mSylaniaFecha
+Imports Fenix_Datos_GT.mFiltros
 
 Partial Public Class frmListados_movimientos_compras_por_concepto
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mRutinas
-Imports Sylania_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mRutinas
+Imports Fenix_Datos_GT.mVariablesGlobales
 Imports Microsoft.Office.Interop
 Partial Public Class frmListados_movimientos_compras_por_concepto
     Inherits System.Windows.Forms.Form

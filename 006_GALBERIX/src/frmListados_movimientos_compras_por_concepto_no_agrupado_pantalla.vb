@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT.mVariablesGlobales
-Imports Sylania_Datos_GT.mCONSTANTES
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mDB
 
 Public Class frmListados_movimientos_compras_por_concepto_no_agrupado_pantalla
 

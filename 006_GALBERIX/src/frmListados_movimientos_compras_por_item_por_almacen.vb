@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports System.Data.SqlClient
 
 ''' <summary>

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 ''' <summary>
 ''' Three linked grids: months with a TOTAL row, items of the chosen month, and the documents
 ''' holding the chosen item. The lv and PARAMETRO_CONSULTA_SQL fields must be set before the form

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 
 ''' <summary>
 ''' Three linked grids: suppliers, their pending items, and that item's receipts.

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports Microsoft.Office.Interop.Excel
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmListados_movimientos_compras_resumen_deuda
     ''' <summary>

@@ -1,6 +1,6 @@
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmListados_movimientos_compras_saldos_cuenta
     Private Sub frmListados_movimientos_compras_cuentas_Load(sender As Object, e As EventArgs) Handles MyBase.Load

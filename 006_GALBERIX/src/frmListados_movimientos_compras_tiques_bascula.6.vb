@@ -1,4 +1,4 @@
-Imports GT.Fecha
+Imports GALBERIX.Fecha
 
 Partial Public Class frmListados_movimientos_compras_tiques_bascula
     Inherits System.Windows.Forms.Form

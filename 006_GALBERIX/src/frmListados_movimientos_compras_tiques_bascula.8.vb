@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Partial Public Class frmListados_movimientos_compras_tiques_bascula
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero

@@ -1,8 +1,8 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mCONSTANTES
 
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
 Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
     Inherits System.Windows.Forms.Form
@@ -208,7 +208,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
 
         ' The permission check runs before validation, so a user without print rights never gets
         ' parameter errors.
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(USUARIO, "GESTION", "LISTADOS", "LISTADO DE TIQUES DE BASCULA POR CUADRILLERO") = False Then Exit Sub
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(USUARIO, "GESTION", "LISTADOS", "LISTADO DE TIQUES DE BASCULA POR CUADRILLERO") = False Then Exit Sub
         If Me.ValidaParametros(False) = False Then Exit Sub
 
         Select Case Me.tc.SelectedIndex
@@ -386,7 +386,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
 
     Private Sub ImpresoraToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImpresoraToolStripButton.Click
 
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(USUARIO, "GESTION", "LISTADOS", "LISTADO DE TIQUES DE BASCULA POR CUADRILLERO") = False Then Exit Sub
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(USUARIO, "GESTION", "LISTADOS", "LISTADO DE TIQUES DE BASCULA POR CUADRILLERO") = False Then Exit Sub
         If Me.ValidaParametros(False) = False Then Exit Sub
 
         Select Case Me.tc.SelectedIndex

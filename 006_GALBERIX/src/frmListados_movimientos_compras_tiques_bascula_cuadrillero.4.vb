@@ -1,9 +1,9 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.mTiposFactura
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposFactura
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 
 Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.oTIQUES_BASCULA
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.oTIQUES_BASCULA
+Imports Fenix_Seguridad_SQLServer_GT
 
 Imports Microsoft.Office.Interop.Excel
 Imports System.Data.SqlClient

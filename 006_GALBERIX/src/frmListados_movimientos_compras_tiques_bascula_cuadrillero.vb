@@ -1,4 +1,4 @@
-Imports Sylania_Datos
+Imports Fenix_Datos_GT
 Imports System.Data.SqlClient
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

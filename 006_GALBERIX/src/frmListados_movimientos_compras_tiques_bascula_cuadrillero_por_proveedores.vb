@@ -23,7 +23,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero_por_prov
                 & "WHERE TIQUES_BASCULA.TIPO_PRODUCTOR = 1 AND " _
                 & "TIQUES_BASCULA.NUMERO_PROVEEDOR = @NUMERO_PROVEEDOR"
 
-            Using cn As New SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using cn As New SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 cn.Open()
                 Using cm As New SqlCommand(SQL, cn)
                     cm.Parameters.AddWithValue("@NUMERO_PROVEEDOR", x.NUMERO)
@@ -63,8 +63,8 @@ Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero_por_prov
 
         ' The last grid row is always the TOTAL row added above, because dg1 disallows the user's
         ' new-row placeholder.
-        dg1.Rows(dg1.Rows.Count - 1).DefaultCellStyle.BackColor = Sylania_Datos_GT.mCONSTANTES.CONST_COLOR_BACKCOLOR_TOTAL
-        dg1.Rows(dg1.Rows.Count - 1).DefaultCellStyle.ForeColor = Sylania_Datos_GT.mCONSTANTES.CONST_COLOR_FORECOLOR_TOTAL
+        dg1.Rows(dg1.Rows.Count - 1).DefaultCellStyle.BackColor = Fenix_Datos_GT.mCONSTANTES.CONST_COLOR_BACKCOLOR_TOTAL
+        dg1.Rows(dg1.Rows.Count - 1).DefaultCellStyle.ForeColor = Fenix_Datos_GT.mCONSTANTES.CONST_COLOR_FORECOLOR_TOTAL
 
         dg1.CurrentCell = dg1.Rows(0).Cells(0)
         RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
@@ -89,7 +89,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero_por_prov
                     & "WHERE TIQUES_BASCULA.TIPO_PRODUCTOR = 1 AND " _
                     & "TIQUES_BASCULA.NUMERO_PROVEEDOR = @NUMERO_PROVEEDOR"
 
-                Using DATA_ADAPTER As New SqlDataAdapter(SQL, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using DATA_ADAPTER As New SqlDataAdapter(SQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     DATA_ADAPTER.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", dg1.Rows(e.RowIndex).Cells("dgc1Numero_proveedor").Value.ToString)
                     DATA_ADAPTER.Fill(TABLA)
                     Dim BINDING_SOURCE As New BindingSource

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mCONSTANTES
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mDB
 
 Public Class frmListados_movimientos_compras_tiques_bascula_cuadrilleros
     Public SQL_TIQUES_BASCULA As String

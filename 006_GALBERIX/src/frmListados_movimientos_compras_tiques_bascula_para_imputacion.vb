@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports ZenlaNix
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmListados_movimientos_compras_tiques_bascula_para_imputacion
 

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 Imports GALBERIX.mListados
 
 Public Class frmListados_movimientos_compras_tiques_materia_prima_no_agrupado

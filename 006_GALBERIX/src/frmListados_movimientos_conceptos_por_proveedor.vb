@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports System.Data.SqlClient
 Imports System.Windows.Forms
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports ZenlaNix
 Public Class frmListados_movimientos_conceptos_por_proveedor
 
@@ -273,7 +273,7 @@ Public Class frmListados_movimientos_conceptos_por_proveedor
         txtNumero_proveedor.Text = txtNumero_proveedor.Text.Trim
         Dim numero_proveedor_ As Integer
         Integer.TryParse(txtNumero_proveedor.Text, numero_proveedor_)
-        txtNombre.Text = Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_NOMBRE(numero_proveedor_)
+        txtNombre.Text = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_NOMBRE(numero_proveedor_)
     End Sub
 
     Private Sub cmdBuscarProveedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscarCliente.Click

@@ -1,5 +1,5 @@
-Imports GT.CAI_CLIENTES
-Imports GT.ProductosDataset
+Imports GALBERIX.CAI_CLIENTES
+Imports GALBERIX.ProductosDataset
 Imports CAI_DATA_GT
 Public Class frmListados_movimientos_ddjj_iibb_cm_retenciones_sufridas
 

@@ -1,8 +1,8 @@
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
-Imports Sylania_Datos_GT.oTABLA_CUITS
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.oTABLA_CUITS
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Monthly list of gross-income perceptions suffered for the current CUIT, with its total,
@@ -152,7 +152,7 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
             objApp.DisplayAlerts = False
             objHoja = objLibro.Worksheets(1)
             objHoja.Cells(1, 1) = SELECT_NOMBRE(REGISTRO_CUIT)
-            objHoja.Cells(2, 1) = SELECT_CALLE(REGISTRO_CUIT) & " - " & SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & Sylania_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
+            objHoja.Cells(2, 1) = SELECT_CALLE(REGISTRO_CUIT) & " - " & SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & Fenix_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
             ' The leading apostrophe makes Excel store the CUIT as text instead of converting it
             ' to a number.
             objHoja.Cells(3, 1) = "'CUIT: " & SELECT_CUIT(REGISTRO_CUIT)

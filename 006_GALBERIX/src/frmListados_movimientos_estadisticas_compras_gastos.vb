@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Driver_HARDKey_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Driver_HARDKey_GT
 Imports ZenlaNix
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 Imports FendeZa
 
 ''' <summary>

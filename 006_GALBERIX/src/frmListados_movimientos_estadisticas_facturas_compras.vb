@@ -1,6 +1,6 @@
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 Imports FendeZa
 
 ''' <summary>

@@ -1,12 +1,12 @@
 Imports System.Data.SqlClient
 Imports ZenlaNix.oConfiguracionLocal
-Imports Sylania_Datos_GT.mCONSTANTES
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.oTABLA_PROVEEDORES
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.oRECIBOS
-Imports Sylania_Datos_GT.oLISTADOS_GENERAL
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.oTABLA_PROVEEDORES
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.oRECIBOS
+Imports Fenix_Datos_GT.oLISTADOS_GENERAL
+Imports Fenix_Datos_GT
 
 Public Class frmListados_movimientos_recibos_por_comisionista
 
@@ -172,7 +172,7 @@ Public Class frmListados_movimientos_recibos_por_comisionista
         SQL = "
          SELECT RECIBOS.*,
          RECIBOS.VENDEDOR_COMISION_FACTURAS + RECIBOS.VENDEDOR_COMISION_ADELANTO - RECIBOS.VENDEDOR_COMISION_IMPUTACION_ADELANTOS AS VENDEDOR_COMISION_TOTAL 
-         FROM (" + Sylania_Datos_GT.oRECIBOS.get_SQL(TiposConversionMonetariaENUM.SIN_CONVERSION) + ") AS RECIBOS 
+         FROM (" + Fenix_Datos_GT.oRECIBOS.get_SQL(TiposConversionMonetariaENUM.SIN_CONVERSION) + ") AS RECIBOS 
          WHERE 
          RECIBOS.REGISTRO_CUIT = @REGISTRO_CUIT AND 
          RECIBOS.ANULADO = 0 AND 

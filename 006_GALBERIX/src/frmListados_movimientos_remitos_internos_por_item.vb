@@ -8,7 +8,7 @@ Imports Fenix_Datos_GT.oTABLA_ALMACENES
 Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Mensajes_Pantalla.oMessageBox
 Imports Fenix_Datos_GT.mParametros
-Imports AlsaTroLib.oEnvioMail
+Imports AlsaTro.oEnvioMail
 
 Public Class frmListados_movimientos_remitos_internos_por_item
     ''' <summary>

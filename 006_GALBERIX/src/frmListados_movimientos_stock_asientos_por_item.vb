@@ -6,7 +6,7 @@ Imports Fenix_Datos_GT.mDB
 Imports ValleVo
 Imports System.Data.SqlClient
 Imports Fenix_Generador_Listados.mFunciones
-Imports Fenix_Seguridad_SQL_Server_GT.mSeguridadSQLServer
+Imports Fenix_Seguridad_SQLServer_GT.mSeguridadSQLServer
 Imports FendeZa
 Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Logger_GT.oLogger

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports GALBERIX.Fenix_Datos_GT.mDB
-Imports GALBERIX.Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT
 
 Public Class frmListados_movimientos_stock_pantalla
 

@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
 Imports ZenlaNix
-Imports MsgBox = Sylania_Mensajes_Pantalla.clsMensajesPantalla
+Imports MsgBox = Fenix_Mensajes_Pantalla.clsMensajesPantalla
 Imports System.Data.SqlClient
 
 Public Class frmListados_movimientos_stock_pantalla_por_almacen

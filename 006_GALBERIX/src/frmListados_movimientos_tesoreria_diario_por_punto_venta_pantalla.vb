@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports ZenlaNix
 
 Public Class frmListados_movimientos_tesoreria_diario_por_punto_venta_pantalla
@@ -14,7 +14,7 @@ Public Class frmListados_movimientos_tesoreria_diario_por_punto_venta_pantalla
     Private Sub frmListadosMovimientosMovimientoValores_pantalla_pantalla_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         'carga cuentas
-        Using da As New SqlClient.SqlDataAdapter(PARAMETRO_SQL_CUENTAS, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using da As New SqlClient.SqlDataAdapter(PARAMETRO_SQL_CUENTAS, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             da.SelectCommand.CommandTimeout = oConfiguracionLocal.COMMAND_TIMEOUT
             da.Fill(dtColumnas)
             For i As Integer = 0 To dtColumnas.Rows.Count - 1
@@ -41,7 +41,7 @@ Public Class frmListados_movimientos_tesoreria_diario_por_punto_venta_pantalla
 
 
         Dim dt As New DataTable
-        Using da As New SqlClient.SqlDataAdapter(PARAMETRO_SQL_PIVOT, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using da As New SqlClient.SqlDataAdapter(PARAMETRO_SQL_PIVOT, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             da.SelectCommand.CommandTimeout = oConfiguracionLocal.COMMAND_TIMEOUT
             da.Fill(dt)
         End Using
@@ -138,7 +138,7 @@ Public Class frmListados_movimientos_tesoreria_diario_por_punto_venta_pantalla
             ' The last row is the grand total and loads no entries.
             If e.RowIndex < dg1.Rows.Count - 1 Then
                 Dim sql As String = "SELECT * FROM (" + PARAMETRO_SQL_PIVOT + ") AS PARAMETRO_SQL_PIVOT WHERE [PUNTO VENTA] = @PUNTO_VENTA"
-                Using da As New SqlClient.SqlDataAdapter(sql, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using da As New SqlClient.SqlDataAdapter(sql, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     da.SelectCommand.CommandTimeout = oConfiguracionLocal.COMMAND_TIMEOUT
                     da.SelectCommand.Parameters.AddWithValue("@PUNTO_VENTA", dg1.Rows(e.RowIndex).Cells("dgc1Numero1").Value)
                     da.Fill(dt)

@@ -3,31 +3,31 @@ Imports Microsoft.Office.Interop
 
 Imports System.Reflection.MethodBase
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
-Imports Sylania_Datos_GT.oMODULO
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mTIPOS_TRANSACCIONES_DIARIO
-Imports Sylania_Datos_GT.mrutinas_genericas
+Imports Fenix_Datos_GT.oMODULO
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mTIPOS_TRANSACCIONES_DIARIO
+Imports Fenix_Datos_GT.mrutinas_genericas
 
-Imports Sylania_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mCONSTANTES
 
-Imports Sylania_Datos_GT.TABLA_CUITS_ITEM
-Imports Sylania_Datos_GT.TABLA_CUITS
+Imports Fenix_Datos_GT.TABLA_CUITS_ITEM
+Imports Fenix_Datos_GT.TABLA_CUITS
 
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 
-Imports Sylania_Datos_GT.mTIPOS_PDF
+Imports Fenix_Datos_GT.mTIPOS_PDF
 
-Imports Sylania_Datos_GT.TABLA_CUENTAS_TESORERIA_ITEM
-Imports Sylania_Datos_GT.TABLA_CUENTAS_TESORERIA
+Imports Fenix_Datos_GT.TABLA_CUENTAS_TESORERIA_ITEM
+Imports Fenix_Datos_GT.TABLA_CUENTAS_TESORERIA
 
 
-Imports Sylania_Datos_GT.DIARIO_TESORERIA
-Imports Sylania_Datos_GT.DIARIO_TESORERIA_ITEM
+Imports Fenix_Datos_GT.DIARIO_TESORERIA
+Imports Fenix_Datos_GT.DIARIO_TESORERIA_ITEM
 
-Imports Sylania_Datos_GT.DIARIO_TESORERIA_IMPUTACIONES
-Imports Sylania_Datos_GT.DIARIO_TESORERIA_IMPUTACIONES_ITEM
+Imports Fenix_Datos_GT.DIARIO_TESORERIA_IMPUTACIONES
+Imports Fenix_Datos_GT.DIARIO_TESORERIA_IMPUTACIONES_ITEM
 
 Imports ZenlaNix
 

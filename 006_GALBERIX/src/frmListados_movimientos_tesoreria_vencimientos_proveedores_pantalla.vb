@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT.mCONSTANTES
-Imports Sylania_Datos_GT.oFunciones
+Imports Fenix_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.oFunciones
 Public Class frmListados_movimientos_tesoreria_vencimientos_proveedores_pantalla
     ''' <summary>
     ''' The caller must set ds, fecha_desde and fecha_hasta before the form loads, since Load reads
@@ -20,8 +20,8 @@ Public Class frmListados_movimientos_tesoreria_vencimientos_proveedores_pantalla
             xr2.NOMBRE = xr1.NOMBRE
             xr2.TIPO_DOCUMENTO = xr1.TIPO_DOCUMENTO
             xr2.NUMERO_DOCUMENTO = xr1.NUMERO_DOCUMENTO
-            xr2.IMPORTE_TOTAL = Sylania_Datos_GT.oTABLA_PROVEEDORES.CALCULA_IMPORTE_TOTAL_CUENTA_CORRIENTE(xr1.NUMERO, fecha_desde, fecha_hasta)
-            xr2.IMPORTE_PAGADO = Sylania_Datos_GT.oTABLA_PROVEEDORES.CALCULA_IMPORTE_PAGADO_CUENTA_CORRIENTE(xr1.NUMERO, fecha_desde, fecha_hasta)
+            xr2.IMPORTE_TOTAL = Fenix_Datos_GT.oTABLA_PROVEEDORES.CALCULA_IMPORTE_TOTAL_CUENTA_CORRIENTE(xr1.NUMERO, fecha_desde, fecha_hasta)
+            xr2.IMPORTE_PAGADO = Fenix_Datos_GT.oTABLA_PROVEEDORES.CALCULA_IMPORTE_PAGADO_CUENTA_CORRIENTE(xr1.NUMERO, fecha_desde, fecha_hasta)
             ' The balance is total minus paid, e.g. 1000.00 - 250.00 = 750.00.
             xr2.IMPORTE_SALDO = xr2.IMPORTE_TOTAL - xr2.IMPORTE_PAGADO
             ds.PROVEEDORES_TOTALES.AddPROVEEDORES_TOTALESRow(xr2)
@@ -66,15 +66,15 @@ Public Class frmListados_movimientos_tesoreria_vencimientos_proveedores_pantalla
         If e.RowIndex < dg1.RowCount - 1 Then
             Dim xnumero_proveedor As Integer = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value
 
-            Dim xsql = Sylania_Datos_GT.oCOMPRAS_FACTURAS.SQL & " WHERE COMPRAS_FACTURAS.ANULADO = 0" & _
+            Dim xsql = Fenix_Datos_GT.oCOMPRAS_FACTURAS.SQL & " WHERE COMPRAS_FACTURAS.ANULADO = 0" & _
             " AND COMPRAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT" & _
               " AND COMPRAS_FACTURAS.NUMERO_PROVEEDOR = @NUMERO_PROVEEDOR" & _
               " AND COMPRAS_FACTURAS.CONDICION_VENTA = " & 2 & _
               " AND COMPRAS_FACTURAS.IMPORTE_TOTAL - COMPRAS_FACTURAS.IMPORTE_PAGADO <> 0" & _
               " AND COMPRAS_FACTURAS.FECHA_VENCE >= @FECHA_DESDE AND COMPRAS_FACTURAS.FECHA_VENCE <= @FECHA_HASTA"
             Dim dt11 As New DataTable
-            Using new_data_adapters As New SqlClient.SqlDataAdapter(xsql, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                new_data_adapters.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+            Using new_data_adapters As New SqlClient.SqlDataAdapter(xsql, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                new_data_adapters.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                 new_data_adapters.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", xnumero_proveedor)
                 ' The dates are passed as yyyyMMdd strings, not as Date values.
                 new_data_adapters.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Format(fecha_desde, "yyyyMMdd"))

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Lists paid invoices in a date range with a totals row, and shows the receipts applied to the

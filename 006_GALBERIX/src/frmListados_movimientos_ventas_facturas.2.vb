@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.oTABLA_PUNTOS_VENTA
+Imports Fenix_Datos_GT.oTABLA_PUNTOS_VENTA
 
 
 Partial Public Class frmListados_movimientos_ventas_facturas

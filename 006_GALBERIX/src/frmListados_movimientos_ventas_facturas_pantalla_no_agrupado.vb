@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 
 Public Class frmListados_movimientos_ventas_facturas_pantalla_no_agrupado
     Dim dt As New DataTable

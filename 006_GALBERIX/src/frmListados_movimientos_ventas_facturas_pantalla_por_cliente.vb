@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT.mENCRIPTACION
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mTEXTO
-Imports Sylania_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mENCRIPTACION
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mTEXTO
+Imports Fenix_Datos_GT.mCONSTANTES
 Public Class frmListados_movimientos_ventas_facturas_pantalla_por_cliente
     '- PROPIEDADES
     Public lv As ListView   '- Listas de datos armada en la pantalla de seleccion

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 
 Public Class frmListados_movimientos_ventas_facturas_pantalla_por_condicion_venta

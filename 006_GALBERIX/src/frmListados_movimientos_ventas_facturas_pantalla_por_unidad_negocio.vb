@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT.mCONSTANTES
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mCONSTANTES
+Imports Fenix_Datos_GT.mDB
 
 Public Class frmListados_movimientos_ventas_facturas_pantalla_por_unidad_negocio
 

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Windows.Forms
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports ZenlaNix
 Imports GALBERIX.DataSetLISTADOS_ENCABEZADOS_XLSX
 

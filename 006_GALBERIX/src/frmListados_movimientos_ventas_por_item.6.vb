@@ -5,7 +5,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 
 
 Imports Fenix_Datos_GT.mDB
-Imports Fenix_Encriptador_Datos
+Imports Fenix_Encripta_Lib
 Imports Fenix_Generador_Listados.oGenerar_Listados_Tipos
 
 Partial Public Class frmListados_movimientos_ventas_por_item

@@ -1,12 +1,12 @@
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.oTABLA_CUITS
-Imports Sylania_Datos_GT.oTIPOS_PROVINCIA
-Imports Sylania_Datos_GT.Funciones
-Imports Sylania_Datos_GT.oConfiguracion_General_Empresa
-Imports Sylania_Datos_GT.oTABLAS
-Imports Sylania_Datos_GT.oUNIDADES_NEGOCIO
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.oTABLA_CUITS
+Imports Fenix_Datos_GT.oTIPOS_PROVINCIA
+Imports Fenix_Datos_GT.Funciones
+Imports Fenix_Datos_GT.oConfiguracion_General_Empresa
+Imports Fenix_Datos_GT.oTABLAS
+Imports Fenix_Datos_GT.oUNIDADES_NEGOCIO
 Imports Excel = Microsoft.Office.Interop.Excel
-Imports Sylania_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Mensajes_Pantalla.oMessageBox
 Partial Public Class frmListados_movimientos_ventas_por_item
     Inherits System.Windows.Forms.Form
 
@@ -64,8 +64,8 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 ' The sheet is named by its position (1, 2, 3...), not by the item code.
                 sheet.Name = (dt.Rows.IndexOf(rowgrupo) + 1).ToString
 
-                sheet.Cells(1, 1) = Sylania_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(REGISTRO_CUIT)
-                sheet.Cells(2, 1) = SELECT_CALLE(REGISTRO_CUIT) & " - " & SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & Sylania_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
+                sheet.Cells(1, 1) = Fenix_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(REGISTRO_CUIT)
+                sheet.Cells(2, 1) = SELECT_CALLE(REGISTRO_CUIT) & " - " & SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & Fenix_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
                 ' The leading apostrophe makes Excel keep the CUIT as text instead of converting
                 ' it. The apostrophe itself is not shown in the cell.
                 sheet.Cells(3, 1) = "'CUIT: " & SELECT_CUIT(REGISTRO_CUIT)

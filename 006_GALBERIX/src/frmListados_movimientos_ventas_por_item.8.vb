@@ -1,6 +1,6 @@
 Imports Microsoft.Office.Interop
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Partial Public Class frmListados_movimientos_ventas_por_item
     Inherits System.Windows.Forms.Form
@@ -11,7 +11,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         ' An establishment must be selected because its number and name are read from SubItems 1
         ' and 2 below.
         If lvEstablecimientos.SelectedItems.Count = 0 Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Seleccion una grupo.", "LISTADOS > MOVIMIENTOS > LISTADO VENTAS POR ITEM", "", Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Seleccion una grupo.", "LISTADOS > MOVIMIENTOS > LISTADO VENTAS POR ITEM", "", Nothing)
             lvEstablecimientos.Focus()
             Exit Sub
         End If
@@ -74,7 +74,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                     ' requires.
                     xlWS.Name = (iI + 1).ToString
 
-                    xlWS.Cells(1, 1) = Sylania_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT)
+                    xlWS.Cells(1, 1) = Fenix_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT)
                     xlWS.Cells(2, 1) = oTABLA_CUITS.SELECT_CALLE(mDB.REGISTRO_CUIT) & " - " & oTABLA_CUITS.SELECT_LOCALIDAD(mDB.REGISTRO_CUIT) & " - " & oTIPOS_PROVINCIA.SELECT_NOMBRE(oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(mDB.REGISTRO_CUIT))
                     ' The leading apostrophe makes Excel store the cell as literal text and is not
                     ' shown.

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmListados_movimientos_ventas_por_item_por_tipo_comprobante
 

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mDB 'Libreria de manejo de datos (impementar pryFijas y el dll en el proyecto
+Imports Fenix_Datos_GT.mDB 'Libreria de manejo de datos (impementar pryFijas y el dll en el proyecto
 
 
 Public Class frmListados_movimientos_ventas_recibos_pantalla_no_agrupado

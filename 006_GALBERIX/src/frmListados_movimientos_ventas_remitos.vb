@@ -4,8 +4,8 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Imports System.Data.SqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports ZenlaNix
 
 Public Class frmListados_movimientos_ventas_remitos

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 Imports Fenix_Datos_GT.mDB
-Imports Fenix_Seguridad_SQL_Server_GT.SEGURIDAD_GT
+Imports Fenix_Seguridad_SQLServer_GT.SEGURIDAD_GT
 Imports Fenix_Hardware_Finger_Print.HARDWARE_FINGER_PRINT_GT
 
 Partial Public Class frmListados_movimientos_ventas_remitos_por_item

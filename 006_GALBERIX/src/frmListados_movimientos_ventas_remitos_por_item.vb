@@ -1,7 +1,7 @@
 Option Explicit On
 Option Strict On
 
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmListados_movimientos_ventas_remitos_por_item

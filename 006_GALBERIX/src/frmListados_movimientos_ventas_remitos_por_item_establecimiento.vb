@@ -4,8 +4,8 @@ Imports System.Data.SqlClient
 Imports GALBERIX.Generales
 Imports GALBERIX.GeneradorListados
 
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mVariablesGlobales
 
 Public Class frmListados_movimientos_ventas_remitos_por_item_establecimiento
 

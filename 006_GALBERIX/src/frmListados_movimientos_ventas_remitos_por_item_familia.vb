@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmListados_movimientos_ventas_remitos_por_item_familia
     Public PARAMETRO_SUBCONSULTA_SQL As String

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Public Class frmListados_movimientos_ventas_remitos_por_item_sin_agrupar
     ''' <summary>
     ''' Must be set before Load. It is wrapped as a derived table, so it must return CODIGO,

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mVariablesGlobales
 Imports System.Data.SqlClient
 
 Public Class frmListados_movimientos_ventas_remitos_por_vendedor

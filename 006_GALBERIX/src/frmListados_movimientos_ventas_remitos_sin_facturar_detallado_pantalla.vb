@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices
 Imports System.Data.SqlClient
@@ -53,7 +53,7 @@ Public Class frmListados_movimientos_ventas_remitos_sin_facturar_detallado_panta
             AndAlso _
             Me.dg1.Rows(e.RowIndex).Cells(0).Value IsNot Nothing Then
 
-            Using cn As New SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using cn As New SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 cn.Open()
 
                 ' Pending is worked out per line before summing, e.g. 10 delivered, 2 rejected and
@@ -89,7 +89,7 @@ Public Class frmListados_movimientos_ventas_remitos_sin_facturar_detallado_panta
             AndAlso _
             Me.dg2.Rows(e.RowIndex).Cells(0).Value IsNot Nothing Then
 
-            Using cn As New SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using cn As New SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 cn.Open()
 
                 ' Lists the notes in date order, then by note number and line.

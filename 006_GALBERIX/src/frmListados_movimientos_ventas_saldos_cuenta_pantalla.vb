@@ -1,4 +1,4 @@
-Imports Sylania_Generador_Listados
+Imports Fenix_Generador_Listados
 
 Public Class frmListados_movimientos_ventas_saldos_cuenta_pantalla
 

@@ -11,15 +11,15 @@ Partial Public Class frmMenu
     ''' changes which permission is asked for.
     ''' </summary>
     Private Sub ListadosVentasLibroIVAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosVentasLibroIVAToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LIBRO IVA VENTAS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LIBRO IVA VENTAS") Then
             ' Sales reports that read invoice data first count queued sales vouchers whose state
             ' is still undetermined. A count of zero opens the report with no prompt. Any positive
             ' count, even 1, asks first.
-            If Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
+            If Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
                 ' The second button is the default, so pressing Enter does not continue by
                 ' accident. Only a No answer aborts; any other result falls through and opens the
                 ' report.
-                If Sylania_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > LIBRO IVA", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > LIBRO IVA", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
             End If
@@ -40,7 +40,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ArchivosComprasProveedoresToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosComprasProveedoresToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PROVEEDORES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "PROVEEDORES") Then
             With frmArchivos_proveedores
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -56,7 +56,7 @@ Partial Public Class frmMenu
     ''' payment-order listing, which checks IMPRIMIR under LISTADOS.
     ''' </summary>
     Private Sub MovimientosTesoreriaOrdenesPagoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MovimientosTesoreriaOrdenesPagoToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "MOVIMIENTOS", "ORDENES DE PAGO") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "MOVIMIENTOS", "ORDENES DE PAGO") Then
             With frmMovimientos_ordenes_pago
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -90,7 +90,7 @@ Partial Public Class frmMenu
         Me.Close()
     End Sub
     Private Sub ListadosMovimientosCompraFacturasToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientosCompraFacturasToolStripMenuItem1.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "FACTURAS DE COMPRA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "FACTURAS DE COMPRA") Then
             With frmListados_movimientos_compras_facturas
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -102,7 +102,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosMovimientosComprasFacturasPorConceptoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientosComprasFacturasPorConceptoToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "FACTURAS DE COMPRA POR CONCEPTO") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "FACTURAS DE COMPRA POR CONCEPTO") Then
             With frmListados_movimientos_compras_por_concepto
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -114,7 +114,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ArchivosComprasConceptosGastosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosComprasConceptosGastosToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "CONCEPTOS DE GASTO") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "CONCEPTOS DE GASTO") Then
             With frmArchivos_compras_conceptos_gastos
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -126,7 +126,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosComprasLibroIVAToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosComprasLibroIVAToolStripMenuItem1.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LIBRO IVA COMPRAS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LIBRO IVA COMPRAS") Then
             With frmListadosMovimientosComprasLibroIVA
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -138,7 +138,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosComprasResumenDeudaProveedoresToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosComprasResumenDeudaProveedoresToolStripMenuItem2.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "RESUMEN DE DEUDA DE PROVEEDORES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "RESUMEN DE DEUDA DE PROVEEDORES") Then
             With frmListados_movimientos_compras_resumen_deuda
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -150,7 +150,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosArchivosProveedoresToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosArchivosProveedoresToolStripMenuItem1.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE PROVEEDORES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE PROVEEDORES") Then
             With frmListados_archivos_proveedores
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -162,10 +162,10 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosVentasFacturasPorItemToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosVentasFacturasPorItemToolStripMenuItem1.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE FACTURAS POR ITEMS DE VENTA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE FACTURAS POR ITEMS DE VENTA") Then
             ' Same pending-queue guard as the IVA sales ledger; only the dialog caption differs.
-            If Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
-                If Sylania_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > LISTADO DE FACTURAS POR ITEM", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+            If Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
+                If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > LISTADO DE FACTURAS POR ITEM", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
             End If
@@ -181,7 +181,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosComprasArchivosConceptos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosComprasArchivosConceptos.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE CONCEPTOS DE GASTO") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE CONCEPTOS DE GASTO") Then
             With frmListados_archivos_conceptos_gasto
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -193,7 +193,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosComprasResumenCuentaProveedoresToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosComprasResumenCuentaProveedoresToolStripMenuItem3.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "RESUMEN DE CUENTA DE PROVEEDORES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "RESUMEN DE CUENTA DE PROVEEDORES") Then
             With frmListados_movimientos_compras_resumen_cuenta
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -205,7 +205,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ArchivosVentasClientesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosVentasClientesToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "CLIENTES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "CLIENTES") Then
             With frmArchivos_clientes
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -217,7 +217,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ArchivosVentasItemsVentaToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosVentasItemsVentaToolStripMenuItem3.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "ITEMS DE VENTA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "ITEMS DE VENTA") Then
             With frmArchivos_items_venta
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -229,11 +229,11 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosVentasResumenDeudaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosVentasResumenDeudaToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "RESUMEN DE DEUDA DE CLIENTES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "RESUMEN DE DEUDA DE CLIENTES") Then
             ' Debt summaries include sales vouchers, so they get the same pending-queue guard
             ' before opening.
-            If Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
-                If Sylania_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > VENTAS > RESUMEN DE DEUDA", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+            If Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
+                If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > VENTAS > RESUMEN DE DEUDA", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
             End If
@@ -249,10 +249,10 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosMovimientosVentasResumenCuentaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientosVentasResumenCuentaToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "RESUMEN DE CUENTA DE CLIENTES") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "RESUMEN DE CUENTA DE CLIENTES") Then
             ' Account statements run the same pending-queue guard as the debt summary.
-            If Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
-                If Sylania_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > VENTAS > RESUMEN DE CUENTA", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+            If Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
+                If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > VENTAS > RESUMEN DE CUENTA", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
             End If
@@ -268,7 +268,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosTesoreriaChequesTercerosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosTesoreriaChequesTercerosToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE CHEQUES DE TERCEROS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE CHEQUES DE TERCEROS") Then
             With frmListados_movimientos_tesoreria_cheques_terceros1
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -280,7 +280,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosTesoreriaChequesPropiosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosTesoreriaChequesPropiosToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE CHEQUES PROPIOS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE CHEQUES PROPIOS") Then
             With frmListados_movimien_tostesoreria_cheques_propios
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -296,7 +296,7 @@ Partial Public Class frmMenu
     ''' the wiring.
     ''' </summary>
     Private Sub ListadosTesoreriaPlanillaMovimientosToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosTesoreriaDiarioTesoreriaToolStripMenuItem3.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "DIARIO DE TESORERIA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "DIARIO DE TESORERIA") Then
             With frmListados_movimientos_tesoreria_diario
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -308,7 +308,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosTesoreriaMayoresToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosTesoreriaMayoresToolStripMenuItem1.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "MAYORES DE TESORERIA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "MAYORES DE TESORERIA") Then
             With frmListados_movimientos_tesoreria_mayor
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -320,10 +320,10 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosVentasFacturasToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosVentasFacturasToolStripMenuItem1.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE FACTURAS DE VENTA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE FACTURAS DE VENTA") Then
             ' The invoice listing runs the same pending-queue guard before opening.
-            If Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
-                If Sylania_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > VENTAS > FACTURAS", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+            If Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
+                If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > VENTAS > FACTURAS", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
             End If
@@ -341,7 +341,7 @@ Partial Public Class frmMenu
     Private Sub ListadosVentasRecibosXToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosVentasRecibosXToolStripMenuItem.Click
         ' This listing has no pending-queue check and opens regardless of undetermined queued
         ' invoices.
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE RECIBOS X") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE RECIBOS X") Then
             With frmListados_movimientos_ventas_recibos
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -353,7 +353,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosComprasOrdenesPagoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosComprasOrdenesPagoToolStripMenuItem1.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE ORDENES DE PAGO") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE ORDENES DE PAGO") Then
             With frmListados_movimientos_compras_ordenes_pago
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -368,7 +368,7 @@ Partial Public Class frmMenu
     ''' Bound through Handles to the DDJJ gross income item, whatever the method is named.
     ''' </summary>
     Private Sub IngresosBrutosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosDDJJIngresosBrutosToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "DDJJ - INGRESOS BRUTOS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "DDJJ - INGRESOS BRUTOS") Then
             With frmListados_movimientos_ingresos_brutos
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -390,7 +390,7 @@ Partial Public Class frmMenu
         MovimientosComprasComprobantesToolStripMenuItem_Click(sender, e)
     End Sub
     Private Sub ArchivosComprasRegimenesPercepcionIVAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosComprasRegimenesPercepcionIVAToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "REGIMENES DE PERCEPCION DE IVA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "REGIMENES DE PERCEPCION DE IVA") Then
             With frmArchivos_compras_regimenes_percepcionIVA1
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -402,10 +402,10 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub ListadosMovimientosIVAF2002ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientosIVAF2002ToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "DDJJ - IVA F731") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "DDJJ - IVA F731") Then
             ' The tax filing report runs the same pending-queue guard as the other sales reports.
-            If Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
-                If Sylania_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > VENTAS > F.2002", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+            If Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_CANTIDAD_PENDIENTES > 0 Then
+                If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Existen comprobantes de venta en cola con estado indefinido que aún no han sido resueltos..." & vbNewLine & vbNewLine & "Ignorar y continuar?", "LISTADOS > MOVIMIENTOS > VENTAS > F.2002", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
             End If
@@ -421,7 +421,7 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub AyudaDescargarActualizaciónToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AyudaDescargarActualizaciónToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "AYUDA", "DESCARGAR ACTUALIZACION") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "AYUDA", "DESCARGAR ACTUALIZACION") Then
             ' ShowDialog blocks the menu until the download dialog is closed.
             frmDescargaSetup.ShowDialog()
         End If
@@ -441,7 +441,7 @@ Partial Public Class frmMenu
         End Try
     End Sub
     Private Sub ListadosHerramientaNumeracionHojasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosHerramientaNumeracionHojasToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "HERRAMIENTA DE NUMERACION DE HOJAS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "HERRAMIENTA DE NUMERACION DE HOJAS") Then
             ' This screen never gets an MDI parent, so it always opens as a standalone window,
             ' even in MDI mode.
             With frmListados_numerar_hojas
@@ -461,14 +461,14 @@ Partial Public Class frmMenu
 
     Private Sub ListadosDDJJRG3685ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ListadosRegimenInformativoRG3685ToolStripMenuItem3.Click
         ' This option opens nothing; it only points the user to the DDJJ - IVA Digital option.
-        Sylania_Mensajes_Pantalla.oMessageBox.MostrarExclamacion("Ingresar por la opción DDJJ -IVA Digital", "MENU > LISTADOS > DDJJ - RG 3685")
+        Fenix_Mensajes_Pantalla.oMessageBox.MostrarExclamacion("Ingresar por la opción DDJJ -IVA Digital", "MENU > LISTADOS > DDJJ - RG 3685")
     End Sub
 
     ''' <summary>
     ''' The receipts-per-invoice control has no pending-queue check, unlike the invoice listings.
     ''' </summary>
     Private Sub ListadosMovimientosVentasControlesFacturasRecibosXToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ListadosMovimientosVentasControlesFacturasRecibosXToolStripMenuItem3.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "CONTROL DE RECIBOS X POR FACTURA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "CONTROL DE RECIBOS X POR FACTURA") Then
             With frmListados_movimientos_ventas_control_facturas_recibos
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -483,14 +483,14 @@ Partial Public Class frmMenu
 
 #Region "MENU --> MOVIMIENTOS"
     Private Sub Movimientos_ventas_facturacion_ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Movimientos_ventas_facturacion_ToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "MOVIMIENTOS", "FACTURAS DE VENTA") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "MOVIMIENTOS", "FACTURAS DE VENTA") Then
             ' Messages accumulate here so further preconditions can add to one combined error; any
             ' non-empty text blocks the screen.
             Dim mMENSAJE As String = ""
 
             ' Invoicing needs at least one salesperson. With SELECT_COUNT = 0 the error is shown
             ' and the invoicing form is not opened.
-            If Sylania_Datos_GT.oTABLA_VENDEDORES.SELECT_COUNT = 0 Then
+            If Fenix_Datos_GT.oTABLA_VENDEDORES.SELECT_COUNT = 0 Then
                 mMENSAJE = mMENSAJE & "No hay registros en la tabla de vendedores." & vbNewLine & vbNewLine
             End If
 
@@ -517,7 +517,7 @@ Partial Public Class frmMenu
     ''' the ARCHIVOS entry permission, not a report.
     ''' </summary>
     Private Sub ToolStripMenuItem4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "FAMILIAS DE ITEMS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "FAMILIAS DE ITEMS") Then
             With frmArchivos_familias
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -533,7 +533,7 @@ Partial Public Class frmMenu
     ''' item.
     ''' </summary>
     Private Sub ListadosArchivosRubrosToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosArchivosFamiliasItemsVentaToolStripMenuItem5.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE FAMILIA DE ITEMS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE FAMILIA DE ITEMS") Then
             With frmListados_archivos_familia_items_venta
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -548,7 +548,7 @@ Partial Public Class frmMenu
     ''' Bound through Handles to the price lists item; the method name does not match the menu item.
     ''' </summary>
     Private Sub ArchivosListasPrecioToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosListasPreciosToolStripMenuItem5.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "LISTAS DE PRECIOS") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "ARCHIVOS", "LISTAS DE PRECIOS") Then
             With frmArchivos_listas_precios
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
@@ -563,17 +563,17 @@ Partial Public Class frmMenu
 
 #Region "MENU --> SEGURIDAD"
     Private Sub SeguridadAdministracionDeUsuariosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeguridadAdministracionDeUsuariosToolStripMenuItem.Click
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Sylania_Datos_GT.mDB.USUARIO, "GESTION", "SEGURIDAD", "ADMINISTRACION") Then
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.INGRESO(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "SEGURIDAD", "ADMINISTRACION") Then
             ' User administration runs inside the security library; this form only gates entry to
             ' it.
-            Sylania_Seguridad_SQLServer_GT.oSeguridad.AbmUsuarios()
+            Fenix_Seguridad_SQLServer_GT.oSeguridad.AbmUsuarios()
         End If
     End Sub
     Private Sub SeguridadLoginToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeguridadLoginToolStripMenuItem.Click
         ' Login is seeded with the user name from local configuration. The status label changes
         ' only on success, so a cancelled or failed login leaves the previous user shown.
-        If Sylania_Seguridad_SQLServer_GT.oSeguridad.Login(ZenlaNix.oConfiguracionLocal.USUARIO) Then
-            UsuarioToolStripStatusLabel.Text = Sylania_Datos_GT.mDB.USUARIO
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.Login(ZenlaNix.oConfiguracionLocal.USUARIO) Then
+            UsuarioToolStripStatusLabel.Text = Fenix_Datos_GT.mDB.USUARIO
         End If
     End Sub
 #End Region

@@ -5,7 +5,7 @@ Imports Fenix_Generador_Listados.oEmpresa_Crystal
 Imports ZenlaNix
 Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Generador_Listados.oListadoImprimir
-Imports Fenix_Generacion_Facturas_Borrador_GT
+Imports Fenix_Generacion_Factuas_Borrador_GT
 Imports Fenix_Generador_Listados.oListadoCrystalReports
 Imports System.Data.SqlClient
 Imports Fenix_Mensajes_Pantalla.oMessageBox

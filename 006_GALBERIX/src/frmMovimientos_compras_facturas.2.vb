@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports ZenlaNix
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Seguridad_SQLServer_GT
 
 Partial Public Class frmMovimientos_compras_facturas
     Inherits System.Windows.Forms.Form

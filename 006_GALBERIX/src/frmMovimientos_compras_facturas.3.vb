@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Mensajes_Pantalla
 
 Partial Public Class frmMovimientos_compras_facturas
     Inherits System.Windows.Forms.Form

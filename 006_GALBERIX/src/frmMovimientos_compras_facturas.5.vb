@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla.oMessageBox
-Imports Sylania_Seguridad_SQLServer_GT.oSeguridad
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Seguridad_SQLServer_GT.oSeguridad
 
 
 Partial Public Class frmMovimientos_compras_facturas

@@ -1,6 +1,6 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Partial Public Class frmMovimientos_compras_facturas_A
     Inherits System.Windows.Forms.Form
 
@@ -23,10 +23,10 @@ Partial Public Class frmMovimientos_compras_facturas_A
         txtImporte_otros_tributos.Text = Format(0, "###,###,##0.00")
         txtImporte_total.Text = Format(0, "###,###,##0.00")
 
-        If Sylania_Datos_GT.oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT) <> "" Then
+        If Fenix_Datos_GT.oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT) <> "" Then
             ' The accounting date is prefilled from the company setting, leaving the first two
             ' mask positions blank. They are selected so the user types only the day.
-            txtFecha_contable.Text = "  /" & Sylania_Datos_GT.oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT)
+            txtFecha_contable.Text = "  /" & Fenix_Datos_GT.oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT)
             txtFecha_contable.SelectionStart = 0
             txtFecha_contable.SelectionLength = 2
         End If
@@ -115,7 +115,7 @@ Partial Public Class frmMovimientos_compras_facturas_A
                         txtImporte_pagado.Text = Format(SIGNO * CDec(drFACTURA("IMPORTE_PAGADO")), "###,###,##0.00")
                         ' The current-account balance belongs to the whole supplier, not to this
                         ' document, so it is shown without SIGNO.
-                        txtImporte_saldo_ctacte.Text = Format(Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_CTACTE(CInt(drFACTURA("NUMERO_PROVEEDOR")), Date.MinValue, Date.MinValue), "###,###,##0.00")
+                        txtImporte_saldo_ctacte.Text = Format(Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_CTACTE(CInt(drFACTURA("NUMERO_PROVEEDOR")), Date.MinValue, Date.MinValue), "###,###,##0.00")
                     Else
                         txtImporte_pagado.Text = Format(0, "###,###,##0.00")
                         txtImporte_saldo_ctacte.Text = Format(0, "###,###,##0.00") 'LOS SALDOS DE CTACTE EVENTUAL DEBEN SER 0 PORQUE SON EN EL MOMENTO, A VECES EL PROVEEDOR VTA A UNO O UNO A OTRO
@@ -140,15 +140,15 @@ Partial Public Class frmMovimientos_compras_facturas_A
                     adItems.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     adItems.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
 
-                    Dim dsCOMPRAS_FACTURAS As New Sylania_Datos_GT.DataSetCOMPRAS_FACTURAS
+                    Dim dsCOMPRAS_FACTURAS As New Fenix_Datos_GT.DataSetCOMPRAS_FACTURAS
                     adItems.Fill(dsCOMPRAS_FACTURAS.COMPRAS_FACTURAS_ITEMS)
 
                     For IT As Integer = 0 To dsCOMPRAS_FACTURAS.COMPRAS_FACTURAS_ITEMS.Count - 1
-                        Dim dRowCOMPRAS_FACTURAS As Sylania_Datos_GT.DataSetCOMPRAS_FACTURAS.COMPRAS_FACTURAS_ITEMSRow = dsCOMPRAS_FACTURAS.COMPRAS_FACTURAS_ITEMS.Item(IT)
+                        Dim dRowCOMPRAS_FACTURAS As Fenix_Datos_GT.DataSetCOMPRAS_FACTURAS.COMPRAS_FACTURAS_ITEMSRow = dsCOMPRAS_FACTURAS.COMPRAS_FACTURAS_ITEMS.Item(IT)
 
                         Dim r_ITEMS As DataSetMovimientos_compras_facturas_A.ITEMSRow = dsMovimientos_compras_facturas_A.ITEMS.NewITEMSRow
                         r_ITEMS.TIPO_CONCEPTO = dRowCOMPRAS_FACTURAS.TIPO_CONCEPTO
-                        r_ITEMS.DESCRIPCION_TIPO_CONCEPTO = Sylania_Datos_GT.oTIPOS_CONCEPTO_COMPRA.SELECT_DESCRIPCION(dRowCOMPRAS_FACTURAS.TIPO_CONCEPTO).Substring(0, 1)
+                        r_ITEMS.DESCRIPCION_TIPO_CONCEPTO = Fenix_Datos_GT.oTIPOS_CONCEPTO_COMPRA.SELECT_DESCRIPCION(dRowCOMPRAS_FACTURAS.TIPO_CONCEPTO).Substring(0, 1)
                         r_ITEMS.CODIGO = dRowCOMPRAS_FACTURAS.CODIGO
                         r_ITEMS.DESCRIPCION = dRowCOMPRAS_FACTURAS.DESCRIPCION
                         r_ITEMS.UNIDAD_MEDIDA = dRowCOMPRAS_FACTURAS.UNIDAD_MEDIDA

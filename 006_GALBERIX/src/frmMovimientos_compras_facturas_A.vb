@@ -34,7 +34,7 @@ Partial Public Class frmMovimientos_compras_facturas_A
     ''' assigned. Until set, they hold 0, False or the enum's zero value.
     ''' </summary>
     Public PARAMETRO_REGISTRO As Integer
-    Public PARAMETRO_TIPO_CONTROL_ENTREGA As Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM
+    Public PARAMETRO_TIPO_CONTROL_ENTREGA As Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM
     ''' <summary>
     ''' Short limits the warehouse number to the range -32768 to 32767.
     ''' </summary>

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 
 Partial Public Class frmMovimientos_compras_facturas_CB
     Inherits System.Windows.Forms.Form
@@ -83,15 +83,15 @@ Partial Public Class frmMovimientos_compras_facturas_CB
         Dim lNumero_proveedor As Integer
 
         If Integer.TryParse(txtNumero_proveedor.Text, lNumero_proveedor) Then
-            If Not Sylania_Datos_GT.oTABLA_PROVEEDORES.EXISTE(lNumero_proveedor) Then
+            If Not Fenix_Datos_GT.oTABLA_PROVEEDORES.EXISTE(lNumero_proveedor) Then
                 ' NO EXISTE EL PROVEEDOR
             Else
 
-                Using lConexion As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using lConexion As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     lConexion.Open()
 
                     Using lComando As New SqlClient.SqlCommand("SELECT * FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", lConexion)
-                        lComando.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                        lComando.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                         lComando.Parameters.AddWithValue("@NUMERO", lNumero_proveedor)
                         Dim lLector As SqlClient.SqlDataReader = lComando.ExecuteReader
 
@@ -118,7 +118,7 @@ Partial Public Class frmMovimientos_compras_facturas_CB
                     End Using
                 End Using
 
-                txtImporte_saldo_ctacte.Text = Format(Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_CTACTE(lNumero_proveedor, Nothing, Nothing), "###,###,##0.00")
+                txtImporte_saldo_ctacte.Text = Format(Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_CTACTE(lNumero_proveedor, Nothing, Nothing), "###,###,##0.00")
 
             End If
         End If

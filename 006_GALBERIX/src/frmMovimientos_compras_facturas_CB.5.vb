@@ -1,17 +1,17 @@
 Option Explicit On
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.oBAS_MODA
-Imports Sylania_Datos_GT.oCOMPROBANTES
-Imports Sylania_Datos_GT.mCOMPROBANTES_TIPOS
-Imports Sylania_Datos_GT.mVariablesGlobales
-Imports Sylania_Datos_GT.mVariables
-Imports Sylania_Datos_GT.oTIPOS_CONCEPTO_COMPRA
-Imports Sylania_Datos_GT.oTIPOS_RRHH
-Imports Sylania_Datos_GT.oASIENTOS_COSTOS_DESTINOS
-Imports Sylania_Datos_GT.oCHEQUES
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.oBAS_MODA
+Imports Fenix_Datos_GT.oCOMPROBANTES
+Imports Fenix_Datos_GT.mCOMPROBANTES_TIPOS
+Imports Fenix_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT.mVariables
+Imports Fenix_Datos_GT.oTIPOS_CONCEPTO_COMPRA
+Imports Fenix_Datos_GT.oTIPOS_RRHH
+Imports Fenix_Datos_GT.oASIENTOS_COSTOS_DESTINOS
+Imports Fenix_Datos_GT.oCHEQUES
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Mensajes_Pantalla
 
 
 Partial Public Class frmMovimientos_compras_facturas_CB

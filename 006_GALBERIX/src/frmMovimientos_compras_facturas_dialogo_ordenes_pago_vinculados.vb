@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 Imports System.Data.SQLClient
 Public Class frmMovimientos_compras_facturas_dialogo_ordenes_pago_vinculados
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports GT.DataSetMovimientos_compras_tiques_bascula
+Imports GALBERIX.DataSetMovimientos_compras_tiques_bascula
 Imports System.Globalization
 
 Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula_seleccion

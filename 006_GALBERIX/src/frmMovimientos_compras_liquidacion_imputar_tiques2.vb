@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmMovimientos_compras_liquidacion_imputar_tiques2
     ''' <summary>
@@ -28,7 +28,7 @@ Public Class frmMovimientos_compras_liquidacion_imputar_tiques2
 
         ' An empty code means no material filter; a non-empty one must exist before querying.
         If txtCodigo.Text <> "" Then
-            If Not Sylania_Datos_GT.oTABLA_ITEMS_VENTA.EXISTE(txtCodigo.Text) Then
+            If Not Fenix_Datos_GT.oTABLA_ITEMS_VENTA.EXISTE(txtCodigo.Text) Then
                 oMessageBox.MostrarError("Código de materia prima inexistente.", NOMBRE_MODULO & " > Actualizar", "", Nothing)
                 Exit Sub
             End If
@@ -220,7 +220,7 @@ Public Class frmMovimientos_compras_liquidacion_imputar_tiques2
             Exit Sub
         Else
             txtCodigo.Text = CODIGO
-            txtDescripcion.Text = Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(CODIGO, Nothing)
+            txtDescripcion.Text = Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(CODIGO, Nothing)
             Exit Sub
         End If
 

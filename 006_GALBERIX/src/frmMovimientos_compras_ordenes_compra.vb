@@ -4,7 +4,7 @@ Imports Fenix_Datos_GT.mDB
 Imports Fenix_Datos_GT.mCONSTANTES
 Imports Fenix_Datos_GT.mSQL
 Imports ZenlaNix
-Imports Fenix_GeneradorListados
+Imports Fenix_Generador_Listados
 Imports Fenix_Mensajes_Pantalla
 Imports Fenix_Mensajes_Pantalla.oMessageBox
 Imports System.Security.Permissions

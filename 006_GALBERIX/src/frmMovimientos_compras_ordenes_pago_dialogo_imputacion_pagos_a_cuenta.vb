@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 Public Class frmMovimientos_compras_ordenes_pago_dialogo_imputacion_pagos_a_cuenta
 
 #Region "Declaración de variables"

@@ -17,13 +17,13 @@ Public Class frmMovimientos_costos_asientos_mercderia_vendida
         ' --------------------------------------------------------------------
         ds = New DataSetMovimientos_costos_asientos_costos_mercaderia
         ' Only points of sale of the current REGISTRO_CUIT are loaded, passed as a parameter.
-        Using LOCAL_SqlDataAdapterTPV As New SqlClient.SqlDataAdapter(Sylania_Datos_GT.oTABLA_PUNTOS_VENTA.SQL & " WHERE TABLA_PUNTOS_VENTA.REGISTRO_CUIT = @REGISTRO_CUIT", Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            LOCAL_SqlDataAdapterTPV.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+        Using LOCAL_SqlDataAdapterTPV As New SqlClient.SqlDataAdapter(Fenix_Datos_GT.oTABLA_PUNTOS_VENTA.SQL & " WHERE TABLA_PUNTOS_VENTA.REGISTRO_CUIT = @REGISTRO_CUIT", Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            LOCAL_SqlDataAdapterTPV.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
             LOCAL_SqlDataAdapterTPV.Fill(ds.TABLA_PUNTOS_VENTA)
             For Each R As DataSetMovimientos_costos_asientos_costos_mercaderia.TABLA_PUNTOS_VENTARow In ds.TABLA_PUNTOS_VENTA
                 ' Integer.MinValue means the point of sale has no cost center, so only linked ones
                 ' start ticked.
-                If Sylania_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_REGISTRO_CENTRO_COSTO(R.NUMERO) <> Integer.MinValue Then
+                If Fenix_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_REGISTRO_CENTRO_COSTO(R.NUMERO) <> Integer.MinValue Then
                     R.CHECKED = True
                 End If
             Next
@@ -42,13 +42,13 @@ Public Class frmMovimientos_costos_asientos_mercderia_vendida
     Private Sub cmdAceptar_Click(sender As System.Object, e As System.EventArgs) Handles cmdAceptar.Click
 
         If PeriodoOk(txtPeriodo.Text) = False Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Período inválido.", "MOVIMIENTOS > COSTOS > ASIENTOS DE COSTO > Asistente de costo de mercadería vendida.", String.Empty, Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Período inválido.", "MOVIMIENTOS > COSTOS > ASIENTOS DE COSTO > Asistente de costo de mercadería vendida.", String.Empty, Nothing)
             Exit Sub
         End If
 
         ' The filter "CHECKED" matches the rows whose CHECKED value is True.
         If ds.TABLA_PUNTOS_VENTA.Select("CHECKED").Count = 0 Then
-            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No ha seleccionado los puntos de venta.", "MOVIMIENTOS > COSTOS > ASIENTOS DE COSTO > Asistente de costo de mercadería vendida.", String.Empty, Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No ha seleccionado los puntos de venta.", "MOVIMIENTOS > COSTOS > ASIENTOS DE COSTO > Asistente de costo de mercadería vendida.", String.Empty, Nothing)
             Exit Sub
         End If
 
@@ -71,8 +71,8 @@ Public Class frmMovimientos_costos_asientos_mercderia_vendida
         ' Leaving a ticked row without a cost center is cancelled, keeping the user on that row.
         If CBool(dg.Rows(e.RowIndex).Cells("dgcChecked").Value) Then
             'checked
-            If Sylania_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_REGISTRO_CENTRO_COSTO(LOCAL_NUMERO) = Integer.MinValue Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("El punto de venta no está asociado a un centro de costo.", "MOVIMIENTOS > COSTOS > ASIENTOS DE COSTOS > Asistente de costo de mercadería vendida.", "Ingrese por parámetros > puntos de venta y actualice.", Nothing)
+            If Fenix_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_REGISTRO_CENTRO_COSTO(LOCAL_NUMERO) = Integer.MinValue Then
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El punto de venta no está asociado a un centro de costo.", "MOVIMIENTOS > COSTOS > ASIENTOS DE COSTOS > Asistente de costo de mercadería vendida.", "Ingrese por parámetros > puntos de venta y actualice.", Nothing)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -84,7 +84,7 @@ Public Class frmMovimientos_costos_asientos_mercderia_vendida
         ' These rows change in the DataTable and never pass through RowValidating, so the cost
         ' center check is repeated here.
         For Each R As DataSetMovimientos_costos_asientos_costos_mercaderia.TABLA_PUNTOS_VENTARow In ds.TABLA_PUNTOS_VENTA
-            If Sylania_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_REGISTRO_CENTRO_COSTO(R.NUMERO) <> Integer.MinValue Then
+            If Fenix_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_REGISTRO_CENTRO_COSTO(R.NUMERO) <> Integer.MinValue Then
                 R.CHECKED = True
             End If
         Next
@@ -103,6 +103,6 @@ Public Class frmMovimientos_costos_asientos_mercderia_vendida
     End Sub
 
     Private Sub txtPeriodo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPeriodo.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NUMERICO)
     End Sub
 End Class

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
 ''' <summary>
 ''' Dialog for one expense line of a purchase order. The caller sets the PARAMETRO_ fields before
 ''' showing it, then reads CANCELADO and CANTIDAD. The form is hidden rather than closed, so those

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Dialog that lists a supplier's purchase invoices for one payment order. The caller sets the
@@ -76,7 +76,7 @@ Public Class frmMovimientos_ordenes_pago_compras_facturas
         ' to unchecked.
         dtCOMPRAS_FACTURAS.Rows.Clear()
 
-        Using cn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             ' Keeps the following " AND " valid when no date was given.
             If SQL_WHERE = "" Then SQL_WHERE = "1 = 1"
@@ -90,7 +90,7 @@ Public Class frmMovimientos_ordenes_pago_compras_facturas
                 "LEFT JOIN TIPOS_COMPROBANTE " &
                 "ON TIPOS_COMPROBANTE.TIPO = COMPRAS_FACTURAS.TIPO_COMPROBANTE " &
                 "WHERE COMPRAS_FACTURAS.TIPO_INTERNO <> " & eTipoInterno.PedidosClientes & " AND " &
-                "COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND " &
+                "COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND " &
                 "COMPRAS_FACTURAS.NUMERO_PROVEEDOR = " & PARAMETRO_NUMERO_PROVEEDOR & " AND " &
                 "COMPRAS_FACTURAS.ANULADO = 0 AND " &
                 "COMPRAS_FACTURAS.IMPORTE_TOTAL - COMPRAS_FACTURAS.IMPORTE_PAGADO - COMPRAS_FACTURAS.IMPORTE_OTROS_CREDITOS <> 0 AND " &
@@ -118,7 +118,7 @@ Public Class frmMovimientos_ordenes_pago_compras_facturas
                 "FROM COMPRAS_FACTURAS " &
                 "LEFT JOIN TIPOS_COMPROBANTE " &
                 "ON TIPOS_COMPROBANTE.TIPO = COMPRAS_FACTURAS.TIPO_COMPROBANTE " &
-                "WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND " &
+                "WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND " &
                 "COMPRAS_FACTURAS.NUMERO_PROVEEDOR = " & PARAMETRO_NUMERO_PROVEEDOR & " AND " &
                 SQL_WHERE & " AND " &
                 "EXISTS (" &

@@ -1,6 +1,6 @@
 #Region "Imports"
 
-Imports GT.DataSetMovimientos_tesoreria_ordenes_pago
+Imports GALBERIX.DataSetMovimientos_tesoreria_ordenes_pago
 Imports Fenix_Datos_GT.mDB
 Imports Fenix_Datos_GT.mTiposGeneral
 Imports Fenix_Datos_GT.DataSetORDENES_PAGO

@@ -5,8 +5,8 @@ Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.mTiposGeneral
 Imports Fenix_Datos_GT.mTiposTesoreria
 Imports Fenix_Mensajes_Pantalla
-Imports GT.Module1
-Imports GT.DataSetMovimientos_tesoreria_ordenes_pago
+Imports GALBERIX.Module1
+Imports GALBERIX.DataSetMovimientos_tesoreria_ordenes_pago
 Imports Fenix_Datos_GT.mDB
 Imports Fenix_Datos_GT.Module2
 

@@ -457,7 +457,7 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
     Private Function IMPORTE_RETENCIONES() As Decimal
         Dim Importe_retencion_IIBB_Y_SUSS As Decimal
 
-        For Each dr As Sylania_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow In dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Rows
+        For Each dr As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow In dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Rows
 
             ' Only medium types 20 to 24 are counted, each adding credit minus debit.
             If dr.TIPO_MEDIO_PAGO = 20 Or dr.TIPO_MEDIO_PAGO = 21 Or dr.TIPO_MEDIO_PAGO = 22 Or dr.TIPO_MEDIO_PAGO = 23 Or dr.TIPO_MEDIO_PAGO = 24 Then

@@ -1,8 +1,8 @@
 Imports Fenix_Datos_GT.mDB
 Imports Fenix_Datos_GT.oTABLA_NUMERADORES_SUCURSALES
 Imports Fenix_Datos_GT
-Imports Fenix_Codigo_Estatico_Impresion_GT.mImpresion_Formularios
-Imports Fenix_Generacion_Facturas_Borrador_GT.mFacturasBorrador
+Imports Fenix_Impresion_preimpreso_GT.mImpresion_Formularios
+Imports Fenix_Generacion_Factuas_Borrador_GT.mFacturasBorrador
 Imports Fenix_Mensajes_Pantalla
 Imports EvriRex.oDriver_IF
 Imports Fenix_Codigo_Impuestos_Dinamico_GT.mCalculos
@@ -10,7 +10,7 @@ Imports Fenix_Codigo_Impuestos_Dinamico_GT.mCalculos.CValida_alicuota_retencion_
 Imports Fenix_Codigo_Impuestos_Dinamico_GT.mCalculos.TIPO_VALIDA_ALICUOTA
 Imports Fenix_Seriales_GT
 Imports Fenix_Generador_Listados.oListados
-Imports Fenix_Codigo_Estatico_Impresion_GT.mImpresion_Formularios.oImpresion_Preimpreso
+Imports Fenix_Impresion_preimpreso_GT.mImpresion_Formularios.oImpresion_Preimpreso
 Imports Fenix_Encripta_Lib.oEncripta
 Imports System.Drawing.Printing
 

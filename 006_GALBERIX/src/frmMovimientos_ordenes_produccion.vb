@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Seguridad_SQLServer_GT
 Imports ZenlaNix
 Imports System.Data.SqlClient
 Imports Gma.QrCodeNet.Encoding

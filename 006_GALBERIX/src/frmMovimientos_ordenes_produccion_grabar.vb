@@ -1,14 +1,14 @@
 Imports System.Data.SqlClient
 Imports System.Data.Sql
 Imports System.Math
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.oTABLA_COMPROBANTES
-Imports Sylania_Datos_GT.oTABLA_ITEMS_VENTA
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.oTABLA_COMPROBANTES
+Imports Fenix_Datos_GT.oTABLA_ITEMS_VENTA
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla.oMessageBox
 
 Public Class frmMovimientos_ordenes_produccion_grabar
 

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Mensajes_Pantalla
 
 Partial Public Class frmMovimientos_recibos
     Inherits System.Windows.Forms.Form
@@ -148,7 +148,7 @@ Partial Public Class frmMovimientos_recibos
                 Exit For
             End If
 
-            Dim cRegistro As Integer = Sylania_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.Ventas, mDB.P_NUMERO_LOCAL, REGISTRO)
+            Dim cRegistro As Integer = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.Ventas, mDB.P_NUMERO_LOCAL, REGISTRO)
             ' The loop stops once third-party cheques from this receipt's treasury entry have
             ' already been passed on or deposited.
             If oASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS.SELECT_EXISTE_CHEQUES_TERCEROS_USADOS(mDB.P_NUMERO_LOCAL, cRegistro) Then
@@ -233,10 +233,10 @@ Partial Public Class frmMovimientos_recibos
 
             ' All payment detail below is loaded by this treasury register, not by the receipt
             ' register.
-            Dim cRegistro As Integer = Sylania_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.Ventas, mDB.P_NUMERO_LOCAL, REGISTRO)
-            Dim DtsAT As New Sylania_Datos_GT.DataSetASIENTOS_TESORERIA
-            Dim RetencionSufridaIVA As New Sylania_Datos_GT.mTiposGeneral.TRetencionSufridaIVA
-            Dim RetencionPracticadaGanancias As New Sylania_Datos_GT.mTiposGeneral.TRetencionPracticadaGanancias
+            Dim cRegistro As Integer = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.Ventas, mDB.P_NUMERO_LOCAL, REGISTRO)
+            Dim DtsAT As New Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
+            Dim RetencionSufridaIVA As New Fenix_Datos_GT.mTiposGeneral.TRetencionSufridaIVA
+            Dim RetencionPracticadaGanancias As New Fenix_Datos_GT.mTiposGeneral.TRetencionPracticadaGanancias
 
 
             Using oConn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)

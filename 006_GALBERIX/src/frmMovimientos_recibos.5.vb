@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Mensajes_Pantalla
 Imports AlsaTro
 
 Partial Public Class frmMovimientos_recibos

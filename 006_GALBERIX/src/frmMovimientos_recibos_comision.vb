@@ -1,10 +1,10 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTablas
-Imports Sylania_Datos_GT.mFacturasTipos
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTablas
+Imports Fenix_Datos_GT.mFacturasTipos
+Imports Fenix_Datos_GT.mTiposGeneral
 
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmMovimientos_recibos_comision
 

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Mensajes_Pantalla
 
 Partial Public Class frmMovimientos_recibos_grabar
     Inherits System.Windows.Forms.Form

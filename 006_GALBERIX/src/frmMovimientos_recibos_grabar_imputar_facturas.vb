@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Public Class frmMovimientos_recibos_grabar_imputar_facturas
     ''' <summary>
     ''' This stays True unless Aceptar succeeds. Hide rather than Close keeps the form and its

@@ -1,10 +1,10 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.Module1
-Imports Sylania_Datos_GT.Module2
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.Module1
+Imports Fenix_Datos_GT.Module2
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Screen that collects the count data and saves an automatic stock adjustment. The caller reads

@@ -6,7 +6,7 @@ Imports Fenix_Datos_GT.mDB
 
 Imports Fenix_Seguridad_SQLServer_GT
 
-Imports GT.Module1
+Imports GALBERIX.Module1
 
 Imports System.Data.SqlClient
 

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.DataSetASIENTOS_TESORERIA
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
 
 
 Partial Public Class frmMovimientos_tesoreria_pagos
@@ -22,8 +22,8 @@ Partial Public Class frmMovimientos_tesoreria_pagos
             ' selected. The text is converted implicitly to Short, so a non-numeric or
             ' out-of-range code raises a conversion error before any dialog opens.
             Dim codigo_medio_pago As Short = Me.lv.SelectedItems(0).SubItems(Me.lvcCodigo.Index).Text
-            Dim tipo_medio_pago As TiposMedioPagoENUM = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MEDIO_PAGO(codigo_medio_pago)
-            Dim codigo_cuenta_tesoreria As Short = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
+            Dim tipo_medio_pago As TiposMedioPagoENUM = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MEDIO_PAGO(codigo_medio_pago)
+            Dim codigo_cuenta_tesoreria As Short = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
             ' Starts True and is set to False by every branch that records a row. TOTALIZA runs at
             ' the end only when it is False. A cancelled dialog, a rejected duplicate cheque or
             ' any Exit Sub keeps it True, so the totals are not touched.
@@ -48,8 +48,8 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                     With My.Forms.frmMovimientos_valores_efectivo
 
 
-                        .Text = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
-                        .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .Text = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                        .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
 
                         If Not row_imputaciones_tesoreria_existente Is Nothing Then
                             ' Pre-fills the dialog with the stored amount so an edit starts from
@@ -74,19 +74,19 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                             End If
 
                             row_imputaciones_tesoreria_existente.CODIGO_CUENTA = codigo_cuenta_tesoreria
-                            row_imputaciones_tesoreria_existente.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(codigo_cuenta_tesoreria)
+                            row_imputaciones_tesoreria_existente.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(codigo_cuenta_tesoreria)
                             row_imputaciones_tesoreria_existente.TIPO_MEDIO_PAGO = tipo_medio_pago
-                            row_imputaciones_tesoreria_existente.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                            row_imputaciones_tesoreria_existente.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                             row_imputaciones_tesoreria_existente.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                            row_imputaciones_tesoreria_existente.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
-                            row_imputaciones_tesoreria_existente.DETALLE = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria_existente.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria_existente.DETALLE = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                             row_imputaciones_tesoreria_existente.IMPORTE_DEBE = 0
                             ' CDec of an empty or non-numeric amount raises a conversion error, so
                             ' the dialog must return a number here.
                             row_imputaciones_tesoreria_existente.IMPORTE_HABER = CDec(.txtImporte.Text)
-                            row_imputaciones_tesoreria_existente.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
-                            row_imputaciones_tesoreria_existente.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                            row_imputaciones_tesoreria_existente.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                            row_imputaciones_tesoreria_existente.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
+                            row_imputaciones_tesoreria_existente.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                            row_imputaciones_tesoreria_existente.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
 
                             ' The existing row already belongs to the table, so it must not be
                             ' added again, because adding a row already attached to a DataTable
@@ -117,10 +117,10 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                     With My.Forms.frmMovimientos_valores_otros_valores
 
-                        .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                         .txtCodigo_cuenta.SelectedValue = codigo_cuenta_tesoreria
 
-                        .txtDetalle.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtDetalle.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
 
                         .ShowDialog()
 
@@ -137,17 +137,17 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                             Dim row_imputaciones_tesoreria As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
 
                             row_imputaciones_tesoreria.CODIGO_CUENTA = .txtCodigo_cuenta.SelectedValue
-                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
+                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
                             row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                             row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                             row_imputaciones_tesoreria.DETALLE = .txtDetalle.Text
                             row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                             row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte.Text)
-                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
-                            row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                            row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
+                            row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                            row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                             row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
 
                             Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(row_imputaciones_tesoreria)
@@ -164,12 +164,12 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                     With My.Forms.frmMovimientos_tesoreria_pagos_cheque_tercero
                         .PARAMETRO_NUMERO_LOCAL = Me.PARAMETRO_NUMERO_LOCAL_MOVIMIENTO
-                        .PARAMETRO_REGISTRO_ASIENTO_TESORERIA = Sylania_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(Me.PARAMETRO_TIPO_MOVIMIENTO, Me.PARAMETRO_NUMERO_LOCAL_MOVIMIENTO, Me.PARAMETRO_REGISTRO_MOVIMIENTO)
+                        .PARAMETRO_REGISTRO_ASIENTO_TESORERIA = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(Me.PARAMETRO_TIPO_MOVIMIENTO, Me.PARAMETRO_NUMERO_LOCAL_MOVIMIENTO, Me.PARAMETRO_REGISTRO_MOVIMIENTO)
                         ' The voucher's live cheque table is passed by reference, so the dialog
                         ' sees the third-party cheques already recorded in this voucher.
                         .PARAMETRO_TABLA_CHEQUES_SELECCIONADOS = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS
                         .PARAMETRO_FECHA_COMPROBANTE = Me.PARAMETRO_FECHA
-                        .PARAMETRO_CODIGO_CUENTA_TESORERIA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
+                        .PARAMETRO_CODIGO_CUENTA_TESORERIA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
                         .ShowDialog()
 
                         If Not .CANCELADO Then
@@ -189,15 +189,15 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                                 row_imputaciones_tesoreria.CODIGO_CUENTA = lvi.SubItems(.lvcCodigo_cuenta.Index).Text
                                 row_imputaciones_tesoreria.DESCRIPCION_CUENTA = lvi.SubItems(.lvcDescripcion_cuenta.Index).Text
                                 row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                                 row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                                 ' Builds the detail as "CHEQUE " + bank + " Nº " + cheque number +
                                 ' " DEL " + issue date, all as shown in the dialog's list.
                                 row_imputaciones_tesoreria.DETALLE = "CHEQUE " & lvi.SubItems(.lvcBanco.Index).Text & " Nº " & lvi.SubItems(.lvcNumero_cheque.Index).Text & " DEL " & lvi.SubItems(.lvcFecha_emision.Index).Text
                                 row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                                 row_imputaciones_tesoreria.IMPORTE_HABER = CDec(lvi.SubItems(.lvcImporte.Index).Text)
-                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
+                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
                                 ' Third-party cheques are always recorded in pesos at exchange
                                 ' rate 1, whatever currency the payment method has. Every other
                                 ' branch looks up the currency and rate from the method.
@@ -238,7 +238,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                                 If CByte(.txtTipo_entrega_cheque.SelectedIndex) = 2 Then
                                     row_tesoreria_cheque_tercero.DEPOSITO_CODIGO_BANCO = .DEPOSITO_CODIGO_BANCO
                                     row_tesoreria_cheque_tercero.DEPOSITO_CODIGO_SUCURSAL = .DEPOSITO_CODIGO_SUCURSAL
-                                    row_tesoreria_cheque_tercero.DEPOSITO_NOMBRE_BANCO = Sylania_Datos_GT.oTABLA_BANCOS.SELECT_NOMBRE(.DEPOSITO_CODIGO_BANCO)
+                                    row_tesoreria_cheque_tercero.DEPOSITO_NOMBRE_BANCO = Fenix_Datos_GT.oTABLA_BANCOS.SELECT_NOMBRE(.DEPOSITO_CODIGO_BANCO)
                                     row_tesoreria_cheque_tercero.DEPOSITO_NUMERO_CUENTA = .DEPOSITO_NUMERO_CUENTA
                                 Else
                                     row_tesoreria_cheque_tercero.DEPOSITO_CODIGO_BANCO = ""
@@ -272,17 +272,17 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                     With My.Forms.frmMovimientos_tesoreria_pagos_cheque_propio
 
-                        .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                         .txtCodigo_cuenta.SelectedValue = codigo_cuenta_tesoreria
 
                         ' The dialog's bank is pre-selected only when the payment method has a
                         ' bank code configured. That code is a string and must convert with CInt.
-                        If Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_CODIGO_BANCO(codigo_medio_pago) <> "" Then
-                            .txtCodigo_banco.SelectedValue = CInt(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_CODIGO_BANCO(codigo_medio_pago))
+                        If Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_CODIGO_BANCO(codigo_medio_pago) <> "" Then
+                            .txtCodigo_banco.SelectedValue = CInt(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_CODIGO_BANCO(codigo_medio_pago))
                         End If
 
                         .PARAMETRO_NUMERO_LOCAL_ASIENTO_TESORERIA = Me.PARAMETRO_NUMERO_LOCAL_MOVIMIENTO
-                        .PARAMETRO_REGISTRO_ASIENTO_TESORERIA = Sylania_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(Me.PARAMETRO_TIPO_MOVIMIENTO, Me.PARAMETRO_NUMERO_LOCAL_MOVIMIENTO, Me.PARAMETRO_REGISTRO_MOVIMIENTO)
+                        .PARAMETRO_REGISTRO_ASIENTO_TESORERIA = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(Me.PARAMETRO_TIPO_MOVIMIENTO, Me.PARAMETRO_NUMERO_LOCAL_MOVIMIENTO, Me.PARAMETRO_REGISTRO_MOVIMIENTO)
 
                         .ShowDialog()
 
@@ -298,7 +298,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                             For Each fila As DataRow In Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOS.Rows
                                 If fila.Item("BANCO").ToString = .txtCodigo_banco.Text And _
                                     fila.Item("NUMERO_CHEQUE").ToString = .txtNumero_cheque.Text Then
-                                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Número de cheque duplicado en este mismo comprobante." & vbCrLf & vbCrLf & "No se agrego el registro.", "MOVIMIENTOS > PAGOS > CHEQUE PROPIO > Agregar", "", Nothing)
+                                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Número de cheque duplicado en este mismo comprobante." & vbCrLf & vbCrLf & "No se agrego el registro.", "MOVIMIENTOS > PAGOS > CHEQUE PROPIO > Agregar", "", Nothing)
                                     flag_agrego_cheque = False
                                     Exit For
                                 End If
@@ -310,20 +310,20 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                                 Dim row_imputaciones_tesoreria As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
 
                                 row_imputaciones_tesoreria.CODIGO_CUENTA = .txtCodigo_cuenta.SelectedValue
-                                row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
+                                row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
                                 row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                                 row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                                 row_imputaciones_tesoreria.DETALLE = "CHEQUE " & .txtCodigo_banco.Text & " Nº " & .txtNumero_cheque.Text & " DEL " & .txtFecha_emision.Text
                                 row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                                 row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte.Text)
                                 ' Own cheques, bank items, transfers and deposits start as
                                 ' NO_CONCILIADO. Cash, other values, third-party cheques and
                                 ' retentions start as NO_INGRESADO.
-                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
-                                row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                                row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
+                                row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                                row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                                 row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
                                 Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(row_imputaciones_tesoreria)
 
@@ -332,9 +332,9 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                                 ' Bank code, branch and account number come from the payment
                                 ' method's configuration, while BANCO holds the bank text shown in
                                 ' the dialog.
-                                row_cheque_propio_tesoreria.CODIGO_BANCO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_CODIGO_BANCO(codigo_medio_pago)
-                                row_cheque_propio_tesoreria.CODIGO_SUCURSAL = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_CODIGO_SUCURSAL(codigo_medio_pago)
-                                row_cheque_propio_tesoreria.NUMERO_CUENTA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_NUMERO_CUENTA(codigo_medio_pago)
+                                row_cheque_propio_tesoreria.CODIGO_BANCO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_CODIGO_BANCO(codigo_medio_pago)
+                                row_cheque_propio_tesoreria.CODIGO_SUCURSAL = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_CODIGO_SUCURSAL(codigo_medio_pago)
+                                row_cheque_propio_tesoreria.NUMERO_CUENTA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_CHEQUES_PROPIOS.SELECT_NUMERO_CUENTA(codigo_medio_pago)
 
                                 row_cheque_propio_tesoreria.BANCO = .txtCodigo_banco.Text
                                 row_cheque_propio_tesoreria.NUMERO_CHEQUE = .txtNumero_cheque.Text
@@ -383,9 +383,9 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                     With My.Forms.frmMovimientos_valores_partidas_bancarias
 
-                        .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                         .txtCodigo_cuenta.SelectedValue = codigo_cuenta_tesoreria
-                        .txtDetalle.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtDetalle.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                         .ShowDialog()
 
                         If Not .CANCELADO Then
@@ -394,17 +394,17 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                             Dim row_imputaciones_tesoreria As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
 
                             row_imputaciones_tesoreria.CODIGO_CUENTA = .txtCodigo_cuenta.SelectedValue
-                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
+                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
                             row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                             row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                             row_imputaciones_tesoreria.DETALLE = .txtDetalle.Text
                             row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                             row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte.Text)
-                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
-                            row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                            row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
+                            row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                            row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                             row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
                             Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(row_imputaciones_tesoreria)
 
@@ -420,7 +420,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                     With My.Forms.frmMovimientos_tesoreria_pagos_transferencias
 
-                        .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                         .txtCodigo_cuenta.SelectedValue = codigo_cuenta_tesoreria
                         .ShowDialog()
 
@@ -430,17 +430,17 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                             Dim row_imputaciones_tesoreria As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
 
                             row_imputaciones_tesoreria.CODIGO_CUENTA = .txtCodigo_cuenta.SelectedValue
-                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
+                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
                             row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                             row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                             row_imputaciones_tesoreria.DETALLE = "TRANSFERENCIA BANCARIA"
                             row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                             row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte.Text)
-                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
-                            row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                            row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
+                            row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                            row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                             row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
                             Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(row_imputaciones_tesoreria)
 
@@ -469,7 +469,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                     With My.Forms.frmMovimientos_tesoreria_pagos_depositos_efectivo
 
-                        .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                         .txtCodigo_cuenta.SelectedValue = codigo_cuenta_tesoreria
                         .ShowDialog()
 
@@ -479,17 +479,17 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                             Dim row_imputaciones_tesoreria As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
 
                             row_imputaciones_tesoreria.CODIGO_CUENTA = .txtCodigo_cuenta.SelectedValue
-                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
+                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
                             row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                             row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                             row_imputaciones_tesoreria.DETALLE = "DEPOSITO BANCARIO"
                             row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                             row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte.Text)
-                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
-                            row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                            row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
+                            row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                            row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                             row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
                             Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(row_imputaciones_tesoreria)
 
@@ -500,8 +500,8 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                             ' The bank's code is looked up by the name shown in the dialog. A name
                             ' not found in the bank table is still stored as NOMBRE_BANCO, with an
                             ' empty CODIGO_BANCO.
-                            If Sylania_Datos_GT.oTABLA_BANCOS.EXISTE(.txtCodigo_banco.Text) Then
-                                row_depositos_tesoreria.CODIGO_BANCO = Sylania_Datos_GT.oTABLA_BANCOS.SELECT_CODIGO(.txtCodigo_banco.Text).ToString()
+                            If Fenix_Datos_GT.oTABLA_BANCOS.EXISTE(.txtCodigo_banco.Text) Then
+                                row_depositos_tesoreria.CODIGO_BANCO = Fenix_Datos_GT.oTABLA_BANCOS.SELECT_CODIGO(.txtCodigo_banco.Text).ToString()
                             Else
                                 row_depositos_tesoreria.CODIGO_BANCO = ""
                             End If
@@ -532,20 +532,20 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                     With My.Forms.frmMovimientos_tesoreria_pagos_retencion_practicada_ganancias
 
-                        .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
 
-                        Dim codigo_regimen As Integer = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
-                        Dim importe_no_imponible As Decimal = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_IMPORTE_NO_IMPONIBLE(codigo_medio_pago)
-                        Dim concepto_retencion As String = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_CONCEPTO_RETENCION(codigo_medio_pago)
+                        Dim codigo_regimen As Integer = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
+                        Dim importe_no_imponible As Decimal = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_IMPORTE_NO_IMPONIBLE(codigo_medio_pago)
+                        Dim concepto_retencion As String = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_CONCEPTO_RETENCION(codigo_medio_pago)
                         ' The month's net payments for the regime, minus the amount the second
                         ' query returns for this movement's record. For example, 500,000.00 for
                         ' the month less 120,000.00 stored for this record shows 380,000.00.
-                        Dim importe_pagos_neto_mes As Decimal = Sylania_Datos_GT.oORDENES_PAGO.SELECT_PAGOS_NETO_FACTURAS_MES_POR_REGIMEN_RETENCION_GANANCIAS(Me.PARAMETRO_TIPO_DOCUMENTO, Me.PARAMETRO_NUMERO_DOCUMENTO, Me.PARAMETRO_FECHA, codigo_regimen) - Sylania_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_PAGOS_NETO_FACTRUA_ORDEN_PAGO_RETENCION_GANANCIAS(Me.PARAMETRO_REGISTRO_MOVIMIENTO, codigo_regimen)
+                        Dim importe_pagos_neto_mes As Decimal = Fenix_Datos_GT.oORDENES_PAGO.SELECT_PAGOS_NETO_FACTURAS_MES_POR_REGIMEN_RETENCION_GANANCIAS(Me.PARAMETRO_TIPO_DOCUMENTO, Me.PARAMETRO_NUMERO_DOCUMENTO, Me.PARAMETRO_FECHA, codigo_regimen) - Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_PAGOS_NETO_FACTRUA_ORDEN_PAGO_RETENCION_GANANCIAS(Me.PARAMETRO_REGISTRO_MOVIMIENTO, codigo_regimen)
                         ' The same pattern applies to retentions already made in the month and
                         ' year of PARAMETRO_FECHA, minus those the second query returns for this
                         ' movement's record.
-                        Dim importe_retencion_acumulada_mes As Decimal = Sylania_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_RETENCION_GANANCIAS_MES(Me.PARAMETRO_TIPO_DOCUMENTO, Me.PARAMETRO_NUMERO_DOCUMENTO, Me.PARAMETRO_FECHA.Year, Me.PARAMETRO_FECHA.Month, codigo_regimen) - Sylania_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_RETENCION_GANANCIAS_ORDEN_PAGO(Me.PARAMETRO_REGISTRO_MOVIMIENTO, Me.PARAMETRO_CODIGO_REGIMEN_RETENCION_GANANCIAS)
-                        Dim porcentaje As Decimal = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_PORCENTAJE(codigo_medio_pago)
+                        Dim importe_retencion_acumulada_mes As Decimal = Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_RETENCION_GANANCIAS_MES(Me.PARAMETRO_TIPO_DOCUMENTO, Me.PARAMETRO_NUMERO_DOCUMENTO, Me.PARAMETRO_FECHA.Year, Me.PARAMETRO_FECHA.Month, codigo_regimen) - Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_RETENCION_GANANCIAS_ORDEN_PAGO(Me.PARAMETRO_REGISTRO_MOVIMIENTO, Me.PARAMETRO_CODIGO_REGIMEN_RETENCION_GANANCIAS)
+                        Dim porcentaje As Decimal = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_PORCENTAJE(codigo_medio_pago)
                         Dim importe_neto As Decimal = 0
 
                         ' The taxable base is gravado + exento + no gravado, summed over the
@@ -553,7 +553,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         ' contributes 1,250. Invoices with TIPO_COMPROBANTE 1001 add nothing.
                         For Each row_orden_de_pago As DataSetMovimientos_tesoreria_ordenes_pago.COMPRAS_FACTURASRow In Me.PARAMETRO_TESORERIA_ORDENES_PAGO.COMPRAS_FACTURAS
                             If row_orden_de_pago.TIPO_COMPROBANTE <> 1001 Then
-                                importe_neto += Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_orden_de_pago.REGISTRO) + Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_EXENTO(row_orden_de_pago.REGISTRO) + Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_NO_GRAVADO(row_orden_de_pago.REGISTRO)
+                                importe_neto += Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_orden_de_pago.REGISTRO) + Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_EXENTO(row_orden_de_pago.REGISTRO) + Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_NO_GRAVADO(row_orden_de_pago.REGISTRO)
                             End If
                         Next
 
@@ -600,18 +600,18 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                             ' The account comes from the payment method's configuration; no dialog
                             ' field is read for it.
-                            row_imputaciones_tesoreria.CODIGO_CUENTA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
-                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(row_imputaciones_tesoreria.CODIGO_CUENTA)
+                            row_imputaciones_tesoreria.CODIGO_CUENTA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(row_imputaciones_tesoreria.CODIGO_CUENTA)
                             row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                             row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
-                            row_imputaciones_tesoreria.DETALLE = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DETALLE = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                             row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                             row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte_retencion.Text)
-                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
-                            row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                            row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
+                            row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                            row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                             row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
                             Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(row_imputaciones_tesoreria)
 
@@ -633,24 +633,24 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         ' Only one IIBB retention is allowed per jurisdiction. The voucher's
                         ' existing IIBB rows are searched for this method's jurisdiction code
                         ' before the dialog opens. Different jurisdictions may each have one.
-                        If Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_RETENCION_PRACTICADA_IIBB.Select("CODIGO_JURISDICCION = " & Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_CODIGO_JURISDICCION(codigo_medio_pago)).Count > 0 Then
-                            Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No se admite más de una retención de IIBB por jurisdicción", "MOVIMIENTOS > TESORERIA > PAGOS", "", Nothing)
+                        If Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_RETENCION_PRACTICADA_IIBB.Select("CODIGO_JURISDICCION = " & Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_CODIGO_JURISDICCION(codigo_medio_pago)).Count > 0 Then
+                            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No se admite más de una retención de IIBB por jurisdicción", "MOVIMIENTOS > TESORERIA > PAGOS", "", Nothing)
                             Exit Sub
                         End If
 
                         With My.Forms.frmMovimientos_tesoreria_pagos_retencion_practicada_iibb
 
-                            .CodigoRegimenToolStripStatusLabel2.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
-                            .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            .CodigoRegimenToolStripStatusLabel2.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
+                            .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                             Dim importe_neto As Decimal
 
-                            Dim porcentaje As Decimal = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_PORCENTAJE(codigo_medio_pago)
+                            Dim porcentaje As Decimal = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_PORCENTAJE(codigo_medio_pago)
 
                             ' Unlike the income-tax base, every invoice of the order counts here,
                             ' including type 1001. importe_neto starts at 0 because Decimal locals
                             ' default to zero.
                             For Each row_orden_de_pago As DataSetMovimientos_tesoreria_ordenes_pago.COMPRAS_FACTURASRow In Me.PARAMETRO_TESORERIA_ORDENES_PAGO.COMPRAS_FACTURAS
-                                importe_neto += Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_orden_de_pago.REGISTRO) + Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_EXENTO(row_orden_de_pago.REGISTRO) + Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_NO_GRAVADO(row_orden_de_pago.REGISTRO)
+                                importe_neto += Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_orden_de_pago.REGISTRO) + Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_EXENTO(row_orden_de_pago.REGISTRO) + Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_NO_GRAVADO(row_orden_de_pago.REGISTRO)
                             Next
 
                             ' The certificate number cannot be entered here, and the retention row
@@ -671,30 +671,30 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                                 Dim row_imputaciones_tesoreria As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
 
-                                row_imputaciones_tesoreria.CODIGO_CUENTA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
-                                row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(row_imputaciones_tesoreria.CODIGO_CUENTA)
+                                row_imputaciones_tesoreria.CODIGO_CUENTA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(row_imputaciones_tesoreria.CODIGO_CUENTA)
                                 row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                                 row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
-                                row_imputaciones_tesoreria.DETALLE = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DETALLE = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                                 row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                                 row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte_retenido.Text)
-                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
-                                row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                                row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
+                                row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                                row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                                 row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
                                 Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(row_imputaciones_tesoreria)
 
                                 Dim row_retencion_practicada_iibb As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_RETENCION_PRACTICADA_IIBBRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_RETENCION_PRACTICADA_IIBB.NewASIENTOS_TESORERIA_RETENCION_PRACTICADA_IIBBRow
 
-                                row_retencion_practicada_iibb.CODIGO_JURISDICCION = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_CODIGO_JURISDICCION(codigo_medio_pago)
+                                row_retencion_practicada_iibb.CODIGO_JURISDICCION = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_CODIGO_JURISDICCION(codigo_medio_pago)
                                 row_retencion_practicada_iibb.IMPORTE_NETO = CDec(.txtBase_imponible.Text)
                                 row_retencion_practicada_iibb.PORCENTAJE = CDec(.txtPorcentaje.Text)
                                 row_retencion_practicada_iibb.IMPORTE_RETENIDO = CDec(.txtImporte_retenido.Text)
                                 row_retencion_practicada_iibb.NUMERO_CERTIFICADO = 0
-                                row_retencion_practicada_iibb.CODIGO_REGIMEN = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
-                                row_retencion_practicada_iibb.DESCRIPCION = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                                row_retencion_practicada_iibb.CODIGO_REGIMEN = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IIBB.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
+                                row_retencion_practicada_iibb.DESCRIPCION = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                                 ' Uses the same line number as the imputation row just added,
                                 ' which links the two rows.
                                 row_retencion_practicada_iibb.RENGLON_IMPUTACION = Me.RENGLON_IMPUTACION
@@ -721,9 +721,9 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                     With My.Forms.frmMovimientos_tesoreria_pagos_retencion_practicada_otras_retenciones
 
-                        .txtTitulo.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtTitulo.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                         .txtCodigo_cuenta.SelectedValue = codigo_cuenta_tesoreria
-                        .txtDetalle.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                        .txtDetalle.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                         .ShowDialog()
 
                         If Not .CANCELADO Then
@@ -733,18 +733,18 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                             ' The account always comes from the payment method's configuration.
                             ' The account set in the dialog's combo is not read back.
-                            row_imputaciones_tesoreria.CODIGO_CUENTA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
-                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(row_imputaciones_tesoreria.CODIGO_CUENTA)
+                            row_imputaciones_tesoreria.CODIGO_CUENTA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(row_imputaciones_tesoreria.CODIGO_CUENTA)
                             row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
                             row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                            row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                             row_imputaciones_tesoreria.DETALLE = .txtDetalle.Text
                             row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                             row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte.Text)
-                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
-                            row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                            row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                            row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
+                            row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                            row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                             row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
                             Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(row_imputaciones_tesoreria)
 
@@ -792,17 +792,17 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         ' invoice totals over the order's invoices. The second loop adds the
                         ' overall VAT and the VAT per rate taken from the invoice items.
                         For Each row_orden_de_pago In Me.PARAMETRO_TESORERIA_ORDENES_PAGO.COMPRAS_FACTURAS
-                            importe_neto += Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_orden_de_pago.REGISTRO)
-                            importe_total += Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_TOTAL(row_orden_de_pago.REGISTRO)
+                            importe_neto += Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_orden_de_pago.REGISTRO)
+                            importe_total += Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_TOTAL(row_orden_de_pago.REGISTRO)
                         Next
 
                         For Each row_orden_de_pago In Me.PARAMETRO_TESORERIA_ORDENES_PAGO.COMPRAS_FACTURAS
-                            importe_iva += Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO)
-                            importe_iva_21 += Sylania_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_21)
-                            importe_iva_105 += Sylania_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_105)
-                            importe_iva_27 += Sylania_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_27)
-                            importe_iva_025 += Sylania_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_025)
-                            importe_iva_05 += Sylania_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_05)
+                            importe_iva += Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO)
+                            importe_iva_21 += Fenix_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_21)
+                            importe_iva_105 += Fenix_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_105)
+                            importe_iva_27 += Fenix_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_27)
+                            importe_iva_025 += Fenix_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_025)
+                            importe_iva_05 += Fenix_Datos_GT.oCOMPRAS_FACTURAS_ITEMS.SELECT_IMPORTE_IVA(row_orden_de_pago.REGISTRO, mTiposGeneral.TiposPorcentajeIvaENUM.Iva_05)
                         Next
 
                         ' The default retention percentages per VAT rate depend on the regime
@@ -811,7 +811,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         ' gets 0. importe_retenido is reset to 0 in every case, so the dialog
                         ' opens showing 0.00. If it is then cancelled, the guard above still lets
                         ' the user try again.
-                        Select Case Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
+                        Select Case Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
 
                             Case 214
 
@@ -844,7 +844,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                         With My.Forms.frmMovimientos_tesoreria_pagos_retencion_practicada_IVA
 
-                            .CodigoRegimenToolStripStatusLabel2.Text = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_CODIGO_REGIMEN(codigo_medio_pago).ToString()
+                            .CodigoRegimenToolStripStatusLabel2.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_CODIGO_REGIMEN(codigo_medio_pago).ToString()
                             .txtCodigo_cuenta.SelectedValue = codigo_cuenta_tesoreria
                             .txtImporte_neto.Text = Format(importe_neto, "###,###,##0.00")
                             .txtImporte_total.Text = Format(importe_total, "###,###,##0.00")
@@ -868,24 +868,24 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                                 Dim row_imputaciones_tesoreria As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
 
                                 row_imputaciones_tesoreria.CODIGO_CUENTA = .txtCodigo_cuenta.SelectedValue
-                                row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
+                                row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(.txtCodigo_cuenta.SelectedValue)
                                 row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
-                                row_imputaciones_tesoreria.DETALLE = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_DESCRIPCION_REGIMEN(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                                row_imputaciones_tesoreria.DETALLE = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_DESCRIPCION_REGIMEN(codigo_medio_pago)
                                 row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                                 row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                                 row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte_retencion.Text)
-                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
-                                row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                                row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
+                                row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                                row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                                 row_imputaciones_tesoreria.RENGLON = Me.RENGLON_IMPUTACION
 
                                 ' The VAT result is kept in RetencionPracticadaIVA rather than in
                                 ' a dataset table. It is tied to its imputation row through
                                 ' renglon_imputacion, which takes the same line number.
-                                RetencionPracticadaIVA.codigo_regimen = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
-                                RetencionPracticadaIVA.descripcion_regimen = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_DESCRIPCION_REGIMEN(codigo_medio_pago)
+                                RetencionPracticadaIVA.codigo_regimen = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
+                                RetencionPracticadaIVA.descripcion_regimen = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_DESCRIPCION_REGIMEN(codigo_medio_pago)
                                 RetencionPracticadaIVA.importe_operacion = importe_total
                                 RetencionPracticadaIVA.importe_neto = importe_neto
                                 RetencionPracticadaIVA.importe_iva = importe_iva
@@ -951,12 +951,12 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         ' Double literal, so the division is done in Double and converted back
                         ' with CDec. The total sums invoice totals regardless of letter.
                         For Each row_compras_facturas In Me.PARAMETRO_TESORERIA_ORDENES_PAGO.COMPRAS_FACTURAS
-                            If Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_LETRA(row_compras_facturas.REGISTRO) = "A" Then
-                                importe_neto += Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_compras_facturas.REGISTRO)
+                            If Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_LETRA(row_compras_facturas.REGISTRO) = "A" Then
+                                importe_neto += Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_compras_facturas.REGISTRO)
                             Else
-                                importe_neto += CDec(Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_compras_facturas.REGISTRO) / 1.21)
+                                importe_neto += CDec(Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_GRAVADO(row_compras_facturas.REGISTRO) / 1.21)
                             End If
-                            importe_total += Sylania_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_TOTAL(row_compras_facturas.REGISTRO)
+                            importe_total += Fenix_Datos_GT.oCOMPRAS_FACTURAS.SELECT_IMPORTE_TOTAL(row_compras_facturas.REGISTRO)
                         Next
 
                         With My.Forms.frmMovimientos_tesoreria_pagos_retencion_practicada_suss
@@ -973,24 +973,24 @@ Partial Public Class frmMovimientos_tesoreria_pagos
 
                                 Dim row_imputaciones_tesoreria As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow = Me.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
 
-                                row_imputaciones_tesoreria.CODIGO_CUENTA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
-                                row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago))
+                                row_imputaciones_tesoreria.CODIGO_CUENTA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_CUENTA = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(codigo_medio_pago))
                                 row_imputaciones_tesoreria.TIPO_MEDIO_PAGO = tipo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
-                                row_imputaciones_tesoreria.DETALLE = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_TIPO_MEDIO_PAGO = Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(tipo_medio_pago)
+                                row_imputaciones_tesoreria.DETALLE = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                                 row_imputaciones_tesoreria.CODIGO_MEDIO_PAGO = codigo_medio_pago
-                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
+                                row_imputaciones_tesoreria.DESCRIPCION_MEDIO_PAGO = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(codigo_medio_pago)
                                 row_imputaciones_tesoreria.IMPORTE_DEBE = 0
                                 row_imputaciones_tesoreria.IMPORTE_HABER = CDec(.txtImporte_retenido.Text)
-                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Sylania_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
-                                row_imputaciones_tesoreria.TIPO_MONEDA = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
-                                row_imputaciones_tesoreria.TIPO_CAMBIO = Sylania_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Sylania_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
+                                row_imputaciones_tesoreria.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_INGRESADO
+                                row_imputaciones_tesoreria.TIPO_MONEDA = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago)
+                                row_imputaciones_tesoreria.TIPO_CAMBIO = Fenix_Datos_GT.oTIPOS_MONEDA.SELECT_COTIZACION(Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_TIPO_MONEDA(codigo_medio_pago))
                                 row_imputaciones_tesoreria.RENGLON = RENGLON_IMPUTACION
 
                                 ' The regime code and description are read through
                                 ' oTABLA_MEDIOS_PAGO_RETENCION_IVA for this payment method.
-                                RetencionPracticadaSUSS.codigo_regimen = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
-                                RetencionPracticadaSUSS.descripcion_regimen = Sylania_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_DESCRIPCION_REGIMEN(codigo_medio_pago)
+                                RetencionPracticadaSUSS.codigo_regimen = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_CODIGO_REGIMEN(codigo_medio_pago)
+                                RetencionPracticadaSUSS.descripcion_regimen = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_IVA.SELECT_DESCRIPCION_REGIMEN(codigo_medio_pago)
                                 RetencionPracticadaSUSS.importe_operacion = importe_total
                                 RetencionPracticadaSUSS.importe_neto = importe_neto
                                 RetencionPracticadaSUSS.importe_retenido = CDec(.txtImporte_retenido.Text)

@@ -2,7 +2,7 @@ Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.mTiposGeneral
 Imports ZenlaNix.Global_Configuracion_Local
 Imports System.Data.SqlClient
-Imports Fenix_Seguridad_SQL_Server_GT
+Imports Fenix_Seguridad_SQLServer_GT
 Imports Fenix_Encripta_Lib.Global_Encripta_Lib
 Imports ValleVo
 

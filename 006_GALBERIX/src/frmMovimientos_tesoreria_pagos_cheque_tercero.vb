@@ -4,7 +4,7 @@ Public Class frmMovimientos_tesoreria_pagos_cheque_tercero
     'entradas
     Public PARAMETRO_NUMERO_LOCAL As Byte = 0
     Public PARAMETRO_REGISTRO_ASIENTO_TESORERIA As Integer = 0
-    Public PARAMETRO_TABLA_CHEQUES_SELECCIONADOS As Sylania_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOSDataTable
+    Public PARAMETRO_TABLA_CHEQUES_SELECCIONADOS As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOSDataTable
     Public PARAMETRO_FECHA_COMPROBANTE As Date
     Public PARAMETRO_CODIGO_CUENTA_TESORERIA As Short
     Public DEPOSITO_CODIGO_BANCO As String = ""
@@ -33,7 +33,7 @@ Public Class frmMovimientos_tesoreria_pagos_cheque_tercero
         Dim SQL As String
         dtCheques_en_cartera.Rows.Clear()
         lv.Items.Clear()
-        Using SQLConnection As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using SQLConnection As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             SQLConnection.Open()
             SQL = "SELECT " & _
                   "ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA, " & _
@@ -71,7 +71,7 @@ Public Class frmMovimientos_tesoreria_pagos_cheque_tercero
                         "ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS.REGISTRO_INTERNO_CHEQUE = ASIENTOS_TESORERIA_CHEQUES_TERCEROS.REGISTRO_INTERNO) " & _
                   "AND " & SQL_WHERE & " ORDER BY FECHA_EMISION"
             Using SQLDataAdapter As New SqlClient.SqlDataAdapter(SQL, SQLConnection)
-                SQLDataAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                SQLDataAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                 SQLDataAdapter.SelectCommand.Parameters.AddWithValue("@CODIGO_CUENTA", PARAMETRO_CODIGO_CUENTA_TESORERIA)
                 SQLDataAdapter.Fill(dtCheques_en_cartera)
             End Using
@@ -121,7 +121,7 @@ Public Class frmMovimientos_tesoreria_pagos_cheque_tercero
     Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
         For Each ListViewItem As ListViewItem In lv.CheckedItems
             If Date.Parse(ListViewItem.SubItems(lvcFecha_ingres.Index).Text) > PARAMETRO_FECHA_COMPROBANTE Then
-                Call Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("La fecha de ingreso a tesorería del cheque Nº " & ListViewItem.SubItems(lvcNumero_cheque.Index).Text & " de " & ListViewItem.SubItems(lvcNombre.Index).Text & " es posterior a la fecha indicada para este comprobante.", "MOVIMIENTOS > TESORERIA > EGRESO DE CHEQUES DE TERCEROS", "", Nothing)
+                Call Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("La fecha de ingreso a tesorería del cheque Nº " & ListViewItem.SubItems(lvcNumero_cheque.Index).Text & " de " & ListViewItem.SubItems(lvcNombre.Index).Text & " es posterior a la fecha indicada para este comprobante.", "MOVIMIENTOS > TESORERIA > EGRESO DE CHEQUES DE TERCEROS", "", Nothing)
                 ListViewItem.Selected = True
                 Exit Sub
             End If
@@ -130,7 +130,7 @@ Public Class frmMovimientos_tesoreria_pagos_cheque_tercero
             MessageBox.Show("No ha seleccionado cheques.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         ElseIf txtTipo_entrega_cheque.SelectedIndex = 0 Then
-            Call Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Seleccione la forma de entrega o depósito.", "MOVIMIENTOS > TESORERIA > EGRESO DE CHEQUES DE TERCEROS", "", Nothing)
+            Call Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Seleccione la forma de entrega o depósito.", "MOVIMIENTOS > TESORERIA > EGRESO DE CHEQUES DE TERCEROS", "", Nothing)
             Exit Sub
         ElseIf txtTipo_entrega_cheque.SelectedIndex = 2 Then
             With frmMovimientos_tesoreria_pagos_cheque_propio_depositado

@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports ZenlaNix
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmMovimientos_tesoreria_vales_compra
 

@@ -1,6 +1,6 @@
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 Imports System.Data.SqlClient
 
 Partial Public Class frmMovimientos_ventas_facturacion
@@ -293,7 +293,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
 
                             'Comprobar si ya fue transmitido el comprobante
                             If mDB.P_NUMERO_LOCAL <> 0 AndAlso oVENTAS_FACTURAS.SELECT_FLAG_ARCHIVAR(NUMERO_LOCAL, REGISTRO) = False Then
-                                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Uno o más registros ya fueron transmitidos al Servidor Central. No se hara ningún cambio.", "MOVIMIENTOS > REMITOS > Modificar")
+                                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Uno o más registros ya fueron transmitidos al Servidor Central. No se hara ningún cambio.", "MOVIMIENTOS > REMITOS > Modificar")
                                 Exit Sub
                             End If
 
@@ -302,7 +302,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                             ' the selection stops the whole operation before the update pass opens
                             ' its transaction.
                             If TIPO_COMPROBANTE < 108 Or TIPO_COMPROBANTE > 108 Then
-                                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("Uno o más comprobantes no son Facturas, NC o ND de Crédito. No se hará ningún cambio.", "MOVIMIENTOS > REMITOS > Modificar")
+                                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Uno o más comprobantes no son Facturas, NC o ND de Crédito. No se hará ningún cambio.", "MOVIMIENTOS > REMITOS > Modificar")
                                 Exit Sub
                             End If
                         Next

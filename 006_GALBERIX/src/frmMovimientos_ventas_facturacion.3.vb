@@ -1,7 +1,7 @@
-Imports GT.Firmar_Archivos.GeneraFacturaElectronica
+Imports GALBERIX.Firmar_Archivos.GeneraFacturaElectronica
 Imports CrystalDecisions.CrystalReports.Engine
-Imports GT.Generales
-Imports GT.DataSetReportes
+Imports GALBERIX.Generales
+Imports GALBERIX.DataSetReportes
 Imports Fenix_Generacion_Factuas_Borrador_GT.FacturasBorradorGT
 Imports Fenix_Datos_GT.TiposFelEsValido
 Imports Fenix_Datos_GT

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Seguridad_SQLServer_GT
 
 
 Partial Public Class frmMovimientos_ventas_facturacion
@@ -418,7 +418,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                 Case "COMPROBANTE_B"
 
                     With frmMovimientos_ventas_facturas_manual_B
-                        .PARAMETRO_NUMERO_LOCAL = Sylania_Datos_GT.P_NUMERO_LOCAL
+                        .PARAMETRO_NUMERO_LOCAL = Fenix_Datos_GT.P_NUMERO_LOCAL
                         .PARAMETRO_REGISTRO = 0
                         .PARAMETRO_TIPO_ACTIVIDAD = TIPO_ACTIVIDAD
                         .PARAMETRO_CODIGO_LISTA_PRECIOS = CODIGO
@@ -438,7 +438,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                 Case "COMPROBANTE_C"
 
                     With frmMovimientos_ventas_facturas_manual_C
-                        .PARAMETRO_NUMERO_LOCAL = Sylania_Datos_GT.P_NUMERO_LOCAL
+                        .PARAMETRO_NUMERO_LOCAL = Fenix_Datos_GT.P_NUMERO_LOCAL
                         .PARAMETRO_REGISTRO = 0
                         .PARAMETRO_TIPO_ACTIVIDAD = TIPO_ACTIVIDAD
                         .PARAMETRO_CODIGO_LISTA_PRECIOS = CODIGO

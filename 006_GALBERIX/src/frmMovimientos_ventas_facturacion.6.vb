@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Generacion_Facturas_Borrador_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Generacion_Factuas_Borrador_GT
 Imports System.Math
 Imports CrystalDecisions.CrystalReports.Engine
 

@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports ZenlaNix
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Seguridad_SQLServer_GT
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Seguridad_SQLServer_GT
 
 Partial Public Class frmMovimientos_ventas_facturacion
     Inherits System.Windows.Forms.Form

@@ -1,9 +1,9 @@
 Option Explicit On
 Option Strict On
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Seguridad_SQLServer_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Seguridad_SQLServer_GT
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmMovimientos_ventas_facturacion_ver_detalle_factura
 

@@ -1,15 +1,15 @@
 Imports System.Data.SqlClient
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.mVariablesGlobales
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mLocales
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mLocales
 Imports ZenlaNix
-Imports Sylania_Datos_GT.oDBCentral
-Imports Sylania_Datos_GT
-Imports Sylania_Generador_Listados.Global_Sylania
-Imports Sylania_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT.oDBCentral
+Imports Fenix_Datos_GT
+Imports Fenix_Generador_Listados.Global_Sylania
+Imports Fenix_Mensajes_Pantalla.oMessageBox
 Imports EvriRex.mDriverIF
 Imports Global_Sylania.cadenas_caracteres
 

@@ -1,9 +1,9 @@
 Imports System.Math
 Imports System.Data.SqlClient
 
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports ZenlaNix
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
 Imports DataTable_ITEMS = GALBERIX.DataSetMovimientos_ventas_facturas.ITEMSDataTable
 Imports DataRow_ITEMS = GALBERIX.DataSetMovimientos_ventas_facturas.ITEMSRow

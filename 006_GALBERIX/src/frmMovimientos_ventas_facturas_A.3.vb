@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
-Imports Sylania_Codigo_Impuestos_Dinamico_GT
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
+Imports Fenix_Codigo_Impuestos_Dinamico_GT
 
 Partial Public Class frmMovimientos_ventas_facturas_A
     Inherits System.Windows.Forms.Form

@@ -9,7 +9,7 @@ Imports Fenix_Datos_GT.mTablaComprobantes
 Imports Fenix_Datos_GT.mTablaPOS_ALERTAS
 Imports ZenlaNix.mTablaCONFIGURACION_LOCAL_EMPRESA
 Imports Fenix_Mensajes_Pantalla.oMessageBox
-Imports Fenix_SEGURIDAD_SQL_GT.mSeguridadTablas
+Imports Fenix_Seguridad_SQLServer_GT.mSeguridadTablas
 Imports Fenix_Datos_GT.mTablaCUITS
 
 Partial Public Class frmMovimientos_ventas_facturas_A

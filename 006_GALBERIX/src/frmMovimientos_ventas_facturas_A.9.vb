@@ -1,4 +1,4 @@
-Imports Fenix_Seguridad_SQL_Server_GT
+Imports Fenix_Seguridad_SQLServer_GT
 Imports ZenlaNix
 Imports Fenix_Datos_GT
 Imports System.Data.SqlClient

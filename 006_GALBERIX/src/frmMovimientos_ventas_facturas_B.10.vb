@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports ZenlaNix
 
 Partial Public Class frmMovimientos_ventas_facturas_B

@@ -1,6 +1,6 @@
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 
 Partial Public Class frmMovimientos_ventas_facturas_B
     Inherits Form

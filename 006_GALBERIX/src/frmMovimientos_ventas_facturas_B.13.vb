@@ -4,8 +4,8 @@ Option Infer Off
 
 Imports System.Data.SqlClient
 Imports ZenlaNix.oConfiguracionLocalEmpresa
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 Partial Public Class frmMovimientos_ventas_facturas_B
     Inherits System.Windows.Forms.Form
@@ -172,7 +172,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     .PARAMETRO_CODIGO_LISTA_PRECIOS = CInt(Me.txtCodigo_lista_precios.SelectedValue)
                     .PARAMETRO_REGISTRO_PERFIL_VENTA = PARAMETRO_REGISTRO_PERFIL_VENTAS
                     .PARAMETRO_TIPO_CONDICION_IVA = CType(CByte(txtTipo_condicion_iva.SelectedValue), mTiposGeneral.TiposCondicionIVAClientesENUM)
-                    .PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 = Sylania_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.NONE
+                    .PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 = Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.NONE
                     .ShowDialog()
                     If .CANCELADO = False Then
                         If .CANCELADO = False Then
@@ -220,7 +220,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     .PARAMETRO_CODIGO_LISTA_PRECIOS = CInt(Me.txtCodigo_lista_precios.SelectedValue)
                     .PARAMETRO_REGISTRO_PERFIL_VENTA = PARAMETRO_REGISTRO_PERFIL_VENTAS
                     .PARAMETRO_TIPO_CONDICION_IVA = CType(CByte(txtTipo_condicion_iva.SelectedValue), mTiposGeneral.TiposCondicionIVAClientesENUM)
-                    .PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 = Sylania_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.NONE
+                    .PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 = Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.NONE
                     .ShowDialog()
                     If .CANCELADO = False Then
                         renglon += CType(1, Short)

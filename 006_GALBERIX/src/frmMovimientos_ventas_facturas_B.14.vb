@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT.Module2
-Imports Fenix_Seguridad_SQL_Server_GT
+Imports Fenix_Seguridad_SQLServer_GT
 Imports ValleVo.modPrinter
 Imports AlsaTro.ArchivoAdjuntoStructMail
 Imports FendeZa

@@ -4,7 +4,7 @@ Imports Fenix_Datos_GT.Module2
 
 Imports Fenix_Datos_GT
 
-Imports Fenix_Seguridad_SQL_Server_GT
+Imports Fenix_Seguridad_SQLServer_GT
 
 Imports Fenix_Impuestos_Directos.mTipos_Impuestos_Directos
 Imports Fenix_Impuestos_Sobre_Consumos_Especificos.mTiposImpuestosSobreConsumosEspecificos

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.Module2
-Imports Fenix_Codigo_Estatico_Impresion_GT
+Imports Fenix_Impresion_preimpreso_GT
 Imports Fenix_Facturacion_Electronica
 
 imports Fenix_Generador_listados

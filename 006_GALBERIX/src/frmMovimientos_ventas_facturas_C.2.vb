@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports Fenix_Mensajes_Pantalla
-Imports Fenix_Impresion_Codigo_Estatico_GT
-Imports GT.mTiposGeneral
+Imports Fenix_Impresion_preimpreso_GT
+Imports GALBERIX.mTiposGeneral
 Imports Fenix_Datos_GT.mTiposGeneral
 Imports Fenix_Impresion_Preimpreso_GT
 Imports Fenix_Impresion_Fiscal_GT
@@ -10,7 +10,7 @@ Imports Fenix_Datos_GT.mDB
 Imports Fenix_Facturacion_Electronica
 Imports Newtonsoft
 Imports ZenlaNix
-Imports Fenix_Seguridad_SQL_Server_GT.mSeguridadBDLocal
+Imports Fenix_Seguridad_SQLServer_GT.mSeguridadBDLocal
 Imports Fenix_Seriales_GT.mSeriales
 Imports Fenix_Datos_GT.mErrores
 Imports System.Drawing.Printing
@@ -26,7 +26,7 @@ Imports Fenix_Datos_GT.mEstados
 Imports Gma.QrCodeNet.Encoding
 Imports Fenix_Fecha_Licencia.mFechaHoraServidor
 Imports AlsaTro.Mail
-Imports GT.frmMovimientos_ventas_facturas_imputacion
+Imports GALBERIX.frmMovimientos_ventas_facturas_imputacion
 Imports Fenix_Facturacion_GT.mImpresionPdf
 Imports Fenix_Listados_GT
 

@@ -1,8 +1,8 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports Newtonsoft.Json
 Imports System.Drawing.Printing
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mTiposGeneral
 
 Partial Public Class frmMovimientos_ventas_facturas_C
     Inherits System.Windows.Forms.Form

@@ -10,7 +10,7 @@ Imports Gma.QrCodeNet.Encoding.Windows.Forms
 Imports System.Management
 Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 Imports FendeZa
-Imports Fenix_Seguridad_SQL_Server_GT
+Imports Fenix_Seguridad_SQLServer_GT
 Imports Fenix_Logger_GT
 
 Partial Public Class frmMovimientos_ventas_facturas_C

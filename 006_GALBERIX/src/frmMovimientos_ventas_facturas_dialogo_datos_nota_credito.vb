@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Datos_GT.mDB
 
 Public Class frmMovimientos_ventas_facturas_dialogo_datos_nota_credito
 
@@ -13,12 +13,12 @@ Public Class frmMovimientos_ventas_facturas_dialogo_datos_nota_credito
     Private Sub frmMovimientos_ventas_facturas_dialogo_datos_factura_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' PARAMETRO_NUMERO_LOCAL and PARAMETRO_REGISTRO must be set before the form is shown,
         ' because they select the invoice row.
-        Using CONEXION_SQLSERVER AS New SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER)
+        Using CONEXION_SQLSERVER AS New SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER)
             CONEXION_SQLSERVER.Open()
             Using COMANDO_SQLSERVER AS New SqlCommand("SELECT * FROM VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", CONEXION_SQLSERVER)
                 ' Scoped to the current REGISTRO_CUIT, so the same local and record number of
                 ' another CUIT is never read.
-                COMANDO_SQLSERVER.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                COMANDO_SQLSERVER.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                 COMANDO_SQLSERVER.Parameters.AddWithValue("@NUMERO_LOCAL", PARAMETRO_NUMERO_LOCAL)
                 COMANDO_SQLSERVER.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
                 Dim READER_SQLSERVER As SqlDataReader = COMANDO_SQLSERVER.ExecuteReader()

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Modal picker whose result lives in public fields. The caller reads cancelado and
@@ -7,7 +7,7 @@ Imports Sylania_Datos_GT
 Public Class frmMovimientos_ventas_facturas_dialogo_tipo_comprobante_facturacion
 
     Public cancelado As Boolean
-    Public TIPO_COMPROBANTE As Sylania_Datos_GT.mTiposGeneral.TiposComprobanteENUM
+    Public TIPO_COMPROBANTE As Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM
 
     Private ToolStripButtons() As ToolStripButton
 
@@ -22,7 +22,7 @@ Public Class frmMovimientos_ventas_facturas_dialogo_tipo_comprobante_facturacion
 
         Dim dt As New DataTable
 
-        If oTABLA_CUITS.SELECT_CONDICION_IVA(mDB.REGISTRO_CUIT) = Sylania_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO Then
+        If oTABLA_CUITS.SELECT_CONDICION_IVA(mDB.REGISTRO_CUIT) = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO Then
             Using da_comp As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_COMPROBANTE WHERE RIRI = 1 OR RIOT = 1 ORDER BY DESCRIPCION", mDB.CADENA_CONEXION_SQLSERVER)
                 da_comp.Fill(dt)
             End Using
@@ -93,7 +93,7 @@ Public Class frmMovimientos_ventas_facturas_dialogo_tipo_comprobante_facturacion
     ''' </summary>
     Private Sub frmMovimientos_ventas_facturas_dialogo_tipo_comprobante_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Control AndAlso e.KeyCode = Keys.F1 Then
-            TIPO_COMPROBANTE = Sylania_Datos_GT.mTiposGeneral.TiposComprobanteENUM.comprobante_de_venta51
+            TIPO_COMPROBANTE = Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM.comprobante_de_venta51
 
             cancelado = False
             Me.Hide()

@@ -1,9 +1,9 @@
-Imports Sylania_Mensajes_Pantalla.oMessageBox
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.oDBCentral
-Imports Sylania_Datos_GT.oVENTAS_FACTURAS
-Imports Sylania_Datos_GT.oTIPOS_COMPROBANTE
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.oDBCentral
+Imports Fenix_Datos_GT.oVENTAS_FACTURAS
+Imports Fenix_Datos_GT.oTIPOS_COMPROBANTE
+Imports Fenix_Datos_GT.mDB
 Imports System.Data.SqlClient
 
 ''' <summary>

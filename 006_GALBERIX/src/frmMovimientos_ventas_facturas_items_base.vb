@@ -1,9 +1,9 @@
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.mVariablesGlobales
 Imports System.Data.SqlClient
 Imports ZenlaNix.oConfiguracionLocalEmpresa
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmMovimientos_ventas_facturas_items_base
     '
@@ -21,13 +21,13 @@ Public Class frmMovimientos_ventas_facturas_items_base
     Public PARAMETRO_CANTIDAD_REMITIDO As Decimal = 0
     Public PARAMETRO_NUMERO_CLIENTE As Integer = 0
     Public PARAMETRO_CODIGO_LISTA_PRECIOS As Integer 'Código de lista de precios que usará el cliente determinado como parámetro anterior. 
-    Public PARAMETRO_TIPO_FORMA_EMISION As Sylania_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM
+    Public PARAMETRO_TIPO_FORMA_EMISION As Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM
     ''' <summary>
     ''' Integer.MinValue means no sales profile, and the miscellaneous-price cap is then skipped.
     ''' </summary>
     Public PARAMETRO_REGISTRO_PERFIL_VENTA As Integer
-    Public PARAMETRO_TIPO_CONDICION_IVA As Sylania_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM
-    Public PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 As Sylania_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019
+    Public PARAMETRO_TIPO_CONDICION_IVA As Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM
+    Public PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 As Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019
 
     '
     '   Constructor

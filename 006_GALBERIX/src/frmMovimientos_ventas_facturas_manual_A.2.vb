@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
 Imports Newtonsoft.Json
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports System.Web
-Imports Sylania_Datos_GT.Module2
+Imports Fenix_Datos_GT.Module2
 
 Partial Public Class frmMovimientos_ventas_facturas_manual_A
     Inherits System.Windows.Forms.Form
@@ -201,7 +201,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
         NUMERO_CAJA = Short.MinValue
         TIPO_BENEFICIO_DCTO_567_2019 = 1
         Me.txtTipo_moneda.Text = "1"
-        Me.txtSigno_moneda.Text = oTIPOS_MONEDA.SELECT_SIGNO(Sylania_Datos_GT.mVariablesGlobales.MONEDA_LOCAL)
+        Me.txtSigno_moneda.Text = oTIPOS_MONEDA.SELECT_SIGNO(Fenix_Datos_GT.mVariablesGlobales.MONEDA_LOCAL)
         Me.txtCotizacion_moneda.Text = Format(1, "0.0000")
 
     End Sub

@@ -11,7 +11,7 @@ Imports Fenix_Datos_GT.oTIPOS_COMPROBANTE
 Imports Fenix_Datos_GT.oTIPOS_CONDICION_VENTA
 Imports Fenix_Facturacion_Electronica
 Imports Fenix_Mensajes_Pantalla
-Imports Fenix_Seguridad_SQL_Server_GT
+Imports Fenix_Seguridad_SQLServer_GT
 Imports GALBERIX.Extensiones
 
 Partial Public Class frmMovimientos_ventas_facturas_manual_A

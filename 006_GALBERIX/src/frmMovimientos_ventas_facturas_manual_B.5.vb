@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
 
 Partial Public Class frmMovimientos_ventas_facturas_manual_B
     Inherits Form
@@ -112,7 +112,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
         End If
 
         If ((CType(txtTipo_documento.SelectedValue, Short) = TiposDocumentoENUM.CUIT) Or (CType(txtTipo_documento.SelectedValue, Short) = TiposDocumentoENUM.CUIL)) Then
-            If Not (Sylania_Datos_GT.mDB.CuitValido(txtNumero_documento.Text)) Then
+            If Not (Fenix_Datos_GT.mDB.CuitValido(txtNumero_documento.Text)) Then
                 MessageBox.Show("CUIT inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtNumero_documento.Focus()
                 Exit Sub

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.Module2
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.Module2
+Imports Fenix_Mensajes_Pantalla
 
 Partial Public Class frmMovimientos_ventas_facturas_manual_B
     Inherits System.Windows.Forms.Form
@@ -48,11 +48,11 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
 
         With frmMovimientos_ventas_facturas_items_final
             .PARAMETRO_NUEVO = True
-            .PARAMETRO_TIPO_FORMA_EMISION = Sylania_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.Manual_terminal
+            .PARAMETRO_TIPO_FORMA_EMISION = Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.Manual_terminal
             .PARAMETRO_NUMERO_CLIENTE = NUMERO_CLIENTE
             .PARAMETRO_REGISTRO_PERFIL_VENTA = Integer.MinValue
             .PARAMETRO_TIPO_CONDICION_IVA = CType(txtTipo_condicion_iva.SelectedValue, Byte)
-            .PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 = Sylania_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.No_beneficiario
+            .PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 = Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.No_beneficiario
             .PARAMETRO_LETRA = oTIPOS_COMPROBANTE.SELECT_LETRA(CShort(txtTipo_comprobante.SelectedValue))
             .PARAMETRO_CODIGO_LISTA_PRECIOS = PARAMETRO_CODIGO_LISTA_PRECIOS
             .ShowDialog()
@@ -140,12 +140,12 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
             .PARAMETRO_NUEVO = False
 
             .PARAMETRO_CANTIDAD_REMITIDO = oITEM.CANTIDAD_REMITIDO
-            .PARAMETRO_TIPO_FORMA_EMISION = Sylania_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.Manual_terminal
+            .PARAMETRO_TIPO_FORMA_EMISION = Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.Manual_terminal
             .PARAMETRO_NUMERO_CLIENTE = NUMERO_CLIENTE
             .PARAMETRO_CODIGO_LISTA_PRECIOS = PARAMETRO_CODIGO_LISTA_PRECIOS
             .PARAMETRO_REGISTRO_PERFIL_VENTA = Integer.MinValue
             .PARAMETRO_TIPO_CONDICION_IVA = CType(txtTipo_condicion_iva.SelectedValue, Byte)
-            .PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 = Sylania_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.No_beneficiario
+            .PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 = Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.No_beneficiario
 
             .txtCodigo.Text = oITEM.CODIGO
             .txtDescripcion.Text = oITEM.DESCRIPCION
@@ -240,7 +240,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
 
     ' Tipo Comprobante Manual
     Private Sub txtTipo_comprobante_afip_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtTipo_comprobante_afip.KeyPress
-        KeyPressed(e, Sylania_Datos_GT.mTiposGeneral.KeyPressedENUM.Solo_numeros)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.Solo_numeros)
     End Sub
 
     Private Sub txtTipo_comprobante_afip_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtTipo_comprobante_afip.LostFocus
@@ -296,12 +296,12 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
 
     'MONEDA EXTRANJERA
     Private Sub TipoMonedaExtranjeraToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TipoMonedaExtranjeraToolStripMenuItem.Click
-        Dim moneda As Sylania_Datos_GT.mTiposGeneral.TiposMonedaENUM = oBuscar_tipos_moneda.Buscar(True, Sylania_Datos_GT.mTiposGeneral.TiposMonedaENUM.Ninguno)
+        Dim moneda As Fenix_Datos_GT.mTiposGeneral.TiposMonedaENUM = oBuscar_tipos_moneda.Buscar(True, Fenix_Datos_GT.mTiposGeneral.TiposMonedaENUM.Ninguno)
 
-        If moneda <> Sylania_Datos_GT.mTiposGeneral.TiposMonedaENUM.Ninguno Then
+        If moneda <> Fenix_Datos_GT.mTiposGeneral.TiposMonedaENUM.Ninguno Then
             ' The local currency always uses a rate of 1 without asking.
             Dim cotizacion As Decimal = 1
-            If moneda <> Sylania_Datos_GT.mVariablesGlobales.MONEDA_LOCAL Then
+            If moneda <> Fenix_Datos_GT.mVariablesGlobales.MONEDA_LOCAL Then
                 Dim cotizacion_s As String = Str(oTIPOS_MONEDA.SELECT_COTIZACION(moneda))
 
                 cotizacion_s = InputBox("Ingrese la cotización por " & vbCrLf & oTIPOS_MONEDA.SELECT_DESCRIPCION(moneda))

@@ -1,7 +1,7 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
 
-Imports Sylania_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Mensajes_Pantalla.oMessageBox
 
 Public Class frmMovimientos_ventas_facturas_mostrar_fe_tipo_conbranza_factura_credito
     ''' <summary>

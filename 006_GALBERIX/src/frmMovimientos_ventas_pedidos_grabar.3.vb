@@ -1,9 +1,9 @@
 Imports CrystalDecisions.CrystalReports.Engine
-Imports Fenix_Facturacion_Electronica_GT
+Imports Fenix_Facturacion_Electronica
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT.DataSetTABLA_CLIENTES
 Imports Fenix_Datos_GT
-Imports Fenix_Generacion_Facturas_Borrador_GT
+Imports Fenix_Generacion_Factuas_Borrador_GT
 Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 Imports System.Drawing.Printing
 Imports Fenix_Seguridad_SQLServer_GT

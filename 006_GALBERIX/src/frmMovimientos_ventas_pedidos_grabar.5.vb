@@ -1,9 +1,9 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Datos_GT.oTABLA_BASICOS_CODIGOS
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT.oTABLA_BASICOS_CODIGOS
 
-Imports Sylania_Codigo_Impuestos_Dinamico_GT
-Imports Sylania_Codigo_Impuestos_Dinamico_GT.oImpuestos
+Imports Fenix_Codigo_Impuestos_Dinamico_GT
+Imports Fenix_Codigo_Impuestos_Dinamico_GT.oImpuestos
 
 Partial Public Class frmMovimientos_ventas_pedidos_grabar
     Inherits System.Windows.Forms.Form
@@ -69,7 +69,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                         ' The final price combines the net price and IVA amount from the item form
                         ' with the four extra-tax values stored for the item. The same four values
                         ' are copied into the row below.
-                        precio_final = Sylania_Datos_GT.mDB.CALCULA_PRECIO_FINAL(precio, impuesto_iva_valor, Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(codigo), Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(codigo), Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(codigo), Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(codigo))
+                        precio_final = Fenix_Datos_GT.mDB.CALCULA_PRECIO_FINAL(precio, impuesto_iva_valor, Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(codigo), Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(codigo), Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(codigo), Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(codigo))
 
                         Dim row_ As DataSetMovimientos_ventas_pedidos.ITEMSRow
                         ' renglon only grows here, so each added row gets a number no other row in
@@ -82,10 +82,10 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                         row_.DETALLES = ""
                         row_.TIPO_UNIDAD_MEDIDA = Short.Parse(.txtTipo_unidad_medida.Text)
                         row_.UNIDAD_MEDIDA = .txtUnidad_medida.Text
-                        row_.PORCENTAJE_IMPUESTO_INTERNO = Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(codigo)
-                        row_.IMPUESTO_INTERNO_FIJO = Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(codigo)
-                        row_.IMPUESTO_ICLYGN = Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(codigo)
-                        row_.IMPUESTO_TH = Sylania_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(codigo)
+                        row_.PORCENTAJE_IMPUESTO_INTERNO = Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(codigo)
+                        row_.IMPUESTO_INTERNO_FIJO = Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(codigo)
+                        row_.IMPUESTO_ICLYGN = Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(codigo)
+                        row_.IMPUESTO_TH = Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(codigo)
                         row_.CANTIDAD = Format(Decimal.Parse(.txtCantidad.Text), FORMATO_CANTIDAD())
                         row_.PRECIO_NETO = .txtPrecio_neto.Text
                         row_.PRECIO_FINAL = Format(precio_final, FORMATO_PRECIO())
@@ -151,21 +151,21 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
             If (ROW_.MODIFICADO Or ROW_.BORRADO) = False Then
                 dsMovimientos_ventas_facturas_impuestos.VENTAS_FACTURAS_IMPUESTOS.Rows.Remove(ROWS(a))
             Else
-                CType(oImpuestos.ColeccionImpuestos.Item("K" & (ROW_.CODIGO.ToString)), Sylania_Datos_GT.ClassImpuesto)._excluir_calculo = True
+                CType(oImpuestos.ColeccionImpuestos.Item("K" & (ROW_.CODIGO.ToString)), Fenix_Datos_GT.ClassImpuesto)._excluir_calculo = True
             End If
 
         Next
 
         ' Clearing every inclusion first means a tax switched on by an earlier run cannot carry
         ' over when the point of sale, IVA condition or customer has changed.
-        For Each _impuesto As Sylania_Datos_GT.ClassImpuesto In oImpuestos.ColeccionImpuestos
+        For Each _impuesto As Fenix_Datos_GT.ClassImpuesto In oImpuestos.ColeccionImpuestos
             _impuesto._inclusion_estatica = False
         Next
 
-        Dim impuesto As Sylania_Datos_GT.ClassImpuesto
+        Dim impuesto As Fenix_Datos_GT.ClassImpuesto
         Dim cmdstring As String
 
-        Using conn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using conn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
             conn.Open()
 
@@ -190,7 +190,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                              "TIPO_CONDICION_IVA = " & Me.txtTipo_condicion_iva.SelectedValue.ToString
 
                 Using cmd As New System.Data.SqlClient.SqlCommand(cmdstring, conn)
-                    cmd.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                    cmd.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                     cmd.Parameters.AddWithValue("@NUMERO", PARAMETRO_PUNTO_VENTA)
                     cmd.Parameters.AddWithValue("@CODIGO_IMPUESTO", impuesto.codigo)
                     Dim dr As SqlClient.SqlDataReader
@@ -198,7 +198,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                     ' One matching row is enough to switch the tax on. The other columns are not
                     ' read.
                     If dr.Read Then
-                        CType(oImpuestos.ColeccionImpuestos.Item("K" & dr("CODIGO_IMPUESTO").ToString), Sylania_Datos_GT.ClassImpuesto)._inclusion_estatica = True
+                        CType(oImpuestos.ColeccionImpuestos.Item("K" & dr("CODIGO_IMPUESTO").ToString), Fenix_Datos_GT.ClassImpuesto)._inclusion_estatica = True
                     End If
                     dr.Close()
                 End Using
@@ -212,7 +212,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         ' override both. Walk-in customers skip the last two passes because they have no client
         ' number.
         If Me.opCliente_registrado.Checked Then
-            Using conn2 As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using conn2 As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
                 conn2.Open()
 
@@ -229,16 +229,16 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                                 "TABLA_PUNTOS_VENTA_IMPUESTOS.CODIGO_IMPUESTO = @CODIGO_IMPUESTO AND " & vbCrLf &
                                 "RIGHT(TABLA_PUNTOS_VENTA_IMPUESTOS.PERIODO_DESDE, 4) + '/' + LEFT(TABLA_PUNTOS_VENTA_IMPUESTOS.PERIODO_DESDE, 2) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day), "yyyy/MM") & "' AND" & vbCrLf &
                                 "RIGHT(TABLA_PUNTOS_VENTA_IMPUESTOS.PERIODO_HASTA, 4) + '/' + LEFT(TABLA_PUNTOS_VENTA_IMPUESTOS.PERIODO_HASTA, 2) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day), "yyyy/MM") & "' AND" & vbCrLf &
-                                "TIPO_CONDICION_IIBB = " & Sylania_Datos_GT.oTABLA_CLIENTES.SELECT_CONDICION_IIBB(Integer.Parse(Me.txtNumero_cliente.Text))
+                                "TIPO_CONDICION_IIBB = " & Fenix_Datos_GT.oTABLA_CLIENTES.SELECT_CONDICION_IIBB(Integer.Parse(Me.txtNumero_cliente.Text))
 
                     Using cmd As New System.Data.SqlClient.SqlCommand(cmdstring, conn2)
-                        cmd.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                        cmd.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                         cmd.Parameters.AddWithValue("@NUMERO", PARAMETRO_PUNTO_VENTA)
                         cmd.Parameters.AddWithValue("@CODIGO_IMPUESTO", impuesto.codigo)
                         Dim dr As SqlClient.SqlDataReader
                         dr = cmd.ExecuteReader()
                         If dr.Read Then
-                            CType(oImpuestos.ColeccionImpuestos.Item("K" & dr("CODIGO_IMPUESTO").ToString), Sylania_Datos_GT.ClassImpuesto)._inclusion_estatica = True
+                            CType(oImpuestos.ColeccionImpuestos.Item("K" & dr("CODIGO_IMPUESTO").ToString), Fenix_Datos_GT.ClassImpuesto)._inclusion_estatica = True
                         End If
                         dr.Close()
                     End Using
@@ -248,10 +248,10 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         End If
 
         If Me.opCliente_registrado.Checked Then
-            Using conn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using conn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 conn.Open()
 
-                For Each _impuesto As Sylania_Datos_GT.ClassImpuesto In oImpuestos.ColeccionImpuestos
+                For Each _impuesto As Fenix_Datos_GT.ClassImpuesto In oImpuestos.ColeccionImpuestos
 
                     cmdstring = "SELECT * " & vbCrLf &
                                 "FROM TABLA_CLIENTES_EXCLUSION_IMPUESTOS " & vbCrLf &
@@ -261,13 +261,13 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                                 "NUMERO = @NUMERO"
 
                     Using cmd As New SqlClient.SqlCommand(cmdstring, conn)
-                        cmd.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                        cmd.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                         cmd.Parameters.AddWithValue("@CODIGO_IMPUESTO", CInt(_impuesto.codigo))
                         cmd.Parameters.AddWithValue("@NUMERO", Me.txtNumero_cliente.Text)
                         Dim dr As SqlClient.SqlDataReader
                         dr = cmd.ExecuteReader()
                         If dr.Read Then
-                            CType(oImpuestos.ColeccionImpuestos.Item("K" & dr("CODIGO_IMPUESTO").ToString), Sylania_Datos_GT.ClassImpuesto)._inclusion_estatica = False
+                            CType(oImpuestos.ColeccionImpuestos.Item("K" & dr("CODIGO_IMPUESTO").ToString), Fenix_Datos_GT.ClassImpuesto)._inclusion_estatica = False
                         End If
                         dr.Close()
                     End Using
@@ -290,7 +290,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         Dim importe As Decimal
         Dim incluir As Boolean
 
-        For Each _impuesto As Sylania_Datos_GT.ClassImpuesto In oImpuestos.ColeccionImpuestos
+        For Each _impuesto As Fenix_Datos_GT.ClassImpuesto In oImpuestos.ColeccionImpuestos
             If _impuesto._excluir_calculo = False Then
                 If _impuesto._inclusion_estatica Then
                     porcentaje_iva = _impuesto.PORCIVA

@@ -10,7 +10,7 @@ Imports Fenix_Datos_GT.mVariablesGlobales
 Imports Fenix_Datos_GT.oTIPOS_PERCEPCION
 Imports Fenix_Datos_GT.oTIPOS_TRIBUTO
 Imports Fenix_Mensajes_Pantalla.oMessageBox
-Imports FeniX_Seguridad_SQL_Server_GT.mSeguridad
+Imports Fenix_Seguridad_SQLServer_GT.mSeguridad
 Imports Gma.QrCodeNet.Encoding
 
 Partial Public Class frmMovimientos_ventas_pedidos_grabar

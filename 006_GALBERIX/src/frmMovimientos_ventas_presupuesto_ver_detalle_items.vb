@@ -16,10 +16,10 @@ Public Class frmMovimientos_ventas_presupuesto_ver_detalle_items
     Private Sub frmMovimientos_ventas_facturacion_ver_detalle_factura_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Using adapter As New SqlDataAdapter("SELECT * FROM VENTAS_PRESUPUESTOS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
-                                      Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                                      Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
             'Para Select
-            adapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+            adapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
             adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", PARAMETRO_NUMERO_LOCAL)
             adapter.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
 

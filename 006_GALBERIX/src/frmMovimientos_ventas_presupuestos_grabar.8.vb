@@ -2,8 +2,8 @@ Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.DataSetVENTAS_PRESUPUESTOS
 Imports ZenlaNix
 Imports Fenix_Mensajes_Pantalla
-Imports GT.DataSetMovimientos_ventas_presupuesto
-Imports GT.DataSetMovimientos_ventas_facturas_impuestos
+Imports GALBERIX.DataSetMovimientos_ventas_presupuesto
+Imports GALBERIX.DataSetMovimientos_ventas_facturas_impuestos
 
 Partial Public Class frmMovimientos_ventas_presupuestos_grabar
     Inherits System.Windows.Forms.Form

@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.oVENTAS_FACTURAS
-Imports Sylania_Datos_GT.oVENTAS_FACTURAS_ITEMS
-Imports Sylania_Datos_GT.oTIPO_UNIDAD_MEDIDA
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.oVENTAS_FACTURAS
+Imports Fenix_Datos_GT.oVENTAS_FACTURAS_ITEMS
+Imports Fenix_Datos_GT.oTIPO_UNIDAD_MEDIDA
+Imports Fenix_Datos_GT
 
 Public Class frmMovimientos_ventas_remitos_dialogo_imputar_facturas
     ''' <summary>

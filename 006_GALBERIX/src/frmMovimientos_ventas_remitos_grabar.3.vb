@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Partial Public Class frmMovimientos_ventas_remitos_grabar
     Inherits System.Windows.Forms.Form

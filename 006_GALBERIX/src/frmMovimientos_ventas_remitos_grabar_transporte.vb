@@ -1,8 +1,8 @@
 Option Explicit On
 
-Imports Sylania_Mensajes_Pantalla.oMessageBox
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
+Imports Fenix_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
 
 ''' <summary>
 ''' Transport-data dialog. The caller reads CANCELADO and the control values after the dialog hides

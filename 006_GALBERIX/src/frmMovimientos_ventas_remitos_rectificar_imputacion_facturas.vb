@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmMovimientos_ventas_remitos_rectificar_imputacion_facturas
 
@@ -208,7 +208,7 @@ Public Class frmMovimientos_ventas_remitos_rectificar_imputacion_facturas
                                     & "VENTAS_FACTURAS_ITEMS.CANTIDAD - VENTAS_FACTURAS_ITEMS.CANTIDAD_REMITIDO AS CANTIDAD_FALTA_REMITIR " _
                                     & "FROM VENTAS_FACTURAS_ITEMS " _
                                     & "INNER JOIN VENTAS_FACTURAS ON VENTAS_FACTURAS.REGISTRO_CUIT = VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT AND VENTAS_FACTURAS.NUMERO_LOCAL = VENTAS_FACTURAS_ITEMS.NUMERO_LOCAL AND VENTAS_FACTURAS.REGISTRO = VENTAS_FACTURAS_ITEMS.REGISTRO " _
-                                    & "WHERE VENTAS_FACTURAS.TIPO_CONTROL_ENTREGA = " & Sylania_Datos_GT.VENTA_TIPO_CONTROL_ENTREGA.FACTURA & " " _
+                                    & "WHERE VENTAS_FACTURAS.TIPO_CONTROL_ENTREGA = " & Fenix_Datos_GT.VENTA_TIPO_CONTROL_ENTREGA.FACTURA & " " _
                                     & "AND VENTAS_FACTURAS.NUMERO_CLIENTE = " & numero_cliente.ToString & " " _
                                     & "AND VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " " _
                                     & "AND VENTAS_FACTURAS_ITEMS.CODIGO = @CODIGO " _

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmMovimientos_ventas_remitos_ver_detalle_remito
     Public PARAMETRO_NUMERO_LOCAL As Byte

@@ -1,10 +1,10 @@
 Imports System.IO.StringWriter
 Imports System.Xml.XPath
 Imports System.Data.SqlClient
-Imports GT.EvriRex.clsDriverIF
-Imports GT.Fenix_Datos_GT
-Imports GT.Fenix_Datos_GT.clsDatosFenixGT
-Imports GT.Fenix_Datos_GT.clsDatosFenixGT.ModoOperarFenixGT
+Imports EvriRex.clsDriverIF
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.clsDatosFenixGT
+Imports Fenix_Datos_GT.clsDatosFenixGT.ModoOperarFenixGT
 
 Public Class frmPV_Archivos_parametros_impresion_automatica_comprobante_1001
 #Region "VARIABLES"

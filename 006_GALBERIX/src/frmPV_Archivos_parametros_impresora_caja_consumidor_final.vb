@@ -1,5 +1,5 @@
 Imports ZenlaNix
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Mensajes_Pantalla
 
 Public Class frmPV_Archivos_parametros_impresora_caja_consumidor_final
 

@@ -10,7 +10,7 @@ Imports ZenlaNix.oConfiguracionLocalEmpresa
 Imports ZenlaNix.oConfiguracion_LocalDeMaquina
 
 
-Imports Fenix_Seguridad_SQL_Server_GT.oSegu_Arch
+Imports Fenix_Seguridad_SQLServer_GT.oSegu_Arch
 
 Imports Fenix_Mensajes_Pantalla
 Imports Fenix_Mensajes_Pantalla.oMessageBox

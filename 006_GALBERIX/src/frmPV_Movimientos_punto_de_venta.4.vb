@@ -15,7 +15,7 @@ Imports Fenix_Mensajes_Pantalla
 Imports Fenix_Hardware_Finger_Print.mFutronic
 Imports ValleVo.mImpresionPreimpreso
 Imports Fenix_Impresion_preimpreso_GT.mParrafos
-Imports Fenix_Seguridad_SQL_Server_GT
+Imports Fenix_Seguridad_SQLServer_GT
 Imports System.Management
 Imports System.Data.SqlClient
 Imports System.Web
@@ -23,17 +23,17 @@ Imports Fenix_Impresion_preimpreso_GT.mSeguridadImpresion
 Imports ValleVo
 Imports Fenix_Driver_HARDKey_GT.Hardkey
 Imports Fenix_Logger_GT
-Imports GT.mLibrerias
-Imports GT.Circuito_Administrativo.mAuditorias
+Imports GALBERIX.mLibrerias
+Imports GALBERIX.Circuito_Administrativo.mAuditorias
 Imports Fenix_Facturacion_Electronica.oFE
 Imports EvriRex
 Imports Fenix_Impresion_preimpreso_GT
-Imports GT.ofrmPV_Movimientos_punto_de_venta_impresion_fiscal
+Imports GALBERIX.ofrmPV_Movimientos_punto_de_venta_impresion_fiscal
 Imports CrystalDecisions.Shared
 Imports Fenix_Logger_GT.oLogger_GT
 Imports Fenix_Generador_Listados
-Imports GT.ofcsCodigos_impuestos
-Imports GT.ofrmPLU_Articulos_PV_tipo_operacion
+Imports GALBERIX.ofcsCodigos_impuestos
+Imports GALBERIX.ofrmPLU_Articulos_PV_tipo_operacion
 Imports FendeZa
 Imports Fenix_Generacion_Factuas_Borrador_GT.mFacturas_Borrador
 

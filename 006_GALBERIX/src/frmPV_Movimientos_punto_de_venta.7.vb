@@ -3,7 +3,7 @@ Imports ZenlaNix
 Imports Fenix_Datos_GT
 Imports Fenix_Mensajes_Pantalla
 Imports System.Data.SqlClient
-Imports GT.Module1
+Imports GALBERIX.Module1
 
 Partial Public Class frmPV_Movimientos_punto_de_venta
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT.DataSetASIENTOS_TESORERIA
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
+Imports Fenix_Mensajes_Pantalla
 Public Class frmPV_Movimientos_punto_de_venta_pago_tarjeta_credito_modifica
     ''' <summary>
     ''' Stays True unless the user leaves with F10 and the check passes.

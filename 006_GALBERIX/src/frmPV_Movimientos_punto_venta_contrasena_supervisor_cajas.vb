@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Encripta_Lib.Module1
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Encripta_Lib.Module1
+Imports Fenix_Mensajes_Pantalla
 
 
 Public Class frmPV_Movimientos_punto_venta_contrasena_supervisor_cajas

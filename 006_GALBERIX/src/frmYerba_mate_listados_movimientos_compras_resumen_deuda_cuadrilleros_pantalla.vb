@@ -1,6 +1,6 @@
 Option Strict Off
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadrilleros_pantalla
     Public SQL_TIQUES_BASCULA As String

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Driver_HARDKey
+Imports Fenix_Datos_GT
+Imports Fenix_Driver_HARDKey_GT
 
 Module mHARDKeyGT
     ''' <summary>

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Imports Fenix_Seguridad_SQL_Server_Lib.oUSUARIOS_LOCALES
+Imports Fenix_Seguridad_SQLServer_GT.oUSUARIOS_LOCALES
 Imports ValleVo
 Imports Fenix_Datos_GT.Module1
 Imports Fenix_Encripta_Lib.Module1

@@ -12,7 +12,7 @@ Public Class oBuscar_cola_ventas_factura
                 .txtNumero_cliente.Focus()
                 .ShowDialog()
                 If .CANCELADO = False Then
-                    Using Cn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER)
+                    Using Cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER)
                         Cn.Open()
 
                         Dim sql As String = "SELECT TOP 1000 
@@ -21,13 +21,13 @@ Public Class oBuscar_cola_ventas_factura
                                        TIPOS_CONDICION_IVA_CLIENTES.DESCRIPCION AS DESCRIPCION_CONDICION_IVA, 
                                        TIPOS_PROVINCIA.NOMBRE AS NOMBRE_JURISDICCION, 
                                        TIPOS_CONDICION_VENTA.DESCRIPCION AS DESCRIPCION_CONDICION_VENTA 
-                                       FROM (" & Sylania_Datos_GT.oVENTAS_FACTURAS.get_SQL & ") AS COLA_VENTAS_FACTURAS 
+                                       FROM (" & Fenix_Datos_GT.oVENTAS_FACTURAS.get_SQL & ") AS COLA_VENTAS_FACTURAS 
                                        INNER JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = COLA_VENTAS_FACTURAS.TIPO_COMPROBANTE 
                                        INNER JOIN TIPOS_CONDICION_IVA_CLIENTES ON TIPOS_CONDICION_IVA_CLIENTES.TIPO = COLA_VENTAS_FACTURAS.CONDICION_IVA 
                                        LEFT JOIN TIPOS_PROVINCIA ON TIPOS_PROVINCIA.CODIGO = COLA_VENTAS_FACTURAS.CODIGO_PROVINCIA 
                                        LEFT JOIN TIPOS_CONDICION_VENTA ON TIPOS_CONDICION_VENTA.TIPO = COLA_VENTAS_FACTURAS.CONDICION_VENTA 
                                        WHERE 
-                                       REGISTRO_CUIT = " & Sylania_Datos_GT.mDB.REGISTRO_CUIT & " AND " & frmBuscar_cola_ventas_factura1.SQL_WHERE & " AND " & filtro
+                                       REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND " & frmBuscar_cola_ventas_factura1.SQL_WHERE & " AND " & filtro
 
                         Using DT As New DataTable
                             Using DA As New SqlClient.SqlDataAdapter(sql, Cn)
@@ -42,7 +42,7 @@ Public Class oBuscar_cola_ventas_factura
                                         .dg.DataSource = bs
 
                                         If DT.Rows.Count = 1000 Then
-                                            Sylania_Mensajes_Pantalla.oMessageBox.MostrarInformacion("Muchos registros....
+                                            Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("Muchos registros....
 Se mostraran 1000 registors")
                                         End If
 
@@ -59,7 +59,7 @@ Se mostraran 1000 registors")
                                     End With
 
                                 Else
-                                    Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No se encontraron registros.", "BUSCAR > MOVIMIENTOS > COMPROBANTES DE VENTA")
+                                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No se encontraron registros.", "BUSCAR > MOVIMIENTOS > COMPROBANTES DE VENTA")
                                 End If
 
                             End Using

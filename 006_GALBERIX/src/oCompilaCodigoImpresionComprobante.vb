@@ -2,7 +2,7 @@ Imports System
 Imports Microsoft.VisualBasic
 Imports System.Text
 Imports ValleVo
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 
 Public Class oCompilaCodigoImpresionComprobante
@@ -62,7 +62,7 @@ Public Class oCompilaCodigoImpresionComprobante
         sbCodigoDinamico.Append("Imports Microsoft.VisualBasic" & vbCrLf)
         sbCodigoDinamico.Append("Imports System.Text" & vbCrLf)
         sbCodigoDinamico.Append("Imports ValleVo" & vbCrLf)
-        sbCodigoDinamico.Append("Imports Sylania_Datos_GT" & vbCrLf)
+        sbCodigoDinamico.Append("Imports Fenix_Datos_GT" & vbCrLf)
 
     End Sub
 
@@ -206,7 +206,7 @@ Public Class oCompilaCodigoImpresionComprobante
 
     Shared Property PARAMETROS_DATATABLE_ITEMS_TOTALES As System.Data.DataTable
         Get
-            Return CType(ValleVo.Module1.PARAMETRO_DATATABLE_ITEMS_TOTALES, Sylania_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSDataTable)
+            Return CType(ValleVo.Module1.PARAMETRO_DATATABLE_ITEMS_TOTALES, Fenix_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSDataTable)
         End Get
         Set(value As System.Data.DataTable)
             ValleVo.Module1.PARAMETRO_DATATABLE_ITEMS_TOTALES = value
@@ -216,7 +216,7 @@ Public Class oCompilaCodigoImpresionComprobante
 
     Shared Property PARAMETRO_DATATABLE_DETALLE As System.Data.DataTable
         Get
-            Return CType(ValleVo.Module1.PARAMETRO_DATATABLE_DETALLE, Sylania_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSDataTable)
+            Return CType(ValleVo.Module1.PARAMETRO_DATATABLE_DETALLE, Fenix_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSDataTable)
         End Get
         Set(value As System.Data.DataTable)
             ValleVo.Module1.PARAMETRO_DATATABLE_DETALLE = value
@@ -224,18 +224,18 @@ Public Class oCompilaCodigoImpresionComprobante
     End Property
 
 
-    Shared Property PARAMETROS_DATATABLE_IMPUESTOS As Sylania_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOSDataTable
+    Shared Property PARAMETROS_DATATABLE_IMPUESTOS As Fenix_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOSDataTable
         Get
             Return CType(ValleVo.Module1.PARAMETRO_DATATABLE_IMPUESTOS, DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOSDataTable)
         End Get
-        Set(value As Sylania_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOSDataTable)
+        Set(value As Fenix_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOSDataTable)
             ValleVo.Module1.PARAMETRO_DATATABLE_IMPUESTOS = value
         End Set
     End Property
 
     Shared Property PARAMETROS_DATATABLE_REMITOS As System.Data.DataTable
         Get
-            Return CType(ValleVo.Module1.PARAMETRO_DATATABLE_REMITOS, Sylania_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_REMITOSDataTable)
+            Return CType(ValleVo.Module1.PARAMETRO_DATATABLE_REMITOS, Fenix_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_REMITOSDataTable)
         End Get
         Set(value As System.Data.DataTable)
             ValleVo.Module1.PARAMETRO_DATATABLE_REMITOS = value

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Public Class oDDJJ_AGENTES_IIBB_RETENCIONES
   ''' <summary>
   ''' This returns one row per distinct regime code with withholdings in the month, sorted by code.

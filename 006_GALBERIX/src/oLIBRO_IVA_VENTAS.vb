@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.mTiposGeneral
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.mTiposGeneral
 Imports System.Data.SqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
@@ -152,9 +152,9 @@ Public Class oLIBRO_IVA_VENTAS
         & "MONTO_PERCEPCION_MUNICIPAL, MONTO_IMPUESTOS_INTERNOS, MONTO_IMPUESTO_ICLYGN, MONTO_IMPUESTO_TH, " _
         & "MONTO_TASA_FORESTAL, MONTO_OTROS_TRIBUTOS, MONTO_TOTAL " _
         & "FROM (" & oVENTAS_FACTURAS.SQL(TiposConversionMonetariaENUM.DOLARES_COMO_DOLARES) & " ) AS LIBRO_IVA " _
-        & "WHERE TIPO_COMPROBANTE <> " & Sylania_Datos_GT.TIPO_COMPROBANTE.NOTA_CREDITO & " " _
-        & "AND TIPO_COMPROBANTE <> " & Sylania_Datos_GT.TIPO_COMPROBANTE.NOTA_DEBITO & " " _
-        & "AND TIPO_DOCUMENTO <> " & Sylania_Datos_GT.TIPO_DOCUMENTO.CONSUMIDOR_FINAL & " " _
+        & "WHERE TIPO_COMPROBANTE <> " & Fenix_Datos_GT.TIPO_COMPROBANTE.NOTA_CREDITO & " " _
+        & "AND TIPO_COMPROBANTE <> " & Fenix_Datos_GT.TIPO_COMPROBANTE.NOTA_DEBITO & " " _
+        & "AND TIPO_DOCUMENTO <> " & Fenix_Datos_GT.TIPO_DOCUMENTO.CONSUMIDOR_FINAL & " " _
         & "AND REGISTRO_CUIT = " & REGISTRO_CUIT & " " _
         & "AND YEAR(FECHA)= @ANIO " _
         & "AND MONTH(FECHA) = @MES " _
@@ -193,9 +193,9 @@ Public Class oLIBRO_IVA_VENTAS
         & "MONTO_TASA_FORESTAL, MONTO_OTROS_TRIBUTOS, MONTO_TOTAL " _
         & "FROM (" & oVENTAS_FACTURAS.SQL(TiposConversionMonetariaENUM.DOLARES_COMO_DOLARES) & " ) AS LIBRO_IVA " _
         & "WHERE ANULADO = 0 " _
-        & "AND TIPO_COMPROBANTE <> " & Sylania_Datos_GT.TIPO_COMPROBANTE.NOTA_CREDITO & " " _
-        & "AND TIPO_COMPROBANTE <> " & Sylania_Datos_GT.TIPO_COMPROBANTE.NOTA_DEBITO & " " _
-        & "AND TIPO_DOCUMENTO = " & Sylania_Datos_GT.TIPO_DOCUMENTO.CONSUMIDOR_FINAL & " " _
+        & "AND TIPO_COMPROBANTE <> " & Fenix_Datos_GT.TIPO_COMPROBANTE.NOTA_CREDITO & " " _
+        & "AND TIPO_COMPROBANTE <> " & Fenix_Datos_GT.TIPO_COMPROBANTE.NOTA_DEBITO & " " _
+        & "AND TIPO_DOCUMENTO = " & Fenix_Datos_GT.TIPO_DOCUMENTO.CONSUMIDOR_FINAL & " " _
         & "AND REGISTRO_CUIT = " & REGISTRO_CUIT & " " _
         & "AND YEAR(FECHA)= @ANIO " _
         & "AND MONTH(FECHA) = @MES"
@@ -388,8 +388,8 @@ Public Class oLIBRO_IVA_VENTAS
         & "MONTO_PERCEPCION_MUNICIPAL, MONTO_IMPUESTOS_INTERNOS, MONTO_IMPUESTO_ICLYGN, MONTO_IMPUESTO_TH, " _
         & "MONTO_TASA_FORESTAL, MONTO_OTROS_TRIBUTOS, MONTO_TOTAL " _
         & "FROM (" & oVENTAS_FACTURAS.SQL(TiposConversionMonetariaENUM.DOLARES_COMO_DOLARES) & " ) AS LIBRO_IVA " _
-        & "WHERE TIPO_COMPROBANTE <> " & Sylania_Datos_GT.TIPO_COMPROBANTE.NOTA_CREDITO & " " _
-        & "AND TIPO_COMPROBANTE <> " & Sylania_Datos_GT.TIPO_COMPROBANTE.NOTA_DEBITO & " " _
+        & "WHERE TIPO_COMPROBANTE <> " & Fenix_Datos_GT.TIPO_COMPROBANTE.NOTA_CREDITO & " " _
+        & "AND TIPO_COMPROBANTE <> " & Fenix_Datos_GT.TIPO_COMPROBANTE.NOTA_DEBITO & " " _
         & "AND REGISTRO_CUIT = " & REGISTRO_CUIT & " " _
         & "AND YEAR(FECHA)= @ANIO " _
         & "AND MONTH(FECHA) = @MES " _

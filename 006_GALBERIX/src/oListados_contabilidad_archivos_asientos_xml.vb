@@ -1,6 +1,6 @@
 Imports System.Xml.Serialization
 Imports System.IO
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Builds the month's journal entries in one shared in-memory dataset. ASIENTOS1 holds one header

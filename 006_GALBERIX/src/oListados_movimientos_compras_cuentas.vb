@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports System.Data.SqlClient
 ''' <summary>
 ''' ds keeps the result of the last Calcular run and CrearReport reads it, so Calcular must run
@@ -45,17 +45,17 @@ Public Class oListados_movimientos_compras_cuentas
 				' Otherwise the balance runs to the day before the start, e.g. a start on the 10th
 				' takes the balance through the 9th.
 				If fecha_desde <> Nothing Then
-					saldo_inicial = Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_CTACTE(numero_proveedor, Nothing, fecha_desde.AddDays(-1))
+					saldo_inicial = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_CTACTE(numero_proveedor, Nothing, fecha_desde.AddDays(-1))
 				Else
 					saldo_inicial = 0
 				End If
 
-				total_debe_facturas_importe_total = Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_COMPRAS_FACTURAS_CTACTE_IMPORTE_TOTAL(numero_proveedor, fecha_desde, fecha_hasta)
-				total_debe_ordenes_pago_imputaciones_pagos_a_cuenta = Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_ORDENES_PAGO_IMPORTE_IMPUTACIONES_ADELANTOS(numero_proveedor, fecha_desde, fecha_hasta)
+				total_debe_facturas_importe_total = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_COMPRAS_FACTURAS_CTACTE_IMPORTE_TOTAL(numero_proveedor, fecha_desde, fecha_hasta)
+				total_debe_ordenes_pago_imputaciones_pagos_a_cuenta = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_ORDENES_PAGO_IMPORTE_IMPUTACIONES_ADELANTOS(numero_proveedor, fecha_desde, fecha_hasta)
 
-				total_haber_ordenes_pago_importe_facturas = Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_ORDENES_PAGO_IMPORTE_FACTURAS(numero_proveedor, fecha_desde, fecha_hasta)
-				total_haber_ordenes_pago_importe_pagos_a_cuenta = Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_ORDENES_PAGO_IMPORTE_ADELANTOS(numero_proveedor, fecha_desde, fecha_hasta)
-				total_haber_facturas_importe_otros_creditos = Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_COMPRAS_FACTURAS_IMPORTE_OTROS_CREDITOS(numero_proveedor, fecha_desde, fecha_hasta)
+				total_haber_ordenes_pago_importe_facturas = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_ORDENES_PAGO_IMPORTE_FACTURAS(numero_proveedor, fecha_desde, fecha_hasta)
+				total_haber_ordenes_pago_importe_pagos_a_cuenta = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_ORDENES_PAGO_IMPORTE_ADELANTOS(numero_proveedor, fecha_desde, fecha_hasta)
+				total_haber_facturas_importe_otros_creditos = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_TOTAL_COMPRAS_FACTURAS_IMPORTE_OTROS_CREDITOS(numero_proveedor, fecha_desde, fecha_hasta)
 
 				total_debe = total_debe_facturas_importe_total + total_debe_ordenes_pago_imputaciones_pagos_a_cuenta
 				total_haber = total_haber_ordenes_pago_importe_facturas + total_haber_ordenes_pago_importe_pagos_a_cuenta + total_haber_facturas_importe_otros_creditos
@@ -87,7 +87,7 @@ Public Class oListados_movimientos_compras_cuentas
 					'RESUMEN DE DEUDA
 					'DEUDA (TOTAL FACTURADO - PAGOS A CUENTA)
 
-					nrow.OPCIONAL_RESUMEN_DEUDA = Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_DEUDA_COMPRAS_FACTURAS(numero_proveedor, Nothing, Nothing) - Sylania_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_DEUDA_ORDENES_PAGO(numero_proveedor, Nothing, Nothing)
+					nrow.OPCIONAL_RESUMEN_DEUDA = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_DEUDA_COMPRAS_FACTURAS(numero_proveedor, Nothing, Nothing) - Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_SALDO_DEUDA_ORDENES_PAGO(numero_proveedor, Nothing, Nothing)
 
 				Else
 					nrow.OPCIONAL_RESUMEN_DEUDA = 0

@@ -1,6 +1,6 @@
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA
-Imports Sylania_Datos_GT.oTABLA_CUITS
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA
+Imports Fenix_Datos_GT.oTABLA_CUITS
 
 ''' <summary>
 ''' Builds the treasury ledger into a Shared dataset. Each read replaces the previous one, so
@@ -107,7 +107,7 @@ Public Class oListados_movimientos_tesoreria_mayor
 
         ds = New DataSetListados_movimientos_tesoreria_mayores
 
-        Using cn As New SqlClient.SqlConnection(Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
             cn.Open()
 
@@ -145,9 +145,9 @@ Public Class oListados_movimientos_tesoreria_mayor
                               "INNER JOIN ASIENTOS_TESORERIA ON ASIENTOS_TESORERIA.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND ASIENTOS_TESORERIA.NUMERO_LOCAL = ASIENTOS_TESORERIA_IMPUTACIONES.NUMERO_LOCAL AND ASIENTOS_TESORERIA.REGISTRO = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO " &
                               "WHERE ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = @REGISTRO_CUIT AND ASIENTOS_TESORERIA.ANULADO = 0 AND ASIENTOS_TESORERIA.FECHA >= @FECHA_DESDE AND ASIENTOS_TESORERIA.FECHA <= @FECHA_HASTA AND ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA = @CODIGO_CUENTA"
 
-                Using da As New SqlClient.SqlDataAdapter(sqlImportes, Sylania_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using da As New SqlClient.SqlDataAdapter(sqlImportes, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
-                    da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                    da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                     da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", fecha_desde)
                     da.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", fecha_hasta)
                     da.SelectCommand.Parameters.AddWithValue("@CODIGO_CUENTA", aCuentas(i))
@@ -157,7 +157,7 @@ Public Class oListados_movimientos_tesoreria_mayor
                     da.Fill(dt)
 
                     rowCUENTAS.CODIGO = aCuentas(i)
-                    rowCUENTAS.DESCRIPCION = Sylania_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(aCuentas(i))
+                    rowCUENTAS.DESCRIPCION = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(aCuentas(i))
                     rowCUENTAS.IMPORTE_DEBE = CDec(dt.Rows(0)("IMPORTE_DEBE"))
                     rowCUENTAS.IMPORTE_HABER = CDec(dt.Rows(0)("IMPORTE_HABER"))
                     ' Covers only movements between fecha_desde and fecha_hasta, both inclusive.
@@ -198,7 +198,7 @@ Public Class oListados_movimientos_tesoreria_mayor
 
                 Using da As New SqlClient.SqlDataAdapter(sql, cn)
 
-                    da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Sylania_Datos_GT.mDB.REGISTRO_CUIT)
+                    da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                     da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", fecha_desde)
                     da.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", fecha_hasta)
                     da.SelectCommand.Parameters.AddWithValue("@CODIGO_CUENTA", aCuentas(i))
@@ -225,22 +225,22 @@ Public Class oListados_movimientos_tesoreria_mayor
         ' Points the report at the runtime server, database and credentials instead of whatever
         ' was stored in the .rpt at design time.
         rpt.DataSourceConnections(0).SetConnection(
-            Sylania_Datos_GT.mDB.SERVIDOR_SET_CONECTION_CRYSTAL,
-            Sylania_Datos_GT.mDB.NOMBRE_BASE_DATOS,
-            Sylania_Datos_GT.mDB.INTEGRATED_SECURITY
+            Fenix_Datos_GT.mDB.SERVIDOR_SET_CONECTION_CRYSTAL,
+            Fenix_Datos_GT.mDB.NOMBRE_BASE_DATOS,
+            Fenix_Datos_GT.mDB.INTEGRATED_SECURITY
         )
 
         rpt.DataSourceConnections(0).SetLogon(
-            Sylania_Datos_GT.mDB.LOGIN_NAME_SQLSERVER,
-            Sylania_Datos_GT.mDB.PASSWORD_SQLSERVER
+            Fenix_Datos_GT.mDB.LOGIN_NAME_SQLSERVER,
+            Fenix_Datos_GT.mDB.PASSWORD_SQLSERVER
         )
 
         rpt.Database.Tables("CUENTAS").SetDataSource(ds.CUENTAS)
 
         rpt.VerifyDatabase()
 
-        rpt.SetParameterValue("NOMBRE_EMPRESA", Sylania_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Sylania_Datos_GT.mDB.REGISTRO_CUIT))
-        rpt.SetParameterValue("CUIT_EMPRESA", Sylania_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Sylania_Datos_GT.mDB.REGISTRO_CUIT))
+        rpt.SetParameterValue("NOMBRE_EMPRESA", Fenix_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Fenix_Datos_GT.mDB.REGISTRO_CUIT))
+        rpt.SetParameterValue("CUIT_EMPRESA", Fenix_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Fenix_Datos_GT.mDB.REGISTRO_CUIT))
         rpt.SetParameterValue("FECHA_DESDE", fecha_desde)
         rpt.SetParameterValue("FECHA_HASTA", fecha_hasta)
         rpt.SetParameterValue("NOMBRE_SOFTWARE", Application.ProductName)
@@ -257,22 +257,22 @@ Public Class oListados_movimientos_tesoreria_mayor
         Dim rpt As New crListados_movimientos_tesoreria_mayores_detallado
 
         rpt.DataSourceConnections(0).SetConnection(
-            Sylania_Datos_GT.mDB.SERVIDOR_SET_CONECTION_CRYSTAL,
-            Sylania_Datos_GT.mDB.NOMBRE_BASE_DATOS,
-            Sylania_Datos_GT.mDB.INTEGRATED_SECURITY
+            Fenix_Datos_GT.mDB.SERVIDOR_SET_CONECTION_CRYSTAL,
+            Fenix_Datos_GT.mDB.NOMBRE_BASE_DATOS,
+            Fenix_Datos_GT.mDB.INTEGRATED_SECURITY
         )
 
         rpt.DataSourceConnections(0).SetLogon(
-            Sylania_Datos_GT.mDB.LOGIN_NAME_SQLSERVER,
-            Sylania_Datos_GT.mDB.PASSWORD_SQLSERVER
+            Fenix_Datos_GT.mDB.LOGIN_NAME_SQLSERVER,
+            Fenix_Datos_GT.mDB.PASSWORD_SQLSERVER
         )
 
         rpt.Database.Tables("CUENTAS").SetDataSource(ds.CUENTAS)
 
         rpt.VerifyDatabase()
 
-        rpt.SetParameterValue("NOMBRE_EMPRESA", Sylania_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Sylania_Datos_GT.mDB.REGISTRO_CUIT))
-        rpt.SetParameterValue("CUIT_EMPRESA", Sylania_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Sylania_Datos_GT.mDB.REGISTRO_CUIT))
+        rpt.SetParameterValue("NOMBRE_EMPRESA", Fenix_Datos_GT.oTABLA_CUITS.SELECT_NOMBRE(Fenix_Datos_GT.mDB.REGISTRO_CUIT))
+        rpt.SetParameterValue("CUIT_EMPRESA", Fenix_Datos_GT.oTABLA_CUITS.SELECT_CUIT(Fenix_Datos_GT.mDB.REGISTRO_CUIT))
         rpt.SetParameterValue("FECHA_DESDE", fecha_desde)
         rpt.SetParameterValue("FECHA_HASTA", fecha_hasta)
         ' Only the detailed report takes this parameter. Its value is whatever the last

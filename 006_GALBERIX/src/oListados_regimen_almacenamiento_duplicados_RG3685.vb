@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports System.IO
 
 Public Class oListados_regimen_almacenamiento_duplicados_RG3685

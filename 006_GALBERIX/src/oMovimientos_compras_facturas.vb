@@ -34,26 +34,26 @@ Public Class oMovimientos_compras_facturas
         ' These codes are compared exactly and must match the values the type dialog returns in
         ' PARAMETRO_TIPO_COMPROBANTE.
         If lIDTipoComprobante = "COMPROBANTE_A" Then
-            oBuscar_tipo_control_entrega_factura_compra.Buscar(Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.SIN_DEFINIR)
+            oBuscar_tipo_control_entrega_factura_compra.Buscar(Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.SIN_DEFINIR)
             ' The picker starts at SIN_DEFINIR, so getting SIN_DEFINIR back means no delivery
             ' control type was chosen.
-            If oBuscar_tipo_control_entrega_factura_compra.TIPO = Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.SIN_DEFINIR Then
+            If oBuscar_tipo_control_entrega_factura_compra.TIPO = Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.SIN_DEFINIR Then
                 Return 0
             End If
 
-            Dim lTipoControlEntrega As Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM = oBuscar_tipo_control_entrega_factura_compra.TIPO
+            Dim lTipoControlEntrega As Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM = oBuscar_tipo_control_entrega_factura_compra.TIPO
             Dim lNumeroAlmacen As Int16
 
             Select Case lTipoControlEntrega
 
-                Case Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.PRODUCTOS
+                Case Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.PRODUCTOS
 
                     ' Int16.MinValue here means no warehouse is configured locally, so the user
                     ' must pick one. For example, a configured warehouse 3 is used directly.
                     If ZenlaNix.oConfiguracionLocalEmpresa.NUMERO_ALMACEN <> Int16.MinValue Then
                         lNumeroAlmacen = ZenlaNix.oConfiguracionLocalEmpresa.NUMERO_ALMACEN
                     Else
-                        Sylania_Mensajes_Pantalla.oMessageBox.MostrarInformacion("A continuación seleccione el almacén donde se destinan los productos.", "MOVIMIENTOS > COMPRAS > COMPROBANTES B > Grabar")
+                        Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("A continuación seleccione el almacén donde se destinan los productos.", "MOVIMIENTOS > COMPRAS > COMPROBANTES B > Grabar")
                         oBuscar_numero_almacen.Buscar(Int16.MinValue)
                         ' A warehouse number of 0 means the picker closed without a choice, so
                         ' nothing is recorded.
@@ -88,22 +88,22 @@ Public Class oMovimientos_compras_facturas
             End With
 
         ElseIf lIDTipoComprobante = "COMPROBANTE_BC" Then
-            oBuscar_tipo_control_entrega_factura_compra.Buscar(Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.SIN_DEFINIR)
-            If oBuscar_tipo_control_entrega_factura_compra.TIPO = Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.SIN_DEFINIR Then
+            oBuscar_tipo_control_entrega_factura_compra.Buscar(Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.SIN_DEFINIR)
+            If oBuscar_tipo_control_entrega_factura_compra.TIPO = Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.SIN_DEFINIR Then
                 Return 0
             End If
 
-            Dim lTipoControlEntrega As Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM = oBuscar_tipo_control_entrega_factura_compra.TIPO
+            Dim lTipoControlEntrega As Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM = oBuscar_tipo_control_entrega_factura_compra.TIPO
             Dim lNumeroAlmacen As Int16
 
             Select Case lTipoControlEntrega
 
-                Case Sylania_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.PRODUCTOS
+                Case Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaCompraENUM.PRODUCTOS
 
                     If ZenlaNix.oConfiguracionLocalEmpresa.NUMERO_ALMACEN <> Int16.MinValue Then
                         lNumeroAlmacen = ZenlaNix.oConfiguracionLocalEmpresa.NUMERO_ALMACEN
                     Else
-                        Sylania_Mensajes_Pantalla.oMessageBox.MostrarInformacion("A continuación seleccione el almacén donde se destinan los productos.", "MOVIMIENTOS > COMPRAS > COMPROBANTES B > Grabar")
+                        Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("A continuación seleccione el almacén donde se destinan los productos.", "MOVIMIENTOS > COMPRAS > COMPROBANTES B > Grabar")
                         oBuscar_numero_almacen.Buscar(Int16.MinValue)
                         If oBuscar_numero_almacen.NUMERO = 0 Then Return 0
                         lNumeroAlmacen = oBuscar_numero_almacen.NUMERO
@@ -136,7 +136,7 @@ Public Class oMovimientos_compras_facturas
             ' Integer.MinValue means the settlement point of sale is not set, so the entry form is
             ' never opened without it.
             If ZenlaNix.oConfiguracionLocalEmpresa.PUNTO_VENTA_LIQUIDACION_COMPRA = Integer.MinValue Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No ha definido el punto de venta para liquidaciones de compra.", "MOVIMIENTOS > COMPRAS > Comprobantes", "Ingrese a los parámetros y actualice.", Nothing)
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No ha definido el punto de venta para liquidaciones de compra.", "MOVIMIENTOS > COMPRAS > Comprobantes", "Ingrese a los parámetros y actualice.", Nothing)
                 Return 0
             End If
 
@@ -156,7 +156,7 @@ Public Class oMovimientos_compras_facturas
         ElseIf lIDTipoComprobante = "LIQUIDACION_B" Then
 
             If ZenlaNix.oConfiguracionLocalEmpresa.PUNTO_VENTA_LIQUIDACION_COMPRA = Integer.MinValue Then
-                Sylania_Mensajes_Pantalla.oMessageBox.MostrarError("No ha definido el punto de venta para liquidaciones de compra.", "MOVIMIENTOS > COMPRAS > Comprobantes", "Ingrese a los parámetros y actualice.", Nothing)
+                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No ha definido el punto de venta para liquidaciones de compra.", "MOVIMIENTOS > COMPRAS > Comprobantes", "Ingrese a los parámetros y actualice.", Nothing)
                 Return 0
             End If
 

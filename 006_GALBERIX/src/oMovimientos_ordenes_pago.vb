@@ -16,7 +16,7 @@ Friend Class oMovimientos_ordenes_pago
         Dim DS As New DataSetMovimientos_tesoreria_ordenes_pago_imprimir
         ' The order's treasury entry register; every ASIENTOS_TESORERIA query and both withholding
         ' certificates are keyed by this value, not by the order's registro.
-        Dim numeroAsiento As Integer = Sylania_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.ORDEN_PAGO, mDB.P_NUMERO_LOCAL, registro)
+        Dim numeroAsiento As Integer = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.ORDEN_PAGO, mDB.P_NUMERO_LOCAL, registro)
 
         'LLENANDO TABLA TEMPORAL CUITS
         Dim sql As String = "SELECT * FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"

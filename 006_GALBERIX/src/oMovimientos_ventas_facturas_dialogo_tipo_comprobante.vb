@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Class oMovimientos_ventas_facturas_dialogo_tipo_comprobante
 

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.oTIPOS_COMPROBANTE
-Imports Sylania_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.oTIPOS_COMPROBANTE
+Imports Fenix_Mensajes_Pantalla.oMessageBox
 
 ''' <summary>
 ''' Prints the current-account acknowledgement for one stored sale as a non-fiscal document, and

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Friend Class oMovimientos_ventas_facturas_imprimir_crystal_facturaX
     ''' <summary>

@@ -1,6 +1,6 @@
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports AlsaTro
 
 Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4

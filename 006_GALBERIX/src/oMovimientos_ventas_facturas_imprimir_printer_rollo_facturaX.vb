@@ -1,12 +1,12 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla.oMessageBox
-Imports Sylania_Datos_GT.mDB
-Imports Sylania_Datos_GT.DataSetVENTAS_FACTURAS
-Imports Sylania_Datos_GT.mVariablesGlobales
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla.oMessageBox
+Imports Fenix_Datos_GT.mDB
+Imports Fenix_Datos_GT.DataSetVENTAS_FACTURAS
+Imports Fenix_Datos_GT.mVariablesGlobales
 Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
-Imports Sylania_Datos_GT.DataSetASIENTOS_TESORERIA
-Imports Sylania_Facturacion_Electronica
+Imports Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
+Imports Fenix_Facturacion_Electronica
 Imports ZenlaNix
 Imports CrystalDecisions.CrystalReports.Engine
 

@@ -1,8 +1,8 @@
 Imports System.Drawing.Printing
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Imports ZenlaNix
-Imports Sylania_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSDataTable
-Imports Sylania_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESDataTable
+Imports Fenix_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSDataTable
+Imports Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESDataTable
 
 Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
     Private ReadOnly drowVENTAS_FACTURAS As DataRow
@@ -11,7 +11,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
     ''' <summary>
     ''' Shared, so every instance reads the payments passed to the most recently constructed one.
     ''' </summary>
-    Private Shared dsASIENTOS_TESORERIA As Sylania_Datos_GT.DataSetASIENTOS_TESORERIA
+    Private Shared dsASIENTOS_TESORERIA As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
     Private ReadOnly printerName As String
     ''' <summary>
     ''' Persists across PrintPage calls and is never reset here, so items resume where the previous
@@ -114,7 +114,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
         Dim linea As String = New String("-"c, 40)
         EscribirLinea(linea, ConsolasFont)
 
-        EscribirLinea("Cod. " & Sylania_Datos_GT.oTIPOS_COMPROBANTE.SELECT_TIPO_AFIP(drowVENTAS_FACTURAS("TIPO_COMPROBANTE")) & " - " & Sylania_Datos_GT.oTIPOS_COMPROBANTE.SELECT_DESCRIPCION(drowVENTAS_FACTURAS("TIPO_COMPROBANTE")).ToString, fontSizeMedium)
+        EscribirLinea("Cod. " & Fenix_Datos_GT.oTIPOS_COMPROBANTE.SELECT_TIPO_AFIP(drowVENTAS_FACTURAS("TIPO_COMPROBANTE")) & " - " & Fenix_Datos_GT.oTIPOS_COMPROBANTE.SELECT_DESCRIPCION(drowVENTAS_FACTURAS("TIPO_COMPROBANTE")).ToString, fontSizeMedium)
         ' "0000#" pads to five digits, e.g. 3 prints "00003".
         EscribirLinea("Nº: " & CInt(drowVENTAS_FACTURAS("NUMERO1")).ToString("0000#") & " - " & CInt(drowVENTAS_FACTURAS("NUMERO2")).ToString("00000000"), fontSizeMedium)
 
@@ -309,7 +309,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
         ''''''''''''' IMPUTACION DEL TICKET '''''''''''''
         For i = 0 To dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Count - 1
 
-            Dim dr As Sylania_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow
+            Dim dr As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow
             dr = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES(i)
 
             EscribirLinea(dr.DETALLE & " :", fontSizeMedium)
@@ -320,7 +320,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
 
 
         ''''''''''''''''' LEYENDA VENTA CUENTA CORRIENTE '''''''''''''''''
-        If CByte(drowVENTAS_FACTURAS("CONDICION_VENTA")) = Sylania_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE Then
+        If CByte(drowVENTAS_FACTURAS("CONDICION_VENTA")) = Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE Then
             EscribirLinea(oTABLA_CUITS.SELECT_LEYENDA_VENTA_CUENTA_CORRIENTE(mDB.REGISTRO_CUIT), fontSizeMedium)
             ' Balance left on account, e.g. 1000 - 200 - 300 = 500.00.
             EscribirLinea("$ " & Format(CDec(drowVENTAS_FACTURAS("IMPORTE_TOTAL")) - CDec(drowVENTAS_FACTURAS("IMPORTE_OTROS_CREDITOS")) - CDec(drowVENTAS_FACTURAS("IMPORTE_CONTADO")), "#,###,###,###,##0.00"), fontSizeMedium)

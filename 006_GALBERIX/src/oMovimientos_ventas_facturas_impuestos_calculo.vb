@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Codigo_Impuestos_Dinamico_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Codigo_Impuestos_Dinamico_GT
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' All members are Shared: one set of tax lines and one tax collection serve the whole process, so

@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
 Imports FE
 
 Public Class oMovimientos_ventas_fe

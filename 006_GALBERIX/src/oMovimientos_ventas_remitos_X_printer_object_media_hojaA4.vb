@@ -1,5 +1,5 @@
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.oTABLA_CUITS
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.oTABLA_CUITS
 Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 
 ''' <summary>

@@ -1,7 +1,7 @@
 Imports ZenlaNix
-Imports Sylania_Datos_GT
-Imports Sylania_Datos_GT.mTiposGeneral
-Imports Sylania_Mensajes_Pantalla
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>
 ''' Drives a single fiscal printer through the shared oDriverImpresoraFiscal. An open method creates

@@ -36,8 +36,8 @@ Public Class oVERSION1133
 
 		' numero_version is both the per-table stamp and the database version, so after a full run
 		' both read 1133.
-		Sylania_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
-		Sylania_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, Application.ProductVersion, fecha_version, comentarios)
+		Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
+		Fenix_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, Application.ProductVersion, fecha_version, comentarios)
 
 	End Sub
 
@@ -49,12 +49,12 @@ Public Class oVERSION1133
 	''' </summary>
 	Private Shared Sub SEGURIDAD_MODULOS(ByVal trs As SqlClient.SqlTransaction)
 		' si la version actual de la tabla es menor se actualiza
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "SEGURIDAD_MODULOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "SEGURIDAD_MODULOS") < numero_version Then
 
-			Sylania_Datos_GT.oSEGURIDAD_MODULOS.INSERT(trs, "GESTION", "ARCHIVOS", "RODADOS", True, True, True, True, False)
-			Sylania_Datos_GT.oSEGURIDAD_MODULOS.INSERT(trs, "GESTION", "MOVIMIENTOS", "PROVISION INTERNA", True, True, True, True, False)
+			Fenix_Datos_GT.oSEGURIDAD_MODULOS.INSERT(trs, "GESTION", "ARCHIVOS", "RODADOS", True, True, True, True, False)
+			Fenix_Datos_GT.oSEGURIDAD_MODULOS.INSERT(trs, "GESTION", "MOVIMIENTOS", "PROVISION INTERNA", True, True, True, True, False)
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "SEGURIDAD_MODULOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "SEGURIDAD_MODULOS", numero_version, fecha_version)
 		End If
 	End Sub
 
@@ -63,7 +63,7 @@ Public Class oVERSION1133
 	''' CANTIDAD_REMITIDO.
 	''' </summary>
 	Private Shared Sub COMPRAS_FACTURAS_ITEMS(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_FACTURAS_ITEMS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_FACTURAS_ITEMS") < numero_version Then
 
 			' The add and the fill must be separate commands. SQL Server compiles a batch before
 			' running it, so an UPDATE naming a column added in the same batch would fail.
@@ -85,12 +85,12 @@ Public Class oVERSION1133
 				cmd.ExecuteNonQuery()
 			End Using
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "COMPRAS_FACTURAS_ITEMS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "COMPRAS_FACTURAS_ITEMS", numero_version, fecha_version)
 		End If
 	End Sub
 
 	Private Shared Sub COMPRAS_FACTURAS_TIQUES_BASCULA(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_FACTURAS_TIQUES_BASCULA") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_FACTURAS_TIQUES_BASCULA") < numero_version Then
 
 			' Uses the same add-then-fill pattern: existing rows get PESO = 0 instead of NULL.
 			Using cmd As New SqlClient.SqlCommand("ALTER TABLE COMPRAS_FACTURAS_TIQUES_BASCULA ADD PESO FLOAT", trs.Connection, trs)
@@ -101,12 +101,12 @@ Public Class oVERSION1133
 				cmd.ExecuteNonQuery()
 			End Using
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "COMPRAS_FACTURAS_TIQUES_BASCULA", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "COMPRAS_FACTURAS_TIQUES_BASCULA", numero_version, fecha_version)
 		End If
 	End Sub
 
 	Private Shared Sub TIQUES_BASCULA(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIQUES_BASCULA") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIQUES_BASCULA") < numero_version Then
 
 			Using cmd As New SqlClient.SqlCommand("ALTER TABLE TIQUES_BASCULA ADD TIPO_CONTROL_FACTURACION TINYINT", trs.Connection, trs)
 				cmd.ExecuteNonQuery()
@@ -127,12 +127,12 @@ Public Class oVERSION1133
 				cmd.ExecuteNonQuery()
 			End Using
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "TIQUES_BASCULA", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "TIQUES_BASCULA", numero_version, fecha_version)
 		End If
 	End Sub
 
 	Private Shared Sub TIQUES_BASCULA_INTERNOS(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIQUES_BASCULA_INTERNOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIQUES_BASCULA_INTERNOS") < numero_version Then
 
 			Using cmd As New SqlClient.SqlCommand("ALTER TABLE TIQUES_BASCULA_INTERNOS ADD CODIGO_MATERIA_PRIMA_DESTINO NVARCHAR(12)", trs.Connection, trs)
 				cmd.ExecuteNonQuery()
@@ -142,12 +142,12 @@ Public Class oVERSION1133
 				cmd.ExecuteNonQuery()
 			End Using
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "TIQUES_BASCULA_INTERNOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "TIQUES_BASCULA_INTERNOS", numero_version, fecha_version)
 		End If
 	End Sub
 
 	Private Shared Sub TIQUES_BASCULA_INTERNOS_INTERNOS(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIQUES_BASCULA_INTERNOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIQUES_BASCULA_INTERNOS") < numero_version Then
 
 			Using cmd As New SqlClient.SqlCommand("ALTER TABLE TIQUES_BASCULA_INTERNOS ADD CODIGO_MATERIA_PRIMA_DESTINO NVARCHAR(12)", trs.Connection, trs)
 				cmd.ExecuteNonQuery()
@@ -157,56 +157,56 @@ Public Class oVERSION1133
 				cmd.ExecuteNonQuery()
 			End Using
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "TIQUES_BASCULA_INTERNOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "TIQUES_BASCULA_INTERNOS", numero_version, fecha_version)
 		End If
 	End Sub
 #End Region
 
 #Region "Tablas Minimas"
 	Private Shared Sub TIPOS_FORMA_EMISION_PROVISIONES_INTERNAS(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_FORMA_EMISION_PROVISIONES_INTERNAS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_FORMA_EMISION_PROVISIONES_INTERNAS") < numero_version Then
 			
 			' New tables are registered with INSERT, and tables that already existed are stamped
 			' with UPDATE. Keep that split when adding steps.
-			Sylania_Datos_GT.oTIPOS_FORMA_EMISION_PROVISIONES_INTERNAS.CREATE(trs)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_FORMA_EMISION_PROVISIONES_INTERNAS", numero_version, fecha_version)
+			Fenix_Datos_GT.oTIPOS_FORMA_EMISION_PROVISIONES_INTERNAS.CREATE(trs)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_FORMA_EMISION_PROVISIONES_INTERNAS", numero_version, fecha_version)
 
 		End If
 	End Sub
 	Private Shared Sub TIPOS_FORMA_EMISION_PROVISIONES_RODADOS(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_FORMA_EMISION_PROVISIONES_RODADOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_FORMA_EMISION_PROVISIONES_RODADOS") < numero_version Then
 
-			Sylania_Datos_GT.oTIPOS_FORMA_EMISION_PROVISIONES_RODADOS.CREATE(trs)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_FORMA_EMISION_PROVISIONES_RODADOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oTIPOS_FORMA_EMISION_PROVISIONES_RODADOS.CREATE(trs)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_FORMA_EMISION_PROVISIONES_RODADOS", numero_version, fecha_version)
 
 		End If
 	End Sub
 
 	Private Shared Sub TIPOS_CONTROL_FACTURACION_TIQUES_BASCULA(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_CONTROL_FACTURACION_TIQUES_BASCULA") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_CONTROL_FACTURACION_TIQUES_BASCULA") < numero_version Then
 
-			Sylania_Datos_GT.oTIPOS_CONTROL_FACTURACION_TIQUES_BASCULA.CREATE(trs)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_CONTROL_FACTURACION_TIQUES_BASCULA", numero_version, fecha_version)
+			Fenix_Datos_GT.oTIPOS_CONTROL_FACTURACION_TIQUES_BASCULA.CREATE(trs)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_CONTROL_FACTURACION_TIQUES_BASCULA", numero_version, fecha_version)
 
 		End If
 	End Sub
 
 	Private Shared Sub TIPOS_MOVIMIENTO_STOCK(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_MOVIMIENTO_STOCK") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_MOVIMIENTO_STOCK") < numero_version Then
 
 			' INICIALIZA runs again here even after 1132 ran it, because the gate compares against
 			' this version's number.
-			Sylania_Datos_GT.oTIPOS_MOVIMIENTO_STOCK.INICIALIZA(trs)
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "TIPOS_MOVIMIENTO_STOCK", numero_version, fecha_version)
+			Fenix_Datos_GT.oTIPOS_MOVIMIENTO_STOCK.INICIALIZA(trs)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "TIPOS_MOVIMIENTO_STOCK", numero_version, fecha_version)
 
 		End If
 	End Sub
 
 	Private Shared Sub TIPOS_DESTINO_PROVISION_INTERNA(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_DESTINO_PROVISION_INTERNA") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_DESTINO_PROVISION_INTERNA") < numero_version Then
 			
-			Sylania_Datos_GT.oTIPOS_DESTINO_PROVISION_INTERNA.CREATE(trs)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_DESTINO_PROVISION_INTERNA", numero_version, fecha_version)
+			Fenix_Datos_GT.oTIPOS_DESTINO_PROVISION_INTERNA.CREATE(trs)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_DESTINO_PROVISION_INTERNA", numero_version, fecha_version)
 
 		End If
 	End Sub
@@ -216,13 +216,13 @@ Public Class oVERSION1133
 	''' checked. The items table has no gate of its own.
 	''' </summary>
 	Private Shared Sub TABLA_RODADOS(ByVal trs As SqlClient.SqlTransaction)
-		If sylania_datos_gt.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_RODADOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_RODADOS") < numero_version Then
 
-			sylania_datos_gt.oTABLA_RODADOS.CREATE(trs)
-			Sylania_Datos_GT.oTABLA_RODADOS_ITEMS.CREATE(trs)
+			Fenix_Datos_GT.oTABLA_RODADOS.CREATE(trs)
+			Fenix_Datos_GT.oTABLA_RODADOS_ITEMS.CREATE(trs)
 
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "TABLA_RODADOS", numero_version, fecha_version)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "TABLA_RODADOS_ITEMS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "TABLA_RODADOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "TABLA_RODADOS_ITEMS", numero_version, fecha_version)
 
 		End If
 	End Sub
@@ -231,13 +231,13 @@ Public Class oVERSION1133
 	''' same gate.
 	''' </summary>
 	Private Shared Sub PROVISIONES_INTERNAS(ByVal trs As SqlClient.SqlTransaction)
-		If sylania_datos_gt.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_INTERNAS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_INTERNAS") < numero_version Then
 
-			sylania_datos_gt.oPROVISIONES_INTERNAS.CREATE(trs)
-			sylania_datos_gt.oPROVISIONES_INTERNAS_ITEMS.CREATE(trs)
+			Fenix_Datos_GT.oPROVISIONES_INTERNAS.CREATE(trs)
+			Fenix_Datos_GT.oPROVISIONES_INTERNAS_ITEMS.CREATE(trs)
 
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_INTERNAS", numero_version, fecha_version)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_INTERNAS_ITEMS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_INTERNAS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_INTERNAS_ITEMS", numero_version, fecha_version)
 
 		End If
 	End Sub
@@ -246,25 +246,25 @@ Public Class oVERSION1133
 	''' same gate.
 	''' </summary>
 	Private Shared Sub PROVISIONES_RODADOS(ByVal trs As SqlClient.SqlTransaction)
-		If sylania_datos_gt.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_RODADOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_RODADOS") < numero_version Then
 
-			sylania_datos_gt.oPROVISIONES_RODADOS.CREATE(trs)
-			sylania_datos_gt.oPROVISIONES_RODADOS_ITEMS.CREATE(trs)
+			Fenix_Datos_GT.oPROVISIONES_RODADOS.CREATE(trs)
+			Fenix_Datos_GT.oPROVISIONES_RODADOS_ITEMS.CREATE(trs)
 
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_RODADOS", numero_version, fecha_version)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_RODADOS_ITEMS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_RODADOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_RODADOS_ITEMS", numero_version, fecha_version)
 
 		End If
 	End Sub
 
 	Private Shared Sub PRODUCCION_INFORMES_DESPERDICIOS(ByVal trs As SqlClient.SqlTransaction)
-		If sylania_datos_gt.oGT_TABLAS.SELECT_VERSION(trs, "PRODUCCION_INFORMES_PRODUCCION") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PRODUCCION_INFORMES_PRODUCCION") < numero_version Then
 
-			sylania_datos_gt.oPRODUCCION_INFORMES_DESPERDICIOS.CREATE(trs)
-			sylania_datos_gt.oPRODUCCION_INFORMES_DESPERDICIOS_ITEMS.CREATE(trs)
+			Fenix_Datos_GT.oPRODUCCION_INFORMES_DESPERDICIOS.CREATE(trs)
+			Fenix_Datos_GT.oPRODUCCION_INFORMES_DESPERDICIOS_ITEMS.CREATE(trs)
 
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PRODUCCION_INFORMES_DESPERDICIOS", numero_version, fecha_version)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PRODUCCION_INFORMES_DESPERDICIOS_ITEMS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PRODUCCION_INFORMES_DESPERDICIOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PRODUCCION_INFORMES_DESPERDICIOS_ITEMS", numero_version, fecha_version)
 
 		End If
 	End Sub

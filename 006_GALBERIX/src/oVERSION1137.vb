@@ -19,8 +19,8 @@ Public Class oVERSION1137
 		PROVISIONES_RODADOS()
 		TABLA_RODADOS()
 
-		Sylania_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
-		Sylania_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, Application.ProductVersion, fecha_version, comentarios)
+		Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
+		Fenix_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, Application.ProductVersion, fecha_version, comentarios)
 
 		trs.Commit()
 
@@ -29,16 +29,16 @@ Public Class oVERSION1137
 #Region "Modificaciones Tablas"
 
 	Private Shared Sub TIPOS_PROVEEDOR_PROVISION_INTERNA_RODADOS()
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_PROVEEDOR_PROVISION_INTERNA_RODADOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_PROVEEDOR_PROVISION_INTERNA_RODADOS") < numero_version Then
 
-			Sylania_Datos_GT.oTIPOS_PROVEEDOR_PROVISION_INTERNA_RODADOS.CREATE(trs)
-			Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_PROVEEDOR_PROVISION_INTERNA_RODADOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oTIPOS_PROVEEDOR_PROVISION_INTERNA_RODADOS.CREATE(trs)
+			Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_PROVEEDOR_PROVISION_INTERNA_RODADOS", numero_version, fecha_version)
 
 		End If
 	End Sub
 
 	Private Shared Sub PROVISIONES_RODADOS()
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_RODADOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_RODADOS") < numero_version Then
 		
 			' Errors from the ALTER are ignored, so PROVISIONES_RODADOS is stamped 1137 whether or
 			' not the column was added.
@@ -49,12 +49,12 @@ Public Class oVERSION1137
 			Catch ex As Exception
 			End Try
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "PROVISIONES_RODADOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "PROVISIONES_RODADOS", numero_version, fecha_version)
 		End If
 	End Sub
 
 	Private Shared Sub TABLA_RODADOS()
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_RODADOS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_RODADOS") < numero_version Then
 
 			' Dropping and recreating discards every row already in TABLA_RODADOS. The registry
 			' row exists from 1133, so the table is stamped with UPDATE, not INSERT.
@@ -62,9 +62,9 @@ Public Class oVERSION1137
 				cmd.ExecuteNonQuery()
 			End Using
 
-			Sylania_Datos_GT.oTABLA_RODADOS.CREATE(trs)
+			Fenix_Datos_GT.oTABLA_RODADOS.CREATE(trs)
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "TABLA_RODADOS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "TABLA_RODADOS", numero_version, fecha_version)
 
 		End If
 	End Sub

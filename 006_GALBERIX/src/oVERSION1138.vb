@@ -18,8 +18,8 @@ Public Class oVERSION1138
 
 		VENTAS_FACTURAS(trs)
 
-		Sylania_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
-		Sylania_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, Application.ProductVersion, fecha_version, comentarios)
+		Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
+		Fenix_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, Application.ProductVersion, fecha_version, comentarios)
 
 		trs.Commit()
 
@@ -28,7 +28,7 @@ Public Class oVERSION1138
 #Region "Modificaciones Tablas"
 
 	Private Shared Sub VENTAS_FACTURAS(ByVal trs As SqlClient.SqlTransaction)
-		If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS") < numero_version Then
+		If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS") < numero_version Then
 
 			Using cmd As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS ALTER COLUMN CODIGO_ESTADO SMALLINT", trs.Connection, trs)
 				cmd.ExecuteNonQuery()
@@ -36,13 +36,13 @@ Public Class oVERSION1138
 
 			' The drop is conditional, so databases that never had NUMERO_CBU get through this
 			' step.
-			If Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "VENTAS_FACTURAS", "NUMERO_CBU") Then
+			If Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "VENTAS_FACTURAS", "NUMERO_CBU") Then
 				Using cmd As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS DROP COLUMN NUMERO_CBU", trs.Connection, trs)
 					cmd.ExecuteNonQuery()
 				End Using
 			End If
 
-			Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "VENTAS_FACTURAS", numero_version, fecha_version)
+			Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "VENTAS_FACTURAS", numero_version, fecha_version)
 		End If
 	End Sub
 

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 Public Class oVERSION1144
 
    Private Shared trs As SqlTransaction

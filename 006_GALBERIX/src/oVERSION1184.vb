@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step for schema version 1184. It adds the same VER column, NVARCHAR(20), to invoices,

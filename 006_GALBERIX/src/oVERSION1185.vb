@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step for schema version 1185, adding the credit-invoice collection type.
@@ -72,7 +72,7 @@ Public Class oVERSION1185
     End Sub
 
     Private Shared Sub TABLA_MEDIOS_PAGO(ByVal trs As SqlClient.SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_MEDIOS_PAGO") < numero_version Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_MEDIOS_PAGO") < numero_version Then
 
             ' This is rejected with a truncation error if any stored description is longer than 80
             ' characters.

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step for schema version 1187. It uses the same per-table version check and single
@@ -44,7 +44,7 @@ Public Class oVERSION1187
     End Sub
 
     Private Shared Sub TABLA_IMPUESTOS_VENTAS(ByVal trs As SqlClient.SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_IMPUESTOS_VENTAS") < numero_version Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_IMPUESTOS_VENTAS") < numero_version Then
 
             ' This stops with a truncation error if any stored description is longer than 30
             ' characters, and the upgrade then never reaches Commit.

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step for schema version 1188. Each table is altered only if its own version in the table
@@ -135,7 +135,7 @@ Public Class oVERSION1188
     End Sub
 
     Private Shared Sub TABLA_CUITS(ByVal trs As SqlClient.SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
 
             ' Added without a default, so existing rows hold NULL in both new columns.
             Using cmd As New SqlClient.SqlCommand("ALTER TABLE TABLA_CUITS ADD CODIGO_ITEM_HOJA_VERDE NVARCHAR(12)", trs.Connection, trs)
@@ -152,9 +152,9 @@ Public Class oVERSION1188
     End Sub
 
     Private Shared Sub TIPOS_CLAUSULA_CHEQUE(ByVal trs As SqlClient.SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_CLAUSULA_CHEQUE") < numero_version Then
-            Sylania_Datos_GT.oTIPOS_CLAUSULA_CHEQUE.CREATE(trs)
-            Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_CLAUSULA_CHEQUE", numero_version, fecha_version)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_CLAUSULA_CHEQUE") < numero_version Then
+            Fenix_Datos_GT.oTIPOS_CLAUSULA_CHEQUE.CREATE(trs)
+            Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "TIPOS_CLAUSULA_CHEQUE", numero_version, fecha_version)
         End If
     End Sub
 

@@ -1,10 +1,10 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.oGT_TABLAS
-Imports Sylania_Datos_GT.oASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS
-Imports Sylania_Datos_GT.oASIENTOS_TESORERIA_DEPOSITOS_EGRESOS
-Imports Sylania_Datos_GT.oTIPOS_MEDIO_PAGO
-Imports Sylania_Datos_GT.oTIPOS_CLAUSULA_CHEQUE
-Imports Sylania_Datos_GT.oVERSION
+Imports Fenix_Datos_GT.oGT_TABLAS
+Imports Fenix_Datos_GT.oASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS
+Imports Fenix_Datos_GT.oASIENTOS_TESORERIA_DEPOSITOS_EGRESOS
+Imports Fenix_Datos_GT.oTIPOS_MEDIO_PAGO
+Imports Fenix_Datos_GT.oTIPOS_CLAUSULA_CHEQUE
+Imports Fenix_Datos_GT.oVERSION
 
 ''' <summary>
 ''' Schema step 1190. Its table steps use a two-stage mark: changes gated on 1188 are stamped 1188,
@@ -38,7 +38,7 @@ Public Class oVERSION1190
         ' Example: a table at 1185 is created and stamped 1188, then 1190 below; a table already
         ' at 1188 only gets the 1190 stamp.
         If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS") < 1188 Then
-            Sylania_Datos_GT.oASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS.CREATE(trs)
+            Fenix_Datos_GT.oASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS.CREATE(trs)
             INSERT(trs, "ASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS", 1188, fecha_version)
         End If
         ' Runs on every pass, outside the 1188 check.
@@ -47,7 +47,7 @@ Public Class oVERSION1190
 
     Private Shared Sub ASIENTOS_TESORERIA_DEPOSITOS_EGRESOS(ByVal trs As SqlTransaction)
         If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_DEPOSITOS_EGRESOS") < 1188 Then
-            Sylania_Datos_GT.oASIENTOS_TESORERIA_DEPOSITOS_EGRESOS.CREATE(trs)
+            Fenix_Datos_GT.oASIENTOS_TESORERIA_DEPOSITOS_EGRESOS.CREATE(trs)
             INSERT(trs, "ASIENTOS_TESORERIA_DEPOSITOS_EGRESOS", 1188, fecha_version)
         End If
         UPDATE(trs, "ASIENTOS_TESORERIA_DEPOSITOS_EGRESOS", numero_version, fecha_version)
@@ -56,7 +56,7 @@ Public Class oVERSION1190
     Private Shared Sub TIPOS_MEDIO_PAGO(ByVal trs As SqlTransaction)
         If SELECT_VERSION(trs, "TIPOS_MEDIO_PAGO") < 1188 Then
             ' This only initialises rows, so the table's version row is updated, not inserted.
-            Sylania_Datos_GT.oTIPOS_MEDIO_PAGO.INICIALIZA(trs)
+            Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.INICIALIZA(trs)
             UPDATE(trs, "TIPOS_MEDIO_PAGO", 1188, fecha_version)
         End If
         UPDATE(trs, "TIPOS_MEDIO_PAGO", numero_version, fecha_version)
@@ -82,7 +82,7 @@ Public Class oVERSION1190
 
     Private Shared Sub TIPOS_CLAUSULA_CHEQUE(ByVal trs As SqlTransaction)
         If SELECT_VERSION(trs, "TIPOS_CLAUSULA_CHEQUE") < 1188 Then
-            Sylania_Datos_GT.oTIPOS_CLAUSULA_CHEQUE.CREATE(trs)
+            Fenix_Datos_GT.oTIPOS_CLAUSULA_CHEQUE.CREATE(trs)
             INSERT(trs, "TIPOS_CLAUSULA_CHEQUE", 11188, fecha_version)
         End If
         UPDATE(trs, "TIPOS_CLAUSULA_CHEQUE", numero_version, fecha_version)

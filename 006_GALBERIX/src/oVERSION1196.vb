@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.oGT_TABLAS
-Imports Sylania_Datos_GT.oVERSION
+Imports Fenix_Datos_GT.oGT_TABLAS
+Imports Fenix_Datos_GT.oVERSION
 
 ''' <summary>
 ''' Schema step 1196: replaces NULLs in existing ASIENTOS_TESORERIA_CHEQUES_PROPIOS rows; no columns

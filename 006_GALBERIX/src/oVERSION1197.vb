@@ -1,4 +1,4 @@
-Imports GT.Fenix_Datos_GT
+Imports Fenix_Datos_GT
 ''' <summary>
 ''' Upgrade step 1197 creates TABLA_ITEMS_VENTA_TIPOS_ITEM_STOCK, adds TIPO_ITEM_STOCK to the item
 ''' tables, drops TABLA_ITEMS_VENTA_OPCIONES and rewrites document type 91.

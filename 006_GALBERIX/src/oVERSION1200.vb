@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.oGT_TABLAS
-Imports Sylania_Datos_GT.oAPP_PREVENTAS
-Imports Sylania_Datos_GT.oAPP_PREVENTAS_ITEMS
-Imports Sylania_Datos_GT.oTIPOS_MEDIO_PAGO
-Imports Sylania_Datos_GT.oVERSION
+Imports Fenix_Datos_GT.oGT_TABLAS
+Imports Fenix_Datos_GT.oAPP_PREVENTAS
+Imports Fenix_Datos_GT.oAPP_PREVENTAS_ITEMS
+Imports Fenix_Datos_GT.oTIPOS_MEDIO_PAGO
+Imports Fenix_Datos_GT.oVERSION
 
 ''' <summary>
 ''' Schema step 1200: creates APP_PREVENTAS and APP_PREVENTAS_ITEMS.
@@ -30,7 +30,7 @@ Public Class oVERSION1200
 
     Public Shared Sub APP_PREVENTAS(ByVal trs As SqlTransaction)
         If SELECT_VERSION(trs, "APP_PREVENTAS") < numero_version Then
-            Sylania_Datos_GT.oAPP_PREVENTAS.CREATE(trs)
+            Fenix_Datos_GT.oAPP_PREVENTAS.CREATE(trs)
             ' A table created here has no version row yet, so INSERT is used instead of UPDATE.
             INSERT(trs, "APP_PREVENTAS", numero_version, fecha_version)
         End If
@@ -38,7 +38,7 @@ Public Class oVERSION1200
 
     Public Shared Sub APP_PREVENTAS_ITEMS(ByVal trs As SqlTransaction)
         If SELECT_VERSION(trs, "APP_PREVENTAS_ITEMS") < numero_version Then
-            Sylania_Datos_GT.oAPP_PREVENTAS_ITEMS.CREATE(trs)
+            Fenix_Datos_GT.oAPP_PREVENTAS_ITEMS.CREATE(trs)
             INSERT(trs, "APP_PREVENTAS_ITEMS", numero_version, fecha_version)
         End If
     End Sub

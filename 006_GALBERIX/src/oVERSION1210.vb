@@ -1,4 +1,4 @@
-Imports GT.Fenix_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step 1210. Each table routine compares that table's recorded version with 1210, so a

@@ -1,4 +1,4 @@
-Imports GT.Fenix_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step 1222 only creates the EVENTOS_USUARIO table.

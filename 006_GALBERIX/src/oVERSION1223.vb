@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.oGT_TABLAS
-Imports Sylania_Datos_GT.oVERSION
-Imports Sylania_Datos_GT.oSQLServerManagement
+Imports Fenix_Datos_GT.oGT_TABLAS
+Imports Fenix_Datos_GT.oVERSION
+Imports Fenix_Datos_GT.oSQLServerManagement
 
 ''' <summary>
 ''' Schema step 1223: indexes VENTAS_FACTURAS by REGISTRO_CUIT, NUMERO_CAJA and NUMERO_CIERRE_CAJA.

@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.oGT_TABLAS
-Imports Sylania_Datos_GT.oDM_REPARTOS
-Imports Sylania_Datos_GT.oDM_REPARTOS_PEDIDOS
-Imports Sylania_Datos_GT.oTIPOS_MEDIO_PAGO
-Imports Sylania_Datos_GT.oVERSION
+Imports Fenix_Datos_GT.oGT_TABLAS
+Imports Fenix_Datos_GT.oDM_REPARTOS
+Imports Fenix_Datos_GT.oDM_REPARTOS_PEDIDOS
+Imports Fenix_Datos_GT.oTIPOS_MEDIO_PAGO
+Imports Fenix_Datos_GT.oVERSION
 
 ''' <summary>
 ''' Schema step 1224: adds FIRMA_DIGITAL_ORDENES_PAGO (IMAGE) to TABLA_CUITS and creates
@@ -42,14 +42,14 @@ Public Class oVERSION1224
 
     Public Shared Sub DM_REPARTOS(ByVal trs As SqlTransaction)
         If SELECT_VERSION(trs, "DM_REPARTOS") < numero_version Then
-            Sylania_Datos_GT.oDM_REPARTOS.CREATE(trs)
+            Fenix_Datos_GT.oDM_REPARTOS.CREATE(trs)
             INSERT(trs, "DM_REPARTOS", numero_version, fecha_version)
         End If
     End Sub
 
     Public Shared Sub DM_REPARTOS_PEDIDOS(ByVal trs As SqlTransaction)
         If SELECT_VERSION(trs, "DM_REPARTOS_PEDIDOS") < numero_version Then
-            Sylania_Datos_GT.oDM_REPARTOS_PEDIDOS.CREATE(trs)
+            Fenix_Datos_GT.oDM_REPARTOS_PEDIDOS.CREATE(trs)
             ' A table created here has no version row yet, so INSERT starts its record instead of
             ' UPDATE.
             INSERT(trs, "DM_REPARTOS_PEDIDOS", numero_version, fecha_version)

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports Sylania_Datos_GT.oGT_TABLAS
-Imports Sylania_Datos_GT.oTIPOS_MEDIO_PAGO
-Imports Sylania_Datos_GT.oVERSION
+Imports Fenix_Datos_GT.oGT_TABLAS
+Imports Fenix_Datos_GT.oTIPOS_MEDIO_PAGO
+Imports Fenix_Datos_GT.oVERSION
 
 ''' <summary>
 ''' Schema step 1225: adds NOMBRE_GRUPO1 to TABLA_PROVEEDORES, then records the version and its

@@ -11,14 +11,14 @@ Public Class oVERSION1270
     Public Shared Sub ACTUALIZAR(ByVal cnn As SqlConnection)
         trs = cnn.BeginTransaction
         Call TABLA_CONSTANTES(trs)
-        Call Sylania_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
-        Call Sylania_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, System.Windows.Forms.Application.ProductVersion, fecha_version, comentarios)
+        Call Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
+        Call Fenix_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, System.Windows.Forms.Application.ProductVersion, fecha_version, comentarios)
         trs.Commit()
     End Sub
 
     Private Shared Sub TABLA_CONSTANTES(ByVal trs As SqlTransaction)
         ' The guard and the stamp both use the registry entry for TABLA_PUNTOS_VENTA.
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_PUNTOS_VENTA") < numero_version Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_PUNTOS_VENTA") < numero_version Then
             Using cmd As New SqlClient.SqlCommand("ALTER TABLE TABLA_PUNTOS_VENTA ADD NUMERO_ORDEN_REPARTO INTEGER", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
@@ -30,7 +30,7 @@ Public Class oVERSION1270
                 cmd.ExecuteNonQuery()
             End Using
 
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "TABLA_PUNTOS_VENTA", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "TABLA_PUNTOS_VENTA", numero_version, fecha_version)
         End If
     End Sub
 End Class

@@ -38,63 +38,63 @@ Public Class oVERSION1290
         Call COLA_ASIENTOS_TESORERIA_VALES_COMPRA(trs)
 
         ' The version is written after all table steps, so it advances only together with them.
-        Call Sylania_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
-        Call Sylania_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, System.Windows.Forms.Application.ProductVersion, fecha_version, comentarios)
+        Call Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
+        Call Fenix_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, System.Windows.Forms.Application.ProductVersion, fecha_version, comentarios)
         trs.Commit()
     End Sub
 
     Private Shared Sub COLA_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS(ByVal trs As SqlTransaction)
         ' The guard makes the step rerunnable. Once the registry holds this table at 1290 or
         ' above, the step is skipped. No existence check or DROP comes before the CREATE.
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.CREATE(trs)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.CREATE(trs)
             ' This uses INSERT, not UPDATE, because the registry row is new. It records
             ' CONST_VERSION_NUMERO_CODIGO_FUENTE rather than 1290. Example: if that constant is
             ' 1302, a later guard testing "< 1302" skips this table.
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_VENTAS_FACTURAS_ERRORES(ByVal trs As SqlTransaction)
         ' The same guard and registry rule apply to every step below.
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_ERRORES") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS_ERRORES.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_ERRORES", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_ERRORES") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS_ERRORES.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_ERRORES", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_VENTAS_FACTURAS_FACTURAS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_FACTURAS") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS_FACTURAS.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_FACTURAS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_FACTURAS") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS_FACTURAS.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_FACTURAS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_VENTAS_FACTURAS_IMPUESTOS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_IMPUESTOS") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS_IMPUESTOS.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_IMPUESTOS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_IMPUESTOS") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS_IMPUESTOS.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_IMPUESTOS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_VENTAS_FACTURAS_ITEMS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_ITEMS") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS_ITEMS.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_ITEMS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_ITEMS") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS_ITEMS.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_ITEMS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_VENTAS_FACTURAS_PEDIDOS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_PEDIDOS") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS_PEDIDOS.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_PEDIDOS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_PEDIDOS") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS_PEDIDOS.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_PEDIDOS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_VENTAS_FACTURAS_REMITOS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_REMITOS") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_VENTAS_FACTURAS_REMITOS.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_REMITOS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_REMITOS") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS_REMITOS.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_VENTAS_FACTURAS_REMITOS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
@@ -103,44 +103,44 @@ Public Class oVERSION1290
     ''' tables.
     ''' </summary>
     Private Shared Sub COLA_ASIENTOS_TESORERIA(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_ASIENTOS_TESORERIA.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_ASIENTOS_TESORERIA.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_ASIENTOS_TESORERIA_CHEQUES_TERCEROS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_CHEQUES_TERCEROS") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_ASIENTOS_TESORERIA_CHEQUES_TERCEROS.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_CHEQUES_TERCEROS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_CHEQUES_TERCEROS") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_ASIENTOS_TESORERIA_CHEQUES_TERCEROS.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_CHEQUES_TERCEROS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_ASIENTOS_TESORERIA_IMPUTACIONES(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_IMPUTACIONES") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_ASIENTOS_TESORERIA_IMPUTACIONES.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_IMPUTACIONES", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_IMPUTACIONES") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_ASIENTOS_TESORERIA_IMPUTACIONES.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_IMPUTACIONES", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_ASIENTOS_TESORERIA_TARJETAS_DEBITO(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_TARJETAS_DEBITO") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_ASIENTOS_TESORERIA_TARJETAS_DEBITO.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_TARJETAS_DEBITO", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_TARJETAS_DEBITO") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_ASIENTOS_TESORERIA_TARJETAS_DEBITO.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_TARJETAS_DEBITO", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_ASIENTOS_TESORERIA_TARJETAS_CREDITO(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_TARJETAS_CREDITO") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_ASIENTOS_TESORERIA_TARJETAS_CREDITO.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_TARJETAS_CREDITO", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_TARJETAS_CREDITO") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_ASIENTOS_TESORERIA_TARJETAS_CREDITO.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_TARJETAS_CREDITO", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 
     Private Shared Sub COLA_ASIENTOS_TESORERIA_VALES_COMPRA(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_VALES_COMPRA") < numero_version Then
-            Call Sylania_Datos_GT.oCOLA_ASIENTOS_TESORERIA_VALES_COMPRA.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_VALES_COMPRA", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COLA_ASIENTOS_TESORERIA_VALES_COMPRA") < numero_version Then
+            Call Fenix_Datos_GT.oCOLA_ASIENTOS_TESORERIA_VALES_COMPRA.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "COLA_ASIENTOS_TESORERIA_VALES_COMPRA", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
     End Sub
 End Class

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step 1291 drops the sales-invoice and treasury-entry queue tables where they exist and

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step 1292 creates the sales-invoice and treasury-entry queue tables. Each table is

@@ -11,8 +11,8 @@ Public Class oVERSION1300
     Public Shared Sub ACTUALIZAR(ByVal cnn As SqlConnection)
         trs = cnn.BeginTransaction
         Call VENTAS_FACTURAS(trs)
-        Call Sylania_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
-        Call Sylania_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, System.Windows.Forms.Application.ProductVersion, fecha_version, comentarios)
+        Call Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
+        Call Fenix_Datos_GT.oVERSION.INSERT_HISTORIAL_VERSION(trs, numero_version, System.Windows.Forms.Application.ProductVersion, fecha_version, comentarios)
         trs.Commit()
     End Sub
 
@@ -20,7 +20,7 @@ Public Class oVERSION1300
         ' Both columns are added as nullable. The UPDATE then sets BORRADO to 0 on every existing
         ' row, while F_BORR stays NULL. Example: 500 existing invoices end with 500 rows at
         ' BORRADO = 0.
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS") < numero_version Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS") < numero_version Then
             Using cmd As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS ADD BORRADO BIT", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
@@ -34,7 +34,7 @@ Public Class oVERSION1300
                 cmd.ExecuteNonQuery()
             End Using
 
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "VENTAS_FACTURAS", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "VENTAS_FACTURAS", numero_version, fecha_version)
         End If
     End Sub
 End Class

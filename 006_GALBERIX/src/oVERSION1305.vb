@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Adds validity-period and notes columns to TABLA_LISTAS_FACTURACION_COMPROBANTES and records

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Adds the same TERMINAL column to VENTAS_FACTURAS and COLA_VENTAS_FACTURAS in one transaction.

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 Public Class oVERSION1317
     Private Shared trs As SqlClient.SqlTransaction

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Widens DESCRIPCION on both error tables so error text of any length fits.

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Flips the sign of credit notes stored with positive amounts in the one month fixed in each WHERE

@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.oVERSION
+Imports Fenix_Datos_GT.oVERSION
 Imports System.Data.SqlClient
 
 Public Class oVERSION1321
@@ -21,7 +21,7 @@ Public Class oVERSION1321
     Private Shared Sub TABLA_CUITS(ByVal trs As SqlTransaction)
         ' Runs only while the table's recorded version is below 1321, then records 1321 so a
         ' second run skips it. No column check guards the ALTER.
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
 
             Using cmd As New SqlCommand("ALTER TABLE TABLA_CUITS ADD TIPO_BORRADO TINYINT", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
@@ -33,7 +33,7 @@ Public Class oVERSION1321
                 cmd.ExecuteNonQuery()
             End Using
 
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "TABLA_CUITS", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "TABLA_CUITS", numero_version, fecha_version)
         End If
     End Sub
 End Class

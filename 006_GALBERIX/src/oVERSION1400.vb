@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT.oVERSION
+Imports Fenix_Datos_GT.oVERSION
 Imports System.Data.SqlClient
 
 Public Class oVERSION1400
@@ -46,10 +46,10 @@ Public Class oVERSION1400
     ''' and F_BORR stays NULL.
     ''' </summary>
     Private Shared Sub ASIENTOS_TESORERIA(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA") < numero_version Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA") < numero_version Then
             ' Only BORRADO is checked. If it already exists, F_BORR is not added either, and the
             ' table is still recorded as 1400.
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "ASIENTOS_TESORERIA", "BORRADO") Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "ASIENTOS_TESORERIA", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE ASIENTOS_TESORERIA ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -67,15 +67,15 @@ Public Class oVERSION1400
             End If
             ' Recorded even when the columns were already present, so the step counts as done
             ' either way.
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "ASIENTOS_TESORERIA", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "ASIENTOS_TESORERIA", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub COMPRAS_FACTURAS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_FACTURAS") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "COMPRAS_FACTURAS", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_FACTURAS") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "COMPRAS_FACTURAS", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE COMPRAS_FACTURAS ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -88,15 +88,15 @@ Public Class oVERSION1400
                     cmd.ExecuteNonQuery()
                 End Using
             End If
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "COMPRAS_FACTURAS", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "COMPRAS_FACTURAS", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub ASIENTOS_STOCK(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_STOCK") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "ASIENTOS_STOCK", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_STOCK") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "ASIENTOS_STOCK", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE ASIENTOS_STOCK ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -110,15 +110,15 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "ASIENTOS_STOCK", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "ASIENTOS_STOCK", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub COMPRAS_ORDENES_COMPRA(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_ORDENES_COMPRA") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "COMPRAS_ORDENES_COMPRA", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_ORDENES_COMPRA") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "COMPRAS_ORDENES_COMPRA", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE COMPRAS_ORDENES_COMPRA ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -132,15 +132,15 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "COMPRAS_ORDENES_COMPRA", numero_version, fecha_version)
+            Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "COMPRAS_ORDENES_COMPRA", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub ORDENES_PAGO(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "ORDENES_PAGO") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "ORDENES_PAGO", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "ORDENES_PAGO") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "ORDENES_PAGO", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE ORDENES_PAGO ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -154,7 +154,7 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "ORDENES_PAGO", numero_version, fecha_version)
+            Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "ORDENES_PAGO", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
@@ -162,21 +162,21 @@ Public Class oVERSION1400
     ''' a table that already exists.
     ''' </summary>
     Private Shared Sub ORDENES_PRODUCCION(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "ORDENES_PRODUCCION") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.EXISTE_TABLA(trs, "ORDENES_PRODUCCION") Then
-                Call Sylania_Datos_GT.oORDENES_PRODUCCION.CREATE(trs)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "ORDENES_PRODUCCION") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.EXISTE_TABLA(trs, "ORDENES_PRODUCCION") Then
+                Call Fenix_Datos_GT.oORDENES_PRODUCCION.CREATE(trs)
 
                 ' The registry is checked apart from the table itself. A missing row is inserted
                 ' with the source-code version, while an existing row is moved to 1400.
-                If Not Sylania_Datos_GT.oGT_TABLAS.EXISTE(trs, "ORDENES_PRODUCCION") Then
-                    Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "ORDENES_PRODUCCION", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+                If Not Fenix_Datos_GT.oGT_TABLAS.EXISTE(trs, "ORDENES_PRODUCCION") Then
+                    Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "ORDENES_PRODUCCION", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
                 Else
-                    Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "ORDENES_PRODUCCION", numero_version, fecha_version)
+                    Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "ORDENES_PRODUCCION", numero_version, fecha_version)
                 End If
             Else
 
                 ' Only BORRADO is checked, as in the other soft-delete steps.
-                If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "ORDENES_PRODUCCION", "BORRADO") Then
+                If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "ORDENES_PRODUCCION", "BORRADO") Then
                     Using cmd As New SqlCommand("ALTER TABLE ORDENES_PRODUCCION ADD BORRADO BIT", trs.Connection, trs)
                         cmd.ExecuteNonQuery()
                     End Using
@@ -191,7 +191,7 @@ Public Class oVERSION1400
                 End If
 
                 ' Recorded whether or not the columns had to be added.
-                Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "ORDENES_PRODUCCION", numero_version, fecha_version)
+                Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "ORDENES_PRODUCCION", numero_version, fecha_version)
 
             End If
         End If
@@ -201,18 +201,18 @@ Public Class oVERSION1400
     ''' Same create-or-alter step as ORDENES_PRODUCCION.
     ''' </summary>
     Private Shared Sub PRODUCCION_INFORMES_DESPERDICIOS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PRODUCCION_INFORMES_DESPERDICIOS") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.EXISTE_TABLA(trs, "PRODUCCION_INFORMES_DESPERDICIOS") Then
-                Call Sylania_Datos_GT.oPRODUCCION_INFORMES_DESPERDICIOS.CREATE(trs)
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PRODUCCION_INFORMES_DESPERDICIOS") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.EXISTE_TABLA(trs, "PRODUCCION_INFORMES_DESPERDICIOS") Then
+                Call Fenix_Datos_GT.oPRODUCCION_INFORMES_DESPERDICIOS.CREATE(trs)
 
-                If Not Sylania_Datos_GT.oGT_TABLAS.EXISTE(trs, "PRODUCCION_INFORMES_DESPERDICIOS") Then
-                    Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PRODUCCION_INFORMES_DESPERDICIOS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+                If Not Fenix_Datos_GT.oGT_TABLAS.EXISTE(trs, "PRODUCCION_INFORMES_DESPERDICIOS") Then
+                    Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PRODUCCION_INFORMES_DESPERDICIOS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
                 Else
-                    Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "PRODUCCION_INFORMES_DESPERDICIOS", numero_version, fecha_version)
+                    Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "PRODUCCION_INFORMES_DESPERDICIOS", numero_version, fecha_version)
                 End If
             Else
 
-                If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "PRODUCCION_INFORMES_DESPERDICIOS", "BORRADO") Then
+                If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "PRODUCCION_INFORMES_DESPERDICIOS", "BORRADO") Then
                     Using cmd As New SqlCommand("ALTER TABLE PRODUCCION_INFORMES_DESPERDICIOS ADD BORRADO BIT", trs.Connection, trs)
                         cmd.ExecuteNonQuery()
                     End Using
@@ -226,7 +226,7 @@ Public Class oVERSION1400
                     End Using
                 End If
 
-                Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "PRODUCCION_INFORMES_DESPERDICIOS", numero_version, fecha_version)
+                Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "PRODUCCION_INFORMES_DESPERDICIOS", numero_version, fecha_version)
 
             End If
         End If
@@ -235,8 +235,8 @@ Public Class oVERSION1400
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub PRODUCCION_INFORMES_PRODUCCION(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PRODUCCION_INFORMES_PRODUCCION") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "PRODUCCION_INFORMES_PRODUCCION", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PRODUCCION_INFORMES_PRODUCCION") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "PRODUCCION_INFORMES_PRODUCCION", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE PRODUCCION_INFORMES_PRODUCCION ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -250,21 +250,21 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "PRODUCCION_INFORMES_PRODUCCION", numero_version, fecha_version)
+            Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "PRODUCCION_INFORMES_PRODUCCION", numero_version, fecha_version)
         End If
     End Sub
     Private Shared Sub PROVISIONES_INTERNAS(ByVal trs As SqlTransaction)
         ' This runs before and outside the version gate, on every call. A missing table is created
         ' and registered with the source-code version.
-        If Not Sylania_Datos_GT.oSQLServerManagement.EXISTE_TABLA(trs, "PROVISIONES_INTERNAS") Then
-            Call Sylania_Datos_GT.oPROVISIONES_INTERNAS.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_INTERNAS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Not Fenix_Datos_GT.oSQLServerManagement.EXISTE_TABLA(trs, "PROVISIONES_INTERNAS") Then
+            Call Fenix_Datos_GT.oPROVISIONES_INTERNAS.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_INTERNAS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
 
         ' After a creation above, this reads the source-code version just inserted. The columns
         ' are then added here only if that constant is below 1400.
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_INTERNAS") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "PROVISIONES_INTERNAS", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_INTERNAS") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "PROVISIONES_INTERNAS", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE PROVISIONES_INTERNAS ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -278,7 +278,7 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "PROVISIONES_INTERNAS", numero_version, fecha_version)
+            Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "PROVISIONES_INTERNAS", numero_version, fecha_version)
         End If
     End Sub
 
@@ -287,14 +287,14 @@ Public Class oVERSION1400
     ''' the version gate.
     ''' </summary>
     Private Shared Sub PROVISIONES_RODADOS(ByVal trs As SqlTransaction)
-        If Not Sylania_Datos_GT.oSQLServerManagement.EXISTE_TABLA(trs, "PROVISIONES_RODADOS") Then
-            Call Sylania_Datos_GT.oPROVISIONES_RODADOS.CREATE(trs)
-            Call Sylania_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_RODADOS", Sylania_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Sylania_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
+        If Not Fenix_Datos_GT.oSQLServerManagement.EXISTE_TABLA(trs, "PROVISIONES_RODADOS") Then
+            Call Fenix_Datos_GT.oPROVISIONES_RODADOS.CREATE(trs)
+            Call Fenix_Datos_GT.oGT_TABLAS.INSERT(trs, "PROVISIONES_RODADOS", Fenix_Datos_GT.oVERSION.CONST_VERSION_NUMERO_CODIGO_FUENTE, Fenix_Datos_GT.oVERSION.CONST_VERSION_FECHA_CODIGO_FUENTE)
         End If
 
         ' Reads the version registered just above when the table was created on this run.
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_RODADOS") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "PROVISIONES_RODADOS", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "PROVISIONES_RODADOS") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "PROVISIONES_RODADOS", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE PROVISIONES_RODADOS ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -308,15 +308,15 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "PROVISIONES_RODADOS", numero_version, fecha_version)
+            Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "PROVISIONES_RODADOS", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub RECIBOS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "RECIBOS") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "RECIBOS", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "RECIBOS") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "RECIBOS", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE RECIBOS ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -330,15 +330,15 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "RECIBOS", numero_version, fecha_version)
+            Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "RECIBOS", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub VENTAS_PRESUPUESTOS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_PRESUPUESTOS") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "VENTAS_PRESUPUESTOS", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_PRESUPUESTOS") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "VENTAS_PRESUPUESTOS", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE VENTAS_PRESUPUESTOS ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -352,15 +352,15 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "VENTAS_PRESUPUESTOS", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "VENTAS_PRESUPUESTOS", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub VENTAS_REMITOS(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_REMITOS") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "VENTAS_REMITOS", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_REMITOS") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "VENTAS_REMITOS", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE VENTAS_REMITOS ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -374,15 +374,15 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "VENTAS_REMITOS", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "VENTAS_REMITOS", numero_version, fecha_version)
         End If
     End Sub
     ''' <summary>
     ''' Same soft-delete step as ASIENTOS_TESORERIA.
     ''' </summary>
     Private Shared Sub VALES_COMPRA(ByVal trs As SqlTransaction)
-        If Sylania_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VALES_COMPRA") < numero_version Then
-            If Not Sylania_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "VALES_COMPRA", "BORRADO") Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "VALES_COMPRA") < numero_version Then
+            If Not Fenix_Datos_GT.oSQLServerManagement.COLUMNA_EXISTE(trs, "VALES_COMPRA", "BORRADO") Then
                 Using cmd As New SqlCommand("ALTER TABLE VALES_COMPRA ADD BORRADO BIT", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using
@@ -396,7 +396,7 @@ Public Class oVERSION1400
                 End Using
             End If
 
-            Call Sylania_Datos_GT.oGT_TABLAS.UPDATE(trs, "VALES_COMPRA", numero_version, fecha_version)
+            Call Fenix_Datos_GT.oGT_TABLAS.UPDATE(trs, "VALES_COMPRA", numero_version, fecha_version)
         End If
     End Sub
 End Class

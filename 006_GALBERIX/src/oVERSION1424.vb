@@ -1,4 +1,4 @@
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Upgrade step 1424 adds the OBSERVACIONES column to TABLA_CLIENTES.

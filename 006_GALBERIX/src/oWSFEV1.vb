@@ -1,5 +1,5 @@
 Imports FE
-Imports Sylania_Datos_GT
+Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Shared helper for the web service. URL must be set and Init must run before any request.

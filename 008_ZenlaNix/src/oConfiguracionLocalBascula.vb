@@ -1,4 +1,4 @@
-Imports Sylania_Encripta_Lib.Module1
+Imports Fenix_Encripta_Lib.Module1
 Public Class oConfiguracionLocalBascula
 
     Private Shared XmlConfiguracion As Xml.XmlDocument
