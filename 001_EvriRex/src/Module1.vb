@@ -1,4 +1,4 @@
-Module Module1
+Public Module Module1
 
     ''' <summary>
     ''' An empty name turns off every log write in this module. All writers append to this one

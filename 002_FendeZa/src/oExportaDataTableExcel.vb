@@ -79,13 +79,14 @@ Public Class oExportaDataTableExcel
         Next
 
         'agregamos la fila totales
-        If agregar_fila_totales = True Then
+        ' With no rows the SUM would point at the totals cell itself (a circular reference), so it is left out.
+        If agregar_fila_totales = True AndAlso dtRegistros.Rows.Count > 0 Then
             For c As Integer = 0 To dtRegistros.Columns.Count - 1
                 If dtRegistros.Columns(c).DataType = GetType(Decimal) Or dtRegistros.Columns(c).DataType = GetType(Double) Then
                     ' The R1C1 reference is relative to the totals cell. R[-n]C:R[-1]C covers the
                     ' n rows directly above in the same column. With 3 records it sits in row 13
                     ' and covers rows 10 to 12.
-                    oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtRegistros.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtRegistros.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtRegistros.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtRegistros.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C)"
                     oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtRegistros.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtRegistros.Rows.Count + 1, c + 1)).NumberFormat = "#,###,###,##0.00"
                 End If
             Next
@@ -201,10 +202,11 @@ Public Class oExportaDataTableExcel
         Next
 
         'agregamos la fila totales
-        If agregar_fila_totales_maestro = True Then
+        ' With no rows the SUM would point at the totals cell itself (a circular reference), so it is left out.
+        If agregar_fila_totales_maestro = True AndAlso dtMaestro.Rows.Count > 0 Then
             For c As Integer = 0 To dtMaestro.Columns.Count - 1
                 If dtMaestro.Columns(c).DataType = GetType(Decimal) Or dtMaestro.Columns(c).DataType = GetType(Double) Then
-                    oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtMaestro.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtMaestro.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & dtMaestro.Rows.Count & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtMaestro.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtMaestro.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & dtMaestro.Rows.Count & "]C:R[-1]C)"
                     oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtMaestro.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtMaestro.Rows.Count + 1, c + 1)).NumberFormat = "#,###,###,##0.00"
                 End If
             Next
@@ -247,7 +249,7 @@ Public Class oExportaDataTableExcel
             ' ToTable copies only the filtered rows. A master row with no details still gets a
             ' sheet with header, titles and column names. The sheet's second title reads "field:
             ' value".
-            ExportarDetalle(oSheet, datad.ToTable, Titulo1, Campo_de_grupo & ": " & dtMaestro(r)(Campo_de_grupo).ToString, agregar_fila_totales_detalles)
+            ExportarDetalle(oSheet, datad.ToTable, Titulo1, Campo_de_grupo & ": " & dtMaestro.Rows(r)(Campo_de_grupo).ToString, agregar_fila_totales_detalles)
         Next
 
 
@@ -320,11 +322,12 @@ Public Class oExportaDataTableExcel
         Next
 
         'agregamos la fila totales
-        If agregar_fila_totales = True Then
+        ' With no rows the SUM would point at the totals cell itself (a circular reference), so it is left out.
+        If agregar_fila_totales = True AndAlso dtDetalles.Rows.Count > 0 Then
             For c As Integer = 0 To dtDetalles.Columns.Count - 1
                 If dtDetalles.Columns(c).DataType = GetType(Decimal) Or dtDetalles.Columns(c).DataType = GetType(Double) Then
                     ' With 2 detail rows the totals land in row 12 and cover rows 10 to 11.
-                    oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtDetalles.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtDetalles.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & dtDetalles.Rows.Count & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtDetalles.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtDetalles.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & dtDetalles.Rows.Count & "]C:R[-1]C)"
                     oSheet.Range(oSheet.Cells(FilaColumnasNombres + dtDetalles.Rows.Count + 1, c + 1), oSheet.Cells(FilaColumnasNombres + dtDetalles.Rows.Count + 1, c + 1)).NumberFormat = "#,###,###,##0.00"
                 End If
             Next

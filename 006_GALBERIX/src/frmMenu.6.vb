@@ -3,7 +3,6 @@ Imports Fenix_Datos_GT.mDB
 Imports Fenix_Seguridad_SQLServer_GT.oSeguridad
 Imports Fenix_Generador_Listados.oEmpresa_Crystal
 Imports ZenlaNix
-Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Generador_Listados.oListadoImprimir
 Imports Fenix_Generacion_Factuas_Borrador_GT
 Imports Fenix_Generador_Listados.oListadoCrystalReports

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT.mDB
 Imports Fenix_Seguridad_SQLServer_GT.oSeguridad
-Imports ZenlaNix.oConfiguracionLocal
+Imports ZenlaNix
 Imports Fenix_Datos_GT.oSEGURIDAD_USUARIOS_GRUPOS
 Imports Fenix_Datos_GT.oSQLServerManagement
 Imports Fenix_Mensajes_Pantalla
@@ -66,6 +66,23 @@ Partial Public Class frmMenu
         CajaConsumidorFinalToolStripMenuItem8_Click(sender, e)
     End Sub
 
+    ''' <summary>
+    ''' Opens the point-of-sale menu modally while this menu is hidden, the counterpart of the
+    ''' point-of-sale menu's "Acceso a GT Central"; that option is hidden here so the two menus do
+    ''' not open each other again.
+    ''' </summary>
+    Private Sub CajaConsumidorFinalToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CajaConsumidorFinalToolStripMenuItem8.Click
+        Me.Hide()
+
+        With frmPV_Menu
+            .MovimientosGTCentralToolStripMenuItem.Visible = False
+            .ShowDialog()
+            .Dispose()
+        End With
+
+        Me.Show()
+    End Sub
+
     Private Sub AuditoriaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
@@ -80,7 +97,7 @@ Partial Public Class frmMenu
         ' instead of opening a second one.
         With frmHerramientas_recuperar_tique_fiscal
             ' Without INTERFAZ_MDI the screen opens as a separate top-level window.
-            If INTERFAZ_MDI Then .MdiParent = Me
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
             .Show()
             .Focus()
         End With
@@ -96,7 +113,7 @@ Partial Public Class frmMenu
 
     Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasVentasControlCorrelatividadToolStripMenuItem7.Click
         With frmHerramientasVentasCorrelatividadComprobanes
-            If INTERFAZ_MDI Then .MdiParent = Me
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
             .Show()
             .Focus()
         End With
@@ -111,7 +128,7 @@ Partial Public Class frmMenu
         End If
 
         With frmHerramientas_ventas_canceladas
-            If INTERFAZ_MDI Then .MdiParent = Me
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
             .Show()
             .Focus()
         End With
@@ -125,7 +142,7 @@ Partial Public Class frmMenu
         End If
 
         With frmHerramientas_auditoria_ventas_facturas
-            If INTERFAZ_MDI Then .MdiParent = Me
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
             .Show()
             .Focus()
         End With
@@ -143,7 +160,7 @@ Partial Public Class frmMenu
 
     Private Sub ListadoDeControlDiarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadoDeControlStockDiarioToolStripMenuItem.Click
         With frmListados_movimientos_control_diario_stock
-            If INTERFAZ_MDI Then .MdiParent = Me
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
             .Show()
             .Focus()
         End With
@@ -302,7 +319,7 @@ Partial Public Class frmMenu
         End If
 
         With frmListados_archivos_generar_qendra
-            If INTERFAZ_MDI Then .MdiParent = Me
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
             .Show()
             .Focus()
         End With
@@ -315,7 +332,7 @@ Partial Public Class frmMenu
         End If
 
         With frmListados_archivos_stock_valorizado_por_almacen
-            If INTERFAZ_MDI Then .MdiParent = Me
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
             .Show()
             .Focus()
         End With

@@ -456,8 +456,8 @@ Partial Public Class frmPV_Menu
 
                 ' This records the computer name, the SQL Server instance, the database name and
                 ' login, and the SQL Server password. The password is DES-encrypted with
-                ' Module1.KeyDES used as both key and IV.
-                oSERVIDOR_CENTRAL_TABLA_LOCALES.UPDATE(mDB.P_NUMERO_LOCAL, My.Computer.Name, mDB.INSTANCIA_SQLSERVER, mDB.NOMBRE_BASE_DATOS, "sa", Module1.EncriptaDES(mDB.PASSWORD_SQLSERVER, Module1.KeyDES, Module1.KeyDES))
+                ' Fenix_Encripta_Lib.Module1.KeyDES used as both key and IV.
+                oSERVIDOR_CENTRAL_TABLA_LOCALES.UPDATE(mDB.P_NUMERO_LOCAL, My.Computer.Name, mDB.INSTANCIA_SQLSERVER, mDB.NOMBRE_BASE_DATOS, "sa", Fenix_Encripta_Lib.Module1.EncriptaDES(mDB.PASSWORD_SQLSERVER, Fenix_Encripta_Lib.Module1.KeyDES, Fenix_Encripta_Lib.Module1.KeyDES))
                 oMessageBox.MostrarInformacion("La base de datos del local ha sido registrada en el servidor central.", "HERRAMIENTAS > Registrar base de datos local.")
 
             Catch ex As Exception

@@ -38,6 +38,7 @@ Public Class oListadosComprasResumenCuenta
                         importe_debe += CDec(dr(0))
                     End If
                 End If
+                dr.Close()
             End Using
 
             'OTROS CREDITOS DE FACTURAS DE COMPRA
@@ -49,6 +50,7 @@ Public Class oListadosComprasResumenCuenta
                         importe_haber += CDec(dr(0))
                     End If
                 End If
+                dr.Close()
             End Using
 
             'ORDENES_PAGO

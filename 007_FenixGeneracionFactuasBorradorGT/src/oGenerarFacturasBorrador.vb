@@ -209,7 +209,7 @@ Public Class oGenerarFacturasBorrador
 
         'AHORA BUSCA LOS IMPUESTOS, PERCEPCIONES, RETENCIONES QUE TIENE RESGISTRADOS EL PUNTO DE VENTA QUE EMITE EL COMPROBANTE
         'EN FUNCION DE LA CONDICION DE IVA DEL CLIENTE...
-        If TOTALIZA_VENTAS_FACTURAS_IMPUESTOS(numero_cliente, SELECT_CONDICION_IVA(numero_cliente), punto_venta, dsVENTAS_FACTURAS) = False Then
+        If TOTALIZA_VENTAS_FACTURAS_IMPUESTOS(numero_cliente, oTABLA_CLIENTES.SELECT_CONDICION_IVA(numero_cliente), punto_venta, dsVENTAS_FACTURAS) = False Then
             ' Returning here leaves the draft unsaved, and the item rows built so far are dropped
             ' with the local dataset.
             Return False
@@ -246,12 +246,12 @@ Public Class oGenerarFacturasBorrador
             rowDestino = dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.NewVENTAS_FACTURAS_IMPUESTOSRow
             rowDestino.RENGLON = dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.Rows.Count + 1
             rowDestino.TIPO_DETERMINACION = CByte(TiposTipoDeterminacionImpuestosENUM.IMPORTE_FIJO)
-            rowDestino.CODIGO = DBNull.Value
+            rowDestino("CODIGO") = DBNull.Value
             rowDestino.DESCRIPCION = CONST_DESCRIPCION_IMPUESTOS_INTERNOS
             rowDestino.TIPO_IMPUESTO = CByte(SELECT_TIPO_TRIBUTO_AFIP(TiposImpuestosENUM.IMPUESTOS_INTERNOS))
-            rowDestino.TIPO_JURISDICCION_IIBB = DBNull.Value
+            rowDestino("TIPO_JURISDICCION_IIBB") = DBNull.Value
             rowDestino.JURISDICCION_MUNICIPAL = String.Empty
-            rowDestino.PORCENTAJE_IVA = DBNull.Value
+            rowDestino("PORCENTAJE_IVA") = DBNull.Value
             rowDestino.BASE_IMPONIBLE = 0
             rowDestino.ALICUOTA = 0
             rowDestino.IMPORTE = Redondeo(t_imp_iii + t_imp_liquidos_internos_ICLYGN + t_impuesto_saludable_TH_Ley27595, 2)
@@ -326,7 +326,7 @@ Public Class oGenerarFacturasBorrador
 
         ' importe_redondeo_contable goes in here so that the gap checked above is stored with the
         ' draft.
-        INSERT(fecha, TiposRegimenFacturacionENUM.REGIMEN_FACTURACION_COM_A, TiposFormaEmisionFacturaENUM.FORMA_EMISION_FE, 5, _
+        oBORRADOR_VENTAS_FACTURAS.INSERT(fecha, TiposRegimenFacturacionENUM.REGIMEN_FACTURACION_COM_A, TiposFormaEmisionFacturaENUM.FORMA_EMISION_FE, 5, _
            numero_cliente, cliente_condicion_iva, cliente_tipo_documento, cliente_numero_documento, cliente_nombre, cliente_calle, _
            cliente_numero_casa, cliente_piso, cliente_dpto, cliente_localidad, cliente_cp, cliente_codigo_provincia, _
            TiposCondicionVentaENUM.CONDICION_VENTA_CREDITO, tipo_concepto_fe, fecha_desde, fecha_hasta, fecha_vence, TOTALDESCUENTOS, t_importe_descuentos, _
@@ -582,12 +582,12 @@ Public Class oGenerarFacturasBorrador
             rowDestino = dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.NewVENTAS_FACTURAS_IMPUESTOSRow
             rowDestino.RENGLON = dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.Rows.Count + 1
             rowDestino.TIPO_DETERMINACION = CByte(TiposTipoDeterminacionImpuestosENUM.IMPORTE_FIJO)
-            rowDestino.CODIGO = DBNull.Value
+            rowDestino("CODIGO") = DBNull.Value
             rowDestino.DESCRIPCION = CONST_DESCRIPCION_IMPUESTOS_INTERNOS
             rowDestino.TIPO_IMPUESTO = CType(TiposImpuestosENUM.IMPUESTOS_INTERNOS, Byte)
-            rowDestino.TIPO_JURISDICCION_IIBB = DBNull.Value
+            rowDestino("TIPO_JURISDICCION_IIBB") = DBNull.Value
             rowDestino.JURISDICCION_MUNICIPAL = String.Empty
-            rowDestino.PORCENTAJE_IVA = DBNull.Value
+            rowDestino("PORCENTAJE_IVA") = DBNull.Value
             rowDestino.BASE_IMPONIBLE = 0
             rowDestino.ALICUOTA = 0
             rowDestino.IMPORTE = Redondeo(t_imp_iii, 2) + Redondeo(t_imp_liquidos_internos_ICLYGN, 2) + Redondeo(t_impuesto_saludable_TH_Ley27595, 2)
@@ -598,7 +598,7 @@ Public Class oGenerarFacturasBorrador
 
         ' This runs after all items and the internal-tax row exist, because the generated tax code
         ' reads the item table.
-        If TOTALIZA_VENTAS_FACTURAS_IMPUESTOS(numero_cliente, SELECT_CONDICION_IVA(numero_cliente), punto_venta, dsVENTAS_FACTURAS) = False Then
+        If TOTALIZA_VENTAS_FACTURAS_IMPUESTOS(numero_cliente, oTABLA_CLIENTES.SELECT_CONDICION_IVA(numero_cliente), punto_venta, dsVENTAS_FACTURAS) = False Then
             Return False
         End If
 
@@ -720,7 +720,7 @@ Public Class oGenerarFacturasBorrador
             dsVENTAS_FACTURAS.VENTAS_FACTURAS_PEDIDOS.ImportRow(rowOrigen2)
         Next
 
-        INSERT(fecha, TiposRegimenFacturacionENUM.REGIMEN_FACTURACION_COM_A, TiposFormaEmisionFacturaENUM.FORMA_EMISION_FE, 6, _
+        oBORRADOR_VENTAS_FACTURAS.INSERT(fecha, TiposRegimenFacturacionENUM.REGIMEN_FACTURACION_COM_A, TiposFormaEmisionFacturaENUM.FORMA_EMISION_FE, 6, _
            numero_cliente, cliente_condicion_iva, cliente_tipo_documento, cliente_numero_documento, cliente_nombre, cliente_calle, _
            cliente_numero_casa, cliente_piso, cliente_dpto, cliente_localidad, cliente_cp, cliente_codigo_provincia, _
            TiposCondicionVentaENUM.CONDICION_VENTA_CREDITO, tipo_concepto_fe, fecha_desde, fecha_hasta, fecha_vence, TOTALDESCUENTOS, t_importe_descuentos, _
@@ -873,7 +873,7 @@ Public Class oGenerarFacturasBorrador
 
         ' total_comprobante is passed both as the gravado net and as the invoice total, and every
         ' tax total goes in as zero.
-        INSERT(fecha, TiposRegimenFacturacionENUM.REGIMEN_FACTURACION_COM_A, TiposFormaEmisionFacturaENUM.FORMA_EMISION_FE, 1, _
+        oBORRADOR_VENTAS_FACTURAS.INSERT(fecha, TiposRegimenFacturacionENUM.REGIMEN_FACTURACION_COM_A, TiposFormaEmisionFacturaENUM.FORMA_EMISION_FE, 1, _
            numero_cliente, cliente_condicion_iva, cliente_tipo_documento, cliente_numero_documento, cliente_nombre, cliente_calle, _
            cliente_numero_casa, cliente_piso, cliente_dpto, cliente_localidad, cliente_cp, cliente_codigo_provincia, _
            TiposCondicionVentaENUM.CONDICION_VENTA_CREDITO, tipo_concepto_fe, fecha_desde, fecha_hasta, fecha_vence, TOTALDESCUENTOS, t_importe_descuentos, _
@@ -1110,12 +1110,12 @@ Public Class oGenerarFacturasBorrador
             rowDestino = dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.NewVENTAS_FACTURAS_IMPUESTOSRow
             rowDestino.RENGLON = dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.Rows.Count + 1
             rowDestino.TIPO_DETERMINACION = CByte(TiposTipoDeterminacionImpuestosENUM.IMPORTE_FIJO)
-            rowDestino.CODIGO = DBNull.Value
+            rowDestino("CODIGO") = DBNull.Value
             rowDestino.DESCRIPCION = CONST_DESCRIPCION_IMPUESTOS_INTERNOS
             rowDestino.TIPO_IMPUESTO = CType(TiposImpuestosENUM.IMPUESTOS_INTERNOS, Byte)
-            rowDestino.TIPO_JURISDICCION_IIBB = DBNull.Value
+            rowDestino("TIPO_JURISDICCION_IIBB") = DBNull.Value
             rowDestino.JURISDICCION_MUNICIPAL = String.Empty
-            rowDestino.PORCENTAJE_IVA = DBNull.Value
+            rowDestino("PORCENTAJE_IVA") = DBNull.Value
             rowDestino.BASE_IMPONIBLE = 0
             rowDestino.ALICUOTA = 0
             rowDestino.IMPORTE = Redondeo(t_imp_iii, 2) + Redondeo(t_imp_liquidos_internos_ICLYGN, 2) + Redondeo(t_impuesto_saludable_TH_Ley27595, 2)
@@ -1126,7 +1126,7 @@ Public Class oGenerarFacturasBorrador
 
         ' This is called after the internal-tax row, so that row is numbered first. The generated
         ' tax code reads the complete item table.
-        If Not TOTALIZA_VENTAS_FACTURAS_IMPUESTOS(numero_cliente, SELECT_CONDICION_IVA(numero_cliente), punto_venta, dsVENTAS_FACTURAS) Then
+        If Not TOTALIZA_VENTAS_FACTURAS_IMPUESTOS(numero_cliente, oTABLA_CLIENTES.SELECT_CONDICION_IVA(numero_cliente), punto_venta, dsVENTAS_FACTURAS) Then
             Return False
         End If
 
@@ -1152,7 +1152,7 @@ Public Class oGenerarFacturasBorrador
 
         Next
 
-        INSERT(fecha, TiposRegimenFacturacionENUM.REGIMEN_FACTURACION_NO_FISCAL, TiposFormaEmisionFacturaENUM.FORMA_EMISION_NO_FISCAL, 1001, _
+        oBORRADOR_VENTAS_FACTURAS.INSERT(fecha, TiposRegimenFacturacionENUM.REGIMEN_FACTURACION_NO_FISCAL, TiposFormaEmisionFacturaENUM.FORMA_EMISION_NO_FISCAL, 1001, _
                numero_cliente, cliente_condicion_iva, cliente_tipo_documento, cliente_numero_documento, cliente_nombre, cliente_calle, _
                cliente_numero_casa, cliente_piso, cliente_dpto, cliente_localidad, cliente_cp, cliente_codigo_provincia, _
                TiposCondicionVentaENUM.CONDICION_VENTA_CREDITO, tipo_concepto_fe, fecha_desde, fecha_hasta, fecha_vence, TOTALDESCUENTOS, t_importe_descuentos, _
@@ -1229,7 +1229,7 @@ Public Class oGenerarFacturasBorrador
                     ' The period is the current system month, formatted year first to match the
                     ' rebuilt columns above.
                     cmd_impuesto_punto_venta.Parameters.AddWithValue("@PERIODO", Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day), "yyyy/MM"))
-                    cmd_impuesto_punto_venta.Parameters.AddWithValue("@TIPO_CONDICION_IVA", CByte(SELECT_CONDICION_IVA(numero_cliente)))
+                    cmd_impuesto_punto_venta.Parameters.AddWithValue("@TIPO_CONDICION_IVA", CByte(oTABLA_CLIENTES.SELECT_CONDICION_IVA(numero_cliente)))
                     Dim dr As SqlDataReader = cmd_impuesto_punto_venta.ExecuteReader
                     ' The collection is keyed by "K" followed by the tax code read back from the
                     ' row.

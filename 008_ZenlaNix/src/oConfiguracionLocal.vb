@@ -38,7 +38,7 @@ Public Class oConfiguracionLocal
 
         XmlConfiguracion = New System.Xml.XmlDocument
         If System.IO.File.Exists(oConfiguracionPATHs.PATH_ACTUAL & "\CONFIGURACION.XML") Then
-            Using vFileStream As New IO.FileStream(IO.Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "CONFIGURACION.XML"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Using vFileStream As New IO.FileStream(oConfiguracionPATHs.PATH_ACTUAL & "\CONFIGURACION.XML", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                 XmlConfiguracion.Load(vFileStream)
             End Using
 

@@ -1,0 +1,141 @@
+Partial Public Class DataSetListados_archivos_clientes_pantalla_por_condicion_iva
+    Inherits Global.System.Data.DataSet
+
+    Private tableTIPOS_CONDICON_IVA As TIPOS_CONDICON_IVADataTable
+
+    Public Sub New()
+        MyBase.New()
+        Me.DataSetName = "DataSetListados_archivos_clientes_pantalla_por_condicion_iva"
+        Me.tableTIPOS_CONDICON_IVA = New TIPOS_CONDICON_IVADataTable()
+        MyBase.Tables.Add(Me.tableTIPOS_CONDICON_IVA)
+    End Sub
+
+    Public ReadOnly Property TIPOS_CONDICON_IVA() As TIPOS_CONDICON_IVADataTable
+        Get
+            Return Me.tableTIPOS_CONDICON_IVA
+        End Get
+    End Property
+
+    Public Overrides Function Clone() As Global.System.Data.DataSet
+        Dim cln As DataSetListados_archivos_clientes_pantalla_por_condicion_iva = CType(MyBase.Clone(), DataSetListados_archivos_clientes_pantalla_por_condicion_iva)
+        cln.InitVars()
+        Return cln
+    End Function
+
+    Friend Sub InitVars()
+        Me.tableTIPOS_CONDICON_IVA = CType(MyBase.Tables("TIPOS_CONDICON_IVA"), TIPOS_CONDICON_IVADataTable)
+        If Me.tableTIPOS_CONDICON_IVA IsNot Nothing Then Me.tableTIPOS_CONDICON_IVA.InitVars()
+    End Sub
+
+    Partial Public Class TIPOS_CONDICON_IVADataTable
+        Inherits Global.System.Data.TypedTableBase(Of TIPOS_CONDICON_IVARow)
+
+        Private columnDESCRIPCION As Global.System.Data.DataColumn
+        Private columnTIPO As Global.System.Data.DataColumn
+
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "TIPOS_CONDICON_IVA"
+            Me.InitClass()
+        End Sub
+
+        Public ReadOnly Property DESCRIPCIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION
+            End Get
+        End Property
+
+        Public ReadOnly Property TIPOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTIPO
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As TIPOS_CONDICON_IVARow
+            Get
+                Return CType(Me.Rows(index), TIPOS_CONDICON_IVARow)
+            End Get
+        End Property
+
+        Public Sub AddTIPOS_CONDICON_IVARow(ByVal row As TIPOS_CONDICON_IVARow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Function NewTIPOS_CONDICON_IVARow() As TIPOS_CONDICON_IVARow
+            Return CType(Me.NewRow(), TIPOS_CONDICON_IVARow)
+        End Function
+
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As TIPOS_CONDICON_IVADataTable = CType(MyBase.Clone(), TIPOS_CONDICON_IVADataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New TIPOS_CONDICON_IVADataTable()
+        End Function
+
+        Friend Sub InitVars()
+            Me.columnDESCRIPCION = MyBase.Columns("DESCRIPCION")
+            Me.columnTIPO = MyBase.Columns("TIPO")
+        End Sub
+
+        Private Sub InitClass()
+            Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION)
+            Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTIPO)
+        End Sub
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New TIPOS_CONDICON_IVARow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(TIPOS_CONDICON_IVARow)
+        End Function
+    End Class
+
+    Partial Public Class TIPOS_CONDICON_IVARow
+        Inherits Global.System.Data.DataRow
+
+        Private tableTIPOS_CONDICON_IVA As TIPOS_CONDICON_IVADataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableTIPOS_CONDICON_IVA = CType(Me.Table, TIPOS_CONDICON_IVADataTable)
+        End Sub
+
+        Public Property DESCRIPCION() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableTIPOS_CONDICON_IVA.DESCRIPCIONColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION' de la tabla 'TIPOS_CONDICON_IVA' es DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tableTIPOS_CONDICON_IVA.DESCRIPCIONColumn) = value
+            End Set
+        End Property
+
+        Public Property TIPO() As Short
+            Get
+                Try
+                    Return CType(Me(Me.tableTIPOS_CONDICON_IVA.TIPOColumn), Short)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO' de la tabla 'TIPOS_CONDICON_IVA' es DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Short)
+                Me(Me.tableTIPOS_CONDICON_IVA.TIPOColumn) = value
+            End Set
+        End Property
+    End Class
+End Class

@@ -1,0 +1,187 @@
+Partial Public Class DataSetListados_movimientos_control_diario_stock
+    Inherits Global.System.Data.DataSet
+
+    Private tableTABLA_ITEMS_VENTA As TABLA_ITEMS_VENTADataTable
+
+    Public Sub New()
+        MyBase.New()
+        Me.DataSetName = "DataSetListados_movimientos_control_diario_stock"
+        Me.tableTABLA_ITEMS_VENTA = New TABLA_ITEMS_VENTADataTable()
+        MyBase.Tables.Add(Me.tableTABLA_ITEMS_VENTA)
+    End Sub
+
+    Public ReadOnly Property TABLA_ITEMS_VENTA() As TABLA_ITEMS_VENTADataTable
+        Get
+            Return Me.tableTABLA_ITEMS_VENTA
+        End Get
+    End Property
+
+    Public Overrides Function Clone() As Global.System.Data.DataSet
+        Dim cln As DataSetListados_movimientos_control_diario_stock = CType(MyBase.Clone(), DataSetListados_movimientos_control_diario_stock)
+        cln.InitVars()
+        Return cln
+    End Function
+
+    Friend Sub InitVars()
+        Me.tableTABLA_ITEMS_VENTA = CType(MyBase.Tables("TABLA_ITEMS_VENTA"), TABLA_ITEMS_VENTADataTable)
+        If Me.tableTABLA_ITEMS_VENTA IsNot Nothing Then Me.tableTABLA_ITEMS_VENTA.InitVars()
+    End Sub
+
+    Partial Public Class TABLA_ITEMS_VENTADataTable
+        Inherits Global.System.Data.TypedTableBase(Of TABLA_ITEMS_VENTARow)
+
+        Private columnCANTIDAD_EGRESO As Global.System.Data.DataColumn
+        Private columnCANTIDAD_INGRESO As Global.System.Data.DataColumn
+        Private columnSTOCK_FINAL As Global.System.Data.DataColumn
+        Private columnSTOCK_INICIAL As Global.System.Data.DataColumn
+
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "TABLA_ITEMS_VENTA"
+            Me.InitClass()
+        End Sub
+
+        Public ReadOnly Property CANTIDAD_EGRESOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCANTIDAD_EGRESO
+            End Get
+        End Property
+
+        Public ReadOnly Property CANTIDAD_INGRESOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCANTIDAD_INGRESO
+            End Get
+        End Property
+
+        Public ReadOnly Property STOCK_FINALColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSTOCK_FINAL
+            End Get
+        End Property
+
+        Public ReadOnly Property STOCK_INICIALColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSTOCK_INICIAL
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As TABLA_ITEMS_VENTARow
+            Get
+                Return CType(Me.Rows(index), TABLA_ITEMS_VENTARow)
+            End Get
+        End Property
+
+        Public Sub AddTABLA_ITEMS_VENTARow(ByVal row As TABLA_ITEMS_VENTARow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Function NewTABLA_ITEMS_VENTARow() As TABLA_ITEMS_VENTARow
+            Return CType(Me.NewRow(), TABLA_ITEMS_VENTARow)
+        End Function
+
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As TABLA_ITEMS_VENTADataTable = CType(MyBase.Clone(), TABLA_ITEMS_VENTADataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New TABLA_ITEMS_VENTADataTable()
+        End Function
+
+        Friend Sub InitVars()
+            Me.columnCANTIDAD_EGRESO = MyBase.Columns("CANTIDAD_EGRESO")
+            Me.columnCANTIDAD_INGRESO = MyBase.Columns("CANTIDAD_INGRESO")
+            Me.columnSTOCK_FINAL = MyBase.Columns("STOCK_FINAL")
+            Me.columnSTOCK_INICIAL = MyBase.Columns("STOCK_INICIAL")
+        End Sub
+
+        Private Sub InitClass()
+            Me.columnCANTIDAD_EGRESO = New Global.System.Data.DataColumn("CANTIDAD_EGRESO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCANTIDAD_EGRESO)
+            Me.columnCANTIDAD_INGRESO = New Global.System.Data.DataColumn("CANTIDAD_INGRESO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCANTIDAD_INGRESO)
+            Me.columnSTOCK_FINAL = New Global.System.Data.DataColumn("STOCK_FINAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSTOCK_FINAL)
+            Me.columnSTOCK_INICIAL = New Global.System.Data.DataColumn("STOCK_INICIAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSTOCK_INICIAL)
+        End Sub
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New TABLA_ITEMS_VENTARow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(TABLA_ITEMS_VENTARow)
+        End Function
+    End Class
+
+    Partial Public Class TABLA_ITEMS_VENTARow
+        Inherits Global.System.Data.DataRow
+
+        Private tableTABLA_ITEMS_VENTA As TABLA_ITEMS_VENTADataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableTABLA_ITEMS_VENTA = CType(Me.Table, TABLA_ITEMS_VENTADataTable)
+        End Sub
+
+        Public Property CANTIDAD_EGRESO() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA.CANTIDAD_EGRESOColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CANTIDAD_EGRESO' de la tabla 'TABLA_ITEMS_VENTA' es DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tableTABLA_ITEMS_VENTA.CANTIDAD_EGRESOColumn) = value
+            End Set
+        End Property
+
+        Public Property CANTIDAD_INGRESO() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA.CANTIDAD_INGRESOColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CANTIDAD_INGRESO' de la tabla 'TABLA_ITEMS_VENTA' es DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tableTABLA_ITEMS_VENTA.CANTIDAD_INGRESOColumn) = value
+            End Set
+        End Property
+
+        Public Property STOCK_FINAL() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA.STOCK_FINALColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'STOCK_FINAL' de la tabla 'TABLA_ITEMS_VENTA' es DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tableTABLA_ITEMS_VENTA.STOCK_FINALColumn) = value
+            End Set
+        End Property
+
+        Public Property STOCK_INICIAL() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA.STOCK_INICIALColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'STOCK_INICIAL' de la tabla 'TABLA_ITEMS_VENTA' es DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tableTABLA_ITEMS_VENTA.STOCK_INICIALColumn) = value
+            End Set
+        End Property
+    End Class
+End Class

@@ -1,0 +1,44 @@
+''' <summary>
+''' Constants and screen sizes shared by the program. The window and menu sizes are set by Main
+''' from the primary monitor before any form opens.
+''' </summary>
+Public Module mCONSTANTES
+
+    Public _WIDTH_MENU As Integer = 1024
+    Public _HEIGHT_MENU As Integer = 648
+    Public _WIDTH_VENTANA As Integer = 1024
+    Public _HEIGHT_VENTANA As Integer = 638
+
+    Public ReadOnly CONST_COLOR_BACKCOLOR_TOTAL As Color = Color.LightSteelBlue
+    Public ReadOnly CONST_COLOR_FORECOLOR_TOTAL As Color = Color.Black
+
+    ''' <summary>
+    ''' A condition that is always true: filters start with it so that "... AND " &amp; filter stays
+    ''' valid SQL when the user sets no criteria.
+    ''' </summary>
+    Public Const CONST_FILTRO_NULO As String = "1 = 1"
+
+    Public Const CONST_SELECT_TRANSACCIONES_STOCK As String = "SELECT * FROM TRANSACCIONES_STOCK"
+
+    Public Const CONST_DESCRIPCION_IMPUESTOS_INTERNOS As String = "IMPUESTOS INTERNOS"
+    Public Const CONST_DESCRIPCION_PERC_NO_CATEGORIZADOS As String = "PERCEPCION IVA NO CATEGORIZADOS"
+
+    ''' <summary>
+    ''' Working folder of the program under the user's application data (PDFs to mail and other
+    ''' temporary files). It is created when missing.
+    ''' </summary>
+    Public ReadOnly Property CONST_CARPETA_APPLICATION_DATA As String
+        Get
+            Dim carpeta As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "GT")
+            If Not IO.Directory.Exists(carpeta) Then IO.Directory.CreateDirectory(carpeta)
+            Return carpeta
+        End Get
+    End Property
+
+    ''' <summary>Kind of producer of a weighbridge ticket (TIQUES_BASCULA.TIPO_PRODUCTOR).</summary>
+    Public Enum TiposProductor As Byte
+        COMUN = 0
+        Chacra = 1
+    End Enum
+
+End Module

@@ -1,0 +1,77 @@
+''' <summary>
+''' The lines of the stock entries (ASIENTOS_STOCK_ITEMS): item, warehouse, stock type, lot and
+''' supplier, and the quantity that came in (CANTIDAD_INGRESO) or went out (CANTIDAD_EGRESO), both
+''' kept positive. The stock of an item is what came in less what went out, over the lines of
+''' entries that are not cancelled.
+''' </summary>
+Public Class oASIENTOS_STOCK_ITEMS
+
+    ''' <summary>Lines with their entry's header columns (FECHA, TIPO_MOVIMIENTO and its DESCRIPCION_TIPO_MOVIMIENTO, NOMBRE ...); callers add the WHERE.</summary>
+    Public Const SQL As String = "SELECT ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT, ASIENTOS_STOCK_ITEMS.NUMERO_LOCAL, ASIENTOS_STOCK_ITEMS.REGISTRO, ASIENTOS_STOCK_ITEMS.RENGLON, ASIENTOS_STOCK_ITEMS.CODIGO, ASIENTOS_STOCK_ITEMS.DESCRIPCION, ASIENTOS_STOCK_ITEMS.UNIDAD_MEDIDA, ASIENTOS_STOCK_ITEMS.NUMERO_ALMACEN, ASIENTOS_STOCK_ITEMS.TIPO_ITEM_STOCK, ASIENTOS_STOCK_ITEMS.NUMERO_LOTE, ASIENTOS_STOCK_ITEMS.NUMERO_PROVEEDOR, ASIENTOS_STOCK_ITEMS.CANTIDAD_INGRESO, ASIENTOS_STOCK_ITEMS.CANTIDAD_EGRESO, ASIENTOS_STOCK_ITEMS.PRECIO_COMPRA, ASIENTOS_STOCK_ITEMS.FECHA_PRECIO_COMPRA, ASIENTOS_STOCK_ITEMS.OBSERVACIONES, ASIENTOS_STOCK.FECHA, ASIENTOS_STOCK.TIPO_MOVIMIENTO, ASIENTOS_STOCK.REGISTRO_MOVIMIENTO, ASIENTOS_STOCK.NOMBRE_COMPROBANTE, ASIENTOS_STOCK.COMPROBANTE_LETRA, ASIENTOS_STOCK.COMPROBANTE_NUMERO1, ASIENTOS_STOCK.COMPROBANTE_NUMERO2, ASIENTOS_STOCK.NUMERO_CLIENTE, ASIENTOS_STOCK.NOMBRE, ASIENTOS_STOCK.ANULADO, ASIENTOS_STOCK.F_ALTA, TIPOS_MOVIMIENTO_STOCK.DESCRIPCION AS DESCRIPCION_TIPO_MOVIMIENTO FROM ASIENTOS_STOCK_ITEMS INNER JOIN ASIENTOS_STOCK ON ASIENTOS_STOCK.REGISTRO_CUIT = ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT AND ASIENTOS_STOCK.NUMERO_LOCAL = ASIENTOS_STOCK_ITEMS.NUMERO_LOCAL AND ASIENTOS_STOCK.REGISTRO = ASIENTOS_STOCK_ITEMS.REGISTRO LEFT JOIN TIPOS_MOVIMIENTO_STOCK ON TIPOS_MOVIMIENTO_STOCK.TIPO = ASIENTOS_STOCK.TIPO_MOVIMIENTO"
+
+    Private Const DESDE As String = " FROM ASIENTOS_STOCK_ITEMS INNER JOIN ASIENTOS_STOCK ON ASIENTOS_STOCK.REGISTRO_CUIT = ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT AND ASIENTOS_STOCK.NUMERO_LOCAL = ASIENTOS_STOCK_ITEMS.NUMERO_LOCAL AND ASIENTOS_STOCK.REGISTRO = ASIENTOS_STOCK_ITEMS.REGISTRO WHERE ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT AND ASIENTOS_STOCK.ANULADO = 0 AND ASIENTOS_STOCK_ITEMS.CODIGO = @CODIGO"
+
+    ''' <summary>A line of a supplier-less lot matches a supplier number of 0 or less (0 and Integer.MinValue both mean none).</summary>
+    Private Const LOTE As String = " AND ASIENTOS_STOCK_ITEMS.NUMERO_ALMACEN = @ALMACEN AND ISNULL(ASIENTOS_STOCK_ITEMS.NUMERO_LOTE, '') = @LOTE AND ((@PROVEEDOR <= 0 AND ASIENTOS_STOCK_ITEMS.NUMERO_PROVEEDOR IS NULL) OR ASIENTOS_STOCK_ITEMS.NUMERO_PROVEEDOR = @PROVEEDOR)"
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        mDatosSQL.CREAR(trs, "CREATE TABLE ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL, REGISTRO INT NOT NULL, RENGLON SMALLINT NOT NULL, CODIGO NVARCHAR(12) NOT NULL, DESCRIPCION NVARCHAR(255), UNIDAD_MEDIDA NVARCHAR(30), NUMERO_ALMACEN SMALLINT NOT NULL, TIPO_ITEM_STOCK NVARCHAR(20), NUMERO_LOTE NVARCHAR(50), NUMERO_PROVEEDOR INT, CANTIDAD_INGRESO DECIMAL(18, 4) NOT NULL DEFAULT 0, CANTIDAD_EGRESO DECIMAL(18, 4) NOT NULL DEFAULT 0, PRECIO_COMPRA MONEY, FECHA_PRECIO_COMPRA DATETIME, OBSERVACIONES NVARCHAR(128), CONSTRAINT PK_ASIENTOS_STOCK_ITEMS PRIMARY KEY CLUSTERED (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON))")
+    End Sub
+
+    ''' <summary>The lines of the DataSet under the entry's REGISTRO, numbered in their order when RENGLON repeats.</summary>
+    Friend Shared Sub INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal ds As DataSetASIENTOS_STOCK)
+        If ds Is Nothing Then Exit Sub
+        Dim usados As New HashSet(Of Short)
+        Dim siguiente As Short = 0
+        For Each r As DataSetASIENTOS_STOCK.ASIENTOS_STOCK_ITEMSRow In ds.ASIENTOS_STOCK_ITEMS
+            If r.RowState = DataRowState.Deleted Then Continue For
+            Dim renglon As Short = r.RENGLON
+            If renglon <= 0 OrElse usados.Contains(renglon) Then
+                Do
+                    siguiente += 1S
+                Loop While usados.Contains(siguiente)
+                renglon = siguiente
+            End If
+            usados.Add(renglon)
+            mDatosSQL.EJECUTAR(trs, "INSERT INTO ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, NUMERO_ALMACEN, TIPO_ITEM_STOCK, NUMERO_LOTE, NUMERO_PROVEEDOR, CANTIDAD_INGRESO, CANTIDAD_EGRESO, PRECIO_COMPRA, FECHA_PRECIO_COMPRA, OBSERVACIONES) VALUES (@REGISTRO_CUIT, @NUMERO_LOCAL, @REGISTRO, @RENGLON, @CODIGO, @DESCRIPCION, @UNIDAD_MEDIDA, @ALMACEN, @TIPO, @LOTE, @PROVEEDOR, @INGRESO, @EGRESO, @PRECIO, @FECHA_PRECIO, @OBS)",
+                               "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO_LOCAL", mDB.P_NUMERO_LOCAL, "@REGISTRO", registro, "@RENGLON", renglon, "@CODIGO", r.CODIGO, "@DESCRIPCION", r.DESCRIPCION, "@UNIDAD_MEDIDA", r.UNIDAD_MEDIDA,
+                               "@ALMACEN", r.NUMERO_ALMACEN, "@TIPO", r.TIPO_ITEM_STOCK, "@LOTE", r.NUMERO_LOTE, "@PROVEEDOR", If(r.NUMERO_PROVEEDOR <= 0, Nothing, CObj(r.NUMERO_PROVEEDOR)),
+                               "@INGRESO", CDec(r.CANTIDAD_INGRESO), "@EGRESO", CDec(r.CANTIDAD_EGRESO), "@PRECIO", r.PRECIO_COMPRA, "@FECHA_PRECIO", r.FECHA_PRECIO_COMPRA, "@OBS", r.OBSERVACIONES)
+        Next
+    End Sub
+
+    ''' <summary>Stock of the item over every warehouse, lot and supplier.</summary>
+    Public Shared Function CALCULAR_STOCK(ByVal codigo As String) As Decimal
+        Return mDatosSQL.A_DECIMAL(mDatosSQL.ESCALAR(Nothing, "SELECT SUM(ASIENTOS_STOCK_ITEMS.CANTIDAD_INGRESO - ASIENTOS_STOCK_ITEMS.CANTIDAD_EGRESO)" & DESDE, "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo))
+    End Function
+
+    ''' <summary>Stock of one lot of the item in one warehouse, from one supplier (0 or Integer.MinValue: none).</summary>
+    Public Shared Function CALCULAR_STOCK(ByVal codigo As String, ByVal numero_almacen As Short, ByVal numero_lote As String, ByVal numero_proveedor As Integer) As Decimal
+        Return mDatosSQL.A_DECIMAL(mDatosSQL.ESCALAR(Nothing, "SELECT SUM(ASIENTOS_STOCK_ITEMS.CANTIDAD_INGRESO - ASIENTOS_STOCK_ITEMS.CANTIDAD_EGRESO)" & DESDE & LOTE,
+                                                          "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@ALMACEN", numero_almacen, "@LOTE", If(numero_lote, ""), "@PROVEEDOR", numero_proveedor))
+    End Function
+
+    Public Shared Function EXISTE_NUMERO_LOTE(ByVal codigo As String, ByVal numero_almacen As Short, ByVal numero_lote As String, ByVal numero_proveedor As Integer) As Boolean
+        Return mDatosSQL.EXISTE_FILA(Nothing, "SELECT TOP 1 ASIENTOS_STOCK_ITEMS.REGISTRO" & DESDE & LOTE,
+                                     "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@ALMACEN", numero_almacen, "@LOTE", If(numero_lote, ""), "@PROVEEDOR", numero_proveedor)
+    End Function
+
+    ''' <summary>The item's lot numbers (column NUMERO_LOTE), one row each.</summary>
+    Public Shared Function SELECT_LOTES(ByVal codigo As String) As DataTable
+        Return mDatosSQL.TABLA(Nothing, "SELECT DISTINCT ASIENTOS_STOCK_ITEMS.NUMERO_LOTE" & DESDE & " AND ISNULL(ASIENTOS_STOCK_ITEMS.NUMERO_LOTE, '') <> ''", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo)
+    End Function
+
+    Public Shared Function SELECT_EXISTE_NUMERO_ALMACEN(ByVal numero_almacen As Short) As Boolean
+        Return mDatosSQL.EXISTE_FILA(Nothing, "SELECT TOP 1 REGISTRO FROM ASIENTOS_STOCK_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_ALMACEN = @ALMACEN", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@ALMACEN", numero_almacen)
+    End Function
+
+    Public Shared Function EXISTE_TIPO_ITEM_STOCK(ByVal codigo As String, ByVal tipo_item_stock As String) As Boolean
+        Return mDatosSQL.EXISTE_FILA(Nothing, "SELECT TOP 1 REGISTRO FROM ASIENTOS_STOCK_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO AND TIPO_ITEM_STOCK = @TIPO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@TIPO", tipo_item_stock)
+    End Function
+
+    ''' <summary>Moves the lines of the item codigo_viejo to codigo_nuevo.</summary>
+    Public Shared Sub UPDATE_CODIGO_ITEM(ByVal trs As SqlClient.SqlTransaction, ByVal codigo_viejo As String, ByVal codigo_nuevo As String)
+        mDatosSQL.EJECUTAR(trs, "UPDATE ASIENTOS_STOCK_ITEMS SET CODIGO = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @VIEJO", "@NUEVO", codigo_nuevo, "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@VIEJO", codigo_viejo)
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>Links to other vouchers of a queued voucher (waiting for its electronic authorisation) (COLA_VENTAS_FACTURAS_FACTURAS), with the columns of VENTAS_FACTURAS_FACTURAS.</summary>
+Public Class oCOLA_VENTAS_FACTURAS_FACTURAS
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        EJECUTAR_VENTAS(trs, "CREATE TABLE COLA_VENTAS_FACTURAS_FACTURAS (" & oVENTAS_FACTURAS_FACTURAS.COLUMNAS & " CONSTRAINT PK_COLA_VENTAS_FACTURAS_FACTURAS PRIMARY KEY (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_FACTURA, REGISTRO_FACTURA, RENGLON_FACTURA))")
+    End Sub
+End Class

@@ -1,0 +1,7 @@
+''' <summary>Taxes of a queued voucher (waiting for its electronic authorisation) (COLA_VENTAS_FACTURAS_IMPUESTOS), with the columns of VENTAS_FACTURAS_IMPUESTOS.</summary>
+Public Class oCOLA_VENTAS_FACTURAS_IMPUESTOS
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        EJECUTAR_VENTAS(trs, "CREATE TABLE COLA_VENTAS_FACTURAS_IMPUESTOS (" & oVENTAS_FACTURAS_IMPUESTOS.COLUMNAS & " CONSTRAINT PK_COLA_VENTAS_FACTURAS_IMPUESTOS PRIMARY KEY (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON))")
+    End Sub
+End Class

@@ -1,0 +1,7 @@
+''' <summary>Delivery-note links of a queued voucher (waiting for its electronic authorisation) (COLA_VENTAS_FACTURAS_REMITOS), with the columns of VENTAS_FACTURAS_REMITOS.</summary>
+Public Class oCOLA_VENTAS_FACTURAS_REMITOS
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        EJECUTAR_VENTAS(trs, "CREATE TABLE COLA_VENTAS_FACTURAS_REMITOS (" & oVENTAS_FACTURAS_REMITOS.COLUMNAS & " CONSTRAINT PK_COLA_VENTAS_FACTURAS_REMITOS PRIMARY KEY (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_REMITO, REGISTRO_REMITO, RENGLON_REMITO))")
+    End Sub
+End Class

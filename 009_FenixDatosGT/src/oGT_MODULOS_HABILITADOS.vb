@@ -1,0 +1,69 @@
+''' <summary>
+''' One-row table of the program's modules that this installation has enabled; each property
+''' reads its flag from the database.
+''' </summary>
+Public Class oGT_MODULOS_HABILITADOS
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        Using cmd As New SqlClient.SqlCommand("CREATE TABLE GT_MODULOS_HABILITADOS (VENTAS BIT NOT NULL DEFAULT 1, COMPRAS BIT NOT NULL DEFAULT 1, STOCK BIT NOT NULL DEFAULT 1, TESORERIA BIT NOT NULL DEFAULT 1, CONTABILIDAD BIT NOT NULL DEFAULT 1, COSTOS BIT NOT NULL DEFAULT 1, COSTOS_PRODUCCION BIT NOT NULL DEFAULT 1, YERBA_MATE BIT NOT NULL DEFAULT 0, TIQUEADORA BIT NOT NULL DEFAULT 0, SUPERMERCADOS BIT NOT NULL DEFAULT 0)", trs.Connection, trs)
+            cmd.ExecuteNonQuery()
+        End Using
+        Using cmd As New SqlClient.SqlCommand("INSERT INTO GT_MODULOS_HABILITADOS (VENTAS, COMPRAS, STOCK, TESORERIA, CONTABILIDAD, COSTOS, COSTOS_PRODUCCION, YERBA_MATE, TIQUEADORA, SUPERMERCADOS) VALUES (1, 1, 1, 1, 1, 1, 1, 0, 0, 0)", trs.Connection, trs)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function HABILITADO(ByVal columna As String) As Boolean
+        Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cmd As New SqlClient.SqlCommand("SELECT TOP 1 " & columna & " FROM GT_MODULOS_HABILITADOS", cn)
+                Dim resultado As Object = cmd.ExecuteScalar()
+                If resultado Is Nothing OrElse resultado Is DBNull.Value Then Return False
+                Return CBool(resultado)
+            End Using
+        End Using
+    End Function
+
+    Public Shared ReadOnly Property COMPRAS As Boolean
+        Get
+            Return HABILITADO("COMPRAS")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property STOCK As Boolean
+        Get
+            Return HABILITADO("STOCK")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property TESORERIA As Boolean
+        Get
+            Return HABILITADO("TESORERIA")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property CONTABILIDAD As Boolean
+        Get
+            Return HABILITADO("CONTABILIDAD")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property COSTOS As Boolean
+        Get
+            Return HABILITADO("COSTOS")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property YERBA_MATE As Boolean
+        Get
+            Return HABILITADO("YERBA_MATE")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property TIQUEADORA As Boolean
+        Get
+            Return HABILITADO("TIQUEADORA")
+        End Get
+    End Property
+
+End Class

@@ -1,0 +1,8 @@
+''' <summary>Other concepts a receipt collects (RECIBOS_OTROS_CONCEPTOS): detail and amount per line.</summary>
+Public Class oRECIBOS_OTROS_CONCEPTOS
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        EJECUTAR_VENTAS(trs, "CREATE TABLE RECIBOS_OTROS_CONCEPTOS (REGISTRO_CUIT INT NOT NULL, REGISTRO INT NOT NULL, RENGLON SMALLINT NOT NULL, DETALLE NVARCHAR(200), IMPORTE MONEY, " &
+                        "CONSTRAINT PK_RECIBOS_OTROS_CONCEPTOS PRIMARY KEY (REGISTRO_CUIT, REGISTRO, RENGLON))")
+    End Sub
+End Class

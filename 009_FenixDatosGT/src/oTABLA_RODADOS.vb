@@ -1,0 +1,21 @@
+''' <summary>
+''' The vehicles of each company (TABLA_RODADOS): number, description, licence plate (DOMINIO) and
+''' odometer readings (initial, previous and current km). Their spare parts and services with the
+''' km at which each started are in TABLA_RODADOS_ITEMS.
+''' </summary>
+Public Class oTABLA_RODADOS
+
+    ''' <summary>With TEXTO_BUSCAR, the number, description and plate together, which the list filters on.</summary>
+    Public Const SQL As String = "SELECT TABLA_RODADOS.REGISTRO_CUIT, TABLA_RODADOS.NUMERO, TABLA_RODADOS.DESCRIPCION, TABLA_RODADOS.DOMINIO, TABLA_RODADOS.KM_INICIAL, TABLA_RODADOS.KM_ANTERIOR, TABLA_RODADOS.KM_ACTUAL, TABLA_RODADOS.F_ALTA, TABLA_RODADOS.F_MODI, TABLA_RODADOS.USUARIO, LTRIM(STR(TABLA_RODADOS.NUMERO)) + ' ' + ISNULL(TABLA_RODADOS.DESCRIPCION, '') + ' ' + ISNULL(TABLA_RODADOS.DOMINIO, '') AS TEXTO_BUSCAR FROM TABLA_RODADOS"
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        mDatosSQL.CREAR(trs, "CREATE TABLE TABLA_RODADOS (REGISTRO_CUIT INT NOT NULL, NUMERO SMALLINT NOT NULL, DESCRIPCION NVARCHAR(100), DOMINIO NVARCHAR(20), KM_INICIAL DECIMAL(18, 2) NOT NULL DEFAULT 0, KM_ANTERIOR DECIMAL(18, 2) NOT NULL DEFAULT 0, KM_ACTUAL DECIMAL(18, 2) NOT NULL DEFAULT 0, F_ALTA DATETIME, F_MODI DATETIME, USUARIO NVARCHAR(30), CONSTRAINT PK_TABLA_RODADOS PRIMARY KEY CLUSTERED (REGISTRO_CUIT, NUMERO))")
+    End Sub
+
+    ''' <summary>Removes the vehicle with its items.</summary>
+    Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Short)
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM TABLA_RODADOS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM TABLA_RODADOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
+    End Sub
+
+End Class

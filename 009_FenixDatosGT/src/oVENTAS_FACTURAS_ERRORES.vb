@@ -1,0 +1,8 @@
+''' <summary>Errors returned by the tax authority's web service for a sales voucher (VENTAS_FACTURAS_ERRORES), one row per message.</summary>
+Public Class oVENTAS_FACTURAS_ERRORES
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        EJECUTAR_VENTAS(trs, "CREATE TABLE VENTAS_FACTURAS_ERRORES (REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL, REGISTRO INT NOT NULL, RENGLON SMALLINT NOT NULL, " &
+                        "FECHA DATETIME, CODIGO INT, DESCRIPCION NVARCHAR(MAX), CONSTRAINT PK_VENTAS_FACTURAS_ERRORES PRIMARY KEY (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON))")
+    End Sub
+End Class
