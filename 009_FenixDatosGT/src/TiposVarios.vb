@@ -66,7 +66,7 @@ End Enum
 
 Public Enum TiposMovimiento As Byte
     VENTA = 1
-    DEVOLUCION_VENTA = 2
+    DEVOLUCION_VENTA = 6
     REMITO_SALIDA = 3
 End Enum
 
@@ -133,6 +133,7 @@ End Enum
 
 Public Enum TiposImpuestos As Byte
     IMPUESTO_INTERNO = TiposImpuestosENUM.IMPUESTOS_INTERNOS
+    PERCEPCION_IVA = TiposImpuestosENUM.PercepcionIva
 End Enum
 
 Public Enum TiposImpuesto As Byte
@@ -210,7 +211,7 @@ Public Enum TiposNUMERO_LOCALVAR As Short
 End Enum
 
 Public Enum TiposDeterminaciones_CuentasCorrientes As Byte
-    COMBOS_MANUALES_TABLA_IMPUESTOS_VENTAS = 1
+    COMBOS_MANUALES_TABLA_IMPUESTOS_VENTAS = TiposImpuestosDeterminacionENUM.TablaImpuestosVentas
 End Enum
 
 Public Enum TiposDeterminacionImpuestos As Byte
@@ -228,4 +229,29 @@ End Enum
 
 Public Enum TiposEstadoAsientoCosto As Byte
     AsientoAsociado = 1
+End Enum
+
+''' <summary>IVA rates (TIPO_PORCENTAJE_IVA) under the names the VAT books use.</summary>
+Public Enum IVA_TIPO As Byte
+    EXENTO = TiposPorcentajeIvaENUM.Exento
+    DIEZ_COMA_CINCO = TiposPorcentajeIvaENUM.IVA_105
+    VEINTI_UNO = TiposPorcentajeIvaENUM.IVA_21
+    VEINTI_SIETE = TiposPorcentajeIvaENUM.IVA_27
+End Enum
+
+Public Enum enumTipoPorcentajeIva As Byte
+    PORCENTAJE_IVA_0 = TiposPorcentajeIvaENUM.PorcentajeIVA0
+    PORCENTAJE_IVA_105 = TiposPorcentajeIvaENUM.IVA_105
+    PORCENTAJE_IVA_21 = TiposPorcentajeIvaENUM.IVA_21
+    PORCENTAJE_IVA_27 = TiposPorcentajeIvaENUM.IVA_27
+End Enum
+
+''' <summary>IVA condition of the company and of suppliers (TIPOS_CONDICION_IVA_EMPRESA.TIPO).</summary>
+Public Enum TIPOS_CONDICION_IVA_EMPRESA As Byte
+    CONSUMIDOR_FINAL = TiposCondicionIVAEmpresasENUM.CONSUMIDOR_FINAL
+End Enum
+
+''' <summary>Kind of producer in the weighbridge-ticket listings (TIQUES_BASCULA.TIPO_PRODUCTOR).</summary>
+Public Enum ListadoTiposProductores As Byte
+    Chacra = mCONSTANTES.TiposProductor.Chacra
 End Enum

@@ -18,6 +18,10 @@ Public Module mCONSTANTES
     ''' </summary>
     Public Const CONST_FILTRO_NULO As String = "1 = 1"
 
+    Public Const STRING_VACIO As String = ""
+    Public Const DECIMAL_CERO As Decimal = 0D
+    Public Const NUMERO_UNO As Integer = 1
+
     Public Const CONST_SELECT_TRANSACCIONES_STOCK As String = "SELECT * FROM TRANSACCIONES_STOCK"
 
     Public Const CONST_DESCRIPCION_IMPUESTOS_INTERNOS As String = "IMPUESTOS INTERNOS"

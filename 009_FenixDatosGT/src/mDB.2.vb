@@ -1,5 +1,10 @@
 Partial Module mDB
 
+    ''' <summary>The central database's connection string (oDBCentral), as the screens name it unqualified.</summary>
+    Public Function CADENA_CONEXION_SQLSERVER_CENTRAL(Optional ByVal timeout As Integer = Integer.MinValue) As String
+        Return oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL(timeout)
+    End Function
+
     Private Function DATOS_IVA_ITEM(ByVal codigo_item As String, ByRef tipo_normal As TiposPorcentajeIvaENUM, ByRef tipo_consumidor_final As Object) As Boolean
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()

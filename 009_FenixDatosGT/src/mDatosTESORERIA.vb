@@ -68,4 +68,32 @@ Friend Module mDatosTESORERIA
         End If
         Return tabla
     End Function
+
+    ''' <summary>
+    ''' Creates a table that hangs from a treasury entry: the entry's key (REGISTRO_CUIT,
+    ''' NUMERO_LOCAL, REGISTRO) and columnas. With clave the primary key is the entry's key plus
+    ''' those columns ("" for one row per entry); without it the entry's key gets a plain index.
+    ''' </summary>
+    Friend Sub CREATE_TABLA_ASIENTO(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String, ByVal columnas As String, Optional ByVal clave As String = Nothing)
+        Dim cSql As String = "CREATE TABLE " & tabla & " (REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL, REGISTRO INT NOT NULL, " & columnas
+        If clave IsNot Nothing Then
+            EJECUTAR_TESORERIA(trs, cSql & ", CONSTRAINT PK_" & tabla & " PRIMARY KEY CLUSTERED (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO" & If(clave = "", "", ", " & clave) & "))")
+        Else
+            EJECUTAR_TESORERIA(trs, cSql & ")")
+            EJECUTAR_TESORERIA(trs, "CREATE INDEX IX_" & tabla & " ON " & tabla & " (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO)")
+        End If
+    End Sub
+
+    ''' <summary>The column names of a table, read from an empty SELECT on the transaction.</summary>
+    Friend Function COLUMNAS_TESORERIA(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String) As List(Of String)
+        Dim r As New List(Of String)
+        Using cmd As New SqlClient.SqlCommand("SELECT * FROM " & tabla & " WHERE 1 = 0", trs.Connection, trs)
+            Using rd = cmd.ExecuteReader()
+                For i As Integer = 0 To rd.FieldCount - 1
+                    r.Add(rd.GetName(i).ToUpperInvariant())
+                Next
+            End Using
+        End Using
+        Return r
+    End Function
 End Module

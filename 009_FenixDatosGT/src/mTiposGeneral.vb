@@ -286,6 +286,9 @@ Partial Public Module mTiposGeneral
         SinEnter_ConDecimal_ConComas = 1
         Numerosypuntos = 184
         SoloLetrasYNumeros = 185
+        NORMAL_NO_VALIDAR = 0
+        TodoMenosComillas = 13
+        CodigoPostal = 186
     End Enum
 
     Public Enum TeclasFuncionPuntoVentaENUM
@@ -398,6 +401,7 @@ Partial Public Module mTiposGeneral
 
     Public Enum TiposCentroCostoENUM
         NINGUNO = 0
+        Parcial = 1
     End Enum
 
     Public Enum TiposClausulaChequeENUM
@@ -742,7 +746,7 @@ Partial Public Module mTiposGeneral
 
     Public Enum TiposCondicionIVAEmpresasENUM
         RESPONSABLE_INSCRIPTO = 1
-        RESPONSABLE_INCRIPTO_1 = 16
+        RESPONSABLE_INCRIPTO_1 = 1
         ResponsableInscripto = 1
         IVA_INSCRIPTO = 1
         IVA_NO_ALCANZADO = 15
@@ -905,9 +909,9 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposDeterminacionImpuestoENUM
-        DeterminacionPercenpcion = 1
-        DeterminacionPorTipoValor = 2
-        CODIGO_INTERNO_SISTEMA = 3
+        DeterminacionPercenpcion = TiposTipoDeterminacionImpuestosENUM.PORCENTAJE_SOBRE_BASE_IMPONIBLE
+        DeterminacionPorTipoValor = TiposTipoDeterminacionImpuestosENUM.IMPORTE_FIJO
+        CODIGO_INTERNO_SISTEMA = TiposImpuestosDeterminacionENUM.TablaImpuestosVentas
     End Enum
 
     Public Enum TiposDocumentoENUM
@@ -1063,11 +1067,17 @@ Partial Public Module mTiposGeneral
         Internet_RG_1702 = 43
     End Enum
 
+    ''' <summary>
+    ''' ORDENES_PAGO.TIPO_FORMA_EMISION. The harvest-crew order has three names: the kind dialog
+    ''' returns CUADRILLA, the orders screen opens the crew form on CUADRILLEROS, and that form saves
+    ''' SERVICIO_DE_COSECHA_AGRICOLA, which the printout again reads as CUADRILLEROS.
+    ''' </summary>
     Public Enum TiposFormaEmisionOrdenPagoENUM
         PROVEEDORES = 1
         EMISION_OFF_LINE = 2
+        SERVICIO_DE_COSECHA_AGRICOLA = 3
         CUADRILLA = 3
-        CUADRILLEROS = 4
+        CUADRILLEROS = 3
     End Enum
 
     Public Enum TiposFormaEmisionReciboXENUM
@@ -1145,7 +1155,7 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposImpuestosDeterminacionENUM
-        TablaImpuestosVentas = 1
+        TablaImpuestosVentas = 4
     End Enum
 
     Public Enum TiposImpuestosENUM
@@ -1417,7 +1427,7 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposMovimientosStockENUM
-        STOCK_INICIAL = 1
+        STOCK_INICIAL = 2
     End Enum
 
     Public Enum TiposMovimientosTesoreriaENUM
@@ -1455,13 +1465,18 @@ Partial Public Module mTiposGeneral
         ORDEN_PAGO = 1
     End Enum
 
+    ''' <summary>
+    ''' ASIENTOS_STOCK.TIPO_MOVIMIENTO: the document that moved the stock. 1 a sales invoice and 3 a
+    ''' delivery note (the codes VERSION0100 reads the seller by), 6 a point-of-sale ticket (also in
+    ''' VENTAS_FACTURAS); a stock transaction is TiposMovimientosStockENUM.STOCK_INICIAL (2).
+    ''' </summary>
     Public Enum TiposMovimientoStockENUM
-        VENTAS_REMITO = 1
-        TICKET_BASCULA_DESCARGA = 2
-        TIPO_VENTAS_FACTURAS = 3
+        VENTAS_REMITO = 3
+        TICKET_BASCULA_DESCARGA = 8
+        TIPO_VENTAS_FACTURAS = 1
         TIPO_COMPRAS_FACTURAS = 4
         TIPO_COMPRAS_RECEPCION = 5
-        TICKET_BASCULA = 6
+        TICKET_BASCULA = 7
     End Enum
 
     Public Enum TiposOperacionFiscalENUM
@@ -1473,7 +1488,7 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposPercepcionImpuestosENUM
-        FACTURA_DE_CREDITO = 1
+        FACTURA_DE_CREDITO = 5
     End Enum
 
     Public Enum TiposPersonaEnum
@@ -1697,6 +1712,16 @@ Partial Public Module mTiposGeneral
 
     Public Enum TiposTipoDestinatarioRemitos
         CLIENTE = 1
+    End Enum
+
+    ''' <summary>
+    ''' TIPO_DETERMINACION of a tax row (VENTAS_FACTURAS_IMPUESTOS and its twins): 1 the calculated
+    ''' row of internal taxes (a fixed amount), 2 a perception as a percentage of a taxable base,
+    ''' 4 a tax of TABLA_IMPUESTOS_VENTAS (by its CODIGO), 5 a row copied from the credited invoice.
+    ''' </summary>
+    Public Enum TiposTipoDeterminacionImpuestosENUM
+        IMPORTE_FIJO = 1
+        PORCENTAJE_SOBRE_BASE_IMPONIBLE = 2
     End Enum
 
     Public Enum TiposTipoDocumentoClientesENUM

@@ -85,7 +85,7 @@ Friend Module mVentasDatos
     ''' <summary>
     ''' Writes the live rows of a typed table under one document: every column the table and the
     ''' DataTable share is copied, the document's key is set, and a row without RENGLON gets its
-    ''' position (1, 2 ...). Deleted rows are skipped.
+    ''' position (1, 2 ...). Deleted rows are skipped; an unset date is stored as NULL.
     ''' </summary>
     Friend Sub INSERTAR_FILAS(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String, ByVal numero_local As Integer, ByVal registro As Integer, ByVal filas As DataTable)
         If filas Is Nothing OrElse Not filas.Rows.Cast(Of DataRow).Any(Function(r) r.RowState <> DataRowState.Deleted AndAlso r.RowState <> DataRowState.Detached) Then Return
@@ -103,7 +103,7 @@ Friend Module mVentasDatos
                 If c = "RENGLON" AndAlso (IsDBNull(v) OrElse CInt(v) = 0) Then v = renglon
                 nombres.Add(c)
                 valores.Add("@" & c)
-                valores.Add(If(IsDBNull(v), Nothing, v))
+                valores.Add(VALOR_COLUMNA(v))
             Next
             If columnas.Contains("RENGLON") AndAlso Not nombres.Contains("RENGLON") Then
                 nombres.Add("RENGLON")
@@ -113,6 +113,13 @@ Friend Module mVentasDatos
             EJECUTAR_VENTAS(trs, "INSERT INTO " & tabla & " (" & String.Join(", ", nombres) & ") VALUES (" & String.Join(", ", nombres.Select(Function(n) "@" & n)) & ")", valores.ToArray)
         Next
     End Sub
+
+    ''' <summary>Value of a row's column for a parameter: DBNull and a Date holding Nothing (Date.MinValue) go as NULL.</summary>
+    Friend Function VALOR_COLUMNA(ByVal v As Object) As Object
+        If v Is Nothing OrElse IsDBNull(v) Then Return Nothing
+        If TypeOf v Is Date Then Return FECHA_O_NULO(CDate(v))
+        Return v
+    End Function
 
     ''' <summary>Deletes the rows of a child table under one document.</summary>
     Friend Sub BORRAR_FILAS(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String, ByVal numero_local As Integer, ByVal registro As Integer)

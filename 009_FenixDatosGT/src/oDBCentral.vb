@@ -18,8 +18,12 @@ Public Class oDBCentral
         NOMBRE_BASE_DATOS_CENTRAL = If(nombre_base_datos, "").Trim
     End Sub
 
-    ''' <summary>Connection string of the central database; timeout as in mDB.CADENA_CONEXION_SQLSERVER.</summary>
+    ''' <summary>
+    ''' Connection string of the central database; timeout as in mDB.CADENA_CONEXION_SQLSERVER.
+    ''' Empty while no central server is set, which the callers read as "not configured".
+    ''' </summary>
     Public Shared Function CADENA_CONEXION_SQLSERVER_CENTRAL(Optional ByVal timeout As Integer = Integer.MinValue) As String
+        If SERVIDOR_SQLSERVER_CENTRAL = "" Then Return ""
         Return mDB.CADENA_CONEXION(SERVIDOR_SQLSERVER_CENTRAL, NOMBRE_BASE_DATOS_CENTRAL, LOGIN_NAME_SQLSERVER_CENTRAL, PASSWORD_SQLSERVER_CENTRAL, timeout)
     End Function
 

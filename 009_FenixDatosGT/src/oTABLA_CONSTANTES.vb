@@ -63,6 +63,10 @@ Public Class oTABLA_CONSTANTES
         ACTUALIZAR(trs, "PERCEPCION_IIBB_MISIONES_PORCENTAJE_NO_INSCRIPTO", valor)
     End Sub
 
+    Public Shared Function SELECT_PERCEPCION_IIBB_MISIONES_IMPORTE_MINIMO() As Decimal
+        Return VALOR("PERCEPCION_IIBB_MISIONES_IMPORTE_MINIMO")
+    End Function
+
     Public Shared Sub UPDATE_PERCEPCION_IIBB_MISIONES_IMPORTE_MINIMO(ByVal trs As SqlClient.SqlTransaction, ByVal valor As Decimal)
         ACTUALIZAR(trs, "PERCEPCION_IIBB_MISIONES_IMPORTE_MINIMO", valor)
     End Sub

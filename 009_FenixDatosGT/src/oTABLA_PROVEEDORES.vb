@@ -52,13 +52,13 @@ Public Class oTABLA_PROVEEDORES
 
     ''' <summary>The supplier that has this document; 0 when none.</summary>
     Public Shared Function SELECT_NUMERO(ByVal tipo_documento As Short, ByVal numero_documento As String) As Integer
-        Return mComprasDatos.A_ENTERO(ESCALAR(Nothing, "SELECT TOP 1 NUMERO FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO ORDER BY NUMERO",
+        Return mComprasDatos.A_ENTERO(mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 NUMERO FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO ORDER BY NUMERO",
                                 "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@TIPO_DOCUMENTO", tipo_documento, "@NUMERO_DOCUMENTO", numero_documento))
     End Function
 
     ''' <summary>The highest supplier number in use; 0 when there is none, so a new one takes 1.</summary>
     Public Shared Function SELECT_ULTIMO_NUMERO() As Integer
-        Return mComprasDatos.A_ENTERO(ESCALAR(Nothing, "SELECT MAX(NUMERO) FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT))
+        Return mComprasDatos.A_ENTERO(mComprasDatos.ESCALAR(Nothing, "SELECT MAX(NUMERO) FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT))
     End Function
 
     Public Shared Function SELECT_NOMBRE(ByVal numero As Integer) As String
@@ -73,9 +73,8 @@ Public Class oTABLA_PROVEEDORES
         Return CShort(mComprasDatos.A_ENTERO(VALOR("TIPO_DOCUMENTO", numero)))
     End Function
 
-    ''' <summary>The supplier's VAT condition (the values of TiposCondicionIvaEmpresasENUM).</summary>
-    Public Shared Function SELECT_CONDICION_IVA(ByVal numero As Integer) As Byte
-        Return CByte(mComprasDatos.A_ENTERO(VALOR("CONDICION_IVA", numero)))
+    Public Shared Function SELECT_CONDICION_IVA(ByVal numero As Integer) As mTiposGeneral.TiposCondicionIvaEmpresasENUM
+        Return CType(mComprasDatos.A_ENTERO(VALOR("CONDICION_IVA", numero)), mTiposGeneral.TiposCondicionIvaEmpresasENUM)
     End Function
 
     Public Shared Function SELECT_CALLE(ByVal numero As Integer) As String
@@ -185,7 +184,7 @@ Public Class oTABLA_PROVEEDORES
     ''' each signed by its voucher type (credit notes subtract).
     ''' </summary>
     Private Shared Function SUMA_FACTURAS(ByVal expresion As String, ByVal numero As Integer, ByVal columna_fecha As String, ByVal fecha_desde As Date, ByVal fecha_hasta As Date) As Decimal
-        Return mComprasDatos.A_DECIMAL(ESCALAR(Nothing, "
+        Return mComprasDatos.A_DECIMAL(mComprasDatos.ESCALAR(Nothing, "
         SELECT SUM(ISNULL(TIPOS_COMPROBANTE.SIGNO, 1) * (" & expresion & "))
         FROM COMPRAS_FACTURAS LEFT JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = COMPRAS_FACTURAS.TIPO_COMPROBANTE
         WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND COMPRAS_FACTURAS.NUMERO_PROVEEDOR = @NUMERO
@@ -195,7 +194,7 @@ Public Class oTABLA_PROVEEDORES
 
     ''' <summary>Sum of an expression over the supplier's payment orders that are not void.</summary>
     Private Shared Function SUMA_ORDENES_PAGO(ByVal expresion As String, ByVal numero As Integer, ByVal fecha_desde As Date, ByVal fecha_hasta As Date) As Decimal
-        Return mComprasDatos.A_DECIMAL(ESCALAR(Nothing, "
+        Return mComprasDatos.A_DECIMAL(mComprasDatos.ESCALAR(Nothing, "
         SELECT SUM(" & expresion & ") FROM ORDENES_PAGO
         WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_PROVEEDOR = @NUMERO AND ISNULL(ANULADO, 0) = 0" & PERIODO("FECHA", fecha_desde, fecha_hasta),
             "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero, "@DESDE", fecha_desde.Date, "@HASTA", fecha_hasta.Date))

@@ -95,7 +95,7 @@ Public Class oTIPOS_ALTA_CIERRE_Z
 
 End Class
 
-''' <summary>TIPOS_CENTRO_COSTO (one row per value of TiposCentroCostoENUM).</summary>
+''' <summary>TIPOS_CENTRO_COSTO: the kinds of cost centre that the cost report offers (1 operation, 2 production).</summary>
 Public Class oTIPOS_CENTRO_COSTO
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
@@ -104,7 +104,10 @@ Public Class oTIPOS_CENTRO_COSTO
     End Sub
 
     Private Shared Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.INICIALIZA_ENUM(trs, "TIPOS_CENTRO_COSTO", GetType(TiposCentroCostoENUM))
+        ' Existing centres become Parcial (1) in VERSION1066; the report's combo lists "1 - Costos de operación"
+        ' and "2 - Costos de producción".
+        mTablasTipos.INSERTAR_SI_FALTA(trs, "TIPOS_CENTRO_COSTO", TiposCentroCostoENUM.Parcial, "Costos de operación", "")
+        mTablasTipos.INSERTAR_SI_FALTA(trs, "TIPOS_CENTRO_COSTO", 2, "Costos de producción", "")
     End Sub
 
 End Class
@@ -239,6 +242,10 @@ Public Class oTIPOS_CONDICION_VENTA
     Private Shared Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction)
         mTablasTipos.INICIALIZA_ENUM(trs, "TIPOS_CONDICION_VENTA", GetType(TiposCondicionVentaENUM))
     End Sub
+
+    Public Shared Function SELECT_DESCRIPCION(ByVal tipo As Integer) As String
+        Return mTablasTipos.TEXTO("TIPOS_CONDICION_VENTA", "DESCRIPCION", tipo)
+    End Function
 
 End Class
 
@@ -826,7 +833,7 @@ Public Class oTIPOS_MOVIMIENTO_ASIENTOS_COSTOS_DESTINOS
 
 End Class
 
-''' <summary>TIPOS_MOVIMIENTO_STOCK (one row per value of TiposMovimientoStockENUM).</summary>
+''' <summary>TIPOS_MOVIMIENTO_STOCK (one row per value of TiposMovimientoStockENUM, plus the stock transaction).</summary>
 Public Class oTIPOS_MOVIMIENTO_STOCK
 
     Public Const TABLE_NAME As String = "TIPOS_MOVIMIENTO_STOCK"
@@ -838,6 +845,7 @@ Public Class oTIPOS_MOVIMIENTO_STOCK
 
     Public Shared Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction)
         mTablasTipos.INICIALIZA_ENUM(trs, "TIPOS_MOVIMIENTO_STOCK", GetType(TiposMovimientoStockENUM))
+        mTablasTipos.INICIALIZA_ENUM(trs, "TIPOS_MOVIMIENTO_STOCK", GetType(TiposMovimientosStockENUM))
     End Sub
 
 End Class

@@ -50,29 +50,32 @@ Public Class oTIPOS_DOCUMENTO
 End Class
 
 ''' <summary>
-''' IVA conditions (TIPOS_CONDICION_IVA_CLIENTE for customers, TIPOS_CONDICION_IVA_EMPRESA for the
-''' company). The program's codes are AFIP's, so TIPO_AFIP equals TIPO.
+''' IVA conditions (TIPOS_CONDICION_IVA_CLIENTES for customers, TIPOS_CONDICION_IVA_EMPRESA for the
+''' company and suppliers), with a short description for the listings. The program's codes are
+''' AFIP's, so TIPO_AFIP equals TIPO.
 ''' </summary>
 Friend Module mCondicionesIva
 
     Friend ReadOnly FILAS As Object(,) = {
-        {1, "IVA RESPONSABLE INSCRIPTO"},
-        {2, "IVA RESPONSABLE NO INSCRIPTO"},
-        {3, "IVA NO RESPONSABLE"},
-        {4, "IVA SUJETO EXENTO"},
-        {5, "CONSUMIDOR FINAL"},
-        {6, "RESPONSABLE MONOTRIBUTO"},
-        {7, "SUJETO NO CATEGORIZADO"},
-        {8, "PROVEEDOR DEL EXTERIOR"},
-        {9, "CLIENTE DEL EXTERIOR"},
-        {10, "IVA LIBERADO - LEY 19.640"},
-        {13, "MONOTRIBUTISTA SOCIAL"},
-        {15, "IVA NO ALCANZADO"}
+        {1, "IVA RESPONSABLE INSCRIPTO", "RI"},
+        {2, "IVA RESPONSABLE NO INSCRIPTO", "RNI"},
+        {3, "IVA NO RESPONSABLE", "NR"},
+        {4, "IVA SUJETO EXENTO", "EX"},
+        {5, "CONSUMIDOR FINAL", "CF"},
+        {6, "RESPONSABLE MONOTRIBUTO", "MT"},
+        {7, "SUJETO NO CATEGORIZADO", "SNC"},
+        {8, "PROVEEDOR DEL EXTERIOR", "PE"},
+        {9, "CLIENTE DEL EXTERIOR", "CE"},
+        {10, "IVA LIBERADO - LEY 19.640", "LIB"},
+        {13, "MONOTRIBUTISTA SOCIAL", "MS"},
+        {15, "IVA NO ALCANZADO", "NA"}
     }
+
+    Friend Const COLUMNAS As String = ", TIPO_AFIP SMALLINT, DESCRIPCION_CORTA NVARCHAR(10)"
 
     Friend Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String)
         For i As Integer = 0 To FILAS.GetLength(0) - 1
-            mTablasTipos.INSERTAR_SI_FALTA(trs, tabla, CInt(FILAS(i, 0)), CStr(FILAS(i, 1)), "", "TIPO_AFIP", CShort(FILAS(i, 0)))
+            mTablasTipos.INSERTAR_SI_FALTA(trs, tabla, CInt(FILAS(i, 0)), CStr(FILAS(i, 1)), "", "TIPO_AFIP", CShort(FILAS(i, 0)), "DESCRIPCION_CORTA", CStr(FILAS(i, 2)))
         Next
     End Sub
 
@@ -80,18 +83,25 @@ End Module
 
 Public Class oTIPOS_CONDICION_IVA_CLIENTE
 
+    ''' <summary>The table as the program's statements name it.</summary>
+    Private Const TABLA As String = "TIPOS_CONDICION_IVA_CLIENTES"
+
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONDICION_IVA_CLIENTE", ", TIPO_AFIP SMALLINT")
-        mCondicionesIva.INICIALIZA(trs, "TIPOS_CONDICION_IVA_CLIENTE")
+        mTablasTipos.CREATE_TABLA(trs, TABLA, mCondicionesIva.COLUMNAS)
+        mCondicionesIva.INICIALIZA(trs, TABLA)
     End Sub
 
     Public Shared Function SELECT_DESCRIPCION(ByVal tipo As Integer) As String
-        Return mTablasTipos.TEXTO("TIPOS_CONDICION_IVA_CLIENTE", "DESCRIPCION", tipo)
+        Return mTablasTipos.TEXTO(TABLA, "DESCRIPCION", tipo)
+    End Function
+
+    Public Shared Function SELECT_DESCRIPCION_CORTA(ByVal tipo As Integer) As String
+        Return mTablasTipos.TEXTO(TABLA, "DESCRIPCION_CORTA", tipo)
     End Function
 
     ''' <summary>AFIP code of the customer's IVA condition; 0 for an unknown condition.</summary>
     Public Shared Function SELECT_TIPO_AFIP(ByVal tipo As Integer) As Short
-        Dim v As Object = mTablasTipos.CAMPO("TIPOS_CONDICION_IVA_CLIENTE", "TIPO_AFIP", tipo)
+        Dim v As Object = mTablasTipos.CAMPO(TABLA, "TIPO_AFIP", tipo)
         If v Is DBNull.Value Then Return 0S
         Return CShort(v)
     End Function
@@ -101,7 +111,7 @@ End Class
 Public Class oTIPOS_CONDICION_IVA_EMPRESA
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONDICION_IVA_EMPRESA", ", TIPO_AFIP SMALLINT")
+        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONDICION_IVA_EMPRESA", mCondicionesIva.COLUMNAS)
         INICIALIZA(trs)
     End Sub
 

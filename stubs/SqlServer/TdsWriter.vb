@@ -182,7 +182,8 @@ Public Class TdsWriter
                 If TypeOf v Is Boolean Then B(If(CBool(v), 1, 0)) Else B(If(Convert.ToInt64(v) <> 0, 1, 0))
             Case "MONEY"
                 Dim m = CLng(Math.Round(Convert.ToDecimal(v) * 10000D))
-                B(8) : I32(CInt(m >> 32)) : I32(CInt(m And &HFFFFFFFFL))
+                Dim low = m And &HFFFFFFFFL
+                B(8) : I32(CInt(m >> 32)) : I32(CInt(If(low > Integer.MaxValue, low - &H100000000L, low)))
             Case "SMALLMONEY"
                 B(4) : I32(CInt(Math.Round(Convert.ToDecimal(v) * 10000D)))
             Case "DECIMAL"

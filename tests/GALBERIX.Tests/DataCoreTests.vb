@@ -87,6 +87,32 @@ Public Class DataCoreRulesTests
         Assert.Equal(1, CInt(mTiposGeneral.TiposDocumentoENUM.CUIT))
     End Sub
 
+    ''' <summary>Codes that one screen saves under one name and another reads back under another name.</summary>
+    <Fact>
+    Public Sub Codes_saved_under_one_name_are_found_under_the_other()
+        ' a customer's current-account sales are saved with TiposCondicionVentaENUM and summed with CondicionVentaENUM
+        Assert.Equal(CInt(mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE), CInt(mTiposGeneral.CondicionVentaENUM.Cuenta_corriente))
+        ' the company's IVA condition is stored as RESPONSABLE_INSCRIPTO and tested as RESPONSABLE_INCRIPTO_1
+        Assert.Equal(CInt(mTiposGeneral.TiposCondicionIVAEmpresasENUM.RESPONSABLE_INSCRIPTO), CInt(mTiposGeneral.TiposCondicionIVAEmpresasENUM.RESPONSABLE_INCRIPTO_1))
+        ' a stock transaction's entry in ASIENTOS_STOCK must not read as a sales or purchase document's
+        Dim documentos = [Enum].GetValues(GetType(mTiposGeneral.TiposMovimientoStockENUM)).Cast(Of Integer)()
+        Assert.DoesNotContain(CInt(mTiposGeneral.TiposMovimientosStockENUM.STOCK_INICIAL), documentos)
+        Assert.Equal(documentos.Count, documentos.Distinct().Count)
+        ' the harvest-crew payment order: chosen as CUADRILLA, saved as SERVICIO_DE_COSECHA_AGRICOLA, printed as CUADRILLEROS
+        Assert.Equal(CInt(mTiposGeneral.TiposFormaEmisionOrdenPagoENUM.SERVICIO_DE_COSECHA_AGRICOLA), CInt(mTiposGeneral.TiposFormaEmisionOrdenPagoENUM.CUADRILLA))
+        Assert.Equal(CInt(mTiposGeneral.TiposFormaEmisionOrdenPagoENUM.SERVICIO_DE_COSECHA_AGRICOLA), CInt(mTiposGeneral.TiposFormaEmisionOrdenPagoENUM.CUADRILLEROS))
+        Assert.NotEqual(CInt(mTiposGeneral.TiposFormaEmisionOrdenPagoENUM.PROVEEDORES), CInt(mTiposGeneral.TiposFormaEmisionOrdenPagoENUM.CUADRILLEROS))
+        ' the internal-taxes row of a sale is one kind for every screen that writes it, and a perception another
+        Assert.Equal(CInt(mTiposGeneral.TiposTipoDeterminacionImpuestosENUM.IMPORTE_FIJO), CInt(mTiposGeneral.TiposDeterminacionImpuestoENUM.DeterminacionPorTipoValor))
+        Assert.Equal(CInt(mTiposGeneral.TiposTipoDeterminacionImpuestosENUM.IMPORTE_FIJO), CInt(TiposDeterminacionImpuestos.Impuestos_liquidos))
+        Assert.Equal(CInt(mTiposGeneral.TiposTipoDeterminacionImpuestosENUM.IMPORTE_FIJO), CInt(mTiposGeneral.TiposDeterminacionEnum.Automática))
+        Assert.Equal(CInt(mTiposGeneral.TiposTipoDeterminacionImpuestosENUM.PORCENTAJE_SOBRE_BASE_IMPONIBLE), CInt(mTiposGeneral.TiposDeterminacionImpuestoENUM.DeterminacionPercenpcion))
+        Assert.NotEqual(CInt(mTiposGeneral.TiposTipoDeterminacionImpuestosENUM.IMPORTE_FIJO), CInt(mTiposGeneral.TiposTipoDeterminacionImpuestosENUM.PORCENTAJE_SOBRE_BASE_IMPONIBLE))
+        ' taxes of TABLA_IMPUESTOS_VENTAS are row kind 4, the one whose description is read back by its code
+        Assert.Equal(4, CInt(mTiposGeneral.TiposImpuestosDeterminacionENUM.TablaImpuestosVentas))
+        Assert.Equal(4, CInt(TiposDeterminaciones_CuentasCorrientes.COMBOS_MANUALES_TABLA_IMPUESTOS_VENTAS))
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -237,8 +263,56 @@ Public Class DataCoreDatabaseTests
         Assert.True(oGT_MODULOS_HABILITADOS.TESORERIA)
         Assert.False(oGT_MODULOS_HABILITADOS.YERBA_MATE)
         Assert.Equal(0D, oTABLA_CONSTANTES.SELECT_IMPORTE_MAXIMO_EFECTIVO())
+        ' the customers' IVA conditions are read by the program's statements from TIPOS_CONDICION_IVA_CLIENTES
+        Assert.Equal("RI", oTIPOS_CONDICION_IVA_CLIENTE.SELECT_DESCRIPCION_CORTA(mTiposGeneral.TiposCondicionIVAClientesENUM.RESPONSABLE_INSCRIPTO))
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cmd As New SqlCommand("SELECT DESCRIPCION_CORTA FROM TIPOS_CONDICION_IVA_CLIENTES WHERE TIPO = 5", cn)
+                Assert.Equal("CF", cmd.ExecuteScalar())
+            End Using
+        End Using
+        Assert.Equal("CUENTA CORRIENTE", oTIPOS_CONDICION_VENTA.SELECT_DESCRIPCION(mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE))
     End Sub
 
+
+    ''' <summary>A line whose date holds Nothing (Date.MinValue) is saved with that column NULL; a real date is kept.</summary>
+    <Fact>
+    Public Sub Lines_of_a_document_save_an_unset_date_as_null()
+        mDB.REGISTRO_CUIT = 7
+        EnTransaccion(Sub(trs)
+                          oVENTAS_PEDIDOS.CREATE(trs)
+                          oVENTAS_PEDIDOS_ITEMS.CREATE(trs)
+                          oVENTAS_PEDIDOS_IMPUESTOS.CREATE(trs)
+                      End Sub)
+        Dim ds As New DataSetVENTAS_PEDIDOS
+        For Each fecha In {Nothing, New Date(2024, 5, 2)}
+            Dim item = ds.VENTAS_PEDIDOS_ITEMS.NewVENTAS_PEDIDOS_ITEMSRow
+            item.CODIGO = "100"
+            item.CANTIDAD = 1D
+            item.FECHA_PRECIO_COMPRA = fecha
+            ds.VENTAS_PEDIDOS_ITEMS.AddVENTAS_PEDIDOS_ITEMSRow(item)
+        Next
+        Dim registro As Integer
+        EnTransaccion(Sub(trs)
+                          registro = oVENTAS_PEDIDOS.INSERT(trs, New Date(2024, 5, 1), 1, 1, 10, 5, 96, "0", "CLIENTE", "", "", "", "", "", "", 14, "", 1, 1,
+                                                            Nothing, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 1, 1D, "", Integer.MinValue, Nothing, Nothing, Nothing, Nothing, False, ds)
+                      End Sub)
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cmd As New SqlCommand("SELECT FECHA_PRECIO_COMPRA FROM VENTAS_PEDIDOS_ITEMS WHERE REGISTRO_CUIT = 7 AND REGISTRO = @REGISTRO ORDER BY RENGLON", cn)
+                cmd.Parameters.AddWithValue("@REGISTRO", registro)
+                Dim fechas As New List(Of Object)
+                Using rd = cmd.ExecuteReader()
+                    While rd.Read()
+                        fechas.Add(rd(0))
+                    End While
+                End Using
+                Assert.Equal(2, fechas.Count)
+                Assert.IsType(Of DBNull)(fechas(0))
+                Assert.Equal(New Date(2024, 5, 2), CDate(fechas(1)))
+            End Using
+        End Using
+    End Sub
 
     ''' <summary>The structure questions and changes that the migration steps make.</summary>
     <Fact>

@@ -1,0 +1,33 @@
+''' <summary>
+''' Own cheques issued in a treasury entry (key: the entry, bank and cheque number).
+''' </summary>
+Public Class oASIENTOS_TESORERIA_CHEQUES_PROPIOS
+
+    ''' <summary>The columns after the entry's key; the queue and sending copies of the table have the same.</summary>
+    Friend Const COLUMNAS As String = "BANCO NVARCHAR(50) NOT NULL, NUMERO_CHEQUE NVARCHAR(20) NOT NULL, FECHA_EMISION DATETIME, FECHA_COBRO DATETIME, IMPORTE MONEY, RENGLON_IMPUTACION SMALLINT, REGISTRO_INTERNO INT, NOMBRE NVARCHAR(50), CODIGO_BANCO NVARCHAR(10), CODIGO_SUCURSAL NVARCHAR(10), NUMERO_CUENTA NVARCHAR(22), TIPO_CLAUSULA TINYINT, TIPO_ENTREGA TINYINT, DEPOSITO_CODIGO_BANCO NVARCHAR(10), DEPOSITO_CODIGO_SUCURSAL NVARCHAR(10), DEPOSITO_NOMBRE_BANCO NVARCHAR(50), DEPOSITO_NUMERO_CUENTA NVARCHAR(22)"
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        CREATE_TABLA_ASIENTO(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS", COLUMNAS, "BANCO, NUMERO_CHEQUE")
+    End Sub
+
+    ''' <summary>Whether a cheque of that bank and number has been issued.</summary>
+    Public Shared Function EXISTE(ByVal banco As String, ByVal numero_cheque As String) As Boolean
+        Return CInt(ESCALAR_TESORERIA(Nothing, "SELECT COUNT(*) FROM ASIENTOS_TESORERIA_CHEQUES_PROPIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND BANCO = @BANCO AND NUMERO_CHEQUE = @NUMERO_CHEQUE", "@BANCO", banco, "@NUMERO_CHEQUE", numero_cheque)) > 0
+    End Function
+
+    ''' <summary>The REGISTRO of the entry that issued the cheque; 0 when it was not issued.</summary>
+    Public Shared Function SELECT_REGISTRO_ASIENTO_TESORERIA2(ByVal banco As String, ByVal numero_cheque As String) As Integer
+        Dim v = ESCALAR_TESORERIA(Nothing, "SELECT MAX(REGISTRO) FROM ASIENTOS_TESORERIA_CHEQUES_PROPIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND BANCO = @BANCO AND NUMERO_CHEQUE = @NUMERO_CHEQUE", "@BANCO", banco, "@NUMERO_CHEQUE", numero_cheque)
+        Return If(v Is Nothing, 0, CInt(v))
+    End Function
+
+    ''' <summary>
+    ''' The treasury account the cheque was issued from: the account of the entry line the cheque
+    ''' hangs from (RENGLON_IMPUTACION); 0 when the cheque was not issued.
+    ''' </summary>
+    Public Shared Function SELECT_CODIGO_CUENTA(ByVal banco As String, ByVal numero_cheque As String) As Short
+        Dim v = ESCALAR_TESORERIA(Nothing, "SELECT ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA FROM ASIENTOS_TESORERIA_CHEQUES_PROPIOS INNER JOIN ASIENTOS_TESORERIA_IMPUTACIONES ON ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = ASIENTOS_TESORERIA_CHEQUES_PROPIOS.REGISTRO_CUIT AND ASIENTOS_TESORERIA_IMPUTACIONES.NUMERO_LOCAL = ASIENTOS_TESORERIA_CHEQUES_PROPIOS.NUMERO_LOCAL AND ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO = ASIENTOS_TESORERIA_CHEQUES_PROPIOS.REGISTRO AND ASIENTOS_TESORERIA_IMPUTACIONES.RENGLON = ASIENTOS_TESORERIA_CHEQUES_PROPIOS.RENGLON_IMPUTACION " &
+                                     "WHERE ASIENTOS_TESORERIA_CHEQUES_PROPIOS.REGISTRO_CUIT = @REGISTRO_CUIT AND ASIENTOS_TESORERIA_CHEQUES_PROPIOS.BANCO = @BANCO AND ASIENTOS_TESORERIA_CHEQUES_PROPIOS.NUMERO_CHEQUE = @NUMERO_CHEQUE", "@BANCO", banco, "@NUMERO_CHEQUE", numero_cheque)
+        Return If(v Is Nothing, CShort(0), CShort(v))
+    End Function
+End Class

@@ -1,0 +1,9 @@
+''' <summary>
+''' Purchase vouchers taken as payment in a treasury entry.
+''' </summary>
+Public Class oASIENTOS_TESORERIA_VALES_COMPRA
+
+    Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
+        CREATE_TABLA_ASIENTO(trs, "ASIENTOS_TESORERIA_VALES_COMPRA", "REGISTRO_VALE_COMPRA INT, SERIE NVARCHAR(1), NUMERO INT, FECHA DATETIME, NOMBRE NVARCHAR(50), USUARIO NVARCHAR(30), IMPORTE_VALE MONEY, IMPORTE MONEY, RENGLON_IMPUTACION SMALLINT")
+    End Sub
+End Class
