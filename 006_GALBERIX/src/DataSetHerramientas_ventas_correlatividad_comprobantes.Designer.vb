@@ -71,6 +71,10 @@ Partial Public Class DataSetHerramientas_ventas_correlatividad_comprobantes
         End Sub
 
         Private Sub InitClass()
+            ' The voucher kind, the missing number and what is known of the gap, as the result screen shows them.
+            MyBase.Columns.Add("TIPO", GetType(String))
+            MyBase.Columns.Add("NUMERO", GetType(Integer))
+            MyBase.Columns.Add("OBSERVACIONES", GetType(String))
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -101,6 +101,15 @@ Partial Public Class DataSetListados_movimientos_ventas_saldos_cuenta
             MyBase.Columns.Add(Me.columnTOTAL_DEBE)
             Me.columnTOTAL_HABER = New Global.System.Data.DataColumn("TOTAL_HABER", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTOTAL_HABER)
+            ' The customer and the other figures of the balance, read by the grid, the report and the Excel export.
+            MyBase.Columns.Add("NUMERO", GetType(Integer))
+            MyBase.Columns.Add("NOMBRE", GetType(String))
+            MyBase.Columns.Add("NUMERO_DOCUMENTO", GetType(String))
+            For Each columna As String In {"OPCIONAL_RESUMEN_DEUDA", "TOTAL_DEBE_FACTURAS_IMPORTE_TOTAL", "TOTAL_DEBE_VALES_COMPRA", "TOTAL_DEBE_RECIBOS_IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA",
+                                           "TOTAL_HABER_RECIBOS_IMPORTE_FACTURAS", "TOTAL_HABER_RECIBOS_IMPORTE_VALES", "TOTAL_HABER_RECIBOS_IMPORTE_PAGOS_A_CUENTA",
+                                           "TOTAL_HABER_FACTURAS_IMPORTE_CONTADO", "TOTAL_HABER_FACTURAS_IMPORTE_OTROS_CREDITOS", "TOTAL_SALDO"}
+                MyBase.Columns.Add(columna, GetType(Decimal))
+            Next
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -10,7 +10,7 @@ Module VERSION1082
 
         ' The guard stops a second run from inserting MOLINERO FRACCIONADOR again.
         If oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_OPERADOR_INYM") < cVersionBase Then
-            oTIPOS_OPERADOR_INYM.INSERT(trs, mTiposGeneral.TiposOperadorINYM.MOLINERO_FRACCIONADOR, "MOLINERO FRACCIONADOR")
+            oTIPOS_OPERADOR_INYM.INSERT(trs, mTiposGeneral.TiposOperadorINYM.MOLINERO_FRACCIONADOR, "MOLINERO FRACCIONADOR", "")
             oGT_TABLAS.UPDATE(trs, "TIPOS_OPERADOR_INYM", cVersionBase, dFechaVersion)
         End If
 

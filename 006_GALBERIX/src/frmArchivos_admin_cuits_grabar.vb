@@ -131,7 +131,7 @@ Public Class frmArchivos_admin_cuits_grabar
                 txtNumero_ingresos_brutos.Text = dr.Item("NUMERO_INGRESOS_BRUTOS").ToString
                 ' Written as day/month/year to fit the 00/00/0000 mask. For example, 5 March 2014
                 ' becomes "05/03/2014".
-                txtFecha_inicio_actividad.Text = Format(dr.Item("FECHA_INICIO_ACTIVIDAD"), "dd/MM/yyyy")
+                txtFecha_inicio_actividad.Text = Strings.Format(dr.Item("FECHA_INICIO_ACTIVIDAD"), "dd/MM/yyyy")
                 txtActividad.Text = dr.Item("actividad").ToString
                 txtDomicilio.Text = dr.Item("domicilio").ToString
                 txtDomicilio2.Text = dr.Item("domicilio2").ToString

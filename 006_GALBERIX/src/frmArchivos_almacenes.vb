@@ -29,7 +29,7 @@ Public Class frmArchivos_almacenes
         Using mConn As New SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim mSql As String = Fenix_Datos_GT.oTABLA_ALMACENES.SQL & " WHERE TABLA_ALMACENES.REGISTRO_CUIT = @REGISTRO_CUIT"
             Using mCommand As New SqlDataAdapter(mSql, mConn)
-                mCommand.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                mCommand.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 mCommand.Fill(dtAlmacenes)
                 ' The primary key on numero is required by Rows.Find when editing and deleting.
                 dtAlmacenes.PrimaryKey = {dtAlmacenes.Columns.Item("numero")}
@@ -58,7 +58,7 @@ Public Class frmArchivos_almacenes
                     mConn.Open()
                     Dim mSql As String = Fenix_Datos_GT.oTABLA_ALMACENES.SQL & " WHERE TABLA_ALMACENES.REGISTRO_CUIT = @REGISTRO_CUIT AND TABLA_ALMACENES.NUMERO = @NUMERO"
                     Using mCommand As New SqlDataAdapter(mSql, mConn)
-                        mCommand.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                        mCommand.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                         mCommand.SelectCommand.Parameters.AddWithValue("@NUMERO", .txtNumero.Text)
                         Dim tbAUX As New DataTable
                         mCommand.Fill(tbAUX)
@@ -93,7 +93,7 @@ Public Class frmArchivos_almacenes
                     mConn.Open()
                     Dim mSql As String = Fenix_Datos_GT.oTABLA_ALMACENES.SQL & " WHERE TABLA_ALMACENES.REGISTRO_CUIT = @REGISTRO_CUIT AND TABLA_ALMACENES.NUMERO = @NUMERO"
                     Using mCommand As New SqlDataAdapter(mSql, mConn)
-                        mCommand.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                        mCommand.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                         mCommand.SelectCommand.Parameters.AddWithValue("@NUMERO", .txtNumero.Text)
                         Dim tbAUX As New DataTable
                         mCommand.Fill(tbAUX)

@@ -265,13 +265,12 @@ Public Class frmArchivos_clientes_grabar
     End Sub
     Private Sub Mostrar()
 
-        With Fenix_Datos_GT.mDB
             Using oConnection As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 oConnection.Open()
                 Using oCommand As New SqlClient.SqlCommand("SELECT * " & _
                                                            "FROM TABLA_CLIENTES " & _
                                                            "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", oConnection)
-                    oCommand.Parameters.AddWithValue("@REGISTRO_CUIT", .REGISTRO_CUIT)
+                    oCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     oCommand.Parameters.AddWithValue("@NUMERO", PARAMETRO_NUMERO)
                     ' The row is read for the given company and number. Fields that may be NULL go
                     ' through ToString, giving empty text. SelectedValue is assigned the raw
@@ -330,12 +329,11 @@ Public Class frmArchivos_clientes_grabar
                                                  "FROM TABLA_IMPUESTOS_VENTAS " &
                                                  "WHERE REGISTRO_CUIT = @REGISTRO_CUIT"
                 Using oAdapter As New SqlClient.SqlDataAdapter(sSQL, oConnection)
-                    oAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", .REGISTRO_CUIT)
+                    oAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     oAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO", PARAMETRO_NUMERO)
                     oAdapter.Fill(Me.dtDATAGRID_IMPUESTOS)
                 End Using
             End Using
-        End With
     End Sub
     ''' <summary>
     ''' Each check stops at the first failure, switches to the tab holding the field, shows the

@@ -94,7 +94,7 @@ Public Class frmArchivos_items_venta_estructura
                     cn.Open()
                     Dim tr As SqlTransaction = cn.BeginTransaction
 
-                    UPDATE(tr, PARAMETRO_CODIGO, codigo, Decimal.Parse(.txtCantidad.Text))
+                    oTABLA_ITEMS_VENTA_ESTRUCTURA.UPDATE(tr, PARAMETRO_CODIGO, codigo, Decimal.Parse(.txtCantidad.Text))
                     tr.Commit()
                 End Using
                 Using da As New SqlDataAdapter(SQL_ESTRUCTURA() & " WHERE TABLA_ITEMS_VENTA_ESTRUCTURA.REGISTRO_CUIT = @REGISTRO_CUIT AND TABLA_ITEMS_VENTA_ESTRUCTURA.CODIGO = @CODIGO AND TABLA_ITEMS_VENTA_ESTRUCTURA.CODIGO_MATERIA_PRIMA = @CODIGO_MATERIA_PRIMA",

@@ -68,11 +68,11 @@ Public Class frmAyudaInformacionSistema
             txtFecha_version_reciente.Text = Format(ws.FechaVersionGT(), "dd/MM/yyyy")
             txtComentarios_version_reciente.Text = ws.ResumenVersionGT
 
-            Dim v_instalada As Version = Nothing
-            Dim v_reciente As Version = Nothing
+            Dim v_instalada As System.Version = Nothing
+            Dim v_reciente As System.Version = Nothing
             Dim desactualizada As Boolean
 
-            If Version.TryParse(Application.ProductVersion, v_instalada) AndAlso Version.TryParse(txtVersion_reciente.Text, v_reciente) Then
+            If System.Version.TryParse(Application.ProductVersion, v_instalada) AndAlso System.Version.TryParse(txtVersion_reciente.Text, v_reciente) Then
                 desactualizada = v_instalada < v_reciente
             Else
                 desactualizada = Application.ProductVersion < txtVersion_reciente.Text

@@ -493,17 +493,13 @@ Public Class frmBase_datos_crear
 
             ' Connection settings are saved only after the commit, so a failed run leaves the
             ' previous local configuration as it was.
-            With oConfiguracionLocal
+            oConfiguracionLocal.SERVIDOR_SQLSERVER = txtNombreServidor.Text
+            oConfiguracionLocal.INSTANCIA_SQLSERVER = txtNombreInstancia.Text
+            oConfiguracionLocal.LOGIN_NAME_SQLSERVER = txtLogin_name.Text
+            oConfiguracionLocal.PASSWORD_SQLSERVER = txtPassword.Text
+            oConfiguracionLocal.NOMBRE_BASE_DATOS = txtNombre_base_datos.Text
 
-                .SERVIDOR_SQLSERVER = txtNombreServidor.Text
-                .INSTANCIA_SQLSERVER = txtNombreInstancia.Text
-                .LOGIN_NAME_SQLSERVER = txtLogin_name.Text
-                .PASSWORD_SQLSERVER = txtPassword.Text
-                .NOMBRE_BASE_DATOS = txtNombre_base_datos.Text
-
-                .Grabar()
-
-            End With
+            oConfiguracionLocal.Grabar()
 
             txtCreando_la_base.Visible = False
 

@@ -247,8 +247,8 @@ Public Class frmBuscar_tiquets_bascula1
         If Not txtTipo_productor.SelectedValue Is DBNull.Value Then
             ' The supplier search runs only when a producer type is chosen. With the blank row
             ' selected, the button does nothing.
-            Select Case CType(txtTipo_productor.SelectedValue, Module2.TiposProductorMateriaPrimaENUM)
-                Case Module2.TiposProductorMateriaPrimaENUM.COMERCIANTES
+            Select Case CType(txtTipo_productor.SelectedValue, Fenix_Datos_GT.Module2.TiposProductorMateriaPrimaENUM)
+                Case Fenix_Datos_GT.Module2.TiposProductorMateriaPrimaENUM.COMERCIANTES
                     ' A result of 0 means nothing was chosen, and the fields keep their previous
                     ' values.
                     NUM_PROV = oBuscar_proveedor.Buscar()
@@ -259,7 +259,7 @@ Public Class frmBuscar_tiquets_bascula1
                     txtNombre.Text = oTABLA_PROVEEDORES.SELECT_NOMBRE(NUM_PROV)
 
                 ' productores
-                Case Module2.TiposProductorMateriaPrimaENUM.PRODUCTORES
+                Case Fenix_Datos_GT.Module2.TiposProductorMateriaPrimaENUM.PRODUCTORES
                     Dim NUM_PROD As Integer
                     NUM_PROD = mBuscar_chacra.BuscarChacra()
                     ' A zero chacra number leaves the fields as they were, as with suppliers.

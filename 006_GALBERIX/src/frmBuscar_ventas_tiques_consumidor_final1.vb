@@ -310,12 +310,12 @@ Public Class frmBuscar_ventas_tiques_consumidor_final1
         If txtFecha_recibo_desde.Text <> "  /  /" Then
             ' Uses the date parsed during validation above, so the bound is the value that passed
             ' TryParse.
-            Dim SUBQUERY As String = ("SELECT * FROM RECIBOS INNER JOIN RECIBOS_TIQUES ON RECIBOS_TIQUES.REGISTRO_CUIT = RECIBOS.REGISTRO_CUIT AND RECIBOS_TIQUES.REGISTRO = RECIBOS.REGISTRO AND RECIBOS_TIQUES.REGISTRO_CUIT = PUNTOS_VENTAS_TIQUES.REGISTRO_CUIT AND RECIBOS_TIQUES.REGISTRO_FACTURA = PUNTOS_VENTAS_TIQUES.REGISTRO WHERE RECIBOS.FECHA >= '" & Format(FECHA_RECIBO_DESDE, "yyyyMMdd") & "'")
+            Dim SUBQUERY As String = ("SELECT * FROM RECIBOS INNER JOIN RECIBOS_TIQUES ON RECIBOS_TIQUES.REGISTRO_CUIT = RECIBOS.REGISTRO_CUIT AND RECIBOS_TIQUES.REGISTRO = RECIBOS.REGISTRO AND RECIBOS_TIQUES.REGISTRO_CUIT = PUNTOS_VENTAS_TIQUES.REGISTRO_CUIT AND RECIBOS_TIQUES.REGISTRO_FACTURA = PUNTOS_VENTAS_TIQUES.REGISTRO WHERE RECIBOS.FECHA >= '" & Strings.Format(FECHA_RECIBO_DESDE, "yyyyMMdd") & "'")
             SQL_WHERE &= " AND EXISTS (" & SUBQUERY & ")"
         End If
 
         If txtFecha_recibo_hasta.Text <> "  /  /" Then
-            Dim SUBQUERY As String = ("SELECT * FROM RECIBOS INNER JOIN RECIBOS_TIQUES ON RECIBOS_TIQUES.REGISTRO_CUIT = RECIBOS.REGISTRO_CUIT AND RECIBOS_TIQUES.REGISTRO = RECIBOS.REGISTRO AND RECIBOS_TIQUES.REGISTRO_CUIT = PUNTOS_VENTAS_TIQUES.REGISTRO_CUIT AND RECIBOS_TIQUES.REGISTRO_FACTURA = PUNTOS_VENTAS_TIQUES.REGISTRO WHERE RECIBOS.FECHA <= '" & Format(FECHA_RECIBO_HASTA, "yyyyMMdd") & "'")
+            Dim SUBQUERY As String = ("SELECT * FROM RECIBOS INNER JOIN RECIBOS_TIQUES ON RECIBOS_TIQUES.REGISTRO_CUIT = RECIBOS.REGISTRO_CUIT AND RECIBOS_TIQUES.REGISTRO = RECIBOS.REGISTRO AND RECIBOS_TIQUES.REGISTRO_CUIT = PUNTOS_VENTAS_TIQUES.REGISTRO_CUIT AND RECIBOS_TIQUES.REGISTRO_FACTURA = PUNTOS_VENTAS_TIQUES.REGISTRO WHERE RECIBOS.FECHA <= '" & Strings.Format(FECHA_RECIBO_HASTA, "yyyyMMdd") & "'")
             SQL_WHERE &= " AND EXISTS (" & SUBQUERY & ")"
         End If
 
@@ -433,7 +433,7 @@ Public Class frmBuscar_ventas_tiques_consumidor_final1
         If Int32.TryParse(txtNumero_recibo_numero1.Text, NUMERO) Then
             ' Pads to the five digits the field allows, so 12 becomes 00012. The filter later
             ' inserts it unquoted, where the leading zeros do not change the number.
-            txtNumero_recibo_numero1.Text = Format(NUMERO, "00000")
+            txtNumero_recibo_numero1.Text = Strings.Format(NUMERO, "00000")
         End If
     End Sub
 
@@ -441,7 +441,7 @@ Public Class frmBuscar_ventas_tiques_consumidor_final1
         Dim NUMERO As Int32
         If Int32.TryParse(txtNumero_recibo_numero2.Text, NUMERO) Then
             ' Same for the eight-digit part: 345 becomes 00000345.
-            txtNumero_recibo_numero2.Text = Format(NUMERO, "00000000")
+            txtNumero_recibo_numero2.Text = Strings.Format(NUMERO, "00000000")
         End If
     End Sub
 

@@ -172,7 +172,7 @@ Public Class frmHerramientas_recuperar_fe_grabar
             'Si NO fue encontrado autorizado
             '---------------------------------------------------------------------------
             If IsNothing(elRet.ResultGet) Then
-                If oMessageBox.MostrarPregunta("El comprobante NO había sido autorizado." + vbCrLf + "Se recomienda descarta." + vbCrLf + vbCrLf + "Desea descartar el comprobante ahora ?", "HERRAMIENTAS > RECUPERAR FACTURA ELECTRONICA > Recuperar", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                If oMessageBox.MostrarPregunta("El comprobante NO había sido autorizado." + vbCrLf + "Se recomienda descarta." + vbCrLf + vbCrLf + "Desea descartar el comprobante ahora ?", "HERRAMIENTAS > RECUPERAR FACTURA ELECTRONICA > Recuperar", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                     Return False
                 Else
                     Using SC_Local As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -195,7 +195,7 @@ Public Class frmHerramientas_recuperar_fe_grabar
                 '---------------------------------------------------------------------------
                 'Si fue CONSULTADO con CAE
                 '---------------------------------------------------------------------------
-                If oMessageBox.MostrarPregunta("El comprobante ha sido allado y se encuentra autorizado." + vbCrLf + "Se recomienda grabar la factura." + vbCrLf + vbCrLf + "Desea grabar la factura ahora ?", "HERRAMIENTAS > RECUPERAR FACTURA ELECTRONICA > Recuperar", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                If oMessageBox.MostrarPregunta("El comprobante ha sido allado y se encuentra autorizado." + vbCrLf + "Se recomienda grabar la factura." + vbCrLf + vbCrLf + "Desea grabar la factura ahora ?", "HERRAMIENTAS > RECUPERAR FACTURA ELECTRONICA > Recuperar", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                     Return False
                 Else
 
@@ -254,11 +254,11 @@ Public Class frmHerramientas_recuperar_fe_grabar
                                     ST_TRANSACCION_CENTRAL.Commit()
                                     SC_Local_temporal.Close()
 
-                                    oMessageBox.GrabarArchivoLog("Log de control", "Los importes usado de vales de compra del tique " + PuntoVenta.ToString("00000") + " - " + Numero2.ToString("00000000") + " han sido actualizados.", "MOVIMIENTOS > PUNTOS DE VENTA > Grabar", Windows.Forms.DialogResult.OK)
+                                    oMessageBox.GrabarArchivoLog("Log de control", "Los importes usado de vales de compra del tique " + PuntoVenta.ToString("00000") + " - " + Numero2.ToString("00000000") + " han sido actualizados.", "MOVIMIENTOS > PUNTOS DE VENTA > Grabar", System.Windows.Forms.DialogResult.OK)
                                     BUCLE_ACTUALIZAR_IMPORTE = True
                                 Catch ex As Exception
                                     BUCLE_ACTUALIZAR_IMPORTE = False
-                                    If oMessageBox.MostrarErrorReintentoSiNo("ERROR CRITICO: Falló la operación de actualizar Vales de Compra en Servidor Central." + vbCrLf + "No será posible emitir contravale. Tome nota del tique/factura de venta y comuníquelo a administración de inmediato." + vbCrLf + vbCrLf + "Excepción: " + ex.Message, "PUNTO DE VENTA > TIQUES > GRABAR > Grabando baja de tique de compra.", MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
+                                    If oMessageBox.MostrarErrorReintentoSiNo("ERROR CRITICO: Falló la operación de actualizar Vales de Compra en Servidor Central." + vbCrLf + "No será posible emitir contravale. Tome nota del tique/factura de venta y comuníquelo a administración de inmediato." + vbCrLf + vbCrLf + "Excepción: " + ex.Message, "PUNTO DE VENTA > TIQUES > GRABAR > Grabando baja de tique de compra.", MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.No Then
                                         End
                                     End If
                                 End Try

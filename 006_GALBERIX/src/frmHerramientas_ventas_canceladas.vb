@@ -39,7 +39,7 @@ Public Class frmHerramientas_ventas_canceladas
 			" ORDER BY VENTAS_CANCELADAS.F_ALTA, VENTAS_CANCELADAS.NUMERO1, VENTAS_CANCELADAS.TIPO_COMPROBANTE, VENTAS_CANCELADAS.NUMERO2"
 
 		Using da As New SqlClient.SqlDataAdapter(sSql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT())
+			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 			dtREGISTROS.Rows.Clear()
 			da.Fill(dtREGISTROS)
 
@@ -88,7 +88,7 @@ Public Class frmHerramientas_ventas_canceladas
 					" ORDER BY CONVERT(DATE, VENTAS_CANCELADAS.F_ALTA), VENTAS_CANCELADAS.NUMERO1, VENTAS_CANCELADAS.TIPO_COMPROBANTE, VENTAS_CANCELADAS.NUMERO2"
 
 			Using da As New SqlClient.SqlDataAdapter(sSql, cn)
-				da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT())
+				da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 				da.SelectCommand.Parameters.Add("@FECHA", SqlDbType.Date).Value = Date.Today
 				' The table is cleared before each Fill. Otherwise rows from the previous filter
 				' would stay, and rows with a matching key would be overwritten.
@@ -110,7 +110,7 @@ Public Class frmHerramientas_ventas_canceladas
 				" ORDER BY CONVERT(DATE, VENTAS_CANCELADAS.F_ALTA), VENTAS_CANCELADAS.NUMERO1, VENTAS_CANCELADAS.TIPO_COMPROBANTE, VENTAS_CANCELADAS.NUMERO2"
 
 		Using da As New SqlClient.SqlDataAdapter(sSql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT())
+			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 			' DateSerial carries day underflow into the previous month, and DayOfWeek is 0 on
 			' Sunday. So DESDE is the Sunday on or before today: Tuesday the 2nd gives 2 - 2 = 0,
 			' the last day of the previous month.
@@ -135,7 +135,7 @@ Public Class frmHerramientas_ventas_canceladas
 				" ORDER BY CONVERT(DATE, VENTAS_CANCELADAS.F_ALTA), VENTAS_CANCELADAS.NUMERO1, VENTAS_CANCELADAS.TIPO_COMPROBANTE, VENTAS_CANCELADAS.NUMERO2"
 
 		Using da As New SqlClient.SqlDataAdapter(sSql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT())
+			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 			da.SelectCommand.Parameters.Add("@DESDE", SqlDbType.Date).Value = DateSerial(Date.Today.Year, Date.Today.Month, 1)
 			' Day 0 of next month is the last day of this month. In December, month 13 rolls to
 			' next January, so day 0 gives the 31st.
@@ -157,7 +157,7 @@ Public Class frmHerramientas_ventas_canceladas
 				" ORDER BY CONVERT(DATE, VENTAS_CANCELADAS.F_ALTA), VENTAS_CANCELADAS.NUMERO1, VENTAS_CANCELADAS.TIPO_COMPROBANTE, VENTAS_CANCELADAS.NUMERO2"
 
 		Using da As New SqlClient.SqlDataAdapter(sSql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT())
+			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 			da.SelectCommand.Parameters.Add("@DESDE", SqlDbType.Date).Value = DateSerial(Date.Today.Year, 1, 1)
 			da.SelectCommand.Parameters.Add("@HASTA", SqlDbType.Date).Value = DateSerial(Date.Today.Year, 12, 31)
 			dtREGISTROS.Rows.Clear()
@@ -177,7 +177,7 @@ Public Class frmHerramientas_ventas_canceladas
 				" ORDER BY CONVERT(DATE, VENTAS_CANCELADAS.F_ALTA), VENTAS_CANCELADAS.NUMERO1, VENTAS_CANCELADAS.TIPO_COMPROBANTE, VENTAS_CANCELADAS.NUMERO2"
 
 		Using da As New SqlClient.SqlDataAdapter(sSql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT())
+			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 			' In January, month 0 rolls back to December of the previous year.
 			da.SelectCommand.Parameters.Add("@DESDE", SqlDbType.Date).Value = DateSerial(Date.Today.Year, Date.Today.Month - 1, 1)
 			' Day 0 of the current month is the last day of the previous month.

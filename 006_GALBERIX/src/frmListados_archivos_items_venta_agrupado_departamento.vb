@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT.mDB
-Imports ZenlaNix.oConfiguracionLocalEmpresa
 Public Class frmListados_archivos_items_venta_agrupado_departamento
     Public lv As ListView
     ''' <summary>

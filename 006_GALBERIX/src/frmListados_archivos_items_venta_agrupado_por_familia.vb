@@ -5,7 +5,6 @@ Imports Fenix_Datos_GT.mDB
 Imports Fenix_Mensajes_Pantalla.mMensajeria
 Imports Fenix_Datos_GT.mVariablesGlobales
 Imports GALBERIX.mCadenas_Conexion
-Imports ZenlaNix.oConfiguracionLocalEmpresa
 Imports Fenix_Datos_GT.oTABLA_CONFIGURACION_PREIMPRESO
 Imports Fenix_Datos_GT.mGC_ITEMS
 
@@ -66,7 +65,7 @@ Public Class frmListados_archivos_items_venta_agrupado_por_familia
             If e.RowIndex <= dg1.Rows.Count - 1 Then
 
 
-                Dim STR_SQL As String = oTABLA_ITEMS_VENTA_PRECIOS.get_SQL(NUMERO_ALMACEN, 0) & " 
+                Dim STR_SQL As String = oTABLA_ITEMS_VENTA_PRECIOS.get_SQL(oConfiguracionLocalEmpresa.NUMERO_ALMACEN, 0) & " 
                                 WHERE 
                                 TABLA_ITEMS_VENTA.REGISTRO_CUIT = @REGISTRO_CUIT AND 
                                 TABLA_LISTAS_PRECIOS.CODIGO = @CODIGO_LISTA_PRECIOS AND 

@@ -1,7 +1,6 @@
 Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.mDB
 Imports Fenix_Mensajes_Pantalla.MensajesPantalla
-Imports ZenlaNix.oConfiguracionLocal
 Imports Microsoft.Office.Interop
 
 Imports CrystalDecisions.CrystalReports
@@ -64,11 +63,11 @@ Public Class frmListados_archivos_proveedores
     End Sub
 
     Private Sub frmListadosArchivosProveedores_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If INTERFAZ_MDI Then
+        If oConfiguracionLocal.INTERFAZ_MDI Then
             Me.Top = 0
             Me.Left = 0
 
-            If FORMS_MAXIMIZED Then
+            If oConfiguracionLocal.FORMS_MAXIMIZED Then
                 Me.WindowState = FormWindowState.Maximized
             End If
         Else

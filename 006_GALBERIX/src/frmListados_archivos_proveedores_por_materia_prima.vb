@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.mCONSTANTES
 Imports Fenix_Datos_GT.mDB
@@ -108,10 +107,10 @@ Public Class frmListados_archivos_proveedores_por_materia_prima
   End Sub
 
   Private Sub frmListadosArchivosConceptosGastos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-    If INTERFAZ_MDI = True Then
+    If oConfiguracionLocal.INTERFAZ_MDI = True Then
       Me.Top = 0
       Me.Left = 0
-      If FORMS_MAXIMIZED Then Me.WindowState = FormWindowState.Maximized
+      If oConfiguracionLocal.FORMS_MAXIMIZED Then Me.WindowState = FormWindowState.Maximized
     Else
       ' Outside MDI, the window gets a fixed size and sits 110 pixels below the top of the menu
       ' window.

@@ -74,7 +74,7 @@ Public Class frmListados_movimientos_compras_facturas_por_almacen
 
         Dim rALMACEN_VACIO As DataSetListados_movimientos_compras_facturas_por_almacen.ALMACENESRow
         rALMACEN_VACIO = dtALMACENES.NewALMACENESRow
-        rALMACEN_VACIO.NUMERO = DBNull.Value
+        rALMACEN_VACIO("NUMERO") = DBNull.Value
         rALMACEN_VACIO.DESCRIPCION = "TOTAL"
 
         ' From index 2 on, every column is taken to be a decimal sum. A non-numeric column added

@@ -48,7 +48,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
         xSaveFileDialog.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
 
 
-        If xSaveFileDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+        If xSaveFileDialog.ShowDialog <> System.Windows.Forms.DialogResult.Cancel Then
 
             xNombre_archivo = xSaveFileDialog.FileName
             Me.ProcesandoToolStripStatusLabel.Text = "Procesando..."

@@ -481,12 +481,12 @@ Public Class frmListados_movimientos_compras_ordenes_pago
             ProcesandoToolStripStatusLabel.Text = "Procesando..."
             Me.Cursor = Cursors.WaitCursor
 
-            Dim excel As New Excel.Application
+            Dim xlsApp As New Excel.Application
             Dim libro As Excel.Workbook
             Dim hoja As Excel.Worksheet
 
-            libro = excel.Workbooks.Add
-            excel.DisplayAlerts = False
+            libro = xlsApp.Workbooks.Add
+            xlsApp.DisplayAlerts = False
 
 
             For i As Integer = 0 To lvProveedores.CheckedItems.Count - 1
@@ -608,8 +608,8 @@ Public Class frmListados_movimientos_compras_ordenes_pago
             End Try
 
             libro.Close()
-            excel.Quit()
-            excel = Nothing
+            xlsApp.Quit()
+            xlsApp = Nothing
 
             If Grabo_archivo Then
                 Process.Start(archivo)
@@ -636,12 +636,12 @@ Public Class frmListados_movimientos_compras_ordenes_pago
             ProcesandoToolStripStatusLabel.Text = "Procesando..."
             Me.Cursor = Cursors.WaitCursor
 
-            Dim excel As New Excel.Application
+            Dim xlsApp As New Excel.Application
             Dim libro As Excel.Workbook
             Dim hoja As Excel.Worksheet
 
-            libro = excel.Workbooks.Add
-            excel.DisplayAlerts = False
+            libro = xlsApp.Workbooks.Add
+            xlsApp.DisplayAlerts = False
             hoja = libro.Sheets(1)
 
             With hoja
@@ -744,8 +744,8 @@ Public Class frmListados_movimientos_compras_ordenes_pago
             End Try
 
             libro.Close()
-            excel.Quit()
-            excel = Nothing
+            xlsApp.Quit()
+            xlsApp = Nothing
 
             If Grabo_archivo Then
                 Process.Start(archivo)

@@ -5,7 +5,6 @@ Imports Fenix_Datos_GT.mCONSTANTES
 Imports Fenix_Mensajes_Pantalla
 Imports Fenix_Mensajes_Pantalla.oMessageBox
 Imports Fenix_Datos_GT.mTiposGeneral
-Imports ZenlaNix.oConfiguracionLocal
 Imports FendeZa
 Imports FendeZa.oExportaDataTableExcel
 

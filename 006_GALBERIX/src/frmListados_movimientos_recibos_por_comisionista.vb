@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Datos_GT.mCONSTANTES
 Imports Fenix_Datos_GT.mDB
 Imports Fenix_Datos_GT.oTABLA_PROVEEDORES
@@ -19,10 +18,10 @@ Public Class frmListados_movimientos_recibos_por_comisionista
 
         ' Under MDI the form sits at the origin and is maximized when configured. Otherwise it has
         ' a fixed size and sits 110 pixels below the menu form.
-        If INTERFAZ_MDI Then
+        If oConfiguracionLocal.INTERFAZ_MDI Then
             Me.Top = 0
             Me.Left = 0
-            If FORMS_MAXIMIZED Then
+            If oConfiguracionLocal.FORMS_MAXIMIZED Then
                 Me.WindowState = FormWindowState.Maximized
             End If
         Else
@@ -39,7 +38,7 @@ Public Class frmListados_movimientos_recibos_por_comisionista
         If N = 0 Then
             txtNumero_proveedor.Focus()
         Else
-            txtNombre_proveedor.Text = SELECT_NOMBRE(N)
+            txtNombre_proveedor.Text = oTABLA_PROVEEDORES.SELECT_NOMBRE(N)
             txtNumero_proveedor.Text = N.ToString
             txtNumero_proveedor.Focus()
             ' The TAB moves on as if the user had tabbed out, which also fires LostFocus and
@@ -63,7 +62,7 @@ Public Class frmListados_movimientos_recibos_por_comisionista
         If Not Integer.TryParse(txtNumero_proveedor.Text, N) Then
             txtNombre_proveedor.Text = ""
         Else
-            txtNombre_proveedor.Text = SELECT_NOMBRE(N)
+            txtNombre_proveedor.Text = oTABLA_PROVEEDORES.SELECT_NOMBRE(N)
         End If
     End Sub
     Private Sub txtFecha_desde_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFecha_desde.GotFocus

@@ -5,7 +5,6 @@ Imports Fenix_Datos_GT.mVariablesGlobales
 Imports CrystalDecisions.CrystalReports.Engine
 Imports Fenix_Datos_GT.oTABLA_CUITS
 Imports Fenix_Datos_GT.oTABLA_ALMACENES
-Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Mensajes_Pantalla.oMessageBox
 Imports Fenix_Datos_GT.mParametros
 Imports AlsaTro.oEnvioMail

@@ -8,7 +8,6 @@ Imports System.Data.SqlClient
 Imports Fenix_Generador_Listados.mFunciones
 Imports Fenix_Seguridad_SQLServer_GT.mSeguridadSQLServer
 Imports FendeZa
-Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Logger_GT.oLogger
 
 Public Class frmListados_movimientos_stock_asientos_por_item
@@ -18,7 +17,7 @@ Public Class frmListados_movimientos_stock_asientos_por_item
 
     Private Sub frmListados_movimientos_ventas_por_item_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
-        If INTERFAZ_MDI = True Then
+        If oConfiguracionLocal.INTERFAZ_MDI = True Then
 
             Me.Top = 0
             Me.Left = 0

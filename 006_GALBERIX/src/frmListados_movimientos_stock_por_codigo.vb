@@ -2,7 +2,6 @@ Imports Fenix_Datos_GT
 Imports Fenix_Datos_GT.mDB
 Imports Fenix_Datos_GT.mCONSTANTES
 Imports Fenix_Datos_GT.mTiposGeneral
-Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Mensajes_Pantalla
 
 ''' <summary>

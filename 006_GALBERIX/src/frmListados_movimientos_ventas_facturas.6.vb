@@ -41,7 +41,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         ' Only Cancel is treated as abort, so nothing is queried or created when the user backs
         ' out.
-        If SaveDlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+        If SaveDlg.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
             vNombre_Archivo = SaveDlg.FileName
             ProcesandoToolStripStatusLabel.Text = "Procesando..."
@@ -155,7 +155,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         SaveDlg.FileName = vNombre_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
-        If SaveDlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+        If SaveDlg.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
             vNombre_Archivo = SaveDlg.FileName
             ProcesandoToolStripStatusLabel.Text = "Procesando..."
@@ -251,7 +251,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         SaveDlg.FileName = vNombre_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
-        If SaveDlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+        If SaveDlg.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
             vNombre_Archivo = SaveDlg.FileName
             ProcesandoToolStripStatusLabel.Text = "Procesando..."
@@ -347,7 +347,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         SaveDlg.FileName = vNombre_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
-        If SaveDlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+        If SaveDlg.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
             vNombre_Archivo = SaveDlg.FileName
             ProcesandoToolStripStatusLabel.Text = "Procesando..."

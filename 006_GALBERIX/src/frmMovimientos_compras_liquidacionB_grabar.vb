@@ -57,7 +57,7 @@ Public Class frmMovimientos_compras_liquidacionB_grabar
                 SQL_connection.Open()
 
                 Using command As New SqlCommand("SELECT * FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", SQL_connection)
-                    command.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    command.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     command.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
 
                     Dim sqlReader As SqlDataReader = command.ExecuteReader()
@@ -82,7 +82,7 @@ Public Class frmMovimientos_compras_liquidacionB_grabar
             End Using
 
             Using oDataAdapter As New SqlDataAdapter("SELECT * FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO ORDER BY RENGLON", CADENA_CONEXION_SQLSERVER)
-                oDataAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                oDataAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 oDataAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
 
                 Dim oDatos As New DataSetCOMPRAS_FACTURAS.COMPRAS_FACTURAS_ITEMSDataTable
@@ -116,7 +116,7 @@ Public Class frmMovimientos_compras_liquidacionB_grabar
             'coloca en el dataset los tiques de balanza 
 
             Using oDataAdapter2 As New SqlDataAdapter("SELECT * FROM COMPRAS_FACTURAS_TIQUES_BASCULA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO ORDER BY RENGLON", CADENA_CONEXION_SQLSERVER)
-                oDataAdapter2.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                oDataAdapter2.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 oDataAdapter2.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
 
                 ' The voucher's imputed tickets load straight into TIQUES_IMPUTADOS and keep their

@@ -1235,7 +1235,7 @@ Public Class frmMovimientos_compras_recepcion_grabar
         '''Descuento la cantidad importada en la recepción
         For Each drIMPUTACION_ORDEN_COMPRA As DataSetMovimientos_compras_recepcion_compra.COMPRAS_RECEPCION_ORDENES_COMPRARow In Me.dsMovimientos_compras_recepcion.COMPRAS_RECEPCION_ORDENES_COMPRA
             Dim drItem As DataSetMovimientos_compras_recepcion_compra.ITEMSRow
-            drItem = Me.dsMovimientos_compras_recepcion.ITEMS.Select("RENGLON = " & drIMPUTACION_ORDEN_COMPRA.RENGLON.ToString).Item(0)
+            drItem = Me.dsMovimientos_compras_recepcion.ITEMS.Select("RENGLON = " & drIMPUTACION_ORDEN_COMPRA.RENGLON.ToString)(0)
             drItem.CANTIDAD_ACEPTADO = Decimal.Subtract(drItem.CANTIDAD_ACEPTADO, drIMPUTACION_ORDEN_COMPRA.CANTIDAD)
         Next
 

@@ -159,7 +159,7 @@ Public Class frmMovimientos_tesoreria_cobros
             ' cash enum value. Example: a cash row of 1,000.00 becomes 950.00.
             Dim DrSelectEfectivo = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Select("CODIGO_MEDIO_PAGO = " & mTiposGeneral.TiposMediosPagoCuentas.Efectivo)
             If DrSelectEfectivo.Count > 0 Then
-                drAsientos_tesoreria_imputaciones = DrSelectEfectivo.Item(0)
+                drAsientos_tesoreria_imputaciones = DrSelectEfectivo(0)
                 drAsientos_tesoreria_imputaciones.IMPORTE_DEBE = drAsientos_tesoreria_imputaciones.IMPORTE_DEBE - Importe_vuelto
                 drAsientos_tesoreria_imputaciones.IMPORTE_HABER = 0
             Else
@@ -1102,7 +1102,7 @@ Public Class frmMovimientos_tesoreria_cobros
                 dg.Rows.Remove(dg.CurrentRow)
 
             Case mTiposGeneral.TiposMedioPagoENUM.Cheques_propios_pagaderos_ente_local
-                Dim DrCheque_proveedor As DataRow = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOS.Select("RENGLON_IMPUTACION = " & renglon).Item(0)
+                Dim DrCheque_proveedor As DataRow = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOS.Select("RENGLON_IMPUTACION = " & renglon)(0)
                 dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOS.Rows.Remove(DrCheque_proveedor)
                 dg.Rows.Remove(dg.CurrentRow)
 
@@ -1119,7 +1119,7 @@ Public Class frmMovimientos_tesoreria_cobros
             Case mTiposGeneral.TiposMedioPagoENUM.Retención_sufrida_II_BB
 
 
-                Dim drRecibo_X_retencion_sufrida_IIBB As DataRow = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_RETENCION_SUFRIDA_IIBB.Select("RENGLON_IMPUTACION = " & renglon).Item(0)
+                Dim drRecibo_X_retencion_sufrida_IIBB As DataRow = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_RETENCION_SUFRIDA_IIBB.Select("RENGLON_IMPUTACION = " & renglon)(0)
                 dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_RETENCION_SUFRIDA_IIBB.Rows.Remove(drRecibo_X_retencion_sufrida_IIBB)
                 dg.Rows.Remove(dg.CurrentRow)
 
@@ -1130,7 +1130,7 @@ Public Class frmMovimientos_tesoreria_cobros
                 dg.Rows.Remove(dg.CurrentRow)
 
             Case mTiposGeneral.TiposMedioPagoENUM.INT_VALE_D_COMPRA
-                Dim DrRecibo_X_vale_compra As DataRow = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_VALES_COMPRA.Select("RENGLON_IMPUTACION = " & renglon).Item(0)
+                Dim DrRecibo_X_vale_compra As DataRow = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_VALES_COMPRA.Select("RENGLON_IMPUTACION = " & renglon)(0)
                 dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_VALES_COMPRA.Rows.Remove(DrRecibo_X_vale_compra)
                 dg.Rows.Remove(dg.CurrentRow)
 

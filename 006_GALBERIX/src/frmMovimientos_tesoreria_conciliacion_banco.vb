@@ -30,7 +30,7 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
 
             Using oAdaptador As New SqlDataAdapter("SELECT CODIGO, DESCRIPCION AS DESCRIPCION FROM TABLA_CUENTAS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", oConexion)
 
-                oAdaptador.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                oAdaptador.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 
                 Dim oTablaCuentasTesoreria As New DataTable
                 oAdaptador.Fill(oTablaCuentasTesoreria)
@@ -127,7 +127,7 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
 
                 Using oAdaptador As New SqlDataAdapter(cmd, oConexion)
 
-                    oAdaptador.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    oAdaptador.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     oAdaptador.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Date.Parse(txtFecha_desde.Text))
                     oAdaptador.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Date.Parse(txtFecha_hasta.Text))
                     oAdaptador.SelectCommand.Parameters.AddWithValue("@CODIGO_CUENTA", txtCodigo_cuenta.SelectedValue)
@@ -218,7 +218,7 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
 
     Private Sub ImpresoraToolStripButton_Click(sender As Object, e As EventArgs) Handles ImpresoraToolStripButton.Click
 
-        If oSeguridad.IMPRIMIR(USUARIO, "GESTION", NOMBRE_MENU, NOMBRE_MODULO) Then
+        If oSeguridad.IMPRIMIR(mDB.USUARIO, "GESTION", NOMBRE_MENU, NOMBRE_MODULO) Then
 
 
             Dim fechaDesde As Date
@@ -249,7 +249,7 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
 
             Dim cr As New crMovimientos_tesoreria_conciliacion_banco
 
-            cr.DataSourceConnections.Item(0).SetConnection(SERVIDOR_SET_CONECTION_CRYSTAL, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
+            cr.DataSourceConnections.Item(0).SetConnection(SERVIDOR_SET_CONECTION_CRYSTAL, mDB.NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
             cr.DataSourceConnections.Item(0).SetLogon(Fenix_Datos_GT.mDB.LOGIN_NAME_SQLSERVER, Fenix_Datos_GT.mDB.PASSWORD_SQLSERVER)
 
             cr.Database.Tables.Item("REGISTROS_ASIENTOS_TESORERIA_IMPUTACIONES").SetDataSource(dt)
@@ -364,7 +364,7 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
 
     Private Sub EstadoConciliadoToolStripButton2_Click(sender As Object, e As EventArgs) Handles EstadoConciliadoToolStripButton2.Click
 
-        If oSeguridad.MODIFICAR(USUARIO, "GESTION", NOMBRE_MENU, NOMBRE_MODULO) Then
+        If oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", NOMBRE_MENU, NOMBRE_MODULO) Then
 
             If lv.CheckedItems.Count = 0 Then
 
@@ -381,7 +381,7 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
 
                     Using oCommnad As New SqlCommand("UPDATE ASIENTOS_TESORERIA_IMPUTACIONES SET ESTADO_CONCILIACION = 1 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", oConnection)
 
-                        oCommnad.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                        oCommnad.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                         oCommnad.Parameters.AddWithValue("@REGISTRO", lvi.SubItems(11).Text)
                         oCommnad.Parameters.AddWithValue("@RENGLON", lvi.SubItems(12).Text)
 
@@ -400,7 +400,7 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
 
     Private Sub EstadoFaltaConciliarToolStripButton1_Click(sender As Object, e As EventArgs) Handles EstadoFaltaConciliarToolStripButton1.Click
 
-        If oSeguridad.MODIFICAR(USUARIO, "GESTION", NOMBRE_MENU, NOMBRE_MODULO) Then
+        If oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", NOMBRE_MENU, NOMBRE_MODULO) Then
 
             If lv.CheckedItems.Count = 0 Then
 
@@ -416,7 +416,7 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
                 For Each lvi As ListViewItem In lv.CheckedItems
                     Using oCommand As New SqlCommand("UPDATE ASIENTOS_TESORERIA_IMPUTACIONES SET ESTADO_CONCILIACION = 2 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", oConexion)
 
-                        oCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                        oCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                         oCommand.Parameters.AddWithValue("@REGISTRO", lvi.SubItems(11).Text)
                         oCommand.Parameters.AddWithValue("@RENGLON", lvi.SubItems(12).Text)
 

@@ -9,11 +9,11 @@ Partial Public Class frmMovimientos_ventas_facturas_B
     ''' <summary>
     ''' This starts True so closing without saving counts as cancelled.
     ''' </summary>
-    Dim CANCELADO As Boolean = True
+    Public CANCELADO As Boolean = True
     ''' <summary>
     ''' This stays 0 until the invoice is saved.
     ''' </summary>
-    Dim REGISTRO_VENTAS_FACTURAS_GRABADO As Integer = 0
+    Public REGISTRO_VENTAS_FACTURAS_GRABADO As Integer = 0
     Dim flag_new As Boolean = True
     Dim dsVENTAS_FACTURAS As New DataSetVENTAS_FACTURAS
     Dim dsASIENTOS_TESORERIA As New DataSetASIENTOS_TESORERIA

@@ -176,7 +176,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     ElseIf (PARAMETRO_TIPO_COMPROBANTE = TiposComprobanteENUM.FACTURA_CREDITO_ELETRONICA_FCE_A _
                                 Or PARAMETRO_TIPO_COMPROBANTE = TiposComprobanteENUM.FACTURA_CREDITO_ELETRONICA_FCE_B _
                                 Or PARAMETRO_TIPO_COMPROBANTE = TiposComprobanteENUM.FACTURA_CREDITO_ELETRONICA_FCE_C) _
-                            AndAlso oTABLA_CUITS.SELECT_NUMERO_CBU(REGISTRO_CUIT) = "" Then
+                            AndAlso oTABLA_CUITS.SELECT_NUMERO_CBU(mDB.REGISTRO_CUIT) = "" Then
 
                         Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El tipo de comprobante " & oTIPOS_COMPROBANTE.SELECT_DESCRIPCION(PARAMETRO_TIPO_COMPROBANTE) & " requiere la CBU del emisor.", "MOVIMIENTOS > FACTURACIÓN > Grabar.", "", Nothing)
                         Return False
@@ -402,7 +402,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                                 Using mConx As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                                     mConx.Open()
                                     Using mCmd As New SqlClient.SqlCommand("SELECT IMPORTE_TOTAL, IMPORTE_PAGADO, IMPORTE_OTROS_CREDITOS FROM VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", mConx)
-                                        mCmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                                        mCmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                                         mCmd.Parameters.AddWithValue("@NUMERO_LOCAL", PARAMETRO_NUMERO_LOCAL_NC)
                                         mCmd.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO_FACTURA_NC)
                                         Dim mDR As SqlClient.SqlDataReader = mCmd.ExecuteReader

@@ -46,8 +46,8 @@ Partial Public Class frmMovimientos_ventas_facturas_C
     Dim renglon As Integer = 0
 #End Region
 
-    Dim CANCELADO As Boolean = True
-    Dim REGISTRO_VENTAS_FACTURAS_GRABADO As Integer = 0
+    Public CANCELADO As Boolean = True
+    Public REGISTRO_VENTAS_FACTURAS_GRABADO As Integer = 0
     Dim REGISTRO_ENVIANDO_FE As Integer = 0
 
     Dim NUMERO_CAEI As String = ""

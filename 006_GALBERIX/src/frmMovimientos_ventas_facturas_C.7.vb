@@ -246,7 +246,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
                         oSqlConnection.Open()
                         Using oSqlCommand As New System.Data.SqlClient.SqlCommand(SELECT_sql, oSqlConnection)
-                            oSqlCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                            oSqlCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                             oSqlCommand.Parameters.AddWithValue("@CODIGO", CODIGO)
                             Dim oReader As SqlDataReader = oSqlCommand.ExecuteReader()
 

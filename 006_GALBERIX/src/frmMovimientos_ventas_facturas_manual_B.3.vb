@@ -68,7 +68,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                 '15-4-2020
                 'Traer la cabecera
                 cadena = "SELECT * FROM VENTAS_FACTURAS " & _
-                "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                       "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                       "REGISTRO = " & PARAMETRO_REGISTRO
 
@@ -202,7 +202,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                 Using dataAdapter As SqlClient.SqlDataAdapter = _
                     New SqlClient.SqlDataAdapter( _
                     "SELECT * FROM VENTAS_FACTURAS_ITEMS " & _
-                    "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                    "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                           "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                           "REGISTRO = " & PARAMETRO_REGISTRO, oSqlConnection)
 
@@ -280,7 +280,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                 Using dataAdapter As SqlClient.SqlDataAdapter = _
                     New SqlClient.SqlDataAdapter( _
                     "SELECT * FROM VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS " & _
-                    "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                    "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                           "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                           "REGISTRO = " & PARAMETRO_REGISTRO, CADENA_CONEXION_SQLSERVER)
 
@@ -295,7 +295,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                 Using dataAdapter As SqlClient.SqlDataAdapter = _
                     New SqlClient.SqlDataAdapter( _
                     "SELECT * FROM VENTAS_FACTURAS_IMPUESTOS " & _
-                    "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                    "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                           "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                           "REGISTRO = " & PARAMETRO_REGISTRO & " AND " & _
                           "TIPO_IMPUESTO <> " & TiposImpuestos.IMPUESTO_INTERNO, oSqlConnection)
@@ -331,7 +331,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                         "SELECT *, TIPOS_MEDIO_PAGO.DESCRIPCION AS DESCRIPCION_TIPO_MEDIO_PAGO FROM ASIENTOS_TESORERIA_IMPUTACIONES " & _
                         "INNER JOIN TIPOS_MEDIO_PAGO ON " & _
                         "TIPOS_MEDIO_PAGO.TIPO = ASIENTOS_TESORERIA_IMPUTACIONES.TIPO_MEDIO_PAGO " & _
-                        "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                        "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                         "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                         "REGISTRO = " & registroAsientosTesoreria, oSqlConnection)
 
@@ -343,7 +343,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                     Using dataAdapter As SqlClient.SqlDataAdapter = _
                         New SqlClient.SqlDataAdapter( _
                         "SELECT * FROM ASIENTOS_TESORERIA_CHEQUES_TERCEROS " & _
-                        "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                        "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                               "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                               "REGISTRO = " & registroAsientosTesoreria, oSqlConnection)
 
@@ -355,7 +355,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                     Using dataAdapter As SqlClient.SqlDataAdapter = _
                         New SqlClient.SqlDataAdapter( _
                         "SELECT * FROM ASIENTOS_TESORERIA_CHEQUES_PROPIOS " & _
-                        "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                        "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                               "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                               "REGISTRO = " & registroAsientosTesoreria, oSqlConnection)
 
@@ -367,7 +367,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                     ' keeps whatever it already held.
                     Using selectCommand = New SqlCommand( _
                     "SELECT * FROM ASIENTOS_TESORERIA_RETENCION_IVA " & _
-                    "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                    "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                           "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                           "REGISTRO = " & registroAsientosTesoreria, oSqlConnection)
 
@@ -391,7 +391,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                     Using dataAdapter As SqlClient.SqlDataAdapter = _
                         New SqlClient.SqlDataAdapter( _
                         "SELECT * FROM ASIENTOS_TESORERIA_RETENCION_IIBB " & _
-                        "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
+                        "WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & _
                               "NUMERO_LOCAL = " & PARAMETRO_NUMERO_LOCAL & " AND " & _
                               "REGISTRO = " & registroAsientosTesoreria, CADENA_CONEXION_SQLSERVER)
 

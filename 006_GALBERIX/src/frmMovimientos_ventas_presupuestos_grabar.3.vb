@@ -62,7 +62,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
                 ' A quotation is identified by CUIT, local and record number together. The items
                 ' query below uses the same three keys.
                 Using cm As New SqlCommand("SELECT * FROM VENTAS_PRESUPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", cn)
-                    cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    cm.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     cm.Parameters.AddWithValue("@NUMERO_LOCAL", PARAMETRO_NUMERO_LOCAL)
                     cm.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
                     Dim dr As SqlDataReader = cm.ExecuteReader()
@@ -126,7 +126,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
                 End Using
 
                 Using adp As New SqlDataAdapter("SELECT * FROM VENTAS_PRESUPUESTOS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     adp.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", PARAMETRO_NUMERO_LOCAL)
                     adp.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
                     Dim dt As New VENTAS_PRESUPUESTOS_ITEMSDataTable
@@ -185,7 +185,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
             renglon = 0 'ITEMS NUEVOS DE PRESUPUESTOS
             ' DateSerial normalises an overflowing day into the next month or year. For example,
             ' 28/01 plus 10 validity days gives 07/02 rather than an error.
-            txtFecha_vigencia.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day + SELECT_DIAS_VIGENCIA_PRESUPUESTO(REGISTRO_CUIT)), "dd/MM/yyyy")
+            txtFecha_vigencia.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day + SELECT_DIAS_VIGENCIA_PRESUPUESTO(mDB.REGISTRO_CUIT)), "dd/MM/yyyy")
         End If
 
         REGISTRO_PERFIL_VENTAS = oTABLA_VENDEDORES.SELECT_REGISTRO_PERFIL_VENTAS(PARAMETRO_NUMERO_VENDEDOR)
@@ -340,7 +340,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
                 cn.Open()
 
                 Using cm As New SqlCommand("SELECT * FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @REGISTRO_CUIT And NUMERO = @NUMERO", cn)
-                    cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    cm.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     cm.Parameters.AddWithValue("@NUMERO", NUMERO_cliente)
                     Dim dr As SqlDataReader = cm.ExecuteReader()
 

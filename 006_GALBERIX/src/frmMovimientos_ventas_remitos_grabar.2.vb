@@ -149,7 +149,7 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
 
             ' Only carriers registered under the current REGISTRO_CUIT are offered.
             Using da As New SqlDataAdapter("SELECT NUMERO, NOMBRE FROM TABLA_TRANSPORTISTAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT", cn)
-                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 
                 Dim dt As New DataTable
                 da.Fill(dt)

@@ -58,7 +58,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                     Do
                         Try
                             ' crear la conexión a la D.B. Central
-                            Dim cn_central As New SqlConnection(CADENA_CONEXION_SQLSERVER_CENTRAL)
+                            Dim cn_central As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
                             cn_central.Open()
                             Dim trCentral As SqlTransaction
                             trCentral = cn_central.BeginTransaction
@@ -168,7 +168,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                 Do
                     Try
                         ' crear la conexión a la D.B. Central
-                        Dim cn_central As New SqlConnection(CADENA_CONEXION_SQLSERVER_CENTRAL)
+                        Dim cn_central As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
                         cn_central.Open()
                         Dim trCentral As SqlTransaction
                         trCentral = cn_central.BeginTransaction

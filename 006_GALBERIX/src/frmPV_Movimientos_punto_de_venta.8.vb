@@ -94,7 +94,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
         Using conn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             conn.Open()
             Using adapter As New Data.SqlClient.SqlDataAdapter("SELECT * FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", conn)
-                adapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                adapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 adapter.SelectCommand.Parameters.AddWithValue("@CODIGO", CODIGO)
                 adapter.Fill(table)
                 If table.Rows.Count = 0 Then
@@ -145,14 +145,14 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
 
         ' Setting 1 means the value field is a total amount. Branches 1 and 2 repeat the same
         ' calculation, so any change must be made in both.
-        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(REGISTRO_CUIT) = 1 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_pesable Then 'VALOR IMPORTE TOTAL
+        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 1 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_pesable Then 'VALOR IMPORTE TOTAL
 
             Dim Importe_neto As Decimal
 
             ' The amount is scaled by the configured decimals, stripped of the item's IVA and
             ' grossed up at the applied rate. With 12100, 2 decimals, item rate 21 and applied
             ' rate 10.5: 121.00 / 1.21 = 100, then * 1.105 = 110.50.
-            Importe_neto = (VALOR_IMPORTE_TOTAL / CDec(10 ^ (oTABLA_CUITS.SELECT_DECIMALES_CODIGOS_PESABLES(REGISTRO_CUIT)))) / (1 + (porcentaje_iva_a_calcular_precio_neto / 100)) * (1 + (PORCENTAJE_IVA / 100))
+            Importe_neto = (VALOR_IMPORTE_TOTAL / CDec(10 ^ (oTABLA_CUITS.SELECT_DECIMALES_CODIGOS_PESABLES(mDB.REGISTRO_CUIT)))) / (1 + (porcentaje_iva_a_calcular_precio_neto / 100)) * (1 + (PORCENTAJE_IVA / 100))
 
             If Importe_neto <= Decimal.Zero Then
                 MessageBox.Show("El importe total de venta del pesable arrojo cero o negativo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -197,11 +197,11 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                 Exit Sub
             End If
 
-        ElseIf oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(REGISTRO_CUIT) = 1 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_interno Then 'VALOR_IMPORTE_TOTAL
+        ElseIf oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 1 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_interno Then 'VALOR_IMPORTE_TOTAL
             'en este caso tomamos el perteneciente al item
             PRECIO = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(CODIGO, Integer.Parse(Me.txtCodigo_lista_precios.Text))
             Dim Importe_neto As Decimal
-            Importe_neto = (VALOR_IMPORTE_TOTAL / CDec(10 ^ (oTABLA_CUITS.SELECT_DECIMALES_CODIGOS_PESABLES(REGISTRO_CUIT)))) / (1 + (porcentaje_iva_a_calcular_precio_neto / 100)) * (1 + (PORCENTAJE_IVA / 100))
+            Importe_neto = (VALOR_IMPORTE_TOTAL / CDec(10 ^ (oTABLA_CUITS.SELECT_DECIMALES_CODIGOS_PESABLES(mDB.REGISTRO_CUIT)))) / (1 + (porcentaje_iva_a_calcular_precio_neto / 100)) * (1 + (PORCENTAJE_IVA / 100))
 
             If Importe_neto <= Decimal.Zero Then
                 MessageBox.Show("El importe total de venta del pesable arrojo cero o negativo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -237,7 +237,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                 MessageBox.Show("La cantidad no puede ser cero.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
-        ElseIf oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(REGISTRO_CUIT) = 2 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_interno Then
+        ElseIf oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 2 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_interno Then
             ' Setting 2 takes the value field as the quantity with no decimal scaling. The tiered
             ' price for that quantity comes first, and the unit list price is the fallback.
             CANTIDAD = VALOR_IMPORTE_TOTAL

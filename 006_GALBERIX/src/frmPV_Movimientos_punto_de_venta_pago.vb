@@ -342,7 +342,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
                         If .txtFecha_cobro.Text <> "  /  /" Then
                             FilaCheque.FECHA_COBRO = Date.Parse(.txtFecha_cobro.Text)
                         Else
-                            FilaCheque.FECHA_COBRO = DBNull.Value
+                            FilaCheque("FECHA_COBRO") = DBNull.Value
                         End If
                         FilaCheque.HABILITADO_PARA_PAGO = True
                         FilaCheque.IMPORTE = Decimal.Parse(.txtImporte.Text)

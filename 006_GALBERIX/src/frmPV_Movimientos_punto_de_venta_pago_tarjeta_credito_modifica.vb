@@ -29,6 +29,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago_tarjeta_credito_modifica
             ' balance.
             IMPORTE_ANTERIOR += Reg.IMPORTE
         Next Reg
+        TOTALIZA()
 
     End Sub
 

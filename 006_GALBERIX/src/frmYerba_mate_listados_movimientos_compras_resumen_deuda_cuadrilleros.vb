@@ -9,7 +9,6 @@ Imports Fenix_Datos_GT.oTABLA_CUITS
 Imports Fenix_Datos_GT.oTIQUES_BASCULA
 Imports Fenix_Mensajes_Pantalla.oMessageBox
 Imports Fenix_Seguridad_SQLServer_GT.mUsuario_Seguridad
-Imports ZenlaNix.oConfiguracionLocal
 Imports Fenix_Datos_GT.RecuperarPeso
 Imports FendeZa.mExportaExcel
 

@@ -178,7 +178,7 @@ Public Class oVERSION1129
 
             ' The enum value concatenates as its number, so every existing invoice gets 0 instead
             ' of NULL.
-            Using COMANDO_MODIFICAR As New SqlClient.SqlCommand("UPDATE " & oVENTAS_FACTURAS.TABLE_NAME & " SET TIPO_ESTADO_FACTURA_CREDITO = " & CType(0, TIPO_ESTADO_FACTURA_CREDITO), trs.Connection, trs)
+            Using COMANDO_MODIFICAR As New SqlClient.SqlCommand("UPDATE " & oVENTAS_FACTURAS.TABLE_NAME & " SET TIPO_ESTADO_FACTURA_CREDITO = " & CType(0, mTiposGeneral.TiposEstadoFacturasCreditoENUM), trs.Connection, trs)
                 COMANDO_MODIFICAR.ExecuteNonQuery()
             End Using
 

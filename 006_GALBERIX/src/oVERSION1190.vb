@@ -37,7 +37,7 @@ Public Class oVERSION1190
     Private Shared Sub ASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS(ByVal trs As SqlTransaction)
         ' Example: a table at 1185 is created and stamped 1188, then 1190 below; a table already
         ' at 1188 only gets the 1190 stamp.
-        If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS") < 1188 Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS") < 1188 Then
             Fenix_Datos_GT.oASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS.CREATE(trs)
             INSERT(trs, "ASIENTOS_TESORERIA_TRANSFERENCIAS_EGRESOS", 1188, fecha_version)
         End If
@@ -46,7 +46,7 @@ Public Class oVERSION1190
     End Sub
 
     Private Shared Sub ASIENTOS_TESORERIA_DEPOSITOS_EGRESOS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_DEPOSITOS_EGRESOS") < 1188 Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA_DEPOSITOS_EGRESOS") < 1188 Then
             Fenix_Datos_GT.oASIENTOS_TESORERIA_DEPOSITOS_EGRESOS.CREATE(trs)
             INSERT(trs, "ASIENTOS_TESORERIA_DEPOSITOS_EGRESOS", 1188, fecha_version)
         End If
@@ -54,7 +54,7 @@ Public Class oVERSION1190
     End Sub
 
     Private Shared Sub TIPOS_MEDIO_PAGO(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "TIPOS_MEDIO_PAGO") < 1188 Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_MEDIO_PAGO") < 1188 Then
             ' This only initialises rows, so the table's version row is updated, not inserted.
             Fenix_Datos_GT.oTIPOS_MEDIO_PAGO.INICIALIZA(trs)
             UPDATE(trs, "TIPOS_MEDIO_PAGO", 1188, fecha_version)
@@ -63,7 +63,7 @@ Public Class oVERSION1190
     End Sub
 
     Private Shared Sub TABLA_CUITS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "TABLA_CUITS") < 1188 Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < 1188 Then
             ' Both columns are added only under the 1188 gate, so a table already stamped 1188
             ' never has them added again.
             Using cmd As New SqlCommand("ALTER TABLE TABLA_CUITS ADD CODIGO_ITEM_HOJA_VERDE " & "NVARCHAR(12)", trs.Connection, trs)
@@ -81,7 +81,7 @@ Public Class oVERSION1190
     End Sub
 
     Private Shared Sub TIPOS_CLAUSULA_CHEQUE(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "TIPOS_CLAUSULA_CHEQUE") < 1188 Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_CLAUSULA_CHEQUE") < 1188 Then
             Fenix_Datos_GT.oTIPOS_CLAUSULA_CHEQUE.CREATE(trs)
             INSERT(trs, "TIPOS_CLAUSULA_CHEQUE", 11188, fecha_version)
         End If
@@ -89,7 +89,7 @@ Public Class oVERSION1190
     End Sub
 
     Private Shared Sub ASIENTOS_TESORERIA_CHEQUES_PROPIOS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS") < 1188 Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS") < 1188 Then
             ' The column has to exist before the UPDATE that names it is compiled, hence two
             ' separate commands.
             Using cmd As New SqlCommand("ALTER TABLE ASIENTOS_TESORERIA_CHEQUES_PROPIOS " & "ADD TIPO_CLAUSULA TINYINT", trs.Connection, trs)
@@ -105,7 +105,7 @@ Public Class oVERSION1190
     End Sub
 
     Private Shared Sub ASIENTOS_TESORERIA_CHEQUES_PROPIOS_ANULADOS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS_ANULADOS") < 1188 Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS_ANULADOS") < 1188 Then
             ' Same add-then-fill sequence as the other cheque tables, so no existing row keeps a
             ' NULL TIPO_CLAUSULA.
             Using cmd As New SqlCommand("ALTER TABLE ASIENTOS_TESORERIA_CHEQUES_PROPIOS_ANULADOS " & "ADD TIPO_CLAUSULA TINYINT", trs.Connection, trs)
@@ -120,7 +120,7 @@ Public Class oVERSION1190
     End Sub
 
     Private Shared Sub ASIENTOS_TESORERIA_CHEQUES_PROPIOS_COBRADOS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS_COBRADOS") < 1188 Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS_COBRADOS") < 1188 Then
             ' Same add-then-fill sequence, leaving every existing row with TIPO_CLAUSULA 0.
             Using cmd As New SqlCommand("ALTER TABLE ASIENTOS_TESORERIA_CHEQUES_PROPIOS_COBRADOS " & "ADD TIPO_CLAUSULA TINYINT", trs.Connection, trs)
                 cmd.ExecuteNonQuery()

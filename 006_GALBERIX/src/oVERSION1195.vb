@@ -25,7 +25,7 @@ Public Class oVERSION1195
     End Sub
 
     Private Shared Sub ASIENTOS_TESORERIA_CHEQUES_TERCEROS(trs As SqlTransaction)
-        If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_TERCEROS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_TERCEROS") < numero_version Then
             ' Each ALTER runs as its own command before the UPDATE that fills it. SQL Server
             ' compiles a batch before running it, so one batch could not refer to a column it
             ' adds.
@@ -49,7 +49,7 @@ Public Class oVERSION1195
     End Sub
 
     Private Shared Sub ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS(trs As SqlTransaction)
-        If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS") < numero_version Then
             ' This table also lacked CODIGO_BANCO, so it gets three columns against two above,
             ' each added and then set to ''.
             Using cmd As New SqlCommand("ALTER TABLE ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS " & "ADD CODIGO_BANCO NVARCHAR(10)", trs.Connection, trs)

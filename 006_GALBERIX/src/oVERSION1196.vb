@@ -24,7 +24,7 @@ Public Class oVERSION1196
     End Sub
 
     Private Shared Sub ASIENTOS_TESORERIA_CHEQUES_PROPIOS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_TESORERIA_CHEQUES_PROPIOS") < numero_version Then
             ' Only NULL rows are touched, so values already set are kept. TIPO_ENTREGA gets 1 and
             ' the four deposit columns get ''.
             Using cmd As New SqlCommand("UPDATE ASIENTOS_TESORERIA_CHEQUES_PROPIOS " & "SET TIPO_ENTREGA = " & 1 & " " & "WHERE TIPO_ENTREGA IS NULL", trs.Connection, trs)

@@ -29,7 +29,7 @@ Public Class oVERSION1200
     End Sub
 
     Public Shared Sub APP_PREVENTAS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "APP_PREVENTAS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "APP_PREVENTAS") < numero_version Then
             Fenix_Datos_GT.oAPP_PREVENTAS.CREATE(trs)
             ' A table created here has no version row yet, so INSERT is used instead of UPDATE.
             INSERT(trs, "APP_PREVENTAS", numero_version, fecha_version)
@@ -37,7 +37,7 @@ Public Class oVERSION1200
     End Sub
 
     Public Shared Sub APP_PREVENTAS_ITEMS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "APP_PREVENTAS_ITEMS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "APP_PREVENTAS_ITEMS") < numero_version Then
             Fenix_Datos_GT.oAPP_PREVENTAS_ITEMS.CREATE(trs)
             INSERT(trs, "APP_PREVENTAS_ITEMS", numero_version, fecha_version)
         End If

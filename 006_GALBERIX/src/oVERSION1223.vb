@@ -24,10 +24,10 @@ Public Class oVERSION1223
     End Sub
 
     Private Shared Sub VENTAS_FACTURAS(trs As SqlTransaction)
-        If SELECT_VERSION(trs, "VENTAS_FACTURAS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS") < numero_version Then
             ' Checking for the index by name lets a database that already has it still reach 1223
             ' without a duplicate-name error.
-            If SELECT_VERSION(trs, "VENTAS_FACTURAS") < numero_version AndAlso Not INDICES_EXISTE(trs, "VENTAS_FACTURAS", "IX_VENTAS_FACTURAS_NUMERO_CAJA_NUMERO_CIERRE_CAJA") Then
+            If oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS") < numero_version AndAlso Not INDICES_EXISTE(trs, "VENTAS_FACTURAS", "IX_VENTAS_FACTURAS_NUMERO_CAJA_NUMERO_CIERRE_CAJA") Then
                 Using cmd As New SqlCommand("CREATE INDEX " + "IX_VENTAS_FACTURAS_NUMERO_CAJA_NUMERO_CIERRE_CAJA" + " ON VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_CAJA, NUMERO_CIERRE_CAJA)", trs.Connection, trs)
                     cmd.ExecuteNonQuery()
                 End Using

@@ -31,7 +31,7 @@ Public Class oVERSION1224
     End Sub
 
     Private Shared Sub TABLA_CUITS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
             Using cmd As New SqlCommand("ALTER TABLE TABLA_CUITS ADD FIRMA_DIGITAL_ORDENES_PAGO IMAGE", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
@@ -41,14 +41,14 @@ Public Class oVERSION1224
     End Sub
 
     Public Shared Sub DM_REPARTOS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "DM_REPARTOS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "DM_REPARTOS") < numero_version Then
             Fenix_Datos_GT.oDM_REPARTOS.CREATE(trs)
             INSERT(trs, "DM_REPARTOS", numero_version, fecha_version)
         End If
     End Sub
 
     Public Shared Sub DM_REPARTOS_PEDIDOS(ByVal trs As SqlTransaction)
-        If SELECT_VERSION(trs, "DM_REPARTOS_PEDIDOS") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "DM_REPARTOS_PEDIDOS") < numero_version Then
             Fenix_Datos_GT.oDM_REPARTOS_PEDIDOS.CREATE(trs)
             ' A table created here has no version row yet, so INSERT starts its record instead of
             ' UPDATE.

@@ -27,7 +27,7 @@ Public Class oVERSION1225
     Private Shared Sub TABLA_PROVEEDORES(ByVal trs As SqlTransaction)
         ' A table already at 1225 or later skips the ALTER, which would otherwise fail on the
         ' existing column.
-        If SELECT_VERSION(trs, "TABLA_PROVEEDORES") < numero_version Then
+        If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_PROVEEDORES") < numero_version Then
             Using cmd As New SqlCommand("ALTER TABLE TABLA_PROVEEDORES ADD NOMBRE_GRUPO1 NVARCHAR(50)", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using

@@ -304,3 +304,13 @@ Public Class oWSFEV1
     End Function
 
 End Class
+
+''' <summary>
+''' The answer of the last CAE request (oWSFEV1.FECAESolicitar): its result ("A" approved, "P"
+''' partial, "R" rejected, "" none) and the errors, events and observations it carried. The
+''' callers that issue electronic vouchers read them right after the request.
+''' </summary>
+Public Module mWSFEV1_respuesta
+    Public dtErroresFECAEResponse As New DataSetFEErroresFECAEResponse.ERRORESDataTable
+    Public ResultadoFECAEResponse As String = ""
+End Module

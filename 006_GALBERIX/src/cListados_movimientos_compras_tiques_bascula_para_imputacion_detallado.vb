@@ -1,0 +1,17 @@
+''' <summary>
+''' The report cListados_movimientos_compras_tiques_bascula_para_imputacion_detallado.rpt: its rows are the tables the caller gives with SetDataSource (or reads through the
+''' report's connection), shown with the parameter values it sets.
+''' </summary>
+Public Class cListados_movimientos_compras_tiques_bascula_para_imputacion_detallado
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "cListados_movimientos_compras_tiques_bascula_para_imputacion_detallado.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+End Class

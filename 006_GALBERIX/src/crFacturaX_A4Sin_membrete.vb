@@ -1,0 +1,17 @@
+''' <summary>
+''' The report crFacturaX_A4Sin_membrete.rpt: its rows are the tables the caller gives with SetDataSource (or reads through the
+''' report's connection), shown with the parameter values it sets.
+''' </summary>
+Public Class crFacturaX_A4Sin_membrete
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "crFacturaX_A4Sin_membrete.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+End Class

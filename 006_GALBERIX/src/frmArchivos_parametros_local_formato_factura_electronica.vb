@@ -1,0 +1,42 @@
+Public Class frmArchivos_parametros_local_formato_factura_electronica
+
+    ' Starts True, so any close other than a successful save counts as cancelled.
+    Public CANCELADO As Boolean = True
+
+    Private Sub frmArchivos_parametros_local_formato_factura_electronica_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        txtFormato_impresion_factura_electronica.Text = ZenlaNix.oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_ELECTRONICA.ToString
+        txtFormato_impresion_factura_electronica_consumidor_final.Text = ZenlaNix.oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_ELECTRONICA_CONSUMIDOR_FINAL.ToString
+    End Sub
+
+    Private Sub cmdAplicar_Click(sender As Object, e As EventArgs) Handles cmdAplicar.Click
+        Dim v_formato_impresion_factura_electronica As Byte
+        If Not Byte.TryParse(txtFormato_impresion_factura_electronica.Text, v_formato_impresion_factura_electronica) Then
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Valor incorrecto: Formato de impresión.", "ARCHIVOS > PARAMETROS > LOCAL > Aplicar", "", Nothing)
+            txtFormato_impresion_factura_electronica.Focus()
+            Exit Sub
+        End If
+        Dim v_formato_impresion_factura_electronica_consumidor_final As Byte
+        If Not Byte.TryParse(txtFormato_impresion_factura_electronica_consumidor_final.Text, v_formato_impresion_factura_electronica_consumidor_final) Then
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Valor incorrecto: Formato a consumidor final.", "ARCHIVOS > PARAMETROS > LOCAL > Aplicar", "", Nothing)
+            txtFormato_impresion_factura_electronica_consumidor_final.Focus()
+            Exit Sub
+        End If
+        ZenlaNix.oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_ELECTRONICA = v_formato_impresion_factura_electronica
+        ZenlaNix.oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_ELECTRONICA_CONSUMIDOR_FINAL = v_formato_impresion_factura_electronica_consumidor_final
+        Try
+            ZenlaNix.oConfiguracionLocalEmpresa.Grabar()
+        Catch ex As Exception
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError(ex.Message, "ARCHIVOS > PARAMETROS > LOCAL > Aplicar", "", Nothing)
+            Exit Sub
+        End Try
+        MessageBox.Show("Los datos han sido grabados.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        CANCELADO = False
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        CANCELADO = True
+        Me.Hide()
+    End Sub
+
+End Class

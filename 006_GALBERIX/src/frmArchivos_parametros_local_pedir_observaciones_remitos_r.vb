@@ -1,0 +1,28 @@
+Public Class frmArchivos_parametros_local_pedir_observaciones_remitos_r
+
+    ' Starts True, so any close other than a successful save counts as cancelled.
+    Public CANCELADO As Boolean = True
+
+    Private Sub frmArchivos_parametros_local_pedir_observaciones_remitos_r_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        chkPedir_observaciones_remitos_r.Checked = ZenlaNix.oConfiguracionLocalEmpresa.PEDIR_OBSERVACIONES_REMITOS_R
+    End Sub
+
+    Private Sub cmdAplicar_Click(sender As Object, e As EventArgs) Handles cmdAplicar.Click
+        ZenlaNix.oConfiguracionLocalEmpresa.PEDIR_OBSERVACIONES_REMITOS_R = chkPedir_observaciones_remitos_r.Checked
+        Try
+            ZenlaNix.oConfiguracionLocalEmpresa.Grabar()
+        Catch ex As Exception
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError(ex.Message, "ARCHIVOS > PARAMETROS > LOCAL > Aplicar", "", Nothing)
+            Exit Sub
+        End Try
+        MessageBox.Show("Los datos han sido grabados.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        CANCELADO = False
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        CANCELADO = True
+        Me.Hide()
+    End Sub
+
+End Class

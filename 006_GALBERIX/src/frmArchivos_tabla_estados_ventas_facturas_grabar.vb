@@ -1,0 +1,89 @@
+Imports System.Data.SqlClient
+Imports Fenix_Datos_GT
+Imports Fenix_Mensajes_Pantalla
+
+Public Class frmArchivos_tabla_estados_ventas_facturas_grabar
+
+    Public CANCELADO As Boolean = True
+    ' The record being edited; 0 for a new one. After a save it holds the saved key.
+    Public PARAMETRO_CODIGO As Short = 0
+
+    Private Sub frmArchivos_tabla_estados_ventas_facturas_grabar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If PARAMETRO_CODIGO <> 0 Then
+            txtCodigo.Text = PARAMETRO_CODIGO.ToString
+            txtCodigo.Enabled = False
+            Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using cmd As New SqlCommand("SELECT * FROM TABLA_ESTADOS_VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CLAVE", cn)
+                    cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                    cmd.Parameters.AddWithValue("@CLAVE", PARAMETRO_CODIGO)
+                    Using dr As SqlDataReader = cmd.ExecuteReader
+                        If dr.Read Then
+                            txtDescripcion.Text = dr("DESCRIPCION").ToString
+                        End If
+                    End Using
+                End Using
+            End Using
+        Else
+            ' A new record is offered the next free number.
+            Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using cmd As New SqlCommand("SELECT ISNULL(MAX(CODIGO), 0) + 1 FROM TABLA_ESTADOS_VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT", cn)
+                    cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                    txtCodigo.Text = cmd.ExecuteScalar().ToString
+                End Using
+            End Using
+        End If
+    End Sub
+
+    Private Sub frmArchivos_tabla_estados_ventas_facturas_grabar_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F12 Then cmdGrabar_Click(sender, e)
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        CANCELADO = True
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
+        Dim clave As Short
+        If Not Short.TryParse(txtCodigo.Text, clave) OrElse clave <= 0 Then
+            MessageBox.Show("Número incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtCodigo.Focus()
+            Exit Sub
+        End If
+        If txtDescripcion.Text.Trim = "" Then
+            MessageBox.Show("Falta la descripción.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtDescripcion.Focus()
+            Exit Sub
+        End If
+        Dim nuevo As Boolean = (PARAMETRO_CODIGO = 0)
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            If nuevo Then
+                Using cmd As New SqlCommand("SELECT COUNT(*) FROM TABLA_ESTADOS_VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CLAVE", cn)
+                    cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                    cmd.Parameters.AddWithValue("@CLAVE", clave)
+                    If CInt(cmd.ExecuteScalar) > 0 Then
+                        oMessageBox.MostrarError("El código ya existe.", "ARCHIVOS > ESTADOS DE FACTURAS > Grabar")
+                        txtCodigo.Focus()
+                        Exit Sub
+                    End If
+                End Using
+            End If
+            Dim sql As String = If(nuevo, "INSERT INTO TABLA_ESTADOS_VENTAS_FACTURAS (REGISTRO_CUIT, CODIGO, DESCRIPCION, F_ALTA, USUARIO) VALUES (@REGISTRO_CUIT, @CLAVE, @DESCRIPCION, GETDATE(), @USUARIO)",
+                                         "UPDATE TABLA_ESTADOS_VENTAS_FACTURAS SET DESCRIPCION = @DESCRIPCION, F_MODI = GETDATE(), USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CLAVE")
+            Using cmd As New SqlCommand(sql, cn)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CLAVE", clave)
+                cmd.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text.Trim)
+                cmd.Parameters.AddWithValue("@USUARIO", mDB.USUARIO)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        PARAMETRO_CODIGO = clave
+        CANCELADO = False
+        Me.Hide()
+    End Sub
+
+End Class

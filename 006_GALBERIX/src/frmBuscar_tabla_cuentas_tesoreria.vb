@@ -1,0 +1,71 @@
+Imports Fenix_Datos_GT
+
+Public Class frmBuscar_tabla_cuentas_tesoreria
+
+    Public CANCELADO As Boolean = True
+    Public CODIGO As Short
+
+    Private bsTabla As New BindingSource
+    Private dtTabla As New DataTable
+
+    Private Sub frmBuscar_tabla_cuentas_tesoreria_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Using adapter As New SqlClient.SqlDataAdapter("SELECT CODIGO, DESCRIPCION, LTRIM(STR(CODIGO)) + ' ' + ISNULL(DESCRIPCION, '') AS TEXTO_BUSCAR FROM TABLA_CUENTAS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT", mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            adapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            adapter.Fill(dtTabla)
+        End Using
+        bsTabla.DataSource = dtTabla
+        bsTabla.Sort = "DESCRIPCION"
+        dg.AutoGenerateColumns = False
+        dg.DataSource = bsTabla
+        ' The value the caller passed in is shown selected.
+        Dim posicion As Integer = bsTabla.Find("CODIGO", CODIGO)
+        If posicion >= 0 Then bsTabla.Position = posicion
+        lblRegistros.Text = "REGISTROS: " & dtTabla.Rows.Count
+        txtBuscar.Focus()
+    End Sub
+
+    Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
+        If dg.CurrentRow Is Nothing Then Exit Sub
+        CODIGO = CShort(dg.CurrentRow.Cells("dgcCodigo").Value)
+        CANCELADO = False
+        Hide()
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        CANCELADO = True
+        Hide()
+    End Sub
+
+    Private Sub frmBuscar_tabla_cuentas_tesoreria_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F12 Then
+            cmdAceptar_Click(sender, e)
+        ElseIf e.KeyCode = Keys.F3 Then
+            txtBuscar.Focus()
+        End If
+    End Sub
+
+    Private Sub txtBuscar_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBuscar.KeyDown
+        If e.KeyCode = Keys.Down Then
+            e.Handled = True
+            dg.Focus()
+        End If
+    End Sub
+
+    Private Sub dg_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dg.CellDoubleClick
+        If e.RowIndex >= 0 Then cmdAceptar_Click(sender, e)
+    End Sub
+
+    Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
+        ' Each word typed must appear in the row's text, in any order.
+        Dim strFiltro As String = ""
+        For Each palabra As String In txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]").Split(" "c)
+            If palabra <> "" Then
+                If strFiltro <> "" Then strFiltro &= " AND "
+                strFiltro &= "TEXTO_BUSCAR LIKE '%" & palabra & "%'"
+            End If
+        Next
+        bsTabla.Filter = strFiltro
+        lblRegistros.Text = "REGISTROS: " & bsTabla.Count
+    End Sub
+
+End Class

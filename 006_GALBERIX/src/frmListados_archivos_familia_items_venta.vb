@@ -1,0 +1,71 @@
+Imports System.Data.SqlClient
+Imports Fenix_Datos_GT
+Imports ZenlaNix
+
+''' <summary>
+''' Listing of the company's item families (TABLA_FAMILIAS_ITEMS), by code, with their sales and purchase ledger accounts: on screen and to Excel.
+''' </summary>
+Public Class frmListados_archivos_familia_items_venta
+
+    Private dtRegistros As New DataTable
+
+    Private Sub frmListados_archivos_familia_items_venta_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If oConfiguracionLocal.INTERFAZ_MDI Then
+            Me.Top = 0
+            Me.Left = 0
+            If oConfiguracionLocal.FORMS_MAXIMIZED Then Me.WindowState = FormWindowState.Maximized
+        End If
+        CargarRegistros()
+    End Sub
+
+    Friend Sub CargarRegistros()
+        dtRegistros = New DataTable
+        Using da As New SqlDataAdapter(oTABLA_FAMILIAS_ITEMS.SQL & " WHERE TABLA_FAMILIAS_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY TABLA_FAMILIAS_ITEMS.CODIGO", mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.Fill(dtRegistros)
+        End Using
+        dg.AutoGenerateColumns = False
+        dg.DataSource = dtRegistros
+        RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dtRegistros.Rows.Count.ToString
+    End Sub
+
+    Private Sub ExcelToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton.Click
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
+        SaveDlg.DefaultExt = "XLSX"
+        SaveDlg.FileName = "LISTADO DE FAMILIAS DE ITEMS"
+        SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        If SaveDlg.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+
+        Me.Cursor = Cursors.WaitCursor
+        Dim oExcel As New ClassExportarHojaExcel
+        oExcel.AgregarCampo("CODIGO", "CODIGO", "IZQUIERDA", False)
+        oExcel.AgregarCampo("DESCRIPCION", "DESCRIPCION", "IZQUIERDA", False)
+        oExcel.AgregarCampo("CODIGO_IMPUTACION_VENTAS", "IMPUTACION VENTAS", "IZQUIERDA", False)
+        oExcel.AgregarCampo("CODIGO_IMPUTACION_COMPRAS", "IMPUTACION COMPRAS", "IZQUIERDA", False)
+
+        Dim appEXCEL As New Microsoft.Office.Interop.Excel.Application
+        Dim bk As Microsoft.Office.Interop.Excel.Workbook = appEXCEL.Workbooks.Add
+        appEXCEL.DisplayAlerts = False
+        oExcel.Exportar(bk.Worksheets(1), "LISTADO DE FAMILIAS DE ITEMS", "", "", dtRegistros)
+        Me.Cursor = Cursors.Default
+
+        Dim guardado As Boolean = True
+        Try
+            bk.SaveAs(SaveDlg.FileName)
+        Catch ex As Exception
+            guardado = False
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        bk.Close()
+        appEXCEL.Quit()
+        If guardado Then Process.Start(SaveDlg.FileName)
+    End Sub
+
+    Private Sub SalirToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripButton.Click
+        Me.Close()
+    End Sub
+
+    Private Sub cmdSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSalir.Click
+        Me.Close()
+    End Sub
+End Class

@@ -1,0 +1,34 @@
+Public Class frmPV_Archivos_parametros_punto_venta_comprobantes1001
+
+    ' Starts True, so any close other than a successful save counts as cancelled.
+    Public CANCELADO As Boolean = True
+
+    Private Sub frmPV_Archivos_parametros_punto_venta_comprobantes1001_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        txtPunto_venta_otros.Text = ZenlaNix.oConfiguracionLocalEmpresa.PUNTO_VENTA_OTROS.ToString
+    End Sub
+
+    Private Sub cmdAplicar_Click(sender As Object, e As EventArgs) Handles cmdAplicar.Click
+        Dim v_punto_venta_otros As Integer
+        If Not Integer.TryParse(txtPunto_venta_otros.Text, v_punto_venta_otros) Then
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Valor incorrecto: Punto de venta.", "PUNTO DE VENTA > ARCHIVOS > PARAMETROS > Aplicar", "", Nothing)
+            txtPunto_venta_otros.Focus()
+            Exit Sub
+        End If
+        ZenlaNix.oConfiguracionLocalEmpresa.PUNTO_VENTA_OTROS = v_punto_venta_otros
+        Try
+            ZenlaNix.oConfiguracionLocalEmpresa.Grabar()
+        Catch ex As Exception
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError(ex.Message, "PUNTO DE VENTA > ARCHIVOS > PARAMETROS > Aplicar", "", Nothing)
+            Exit Sub
+        End Try
+        MessageBox.Show("Los datos han sido grabados.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        CANCELADO = False
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        CANCELADO = True
+        Me.Hide()
+    End Sub
+
+End Class
