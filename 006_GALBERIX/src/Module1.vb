@@ -526,7 +526,7 @@ Module Module1
     ''' <summary>
     ''' e is passed ByRef so that changes to Handled and KeyChar reach the caller's event.
     ''' </summary>
-    Public Sub KeyPressed(ByRef e As KeyPressEventArgs, ByVal Tipo As Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM)
+    Public Sub KeyPressed(ByRef e As KeyPressEventArgs, Optional ByVal Tipo As Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM = Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.NORMAL_NO_VALIDAR)
         ' Enter is consumed and turned into Tab, so Enter moves focus to the next control in
         ' every form that uses this handler.
         If e.KeyChar = ControlChars.Cr Then

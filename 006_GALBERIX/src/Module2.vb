@@ -490,4 +490,14 @@ Module Module2
     End Function
 
 
+    ''' <summary>Sets the compatibility level of the database (100 is SQL Server 2008's).</summary>
+    Public Sub COMPATIBILITY_LEVEL(ByVal nombre_base_datos As String, ByVal nivel As Integer)
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(0))
+            cn.Open()
+            Using cmd As New SqlClient.SqlCommand("ALTER DATABASE [" & nombre_base_datos.Replace("]", "]]") & "] SET COMPATIBILITY_LEVEL = " & CInt(nivel), cn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
 End Module

@@ -195,6 +195,7 @@ Public Class frmArchivos_vendedores
         End If
 
         With frmBuscar_clientes1
+            .TABLA = "TABLA_VENDEDORES"
             .ShowDialog()
             If Not .cancelado Then
 

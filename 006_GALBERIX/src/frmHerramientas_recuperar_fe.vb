@@ -328,7 +328,7 @@ Public Class frmHerramientas_recuperar_fe
     End Sub
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress
-        KeyPressed(e, KeyPressEnter)
+        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.ENTER)
     End Sub
 
     Private Sub AnularBorradoToolStripButton1_Click(sender As Object, e As EventArgs) Handles AnularBorradoToolStripButton1.Click

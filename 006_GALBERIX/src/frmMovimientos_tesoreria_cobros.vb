@@ -514,7 +514,7 @@ Public Class frmMovimientos_tesoreria_cobros
                         If .txtFecha_cobro.Text <> "  /  /" Then
                             drCheque_tercero.FECHA_COBRO = Date.Parse(.txtFecha_cobro.Text)
                         Else
-                            drCheque_tercero.FECHA_COBRO = DBNull.Value
+                            drCheque_tercero("FECHA_COBRO") = DBNull.Value
                         End If
                         drCheque_tercero.HABILITADO_PARA_PAGO = .chkHabilitado_para_pago.Checked
                         drCheque_tercero.IMPORTE = Decimal.Parse(.txtImporte.Text)
@@ -909,7 +909,7 @@ Public Class frmMovimientos_tesoreria_cobros
                         If .txtFecha_cobro.Text <> "  /  /" Then
                             drCheque_tercero.FECHA_COBRO = Date.Parse(.txtFecha_cobro.Text)
                         Else
-                            drCheque_tercero.FECHA_COBRO = DBNull.Value
+                            drCheque_tercero("FECHA_COBRO") = DBNull.Value
                         End If
                         drCheque_tercero.HABILITADO_PARA_PAGO = .chkHabilitado_para_pago.Checked
                         drCheque_tercero.IMPORTE = Decimal.Parse(.txtImporte.Text)

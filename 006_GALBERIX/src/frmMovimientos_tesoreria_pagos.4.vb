@@ -224,7 +224,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                                 If lvi.SubItems(.lvcFecha_cobro.Index).Text <> "" Then
                                     row_tesoreria_cheque_tercero.FECHA_COBRO = CDate(lvi.SubItems(.lvcFecha_cobro.Index).Text)
                                 Else
-                                    row_tesoreria_cheque_tercero.FECHA_COBRO = DBNull.Value
+                                    row_tesoreria_cheque_tercero("FECHA_COBRO") = DBNull.Value
                                 End If
 
                                 row_tesoreria_cheque_tercero.IMPORTE = lvi.SubItems(.lvcImporte.Index).Text
@@ -347,7 +347,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                                 If .txtFecha_cobro.Text <> "  /  /" Then
                                     row_cheque_propio_tesoreria.FECHA_COBRO = CDate(.txtFecha_cobro.Text)
                                 Else
-                                    row_cheque_propio_tesoreria.FECHA_COBRO = DBNull.Value
+                                    row_cheque_propio_tesoreria("FECHA_COBRO") = DBNull.Value
                                 End If
 
                                 row_cheque_propio_tesoreria.IMPORTE = CDec(.txtImporte.Text)

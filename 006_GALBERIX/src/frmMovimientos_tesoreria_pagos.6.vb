@@ -144,7 +144,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                             If .txtFecha_cobro.Text <> "  /  /" Then
                                 rowCP.FECHA_COBRO = Date.Parse(.txtFecha_cobro.Text)
                             Else
-                                rowCP.FECHA_COBRO = DBNull.Value
+                                rowCP("FECHA_COBRO") = DBNull.Value
                             End If
                             rowCP.IMPORTE = Decimal.Parse(.txtImporte.Text)
                             rowCP.TIPO_ENTREGA = CByte(.txtTipo_entrega_cheque.SelectedIndex)

@@ -79,7 +79,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                         If ExisteItem Then
 
                             'calculo precio final
-                            Dim PRECIO_FINAL As Decimal = Redondeo(CALCULA_PRECIO_FINAL(row.Item("PRECIO_NETO"), row.Item("PORCENTAJE_IVA"), row.Item("PORCENTAJE_IMPUESTO_INTERNO"), row.Item("IMPUESTO_INTERNO_FIJO"), row.Item("IMPUESTO_ICLYGN"), row.Item("IMPUESTO_ICLYGN")), DECIMALES_PRECIO)
+                            Dim PRECIO_FINAL As Decimal = Redondeo(CALCULA_PRECIO_FINAL(row.Item("PRECIO_NETO"), row.Item("PORCENTAJE_IVA"), row.Item("PORCENTAJE_IMPUESTO_INTERNO"), row.Item("IMPUESTO_INTERNO_FIJO"), row.Item("IMPUESTO_ICLYGN"), row.Item("IMPUESTO_TH")), DECIMALES_PRECIO)
 
                             ' The line number only advances for items that exist, so skipped codes
                             ' leave no gaps. It continues from the form-level value rather than

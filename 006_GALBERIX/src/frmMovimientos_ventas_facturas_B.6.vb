@@ -135,9 +135,9 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     ' sale.
                     If mValidacionCUIT = TiposValidacionDOCUMENTOS_AFIP.NO_DETERMINADO Then
                         Select Case MessageBox.Show("Desea validar la CUIT consultando el servidor de AFIP?", "ATENCION", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-                            Case Windows.Forms.DialogResult.Yes
+                            Case System.Windows.Forms.DialogResult.Yes
                                 mValidacionCUIT = TiposValidacionDOCUMENTOS_AFIP.AFIP
-                            Case Windows.Forms.DialogResult.Cancel
+                            Case System.Windows.Forms.DialogResult.Cancel
                                 Return False
                         End Select
                     End If
@@ -323,7 +323,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                                         ' If the balance cannot be read, the user may go on
                                         ' without the limit check. Only a No answer stops the
                                         ' sale, and No is the default button.
-                                        If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("No se pudo obtener el estado de la cuenta corriente del servidor central." & vbNewLine & ex.Message, "MOVIMIENTOS > PUNTO DE VENTA > Ventana de pagos", Windows.Forms.MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = DialogResult.No Then
+                                        If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("No se pudo obtener el estado de la cuenta corriente del servidor central." & vbNewLine & ex.Message, "MOVIMIENTOS > PUNTO DE VENTA > Ventana de pagos", System.Windows.Forms.MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = DialogResult.No Then
                                             Return False
                                         End If
                                     End Try

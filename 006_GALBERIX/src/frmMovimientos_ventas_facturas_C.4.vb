@@ -172,10 +172,10 @@ Partial Public Class frmMovimientos_ventas_facturas_C
             ' aborts validation.
             If tipoValidacion = TiposValidacionDOCUMENTOS_AFIP.PEDIR_AL_OPERADOR_EN_EL_MOMENTO_DE_VALIDAR Then
                 Dim resp As DialogResult = MessageBox.Show("Desea validar la CUIT consultando el servidor de AFIP?", "ATENCION", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-                If resp = Windows.Forms.DialogResult.Yes Then
+                If resp = System.Windows.Forms.DialogResult.Yes Then
                     tipoValidacion = TiposValidacionDOCUMENTOS_AFIP.CONSULTANDO_A_LA_AFIP
                 Else
-                    If resp = Windows.Forms.DialogResult.Cancel Then Return False
+                    If resp = System.Windows.Forms.DialogResult.Cancel Then Return False
                 End If
             End If
             If tipoValidacion = TiposValidacionDOCUMENTOS_AFIP.CONSULTANDO_A_LA_AFIP Then
@@ -299,7 +299,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
                             ' If the balance cannot be read, the operator may still continue.
                             ' Answering No, the default button, aborts.
-                            If oMessageBox.MostrarPregunta("No se pudo obtener el estado de la cuenta corriente del servidor central." & vbNewLine & ex.Message, "MOVIMIENTOS > PUNTO DE VENTA > Ventana de pagos", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                            If oMessageBox.MostrarPregunta("No se pudo obtener el estado de la cuenta corriente del servidor central." & vbNewLine & ex.Message, "MOVIMIENTOS > PUNTO DE VENTA > Ventana de pagos", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                                 Return False
                             End If
 

@@ -42,7 +42,8 @@ Public Class frmPV_Movimientos_punto_de_venta_pago_vales_compra
 
     ''' <summary>
     ''' Finds the voucher by series and number. It must exist, not be voided or deleted, not be used
-    ''' yet and not be taken already in this sale. Fills REGISTRO and proposes the amount.
+    ''' yet and, for a new entry, not be taken already in this sale (when the caller edits an entry
+    ''' it locks series and number). Fills REGISTRO and proposes the amount when none is typed.
     ''' </summary>
     Private Function BuscarVale() As Boolean
         REGISTRO = 0
@@ -80,7 +81,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago_vales_compra
             MOTIVO = "El vale de compra está anulado."
         ElseIf IMPORTE_USADO <> 0 Then
             MOTIVO = "El vale de compra ya fue utilizado."
-        ElseIf PARAMETRO_dsASIENTOS_TESORERIA IsNot Nothing AndAlso PARAMETRO_dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_VALES_COMPRA.Select("REGISTRO_VALE_COMPRA = " & REGISTRO).Length > 0 Then
+        ElseIf txtNumero.Enabled AndAlso PARAMETRO_dsASIENTOS_TESORERIA IsNot Nothing AndAlso PARAMETRO_dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_VALES_COMPRA.Select("REGISTRO_VALE_COMPRA = " & REGISTRO).Length > 0 Then
             MOTIVO = "El vale de compra ya fue ingresado en este comprobante."
         End If
         If MOTIVO <> "" Then
@@ -89,7 +90,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago_vales_compra
             txtNumero.Focus()
             Return False
         End If
-        txtImporte.Text = Format(Math.Min(IMPORTE_VALE, PARAMETRO_IMPORTE), "0.00")
+        If txtImporte.Text.Trim = "" Then txtImporte.Text = Format(Math.Min(IMPORTE_VALE, PARAMETRO_IMPORTE), "0.00")
         Return True
     End Function
 

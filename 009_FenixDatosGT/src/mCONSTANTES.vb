@@ -22,7 +22,13 @@ Public Module mCONSTANTES
     Public Const DECIMAL_CERO As Decimal = 0D
     Public Const NUMERO_UNO As Integer = 1
 
+    ''' <summary>Internal ticket (voucher type 1001), listed only when PUBLIC_FLAG_COMPROBANTES_1001 is set.</summary>
+    Public Const TIPO_COMPROBANTE_TICKET As Short = 1001
+    ''' <summary>VENTAS_FACTURAS.TIPO_INTERNO of official credit notes, listed only when PUBLIC_FLAG_TIPO_INTERNO_2 is set.</summary>
+    Public Const TIPO_INTERNO_2_NOTAS_DE_CREDITO_OFICIALES As Byte = 2
+
     Public Const CONST_SELECT_TRANSACCIONES_STOCK As String = "SELECT * FROM TRANSACCIONES_STOCK"
+    Public Const CONST_SELECT_BORRADOR_VENTAS_FACTURAS As String = "SELECT * FROM BORRADOR_VENTAS_FACTURAS"
 
     Public Const CONST_DESCRIPCION_IMPUESTOS_INTERNOS As String = "IMPUESTOS INTERNOS"
     Public Const CONST_DESCRIPCION_PERC_NO_CATEGORIZADOS As String = "PERCEPCION IVA NO CATEGORIZADOS"

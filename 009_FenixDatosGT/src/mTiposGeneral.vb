@@ -1104,6 +1104,12 @@ Partial Public Module mTiposGeneral
         Columnas4 = 5
     End Enum
 
+    ''' <summary>How electronic invoices are printed (the local setting FORMATO_IMPRESION_FACTURA_ELECTRONICA, 1 by default).</summary>
+    Public Enum TiposFormatoImpresionFEENUM As Byte
+        CRYSTAL_REPORT = 1
+        PRINTER_ROLLO = 2
+    End Enum
+
     Public Enum TiposFormatoImpresionFacturasX
         CRYSTAL_VERTICAL_A4 = 1
         CRYSTAL_VERTICAL_A4_HORIZONTAL = 2
@@ -1413,10 +1419,16 @@ Partial Public Module mTiposGeneral
         CargoLocal = 2
         Factura_compras = 3
         Remito_consumo_producto = 4
+        ''' <summary>Cost of goods sold, from the lines of the sales invoices of a point of sale and month.</summary>
+        Factura_ventas = 5
     End Enum
 
     Public Enum TiposMovimientosAsientosCostosDestinosENUM
         Manuales = 1
+        ''' <summary>Distributed from the purchase invoice that brought the cost (REGISTRO_MOVIMIENTO = COMPRAS_FACTURAS.REGISTRO).</summary>
+        Factura_compras = 2
+        ''' <summary>Distributed from a consumption delivery note (NUMERO_LOCAL_MOVIMIENTO / REGISTRO_MOVIMIENTO = the VENTAS_REMITOS key).</summary>
+        Remito_venta = 3
     End Enum
 
     Public Enum TiposMovimientosCuentasTesoreriaENUM

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' The cost entries (ASIENTOS_COSTOS_CONCEPTOS): a cost incurred (a quantity and its amount,
 ''' charged to a cost account, from a purchase invoice, a consumption delivery note or entered by
-''' hand), numbered by REGISTRO within company and branch. Its quantity is then distributed over
+''' hand), numbered by REGISTRO within company and branch. An entry made from a document points back at
+''' it by NUMERO_LOCAL_MOVIMIENTO + REGISTRO_MOVIMIENTO (NUMERO_LOCAL_MOVIMIENTO 0 for a purchase invoice). Its quantity is then distributed over
 ''' cost centres by ASIENTOS_COSTOS_DESTINOS; CANTIDAD_DESTINADOS_* keep how much has been
 ''' distributed, and what is left (EXCEDENTE) is CANTIDAD less those. FLAG_ARCHIVAR is on while
 ''' the entry has not been sent to the central server.
@@ -9,7 +10,7 @@
 Public Class oASIENTOS_COSTOS_CONCEPTOS
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mDatosSQL.CREAR(trs, "CREATE TABLE ASIENTOS_COSTOS_CONCEPTOS (REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL DEFAULT 0, REGISTRO INT NOT NULL, TIPO_MOVIMIENTO TINYINT NOT NULL, FECHA DATETIME NOT NULL, LETRA_COMPROBANTE NVARCHAR(1), NUMERO1_COMPROBANTE INT, NUMERO2_COMPROBANTE INT, DESCRIPCION_COMPROBANTE NVARCHAR(160), NUMERO_PROVEEDOR INT, NOMBRE_PROVEEDOR NVARCHAR(100), REGISTRO_CUENTA_COSTO INT, TIPO_CONCEPTO TINYINT, CODIGO_CONCEPTO NVARCHAR(20), DESCRIPCION_CONCEPTO NVARCHAR(255), UNIDAD_MEDIDA NVARCHAR(20), CANTIDAD REAL NOT NULL DEFAULT 0, IMPORTE MONEY NOT NULL DEFAULT 0, CANTIDAD_DESTINADOS_ORDENES_COMPRA REAL NOT NULL DEFAULT 0, CANTIDAD_DESTINADOS_MANUAL REAL NOT NULL DEFAULT 0, CANTIDAD_DESTINADOS_RESUMEN_VENTAS REAL NOT NULL DEFAULT 0, FLAG_ARCHIVAR BIT, F_ALTA DATETIME, F_MODI DATETIME, USUARIO NVARCHAR(30), CONSTRAINT PK_ASIENTOS_COSTOS_CONCEPTOS PRIMARY KEY CLUSTERED (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO))")
+        mDatosSQL.CREAR(trs, "CREATE TABLE ASIENTOS_COSTOS_CONCEPTOS (REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL DEFAULT 0, REGISTRO INT NOT NULL, TIPO_MOVIMIENTO TINYINT NOT NULL, FECHA DATETIME NOT NULL, LETRA_COMPROBANTE NVARCHAR(1), NUMERO1_COMPROBANTE INT, NUMERO2_COMPROBANTE INT, DESCRIPCION_COMPROBANTE NVARCHAR(160), NUMERO_PROVEEDOR INT, NOMBRE_PROVEEDOR NVARCHAR(100), REGISTRO_CUENTA_COSTO INT, TIPO_CONCEPTO TINYINT, CODIGO_CONCEPTO NVARCHAR(20), DESCRIPCION_CONCEPTO NVARCHAR(255), UNIDAD_MEDIDA NVARCHAR(20), CANTIDAD REAL NOT NULL DEFAULT 0, IMPORTE MONEY NOT NULL DEFAULT 0, CANTIDAD_DESTINADOS_ORDENES_COMPRA REAL NOT NULL DEFAULT 0, CANTIDAD_DESTINADOS_MANUAL REAL NOT NULL DEFAULT 0, CANTIDAD_DESTINADOS_RESUMEN_VENTAS REAL NOT NULL DEFAULT 0, NUMERO_LOCAL_MOVIMIENTO TINYINT, REGISTRO_MOVIMIENTO INT, FLAG_ARCHIVAR BIT, F_ALTA DATETIME, F_MODI DATETIME, USUARIO NVARCHAR(30), CONSTRAINT PK_ASIENTOS_COSTOS_CONCEPTOS PRIMARY KEY CLUSTERED (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO))")
     End Sub
 
     Private Shared Function CAMPO(ByVal numero_local As Integer, ByVal registro As Integer, ByVal columna As String) As Object
@@ -47,11 +48,36 @@ Public Class oASIENTOS_COSTOS_CONCEPTOS
 
     ''' <summary>
     ''' Sets CANTIDAD_DESTINADOS_MANUAL to the sum of the quantities distributed by hand to cost
-    ''' centres (ASIENTOS_COSTOS_DESTINOS of type Manuales); run after each change to them.
+    ''' centres (ASIENTOS_COSTOS_DESTINOS of type Manuales), CANTIDAD_DESTINADOS_ORDENES_COMPRA to those
+    ''' distributed from the purchase invoice and CANTIDAD_DESTINADOS_RESUMEN_VENTAS to those distributed
+    ''' from a delivery note; run after each change to them.
     ''' </summary>
     Public Shared Sub UPDATE_CANTIDAD_DESTINADOS(ByVal trs As SqlClient.SqlTransaction, ByVal numero_local As Byte, ByVal registro As Integer)
-        mDatosSQL.EJECUTAR(trs, "UPDATE ASIENTOS_COSTOS_CONCEPTOS SET CANTIDAD_DESTINADOS_MANUAL = ISNULL((SELECT SUM(D.CANTIDAD) FROM ASIENTOS_COSTOS_DESTINOS D WHERE D.REGISTRO_CUIT = ASIENTOS_COSTOS_CONCEPTOS.REGISTRO_CUIT AND D.NUMERO_LOCAL_ASIENTOS_COSTOS_CONCEPTOS = ASIENTOS_COSTOS_CONCEPTOS.NUMERO_LOCAL AND D.REGISTRO_ASIENTOS_COSTOS_CONCEPTOS = ASIENTOS_COSTOS_CONCEPTOS.REGISTRO AND D.TIPO_MOVIMIENTO = @MANUALES), 0) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
-                           "@MANUALES", CByte(TiposMovimientosAsientosCostosDestinosENUM.Manuales), "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro)
+        Const SUMA As String = "ISNULL((SELECT SUM(D.CANTIDAD) FROM ASIENTOS_COSTOS_DESTINOS D WHERE D.REGISTRO_CUIT = ASIENTOS_COSTOS_CONCEPTOS.REGISTRO_CUIT AND D.NUMERO_LOCAL_ASIENTOS_COSTOS_CONCEPTOS = ASIENTOS_COSTOS_CONCEPTOS.NUMERO_LOCAL AND D.REGISTRO_ASIENTOS_COSTOS_CONCEPTOS = ASIENTOS_COSTOS_CONCEPTOS.REGISTRO AND D.TIPO_MOVIMIENTO = "
+        mDatosSQL.EJECUTAR(trs, "UPDATE ASIENTOS_COSTOS_CONCEPTOS SET CANTIDAD_DESTINADOS_MANUAL = " & SUMA & "@MANUALES), 0), CANTIDAD_DESTINADOS_ORDENES_COMPRA = " & SUMA & "@COMPRAS), 0), CANTIDAD_DESTINADOS_RESUMEN_VENTAS = " & SUMA & "@REMITOS), 0) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
+                           "@MANUALES", CByte(TiposMovimientosAsientosCostosDestinosENUM.Manuales), "@COMPRAS", CByte(TiposMovimientosAsientosCostosDestinosENUM.Factura_compras), "@REMITOS", CByte(TiposMovimientosAsientosCostosDestinosENUM.Remito_venta),
+                           "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro)
+    End Sub
+
+    ''' <summary>Adds an entry made from a document (INSERT) and points it back at the document; returns its REGISTRO.</summary>
+    Friend Shared Function INSERT_MOVIMIENTO(ByVal trs As SqlClient.SqlTransaction, ByVal tipo_movimiento As TiposMovimientosAsientosCostosConceptosENUM, ByVal numero_local_movimiento As Integer, ByVal registro_movimiento As Integer, ByVal fecha As Date, ByVal letra_comprobante As String, ByVal numero1_comprobante As Integer, ByVal numero2_comprobante As Integer, ByVal descripcion_comprobante As String, ByVal numero_proveedor As Integer, ByVal nombre_proveedor As String, ByVal registro_cuenta_costo As Integer, ByVal tipo_concepto As TiposConceptoCostoENUM, ByVal codigo_concepto As String, ByVal descripcion_concepto As String, ByVal unidad_medida As String, ByVal cantidad As Decimal, ByVal importe As Decimal) As Integer
+        Dim registro As Integer = INSERT(trs, tipo_movimiento, fecha, letra_comprobante, numero1_comprobante, numero2_comprobante, descripcion_comprobante, numero_proveedor, nombre_proveedor, registro_cuenta_costo, tipo_concepto, codigo_concepto, descripcion_concepto, unidad_medida, cantidad, importe)
+        mDatosSQL.EJECUTAR(trs, "UPDATE ASIENTOS_COSTOS_CONCEPTOS SET NUMERO_LOCAL_MOVIMIENTO = @NL_MOV, REGISTRO_MOVIMIENTO = @REG_MOV WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
+                           "@NL_MOV", numero_local_movimiento, "@REG_MOV", registro_movimiento, "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO_LOCAL", mDB.P_NUMERO_LOCAL, "@REGISTRO", registro)
+        Return registro
+    End Function
+
+    ''' <summary>The entries of the given type made from the document (NUMERO_LOCAL, REGISTRO, CANTIDAD, CANTIDAD_DESTINADOS_MANUAL).</summary>
+    Friend Shared Function SELECT_MOVIMIENTO(ByVal trs As SqlClient.SqlTransaction, ByVal tipo_movimiento As TiposMovimientosAsientosCostosConceptosENUM, ByVal numero_local_movimiento As Integer, ByVal registro_movimiento As Integer) As DataTable
+        Return mDatosSQL.TABLA(trs, "SELECT NUMERO_LOCAL, REGISTRO, CANTIDAD, CANTIDAD_DESTINADOS_MANUAL FROM ASIENTOS_COSTOS_CONCEPTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_MOVIMIENTO = @TIPO AND NUMERO_LOCAL_MOVIMIENTO = @NL_MOV AND REGISTRO_MOVIMIENTO = @REG_MOV",
+                               "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@TIPO", CByte(tipo_movimiento), "@NL_MOV", numero_local_movimiento, "@REG_MOV", registro_movimiento)
+    End Function
+
+    ''' <summary>Removes the entries of the given type made from the document, with everything distributed of them.</summary>
+    Friend Shared Sub DELETE_MOVIMIENTO(ByVal trs As SqlClient.SqlTransaction, ByVal tipo_movimiento As TiposMovimientosAsientosCostosConceptosENUM, ByVal numero_local_movimiento As Integer, ByVal registro_movimiento As Integer)
+        For Each r As DataRow In SELECT_MOVIMIENTO(trs, tipo_movimiento, numero_local_movimiento, registro_movimiento).Rows
+            DELETE(trs, CByte(r("NUMERO_LOCAL")), CInt(r("REGISTRO")))
+        Next
     End Sub
 
     ''' <summary>The price of one unit: IMPORTE / CANTIDAD (0 for a zero quantity).</summary>

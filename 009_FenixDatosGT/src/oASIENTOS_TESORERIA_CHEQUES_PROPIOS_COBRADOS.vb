@@ -11,4 +11,9 @@ Public Class oASIENTOS_TESORERIA_CHEQUES_PROPIOS_COBRADOS
     Public Shared Function EXISTE(ByVal banco As String, ByVal numero_cheque As String) As Boolean
         Return CInt(ESCALAR_TESORERIA(Nothing, "SELECT COUNT(*) FROM ASIENTOS_TESORERIA_CHEQUES_PROPIOS_COBRADOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND BANCO = @BANCO AND NUMERO_CHEQUE = @NUMERO_CHEQUE", "@BANCO", banco, "@NUMERO_CHEQUE", numero_cheque)) > 0
     End Function
+
+    ''' <summary>Whether the own cheque with that internal number (REGISTRO_INTERNO, as the cheque issued carries it) has been debited.</summary>
+    Public Shared Function EXISTE(ByVal registro_interno As Integer) As Boolean
+        Return CInt(ESCALAR_TESORERIA(Nothing, "SELECT COUNT(*) FROM ASIENTOS_TESORERIA_CHEQUES_PROPIOS_COBRADOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO_INTERNO = @REGISTRO_INTERNO", "@REGISTRO_INTERNO", registro_interno)) > 0
+    End Function
 End Class

@@ -390,4 +390,64 @@ Public Class oCOMPRAS_FACTURAS
         ASIGNA(trs, registro, "TIPO_INTERNO = @VALOR", "@VALOR", tipo)
     End Sub
 
+
+    ''' <summary>
+    ''' Books the expense lines (TIPO_CONCEPTO CONCEPTO_GASTO) of the voucher as cost entries of type
+    ''' Factura_compras that point back at it (each line keeps its entry in REGISTRO_ASIENTOS_COSTOS_CONCEPTOS),
+    ''' quantity and net amount signed as the voucher type signs them, charged to the expense concept's
+    ''' cost account, and gives the cost centre what of each entry was not distributed by hand. Run again
+    ''' (the voucher edited, or another centre chosen) it brings the entries up to the lines, moves that
+    ''' distribution to the centre and removes the entries of lines the voucher no longer has.
+    ''' </summary>
+    Public Shared Sub INSERT_ASIENTOS_COSTOS_DESTINOS(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal registro_centro_costo As Integer)
+        Dim cabecera As DataTable = mComprasDatos.TABLA(trs, "SELECT COMPRAS_FACTURAS.FECHA, COMPRAS_FACTURAS.LETRA, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.NUMERO2, COMPRAS_FACTURAS.NUMERO_PROVEEDOR, COMPRAS_FACTURAS.NOMBRE, " &
+                                                        "TIPOS_COMPROBANTE.DESCRIPCION AS DESCRIPCION_TIPO_COMPROBANTE, ISNULL(TIPOS_COMPROBANTE.SIGNO, 1) AS SIGNO FROM COMPRAS_FACTURAS LEFT JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = COMPRAS_FACTURAS.TIPO_COMPROBANTE " &
+                                                        "WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND COMPRAS_FACTURAS.REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        If cabecera.Rows.Count = 0 Then Exit Sub
+        Dim c As DataRow = cabecera.Rows(0)
+        Dim signo As Decimal = mComprasDatos.A_DECIMAL(c("SIGNO"))
+        Dim lineas As DataTable = mComprasDatos.TABLA(trs, "SELECT COMPRAS_FACTURAS_ITEMS.RENGLON, COMPRAS_FACTURAS_ITEMS.CODIGO, COMPRAS_FACTURAS_ITEMS.DESCRIPCION, COMPRAS_FACTURAS_ITEMS.UNIDAD_MEDIDA, COMPRAS_FACTURAS_ITEMS.CANTIDAD, " &
+                                                      "COMPRAS_FACTURAS_ITEMS.IMPORTE_GRAVADO + COMPRAS_FACTURAS_ITEMS.IMPORTE_EXENTO + COMPRAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO AS IMPORTE_NETO, COMPRAS_FACTURAS_ITEMS.REGISTRO_ASIENTOS_COSTOS_CONCEPTOS, TABLA_CONCEPTOS_GASTOS.REGISTRO_CUENTA_COSTO " &
+                                                      "FROM COMPRAS_FACTURAS_ITEMS LEFT JOIN TABLA_CONCEPTOS_GASTOS ON TABLA_CONCEPTOS_GASTOS.REGISTRO_CUIT = COMPRAS_FACTURAS_ITEMS.REGISTRO_CUIT AND TABLA_CONCEPTOS_GASTOS.CODIGO = COMPRAS_FACTURAS_ITEMS.CODIGO " &
+                                                      "WHERE COMPRAS_FACTURAS_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT AND COMPRAS_FACTURAS_ITEMS.REGISTRO = @REGISTRO AND COMPRAS_FACTURAS_ITEMS.TIPO_CONCEPTO = @GASTO ORDER BY COMPRAS_FACTURAS_ITEMS.RENGLON",
+                                                      "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@GASTO", CByte(TiposConceptosCompraENUM.CONCEPTO_GASTO))
+        Dim existentes As DataTable = oASIENTOS_COSTOS_CONCEPTOS.SELECT_MOVIMIENTO(trs, TiposMovimientosAsientosCostosConceptosENUM.Factura_compras, 0, registro)
+        Dim usados As New List(Of Integer)
+        Dim nl As Byte = mDB.P_NUMERO_LOCAL
+        For Each l As DataRow In lineas.Rows
+            Dim cantidad As Decimal = signo * mComprasDatos.A_DECIMAL(l("CANTIDAD"))
+            Dim importe As Decimal = signo * mComprasDatos.A_DECIMAL(l("IMPORTE_NETO"))
+            Dim cuenta As Integer = If(l.IsNull("REGISTRO_CUENTA_COSTO"), Integer.MinValue, CInt(l("REGISTRO_CUENTA_COSTO")))
+            Dim concepto As Integer = Integer.MinValue
+            If Not l.IsNull("REGISTRO_ASIENTOS_COSTOS_CONCEPTOS") Then
+                Dim r As Integer = CInt(l("REGISTRO_ASIENTOS_COSTOS_CONCEPTOS"))
+                If Not usados.Contains(r) AndAlso existentes.Select("NUMERO_LOCAL = " & nl & " AND REGISTRO = " & r).Length > 0 Then concepto = r
+            End If
+            If concepto = Integer.MinValue Then
+                concepto = oASIENTOS_COSTOS_CONCEPTOS.INSERT_MOVIMIENTO(trs, TiposMovimientosAsientosCostosConceptosENUM.Factura_compras, 0, registro, mComprasDatos.A_FECHA(c("FECHA")), mComprasDatos.A_TEXTO(c("LETRA")), mComprasDatos.A_ENTERO(c("NUMERO1")), mComprasDatos.A_ENTERO(c("NUMERO2")),
+                                                                       mComprasDatos.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), mComprasDatos.A_ENTERO(c("NUMERO_PROVEEDOR")), mComprasDatos.A_TEXTO(c("NOMBRE")), cuenta, TiposConceptoCostoENUM.Gastos,
+                                                                       mComprasDatos.A_TEXTO(l("CODIGO")), mComprasDatos.A_TEXTO(l("DESCRIPCION")), mComprasDatos.A_TEXTO(l("UNIDAD_MEDIDA")), cantidad, importe)
+                mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS_ITEMS SET REGISTRO_ASIENTOS_COSTOS_CONCEPTOS = @CONCEPTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON",
+                                       "@CONCEPTO", concepto, "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@RENGLON", l("RENGLON"))
+            Else
+                oASIENTOS_COSTOS_CONCEPTOS.UPDATE(trs, nl, concepto, TiposMovimientosAsientosCostosConceptosENUM.Factura_compras, mComprasDatos.A_FECHA(c("FECHA")), mComprasDatos.A_TEXTO(c("LETRA")), mComprasDatos.A_ENTERO(c("NUMERO1")), mComprasDatos.A_ENTERO(c("NUMERO2")),
+                                                  mComprasDatos.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), mComprasDatos.A_ENTERO(c("NUMERO_PROVEEDOR")), mComprasDatos.A_TEXTO(c("NOMBRE")), cuenta, TiposConceptoCostoENUM.Gastos,
+                                                  mComprasDatos.A_TEXTO(l("CODIGO")), mComprasDatos.A_TEXTO(l("DESCRIPCION")), mComprasDatos.A_TEXTO(l("UNIDAD_MEDIDA")), cantidad, importe)
+            End If
+            usados.Add(concepto)
+            oASIENTOS_COSTOS_DESTINOS.DELETE_TIPO_MOVIMIENTO(trs, nl, concepto, TiposMovimientosAsientosCostosDestinosENUM.Factura_compras)
+            oASIENTOS_COSTOS_CONCEPTOS.UPDATE_CANTIDAD_DESTINADOS(trs, nl, concepto)
+            Dim manual As Decimal = mComprasDatos.A_DECIMAL(mComprasDatos.ESCALAR(trs, "SELECT CANTIDAD_DESTINADOS_MANUAL FROM ASIENTOS_COSTOS_CONCEPTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
+                                                                          "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO_LOCAL", nl, "@REGISTRO", concepto))
+            Dim resto As Decimal = cantidad - manual
+            If resto <> 0 Then
+                oASIENTOS_COSTOS_DESTINOS.INSERT_MOVIMIENTO(trs, nl, concepto, TiposMovimientosAsientosCostosDestinosENUM.Factura_compras, 0, registro, mComprasDatos.A_FECHA(c("FECHA")), mComprasDatos.A_ENTERO(c("NUMERO1")), mComprasDatos.A_ENTERO(c("NUMERO2")),
+                                                            mComprasDatos.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), registro_centro_costo, resto, If(cantidad = 0, importe, Math.Round(importe * resto / cantidad, 2)))
+                oASIENTOS_COSTOS_CONCEPTOS.UPDATE_CANTIDAD_DESTINADOS(trs, nl, concepto)
+            End If
+        Next
+        For Each e As DataRow In existentes.Rows
+            If Not (CInt(e("NUMERO_LOCAL")) = nl AndAlso usados.Contains(CInt(e("REGISTRO")))) Then oASIENTOS_COSTOS_CONCEPTOS.DELETE(trs, CByte(e("NUMERO_LOCAL")), CInt(e("REGISTRO")))
+        Next
+    End Sub
 End Class

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' One-row table of the program's modules that this installation has enabled; each property
-''' reads its flag from the database.
+''' reads its flag from the database, and the system information screen sets them.
 ''' </summary>
 Public Class oGT_MODULOS_HABILITADOS
 
@@ -10,6 +10,17 @@ Public Class oGT_MODULOS_HABILITADOS
         End Using
         Using cmd As New SqlClient.SqlCommand("INSERT INTO GT_MODULOS_HABILITADOS (VENTAS, COMPRAS, STOCK, TESORERIA, CONTABILIDAD, COSTOS, COSTOS_PRODUCCION, YERBA_MATE, TIQUEADORA, SUPERMERCADOS) VALUES (1, 1, 1, 1, 1, 1, 1, 0, 0, 0)", trs.Connection, trs)
             cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Sets the module's flag in the table's row.</summary>
+    Private Shared Sub HABILITAR(ByVal columna As String, ByVal valor As Boolean)
+        Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cmd As New SqlClient.SqlCommand("UPDATE GT_MODULOS_HABILITADOS SET " & columna & " = @VALOR", cn)
+                cmd.Parameters.AddWithValue("@VALOR", valor)
+                cmd.ExecuteNonQuery()
+            End Using
         End Using
     End Sub
 
@@ -24,40 +35,58 @@ Public Class oGT_MODULOS_HABILITADOS
         End Using
     End Function
 
-    Public Shared ReadOnly Property COMPRAS As Boolean
+    Public Shared Property COMPRAS As Boolean
         Get
             Return HABILITADO("COMPRAS")
         End Get
+        Set(ByVal value As Boolean)
+            HABILITAR("COMPRAS", value)
+        End Set
     End Property
 
-    Public Shared ReadOnly Property STOCK As Boolean
+    Public Shared Property STOCK As Boolean
         Get
             Return HABILITADO("STOCK")
         End Get
+        Set(ByVal value As Boolean)
+            HABILITAR("STOCK", value)
+        End Set
     End Property
 
-    Public Shared ReadOnly Property TESORERIA As Boolean
+    Public Shared Property TESORERIA As Boolean
         Get
             Return HABILITADO("TESORERIA")
         End Get
+        Set(ByVal value As Boolean)
+            HABILITAR("TESORERIA", value)
+        End Set
     End Property
 
-    Public Shared ReadOnly Property CONTABILIDAD As Boolean
+    Public Shared Property CONTABILIDAD As Boolean
         Get
             Return HABILITADO("CONTABILIDAD")
         End Get
+        Set(ByVal value As Boolean)
+            HABILITAR("CONTABILIDAD", value)
+        End Set
     End Property
 
-    Public Shared ReadOnly Property COSTOS As Boolean
+    Public Shared Property COSTOS As Boolean
         Get
             Return HABILITADO("COSTOS")
         End Get
+        Set(ByVal value As Boolean)
+            HABILITAR("COSTOS", value)
+        End Set
     End Property
 
-    Public Shared ReadOnly Property YERBA_MATE As Boolean
+    Public Shared Property YERBA_MATE As Boolean
         Get
             Return HABILITADO("YERBA_MATE")
         End Get
+        Set(ByVal value As Boolean)
+            HABILITAR("YERBA_MATE", value)
+        End Set
     End Property
 
     Public Shared ReadOnly Property TIQUEADORA As Boolean

@@ -93,4 +93,17 @@ Public Class oSQLServerManagement
         End Using
     End Sub
 
+
+    ''' <summary>
+    ''' Sets the SQL Server compatibility level of a database (100 = SQL Server 2008). The name goes
+    ''' in brackets and the level is a number: neither can be a parameter of ALTER DATABASE.
+    ''' </summary>
+    Public Shared Sub COMPATIBILITY_LEVEL(ByVal nombre_base_datos As String, ByVal nivel As Integer)
+        Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cmd As New SqlClient.SqlCommand("ALTER DATABASE [" & nombre_base_datos.Replace("]", "]]") & "] SET COMPATIBILITY_LEVEL = " & nivel.ToString(Globalization.CultureInfo.InvariantCulture), cn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
 End Class

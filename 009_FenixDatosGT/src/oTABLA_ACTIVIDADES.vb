@@ -46,4 +46,9 @@ Public Class oTABLA_ACTIVIDADES
         Return mDatosSQL.A_DECIMAL(CAMPO(codigo, "PORCENTAJE_IIBB_CF"))
     End Function
 
+
+    ''' <summary>Deletes one of the company's activities, on a connection of its own.</summary>
+    Public Shared Sub DELETE(ByVal codigo As String)
+        mDatosSQL.EJECUTAR(Nothing, "DELETE FROM TABLA_ACTIVIDADES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo)
+    End Sub
 End Class

@@ -83,4 +83,12 @@ Public Class oTABLA_CONSTANTES
         ACTUALIZAR(trs, "IMPORTE_MAXIMO_EFECTIVO", valor)
     End Sub
 
+
+    Public Shared Function SELECT_IMPORTE_MAXIMO_TIQUE_FACTURA_A() As Decimal
+        Return VALOR("IMPORTE_MAXIMO_TIQUE_FACTURA_A")
+    End Function
+
+    Public Shared Function SELECT_IMPORTE_MAXIMO_TIQUE_FACTURA_B() As Decimal
+        Return VALOR("IMPORTE_MAXIMO_TIQUE_FACTURA_B")
+    End Function
 End Class

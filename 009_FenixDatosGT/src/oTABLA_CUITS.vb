@@ -774,4 +774,123 @@ Public Class oTABLA_CUITS
         ACTUALIZAR_CAMPO(registro_cuit, "MAIL_ESTUDIO_CONTABLE", valor)
     End Sub
 
+
+    '--- Settings written by the general parameter screens: each UPDATE_X sets its column of the company.
+
+    Public Shared Sub UPDATE_CONTRASENA_CAJAS(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "CONTRASENA_CAJAS", If(valor, ""))
+    End Sub
+
+    Public Shared Sub UPDATE_TRIPLICADO(ByVal registro_cuit As Integer, ByVal valor As Boolean)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_TRIPLICADO", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_LEYENDA_VENTA_CUENTA_CORRIENTE(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "LEYENDA_VENTA_CUENTA_CORRIENTE", If(valor, ""))
+    End Sub
+
+    Public Shared Sub UPDATE_TIPO_CONTROL_FACTURACION_REMITO(ByVal registro_cuit As Integer, ByVal valor As Byte)
+        ACTUALIZAR_CAMPO(registro_cuit, "TIPO_CONTROL_FACTURACION_REMITOS", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_FE_MAIL_SMTP_HOST(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_MAIL_SMTP_HOST", If(valor, ""))
+    End Sub
+
+    Public Shared Sub UPDATE_FE_MAIL_SMTP_PORT(ByVal registro_cuit As Integer, ByVal valor As Short)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_MAIL_SMTP_PORT", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_FE_MAIL_SMTP_ENABLE_SSL(ByVal registro_cuit As Integer, ByVal valor As Boolean)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_MAIL_SMTP_ENABLE_SSL", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_FE_MAIL_SMTP_MAIL(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_MAIL_SMTP_MAIL", If(valor, ""))
+    End Sub
+
+    Public Shared Sub UPDATE_FE_MAIL_SMTP_USERNAME(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_MAIL_SMTP_USER_NAME", If(valor, ""))
+    End Sub
+
+    Public Shared Sub UPDATE_FE_MAIL_SMTP_PASSWORD(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_MAIL_SMTP_PASSWORD", If(valor, ""))
+    End Sub
+
+    Public Shared Sub UPDATE_FE_MAIL_SMTP_MENSAJE_SUBJECT(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_MAIL_SMTP_MENSAJE_SUBJECT", If(valor, ""))
+    End Sub
+
+    Public Shared Sub UPDATE_FE_MAIL_SMTP_MENSAJE_BODY(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_MAIL_SMTP_MENSAJE_BODY", If(valor, ""))
+    End Sub
+
+    Public Shared Sub UPDATE_TIPO_INGRESOS_BRUTOS(ByVal registro_cuit As Integer, ByVal valor As Byte)
+        ACTUALIZAR_CAMPO(registro_cuit, "TIPO_INGRESOS_BRUTOS", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_TIPO_CONTROL_FACTURACION_RECEPCION_COMPRA(ByVal registro_cuit As Integer, ByVal valor As Byte)
+        ACTUALIZAR_CAMPO(registro_cuit, "TIPO_CONTROL_FACTURACION_RECEPCION_COMPRA", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_HABILITAR_REGISTRO_COSTOS(ByVal registro_cuit As Integer, ByVal valor As Boolean)
+        ACTUALIZAR_CAMPO(registro_cuit, "HABILITA_REGISTRO_COSTOS", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_SOLICITAR_DESTINO_COSTO_FACTURA_COMPRA(ByVal registro_cuit As Integer, ByVal valor As Boolean)
+        ACTUALIZAR_CAMPO(registro_cuit, "SOLICITAR_DESTINO_COSTO_FACTURA_COMPRA", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_DECIMALES_CANTIDAD(ByVal registro_cuit As Integer, ByVal valor As Byte)
+        ACTUALIZAR_CAMPO(registro_cuit, "DECIMALES_CANTIDAD", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_DECIMALES_PRECIO(ByVal registro_cuit As Integer, ByVal valor As Byte)
+        ACTUALIZAR_CAMPO(registro_cuit, "DECIMALES_PRECIO", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_LONGITUD_DESCRIPCION_ITEM(ByVal registro_cuit As Integer, ByVal valor As Short)
+        ACTUALIZAR_CAMPO(registro_cuit, "LONGITUD_DESCRIPCION_ITEM", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_DIAS_VIGENCIA_PRESUPUESTO(ByVal registro_cuit As Integer, ByVal valor As Short)
+        ACTUALIZAR_CAMPO(registro_cuit, "DIAS_VIGENCIA_PRESUPUESTO", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_DECIMALES_PRECIO_VENTA_DESATENDIDO(ByVal registro_cuit As Integer, ByVal valor As Byte)
+        ACTUALIZAR_CAMPO(registro_cuit, "DECIMALES_PRECIO_VENTA_DESATENDIDO", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_FE_TIPO_WEBSERVICE(ByVal registro_cuit As Integer, ByVal valor As Byte)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_TIPO_WEBSERVICE", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_PEDIR_DATOS_TRANSPORTE_REMITOS_VENTA(ByVal registro_cuit As Integer, ByVal valor As Boolean)
+        ACTUALIZAR_CAMPO(registro_cuit, "PEDIR_DATOS_TRANSPORTE_REMITOS_VENTA", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_AJUSTAR_TOTAL_FACTURAS_A(ByVal registro_cuit As Integer, ByVal valor As Boolean)
+        ACTUALIZAR_CAMPO(registro_cuit, "AJUSTAR_TOTAL_FACTURAS_A", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_TIPO_FORMATO_LIBRO_IVA(ByVal registro_cuit As Integer, ByVal valor As Byte)
+        ACTUALIZAR_CAMPO(registro_cuit, "TIPO_FORMATO_LIBRO_IVA", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_FE_CERTIFICADO_X509(ByVal registro_cuit As Integer, ByVal valor As Byte())
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_CERTIFICADO_X509", valor)
+    End Sub
+
+    Public Shared Sub UPDATE_FE_PASSWORD_CERTIFICADO_X509(ByVal registro_cuit As Integer, ByVal valor As String)
+        ACTUALIZAR_CAMPO(registro_cuit, "FE_PASSWORD_CERTIFICADO_X509", If(valor, ""))
+    End Sub
+
+    Public Shared Function SELECT_PEDIR_DATOS_TRANSPORTE_REMITOS_VENTA(ByVal registro_cuit As Integer) As Boolean
+        Return PEDIR_DATOS_TRANSPORTE_REMITOS_VENTA(registro_cuit)
+    End Function
+
+    Public Shared Function SELECT_AJUSTAR_TOTAL_FACTURAS_A(ByVal registro_cuit As Integer) As Boolean
+        Dim v As Object = CAMPO(registro_cuit, "AJUSTAR_TOTAL_FACTURAS_A")
+        Return v IsNot DBNull.Value AndAlso CBool(v)
+    End Function
 End Class

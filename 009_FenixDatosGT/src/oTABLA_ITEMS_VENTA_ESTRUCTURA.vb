@@ -22,4 +22,22 @@ Public Class oTABLA_ITEMS_VENTA_ESTRUCTURA
         EJECUTAR_VENTAS(trs, "UPDATE TABLA_ITEMS_VENTA_ESTRUCTURA SET CODIGO = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @VIEJO", "@NUEVO", codigo_nuevo, "@VIEJO", codigo_viejo)
         EJECUTAR_VENTAS(trs, "UPDATE TABLA_ITEMS_VENTA_ESTRUCTURA SET CODIGO_MATERIA_PRIMA = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_MATERIA_PRIMA = @VIEJO", "@NUEVO", codigo_nuevo, "@VIEJO", codigo_viejo)
     End Sub
+
+    ''' <summary>Adds a raw material to the item's structure; a material already in it breaks the primary key and throws.</summary>
+    Public Shared Sub INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal codigo As String, ByVal codigo_materia_prima As String, ByVal cantidad As Decimal)
+        EJECUTAR_VENTAS(trs, "INSERT INTO TABLA_ITEMS_VENTA_ESTRUCTURA (REGISTRO_CUIT, CODIGO, CODIGO_MATERIA_PRIMA, CANTIDAD) VALUES (@REGISTRO_CUIT, @CODIGO, @MP, @CANTIDAD)",
+                        "@CODIGO", codigo, "@MP", codigo_materia_prima, "@CANTIDAD", cantidad)
+    End Sub
+
+    ''' <summary>Sets how much of the raw material one unit of the item takes.</summary>
+    Public Shared Sub UPDATE(ByVal trs As SqlClient.SqlTransaction, ByVal codigo As String, ByVal codigo_materia_prima As String, ByVal cantidad As Decimal)
+        EJECUTAR_VENTAS(trs, "UPDATE TABLA_ITEMS_VENTA_ESTRUCTURA SET CANTIDAD = @CANTIDAD WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO AND CODIGO_MATERIA_PRIMA = @MP",
+                        "@CODIGO", codigo, "@MP", codigo_materia_prima, "@CANTIDAD", cantidad)
+    End Sub
+
+    ''' <summary>Takes the raw material out of the item's structure.</summary>
+    Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal codigo As String, ByVal codigo_materia_prima As String)
+        EJECUTAR_VENTAS(trs, "DELETE FROM TABLA_ITEMS_VENTA_ESTRUCTURA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO AND CODIGO_MATERIA_PRIMA = @MP",
+                        "@CODIGO", codigo, "@MP", codigo_materia_prima)
+    End Sub
 End Class

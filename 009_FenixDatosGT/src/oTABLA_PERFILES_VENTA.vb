@@ -103,4 +103,9 @@ Public Class oTABLA_PERFILES_VENTA
             cmd.ExecuteNonQuery()
         End Using
     End Sub
+
+    ''' <summary>Deletes one of the company's sales profiles, in a transaction of its own.</summary>
+    Public Shared Sub DELETE(ByVal registro As Integer)
+        EJECUTAR_VENTAS_SOLO("DELETE FROM TABLA_PERFILES_VENTAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO", registro)
+    End Sub
 End Class

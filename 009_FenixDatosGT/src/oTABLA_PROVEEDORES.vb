@@ -237,6 +237,11 @@ Public Class oTABLA_PROVEEDORES
              - SELECT_TOTAL_COMPRAS_FACTURAS_IMPORTE_OTROS_CREDITOS(numero, fecha_desde, fecha_hasta)
     End Function
 
+    ''' <summary>The current-account balance over the supplier's whole history.</summary>
+    Public Shared Function SELECT_SALDO_CTACTE(ByVal numero As Integer) As Decimal
+        Return SELECT_SALDO_CTACTE(numero, Nothing, Nothing)
+    End Function
+
     ''' <summary>What is still owed on the current-account invoices: total less paid less other credits.</summary>
     Public Shared Function SELECT_SALDO_DEUDA_COMPRAS_FACTURAS(ByVal numero As Integer, ByVal fecha_desde As Date, ByVal fecha_hasta As Date) As Decimal
         Return SUMA_FACTURAS("ISNULL(COMPRAS_FACTURAS.IMPORTE_TOTAL, 0) - ISNULL(COMPRAS_FACTURAS.IMPORTE_PAGADO, 0) - ISNULL(COMPRAS_FACTURAS.IMPORTE_OTROS_CREDITOS, 0)", numero, "COMPRAS_FACTURAS.FECHA_CONTABLE", fecha_desde, fecha_hasta)

@@ -124,7 +124,7 @@ Public Class oVENTAS_FACTURAS
     ''' <summary>
     ''' Vouchers with, besides their own columns, SIGNO (1, or -1 for credit notes),
     ''' DESCRIPCION_TIPO_COMPROBANTE, DESCRIPCION_CORTA_TIPO_COMPROBANTE, DESCRIPCION_TIPO_DOCUMENTO,
-    ''' DESCRIPCION_CONDICION_VENTA, SIGNO_MONEDA, NOMBRE_CLIENTE, and the amounts signed as MONTO_x
+    ''' DESCRIPCION_CONDICION_VENTA, DESCRIPCION_CONDICION_IVA, DESCRIPCION_CORTA_CONDICION_IVA, SIGNO_MONEDA, NOMBRE_CLIENTE, and the amounts signed as MONTO_x
     ''' (MONTO_SALDO = total less paid less other credits). A conversion that names the local
     ''' currency (A_PESOS, MONEDA_LOCAL, desdeLaBaseAPeso ...) gives MONTO_x times COTIZACION_MONEDA;
     ''' the others keep the voucher's own currency. Callers add WHERE on VENTAS_FACTURAS columns or
@@ -140,12 +140,14 @@ Public Class oVENTAS_FACTURAS
         Return "SELECT VENTAS_FACTURAS.*, ISNULL(TIPOS_COMPROBANTE.SIGNO, 1) AS SIGNO, TIPOS_COMPROBANTE.DESCRIPCION AS DESCRIPCION_TIPO_COMPROBANTE, " &
                "TIPOS_COMPROBANTE.DESCRIPCION_CORTA AS DESCRIPCION_CORTA_TIPO_COMPROBANTE, TIPOS_DOCUMENTO.DESCRIPCION AS DESCRIPCION_TIPO_DOCUMENTO, " &
                "TIPOS_CONDICION_VENTA.DESCRIPCION AS DESCRIPCION_CONDICION_VENTA, TIPOS_MONEDA.SIGNO AS SIGNO_MONEDA, VENTAS_FACTURAS.NOMBRE AS NOMBRE_CLIENTE, " &
+               "TIPOS_CONDICION_IVA_CLIENTES.DESCRIPCION AS DESCRIPCION_CONDICION_IVA, TIPOS_CONDICION_IVA_CLIENTES.DESCRIPCION_CORTA AS DESCRIPCION_CORTA_CONDICION_IVA, " &
                montos & ", " & factor & " * (ISNULL(VENTAS_FACTURAS.IMPORTE_TOTAL, 0) - ISNULL(VENTAS_FACTURAS.IMPORTE_PAGADO, 0) - ISNULL(VENTAS_FACTURAS.IMPORTE_OTROS_CREDITOS, 0)) AS MONTO_SALDO " &
                "FROM VENTAS_FACTURAS " &
                "LEFT JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = VENTAS_FACTURAS.TIPO_COMPROBANTE " &
                "LEFT JOIN TIPOS_DOCUMENTO ON TIPOS_DOCUMENTO.TIPO = VENTAS_FACTURAS.TIPO_DOCUMENTO " &
                "LEFT JOIN TIPOS_CONDICION_VENTA ON TIPOS_CONDICION_VENTA.TIPO = VENTAS_FACTURAS.CONDICION_VENTA " &
-               "LEFT JOIN TIPOS_MONEDA ON TIPOS_MONEDA.TIPO = VENTAS_FACTURAS.TIPO_MONEDA"
+               "LEFT JOIN TIPOS_MONEDA ON TIPOS_MONEDA.TIPO = VENTAS_FACTURAS.TIPO_MONEDA " &
+               "LEFT JOIN TIPOS_CONDICION_IVA_CLIENTES ON TIPOS_CONDICION_IVA_CLIENTES.TIPO = VENTAS_FACTURAS.CONDICION_IVA"
     End Function
 
     ''' <summary>Same text as SQL, under the name some callers use.</summary>
@@ -875,5 +877,60 @@ Public Class oVENTAS_FACTURAS
                      "@NUMERO_LOCAL", numero_local_destino, "@REGISTRO", registro)
         End If
         Return registro
+    End Function
+
+    '----------------------------------------------------------------------------------------------
+    ' Cost of goods sold
+    '----------------------------------------------------------------------------------------------
+
+    ''' <summary>First day of the month and first day of the next (the period's half-open date range).</summary>
+    Private Shared Function PERIODO(ByVal anio As Integer, ByVal mes As Integer) As Date()
+        Dim desde As New Date(anio, mes, 1)
+        Return {desde, desde.AddMonths(1)}
+    End Function
+
+    ''' <summary>
+    ''' Books the cost of the goods sold by the point of sale (NUMERO1) in the month: one cost entry of
+    ''' type Factura_ventas per line with an item of each voucher not voided, pointing back at the voucher
+    ''' (NUMERO_LOCAL_MOVIMIENTO / REGISTRO_MOVIMIENTO), its quantity times the line's purchase price,
+    ''' signed as the voucher type signs it (credit notes take the cost back), charged to registro_cuenta_costo.
+    ''' DELETE_ASIENTOS_COSTOS first, so that a month booked again is not counted twice.
+    ''' </summary>
+    Public Shared Sub INSERT_ASIENTOS_COSTOS(ByVal trs As SqlClient.SqlTransaction, ByVal punto_venta As Integer, ByVal anio As Integer, ByVal mes As Integer, ByVal registro_cuenta_costo As Integer)
+        Dim p() As Date = PERIODO(anio, mes)
+        Dim filas As DataTable = mDatosSQL.TABLA(trs, "SELECT VENTAS_FACTURAS.NUMERO_LOCAL, VENTAS_FACTURAS.REGISTRO, VENTAS_FACTURAS.FECHA, VENTAS_FACTURAS.LETRA, VENTAS_FACTURAS.NUMERO1, VENTAS_FACTURAS.NUMERO2, " &
+                                                 "TIPOS_COMPROBANTE.DESCRIPCION AS DESCRIPCION_TIPO_COMPROBANTE, ISNULL(TIPOS_COMPROBANTE.SIGNO, 1) AS SIGNO, VENTAS_FACTURAS_ITEMS.CODIGO, VENTAS_FACTURAS_ITEMS.DESCRIPCION, VENTAS_FACTURAS_ITEMS.UNIDAD_MEDIDA, " &
+                                                 "VENTAS_FACTURAS_ITEMS.CANTIDAD, VENTAS_FACTURAS_ITEMS.PRECIO_COMPRA FROM VENTAS_FACTURAS_ITEMS INNER JOIN VENTAS_FACTURAS ON VENTAS_FACTURAS.REGISTRO_CUIT = VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT " &
+                                                 "AND VENTAS_FACTURAS.NUMERO_LOCAL = VENTAS_FACTURAS_ITEMS.NUMERO_LOCAL AND VENTAS_FACTURAS.REGISTRO = VENTAS_FACTURAS_ITEMS.REGISTRO LEFT JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = VENTAS_FACTURAS.TIPO_COMPROBANTE " &
+                                                 "WHERE VENTAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND VENTAS_FACTURAS.NUMERO1 = @PUNTO_VENTA AND VENTAS_FACTURAS.FECHA >= @DESDE AND VENTAS_FACTURAS.FECHA < @HASTA " &
+                                                 "AND ISNULL(VENTAS_FACTURAS.ANULADO, 0) = 0 AND ISNULL(VENTAS_FACTURAS_ITEMS.CODIGO, '') <> '' AND ISNULL(VENTAS_FACTURAS_ITEMS.CANTIDAD, 0) <> 0 " &
+                                                 "ORDER BY VENTAS_FACTURAS.FECHA, VENTAS_FACTURAS.NUMERO_LOCAL, VENTAS_FACTURAS.REGISTRO, VENTAS_FACTURAS_ITEMS.RENGLON",
+                                                 "@REGISTRO_CUIT", REGISTRO_CUIT, "@PUNTO_VENTA", punto_venta, "@DESDE", p(0), "@HASTA", p(1))
+        For Each f As DataRow In filas.Rows
+            Dim cantidad As Decimal = mDatosSQL.A_DECIMAL(f("SIGNO")) * mDatosSQL.A_DECIMAL(f("CANTIDAD"))
+            oASIENTOS_COSTOS_CONCEPTOS.INSERT_MOVIMIENTO(trs, TiposMovimientosAsientosCostosConceptosENUM.Factura_ventas, mDatosSQL.A_ENTERO(f("NUMERO_LOCAL")), mDatosSQL.A_ENTERO(f("REGISTRO")), mDatosSQL.A_FECHA(f("FECHA")),
+                                                         mDatosSQL.A_TEXTO(f("LETRA")), mDatosSQL.A_ENTERO(f("NUMERO1")), mDatosSQL.A_ENTERO(f("NUMERO2")), mDatosSQL.A_TEXTO(f("DESCRIPCION_TIPO_COMPROBANTE")), Integer.MinValue, "",
+                                                         registro_cuenta_costo, TiposConceptoCostoENUM.Sin_concepto, mDatosSQL.A_TEXTO(f("CODIGO")), mDatosSQL.A_TEXTO(f("DESCRIPCION")), mDatosSQL.A_TEXTO(f("UNIDAD_MEDIDA")),
+                                                         cantidad, Math.Round(cantidad * mDatosSQL.A_DECIMAL(f("PRECIO_COMPRA")), 2))
+        Next
+    End Sub
+
+    ''' <summary>Removes the cost-of-goods-sold entries (and their distributions) of the vouchers of the point of sale in the month, voided ones included.</summary>
+    Public Shared Sub DELETE_ASIENTOS_COSTOS(ByVal trs As SqlClient.SqlTransaction, ByVal punto_venta As Integer, ByVal anio As Integer, ByVal mes As Integer)
+        Dim p() As Date = PERIODO(anio, mes)
+        Dim filas As DataTable = mDatosSQL.TABLA(trs, "SELECT ASIENTOS_COSTOS_CONCEPTOS.NUMERO_LOCAL, ASIENTOS_COSTOS_CONCEPTOS.REGISTRO FROM ASIENTOS_COSTOS_CONCEPTOS INNER JOIN VENTAS_FACTURAS ON VENTAS_FACTURAS.REGISTRO_CUIT = ASIENTOS_COSTOS_CONCEPTOS.REGISTRO_CUIT " &
+                                                 "AND VENTAS_FACTURAS.NUMERO_LOCAL = ASIENTOS_COSTOS_CONCEPTOS.NUMERO_LOCAL_MOVIMIENTO AND VENTAS_FACTURAS.REGISTRO = ASIENTOS_COSTOS_CONCEPTOS.REGISTRO_MOVIMIENTO " &
+                                                 "WHERE ASIENTOS_COSTOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND ASIENTOS_COSTOS_CONCEPTOS.TIPO_MOVIMIENTO = @TIPO AND VENTAS_FACTURAS.NUMERO1 = @PUNTO_VENTA AND VENTAS_FACTURAS.FECHA >= @DESDE AND VENTAS_FACTURAS.FECHA < @HASTA",
+                                                 "@REGISTRO_CUIT", REGISTRO_CUIT, "@TIPO", CByte(TiposMovimientosAsientosCostosConceptosENUM.Factura_ventas), "@PUNTO_VENTA", punto_venta, "@DESDE", p(0), "@HASTA", p(1))
+        For Each f As DataRow In filas.Rows
+            oASIENTOS_COSTOS_CONCEPTOS.DELETE(trs, CByte(f("NUMERO_LOCAL")), CInt(f("REGISTRO")))
+        Next
+    End Sub
+
+    ''' <summary>The item code of one line (VENTAS_FACTURAS_ITEMS) of the voucher; "" when the line or its code is missing.</summary>
+    Public Shared Function SELECT_ITEMS_CODIGO(ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer) As String
+        Dim o As Object = ESCALAR_VENTAS("SELECT CODIGO FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", Nothing,
+                                         "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon)
+        Return If(o Is Nothing, "", o.ToString)
     End Function
 End Class

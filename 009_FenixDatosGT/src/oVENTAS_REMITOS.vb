@@ -348,4 +348,36 @@ Public Class oVENTAS_REMITOS
             "NUMERO_ESTABLECIMIENTO", If(numero_establecimiento = 0 OrElse numero_establecimiento = Short.MinValue, Nothing, CObj(numero_establecimiento)), "ANULADO", anulado,
             "F_MODI", Date.Now, "USUARIO", If(USUARIO, "")}
     End Function
+
+    ''' <summary>Sets how much of a line of the delivery note was cancelled (replacing the earlier amount), with the reason.</summary>
+    Public Shared Sub UPDATE_CANTIDAD_RECHAZADO(ByVal trs As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer, ByVal cantidad_rechazado As Decimal, ByVal observaciones As String)
+        EJECUTAR_VENTAS(trs, "UPDATE VENTAS_REMITOS_ITEMS SET CANTIDAD_RECHAZADO = @CANTIDAD, OBSERVACIONES = @OBSERVACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON",
+                        "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon, "@CANTIDAD", cantidad_rechazado, "@OBSERVACIONES", If(observaciones, ""))
+    End Sub
+
+    ''' <summary>
+    ''' Books the lines of a consumption delivery note as cost entries of type Remito_consumo_producto
+    ''' that point back at it (quantity, and its amount at the line's purchase price), and gives each
+    ''' whole to the cost centre (distributions of type Remito_venta). Run again for the same note, the
+    ''' entries it made before are replaced.
+    ''' </summary>
+    Public Shared Sub INSERT_ASIENTOS_COSTOS_DESTINOS(ByVal trs As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal registro_centro_costo As Integer)
+        oASIENTOS_COSTOS_CONCEPTOS.DELETE_MOVIMIENTO(trs, TiposMovimientosAsientosCostosConceptosENUM.Remito_consumo_producto, numero_local, registro)
+        Dim filas As DataTable = mDatosSQL.TABLA(trs, "SELECT VENTAS_REMITOS.FECHA, VENTAS_REMITOS.LETRA, VENTAS_REMITOS.NUMERO1, VENTAS_REMITOS.NUMERO2, VENTAS_REMITOS.DESCRIPCION AS DESCRIPCION_REMITO, VENTAS_REMITOS_ITEMS.CODIGO, VENTAS_REMITOS_ITEMS.DESCRIPCION, " &
+                                                 "VENTAS_REMITOS_ITEMS.UNIDAD_MEDIDA, VENTAS_REMITOS_ITEMS.CANTIDAD, VENTAS_REMITOS_ITEMS.PRECIO_NETO_COMPRA FROM VENTAS_REMITOS_ITEMS INNER JOIN VENTAS_REMITOS ON VENTAS_REMITOS.REGISTRO_CUIT = VENTAS_REMITOS_ITEMS.REGISTRO_CUIT " &
+                                                 "AND VENTAS_REMITOS.NUMERO_LOCAL = VENTAS_REMITOS_ITEMS.NUMERO_LOCAL AND VENTAS_REMITOS.REGISTRO = VENTAS_REMITOS_ITEMS.REGISTRO WHERE VENTAS_REMITOS_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT " &
+                                                 "AND VENTAS_REMITOS_ITEMS.NUMERO_LOCAL = @NUMERO_LOCAL AND VENTAS_REMITOS_ITEMS.REGISTRO = @REGISTRO AND ISNULL(VENTAS_REMITOS_ITEMS.CANTIDAD, 0) <> 0 ORDER BY VENTAS_REMITOS_ITEMS.RENGLON",
+                                                 "@REGISTRO_CUIT", REGISTRO_CUIT, "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro)
+        For Each f As DataRow In filas.Rows
+            Dim cantidad As Decimal = mDatosSQL.A_DECIMAL(f("CANTIDAD"))
+            Dim importe As Decimal = Math.Round(cantidad * mDatosSQL.A_DECIMAL(f("PRECIO_NETO_COMPRA")), 2)
+            Dim descripcion As String = mDatosSQL.A_TEXTO(f("DESCRIPCION_REMITO"))
+            Dim concepto As Integer = oASIENTOS_COSTOS_CONCEPTOS.INSERT_MOVIMIENTO(trs, TiposMovimientosAsientosCostosConceptosENUM.Remito_consumo_producto, numero_local, registro, mDatosSQL.A_FECHA(f("FECHA")), mDatosSQL.A_TEXTO(f("LETRA")),
+                                                                                  mDatosSQL.A_ENTERO(f("NUMERO1")), mDatosSQL.A_ENTERO(f("NUMERO2")), descripcion, Integer.MinValue, "", Integer.MinValue, TiposConceptoCostoENUM.Sin_concepto,
+                                                                                  mDatosSQL.A_TEXTO(f("CODIGO")), mDatosSQL.A_TEXTO(f("DESCRIPCION")), mDatosSQL.A_TEXTO(f("UNIDAD_MEDIDA")), cantidad, importe)
+            oASIENTOS_COSTOS_DESTINOS.INSERT_MOVIMIENTO(trs, P_NUMERO_LOCAL, concepto, TiposMovimientosAsientosCostosDestinosENUM.Remito_venta, numero_local, registro, mDatosSQL.A_FECHA(f("FECHA")), mDatosSQL.A_ENTERO(f("NUMERO1")), mDatosSQL.A_ENTERO(f("NUMERO2")),
+                                                        descripcion, registro_centro_costo, cantidad, importe)
+            oASIENTOS_COSTOS_CONCEPTOS.UPDATE_CANTIDAD_DESTINADOS(trs, P_NUMERO_LOCAL, concepto)
+        Next
+    End Sub
 End Class

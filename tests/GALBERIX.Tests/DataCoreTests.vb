@@ -234,7 +234,7 @@ Public Class DataCoreDatabaseTests
         EnTransaccion(Sub(trs)
                           For Each tipo As Type In GetType(mDB).Assembly.GetExportedTypes().Where(Function(t) t.Name.StartsWith("oTIPOS_"))
                               Dim crear = If(tipo.GetMethod("CREATE", New Type() {GetType(SqlTransaction)}), tipo.GetMethod("CREATE_TIPOS_DOCUMENTO"))
-                              crear.Invoke(Nothing, New Object() {trs})
+                              If crear IsNot Nothing Then crear.Invoke(Nothing, New Object() {trs})
                           Next
                           oTABLA_CONSTANTES.CREATE(trs)
                           oTABLA_LOCALES.CREATE(trs)

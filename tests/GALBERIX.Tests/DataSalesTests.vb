@@ -22,6 +22,7 @@ Public Class DataSalesDatabaseTests
         EnTransaccion(Sub(trs)
                           oTABLA_CUITS.CREATE(trs)
                           oTIPOS_PORCENTAJE_IVA.CREATE(trs)
+                          oTIPOS_CONDICION_IVA_CLIENTE.CREATE(trs)
                           oTIPOS_COMPROBANTE.CREATE(trs)
                           oTIPOS_COMPROBANTE.INICIALIZA(trs)
                           oTABLA_PUNTOS_VENTA.CREATE(trs)

@@ -1,6 +1,6 @@
 ' Tests of the stock, cost and other data classes of 009 (Fenix_Datos_GT) against the SQL Server stand-in
 ' (127.0.0.1:1433): what a stock movement does to the stock per warehouse, lot and date, how a cost entry is
-' distributed over cost centres, the cost-centre tree, the point-of-sale keys and the removal of a sales tax.
+' distributed over cost centres, the cost entries made from sales and purchase vouchers (linked back to them), the cost-centre tree, the point-of-sale keys and the removal of a sales tax.
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT
 Imports Xunit
@@ -226,4 +226,100 @@ Public Class DataStockDatabaseTests
         End Using
     End Sub
 
+
+    Private Shared Sub Ejecutar(ByVal trs As SqlTransaction, ByVal sql As String)
+        Using cmd As New SqlCommand(sql, trs.Connection, trs)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Filas(ByVal sql As String) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(sql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    <Fact>
+    Public Sub El_costo_de_mercaderia_vendida_queda_ligado_a_cada_comprobante_del_punto_de_venta_y_mes()
+        EnTransaccion(Sub(trs)
+                          oTIPOS_COMPROBANTE.CREATE(trs)
+                          oVENTAS_FACTURAS.CREATE(trs)
+                          oVENTAS_FACTURAS_ITEMS.CREATE(trs)
+                          ' point of sale 3, March 2024: an invoice, a credit note and a voided invoice; then point of sale 4 and April
+                          For Each f In {"1, 6, 3, '20240310', 0", "2, 11, 3, '20240320', 0", "3, 6, 3, '20240315', 1", "4, 6, 4, '20240310', 0", "5, 6, 3, '20240402', 0"}
+                              Dim v() As String = f.Split(","c)
+                              Ejecutar(trs, "INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, FECHA, ANULADO) VALUES (3, 0, " & v(0) & ", " & v(1) & ", 'B', " & v(2) & ", " & v(0) & ", " & v(3) & ", " & v(4) & ")")
+                              Ejecutar(trs, "INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CANTIDAD, PRECIO_COMPRA) VALUES (3, 0, " & v(0) & ", 1, 'A', 'YERBA', 'KG', 2, 10)")
+                          Next
+                      End Sub)
+        For vez As Integer = 1 To 2
+            ' booking the month again replaces what was booked
+            EnTransaccion(Sub(trs)
+                              oVENTAS_FACTURAS.DELETE_ASIENTOS_COSTOS(trs, 3, 2024, 3)
+                              oVENTAS_FACTURAS.INSERT_ASIENTOS_COSTOS(trs, 3, 2024, 3, 7)
+                          End Sub)
+            Dim dt As DataTable = Filas("SELECT NUMERO_LOCAL_MOVIMIENTO, REGISTRO_MOVIMIENTO, TIPO_MOVIMIENTO, REGISTRO_CUENTA_COSTO, CODIGO_CONCEPTO, CANTIDAD, IMPORTE FROM ASIENTOS_COSTOS_CONCEPTOS ORDER BY REGISTRO_MOVIMIENTO")
+            Assert.Equal(2, dt.Rows.Count)
+            Assert.Equal({1, 2}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("REGISTRO_MOVIMIENTO"))).ToArray())
+            Assert.All(dt.Rows.Cast(Of DataRow), Sub(r)
+                                                     Assert.Equal(0, CInt(r("NUMERO_LOCAL_MOVIMIENTO")))
+                                                     Assert.Equal(CInt(mTiposGeneral.TiposMovimientosAsientosCostosConceptosENUM.Factura_ventas), CInt(r("TIPO_MOVIMIENTO")))
+                                                     Assert.Equal(7, CInt(r("REGISTRO_CUENTA_COSTO")))
+                                                 End Sub)
+            ' the credit note takes the cost back
+            Assert.Equal({2D, -2D}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("CANTIDAD"))).ToArray())
+            Assert.Equal({20D, -20D}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("IMPORTE"))).ToArray())
+        Next
+        EnTransaccion(Sub(trs) oVENTAS_FACTURAS.DELETE_ASIENTOS_COSTOS(trs, 3, 2024, 3))
+        Assert.Equal(0, Filas("SELECT * FROM ASIENTOS_COSTOS_CONCEPTOS").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Un_gasto_de_factura_de_compra_se_destina_al_centro_sin_tocar_lo_destinado_a_mano()
+        Dim centro_a As Integer = EnTransaccion(Function(trs) oTABLA_CENTROS_COSTO.INSERT(trs, "01", "PLANTA", Integer.MinValue, True, mTiposGeneral.TiposCentroCostoENUM.NINGUNO))
+        Dim centro_b As Integer = EnTransaccion(Function(trs) oTABLA_CENTROS_COSTO.INSERT(trs, "02", "ADMINISTRACION", Integer.MinValue, True, mTiposGeneral.TiposCentroCostoENUM.NINGUNO))
+        EnTransaccion(Sub(trs)
+                          oTIPOS_COMPROBANTE.CREATE(trs)
+                          oCOMPRAS_FACTURAS.CREATE(trs)
+                          oCOMPRAS_FACTURAS_ITEMS.CREATE(trs)
+                          oTABLA_CONCEPTOS_GASTOS.CREATE(trs)
+                          Ejecutar(trs, "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, REGISTRO_CUENTA_COSTO) VALUES (3, 'FLETE', 'FLETES', 9)")
+                          Ejecutar(trs, "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE) VALUES (3, 1, '20240305', 5, 'A', 2, 77, 40, 'TRANSPORTES SA')")
+                          ' an expense line and a goods line
+                          Ejecutar(trs, "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CANTIDAD, IMPORTE_GRAVADO) VALUES (3, 1, 1, 2, 'FLETE', 'FLETE A PLANTA', 'VJ', 10, 100)")
+                          Ejecutar(trs, "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CANTIDAD, IMPORTE_GRAVADO) VALUES (3, 1, 2, 1, 'A', 'YERBA', 'KG', 5, 50)")
+                      End Sub)
+        EnTransaccion(Sub(trs) oCOMPRAS_FACTURAS.INSERT_ASIENTOS_COSTOS_DESTINOS(trs, 1, centro_a))
+
+        Dim conceptos As DataTable = Filas("SELECT REGISTRO, REGISTRO_MOVIMIENTO, REGISTRO_CUENTA_COSTO, CANTIDAD, IMPORTE, CANTIDAD_DESTINADOS_ORDENES_COMPRA FROM ASIENTOS_COSTOS_CONCEPTOS")
+        Assert.Equal(1, conceptos.Rows.Count)
+        Dim c As DataRow = conceptos.Rows(0)
+        Dim registro As Integer = CInt(c("REGISTRO"))
+        Assert.Equal(1, CInt(c("REGISTRO_MOVIMIENTO")))
+        Assert.Equal(9, CInt(c("REGISTRO_CUENTA_COSTO")))
+        Assert.Equal(100D, CDec(c("IMPORTE")))
+        Assert.Equal(10D, CDec(c("CANTIDAD_DESTINADOS_ORDENES_COMPRA")))
+        ' the expense line points at its entry
+        Assert.Equal(registro, CInt(Filas("SELECT REGISTRO_ASIENTOS_COSTOS_CONCEPTOS FROM COMPRAS_FACTURAS_ITEMS WHERE RENGLON = 1").Rows(0)(0)))
+
+        ' 4 of the 10 are given to the other centre by hand; choosing centre B for the voucher moves only the other 6
+        EnTransaccion(Sub(trs)
+                          oASIENTOS_COSTOS_DESTINOS.INSERT(trs, 0, registro, mTiposGeneral.TiposMovimientosAsientosCostosDestinosENUM.Manuales, #3/6/2024#, Integer.MinValue, Integer.MinValue, "", centro_a, 4D, 40D)
+                          oASIENTOS_COSTOS_CONCEPTOS.UPDATE_CANTIDAD_DESTINADOS(trs, 0, registro)
+                      End Sub)
+        EnTransaccion(Sub(trs) oCOMPRAS_FACTURAS.INSERT_ASIENTOS_COSTOS_DESTINOS(trs, 1, centro_b))
+        Dim destinos As DataTable = Filas("SELECT TIPO_MOVIMIENTO, REGISTRO_CENTRO_COSTO, CANTIDAD, IMPORTE, REGISTRO_MOVIMIENTO FROM ASIENTOS_COSTOS_DESTINOS ORDER BY TIPO_MOVIMIENTO")
+        Assert.Equal(2, destinos.Rows.Count)
+        Assert.Equal(centro_a, CInt(destinos.Rows(0)("REGISTRO_CENTRO_COSTO")))
+        Assert.Equal(4D, CDec(destinos.Rows(0)("CANTIDAD")))
+        Assert.Equal(CInt(mTiposGeneral.TiposMovimientosAsientosCostosDestinosENUM.Factura_compras), CInt(destinos.Rows(1)("TIPO_MOVIMIENTO")))
+        Assert.Equal(centro_b, CInt(destinos.Rows(1)("REGISTRO_CENTRO_COSTO")))
+        Assert.Equal(6D, CDec(destinos.Rows(1)("CANTIDAD")))
+        Assert.Equal(60D, CDec(destinos.Rows(1)("IMPORTE")))
+        Assert.Equal(1, CInt(destinos.Rows(1)("REGISTRO_MOVIMIENTO")))
+        Assert.Equal(1, Filas("SELECT * FROM ASIENTOS_COSTOS_CONCEPTOS").Rows.Count)
+        Assert.Equal(4D, Destinado(registro))
+    End Sub
 End Class

@@ -1,0 +1,93 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmArchivos_parametros_ventas_leyenda_cuenta_corriente
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtLeyenda_venta_cuenta_corriente = New System.Windows.Forms.TextBox()
+        Me.cmdAceptar = New System.Windows.Forms.Button()
+        Me.cmdCancelar = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(12, 18)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(48, 13)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Leyenda:"
+        '
+        'txtLeyenda_venta_cuenta_corriente
+        '
+        Me.txtLeyenda_venta_cuenta_corriente.Location = New System.Drawing.Point(200, 15)
+        Me.txtLeyenda_venta_cuenta_corriente.Name = "txtLeyenda_venta_cuenta_corriente"
+        Me.txtLeyenda_venta_cuenta_corriente.Size = New System.Drawing.Size(200, 60)
+        Me.txtLeyenda_venta_cuenta_corriente.TabIndex = 1
+        Me.txtLeyenda_venta_cuenta_corriente.Multiline = True
+        Me.txtLeyenda_venta_cuenta_corriente.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        '
+        'cmdAceptar
+        '
+        Me.cmdAceptar.Location = New System.Drawing.Point(306, 90)
+        Me.cmdAceptar.Name = "cmdAceptar"
+        Me.cmdAceptar.Size = New System.Drawing.Size(95, 32)
+        Me.cmdAceptar.TabIndex = 2
+        Me.cmdAceptar.Text = "&Aceptar"
+        Me.cmdAceptar.UseVisualStyleBackColor = True
+        '
+        'cmdCancelar
+        '
+        Me.cmdCancelar.Location = New System.Drawing.Point(407, 90)
+        Me.cmdCancelar.Name = "cmdCancelar"
+        Me.cmdCancelar.Size = New System.Drawing.Size(95, 32)
+        Me.cmdCancelar.TabIndex = 3
+        Me.cmdCancelar.Text = "&Cancelar"
+        Me.cmdCancelar.UseVisualStyleBackColor = True
+        '
+        'frmArchivos_parametros_ventas_leyenda_cuenta_corriente
+        '
+        Me.AcceptButton = Me.cmdAceptar
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdCancelar
+        Me.ClientSize = New System.Drawing.Size(520, 134)
+        Me.Controls.Add(Me.cmdCancelar)
+        Me.Controls.Add(Me.cmdAceptar)
+        Me.Controls.Add(Me.txtLeyenda_venta_cuenta_corriente)
+        Me.Controls.Add(Me.Label1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmArchivos_parametros_ventas_leyenda_cuenta_corriente"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "ARCHIVOS > PARAMETROS > LEYENDA DE VENTAS EN CUENTA CORRIENTE"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtLeyenda_venta_cuenta_corriente As System.Windows.Forms.TextBox
+    Friend WithEvents cmdAceptar As System.Windows.Forms.Button
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,10 @@
+''' <summary>
+''' Shows the observations the web service returned with an authorized electronic voucher. The caller adds the messages to ds.ERRORES (TIPO, CODIGO, DESCRIPCION) and shows
+''' the dialog; the grid is bound to that table.
+''' </summary>
+Public Class frmMovimientos_ventas_facturas_mostrar_fe_observaciones_FECAEResponse
+
+    Private Sub cmdCerrar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCerrar.Click
+        Me.Close()
+    End Sub
+End Class
