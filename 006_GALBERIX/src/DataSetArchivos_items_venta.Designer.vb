@@ -428,28 +428,28 @@ Partial Public Class DataSetArchivos_items_venta
             Me.columnTIPO_ACTUALIZACION_PRECIO = MyBase.Columns("TIPO_ACTUALIZACION_PRECIO")
         End Sub
 
-        Public Function FindByCODIGO(ByVal CODIGO As String) As TABLA_ITEMS_VENTA_PRECIOSRow
+        Public Function FindByCODIGO(ByVal CODIGO As Integer) As TABLA_ITEMS_VENTA_PRECIOSRow
             Return CType(Me.Rows.Find(New Object() {CODIGO}), TABLA_ITEMS_VENTA_PRECIOSRow)
         End Function
 
         Private Sub InitClass()
-            Me.columnCANTIDAD = New Global.System.Data.DataColumn("CANTIDAD", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCANTIDAD = New Global.System.Data.DataColumn("CANTIDAD", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD)
-            Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO)
             Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION)
             Me.columnDESCRIPCION_TIPO_ACTUALIZACION_PRECIO = New Global.System.Data.DataColumn("DESCRIPCION_TIPO_ACTUALIZACION_PRECIO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION_TIPO_ACTUALIZACION_PRECIO)
-            Me.columnFECHA = New Global.System.Data.DataColumn("FECHA", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnFECHA = New Global.System.Data.DataColumn("FECHA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA)
-            Me.columnPORCENTAJE_DIFERENCIAL = New Global.System.Data.DataColumn("PORCENTAJE_DIFERENCIAL", GetType(Single), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPORCENTAJE_DIFERENCIAL = New Global.System.Data.DataColumn("PORCENTAJE_DIFERENCIAL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPORCENTAJE_DIFERENCIAL)
-            Me.columnPORCENTAJE_UTILIDADES = New Global.System.Data.DataColumn("PORCENTAJE_UTILIDADES", GetType(Single), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPORCENTAJE_UTILIDADES = New Global.System.Data.DataColumn("PORCENTAJE_UTILIDADES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPORCENTAJE_UTILIDADES)
-            Me.columnPRECIO_FINAL = New Global.System.Data.DataColumn("PRECIO_FINAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPRECIO_FINAL = New Global.System.Data.DataColumn("PRECIO_FINAL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_FINAL)
-            Me.columnPRECIO_NETO = New Global.System.Data.DataColumn("PRECIO_NETO", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPRECIO_NETO = New Global.System.Data.DataColumn("PRECIO_NETO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_NETO)
             Me.columnTIPO_ACTUALIZACION_PRECIO = New Global.System.Data.DataColumn("TIPO_ACTUALIZACION_PRECIO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_ACTUALIZACION_PRECIO)
@@ -475,28 +475,28 @@ Partial Public Class DataSetArchivos_items_venta
             Me.tableTABLA_ITEMS_VENTA_PRECIOS = CType(Me.Table, TABLA_ITEMS_VENTA_PRECIOSDataTable)
         End Sub
 
-        Public Property CANTIDAD() As Decimal
+        Public Property CANTIDAD() As String
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.CANTIDADColumn), Decimal)
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.CANTIDADColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CANTIDAD' de la tabla 'TABLA_ITEMS_VENTA_PRECIOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.CANTIDADColumn) = value
             End Set
         End Property
 
-        Public Property CODIGO() As String
+        Public Property CODIGO() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.CODIGOColumn), String)
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.CODIGOColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CODIGO' de la tabla 'TABLA_ITEMS_VENTA_PRECIOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Integer)
                 Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.CODIGOColumn) = value
             End Set
         End Property
@@ -527,67 +527,67 @@ Partial Public Class DataSetArchivos_items_venta
             End Set
         End Property
 
-        Public Property FECHA() As Date
+        Public Property FECHA() As String
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.FECHAColumn), Date)
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.FECHAColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA' de la tabla 'TABLA_ITEMS_VENTA_PRECIOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Date)
+            Set(ByVal value As String)
                 Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.FECHAColumn) = value
             End Set
         End Property
 
-        Public Property PORCENTAJE_DIFERENCIAL() As Single
+        Public Property PORCENTAJE_DIFERENCIAL() As String
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PORCENTAJE_DIFERENCIALColumn), Single)
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PORCENTAJE_DIFERENCIALColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PORCENTAJE_DIFERENCIAL' de la tabla 'TABLA_ITEMS_VENTA_PRECIOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Single)
+            Set(ByVal value As String)
                 Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PORCENTAJE_DIFERENCIALColumn) = value
             End Set
         End Property
 
-        Public Property PORCENTAJE_UTILIDADES() As Single
+        Public Property PORCENTAJE_UTILIDADES() As String
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PORCENTAJE_UTILIDADESColumn), Single)
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PORCENTAJE_UTILIDADESColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PORCENTAJE_UTILIDADES' de la tabla 'TABLA_ITEMS_VENTA_PRECIOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Single)
+            Set(ByVal value As String)
                 Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PORCENTAJE_UTILIDADESColumn) = value
             End Set
         End Property
 
-        Public Property PRECIO_FINAL() As Decimal
+        Public Property PRECIO_FINAL() As String
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PRECIO_FINALColumn), Decimal)
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PRECIO_FINALColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PRECIO_FINAL' de la tabla 'TABLA_ITEMS_VENTA_PRECIOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PRECIO_FINALColumn) = value
             End Set
         End Property
 
-        Public Property PRECIO_NETO() As Double
+        Public Property PRECIO_NETO() As String
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PRECIO_NETOColumn), Double)
+                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PRECIO_NETOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PRECIO_NETO' de la tabla 'TABLA_ITEMS_VENTA_PRECIOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Double)
+            Set(ByVal value As String)
                 Me(Me.tableTABLA_ITEMS_VENTA_PRECIOS.PRECIO_NETOColumn) = value
             End Set
         End Property

@@ -201,15 +201,15 @@ Partial Public Class DataSetArchivos_tabla_items_venta_almacenes
             End Set
         End Property
 
-        Public Property FECHA_INVENTARIO() As Date
+        Public Property FECHA_INVENTARIO() As Object
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_ITEMS_VENTA_ALMACENES.FECHA_INVENTARIOColumn), Date)
+                    Return Me(Me.tableTABLA_ITEMS_VENTA_ALMACENES.FECHA_INVENTARIOColumn)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_INVENTARIO' de la tabla 'TABLA_ITEMS_VENTA_ALMACENES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Date)
+            Set(ByVal value As Object)
                 Me(Me.tableTABLA_ITEMS_VENTA_ALMACENES.FECHA_INVENTARIOColumn) = value
             End Set
         End Property

@@ -97,7 +97,7 @@ Partial Public Class DataSetArchivos_tesoreria_cotizaciones
         Private Sub InitClass()
             Me.columnCOTIZACION_STR = New Global.System.Data.DataColumn("COTIZACION_STR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCOTIZACION_STR)
-            Me.columnFECHA_COTIZACION = New Global.System.Data.DataColumn("FECHA_COTIZACION", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnFECHA_COTIZACION = New Global.System.Data.DataColumn("FECHA_COTIZACION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA_COTIZACION)
             Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO)
@@ -135,15 +135,15 @@ Partial Public Class DataSetArchivos_tesoreria_cotizaciones
             End Set
         End Property
 
-        Public Property FECHA_COTIZACION() As Date
+        Public Property FECHA_COTIZACION() As String
             Get
-                Try
-                    Return CType(Me(Me.tableCOTIZACIONES.FECHA_COTIZACIONColumn), Date)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_COTIZACION' de la tabla 'COTIZACIONES' es DBNull.", e)
-                End Try
+                If Me.IsNull(Me.tableCOTIZACIONES.FECHA_COTIZACIONColumn) Then
+                    Return String.Empty
+                Else
+                    Return CType(Me(Me.tableCOTIZACIONES.FECHA_COTIZACIONColumn), String)
+                End If
             End Get
-            Set(ByVal value As Date)
+            Set(ByVal value As String)
                 Me(Me.tableCOTIZACIONES.FECHA_COTIZACIONColumn) = value
             End Set
         End Property

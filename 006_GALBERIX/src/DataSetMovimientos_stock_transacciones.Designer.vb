@@ -182,7 +182,7 @@ Partial Public Class DataSetMovimientos_stock_transacciones
             Me.columnUNIDAD_MEDIDA = MyBase.Columns("UNIDAD_MEDIDA")
         End Sub
 
-        Public Function FindByRENGLON(ByVal RENGLON As Short) As RENGLONESRow
+        Public Function FindByRENGLON(ByVal RENGLON As Integer) As RENGLONESRow
             Return CType(Me.Rows.Find(New Object() {RENGLON}), RENGLONESRow)
         End Function
 
@@ -203,13 +203,13 @@ Partial Public Class DataSetMovimientos_stock_transacciones
             MyBase.Columns.Add(Me.columnNUMERO_ALMACEN)
             Me.columnNUMERO_LOTE = New Global.System.Data.DataColumn("NUMERO_LOTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_LOTE)
-            Me.columnNUMERO_PROVEEDOR = New Global.System.Data.DataColumn("NUMERO_PROVEEDOR", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_PROVEEDOR = New Global.System.Data.DataColumn("NUMERO_PROVEEDOR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_PROVEEDOR)
             Me.columnOBSERVACIONES = New Global.System.Data.DataColumn("OBSERVACIONES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnOBSERVACIONES)
             Me.columnPRECIO_COMPRA = New Global.System.Data.DataColumn("PRECIO_COMPRA", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_COMPRA)
-            Me.columnRENGLON = New Global.System.Data.DataColumn("RENGLON", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnRENGLON = New Global.System.Data.DataColumn("RENGLON", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnRENGLON)
             Me.columnTIPO_ITEM_STOCK = New Global.System.Data.DataColumn("TIPO_ITEM_STOCK", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_ITEM_STOCK)
@@ -341,15 +341,15 @@ Partial Public Class DataSetMovimientos_stock_transacciones
             End Set
         End Property
 
-        Public Property NUMERO_PROVEEDOR() As Integer
+        Public Property NUMERO_PROVEEDOR() As String
             Get
                 Try
-                    Return CType(Me(Me.tableRENGLONES.NUMERO_PROVEEDORColumn), Integer)
+                    Return CType(Me(Me.tableRENGLONES.NUMERO_PROVEEDORColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_PROVEEDOR' de la tabla 'RENGLONES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tableRENGLONES.NUMERO_PROVEEDORColumn) = value
             End Set
         End Property
@@ -380,15 +380,15 @@ Partial Public Class DataSetMovimientos_stock_transacciones
             End Set
         End Property
 
-        Public Property RENGLON() As Short
+        Public Property RENGLON() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tableRENGLONES.RENGLONColumn), Short)
+                    Return CType(Me(Me.tableRENGLONES.RENGLONColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'RENGLON' de la tabla 'RENGLONES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As Integer)
                 Me(Me.tableRENGLONES.RENGLONColumn) = value
             End Set
         End Property

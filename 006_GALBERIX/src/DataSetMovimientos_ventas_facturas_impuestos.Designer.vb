@@ -280,15 +280,15 @@ Partial Public Class DataSetMovimientos_ventas_facturas_impuestos
             End Set
         End Property
 
-        Public Property CODIGO() As String
+        Public Property CODIGO() As Object
             Get
                 Try
-                    Return CType(Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.CODIGOColumn), String)
+                    Return Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.CODIGOColumn)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CODIGO' de la tabla 'VENTAS_FACTURAS_IMPUESTOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Object)
                 Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.CODIGOColumn) = value
             End Set
         End Property
@@ -358,15 +358,15 @@ Partial Public Class DataSetMovimientos_ventas_facturas_impuestos
             End Set
         End Property
 
-        Public Property PORCENTAJE_IVA() As Decimal
+        Public Property PORCENTAJE_IVA() As Object
             Get
                 Try
-                    Return CType(Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.PORCENTAJE_IVAColumn), Decimal)
+                    Return Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.PORCENTAJE_IVAColumn)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PORCENTAJE_IVA' de la tabla 'VENTAS_FACTURAS_IMPUESTOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Object)
                 Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.PORCENTAJE_IVAColumn) = value
             End Set
         End Property
@@ -410,15 +410,15 @@ Partial Public Class DataSetMovimientos_ventas_facturas_impuestos
             End Set
         End Property
 
-        Public Property TIPO_JURISDICCION_IIBB() As Integer
+        Public Property TIPO_JURISDICCION_IIBB() As Object
             Get
                 Try
-                    Return CType(Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.TIPO_JURISDICCION_IIBBColumn), Integer)
+                    Return Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.TIPO_JURISDICCION_IIBBColumn)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_JURISDICCION_IIBB' de la tabla 'VENTAS_FACTURAS_IMPUESTOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As Object)
                 Me(Me.tableVENTAS_FACTURAS_IMPUESTOS.TIPO_JURISDICCION_IIBBColumn) = value
             End Set
         End Property

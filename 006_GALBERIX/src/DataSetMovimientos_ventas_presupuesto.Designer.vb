@@ -231,7 +231,7 @@ Partial Public Class DataSetMovimientos_ventas_presupuesto
         End Sub
 
         Private Sub InitClass()
-            Me.columnCANTIDAD = New Global.System.Data.DataColumn("CANTIDAD", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCANTIDAD = New Global.System.Data.DataColumn("CANTIDAD", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD)
             Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO)
@@ -239,17 +239,17 @@ Partial Public Class DataSetMovimientos_ventas_presupuesto
             MyBase.Columns.Add(Me.columnCODIGO_LISTA_PRECIOS)
             Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION)
-            Me.columnIMPORTE_BONIFICACION = New Global.System.Data.DataColumn("IMPORTE_BONIFICACION", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnIMPORTE_BONIFICACION = New Global.System.Data.DataColumn("IMPORTE_BONIFICACION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_BONIFICACION)
-            Me.columnIMPORTE_TOTAL = New Global.System.Data.DataColumn("IMPORTE_TOTAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnIMPORTE_TOTAL = New Global.System.Data.DataColumn("IMPORTE_TOTAL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_TOTAL)
-            Me.columnIMPUESTO_ICLYGN = New Global.System.Data.DataColumn("IMPUESTO_ICLYGN", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnIMPUESTO_ICLYGN = New Global.System.Data.DataColumn("IMPUESTO_ICLYGN", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPUESTO_ICLYGN)
-            Me.columnIMPUESTO_INTERNO_FIJO = New Global.System.Data.DataColumn("IMPUESTO_INTERNO_FIJO", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnIMPUESTO_INTERNO_FIJO = New Global.System.Data.DataColumn("IMPUESTO_INTERNO_FIJO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPUESTO_INTERNO_FIJO)
-            Me.columnIMPUESTO_TH = New Global.System.Data.DataColumn("IMPUESTO_TH", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnIMPUESTO_TH = New Global.System.Data.DataColumn("IMPUESTO_TH", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPUESTO_TH)
-            Me.columnPORCENTAJE_BONIFICACION = New Global.System.Data.DataColumn("PORCENTAJE_BONIFICACION", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPORCENTAJE_BONIFICACION = New Global.System.Data.DataColumn("PORCENTAJE_BONIFICACION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPORCENTAJE_BONIFICACION)
             Me.columnPORCENTAJE_IMPUESTO_INTERNO = New Global.System.Data.DataColumn("PORCENTAJE_IMPUESTO_INTERNO", GetType(Single), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPORCENTAJE_IMPUESTO_INTERNO)
@@ -257,7 +257,7 @@ Partial Public Class DataSetMovimientos_ventas_presupuesto
             MyBase.Columns.Add(Me.columnPORCENTAJE_IVA)
             Me.columnPRECIO_FINAL = New Global.System.Data.DataColumn("PRECIO_FINAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_FINAL)
-            Me.columnPRECIO_NETO = New Global.System.Data.DataColumn("PRECIO_NETO", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPRECIO_NETO = New Global.System.Data.DataColumn("PRECIO_NETO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_NETO)
             Me.columnPRECIO_TABLA_ITEMS = New Global.System.Data.DataColumn("PRECIO_TABLA_ITEMS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_TABLA_ITEMS)
@@ -265,7 +265,7 @@ Partial Public Class DataSetMovimientos_ventas_presupuesto
             MyBase.Columns.Add(Me.columnRENGLON)
             Me.columnTIPO_ITEM_STOCK = New Global.System.Data.DataColumn("TIPO_ITEM_STOCK", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_ITEM_STOCK)
-            Me.columnTIPO_PORCENTAJE_IVA = New Global.System.Data.DataColumn("TIPO_PORCENTAJE_IVA", GetType(Byte), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_PORCENTAJE_IVA = New Global.System.Data.DataColumn("TIPO_PORCENTAJE_IVA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_PORCENTAJE_IVA)
             Me.columnTIPO_UNIDAD_MEDIDA = New Global.System.Data.DataColumn("TIPO_UNIDAD_MEDIDA", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_UNIDAD_MEDIDA)
@@ -292,15 +292,15 @@ Partial Public Class DataSetMovimientos_ventas_presupuesto
             Me.tableITEMS = CType(Me.Table, ITEMSDataTable)
         End Sub
 
-        Public Property CANTIDAD() As Decimal
+        Public Property CANTIDAD() As String
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.CANTIDADColumn), Decimal)
+                    Return CType(Me(Me.tableITEMS.CANTIDADColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CANTIDAD' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me(Me.tableITEMS.CANTIDADColumn) = value
             End Set
         End Property
@@ -344,80 +344,80 @@ Partial Public Class DataSetMovimientos_ventas_presupuesto
             End Set
         End Property
 
-        Public Property IMPORTE_BONIFICACION() As Decimal
+        Public Property IMPORTE_BONIFICACION() As String
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.IMPORTE_BONIFICACIONColumn), Decimal)
+                    Return CType(Me(Me.tableITEMS.IMPORTE_BONIFICACIONColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'IMPORTE_BONIFICACION' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me(Me.tableITEMS.IMPORTE_BONIFICACIONColumn) = value
             End Set
         End Property
 
-        Public Property IMPORTE_TOTAL() As Decimal
+        Public Property IMPORTE_TOTAL() As String
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.IMPORTE_TOTALColumn), Decimal)
+                    Return CType(Me(Me.tableITEMS.IMPORTE_TOTALColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'IMPORTE_TOTAL' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me(Me.tableITEMS.IMPORTE_TOTALColumn) = value
             End Set
         End Property
 
-        Public Property IMPUESTO_ICLYGN() As String
+        Public Property IMPUESTO_ICLYGN() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.IMPUESTO_ICLYGNColumn), String)
+                    Return CType(Me(Me.tableITEMS.IMPUESTO_ICLYGNColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'IMPUESTO_ICLYGN' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Decimal)
                 Me(Me.tableITEMS.IMPUESTO_ICLYGNColumn) = value
             End Set
         End Property
 
-        Public Property IMPUESTO_INTERNO_FIJO() As Boolean
+        Public Property IMPUESTO_INTERNO_FIJO() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.IMPUESTO_INTERNO_FIJOColumn), Boolean)
+                    Return CType(Me(Me.tableITEMS.IMPUESTO_INTERNO_FIJOColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'IMPUESTO_INTERNO_FIJO' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Decimal)
                 Me(Me.tableITEMS.IMPUESTO_INTERNO_FIJOColumn) = value
             End Set
         End Property
 
-        Public Property IMPUESTO_TH() As String
+        Public Property IMPUESTO_TH() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.IMPUESTO_THColumn), String)
+                    Return CType(Me(Me.tableITEMS.IMPUESTO_THColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'IMPUESTO_TH' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Decimal)
                 Me(Me.tableITEMS.IMPUESTO_THColumn) = value
             End Set
         End Property
 
-        Public Property PORCENTAJE_BONIFICACION() As Double
+        Public Property PORCENTAJE_BONIFICACION() As String
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.PORCENTAJE_BONIFICACIONColumn), Double)
+                    Return CType(Me(Me.tableITEMS.PORCENTAJE_BONIFICACIONColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PORCENTAJE_BONIFICACION' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Double)
+            Set(ByVal value As String)
                 Me(Me.tableITEMS.PORCENTAJE_BONIFICACIONColumn) = value
             End Set
         End Property
@@ -461,15 +461,15 @@ Partial Public Class DataSetMovimientos_ventas_presupuesto
             End Set
         End Property
 
-        Public Property PRECIO_NETO() As Double
+        Public Property PRECIO_NETO() As String
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.PRECIO_NETOColumn), Double)
+                    Return CType(Me(Me.tableITEMS.PRECIO_NETOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PRECIO_NETO' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Double)
+            Set(ByVal value As String)
                 Me(Me.tableITEMS.PRECIO_NETOColumn) = value
             End Set
         End Property
@@ -513,15 +513,15 @@ Partial Public Class DataSetMovimientos_ventas_presupuesto
             End Set
         End Property
 
-        Public Property TIPO_PORCENTAJE_IVA() As Byte
+        Public Property TIPO_PORCENTAJE_IVA() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tableITEMS.TIPO_PORCENTAJE_IVAColumn), Byte)
+                    Return CType(Me(Me.tableITEMS.TIPO_PORCENTAJE_IVAColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_PORCENTAJE_IVA' de la tabla 'ITEMS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Byte)
+            Set(ByVal value As Integer)
                 Me(Me.tableITEMS.TIPO_PORCENTAJE_IVAColumn) = value
             End Set
         End Property

@@ -89,7 +89,7 @@ Public Class frmHerramientas_recuperar_tique_fiscal_grabar
 
         ' The duplicate check runs before the confirmation prompt, so a receipt already in the
         ' sales invoices is refused without asking.
-        If oVENTAS_FACTURAS.EXISTE(FECHA, TIPO_COMPROBANTE, NUMERO1, NUMERO2) = True Then
+        If oVENTAS_FACTURAS.EXISTE(TIPO_COMPROBANTE, NUMERO1, NUMERO2, FECHA.Year) = True Then
             oMessageBox.MostrarError("Imposible completar la operación ya que se encontró el comprobante y esta acción dejaría el registro duplicado.", "HERRAMIENTAS > RECUPERAR TIQUE > Recupear", "Consulte al soporte técnico del software.", Nothing)
             Exit Sub
         End If

@@ -115,7 +115,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     ' The header borders span exactly the number of columns the query returned.
                     With .Range(.Cells(PosFila, 1), .Cells(PosFila, Dt.Columns.Count))
                         .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
-                        With .Borders.Item(Excel.XlBordersIndex.xlEdgeTop)
+                        With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                         End With
@@ -271,7 +271,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
 
                 With .Range(.Cells(PosFila, 1), .Cells(PosFila, Dt.Columns.Count))
                     .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
-                    With .Borders.Item(Excel.XlBordersIndex.xlEdgeTop)
+                    With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                     End With

@@ -118,7 +118,7 @@ Partial Public Class frmMovimientos_compras_facturas
         End If
 
         '----------------------------------------------------------
-        If oCOMPRAS_FACTURAS.SELECT_TIPO_FORMA_EMISION(REGISTRO) = Module2.TiposFormaEmisionFacturaCompraENUM.DESDE_COMPROBANTE Then
+        If oCOMPRAS_FACTURAS.SELECT_TIPO_FORMA_EMISION(REGISTRO) = Fenix_Datos_GT.Module2.TiposFormaEmisionFacturaCompraENUM.DESDE_COMPROBANTE Then
             If oTIPOS_COMPROBANTE.SELECT_DISCRIMINA_IVA(oCOMPRAS_FACTURAS.SELECT_TIPO_COMPROBANTE(REGISTRO)) Then
                 With frmMovimientos_compras_facturas_A
                     .PARAMETRO_REGISTRO = REGISTRO

@@ -604,7 +604,7 @@ Partial Public Class frmMovimientos_compras_facturas_A
                                 ' INSERT returns the new record number. It is stored in
                                 ' PARAMETRO_REGISTRO so that the cost destination, the price
                                 ' updates and any later save use that record.
-                                PARAMETRO_REGISTRO = oCOMPRAS_FACTURAS.INSERT(tr, CType(1, Module2.TiposFormaEmisionFacturaCompraENUM),
+                                PARAMETRO_REGISTRO = oCOMPRAS_FACTURAS.INSERT(tr, CType(1, Fenix_Datos_GT.Module2.TiposFormaEmisionFacturaCompraENUM),
                                             FECHA_COMPROBANTE, FECHA_CONTABLE, CShort(txtTipo_comprobante.SelectedValue),
                                             oTIPOS_COMPROBANTE.SELECT_LETRA(CShort(txtTipo_comprobante.SelectedValue)),
                                     Integer.Parse(txtNumero1.Text), Integer.Parse(txtNumero2.Text), NUMERO_PROVEEDOR,
@@ -639,7 +639,7 @@ Partial Public Class frmMovimientos_compras_facturas_A
                                          oTABLA_CUITS.SELECT_HABILITAR_REGISTRO_COSTOS(mDB.REGISTRO_CUIT),
                                          dsMovimientos_compras_facturas_A_Add, Nothing)
                             Else
-                                oCOMPRAS_FACTURAS.UPDATE(tr, PARAMETRO_REGISTRO, CType(1, Module2.TiposFormaEmisionFacturaCompraENUM),
+                                oCOMPRAS_FACTURAS.UPDATE(tr, PARAMETRO_REGISTRO, CType(1, Fenix_Datos_GT.Module2.TiposFormaEmisionFacturaCompraENUM),
                                             FECHA_COMPROBANTE, FECHA_CONTABLE, CShort(txtTipo_comprobante.SelectedValue),
                                             oTIPOS_COMPROBANTE.SELECT_LETRA(CShort(txtTipo_comprobante.SelectedValue)),
                                     Integer.Parse(txtNumero1.Text), Integer.Parse(txtNumero2.Text), NUMERO_PROVEEDOR,

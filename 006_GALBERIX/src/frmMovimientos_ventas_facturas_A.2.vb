@@ -183,7 +183,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             CantidadEscaner2ToolStripStatusLabel.Visible = True
             CantidadEscaner1ToolStripStatusLabel.Visible = True
             ' The scanner quantity starts at 1 per scan, shown with DECIMALES_CANTIDAD decimals.
-            CantidadEscaner2ToolStripStatusLabel.Text = Format(1, mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
+            CantidadEscaner2ToolStripStatusLabel.Text = Strings.Format(1, mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
             txtEscaner.Focus()
         End If
 
@@ -192,7 +192,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
         ' The currency starts as the local currency with an exchange rate of 1.
         txtTipo_moneda.Text = "1"
         txtSigno_moneda.Text = oTIPOS_MONEDA.SELECT_SIGNO(MONEDA_LOCAL)
-        txtCotizacion_moneda.Text = Format(1, "0.0000")
+        txtCotizacion_moneda.Text = Strings.Format(1, "0.0000")
 
     End Sub
 
@@ -203,12 +203,12 @@ Partial Public Class frmMovimientos_ventas_facturas_A
         txtCodigo_lista_precios.SelectedValue = PARAMETRO_CODIGO_LISTA_PRECIOS
         ' All totals start at zero. This pattern shows 1234.5 as "1,234.50", with separators taken
         ' from the current culture.
-        txtPorcentaje_descuento.Text = Format(0, "###,###,##0.00")
-        txtImporte_subtotal.Text = Format(0, "###,###,##0.00")
-        txtImporte_iva.Text = Format(0, "###,###,##0.00")
-        txtImporte_impuestos_internos.Text = Format(0, "###,###,##0.00")
-        txtImporte_otros_impuestos.Text = Format(0, "###,###,##0.00")
-        txtImporte_total.Text = Format(0, "###,###,##0.00")
+        txtPorcentaje_descuento.Text = Strings.Format(0, "###,###,##0.00")
+        txtImporte_subtotal.Text = Strings.Format(0, "###,###,##0.00")
+        txtImporte_iva.Text = Strings.Format(0, "###,###,##0.00")
+        txtImporte_impuestos_internos.Text = Strings.Format(0, "###,###,##0.00")
+        txtImporte_otros_impuestos.Text = Strings.Format(0, "###,###,##0.00")
+        txtImporte_total.Text = Strings.Format(0, "###,###,##0.00")
 
         ' Integer.MinValue marks a source as absent. Only the first one set is loaded, in the
         ' order factura/NC, presupuesto, pedido, so a form given both a presupuesto and a pedido
@@ -270,8 +270,8 @@ Partial Public Class frmMovimientos_ventas_facturas_A
         ' Tooltips show only when the local TOOLTIP setting is exactly 1.
         ToolTip1.Active = oConfiguracionLocal.TOOLTIP = 1
         ' Pads with zeros, e.g. punto de venta 7 gives "00007" and caja 3 gives "0003".
-        PuntoVentaToolStripStatusLabel2.Text = Format(PARAMETRO_PUNTO_VENTA, "00000")
-        NumeroCajaToolStripStatusLabel5.Text = Format(PARAMETRO_NUMERO_CAJA, "0000")
+        PuntoVentaToolStripStatusLabel2.Text = Strings.Format(PARAMETRO_PUNTO_VENTA, "00000")
+        NumeroCajaToolStripStatusLabel5.Text = Strings.Format(PARAMETRO_NUMERO_CAJA, "0000")
         NumeroVendedorToolStripStatusLabel6.Text = PARAMETRO_NUMERO_VENDEDOR.ToString & " - " & oTABLA_VENDEDORES.SELECT_NOMBRE(PARAMETRO_NUMERO_VENDEDOR)
         txtTitulo.Text = oTIPOS_COMPROBANTE.SELECT_DESCRIPCION(CType(PARAMETRO_TIPO_COMPROBANTE, TiposComprobanteENUM))
 

@@ -115,11 +115,11 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             End If
         End If
         'Solicito datos del comprobante
-        Domicilio1_IF = Left(Direccion1_IF(txtCalle.Text, txtNumero_casa.Text), 40)
-        Domicilio2_IF = Left(Direccion2_IF(txtPiso.Text, txtDpto.Text), 40)
-        Domicilio3_IF = Left(Direccion3_IF(txtLocalidad.Text, txtCodigo_provincia.Text), 40)
+        Domicilio1_IF = Strings.Left(Direccion1_IF(txtCalle.Text, txtNumero_casa.Text), 40)
+        Domicilio2_IF = Strings.Left(Direccion2_IF(txtPiso.Text, txtDpto.Text), 40)
+        Domicilio3_IF = Strings.Left(Direccion3_IF(txtLocalidad.Text, txtCodigo_provincia.Text), 40)
         Try
-            mDriverIF.oDriverImpresoraFiscal.DatosComprobante(Left(txtNombre.Text, 40), CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text, 1, Domicilio1_IF, Domicilio2_IF, Domicilio3_IF, PARAMETRO_TIPO_COMPROBANTE)
+            mDriverIF.oDriverImpresoraFiscal.DatosComprobante(Strings.Left(txtNombre.Text, 40), CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text, 1, Domicilio1_IF, Domicilio2_IF, Domicilio3_IF, PARAMETRO_TIPO_COMPROBANTE)
         Catch ex As Exception
             oMessageBox.MostrarExepcion("Error de datos del comprobante.", "DatosComprobante en Imprimir documento fiscal.", ex, "")
             Return (False)
@@ -188,7 +188,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                             Return (False)
                         End If
                     Case TiposImpresionTiqueItemVentaENUM.DESCRIPCION_AGREGADA_A_LA_DESCRIPCION_ITEM
-                        If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(.DESCRIPCION & "  " & .TIPO_ITEM_STOCK), Redondeo(.PRECIO - (.IMPORTE_BONIFICACION / .CANTIDAD), DECIMALES_PRECIO), .CANTIDAD, .TIPO_PORCENTAJE_IVA, .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO + .IMPUESTO_ICLYGN + .IMPUESTO_TH, .CODIGO, oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION_COMPLEMENTARIA(.CODIGO), Left("C.: " & Format(.CANTIDAD, "0.00##") & " " & .UNIDAD_MEDIDA, 20), Left("P: $ " & Format(mDB.CALCULA_PRECIO_FINAL(.PRECIO_NETO - (.IMPORTE_BONIFICACION / .CANTIDAD), .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO, .IMPUESTO_ICLYGN, .IMPUESTO_TH), "0.00##"), 20)) Then
+                        If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(.DESCRIPCION & "  " & .TIPO_ITEM_STOCK), Redondeo(.PRECIO - (.IMPORTE_BONIFICACION / .CANTIDAD), DECIMALES_PRECIO), .CANTIDAD, .TIPO_PORCENTAJE_IVA, .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO + .IMPUESTO_ICLYGN + .IMPUESTO_TH, .CODIGO, oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION_COMPLEMENTARIA(.CODIGO), Strings.Left("C.: " & Format(.CANTIDAD, "0.00##") & " " & .UNIDAD_MEDIDA, 20), Strings.Left("P: $ " & Format(mDB.CALCULA_PRECIO_FINAL(.PRECIO_NETO - (.IMPORTE_BONIFICACION / .CANTIDAD), .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO, .IMPUESTO_ICLYGN, .IMPUESTO_TH), "0.00##"), 20)) Then
                             mDriverIF.oDriverImpresoraFiscal.CancelarTodo()
                             Return (False)
                         End If
@@ -198,7 +198,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                         ' unit. Example: 3 units with fixed taxes summing to 2.00 gives 6.00. The
                         ' real quantity and final unit price go on the two extra text lines, each
                         ' cut to 20 characters.
-                        If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(.DESCRIPCION & "  " & .TIPO_ITEM_STOCK), 1, .IMPORTE_TOTAL, .TIPO_PORCENTAJE_IVA, .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, (.IMPUESTO_INTERNO_FIJO + .IMPUESTO_ICLYGN + .IMPUESTO_TH) * .CANTIDAD, .CODIGO, oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION_COMPLEMENTARIA(.CODIGO), Left("C.: " & Format(.CANTIDAD, "0.00##") & " " & .UNIDAD_MEDIDA, 20), Left("P: $ " & Format(mDB.CALCULA_PRECIO_FINAL(.PRECIO_NETO - (.IMPORTE_BONIFICACION / .CANTIDAD), .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO, .IMPUESTO_ICLYGN, .IMPUESTO_TH), "0.00##"), 20)) Then
+                        If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(.DESCRIPCION & "  " & .TIPO_ITEM_STOCK), 1, .IMPORTE_TOTAL, .TIPO_PORCENTAJE_IVA, .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, (.IMPUESTO_INTERNO_FIJO + .IMPUESTO_ICLYGN + .IMPUESTO_TH) * .CANTIDAD, .CODIGO, oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION_COMPLEMENTARIA(.CODIGO), Strings.Left("C.: " & Format(.CANTIDAD, "0.00##") & " " & .UNIDAD_MEDIDA, 20), Strings.Left("P: $ " & Format(mDB.CALCULA_PRECIO_FINAL(.PRECIO_NETO - (.IMPORTE_BONIFICACION / .CANTIDAD), .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO, .IMPUESTO_ICLYGN, .IMPUESTO_TH), "0.00##"), 20)) Then
                             mDriverIF.oDriverImpresoraFiscal.CancelarTodo()
                             Return (False)
                         End If
@@ -293,7 +293,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                     Case TiposImpuestosENUM.PERCEPCION_IVA, TiposImpuestosENUM.PERCEPCION_ING_BRUTOS, TiposImpuestosENUM.OTRAS_PERCEPCIONES, TiposImpuestosENUM.OTROS
                         If rowIMP.TIPO_IMPUESTO = TiposImpuestosENUM.PERCEPCION_IVA Then
                             ' Only VAT perceptions carry a rate. A null rate is sent as 0.
-                            If Not mDriverIF.oDriverImpresoraFiscal.EnviarPercepcion(TiposImpuestosENUM.PERCEPCION_IVA, rowIMP.DESCRIPCION, rowIMP.BASE_IMPONIBLE, rowIMP.IMPORTE, CDec(IIf(rowIMP.PORCENTAJE_IVA IsNot DBNull.Value, rowIMP.PORCENTAJE_IVA, 0))) Then
+                            If Not mDriverIF.oDriverImpresoraFiscal.EnviarPercepcion(TiposImpuestosENUM.PERCEPCION_IVA, rowIMP.DESCRIPCION, rowIMP.BASE_IMPONIBLE, rowIMP.IMPORTE, CDec(IIf(rowIMP("PORCENTAJE_IVA") IsNot DBNull.Value, rowIMP.PORCENTAJE_IVA, 0))) Then
                                 mDriverIF.oDriverImpresoraFiscal.CancelarTodo()
                                 Return (False)
                             End If

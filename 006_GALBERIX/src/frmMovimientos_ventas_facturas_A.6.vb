@@ -277,7 +277,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                     ' Only the IVA perception sends base and rate. A null rate is sent as 0.
                     If oRow.TIPO_IMPUESTO = TiposImpuestosENUM.Percepcion_Impuesto_IVA Then
 
-                        If Not mDriverIF.oDriverImpresoraFiscal.EnviarPercepcion(CType(oRow.TIPO_IMPUESTO, TiposImpuestosENUM), oRow.DESCRIPCION, oRow.BASE_IMPONIBLE, oRow.IMPORTE, CType(IIf(oRow.PORCENTAJE_IVA IsNot DBNull.Value, oRow.PORCENTAJE_IVA, 0), Decimal)) Then
+                        If Not mDriverIF.oDriverImpresoraFiscal.EnviarPercepcion(CType(oRow.TIPO_IMPUESTO, TiposImpuestosENUM), oRow.DESCRIPCION, oRow.BASE_IMPONIBLE, oRow.IMPORTE, CType(IIf(oRow("PORCENTAJE_IVA") IsNot DBNull.Value, oRow.PORCENTAJE_IVA, 0), Decimal)) Then
                             mDriverIF.oDriverImpresoraFiscal.CancelarTodo()
                             Return False
                         End If

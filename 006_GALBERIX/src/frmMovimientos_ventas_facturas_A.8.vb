@@ -343,9 +343,9 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                 Exit Sub
             Else
                 TIPO_CONCEPTO_FE = oMovimientos_ventas_facturas_electronicas_tipo_producto.TIPO_CONCEPTO_FE
-                FECHA_DESDE = oMovimientos_ventas_facturas_electronicas_tipo_producto.FECHA_DESDE()
-                FECHA_HASTA = oMovimientos_ventas_facturas_electronicas_tipo_producto.FECHA_HASTA()
-                FECHA_VENCE = oMovimientos_ventas_facturas_electronicas_tipo_producto.FECHA_VENCE()
+                FECHA_DESDE = oMovimientos_ventas_facturas_electronicas_tipo_producto.FECHA_DESDE
+                FECHA_HASTA = oMovimientos_ventas_facturas_electronicas_tipo_producto.FECHA_HASTA
+                FECHA_VENCE = oMovimientos_ventas_facturas_electronicas_tipo_producto.FECHA_VENCE
             End If
         End If
 

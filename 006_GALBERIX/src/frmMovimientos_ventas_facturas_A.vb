@@ -77,5 +77,5 @@ Partial Public Class frmMovimientos_ventas_facturas_A
         ''' An enum field starts at the member whose value is 0, or at plain 0 if the enum has no
         ''' such member.
         ''' </summary>
-        Dim TIPO_BENEFICIO_DCTO_567_2019 As Module2.TiposBeneficioInscriptosIVADto5672019
+        Dim TIPO_BENEFICIO_DCTO_567_2019 As Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019
 End Class

@@ -173,7 +173,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         End Select
 
         ' New invoices start with the final-discount benefit type.
-        TIPO_BENEFICIO_DCTO_567_2019 = Module2.TiposBeneficioInscriptosIVADto5672019.DescuentoFinal
+        TIPO_BENEFICIO_DCTO_567_2019 = Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019.DescuentoFinal
 
         If Not oConfiguracionLocalEmpresa.VENDER_CON_ESCANER Then
             PanelEscaner.Visible = False

@@ -216,13 +216,13 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                         SUBTOTAL_FACTURA_IF = Redondeo(oDriverImpresoraFiscal.Respuesta_SubtotalComprobanteFiscal_total_factura(), 2) 'Parseamos el resultado del subtotal a decimal.
                         AJUSTE_FISCAL_WINDOWS_2 = Decimal.Parse(Me.txtImporte_total.Text) - Decimal.Parse(Me.txtImporte_otros_impuestos.Text) - Fix(SUBTOTAL_FACTURA_IF * 100) / 100
                         If AJUSTE_FISCAL_WINDOWS_2 > 0 Then
-                            If oDriverImpresoraFiscal.EnviarPercepcion(mTiposGeneral.TiposImpuestosENUM.OTROS, "AJUSTE POR REDONDEO", 0, AJUSTE_FISCAL_WINDOWS_2) = False Then
+                            If oDriverImpresoraFiscal.EnviarPercepcion(mTiposGeneral.TiposImpuestosENUM.OTROS, "AJUSTE POR REDONDEO", 0, AJUSTE_FISCAL_WINDOWS_2, 0) = False Then
                                 oDriverImpresoraFiscal.CancelarTodo()
                                 Return False
                             End If
                         End If
                     Else
-                        If oDriverImpresoraFiscal.EnviarPercepcion(mTiposGeneral.TiposImpuestosENUM.OTROS, "AJUSTE POR REDONDEO", 0, AJUSTE_FISCAL_WINDOWS) = False Then
+                        If oDriverImpresoraFiscal.EnviarPercepcion(mTiposGeneral.TiposImpuestosENUM.OTROS, "AJUSTE POR REDONDEO", 0, AJUSTE_FISCAL_WINDOWS, 0) = False Then
                             oDriverImpresoraFiscal.CancelarTodo()
                             Return False
                         End If
@@ -249,12 +249,12 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     ' percentage is null. The other listed types go as a bare amount with zero
                     ' base. Types outside this Case are never sent.
                     If Dr.TIPO_IMPUESTO = 1 Then
-                        If oDriverImpresoraFiscal.EnviarPercepcion(mTiposGeneral.TiposImpuestosENUM.INTERNOS_FIJOS, Dr.DESCRIPCION, Dr.BASE_IMPONIBLE, Dr.IMPORTE, CDec(IIf(Dr.PORCENTAJE_IVA IsNot DBNull.Value, Dr.PORCENTAJE_IVA, 0))) = False Then
+                        If oDriverImpresoraFiscal.EnviarPercepcion(mTiposGeneral.TiposImpuestosENUM.INTERNOS_FIJOS, Dr.DESCRIPCION, Dr.BASE_IMPONIBLE, Dr.IMPORTE, CDec(IIf(Dr("PORCENTAJE_IVA") IsNot DBNull.Value, Dr.PORCENTAJE_IVA, 0))) = False Then
                             oDriverImpresoraFiscal.CancelarTodo()
                             Return False
                         End If
                     Else
-                        If oDriverImpresoraFiscal.EnviarPercepcion(Dr.TIPO_IMPUESTO, Dr.DESCRIPCION, 0, Dr.IMPORTE) = False Then
+                        If oDriverImpresoraFiscal.EnviarPercepcion(Dr.TIPO_IMPUESTO, Dr.DESCRIPCION, 0, Dr.IMPORTE, 0) = False Then
                             oDriverImpresoraFiscal.CancelarTodo()
                             Return False
                         End If

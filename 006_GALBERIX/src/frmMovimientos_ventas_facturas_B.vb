@@ -115,5 +115,5 @@ Partial Public Class frmMovimientos_ventas_facturas_B
     ''' <summary>
     ''' This enum field also starts at the raw value 0 until it is assigned.
     ''' </summary>
-    Private TIPO_BENEFICIO_DCTO_567_2019 As Module2.TiposBeneficioInscriptosIVADto5672019
+    Private TIPO_BENEFICIO_DCTO_567_2019 As Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019
 End Class

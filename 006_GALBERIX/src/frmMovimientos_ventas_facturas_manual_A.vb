@@ -86,7 +86,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
     ''' <summary>
     ''' Like the other enum fields, this starts at the member with value 0 until it is assigned.
     ''' </summary>
-    Private TIPO_BENEFICIO_DCTO_567_2019 As Module2.TiposBeneficioInscriptosIVADto5672019
+    Private TIPO_BENEFICIO_DCTO_567_2019 As Fenix_Datos_GT.Module2.TiposBeneficioInscriptosIVADto5672019
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -77,7 +77,6 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
     Private NUMERO_ESTABLECIMIENTO As Short
     Private NUMERO_CAJA As Short
 
-    Private REDONDEO_FISCAL As Decimal
 
     Private SUMA_IMPORTE_CONTADO As Decimal
     Private IMPORTE_PAGADO As Decimal

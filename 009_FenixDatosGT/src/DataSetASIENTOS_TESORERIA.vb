@@ -338,11 +338,11 @@ Public Class DataSetASIENTOS_TESORERIA
                 Me("FECHA_EMISION") = value
             End Set
         End Property
-        Public Property FECHA_COBRO As Date
+        Public Property FECHA_COBRO As Object
             Get
-                Return Valor(Of Date)("FECHA_COBRO")
+                Return Me("FECHA_COBRO")
             End Get
-            Set(value As Date)
+            Set(value As Object)
                 Me("FECHA_COBRO") = value
             End Set
         End Property
@@ -1070,11 +1070,11 @@ Public Class DataSetASIENTOS_TESORERIA
                 Me("FECHA_EMISION") = value
             End Set
         End Property
-        Public Property FECHA_COBRO As Date
+        Public Property FECHA_COBRO As Object
             Get
-                Return Valor(Of Date)("FECHA_COBRO")
+                Return Me("FECHA_COBRO")
             End Get
-            Set(value As Date)
+            Set(value As Object)
                 Me("FECHA_COBRO") = value
             End Set
         End Property
@@ -1320,11 +1320,11 @@ Public Class DataSetASIENTOS_TESORERIA
                 Me("FECHA_EMISION") = value
             End Set
         End Property
-        Public Property FECHA_COBRO As Date
+        Public Property FECHA_COBRO As Object
             Get
-                Return Valor(Of Date)("FECHA_COBRO")
+                Return Me("FECHA_COBRO")
             End Get
-            Set(value As Date)
+            Set(value As Object)
                 Me("FECHA_COBRO") = value
             End Set
         End Property

@@ -637,11 +637,11 @@ Public Class DataSetVENTAS_FACTURAS
             End Set
         End Property
 
-        Public Property CODIGO As String
+        Public Property CODIGO As Object
             Get
-                Return Valor(Of String)("CODIGO")
+                Return Me("CODIGO")
             End Get
-            Set(value As String)
+            Set(value As Object)
                 Asigna("CODIGO", value)
             End Set
         End Property
@@ -691,11 +691,11 @@ Public Class DataSetVENTAS_FACTURAS
             End Set
         End Property
 
-        Public Property TIPO_JURISDICCION_IIBB As Integer
+        Public Property TIPO_JURISDICCION_IIBB As Object
             Get
-                Return Valor(Of Integer)("TIPO_JURISDICCION_IIBB")
+                Return Me("TIPO_JURISDICCION_IIBB")
             End Get
-            Set(value As Integer)
+            Set(value As Object)
                 Asigna("TIPO_JURISDICCION_IIBB", value)
             End Set
         End Property
@@ -844,11 +844,11 @@ Public Class DataSetVENTAS_FACTURAS
             End Set
         End Property
 
-        Public Property PORCENTAJE_IVA As Decimal
+        Public Property PORCENTAJE_IVA As Object
             Get
-                Return Valor(Of Decimal)("PORCENTAJE_IVA")
+                Return Me("PORCENTAJE_IVA")
             End Get
-            Set(value As Decimal)
+            Set(value As Object)
                 Asigna("PORCENTAJE_IVA", value)
             End Set
         End Property

@@ -158,11 +158,11 @@ Public Class DataSetVENTAS_REMITOS
             End Set
         End Property
 
-        Public Property FECHA_PRECIO_COMPRA As Date
+        Public Property FECHA_PRECIO_COMPRA As Object
             Get
-                Return Valor(Of Date)("FECHA_PRECIO_COMPRA")
+                Return Me("FECHA_PRECIO_COMPRA")
             End Get
-            Set(value As Date)
+            Set(value As Object)
                 Asigna("FECHA_PRECIO_COMPRA", value)
             End Set
         End Property

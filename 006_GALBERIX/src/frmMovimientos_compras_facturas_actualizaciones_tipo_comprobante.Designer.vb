@@ -1,0 +1,90 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class frmMovimientos_compras_facturas_actualizaciones_tipo_comprobante
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.Label_txtTipo_comprobante = New System.Windows.Forms.Label()
+        Me.txtTipo_comprobante = New System.Windows.Forms.ComboBox()
+        Me.cmdAceptar = New System.Windows.Forms.Button()
+        Me.cmdCancelar = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'Label_txtTipo_comprobante
+        '
+        Me.Label_txtTipo_comprobante.AutoSize = True
+        Me.Label_txtTipo_comprobante.Location = New System.Drawing.Point(12, 18)
+        Me.Label_txtTipo_comprobante.Name = "Label_txtTipo_comprobante"
+        Me.Label_txtTipo_comprobante.TabIndex = 100
+        Me.Label_txtTipo_comprobante.Text = "Tipo de comprobante:"
+        '
+        'txtTipo_comprobante
+        '
+        Me.txtTipo_comprobante.Location = New System.Drawing.Point(150, 15)
+        Me.txtTipo_comprobante.Name = "txtTipo_comprobante"
+        Me.txtTipo_comprobante.Size = New System.Drawing.Size(250, 20)
+        Me.txtTipo_comprobante.TabIndex = 0
+        Me.txtTipo_comprobante.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        '
+        'cmdAceptar
+        '
+        Me.cmdAceptar.Location = New System.Drawing.Point(250, 50)
+        Me.cmdAceptar.Name = "cmdAceptar"
+        Me.cmdAceptar.Size = New System.Drawing.Size(75, 25)
+        Me.cmdAceptar.TabIndex = 1
+        Me.cmdAceptar.Text = "&Aceptar"
+        Me.cmdAceptar.UseVisualStyleBackColor = True
+        '
+        'cmdCancelar
+        '
+        Me.cmdCancelar.Location = New System.Drawing.Point(331, 50)
+        Me.cmdCancelar.Name = "cmdCancelar"
+        Me.cmdCancelar.Size = New System.Drawing.Size(75, 25)
+        Me.cmdCancelar.TabIndex = 2
+        Me.cmdCancelar.Text = "&Cancelar"
+        Me.cmdCancelar.UseVisualStyleBackColor = True
+        '
+        'frmMovimientos_compras_facturas_actualizaciones_tipo_comprobante
+        '
+        Me.AcceptButton = Me.cmdAceptar
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdCancelar
+        Me.ClientSize = New System.Drawing.Size(420, 90)
+        Me.Controls.Add(Me.cmdCancelar)
+        Me.Controls.Add(Me.cmdAceptar)
+        Me.Controls.Add(Me.txtTipo_comprobante)
+        Me.Controls.Add(Me.Label_txtTipo_comprobante)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmMovimientos_compras_facturas_actualizaciones_tipo_comprobante"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Tipo de comprobante"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents Label_txtTipo_comprobante As System.Windows.Forms.Label
+    Friend WithEvents txtTipo_comprobante As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdAceptar As System.Windows.Forms.Button
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,28 @@
+''' <summary>
+''' Muestra los impuestos del comprobante de venta (VENTAS_FACTURAS_IMPUESTOS), por renglón. Se fija PARAMETRO_REGISTRO antes de mostrarlo.
+''' </summary>
+Public Class frmMovimientos_ventas_facturacion_ver_detalle_factura_impuestos
+
+    Public PARAMETRO_NUMERO_LOCAL As Byte
+    Public PARAMETRO_REGISTRO As Integer
+
+    Private Sub frmMovimientos_ventas_facturacion_ver_detalle_factura_impuestos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Using da As New SqlClient.SqlDataAdapter("SELECT RENGLON, DESCRIPCION, BASE_IMPONIBLE, ALICUOTA, IMPORTE FROM VENTAS_FACTURAS_IMPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO ORDER BY RENGLON", mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", PARAMETRO_NUMERO_LOCAL)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
+            Dim dt As New DataTable
+            da.Fill(dt)
+            dg.DataSource = dt
+        End Using
+    End Sub
+
+    Private Sub SalirToolStripButton_Click(sender As Object, e As EventArgs) Handles SalirToolStripButton.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmMovimientos_ventas_facturacion_ver_detalle_factura_impuestos_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then SalirToolStripButton_Click(sender, e)
+    End Sub
+
+End Class
