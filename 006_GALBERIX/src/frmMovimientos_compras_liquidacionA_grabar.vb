@@ -368,7 +368,7 @@ Public Class frmMovimientos_compras_liquidacionA_grabar
                         Else
                             ' With either broker field blank, the company's own name, cut to 30
                             ' characters, and its CUIT are stored as broker.
-                            DENOMINACION_CORREDOR = Left(oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT), 30)
+                            DENOMINACION_CORREDOR = Strings.Left(oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT), 30)
                             CUIT_CORREDOR = oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT)
                         End If
                     Else

@@ -255,7 +255,7 @@ Public Class frmMovimientos_ordenes_produccion
         End If
 
         Dim REGISTRO As Integer = dg.CurrentRow.Cells(Me.dgcRegistro.Name).Value
-        If MessageBox.Show("Está seguro que desea borrar el registro?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
+        If MessageBox.Show("Está seguro que desea borrar el registro?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.No Then Exit Sub
 
         Using oConx As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
             oConx.Open()

@@ -59,7 +59,7 @@ Public Class frmMovimientos_remitos_destino_grabar
     End Sub
 
     Private Sub txtCodigo_centro_costos_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigo_centro_costos.KeyPress
-        Call KeyPressed(e, INTEGERS)
+        Call KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.[INTEGER])
     End Sub
 
     Private Sub txtCodigo_centro_costos_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigo_centro_costos.LostFocus

@@ -225,7 +225,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                     ' The current vendor is passed in as the starting value for the search.
                     Dim NUMERO_VENDEDOR As Byte = oVENTAS_FACTURAS.SELECT_NUMERO_VENDEDOR(NUMERO_LOCAL, REGISTRO)
 
-                    oBuscar_tabla_vendedores.Buscar(NUMERO_VENDEDOR)
+                    oBuscar_tabla_vendedores.Buscar(NUMERO_VENDEDOR, True, True)
 
                     ' A vendor number of 0 means no choice was made, and no update is run.
                     If oBuscar_tabla_vendedores.NUMERO <> 0 Then

@@ -46,7 +46,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
             Me.Left = frmMenu.Left
         End If
 
-        GuardarVista(dg, NOMBRE_VISTA)
+        GuardarVista(dg, NOMBRE_VISTA, "DEFAULT")
 
     End Sub
 

@@ -129,7 +129,7 @@ Public Class frmMovimientos_ventas_pedidos_eventos1
                     Dim TRANSACCION As SqlClient.SqlTransaction
                     TRANSACCION = CONEXXION.BeginTransaction
 
-                    UPDATE(TRANSACCION, PARAMETRO_NUMERO_LOCAL, PARAMETRO_REGISTRO, RENGLON, Date.Parse(.txtFecha.Text), .txtDetalle.Text)
+                    oVENTAS_PEDIDOS_EVENTOS.UPDATE(TRANSACCION, PARAMETRO_NUMERO_LOCAL, PARAMETRO_REGISTRO, RENGLON, Date.Parse(.txtFecha.Text), .txtDetalle.Text)
                     TRANSACCION.Commit()
 
                     Using AD As New SqlClient.SqlDataAdapter(SQL, CONEXXION)

@@ -192,7 +192,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         ' Type, sign and rate together set local currency. A rate of 1 means amounts are taken as
         ' entered, with no conversion.
         txtTipo_moneda.Text = "1"
-        txtDescripcion_moneda.Text = oTIPOS_MONEDA.SELECT_SIGNO(TIPOS_MONEDA.PESOS)
+        txtDescripcion_moneda.Text = oTIPOS_MONEDA.SELECT_SIGNO(TiposMonedaENUM.PESOS)
         ' With "0.0000", the rate shows as 1.0000, using the current culture's decimal separator.
         txtCotizacion_moneda.Text = Format(1, "0.0000")
 

@@ -160,7 +160,7 @@ Friend Class oMovimientos_ordenes_pago
         DS.COPIAS.AddCOPIASRow(fila)
 
         'MONTO TOTAL EN LETRAS
-        Dim MontoLetras As String = modFunciones.MontoLetras(oORDENES_PAGO.SELECT_IMPORTE_TOTAL(registro))
+        Dim MontoLetras As String = Module2.MontoLetras(oORDENES_PAGO.SELECT_IMPORTE_TOTAL(registro))
         ' Substring(0, 1) throws on an empty string, so MontoLetras must return at least one
         ' character. The result keeps only its first letter upper case, for example "MIL CIEN"
         ' becomes "Mil cien".
@@ -344,7 +344,7 @@ Friend Class oMovimientos_ordenes_pago
         ' are checked against the server.
         cr.VerifyDatabase()
 
-        Dim MontoLetras As String = modFunciones.MontoLetras(oORDENES_PAGO.SELECT_IMPORTE_TOTAL(registro))
+        Dim MontoLetras As String = Module2.MontoLetras(oORDENES_PAGO.SELECT_IMPORTE_TOTAL(registro))
         ' Same rule as the main order: MontoLetras must not return an empty string, or Substring
         ' throws.
         Dim MontoLetrasPrimera As String = MontoLetras.Substring(0, 1).ToUpper

@@ -288,7 +288,7 @@ Class oMovimientos_recibos
             End Using
          End Using
 
-         Dim monto_letras As String = MontoLetras(Fenix_Datos_GT.oRECIBOS.SELECT_IMPORTE_TOTAL(registro))
+         Dim monto_letras As String = Module2.MontoLetras(Fenix_Datos_GT.oRECIBOS.SELECT_IMPORTE_TOTAL(registro))
          ' This puts the text in sentence case, so "CIEN PESOS" becomes "Cien pesos". An empty
          ' text makes Substring(0, 1) throw, and the catch turns that into a message and a Nothing
          ' result.

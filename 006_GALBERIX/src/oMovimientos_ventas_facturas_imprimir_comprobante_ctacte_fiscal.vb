@@ -123,7 +123,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_comprobante_ctacte_fiscal
             Return False
         End If
 
-        Dim texto1 As String = "Son pesos: " & MontoLetras(CDec(dr.Item("IMPORTE_TOTAL")) - CDec(dr.Item("IMPORTE_CONTADO"))) & ".--"
+        Dim texto1 As String = "Son pesos: " & Module2.MontoLetras(CDec(dr.Item("IMPORTE_TOTAL")) - CDec(dr.Item("IMPORTE_CONTADO"))) & ".--"
         Dim linea_texto As String = ""
         Dim i As Integer
         ' Splits the text into 40-character lines. For example, an 89-character text prints as 40,

@@ -4,6 +4,8 @@ Imports Fenix_Datos_GT
 Imports AlsaTro
 
 Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
+    ''' <summary>Firma que cierra el cuerpo de los correos de factura electrónica.</summary>
+    Private Const CONST_FIRMA_MAILS As String = "Este correo fue generado automáticamente; por favor no lo responda."
     ''' <summary>
     ''' Shows the invoice in the shared viewer as a modal dialog, then disposes the viewer after it
     ''' closes.

@@ -455,7 +455,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_crystal_comprobante_ctacte
         rpt.VerifyDatabase()
 
         ' The amount in words comes from the stored invoice total, in upper case.
-        rpt.SetParameterValue("MONTO_LETRAS", MontoLetras(oVENTAS_FACTURAS.SELECT_IMPORTE_TOTAL(numero_local, registro)).ToUpper)
+        rpt.SetParameterValue("MONTO_LETRAS", Module2.MontoLetras(oVENTAS_FACTURAS.SELECT_IMPORTE_TOTAL(numero_local, registro)).ToUpper)
         rpt.SetParameterValue("INCLUIR_DETALLE", True)
         rpt.SetParameterValue("DECIMALES_PRECIO", DECIMALES_PRECIO)
         rpt.SetParameterValue("DECIMALES_CANTIDAD", DECIMALES_CANTIDAD)

@@ -26,6 +26,11 @@ Public Enum eTIQUES_BASCULA As Byte
     CHACRAS = mCONSTANTES.TiposProductor.Chacra
 End Enum
 
+''' <summary>Producer kind of the weighbridge tickets a supplier's purchase settlement takes: the supplier's own tickets.</summary>
+Public Enum ENUM_TIQUES_BASCULA_TIPO_PRODUCTOR As Byte
+    PROVEEDOR_LIQUIDACION_COMPRAS = mCONSTANTES.TiposProductor.COMUN
+End Enum
+
 Public Enum TIPO_CONTROL_ENTREGA As Byte
     REMITO = TiposControlEntregaFacturaVentaENUM.REMITOS
 End Enum

@@ -53,6 +53,12 @@ Public Class oTABLA_MEDIOS_PAGO_RETENCION_IIBB
         Return If(v Is Nothing, 0D, CDec(v))
     End Function
 
+    ''' <summary>The least amount withheld; 0 when the means of payment has no settings.</summary>
+    Public Shared Function SELECT_RETENCION_MINIMA(ByVal codigo As Short) As Decimal
+        Dim v = CAMPO(codigo, "RETENCION_MINIMA")
+        Return If(v Is Nothing, 0D, CDec(v))
+    End Function
+
     Public Shared Function SELECT_RETENER_SIEMPRE(ByVal codigo As Short) As Boolean
         Dim v = CAMPO(codigo, "RETENER_SIEMPRE")
         Return v IsNot Nothing AndAlso CBool(v)

@@ -933,4 +933,36 @@ Public Class oVENTAS_FACTURAS
                                          "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon)
         Return If(o Is Nothing, "", o.ToString)
     End Function
+
+    ''' <summary>The description of one line (VENTAS_FACTURAS_ITEMS) of the voucher; "" when the line is missing.</summary>
+    Public Shared Function SELECT_ITEMS_DESCRIPCION(ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer) As String
+        Dim o As Object = ESCALAR_VENTAS("SELECT DESCRIPCION FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", Nothing,
+                                         "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon)
+        Return If(o Is Nothing, "", o.ToString)
+    End Function
+
+    ''' <summary>The unit-of-measure type of one line of the voucher; 0 when the line or its unit is missing.</summary>
+    Public Shared Function SELECT_ITEMS_TIPO_UNIDAD_MEDIDA(ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer) As Short
+        Dim o As Object = ESCALAR_VENTAS("SELECT TIPO_UNIDAD_MEDIDA FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", Nothing,
+                                         "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon)
+        Return If(o Is Nothing, 0S, CShort(o))
+    End Function
+
+    ''' <summary>
+    ''' The name of the unit of measure of one line of the voucher (TIPOS_UNIDAD_MEDIDA.DESCRIPCION of its
+    ''' TIPO_UNIDAD_MEDIDA, else the UNIDAD_MEDIDA text stored on the line); "" when there is none.
+    ''' </summary>
+    Public Shared Function SELECT_ITEMS_DESCRIPCION_UNIDAD_MEDIDA(ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer) As String
+        Dim o As Object = ESCALAR_VENTAS("SELECT ISNULL(TIPOS_UNIDAD_MEDIDA.DESCRIPCION, VENTAS_FACTURAS_ITEMS.UNIDAD_MEDIDA) FROM VENTAS_FACTURAS_ITEMS " &
+                                         "LEFT JOIN TIPOS_UNIDAD_MEDIDA ON TIPOS_UNIDAD_MEDIDA.TIPO = VENTAS_FACTURAS_ITEMS.TIPO_UNIDAD_MEDIDA " &
+                                         "WHERE VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT AND VENTAS_FACTURAS_ITEMS.NUMERO_LOCAL = @NUMERO_LOCAL AND VENTAS_FACTURAS_ITEMS.REGISTRO = @REGISTRO AND VENTAS_FACTURAS_ITEMS.RENGLON = @RENGLON", Nothing,
+                                         "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon)
+        Return If(o Is Nothing, "", o.ToString)
+    End Function
+
+    ''' <summary>Open balance of the voucher in its own currency: total less paid less other credits; 0 when it is missing.</summary>
+    Public Shared Function SELECT_SALDO(ByVal numero_local As Integer, ByVal registro As Integer) As Decimal
+        Dim o As Object = V("ISNULL(IMPORTE_TOTAL, 0) - ISNULL(IMPORTE_PAGADO, 0) - ISNULL(IMPORTE_OTROS_CREDITOS, 0)", numero_local, registro)
+        Return If(o Is Nothing, 0D, Convert.ToDecimal(o))
+    End Function
 End Class
