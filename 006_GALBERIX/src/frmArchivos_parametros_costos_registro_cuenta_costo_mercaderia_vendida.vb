@@ -38,7 +38,7 @@ Public Class frmArchivos_parametros_costos_registro_cuenta_costo_mercaderia_vend
 
         CANCELADO = False
 
-        MessageBox.Show("Los cambios han sido grabados.", mdtmMDIprincipal.NOMBRE_SOFTWARE, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show("Los cambios han sido grabados.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         ' The form is only hidden, so the caller can still read CANCELADO.
         Me.Hide()

@@ -110,9 +110,7 @@ Public Class frmArchivos_subir_tablas_por_apareo
                 rd = cmd.ExecuteReader
 
                 If rd.Read Then
-                    CADENA_CONEXION_LOCAL = GetCadenaConexion(rd("SERVIDOR_SQLSERVER").ToString, rd("INSTANCIA_SQLSERVER").ToString, rd("NOMBRE_BASE_DATOS_SQLSERVER").ToString,
-                                                               rd("LOGIN_NAME_SQLSERVER").ToString,
-                                                               DesencriptaDES(rd("PASSWORD_SQLSERVER").ToString, KeyDES, KeyDES))
+                    CADENA_CONEXION_LOCAL = (New SqlConnectionStringBuilder With {.DataSource = rd("SERVIDOR_SQLSERVER").ToString & If(rd("INSTANCIA_SQLSERVER").ToString = "", "", "\" & rd("INSTANCIA_SQLSERVER").ToString), .InitialCatalog = rd("NOMBRE_BASE_DATOS_SQLSERVER").ToString, .UserID = rd("LOGIN_NAME_SQLSERVER").ToString, .Password = DesencriptaDES(rd("PASSWORD_SQLSERVER").ToString, KeyDES, KeyDES)}).ConnectionString
                 End If
 
                 rd.Close()

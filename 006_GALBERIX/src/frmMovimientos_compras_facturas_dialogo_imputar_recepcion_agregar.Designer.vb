@@ -42,6 +42,8 @@ Partial Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion_agregar
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.cmdAceptar = New System.Windows.Forms.Button()
         Me.cmdCancelar = New System.Windows.Forms.Button()
+        Me.lblPrecio = New System.Windows.Forms.Label()
+        Me.txtPrecio = New System.Windows.Forms.TextBox()
         Me.ToolStrip1.SuspendLayout()
         CType(Me.dg, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.StatusStrip1.SuspendLayout()
@@ -183,6 +185,8 @@ Partial Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion_agregar
         '
         'Panel1
         '
+        Me.Panel1.Controls.Add(Me.txtPrecio)
+        Me.Panel1.Controls.Add(Me.lblPrecio)
         Me.Panel1.Controls.Add(Me.cmdCancelar)
         Me.Panel1.Controls.Add(Me.cmdAceptar)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -210,6 +214,23 @@ Partial Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion_agregar
         Me.cmdCancelar.Text = "&Cancelar"
         Me.cmdCancelar.UseVisualStyleBackColor = True
         '
+        'lblPrecio
+        '
+        Me.lblPrecio.AutoSize = True
+        Me.lblPrecio.Location = New System.Drawing.Point(12, 13)
+        Me.lblPrecio.Name = "lblPrecio"
+        Me.lblPrecio.Size = New System.Drawing.Size(40, 13)
+        Me.lblPrecio.TabIndex = 2
+        Me.lblPrecio.Text = "Precio:"
+        '
+        'txtPrecio
+        '
+        Me.txtPrecio.Location = New System.Drawing.Point(60, 10)
+        Me.txtPrecio.Name = "txtPrecio"
+        Me.txtPrecio.Size = New System.Drawing.Size(100, 20)
+        Me.txtPrecio.TabIndex = 3
+        Me.txtPrecio.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
         'frmMovimientos_compras_facturas_dialogo_imputar_recepcion_agregar
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -230,6 +251,7 @@ Partial Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion_agregar
         Me.StatusStrip1.ResumeLayout(False)
         Me.StatusStrip1.PerformLayout()
         Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -257,4 +279,6 @@ Partial Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion_agregar
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents cmdAceptar As System.Windows.Forms.Button
     Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents lblPrecio As System.Windows.Forms.Label
+    Friend WithEvents txtPrecio As System.Windows.Forms.TextBox
 End Class

@@ -80,6 +80,13 @@ Public Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion_agregar
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         If Not dg.EndEdit() Then Exit Sub
+        ' The caller applies this one price to every checked line.
+        Dim precio As Decimal
+        If Not Decimal.TryParse(txtPrecio.Text, precio) Then
+            oMessageBox.MostrarError("Precio inválido.", Me.Text, "", Nothing)
+            txtPrecio.Focus()
+            Exit Sub
+        End If
         bsRECEPCION.EndEdit()
         cancelado = False
         Me.Hide()

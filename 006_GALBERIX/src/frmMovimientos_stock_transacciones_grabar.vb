@@ -609,9 +609,9 @@ Public Class frmMovimientos_stock_transacciones_grabar
                                     "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If oTABLA_PROVEEDORES.EXISTE_DOCUMENTO(CType(CShort(txtTipo_documento.SelectedValue), mTiposGeneral.TiposDocumentoENUM), txtNumero_documento.Text) Then
+                If oTABLA_PROVEEDORES.EXISTE_DOCUMENTO(CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text) Then
                     MessageBox.Show("El número de documento indicado corresponde al proveedor registrado " _
-                                    & "Número " & oTABLA_PROVEEDORES.SELECT_NUMERO(CType(CShort(txtTipo_documento.SelectedValue), mTiposGeneral.TiposDocumentoENUM), txtNumero_documento.Text) & ". Cambie el tipo de cliente a Registrado.", _
+                                    & "Número " & oTABLA_PROVEEDORES.SELECT_NUMERO(CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text) & ". Cambie el tipo de cliente a Registrado.", _
                                     "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If

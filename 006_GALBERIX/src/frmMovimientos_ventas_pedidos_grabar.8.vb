@@ -53,7 +53,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
 
         ' Both early returns happen before any table is cleared, so a failed call leaves the
         ' previous totals in place.
-        If _PRIVATE_TIPO_IVAENUM <> TiposCondicionIVAEmpresasENUM.CONSUMIDOR_FINAL Then
+        If CByte(txtTipo_condicion_iva.SelectedValue) <> TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL Then
 
             If txtTipo_condicion_iva.SelectedValue Is Nothing Then
                 Return False
@@ -202,7 +202,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         'LOS IMPUESTOS INTERNOS IMPORTADOS EN CADA ITEM SE TRASLADAN A LA TABLA DE IMPUESTOS DE LA CABECERA
         'PRIMERO COMO SON AUTOMATICOS, SE ELEMINAN TODOS LOS REGISTROS CON ESE TIPO
 
-        _DR_VENTAS_FACTURAS_IMPUESTOS = dsMovimientos_ventas_facturas_impuestos.VENTAS_FACTURAS_IMPUESTOS.Select("TIPO_DETERMINACION = " & mTiposImpuestos.TIPO_DETERMINACION_AUTOMATICO)
+        _DR_VENTAS_FACTURAS_IMPUESTOS = dsMovimientos_ventas_facturas_impuestos.VENTAS_FACTURAS_IMPUESTOS.Select("TIPO_DETERMINACION = " & TiposDeterminacionImpuestos.Impuestos_liquidos)
 
         For _X = 0 To CInt(_DR_VENTAS_FACTURAS_IMPUESTOS.Count()) - 1
             dsMovimientos_ventas_facturas_impuestos.VENTAS_FACTURAS_IMPUESTOS.Rows.Remove(_DR_VENTAS_FACTURAS_IMPUESTOS(_X))
@@ -236,14 +236,14 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
 
             ' The row number comes from the rows left after the automatic ones were removed.
             _DR.RENGLON = CaluclaRenglonImpuestos()
-            _DR.TIPO_DETERMINACION = TIPO_DETERMINACION_AUTOMATICO
+            _DR.TIPO_DETERMINACION = TiposDeterminacionImpuestos.Impuestos_liquidos
             _DR.CODIGO = System.DBNull.Value
             _DR.DESCRIPCION = CONST_DESCRIPCION_IMPUESTOS_INTERNOS
             _DR.CODIGO_REGIMEN = ""
             _DR.TIPO_IMPUESTO = oTIPOS_IMPUESTO.SELECT_TIPO_TRIBUTO_AFIP(TiposImpuestosENUM.IMPUESTOS_INTERNOS)
             _DR.TIPO_JURISDICCION_IIBB = System.DBNull.Value
             _DR.JURISDICCION_MUNICIPAL = ""
-            _DR.PORCENTAJE_IVA = PORCENTAJE_IVA_NULL
+            _DR.PORCENTAJE_IVA = Single.MinValue
             _DR.BASE_IMPONIBLE = 0
             _DR.ALICUOTA = 0
             _DR.IMPORTE = Redondeo(SUMA_IMPORTE_IMPUESTOS_INTERNOS_ITEMS + SUMA_IMPORTE_IMPUESTO_ICLYGN + SUMA_IMPORTE_IMPUESTO_TH, 2)

@@ -39,7 +39,7 @@ Public Class oMovimientos_produccion_prm_imprimir
             oSheet.Cells(3, 1) = "'" & "CUIT: " & oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT)
 
             oSheet.Cells(5, 4) = "PLAN MAESTRO DE PRODUCCION Y ABASTECIMIENTO"
-            CType(oSheet.Range(oSheet.Cells(5, 4), oSheet.Cells(5, 4)), Excel.Range).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
+            CType(oSheet.Range(oSheet.Cells(5, 4), oSheet.Cells(5, 4)), Excel.Range).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
             ' Row 11 holds the headers and data starts at row 12. With 3 plan rows, the data fills
             ' rows 12 to 14.
@@ -67,12 +67,12 @@ Public Class oMovimientos_produccion_prm_imprimir
             CType(oSheet.Range(oSheet.Cells(Fila_Actual + 1, 5),
                 oSheet.Cells(Fila_Actual + oMovimientos_produccion_prm.dsPRM.PRM.Rows.Count, 5)), Excel.Range).NumberFormat = "#,###,###,##0.00####"
             ' This range starts at the header row, so CANTIDAD is right-aligned over its numbers.
-            CType(oSheet.Range(oSheet.Cells(Fila_Actual, 5), oSheet.Cells(Fila_Actual + oMovimientos_produccion_prm.dsPRM.PRM.Rows.Count, 5)), Excel.Range).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
+            CType(oSheet.Range(oSheet.Cells(Fila_Actual, 5), oSheet.Cells(Fila_Actual + oMovimientos_produccion_prm.dsPRM.PRM.Rows.Count, 5)), Excel.Range).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
 
             'linea final
-            With CType(oSheet.Range(oSheet.Cells(Fila_Actual + oMovimientos_produccion_prm.dsPRM.PRM.Rows.Count, 1), oSheet.Cells(Fila_Actual + oMovimientos_produccion_prm.dsPRM.PRM.Rows.Count, 6)), Excel.Range).Borders(Excel.XlBordersIndex.xlEdgeBottom)
-                .LineStyle = Excel.XlLineStyle.xlContinuous
-                .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
+            With CType(oSheet.Range(oSheet.Cells(Fila_Actual + oMovimientos_produccion_prm.dsPRM.PRM.Rows.Count, 1), oSheet.Cells(Fila_Actual + oMovimientos_produccion_prm.dsPRM.PRM.Rows.Count, 6)), Excel.Range).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
+                .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+                .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
             End With
 
             'Autoajuste
@@ -80,7 +80,7 @@ Public Class oMovimientos_produccion_prm_imprimir
                 oSheet.Cells(Fila_Actual + oMovimientos_produccion_prm.dsPRM.PRM.Rows.Count + 1, oSheet.Columns.Count)), Excel.Range).Columns.AutoFit()
 
             Try
-                oBook.SaveAs(path, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Excel.XlSaveAsAccessMode.xlNoChange, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value)
+                oBook.SaveAs(path, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Microsoft.Office.Interop.Excel.XlSaveAsAccessMode.xlNoChange, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value)
                 Ok = True
             Catch ex As Exception
                 Ok = False
