@@ -1,5 +1,5 @@
 ''' <summary>
-''' Shared work of the data classes of stock, costs, production, transport and the other tables
+''' Shared work of the data classes of purchases, weighbridge, stock, costs, production, transport and the other tables
 ''' kept per company: run one parameterised statement, inside the caller's transaction when one is
 ''' given, else on a connection of its own. Parameters go in pairs: name, value (Nothing = NULL).
 ''' A class, not a module, so that its names never clash with other modules' unqualified calls.
@@ -112,5 +112,10 @@ Friend NotInheritable Class mDatosSQL
     Friend Shared Sub CREAR(ByVal trs As SqlClient.SqlTransaction, ByVal sql As String)
         EJECUTAR(trs, sql)
     End Sub
+
+    ''' <summary>The next key: MAX(columna) + 1 among the company's rows of the table, 1 when empty.</summary>
+    Friend Shared Function PROXIMO(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String, ByVal columna As String) As Integer
+        Return A_ENTERO(ESCALAR(trs, "SELECT MAX(" & columna & ") FROM " & tabla & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT)) + 1
+    End Function
 
 End Class

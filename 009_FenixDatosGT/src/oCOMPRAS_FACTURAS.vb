@@ -14,7 +14,7 @@ Public Class oCOMPRAS_FACTURAS
     Public Const SQL As String = "SELECT * FROM (SELECT COMPRAS_FACTURAS.*, TIPOS_COMPROBANTE.DESCRIPCION AS DESCRIPCION_TIPO_COMPROBANTE, ISNULL(TIPOS_COMPROBANTE.SIGNO, 1) AS SIGNO, TIPOS_DOCUMENTO.DESCRIPCION AS DESCRIPCION_TIPO_DOCUMENTO, COMPRAS_FACTURAS.IMPORTE_TOTAL - COMPRAS_FACTURAS.IMPORTE_PAGADO AS IMPORTE_SALDO FROM COMPRAS_FACTURAS LEFT JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = COMPRAS_FACTURAS.TIPO_COMPROBANTE LEFT JOIN TIPOS_DOCUMENTO ON TIPOS_DOCUMENTO.TIPO = COMPRAS_FACTURAS.TIPO_DOCUMENTO) AS COMPRAS_FACTURAS"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE COMPRAS_FACTURAS (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,
@@ -79,7 +79,7 @@ Public Class oCOMPRAS_FACTURAS
             F_MODI DATETIME,
             USUARIO NVARCHAR(50),
             CONSTRAINT PK_COMPRAS_FACTURAS PRIMARY KEY CLUSTERED (REGISTRO_CUIT, REGISTRO))")
-        mComprasDatos.EJECUTAR(trs, "CREATE INDEX IX_COMPRAS_FACTURAS_FECHA_CONTABLE ON COMPRAS_FACTURAS (REGISTRO_CUIT, FECHA_CONTABLE)")
+        mDatosSQL.EJECUTAR(trs, "CREATE INDEX IX_COMPRAS_FACTURAS_FECHA_CONTABLE ON COMPRAS_FACTURAS (REGISTRO_CUIT, FECHA_CONTABLE)")
     End Sub
 
     '----------------------------------------------------------------------------------------------
@@ -87,91 +87,91 @@ Public Class oCOMPRAS_FACTURAS
     '----------------------------------------------------------------------------------------------
 
     Private Shared Function VALOR(ByVal columna As String, ByVal registro As Integer) As Object
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Function
 
     Public Shared Function SELECT_ANULADO(ByVal registro As Integer) As Boolean
-        Return mComprasDatos.A_BOOLEANO(VALOR("ANULADO", registro))
+        Return mDatosSQL.A_BOOLEANO(VALOR("ANULADO", registro))
     End Function
 
     Public Shared Function SELECT_IMPORTE_TOTAL(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE_TOTAL", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE_TOTAL", registro))
     End Function
 
     Public Shared Function SELECT_IMPORTE_PAGADO(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE_PAGADO", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE_PAGADO", registro))
     End Function
 
     Public Shared Function SELECT_IMPORTE_GRAVADO(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE_GRAVADO", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE_GRAVADO", registro))
     End Function
 
     Public Shared Function SELECT_IMPORTE_NO_GRAVADO(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE_NO_GRAVADO", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE_NO_GRAVADO", registro))
     End Function
 
     Public Shared Function SELECT_IMPORTE_EXENTO(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE_EXENTO", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE_EXENTO", registro))
     End Function
 
     Public Shared Function SELECT_IMPORTE_IVA(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE_IVA", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE_IVA", registro))
     End Function
 
     Public Shared Function SELECT_TIPO_COMPROBANTE(ByVal registro As Integer) As Short
-        Return CShort(mComprasDatos.A_ENTERO(VALOR("TIPO_COMPROBANTE", registro)))
+        Return CShort(mDatosSQL.A_ENTERO(VALOR("TIPO_COMPROBANTE", registro)))
     End Function
 
     Public Shared Function SELECT_TIPO_FORMA_EMISION(ByVal registro As Integer) As TiposFormaEmisionFacturaCompraENUM
-        Return CType(mComprasDatos.A_ENTERO(VALOR("TIPO_FORMA_EMISION", registro)), TiposFormaEmisionFacturaCompraENUM)
+        Return CType(mDatosSQL.A_ENTERO(VALOR("TIPO_FORMA_EMISION", registro)), TiposFormaEmisionFacturaCompraENUM)
     End Function
 
     Public Shared Function SELECT_TIPO_INTERNO(ByVal registro As Integer) As Byte
-        Return CByte(mComprasDatos.A_ENTERO(VALOR("TIPO_INTERNO", registro)))
+        Return CByte(mDatosSQL.A_ENTERO(VALOR("TIPO_INTERNO", registro)))
     End Function
 
     Public Shared Function SELECT_TIPO_CONTROL_ENTREGA(ByVal registro As Integer) As TiposControlEntregaFacturaCompraENUM
-        Return CType(mComprasDatos.A_ENTERO(VALOR("TIPO_CONTROL_ENTREGA", registro)), TiposControlEntregaFacturaCompraENUM)
+        Return CType(mDatosSQL.A_ENTERO(VALOR("TIPO_CONTROL_ENTREGA", registro)), TiposControlEntregaFacturaCompraENUM)
     End Function
 
     Public Shared Function SELECT_LETRA(ByVal registro As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("LETRA", registro))
+        Return mDatosSQL.A_TEXTO(VALOR("LETRA", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO1(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(VALOR("NUMERO1", registro))
+        Return mDatosSQL.A_ENTERO(VALOR("NUMERO1", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO2(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(VALOR("NUMERO2", registro))
+        Return mDatosSQL.A_ENTERO(VALOR("NUMERO2", registro))
     End Function
 
     Public Shared Function SELECT_NOMBRE(ByVal registro As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("NOMBRE", registro))
+        Return mDatosSQL.A_TEXTO(VALOR("NOMBRE", registro))
     End Function
 
     Public Shared Function SELECT_DESCRIPCION(ByVal registro As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("DESCRIPCION", registro))
+        Return mDatosSQL.A_TEXTO(VALOR("DESCRIPCION", registro))
     End Function
 
     Public Shared Function SELECT_FECHA(ByVal registro As Integer) As Date
-        Return mComprasDatos.A_FECHA(VALOR("FECHA", registro))
+        Return mDatosSQL.A_FECHA(VALOR("FECHA", registro))
     End Function
 
     Public Shared Function SELECT_FECHA_CONTABLE(ByVal registro As Integer) As Date
-        Return mComprasDatos.A_FECHA(VALOR("FECHA_CONTABLE", registro))
+        Return mDatosSQL.A_FECHA(VALOR("FECHA_CONTABLE", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO_CAE(ByVal registro As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("CAE", registro))
+        Return mDatosSQL.A_TEXTO(VALOR("CAE", registro))
     End Function
 
     Public Shared Function SELECT_FECHA_VENCE_CAEI(ByVal registro As Integer) As Date
-        Return mComprasDatos.A_FECHA(VALOR("FECHA_VENCE_CAEI", registro))
+        Return mDatosSQL.A_FECHA(VALOR("FECHA_VENCE_CAEI", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO_PROVEEDOR(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(VALOR("NUMERO_PROVEEDOR", registro))
+        Return mDatosSQL.A_ENTERO(VALOR("NUMERO_PROVEEDOR", registro))
     End Function
 
     ''' <summary>The store the invoice's goods went to; Short.MinValue when none.</summary>
@@ -183,7 +183,7 @@ Public Class oCOMPRAS_FACTURAS
 
     ''' <summary>The invoice's lines, by line number.</summary>
     Public Shared Function SELECT_COMPRAS_FACTURAS_ITEMS(ByVal registro As Integer) As DataTable
-        Return mComprasDatos.TABLA(Nothing, "SELECT * FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO ORDER BY RENGLON", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        Return mDatosSQL.TABLA(Nothing, "SELECT * FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO ORDER BY RENGLON", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Function
 
     ''' <summary>
@@ -191,24 +191,24 @@ Public Class oCOMPRAS_FACTURAS
     ''' ones included; 0 when there is none.
     ''' </summary>
     Public Shared Function SELECT_REGISTRO(ByVal tipo_documento As Short, ByVal numero_documento As String, ByVal letra As String, ByVal numero1 As Integer, ByVal numero2 As Integer, ByVal anio As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO AND LETRA = @LETRA AND NUMERO1 = @NUMERO1 AND NUMERO2 = @NUMERO2 AND YEAR(FECHA) = @ANIO ORDER BY REGISTRO",
+        Return mDatosSQL.A_ENTERO(mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO AND LETRA = @LETRA AND NUMERO1 = @NUMERO1 AND NUMERO2 = @NUMERO2 AND YEAR(FECHA) = @ANIO ORDER BY REGISTRO",
             "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@TIPO_DOCUMENTO", tipo_documento, "@NUMERO_DOCUMENTO", numero_documento, "@LETRA", letra, "@NUMERO1", numero1, "@NUMERO2", numero2, "@ANIO", anio))
     End Function
 
     ''' <summary>Whether the supplier document already has this voucher type and number in that year.</summary>
     Public Shared Function EXISTE(ByVal tipo_documento As Short, ByVal numero_documento As String, ByVal tipo_comprobante As Short, ByVal numero1 As Integer, ByVal numero2 As Integer, ByVal anio As Integer) As Boolean
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO AND TIPO_COMPROBANTE = @TIPO_COMPROBANTE AND NUMERO1 = @NUMERO1 AND NUMERO2 = @NUMERO2 AND YEAR(FECHA) = @ANIO",
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO AND TIPO_COMPROBANTE = @TIPO_COMPROBANTE AND NUMERO1 = @NUMERO1 AND NUMERO2 = @NUMERO2 AND YEAR(FECHA) = @ANIO",
             "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@TIPO_DOCUMENTO", tipo_documento, "@NUMERO_DOCUMENTO", numero_documento, "@TIPO_COMPROBANTE", tipo_comprobante, "@NUMERO1", numero1, "@NUMERO2", numero2, "@ANIO", anio) IsNot DBNull.Value
     End Function
 
     ''' <summary>Whether the supplier has any purchase voucher (so it cannot be deleted).</summary>
     Public Shared Function EXISTE_PROVEEDOR(ByVal numero_proveedor As Integer) As Boolean
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_PROVEEDOR = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero_proveedor) IsNot DBNull.Value
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_PROVEEDOR = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero_proveedor) IsNot DBNull.Value
     End Function
 
     ''' <summary>The last number used by the company's own purchase settlements of this point of sale and letter; 0 when none.</summary>
     Public Shared Function SELECT_ULTIMA_LIQUIDACION_COMPRA(ByVal numero1 As Integer, ByVal letra As String) As Integer
-        Return mComprasDatos.A_ENTERO(mComprasDatos.ESCALAR(Nothing, "SELECT MAX(NUMERO2) FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO1 = @NUMERO1 AND LETRA = @LETRA AND TIPO_FORMA_EMISION IN (@L1, @L2, @L3, @L4)",
+        Return mDatosSQL.A_ENTERO(mDatosSQL.ESCALAR(Nothing, "SELECT MAX(NUMERO2) FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO1 = @NUMERO1 AND LETRA = @LETRA AND TIPO_FORMA_EMISION IN (@L1, @L2, @L3, @L4)",
             "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO1", numero1, "@LETRA", letra, "@L1", CByte(TiposFormaEmisionFacturaCompraENUM.LIQUIDACION), "@L2", CByte(TiposFormaEmisionFacturaCompraENUM.LIQUIDACION_PRODUCTOR),
             "@L3", CByte(TiposFormaEmisionFacturaCompraENUM.Liquidacion_de_compras_de_granos_a_productores), "@L4", CByte(TiposFormaEmisionFacturaCompraENUM.Liquidación_primario)))
     End Function
@@ -247,7 +247,7 @@ Public Class oCOMPRAS_FACTURAS
                                   ByVal numero_almacen As Short, ByVal cae As String, ByVal fecha_vencimiento_cae As Date, ByVal codigo_aduana As Object, ByVal codigo_destinacion As String, ByVal numero_despacho As String,
                                   ByVal cuit_corredor As String, ByVal denominacion_corredor As String, ByVal importe_iva_comision As Decimal, ByVal habilitar_registro_costos As Boolean, ByVal ds As DataSetCOMPRAS_FACTURAS,
                                   Optional ByVal otros As Object = Nothing) As Integer
-        Dim registro As Integer = mComprasDatos.PROXIMO(trs, "COMPRAS_FACTURAS", "REGISTRO")
+        Dim registro As Integer = mDatosSQL.PROXIMO(trs, "COMPRAS_FACTURAS", "REGISTRO")
         Dim valores() As Object = {CByte(tipo_forma_emision), fecha, fecha_contable, tipo_comprobante, letra, numero1, numero2, numero_proveedor, condicion_iva, tipo_documento, numero_documento, nombre,
             codigo_jurisdiccion, numero_insciibb, condicion_venta, fecha_vence, importe_gravado, importe_exento, importe_no_gravado, importe_iva, importe_iva_computable, importe_impuestos_internos, importe_iclygn,
             importe_th, importe_percepcion_iva, importe_percepcion_nacional, importe_percepcion_iibb, importe_percepcion_municipal, importe_pago_a_cuenta_iva, importe_otros_tributos, importe_total, importe_pagado,
@@ -256,7 +256,7 @@ Public Class oCOMPRAS_FACTURAS
         For i As Integer = 0 To COLUMNAS_CABECERA.Length - 1
             p.Add("@" & COLUMNAS_CABECERA(i)) : p.Add(NULO_SI_MINIMO(valores(i)))
         Next
-        mComprasDatos.EJECUTAR(trs, "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, " & String.Join(", ", COLUMNAS_CABECERA) & ", TIPO_INTERNO, ANULADO, BORRADO, F_ALTA, USUARIO) VALUES (@REGISTRO_CUIT, @REGISTRO, @" &
+        mDatosSQL.EJECUTAR(trs, "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, " & String.Join(", ", COLUMNAS_CABECERA) & ", TIPO_INTERNO, ANULADO, BORRADO, F_ALTA, USUARIO) VALUES (@REGISTRO_CUIT, @REGISTRO, @" &
                                String.Join(", @", COLUMNAS_CABECERA) & ", 1, 0, 0, @AHORA, @USUARIO)", p.ToArray())
         GRABAR_DETALLE(trs, registro, ds)
         Return registro
@@ -282,7 +282,7 @@ Public Class oCOMPRAS_FACTURAS
             p.Add("@" & COLUMNAS_CABECERA(i)) : p.Add(NULO_SI_MINIMO(valores(i)))
             asignaciones.Add(COLUMNAS_CABECERA(i) & " = @" & COLUMNAS_CABECERA(i))
         Next
-        mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS SET " & String.Join(", ", asignaciones) & ", F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", p.ToArray())
+        mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS SET " & String.Join(", ", asignaciones) & ", F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", p.ToArray())
         BORRAR_DETALLE(trs, registro)
         GRABAR_DETALLE(trs, registro, ds)
     End Sub
@@ -304,7 +304,7 @@ Public Class oCOMPRAS_FACTURAS
                     columnas.Add(c.ColumnName)
                     p.Add("@" & c.ColumnName) : p.Add(dr(c))
                 Next
-                mComprasDatos.EJECUTAR(trs, "INSERT INTO " & tabla & " (REGISTRO_CUIT, REGISTRO, " & String.Join(", ", columnas) & ") VALUES (@REGISTRO_CUIT, @REGISTRO, @" & String.Join(", @", columnas) & ")", p.ToArray())
+                mDatosSQL.EJECUTAR(trs, "INSERT INTO " & tabla & " (REGISTRO_CUIT, REGISTRO, " & String.Join(", ", columnas) & ") VALUES (@REGISTRO_CUIT, @REGISTRO, @" & String.Join(", @", columnas) & ")", p.ToArray())
             Next
         Next
         For Each dr As DataRow In ds.COMPRAS_FACTURAS_TIQUES_BASCULA.Rows
@@ -314,9 +314,9 @@ Public Class oCOMPRAS_FACTURAS
 
     ''' <summary>Removes the voucher's lines and links; the tickets it settled get their invoiced weight back.</summary>
     Private Shared Sub BORRAR_DETALLE(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
-        Dim tiques As DataTable = mComprasDatos.TABLA(trs, "SELECT DISTINCT REGISTRO_TIQUE_BASCULA FROM COMPRAS_FACTURAS_TIQUES_BASCULA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        Dim tiques As DataTable = mDatosSQL.TABLA(trs, "SELECT DISTINCT REGISTRO_TIQUE_BASCULA FROM COMPRAS_FACTURAS_TIQUES_BASCULA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
         For Each tabla As String In TABLAS_DETALLE
-            mComprasDatos.EJECUTAR(trs, "DELETE FROM " & tabla & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+            mDatosSQL.EJECUTAR(trs, "DELETE FROM " & tabla & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
         Next
         For Each dr As DataRow In tiques.Rows
             oTIQUES_BASCULA.ACTUALIZA_PESO_FACTURADO(trs, CInt(dr(0)))
@@ -325,13 +325,13 @@ Public Class oCOMPRAS_FACTURAS
 
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
         BORRAR_DETALLE(trs, registro)
-        mComprasDatos.EJECUTAR(trs, "DELETE FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Sub
 
     Private Shared Sub ASIGNA(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal asignacion As String, ByVal ParamArray p() As Object)
         Dim parametros As New List(Of Object)({"@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@AHORA", Date.Now, "@USUARIO", mDB.USUARIO})
         parametros.AddRange(p)
-        mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS SET " & asignacion & ", F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", parametros.ToArray())
+        mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS SET " & asignacion & ", F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", parametros.ToArray())
     End Sub
 
     ''' <summary>Voids the voucher, stamping when.</summary>
@@ -400,13 +400,13 @@ Public Class oCOMPRAS_FACTURAS
     ''' distribution to the centre and removes the entries of lines the voucher no longer has.
     ''' </summary>
     Public Shared Sub INSERT_ASIENTOS_COSTOS_DESTINOS(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal registro_centro_costo As Integer)
-        Dim cabecera As DataTable = mComprasDatos.TABLA(trs, "SELECT COMPRAS_FACTURAS.FECHA, COMPRAS_FACTURAS.LETRA, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.NUMERO2, COMPRAS_FACTURAS.NUMERO_PROVEEDOR, COMPRAS_FACTURAS.NOMBRE, " &
+        Dim cabecera As DataTable = mDatosSQL.TABLA(trs, "SELECT COMPRAS_FACTURAS.FECHA, COMPRAS_FACTURAS.LETRA, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.NUMERO2, COMPRAS_FACTURAS.NUMERO_PROVEEDOR, COMPRAS_FACTURAS.NOMBRE, " &
                                                         "TIPOS_COMPROBANTE.DESCRIPCION AS DESCRIPCION_TIPO_COMPROBANTE, ISNULL(TIPOS_COMPROBANTE.SIGNO, 1) AS SIGNO FROM COMPRAS_FACTURAS LEFT JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = COMPRAS_FACTURAS.TIPO_COMPROBANTE " &
                                                         "WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND COMPRAS_FACTURAS.REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
         If cabecera.Rows.Count = 0 Then Exit Sub
         Dim c As DataRow = cabecera.Rows(0)
-        Dim signo As Decimal = mComprasDatos.A_DECIMAL(c("SIGNO"))
-        Dim lineas As DataTable = mComprasDatos.TABLA(trs, "SELECT COMPRAS_FACTURAS_ITEMS.RENGLON, COMPRAS_FACTURAS_ITEMS.CODIGO, COMPRAS_FACTURAS_ITEMS.DESCRIPCION, COMPRAS_FACTURAS_ITEMS.UNIDAD_MEDIDA, COMPRAS_FACTURAS_ITEMS.CANTIDAD, " &
+        Dim signo As Decimal = mDatosSQL.A_DECIMAL(c("SIGNO"))
+        Dim lineas As DataTable = mDatosSQL.TABLA(trs, "SELECT COMPRAS_FACTURAS_ITEMS.RENGLON, COMPRAS_FACTURAS_ITEMS.CODIGO, COMPRAS_FACTURAS_ITEMS.DESCRIPCION, COMPRAS_FACTURAS_ITEMS.UNIDAD_MEDIDA, COMPRAS_FACTURAS_ITEMS.CANTIDAD, " &
                                                       "COMPRAS_FACTURAS_ITEMS.IMPORTE_GRAVADO + COMPRAS_FACTURAS_ITEMS.IMPORTE_EXENTO + COMPRAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO AS IMPORTE_NETO, COMPRAS_FACTURAS_ITEMS.REGISTRO_ASIENTOS_COSTOS_CONCEPTOS, TABLA_CONCEPTOS_GASTOS.REGISTRO_CUENTA_COSTO " &
                                                       "FROM COMPRAS_FACTURAS_ITEMS LEFT JOIN TABLA_CONCEPTOS_GASTOS ON TABLA_CONCEPTOS_GASTOS.REGISTRO_CUIT = COMPRAS_FACTURAS_ITEMS.REGISTRO_CUIT AND TABLA_CONCEPTOS_GASTOS.CODIGO = COMPRAS_FACTURAS_ITEMS.CODIGO " &
                                                       "WHERE COMPRAS_FACTURAS_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT AND COMPRAS_FACTURAS_ITEMS.REGISTRO = @REGISTRO AND COMPRAS_FACTURAS_ITEMS.TIPO_CONCEPTO = @GASTO ORDER BY COMPRAS_FACTURAS_ITEMS.RENGLON",
@@ -415,8 +415,8 @@ Public Class oCOMPRAS_FACTURAS
         Dim usados As New List(Of Integer)
         Dim nl As Byte = mDB.P_NUMERO_LOCAL
         For Each l As DataRow In lineas.Rows
-            Dim cantidad As Decimal = signo * mComprasDatos.A_DECIMAL(l("CANTIDAD"))
-            Dim importe As Decimal = signo * mComprasDatos.A_DECIMAL(l("IMPORTE_NETO"))
+            Dim cantidad As Decimal = signo * mDatosSQL.A_DECIMAL(l("CANTIDAD"))
+            Dim importe As Decimal = signo * mDatosSQL.A_DECIMAL(l("IMPORTE_NETO"))
             Dim cuenta As Integer = If(l.IsNull("REGISTRO_CUENTA_COSTO"), Integer.MinValue, CInt(l("REGISTRO_CUENTA_COSTO")))
             Dim concepto As Integer = Integer.MinValue
             If Not l.IsNull("REGISTRO_ASIENTOS_COSTOS_CONCEPTOS") Then
@@ -424,25 +424,25 @@ Public Class oCOMPRAS_FACTURAS
                 If Not usados.Contains(r) AndAlso existentes.Select("NUMERO_LOCAL = " & nl & " AND REGISTRO = " & r).Length > 0 Then concepto = r
             End If
             If concepto = Integer.MinValue Then
-                concepto = oASIENTOS_COSTOS_CONCEPTOS.INSERT_MOVIMIENTO(trs, TiposMovimientosAsientosCostosConceptosENUM.Factura_compras, 0, registro, mComprasDatos.A_FECHA(c("FECHA")), mComprasDatos.A_TEXTO(c("LETRA")), mComprasDatos.A_ENTERO(c("NUMERO1")), mComprasDatos.A_ENTERO(c("NUMERO2")),
-                                                                       mComprasDatos.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), mComprasDatos.A_ENTERO(c("NUMERO_PROVEEDOR")), mComprasDatos.A_TEXTO(c("NOMBRE")), cuenta, TiposConceptoCostoENUM.Gastos,
-                                                                       mComprasDatos.A_TEXTO(l("CODIGO")), mComprasDatos.A_TEXTO(l("DESCRIPCION")), mComprasDatos.A_TEXTO(l("UNIDAD_MEDIDA")), cantidad, importe)
-                mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS_ITEMS SET REGISTRO_ASIENTOS_COSTOS_CONCEPTOS = @CONCEPTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON",
+                concepto = oASIENTOS_COSTOS_CONCEPTOS.INSERT_MOVIMIENTO(trs, TiposMovimientosAsientosCostosConceptosENUM.Factura_compras, 0, registro, mDatosSQL.A_FECHA(c("FECHA")), mDatosSQL.A_TEXTO(c("LETRA")), mDatosSQL.A_ENTERO(c("NUMERO1")), mDatosSQL.A_ENTERO(c("NUMERO2")),
+                                                                       mDatosSQL.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), mDatosSQL.A_ENTERO(c("NUMERO_PROVEEDOR")), mDatosSQL.A_TEXTO(c("NOMBRE")), cuenta, TiposConceptoCostoENUM.Gastos,
+                                                                       mDatosSQL.A_TEXTO(l("CODIGO")), mDatosSQL.A_TEXTO(l("DESCRIPCION")), mDatosSQL.A_TEXTO(l("UNIDAD_MEDIDA")), cantidad, importe)
+                mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS_ITEMS SET REGISTRO_ASIENTOS_COSTOS_CONCEPTOS = @CONCEPTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON",
                                        "@CONCEPTO", concepto, "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@RENGLON", l("RENGLON"))
             Else
-                oASIENTOS_COSTOS_CONCEPTOS.UPDATE(trs, nl, concepto, TiposMovimientosAsientosCostosConceptosENUM.Factura_compras, mComprasDatos.A_FECHA(c("FECHA")), mComprasDatos.A_TEXTO(c("LETRA")), mComprasDatos.A_ENTERO(c("NUMERO1")), mComprasDatos.A_ENTERO(c("NUMERO2")),
-                                                  mComprasDatos.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), mComprasDatos.A_ENTERO(c("NUMERO_PROVEEDOR")), mComprasDatos.A_TEXTO(c("NOMBRE")), cuenta, TiposConceptoCostoENUM.Gastos,
-                                                  mComprasDatos.A_TEXTO(l("CODIGO")), mComprasDatos.A_TEXTO(l("DESCRIPCION")), mComprasDatos.A_TEXTO(l("UNIDAD_MEDIDA")), cantidad, importe)
+                oASIENTOS_COSTOS_CONCEPTOS.UPDATE(trs, nl, concepto, TiposMovimientosAsientosCostosConceptosENUM.Factura_compras, mDatosSQL.A_FECHA(c("FECHA")), mDatosSQL.A_TEXTO(c("LETRA")), mDatosSQL.A_ENTERO(c("NUMERO1")), mDatosSQL.A_ENTERO(c("NUMERO2")),
+                                                  mDatosSQL.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), mDatosSQL.A_ENTERO(c("NUMERO_PROVEEDOR")), mDatosSQL.A_TEXTO(c("NOMBRE")), cuenta, TiposConceptoCostoENUM.Gastos,
+                                                  mDatosSQL.A_TEXTO(l("CODIGO")), mDatosSQL.A_TEXTO(l("DESCRIPCION")), mDatosSQL.A_TEXTO(l("UNIDAD_MEDIDA")), cantidad, importe)
             End If
             usados.Add(concepto)
             oASIENTOS_COSTOS_DESTINOS.DELETE_TIPO_MOVIMIENTO(trs, nl, concepto, TiposMovimientosAsientosCostosDestinosENUM.Factura_compras)
             oASIENTOS_COSTOS_CONCEPTOS.UPDATE_CANTIDAD_DESTINADOS(trs, nl, concepto)
-            Dim manual As Decimal = mComprasDatos.A_DECIMAL(mComprasDatos.ESCALAR(trs, "SELECT CANTIDAD_DESTINADOS_MANUAL FROM ASIENTOS_COSTOS_CONCEPTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
+            Dim manual As Decimal = mDatosSQL.A_DECIMAL(mDatosSQL.ESCALAR(trs, "SELECT CANTIDAD_DESTINADOS_MANUAL FROM ASIENTOS_COSTOS_CONCEPTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
                                                                           "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO_LOCAL", nl, "@REGISTRO", concepto))
             Dim resto As Decimal = cantidad - manual
             If resto <> 0 Then
-                oASIENTOS_COSTOS_DESTINOS.INSERT_MOVIMIENTO(trs, nl, concepto, TiposMovimientosAsientosCostosDestinosENUM.Factura_compras, 0, registro, mComprasDatos.A_FECHA(c("FECHA")), mComprasDatos.A_ENTERO(c("NUMERO1")), mComprasDatos.A_ENTERO(c("NUMERO2")),
-                                                            mComprasDatos.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), registro_centro_costo, resto, If(cantidad = 0, importe, Math.Round(importe * resto / cantidad, 2)))
+                oASIENTOS_COSTOS_DESTINOS.INSERT_MOVIMIENTO(trs, nl, concepto, TiposMovimientosAsientosCostosDestinosENUM.Factura_compras, 0, registro, mDatosSQL.A_FECHA(c("FECHA")), mDatosSQL.A_ENTERO(c("NUMERO1")), mDatosSQL.A_ENTERO(c("NUMERO2")),
+                                                            mDatosSQL.A_TEXTO(c("DESCRIPCION_TIPO_COMPROBANTE")), registro_centro_costo, resto, If(cantidad = 0, importe, Math.Round(importe * resto / cantidad, 2)))
                 oASIENTOS_COSTOS_CONCEPTOS.UPDATE_CANTIDAD_DESTINADOS(trs, nl, concepto)
             End If
         Next

@@ -9,7 +9,7 @@ Public Class oCOMPRAS_FACTURAS_ITEMS
     Public Const SQL As String = "SELECT COMPRAS_FACTURAS_ITEMS.* FROM COMPRAS_FACTURAS_ITEMS"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE COMPRAS_FACTURAS_ITEMS (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,
@@ -44,19 +44,19 @@ Public Class oCOMPRAS_FACTURAS_ITEMS
     End Sub
 
     Private Shared Function VALOR(ByVal columna As String, ByVal registro As Integer, ByVal renglon As Short) As Object
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@RENGLON", renglon)
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@RENGLON", renglon)
     End Function
 
     Public Shared Function SELECT_CANTIDAD(ByVal registro As Integer, ByVal renglon As Short) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("CANTIDAD", registro, renglon))
+        Return mDatosSQL.A_DECIMAL(VALOR("CANTIDAD", registro, renglon))
     End Function
 
     Public Shared Function SELECT_CANTIDAD_ANULADO(ByVal registro As Integer, ByVal renglon As Short) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("CANTIDAD_ANULADO", registro, renglon))
+        Return mDatosSQL.A_DECIMAL(VALOR("CANTIDAD_ANULADO", registro, renglon))
     End Function
 
     Public Shared Function SELECT_CANTIDAD_REMITIDO(ByVal registro As Integer, ByVal renglon As Short) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("CANTIDAD_REMITIDO", registro, renglon))
+        Return mDatosSQL.A_DECIMAL(VALOR("CANTIDAD_REMITIDO", registro, renglon))
     End Function
 
     Public Shared Function SELECT_COMPRAS_FACTURAS_ITEMS(ByVal registro As Integer) As DataTable
@@ -65,13 +65,13 @@ Public Class oCOMPRAS_FACTURAS_ITEMS
 
     ''' <summary>The VAT of the voucher's lines taxed at one rate type.</summary>
     Public Shared Function SELECT_IMPORTE_IVA(ByVal registro As Integer, ByVal tipo_porcentaje_iva As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(mComprasDatos.ESCALAR(Nothing, "SELECT SUM(IMPORTE_IVA) FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND TIPO_PORCENTAJE_IVA = @TIPO",
+        Return mDatosSQL.A_DECIMAL(mDatosSQL.ESCALAR(Nothing, "SELECT SUM(IMPORTE_IVA) FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND TIPO_PORCENTAJE_IVA = @TIPO",
                                                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@TIPO", tipo_porcentaje_iva))
     End Function
 
     ''' <summary>Moves every line of one item code to another (item renumbering).</summary>
     Public Shared Sub UPDATE_CODIGO_ITEM(ByVal trs As SqlClient.SqlTransaction, ByVal codigo As String, ByVal codigo_nuevo As String)
-        mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS_ITEMS SET CODIGO = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@NUEVO", codigo_nuevo)
+        mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_FACTURAS_ITEMS SET CODIGO = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@NUEVO", codigo_nuevo)
     End Sub
 
 End Class

@@ -9,7 +9,7 @@ Public Class oCOMPRAS_ORDENES_COMPRA
         "FROM COMPRAS_ORDENES_COMPRA LEFT JOIN TIPOS_DOCUMENTO ON TIPOS_DOCUMENTO.TIPO = COMPRAS_ORDENES_COMPRA.TIPO_DOCUMENTO LEFT JOIN TIPOS_CONDICION_IVA_EMPRESA ON TIPOS_CONDICION_IVA_EMPRESA.TIPO = COMPRAS_ORDENES_COMPRA.CONDICION_IVA) AS COMPRAS_ORDENES_COMPRA"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE COMPRAS_ORDENES_COMPRA (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,
@@ -37,41 +37,41 @@ Public Class oCOMPRAS_ORDENES_COMPRA
     End Sub
 
     Private Shared Function VALOR(ByVal columna As String, ByVal registro As Integer) As Object
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_ORDENES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_ORDENES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Function
 
     Public Shared Function SELECT_ANULADO(ByVal registro As Integer) As Boolean
-        Return mComprasDatos.A_BOOLEANO(VALOR("ANULADO", registro))
+        Return mDatosSQL.A_BOOLEANO(VALOR("ANULADO", registro))
     End Function
 
     Public Shared Function SELECT_FECHA(ByVal registro As Integer) As Date
-        Return mComprasDatos.A_FECHA(VALOR("FECHA", registro))
+        Return mDatosSQL.A_FECHA(VALOR("FECHA", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO1(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(VALOR("NUMERO1", registro))
+        Return mDatosSQL.A_ENTERO(VALOR("NUMERO1", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO2(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(VALOR("NUMERO2", registro))
+        Return mDatosSQL.A_ENTERO(VALOR("NUMERO2", registro))
     End Function
 
     Public Shared Function EXISTE_PROVEEDOR(ByVal numero_proveedor As Integer) As Boolean
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_ORDENES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_PROVEEDOR = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero_proveedor) IsNot DBNull.Value
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_ORDENES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_PROVEEDOR = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero_proveedor) IsNot DBNull.Value
     End Function
 
     Public Shared Sub UPDATE_ANULAR(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
-        mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_ORDENES_COMPRA SET ANULADO = 1, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@AHORA", Date.Now, "@USUARIO", mDB.USUARIO)
+        mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_ORDENES_COMPRA SET ANULADO = 1, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@AHORA", Date.Now, "@USUARIO", mDB.USUARIO)
     End Sub
 
     Public Shared Sub UPDATE_REVERTIR_ANULAR(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
-        mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_ORDENES_COMPRA SET ANULADO = 0, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@AHORA", Date.Now, "@USUARIO", mDB.USUARIO)
+        mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_ORDENES_COMPRA SET ANULADO = 0, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@AHORA", Date.Now, "@USUARIO", mDB.USUARIO)
     End Sub
 
     ''' <summary>Deletes the order with its lines and their cost-centre destinations.</summary>
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
         For Each tabla As String In {"COMPRAS_ORDENES_COMPRA_ITEMS_DESTINOS", "COMPRAS_ORDENES_COMPRA_ITEMS", "COMPRAS_ORDENES_COMPRA"}
-            mComprasDatos.EJECUTAR(trs, "DELETE FROM " & tabla & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+            mDatosSQL.EJECUTAR(trs, "DELETE FROM " & tabla & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
         Next
     End Sub
 

@@ -14,7 +14,7 @@ Public Class oCOMPRAS_RECEPCION
         "LEFT JOIN TIPOS_CONTROL_FACTURACION_REMITO ON TIPOS_CONTROL_FACTURACION_REMITO.TIPO = COMPRAS_RECEPCION.TIPO_CONTROL_FACTURACION) AS COMPRAS_RECEPCION"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE COMPRAS_RECEPCION (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,
@@ -46,40 +46,40 @@ Public Class oCOMPRAS_RECEPCION
             F_MODI DATETIME,
             USUARIO NVARCHAR(50),
             CONSTRAINT PK_COMPRAS_RECEPCION PRIMARY KEY CLUSTERED (REGISTRO_CUIT, REGISTRO))")
-        mComprasDatos.EJECUTAR(trs, "CREATE INDEX IX_COMPRAS_RECEPCION_FECHA ON COMPRAS_RECEPCION (REGISTRO_CUIT, FECHA_RECEPCION)")
+        mDatosSQL.EJECUTAR(trs, "CREATE INDEX IX_COMPRAS_RECEPCION_FECHA ON COMPRAS_RECEPCION (REGISTRO_CUIT, FECHA_RECEPCION)")
     End Sub
 
     Private Shared Function VALOR(ByVal columna As String, ByVal registro As Integer) As Object
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_RECEPCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_RECEPCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Function
 
     Public Shared Function SELECT_FECHA(ByVal registro As Integer) As Date
-        Return mComprasDatos.A_FECHA(VALOR("FECHA", registro))
+        Return mDatosSQL.A_FECHA(VALOR("FECHA", registro))
     End Function
 
     Public Shared Function SELECT_FECHA_RECEPCION(ByVal registro As Integer) As Date
-        Return mComprasDatos.A_FECHA(VALOR("FECHA_RECEPCION", registro))
+        Return mDatosSQL.A_FECHA(VALOR("FECHA_RECEPCION", registro))
     End Function
 
     Public Shared Function SELECT_LETRA(ByVal registro As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("LETRA", registro))
+        Return mDatosSQL.A_TEXTO(VALOR("LETRA", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO1(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(VALOR("NUMERO1", registro))
+        Return mDatosSQL.A_ENTERO(VALOR("NUMERO1", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO2(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(VALOR("NUMERO2", registro))
+        Return mDatosSQL.A_ENTERO(VALOR("NUMERO2", registro))
     End Function
 
     ''' <summary>The kind of supplier voucher received with the goods (TiposComprobanteRecepcionEnum).</summary>
     Public Shared Function SELECT_COMPRAS_RECEPCION_TIPO_COMPROBANTE(ByVal registro As Integer) As mTiposGeneral.TiposComprobanteRecepcionEnum
-        Return CType(mComprasDatos.A_ENTERO(VALOR("TIPO_COMPROBANTE", registro)), mTiposGeneral.TiposComprobanteRecepcionEnum)
+        Return CType(mDatosSQL.A_ENTERO(VALOR("TIPO_COMPROBANTE", registro)), mTiposGeneral.TiposComprobanteRecepcionEnum)
     End Function
 
     Public Shared Function EXISTE_PROVEEDOR(ByVal numero_proveedor As Integer) As Boolean
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_RECEPCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_PROVEEDOR = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero_proveedor) IsNot DBNull.Value
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM COMPRAS_RECEPCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_PROVEEDOR = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero_proveedor) IsNot DBNull.Value
     End Function
 
     Private Shared ReadOnly COLUMNAS() As String = {"NUMERO_ALMACEN", "TIPO_COMPROBANTE", "FECHA_RECEPCION", "FECHA", "LETRA", "NUMERO1", "NUMERO2", "NUMERO_PROVEEDOR", "CONDICION_IVA", "TIPO_DOCUMENTO",
@@ -90,10 +90,10 @@ Public Class oCOMPRAS_RECEPCION
                                   ByVal numero1 As Integer, ByVal numero2 As Integer, ByVal numero_proveedor As Integer, ByVal condicion_iva As Byte, ByVal tipo_documento As Short, ByVal numero_documento As String,
                                   ByVal nombre As String, ByVal calle As String, ByVal numero_casa As String, ByVal piso As String, ByVal dpto As String, ByVal localidad As String, ByVal cp As String,
                                   ByVal codigo_provincia As Short, ByVal descripcion As String, ByVal recibido_por As String, ByVal tipo_control_facturacion As Byte, ByVal ds As DataSetCOMPRAS_RECEPCION) As Integer
-        Dim registro As Integer = mComprasDatos.PROXIMO(trs, "COMPRAS_RECEPCION", "REGISTRO")
+        Dim registro As Integer = mDatosSQL.PROXIMO(trs, "COMPRAS_RECEPCION", "REGISTRO")
         Dim p As List(Of Object) = PARAMETROS(registro, numero_almacen, tipo_comprobante, fecha_recepcion, fecha, letra, numero1, numero2, numero_proveedor, condicion_iva, tipo_documento, numero_documento,
                                               nombre, calle, numero_casa, piso, dpto, localidad, cp, codigo_provincia, descripcion, recibido_por, tipo_control_facturacion)
-        mComprasDatos.EJECUTAR(trs, "INSERT INTO COMPRAS_RECEPCION (REGISTRO_CUIT, REGISTRO, " & String.Join(", ", COLUMNAS) & ", ANULADO, F_ALTA, USUARIO) VALUES (@REGISTRO_CUIT, @REGISTRO, @" & String.Join(", @", COLUMNAS) & ", 0, @AHORA, @USUARIO)", p.ToArray())
+        mDatosSQL.EJECUTAR(trs, "INSERT INTO COMPRAS_RECEPCION (REGISTRO_CUIT, REGISTRO, " & String.Join(", ", COLUMNAS) & ", ANULADO, F_ALTA, USUARIO) VALUES (@REGISTRO_CUIT, @REGISTRO, @" & String.Join(", @", COLUMNAS) & ", 0, @AHORA, @USUARIO)", p.ToArray())
         GRABAR_DETALLE(trs, registro, ds)
         Return registro
     End Function
@@ -105,7 +105,7 @@ Public Class oCOMPRAS_RECEPCION
                              ByVal codigo_provincia As Short, ByVal descripcion As String, ByVal recibido_por As String, ByVal tipo_control_facturacion As Byte, ByVal ds As DataSetCOMPRAS_RECEPCION)
         Dim p As List(Of Object) = PARAMETROS(registro, numero_almacen, tipo_comprobante, fecha_recepcion, fecha, letra, numero1, numero2, numero_proveedor, condicion_iva, tipo_documento, numero_documento,
                                               nombre, calle, numero_casa, piso, dpto, localidad, cp, codigo_provincia, descripcion, recibido_por, tipo_control_facturacion)
-        mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_RECEPCION SET " & String.Join(", ", COLUMNAS.Select(Function(c) c & " = @" & c)) & ", F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", p.ToArray())
+        mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_RECEPCION SET " & String.Join(", ", COLUMNAS.Select(Function(c) c & " = @" & c)) & ", F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", p.ToArray())
         BORRAR_DETALLE(trs, registro)
         GRABAR_DETALLE(trs, registro, ds)
     End Sub
@@ -131,20 +131,20 @@ Public Class oCOMPRAS_RECEPCION
                     columnas.Add(c.ColumnName)
                     p.Add("@" & c.ColumnName) : p.Add(dr(c))
                 Next
-                mComprasDatos.EJECUTAR(trs, "INSERT INTO " & dt.TableName & " (REGISTRO_CUIT, REGISTRO, " & String.Join(", ", columnas) & ") VALUES (@REGISTRO_CUIT, @REGISTRO, @" & String.Join(", @", columnas) & ")", p.ToArray())
+                mDatosSQL.EJECUTAR(trs, "INSERT INTO " & dt.TableName & " (REGISTRO_CUIT, REGISTRO, " & String.Join(", ", columnas) & ") VALUES (@REGISTRO_CUIT, @REGISTRO, @" & String.Join(", @", columnas) & ")", p.ToArray())
             Next
         Next
     End Sub
 
     Private Shared Sub BORRAR_DETALLE(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
         For Each tabla As String In {"COMPRAS_RECEPCION_ITEMS", "COMPRAS_RECEPCION_ORDENES_COMPRA"}
-            mComprasDatos.EJECUTAR(trs, "DELETE FROM " & tabla & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+            mDatosSQL.EJECUTAR(trs, "DELETE FROM " & tabla & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
         Next
     End Sub
 
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
         BORRAR_DETALLE(trs, registro)
-        mComprasDatos.EJECUTAR(trs, "DELETE FROM COMPRAS_RECEPCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM COMPRAS_RECEPCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Sub
 
     ''' <summary>
@@ -153,7 +153,7 @@ Public Class oCOMPRAS_RECEPCION
     ''' </summary>
     Public Shared Sub UPDATE_COMPRAS_RECEPCION_ITEMS_FACTURADO(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal renglon As Short, ByVal cantidad_facturado As Decimal, ByVal letra_factura As String,
                                                               ByVal numero1_factura As Integer, ByVal numero2_factura As Integer, ByVal observaciones As String)
-        mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_RECEPCION_ITEMS SET CANTIDAD_FACTURADO = @CANTIDAD, LETRA_FACTURA = @LETRA, NUMERO1_FACTURA = @NUMERO1, NUMERO2_FACTURA = @NUMERO2, OBSERVACIONES = @OBSERVACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON",
+        mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_RECEPCION_ITEMS SET CANTIDAD_FACTURADO = @CANTIDAD, LETRA_FACTURA = @LETRA, NUMERO1_FACTURA = @NUMERO1, NUMERO2_FACTURA = @NUMERO2, OBSERVACIONES = @OBSERVACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON",
                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@RENGLON", renglon, "@CANTIDAD", cantidad_facturado, "@LETRA", letra_factura,
                                "@NUMERO1", If(numero1_factura = Int16.MinValue OrElse numero1_factura = Integer.MinValue, Nothing, CObj(numero1_factura)),
                                "@NUMERO2", If(numero2_factura = Integer.MinValue, Nothing, CObj(numero2_factura)), "@OBSERVACIONES", observaciones)

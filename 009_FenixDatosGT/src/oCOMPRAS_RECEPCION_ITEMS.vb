@@ -2,7 +2,7 @@
 Public Class oCOMPRAS_RECEPCION_ITEMS
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE COMPRAS_RECEPCION_ITEMS (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,
@@ -27,32 +27,32 @@ Public Class oCOMPRAS_RECEPCION_ITEMS
     End Sub
 
     Private Shared Function VALOR(ByVal columna As String, ByVal registro As Integer, ByVal renglon As Integer) As Object
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_RECEPCION_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@RENGLON", renglon)
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM COMPRAS_RECEPCION_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@RENGLON", renglon)
     End Function
 
     Public Shared Function SELECT_CANTIDAD_ACEPTADA(ByVal registro As Integer, ByVal renglon As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("CANTIDAD_ACEPTADO", registro, renglon))
+        Return mDatosSQL.A_DECIMAL(VALOR("CANTIDAD_ACEPTADO", registro, renglon))
     End Function
 
     Public Shared Function SELECT_CODIGO(ByVal registro As Integer, ByVal renglon As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("CODIGO", registro, renglon))
+        Return mDatosSQL.A_TEXTO(VALOR("CODIGO", registro, renglon))
     End Function
 
     Public Shared Function SELECT_DESCRIPCION(ByVal registro As Integer, ByVal renglon As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("DESCRIPCION", registro, renglon))
+        Return mDatosSQL.A_TEXTO(VALOR("DESCRIPCION", registro, renglon))
     End Function
 
     Public Shared Function SELECT_UNIDAD_MEDIDA_COMPRA(ByVal registro As Integer, ByVal renglon As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("UNIDAD_MEDIDA_COMPRA", registro, renglon))
+        Return mDatosSQL.A_TEXTO(VALOR("UNIDAD_MEDIDA_COMPRA", registro, renglon))
     End Function
 
     Public Shared Function SELECT_COEFICIENTE_UNIDAD_MEDIDA(ByVal registro As Integer, ByVal renglon As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("COEFICIENTE_UNIDAD_MEDIDA", registro, renglon))
+        Return mDatosSQL.A_DECIMAL(VALOR("COEFICIENTE_UNIDAD_MEDIDA", registro, renglon))
     End Function
 
     ''' <summary>Moves the lines of one concept kind from one code to another (item renumbering).</summary>
     Public Shared Sub UPDATE_CODIGO_ITEM(ByVal trs As SqlClient.SqlTransaction, ByVal tipo_concepto As mTiposGeneral.TiposConceptoCompraENUM, ByVal codigo As String, ByVal codigo_nuevo As String)
-        mComprasDatos.EJECUTAR(trs, "UPDATE COMPRAS_RECEPCION_ITEMS SET CODIGO = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_CONCEPTO = @TIPO AND CODIGO = @CODIGO",
+        mDatosSQL.EJECUTAR(trs, "UPDATE COMPRAS_RECEPCION_ITEMS SET CODIGO = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_CONCEPTO = @TIPO AND CODIGO = @CODIGO",
                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@TIPO", CInt(tipo_concepto), "@CODIGO", codigo, "@NUEVO", codigo_nuevo)
     End Sub
 

@@ -2,7 +2,7 @@
 Public Class oORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,

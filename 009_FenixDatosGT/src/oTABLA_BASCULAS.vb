@@ -2,7 +2,7 @@
 Public Class oTABLA_BASCULAS
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TABLA_BASCULAS (
             REGISTRO_CUIT INT NOT NULL,
             NUMERO SMALLINT NOT NULL,
@@ -14,7 +14,7 @@ Public Class oTABLA_BASCULAS
     End Sub
 
     Public Shared Sub DELETE(ByVal numero As Short)
-        mComprasDatos.EJECUTAR(Nothing, "DELETE FROM TABLA_BASCULAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
+        mDatosSQL.EJECUTAR(Nothing, "DELETE FROM TABLA_BASCULAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
     End Sub
 
 End Class

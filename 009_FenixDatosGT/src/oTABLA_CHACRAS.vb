@@ -2,7 +2,7 @@
 Public Class oTABLA_CHACRAS
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TABLA_CHACRAS (
             REGISTRO_CUIT INT NOT NULL,
             NUMERO INT NOT NULL,
@@ -14,11 +14,11 @@ Public Class oTABLA_CHACRAS
     End Sub
 
     Public Shared Function SELECT_NOMBRE(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(mComprasDatos.ESCALAR(Nothing, "SELECT NOMBRE FROM TABLA_CHACRAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero))
+        Return mDatosSQL.A_TEXTO(mDatosSQL.ESCALAR(Nothing, "SELECT NOMBRE FROM TABLA_CHACRAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero))
     End Function
 
     Public Shared Sub DELETE(ByVal numero As Integer)
-        mComprasDatos.EJECUTAR(Nothing, "DELETE FROM TABLA_CHACRAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
+        mDatosSQL.EJECUTAR(Nothing, "DELETE FROM TABLA_CHACRAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
     End Sub
 
 End Class

@@ -6,7 +6,7 @@
 Public Class oTABLA_CONCEPTOS_GASTOS
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TABLA_CONCEPTOS_GASTOS (
             REGISTRO_CUIT INT NOT NULL,
             CODIGO NVARCHAR(12) NOT NULL,
@@ -23,7 +23,7 @@ Public Class oTABLA_CONCEPTOS_GASTOS
     End Sub
 
     Private Shared Function VALOR(ByVal columna As String, ByVal codigo As String) As Object
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM TABLA_CONCEPTOS_GASTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo)
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM TABLA_CONCEPTOS_GASTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo)
     End Function
 
     Public Shared Function EXISTE(ByVal codigo As String) As Boolean
@@ -31,25 +31,25 @@ Public Class oTABLA_CONCEPTOS_GASTOS
     End Function
 
     Public Shared Function SELECT_DESCRIPCION(ByVal codigo As String) As String
-        Return mComprasDatos.A_TEXTO(VALOR("DESCRIPCION", codigo))
+        Return mDatosSQL.A_TEXTO(VALOR("DESCRIPCION", codigo))
     End Function
 
     Public Shared Function SELECT_UNIDAD_MEDIDA(ByVal codigo As String) As String
-        Return mComprasDatos.A_TEXTO(VALOR("UNIDAD_MEDIDA", codigo))
+        Return mDatosSQL.A_TEXTO(VALOR("UNIDAD_MEDIDA", codigo))
     End Function
 
     Public Shared Function SELECT_CODIGO_IMPUTACION(ByVal codigo As String) As String
-        Return mComprasDatos.A_TEXTO(VALOR("CODIGO_IMPUTACION", codigo))
+        Return mDatosSQL.A_TEXTO(VALOR("CODIGO_IMPUTACION", codigo))
     End Function
 
     Public Shared Function SELECT_TIPO_PORCENTAJE_IVA(ByVal codigo As String) As Byte
-        Return CByte(mComprasDatos.A_ENTERO(VALOR("TIPO_PORCENTAJE_IVA", codigo)))
+        Return CByte(mDatosSQL.A_ENTERO(VALOR("TIPO_PORCENTAJE_IVA", codigo)))
     End Function
 
     ''' <summary>registro_cuenta_costo Integer.MinValue = no cost account (NULL).</summary>
     Public Shared Sub INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal codigo As String, ByVal descripcion As String, ByVal unidad_medida As String, ByVal tipo_porcentaje_iva As Byte,
                              ByVal tipo_credito_fiscal_iva As Short, ByVal codigo_imputacion As String, ByVal registro_cuenta_costo As Integer)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, TIPO_CREDITO_FISCAL_IVA, CODIGO_IMPUTACION, REGISTRO_CUENTA_COSTO, F_ALTA, USUARIO)
         VALUES (@REGISTRO_CUIT, @CODIGO, @DESCRIPCION, @UNIDAD_MEDIDA, @TIPO_PORCENTAJE_IVA, @TIPO_CREDITO_FISCAL_IVA, @CODIGO_IMPUTACION, @REGISTRO_CUENTA_COSTO, @FECHA, @USUARIO)",
             PARAMETROS(codigo, descripcion, unidad_medida, tipo_porcentaje_iva, tipo_credito_fiscal_iva, codigo_imputacion, registro_cuenta_costo))
@@ -57,7 +57,7 @@ Public Class oTABLA_CONCEPTOS_GASTOS
 
     Public Shared Sub UPDATE(ByVal trs As SqlClient.SqlTransaction, ByVal codigo As String, ByVal descripcion As String, ByVal unidad_medida As String, ByVal tipo_porcentaje_iva As Byte,
                              ByVal tipo_credito_fiscal_iva As Short, ByVal codigo_imputacion As String, ByVal registro_cuenta_costo As Integer)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         UPDATE TABLA_CONCEPTOS_GASTOS SET DESCRIPCION = @DESCRIPCION, UNIDAD_MEDIDA = @UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA = @TIPO_PORCENTAJE_IVA, TIPO_CREDITO_FISCAL_IVA = @TIPO_CREDITO_FISCAL_IVA,
             CODIGO_IMPUTACION = @CODIGO_IMPUTACION, REGISTRO_CUENTA_COSTO = @REGISTRO_CUENTA_COSTO, F_MODI = @FECHA, USUARIO = @USUARIO
         WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO",
@@ -72,7 +72,7 @@ Public Class oTABLA_CONCEPTOS_GASTOS
     End Function
 
     Public Shared Sub DELETE(ByVal codigo As String)
-        mComprasDatos.EJECUTAR(Nothing, "DELETE FROM TABLA_CONCEPTOS_GASTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo)
+        mDatosSQL.EJECUTAR(Nothing, "DELETE FROM TABLA_CONCEPTOS_GASTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo)
     End Sub
 
 End Class

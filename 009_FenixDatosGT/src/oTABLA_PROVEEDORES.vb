@@ -8,7 +8,7 @@ Public Class oTABLA_PROVEEDORES
     Public Const SQL As String = "SELECT TABLA_PROVEEDORES.REGISTRO_CUIT, TABLA_PROVEEDORES.NUMERO, TABLA_PROVEEDORES.NOMBRE, TABLA_PROVEEDORES.CONDICION_IVA, TABLA_PROVEEDORES.TIPO_DOCUMENTO, TABLA_PROVEEDORES.NUMERO_DOCUMENTO, TABLA_PROVEEDORES.NUMERO_INSCIIBB, TABLA_PROVEEDORES.CALLE, TABLA_PROVEEDORES.NUMERO_CASA, TABLA_PROVEEDORES.PISO, TABLA_PROVEEDORES.DPTO, TABLA_PROVEEDORES.LOCALIDAD, TABLA_PROVEEDORES.CP, TABLA_PROVEEDORES.CODIGO_PROVINCIA, TABLA_PROVEEDORES.PAIS, TABLA_PROVEEDORES.CONDICION_VENTA, TABLA_PROVEEDORES.TE, TABLA_PROVEEDORES.MAIL, TABLA_PROVEEDORES.CODIGO_IMPUTACION, TABLA_PROVEEDORES.INSCRIPTO_CONVENIO_MULTILATERAL, TABLA_PROVEEDORES.NOMBRE_GRUPO1, TABLA_PROVEEDORES.F_ALTA, TABLA_PROVEEDORES.F_MODI, TABLA_PROVEEDORES.USUARIO FROM TABLA_PROVEEDORES"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TABLA_PROVEEDORES (
             REGISTRO_CUIT INT NOT NULL,
             NUMERO INT NOT NULL,
@@ -38,7 +38,7 @@ Public Class oTABLA_PROVEEDORES
     End Sub
 
     Private Shared Function VALOR(ByVal columna As String, ByVal numero As Integer) As Object
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
     End Function
 
     Public Shared Function EXISTE(ByVal numero As Integer) As Boolean
@@ -52,57 +52,57 @@ Public Class oTABLA_PROVEEDORES
 
     ''' <summary>The supplier that has this document; 0 when none.</summary>
     Public Shared Function SELECT_NUMERO(ByVal tipo_documento As Short, ByVal numero_documento As String) As Integer
-        Return mComprasDatos.A_ENTERO(mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 NUMERO FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO ORDER BY NUMERO",
+        Return mDatosSQL.A_ENTERO(mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 NUMERO FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO ORDER BY NUMERO",
                                 "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@TIPO_DOCUMENTO", tipo_documento, "@NUMERO_DOCUMENTO", numero_documento))
     End Function
 
     ''' <summary>The highest supplier number in use; 0 when there is none, so a new one takes 1.</summary>
     Public Shared Function SELECT_ULTIMO_NUMERO() As Integer
-        Return mComprasDatos.A_ENTERO(mComprasDatos.ESCALAR(Nothing, "SELECT MAX(NUMERO) FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT))
+        Return mDatosSQL.A_ENTERO(mDatosSQL.ESCALAR(Nothing, "SELECT MAX(NUMERO) FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT))
     End Function
 
     Public Shared Function SELECT_NOMBRE(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("NOMBRE", numero))
+        Return mDatosSQL.A_TEXTO(VALOR("NOMBRE", numero))
     End Function
 
     Public Shared Function SELECT_NUMERO_DOCUMENTO(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("NUMERO_DOCUMENTO", numero))
+        Return mDatosSQL.A_TEXTO(VALOR("NUMERO_DOCUMENTO", numero))
     End Function
 
     Public Shared Function SELECT_TIPO_DOCUMENTO(ByVal numero As Integer) As Short
-        Return CShort(mComprasDatos.A_ENTERO(VALOR("TIPO_DOCUMENTO", numero)))
+        Return CShort(mDatosSQL.A_ENTERO(VALOR("TIPO_DOCUMENTO", numero)))
     End Function
 
     Public Shared Function SELECT_CONDICION_IVA(ByVal numero As Integer) As mTiposGeneral.TiposCondicionIvaEmpresasENUM
-        Return CType(mComprasDatos.A_ENTERO(VALOR("CONDICION_IVA", numero)), mTiposGeneral.TiposCondicionIvaEmpresasENUM)
+        Return CType(mDatosSQL.A_ENTERO(VALOR("CONDICION_IVA", numero)), mTiposGeneral.TiposCondicionIvaEmpresasENUM)
     End Function
 
     Public Shared Function SELECT_CALLE(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("CALLE", numero))
+        Return mDatosSQL.A_TEXTO(VALOR("CALLE", numero))
     End Function
 
     Public Shared Function SELECT_NUMERO_CASA(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("NUMERO_CASA", numero))
+        Return mDatosSQL.A_TEXTO(VALOR("NUMERO_CASA", numero))
     End Function
 
     Public Shared Function SELECT_PISO(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("PISO", numero))
+        Return mDatosSQL.A_TEXTO(VALOR("PISO", numero))
     End Function
 
     Public Shared Function SELECT_DPTO(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("DPTO", numero))
+        Return mDatosSQL.A_TEXTO(VALOR("DPTO", numero))
     End Function
 
     Public Shared Function SELECT_LOCALIDAD(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("LOCALIDAD", numero))
+        Return mDatosSQL.A_TEXTO(VALOR("LOCALIDAD", numero))
     End Function
 
     Public Shared Function SELECT_CP(ByVal numero As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("CP", numero))
+        Return mDatosSQL.A_TEXTO(VALOR("CP", numero))
     End Function
 
     Public Shared Function SELECT_CODIGO_PROVINCIA(ByVal numero As Integer) As Short
-        Return CShort(mComprasDatos.A_ENTERO(VALOR("CODIGO_PROVINCIA", numero)))
+        Return CShort(mDatosSQL.A_ENTERO(VALOR("CODIGO_PROVINCIA", numero)))
     End Function
 
     ''' <summary>
@@ -113,7 +113,7 @@ Public Class oTABLA_PROVEEDORES
                              ByVal numero_insciibb As String, ByVal calle As String, ByVal numero_casa As String, ByVal piso As String, ByVal dpto As String, ByVal localidad As String, ByVal cp As String,
                              ByVal codigo_provincia As Short, ByVal pais As String, ByVal condicion_venta As Byte, ByVal te As String, ByVal mail As String, ByVal codigo_imputacion As String,
                              ByVal inscripto_convenio_multilateral As Boolean, ByVal nombre_grupo1 As String, ByVal operadores_inym As DataTable)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NUMERO_INSCIIBB, CALLE, NUMERO_CASA, PISO, DPTO, LOCALIDAD, CP,
             CODIGO_PROVINCIA, PAIS, CONDICION_VENTA, TE, MAIL, CODIGO_IMPUTACION, INSCRIPTO_CONVENIO_MULTILATERAL, NOMBRE_GRUPO1, F_ALTA, USUARIO)
         VALUES (@REGISTRO_CUIT, @NUMERO, @NOMBRE, @CONDICION_IVA, @TIPO_DOCUMENTO, @NUMERO_DOCUMENTO, @NUMERO_INSCIIBB, @CALLE, @NUMERO_CASA, @PISO, @DPTO, @LOCALIDAD, @CP,
@@ -128,7 +128,7 @@ Public Class oTABLA_PROVEEDORES
                              ByVal numero_insciibb As String, ByVal calle As String, ByVal numero_casa As String, ByVal piso As String, ByVal dpto As String, ByVal localidad As String, ByVal cp As String,
                              ByVal codigo_provincia As Short, ByVal pais As String, ByVal condicion_venta As Byte, ByVal te As String, ByVal mail As String, ByVal codigo_imputacion As String,
                              ByVal inscripto_convenio_multilateral As Boolean, ByVal nombre_grupo1 As String, ByVal operadores_inym As DataTable)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         UPDATE TABLA_PROVEEDORES SET NOMBRE = @NOMBRE, CONDICION_IVA = @CONDICION_IVA, TIPO_DOCUMENTO = @TIPO_DOCUMENTO, NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO,
             NUMERO_INSCIIBB = @NUMERO_INSCIIBB, CALLE = @CALLE, NUMERO_CASA = @NUMERO_CASA, PISO = @PISO, DPTO = @DPTO, LOCALIDAD = @LOCALIDAD, CP = @CP,
             CODIGO_PROVINCIA = @CODIGO_PROVINCIA, PAIS = @PAIS, CONDICION_VENTA = @CONDICION_VENTA, TE = @TE, MAIL = @MAIL, CODIGO_IMPUTACION = @CODIGO_IMPUTACION,
@@ -151,21 +151,21 @@ Public Class oTABLA_PROVEEDORES
     End Function
 
     Private Shared Sub GRABAR_OPERADORES_INYM(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal operadores_inym As DataTable)
-        mComprasDatos.EJECUTAR(trs, "DELETE FROM TABLA_PROVEEDORES_OPERADOR_INYM WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM TABLA_PROVEEDORES_OPERADOR_INYM WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
         If operadores_inym Is Nothing Then Exit Sub
         For Each dr As DataRow In operadores_inym.Rows
             If dr.RowState = DataRowState.Deleted Then Continue For
-            Dim operador As String = mComprasDatos.A_TEXTO(dr("NUMERO_OPERADOR"))
+            Dim operador As String = mDatosSQL.A_TEXTO(dr("NUMERO_OPERADOR"))
             If operador.Trim = "" Then Continue For
-            mComprasDatos.EJECUTAR(trs, "INSERT INTO TABLA_PROVEEDORES_OPERADOR_INYM (REGISTRO_CUIT, NUMERO, TIPO, NUMERO_OPERADOR) VALUES (@REGISTRO_CUIT, @NUMERO, @TIPO, @NUMERO_OPERADOR)",
+            mDatosSQL.EJECUTAR(trs, "INSERT INTO TABLA_PROVEEDORES_OPERADOR_INYM (REGISTRO_CUIT, NUMERO, TIPO, NUMERO_OPERADOR) VALUES (@REGISTRO_CUIT, @NUMERO, @TIPO, @NUMERO_OPERADOR)",
                      "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero, "@TIPO", CByte(dr("TIPO")), "@NUMERO_OPERADOR", operador)
         Next
     End Sub
 
     ''' <summary>Deletes the supplier with its INYM operator numbers.</summary>
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer)
-        mComprasDatos.EJECUTAR(trs, "DELETE FROM TABLA_PROVEEDORES_OPERADOR_INYM WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
-        mComprasDatos.EJECUTAR(trs, "DELETE FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM TABLA_PROVEEDORES_OPERADOR_INYM WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM TABLA_PROVEEDORES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero)
     End Sub
 
     '----------------------------------------------------------------------------------------------
@@ -184,7 +184,7 @@ Public Class oTABLA_PROVEEDORES
     ''' each signed by its voucher type (credit notes subtract).
     ''' </summary>
     Private Shared Function SUMA_FACTURAS(ByVal expresion As String, ByVal numero As Integer, ByVal columna_fecha As String, ByVal fecha_desde As Date, ByVal fecha_hasta As Date) As Decimal
-        Return mComprasDatos.A_DECIMAL(mComprasDatos.ESCALAR(Nothing, "
+        Return mDatosSQL.A_DECIMAL(mDatosSQL.ESCALAR(Nothing, "
         SELECT SUM(ISNULL(TIPOS_COMPROBANTE.SIGNO, 1) * (" & expresion & "))
         FROM COMPRAS_FACTURAS LEFT JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = COMPRAS_FACTURAS.TIPO_COMPROBANTE
         WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND COMPRAS_FACTURAS.NUMERO_PROVEEDOR = @NUMERO
@@ -194,7 +194,7 @@ Public Class oTABLA_PROVEEDORES
 
     ''' <summary>Sum of an expression over the supplier's payment orders that are not void.</summary>
     Private Shared Function SUMA_ORDENES_PAGO(ByVal expresion As String, ByVal numero As Integer, ByVal fecha_desde As Date, ByVal fecha_hasta As Date) As Decimal
-        Return mComprasDatos.A_DECIMAL(mComprasDatos.ESCALAR(Nothing, "
+        Return mDatosSQL.A_DECIMAL(mDatosSQL.ESCALAR(Nothing, "
         SELECT SUM(" & expresion & ") FROM ORDENES_PAGO
         WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_PROVEEDOR = @NUMERO AND ISNULL(ANULADO, 0) = 0" & PERIODO("FECHA", fecha_desde, fecha_hasta),
             "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero, "@DESDE", fecha_desde.Date, "@HASTA", fecha_hasta.Date))

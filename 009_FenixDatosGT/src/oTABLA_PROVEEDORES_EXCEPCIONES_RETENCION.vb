@@ -10,7 +10,7 @@ Public Class oTABLA_PROVEEDORES_EXCEPCIONES_RETENCION
         "FROM TABLA_PROVEEDORES_EXCEPCIONES_RETENCION LEFT JOIN TIPOS_RETENCION_ORDENES_PAGO ON TIPOS_RETENCION_ORDENES_PAGO.TIPO = TABLA_PROVEEDORES_EXCEPCIONES_RETENCION.TIPO_RETENCION) AS TABLA_PROVEEDORES_EXCEPCIONES_RETENCION"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TABLA_PROVEEDORES_EXCEPCIONES_RETENCION (
             REGISTRO_CUIT INT NOT NULL,
             NUMERO INT NOT NULL,
@@ -26,7 +26,7 @@ Public Class oTABLA_PROVEEDORES_EXCEPCIONES_RETENCION
     End Sub
 
     Private Shared Function VALOR(ByVal columna As String, ByVal numero As Integer, ByVal tipo_retencion As Byte, ByVal codigo_regimen As String) As String
-        Return mComprasDatos.A_TEXTO(mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM TABLA_PROVEEDORES_EXCEPCIONES_RETENCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND TIPO_RETENCION = @TIPO AND CODIGO_REGIMEN = @CODIGO",
+        Return mDatosSQL.A_TEXTO(mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM TABLA_PROVEEDORES_EXCEPCIONES_RETENCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND TIPO_RETENCION = @TIPO AND CODIGO_REGIMEN = @CODIGO",
                                                            "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero, "@TIPO", tipo_retencion, "@CODIGO", codigo_regimen))
     End Function
 
@@ -46,22 +46,22 @@ Public Class oTABLA_PROVEEDORES_EXCEPCIONES_RETENCION
 
     ''' <summary>Whether the supplier is exempt from this withholding type and regime in the period ("yyyy/MM").</summary>
     Public Shared Function EXISTE(ByVal numero As Integer, ByVal tipo_retencion As Byte, ByVal codigo_regimen As String, ByVal periodo As String) As Boolean
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 NUMERO FROM TABLA_PROVEEDORES_EXCEPCIONES_RETENCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND TIPO_RETENCION = @TIPO AND CODIGO_REGIMEN = @CODIGO AND DESDE <= @PERIODO AND HASTA >= @PERIODO",
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 NUMERO FROM TABLA_PROVEEDORES_EXCEPCIONES_RETENCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND TIPO_RETENCION = @TIPO AND CODIGO_REGIMEN = @CODIGO AND DESDE <= @PERIODO AND HASTA >= @PERIODO",
                                      "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero, "@TIPO", tipo_retencion, "@CODIGO", codigo_regimen, "@PERIODO", periodo) IsNot DBNull.Value
     End Function
 
     Public Shared Sub INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal tipo_retencion As Byte, ByVal codigo_regimen As String, ByVal desde As String, ByVal hasta As String, ByVal observaciones As String)
-        mComprasDatos.EJECUTAR(trs, "INSERT INTO TABLA_PROVEEDORES_EXCEPCIONES_RETENCION (REGISTRO_CUIT, NUMERO, TIPO_RETENCION, CODIGO_REGIMEN, DESDE, HASTA, OBSERVACIONES, F_ALTA, USUARIO) VALUES (@REGISTRO_CUIT, @NUMERO, @TIPO, @CODIGO, @DESDE, @HASTA, @OBSERVACIONES, @AHORA, @USUARIO)",
+        mDatosSQL.EJECUTAR(trs, "INSERT INTO TABLA_PROVEEDORES_EXCEPCIONES_RETENCION (REGISTRO_CUIT, NUMERO, TIPO_RETENCION, CODIGO_REGIMEN, DESDE, HASTA, OBSERVACIONES, F_ALTA, USUARIO) VALUES (@REGISTRO_CUIT, @NUMERO, @TIPO, @CODIGO, @DESDE, @HASTA, @OBSERVACIONES, @AHORA, @USUARIO)",
                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero, "@TIPO", tipo_retencion, "@CODIGO", codigo_regimen, "@DESDE", desde, "@HASTA", hasta, "@OBSERVACIONES", observaciones, "@AHORA", Date.Now, "@USUARIO", mDB.USUARIO)
     End Sub
 
     Public Shared Sub UPDATE(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal tipo_retencion As Byte, ByVal codigo_regimen As String, ByVal desde As String, ByVal hasta As String, ByVal observaciones As String)
-        mComprasDatos.EJECUTAR(trs, "UPDATE TABLA_PROVEEDORES_EXCEPCIONES_RETENCION SET DESDE = @DESDE, HASTA = @HASTA, OBSERVACIONES = @OBSERVACIONES, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND TIPO_RETENCION = @TIPO AND CODIGO_REGIMEN = @CODIGO",
+        mDatosSQL.EJECUTAR(trs, "UPDATE TABLA_PROVEEDORES_EXCEPCIONES_RETENCION SET DESDE = @DESDE, HASTA = @HASTA, OBSERVACIONES = @OBSERVACIONES, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND TIPO_RETENCION = @TIPO AND CODIGO_REGIMEN = @CODIGO",
                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero, "@TIPO", tipo_retencion, "@CODIGO", codigo_regimen, "@DESDE", desde, "@HASTA", hasta, "@OBSERVACIONES", observaciones, "@AHORA", Date.Now, "@USUARIO", mDB.USUARIO)
     End Sub
 
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal tipo_retencion As Byte, ByVal codigo_regimen As String)
-        mComprasDatos.EJECUTAR(trs, "DELETE FROM TABLA_PROVEEDORES_EXCEPCIONES_RETENCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND TIPO_RETENCION = @TIPO AND CODIGO_REGIMEN = @CODIGO",
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM TABLA_PROVEEDORES_EXCEPCIONES_RETENCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND TIPO_RETENCION = @TIPO AND CODIGO_REGIMEN = @CODIGO",
                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@NUMERO", numero, "@TIPO", tipo_retencion, "@CODIGO", codigo_regimen)
     End Sub
 

@@ -2,7 +2,7 @@
 Public Class oTABLA_PROVEEDORES_OPERADOR_INYM
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TABLA_PROVEEDORES_OPERADOR_INYM (
             REGISTRO_CUIT INT NOT NULL,
             NUMERO INT NOT NULL,

@@ -40,7 +40,7 @@ Public Class oTIQUES_BASCULA
         ") AS TIQUES_BASCULA"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TIQUES_BASCULA (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,
@@ -90,7 +90,7 @@ Public Class oTIQUES_BASCULA
     Private Shared Function HAY_TIQUE(ByVal condicion As String, ByVal ParamArray p() As Object) As Boolean
         Dim parametros As New List(Of Object)(New Object() {"@REGISTRO_CUIT", mDB.REGISTRO_CUIT})
         parametros.AddRange(p)
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM TIQUES_BASCULA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND " & condicion, parametros.ToArray()) IsNot DBNull.Value
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM TIQUES_BASCULA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND " & condicion, parametros.ToArray()) IsNot DBNull.Value
     End Function
 
     ''' <summary>Whether a ticket was bought from this supplier (so the supplier cannot be deleted).</summary>
@@ -113,17 +113,17 @@ Public Class oTIQUES_BASCULA
 
     ''' <summary>The crew that harvested the ticket; 0 when none.</summary>
     Public Shared Function SELECT_NUMERO_CUADRILLERO(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(mComprasDatos.ESCALAR(Nothing, "SELECT NUMERO_CUADRILLERO FROM TIQUES_BASCULA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro))
+        Return mDatosSQL.A_ENTERO(mDatosSQL.ESCALAR(Nothing, "SELECT NUMERO_CUADRILLERO FROM TIQUES_BASCULA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro))
     End Function
 
     ''' <summary>Moves every ticket of one raw-material item code to another (item renumbering).</summary>
     Public Shared Sub UPDATE_CODIGO_ITEM(ByVal trs As SqlClient.SqlTransaction, ByVal codigo As String, ByVal codigo_nuevo As String)
-        mComprasDatos.EJECUTAR(trs, "UPDATE TIQUES_BASCULA SET CODIGO_MATERIA_PRIMA = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_MATERIA_PRIMA = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@NUEVO", codigo_nuevo)
+        mDatosSQL.EJECUTAR(trs, "UPDATE TIQUES_BASCULA SET CODIGO_MATERIA_PRIMA = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_MATERIA_PRIMA = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@NUEVO", codigo_nuevo)
     End Sub
 
     ''' <summary>Sets the ticket's invoiced weight to what its invoice links add up to.</summary>
     Friend Shared Sub ACTUALIZA_PESO_FACTURADO(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
-        mComprasDatos.EJECUTAR(trs, "UPDATE TIQUES_BASCULA SET PESO_FACTURADO = ISNULL((SELECT SUM(PESO) FROM COMPRAS_FACTURAS_TIQUES_BASCULA WHERE COMPRAS_FACTURAS_TIQUES_BASCULA.REGISTRO_CUIT = TIQUES_BASCULA.REGISTRO_CUIT AND COMPRAS_FACTURAS_TIQUES_BASCULA.REGISTRO_TIQUE_BASCULA = TIQUES_BASCULA.REGISTRO), 0) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO",
+        mDatosSQL.EJECUTAR(trs, "UPDATE TIQUES_BASCULA SET PESO_FACTURADO = ISNULL((SELECT SUM(PESO) FROM COMPRAS_FACTURAS_TIQUES_BASCULA WHERE COMPRAS_FACTURAS_TIQUES_BASCULA.REGISTRO_CUIT = TIQUES_BASCULA.REGISTRO_CUIT AND COMPRAS_FACTURAS_TIQUES_BASCULA.REGISTRO_TIQUE_BASCULA = TIQUES_BASCULA.REGISTRO), 0) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO",
                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Sub
 

@@ -5,7 +5,7 @@
 Public Class oTIQUES_BASCULA_BRUTO
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TIQUES_BASCULA_BRUTO (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,
@@ -30,12 +30,12 @@ Public Class oTIQUES_BASCULA_BRUTO
     End Sub
 
     Public Shared Function EXISTE_PROVEEDOR(ByVal numero_proveedor As Integer) As Boolean
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM TIQUES_BASCULA_BRUTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_PRODUCTOR = @TIPO AND NUMERO_PROVEEDOR = @NUMERO",
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM TIQUES_BASCULA_BRUTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_PRODUCTOR = @TIPO AND NUMERO_PROVEEDOR = @NUMERO",
                                      "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@TIPO", CByte(eTIQUES_BASCULA.PROVEEDOR), "@NUMERO", numero_proveedor) IsNot DBNull.Value
     End Function
 
     Public Shared Sub UPDATE_CODIGO_ITEM(ByVal trs As SqlClient.SqlTransaction, ByVal codigo As String, ByVal codigo_nuevo As String)
-        mComprasDatos.EJECUTAR(trs, "UPDATE TIQUES_BASCULA_BRUTO SET CODIGO_MATERIA_PRIMA = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_MATERIA_PRIMA = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@NUEVO", codigo_nuevo)
+        mDatosSQL.EJECUTAR(trs, "UPDATE TIQUES_BASCULA_BRUTO SET CODIGO_MATERIA_PRIMA = @NUEVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_MATERIA_PRIMA = @CODIGO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo, "@NUEVO", codigo_nuevo)
     End Sub
 
 End Class

@@ -6,7 +6,7 @@
 Public Class oTIQUES_BASCULA_INICIAL
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE TIQUES_BASCULA_INICIAL (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,

@@ -9,7 +9,7 @@ Public Class oVALES_COMPRA
     Public Const SQL As String = "SELECT VALES_COMPRA.REGISTRO_CUIT, VALES_COMPRA.REGISTRO, VALES_COMPRA.FECHA, VALES_COMPRA.SERIE, VALES_COMPRA.NUMERO, VALES_COMPRA.NUMERO_CLIENTE, TABLA_CLIENTES.NOMBRE, VALES_COMPRA.IMPORTE, VALES_COMPRA.IMPORTE_PAGADO, VALES_COMPRA.IMPORTE_USADO, VALES_COMPRA.OBSERVACIONES, VALES_COMPRA.REGISTRO_PRIMITIVO, PRIMITIVO.SERIE + '-' + RIGHT('00000000' + LTRIM(STR(PRIMITIVO.NUMERO)), 8) AS NUMERO_PRIMITIVO, VALES_COMPRA.REGISTRO_ORIGINAL, ORIGINAL.SERIE + '-' + RIGHT('00000000' + LTRIM(STR(ORIGINAL.NUMERO)), 8) AS NUMERO_ORIGINAL, VALES_COMPRA.IMPRESO, VALES_COMPRA.ANULADO, VALES_COMPRA.MOTIVO_ANULADO, VALES_COMPRA.FECHA_ANULADO, VALES_COMPRA.BORRADO, VALES_COMPRA.F_BORR, VALES_COMPRA.NUMERO_UNIDAD_NEGOCIO, VALES_COMPRA.F_ALTA, VALES_COMPRA.F_MODI, VALES_COMPRA.USUARIO FROM VALES_COMPRA LEFT JOIN TABLA_CLIENTES ON TABLA_CLIENTES.REGISTRO_CUIT = VALES_COMPRA.REGISTRO_CUIT AND TABLA_CLIENTES.NUMERO = VALES_COMPRA.NUMERO_CLIENTE LEFT JOIN VALES_COMPRA AS PRIMITIVO ON PRIMITIVO.REGISTRO_CUIT = VALES_COMPRA.REGISTRO_CUIT AND PRIMITIVO.REGISTRO = VALES_COMPRA.REGISTRO_PRIMITIVO LEFT JOIN VALES_COMPRA AS ORIGINAL ON ORIGINAL.REGISTRO_CUIT = VALES_COMPRA.REGISTRO_CUIT AND ORIGINAL.REGISTRO = VALES_COMPRA.REGISTRO_ORIGINAL"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         CREATE TABLE VALES_COMPRA (
             REGISTRO_CUIT INT NOT NULL,
             REGISTRO INT NOT NULL,
@@ -37,35 +37,35 @@ Public Class oVALES_COMPRA
     End Sub
 
     Private Shared Function VALOR(ByVal columna As String, ByVal registro As Integer) As Object
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT " & columna & " FROM VALES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT " & columna & " FROM VALES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Function
 
     Public Shared Function SELECT_IMPORTE(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE", registro))
     End Function
 
     Public Shared Function SELECT_IMPORTE_PAGADO(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE_PAGADO", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE_PAGADO", registro))
     End Function
 
     Public Shared Function SELECT_IMPORTE_USADO(ByVal registro As Integer) As Decimal
-        Return mComprasDatos.A_DECIMAL(VALOR("IMPORTE_USADO", registro))
+        Return mDatosSQL.A_DECIMAL(VALOR("IMPORTE_USADO", registro))
     End Function
 
     Public Shared Function SELECT_ANULADO(ByVal registro As Integer) As Boolean
-        Return mComprasDatos.A_BOOLEANO(VALOR("ANULADO", registro))
+        Return mDatosSQL.A_BOOLEANO(VALOR("ANULADO", registro))
     End Function
 
     Public Shared Function SELECT_IMPRESO(ByVal registro As Integer) As Boolean
-        Return mComprasDatos.A_BOOLEANO(VALOR("IMPRESO", registro))
+        Return mDatosSQL.A_BOOLEANO(VALOR("IMPRESO", registro))
     End Function
 
     Public Shared Function SELECT_SERIE(ByVal registro As Integer) As String
-        Return mComprasDatos.A_TEXTO(VALOR("SERIE", registro))
+        Return mDatosSQL.A_TEXTO(VALOR("SERIE", registro))
     End Function
 
     Public Shared Function SELECT_NUMERO(ByVal registro As Integer) As Integer
-        Return mComprasDatos.A_ENTERO(VALOR("NUMERO", registro))
+        Return mDatosSQL.A_ENTERO(VALOR("NUMERO", registro))
     End Function
 
     ''' <summary>The first voucher of the chain this one belongs to: its REGISTRO_ORIGINAL, or itself when it is a first voucher.</summary>
@@ -77,13 +77,13 @@ Public Class oVALES_COMPRA
 
     ''' <summary>Whether a counter-voucher has already been made from this voucher.</summary>
     Public Shared Function EXISTE_REGISTRO_DERIVADO(ByVal registro As Integer) As Boolean
-        Return mComprasDatos.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM VALES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO_PRIMITIVO = @REGISTRO AND ISNULL(ANULADO, 0) = 0",
+        Return mDatosSQL.ESCALAR(Nothing, "SELECT TOP 1 REGISTRO FROM VALES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO_PRIMITIVO = @REGISTRO AND ISNULL(ANULADO, 0) = 0",
                                      "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro) IsNot DBNull.Value
     End Function
 
     ''' <summary>The last number used in the series; 0 when the series has none yet.</summary>
     Public Shared Function SELECT_ULTIMO_NUMERO(ByVal trs As SqlClient.SqlTransaction, ByVal serie As String) As Integer
-        Return mComprasDatos.A_ENTERO(mComprasDatos.ESCALAR(trs, "SELECT MAX(NUMERO) FROM VALES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND SERIE = @SERIE", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@SERIE", serie))
+        Return mDatosSQL.A_ENTERO(mDatosSQL.ESCALAR(trs, "SELECT MAX(NUMERO) FROM VALES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND SERIE = @SERIE", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@SERIE", serie))
     End Function
 
     ''' <summary>
@@ -93,8 +93,8 @@ Public Class oVALES_COMPRA
     Public Shared Function INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal numero_cliente As Integer, ByVal fecha As Date, ByVal serie As String, ByVal numero As Integer, ByVal importe As Decimal,
                                   ByVal importe_pagado As Decimal, ByVal importe_usado As Decimal, ByVal observaciones As String, ByVal registro_primitivo As Integer, ByVal registro_original As Integer,
                                   ByVal numero_unidad_negocio As Integer) As Integer
-        Dim registro As Integer = mComprasDatos.PROXIMO(trs, "VALES_COMPRA", "REGISTRO")
-        mComprasDatos.EJECUTAR(trs, "
+        Dim registro As Integer = mDatosSQL.PROXIMO(trs, "VALES_COMPRA", "REGISTRO")
+        mDatosSQL.EJECUTAR(trs, "
         INSERT INTO VALES_COMPRA (REGISTRO_CUIT, REGISTRO, FECHA, SERIE, NUMERO, NUMERO_CLIENTE, IMPORTE, IMPORTE_PAGADO, IMPORTE_USADO, OBSERVACIONES, REGISTRO_PRIMITIVO, REGISTRO_ORIGINAL,
             IMPRESO, ANULADO, BORRADO, NUMERO_UNIDAD_NEGOCIO, F_ALTA, USUARIO)
         VALUES (@REGISTRO_CUIT, @REGISTRO, @FECHA, @SERIE, @NUMERO, @NUMERO_CLIENTE, @IMPORTE, @IMPORTE_PAGADO, @IMPORTE_USADO, @OBSERVACIONES, @REGISTRO_PRIMITIVO, @REGISTRO_ORIGINAL,
@@ -108,7 +108,7 @@ Public Class oVALES_COMPRA
 
     Public Shared Sub UPDATE(ByVal trs As SqlClient.SqlTransaction, ByVal numero_cliente As Integer, ByVal registro As Integer, ByVal fecha As Date, ByVal serie As String, ByVal numero As Integer, ByVal importe As Decimal,
                              ByVal importe_pagado As Decimal, ByVal importe_usado As Decimal, ByVal observaciones As String, ByVal numero_unidad_negocio As Integer)
-        mComprasDatos.EJECUTAR(trs, "
+        mDatosSQL.EJECUTAR(trs, "
         UPDATE VALES_COMPRA SET NUMERO_CLIENTE = @NUMERO_CLIENTE, FECHA = @FECHA, SERIE = @SERIE, NUMERO = @NUMERO, IMPORTE = @IMPORTE, IMPORTE_PAGADO = @IMPORTE_PAGADO,
             IMPORTE_USADO = @IMPORTE_USADO, OBSERVACIONES = @OBSERVACIONES, NUMERO_UNIDAD_NEGOCIO = @NUMERO_UNIDAD_NEGOCIO, F_MODI = @F_MODI, USUARIO = @USUARIO
         WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO",
@@ -118,18 +118,18 @@ Public Class oVALES_COMPRA
 
     ''' <summary>Sets (not adds) the amount of the voucher spent on sales.</summary>
     Public Shared Sub UPDATE_IMPORTE_USADO(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal importe_usado As Decimal)
-        mComprasDatos.EJECUTAR(trs, "UPDATE VALES_COMPRA SET IMPORTE_USADO = @IMPORTE_USADO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO",
+        mDatosSQL.EJECUTAR(trs, "UPDATE VALES_COMPRA SET IMPORTE_USADO = @IMPORTE_USADO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO",
                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@IMPORTE_USADO", importe_usado)
     End Sub
 
     ''' <summary>Voids the voucher with its reason and date, or reverts the void (reason and date cleared).</summary>
     Public Shared Sub UPDATE_ANULADO(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal anulado As Boolean, ByVal motivo As String)
-        mComprasDatos.EJECUTAR(trs, "UPDATE VALES_COMPRA SET ANULADO = @ANULADO, MOTIVO_ANULADO = @MOTIVO, FECHA_ANULADO = @FECHA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO",
+        mDatosSQL.EJECUTAR(trs, "UPDATE VALES_COMPRA SET ANULADO = @ANULADO, MOTIVO_ANULADO = @MOTIVO, FECHA_ANULADO = @FECHA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO",
                                "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro, "@ANULADO", anulado, "@MOTIVO", If(anulado, CObj(motivo), Nothing), "@FECHA", If(anulado, CObj(Date.Now), Nothing))
     End Sub
 
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
-        mComprasDatos.EJECUTAR(trs, "DELETE FROM VALES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
+        mDatosSQL.EJECUTAR(trs, "DELETE FROM VALES_COMPRA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@REGISTRO", registro)
     End Sub
 
 End Class
