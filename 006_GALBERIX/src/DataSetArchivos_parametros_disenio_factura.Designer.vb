@@ -436,7 +436,7 @@ Partial Public Class DataSetArchivos_parametros_disenio_factura
             MyBase.Columns.Add(Me.columnPOSICION_X)
             Me.columnPOSICION_Y = New Global.System.Data.DataColumn("POSICION_Y", GetType(Single), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPOSICION_Y)
-            Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO)
             Me.columnTITULO = New Global.System.Data.DataColumn("TITULO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTITULO)
@@ -566,15 +566,15 @@ Partial Public Class DataSetArchivos_parametros_disenio_factura
             End Set
         End Property
 
-        Public Property TIPO() As Short
+        Public Property TIPO() As String
             Get
                 Try
-                    Return CType(Me(Me.tableCAMPOS_ENCABEZADO.TIPOColumn), Short)
+                    Return CType(Me(Me.tableCAMPOS_ENCABEZADO.TIPOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO' de la tabla 'CAMPOS_ENCABEZADO' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tableCAMPOS_ENCABEZADO.TIPOColumn) = value
             End Set
         End Property
@@ -737,7 +737,7 @@ Partial Public Class DataSetArchivos_parametros_disenio_factura
             MyBase.Columns.Add(Me.columnPOSICION_X)
             Me.columnPOSICION_Y = New Global.System.Data.DataColumn("POSICION_Y", GetType(Single), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPOSICION_Y)
-            Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO)
             Me.columnTITULO = New Global.System.Data.DataColumn("TITULO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTITULO)
@@ -867,15 +867,15 @@ Partial Public Class DataSetArchivos_parametros_disenio_factura
             End Set
         End Property
 
-        Public Property TIPO() As Short
+        Public Property TIPO() As String
             Get
                 Try
-                    Return CType(Me(Me.tableCAMPOS_TOTAL.TIPOColumn), Short)
+                    Return CType(Me(Me.tableCAMPOS_TOTAL.TIPOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO' de la tabla 'CAMPOS_TOTAL' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tableCAMPOS_TOTAL.TIPOColumn) = value
             End Set
         End Property

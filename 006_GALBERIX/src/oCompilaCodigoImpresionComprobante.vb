@@ -48,8 +48,8 @@ Public Class oCompilaCodigoImpresionComprobante
         cpar.IncludeDebugInformation = True
 
         cpar.ReferencedAssemblies.Add("Microsoft.VisualBasic.dll")
-        cpar.ReferencedAssemblies.Add(Application.StartupPath & "\Sylania Codigo Estatico Impresion Preimpreso GT.DLL")
-        cpar.ReferencedAssemblies.Add(Application.StartupPath & "\Sylania Datos GT.dll")
+        cpar.ReferencedAssemblies.Add(GetType(ValleVo.ClassFormula).Assembly.Location)
+        cpar.ReferencedAssemblies.Add(GetType(Fenix_Datos_GT.DataSetVENTAS_FACTURAS).Assembly.Location)
 
         cpar.WarningLevel = 3
         cpar.TreatWarningsAsErrors = False
