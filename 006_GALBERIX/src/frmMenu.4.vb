@@ -345,8 +345,16 @@ Partial Class frmMenu
 
     End Sub
 
-    Private Sub HerramientasExtenderLicenciaDeUsoToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-
+    Private Sub HerramientasExtenderLicenciaDeUsoToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AyudaExtenderLicenciaDeUsoToolStripMenuItem.Click
+        ' The renewal screen of the licence type in use, as Main opens it: only the remote licence
+        ' server grants a renewal.
+        If oDatosLicencia.TIPO_CONTOL_LICENCIA = "FINGERPRINT" Then
+            frmHabilitacionLicenciaUsoFingerprint.ShowDialog()
+            frmHabilitacionLicenciaUsoFingerprint.Dispose()
+        Else
+            frmHabilitacionLicenciaUso.ShowDialog()
+            frmHabilitacionLicenciaUso.Dispose()
+        End If
     End Sub
 
     '******************************************************************************************************************

@@ -404,8 +404,12 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub GenerarPlanillaExcelDeImportaciónDePreciossistemaDbfToolStripMenuItem_Click(sender As Object, e As EventArgs)
-
+    Private Sub GenerarPlanillaExcelDeImportaciónDePreciossistemaDbfToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarPlanillaExcelDeImportaciónDePreciosdesdeDbfToolStripMenuItem.Click
+        With frmHerramientas_Brimerex_precios_alma_XLS
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
     End Sub
 
     Private Sub PuntoDeVentaToolStripMenuItem_Click(sender As Object, e As EventArgs)

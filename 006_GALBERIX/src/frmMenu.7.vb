@@ -159,7 +159,7 @@ Partial Public Class frmMenu
         End With
     End Sub
 
-    Private Sub MovimientosFacturaDePresupuestoToolStripMenuItem7_Click(sender As Object, e As EventArgs)
+    Private Sub MovimientosFacturaDePresupuestoToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles FacturacionPresupuestosToolStripMenuItem4.Click
         '------------------------------------------------------------------------------------------------------------------------------------------
         'Fecha:23.03.2023
         'Version: 4.2023.0423.1631

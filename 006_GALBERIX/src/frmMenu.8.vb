@@ -338,4 +338,209 @@ Partial Public Class frmMenu
         End With
     End Sub
 
+    Private Sub ArchivosCotizacionesToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosCotizacionesToolStripMenuItem7.Click
+        If Not INGRESO(USUARIO, "GESTION", "ARCHIVOS", "COTIZACION DE MONEDAS") Then
+            Exit Sub
+        End If
+
+        With frmArchivos_tesoreria_cotizaciones
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub TablaDeBancosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TablaDeBancosToolStripMenuItem.Click
+        ' The bank list is common to all companies and has no screen of its own: its search shows it.
+        oBuscar_tabla_bancos.Buscar()
+    End Sub
+
+    Private Sub ArchivosEstablecerFechaContableToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosEstablecerFechaContableToolStripMenuItem7.Click
+        If Not INGRESO(USUARIO, "GESTION", "ARCHIVOS", "ESTABLECER FECHA CONTABLE") Then
+            Exit Sub
+        End If
+
+        frmArchivos_establecer_fecha_contable.ShowDialog()
+        frmArchivos_establecer_fecha_contable.Dispose()
+    End Sub
+
+    Private Sub ArchivosVentasEstadosComprobanteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosVentasEstadosComprobanteToolStripMenuItem.Click
+        If Not INGRESO(USUARIO, "GESTION", "ARCHIVOS", "TABLA DE ESTADOS DE COMPROBANTE DE VENTA") Then
+            Exit Sub
+        End If
+
+        With frmArchivos_tabla_estados_ventas_facturas
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub RodadosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RodadosToolStripMenuItem.Click
+        If Not INGRESO(USUARIO, "GESTION", "ARCHIVOS", "RODADOS") Then
+            Exit Sub
+        End If
+
+        With frmArchivos_rodados
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub ListadosDeStockPorAlmacenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosDeStockPorAlmacenToolStripMenuItem.Click
+        If Not IMPRIMIR(USUARIO, "GESTION", "LISTADOS", "LISTADO DE STOCK MAYORIZADO") Then
+            Exit Sub
+        End If
+
+        With frmListados_movimientos_stock_por_almacen
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub NuevoMayorDeTesoreriakassabToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoMayorDeTesoreriakassabToolStripMenuItem1.Click
+        If Not IMPRIMIR(USUARIO, "GESTION", "LISTADOS", "MAYORES DE TESORERIA") Then
+            Exit Sub
+        End If
+
+        With frmListados_movimientos_tesoreria_mayor2
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub ListadosMovimientosTesoreriaComisionesPorVentaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientosTesoreriaComisionesPorVentaToolStripMenuItem.Click
+        With frmListados_movimientos_recibos_por_comisionista
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub ListadosYerbaMateTiquesBasculaParaImputacionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosYerbaMateTiquesBasculaParaImputacionToolStripMenuItem.Click
+        With frmListados_movimientos_compras_tiques_bascula_para_imputacion
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub AgentesAFIPToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgentesAFIPToolStripMenuItem7.Click
+        With frmListados_ddjj_agentes_afip
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub ListadosMovimientoDDJJSF160CompraHojaVerdeToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientoDDJJSF160CompraHojaVerdeToolStripMenuItem7.Click
+        With frmListados_movimientos_DDJJ_SF160
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub ListadosDDJJConvenioToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosDDJJConvenioToolStripMenuItem7.Click
+        If Not IMPRIMIR(USUARIO, "GESTION", "LISTADOS", "INGRESOS BRUTOS CONVENIO MULTILATERAL") Then
+            Exit Sub
+        End If
+
+        With frmListados_movimientos_ddjj_iibb_cm
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub ListadosIVADigitalToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosIVADigitalToolStripMenuItem7.Click
+        frmListados_ddjj_iva_digital.ShowDialog()
+        frmListados_ddjj_iva_digital.Dispose()
+    End Sub
+
+    Private Sub HerramientasAuditoriaComprasComprasItemsToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasAuditoriaComprasComprasItemsToolStripMenuItem7.Click
+        If Not INGRESO(USUARIO, "GESTION", "HERRAMIENTAS", "AUDITORIA") Then
+            Exit Sub
+        End If
+
+        With frmHerramientas_auditoria_compras_facturas
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub CambiarCódigoDeCuentaDeTesoreríaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CambiarCódigoDeCuentaDeTesoreríaToolStripMenuItem.Click
+        frmHerramientasTesoreriaCambiarCodigoCuentaTesoreria.ShowDialog()
+        frmHerramientasTesoreriaCambiarCodigoCuentaTesoreria.Dispose()
+    End Sub
+
+    Private Sub CambiarCódigoDeMedioDePagoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CambiarCódigoDeMedioDePagoToolStripMenuItem.Click
+        frmHerramientasTesoreriaCambiarCodigoMedioPago.ShowDialog()
+        frmHerramientasTesoreriaCambiarCodigoMedioPago.Dispose()
+    End Sub
+
+    Private Sub ConsultaAlWebSericeFecredToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsultaAlWebSericeFecredToolStripMenuItem.Click
+        If Not INGRESO(USUARIO, "GESTION", "HERRAMIENTAS", "CONSULTAS AL WEB SERVICE") Then
+            Exit Sub
+        End If
+
+        With frmHerramientas_consultas_WS_MiPyME
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub HerramientasActualizarBaseDatosLocalesToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasActualizarBaseDatosLocalesToolStripMenuItem8.Click
+        ' Sends the central tables to the branch databases listed in TABLA_LOCALES.
+        frmArchivos_subir_tablas_por_apareo.ShowDialog()
+        frmArchivos_subir_tablas_por_apareo.Dispose()
+    End Sub
+
+    Private Sub ImpresoraHASAR2GToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImpresoraHASAR2GToolStripMenuItem.Click
+        frmHerramientas_impresoras_hasar2G.ShowDialog()
+        frmHerramientas_impresoras_hasar2G.Dispose()
+    End Sub
+
+    Private Sub ReporteSemanalEpsonToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReporteSemanalEpsonToolStripMenuItem7.Click
+        With frmHerramientas_impresoras_fiscales_reporte_semanal_epson
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Prints an X report on the station's fiscal printer, as the point-of-sale menu's Cierre X does.
+    ''' </summary>
+    Private Sub CierreXToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CierreXToolStripMenuItem7.Click
+        oMessageBox.MostrarInformacion("Recuerde que este reporte no cuenta como cierre Z.")
+
+        Try
+            oDriverImpresoraFiscal = GetObjectImpresoraFiscal()
+        Catch ex As Exception
+            oMessageBox.MostrarExepcion("No se pudo inicializar el controlador de la impresora fiscal.", "CierreX", ex, Nothing)
+            Return
+        End Try
+
+        Try
+            oDriverImpresoraFiscal.Comenzar()
+            oDriverImpresoraFiscal.CancelarTodo()
+            oDriverImpresoraFiscal.CierreX()
+        Catch ex As Exception
+            oDriverImpresoraFiscal.Finalizar()
+            oMessageBox.MostrarExepcion("No se pudo realizar el cierre X.", "CierreX", ex, Nothing)
+            Return
+        End Try
+
+        oDriverImpresoraFiscal.Dispose()
+        oDriverImpresoraFiscal = Nothing
+
+        oMessageBox.MostrarInformacion("Proceso concluido.", "HERRAMIENTAS > CIERRE X")
+    End Sub
+
 End Class

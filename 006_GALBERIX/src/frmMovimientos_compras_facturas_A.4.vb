@@ -87,7 +87,7 @@ Partial Public Class frmMovimientos_compras_facturas_A
 
         ' An empty value means no period is closed for this company, and the check is skipped.
         If oTABLA_CUITS.SELECT_FECHA_CONTABLE(mDB.REGISTRO_CUIT) <> "" Then
-            If Format(Date.Parse(txtFecha_contable.Text), "MM/yyyy") < oTABLA_CUITS.SELECT_FECHA_CONTABLE(mDB.REGISTRO_CUIT) Then
+            If Format(Date.Parse(txtFecha_contable.Text), "yyyyMM") < oTABLA_CUITS.SELECT_FECHA_CONTABLE(mDB.REGISTRO_CUIT).Substring(3, 4) & oTABLA_CUITS.SELECT_FECHA_CONTABLE(mDB.REGISTRO_CUIT).Substring(0, 2) Then
                 MostrarError("El período indicado como fecha contable está cerrado. El período activado es: " & oTABLA_CUITS.SELECT_FECHA_CONTABLE(mDB.REGISTRO_CUIT), "MOVIMIENTOS > COMPRAS > FACTURAS A > Grabar", "", Nothing)
                 txtFecha_contable.Focus()
                 Return

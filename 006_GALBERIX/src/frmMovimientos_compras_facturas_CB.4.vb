@@ -91,7 +91,7 @@ Partial Public Class frmMovimientos_compras_facturas_CB
         ' period is closed.
         If CInt(txtTipo_comprobante.SelectedValue) <> 1001 And CInt(txtTipo_comprobante.SelectedValue) <> 2001 Then
             If oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT) <> "" Then
-                If Format(Date.Parse(txtFecha_contable.Text), "MM/yyyy") < oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT) Then
+                If Format(Date.Parse(txtFecha_contable.Text), "yyyyMM") < oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT).Substring(3, 4) & oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT).Substring(0, 2) Then
                     oMessageBox.MostrarError("El período indicado como fecha contable está cerrado. El período activado es: " & oTABLA_CUITS.SELECT_FECHA_CONTABLE(REGISTRO_CUIT), "MOVIMIENTOS > COMPRAS > FACTURAS B > Grabar", "", Nothing)
                     txtFecha_contable.Focus()
                     Exit Sub
