@@ -543,4 +543,26 @@ Partial Public Class frmMenu
         oMessageBox.MostrarInformacion("Proceso concluido.", "HERRAMIENTAS > CIERRE X")
     End Sub
 
+    ''' <summary>
+    ''' First step of AFIP's certificate procedure: the company's key and its signing request (.csr).
+    ''' </summary>
+    Private Sub GenerarPedidocsrToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GenerarPedidocsrToolStripMenuItem.Click
+        With frmHerramientas_certificado_x509_pedido_csr
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Last step: the certificate AFIP returned (.crt) and the request's key made into the .pfx the program signs with.
+    ''' </summary>
+    Private Sub ConvertirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertirToolStripMenuItem.Click
+        With frmHerramientas_certificado_x509_convertir
+            If oConfiguracionLocal.INTERFAZ_MDI Then .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
 End Class
