@@ -892,6 +892,7 @@ Partial Public Class DataSetMovimientos_compras_liquidacion_compra
             MyBase.Columns.Add(Me.columnREGISTRO)
             Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
+            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnREGISTRO}
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -253,6 +253,9 @@ Public Class frmMovimientos_compras_liquidacionA_grabar
                         ROW.UNIDAD_MEDIDA = dr.UNIDAD_MEDIDA
                         ROW.CANTIDAD = 0
                         ROW.PRECIO = dr.PRECIO_MATERIA_PRIMA
+                        ROW.IMPORTE_GRAVADO = 0
+                        ROW.IMPORTE_EXENTO = 0
+                        ROW.IMPORTE_NO_GRAVADO = 0
                         ROW.TIPO_PORCENTAJE_IVA = oTABLA_ITEMS_VENTA.SELECT_TIPO_PORCENTAJE_IVA(dr("CODIGO_MATERIA_PRIMA").ToString)
                         ROW.PORCENTAJE_IVA = oTIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(ROW.TIPO_PORCENTAJE_IVA)
                         dsLIQUIDACION_COMPRA.DATAGRID_A.AddDATAGRID_ARow(ROW)

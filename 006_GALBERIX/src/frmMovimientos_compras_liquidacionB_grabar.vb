@@ -294,6 +294,7 @@ Public Class frmMovimientos_compras_liquidacionB_grabar
                     dTIQUE_IMPUTADO.RENGLON = dRENGLON.RENGLON
                     dTIQUE_IMPUTADO.REGISTRO_TIQUE_BASCULA = oTIQUE.REGISTRO
                     dTIQUE_IMPUTADO.IMPORTE = oTIQUE.IMPORTE
+                    dTIQUE_IMPUTADO.PESO = oTIQUE.PESO_NETO2
                     dsLIQUIDACION_COMPRA.TIQUES_IMPUTADOS.Rows.Add(dTIQUE_IMPUTADO)
                 Next
                 TOTALIZA()
@@ -445,6 +446,7 @@ Public Class frmMovimientos_compras_liquidacionB_grabar
                     .RENGLON = oRENGLONES("K" & oITEMS.RENGLON.ToString)
                     .REGISTRO_TIQUE_BASCULA = oITEMS.REGISTRO_TIQUE_BASCULA
                     .IMPORTE = oITEMS.IMPORTE
+                    .PESO = oITEMS.PESO
                 End With
                 oDataSetCOMPRAS_FACTURAS.COMPRAS_FACTURAS_TIQUES_BASCULA.Rows.Add(rTIQUES_BASCULA)
             Next

@@ -79,6 +79,7 @@ Public Class frmMovimientos_compras_liquidacion_imputar_tiques1
                     dtNEW.OBSERVACIONES = drSQL("OBSERVACIONES").ToString
 
                     dtREGISTROS.Rows.Add(dtNEW)
+                    drSQL.Close()
 
                 End Using
 
