@@ -1,25 +1,25 @@
 ' Lookup tables TIPOS_* that carry columns of their own (AFIP codes, rates, signs, URLs).
 
-''' <summary>Identity document types (TIPOS_DOCUMENTO) with the AFIP code each is reported with.</summary>
+''' <summary>Identity document types (TIPOS_DOCUMENTO) with the AFIP code each is reported with, and whether a supplier may be identified by it.</summary>
 Public Class oTIPOS_DOCUMENTO
 
     Private Shared ReadOnly FILAS As Object(,) = {
-        {TiposDocumentoENUM.CUIT, "CUIT", 80},
-        {TiposDocumentoENUM.CUIL, "CUIL", 86},
-        {3, "CDI", 87},
-        {TiposDocumentoENUM.DNI, "DNI", 96},
-        {TiposDocumentoENUM.OTROS_DOCUMENTOS, "OTROS DOCUMENTOS", 99},
-        {TiposDocumentoENUM.SIN_IDENTIFICAR, "SIN IDENTIFICAR", 99}
+        {TiposDocumentoENUM.CUIT, "CUIT", 80, True},
+        {TiposDocumentoENUM.CUIL, "CUIL", 86, True},
+        {3, "CDI", 87, False},
+        {TiposDocumentoENUM.DNI, "DNI", 96, False},
+        {TiposDocumentoENUM.OTROS_DOCUMENTOS, "OTROS DOCUMENTOS", 99, False},
+        {TiposDocumentoENUM.SIN_IDENTIFICAR, "SIN IDENTIFICAR", 99, False}
     }
 
     Public Shared Sub CREATE_TIPOS_DOCUMENTO(ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_DOCUMENTO", ", TIPO_AFIP SMALLINT")
+        mTablasTipos.CREATE_TABLA(trs, "TIPOS_DOCUMENTO", ", TIPO_AFIP SMALLINT, ADMITE_PROVEEDOR BIT NOT NULL DEFAULT 0")
         INICIALIZA(trs)
     End Sub
 
     Public Shared Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction)
         For i As Integer = 0 To FILAS.GetLength(0) - 1
-            mTablasTipos.INSERTAR_SI_FALTA(trs, "TIPOS_DOCUMENTO", CInt(FILAS(i, 0)), CStr(FILAS(i, 1)), "", "TIPO_AFIP", CShort(FILAS(i, 2)))
+            mTablasTipos.INSERTAR_SI_FALTA(trs, "TIPOS_DOCUMENTO", CInt(FILAS(i, 0)), CStr(FILAS(i, 1)), "", "TIPO_AFIP", CShort(FILAS(i, 2)), "ADMITE_PROVEEDOR", CBool(FILAS(i, 3)))
         Next
     End Sub
 
