@@ -320,7 +320,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                     If Not oPersona5.datosGenerales Is Nothing Then
                         ' The name is cut to 40 characters, the street to 20 and the locality to
                         ' 40.
-                        txtNombre.Text = Microsoft.VisualBasic.Left(oPersona5.datosGenerales.apellido & " " & oPersona5.datosGenerales.nombre, 40)
+                        txtNombre.Text = Microsoft.VisualBasic.Left(If(oPersona5.datosGenerales.razonSocial, oPersona5.datosGenerales.apellido & " " & oPersona5.datosGenerales.nombre), 40)
                         ' The taxpayer id from the service is used as the CUIT document number.
                         txtNumero_documento.Text = oPersona5.datosGenerales.idPersona.ToString
                         txtTipo_documento.SelectedValue = TiposDocumentoENUM.CUIT

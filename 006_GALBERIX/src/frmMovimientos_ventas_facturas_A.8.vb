@@ -436,7 +436,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
         Dim lCompro As Boolean = oMovimientos_ventas_fe.SOLICITAR_CAE(PARAMETRO_TIPO_COMPROBANTE _
                                                                       , PARAMETRO_PUNTO_VENTA, iNumero_cliente, txtNombre.Text _
-                                                                      , DirectCast(txtTipo_condicion_iva.SelectedValue, mTiposGeneral.TiposCondicionIVAClientesENUM), CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text _
+                                                                      , CType(txtTipo_condicion_iva.SelectedValue, mTiposGeneral.TiposCondicionIVAClientesENUM), CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text _
                                                                       , txtCalle.Text, txtNumero_casa.Text, txtPiso.Text, txtDpto.Text, txtLocalidad.Text _
                                                                       , txtCP.Text, iCodigo_Provincia, txtMail.Text _
                                                                       , lTipo_cobranza, TIPO_CONCEPTO_FE _

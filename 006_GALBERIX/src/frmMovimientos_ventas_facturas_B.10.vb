@@ -104,7 +104,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                                                                 PARAMETRO_PUNTO_VENTA,
                                                                 NumeroCliente,
                                                                 txtNombre.Text,
-                                                                DirectCast(txtTipo_condicion_iva.SelectedValue, TiposCondicionIVAClientesENUM),
+                                                                CType(txtTipo_condicion_iva.SelectedValue, TiposCondicionIVAClientesENUM),
                                                                 CType(txtTipo_documento.SelectedValue, TiposDocumentoENUM),
                                                                 txtNumero_documento.Text,
                                                                 txtCalle.Text,

@@ -25,7 +25,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                 Dim contribuyente As FE.WSPadronA5.personaReturn = .PERSONA5
                 If contribuyente IsNot Nothing Then
                     If contribuyente.datosGenerales IsNot Nothing Then
-                        txtNombre.Text = Strings.Left(contribuyente.datosGenerales.nombre, 40)
+                        txtNombre.Text = Strings.Left(If(contribuyente.datosGenerales.razonSocial, contribuyente.datosGenerales.apellido & " " & contribuyente.datosGenerales.nombre), 40)
                         txtNumero_documento.Text = contribuyente.datosGenerales.idPersona.ToString
                         txtTipo_documento.SelectedValue = mTiposGeneral.TiposDocumentoENUM.CUIT
                         Dim direccion_fiscal As FE.WSPadronA5.domicilio = contribuyente.datosGenerales.domicilioFiscal

@@ -378,7 +378,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
             ' registered one.
             opClienteEventual.Checked = True
             Dim m_persona As FE.WSPadronA5.personaReturn = oFrm.PERSONA5
-            txtNombre.Text = Strings.Left(m_persona.datosGenerales.nombre, 40)
+            txtNombre.Text = Strings.Left(If(m_persona.datosGenerales.razonSocial, m_persona.datosGenerales.apellido & " " & m_persona.datosGenerales.nombre), 40)
             txtNumero_documento.Text = m_persona.datosGenerales.idPersona.ToString
             txtTipo_documento.SelectedValue = CType(TiposDocumentoENUM.Cuit, mTiposGeneral.TiposDocumentoENUM)
             Dim m_domicilio As FE.WSPadronA5.domicilio = m_persona.datosGenerales.domicilioFiscal

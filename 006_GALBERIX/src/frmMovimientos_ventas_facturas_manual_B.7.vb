@@ -387,7 +387,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
 				' to 40, 20 and 40 characters.
 				Me.opClienteEventual.Checked = True
 				With .PERSONA5
-					Me.txtNombre.Text = Microsoft.VisualBasic.Left(.datosGenerales.nombre, 40)
+					Me.txtNombre.Text = Microsoft.VisualBasic.Left(If(.datosGenerales.razonSocial, .datosGenerales.apellido & " " & .datosGenerales.nombre), 40)
 					Me.txtNumero_documento.Text = .datosGenerales.idPersona.ToString
 					Me.txtTipo_documento.SelectedValue = TiposDocumentoENUM.CUIT
 					With .datosGenerales.domicilioFiscal

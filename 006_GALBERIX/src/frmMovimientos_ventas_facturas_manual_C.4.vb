@@ -475,7 +475,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_C
 
                 ' The registry values are cut to the lengths the form keeps: name 40, street 20,
                 ' locality 40.
-                txtNombre.Text = Microsoft.VisualBasic.Left(Persona.datosGenerales.nombre, 40)
+                txtNombre.Text = Microsoft.VisualBasic.Left(If(Persona.datosGenerales.razonSocial, Persona.datosGenerales.apellido & " " & Persona.datosGenerales.nombre), 40)
                 txtNumero_documento.Text = Persona.datosGenerales.idPersona.ToString
                 ' Setting the type raises txtTipo_documento_SelectedIndexChanged, which enables
                 ' the document number unless the type is Consumidor_final.

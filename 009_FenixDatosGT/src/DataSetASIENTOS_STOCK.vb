@@ -9,6 +9,11 @@ Public Class DataSetASIENTOS_STOCK
         Tables.Add(_items)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetASIENTOS_STOCK()
+    End Function
+
     Public ReadOnly Property ASIENTOS_STOCK_ITEMS As ASIENTOS_STOCK_ITEMSDataTable
         Get
             Return _items

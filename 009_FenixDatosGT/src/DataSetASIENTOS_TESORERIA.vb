@@ -42,6 +42,11 @@ Public Class DataSetASIENTOS_TESORERIA
         Tables.Add(_ASIENTOS_TESORERIA_VALES_COMPRA)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetASIENTOS_TESORERIA()
+    End Function
+
     Public ReadOnly Property ASIENTOS_TESORERIA_CHEQUES_PROPIOS As ASIENTOS_TESORERIA_CHEQUES_PROPIOSDataTable
         Get
             Return _ASIENTOS_TESORERIA_CHEQUES_PROPIOS

@@ -19,6 +19,11 @@ Public Class DataSetCOMPRAS_FACTURAS
         Tables.Add(_COMPRAS_FACTURAS_TIQUES_BASCULA)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetCOMPRAS_FACTURAS()
+    End Function
+
     Public ReadOnly Property COMPRAS_FACTURAS_ITEMS As COMPRAS_FACTURAS_ITEMSDataTable
         Get
             Return _COMPRAS_FACTURAS_ITEMS

@@ -11,6 +11,11 @@ Public Class DataSetCOMPRAS_RECEPCION
         Tables.Add(_COMPRAS_RECEPCION_ORDENES_COMPRA)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetCOMPRAS_RECEPCION()
+    End Function
+
     Public ReadOnly Property COMPRAS_RECEPCION_ITEMS As COMPRAS_RECEPCION_ITEMSDataTable
         Get
             Return _COMPRAS_RECEPCION_ITEMS

@@ -7,6 +7,11 @@ Public Class DataSetERRORES_PARAMETROS
         Tables.Add(New ERRORESDataTable)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetERRORES_PARAMETROS()
+    End Function
+
     Public Class ERRORESDataTable
         Inherits TablaVentasTipada(Of ERRORESRow)
 

@@ -7,6 +7,11 @@ Public Class DataSetERROR_MAIL
         Tables.Add(New ERRORES_MAILDataTable)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetERROR_MAIL()
+    End Function
+
     Public Class ERRORES_MAILDataTable
         Inherits TablaVentasTipada(Of ERRORES_MAILRow)
 

@@ -19,6 +19,11 @@ Public Class DataSetORDENES_PAGO
         Tables.Add(_ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetORDENES_PAGO()
+    End Function
+
     Public ReadOnly Property ORDENES_PAGO_FACTURAS As ORDENES_PAGO_FACTURASDataTable
         Get
             Return _ORDENES_PAGO_FACTURAS

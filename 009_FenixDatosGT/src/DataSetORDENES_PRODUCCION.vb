@@ -9,6 +9,11 @@ Public Class DataSetORDENES_PRODUCCION
         Tables.Add(_items)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetORDENES_PRODUCCION()
+    End Function
+
     Public ReadOnly Property ORDENES_PRODUCCION_ITEMS As ORDENES_PRODUCCION_ITEMSDataTable
         Get
             Return _items

@@ -9,6 +9,11 @@ Public Class DataSetTABLA_CLIENTES
         Tables.Add(_exclusion)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetTABLA_CLIENTES()
+    End Function
+
     Public ReadOnly Property TABLA_CLIENTES_EXCLUSION_IMPUESTOS As TABLA_CLIENTES_EXCLUSION_IMPUESTOSDataTable
         Get
             Return _exclusion

@@ -9,6 +9,11 @@ Public Class DataSetTABLA_IMPUESTOS_VENTAS
         Tables.Add(New TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IIBBDataTable)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetTABLA_IMPUESTOS_VENTAS()
+    End Function
+
     Public Class TABLA_IMPUESTOS_VENTASDataTable
         Inherits TablaVentasTipada(Of TABLA_IMPUESTOS_VENTASRow)
 

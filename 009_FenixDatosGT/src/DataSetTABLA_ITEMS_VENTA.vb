@@ -9,6 +9,11 @@ Public Class DataSetTABLA_ITEMS_VENTA
         Tables.Add(_bultos)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetTABLA_ITEMS_VENTA()
+    End Function
+
     Public ReadOnly Property TABLA_ITEMS_VENTA_BULTOS As TABLA_ITEMS_VENTA_BULTOSDataTable
         Get
             Return _bultos

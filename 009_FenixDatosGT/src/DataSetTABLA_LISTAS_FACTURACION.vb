@@ -9,6 +9,11 @@ Public Class DataSetTABLA_LISTAS_FACTURACION
         Tables.Add(_ITEMS)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetTABLA_LISTAS_FACTURACION()
+    End Function
+
     Public ReadOnly Property ITEMS As ITEMSDataTable
         Get
             Return _ITEMS

@@ -19,6 +19,11 @@ Public Class DataSetVENTAS_FACTURAS
         Tables.Add(_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetVENTAS_FACTURAS()
+    End Function
+
     Public ReadOnly Property VENTAS_FACTURAS_ITEMS As VENTAS_FACTURAS_ITEMSDataTable
         Get
             Return _VENTAS_FACTURAS_ITEMS

@@ -11,6 +11,11 @@ Public Class DataSetVENTAS_PEDIDOS
         Tables.Add(_VENTAS_PEDIDOS_IMPUESTOS)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetVENTAS_PEDIDOS()
+    End Function
+
     Public ReadOnly Property VENTAS_PEDIDOS_ITEMS As VENTAS_PEDIDOS_ITEMSDataTable
         Get
             Return _VENTAS_PEDIDOS_ITEMS

@@ -11,6 +11,11 @@ Public Class DataSetVENTAS_PRESUPUESTOS
         Tables.Add(_VENTAS_PRESUPUESTOS_IMPUESTOS)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetVENTAS_PRESUPUESTOS()
+    End Function
+
     Public ReadOnly Property VENTAS_PRESUPUESTOS_ITEMS As VENTAS_PRESUPUESTOS_ITEMSDataTable
         Get
             Return _VENTAS_PRESUPUESTOS_ITEMS

@@ -15,6 +15,11 @@ Public Class DataSetVENTAS_RECIBOS
         Tables.Add(_RECIBOS_VALES_COMPRA)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetVENTAS_RECIBOS()
+    End Function
+
     Public ReadOnly Property RECIBOS_FACTURAS As RECIBOS_FACTURASDataTable
         Get
             Return _RECIBOS_FACTURAS

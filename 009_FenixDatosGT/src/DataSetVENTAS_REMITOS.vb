@@ -11,6 +11,11 @@ Public Class DataSetVENTAS_REMITOS
         Tables.Add(_VENTAS_REMITOS_FACTURAS)
     End Sub
 
+    ''' <summary>A new, empty set: its typed tables are the ones its properties return (DataSet.Clone would replace them), so Copy keeps the rows where the properties read them.</summary>
+    Public Overrides Function Clone() As DataSet
+        Return New DataSetVENTAS_REMITOS()
+    End Function
+
     Public ReadOnly Property VENTAS_REMITOS_ITEMS As VENTAS_REMITOS_ITEMSDataTable
         Get
             Return _VENTAS_REMITOS_ITEMS

@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Net.Sockets
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Web.Services.Protocols
@@ -12,6 +12,8 @@ Public Class AfipServicesFixture
 
     Public Const BASE As String = "http://127.0.0.1:8089"
     Public Const CUIT_EMISOR As String = "20111111112"
+    ' The same certificate as the station keeps it (PKCS#12, password "prueba").
+    Public Shared PFX As Byte()
     Private ReadOnly proceso As Process
 
     Public Sub New()
@@ -62,7 +64,8 @@ Public Class AfipServicesFixture
         Try
             Openssl("req -x509 -newkey rsa:2048 -nodes -keyout k.pem -out c.pem -days 30 -subj ""/CN=estacion/serialNumber=CUIT " & CUIT_EMISOR & """", tmp)
             Openssl("pkcs12 -export -in c.pem -inkey k.pem -out c.pfx -passout pass:prueba -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1", tmp)
-            Return New X509Certificate2(File.ReadAllBytes(Path.Combine(tmp, "c.pfx")), "prueba", X509KeyStorageFlags.Exportable)
+            PFX = File.ReadAllBytes(Path.Combine(tmp, "c.pfx"))
+            Return New X509Certificate2(PFX, "prueba", X509KeyStorageFlags.Exportable)
         Finally
             Directory.Delete(tmp, True)
         End Try
@@ -219,6 +222,221 @@ Public Class ElectronicInvoiceTests
         Dim nuevas As String() = ws.ResumenVersionGTPreciso("1.0.0.0")
         Assert.Single(nuevas)
         Assert.StartsWith("1.0.1.0", nuevas(0))
+    End Sub
+
+End Class
+
+' The same services reached through the program's own code, as Main joins it: the company's web
+' service type and certificate, TIPOS_WEBSERVICES pointed at the stand-in, oDriverWSAfip and the
+' oWS* classes started; then the invoice B screen asks for the CAE and fills a customer from the
+' register. Each test makes its own database on the SQL Server stand-in.
+<Collection("mDB")>
+Public Class ElectronicInvoiceScreenTests
+    Implements IClassFixture(Of AfipServicesFixture)
+
+    Private Const FACTURA_ELECTRONICA_B As Integer = 27
+    Private Const PUNTO_VENTA As Integer = 31
+    Private registro As Integer
+
+    ''' <summary>
+    ''' Answers the modal dialogs: message boxes with their first choice, the login with SUPERVISOR,
+    ''' the current-account charge with Aceptar, the register lookup with the CUIT given; any other
+    ''' modal screen is noted and closed.
+    ''' </summary>
+    Private Class Respondedor
+        Implements IDisposable
+        Public ReadOnly Vistos As New List(Of String)
+        Public Cuit As String = ""
+        Private WithEvents Reloj As New Timer With {.Interval = 150}
+
+        Public Sub New()
+            Reloj.Start()
+        End Sub
+
+        Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If Not f.Visible OrElse Not f.Modal Then Continue For
+                Vistos.Add(f.GetType().Name & ": " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                If f.GetType().Name.Contains("MessageBox") Then
+                    f.DialogResult = DialogResult.Yes
+                ElseIf f.GetType().Name = "frmLogin" Then
+                    f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Aceptar").PerformClick()
+                ElseIf TypeOf f Is GALBERIX.frmMovimientos_tesoreria_cobros_ctacte Then
+                    CType(f, GALBERIX.frmMovimientos_tesoreria_cobros_ctacte).cmdAceptar.PerformClick()
+                ElseIf TypeOf f Is GALBERIX.frmBuscar_WS_PadronA5 Then
+                    CType(f, GALBERIX.frmBuscar_WS_PadronA5).txtCUIT.Text = Cuit
+                    CType(f, GALBERIX.frmBuscar_WS_PadronA5).cmdAceptar.PerformClick()
+                Else
+                    f.Close()
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Reloj.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' A database made by the program's own form, the company with the certificate's CUIT, and
+    ''' the settings that point the program at the stand-in; then what Main starts.
+    ''' </summary>
+    Public Sub New(ByVal fixture As AfipServicesFixture)
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "gt-fe-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(carpeta)
+        ZenlaNix.oConfiguracionPATHs.Init()
+        ZenlaNix.oConfiguracionPATHs.PATH_ACTUAL = carpeta
+        ZenlaNix.oConfiguracionLocal.Init()
+        Using New Respondedor()
+            Preparar(carpeta)
+        End Using
+    End Sub
+
+    Private Sub Preparar(ByVal carpeta As String)
+        Dim nombre = "GTFE" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper()
+        Using crear As New GALBERIX.frmBase_datos_crear()
+            crear.Show()
+            crear.txtFolder.Text = carpeta
+            crear.txtNombreServidor.Text = "127.0.0.1"
+            crear.txtNombreInstancia.Text = ""
+            crear.txtLogin_name.Text = "sa"
+            crear.txtPassword.Text = "gt"
+            crear.txtNombre_base_datos.Text = nombre
+            crear.txtNumero_local.Value = 0
+            crear.cmdIniciar.PerformClick()
+            Assert.False(crear.cancelado)
+        End Using
+        Fenix_Datos_GT.mDB.ParametrosConexionBaseDatos("127.0.0.1", "", "sa", "gt", nombre)
+        GALBERIX.VERSION.ACTUALIZA_BASE_DATOS()
+        Assert.True(Fenix_Seguridad_SQLServer_GT.oSeguridad.Login("SUPERVISOR"))
+        Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using trs = cn.BeginTransaction()
+                registro = Fenix_Datos_GT.oTABLA_CUITS.INSERT(trs, "EMPRESA DE PRUEBA", Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO, Fenix_Datos_GT.mTiposGeneral.TiposRegimenIngresosBrutosENUM.IngresosBrutosMisiones, AfipServicesFixture.CUIT_EMISOR, "", "", Today, "", "", "", "CALLE FALSA", "123", "", "", "", "", "", "POSADAS", "3300", 14, Fenix_Datos_GT.mTiposGeneral.TiposPersonaEnum.Juridica, "", "", "", "", "", "", "", "", "", Nothing)
+                ' The test environment (HOMOLOGACION) points at the stand-in: an UPDATE of its row.
+                Using cmd As New SqlClient.SqlCommand("UPDATE TIPOS_WEBSERVICES SET URLWSAAWSDL = @WSAA, URLWSFEV1 = @WSFE, URLWSFECRED = @FECRED, URLWSPADRONA5 = @A5 WHERE TIPO = 1", cn, trs)
+                    cmd.Parameters.AddWithValue("@WSAA", AfipServicesFixture.BASE & "/ws/services/LoginCms?WSDL")
+                    cmd.Parameters.AddWithValue("@WSFE", AfipServicesFixture.BASE & "/wsfev1/service.asmx")
+                    cmd.Parameters.AddWithValue("@FECRED", AfipServicesFixture.BASE & "/wsfecred/FECredService")
+                    cmd.Parameters.AddWithValue("@A5", AfipServicesFixture.BASE & "/sr-padron/webservices/personaServiceA5")
+                    cmd.ExecuteNonQuery()
+                End Using
+                trs.Commit()
+            End Using
+        End Using
+        Fenix_Datos_GT.mDB.REGISTRO_CUIT = registro
+        ZenlaNix.oConfiguracionLocalEmpresa.Init(registro)
+        Fenix_Datos_GT.oTABLA_CUITS.UPDATE_FE_TIPO_WEBSERVICE(registro, 1)
+        Fenix_Datos_GT.oTABLA_CUITS.UPDATE_FE_CERTIFICADO_X509(registro, AfipServicesFixture.PFX)
+        Fenix_Datos_GT.oTABLA_CUITS.UPDATE_FE_PASSWORD_CERTIFICADO_X509(registro, "prueba")
+        ' Main, once the company is known.
+        GALBERIX.oDriverWSAfip.Init()
+        GALBERIX.oWSFEV1.Init()
+        GALBERIX.oWSPadronA5.Init()
+    End Sub
+
+    ''' <summary>The invoice B screen as oMovimientosVentasFacturacion.Nuevo hands it an electronic point of sale.</summary>
+    Private Shared Function PantallaFacturaB() As GALBERIX.frmMovimientos_ventas_facturas_B
+        Dim f As New GALBERIX.frmMovimientos_ventas_facturas_B
+        f.PARAMETRO_TIPO_COMPROBANTE = FACTURA_ELECTRONICA_B
+        f.PARAMETRO_PUNTO_VENTA = PUNTO_VENTA
+        f.PARAMETRO_NUMERO_CAJA = 1
+        f.PARAMETRO_NUMERO_ALMACEN = Short.MinValue
+        f.PARAMETRO_NUMERO_VENDEDOR = 1
+        f.PARAMETRO_TIPO_FORMA_EMISION = Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.FacturacionElectronicaWSFE
+        f.PARAMETRO_CODIGO_LISTA_PRECIOS = 1
+        f.PARAMETRO_TIPO_CONTROL_ENTREGA = Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaVentaENUM.ENTREGAN_FACTURA
+        f.PARAMETRO_NUMERO_LOCAL_NC = 0
+        f.PARAMETRO_REGISTRO_FACTURA_NC = Integer.MinValue
+        f.PARAMETRO_REGISTRO_PRESUPUESTO = Integer.MinValue
+        f.PARAMETRO_REGISTRO_PEDIDO = Integer.MinValue
+        f.PARAMETRO_NUMERO_UNIDAD_NEGOCIO = 1
+        f.PARAMETRO_NUMERO_ESTABLECIMIENTO = 1
+        Return f
+    End Function
+
+    Private Shared Sub Elegir(ByVal combo As ComboBox, ByVal valor As Integer)
+        combo.SelectedIndex = Enumerable.Range(0, combo.Items.Count).First(Function(i) CInt(CType(combo.Items(i), DataRowView)(combo.ValueMember)) = valor)
+    End Sub
+
+    <Fact>
+    Public Sub Factura_B_grabada_por_la_pantalla_recibe_CAE_y_numero_del_servicio()
+        ' The licence a granted check leaves in force.
+        Fenix_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "HARDKEY"
+        Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Today.AddDays(30)
+        Try
+            Dim anterior As Integer = GALBERIX.oWSFEV1.FECompUltimoAutorizado(PUNTO_VENTA, 6).CbteNro
+            Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    Fenix_Datos_GT.oTABLA_PUNTOS_VENTA.INSERT(trs, PUNTO_VENTA, 14S, Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.FacturacionElectronicaWSFE, "CALLE FALSA 123", "POSADAS", "", Nothing, "", Integer.MinValue, 1, 0, 1)
+                    Fenix_Datos_GT.oTABLA_PUNTOS_VENTA.UPDATE_CONTADOR_FACTURAS(trs, PUNTO_VENTA, FACTURA_ELECTRONICA_B, anterior)
+                    Fenix_Datos_GT.oTABLA_LISTAS_PRECIOS.INSERT(trs, 1, "LISTA GENERAL", 0)
+                    Fenix_Datos_GT.oTABLA_ITEMS_VENTA.INSERT(trs, "100", "YERBA MATE 1KG", "", "", "YERBA MATE", "7790000000100", Fenix_Datos_GT.mTiposGeneral.TiposCodigoBarraENUM.EAN13, 1S, "UN", "CAJA", 12D,
+                                      Integer.MinValue, Short.MinValue, Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM.IVA_21, Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM.IVA_21, 1, False, False, "",
+                                      Fenix_Datos_GT.mTiposGeneral.TiposItemsVentaENUM._NORMAL, 80D, Fenix_Datos_GT.mTiposGeneral.TiposActualizacionPrecioCompraENUM.INFORMADO_1, 25D, 100D, Today,
+                                      0D, 0D, 0D, 0D, 1, Integer.MinValue, False, False, False, True, False, False, 0, False, 0D, 0D, False, False, "", False, "", False, Nothing)
+                    Fenix_Datos_GT.oTABLA_ITEMS_VENTA_PRECIOS.INSERT(trs, "100", 1, 100D, Today, Fenix_Datos_GT.mTiposGeneral.TiposActualizacionPrecioVentaENUM.PrecioEditable, 0, 0)
+                    Fenix_Datos_GT.oTABLA_CAJAS.INSERT(trs, 1, "CAJA 1", 0)
+                    ' A final consumer who buys on current account.
+                    Fenix_Datos_GT.oTABLA_CLIENTES.INSERT(trs, 10, "JUAN PEREZ", Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL, 1, Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.DNI, "28111222", "", "BELGRANO", "55", "", "", "POSADAS", "3300", 14, "",
+                                                          Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE, "", "", "", 1, 0D, 0D, False, Fenix_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.SI, 0D, "", "", Nothing)
+                    trs.Commit()
+                End Using
+            End Using
+
+            ' The station sells goods, read with a scanner into the scanner box.
+            ZenlaNix.oConfiguracionLocalEmpresa.VENDER_CON_ESCANER = True
+            ZenlaNix.oConfiguracionLocalEmpresa.TIPO_CONCEPTO_FACTURA_VENTA = Fenix_Datos_GT.mTiposGeneral.TiposConceptoFacturaVentaENUM.PRODUCTOS
+            Using respondedor As New Respondedor(), f = PantallaFacturaB()
+                ' Mono's grid opens its empty new row through the binding source, and the scan's move
+                ' to the added line then saves that empty row; Windows leaves it to the user.
+                f.dg.AllowUserToAddRows = False
+                f.Show()
+                Application.DoEvents()
+                Assert.True(f.cmdSolicitarCAE.Visible)
+                ' The customer's number typed, then the scanner box takes the focus.
+                f.txtNumero_cliente.Text = "10"
+                f.txtEscaner.Focus()
+                Assert.Equal("JUAN PEREZ", f.txtNombre.Text)
+                ' Mono's combo boxes match a SelectedValue only of the very type of their column, so
+                ' the values the screen copies from the customer are picked here as they show.
+                Elegir(f.txtTipo_condicion_iva, Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+                Elegir(f.txtTipo_condicion_venta, Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE)
+                f.txtEscaner.Text = "'100"
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtEscaner, {New KeyEventArgs(Keys.Enter)})
+                Assert.Equal(1, f.dg.Rows.Count)
+                f.cmdSolicitarCAE.PerformClick()
+
+                Assert.False(f.CANCELADO, String.Join(" | ", respondedor.Vistos))
+                Dim local As Integer = Fenix_Datos_GT.mDB.P_NUMERO_LOCAL
+                Assert.Equal(anterior + 1, Fenix_Datos_GT.oVENTAS_FACTURAS.SELECT_NUMERO2(local, f.REGISTRO_VENTAS_FACTURAS_GRABADO))
+                Assert.Equal(14, Fenix_Datos_GT.oVENTAS_FACTURAS.SELECT_NUMERO_CAE(local, f.REGISTRO_VENTAS_FACTURAS_GRABADO).Length)
+                Assert.Equal(Today.AddDays(10), Fenix_Datos_GT.oVENTAS_FACTURAS.SELECT_FECHA_VENCE_CAEI(local, f.REGISTRO_VENTAS_FACTURAS_GRABADO))
+                Assert.Equal(anterior + 1, GALBERIX.oWSFEV1.FECompUltimoAutorizado(PUNTO_VENTA, 6).CbteNro)
+                Assert.Equal(anterior + 1, Fenix_Datos_GT.oTABLA_PUNTOS_VENTA.SELECT_CONTADOR_FACTURAS(PUNTO_VENTA, FACTURA_ELECTRONICA_B))
+            End Using
+        Finally
+            Fenix_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
+            Fenix_Datos_GT.oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Cuit_buscada_en_el_servidor_AFIP_llena_el_cliente_de_la_factura()
+        Using respondedor As New Respondedor() With {.Cuit = "30-71111111-1"}, f = PantallaFacturaB()
+            f.Show()
+            Application.DoEvents()
+            f.DesdeServidorAFIPToolStripMenuItem.PerformClick()
+
+            Assert.True(f.opCliente_eventual.Checked)
+            Assert.Equal("DISTRIBUIDORA EJEMPLO SA", f.txtNombre.Text)
+            Assert.Equal("30711111111", f.txtNumero_documento.Text)
+            Assert.Equal("AV SIEMPREVIVA 742", f.txtCalle.Text)
+            Assert.Equal("OBERA", f.txtLocalidad.Text)
+            Assert.Equal("3360", f.txtCP.Text)
+            Assert.Equal("MISIONES", Fenix_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(CShort(f.txtCodigo_provincia.SelectedValue)))
+        End Using
     End Sub
 
 End Class
