@@ -992,17 +992,18 @@ Partial Public Module mTiposGeneral
         CONCILIADO = 1
     End Enum
 
+    ''' <summary>The point-of-sale screen's state: no voucher open (0, under the names it is set and read with) or one open (1).</summary>
     Public Enum TiposEstadoPuntoVentaENUM
+        NO_CREADO = 0
+        LIBRE = 0
+        RECEPCION = 0
+        INICIO = 0
+        Punto_de_venta_libre = 0
+        Fiscal_cerrado = 0
         AbiertoPenditeComprobante = 1
-        INICIO = 2
-        Punto_de_venta_libre = 3
-        LIBRE = 4
-        Tique_Abierto = 5
-        INICIAL_COMPROBANTE_FISCAL = 6
-        NO_CREADO = 7
-        EN_CREACION = 8
-        Fiscal_cerrado = 9
-        RECEPCION = 10
+        Tique_Abierto = 1
+        EN_CREACION = 1
+        INICIAL_COMPROBANTE_FISCAL = 1
     End Enum
 
     Public Enum TiposEstadosComprobanteENUM

@@ -243,13 +243,13 @@ Public Class oVENTAS_REMITOS
     ''' <summary>The transport data of a note already saved; the net weight is gross less tare.</summary>
     Public Shared Sub UPDATE_TRANSPORTE(ByVal trs As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal nombre_conductor As String, ByVal tipo_documento_conductor As Integer,
                                         ByVal numero_documento_conductor As String, ByVal patente_camion As String, ByVal patente_acoplado As String, ByVal provincia_camion As Integer, ByVal provincia_acoplado As Integer,
-                                        ByVal peso_bruto As Decimal, ByVal peso_tara As Decimal, ByVal bultos As Decimal, ByVal tipo_producto_inym As Integer)
+                                        ByVal peso_bruto As Decimal, ByVal peso_tara As Decimal, ByVal bultos As Decimal, ByVal tipo_producto_inym As String)
         EJECUTAR_VENTAS(trs, "UPDATE VENTAS_REMITOS SET NOMBRE_CONDUCTOR = @NOMBRE_CONDUCTOR, TIPO_DOCUMENTO_CONDUCTOR = @TIPO_DOCUMENTO_CONDUCTOR, NUMERO_DOCUMENTO_CONDUCTOR = @NUMERO_DOCUMENTO_CONDUCTOR, " &
                         "PATENTE_CAMION = @PATENTE_CAMION, PATENTE_ACOPLADO = @PATENTE_ACOPLADO, PROVINCIA_CAMION = @PROVINCIA_CAMION, PROVINCIA_ACOPLADO = @PROVINCIA_ACOPLADO, PESO_BRUTO = @PESO_BRUTO, " &
                         "PESO_TARA = @PESO_TARA, PESO_NETO = @PESO_NETO, BULTOS = @BULTOS, TIPO_PRODUCTO_INYM = @TIPO_PRODUCTO_INYM, F_MODI = @F WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
                         "@NOMBRE_CONDUCTOR", If(nombre_conductor, ""), "@TIPO_DOCUMENTO_CONDUCTOR", tipo_documento_conductor, "@NUMERO_DOCUMENTO_CONDUCTOR", If(numero_documento_conductor, ""),
                         "@PATENTE_CAMION", If(patente_camion, ""), "@PATENTE_ACOPLADO", If(patente_acoplado, ""), "@PROVINCIA_CAMION", provincia_camion, "@PROVINCIA_ACOPLADO", provincia_acoplado,
-                        "@PESO_BRUTO", peso_bruto, "@PESO_TARA", peso_tara, "@PESO_NETO", peso_bruto - peso_tara, "@BULTOS", bultos, "@TIPO_PRODUCTO_INYM", tipo_producto_inym, "@F", Date.Now,
+                        "@PESO_BRUTO", peso_bruto, "@PESO_TARA", peso_tara, "@PESO_NETO", peso_bruto - peso_tara, "@BULTOS", bultos, "@TIPO_PRODUCTO_INYM", If(tipo_producto_inym = "", Nothing, tipo_producto_inym), "@F", Date.Now,
                         "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro)
     End Sub
 
@@ -270,7 +270,7 @@ Public Class oVENTAS_REMITOS
                                   ByVal numero_documento As String, ByVal nombre As String, ByVal calle As String, ByVal numero_casa As String, ByVal piso As String, ByVal dpto As String, ByVal localidad As String,
                                   ByVal cp As String, ByVal codigo_provincia As Integer, ByVal numero_transportista As Object, ByVal nombre_conductor As String, ByVal tipo_documento_conductor As Integer,
                                   ByVal numero_documento_conductor As String, ByVal patente_camion As String, ByVal patente_acoplado As String, ByVal provincia_camion As Integer, ByVal provincia_acoplado As Integer,
-                                  ByVal peso_bruto As Decimal, ByVal peso_tara As Decimal, ByVal bultos As Decimal, ByVal tipo_producto_inym As Integer, ByVal condicion_venta As Integer, ByVal descripcion As String,
+                                  ByVal peso_bruto As Decimal, ByVal peso_tara As Decimal, ByVal bultos As Decimal, ByVal tipo_producto_inym As String, ByVal condicion_venta As Integer, ByVal descripcion As String,
                                   ByVal observaciones1 As String, ByVal observaciones2 As String, ByVal observaciones3 As String, ByVal numero_vendedor As Integer, ByVal tipo_control_facturacion As Integer,
                                   ByVal numero_almacen As Integer, ByVal hoja As Integer, ByVal registro_primer_ejemplar As Integer, ByVal numero_unidad_negocio As Integer, ByVal numero_establecimiento As Integer,
                                   ByVal anulado As Boolean, ByVal registro_costos As Boolean, ByVal dataset_remito As DataSetVENTAS_REMITOS) As Integer
@@ -302,7 +302,7 @@ Public Class oVENTAS_REMITOS
                              ByVal tipo_documento As Integer, ByVal numero_documento As String, ByVal nombre As String, ByVal calle As String, ByVal numero_casa As String, ByVal piso As String, ByVal dpto As String,
                              ByVal localidad As String, ByVal cp As String, ByVal codigo_provincia As Integer, ByVal numero_transportista As Object, ByVal nombre_conductor As String,
                              ByVal tipo_documento_conductor As Integer, ByVal numero_documento_conductor As String, ByVal patente_camion As String, ByVal patente_acoplado As String, ByVal provincia_camion As Integer,
-                             ByVal provincia_acoplado As Integer, ByVal peso_bruto As Decimal, ByVal peso_tara As Decimal, ByVal bultos As Decimal, ByVal tipo_producto_inym As Integer, ByVal condicion_venta As Integer,
+                             ByVal provincia_acoplado As Integer, ByVal peso_bruto As Decimal, ByVal peso_tara As Decimal, ByVal bultos As Decimal, ByVal tipo_producto_inym As String, ByVal condicion_venta As Integer,
                              ByVal descripcion As String, ByVal observaciones1 As String, ByVal observaciones2 As String, ByVal observaciones3 As String, ByVal numero_vendedor As Integer,
                              ByVal tipo_control_facturacion As Integer, ByVal numero_almacen As Integer, ByVal hoja As Integer, ByVal registro_primer_ejemplar As Integer, ByVal numero_unidad_negocio As Integer,
                              ByVal numero_establecimiento As Integer, ByVal anulado As Boolean, ByVal registro_costos As Boolean, ByVal dataset_remito As DataSetVENTAS_REMITOS)
@@ -331,7 +331,7 @@ Public Class oVENTAS_REMITOS
                                            numero_cliente As Integer, condicion_iva As Integer, tipo_documento As Integer, numero_documento As String, nombre As String, calle As String, numero_casa As String,
                                            piso As String, dpto As String, localidad As String, cp As String, codigo_provincia As Integer, numero_transportista As Object, nombre_conductor As String,
                                            tipo_documento_conductor As Integer, numero_documento_conductor As String, patente_camion As String, patente_acoplado As String, provincia_camion As Integer,
-                                           provincia_acoplado As Integer, peso_bruto As Decimal, peso_tara As Decimal, bultos As Decimal, tipo_producto_inym As Integer, condicion_venta As Integer,
+                                           provincia_acoplado As Integer, peso_bruto As Decimal, peso_tara As Decimal, bultos As Decimal, tipo_producto_inym As String, condicion_venta As Integer,
                                            descripcion As String, observaciones1 As String, observaciones2 As String, observaciones3 As String, numero_vendedor As Integer, tipo_control_facturacion As Integer,
                                            numero_almacen As Integer, hoja As Integer, registro_primer_ejemplar As Integer, numero_unidad_negocio As Integer, numero_establecimiento As Integer, anulado As Boolean) As List(Of Object)
         Return New List(Of Object) From {
@@ -339,9 +339,9 @@ Public Class oVENTAS_REMITOS
             "NUMERO_CLIENTE", NUMERO_O_NULO(numero_cliente), "CONDICION_IVA", condicion_iva, "TIPO_DOCUMENTO", tipo_documento, "NUMERO_DOCUMENTO", If(numero_documento, ""), "NOMBRE", If(nombre, ""),
             "CALLE", If(calle, ""), "NUMERO_CASA", If(numero_casa, ""), "PISO", If(piso, ""), "DPTO", If(dpto, ""), "LOCALIDAD", If(localidad, ""), "CP", If(cp, ""), "CODIGO_PROVINCIA", codigo_provincia,
             "NUMERO_TRANSPORTISTA", If(numero_transportista Is Nothing OrElse IsDBNull(numero_transportista), Nothing, numero_transportista), "NOMBRE_CONDUCTOR", If(nombre_conductor, ""),
-            "TIPO_DOCUMENTO_CONDUCTOR", tipo_documento_conductor, "NUMERO_DOCUMENTO_CONDUCTOR", If(numero_documento_conductor, ""), "PATENTE_CAMION", If(patente_camion, ""),
-            "PATENTE_ACOPLADO", If(patente_acoplado, ""), "PROVINCIA_CAMION", provincia_camion, "PROVINCIA_ACOPLADO", provincia_acoplado, "PESO_BRUTO", peso_bruto, "PESO_TARA", peso_tara,
-            "PESO_NETO", peso_bruto - peso_tara, "BULTOS", bultos, "TIPO_PRODUCTO_INYM", tipo_producto_inym, "CONDICION_VENTA", condicion_venta, "DESCRIPCION", If(descripcion, ""),
+            "TIPO_DOCUMENTO_CONDUCTOR", NUMERO_O_NULO(tipo_documento_conductor), "NUMERO_DOCUMENTO_CONDUCTOR", If(numero_documento_conductor, ""), "PATENTE_CAMION", If(patente_camion, ""),
+            "PATENTE_ACOPLADO", If(patente_acoplado, ""), "PROVINCIA_CAMION", provincia_camion, "PROVINCIA_ACOPLADO", provincia_acoplado, "PESO_BRUTO", If(peso_bruto = Decimal.MinValue, Nothing, CObj(peso_bruto)), "PESO_TARA", If(peso_tara = Decimal.MinValue, Nothing, CObj(peso_tara)),
+            "PESO_NETO", peso_bruto - peso_tara, "BULTOS", bultos, "TIPO_PRODUCTO_INYM", If(tipo_producto_inym = "", Nothing, tipo_producto_inym), "CONDICION_VENTA", condicion_venta, "DESCRIPCION", If(descripcion, ""),
             "OBSERVACIONES1", If(observaciones1, ""), "OBSERVACIONES2", If(observaciones2, ""), "OBSERVACIONES3", If(observaciones3, ""), "NUMERO_VENDEDOR", NUMERO_O_NULO(numero_vendedor),
             "TIPO_CONTROL_FACTURACION", tipo_control_facturacion, "NUMERO_ALMACEN", numero_almacen, "HOJA", If(hoja = 0, 1, hoja), "REGISTRO_PRIMER_EJEMPLAR", registro_primer_ejemplar,
             "NUMERO_UNIDAD_NEGOCIO", If(numero_unidad_negocio = 0, Nothing, CObj(numero_unidad_negocio)),

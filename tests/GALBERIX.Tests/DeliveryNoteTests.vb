@@ -1,0 +1,118 @@
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Xunit
+Imports ZenlaNix
+
+' A delivery note (remito X) on a branch database of the SQL Server stand-in, through the program's
+' own screens: frmPV_Menu's "Remito" opens the delivery notes explorer, whose "Nuevo" asks the
+' type, opens frmMovimientos_ventas_remitos_grabar for a walk-in (eventual) customer, adds an item through
+' the item search and frmMovimientos_ventas_remitos_grabar_items, and saves. The note is then read
+' back through the data layer and reopened in the same screen.
+<Collection("mDB")>
+Public Class DeliveryNoteTests
+    Implements IDisposable
+
+    ''' <summary>Picks the first row of a search screen (its grid dg) and accepts it.</summary>
+    Private Shared Sub PrimeraFila(f As Form)
+        Dim dg = f.Controls.Find("dg", True).OfType(Of DataGridView)().First()
+        dg.CurrentCell = dg.Rows(0).Cells(dg.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index)
+        CType(f.Controls.Find("cmdAceptar", True)(0), Button).PerformClick()
+    End Sub
+
+    Public Sub New()
+        mDB.P_NUMERO_LOCAL = 1
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    <Fact>
+    Public Sub Un_remito_X_a_un_cliente_se_graba_con_sus_items_y_se_lee_de_vuelta()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTRX", cajero)
+            ' The branch's tables as the master-file screens leave them: the delivery notes' point
+            ' of sale, the user's salesperson, a warehouse and an item.
+            For Each orden In {
+                "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 4, 1, 1)",
+                "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO) VALUES (@R, 7, 'VENDEDOR', 'SUPERVISOR', 1, 1)",
+                "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'DEPOSITO')",
+                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_UNIDAD_MEDIDA, STOCK_POR_LOTE, ACTIVO, ITEM_VENTA, ITEM_PRODUCCION, ITEM_MATERIA_PRIMA, BULTO, ITEM_DEPARTAMENTO) VALUES (@R, 'YER', 'YERBA MATE 1 KG', 'UN', 1, 0, 1, 1, 1, 1, 0, 1)"}
+                PointOfSaleTests.Ejecutar(orden)
+            Next
+            oConfiguracionLocal.INTERFAZ_MDI = True
+            oConfiguracionLocalEmpresa.PUNTO_VENTA_REMITOS_X = 4
+            oConfiguracionLocalEmpresa.TIPO_FORMA_EMISION_REMITOS_X = TiposFormaEmisionRemitosENUM.MANUAL
+
+            ' The user: remito X to a walk-in customer, three units of the item, sent from warehouse 1.
+            cajero.Acciones("frmMovimientos_ventas_remitos_dialogo_tipo_remito_venta") =
+                Sub(f)
+                    Dim tipo = CType(f, GALBERIX.frmMovimientos_ventas_remitos_dialogo_tipo_remito_venta)
+                    tipo.txtTipo_remito_venta.SelectedValue = CShort(TiposRemitoVentaENUM.X)
+                    tipo.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_ventas_remitos_grabar") =
+                Sub(f)
+                    Dim remito = CType(f, GALBERIX.frmMovimientos_ventas_remitos_grabar)
+                    remito.txtTipo_destinatario.SelectedValue = CShort(TiposDestinatarioRemitosVentaENUM.CLIENTE)
+                    remito.opCliente_eventual.Checked = True
+                    remito.txtNombre.Text = "ALMACEN DON PEDRO"
+                    remito.txtTipo_documento.SelectedValue = CShort(TiposDocumentoENUM.DNI)
+                    remito.txtNumero_documento.Text = "20111222"
+                    remito.txtTipo_condicion_iva.SelectedValue = CShort(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+                    remito.txtCondicion_venta.SelectedValue = CShort(TiposCondicionVentaENUM.CONTADO)
+                    remito.txtCodigo_provincia.SelectedValue = CByte(14)
+                    remito.txtCalle.Text = "SAN MARTIN"
+                    remito.txtLocalidad.Text = "POSADAS"
+                    remito.AgregarToolStripButton.PerformClick()
+                    ' Mono leaves a form disabled when the dialog it opened ends by Hide.
+                    remito.Enabled = True
+                    remito.cmdGrabar.PerformClick()
+                End Sub
+            cajero.Acciones("frmBuscar_items_venta_sin_precio") = AddressOf PrimeraFila
+            cajero.Acciones("frmBuscar_numero_almacen") = AddressOf PrimeraFila
+            cajero.Acciones("frmMovimientos_ventas_remitos_grabar_items") =
+                Sub(f)
+                    Dim item = CType(f, GALBERIX.frmMovimientos_ventas_remitos_grabar_items)
+                    item.txtCantidad.Text = "3"
+                    item.cmdAceptar.PerformClick()
+                End Sub
+
+            Using menu As New GALBERIX.frmPV_Menu()
+                menu.Show()
+                menu.RemitoToolStripMenuItem2.PerformClick()
+                Dim explorador = menu.MdiChildren.OfType(Of GALBERIX.frmMovimientos_ventas_remitos)().Single()
+                cajero.Mensajes.Clear()
+                explorador.NuevoFEToolStripButton1.PerformClick()
+                Assert.Contains("frmMovimientos_ventas_remitos_grabar_items", cajero.Vistos)
+                Assert.Equal(1, explorador.dg.Rows.Count)
+                explorador.Close()
+                menu.Close()
+            End Using
+
+            ' The note, as the data layer reads it.
+            Dim registro As Integer = oVENTAS_REMITOS.SELECT_REGISTRO("X", 4, 1)
+            Assert.True(registro > 0)
+            Assert.Equal("ALMACEN DON PEDRO", oVENTAS_REMITOS.SELECT_NOMBRE(1, registro))
+            Assert.Equal(7, oVENTAS_REMITOS.SELECT_NUMERO_VENDEDOR(1, registro))
+            Assert.Equal(1, oVENTAS_REMITOS.SELECT_NUMERO_ALMACEN(1, registro))
+            Assert.Equal("YER", oVENTAS_REMITOS_ITEMS.SELECT_CODIGO(1, registro, 1))
+            Dim items = PointOfSaleTests.Leer("SELECT CODIGO, DESCRIPCION, CANTIDAD FROM VENTAS_REMITOS_ITEMS WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", registro)
+            Assert.Equal(1, items.Rows.Count)
+            Assert.Equal("YERBA MATE 1 KG", items.Rows(0)("DESCRIPCION").ToString)
+            Assert.Equal(3D, CDec(items.Rows(0)("CANTIDAD")))
+
+            ' Reopened in its screen, as the explorer's Modificar does.
+            Using remito As New GALBERIX.frmMovimientos_ventas_remitos_grabar()
+                remito.PARAMETRO_NUMERO_LOCAL = 1
+                remito.PARAMETRO_REGISTRO = registro
+                remito.Show()
+                Assert.Equal("20111222", remito.txtNumero_documento.Text)
+                Assert.Equal("ALMACEN DON PEDRO", remito.txtNombre.Text)
+                Assert.Equal({"YER"}, remito.dg.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(remito.dgcCodigo.Index).Value.ToString).ToArray())
+                Assert.Equal(3D, CDec(remito.dg.Rows(0).Cells(remito.dgcCantidad.Index).Value))
+            End Using
+        End Using
+    End Sub
+
+End Class
