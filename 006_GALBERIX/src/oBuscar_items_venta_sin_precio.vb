@@ -13,9 +13,10 @@ Friend Class oBuscar_items_venta_sin_precio
             .PARAMETRO_ITEMS_VENTA_FALSE = item_venta_false
 
             .PARAMETRO_ITEMS_PRODUCCION_TRUE = item_produccion_true
-            .PARAMETRO_ITEMS_PRODUCCION_TRUE = item_produccion_false
+            .PARAMETRO_ITEMS_PRODUCCION_FALSE = item_produccion_false
 
-            .PARAMETRO_ITEMS_MATERIA_PRIMA_TRUE = item_materia_prima_false
+            .PARAMETRO_ITEMS_MATERIA_PRIMA_TRUE = item_materia_prima_true
+            .PARAMETRO_ITEMS_MATERIA_PRIMA_FALSE = item_materia_prima_false
 
             .PARAMETRO_ELEMENTOS_TRUE = elementos_true
             .PARAMETRO_ELEMENTOS_FALSE = elementos_false
