@@ -11,6 +11,7 @@ Friend NotInheritable Class mDatosSQL
             Dim v As Object = p(i + 1)
             ' An unset Date (1/1/0001) does not fit in DATETIME: it is stored as NULL.
             If v Is Nothing OrElse (TypeOf v Is Date AndAlso CDate(v) = Date.MinValue) Then v = DBNull.Value
+            If TypeOf v Is [Enum] Then v = Convert.ChangeType(v, [Enum].GetUnderlyingType(v.GetType()))
             cmd.Parameters.AddWithValue(CStr(p(i)), v)
         Next
     End Sub

@@ -5,67 +5,27 @@
 ''' </summary>
 Friend Module mDatosTESORERIA
 
-    Private Function COMANDO(ByVal cSql As String, ByVal cn As SqlClient.SqlConnection, ByVal trs As SqlClient.SqlTransaction, ByVal pares() As Object) As SqlClient.SqlCommand
-        Dim cmd As New SqlClient.SqlCommand(cSql, cn, trs)
-        If cSql.IndexOf("@REGISTRO_CUIT", StringComparison.OrdinalIgnoreCase) >= 0 Then cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-        For i As Integer = 0 To pares.Length - 2 Step 2
-            Dim v As Object = pares(i + 1)
-            If v Is Nothing Then v = DBNull.Value
-            If TypeOf v Is [Enum] Then v = Convert.ChangeType(v, [Enum].GetUnderlyingType(v.GetType()))
-            If TypeOf v Is Date AndAlso CDate(v) = Date.MinValue Then v = DBNull.Value
-            cmd.Parameters.AddWithValue(CStr(pares(i)), v)
-        Next
-        Return cmd
+    ''' <summary>The company's @REGISTRO_CUIT before the name/value pairs, when the statement names it.</summary>
+    Private Function CON_CUIT(ByVal cSql As String, ByVal pares() As Object) As Object()
+        If cSql.IndexOf("@REGISTRO_CUIT", StringComparison.OrdinalIgnoreCase) < 0 Then Return pares
+        Return New Object() {"@REGISTRO_CUIT", REGISTRO_CUIT}.Concat(pares).ToArray()
     End Function
 
     Friend Function EJECUTAR_TESORERIA(ByVal trs As SqlClient.SqlTransaction, ByVal cSql As String, ByVal ParamArray pares() As Object) As Integer
-        If trs IsNot Nothing Then
-            Using cmd = COMANDO(cSql, trs.Connection, trs, pares)
-                Return cmd.ExecuteNonQuery()
-            End Using
-        End If
-        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
-            cn.Open()
-            Using cmd = COMANDO(cSql, cn, Nothing, pares)
-                Return cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Return mDatosSQL.EJECUTAR(trs, cSql, CON_CUIT(cSql, pares))
     End Function
 
     ''' <summary>The first column of the first row, or Nothing when there is no row or it is NULL.</summary>
     Friend Function ESCALAR_TESORERIA(ByVal trs As SqlClient.SqlTransaction, ByVal cSql As String, ByVal ParamArray pares() As Object) As Object
-        Dim r As Object
-        If trs IsNot Nothing Then
-            Using cmd = COMANDO(cSql, trs.Connection, trs, pares)
-                r = cmd.ExecuteScalar()
-            End Using
-        Else
-            Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
-                cn.Open()
-                Using cmd = COMANDO(cSql, cn, Nothing, pares)
-                    r = cmd.ExecuteScalar()
-                End Using
-            End Using
-        End If
-        If r Is Nothing OrElse IsDBNull(r) Then Return Nothing
+        Dim r As Object = mDatosSQL.ESCALAR(trs, cSql, CON_CUIT(cSql, pares))
+        If IsDBNull(r) Then Return Nothing
         Return r
     End Function
 
     ''' <summary>Fills tabla (a new DataTable when Nothing) and returns it.</summary>
     Friend Function LLENAR_TESORERIA(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As DataTable, ByVal cSql As String, ByVal ParamArray pares() As Object) As DataTable
         If tabla Is Nothing Then tabla = New DataTable
-        If trs IsNot Nothing Then
-            Using da As New SqlClient.SqlDataAdapter(COMANDO(cSql, trs.Connection, trs, pares))
-                da.Fill(tabla)
-            End Using
-        Else
-            Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
-                cn.Open()
-                Using da As New SqlClient.SqlDataAdapter(COMANDO(cSql, cn, Nothing, pares))
-                    da.Fill(tabla)
-                End Using
-            End Using
-        End If
+        mDatosSQL.LLENAR(trs, tabla, cSql, CON_CUIT(cSql, pares))
         Return tabla
     End Function
 
@@ -84,16 +44,4 @@ Friend Module mDatosTESORERIA
         End If
     End Sub
 
-    ''' <summary>The column names of a table, read from an empty SELECT on the transaction.</summary>
-    Friend Function COLUMNAS_TESORERIA(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String) As List(Of String)
-        Dim r As New List(Of String)
-        Using cmd As New SqlClient.SqlCommand("SELECT * FROM " & tabla & " WHERE 1 = 0", trs.Connection, trs)
-            Using rd = cmd.ExecuteReader()
-                For i As Integer = 0 To rd.FieldCount - 1
-                    r.Add(rd.GetName(i).ToUpperInvariant())
-                Next
-            End Using
-        End Using
-        Return r
-    End Function
 End Module

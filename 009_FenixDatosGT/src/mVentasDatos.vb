@@ -12,32 +12,15 @@ Friend Module mVentasDatos
                        "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro)
     End Function
 
-    ''' <summary>Scalar query with @REGISTRO_CUIT and the given name/value pairs, in trs or a connection of its own; NULL reads as Nothing.</summary>
+    ''' <summary>Scalar query with @REGISTRO_CUIT and the given name/value pairs (mDatosSQL), in trs or a connection of its own; NULL reads as Nothing.</summary>
     Friend Function ESCALAR_VENTAS(ByVal cSql As String, ByVal trs As SqlClient.SqlTransaction, ByVal ParamArray valores() As Object) As Object
-        Dim r As Object
-        If trs Is Nothing Then
-            Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
-                cn.Open()
-                Using cmd As New SqlClient.SqlCommand(cSql, cn)
-                    PARAMETROS_VENTAS(cmd, valores)
-                    r = cmd.ExecuteScalar
-                End Using
-            End Using
-        Else
-            Using cmd As New SqlClient.SqlCommand(cSql, trs.Connection, trs)
-                PARAMETROS_VENTAS(cmd, valores)
-                r = cmd.ExecuteScalar
-            End Using
-        End If
-        If r Is Nothing OrElse IsDBNull(r) Then Return Nothing
+        Dim r As Object = mDatosSQL.ESCALAR(trs, cSql, CON_CUIT(valores))
+        If IsDBNull(r) Then Return Nothing
         Return r
     End Function
 
     Friend Function EJECUTAR_VENTAS(ByVal trs As SqlClient.SqlTransaction, ByVal cSql As String, ByVal ParamArray valores() As Object) As Integer
-        Using cmd As New SqlClient.SqlCommand(cSql, trs.Connection, trs)
-            PARAMETROS_VENTAS(cmd, valores)
-            Return cmd.ExecuteNonQuery
-        End Using
+        Return mDatosSQL.EJECUTAR(trs, cSql, CON_CUIT(valores))
     End Function
 
     ''' <summary>Runs a statement in a transaction of its own.</summary>
@@ -50,6 +33,11 @@ Friend Module mVentasDatos
                 Return n
             End Using
         End Using
+    End Function
+
+    ''' <summary>The company's @REGISTRO_CUIT before the name/value pairs.</summary>
+    Private Function CON_CUIT(ByVal valores() As Object) As Object()
+        Return New Object() {"@REGISTRO_CUIT", REGISTRO_CUIT}.Concat(valores).ToArray()
     End Function
 
     ''' <summary>@REGISTRO_CUIT plus name/value pairs; Nothing is sent as NULL.</summary>

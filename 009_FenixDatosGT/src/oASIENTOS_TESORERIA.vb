@@ -136,7 +136,7 @@ Public Class oASIENTOS_TESORERIA
                 Dim dt As DataTable = ds.Tables(TABLAS_HIJAS(i, 0))
                 If dt Is Nothing OrElse dt.Rows.Count = 0 Then Continue For
                 Dim tabla As String = TABLAS_HIJAS(i, 1)
-                Dim existentes = COLUMNAS_TESORERIA(trs, tabla)
+                Dim existentes = COLUMNAS_TABLA(trs, tabla)
                 For Each row As DataRow In dt.Rows
                     If row.RowState = DataRowState.Deleted OrElse row.RowState = DataRowState.Detached Then Continue For
                     Dim nombres As New List(Of String) From {"REGISTRO_CUIT", "NUMERO_LOCAL", "REGISTRO"}
