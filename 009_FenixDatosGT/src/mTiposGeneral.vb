@@ -358,13 +358,13 @@ Partial Public Module mTiposGeneral
         CALCULA_POR_PORCENTAJE_UTILIDAD_1 = 1
         PrecioEditable = 2
         PorcentajeMargen = 3
-        Destantedido = 4
-        Manual = 5
         Desatendido = 6
-        Inteactivo = 7
+        Destantedido = 6
+        INTERACTIVO = 10
+        Manual = 10
+        Inteactivo = 10
         ExcelImportacionLista = 8
         importacion_desde_excel_del_proveedor = 9
-        INTERACTIVO = 10
     End Enum
 
     Public Enum TiposActualizacionStockENUM
@@ -380,14 +380,14 @@ Partial Public Module mTiposGeneral
         FACTURAS_VENTAS = 1
         FACTURAS_COMPRAS = 2
         IMPUESTOS_DEVENGADOS = 3
-        TIPO_ASIENTO_VENTA = 4
-        TIPO_ASIENTO_INGRESO_VENTA_CONTADO = 5
-        TIPO_ASIENTO_COBRO_CLIENTE = 6
-        TIPO_ASIENTO_COMPRA = 7
-        TIPO_ASIENTO_PAGO_PROVEEDOR = 8
-        TIPO_ASIENTO_ASIENTO_TESORERIA = 9
-        TIPO_ASIENTO_VALE_COMPRA_EMITIDO = 10
-        TIPO_ASIENTO_IMPUESTOS = 11
+        TIPO_ASIENTO_VENTA = 1
+        TIPO_ASIENTO_INGRESO_VENTA_CONTADO = 14
+        TIPO_ASIENTO_COBRO_CLIENTE = 13
+        TIPO_ASIENTO_COMPRA = 2
+        TIPO_ASIENTO_PAGO_PROVEEDOR = 12
+        TIPO_ASIENTO_ASIENTO_TESORERIA = 15
+        TIPO_ASIENTO_VALE_COMPRA_EMITIDO = 16
+        TIPO_ASIENTO_IMPUESTOS = 3
         ORDENES_PAGO = 12
         RECIBOS = 13
         VENTAS_CONTADO = 14
@@ -418,31 +418,31 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposCodigoBarraENUM
-        PLU = 1
+        PLU = 15
         Unidades = 2
         NORMAL13 = 3
-        ITEMS_NORMAL = 4
-        NORMAL_ESCANER = 5
+        ITEMS_NORMAL = 3
+        NORMAL_ESCANER = 3
         BARRAS_PRODUCTOS = 6
-        GTIN_13 = 7
-        EAN13_codigo_pesable = 8
-        BARRAS_PESABLES = 9
-        EAN13 = 10
-        Normal = 11
-        PLU_Pesables = 12
-        PesablesPesos = 13
-        CODIGO_PLU = 14
+        GTIN_13 = 3
+        EAN13_codigo_pesable = 15
+        BARRAS_PESABLES = 15
+        EAN13 = 3
+        Normal = 3
+        PLU_Pesables = 15
+        PesablesPesos = 15
+        CODIGO_PLU = 15
         pesable = 15
         EAN13_codigo_interno = 16
         PRECIO = 17
         _INTERNO = 18
         CODE_39 = 19
-        PESABLE_POR_PRECIO = 20
+        PESABLE_POR_PRECIO = 17
         CODIGO_BARRA_EANCODE_13_PESO_PRECIO_ENTEROS_Y_DECIMALES_7 = 21
-        PESABLES_IMPORTE_CON_COMA = 22
-        CODIGO_EAN13 = 23
+        PESABLES_IMPORTE_CON_COMA = 17
+        CODIGO_EAN13 = 3
         sin_codigo_barra = 24
-        Barras_Pesables_con_Precio = 25
+        Barras_Pesables_con_Precio = 17
     End Enum
 
     Public Enum TiposCodigoBarrasENUM
@@ -871,7 +871,7 @@ Partial Public Module mTiposGeneral
 
     Public Enum TiposCuentaTesoreriaENUM
         BANCO = 1
-        CHEQUE_PROPIO = 2
+        CHEQUE_PROPIO = 1
         RETENCION_SUFRIDA_IIBB = 3
         CajaLocal = 4
         CAJA_Y_BANCOS = 5
@@ -880,7 +880,7 @@ Partial Public Module mTiposGeneral
         CAJA_DE_AHORRO = 8
         CUENTA_CORRIENTE = 9
         OPCIONES = 10
-        Cartera_de_cheques = 11
+        Cartera_de_cheques = 6
         RETENCIONES_PRACTICADAS_IVA = 12
         Efectivo = 13
     End Enum
@@ -890,14 +890,14 @@ Partial Public Module mTiposGeneral
         ALMACEN = 2
         INTERNA = 3
         EXTERIOR = 4
-        REMITOS_VENTAS_PARA_ALMACEN = 5
-        Cliente_eventual = 6
-        Deposito = 7
-        Sucursal = 8
+        REMITOS_VENTAS_PARA_ALMACEN = 2
+        Cliente_eventual = 1
+        Deposito = 2
+        Sucursal = 3
         Otros = 9
         No_definido = 0
-        Particular = 10
-        ConsumoInterno = 11
+        Particular = 3
+        ConsumoInterno = 3
     End Enum
 
     Public Enum TiposDestinoTiqueBasculaENUM
@@ -1113,15 +1113,15 @@ Partial Public Module mTiposGeneral
 
     Public Enum TiposFormatoImpresionFacturasX
         CRYSTAL_VERTICAL_A4 = 1
-        CRYSTAL_VERTICAL_A4_HORIZONTAL = 2
-        INTERMEC_PRINTER_OBJECT_ECO_VERTICAL_A4_TIQU_COMPLETO = 3
+        CRYSTAL_VERTICAL_A4_HORIZONTAL = 3
+        INTERMEC_PRINTER_OBJECT_ECO_VERTICAL_A4_TIQU_COMPLETO = 2
         INTERMEC_PRINTER_OBJECT_TIQUE_32_COLUMNAS = 4
         INTERMEC_PRINTER_OBJECT_TIQUE_32_COLUMNAS_SIN_MEMBRETE_COMERCIAL = 5
-        Crystal_NORMAL_A4 = 6
-        Crystal_ECONOMICO_A4_sin_membrete = 7
-        PrinterObjetc_ECONOMICO_A4 = 8
-        Punteo_ROLLO_ANCHO_con_membrete = 9
-        Punteo_ROLLO_ANCHO_sin_membrete = 10
+        Crystal_NORMAL_A4 = 1
+        Crystal_ECONOMICO_A4_sin_membrete = 3
+        PrinterObjetc_ECONOMICO_A4 = 2
+        Punteo_ROLLO_ANCHO_con_membrete = 4
+        Punteo_ROLLO_ANCHO_sin_membrete = 5
     End Enum
 
     Public Enum TiposFormatoLibroIVAEnum
@@ -1132,25 +1132,25 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposImpresionTiqueItemVentaENUM
-        Impresion_tique_5C = 1
-        GRANDE_1 = 2
-        TIQUE_NORMAL_CODIGO = 3
-        CantidadTiempo = 4
-        Descripcion_Precio_Unitario_Cantidad = 5
-        Descripcion_TipoItem_InformacionComplementaria_Cantidad_CantidadxPrecioUnitario_PrecioUnitario = 6
-        Descripcion_TipoItem_InformacionComplementari_Cantidad_1_ImporteTotal = 7
+        Impresion_tique_5C = 8
+        GRANDE_1 = 9
+        TIQUE_NORMAL_CODIGO = 1
+        CantidadTiempo = 8
+        Descripcion_Precio_Unitario_Cantidad = 1
+        Descripcion_TipoItem_InformacionComplementaria_Cantidad_CantidadxPrecioUnitario_PrecioUnitario = 2
+        Descripcion_TipoItem_InformacionComplementari_Cantidad_1_ImporteTotal = 3
         IMPRESION_MANEJA_DECIMALES_CANTIDAD_PRECIO = 8
-        DEFECTO = 9
-        UNIDADES_LARGAS = 10
-        PRECIO_NETO_IMPORTE_TOTAL = 11
-        CODIGO_INTERNO_O_DE_BARRA = 12
-        DESCRIPCION_AGREGADA_A_LA_DESCRIPCION_ITEM = 13
-        SIN_IMPRIMIR = 14
-        PorFechaPrecioCantidad = 15
-        DescripcionesDivididas = 16
-        CantidadesDivididas = 17
-        Importe = 18
-        DN = 19
+        DEFECTO = 1
+        UNIDADES_LARGAS = 2
+        PRECIO_NETO_IMPORTE_TOTAL = 3
+        CODIGO_INTERNO_O_DE_BARRA = 1
+        DESCRIPCION_AGREGADA_A_LA_DESCRIPCION_ITEM = 2
+        SIN_IMPRIMIR = 3
+        PorFechaPrecioCantidad = 1
+        DescripcionesDivididas = 2
+        CantidadesDivididas = 3
+        Importe = 8
+        DN = 8
     End Enum
 
     Public Enum TiposImpuestoDFiscalENUM
@@ -1609,11 +1609,11 @@ Partial Public Module mTiposGeneral
         IVA05 = 18
         IVA_10 = 1
         SIN_IVA = 0
-        Poseido0 = 0
-        Poseido2 = 8
+        Poseido0 = 3
+        Poseido2 = 2
         Poseido5 = 4
         Poseido10_5 = 1
-        Consumidor_final = 28
+        Consumidor_final = 23
         IvaInscriptoGravado = 29
         IvaInscriptoGravadoRG4692 = 30
         IvaInscriptoGravadoRG244719 = 31
@@ -1663,8 +1663,8 @@ Partial Public Module mTiposGeneral
         NO_DEFINIDO = 0
         FE = 2
         GENERAL = 3
-        Automatica_Online = 4
-        Automatica_Offline = 5
+        Automatica_Online = 6
+        Automatica_Offline = 7
         RG_2904_V2 = 6
         RG_4668 = 7
         REGIMEN_NORMAL = 8
@@ -1768,13 +1768,13 @@ Partial Public Module mTiposGeneral
 
     Public Enum TiposValidacionDOCUMENTOS_AFIP
         VALIDAR_AFIP = 1
-        AFIP = 2
-        CONSULTANDO_A_LA_AFIP = 3
-        NO_VALIDAR = 4
-        NO_DETERMINADO = 5
-        ConsultarSiempre = 6
-        PEDIR_AL_OPERADOR_EN_EL_MOMENTO_DE_VALIDAR = 7
-        CONSULTAR = 8
+        AFIP = 1
+        CONSULTANDO_A_LA_AFIP = 1
+        PEDIR_AL_OPERADOR_EN_EL_MOMENTO_DE_VALIDAR = 0
+        NO_DETERMINADO = 0
+        NO_VALIDAR = 0
+        ConsultarSiempre = 0
+        CONSULTAR = 0
     End Enum
 
     Public Enum TiposWebServicesEnum
