@@ -253,7 +253,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             cmdImprimirImpresoraWindows.Visible = True
             cmdImprimirImpresoraFiscal.Visible = False
             cmdSolicitarCAE.Visible = False
-        ElseIf PARAMETRO_TIPO_FORMA_EMISION = TiposFormaEmisionFacturaENUM.FacturacionElectronicaWSFE Then
+        ElseIf PARAMETRO_TIPO_FORMA_EMISION = TiposFormaEmisionFacturaENUM.FACTURACION_ELECTRONICA Then
             cmdSolicitarCAE.Visible = True
             cmdImprimirImpresoraFiscal.Visible = False
             cmdImprimirImpresoraWindows.Visible = False

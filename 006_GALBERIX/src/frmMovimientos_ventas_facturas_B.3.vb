@@ -122,7 +122,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                 cmdImprimirImpresoraFiscal.Visible = False
                 cmdSolicitarCAE.Visible = False
 
-            ElseIf PARAMETRO_TIPO_FORMA_EMISION = Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.FacturacionElectronicaWSFE Then
+            ElseIf PARAMETRO_TIPO_FORMA_EMISION = Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.MANUSCRITO_SOLICITA_CAE Then
 
                 cmdSolicitarCAE.Visible = True
                 cmdImprimirImpresoraFiscal.Visible = False

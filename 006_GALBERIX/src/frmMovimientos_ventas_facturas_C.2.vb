@@ -285,7 +285,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
                 cmdImprimir_impresora_windows_preimpreso.Visible = True
                 cmdImprimir_impresora_fiscal.Visible = False
                 cmdSolicitarCAE.Visible = False
-            ElseIf PARAMETRO_TIPO_FORMA_EMISION = mTiposGeneral.TiposFormaEmisionFacturaENUM.FacturacionElectronicaWSFE Then
+            ElseIf PARAMETRO_TIPO_FORMA_EMISION = mTiposGeneral.TiposFormaEmisionFacturaENUM.FACTURA_ELECTRONICA Then
                 cmdSolicitarCAE.Visible = True
                 cmdImprimir_impresora_fiscal.Visible = False
                 cmdImprimir_impresora_windows_preimpreso.Visible = False

@@ -1021,51 +1021,59 @@ Partial Public Module mTiposGeneral
         Actualizaciones_tablas = 4
     End Enum
 
+    ''' <summary>
+    ''' TABLA_PUNTOS_VENTA.TIPO_FORMA_EMISION_FACTURA and VENTAS_FACTURAS.TIPO_FORMA_EMISION. The code names
+    ''' one form under several names: Nuevo refuses 1 (manual roll), checks the two fiscal forms, the
+    ''' electronic one and 4 (pre-printed); the invoice screens pair the two fiscal names, show the Windows
+    ''' print for 4 and "Solicitar CAE" for 5; RG 3685 leaves out 5 and marks 3 as controlador fiscal; the
+    ''' type 1001 vouchers go out as 6 (no fiscal). The first name of each value describes it in
+    ''' TIPOS_FORMA_EMISION_FACTURAS.
+    ''' </summary>
     Public Enum TiposFormaEmisionFacturaENUM
         MANUAL = 1
-        Electronica_a_consumidores_finales_con_monotributo_sin_item_stock = 2
-        FacturaManualNoFiscal = 3
-        ELECTRONICA = 4
-        TIPO_TIQUE_COPIA = 5
-        ElectronicaTradicional = 6
-        Manual_terminal = 7
-        IF_IMPRESORA_FISCAL = 8
-        IMPRESORA_FISCAL_COMANDOS_FISCALES = 9
-        FISCAL_TIQUE = 10
-        FACTURADORA_FISCAL = 11
-        FACTURADORA_FISCAL_MANUAL = 12
-        IMPRESORA_PC = 13
-        FACTURACION_ELECTRONICA = 14
-        Ticket = 15
-        PUNTO_DE_VENTA = 16
+        FACTURA_MANUAL = 1
+        Manual_terminal = 1
+        IMPRESORA_FISCAL_MANUAL = 1
+        Electronica_a_consumidores_finales_con_monotributo_sin_item_stock = 1
+        Fiscal = 2
+        FACTURADORA_FISCAL = 2
+        IMPRESORA_FISCAL_ONLINE = 2
+        IMPRESORA_WINDOWS_CODIGO_BARRA = 2
+        Factura_impresa_RG_1415 = 2
+        CONTROLADOR_FISCAL = 3
+        ImpresoraTiqueFiscal = 3
+        Impresora_Fiscal = 3
+        IF_IMPRESORA_FISCAL = 3
+        IMPRESORA_FISCAL_COMANDOS_FISCALES = 3
+        FACTURADORA_FISCAL_MANUAL = 3
+        TIQUE_FACTURA_A = 3
+        Internet_RG_1702 = 3
+        TIQUE = 3
+        FISCAL_TIQUE = 3
+        Ticket = 3
+        FacturaTiquet = 3
+        TIPO_TIQUE_COPIA = 3
+        Preimpresa = 4
+        Preimp = 4
+        FormularioPreimpreso = 4
+        IMPRESORA_WINDOWS_PREIMPRESO = 4
+        IMPRESORA_PC = 4
+        IMPRESORA_HASAR_DNFH = 4
+        FACTURA_ELECTRONICA = 5
+        FACTURACION_ELECTRONICA = 5
+        Factura_Electrónica = 5
+        FacturacionElectronicaWSFE = 5
+        ELECTRONICA = 5
+        ElectronicaTradicional = 5
+        PUNTO_DE_VENTA = 5
+        MANUSCRITO_SOLICITA_CAE = 5
+        FORMA_EMISION_FE = 5
+        FACTURA_ELECTRONICA_SIN_CONMUTACION_POR_SERVICIO_WEB = 5
+        FORMA_EMISION_NO_FISCAL = 6
+        FacturaManualNoFiscal = 6
+        COMPROBANTE_X = 6
         LibrePreimpresoTicketTicketFacturaA = 17
-        TIQUE = 18
-        IMPRESORA_FISCAL_ONLINE = 19
-        TIQUE_FACTURA_A = 20
-        IMPRESORA_HASAR_DNFH = 21
-        MANUSCRITO_SOLICITA_CAE = 22
-        FacturaTiquet = 23
-        IMPRESORA_FISCAL_MANUAL = 24
-        Impresora_Fiscal = 25
-        Factura_Electrónica = 26
         Manual_Anterior_23Dic2019_Liquidador = 27
-        Preimpresa = 28
-        CONTROLADOR_FISCAL = 29
-        IMPRESORA_WINDOWS_CODIGO_BARRA = 30
-        IMPRESORA_WINDOWS_PREIMPRESO = 31
-        FACTURA_ELECTRONICA = 26
-        FormularioPreimpreso = 32
-        COMPROBANTE_X = 33
-        FACTURA_ELECTRONICA_SIN_CONMUTACION_POR_SERVICIO_WEB = 34
-        FORMA_EMISION_FE = 35
-        FORMA_EMISION_NO_FISCAL = 36
-        FACTURA_MANUAL = 37
-        Fiscal = 38
-        ImpresoraTiqueFiscal = 39
-        FacturacionElectronicaWSFE = 40
-        Preimp = 41
-        Factura_impresa_RG_1415 = 42
-        Internet_RG_1702 = 43
     End Enum
 
     ''' <summary>
@@ -1085,16 +1093,21 @@ Partial Public Module mTiposGeneral
         NINGUNO = 0
     End Enum
 
+    ''' <summary>
+    ''' The station's TIPO_FORMA_EMISION_REMITOS_X / _R as the remito parameter screens save them (1 talonario
+    ''' manual, 2 impresora fiscal, 3 Windows con hoja preimpresa, 4 Windows con hoja lisa, Short.MinValue no
+    ''' definido), handed to the remito screen as its form of issue.
+    ''' </summary>
     Public Enum TiposFormaEmisionRemitosENUM
         MANUAL = 1
-        ELECTRONICO_AFIP = 2
+        FECHA_Y_NUMERO_MANUAL = 1
+        COMPUTARIZADO_FISCAL = 2
+        TALONARIO_PREIMPRESO_EN_IMPRESORA_FISCAL = 2
         COMPUTARIZADO_PREIMPRESO = 3
-        TALONARIO_PREIMPRESO_EN_IMPRESORA_PREIMPRESA = 4
-        TALONARIO_PREIMPRESO_EN_IMPRESORA_HOJA_LISA = 5
-        TALONARIO_PREIMPRESO_EN_IMPRESORA_FISCAL = 6
-        FECHA_Y_NUMERO_MANUAL = 7
-        NO_DEFINIDO = 0
-        COMPUTARIZADO_FISCAL = 8
+        TALONARIO_PREIMPRESO_EN_IMPRESORA_PREIMPRESA = 3
+        TALONARIO_PREIMPRESO_EN_IMPRESORA_HOJA_LISA = 4
+        ELECTRONICO_AFIP = 5
+        NO_DEFINIDO = Short.MinValue
     End Enum
 
     Public Enum TiposFormatoImpresionEtiquetasENUM

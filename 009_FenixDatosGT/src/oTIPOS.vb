@@ -506,20 +506,20 @@ Public Class oTIPOS_FORMATO_IMPRESION_VENTAS_X
 
 End Class
 
-''' <summary>TIPOS_FORMA_EMISION_FACTURAS (one row per value of TiposFormaEmisionFacturaENUM).</summary>
+''' <summary>TIPOS_FORMA_EMISION_FACTURA (one row per value of TiposFormaEmisionFacturaENUM).</summary>
 Public Class oTIPOS_FORMA_EMISION_FACTURAS
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_FORMA_EMISION_FACTURAS")
+        mTablasTipos.CREATE_TABLA(trs, "TIPOS_FORMA_EMISION_FACTURA")
         INICIALIZA(trs)
     End Sub
 
     Public Shared Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.INICIALIZA_ENUM(trs, "TIPOS_FORMA_EMISION_FACTURAS", GetType(TiposFormaEmisionFacturaENUM))
+        mTablasTipos.INICIALIZA_ENUM(trs, "TIPOS_FORMA_EMISION_FACTURA", GetType(TiposFormaEmisionFacturaENUM))
     End Sub
 
     Public Shared Function SELECT_DESCRIPCION(ByVal tipo As Integer) As String
-        Return mTablasTipos.TEXTO("TIPOS_FORMA_EMISION_FACTURAS", "DESCRIPCION", tipo)
+        Return mTablasTipos.TEXTO("TIPOS_FORMA_EMISION_FACTURA", "DESCRIPCION", tipo)
     End Function
 
 End Class

@@ -69,6 +69,16 @@ Public Class DeliveryNoteTests
                     remito.Enabled = True
                     remito.cmdGrabar.PerformClick()
                 End Sub
+            ' A manual pad: the user writes the note's date and number (12/12 reads the same in either day/month order).
+            cajero.Acciones("frmMovimientos_ventas_remitos_grabar_dialogo_numero") =
+                Sub(f)
+                    Dim numero = CType(f, GALBERIX.frmMovimientos_ventas_remitos_grabar_dialogo_numero)
+                    numero.txtFecha.Text = "12/12/" & Date.Today.Year
+                    numero.txtLetra.Text = "X"
+                    numero.txtNumero1.Text = "00004"
+                    numero.txtNumero2.Text = "00000001"
+                    numero.cmdAceptar.PerformClick()
+                End Sub
             cajero.Acciones("frmBuscar_items_venta_sin_precio") = AddressOf PrimeraFila
             cajero.Acciones("frmBuscar_numero_almacen") = AddressOf PrimeraFila
             cajero.Acciones("frmMovimientos_ventas_remitos_grabar_items") =
