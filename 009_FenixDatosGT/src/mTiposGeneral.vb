@@ -1762,21 +1762,22 @@ Partial Public Module mTiposGeneral
         Factura = 1
     End Enum
 
+    ''' <summary>The tax authority's tribute codes, as TIPOS_IMPUESTO.TIPO_TRIBUTO_AFIP sends them (4 internal taxes, 6 and 7 IVA and IIBB perceptions, 99 others ...).</summary>
     Public Enum TiposTributoAfipENUM
-        RETENCIONES_IVA = 1
-        RETENCIONES_GANANCIAS = 2
-        RETENCIONES_SUSS = 3
-        IMPUESTOS_NACIONALES = 4
-        IMPUESTOS_PROVINCIALES = 5
-        IMPUESTOS_MUNICIPALES = 6
-        IMPUESTOS_INTERNOS = 7
-        INGRESOS_BRUTOS = 8
-        PERCEPCION_IVA = 9
-        PERCEPCION_IIBB = 10
-        PERCEPCION_MUNICIPALES = 11
-        OTRAS_PERCEPCIONES = 12
+        IMPUESTOS_NACIONALES = 1
+        IMPUESTOS_PROVINCIALES = 2
+        IMPUESTOS_MUNICIPALES = 3
+        IMPUESTOS_INTERNOS = 4
+        INGRESOS_BRUTOS = 5
+        PERCEPCION_IVA = 6
+        PERCEPCION_IIBB = 7
+        PERCEPCION_MUNICIPALES = 8
+        OTRAS_PERCEPCIONES = 9
+        RETENCIONES_IVA = 10
+        RETENCIONES_GANANCIAS = 11
+        RETENCIONES_SUSS = 12
         PERCEPCION_IVA_NO_CATEGORIZADO = 13
-        OTROS = 14
+        OTROS = 99
     End Enum
 
     Public Enum TiposValidacionDOCUMENTOS_AFIP
