@@ -247,6 +247,9 @@ Public Class ElectronicInvoiceScreenTests
         Implements IDisposable
         Public ReadOnly Vistos As New List(Of String)
         Public Cuit As String = ""
+        ''' <summary>When set, the voucher-number dialog gets this point of sale and number, and a lookup takes the row whose number its form's name gives in Elegir, else its first.</summary>
+        Public Comprobante As Long()
+        Public Elegir As New Dictionary(Of String, String)
         Private WithEvents Reloj As New Timer With {.Interval = 150}
 
         Public Sub New()
@@ -266,11 +269,44 @@ Public Class ElectronicInvoiceScreenTests
                 ElseIf TypeOf f Is GALBERIX.frmBuscar_WS_PadronA5 Then
                     CType(f, GALBERIX.frmBuscar_WS_PadronA5).txtCUIT.Text = Cuit
                     CType(f, GALBERIX.frmBuscar_WS_PadronA5).cmdAceptar.PerformClick()
-                Else
+                ElseIf Comprobante IsNot Nothing AndAlso TypeOf f Is GALBERIX.frmHerramientas_consultas_web_service_dialogo_numero_comprobante Then
+                    With CType(f, GALBERIX.frmHerramientas_consultas_web_service_dialogo_numero_comprobante)
+                        .txtPunto_de_venta.Text = Comprobante(0).ToString()
+                        .txtNumero_comprobante.Text = Comprobante(1).ToString()
+                        .cmdAceptar.PerformClick()
+                    End With
+                ElseIf Comprobante Is Nothing OrElse Not Tomar(f) Then
                     f.Close()
                 End If
             Next
         End Sub
+
+        ' A lookup list takes its row (Aceptar, or a click on the list); a grid lookup its current row.
+        Private Function Tomar(ByVal f As Form) As Boolean
+            Dim todos = Controles(f).ToList()
+            Dim aceptar = todos.OfType(Of Button)().FirstOrDefault(Function(b) b.Name = "cmdAceptar")
+            Dim lista = todos.OfType(Of ListView)().FirstOrDefault(Function(l) l.Items.Count > 0)
+            If lista IsNot Nothing Then
+                Dim clave As String = Nothing
+                Elegir.TryGetValue(f.GetType().Name, clave)
+                Dim fila = lista.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(i) i.Text = clave OrElse (i.SubItems.Count > 1 AndAlso i.SubItems(1).Text = clave))
+                lista.SelectedItems.Clear()
+                If fila Is Nothing Then fila = lista.Items(0)
+                fila.Selected = True
+                If aceptar Is Nothing Then GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista, {EventArgs.Empty})
+            End If
+            If aceptar IsNot Nothing Then aceptar.PerformClick()
+            Return lista IsNot Nothing OrElse aceptar IsNot Nothing
+        End Function
+
+        Private Shared Iterator Function Controles(ByVal c As Control) As IEnumerable(Of Control)
+            For Each hijo As Control In c.Controls
+                Yield hijo
+                For Each nieto In Controles(hijo)
+                    Yield nieto
+                Next
+            Next
+        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Reloj.Dispose()
@@ -330,6 +366,7 @@ Public Class ElectronicInvoiceScreenTests
         Fenix_Datos_GT.oTABLA_CUITS.UPDATE_FE_CERTIFICADO_X509(registro, AfipServicesFixture.PFX)
         Fenix_Datos_GT.oTABLA_CUITS.UPDATE_FE_PASSWORD_CERTIFICADO_X509(registro, "prueba")
         ' Main, once the company is known.
+        GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
         GALBERIX.oDriverWSAfip.Init()
         GALBERIX.oWSFEV1.Init()
         GALBERIX.oWSPadronA5.Init()
@@ -436,6 +473,58 @@ Public Class ElectronicInvoiceScreenTests
             Assert.Equal("OBERA", f.txtLocalidad.Text)
             Assert.Equal("3360", f.txtCP.Text)
             Assert.Equal("MISIONES", Fenix_Datos_GT.oTIPOS_PROVINCIA.SELECT_NOMBRE(CShort(f.txtCodigo_provincia.SelectedValue)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Factura_consultada_al_servicio_queda_en_la_cola_con_cada_tributo_en_su_importe()
+        Dim numero As Long = GALBERIX.oWSFEV1.FECompUltimoAutorizado(PUNTO_VENTA, 6).CbteNro + 1
+        ' An invoice B of 100 net, 21 VAT and a 3% IIBB perception (tribute 7), authorised by the service.
+        Dim r = GALBERIX.oWSFEV1.FECAESolicitar(PUNTO_VENTA, 6, 1, 96, 28111222, numero, Format(Today, "yyyyMMdd"), 124D, 0D, 100D, 0D, 3D, 21D, "", "", "", "PES", 1, 5, New FE.DataSetLotes.CBTESASOCDataTable,
+                                                {New FE.Wsfev1v4.AlicIva With {.Id = 5, .BaseImp = 100, .Importe = 21}},
+                                                {New FE.Wsfev1v4.Tributo With {.Id = 7, .Desc = "PERCEPCION IIBB", .BaseImp = 100, .Alic = 3, .Importe = 3}}, Nothing)
+        Assert.Equal("A", r.FeCabResp.Resultado)
+        Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using trs = cn.BeginTransaction()
+                Dim perfil = Fenix_Datos_GT.oTABLA_PERFILES_VENTA.INSERT(trs, "MOSTRADOR", Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaVentaENUM.SI, False, False, 0D)
+                Fenix_Datos_GT.oTABLA_VENDEDORES.INSERT(trs, 1, "VENDEDOR", "SUPERVISOR", perfil, True)
+                Fenix_Datos_GT.oTABLA_CAJAS.INSERT(trs, 1, "CAJA 1", 0)
+                Fenix_Datos_GT.oTABLA_ALMACENES.INSERT(trs, 1, "CENTRAL")
+                Fenix_Datos_GT.oTABLA_UNIDADES_NEGOCIO.INSERT(trs, 1, "COMERCIO")
+                Using cmd As New SqlClient.SqlCommand("INSERT INTO TABLA_ESTABLECIMIENTOS (NUMERO, DESCRIPCION) VALUES (@NUMERO, @DESCRIPCION)", cn, trs)
+                    cmd.Parameters.AddWithValue("@NUMERO", 1)
+                    cmd.Parameters.AddWithValue("@DESCRIPCION", "CASA CENTRAL")
+                    cmd.ExecuteNonQuery()
+                End Using
+                Fenix_Datos_GT.oTABLA_LISTAS_PRECIOS.INSERT(trs, 1, "LISTA GENERAL", 0)
+                Fenix_Datos_GT.oTABLA_ITEMS_VENTA.INSERT(trs, "100", "VENTA SIN DETALLE", "", "", "", "", Fenix_Datos_GT.mTiposGeneral.TiposCodigoBarraENUM.EAN13, 1S, "UN", "", 1D,
+                                  Integer.MinValue, Short.MinValue, Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM.IVA_21, Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM.IVA_21, 1, False, False, "",
+                                  Fenix_Datos_GT.mTiposGeneral.TiposItemsVentaENUM._NORMAL, 0D, Fenix_Datos_GT.mTiposGeneral.TiposActualizacionPrecioCompraENUM.INFORMADO_1, 0D, 0D, Today,
+                                  0D, 0D, 0D, 0D, 1, Integer.MinValue, False, False, False, True, False, False, 0, False, 0D, 0D, False, False, "", False, "", False, Nothing)
+                Fenix_Datos_GT.oTABLA_ITEMS_VENTA_PRECIOS.INSERT(trs, "100", 1, 100D, Today, Fenix_Datos_GT.mTiposGeneral.TiposActualizacionPrecioVentaENUM.PrecioEditable, 0, 0)
+                trs.Commit()
+            End Using
+        End Using
+
+        ' The station's abbreviated means of payment, that the queued voucher is paid with.
+        ZenlaNix.oConfiguracionLocalEmpresa.CODIGO_MEDIO_PAGO_ABREVIADO = 1
+        Using respondedor As New Respondedor() With {.Comprobante = {PUNTO_VENTA, numero}}, f As New GALBERIX.frmHerramientas_consultas_web_service()
+            respondedor.Elegir("frmHerramientas_consultas_web_service_dialogo_comprobantes") = "6"
+            respondedor.Elegir("frmBuscar_tipo_actividad") = CStr(Fenix_Datos_GT.mTiposGeneral.TiposActividadENUM.BLANCOS)
+            f.Show()
+            Application.DoEvents()
+            f.GrabarColaVentaToolStripButton5.PerformClick()
+
+            Dim cola As New DataTable
+            Using da As New SqlClient.SqlDataAdapter("SELECT * FROM COLA_VENTAS_FACTURAS WHERE NUMERO2 = @NUMERO", Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO", numero)
+                da.Fill(cola)
+            End Using
+            Assert.True(cola.Rows.Count = 1, String.Join(" | ", respondedor.Vistos))
+            Assert.Equal(124D, CDec(cola.Rows(0)("IMPORTE_TOTAL")))
+            Assert.Equal(3D, CDec(cola.Rows(0)("IMPORTE_PERCEPCION_IIBB")))
+            Assert.Equal(0D, CDec(cola.Rows(0)("IMPORTE_OTROS_TRIBUTOS")))
         End Using
     End Sub
 
