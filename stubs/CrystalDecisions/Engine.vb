@@ -99,13 +99,15 @@ Namespace CrystalDecisions.CrystalReports.Engine
             _dataDefinition.ParameterFields.Item(name).SetValue(value)
         End Sub
 
-        ''' <summary>Checks that the database the report reads (when a connection was set) can be reached.</summary>
+        ''' <summary>Checks that the databases the report reads (each connection that was set) can be reached.</summary>
         Public Sub VerifyDatabase()
-            Dim cs As String = _connections.Item(0).ConnectionString()
-            If cs Is Nothing Then Return
-            Using cn As New System.Data.SqlClient.SqlConnection(cs)
-                cn.Open()
-            End Using
+            For Each c As ConnectionInfo In _connections
+                Dim cs As String = c.ConnectionString()
+                If cs Is Nothing Then Continue For
+                Using cn As New System.Data.SqlClient.SqlConnection(cs)
+                    cn.Open()
+                End Using
+            Next
         End Sub
 
         ''' <summary>Reads again from the database the tables that were read from it.</summary>
@@ -348,14 +350,16 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Property
     End Class
 
-    ''' <summary>The report's one database connection.</summary>
+    ''' <summary>The report's database connections, one for each index its layout names (the detailed layouts use 1).</summary>
     Public Class DataSourceConnections
-        Private ReadOnly _connection As New ConnectionInfo()
+        Inherits List(Of ConnectionInfo)
 
-        Default Public ReadOnly Property Item(index As Integer) As ConnectionInfo
+        Default Public Overloads ReadOnly Property Item(index As Integer) As ConnectionInfo
             Get
-                If index <> 0 Then Throw New ArgumentOutOfRangeException(NameOf(index), "The report has one connection (0).")
-                Return _connection
+                While Count <= index
+                    Add(New ConnectionInfo())
+                End While
+                Return MyBase.Item(index)
             End Get
         End Property
     End Class

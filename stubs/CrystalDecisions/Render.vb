@@ -75,34 +75,58 @@ Namespace CrystalDecisions.Shared
             Return result
         End Function
 
-        ''' <summary>Writes the lines to a PDF file, landscape A4, in Courier.</summary>
+        ''' <summary>Writes the lines to a PDF file, landscape A4, in Courier with the Windows Latin-1 encoding (accented letters, ñ).</summary>
         Friend Sub WritePdf(lines As List(Of String), fileName As String)
-            Const fontSize As Double = 8, lineHeight As Double = 10, margin As Double = 30
-            Dim builder As New UglyToad.PdfPig.Writer.PdfDocumentBuilder()
-            Dim font = builder.AddStandard14Font(UglyToad.PdfPig.Fonts.Standard14Fonts.Standard14Font.Courier)
-            Dim page As UglyToad.PdfPig.Writer.PdfPageBuilder = Nothing
-            Dim y As Double = 0
+            Const fontSize As Integer = 8, lineHeight As Integer = 10, margin As Integer = 30, width As Integer = 842, height As Integer = 595
+            Dim pages As New List(Of System.Text.StringBuilder)
+            Dim y As Integer = 0
             For Each l As String In PageLines(lines)
-                If page Is Nothing OrElse y < margin Then
-                    page = builder.AddPage(UglyToad.PdfPig.Content.PageSize.A4, False)
-                    y = page.PageSize.Height - margin - fontSize
+                If pages.Count = 0 OrElse y < margin Then
+                    pages.Add(New System.Text.StringBuilder())
+                    y = height - margin - fontSize
                 End If
-                Dim printable As String = PdfText(l)
-                If printable.Trim().Length > 0 Then page.AddText(printable, fontSize, New UglyToad.PdfPig.Core.PdfPoint(margin, y), font)
+                If l.Trim().Length > 0 Then pages(pages.Count - 1).Append("BT /F1 " & fontSize & " Tf " & margin & " " & y & " Td (" & PdfText(l) & ") Tj ET" & vbLf)
                 y -= lineHeight
             Next
-            If page Is Nothing Then builder.AddPage(UglyToad.PdfPig.Content.PageSize.A4, False)
-            System.IO.File.WriteAllBytes(fileName, builder.Build())
+            If pages.Count = 0 Then pages.Add(New System.Text.StringBuilder())
+            ' objects: 1 catalog, 2 page tree, 3 font, then a page and its content for each page
+            Dim objects As New List(Of String) From {"<< /Type /Catalog /Pages 2 0 R >>",
+                "<< /Type /Pages /Kids [" & String.Join(" ", Enumerable.Range(0, pages.Count).Select(Function(i) (4 + 2 * i) & " 0 R")) & "] /Count " & pages.Count & " >>",
+                "<< /Type /Font /Subtype /Type1 /BaseFont /Courier /Encoding /WinAnsiEncoding >>"}
+            For i As Integer = 0 To pages.Count - 1
+                objects.Add("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 " & width & " " & height & "] /Resources << /Font << /F1 3 0 R >> >> /Contents " & (5 + 2 * i) & " 0 R >>")
+                objects.Add("<< /Length " & pages(i).Length & " >>" & vbLf & "stream" & vbLf & pages(i).ToString() & "endstream")
+            Next
+            Dim pdf As New System.Text.StringBuilder("%PDF-1.4" & vbLf)
+            Dim offsets As New List(Of Integer)
+            For i As Integer = 0 To objects.Count - 1
+                offsets.Add(pdf.Length)
+                pdf.Append((i + 1) & " 0 obj" & vbLf & objects(i) & vbLf & "endobj" & vbLf)
+            Next
+            Dim xref As Integer = pdf.Length
+            pdf.Append("xref" & vbLf & "0 " & (objects.Count + 1) & vbLf & "0000000000 65535 f " & vbLf)
+            For Each o As Integer In offsets
+                pdf.Append(o.ToString("0000000000") & " 00000 n " & vbLf)
+            Next
+            pdf.Append("trailer" & vbLf & "<< /Size " & (objects.Count + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
+            ' a character a byte: the text is Latin-1 already
+            System.IO.File.WriteAllBytes(fileName, pdf.ToString().Select(Function(c) CByte(AscW(c))).ToArray())
         End Sub
 
-        ''' <summary>The standard PDF font encodes Latin-1 letters only; anything else prints as "?".</summary>
+        ''' <summary>A PDF string's text: Latin-1 letters as they are, ( ) \ escaped, anything else "?".</summary>
         Private Function PdfText(s As String) As String
-            Dim chars = s.ToCharArray()
-            For i As Integer = 0 To chars.Length - 1
-                Dim c As Integer = AscW(chars(i))
-                If c < 32 OrElse (c > 126 AndAlso c < 160) OrElse c > 255 Then chars(i) = "?"c
+            Dim sb As New System.Text.StringBuilder()
+            For Each ch As Char In s
+                Dim c As Integer = AscW(ch)
+                If c < 32 OrElse (c > 126 AndAlso c < 160) OrElse c > 255 Then
+                    sb.Append("?"c)
+                ElseIf ch = "("c OrElse ch = ")"c OrElse ch = "\"c Then
+                    sb.Append("\"c).Append(ch)
+                Else
+                    sb.Append(ch)
+                End If
             Next
-            Return New String(chars)
+            Return sb.ToString()
         End Function
 
         ''' <summary>Prints the lines, in Courier New, on the printer named (the default one when empty).</summary>
@@ -220,11 +244,11 @@ Namespace CrystalDecisions.Shared
         End Function
 
         ''' <summary>
-        ''' A table that the formula names and that was given no rows is read from the report's database connection,
-        ''' with the formula's conditions as the WHERE clause.
+        ''' A table that the formula names and that was given no rows is read from the report's database connection
+        ''' (the first one set), with the formula's conditions as the WHERE clause.
         ''' </summary>
         Friend Sub ReadFromDatabase(doc As ReportDocument, conditions As List(Of Condition))
-            Dim cs As String = doc.DataSourceConnections.Item(0).ConnectionString()
+            Dim cs As String = doc.DataSourceConnections.Select(Function(c) c.ConnectionString()).FirstOrDefault(Function(x) x IsNot Nothing)
             If cs Is Nothing Then Return
             For Each name As String In conditions.Select(Function(c) c.TableName).Distinct(StringComparer.OrdinalIgnoreCase).ToList()
                 Dim t As Table = doc.Database.Tables.Item(name)

@@ -199,6 +199,7 @@ Public Class RespuestaConsultarEstado
 End Class
 Public Class RespuestaConsultarFechaHora
     Public Property Fecha As Date
+    Public Property Hora As Date
     Public Overrides Function ToString() As String
         Return Fecha.ToString()
     End Function
@@ -305,6 +306,8 @@ Public Class ImpresoraFiscalRG3561
                      If tipo <> TiposComprobante.NoDocumento Then
                          Dim letra As String = ""
                          ultimo = p.UltimoNumeroDe(ControladorFiscal.ClaseSegunNombre(tipo.ToString, letra))
+                     ElseIf p.HayDocumentoAbierto Then
+                         ultimo = p.Documento.Numero
                      ElseIf p.UltimoCerrado IsNot Nothing Then
                          ultimo = p.UltimoCerrado.Numero
                      End If
@@ -327,7 +330,8 @@ Public Class ImpresoraFiscalRG3561
     Public Function ConsultarFechaHora() As RespuestaConsultarFechaHora
         Dim r As New RespuestaConsultarFechaHora
         Ejecutar(Function()
-                     r.Fecha = Impresora.FechaHora
+                     r.Fecha = Impresora.FechaHora.Date
+                     r.Hora = Impresora.FechaHora
                      Return True
                  End Function, "ConsultarFechaHora")
         Return r

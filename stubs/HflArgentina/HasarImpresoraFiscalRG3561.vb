@@ -230,9 +230,12 @@ Public Class HasarImpresoraFiscalRG3561
         End Function
     End Class
     Public Class RespuestaConsultarFechaHora
-        Friend fecha As Date
+        Friend fecha, hora As Date
         Public Function getFecha() As Date
             Return fecha
+        End Function
+        Public Function getHora() As Date
+            Return hora
         End Function
         Public Overrides Function ToString() As String
             Return fecha.ToString()
@@ -356,13 +359,17 @@ Public Class HasarImpresoraFiscalRG3561
     End Function
 
     ''' <summary>
-    ''' The number of the last document closed or cancelled.
+    ''' The number of the document open, else of the last one closed or cancelled.
     ''' </summary>
     Public Function ConsultarEstado() As RespuestaConsultarEstado
         Dim r As New RespuestaConsultarEstado
         Ejecutar(Function()
                      Dim p As ControladorFiscal = Impresora
-                     If p.UltimoCerrado IsNot Nothing Then r.ultimo = p.UltimoCerrado.Numero
+                     If p.HayDocumentoAbierto Then
+                         r.ultimo = p.Documento.Numero
+                     ElseIf p.UltimoCerrado IsNot Nothing Then
+                         r.ultimo = p.UltimoCerrado.Numero
+                     End If
                      p.ErrorEstado = False : p.ErrorParametro = False
                      Return True
                  End Function, "ConsultarEstado")
@@ -381,7 +388,8 @@ Public Class HasarImpresoraFiscalRG3561
     Public Function ConsultarFechaHora() As RespuestaConsultarFechaHora
         Dim r As New RespuestaConsultarFechaHora
         Ejecutar(Function()
-                     r.fecha = Impresora.FechaHora
+                     r.fecha = Impresora.FechaHora.Date
+                     r.hora = Impresora.FechaHora
                      Return True
                  End Function, "ConsultarFechaHora")
         Return r

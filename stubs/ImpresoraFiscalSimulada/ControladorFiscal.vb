@@ -264,13 +264,14 @@ Public Class ControladorFiscal
 
     Public Function Abrir(clase As ClaseDocumento, Optional letra As String = "") As Boolean
         If Documento IsNot Nothing Then Return Rechazar("Hay un documento abierto.")
-        Documento = New DocumentoFiscal With {.Clase = clase, .Letra = If(letra, "")}
-        Documento.Numero = UltimoNumeroDe(clase) + 1
+        Documento = New DocumentoFiscal With {.Clase = clase, .Letra = If(letra, ""), .Numero = UltimoNumeroDe(clase) + 1}
         Impreso.Add("ABRIR " & clase.ToString & " " & Documento.Letra & " " & Documento.Numero)
         Return Aceptar()
     End Function
 
+    ''' <summary>The number of the last document of this kind; while one is open, the open one's (as the printers report it).</summary>
     Public Function UltimoNumeroDe(clase As ClaseDocumento) As Integer
+        If Documento IsNot Nothing AndAlso Documento.Clase = clase Then Return Documento.Numero
         Dim n As Integer = 0
         UltimoNumero.TryGetValue(clase, n)
         Return n

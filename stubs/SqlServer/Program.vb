@@ -51,6 +51,16 @@ Public Module Program
     End Sub
 
     Private ReadOnly dbLock As New Object
+    Private ReadOnly bootstrapped As New HashSet(Of String)
+
+    ''' <summary>A database made by an earlier run of the stand-in gets this run's helpers once, on its first session.</summary>
+    Public Sub EnsureBootstrapped(pgName As String)
+        SyncLock bootstrapped
+            If bootstrapped.Contains(pgName) Then Return
+            If pgName <> "postgres" Then Bootstrap(pgName)
+            bootstrapped.Add(pgName)
+        End SyncLock
+    End Sub
 
     Public Sub CreateDatabase(name As String)
         SyncLock dbLock
@@ -60,6 +70,9 @@ Public Module Program
                 Using cmd As New NpgsqlCommand("CREATE DATABASE " & TSqlRewriter.QuoteId(name) & " TEMPLATE template1", c)
                     cmd.ExecuteNonQuery()
                 End Using
+                SyncLock bootstrapped
+                    bootstrapped.Add(name.ToUpperInvariant())
+                End SyncLock
             End Using
         End SyncLock
     End Sub
@@ -101,6 +114,9 @@ END $$;
 CREATE OR REPLACE FUNCTION str(x float8, p_len int DEFAULT 10, p_dec int DEFAULT 0) RETURNS text LANGUAGE sql IMMUTABLE AS
   $$ SELECT CASE WHEN x IS NULL THEN NULL WHEN length(s) > p_len THEN repeat('*', p_len) ELSE lpad(s, p_len) END
      FROM (SELECT round(x::numeric, greatest(least(p_dec, 16), 0))::text AS s) q $$;
+CREATE OR REPLACE FUNCTION str(x text, p_len int DEFAULT 10, p_dec int DEFAULT 0) RETURNS text LANGUAGE sql IMMUTABLE AS
+  $$ SELECT str(btrim(x)::float8, p_len, p_dec) $$;
+CREATE OR REPLACE FUNCTION tds_blank(x text, d text) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT CASE WHEN btrim(x) = '' THEN d ELSE btrim(x) END $$;
 CREATE OR REPLACE FUNCTION year(d timestamp) RETURNS int LANGUAGE sql IMMUTABLE AS $$ SELECT extract(year FROM d)::int $$;
 CREATE OR REPLACE FUNCTION month(d timestamp) RETURNS int LANGUAGE sql IMMUTABLE AS $$ SELECT extract(month FROM d)::int $$;
 CREATE OR REPLACE FUNCTION day(d timestamp) RETURNS int LANGUAGE sql IMMUTABLE AS $$ SELECT extract(day FROM d)::int $$;

@@ -40,6 +40,7 @@ Public Class Session
         End If
         Dim pgName = ResolveDatabase(database)
         If pgName Is Nothing Then Throw New InvalidOperationException("Database '" & database & "' does not exist.")
+        Program.EnsureBootstrapped(pgName)
         conn = New NpgsqlConnection(Program.ConnectionString(pgName))
         conn.Open()
         DatabaseName = If(pgName = "postgres", "master", pgName)
@@ -130,7 +131,7 @@ Public Class Session
             cond.Add(New Tok(TokKind.Word, "ELSE"))
             cond.Add(New Tok(TokKind.Num, "0"))
             cond.Add(New Tok(TokKind.Word, "END"))
-            Dim rw = Rewrite(cond)
+            Dim rw = Rewrite(cond, Function(q, names) Describe(q, names, params))
             Dim v = Convert.ToInt32(WithRetry(rw, params, Function(cmd) cmd.ExecuteScalar()))
             If v = 1 Then
                 RunStmt(ifs.ThenStmt, params, w, doneToken)
@@ -146,9 +147,19 @@ Public Class Session
                     If toks(i).Kind = TokKind.Param AndAlso params.TryGetValue(toks(i).Text, tp) AndAlso tp.Value IsNot Nothing Then toks(i) = New Tok(TokKind.Str, TdsWriter.TextOf(tp.Value))
                 Next
             End If
-            RunPlain(Rewrite(toks), params, w, doneToken)
+            RunPlain(Rewrite(toks, Function(q, names) Describe(q, names, params)), params, w, doneToken)
         End If
     End Sub
+
+    ''' <summary>The column names of a query, as PostgreSQL gives them.</summary>
+    Private Function Describe(sql As String, names As List(Of String), params As Dictionary(Of String, TdsParam)) As List(Of String)
+        Dim rw As New Rewritten With {.Sql = "SELECT * FROM (" & sql & ") AS tds_source LIMIT 0", .ParamNames = names}
+        Return WithRetry(rw, params, Function(cmd)
+                                         Using rd = cmd.ExecuteReader()
+                                             Return Enumerable.Range(0, rd.FieldCount).Select(Function(i) rd.GetName(i)).ToList()
+                                         End Using
+                                     End Function)
+    End Function
 
     Private Function SysVarValue(t As Tok) As Tok
         If t.Kind <> TokKind.SysVar Then Return t
@@ -245,6 +256,10 @@ Public Class Session
                 End Using
                 w.Done(doneToken, TdsWriter.DONE_MORE, 0, 0)
                 Return
+            Case "ALTER_DATABASE"
+                If ResolveDatabase(rw.SpecialArg) Is Nothing Then Throw New InvalidOperationException("Database '" & rw.SpecialArg & "' does not exist.")
+                w.Done(doneToken, TdsWriter.DONE_MORE, 0, 0)
+                Return
             Case "USE"
                 Dim db = rw.SpecialArg
                 Open(db)
@@ -299,6 +314,12 @@ Public Class Session
             Using cmd = MakeCommand(rw, params, mode)
                 Try
                     Return WithSavepoint(Function() f(cmd))
+                Catch ex As PostgresException When ex.SqlState = "42804" AndAlso ex.Position > 0 AndAlso ex.MessageText.StartsWith("CASE types ")
+                    ' CASE results of text and a number: SQL Server converts them to the type of higher precedence
+                    Dim m = Text.RegularExpressions.Regex.Match(ex.MessageText, "^CASE types (.+) and (.+) cannot be matched$")
+                    Dim rw2 = If(m.Success, CastCaseResults(rw, ex.Position, m.Groups(1).Value, m.Groups(2).Value), Nothing)
+                    If rw2 Is Nothing Then Throw
+                    rw = rw2
                 Catch ex As PostgresException When rw.ParamNames.Count > 0 AndAlso mode = 0 AndAlso (ex.SqlState = "42883" OrElse ex.SqlState = "42804" OrElse ex.SqlState = "42P18")
                     mode = If(ex.SqlState = "42P18", 2, 1)
                 End Try

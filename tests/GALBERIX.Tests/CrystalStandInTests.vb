@@ -60,6 +60,29 @@ Public Class CrystalStandInTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The detailed VAT books set their layout's second connection (index 1): it is kept and checked as the first;
+    ''' the exported PDF keeps accented letters and brackets.
+    ''' </summary>
+    <Fact>
+    Public Sub SegundaConexion_SeVerifica_YElPdfConservaLosAcentos()
+        Dim rpt As ReportDocument = ListadoImputaciones()
+        rpt.DataSourceConnections.Item(1).SetConnection("127.0.0.1,1433", "master", False)
+        rpt.DataSourceConnections.Item(1).SetLogon("sa", "standin")
+        rpt.VerifyDatabase()
+        rpt.SetParameterValue("NOMBRE_EMPRESA", "ÑANDÚ (AÇAÍ) SA")
+        Dim archivo As String = ExportarPdf(rpt)
+        Try
+            Dim texto As String = TextoPdf(archivo)
+            Assert.Contains("Parámetros:", texto)
+            Assert.Contains("ÑANDÚ (AÇAÍ) SA", texto)
+        Finally
+            File.Delete(archivo)
+        End Try
+        rpt.DataSourceConnections.Item(1).SetConnection("127.0.0.1,1433", "NO_EXISTE_" & Guid.NewGuid().ToString("N"), False)
+        Assert.ThrowsAny(Of Exception)(Sub() rpt.VerifyDatabase())
+    End Sub
+
     <Fact>
     Public Sub ExportarSinArchivo_Falla()
         Dim rpt As ReportDocument = ListadoImputaciones()

@@ -98,6 +98,28 @@ Public Class FiscalPrinterTests
         Assert.Equal(43.47D, d.Respuesta_CierreZ_Importe_total_iva_df())
     End Sub
 
+    ''' <summary>
+    ''' A printer with a document open reports that document's number as the last one (the program reads it right
+    ''' after opening); the HASAR 2G reports the day and the time of day apart.
+    ''' </summary>
+    <Fact>
+    Public Sub Con_un_comprobante_abierto_el_ultimo_numero_es_el_suyo_y_la_fecha_es_el_dia()
+        Dim epson As ClassEpson = NuevaEpson(5)
+        ImprimirTique(epson)
+        Assert.True(epson.EnviarAbrirTique())
+        Assert.Equal(2, epson.EnviarUltimoNumeroComprobanteBC())
+        Assert.Equal(0, epson.EnviarUltimoNumeroComprobanteA())
+
+        Dim hasar As New ClassHASAR_NT_OCX("127.0.0.1", 1605, 9600, 20, 40, 40, 40, True, IO.Path.GetTempPath())
+        hasar.Comenzar()
+        ImprimirTique(hasar)
+        Assert.Equal(1, hasar.EnviarUltimoNumeroComprobanteBC())
+        Assert.True(hasar.EnviarAbrirTique())
+        Assert.Equal(2, hasar.EnviarUltimoNumeroComprobanteBC())
+        hasar.EnviarObtenerFecha()
+        Assert.Equal(Today, hasar.Respuesta_EnviarObtenerFecha())
+    End Sub
+
     <Fact>
     Public Sub La_impresora_del_puesto_es_la_que_nombra_su_configuracion()
         Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "evrirex_" & Guid.NewGuid().ToString("N"))

@@ -111,6 +111,40 @@ Public Class SqlServerStandInTests
     End Sub
 
     <Fact>
+    Public Sub Pivot_over_a_source_selecting_star_groups_by_every_column_the_source_has()
+        ' the source's columns come from the server (here: as it would describe them)
+        Dim asked As String = Nothing
+        Dim rw = TSqlRewriter.Rewrite(TSqlTokens.Tokenize("SELECT * FROM (SELECT C.*, D.CC, D.CANTIDAD AS PIVOTE FROM C LEFT JOIN D ON D.R = C.R WHERE C.K = @K) AS P PIVOT (SUM(PIVOTE) FOR CC IN ([1_A], [2_B])) AS C WHERE C.REGISTRO_CUIT = 1"),
+                                      Function(q, names)
+                                          asked = q & " " & String.Join(",", names)
+                                          Return New List(Of String) From {"REGISTRO_CUIT", "R", "K", "CC", "PIVOTE"}
+                                      End Function)
+        Assert.Equal("SELECT ""C"".* , ""D"".""CC"" , ""D"".""CANTIDAD"" AS ""PIVOTE"" FROM ""C"" LEFT JOIN ""D"" ON ""D"".""R"" = ""C"".""R"" WHERE ""C"".""K"" = $1 @K", asked)
+        Assert.Equal("SELECT * FROM ( SELECT ""REGISTRO_CUIT"" , ""R"" , ""K"" , sum(CASE WHEN ""CC"" = '1_A' THEN ""PIVOTE"" END) AS ""1_A"" , sum(CASE WHEN ""CC"" = '2_B' THEN ""PIVOTE"" END) AS ""2_B"" FROM ( SELECT ""C"".* , ""D"".""CC"" , ""D"".""CANTIDAD"" AS ""PIVOTE"" FROM ""C"" LEFT JOIN ""D"" ON ""D"".""R"" = ""C"".""R"" WHERE ""C"".""K"" = $1 ) AS ""P"" GROUP BY ""REGISTRO_CUIT"", ""R"", ""K"" ) AS ""C"" WHERE ""C"".""REGISTRO_CUIT"" = 1", rw.Sql)
+    End Sub
+
+    <Fact>
+    Public Sub Case_results_of_text_and_a_number_take_the_number_as_sql_server_does()
+        Dim rw = TSqlRewriter.Rewrite(TSqlTokens.Tokenize("SELECT CASE WHEN T = 22 THEN LTRIM(STR(A)) WHEN T = 20 THEN B WHEN T = 23 THEN '' ELSE NULL END AS N, CASE WHEN T = 1 THEN 'x' END AS M FROM X"))
+        ' PostgreSQL names the types and points at the result that does not match the ones before it
+        Dim pos = rw.Sql.IndexOf("THEN ""B""") + 6
+        Assert.Equal("SELECT CASE WHEN ""T"" = 22 THEN CAST(tds_blank(( ltrim ( str ( ""A"" ) ) )::text, '0') AS integer) WHEN ""T"" = 20 THEN CAST(tds_blank(( ""B"" )::text, '0') AS integer) WHEN ""T"" = 23 THEN CAST(tds_blank(( '' )::text, '0') AS integer) ELSE CAST(tds_blank(( NULL )::text, '0') AS integer) END AS ""N"" , CASE WHEN ""T"" = 1 THEN 'x' END AS ""M"" FROM ""X""", TSqlRewriter.CastCaseResults(rw, pos, "text", "integer").Sql)
+        ' a date before text; text with text or a number with a number are PostgreSQL's to match
+        Assert.Contains("'19000101') AS timestamp without time zone)", TSqlRewriter.CastCaseResults(rw, pos, "timestamp without time zone", "citext").Sql)
+        Assert.Null(TSqlRewriter.CastCaseResults(rw, pos, "integer", "boolean"))
+        Assert.Null(TSqlRewriter.CastCaseResults(rw, pos, "text", "citext"))
+    End Sub
+
+    <Fact>
+    Public Sub Table_hints_are_dropped_and_the_compatibility_level_is_the_stand_ins_own()
+        Assert.Equal("SELECT coalesce ( max ( ""REGISTRO"" ) , 0 ) + 1 FROM ""COMPRAS_ORDENES_COMPRA"" WHERE ""REGISTRO_CUIT"" = $1", One("SELECT ISNULL(MAX(REGISTRO), 0) + 1 FROM COMPRAS_ORDENES_COMPRA WITH (UPDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT"))
+        Assert.Equal("SELECT * FROM ""T"" ""A"" WHERE ""A"".""K"" = 1", One("SELECT * FROM T A WITH (NOLOCK, ROWLOCK) WHERE A.K = 1"))
+        Dim rw = TSqlRewriter.Rewrite(TSqlTokens.Tokenize("ALTER DATABASE [GT_PRUEBA] SET COMPATIBILITY_LEVEL = 100"))
+        Assert.Equal("ALTER_DATABASE", rw.Special)
+        Assert.Equal("GT_PRUEBA", rw.SpecialArg)
+    End Sub
+
+    <Fact>
     Public Sub Database_and_procedure_statements_are_performed_by_the_stand_in()
         Dim rw = TSqlRewriter.Rewrite(TSqlTokens.Tokenize("CREATE DATABASE [GT_PRUEBA] ON PRIMARY (NAME = GT_PRUEBA, FILENAME = 'C:\GT\GT_PRUEBA.mdf')"))
         Assert.Equal("CREATE_DATABASE", rw.Special)
@@ -187,6 +221,55 @@ Public Class SqlServerStandInTests
                     Assert.Equal(3703.7034D, rd(1))
                 End Using
             End Using
+        End Using
+        SqlConnection.ClearAllPools()
+        Using cnn As New SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=master;User ID=sa;Password=standin")
+            cnn.Open()
+            Using cmd As New SqlCommand("DROP DATABASE [" & db & "]", cnn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>What the stand-in settles with the server at run time: STR of an nvarchar, CASE results of text and a number, PIVOT over *, ALTER DATABASE.</summary>
+    <Fact>
+    Public Sub SqlClient_forms_settled_at_run_time()
+        Dim db = "PRUEBA_STANDIN_" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpperInvariant()
+        Using cnn As New SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=master;User ID=sa;Password=standin")
+            cnn.Open()
+            For Each orden In {"CREATE DATABASE [" & db & "]", "ALTER DATABASE [" & db & "] SET COMPATIBILITY_LEVEL = 100"}
+                Using cmd As New SqlCommand(orden, cnn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            Using cmd As New SqlCommand("ALTER DATABASE [NO_" & db & "] SET COMPATIBILITY_LEVEL = 100", cnn)
+                Assert.Throws(Of SqlException)(Sub() cmd.ExecuteNonQuery())
+            End Using
+        End Using
+        Using cnn As New SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=" & db & ";User ID=sa;Password=standin")
+            cnn.Open()
+            For Each orden In {"CREATE TABLE C (REGISTRO_CUIT INT NOT NULL, REGISTRO INT NOT NULL, CODIGO NVARCHAR(10), CERTIFICADO INT)",
+                             "CREATE TABLE D (REGISTRO_CUIT INT NOT NULL, REGISTRO INT NOT NULL, CENTRO NVARCHAR(10), CANTIDAD MONEY)",
+                             "INSERT INTO C VALUES (1, 1, '12', 500)", "INSERT INTO C VALUES (1, 2, '7', 600)",
+                             "INSERT INTO D VALUES (1, 1, 'A', 3)", "INSERT INTO D VALUES (1, 1, 'B', 4)", "INSERT INTO D VALUES (1, 2, 'A', 5)"}
+                Using cmd As New SqlCommand(orden, cnn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            Dim dt As New DataTable
+            Using adt As New SqlDataAdapter("SELECT LTRIM(STR(CODIGO)) AS CODIGO, CASE WHEN REGISTRO = 1 THEN LTRIM(STR(CODIGO)) WHEN REGISTRO = 2 THEN CERTIFICADO ELSE '' END AS NUMERO FROM C ORDER BY REGISTRO", cnn)
+                adt.Fill(dt)
+            End Using
+            Assert.Equal({"12", "7"}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r("CODIGO")).ToArray())
+            Assert.Equal({12, 600}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r("NUMERO")).ToArray())
+            dt = New DataTable
+            Using adt As New SqlDataAdapter("SELECT * FROM (SELECT C.*, D.CENTRO, D.CANTIDAD AS PIVOTE FROM C LEFT JOIN D ON D.REGISTRO_CUIT = C.REGISTRO_CUIT AND D.REGISTRO = C.REGISTRO) AS P " &
+                                            "PIVOT (SUM(PIVOTE) FOR CENTRO IN ([A], [B])) AS C WHERE C.REGISTRO_CUIT = 1 ORDER BY REGISTRO", cnn)
+                adt.Fill(dt)
+            End Using
+            Assert.Equal({"REGISTRO_CUIT", "REGISTRO", "CODIGO", "CERTIFICADO", "A", "B"}, dt.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).ToArray())
+            Assert.Equal({3D, 5D}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r("A")).ToArray())
+            Assert.Equal({4D, DBNull.Value}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r("B")).ToArray())
         End Using
         SqlConnection.ClearAllPools()
         Using cnn As New SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=master;User ID=sa;Password=standin")

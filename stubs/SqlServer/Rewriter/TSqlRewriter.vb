@@ -14,6 +14,9 @@ Public Class Rewritten
     ''' <summary>Upper-case name (first 63 chars) to the spelling the statement used, for result column names.</summary>
     Public Spellings As New Dictionary(Of String, String)
     Public IsDdl As Boolean
+    ''' <summary>The tokens Sql was rendered from, and where each one starts in Sql (to find what an error position points at).</summary>
+    Public Toks As List(Of Tok)
+    Public Offsets As New List(Of Integer)
 End Class
 
 Public Module TSqlRewriter
@@ -34,6 +37,10 @@ Public Module TSqlRewriter
         "INT", "INTEGER", "BIGINT", "SMALLINT", "TINYINT", "BIT", "MONEY", "SMALLMONEY", "DECIMAL", "NUMERIC", "REAL", "FLOAT",
         "DATETIME", "SMALLDATETIME", "DATETIME2", "DATE", "TIME", "NVARCHAR", "VARCHAR", "NCHAR", "CHAR", "NTEXT", "TEXT",
         "IMAGE", "VARBINARY", "BINARY", "UNIQUEIDENTIFIER")
+
+    Private ReadOnly TableHints As HashSet(Of String) = S(
+        "NOLOCK", "UPDLOCK", "ROWLOCK", "HOLDLOCK", "READPAST", "TABLOCK", "TABLOCKX", "XLOCK", "PAGLOCK", "NOWAIT", "READUNCOMMITTED",
+        "READCOMMITTED", "REPEATABLEREAD", "SERIALIZABLE", "INDEX", "FORCESEEK")
 
     Private ReadOnly FunctionNames As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"ISNULL", "coalesce"}, {"DATALENGTH", "octet_length"}, {"NEWID", "gen_random_uuid"}, {"COUNT_BIG", "count"},
@@ -114,7 +121,8 @@ Public Module TSqlRewriter
     End Function
 
     ''' <summary>Rewrites one statement's tokens into PostgreSQL.</summary>
-    Public Function Rewrite(input As List(Of Tok)) As Rewritten
+    ''' <param name="describe">Gives the column names of a query (PostgreSQL text, parameter names): PIVOT over a source selecting * needs them.</param>
+    Public Function Rewrite(input As List(Of Tok), Optional describe As Func(Of String, List(Of String), List(Of String)) = Nothing) As Rewritten
         Dim r As New Rewritten
         Dim toks As New List(Of Tok)(input)
         For Each t In toks
@@ -150,6 +158,12 @@ Public Module TSqlRewriter
             r.Special = first & "_PROCEDURE"
             r.SpecialArg = toks(2).Text
             r.Sql = String.Join(" ", toks.Select(Function(x) If(x.Kind = TokKind.Str, "'" & x.Text.Replace("'", "''") & "'", If(x.Kind = TokKind.QuotedId, "[" & x.Text & "]", x.Text))))
+            Return r
+        End If
+        If first = "ALTER" AndAlso second = "DATABASE" AndAlso toks.Count > 5 AndAlso toks(3).IsWord("SET") AndAlso toks(4).IsWord("COMPATIBILITY_LEVEL") Then
+            ' PostgreSQL has one dialect level: the stand-in's rewriting; the database must exist
+            r.Special = "ALTER_DATABASE"
+            r.SpecialArg = toks(2).Text
             Return r
         End If
         If first = "USE" AndAlso toks.Count > 1 Then
@@ -191,7 +205,7 @@ Public Module TSqlRewriter
         Dim indexComment As String = Nothing
         If first = "CREATE" OrElse (first = "DROP" AndAlso second = "INDEX") Then indexComment = RewriteIndexNames(toks)
         Try
-            RewritePivot(toks)
+            RewritePivot(toks, describe)
         Catch ex As ArgumentOutOfRangeException
             Throw New NotSupportedException("This PIVOT form is not supported by the SQL Server stand-in.")
         End Try
@@ -257,6 +271,11 @@ Public Module TSqlRewriter
                 toks.Insert(i, New Tok(TokKind.Word, "SYS"))
                 toks.Insert(i + 1, New Tok(TokKind.Op, "."))
                 i += 3
+                Continue While
+            End If
+            If Not isDdl AndAlso t.IsWord("WITH") AndAlso i > 0 AndAlso IsIdent(toks(i - 1)) AndAlso i + 2 < toks.Count AndAlso toks(i + 1).IsOp("(") AndAlso toks(i + 2).Kind = TokKind.Word AndAlso TableHints.Contains(toks(i + 2).Text) Then
+                ' table hints: PostgreSQL locks rows as it writes them
+                toks.RemoveRange(i, MatchParen(toks, i + 1) - i + 1)
                 Continue While
             End If
             If isDdl Then
@@ -646,7 +665,7 @@ Public Module TSqlRewriter
     End Function
 
     ''' <summary>FROM (sub) AS p PIVOT (AGG(v) FOR c IN ([a],[b])) AS t becomes a grouped derived table with AGG(CASE WHEN c = 'a' THEN v END) AS [a] ...</summary>
-    Private Sub RewritePivot(toks As List(Of Tok))
+    Private Sub RewritePivot(toks As List(Of Tok), describe As Func(Of String, List(Of String), List(Of String)))
         Dim pv = toks.FindIndex(Function(x) x.IsWord("PIVOT"))
         If pv < 0 Then Return
         ' source: ( sub ) AS alias just before PIVOT
@@ -697,6 +716,16 @@ Public Module TSqlRewriter
         End If
         Dim valueName = If(valueToks.Count > 0, valueToks(valueToks.Count - 1).U, "")
         Dim others As New List(Of String)
+        If describe IsNot Nothing AndAlso items.Any(Function(it) it.Count > 0 AndAlso it(it.Count - 1).IsOp("*")) Then
+            ' the source selects * (or t.*): PIVOT groups by every column it has but the pivoted and the aggregated one
+            Dim src = New List(Of Tok)(sub1)
+            RewriteTop(src)
+            Dim rs As New Rewritten
+            For Each nm In describe(Render(src, rs), rs.ParamNames)
+                If nm.ToUpperInvariant() <> pivCol.U AndAlso nm.ToUpperInvariant() <> valueName Then others.Add(QuoteId(nm))
+            Next
+            items.Clear()
+        End If
         For Each it In items
             Dim nm = ItemName(it)
             If nm Is Nothing Then Continue For
@@ -727,6 +756,79 @@ Public Module TSqlRewriter
         toks.RemoveRange(openIdx, endIdx - openIdx + 1)
         toks.InsertRange(openIdx, repl)
     End Sub
+
+    ''' <summary>Rank of a PostgreSQL type in SQL Server's data type precedence: 0 for text, -1 when not ranked here.</summary>
+    Private Function PrecedenceRank(pgType As String) As Integer
+        Select Case pgType
+            Case "timestamp without time zone", "timestamp" : Return 10
+            Case "date" : Return 9
+            Case "double precision" : Return 8
+            Case "real" : Return 7
+            Case "numeric" : Return 6
+            Case "bigint" : Return 5
+            Case "integer" : Return 4
+            Case "smallint" : Return 3
+            Case "text", "citext", "character varying", "character", "unknown" : Return 0
+        End Select
+        Return -1
+    End Function
+
+    ''' <summary>
+    ''' SQL Server gives a CASE the type of highest precedence among its results (a number before text; a blank
+    ''' text converts to 0, or 1900-01-01 for dates); PostgreSQL refuses to mix text with a number. Given the
+    ''' position PostgreSQL reports (1-based, in rw.Sql) and the two types it names, the CASE around that position
+    ''' converts every result to the winning type. Nothing when the two types are not text and a number or date.
+    ''' </summary>
+    Public Function CastCaseResults(rw As Rewritten, position As Integer, type1 As String, type2 As String) As Rewritten
+        Dim r1 = PrecedenceRank(type1), r2 = PrecedenceRank(type2)
+        If rw.Toks Is Nothing OrElse Math.Min(r1, r2) <> 0 OrElse Math.Max(r1, r2) <= 0 Then Return Nothing
+        Dim target = If(r1 > r2, type1, type2)
+        Dim blank = If(Math.Max(r1, r2) >= 9, "'19000101'", "'0'")
+        Dim toks As New List(Of Tok)(rw.Toks)
+        Dim k = rw.Offsets.FindLastIndex(Function(o) o <= position - 1)
+        ' the CASE the reported result belongs to
+        Dim caseIdx = -1, nested = 0
+        For j = k To 0 Step -1
+            If toks(j).IsWord("END") Then nested += 1
+            If toks(j).IsWord("CASE") Then
+                If nested = 0 Then
+                    caseIdx = j
+                    Exit For
+                End If
+                nested -= 1
+            End If
+        Next
+        If caseIdx < 0 Then Return Nothing
+        ' its results: after each THEN and after ELSE, up to the next WHEN/ELSE/END of this CASE
+        Dim starts As New List(Of Integer), ends As New List(Of Integer)
+        Dim d = 0
+        Dim inResult = False
+        For j = caseIdx + 1 To toks.Count - 1
+            Dim t = toks(j)
+            If t.IsOp("(") OrElse t.IsWord("CASE") Then d += 1
+            If t.IsOp(")") OrElse (t.IsWord("END") AndAlso d > 0) Then
+                d -= 1
+                Continue For
+            End If
+            If d = 0 AndAlso t.IsWord("WHEN", "ELSE", "END") AndAlso inResult Then
+                ends.Add(j)
+                inResult = False
+            End If
+            If d = 0 AndAlso t.IsWord("END") Then Exit For
+            If d = 0 AndAlso t.IsWord("THEN", "ELSE") Then
+                starts.Add(j + 1)
+                inResult = True
+            End If
+        Next
+        If starts.Count <> ends.Count Then Return Nothing
+        For n = starts.Count - 1 To 0 Step -1
+            toks.Insert(ends(n), Raw(")::text, " & blank & ") AS " & target & ")"))
+            toks.Insert(starts(n), Raw("CAST(tds_blank(("))
+        Next
+        Dim r As New Rewritten With {.Kind = rw.Kind, .Special = rw.Special, .SpecialArg = rw.SpecialArg, .Spellings = rw.Spellings, .IsDdl = rw.IsDdl}
+        r.Sql = Render(toks, r)
+        Return r
+    End Function
 
     ''' <summary>Writes the tokens as PostgreSQL: identifiers "UPPER", keywords as they are, functions renamed, @p as $n.</summary>
     Private Function Render(toks As List(Of Tok), r As Rewritten) As String
@@ -772,8 +874,10 @@ Public Module TSqlRewriter
                     End If
             End Select
             If sb.Length > 0 AndAlso Not t.IsOp(".") AndAlso Not (prev IsNot Nothing AndAlso prev.IsOp(".")) Then sb.Append(" "c)
+            r.Offsets.Add(sb.Length)
             sb.Append(s)
         Next
+        r.Toks = toks
         Return sb.ToString()
     End Function
 
