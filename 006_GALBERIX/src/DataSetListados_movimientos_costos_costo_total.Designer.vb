@@ -372,6 +372,7 @@ Partial Public Class DataSetListados_movimientos_costos_costo_total
         Private Sub InitClass()
             Me.columnCANTIDAD_REGISTROS = New Global.System.Data.DataColumn("CANTIDAD_REGISTROS", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD_REGISTROS)
+            Me.columnCANTIDAD_REGISTROS.DefaultValue = CType(0, Integer)
             Me.columnREGISTRO = New Global.System.Data.DataColumn("REGISTRO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREGISTRO)
         End Sub

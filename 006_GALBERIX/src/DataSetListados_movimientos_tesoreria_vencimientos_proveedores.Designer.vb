@@ -120,7 +120,7 @@ Partial Public Class DataSetListados_movimientos_tesoreria_vencimientos_proveedo
             MyBase.Columns.Add(Me.columnNUMERO)
             Me.columnNUMERO_DOCUMENTO = New Global.System.Data.DataColumn("NUMERO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_DOCUMENTO)
-            Me.columnTIPO_DOCUMENTO = New Global.System.Data.DataColumn("TIPO_DOCUMENTO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_DOCUMENTO = New Global.System.Data.DataColumn("TIPO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_DOCUMENTO)
         End Sub
 
@@ -182,15 +182,15 @@ Partial Public Class DataSetListados_movimientos_tesoreria_vencimientos_proveedo
             End Set
         End Property
 
-        Public Property TIPO_DOCUMENTO() As Short
+        Public Property TIPO_DOCUMENTO() As String
             Get
                 Try
-                    Return CType(Me(Me.tablePROVEEDORES.TIPO_DOCUMENTOColumn), Short)
+                    Return CType(Me(Me.tablePROVEEDORES.TIPO_DOCUMENTOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_DOCUMENTO' de la tabla 'PROVEEDORES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tablePROVEEDORES.TIPO_DOCUMENTOColumn) = value
             End Set
         End Property
@@ -308,7 +308,7 @@ Partial Public Class DataSetListados_movimientos_tesoreria_vencimientos_proveedo
             MyBase.Columns.Add(Me.columnNUMERO)
             Me.columnNUMERO_DOCUMENTO = New Global.System.Data.DataColumn("NUMERO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_DOCUMENTO)
-            Me.columnTIPO_DOCUMENTO = New Global.System.Data.DataColumn("TIPO_DOCUMENTO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_DOCUMENTO = New Global.System.Data.DataColumn("TIPO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_DOCUMENTO)
         End Sub
 
@@ -409,15 +409,15 @@ Partial Public Class DataSetListados_movimientos_tesoreria_vencimientos_proveedo
             End Set
         End Property
 
-        Public Property TIPO_DOCUMENTO() As Short
+        Public Property TIPO_DOCUMENTO() As String
             Get
                 Try
-                    Return CType(Me(Me.tablePROVEEDORES_TOTALES.TIPO_DOCUMENTOColumn), Short)
+                    Return CType(Me(Me.tablePROVEEDORES_TOTALES.TIPO_DOCUMENTOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_DOCUMENTO' de la tabla 'PROVEEDORES_TOTALES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tablePROVEEDORES_TOTALES.TIPO_DOCUMENTOColumn) = value
             End Set
         End Property

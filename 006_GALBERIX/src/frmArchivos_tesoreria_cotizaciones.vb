@@ -74,9 +74,8 @@ Public Class frmArchivos_tesoreria_cotizaciones
         For r As Integer = 0 To dsArchivos_tesoreria_cotizaciones.COTIZACIONES.Count - 1
             If dsArchivos_tesoreria_cotizaciones.COTIZACIONES(r).FECHA_COTIZACION <> "" Then
                 fecha_cotizacion = DateTime.Parse(dsArchivos_tesoreria_cotizaciones.COTIZACIONES(r).FECHA_COTIZACION)
-                ' Val always reads "." as the decimal point, so "12.5000" gives 12.5 in any
-                ' culture.
-                cotizacion = Val(dsArchivos_tesoreria_cotizaciones.COTIZACIONES(r).COTIZACION_STR)
+                ' Read as the check above reads it, so "1050,50" and "12.5000" keep their decimals.
+                cotizacion = Decimal.Parse(Replace(dsArchivos_tesoreria_cotizaciones.COTIZACIONES(r).COTIZACION_STR, ".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
             Else
                 ' A row with no date is saved with DateTime's default value and a zero rate.
                 fecha_cotizacion = Nothing

@@ -345,6 +345,7 @@ Public Class frmBase_datos_crear
                     oTIPOS_CONTROL_FACTURACION_TIQUES_BASCULA.CREATE(oTRA)
 
                     oTABLA_BANCOS.CREATE(oTRA)
+                    oTABLA_BANCOS.INICIALIZA(oTRA)
                     oTRANSACCIONES_STOCK.CREATE(oTRA)
                     oTRANSACCIONES_STOCK_AJUSTES.CREATE(oTRA)
                     oTRANSACCIONES_TESORERIA.CREATE(oTRA)
@@ -382,6 +383,7 @@ Public Class frmBase_datos_crear
 
                     oCOMPRAS_ORDENES_COMPRA.CREATE(oTRA)
                     oCOMPRAS_ORDENES_COMPRA_ITEMS.CREATE(oTRA)
+                    oCOMPRAS_ORDENES_COMPRA_ITEMS_DESTINOS.CREATE(oTRA)
                     oCOMPRAS_RECEPCION_ORDENES_COMPRA.CREATE(oTRA)
 
                     oORDENES_PAGO.CREATE(oTRA)

@@ -10,7 +10,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_no_agrupado
 
         ' SQL_TIQUES_BASCULA must be set before the form loads, and it must not carry its own
         ' ORDER BY, since it runs as a derived table.
-        Dim SQL As String = "SELECT * FROM (" & Me.SQL_TIQUES_BASCULA & ") AS TIQUES_BASCULA ORDER BY FECHA, NUMERO_BASCULA, NUMERO"
+        Dim SQL As String = "SELECT * FROM (" & Me.SQL_TIQUES_BASCULA & ") AS TIQUES_BASCULA ORDER BY FECHA, NUMERO_BASCULA, NUMERO_TIQUE"
 
         Using DA As New SqlDataAdapter(SQL, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             DA.Fill(dt)

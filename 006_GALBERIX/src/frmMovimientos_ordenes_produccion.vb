@@ -74,7 +74,7 @@ Public Class frmMovimientos_ordenes_produccion
                 If .txtNumero1.Text <> "" Then
                     NUMERO1 = Short.Parse(.txtNumero1.Text)
                 Else
-                    NUMERO1 = -32768
+                    NUMERO1 = Integer.MinValue
                 End If
 
                 Dim NUMERO2 As Integer
@@ -214,7 +214,7 @@ Public Class frmMovimientos_ordenes_produccion
                 If .txtNumero1.Text <> "" Then
                     NUMERO1 = Short.Parse(.txtNumero1.Text)
                 Else
-                    NUMERO1 = -32768
+                    NUMERO1 = Integer.MinValue
                 End If
 
                 Dim NUMERO2 As Integer

@@ -3,7 +3,7 @@ Imports Fenix_Datos_GT
 Public Class oMovimientos_produccion_prm
 
     ''' <summary>
-    ''' The dataset is shared and never cleared here, so rows stay between runs.
+    ''' The dataset is shared: PRM clears it and Init loads the stock again on each run.
     ''' </summary>
     Public Shared dsPRM As DataSetMovimientos_produccion_prm = New DataSetMovimientos_produccion_prm
 
@@ -12,7 +12,7 @@ Public Class oMovimientos_produccion_prm
     Public Shared PARAMETRO_DIAS_X_CICLO As Integer
     Public Shared PARAMETRO_CANTIDAD_CICLOS As Integer
 
-    Public Sub Init()
+    Public Shared Sub Init()
         Using oConn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oConn.Open()
             Using oCmd As New SqlClient.SqlCommand("SELECT * " &
@@ -30,8 +30,6 @@ Public Class oMovimientos_produccion_prm
                     oNewRow.STOCK_REAL = oASIENTOS_STOCK_ITEMS.CALCULAR_STOCK(oDR("CODIGO").ToString)
                     oNewRow.CANTIDAD_INGRESO = Decimal.Zero
                     oNewRow.CANTIDAD_EGRESO = Decimal.Zero
-                    ' STOCK is keyed by CODIGO, so running Init twice on the shared dataset throws
-                    ' on the first duplicate code.
                     dsPRM.STOCK.AddSTOCKRow(oNewRow)
                 End While
             End Using
@@ -39,6 +37,10 @@ Public Class oMovimientos_produccion_prm
     End Sub
 
     Public Shared Sub PRM()
+
+        ' Each run plans again from the current stock.
+        dsPRM.Clear()
+        Init()
 
         Using oConn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oConn.Open()
@@ -75,20 +77,20 @@ Public Class oMovimientos_produccion_prm
                     Dim mLote As Decimal = oTABLA_ITEMS_VENTA.SELECT_LOTE_PEDIDO(mCodigoMaestro)
                     Dim mTiempoSeguridad As Integer = oTABLA_ITEMS_VENTA.SELECT_TIEMPO_REPOSICION(mCodigoMaestro)
 
-                    ' Returns Nothing when Init has not loaded this code, and the stock formula
-                    ' would then throw. Init must run first.
+                    ' Init, at the start of PRM, has loaded every item's stock.
                     Dim oSTOCK As DataSetMovimientos_produccion_prm.STOCKRow = oMovimientos_produccion_prm.dsPRM.STOCK.FindByCODIGO(mCodigoMaestro)
 
                     Dim sSQL_CANTIDAD_NECESARIA As String = "SELECT 
                                                          VENTAS_PEDIDOS_ITEMS.CODIGO, 
                                                          SUM(VENTAS_PEDIDOS_ITEMS.CANTIDAD - VENTAS_PEDIDOS_ITEMS.CANTIDAD_IMPUTADO - VENTAS_PEDIDOS_ITEMS.CANTIDAD_ANULADO) AS CANTIDAD_PEDIDOS 
                                                          FROM VENTAS_PEDIDOS_ITEMS 
-                                                         INNER JOIN VENTAS_PEDIDOS 
+                                                         INNER JOIN VENTAS_PEDIDOS ON VENTAS_PEDIDOS.REGISTRO_CUIT = VENTAS_PEDIDOS_ITEMS.REGISTRO_CUIT AND VENTAS_PEDIDOS.NUMERO_LOCAL = VENTAS_PEDIDOS_ITEMS.NUMERO_LOCAL AND VENTAS_PEDIDOS.REGISTRO = VENTAS_PEDIDOS_ITEMS.REGISTRO 
                                                          WHERE 
                                                          VENTAS_PEDIDOS.REGISTRO_CUIT = @REGISTRO_CUIT AND 
                                                          VENTAS_PEDIDOS_ITEMS.CODIGO = @CODIGO AND 
                                                          VENTAS_PEDIDOS.FECHA_VENCIMIENTO >= @F1 AND 
-                                                         VENTAS_PEDIDOS.FECHA_VENCIMIENTO <= @F2"
+                                                         VENTAS_PEDIDOS.FECHA_VENCIMIENTO <= @F2 
+                                                         GROUP BY VENTAS_PEDIDOS_ITEMS.CODIGO"
 
                     Using oCmd As New SqlClient.SqlCommand(sSQL_CANTIDAD_NECESARIA, oConn)
                         oCmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)

@@ -23,9 +23,8 @@ Public Class oVERSION1213
 
         ' This is skipped when TABLA_BANCOS is already at 1213.
         If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_BANCOS") < numero_version Then
-            ' The bank list is read from TIPOS_BANCO.XLSX in the application's startup folder, so
-            ' that file has to be present there. This call does not receive trs.
-            oInicializaTablas.InicializaTablaBancos(Application.StartupPath & "\TIPOS_BANCO.XLSX")
+            ' The bank list ships with the data layer (oTABLA_BANCOS.BANCOS).
+            oTABLA_BANCOS.INICIALIZA(trs)
             oGT_TABLAS.UPDATE(trs, "TABLA_BANCOS", numero_version, fecha_version)
         End If
 

@@ -47,8 +47,8 @@ Public Module mCONSTANTES
 
     ''' <summary>Kind of producer of a weighbridge ticket (TIQUES_BASCULA.TIPO_PRODUCTOR).</summary>
     Public Enum TiposProductor As Byte
-        COMUN = 0
-        Chacra = 1
+        COMUN = 1
+        Chacra = 2
     End Enum
 
 End Module

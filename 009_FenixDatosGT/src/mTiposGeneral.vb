@@ -980,7 +980,7 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposEstadoConciliacion
-        NO_CONCILIADO = 1
+        NO_CONCILIADO = TiposEstadoConciliacionENUM.NO_CONCILIADO
     End Enum
 
     Public Enum TiposEstadoConciliacionENUM

@@ -327,7 +327,7 @@ Public Class oTABLA_CUITS
 
     Public Shared Function SELECT_CODIGO_LISTA_PRECIOS_TIQUES(ByVal registro_cuit As Integer) As Integer
         Dim v As Object = CAMPO(registro_cuit, "CODIGO_LISTA_PRECIOS_TIQUES")
-        If v Is DBNull.Value Then Return 0
+        If v Is DBNull.Value Then Return Integer.MinValue
         Return CInt(v)
     End Function
 

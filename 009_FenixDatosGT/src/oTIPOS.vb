@@ -896,14 +896,16 @@ Public Class oTIPOS_PERSONA
 
 End Class
 
-''' <summary>TIPOS_PRECIO_MATERIA_PRIMA (rows added by the program).</summary>
+''' <summary>TIPOS_PRECIO_MATERIA_PRIMA (one row per value of eTipoPrecioTiqueBascula).</summary>
 Public Class oTIPOS_PRECIO_MATERIA_PRIMA
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
         mTablasTipos.CREATE_TABLA(trs, "TIPOS_PRECIO_MATERIA_PRIMA")
+        INICIALIZA(trs)
     End Sub
 
     Public Shared Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction)
+        mTablasTipos.INICIALIZA_ENUM(trs, "TIPOS_PRECIO_MATERIA_PRIMA", GetType(eTipoPrecioTiqueBascula))
     End Sub
 
 End Class
