@@ -37,13 +37,13 @@ Public Class frmListados_movimientos_tesoreria_vencimientos_proveedores_pantalla
 
         ds.PROVEEDORES_TOTALES.AddPROVEEDORES_TOTALESRow(xr2)
 
-        ' Turning off column sorting keeps the rows in the BindingSource's NOMBRE order.
+        ' Turning off column sorting keeps the suppliers in the order they were listed, by name,
+        ' with the TOTALES row last.
         For Each oColumn As DataGridViewColumn In dg1.Columns
             oColumn.SortMode = DataGridViewColumnSortMode.NotSortable
         Next
         Dim oBindingSource1 As New BindingSource
         oBindingSource1.DataSource = ds.PROVEEDORES_TOTALES
-        oBindingSource1.Sort = "NOMBRE"
         dg1.AutoGenerateColumns = False
         dg1.DataSource = oBindingSource1
 
@@ -60,9 +60,7 @@ Public Class frmListados_movimientos_tesoreria_vencimientos_proveedores_pantalla
     End Sub
 
     Private Sub dg1_RowEnter(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg1.RowEnter
-        ' The last grid row is skipped, so entering the row styled as the totals row loads no
-        ' invoices. Note that row is the last in NOMBRE order, which need not be the "TOTALES"
-        ' row.
+        ' The last grid row, the TOTALES row, is skipped, so entering it loads no invoices.
         If e.RowIndex < dg1.RowCount - 1 Then
             Dim xnumero_proveedor As Integer = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value
 

@@ -180,6 +180,7 @@ CONTINUAR:
                            "COMPRAS_RECEPCION_ORDENES_COMPRA.REGISTRO_ORDEN_COMPRA = COMPRAS_ORDENES_COMPRA_ITEMS.REGISTRO AND " &
                            "COMPRAS_RECEPCION_ORDENES_COMPRA.RENGLON_ORDEN_COMPRA = COMPRAS_ORDENES_COMPRA_ITEMS.RENGLON " &
                            "WHERE " &
+                           "COMPRAS_RECEPCION_ORDENES_COMPRA.REGISTRO = @REGISTRO AND " &
                            "COMPRAS_ORDENES_COMPRA.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
                            "COMPRAS_ORDENES_COMPRA.NUMERO_PROVEEDOR = @NUMERO_PROVEEDOR AND " &
                            "COMPRAS_ORDENES_COMPRA.ANULADO = 0 AND " &
@@ -190,10 +191,11 @@ CONTINUAR:
                            "COMPRAS_ORDENES_COMPRA.NUMERO2"
 
         ' The second fill appends to the same table. It adds fully delivered lines of this
-        ' supplier that have a reception link, and offers the balance plus the linked reception
-        ' quantity. For example, ordered 10, delivered 10 and linked 4 gives 4.
+        ' supplier that this reception (PARAMETRO_REGISTRO) received, and offers the balance plus
+        ' its linked quantity. For example, ordered 10, delivered 10 and linked 4 gives 4.
         Using sSQLDataAdapter As New SqlClient.SqlDataAdapter(sSQLCommand, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             sSQLDataAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            sSQLDataAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
             sSQLDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", PARAMETRO_NUMERO_PROVEEDOR)
             sSQLDataAdapter.Fill(dtOrdenesCompra)
         End Using

@@ -1209,6 +1209,7 @@ Public Class frmMovimientos_compras_recepcion_grabar
             ' has already imputed.
             .PARAMETRO_DATATABLE_RECEPCION_COMPRA_ORDENES_COMPRA = Me.dsMovimientos_compras_recepcion.COMPRAS_RECEPCION_ORDENES_COMPRA
             .PARAMETRO_NUMERO_PROVEEDOR = codigo_proveedor
+            .PARAMETRO_REGISTRO = Me.PARAMETRO_REGISTRO
             .ShowDialog()
 
             ' On cancel the imputations and item quantities stay as they were.

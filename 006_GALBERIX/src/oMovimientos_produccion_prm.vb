@@ -104,6 +104,7 @@ Public Class oMovimientos_produccion_prm
                             Dim oPRM As DataSetMovimientos_produccion_prm.PRMRow = oMovimientos_produccion_prm.dsPRM.PRM.FindByF1CODIGO(f1, mCodigoMaestro)
 
                             oPRM = oMovimientos_produccion_prm.dsPRM.PRM.NewPRMRow
+                            oPRM.F1 = f1
                             oPRM.CODIGO = mCodigoMaestro
                             oPRM.DESCRIPCION = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(mCodigoMaestro, Nothing)
                             oPRM.CANTIDAD_ORDENES = mCantidadOrdenesProduccion + mCantidadOrdenesCompra
@@ -199,6 +200,7 @@ Public Class oMovimientos_produccion_prm
 
             If oMaestro Is Nothing Then
                 oMaestro = dsPRM.PRM.NewPRMRow
+                oMaestro.F1 = f1
                 oMaestro.CODIGO = codigo_material
                 oMaestro.DESCRIPCION = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(codigo_material, Nothing)
                 oMaestro.CANTIDAD_ORDENES = mCantidadOrdenesProduccion + mCantidadOrdenesCompra

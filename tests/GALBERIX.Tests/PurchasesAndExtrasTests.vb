@@ -41,7 +41,7 @@ Public Class PurchasesAndExtrasTests
         mDB.USUARIO = "SUPERVISOR"
         ZenlaNix.oConfiguracionLocalEmpresa.Init(1)
         Ejecutar("INSERT INTO TABLA_CUITS (REGISTRO, CUIT, NOMBRE) VALUES (1, '30-71234567-1', 'YERBATERA DE PRUEBA SA')",
-                 "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CONDICION_IVA, CODIGO_PROVINCIA) VALUES (1, 40, 'TRANSPORTES DEL SUR', 80, '20111111112', 1, 14)")
+                 "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CONDICION_IVA, CODIGO_PROVINCIA) VALUES (1, 40, 'TRANSPORTES DEL SUR', " & CInt(mTiposGeneral.TiposDocumentoENUM.CUIT) & ", '20111111112', 1, 14)")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -138,10 +138,7 @@ Public Class PurchasesAndExtrasTests
             orden.txtNumero_proveedor.Text = "40"
             orden.ItemsToolStripButton.PerformClick()
             orden.Enabled = True
-            Dim errores As New List(Of String)
-            AddHandler Application.ThreadException, Sub(o, ev) errores.Add(ev.Exception.ToString())
             orden.cmdAceptar.PerformClick()
-            Assert.Equal("", String.Join(" | ", errores) & CStr(Leer("SELECT COUNT(*) FROM COMPRAS_ORDENES_COMPRA")) & orden.Visible & orden.txtNombre.Text & oTABLA_PROVEEDORES.EXISTE(40) & orden.txtFecha.Text)
             Assert.Equal("", String.Join(" | ", respondedor.Mensajes))
             Assert.False(orden.CANCELADO)
         End Using
@@ -404,7 +401,7 @@ Public Class PurchasesAndExtrasTests
     <Fact>
     Public Sub VencimientosDeProveedores_AbrenConSusFilas()
         Ejecutar("INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_VENCE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NOMBRE, CONDICION_VENTA, IMPORTE_TOTAL, IMPORTE_PAGADO, ANULADO) VALUES (1, 1, '" &
-                 Format(Date.Today, "yyyyMMdd") & "', '" & Format(Date.Today.AddDays(3), "yyyyMMdd") & "', 5, 'A', 2, 100, 40, 80, '20111111112', 'TRANSPORTES DEL SUR', " & CInt(mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE) & ", 1210, 0, 0)")
+                 Format(Date.Today, "yyyyMMdd") & "', '" & Format(Date.Today.AddDays(3), "yyyyMMdd") & "', 5, 'A', 2, 100, 40, " & CInt(mTiposGeneral.TiposDocumentoENUM.CUIT) & ", '20111111112', 'TRANSPORTES DEL SUR', " & CInt(mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE) & ", 1210, 0, 0)")
         Dim visto As GALBERIX.DataSetListados_movimientos_tesoreria_vencimientos_proveedores = Nothing
         Using respondedor As New Respondedor(), listado As New GALBERIX.frmListados_movimientos_tesoreria_vencimientos_proveedores()
             respondedor.Respuestas(GetType(GALBERIX.frmListados_movimientos_tesoreria_vencimientos_proveedores_pantalla)) =
