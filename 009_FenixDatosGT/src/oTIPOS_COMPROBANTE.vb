@@ -51,7 +51,7 @@ Public Class oTIPOS_COMPROBANTE
         {46, "TIQUE NOTA DE DEBITO A", False, False, False, False, "TND", "A", "TNDA", True, 1, 115, True, True, False, True, False},
         {47, "TIQUE NOTA DE DEBITO B", False, False, False, False, "TND", "B", "TNDB", False, 1, 116, True, True, False, True, False},
         {48, "TIQUE NOTA DE DEBITO C", False, False, False, False, "TND", "C", "TNDC", False, 1, 117, True, True, False, True, False},
-        {68, "LIQUIDACION DE COMPRA A", False, False, False, False, "LQ", "A", "LQA", True, 1, 63, False, False, False, False, True},
+        {68, "LIQUIDACION DE COMPRA A", False, False, False, False, "LQ", "A", "LQA", True, 1, 68, False, False, False, False, True},
         {91, "REMITO R", False, False, False, False, "RM", "", "RM", False, 1, 91, False, False, False, True, False},
         {92, "REMITO X", False, False, False, False, "RM", "X", "RMX", False, 1, Nothing, False, False, False, True, False},
         {93, "REMITO A", False, False, False, False, "RM", "A", "RMA", True, 1, Nothing, False, False, False, True, False},

@@ -46,6 +46,7 @@ Public Class DataPurchasesDatabaseTests
                           oCOMPRAS_RECEPCION.CREATE(trs)
                           oCOMPRAS_RECEPCION_ITEMS.CREATE(trs)
                           oCOMPRAS_RECEPCION_ORDENES_COMPRA.CREATE(trs)
+                          oCOMPRAS_ORDENES_COMPRA_ITEMS.CREATE(trs)
                           oTABLA_PROVEEDORES_EXCEPCIONES_RETENCION.CREATE(trs)
                           ' lookups and payment orders belong to other parts; the statements read these columns
                           Ejecutar(trs, "CREATE TABLE TIPOS_DOCUMENTO (TIPO SMALLINT NOT NULL PRIMARY KEY, DESCRIPCION NVARCHAR(100))")

@@ -209,8 +209,8 @@ Public Class PurchasesAndExtrasTests
 
     ''' <summary>
     ''' A new database has the bank list, so the cheque received on Asientos de tesorería offers Banco de la Nación
-    ''' by its code; the raw-material price kinds and the purchase settlement's voucher type (68, reported as the
-    ''' tax authority's Liquidación A) are there too.
+    ''' by its code; the raw-material price kinds and the purchase settlement's voucher type (68, with the tax
+    ''' authority's code the settlement and the F404 file read) are there too.
     ''' </summary>
     <Fact>
     Public Sub BaseNueva_OfreceLosBancosParaUnChequeYTieneLosTiposDePrecioYLaLiquidacion()
@@ -221,7 +221,7 @@ Public Class PurchasesAndExtrasTests
             Assert.Equal("BANCO DE LA NACION ARGENTINA", cheque.txtCodigo_banco.Text)
         End Using
         Assert.Equal("AL CIERRE", CStr(Leer("SELECT DESCRIPCION FROM TIPOS_PRECIO_MATERIA_PRIMA WHERE TIPO = " & CByte(eTipoPrecioTiqueBascula.AL_CIERRE))))
-        Assert.Equal(63S, oTIPOS_COMPROBANTE.SELECT_TIPO_AFIP(68))
+        Assert.Equal(68S, oTIPOS_COMPROBANTE.SELECT_TIPO_AFIP(68))
         Assert.Equal("A", oTIPOS_COMPROBANTE.SELECT_LETRA(68))
     End Sub
 
