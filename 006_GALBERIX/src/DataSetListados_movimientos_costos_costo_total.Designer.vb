@@ -372,6 +372,7 @@ Partial Public Class DataSetListados_movimientos_costos_costo_total
         Private Sub InitClass()
             Me.columnCANTIDAD_REGISTROS = New Global.System.Data.DataColumn("CANTIDAD_REGISTROS", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD_REGISTROS)
+            Me.columnCANTIDAD_REGISTROS.DefaultValue = CType(0, Integer)
             Me.columnREGISTRO = New Global.System.Data.DataColumn("REGISTRO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREGISTRO)
         End Sub
@@ -550,8 +551,10 @@ Partial Public Class DataSetListados_movimientos_costos_costo_total
             MyBase.Columns.Add(Me.columnCAMPO_SORT)
             Me.columnCANTIDAD_REGISTROS_ASIENTOS_COSTOS_CONCEPTOS = New Global.System.Data.DataColumn("CANTIDAD_REGISTROS_ASIENTOS_COSTOS_CONCEPTOS", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD_REGISTROS_ASIENTOS_COSTOS_CONCEPTOS)
+            Me.columnCANTIDAD_REGISTROS_ASIENTOS_COSTOS_CONCEPTOS.DefaultValue = CType(0, Integer)
             Me.columnCANTIDAD_REGISTROS_ASIENTOS_COSTOS_DESTINOS = New Global.System.Data.DataColumn("CANTIDAD_REGISTROS_ASIENTOS_COSTOS_DESTINOS", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD_REGISTROS_ASIENTOS_COSTOS_DESTINOS)
+            Me.columnCANTIDAD_REGISTROS_ASIENTOS_COSTOS_DESTINOS.DefaultValue = CType(0, Integer)
             Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO)
             Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
