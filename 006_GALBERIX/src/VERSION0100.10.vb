@@ -93,7 +93,7 @@ Partial Public Module VERSION0100
             CMD.ExecuteNonQuery()
         End Using
 
-        Using CMD As New SqlClient.SqlCommand("ALTER TABLE TABLA_TRANSPORTISTAS ADD TIPO_CONDICION_IVA TINYINT", trs.Connection, trs)
+        Using CMD As New SqlClient.SqlCommand("ALTER TABLE TABLA_TRANSPORTISTAS ADD TIPO_CONDICION_IVA INT", trs.Connection, trs)
             CMD.ExecuteNonQuery()
         End Using
         ' The new column is left NULL for existing carriers rather than given a code.

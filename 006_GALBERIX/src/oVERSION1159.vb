@@ -33,7 +33,7 @@ Public Class oVERSION1159
    Private Shared Sub TABLA_CUITS(ByVal trs As SqlTransaction)
       'TABLA_CUITS
       If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
-         Using cmd As New SqlCommand("ALTER TABLE TABLA_CUITS ADD TIPO_INGRESOS_BRUTOS TINYINT", trs.Connection, trs)
+         Using cmd As New SqlCommand("ALTER TABLE TABLA_CUITS ADD TIPO_INGRESOS_BRUTOS SMALLINT", trs.Connection, trs)
             cmd.ExecuteNonQuery()
          End Using
 

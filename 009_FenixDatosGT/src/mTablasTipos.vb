@@ -5,8 +5,9 @@
 ''' </summary>
 Friend Module mTablasTipos
 
-    Friend Sub CREATE_TABLA(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String, Optional ByVal columnas As String = "")
-        Using cmd As New SqlClient.SqlCommand("CREATE TABLE " & tabla & " (TIPO SMALLINT NOT NULL, DESCRIPCION NVARCHAR(100), COMENTARIOS NVARCHAR(255)" & columnas & ", CONSTRAINT PK_" & tabla & " PRIMARY KEY CLUSTERED (TIPO))", trs.Connection, trs)
+    ''' <summary>TIPO is SMALLINT, or INT where the screens cast a list's SelectedValue straight to the table's enum.</summary>
+    Friend Sub CREATE_TABLA(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String, Optional ByVal columnas As String = "", Optional ByVal tipo As String = "SMALLINT")
+        Using cmd As New SqlClient.SqlCommand("CREATE TABLE " & tabla & " (TIPO " & tipo & " NOT NULL, DESCRIPCION NVARCHAR(100), COMENTARIOS NVARCHAR(255)" & columnas & ", CONSTRAINT PK_" & tabla & " PRIMARY KEY CLUSTERED (TIPO))", trs.Connection, trs)
             cmd.ExecuteNonQuery()
         End Using
     End Sub

@@ -26,7 +26,7 @@ Public Class oCOMPRAS_RECEPCION
             NUMERO1 INT,
             NUMERO2 INT,
             NUMERO_PROVEEDOR INT,
-            CONDICION_IVA TINYINT,
+            CONDICION_IVA INT,
             TIPO_DOCUMENTO SMALLINT,
             NUMERO_DOCUMENTO NVARCHAR(20),
             NOMBRE NVARCHAR(50),

@@ -203,7 +203,7 @@ End Class
 Public Class oTIPOS_CONCEPTO_FE
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONCEPTO_FE")
+        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONCEPTO_FE", , "INT")
         INICIALIZA(trs)
     End Sub
 
@@ -235,7 +235,7 @@ End Class
 Public Class oTIPOS_CONDICION_VENTA
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONDICION_VENTA")
+        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONDICION_VENTA", , "INT")
         INICIALIZA(trs)
     End Sub
 

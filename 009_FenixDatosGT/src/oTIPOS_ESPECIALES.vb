@@ -87,7 +87,7 @@ Public Class oTIPOS_CONDICION_IVA_CLIENTE
     Private Const TABLA As String = "TIPOS_CONDICION_IVA_CLIENTES"
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, TABLA, mCondicionesIva.COLUMNAS)
+        mTablasTipos.CREATE_TABLA(trs, TABLA, mCondicionesIva.COLUMNAS, "INT")
         mCondicionesIva.INICIALIZA(trs, TABLA)
     End Sub
 
@@ -111,7 +111,7 @@ End Class
 Public Class oTIPOS_CONDICION_IVA_EMPRESA
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONDICION_IVA_EMPRESA", mCondicionesIva.COLUMNAS)
+        mTablasTipos.CREATE_TABLA(trs, "TIPOS_CONDICION_IVA_EMPRESA", mCondicionesIva.COLUMNAS, "INT")
         INICIALIZA(trs)
     End Sub
 
@@ -276,12 +276,12 @@ Public Class oTIPOS_PROVINCIA
     }
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        Using cmd As New SqlClient.SqlCommand("CREATE TABLE TIPOS_PROVINCIA (CODIGO TINYINT NOT NULL, NOMBRE NVARCHAR(50), CODIGO_AFIP SMALLINT, CONSTRAINT PK_TIPOS_PROVINCIA PRIMARY KEY CLUSTERED (CODIGO))", trs.Connection, trs)
+        Using cmd As New SqlClient.SqlCommand("CREATE TABLE TIPOS_PROVINCIA (CODIGO SMALLINT NOT NULL, NOMBRE NVARCHAR(50), CODIGO_AFIP SMALLINT, CONSTRAINT PK_TIPOS_PROVINCIA PRIMARY KEY CLUSTERED (CODIGO))", trs.Connection, trs)
             cmd.ExecuteNonQuery()
         End Using
         For i As Integer = 0 To FILAS.GetLength(0) - 1
             Using cmd As New SqlClient.SqlCommand("INSERT INTO TIPOS_PROVINCIA (CODIGO, NOMBRE, CODIGO_AFIP) VALUES (@CODIGO, @NOMBRE, @CODIGO_AFIP)", trs.Connection, trs)
-                cmd.Parameters.AddWithValue("@CODIGO", CByte(FILAS(i, 0)))
+                cmd.Parameters.AddWithValue("@CODIGO", CShort(FILAS(i, 0)))
                 cmd.Parameters.AddWithValue("@NOMBRE", CStr(FILAS(i, 1)))
                 cmd.Parameters.AddWithValue("@CODIGO_AFIP", CShort(FILAS(i, 2)))
                 cmd.ExecuteNonQuery()
@@ -313,9 +313,9 @@ Public Class oTIPOS_PROVINCIA
     End Function
 
     ''' <summary>The program's province code for an AFIP province code; 0 for an unknown one.</summary>
-    Public Shared Function SELECT_CODIGO(ByVal codigo_afip As Integer) As Byte
+    Public Shared Function SELECT_CODIGO(ByVal codigo_afip As Integer) As Short
         Dim v As Object = ESCALAR("SELECT CODIGO FROM TIPOS_PROVINCIA WHERE CODIGO_AFIP = @VALOR", codigo_afip)
-        Return If(v Is DBNull.Value, CByte(0), CByte(v))
+        Return If(v Is DBNull.Value, 0S, CShort(v))
     End Function
 
 End Class

@@ -59,9 +59,9 @@ Public Class DeliveryNoteTests
                     remito.txtNombre.Text = "ALMACEN DON PEDRO"
                     remito.txtTipo_documento.SelectedValue = CShort(TiposDocumentoENUM.DNI)
                     remito.txtNumero_documento.Text = "20111222"
-                    remito.txtTipo_condicion_iva.SelectedValue = CShort(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
-                    remito.txtCondicion_venta.SelectedValue = CShort(TiposCondicionVentaENUM.CONTADO)
-                    remito.txtCodigo_provincia.SelectedValue = CByte(14)
+                    remito.txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+                    remito.txtCondicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CONTADO)
+                    remito.txtCodigo_provincia.SelectedValue = CShort(14)
                     remito.txtCalle.Text = "SAN MARTIN"
                     remito.txtLocalidad.Text = "POSADAS"
                     remito.AgregarToolStripButton.PerformClick()
