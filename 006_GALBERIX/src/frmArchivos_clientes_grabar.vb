@@ -286,7 +286,7 @@ Public Class frmArchivos_clientes_grabar
                     ' This line must stay after the IVA line. Setting condicion_iva fires its
                     ' handler, which may force IIBB to consumer final. Loading IIBB afterwards
                     ' lets the stored value win.
-                    Me.txtTipo_condicion_iibb.SelectedValue = oReader.Item("condicion_iibb")
+                    Me.txtTipo_condicion_iibb.SelectedValue = oReader.Item("TIPO_CONDICION_IIBB")
                     Me.txtNumero_insciibb.Text = oReader.Item("numero_insciibb").ToString
                     Me.txtCalle.Text = oReader.Item("calle").ToString
                     Me.txtNumero_casa.Text = oReader.Item("numero_casa").ToString
