@@ -71,4 +71,24 @@ Public Class CodeKeysTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub La_fecha_de_un_remito_de_talonario_se_escribe_dia_primero()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTCF", cajero)
+            PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 4, 1, 1)")
+            ' The manual pad's date as the user writes it: the 25th of November.
+            Using numero As New GALBERIX.frmMovimientos_ventas_remitos_grabar_dialogo_numero()
+                numero.Show()
+                numero.txtFecha.Text = "25/11/" & Date.Today.Year
+                numero.txtLetra.Text = "X"
+                numero.txtNumero1.Text = "00004"
+                numero.txtNumero2.Text = "00000001"
+                numero.cmdAceptar.PerformClick()
+                Application.DoEvents()
+                Assert.False(numero.CANCELADO, String.Join(" | ", cajero.Mensajes))
+                Assert.Equal(New Date(Date.Today.Year, 11, 25), Date.Parse(numero.txtFecha.Text))
+            End Using
+        End Using
+    End Sub
+
 End Class
