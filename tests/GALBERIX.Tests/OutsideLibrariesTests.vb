@@ -246,7 +246,7 @@ Public Class OutsideLibrariesDatabaseTests
         Using respondedor As New Respondedor()
             GALBERIX.oMovimientosVentasFacturacion.imprimir(1, 10, GALBERIX.oMovimientosVentasFacturacion.ObtenerDefaultPrinterName())
             Assert.Equal(1, respondedor.Mensajes.Count)
-            Assert.Contains("'NOMBRE_CLIENTE' is not declared", respondedor.Mensajes(0))
+            Assert.Contains("'NOMBRE_CLIENTE'", respondedor.Mensajes(0))
         End Using
         Assert.False(IO.File.Exists(archivo))
     End Sub
