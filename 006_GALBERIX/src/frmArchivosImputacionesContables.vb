@@ -60,6 +60,7 @@ Public Class frmArchivosImputacionesContables
                     ds.VENTAS.AddVENTASRow(drNewRow)
 
                 End While
+                reader.Close()
                 bsVentas.DataSource = ds.VENTAS
                 ' Sorting by TIPO fixes the display order whatever order the query returns. It
                 ' also gives the Find on TIPO used when saving a sorted column to search.
@@ -83,6 +84,7 @@ Public Class frmArchivosImputacionesContables
                     ds.COMPRAS.AddCOMPRASRow(drNewRow)
 
                 End While
+                reader.Close()
                 bsCompras.DataSource = ds.COMPRAS
                 bsCompras.Sort = "TIPO"
                 dgCompras.AutoGenerateColumns = False
@@ -104,6 +106,7 @@ Public Class frmArchivosImputacionesContables
                     ds.RECIBOS.AddRECIBOSRow(drNewRow)
 
                 End While
+                reader.Close()
                 bsRecibos.DataSource = ds.RECIBOS
                 bsRecibos.Sort = "TIPO"
                 dgRecibos.AutoGenerateColumns = False
@@ -123,6 +126,7 @@ Public Class frmArchivosImputacionesContables
                     ds.ORDENES_PAGO.AddORDENES_PAGORow(drNewRow)
 
                 End While
+                reader.Close()
                 bsOrdenesPago.DataSource = ds.ORDENES_PAGO
                 bsOrdenesPago.Sort = "TIPO"
                 dgOrdenes_pago.AutoGenerateColumns = False
@@ -142,6 +146,7 @@ Public Class frmArchivosImputacionesContables
                     ds.VALES_COMPRAS.AddVALES_COMPRASRow(drNewRow)
 
                 End While
+                reader.Close()
                 bsValesCompra.DataSource = ds.VALES_COMPRAS
                 bsValesCompra.Sort = "TIPO"
                 dgValesCompra.AutoGenerateColumns = False
@@ -161,6 +166,7 @@ Public Class frmArchivosImputacionesContables
                     ds.IMPUESTOS.AddIMPUESTOSRow(drNewRow)
 
                 End While
+                reader.Close()
                 bsImpuestos.DataSource = ds.IMPUESTOS
                 bsImpuestos.Sort = "TIPO"
                 dgImpuestos.AutoGenerateColumns = False

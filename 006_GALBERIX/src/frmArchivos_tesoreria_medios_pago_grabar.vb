@@ -175,6 +175,7 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
           Select Case CType(txtTipo_medio_pago.SelectedValue, mTiposGeneral.TiposMedioPagoENUM)
 
             Case mTiposGeneral.TiposMedioPagoENUM.VINCULACION_ARCHIVOS_IIBB_PRACTICADAS
+              drMedio_pago.Close()
               Using cmdSQL2 As New SqlCommand("SELECT * FROM TABLA_MEDIOS_PAGO_RETENCION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", SQLConnectionLocal)
 
                 cmdSQL2.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)

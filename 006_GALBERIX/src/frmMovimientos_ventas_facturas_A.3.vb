@@ -87,6 +87,8 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                 drCbtesAsoc.FECHA = CDate(dr("FECHA"))
 
                 dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Rows.Add(drCbtesAsoc)
+                Dim importe_descuento As Decimal = CDec(dr("IMPORTE_DESCUENTO"))
+                dr.Close()
 
                 Using da As New SqlDataAdapter("SELECT * FROM VENTAS_FACTURAS_ITEMS " &
                                                "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", cnn)
@@ -170,7 +172,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
                 ' The invoice stores the discount as an amount, so it is converted to a percentage
                 ' of the line total. For example, 50 over lines totalling 1000 gives 5.00.
-                txtPorcentaje_descuento.Text = Format(CDec(dr("IMPORTE_DESCUENTO")) / total * 100, "###,###,##0.00")
+                txtPorcentaje_descuento.Text = Format(importe_descuento / total * 100, "###,###,##0.00")
 
                 Using daImpuestos As New SqlDataAdapter("SELECT * 
                                             FROM VENTAS_FACTURAS_IMPUESTOS 
@@ -320,6 +322,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                 ' The quote stores the discount as a percentage, so it is shown directly with two
                 ' decimals.
                 txtPorcentaje_descuento.Text = Format(CDec(dr("PORCENTAJE_DESCUENTO")), "###,###,##0.00")
+                dr.Close()
                 ' ORDER BY RENGLON keeps the new line numbers in the quote's line order.
                 Using da As New SqlDataAdapter("SELECT * FROM VENTAS_PRESUPUESTOS_ITEMS " &
                                                "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO " &
@@ -475,6 +478,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                 txtTipo_condicion_venta.SelectedValue = dr("CONDICION_VENTA")
                 ' As with quotes, the order stores a discount percentage that is shown directly.
                 txtPorcentaje_descuento.Text = Format(CDec(dr("PORCENTAJE_DESCUENTO")), "###,###,##0.00")
+                dr.Close()
 
                 Using da As New SqlDataAdapter("SELECT * FROM VENTAS_PEDIDOS_ITEMS " &
                                                "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", cnn)

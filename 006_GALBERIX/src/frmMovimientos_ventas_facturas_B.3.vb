@@ -378,6 +378,8 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                 NUEVO_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOSRow.FECHA = DR("FECHA")
 
                 dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Rows.Add(NUEVO_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOSRow)
+                Dim IMPORTE_DESCUENTO_FACTURA As Decimal = CDec(DR("IMPORTE_DESCUENTO"))
+                DR.Close()
 
                 '-------------------------------------------------------------------------
                 'carga los ítems de la factura de la nota de crédito a emitir
@@ -467,7 +469,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                 '--------------------------------
                 'carga el porcentaje de descuento
                 '--------------------------------
-                txtPorcentaje_descuento.Text = Format(CDec(DR("IMPORTE_DESCUENTO")) / IMPORTE_TOTAL_FACTURA * 100, "###,###,##0.00")
+                txtPorcentaje_descuento.Text = Format(IMPORTE_DESCUENTO_FACTURA / IMPORTE_TOTAL_FACTURA * 100, "###,###,##0.00")
 
                 '--------------------------------------
                 'se cargan los impuestos de la factura

@@ -27,8 +27,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                 cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@NUMERO_LOCAL", 0)  'local Central
                 cm.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO_PRESUPUESTO)
-                ' This reader stays open while the item and tax adapters below run on the same
-                ' connection, so the connection string must allow multiple active result sets.
+                ' Closed once read: the item and tax adapters below run on the same connection.
                 Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader
                 dr.Read()
 
@@ -62,6 +61,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
 
                 'selecciona porcentaje de descuento
                 txtPorcentaje_descuento.Text = Format(CDec(dr.Item("PORCENTAJE_DESCUENTO")), "###,###,##0.00")
+                dr.Close()
 
                 'carga items
                 Using da As New SqlClient.SqlDataAdapter("SELECT * FROM VENTAS_PRESUPUESTOS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO ORDER BY RENGLON", cn)

@@ -121,6 +121,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
                 ' Example: a discount of 5 is shown as 5.00.
                 txtPorcentaje_descuento.Text = Format(CDec(drOrigen("PORCENTAJE_DESCUENTO")), "###,###,##0.00")
+                drOrigen.Close()
 
                 Using dbOrigen_items As New SqlClient.SqlDataAdapter("SELECT * FROM VENTAS_PEDIDOS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", DBOrigen)
                     dbOrigen_items.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)

@@ -260,6 +260,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
                 NewComprobantes_asociadosRow.CUIT = oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT)
                 NewComprobantes_asociadosRow.FECHA = dr.Item("FECHA")
                 dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Rows.Add(NewComprobantes_asociadosRow)
+                dr.Close()
 
                 'Recorremos la factura original para replicar sus items en la nota de credito
                 Using da As New SqlDataAdapter("SELECT * FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", cnSQLServer)
@@ -323,9 +324,6 @@ Partial Public Class frmMovimientos_ventas_facturas_C
                     ' invoice's RENGLON values.
                     daRemitos.Fill(dsVENTAS_FACTURAS.VENTAS_FACTURAS_REMITOS)
                 End Using
-
-                ' The reader is closed only after both adapters have finished with the connection.
-                dr.Close()
             End Using
         End Using
 

@@ -51,12 +51,14 @@ Public Class frmMovimientos_ventas_facturas_dialogo_factura_remitos
                 Using oComando As New SqlClient.SqlCommand(SSQL_1, oConexion)
                     oComando.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     oComando.Parameters.AddWithValue("@REGISTRO", rVENTAS_FACTURAS_REMITOS.REGISTRO_REMITO)
-                    ' Both readers stay open together on one connection, so the connection string
-                    ' must enable multiple active result sets.
                     Dim rdVENTAS_REMITOS As SqlClient.SqlDataReader = oComando.ExecuteReader
                     ' Read's result is not checked. If no remito matches, reading FECHA below
                     ' throws InvalidOperationException.
                     rdVENTAS_REMITOS.Read()
+                    rDATAGRID.FECHA = CDate(rdVENTAS_REMITOS("FECHA"))
+                    rDATAGRID.NUMERO1 = CInt(rdVENTAS_REMITOS("NUMERO1"))
+                    rDATAGRID.NUMERO2 = CInt(rdVENTAS_REMITOS("NUMERO2"))
+                    rdVENTAS_REMITOS.Close()
 
                     Dim SSQL_2 As String = "SELECT * " &
                                            "FROM VENTAS_REMITOS_ITEMS " &
@@ -73,9 +75,6 @@ Public Class frmMovimientos_ventas_facturas_dialogo_factura_remitos
                         rDATAGRID.NUMERO_LOCAL_REMITO = rVENTAS_FACTURAS_REMITOS.NUMERO_LOCAL_REMITO
                         rDATAGRID.REGISTRO_REMITO = rVENTAS_FACTURAS_REMITOS.REGISTRO_REMITO
                         rDATAGRID.RENGLON_REMITO = rVENTAS_FACTURAS_REMITOS.RENGLON_REMITO
-                        rDATAGRID.FECHA = CDate(rdVENTAS_REMITOS("FECHA"))
-                        rDATAGRID.NUMERO1 = CInt(rdVENTAS_REMITOS("NUMERO1"))
-                        rDATAGRID.NUMERO2 = CInt(rdVENTAS_REMITOS("NUMERO2"))
 
                         rDATAGRID.CODIGO = rdVENTAS_REMITOS_ITEMS("codigo").ToString
                         rDATAGRID.DESCRIPCION = rdVENTAS_REMITOS_ITEMS("descripcion").ToString
@@ -89,11 +88,6 @@ Public Class frmMovimientos_ventas_facturas_dialogo_factura_remitos
 
                         rdVENTAS_REMITOS_ITEMS.Close()
                     End Using
-
-
-                    ' Both readers must be closed before the next line runs ExecuteReader on this
-                    ' connection.
-                    rdVENTAS_REMITOS.Close()
                 End Using
             Next
         End Using

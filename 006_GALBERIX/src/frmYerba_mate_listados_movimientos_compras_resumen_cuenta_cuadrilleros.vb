@@ -218,6 +218,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
                 Else
                     importe_saldo_inicial = 0
                 End If
+                Data.Close()
 
             End Using
 

@@ -245,6 +245,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                 Else
                     dImporte_debe_anterior = 0
                 End If
+                oDatareader1.Close()
             End Using
 
             Dim consultaFacturas As String = "SELECT SUM(IMPORTE_TOTAL)" & _
@@ -266,6 +267,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                 Else
                     dImporte_haber_anterior = 0
                 End If
+                oDatareader1.Close()
             End Using
 
             ' For producer-issued invoices, only taxes, perceptions and VAT on account count
@@ -290,6 +292,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                 Else
                     dImporte_adelantos_anterior = 0
                 End If
+                oDatareader1.Close()
             End Using
 
             Dim consulta_OP_FACTURAS_sum As String = "SELECT SUM(IMPORTE_FACTURAS + IMPORTE_PAGO_A_CUENTA - IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA) AS SUM_HABER," & _

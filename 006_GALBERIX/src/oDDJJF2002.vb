@@ -694,6 +694,7 @@ Public Class oDDJJF2002
                 Else
                     total_debitos_fiscales = 0
                 End If
+                drPercep.Close()
 
             End Using
 
@@ -721,6 +722,7 @@ Public Class oDDJJF2002
                 Else
                     total_restitucion_debito_fiscal = 0
                 End If
+                drPercep.Close()
 
             End Using
 
@@ -748,6 +750,7 @@ Public Class oDDJJF2002
                     End If
 
                 End If
+                drPercep.Close()
 
             End Using
 
@@ -772,6 +775,7 @@ Public Class oDDJJF2002
                     End If
 
                 End If
+                drRet.Close()
 
             End Using
 

@@ -82,8 +82,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
     Dim CODIGO_IMPUTACION_TIPOS_COMPROBANTES_A_B_C As String = oTABLA_IMPUTACIONES_CONTABLES_VENTAS.SELECT_CODIGO(mTiposGeneral.TiposImputacionContableVentasENUM.TIPOS_COMPROBANTES_VENTAS_A_B_C)
 
 
-    ' The item adapter further down runs on this connection while oDR_VF is still open. SqlClient
-    ' allows this only when the connection has multiple active result sets enabled.
+    ' The item adapter further down runs on this connection, so oDR_VF is closed once read.
     Using oSqlC As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
       oSqlC.Open()
       ' The WHERE conditions here and in the item query below must select the same invoices. If
@@ -111,6 +110,8 @@ Public Class oListados_contabilidad_archivos_asientos_xml
           Dim IMPORTE_IMPUESTOS_INTERNOS As Decimal = CDec(oDR_VF("IMPORTE_IMPUESTOS_INTERNOS"))
           Dim IMPORTE_IMPUESTO_ICLYGN As Decimal = CDec(oDR_VF("IMPORTE_IMPUESTO_ICLYGN"))
           Dim IMPORTE_TASA_FORESTAL As Decimal = CDec(oDR_VF("IMPORTE_TASA_FORESTAL"))
+          Dim IMPORTE_IMPUESTO_TH As Decimal = CDec(oDR_VF("IMPORTE_IMPUESTO_TH"))
+          oDR_VF.Close()
           ' Built up from the item rows below, not from the invoice header totals.
           Dim IMPORTE_DESCUENTO As Decimal
           IMPORTE_DESCUENTO = 0
@@ -496,7 +497,6 @@ Public Class oListados_contabilidad_archivos_asientos_xml
           End If
 
           'IMPUESTOS TH
-          Dim IMPORTE_IMPUESTO_TH As Decimal = CDec(oDR_VF("IMPORTE_IMPUESTO_TH"))
           If IMPORTE_IMPUESTO_TH <> 0 Then
             Dim CODIGO As String = CODIGO_IMPUTACION_IMPUESTO_TH ' 11
             If CODIGO = "" Then
@@ -688,6 +688,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
           Dim IMPORTE_PERCEPCION_MUNICIPAL As Decimal = CDec(oDR_C("IMPORTE_PERCEPCION_MUNICIPAL"))
           Dim IMPORTE_PAGO_A_CUENTA_IVA As Decimal = CDec(oDR_C("IMPORTE_PAGO_A_CUENTA_IVA"))
           Dim IMPORTE_OTROS_TRIBUTOS As Decimal = CDec(oDR_C("IMPORTE_OTROS_TRIBUTOS"))
+          oDR_C.Close()
 
           Dim RENGLON As Integer
           Dim ASIENTOS2 As DataSetListados_contabilidad_imputaciones.ASIENTOS2Row
@@ -761,8 +762,6 @@ Public Class oListados_contabilidad_archivos_asientos_xml
             oSqlCmC.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
             oSqlCmC.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO), 1))
             oSqlCmC.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO) + 1, 0))
-            ' This Fill runs while oDR_C is open on the same connection, which again needs
-            ' multiple active result sets.
             oSqlCmC.Fill(dtC)
             '*****************************************************************************************************************************************************************
             For Each oRowCompras As DataRow In dtC.Rows
@@ -1173,8 +1172,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
                            TIPO_COMPROBANTE = " + CStr(mTiposGeneral.TiposComprobantesComprasENUM.AJUSTES_DE_STOCKS) + " AND 
                            FECHA_CONTABLE >= @FECHA_DESDE AND 
                            FECHA_CONTABLE <= @FECHA_HASTA"
-    ' This connection also serves the item adapter while oDR_C is open, so multiple active result
-    ' sets are needed here as well.
+    ' The item adapter runs while oDR_C is open, so it opens its own connection.
     Using oSqlC As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
       oSqlC.Open()
       Using oSqlC1 As New SqlClient.SqlCommand(SQL, oSqlC)
@@ -1262,7 +1260,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
                   COMPRAS_FACTURAS.FECHA_CONTABLE <= @FECHA_HASTA 
                   GROUP BY 
                   COMPRAS_FACTURAS_ITEMS.TIPO_CONCEPTO,
-                  COMPRAS_FACTURAS_ITEMS.CODIGO", oSqlC)
+                  COMPRAS_FACTURAS_ITEMS.CODIGO", mDB.CADENA_CONEXION_SQLSERVER)
             oSqlCmC.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
             oSqlCmC.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO), 1))
             oSqlCmC.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO) + 1, 0))
@@ -1666,6 +1664,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
           ' The aggregate always returns one row, so this entry is always started, even when the
           ' month has no cash sales.
           Dim IMPORTE_CONTADO As Decimal = CDec(oDR_V("IMPORTE_CONTADO"))
+          oDR_V.Close()
 
           Dim RENGLON As Integer
           Dim ASIENTOS2 As DataSetListados_contabilidad_imputaciones.ASIENTOS2Row
@@ -1831,8 +1830,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
         oSqlCmAOP.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
         oSqlCmAOP.Parameters.AddWithValue("@FECHA_DESDE", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO), 1))
         oSqlCmAOP.Parameters.AddWithValue("@FECHA_HASTA", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO) + 1, 0))
-        ' The adapter inside the loop runs while this reader is open on the same connection, which
-        ' needs multiple active result sets.
+        ' The adapter inside the loop runs while this reader is open, so it opens its own connection.
         Dim oDR_AOP As SqlClient.SqlDataReader = oSqlCmAOP.ExecuteReader
         Do While oDR_AOP.Read
           ' Invoices and other concepts paid both go to the provider line. Example: 800 of
@@ -1964,7 +1962,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
                                                        ORDENES_PAGO.FECHA <= @FECHA_HASTA AND
                                                        ISNULL(ORDENES_PAGO.CODIGO_IMPUTACION, '') = @CODIGO_IMPUTACION
                                                        GROUP BY ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA"
-          Using oSqlCmAOPT As New SqlClient.SqlDataAdapter(SQL_ASIENTOS_TESORERIA, oSqlC)
+          Using oSqlCmAOPT As New SqlClient.SqlDataAdapter(SQL_ASIENTOS_TESORERIA, mDB.CADENA_CONEXION_SQLSERVER)
             oSqlCmAOPT.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
             oSqlCmAOPT.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO), 1))
             oSqlCmAOPT.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO) + 1, 0))
@@ -2066,7 +2064,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
         oSqlCmR.Parameters.AddWithValue("@FECHA_DESDE", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO), 1))
         oSqlCmR.Parameters.AddWithValue("@FECHA_HASTA", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO) + 1, 0))
         Dim oDR_R As SqlClient.SqlDataReader = oSqlCmR.ExecuteReader
-        ' One iteration per code group. The treasury adapter below runs while this reader is open.
+        ' One iteration per code group. The treasury adapter below opens its own connection.
         Do While oDR_R.Read
           Dim RENGLON As Integer
           Dim ASIENTOS2 As DataSetListados_contabilidad_imputaciones.ASIENTOS2Row
@@ -2197,7 +2195,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
                                     RECIBOS.FECHA <= @FECHA_HASTA AND
                                     ISNULL(RECIBOS.CODIGO_IMPUTACION, '') = @CODIGO_IMPUTACION 
                                     GROUP BY ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA"
-          Using oSqlCmRT As New SqlClient.SqlDataAdapter(SQL_ASIENTOS_TESORERIA, oSqlC)
+          Using oSqlCmRT As New SqlClient.SqlDataAdapter(SQL_ASIENTOS_TESORERIA, mDB.CADENA_CONEXION_SQLSERVER)
             oSqlCmRT.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
             oSqlCmRT.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO), 1))
             oSqlCmRT.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO) + 1, 0))
@@ -2289,8 +2287,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
         oSqlCmT.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
         oSqlCmT.Parameters.AddWithValue("@FECHA_DESDE", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO), 1))
         oSqlCmT.Parameters.AddWithValue("@FECHA_HASTA", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO) + 1, 0))
-        ' The adapter inside the loop runs while this reader is open, so multiple active result
-        ' sets are needed here too.
+        ' The adapter inside the loop runs while this reader is open, so it opens its own connection.
         Dim oDR_T As SqlClient.SqlDataReader = oSqlCmT.ExecuteReader
         Do While oDR_T.Read
           Dim RENGLON As Integer
@@ -2360,7 +2357,7 @@ Public Class oListados_contabilidad_archivos_asientos_xml
                                     TRANSACCIONES_TESORERIA.FECHA <= @FECHA_HASTA AND
                                     ISNULL(TRANSACCIONES_TESORERIA.CODIGO_IMPUTACION, '') = @CODIGO_IMPUTACION 
                                     GROUP BY ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA"
-          Using oSqlCmRT As New SqlClient.SqlDataAdapter(SQL_ASIENTOS_TESORERIA, oSqlC)
+          Using oSqlCmRT As New SqlClient.SqlDataAdapter(SQL_ASIENTOS_TESORERIA, mDB.CADENA_CONEXION_SQLSERVER)
             oSqlCmRT.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
             oSqlCmRT.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO), 1))
             oSqlCmRT.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", DateSerial(GetAnioPeriodo(PERIODO), GetMesPeriodo(PERIODO) + 1, 0))

@@ -170,6 +170,7 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
                             End If
                         End If
                     End If
+                    readerIva21.Close()
                 End Using
                 Using ComandoIvaTasa105 As New SqlClient.SqlCommand("SELECT SUM(IMPORTE_IVA) FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND NUMERO_LOCAL = " & numero_local & " AND REGISTRO = " & registro & " AND TIPO_PORCENTAJE_IVA = " & mTiposGeneral.TiposPorcentajeIvaENUM.IVA_105, conexion)
                     Dim readerIva105 As SqlClient.SqlDataReader
@@ -188,6 +189,7 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
                             End If
                         End If
                     End If
+                    readerIva105.Close()
 
                 End Using
                 Using ComandoIvaTasa27 As New SqlClient.SqlCommand("SELECT SUM(IMPORTE_IVA) FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND NUMERO_LOCAL = " & numero_local & " AND REGISTRO = " & registro & " AND TIPO_PORCENTAJE_IVA = " & mTiposGeneral.TiposPorcentajeIvaENUM.IVA_27, conexion)
@@ -207,6 +209,7 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
                             End If
                         End If
                     End If
+                    readerIva27.Close()
                 End Using
             End If
 
@@ -657,11 +660,11 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
                 ''DET_ORIG_CBTE
                 Dim NombreArchivoDET_ORIG_CBTE As String
                 NombreArchivoDET_ORIG_CBTE = "DET_ORIG_CBTE_" & Format(ReaderSELECT_VENTAS_FACTURAS.Item("fecha"), "yyyyMM")
+                ReaderSELECT_VENTAS_FACTURAS.Close()
 
                 Dim sw_DET_ORIG_CBTE As New System.IO.StreamWriter(Carpeta & "\" & NombreArchivoDET_ORIG_CBTE, False, System.Text.Encoding.ASCII)
 
                 Using ComandoSELECT_VENTAS_FACTURAS_ITEMS As New SqlClient.SqlCommand("SELECT * FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND NUMERO_LOCAL = " & numero_local & " AND REGISTRO = " & registro, conexion)
-                    ' This reader runs on conexion while the invoice reader is still open.
                     Dim reader_SELECT_VENTAS_FACTURAS_ITEMS As SqlClient.SqlDataReader
                     reader_SELECT_VENTAS_FACTURAS_ITEMS = ComandoSELECT_VENTAS_FACTURAS_ITEMS.ExecuteReader
 
