@@ -1082,7 +1082,7 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             MyBase.Columns.Add(Me.columnREGISTRO)
             Me.columnSUBTOTAL = New Global.System.Data.DataColumn("SUBTOTAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSUBTOTAL)
-            Me.columnTIPO_ALICUOTA_IVA = New Global.System.Data.DataColumn("TIPO_ALICUOTA_IVA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_ALICUOTA_IVA = New Global.System.Data.DataColumn("TIPO_ALICUOTA_IVA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_ALICUOTA_IVA)
             Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_COMPROBANTE)
@@ -1291,15 +1291,15 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             End Set
         End Property
 
-        Public Property TIPO_ALICUOTA_IVA() As Integer
+        Public Property TIPO_ALICUOTA_IVA() As String
             Get
                 Try
-                    Return CType(Me(Me.tableDETALLE.TIPO_ALICUOTA_IVAColumn), Integer)
+                    Return CType(Me(Me.tableDETALLE.TIPO_ALICUOTA_IVAColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_ALICUOTA_IVA' de la tabla 'DETALLE' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tableDETALLE.TIPO_ALICUOTA_IVAColumn) = value
             End Set
         End Property

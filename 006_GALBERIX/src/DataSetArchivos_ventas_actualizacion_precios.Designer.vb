@@ -37,6 +37,7 @@ Partial Public Class DataSetArchivos_ventas_actualizacion_precios
         Private columnPORCENTAJE_COSTO As Global.System.Data.DataColumn
         Private columnPRECIO_COMPRA As Global.System.Data.DataColumn
         Private columnPRECIO_COSTO As Global.System.Data.DataColumn
+        Private columnPORCENTAJE_MARGEN As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -124,6 +125,7 @@ Partial Public Class DataSetArchivos_ventas_actualizacion_precios
             Me.columnPORCENTAJE_COSTO = MyBase.Columns("PORCENTAJE_COSTO")
             Me.columnPRECIO_COMPRA = MyBase.Columns("PRECIO_COMPRA")
             Me.columnPRECIO_COSTO = MyBase.Columns("PRECIO_COSTO")
+            Me.columnPORCENTAJE_MARGEN = MyBase.Columns("PORCENTAJE_MARGEN")
         End Sub
 
         Public Function FindByCODIGOCODIGO_LISTA_PRECIOS(ByVal CODIGO As String, ByVal CODIGO_LISTA_PRECIOS As Integer) As TABLA_ITEMS_VENTA_PRECIOSRow
@@ -145,6 +147,8 @@ Partial Public Class DataSetArchivos_ventas_actualizacion_precios
             MyBase.Columns.Add(Me.columnPRECIO_COMPRA)
             Me.columnPRECIO_COSTO = New Global.System.Data.DataColumn("PRECIO_COSTO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_COSTO)
+            Me.columnPORCENTAJE_MARGEN = New Global.System.Data.DataColumn("PORCENTAJE_MARGEN", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPORCENTAJE_MARGEN)
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnCODIGO, Me.columnCODIGO_LISTA_PRECIOS}
         End Sub
 

@@ -145,6 +145,7 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_cuenta
             MyBase.Columns.Add(Me.columnIMPORTE_HABER)
             Me.columnIMPORTE_PAGO_A_CUENTA = New Global.System.Data.DataColumn("IMPORTE_PAGO_A_CUENTA", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_PAGO_A_CUENTA)
+            Me.columnIMPORTE_PAGO_A_CUENTA.DefaultValue = CType(0D, Decimal)
             Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
             Me.columnRENGLON = New Global.System.Data.DataColumn("RENGLON", GetType(Short), Nothing, Global.System.Data.MappingType.Element)

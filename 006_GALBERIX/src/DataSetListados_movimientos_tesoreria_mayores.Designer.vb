@@ -302,6 +302,9 @@ Partial Public Class DataSetListados_movimientos_tesoreria_mayores
     Partial Public Class CUENTAS_CHECKEDDataTable
         Inherits Global.System.Data.TypedTableBase(Of CUENTAS_CHECKEDRow)
 
+        Private columnCODIGO As Global.System.Data.DataColumn
+        Private columnDESCRIPCION As Global.System.Data.DataColumn
+
 
         Public Sub New()
             MyBase.New()
@@ -340,9 +343,15 @@ Partial Public Class DataSetListados_movimientos_tesoreria_mayores
         End Function
 
         Friend Sub InitVars()
+            Me.columnCODIGO = MyBase.Columns("CODIGO")
+            Me.columnDESCRIPCION = MyBase.Columns("DESCRIPCION")
         End Sub
 
         Private Sub InitClass()
+            Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO)
+            Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

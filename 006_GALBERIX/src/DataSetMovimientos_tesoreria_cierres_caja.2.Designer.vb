@@ -855,7 +855,7 @@ Partial Public Class DataSetMovimientos_tesoreria_cierres_caja
             MyBase.Columns.Add(Me.columnNUMERO_CIERRE_CAJA)
             Me.columnCODIGO_MEDIO_PAGO = New Global.System.Data.DataColumn("CODIGO_MEDIO_PAGO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO_MEDIO_PAGO)
-            Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_COMPROBANTE)
             Me.columnTIPO_MEDIO_PAGO = New Global.System.Data.DataColumn("TIPO_MEDIO_PAGO", GetType(Byte), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_MEDIO_PAGO)
@@ -937,15 +937,15 @@ Partial Public Class DataSetMovimientos_tesoreria_cierres_caja
             End Set
         End Property
 
-        Public Property TIPO_COMPROBANTE() As Short
+        Public Property TIPO_COMPROBANTE() As String
             Get
                 Try
-                    Return CType(Me(Me.tableRESUMEN_ASIENTOS_TESORERIA_IMPUTACIONES.TIPO_COMPROBANTEColumn), Short)
+                    Return CType(Me(Me.tableRESUMEN_ASIENTOS_TESORERIA_IMPUTACIONES.TIPO_COMPROBANTEColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_COMPROBANTE' de la tabla 'RESUMEN_ASIENTOS_TESORERIA_IMPUTACIONES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tableRESUMEN_ASIENTOS_TESORERIA_IMPUTACIONES.TIPO_COMPROBANTEColumn) = value
             End Set
         End Property

@@ -41,6 +41,9 @@ Partial Public Class DataSetMovimientos_ventas_facturas_imprimir_factura_electro
     Partial Public Class COPIAS_VENTAS_FACTURASDataTable
         Inherits Global.System.Data.TypedTableBase(Of COPIAS_VENTAS_FACTURASRow)
 
+        Private columncodigo_barra_mas_digito As Global.System.Data.DataColumn
+        Private columncodigo_barra_codificado As Global.System.Data.DataColumn
+
 
         Public Sub New()
             MyBase.New()
@@ -79,9 +82,15 @@ Partial Public Class DataSetMovimientos_ventas_facturas_imprimir_factura_electro
         End Function
 
         Friend Sub InitVars()
+            Me.columncodigo_barra_mas_digito = MyBase.Columns("codigo_barra_mas_digito")
+            Me.columncodigo_barra_codificado = MyBase.Columns("codigo_barra_codificado")
         End Sub
 
         Private Sub InitClass()
+            Me.columncodigo_barra_mas_digito = New Global.System.Data.DataColumn("codigo_barra_mas_digito", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncodigo_barra_mas_digito)
+            Me.columncodigo_barra_codificado = New Global.System.Data.DataColumn("codigo_barra_codificado", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncodigo_barra_codificado)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -273,6 +273,7 @@ Partial Public Class DataSetMovimientos_ventas_pedidos
             MyBase.Columns.Add(Me.columnDESCRIPCION)
             Me.columnDETALLES = New Global.System.Data.DataColumn("DETALLES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDETALLES)
+            Me.columnDETALLES.DefaultValue = CType("", String)
             Me.columnIMPORTE_BONIFICACION = New Global.System.Data.DataColumn("IMPORTE_BONIFICACION", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_BONIFICACION)
             Me.columnIMPORTE_TOTAL = New Global.System.Data.DataColumn("IMPORTE_TOTAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
