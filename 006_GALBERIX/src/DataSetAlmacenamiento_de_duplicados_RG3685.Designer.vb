@@ -1056,7 +1056,7 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
         Private Sub InitClass()
             Me.columnALICUOTA_IVA = New Global.System.Data.DataColumn("ALICUOTA_IVA", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnALICUOTA_IVA)
-            Me.columnANULADO = New Global.System.Data.DataColumn("ANULADO", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnANULADO = New Global.System.Data.DataColumn("ANULADO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnANULADO)
             Me.columnCANTIDAD = New Global.System.Data.DataColumn("CANTIDAD", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD)
@@ -1122,15 +1122,15 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             End Set
         End Property
 
-        Public Property ANULADO() As Boolean
+        Public Property ANULADO() As String
             Get
                 Try
-                    Return CType(Me(Me.tableDETALLE.ANULADOColumn), Boolean)
+                    Return CType(Me(Me.tableDETALLE.ANULADOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'ANULADO' de la tabla 'DETALLE' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As String)
                 Me(Me.tableDETALLE.ANULADOColumn) = value
             End Set
         End Property
@@ -1455,7 +1455,7 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             MyBase.Columns.Add(Me.columnIMPORTE_PERCEPCION_INGRESOS_BRUTOS)
             Me.columnIMPORTE_PERCEPCION_MUNICIPAL = New Global.System.Data.DataColumn("IMPORTE_PERCEPCION_MUNICIPAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_PERCEPCION_MUNICIPAL)
-            Me.columnJURISDICCION_PERCEPCION_MUNICIPAL = New Global.System.Data.DataColumn("JURISDICCION_PERCEPCION_MUNICIPAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnJURISDICCION_PERCEPCION_MUNICIPAL = New Global.System.Data.DataColumn("JURISDICCION_PERCEPCION_MUNICIPAL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnJURISDICCION_PERCEPCION_MUNICIPAL)
             Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
@@ -1538,15 +1538,15 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             End Set
         End Property
 
-        Public Property JURISDICCION_PERCEPCION_MUNICIPAL() As Decimal
+        Public Property JURISDICCION_PERCEPCION_MUNICIPAL() As String
             Get
                 Try
-                    Return CType(Me(Me.tableOTRAS_PERCEPCIONES.JURISDICCION_PERCEPCION_MUNICIPALColumn), Decimal)
+                    Return CType(Me(Me.tableOTRAS_PERCEPCIONES.JURISDICCION_PERCEPCION_MUNICIPALColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'JURISDICCION_PERCEPCION_MUNICIPAL' de la tabla 'OTRAS_PERCEPCIONES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me(Me.tableOTRAS_PERCEPCIONES.JURISDICCION_PERCEPCION_MUNICIPALColumn) = value
             End Set
         End Property
