@@ -30,6 +30,8 @@ Public Class DataSalesDatabaseTests
                           oTABLA_ITEMS_VENTA.CREATE(trs)
                           oTABLA_ITEMS_VENTA_BULTOS.CREATE(trs)
                           oTABLA_ITEMS_VENTA_PRECIOS.CREATE(trs)
+                          oTABLA_FAMILIAS_ITEMS.CREATE(trs)
+                          oTIPOS_ACTUALIZACION_PRECIOS_VENTA.CREATE(trs)
                           oTABLA_CLIENTES.CREATE(trs)
                           oTABLA_CLIENTES.CREATE_TABLA_CLIENTES_EXCLUSION_IMPUESTOS(trs)
                           oVENTAS_FACTURAS.CREATE(trs)

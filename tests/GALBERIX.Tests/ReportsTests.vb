@@ -28,6 +28,7 @@ Public Class ReportsTests
             oTABLA_CUITS.CREATE(trs)
             oTABLA_CLIENTES.CREATE(trs)
             oVALES_COMPRA.CREATE(trs)
+            oTIPOS_DOCUMENTO.CREATE_TIPOS_DOCUMENTO(trs)
             Using cmd As New SqlCommand("INSERT INTO TABLA_CUITS (REGISTRO, CUIT, NOMBRE) VALUES (1, '20-12345678-6', 'EMPRESA DE PRUEBA SA')", cn, trs)
                 cmd.ExecuteNonQuery()
             End Using
