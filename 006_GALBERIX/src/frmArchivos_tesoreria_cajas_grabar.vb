@@ -71,12 +71,13 @@ Public Class frmArchivos_tesoreria_cajas_grabar
                     End If
                 End Using
             End If
-            Dim sql As String = If(nuevo, "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@REGISTRO_CUIT, @CLAVE, @DESCRIPCION)",
+            Dim sql As String = If(nuevo, "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_LOCAL) VALUES (@REGISTRO_CUIT, @CLAVE, @DESCRIPCION, @NUMERO_LOCAL)",
                                          "UPDATE TABLA_CAJAS SET DESCRIPCION = @DESCRIPCION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @CLAVE")
             Using cmd As New SqlCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 cmd.Parameters.AddWithValue("@CLAVE", clave)
                 cmd.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text.Trim)
+                cmd.Parameters.AddWithValue("@NUMERO_LOCAL", mDB.P_NUMERO_LOCAL)
                 cmd.ExecuteNonQuery()
             End Using
         End Using

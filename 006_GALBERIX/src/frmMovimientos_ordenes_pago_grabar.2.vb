@@ -18,6 +18,38 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
 
     Private Sub frmMovimientos_ordenes_pago_grabar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
+        ' The grids show the order's tables, as the crews' payment order screen binds its own.
+        bsCOMPRAS_FACTURAS.DataSource = dsMovimientos_ordenes_pago.COMPRAS_FACTURAS
+        dgCOMPRAS_FACTURAS.AutoGenerateColumns = False
+        dgCOMPRAS_FACTURAS.DataSource = bsCOMPRAS_FACTURAS
+        bsORDENES_PAGO_OTROS_CONCEPTOS.DataSource = dsMovimientos_ordenes_pago.ORDENES_PAGO_OTROS_CONCEPTOS
+        dgORDENES_PAGO_OTROS_CONCEPTOS.AutoGenerateColumns = False
+        dgORDENES_PAGO_OTROS_CONCEPTOS.DataSource = bsORDENES_PAGO_OTROS_CONCEPTOS
+        bsORDENES_PAGO_IMPUTACION_PAGOS_A_CUENTA.DataSource = dsMovimientos_ordenes_pago.ORDENES_PAGO_IMPUTACION_PAGOS_A_CUENTA
+        dgORDENES_PAGO_IMPUTACION_PAGOS_A_CUENTA.AutoGenerateColumns = False
+        dgORDENES_PAGO_IMPUTACION_PAGOS_A_CUENTA.DataSource = bsORDENES_PAGO_IMPUTACION_PAGOS_A_CUENTA
+
+        ' combo tipo documento
+        Using da As New SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_DOCUMENTO ORDER BY TIPO", CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Dim dt As New DataTable
+            da.Fill(dt)
+            txtTipo_documento.DataSource = dt
+            txtTipo_documento.ValueMember = "TIPO"
+            txtTipo_documento.DisplayMember = "DESCRIPCION"
+            txtTipo_documento.SelectedIndex = -1
+        End Using
+
+        ' combo provincia, with a blank row so that the province can be left unset
+        Using da As New SqlDataAdapter("SELECT CODIGO, NOMBRE FROM TIPOS_PROVINCIA ORDER BY NOMBRE", CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Dim dt As New DataTable
+            da.Fill(dt)
+            dt.Rows.InsertAt(dt.NewRow(), 0)
+            txtCodigo_provincia.DataSource = dt
+            txtCodigo_provincia.ValueMember = "CODIGO"
+            txtCodigo_provincia.DisplayMember = "NOMBRE"
+            txtCodigo_provincia.SelectedIndex = 0
+        End Using
+
         ' These are the defaults for a new order. Loading a saved record below overwrites them.
         FECHA = Date.Today
         IMPORTE_PAGO_A_CUENTA_IMPUTADO = 0

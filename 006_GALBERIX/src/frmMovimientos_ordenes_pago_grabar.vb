@@ -31,11 +31,7 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
     Public PARAMETRO_NUMERO_CAJA As Short
     Private numero_proveedor_mostrado As Integer
 
-    ''' <summary>
-    ''' The data sets declared here are Nothing until they are instantiated, and any access before
-    ''' that raises NullReferenceException.
-    ''' </summary>
-    Private dsASIENTOS_TESORERIA As DataSetASIENTOS_TESORERIA
+    Private dsASIENTOS_TESORERIA As New DataSetASIENTOS_TESORERIA
 
     ''' <summary>
     ''' One field is kept per withholding kind the order may apply, so each computed withholding
@@ -46,16 +42,12 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
     Private RetencionPracticadaSUSS As mTiposGeneral.TRetencionPracticadaSUSS
     Private RetencionPracticadaINYM As mTiposGeneral.TRetencionPracticadaINYM
 
-    Private dsMovimientos_ordenes_pago As DataSetMovimientos_tesoreria_ordenes_pago
+    Private dsMovimientos_ordenes_pago As New DataSetMovimientos_tesoreria_ordenes_pago
 
-    ''' <summary>
-    ''' The binding sources are also Nothing until created, so binding a grid to one beforehand
-    ''' fails the same way.
-    ''' </summary>
-    Private bsCOMPRAS_FACTURAS As BindingSource
+    Private bsCOMPRAS_FACTURAS As New BindingSource
     Private bsVENDEDOR_VENTAS_FACTURAS As BindingSource
-    Private bsORDENES_PAGO_OTROS_CONCEPTOS As BindingSource
-    Private bsORDENES_PAGO_IMPUTACION_PAGOS_A_CUENTA As BindingSource
+    Private bsORDENES_PAGO_OTROS_CONCEPTOS As New BindingSource
+    Private bsORDENES_PAGO_IMPUTACION_PAGOS_A_CUENTA As New BindingSource
 
     Private renglon_otros_conceptos As Integer
     ''' <summary>
@@ -67,7 +59,7 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
 
     'pagos imputados a cta cte
     Private IMPORTE_PAGO_A_CUENTA_IMPUTADO As Decimal
-    Private dsORDENES_PAGO As DataSetORDENES_PAGO
+    Private dsORDENES_PAGO As New DataSetORDENES_PAGO
 
     Private nombre_modulo As String
 

@@ -2,7 +2,8 @@ Imports Fenix_Datos_GT
 
 ''' <summary>
 ''' Price check for customers: a product code or bar code is read and its description and the
-''' price of the company's ticket price list are shown in large type. ESC closes.
+''' final price of the company's ticket price list (with the item's taxes, as the point of sale
+''' charges it) are shown in large type. ESC closes.
 ''' </summary>
 Public Class frmTerminalConsultaPrecios
 
@@ -39,7 +40,9 @@ Public Class frmTerminalConsultaPrecios
             Dim lista As Integer = oTABLA_CUITS.SELECT_CODIGO_LISTA_PRECIOS_TIQUES(mDB.REGISTRO_CUIT)
             txtDescripcion.Text = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(codigo)
             If oTABLA_ITEMS_VENTA_PRECIOS.EXISTE(codigo, lista) Then
-                txtPrecio.Text = "$ " & Format(oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(codigo, lista), "#,##0.00")
+                txtPrecio.Text = "$ " & Format(Module2.Redondeo(mDB.CALCULA_PRECIO_FINAL(oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(codigo, lista), oTIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(oTABLA_ITEMS_VENTA.SELECT_TIPO_PORCENTAJE_IVA(codigo)),
+                                                                               oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(codigo), oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(codigo),
+                                                                               oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(codigo), oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(codigo)), 2), "#,##0.00")
             Else
                 txtMensaje.Text = "El producto no tiene precio en la lista " & lista & "."
             End If

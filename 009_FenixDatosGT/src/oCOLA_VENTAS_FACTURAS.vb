@@ -20,7 +20,11 @@ Public Class oCOLA_VENTAS_FACTURAS
         End Get
     End Property
 
-    ''' <summary>Queues a voucher with its lines, taxes and links, in the shape of oVENTAS_FACTURAS.INSERT; returns its register in the queue.</summary>
+    ''' <summary>
+    ''' Queues a voucher with its lines, taxes and links, in the shape of oVENTAS_FACTURAS.INSERT; returns its
+    ''' register in the queue. The payments of dataset_tesoreria, with the IVA retention, are queued as its
+    ''' entry in COLA_ASIENTOS_TESORERIA (movement TABLA_COLA_FACTURAS), which the voucher takes when issued.
+    ''' </summary>
     Public Shared Function INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal tipo_regimen As Integer, ByVal tipo_forma_emision As Integer, ByVal fecha As Date, ByVal tipo_comprobante As Short, ByVal letra As String,
                                   ByVal numero1 As Integer, ByVal numero2 As Integer, ByVal numero2_hasta As Integer, ByVal numero_cliente As Integer, ByVal condicion_iva As Integer, ByVal tipo_documento As Integer,
                                   ByVal numero_documento As String, ByVal nombre As String, ByVal calle As String, ByVal numero_casa As String, ByVal piso As String, ByVal dpto As String, ByVal localidad As String,
@@ -40,7 +44,14 @@ Public Class oCOLA_VENTAS_FACTURAS
                                   Optional ByVal tipo_cobranza_factura_credito As Integer = 0, Optional ByVal incobrable As Boolean = False, Optional ByVal dataset_factura As DataSetVENTAS_FACTURAS = Nothing,
                                   Optional ByVal dataset_otro As DataSet = Nothing, Optional ByVal dataset_tesoreria As DataSet = Nothing, Optional ByVal retencion_iva As mTiposGeneral.TRetencionSufridaIVA = Nothing,
                                   Optional ByVal otro As Object = Nothing, Optional ByVal version As String = "") As Integer
-        Return oVENTAS_FACTURAS.INSERTAR("COLA_", trs, tipo_regimen, tipo_forma_emision, fecha, tipo_comprobante, letra, numero1, numero2, numero2_hasta, numero_cliente, condicion_iva, tipo_documento, numero_documento, nombre, calle, numero_casa, piso, dpto, localidad, cp, codigo_provincia, pais, condicion_venta, tipo_concepto, fecha_desde, fecha_hasta, fecha_vence, porcentaje_descuento, importe_descuento, importe_gravado, importe_exento, importe_no_gravado, importe_iva, importe_impuestos_internos, importe_impuesto_iclygn, importe_impuesto_th, importe_percepcion_iva_no_categorizado, importe_percepcion_iva, importe_percepcion_iibb, importe_percepcion_municipal, importe_tasa_forestal, importe_otros_tributos, importe_total, importe_contado, redondeo_contable, redondeo_fiscal, descripcion, numero_vendedor, tipo_control_entrega, numero_almacen, numero_caei, fecha_vence_caei, importe_pagado, importe_otros_creditos, numero_caja, numero_cierre_caja, numero_local_factura, registro_factura, registro_presupuesto, codigo_estado, tipo_evento_electronico, registro_primer_ejemplar, numero_unidad_negocio, numero_establecimiento, tipo_moneda, cotizacion_moneda, tipo_cobranza_factura_credito, incobrable, dataset_factura, dataset_otro, dataset_tesoreria, retencion_iva, otro, version)
+        Dim registro As Integer = oVENTAS_FACTURAS.INSERTAR("COLA_", trs, tipo_regimen, tipo_forma_emision, fecha, tipo_comprobante, letra, numero1, numero2, numero2_hasta, numero_cliente, condicion_iva, tipo_documento, numero_documento, nombre, calle, numero_casa, piso, dpto, localidad, cp, codigo_provincia, pais, condicion_venta, tipo_concepto, fecha_desde, fecha_hasta, fecha_vence, porcentaje_descuento, importe_descuento, importe_gravado, importe_exento, importe_no_gravado, importe_iva, importe_impuestos_internos, importe_impuesto_iclygn, importe_impuesto_th, importe_percepcion_iva_no_categorizado, importe_percepcion_iva, importe_percepcion_iibb, importe_percepcion_municipal, importe_tasa_forestal, importe_otros_tributos, importe_total, importe_contado, redondeo_contable, redondeo_fiscal, descripcion, numero_vendedor, tipo_control_entrega, numero_almacen, numero_caei, fecha_vence_caei, importe_pagado, importe_otros_creditos, numero_caja, numero_cierre_caja, numero_local_factura, registro_factura, registro_presupuesto, codigo_estado, tipo_evento_electronico, registro_primer_ejemplar, numero_unidad_negocio, numero_establecimiento, tipo_moneda, cotizacion_moneda, tipo_cobranza_factura_credito, incobrable, dataset_factura, dataset_otro, dataset_tesoreria, retencion_iva, otro, version)
+        Dim tesoreria = TryCast(dataset_tesoreria, DataSetASIENTOS_TESORERIA)
+        If tesoreria IsNot Nothing AndAlso tesoreria.ASIENTOS_TESORERIA_IMPUTACIONES.Count > 0 Then
+            Dim asiento As Integer = oASIENTOS_TESORERIA.INSERT(trs, mTiposGeneral.TiposMovimientosTesoreriaENUM.TABLA_COLA_FACTURAS, CByte(P_NUMERO_LOCAL), registro, tipo_comprobante, fecha, oTIPOS_COMPROBANTE.SELECT_DESCRIPCION_CORTA(tipo_comprobante), letra, numero1, numero2, numero_cliente, Integer.MinValue, CShort(tipo_documento), numero_documento, nombre, descripcion, importe_pagado, CShort(tipo_moneda), cotizacion_moneda, CShort(numero_caja), numero_cierre_caja, tesoreria, retencion_iva)
+            oVENTAS_FACTURAS.COPIAR_ASIENTO(trs, "", "COLA_", P_NUMERO_LOCAL, asiento, P_NUMERO_LOCAL, mTiposGeneral.TiposMovimientosTesoreriaENUM.TABLA_COLA_FACTURAS, registro)
+            oASIENTOS_TESORERIA.DELETE(trs, CByte(P_NUMERO_LOCAL), asiento)
+        End If
+        Return registro
     End Function
 
     ''' <summary>Queues a draft as voucher numero_comprobante of point of sale punto_venta (see oVENTAS_FACTURAS.INSERT_FROM_BORRADOR_VENTAS_FACTURAS); returns its register in the queue.</summary>

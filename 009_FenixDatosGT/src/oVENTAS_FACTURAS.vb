@@ -855,7 +855,8 @@ Public Class oVENTAS_FACTURAS
     ''' <summary>
     ''' Copies a voucher held in prefijo & VENTAS_FACTURAS (queue or draft) and its child rows into
     ''' VENTAS_FACTURAS with the next register of numero_local_destino; the columns both tables have
-    ''' are copied. A CAE given replaces the stored one.
+    ''' are copied. A CAE given replaces the stored one. A queued voucher's payments (its entry in
+    ''' COLA_ASIENTOS_TESORERIA) become the voucher's treasury entry.
     ''' </summary>
     Friend Shared Function COPIAR_DESDE(ByVal trs As SqlClient.SqlTransaction, ByVal prefijo As String, ByVal prefijo_destino As String, ByVal numero_local_origen As Integer, ByVal registro_origen As Integer, ByVal numero_local_destino As Integer,
                                          ByVal numero_caei As String, ByVal fecha_vence_caei As Object, ByVal version As String) As Integer
@@ -876,11 +877,40 @@ Public Class oVENTAS_FACTURAS
                      " FROM " & tabla_origen & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
                      "@NUMERO_LOCAL_NUEVO", numero_local_destino, "@REGISTRO_NUEVO", registro, "@NUMERO_LOCAL", numero_local_origen, "@REGISTRO", registro_origen)
         Next
+        If prefijo = "COLA_" AndAlso EXISTE_TABLA(trs, "COLA_ASIENTOS_TESORERIA") Then
+            Dim asiento As Object = ESCALAR_VENTAS("SELECT MAX(REGISTRO) FROM COLA_ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_MOVIMIENTO = @TIPO AND NUMERO_LOCAL_MOVIMIENTO = @NUMERO_LOCAL AND REGISTRO_MOVIMIENTO = @REGISTRO", trs,
+                                                "@TIPO", CByte(mTiposGeneral.TiposMovimientosTesoreriaENUM.TABLA_COLA_FACTURAS), "@NUMERO_LOCAL", numero_local_origen, "@REGISTRO", registro_origen)
+            If asiento IsNot Nothing Then COPIAR_ASIENTO(trs, "COLA_", prefijo_destino, numero_local_origen, CInt(asiento), numero_local_destino, mTiposGeneral.TiposMovimientosTesoreriaENUM.VENTAS_FACTURAS, registro)
+        End If
         If numero_caei IsNot Nothing Then
             EJECUTAR_VENTAS(trs, "UPDATE " & prefijo_destino & "VENTAS_FACTURAS SET NUMERO_CAEI = @CAE, FECHA_VENCE_CAEI = @VENCE, VER = @VER, F_ALTA = @F, F_MODI = @F WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
                      "@CAE", numero_caei, "@VENCE", If(TypeOf fecha_vence_caei Is Date, FECHA_O_NULO(CDate(fecha_vence_caei)), Nothing), "@VER", If(version, ""), "@F", Date.Now,
                      "@NUMERO_LOCAL", numero_local_destino, "@REGISTRO", registro)
         End If
+        Return registro
+    End Function
+
+    ''' <summary>Tables of a treasury entry that the invoice queue keeps under the prefix COLA_.</summary>
+    Friend Shared ReadOnly TABLAS_ASIENTO As String() = {"ASIENTOS_TESORERIA", "ASIENTOS_TESORERIA_IMPUTACIONES", "ASIENTOS_TESORERIA_CHEQUES_TERCEROS", "ASIENTOS_TESORERIA_TARJETAS_DEBITO", "ASIENTOS_TESORERIA_TARJETAS_CREDITO", "ASIENTOS_TESORERIA_VALES_COMPRA"}
+
+    ''' <summary>
+    ''' Copies a treasury entry and its rows from prefijo & ASIENTOS_TESORERIA to prefijo_destino &
+    ''' ASIENTOS_TESORERIA (the columns both tables have) under the next register of
+    ''' numero_local_destino, pointing at the movement given; returns the new register.
+    ''' </summary>
+    Friend Shared Function COPIAR_ASIENTO(ByVal trs As SqlClient.SqlTransaction, ByVal prefijo As String, ByVal prefijo_destino As String, ByVal numero_local_origen As Integer, ByVal registro_origen As Integer, ByVal numero_local_destino As Integer,
+                                          ByVal tipo_movimiento As mTiposGeneral.TiposMovimientosTesoreriaENUM, ByVal registro_movimiento As Integer) As Integer
+        Dim registro As Integer = PROXIMO_REGISTRO(trs, prefijo_destino & "ASIENTOS_TESORERIA", numero_local_destino)
+        For Each hija As String In TABLAS_ASIENTO
+            If Not EXISTE_TABLA(trs, prefijo & hija) OrElse Not EXISTE_TABLA(trs, prefijo_destino & hija) Then Continue For
+            Dim destino As List(Of String) = COLUMNAS_TABLA(trs, prefijo_destino & hija)
+            Dim comunes As String = String.Join(", ", COLUMNAS_TABLA(trs, prefijo & hija).Where(Function(c) destino.Contains(c) AndAlso c <> "NUMERO_LOCAL" AndAlso c <> "REGISTRO"))
+            EJECUTAR_VENTAS(trs, "INSERT INTO " & prefijo_destino & hija & " (" & comunes & ", NUMERO_LOCAL, REGISTRO) SELECT " & comunes & ", @NUMERO_LOCAL_NUEVO, @REGISTRO_NUEVO FROM " & prefijo & hija &
+                     " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
+                     "@NUMERO_LOCAL_NUEVO", numero_local_destino, "@REGISTRO_NUEVO", registro, "@NUMERO_LOCAL", numero_local_origen, "@REGISTRO", registro_origen)
+        Next
+        EJECUTAR_VENTAS(trs, "UPDATE " & prefijo_destino & "ASIENTOS_TESORERIA SET TIPO_MOVIMIENTO = @TIPO, NUMERO_LOCAL_MOVIMIENTO = @NUMERO_LOCAL_MOVIMIENTO, REGISTRO_MOVIMIENTO = @REGISTRO_MOVIMIENTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
+                 "@TIPO", CByte(tipo_movimiento), "@NUMERO_LOCAL_MOVIMIENTO", numero_local_destino, "@REGISTRO_MOVIMIENTO", registro_movimiento, "@NUMERO_LOCAL", numero_local_destino, "@REGISTRO", registro)
         Return registro
     End Function
 
