@@ -361,7 +361,7 @@ Public Class oRECIBOS
     ''' <summary>
     ''' Saves a new receipt with the next register of the company, which it returns, writes the rows
     ''' of dataset_recibo under it and applies what it pays (see the class). The payments of
-    ''' dataset_tesoreria and the IVA retention are written as its treasury entry (movement RECIBOS).
+    ''' dataset_tesoreria and the IVA retention, when given, are written as its treasury entry (movement RECIBOS).
     ''' </summary>
     Public Shared Function INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal tipo_forma_emision As Integer, ByVal fecha As Date, ByVal numero1 As Integer, ByVal numero2 As Integer, ByVal codigo_imputacion As String,
                                   ByVal numero_cliente As Integer, ByVal nombre As String, ByVal tipo_documento As Integer, ByVal numero_documento As String, ByVal calle As String, ByVal numero_casa As String,
@@ -381,7 +381,7 @@ Public Class oRECIBOS
         EJECUTAR_VENTAS(trs, "INSERT INTO RECIBOS (REGISTRO_CUIT, " & String.Join(", ", nombres) & ") VALUES (@REGISTRO_CUIT, " & String.Join(", ", nombres.Select(Function(x) "@" & x)) & ")", PARES(valores))
         GRABAR_HIJAS(trs, registro, dataset_recibo)
         APLICAR(trs, registro, 1)
-        oASIENTOS_TESORERIA.INSERT(trs, mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, CByte(P_NUMERO_LOCAL), registro, Short.MinValue, fecha, "REC", "X", numero1, numero2, numero_cliente, Integer.MinValue,
+        If dataset_tesoreria IsNot Nothing Then oASIENTOS_TESORERIA.INSERT(trs, mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, CByte(P_NUMERO_LOCAL), registro, Short.MinValue, fecha, "REC", "X", numero1, numero2, numero_cliente, Integer.MinValue,
                                    CShort(tipo_documento), numero_documento, nombre, descripcion, importe_total, CShort(tipo_moneda), cotizacion_moneda, CShort(numero_caja), numero_cierre_caja, TryCast(dataset_tesoreria, DataSetASIENTOS_TESORERIA), retencion_iva)
         Return registro
     End Function
@@ -414,7 +414,7 @@ Public Class oRECIBOS
             GRABAR_HIJAS(trs, registro, dataset_recibo)
         End If
         If Not anulado Then APLICAR(trs, registro, 1)
-        Dim asiento As Integer = oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, CByte(P_NUMERO_LOCAL), registro)
+        Dim asiento As Integer = If(dataset_tesoreria Is Nothing, 0, oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, CByte(P_NUMERO_LOCAL), registro))
         If asiento <> 0 Then
             oASIENTOS_TESORERIA.UPDATE(trs, CByte(P_NUMERO_LOCAL), asiento, mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, CByte(P_NUMERO_LOCAL), registro, Short.MinValue, fecha, "REC", "X", numero1, numero2, numero_cliente, Integer.MinValue,
                                        CShort(tipo_documento), numero_documento, nombre, descripcion, importe_total, CShort(tipo_moneda), cotizacion_moneda, TryCast(dataset_tesoreria, DataSetASIENTOS_TESORERIA), retencion_iva)

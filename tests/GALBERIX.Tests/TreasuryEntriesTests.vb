@@ -1,0 +1,145 @@
+Imports System.Reflection
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Xunit
+Imports ZenlaNix
+Imports GALBERIX.Tests.PointOfSaleTests
+
+' Money that moves through the screens leaves its treasury entry: a payment order paid in cash,
+' the queued ticket's payments, a cash box added on its screen and closed, and the price terminal.
+' Each test starts on a new database of the SQL Server stand-in (PointOfSaleTests.Estacion) and
+' drives the screens as a user would; Cajero answers the modal dialogs.
+<Collection("mDB")>
+Public Class TreasuryEntriesTests
+    Implements IDisposable
+
+    Public Sub New()
+        mDB.P_NUMERO_LOCAL = 1
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    ''' <summary>A till with cash (code 1) and a debit card (code 2) for collections and payments.</summary>
+    Private Shared Sub Caja()
+        For Each orden In {
+            "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
+            "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, ARQUEA_SALDO, TIPO_MONEDA) VALUES (@R, 1, 'CAJA', 1, 1, 1)",
+            "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, ARQUEA_SALDO, TIPO_MONEDA) VALUES (@R, 2, 'TARJETAS', 1, 1, 1)",
+            "INSERT INTO TABLA_MEDIOS_PAGO (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_MEDIO_PAGO, COBROS, PAGOS, CODIGO_CUENTA_TESORERIA, TIPO_MONEDA, NOMBRE, ADMITE_VUELTO) VALUES (@R, 1, 'EFECTIVO', 1, 1, 1, 1, 1, 'EFECTIVO', 1)",
+            "INSERT INTO TABLA_MEDIOS_PAGO (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_MEDIO_PAGO, COBROS, PAGOS, CODIGO_CUENTA_TESORERIA, TIPO_MONEDA, NOMBRE, ADMITE_VUELTO) VALUES (@R, 2, 'DEBITO', 2, 1, 0, 2, 1, 'DEBITO', 0)",
+            "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO (REGISTRO_CUIT, NUMERO, CODIGO) VALUES (@R, 1, 1)",
+            "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO (REGISTRO_CUIT, NUMERO, CODIGO) VALUES (@R, 1, 2)",
+            "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 9, 1, 1)"}
+            Ejecutar(orden)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Una_orden_de_pago_en_efectivo_paga_la_factura_y_deja_su_asiento_de_tesoreria()
+        Using cajero As New Cajero()
+            Estacion("GTOP", cajero)
+            Caja()
+            ' The order's printout reads the company's CUIT into a column of 11 characters.
+            Ejecutar("UPDATE TABLA_CUITS SET CUIT = '30712345671' WHERE REGISTRO = @R")
+            Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CODIGO_PROVINCIA) VALUES (@R, 5, 'PROVEEDOR CINCO', 1, 99, '', 14)")
+            Ejecutar("INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, DESCRIPCION, CONDICION_VENTA, TIPO_INTERNO, IMPORTE_TOTAL, IMPORTE_PAGADO, IMPORTE_OTROS_CREDITOS, ANULADO) " &
+                     "VALUES (@R, 1, GETDATE(), GETDATE(), 1, 'A', 3, 44, 5, 'PROVEEDOR CINCO', '', 2, 1, 1000, 0, 0, 0)")
+
+            ' The invoice picker: all its invoices, accepted. The payment: cash 1,000.00.
+            cajero.Acciones("frmMovimientos_ordenes_pago_compras_facturas") =
+                Sub(f)
+                    Dim p = CType(f, GALBERIX.frmMovimientos_ordenes_pago_compras_facturas)
+                    p.ActualizarToolStripButton1.PerformClick()
+                    p.MarcarTodosToolStripButton.PerformClick()
+                    p.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_tesoreria_pagos") =
+                Sub(f)
+                    Dim p = CType(f, GALBERIX.frmMovimientos_tesoreria_pagos)
+                    p.lv.Items(0).Selected = True
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.lv, {EventArgs.Empty})
+                    p.Enabled = True
+                    p.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_valores_efectivo") =
+                Sub(f)
+                    Dim ef = CType(f, GALBERIX.frmMovimientos_valores_efectivo)
+                    ef.txtImporte.Text = "1000"
+                    ef.cmdAceptar.PerformClick()
+                End Sub
+
+            Dim deuda As String
+            Using op As New GALBERIX.frmMovimientos_ordenes_pago_grabar()
+                op.PARAMETRO_PUNTO_VENTA = 9
+                op.PARAMETRO_NUMERO_CAJA = 1
+                op.Show()
+                op.opProveedor.Checked = True
+                op.txtNumero_proveedor.Text = "5"
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(op.txtNumero_proveedor, {EventArgs.Empty})
+                deuda = op.txtResumenDeudaToolStrip.Text
+                op.AgregarFacturaToolStripButton.PerformClick()
+                ' Mono leaves a form disabled when the dialog it opened ends by Hide; Windows enables it again.
+                op.Enabled = True
+                Assert.Equal(Format(1000D, "###,###,##0.00"), op.txtTotal_orden_pago.Text)
+                op.cmdGrabar.PerformClick()
+                Assert.False(op.CANCELADO, String.Join(" | ", cajero.Mensajes))
+            End Using
+            Assert.Equal(Format(1000D, "###,###,##0.00"), deuda)
+
+            ' The order, its entry paying 1,000.00 out of the cash account, and the supplier owes nothing.
+            Dim orden = oORDENES_PAGO.SELECT_REGISTRO(9, 1)
+            Assert.True(orden > 0, String.Join(" | ", cajero.Vistos) & " :: " & String.Join(" | ", cajero.Mensajes))
+            Dim asiento = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.ORDENES_PAGO, 1, orden)
+            Assert.True(asiento > 0)
+            Dim lineas = Leer("SELECT CODIGO_CUENTA, IMPORTE_HABER FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento)
+            Assert.Equal(1, lineas.Rows.Count)
+            Assert.Equal(1, CInt(lineas.Rows(0)("CODIGO_CUENTA")))
+            Assert.Equal(1000D, CDec(lineas.Rows(0)("IMPORTE_HABER")))
+            Assert.Equal(0D, oTABLA_PROVEEDORES.SELECT_SALDO_CTACTE(5))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Una_caja_agregada_en_su_pantalla_se_cierra_en_cierre_de_caja()
+        Using cajero As New Cajero()
+            Estacion("GTCJ", cajero)
+            Using alta As New GALBERIX.frmArchivos_tesoreria_cajas_grabar()
+                alta.Show()
+                alta.txtNumero.Text = "3"
+                alta.txtDescripcion.Text = "CAJA TRES"
+                alta.cmdGrabar.PerformClick()
+                Assert.False(alta.CANCELADO)
+            End Using
+            oConfiguracionLocalEmpresa.NUMERO_CAJA = 3
+
+            cajero.Mensajes.Clear()
+            Using menu As New GALBERIX.frmPV_Menu()
+                menu.Show()
+                menu.CierreCajaToolStripButton1.PerformClick()
+                menu.Close()
+            End Using
+            Assert.Empty(cajero.Mensajes)
+            Assert.Contains("frmMovimientos_tesoreria_cierres_caja_cajeros", cajero.Vistos)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub La_terminal_de_consulta_muestra_el_precio_final_que_cobra_el_tique()
+        Using cajero As New Cajero()
+            Estacion("GTTC", cajero)
+            Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO) VALUES (@R, 'TV', 'TELEVISOR', 'UN', 2, 0, 0, 0, 0, 0)")
+            Ejecutar("INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'TV', 1, 2000)")
+            Ejecutar("UPDATE TABLA_CUITS SET CODIGO_LISTA_PRECIOS_TIQUES = 1 WHERE REGISTRO = @R")
+            Using t As New GALBERIX.frmTerminalConsultaPrecios()
+                t.Show()
+                t.txtCodigo.Text = "TV"
+                Tecla(t.txtCodigo, Keys.Enter)
+                Assert.Equal("", t.txtMensaje.Text)
+                Assert.Equal("$ " & Format(2420D, "#,##0.00"), t.txtPrecio.Text)
+            End Using
+        End Using
+    End Sub
+
+End Class
