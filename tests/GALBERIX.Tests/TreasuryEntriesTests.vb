@@ -102,6 +102,55 @@ Public Class TreasuryEntriesTests
     End Sub
 
     <Fact>
+    Public Sub Un_tique_en_cola_pagado_en_efectivo_y_tarjeta_deja_su_asiento_al_grabarse()
+        Using cajero As New Cajero()
+            Estacion("GTTQ", cajero)
+            Caja()
+            ' The payments as the point of sale's payment screen leaves them: 200 cash, 42 by debit card.
+            Dim pagos As New DataSetASIENTOS_TESORERIA
+            For Each p In {New With {.Renglon = 1, .Medio = 1S, .Cuenta = 1S, .Tipo = TiposMedioPagoENUM.Efectivo, .Importe = 200D},
+                           New With {.Renglon = 2, .Medio = 2S, .Cuenta = 2S, .Tipo = TiposMedioPagoENUM.Tarjeta_de_Debito, .Importe = 42D}}
+                Dim r = pagos.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
+                r.RENGLON = p.Renglon : r.CODIGO_MEDIO_PAGO = p.Medio : r.CODIGO_CUENTA = p.Cuenta : r.TIPO_MEDIO_PAGO = p.Tipo
+                r.IMPORTE_DEBE = p.Importe : r.IMPORTE_HABER = 0 : r.TIPO_MONEDA = 1 : r.TIPO_CAMBIO = 1 : r.DETALLE = ""
+                pagos.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(r)
+            Next
+            Dim cupon = pagos.ASIENTOS_TESORERIA_TARJETAS_DEBITO.NewASIENTOS_TESORERIA_TARJETAS_DEBITORow
+            cupon.NOMBRE = "DEBITO" : cupon.NUMERO_CUPON = "4321" : cupon.IMPORTE = 42D : cupon.RENGLON_IMPUTACION = 2
+            pagos.ASIENTOS_TESORERIA_TARJETAS_DEBITO.AddASIENTOS_TESORERIA_TARJETAS_DEBITORow(cupon)
+
+            ' GRABAR_COLA queues the fiscal ticket with its payments, GRABAR_TIQUE moves it to the vouchers.
+            Dim en_cola, registro As Integer
+            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    en_cola = oCOLA_VENTAS_FACTURAS.INSERT(trs, TiposRegimenFacturacionENUM.REGIMEN_NORMAL, TiposFormaEmisionFacturaENUM.IMPRESORA_FISCAL_COMANDOS_FISCALES, Today, TiposComprobanteENUM.TIQUE, "B", 9, 15, 15, Integer.MinValue, 5, 96, "", "CONSUMIDOR FINAL", "", "", "", "", "", "", 14, "", 1, 1,
+                                                         importe_total:=242D, importe_contado:=242D, importe_pagado:=242D, numero_caja:=1, numero_cierre_caja:=1, dataset_tesoreria:=pagos)
+                    trs.Commit()
+                End Using
+            End Using
+            Assert.Equal(0, Leer("SELECT * FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @R").Rows.Count)
+            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    registro = oVENTAS_FACTURAS.INSERT_FROM_COLA_VENTAS_FACTURAS(trs, 1, en_cola, "", Date.MinValue, "test")
+                    oCOLA_VENTAS_FACTURAS.UPDATE_BORRADO_TRUE(trs, 1, en_cola, TiposEstadoColaENUM.OK)
+                    trs.Commit()
+                End Using
+            End Using
+
+            Dim asiento = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.VENTAS_FACTURAS, 1, registro)
+            Assert.True(asiento > 0)
+            Dim lineas = Leer("SELECT CODIGO_CUENTA, IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0 ORDER BY CODIGO_CUENTA", asiento)
+            Assert.Equal({1, 2}, lineas.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("CODIGO_CUENTA"))).ToArray())
+            Assert.Equal({200D, 42D}, lineas.Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("IMPORTE_DEBE"))).ToArray())
+            Dim cupones = Leer("SELECT NUMERO_CUPON, IMPORTE FROM ASIENTOS_TESORERIA_TARJETAS_DEBITO WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento)
+            Assert.Equal("4321", cupones.Rows(0)("NUMERO_CUPON").ToString)
+            Assert.Equal(1, oCOLA_ASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.TABLA_COLA_FACTURAS, 1, en_cola))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Una_caja_agregada_en_su_pantalla_se_cierra_en_cierre_de_caja()
         Using cajero As New Cajero()
             Estacion("GTCJ", cajero)
