@@ -176,8 +176,8 @@ Partial Public Class frmMovimientos_ventas_facturacion
     ''' selects it.
     ''' </summary>
     Private Sub NuevaFactura()
-        ' If the type dialog is cancelled, the method stops before anything is created.
-        If (oMovimientos_ventas_facturas_dialogo_tipo_comprobante.Buscar() <> DialogResult.OK) Then Exit Sub
+        ' If the type dialog is cancelled (SIN_DEFINIR), the method stops before anything is created.
+        If (oMovimientos_ventas_facturas_dialogo_tipo_comprobante.Buscar() = mTiposGeneral.TiposComprobanteENUM.SIN_DEFINIR) Then Exit Sub
         If (oMovimientosVentasFacturacion.Nuevo(oMovimientos_ventas_facturas_dialogo_tipo_comprobante.TIPO_COMPROBANTE)) Then
             Using dbConnection As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER())
                 ' The new invoice is read back under this installation's local number and the

@@ -301,7 +301,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             ' Any unpaid remainder on an invoice is only allowed for clients whose account type
             ' admits later payments.
             If Decimal.Parse(txtImporte_total.Text) - IMPORTE_PAGADO <> 0 Then
-                If oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.AdmitirPagosPosteriores Then
+                If oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.ILIMITADA OrElse oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.LIMITE Then
                     'Calcula el recargo por venta en ctacte
                     Dim RECARGO As Decimal = (oTABLA_CLIENTES.SELECT_PORCENTAJE_RECARGO_CTACTE(Integer.Parse(txtNumero_cliente.Text)) * (SUMA_IMPORTE_TOTAL - IMPORTE_PAGADO)) / SUMA_IMPORTE_TOTAL
 

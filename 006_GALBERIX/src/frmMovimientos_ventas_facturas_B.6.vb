@@ -274,7 +274,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                         ' it.
                         If Decimal.Parse(txtImporte_total.Text) - IMPORTE_PAGADO <> 0 Then
 
-                            If oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.SI Then
+                            If oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.ILIMITADA OrElse oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.LIMITE Then
                                 '1) 
                                 Dim mPorcentajeRecargoCTACTE As Decimal = (oTABLA_CLIENTES.SELECT_PORCENTAJE_RECARGO_CTACTE(Integer.Parse(txtNumero_cliente.Text)) * (SUMA_IMPORTE_TOTAL - IMPORTE_PAGADO)) / SUMA_IMPORTE_TOTAL
 

@@ -255,9 +255,9 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
             If CType(Decimal.Parse(Me.txtImporte_total.Text) - SUMA_IMPORTE_CONTADO, Decimal) <> Decimal.Zero Then
 
-                ' Integer.Parse here requires a numeric client number. Only a client with account
-                ' credit PERMITIDA may carry an unpaid remainder.
-                If oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(Me.txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.PERMITIDA Then
+                ' Integer.Parse here requires a numeric client number. Only a client with a current
+                ' account (ILIMITADA or LIMITE) may carry an unpaid remainder.
+                If oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(Me.txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.ILIMITADA OrElse oTABLA_CLIENTES.SELECT_TIPO_CUENTA_CORRIENTE(Integer.Parse(Me.txtNumero_cliente.Text)) = TiposCuentaCorrienteENUM.LIMITE Then
 
                     ' 1) Calculo el porcentaje de recargo
                     Dim PORCENTAJE_RECARGO As Decimal = (oTABLA_CLIENTES.SELECT_PORCENTAJE_RECARGO_CTACTE(Integer.Parse(Me.txtNumero_cliente.Text)) * (SUMA_IMPORTE_TOTAL - IMPORTE_PAGADO)) / SUMA_IMPORTE_TOTAL

@@ -505,7 +505,7 @@ Partial Public Module mTiposGeneral
         CompRCA = 3014
         CompTicketRendir = 3015
         None = 0
-        SIN_DEFINIR = 0
+        SIN_DEFINIR = Short.MinValue
         FacturaAElectronica = 24
         FACTURA_CREDITO_ELETRONICA_FCE_A = 108
         FACTURA_CREDITO_ELETRONICA_FCE_B = 111
@@ -627,7 +627,7 @@ Partial Public Module mTiposGeneral
         TIQUE_NC_B = 44
         TIQUE_NC_C = 45
         RECIBO_C = 18
-        NO_ASIGNADO = 0
+        NO_ASIGNADO = Short.MinValue
         FACTURACION_CLASE_A_FACTURA = 5
         FACTURACION_CLASE_B_FACTURA = 6
         FACTURACION_CLASE_C_FACTURA = 1
@@ -864,9 +864,6 @@ Partial Public Module mTiposGeneral
     Public Enum TiposCuentaCorrienteENUM
         ILIMITADA = 1
         LIMITE = 2
-        AdmitirPagosPosteriores = 3
-        SI = 4
-        PERMITIDA = 5
     End Enum
 
     Public Enum TiposCuentaTesoreriaENUM
@@ -1179,40 +1176,40 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposImpuestosENUM
-        IVA = 7
+        IVA = 1
         OTROS = 5
         Percepcion_Impuesto_Interno_Fijo = 10
         AjusteDeRedondeoDeDecimalesParaCadaPrecio = 11
-        IMPUESTOS_INTERNOS = 1
+        IMPUESTOS_INTERNOS = 4
         OTRAS_PERCEPCIONES = 5
-        ImpuestoInternos = 1
-        INTERNO = 1
-        PercepcionIva = 2
-        ImpuestosInternos = 1
+        ImpuestoInternos = 4
+        INTERNO = 4
+        PercepcionIva = 1
+        ImpuestosInternos = 4
         OtrosImpuestosNacionales = 6
         RetencionIVA = 12
         RetencionIIBB = 13
         RetencionGanancias = 14
-        IIBB = 3
-        IMPUESTOS_PERCEP_RETEN = 2
-        IMPUESTOS_PERCEP_IIBB = 3
-        IMPUESTOS_MUNICIPALES = 4
+        IIBB = 2
+        IMPUESTOS_PERCEP_RETEN = 1
+        IMPUESTOS_PERCEP_IIBB = 2
+        IMPUESTOS_MUNICIPALES = 3
         IMPUESTOS_OTROS = 5
-        PercepcionIIBB = 3
-        OtrosImpuestosMunicipales = 4
+        PercepcionIIBB = 2
+        OtrosImpuestosMunicipales = 3
         OtrasPercepciones = 5
         OtrosTributos = 5
-        PERCEPCION_IVA = 2
-        PERCEPCION_IIBB = 3
+        PERCEPCION_IVA = 1
+        PERCEPCION_IIBB = 2
         Percepcion_Nacionales = 6
-        Percepcion_IIBB_CABA = 3
+        Percepcion_IIBB_CABA = 2
         Percepcion_PRO_RETI = 15
         Percepcion_OtroImpuesto = 5
-        PERCEPCION_INGRESOS_BRUTOS = 3
-        PERCEPCION_LOCAL = 3
-        Percepcion_Impuesto_Interno_Porcentual = 1
-        Percepcion_Impuesto_IVA = 2
-        Percepcion_Municipales = 4
+        PERCEPCION_INGRESOS_BRUTOS = 2
+        PERCEPCION_LOCAL = 2
+        Percepcion_Impuesto_Interno_Porcentual = 4
+        Percepcion_Impuesto_IVA = 1
+        Percepcion_Municipales = 3
         Percepcion_Otros = 5
         OtrosTributosIVAValor = 5
         TASA_FORESTAL = 16
@@ -1220,20 +1217,20 @@ Partial Public Module mTiposGeneral
         IMPUESTO_A_EXENTO = 18
         IMPUESTO_A_PERCEPCION_IB = 19
         IMPUESTO_A_INTERES = 20
-        MUNICIPAL = 4
-        PERCEPCION_MUNICIPAL = 4
+        MUNICIPAL = 3
+        PERCEPCION_MUNICIPAL = 3
         INTERNOS_FIJOS = 10
         ICL = 8
         TH = 9
-        PERCEPCION_ING_BRUTOS = 3
-        IVA_NO_DEFINIDO = 2
+        PERCEPCION_ING_BRUTOS = 2
+        IVA_NO_DEFINIDO = 1
         OTROS_TRIBUTOS = 5
         LUZ_ALUMBRADO_PUBLICO = 21
-        INTERNOS = 1
+        INTERNOS = 4
         NACIONAL = 6
         OTRO_TRIBUTO = 5
-        Percepcion_iibb_locaes = 3
-        Impuestos_municipal = 4
+        Percepcion_iibb_locaes = 2
+        Impuestos_municipal = 3
     End Enum
 
     Public Enum TiposImputacionContableComprasENUM

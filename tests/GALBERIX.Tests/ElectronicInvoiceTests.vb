@@ -417,7 +417,7 @@ Public Class ElectronicInvoiceScreenTests
                     Fenix_Datos_GT.oTABLA_CAJAS.INSERT(trs, 1, "CAJA 1", 0)
                     ' A final consumer who buys on current account.
                     Fenix_Datos_GT.oTABLA_CLIENTES.INSERT(trs, 10, "JUAN PEREZ", Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL, 1, Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.DNI, "28111222", "", "BELGRANO", "55", "", "", "POSADAS", "3300", 14, "",
-                                                          Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE, "", "", "", 1, 0D, 0D, False, Fenix_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.SI, 0D, "", "", Nothing)
+                                                          Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE, "", "", "", 1, 0D, 0D, False, Fenix_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.ILIMITADA, 0D, "", "", Nothing)
                     trs.Commit()
                 End Using
             End Using
