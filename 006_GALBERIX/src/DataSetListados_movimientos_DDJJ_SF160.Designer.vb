@@ -290,7 +290,7 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             MyBase.Columns.Add(Me.columnRUBRO)
             Me.columnTIPO_COMPRA = New Global.System.Data.DataColumn("TIPO_COMPRA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_COMPRA)
-            Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_COMPROBANTE)
         End Sub
 
@@ -573,15 +573,15 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             End Set
         End Property
 
-        Public Property TIPO_COMPROBANTE() As Short
+        Public Property TIPO_COMPROBANTE() As String
             Get
                 Try
-                    Return CType(Me(Me.tableCOMPRAS.TIPO_COMPROBANTEColumn), Short)
+                    Return CType(Me(Me.tableCOMPRAS.TIPO_COMPROBANTEColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_COMPROBANTE' de la tabla 'COMPRAS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tableCOMPRAS.TIPO_COMPROBANTEColumn) = value
             End Set
         End Property
@@ -901,7 +901,7 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             MyBase.Columns.Add(Me.columnTIPO_CARTERA)
             Me.columnTIPO_CHEQUE = New Global.System.Data.DataColumn("TIPO_CHEQUE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_CHEQUE)
-            Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_COMPROBANTE)
             Me.columnTIPO_DEPOSITO = New Global.System.Data.DataColumn("TIPO_DEPOSITO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_DEPOSITO)
@@ -1231,15 +1231,15 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             End Set
         End Property
 
-        Public Property TIPO_COMPROBANTE() As Short
+        Public Property TIPO_COMPROBANTE() As String
             Get
                 Try
-                    Return CType(Me(Me.tablePAGOS.TIPO_COMPROBANTEColumn), Short)
+                    Return CType(Me(Me.tablePAGOS.TIPO_COMPROBANTEColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_COMPROBANTE' de la tabla 'PAGOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tablePAGOS.TIPO_COMPROBANTEColumn) = value
             End Set
         End Property

@@ -1,6 +1,7 @@
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT
 Imports Fenix_Mensajes_Pantalla
+Imports GALBERIX.oArchivos_subir_tablas_por_apareo
 
 ''' <summary>
 ''' Downloads the master tables picked in the menu dialog from the central database into the local

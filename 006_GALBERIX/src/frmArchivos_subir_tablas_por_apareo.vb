@@ -5,6 +5,7 @@ Imports Fenix_Datos_GT.oTABLA_LOCALES
 Imports Fenix_Mensajes_Pantalla.oMessageBox
 Imports Fenix_Datos_GT.Module1
 Imports Fenix_Encripta_Lib.Module1
+Imports GALBERIX.oArchivos_subir_tablas_por_apareo
 
 Public Class frmArchivos_subir_tablas_por_apareo
 

@@ -657,7 +657,7 @@ Inicio:
                     End Select
 
 
-                Case TiposRegimenFacturacionENUM.Fiscal   'FISCAL----------------------------------------------------------------
+                Case TiposRegimenFacturacionENUM.FACTURA_ELECTRONICA   'FISCAL----------------------------------------------------------------
 
                     ' Fiscal reprints require a stored CAE number and stop without one.
                     If oVENTAS_FACTURAS.SELECT_NUMERO_CAE(numero_local, registro) = "" Then

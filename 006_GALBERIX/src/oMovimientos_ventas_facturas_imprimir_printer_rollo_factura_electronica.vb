@@ -60,11 +60,11 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         ' below.
         drowVENTAS_FACTURAS = dtVENTAS_FACTURAS.Rows(0)
 
-        ' Payments are found through the treasury entry tied to this invoice as a customer
-        ' collection. The imputations are then read by that entry's own local number and record,
-        ' not by the invoice keys.
-        Dim numero_local_asientos_tesoreria As Byte = oASIENTOS_TESORERIA.SELECT_NUMERO_LOCAL(TiposMovimientosTesoreriaENUM.CobranzaCliente, numero_local, registro)
-        Dim registro_asientos_tesoreria As Integer = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.CobranzaCliente, numero_local, registro)
+        ' Payments are found through the treasury entry tied to this invoice as its sale. The
+        ' imputations are then read by that entry's own local number and record, not by the
+        ' invoice keys.
+        Dim numero_local_asientos_tesoreria As Byte = oASIENTOS_TESORERIA.SELECT_NUMERO_LOCAL(TiposMovimientosTesoreriaENUM.VENTAS_FACTURAS, numero_local, registro)
+        Dim registro_asientos_tesoreria As Integer = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.VENTAS_FACTURAS, numero_local, registro)
         Using oData As New SqlClient.SqlDataAdapter("SELECT * FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = @REGISTRO_CUIT AND ASIENTOS_TESORERIA_IMPUTACIONES.NUMERO_LOCAL = @NUMERO_LOCAL AND ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO = @REGISTRO", mDB.CADENA_CONEXION_SQLSERVER)
             oData.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
             oData.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", numero_local_asientos_tesoreria)
@@ -73,15 +73,15 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         End Using
 
         Try
-            ' 5, 7 and 9 print as A, 6, 8 and 10 as B, and 1, 2 and 3 as C. 38 prints a
-            ' final-consumer ticket. Any other value, 4 included, prints nothing and shows no
-            ' message.
+            ' 5, 7, 9 and the electronic 24, 25, 26 print as A, 6, 8, 10 and 27, 28, 29 as B, and
+            ' 1, 2, 3 and 30, 31, 32 as C. 38 prints a final-consumer ticket. Any other value, 4
+            ' included, prints nothing and shows no message.
             Select Case oVENTAS_FACTURAS.SELECT_TIPO_COMPROBANTE(numero_local, registro)
-                Case 5, 7, 9
+                Case 5, 7, 9, 24, 25, 26
                     FACTURA_A(numero_local, registro, PrinterName)
-                Case 6, 8, 10
+                Case 6, 8, 10, 27, 28, 29
                     FACTURA_B(numero_local, registro, PrinterName)
-                Case 1, 2, 3
+                Case 1, 2, 3, 30, 31, 32
                     FACTURA_C(numero_local, registro, PrinterName)
 
                 Case 38

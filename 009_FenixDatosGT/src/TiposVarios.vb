@@ -76,7 +76,7 @@ Public Enum TiposMovimiento As Byte
 End Enum
 
 Public Enum TiposDeMovimiento As Byte
-    VENTA = TiposMovimiento.VENTA
+    VENTA = TiposMovimientosTesoreriaENUM.Ventas
 End Enum
 
 Public Enum TIPO_IMPUTACIONES As Byte
@@ -160,11 +160,11 @@ Public Enum TiposMediosPago As Byte
 End Enum
 
 Public Enum eTipoItemComprobante As Byte
-    GASTO = 1
+    GASTO = TiposConceptosCompraENUM.CONCEPTO_GASTO
 End Enum
 
 Public Enum TiposImputacionItemCompra As Byte
-    Gasto = eTipoItemComprobante.GASTO
+    Gasto = 1
 End Enum
 
 Public Enum TIPO_ITEM As Byte

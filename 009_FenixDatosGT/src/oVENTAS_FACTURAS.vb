@@ -712,7 +712,7 @@ Public Class oVENTAS_FACTURAS
                                                           importe_total, importe_contado, redondeo_contable, redondeo_fiscal, descripcion, numero_vendedor, tipo_control_entrega, numero_almacen, numero_caei, fecha_vence_caei,
                                                           importe_pagado, importe_otros_creditos, numero_caja, numero_cierre_caja, numero_local_factura, registro_factura, registro_presupuesto, codigo_estado, tipo_evento_electronico,
                                                           If(registro_primer_ejemplar = Integer.MinValue, registro, registro_primer_ejemplar), numero_unidad_negocio, numero_establecimiento, tipo_moneda, cotizacion_moneda, incobrable)
-        valores.AddRange({"NUMERO2_HASTA", NUMERO_O_NULO(numero2_hasta), "TIPO_COBRANZA_FACTURA_CREDITO", tipo_cobranza_factura_credito, "HOJA", 1, "ANULADO", False, "FLAG_ARCHIVAR", False,
+        valores.AddRange({"NUMERO2_HASTA", NUMERO_O_NULO(numero2_hasta), "TIPO_COBRANZA_FACTURA_CREDITO", tipo_cobranza_factura_credito, "HOJA", 1, "ANULADO", False, "FLAG_ARCHIVAR", True,
                           "TIPO_INTERNO", CInt(mTiposGeneral.TiposTipoInternoENUM.Factura), "VER", If(version, ""), "TERMINAL", Environment.MachineName, "F_ALTA", Date.Now,
                           "NUMERO_LOCAL", numero_local, "REGISTRO", registro})
         Dim nombres As List(Of String) = Enumerable.Range(0, valores.Count \ 2).Select(Function(k) CStr(valores(2 * k))).ToList
