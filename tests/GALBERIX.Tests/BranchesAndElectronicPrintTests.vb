@@ -1,0 +1,332 @@
+Imports System.Data.SqlClient
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Xunit
+Imports ZenlaNix
+
+' Jobs that join a central database and its branches, print an electronic invoice and read codes
+' back, through the program's screens on databases created by frmBase_datos_crear on the SQL Server
+' stand-in: the central tables sent to a branch from each side's menu, an electronic invoice B
+' printed in the A4 and roll formats, a branch's queued voucher in the recovery screens, and the
+' statistics of expenses and sales receipts. The screens are driven by PointOfSaleTests.Cajero.
+<Collection("mDB")>
+Public Class BranchesAndElectronicPrintTests
+    Implements IDisposable
+
+    Private Const PUNTO_VENTA As Integer = 31
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+        mDB.P_NUMERO_LOCAL = 0
+    End Sub
+
+    ''' <summary>A central database (local number 0) made by the program's form, brought up to date, SUPERVISOR logged in and one company; returns its name.</summary>
+    Private Shared Function Central() As String
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "gt-central-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(carpeta)
+        oConfiguracionPATHs.Init()
+        oConfiguracionPATHs.PATH_ACTUAL = carpeta
+        oConfiguracionLocal.Init()
+        oConfiguracionLocal.NOVEDADES_VERSION = "0099"
+        Dim nombre = "GTCEN" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper()
+        Using crear As New GALBERIX.frmBase_datos_crear()
+            crear.Show()
+            crear.txtFolder.Text = carpeta
+            crear.txtNombreServidor.Text = "127.0.0.1"
+            crear.txtNombreInstancia.Text = ""
+            crear.txtLogin_name.Text = "sa"
+            crear.txtPassword.Text = "gt"
+            crear.txtNombre_base_datos.Text = nombre
+            crear.txtNumero_local.Value = 0
+            crear.cmdIniciar.PerformClick()
+            Assert.False(crear.cancelado)
+        End Using
+        mDB.ParametrosConexionBaseDatos("127.0.0.1", "", "sa", "gt", nombre)
+        mDB.P_NUMERO_LOCAL = 0
+        GALBERIX.VERSION.ACTUALIZA_BASE_DATOS()
+        Assert.True(Fenix_Seguridad_SQLServer_GT.oSeguridad.Login("SUPERVISOR"))
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Today.AddYears(1)
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using trs = cn.BeginTransaction()
+                mDB.REGISTRO_CUIT = oTABLA_CUITS.INSERT(trs, "EMPRESA DE PRUEBA SA", TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO, TiposRegimenIngresosBrutosENUM.IngresosBrutosMisiones, "30-71234567-1", "", "", Today, "", "", "", "CALLE", "1", "", "", "", "", "", "POSADAS", "3300", 14, TiposPersonaEnum.Juridica, "", "", "", "", "", "", "", "", "", Nothing)
+                trs.Commit()
+            End Using
+        End Using
+        oConfiguracionLocal.REGISTRO_CUIT = mDB.REGISTRO_CUIT
+        oConfiguracionLocalEmpresa.Init(mDB.REGISTRO_CUIT)
+        Return nombre
+    End Function
+
+    ''' <summary>An item with its price of list 1 and a customer, as the master-file screens leave them.</summary>
+    Private Shared Sub ItemYCliente(codigo As String, cliente As Integer)
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO, F_ALTA, F_MODI) VALUES (@R, '" & codigo & "', 'ITEM " & codigo & "', 'UN', 2, 0, 0, 0, 0, 0, GETDATE(), GETDATE())")
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, '" & codigo & "', 1, 100)")
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, F_ALTA, F_MODI) VALUES (@R, " & cliente & ", 'CLIENTE " & cliente & "', 5, GETDATE(), GETDATE())")
+    End Sub
+
+    ''' <summary>Checks in the table menu the tables named and accepts it.</summary>
+    Private Shared Sub ElegirTablas(f As Form, ParamArray tablas() As String)
+        Dim menu = CType(f, GALBERIX.frmArchivos_descargas_tablas_menu_apareo)
+        For Each li As ListViewItem In menu.lv.Items
+            li.Checked = tablas.Contains(li.SubItems(1).Text)
+        Next
+        menu.cmdAceptar.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Items_y_clientes_del_central_llegan_a_la_sucursal_por_los_dos_menus()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTSUC", cajero)
+            Dim sucursal = oConfiguracionLocal.NOMBRE_BASE_DATOS
+            Dim central = BranchesAndElectronicPrintTests.Central()
+            ItemYCliente("YER", 10)
+            ' The central's table of branches: branch 1 and where its database is (password "gt", encrypted).
+            Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    If Not oTABLA_LOCALES.EXISTE(1) Then oTABLA_LOCALES.INSERT(trs, 1, "SUCURSAL 1")
+                    oTABLA_LOCALES.UPDATE_DATOS_SQLSERVER(trs, 1, "127.0.0.1", "", sucursal, "sa", Fenix_Encripta_Lib.Module1.EncriptaDES("gt", Fenix_Encripta_Lib.Module1.KeyDES, Fenix_Encripta_Lib.Module1.KeyDES))
+                    trs.Commit()
+                End Using
+            End Using
+
+            ' Central: Herramientas > Actualizar bases de datos locales, items and customers, Transmitir.
+            cajero.Acciones("frmArchivos_subir_tablas_por_apareo") =
+                Sub(f)
+                    Dim subir = CType(f, GALBERIX.frmArchivos_subir_tablas_por_apareo)
+                    subir.TransmitirToolStripButton2.PerformClick()
+                    subir.Close()
+                End Sub
+            cajero.Acciones("frmArchivos_descargas_tablas_menu_apareo") = Sub(f) ElegirTablas(f, "TABLA_ITEMS_VENTA", "TABLA_CLIENTES")
+            Using menu As New GALBERIX.frmMenu()
+                menu.Show()
+                menu.HerramientasActualizarBaseDatosLocalesToolStripMenuItem8.PerformClick()
+                menu.Close()
+            End Using
+            Assert.Contains("frmArchivos_descargas_tablas_menu_apareo", cajero.Vistos)
+            Assert.DoesNotContain(cajero.Mensajes, Function(m) m.Contains("column"))
+
+            ' Another item and customer on the central, then the branch: Archivos > Descargar tablas actualizadas.
+            ItemYCliente("MAT", 11)
+            mDB.ParametrosConexionBaseDatos("127.0.0.1", "", "sa", "gt", sucursal)
+            mDB.P_NUMERO_LOCAL = 1
+            oDBCentral.ParametrosConexionBaseDatosCentral("127.0.0.1", "", "sa", "gt", central)
+            cajero.Acciones("frmArchivos_descargar_tablas_por_apareo") =
+                Sub(f)
+                    Dim descargar = CType(f, GALBERIX.frmArchivos_descargar_tablas_por_apareo)
+                    descargar.DescargarToolStripButton2.PerformClick()
+                    descargar.Close()
+                End Sub
+            Using pv As New GALBERIX.frmPV_Menu()
+                pv.Show()
+                pv.DescargarTablasActualizadasToolStripMenuItem.PerformClick()
+                pv.Close()
+            End Using
+            Assert.Equal(2, cajero.Vistos.Where(Function(v) v = "frmArchivos_descargas_tablas_menu_apareo").Count())
+            Assert.Empty(cajero.Mensajes.Where(Function(m) Not m.Contains("concluído")))
+
+            Dim items = PointOfSaleTests.Leer("SELECT I.CODIGO, P.PRECIO FROM TABLA_ITEMS_VENTA I INNER JOIN TABLA_ITEMS_VENTA_PRECIOS P ON P.REGISTRO_CUIT = I.REGISTRO_CUIT AND P.CODIGO = I.CODIGO WHERE I.REGISTRO_CUIT = @R AND I.CODIGO IN ('YER', 'MAT') ORDER BY I.CODIGO")
+            Assert.Equal({"MAT", "YER"}, items.Rows.Cast(Of DataRow)().Select(Function(r) r("CODIGO").ToString()).ToArray())
+            Assert.Equal(100D, CDec(items.Rows(0)("PRECIO")))
+            Dim clientes = PointOfSaleTests.Leer("SELECT NOMBRE FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @R AND NUMERO IN (10, 11) ORDER BY NUMERO")
+            Assert.Equal({"CLIENTE 10", "CLIENTE 11"}, clientes.Rows.Cast(Of DataRow)().Select(Function(r) r("NOMBRE").ToString()).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>An electronic voucher queued as oMovimientos_ventas_fe queues it before asking for its CAE.</summary>
+    Private Shared Function Encolar(forma_emision As TiposFormaEmisionFacturaENUM, Optional ds As DataSetVENTAS_FACTURAS = Nothing) As Integer
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using trs = cn.BeginTransaction()
+                Dim registro = oCOLA_VENTAS_FACTURAS.INSERT(trs, TiposRegimenFacturacionENUM.FACTURA_ELECTRONICA, forma_emision, Today, CShort(TiposComprobanteENUM.Factura_electronica_B), "B", PUNTO_VENTA, 8, 8,
+                                                            10, CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL), CInt(TiposDocumentoENUM.DNI), "28111222", "JUAN PEREZ", "BELGRANO", "55", "", "", "POSADAS", "3300", 14, "",
+                                                            CInt(TiposCondicionVentaENUM.CONTADO), 1, importe_gravado:=100D, importe_iva:=21D, importe_total:=121D, dataset_factura:=ds, version:="test")
+                trs.Commit()
+                Return registro
+            End Using
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Un_comprobante_de_sucursal_no_transmitido_se_ve_en_las_pantallas_de_recuperacion()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTREC", cajero)
+            ' An electronic invoice whose CAE never came, and one for the fiscal printer still queued.
+            Encolar(TiposFormaEmisionFacturaENUM.PUNTO_DE_VENTA)
+            Encolar(TiposFormaEmisionFacturaENUM.Factura_impresa_RG_1415)
+            Using pv As New GALBERIX.frmPV_Menu()
+                pv.Show()
+                pv.HerramientasRecuperarCAEToolStripMenuItem.PerformClick()
+                pv.HerramientasRecuperaTiqueFiscalToolStripMenuItem4.PerformClick()
+                Assert.Equal(1, Global.GALBERIX.My.MyProject.Forms.frmHerramientas_recuperar_fe.dg.Rows.Count)
+                Assert.Equal(1, Global.GALBERIX.My.MyProject.Forms.frmHerramientas_recuperar_tique_fiscal.dg.Rows.Count)
+                Global.GALBERIX.My.MyProject.Forms.frmHerramientas_recuperar_fe.Close()
+                Global.GALBERIX.My.MyProject.Forms.frmHerramientas_recuperar_tique_fiscal.Close()
+                pv.Close()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>The text of a PostScript file, as ghostscript reads it back.</summary>
+    Private Shared Function TextoPostScript(archivo As String) As String
+        Dim inicio As New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -dSAFER -sDEVICE=txtwrite -sOutputFile=- """ & archivo & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using gs As Process = Process.Start(inicio)
+            Dim texto As String = gs.StandardOutput.ReadToEnd()
+            gs.WaitForExit()
+            Return texto
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Una_factura_electronica_B_con_su_CAE_se_imprime_en_A4_y_en_rollo()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Central()
+            ' The invoice as oMovimientos_ventas_fe leaves it once the service gave its CAE: queued, then copied to the sales.
+            Dim cola = Encolar(TiposFormaEmisionFacturaENUM.PUNTO_DE_VENTA)
+            Dim registro As Integer
+            Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    registro = oVENTAS_FACTURAS.INSERT_FROM_COLA_VENTAS_FACTURAS(trs, mDB.P_NUMERO_LOCAL, cola, "71234567890123", Today.AddDays(10), "test")
+                    oCOLA_VENTAS_FACTURAS.UPDATE_BORRADO_TRUE(trs, mDB.P_NUMERO_LOCAL, cola, TiposEstadoColaENUM.IMPACTADO)
+                    trs.Commit()
+                End Using
+            End Using
+
+            ' A4: Imprimir on the generated-voucher dialog shows the report with the CAE; its QR image reads the CAE back.
+            oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_ELECTRONICA = 1
+            Dim visto As String = Nothing
+            cajero.Acciones("frmReportesViewer") =
+                Sub(f)
+                    visto = CType(f, GALBERIX.frmReportesViewer).crv.Controls(0).Text
+                    f.Close()
+                End Sub
+            ' The roll: the same button prints on the station's default printer, the file printer GT_ARCHIVO.
+            Dim archivo = IO.Path.Combine(IO.Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "GT_ARCHIVO.ps")
+            IO.File.Delete(archivo)
+            Using generado As New GALBERIX.frmMovimientos_ventas_facturas_mostrar_fe_generado With {.PARAMETRO_NUMERO_LOCAL = CByte(mDB.P_NUMERO_LOCAL), .PARAMETRO_REGISTRO = registro}
+                generado.Show()
+                generado.cmdImprimir.PerformClick()
+                Assert.NotNull(visto)
+                Assert.Contains("71234567890123", visto)
+                Dim qr = System.Text.RegularExpressions.Regex.Match(visto, "\S+\.jpeg").Value
+                Using imagen As New Drawing.Bitmap(qr)
+                    Dim lector As New ZXing.BarcodeReader
+                    Dim leido = System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(lector.Decode(imagen).Text))
+                    Assert.Contains("""codAut"":71234567890123", leido)
+                End Using
+
+                oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_ELECTRONICA = 2
+                generado.Enabled = True
+                generado.cmdImprimir.PerformClick()
+            End Using
+            Dim texto As String = ""
+            For intento As Integer = 1 To 50
+                If IO.File.Exists(archivo) AndAlso New IO.FileInfo(archivo).Length > 0 Then
+                    texto = TextoPostScript(archivo)
+                    If texto.Contains("CAE") Then Exit For
+                End If
+                Threading.Thread.Sleep(200)
+            Next
+            Assert.Contains("71234567890123", texto)
+            Assert.Contains("JUAN PEREZ", texto)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Gastos_comparativo_mensual_muestra_los_conceptos_de_gasto_de_las_facturas_de_compra()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Central()
+            ' A purchase invoice of March 2026 with an expense line (TIPO_CONCEPTO 2, as the purchase screen stores it) and an item line.
+            For Each orden In {
+                "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 'FLETE', 'FLETES')",
+                "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, IMPORTE_GRAVADO, IMPORTE_TOTAL, ANULADO) VALUES (@R, 1, '20260310', '20260310', 5, 'A', 1, 77, 1, 3, 800, 968, 0)",
+                "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, CANTIDAD, PRECIO, IMPORTE_GRAVADO) VALUES (@R, 1, 1, 2, 'FLETE', 'FLETES', 1, 500, 500)",
+                "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, CANTIDAD, PRECIO, IMPORTE_GRAVADO) VALUES (@R, 1, 2, 1, 'YER', 'YERBA', 1, 300, 300)"}
+                PointOfSaleTests.Ejecutar(orden)
+            Next
+            Using f As New GALBERIX.frmListados_movimientos_estadisticas_compras_gastos()
+                f.Show()
+                f.txtPeriodo_desde.Text = "03/2026"
+                f.txtPeriodo_hasta.Text = "03/2026"
+                f.EjecutarToolStripButton1.PerformClick()
+                Dim filas = f.dgCodigo.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CType(r.DataBoundItem, DataRowView).Row).ToList()
+                Assert.Equal(2, filas.Count)
+                Assert.Equal("FLETE", filas(0)("CODIGO").ToString())
+                Assert.Equal(500D, CDec(filas(0)("TOTAL")))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Ingresos_por_ventas_muestra_los_cobros_de_las_facturas()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Central()
+            PointOfSaleTests.Ejecutar("INSERT INTO TABLA_MEDIOS_PAGO (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_MEDIO_PAGO, COBROS, PAGOS, CODIGO_CUENTA_TESORERIA, TIPO_MONEDA, NOMBRE, ADMITE_VUELTO) VALUES (@R, 1, 'EFECTIVO', 1, 1, 1, 1, 1, 'EFECTIVO', 1)")
+            ' A cash invoice of March 2026 paid 121 in cash: its treasury entry, as the invoice screens record it.
+            Dim ds As New DataSetASIENTOS_TESORERIA
+            Dim cobro = ds.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
+            cobro.RENGLON = 1
+            cobro.CODIGO_MEDIO_PAGO = 1
+            cobro.TIPO_MEDIO_PAGO = 1
+            cobro.CODIGO_CUENTA = 1
+            cobro.IMPORTE_DEBE = 121D
+            cobro.IMPORTE_HABER = 0D
+            cobro.TIPO_MONEDA = 1
+            cobro.TIPO_CAMBIO = 1
+            ds.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(cobro)
+            Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    oVENTAS_FACTURAS.INSERT(trs, TiposRegimenFacturacionENUM.FACTURA_ELECTRONICA, TiposFormaEmisionFacturaENUM.PUNTO_DE_VENTA, New Date(2026, 3, 12), CShort(TiposComprobanteENUM.Factura_electronica_B), "B", PUNTO_VENTA, 5, 5,
+                                            Integer.MinValue, CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL), CInt(TiposDocumentoENUM.DNI), "28111222", "JUAN PEREZ", "", "", "", "", "POSADAS", "3300", 14, "",
+                                            CInt(TiposCondicionVentaENUM.CONTADO), 1, importe_gravado:=100D, importe_iva:=21D, importe_total:=121D, importe_contado:=121D, importe_pagado:=121D, dataset_tesoreria:=ds, version:="test")
+                    trs.Commit()
+                End Using
+            End Using
+            Using f As New GALBERIX.frmListados_movimientos_estadisticas_tesoreria_ingreso_por_ventas()
+                f.Show()
+                f.txtPeriodo_desde.Text = "03/2026"
+                f.txtPeriodo_hasta.Text = "03/2026"
+                f.EjecutarToolStripButton1.PerformClick()
+                Dim filas = f.dgCodigoMedioPago.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CType(r.DataBoundItem, DataRowView).Row).ToList()
+                Assert.Equal(2, filas.Count)
+                Assert.Equal("EFECTIVO", filas(0)("DESCRIPCION").ToString())
+                Assert.Equal(121D, CDec(filas(0)("TOTAL")))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DDJJ_SF160_compra_de_hoja_verde_lista_sus_facturas_con_su_tipo_de_comprobante()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Central()
+            ' The company's green-leaf item and a purchase invoice A of March 2026 of 1000 kg of it.
+            For Each orden In {
+                "UPDATE TABLA_CUITS SET CODIGO_ITEM_HOJA_VERDE = 'HV' WHERE REGISTRO = @R",
+                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA) VALUES (@R, 'HV', 'HOJA VERDE', 'KG')",
+                "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, NUMERO_DOCUMENTO, NOMBRE, IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_TOTAL, ANULADO) VALUES (@R, 1, '20260310', '20260310', 5, 'A', 2, 15, 1, 3, '20123456786', 'PRODUCTOR', 10000, 1050, 11050, 0)",
+                "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, CANTIDAD, PRECIO, PORCENTAJE_IVA, IMPORTE_GRAVADO) VALUES (@R, 1, 1, 1, 'HV', 'HOJA VERDE', 1000, 10, 10.5, 10000)"}
+                PointOfSaleTests.Ejecutar(orden)
+            Next
+            Dim filas As New List(Of String)
+            cajero.Acciones("frmListados_movimientos_DDJJ_SF160_facturas_compra") =
+                Sub(f)
+                    For Each r As GALBERIX.DataSetListados_movimientos_DDJJ_SF160.COMPRASRow In GALBERIX.oListados_movimientos_DDJJ_SF160.dsListados_movimientos_DDJJ_SF160.COMPRAS
+                        filas.Add(r.TIPO_COMPROBANTE & " " & r.PUNTO_VENTA & "-" & r.NUMERO & " " & r.PESO)
+                    Next
+                    f.Close()
+                End Sub
+            Using f As New GALBERIX.frmListados_movimientos_DDJJ_SF160()
+                f.Show()
+                f.txtPeriodo.Text = "03/2026"
+                ' Compra de hoja verde, double-clicked in the tree.
+                Dim nodo = f.tv.Nodes.Find("NodoCompraHojaVerde", True).Single()
+                GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.tv, {New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
+            End Using
+            Assert.Equal({"FA 2-15 1000"}, filas.ToArray())
+        End Using
+    End Sub
+
+End Class
