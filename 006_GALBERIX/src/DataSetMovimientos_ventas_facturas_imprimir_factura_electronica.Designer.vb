@@ -81,7 +81,10 @@ Partial Public Class DataSetMovimientos_ventas_facturas_imprimir_factura_electro
         Friend Sub InitVars()
         End Sub
 
+        ' The invoice's columns come with the Fill; the barcode the print code computes goes in these two.
         Private Sub InitClass()
+            MyBase.Columns.Add("CODIGO_BARRA_MAS_DIGITO", GetType(String))
+            MyBase.Columns.Add("CODIGO_BARRA_CODIFICADO", GetType(String))
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

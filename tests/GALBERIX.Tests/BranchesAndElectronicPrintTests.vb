@@ -15,13 +15,21 @@ Public Class BranchesAndElectronicPrintTests
 
     Private Const PUNTO_VENTA As Integer = 31
 
+    ' The periods the screens take (MM/yyyy) are read as the user's Argentine culture reads them.
+    Private ReadOnly cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-AR")
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
         mDB.P_NUMERO_LOCAL = 0
     End Sub
 
     ''' <summary>A central database (local number 0) made by the program's form, brought up to date, SUPERVISOR logged in and one company; returns its name.</summary>
-    Private Shared Function Central() As String
+    Private Shared Function Central(cajero As PointOfSaleTests.Cajero) As String
         Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "gt-central-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(carpeta)
         oConfiguracionPATHs.Init()
@@ -44,12 +52,13 @@ Public Class BranchesAndElectronicPrintTests
         mDB.ParametrosConexionBaseDatos("127.0.0.1", "", "sa", "gt", nombre)
         mDB.P_NUMERO_LOCAL = 0
         GALBERIX.VERSION.ACTUALIZA_BASE_DATOS()
+        cajero.Acciones("frmLogin") = Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Aceptar").PerformClick()
         Assert.True(Fenix_Seguridad_SQLServer_GT.oSeguridad.Login("SUPERVISOR"))
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Today.AddYears(1)
         Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             Using trs = cn.BeginTransaction()
-                mDB.REGISTRO_CUIT = oTABLA_CUITS.INSERT(trs, "EMPRESA DE PRUEBA SA", TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO, TiposRegimenIngresosBrutosENUM.IngresosBrutosMisiones, "30-71234567-1", "", "", Today, "", "", "", "CALLE", "1", "", "", "", "", "", "POSADAS", "3300", 14, TiposPersonaEnum.Juridica, "", "", "", "", "", "", "", "", "", Nothing)
+                mDB.REGISTRO_CUIT = oTABLA_CUITS.INSERT(trs, "EMPRESA DE PRUEBA SA", TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO, TiposRegimenIngresosBrutosENUM.IngresosBrutosMisiones, "30712345671", "", "", Today, "", "", "", "CALLE", "1", "", "", "", "", "", "POSADAS", "3300", 14, TiposPersonaEnum.Juridica, "", "", "", "", "", "", "", "", "", Nothing)
                 trs.Commit()
             End Using
         End Using
@@ -79,7 +88,8 @@ Public Class BranchesAndElectronicPrintTests
         Using cajero As New PointOfSaleTests.Cajero()
             PointOfSaleTests.Estacion("GTSUC", cajero)
             Dim sucursal = oConfiguracionLocal.NOMBRE_BASE_DATOS
-            Dim central = BranchesAndElectronicPrintTests.Central()
+            Dim central = BranchesAndElectronicPrintTests.Central(cajero)
+            PointOfSaleTests.Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA GENERAL')")
             ItemYCliente("YER", 10)
             ' The central's table of branches: branch 1 and where its database is (password "gt", encrypted).
             Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -96,16 +106,19 @@ Public Class BranchesAndElectronicPrintTests
                 Sub(f)
                     Dim subir = CType(f, GALBERIX.frmArchivos_subir_tablas_por_apareo)
                     subir.TransmitirToolStripButton2.PerformClick()
-                    subir.Close()
+                    ' Mono keeps this modal screen open on Close; the dialog result ends it.
+                    subir.DialogResult = DialogResult.Cancel
                 End Sub
             cajero.Acciones("frmArchivos_descargas_tablas_menu_apareo") = Sub(f) ElegirTablas(f, "TABLA_ITEMS_VENTA", "TABLA_CLIENTES")
+            cajero.Mensajes.Clear()
             Using menu As New GALBERIX.frmMenu()
                 menu.Show()
                 menu.HerramientasActualizarBaseDatosLocalesToolStripMenuItem8.PerformClick()
                 menu.Close()
             End Using
             Assert.Contains("frmArchivos_descargas_tablas_menu_apareo", cajero.Vistos)
-            Assert.DoesNotContain(cajero.Mensajes, Function(m) m.Contains("column"))
+            ' Only "Proceso concluído"; a failure shows its message under ATENCION.
+            Assert.Equal({"OKARCHIVOS > DESCARGAR TABLAS POR APAREO"}, cajero.Mensajes.ToArray())
 
             ' Another item and customer on the central, then the branch: Archivos > Descargar tablas actualizadas.
             ItemYCliente("MAT", 11)
@@ -116,15 +129,16 @@ Public Class BranchesAndElectronicPrintTests
                 Sub(f)
                     Dim descargar = CType(f, GALBERIX.frmArchivos_descargar_tablas_por_apareo)
                     descargar.DescargarToolStripButton2.PerformClick()
-                    descargar.Close()
+                    descargar.DialogResult = DialogResult.Cancel
                 End Sub
+            cajero.Mensajes.Clear()
             Using pv As New GALBERIX.frmPV_Menu()
                 pv.Show()
                 pv.DescargarTablasActualizadasToolStripMenuItem.PerformClick()
                 pv.Close()
             End Using
             Assert.Equal(2, cajero.Vistos.Where(Function(v) v = "frmArchivos_descargas_tablas_menu_apareo").Count())
-            Assert.Empty(cajero.Mensajes.Where(Function(m) Not m.Contains("concluído")))
+            Assert.Equal({"OKARCHIVOS > DESCARGAR TABLAS POR APAREO"}, cajero.Mensajes.ToArray())
 
             Dim items = PointOfSaleTests.Leer("SELECT I.CODIGO, P.PRECIO FROM TABLA_ITEMS_VENTA I INNER JOIN TABLA_ITEMS_VENTA_PRECIOS P ON P.REGISTRO_CUIT = I.REGISTRO_CUIT AND P.CODIGO = I.CODIGO WHERE I.REGISTRO_CUIT = @R AND I.CODIGO IN ('YER', 'MAT') ORDER BY I.CODIGO")
             Assert.Equal({"MAT", "YER"}, items.Rows.Cast(Of DataRow)().Select(Function(r) r("CODIGO").ToString()).ToArray())
@@ -181,9 +195,24 @@ Public Class BranchesAndElectronicPrintTests
     <Fact>
     Public Sub Una_factura_electronica_B_con_su_CAE_se_imprime_en_A4_y_en_rollo()
         Using cajero As New PointOfSaleTests.Cajero()
-            Central()
-            ' The invoice as oMovimientos_ventas_fe leaves it once the service gave its CAE: queued, then copied to the sales.
-            Dim cola = Encolar(TiposFormaEmisionFacturaENUM.PUNTO_DE_VENTA)
+            Central(cajero)
+            ' The invoice as oMovimientos_ventas_fe leaves it once the service gave its CAE: queued with its line, then copied to the sales.
+            Dim ds As New DataSetVENTAS_FACTURAS
+            Dim linea = ds.VENTAS_FACTURAS_ITEMS.NewVENTAS_FACTURAS_ITEMSRow
+            For Each c As DataColumn In ds.VENTAS_FACTURAS_ITEMS.Columns
+                If c.DataType Is GetType(Decimal) OrElse c.DataType Is GetType(Double) Then linea(c) = 0
+            Next
+            linea.RENGLON = 1
+            linea.CODIGO = "YER"
+            linea.DESCRIPCION = "YERBA MATE"
+            linea.CANTIDAD = 1
+            linea.PRECIO = 121
+            linea.PORCENTAJE_IVA = 21
+            linea.IMPORTE_GRAVADO = 100
+            linea.IMPORTE_IVA = 21
+            linea.IMPORTE_TOTAL = 121
+            ds.VENTAS_FACTURAS_ITEMS.AddVENTAS_FACTURAS_ITEMSRow(linea)
+            Dim cola = Encolar(TiposFormaEmisionFacturaENUM.PUNTO_DE_VENTA, ds)
             Dim registro As Integer
             Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 cn.Open()
@@ -197,10 +226,11 @@ Public Class BranchesAndElectronicPrintTests
             ' A4: Imprimir on the generated-voucher dialog shows the report with the CAE; its QR image reads the CAE back.
             oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_ELECTRONICA = 1
             Dim visto As String = Nothing
-            cajero.Acciones("frmReportesViewer") =
-                Sub(f)
-                    visto = CType(f, GALBERIX.frmReportesViewer).crv.Controls(0).Text
-                    f.Close()
+            Dim visor As GALBERIX.frmReportesViewer = Global.GALBERIX.My.MyProject.Forms.frmReportesViewer
+            AddHandler visor.Shown,
+                Sub()
+                    visto = visor.crv.Controls(0).Text
+                    visor.BeginInvoke(New Action(AddressOf visor.Close))
                 End Sub
             ' The roll: the same button prints on the station's default printer, the file printer GT_ARCHIVO.
             Dim archivo = IO.Path.Combine(IO.Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "GT_ARCHIVO.ps")
@@ -230,14 +260,14 @@ Public Class BranchesAndElectronicPrintTests
                 Threading.Thread.Sleep(200)
             Next
             Assert.Contains("71234567890123", texto)
-            Assert.Contains("JUAN PEREZ", texto)
+            Assert.Contains("YERBA MATE", texto)
         End Using
     End Sub
 
     <Fact>
     Public Sub Gastos_comparativo_mensual_muestra_los_conceptos_de_gasto_de_las_facturas_de_compra()
         Using cajero As New PointOfSaleTests.Cajero()
-            Central()
+            Central(cajero)
             ' A purchase invoice of March 2026 with an expense line (TIPO_CONCEPTO 2, as the purchase screen stores it) and an item line.
             For Each orden In {
                 "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 'FLETE', 'FLETES')",
@@ -250,9 +280,10 @@ Public Class BranchesAndElectronicPrintTests
                 f.Show()
                 f.txtPeriodo_desde.Text = "03/2026"
                 f.txtPeriodo_hasta.Text = "03/2026"
+                f.tb.SelectedTab = f.TabPageCodigo
                 f.EjecutarToolStripButton1.PerformClick()
                 Dim filas = f.dgCodigo.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CType(r.DataBoundItem, DataRowView).Row).ToList()
-                Assert.Equal(2, filas.Count)
+                Assert.True(filas.Count = 2, String.Join(" | ", cajero.Vistos.Concat(cajero.Mensajes)))
                 Assert.Equal("FLETE", filas(0)("CODIGO").ToString())
                 Assert.Equal(500D, CDec(filas(0)("TOTAL")))
             End Using
@@ -262,7 +293,7 @@ Public Class BranchesAndElectronicPrintTests
     <Fact>
     Public Sub Ingresos_por_ventas_muestra_los_cobros_de_las_facturas()
         Using cajero As New PointOfSaleTests.Cajero()
-            Central()
+            Central(cajero)
             PointOfSaleTests.Ejecutar("INSERT INTO TABLA_MEDIOS_PAGO (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_MEDIO_PAGO, COBROS, PAGOS, CODIGO_CUENTA_TESORERIA, TIPO_MONEDA, NOMBRE, ADMITE_VUELTO) VALUES (@R, 1, 'EFECTIVO', 1, 1, 1, 1, 1, 'EFECTIVO', 1)")
             ' A cash invoice of March 2026 paid 121 in cash: its treasury entry, as the invoice screens record it.
             Dim ds As New DataSetASIENTOS_TESORERIA
@@ -289,9 +320,10 @@ Public Class BranchesAndElectronicPrintTests
                 f.Show()
                 f.txtPeriodo_desde.Text = "03/2026"
                 f.txtPeriodo_hasta.Text = "03/2026"
+                f.tb.SelectedTab = f.TabPageCodigoMedioPago
                 f.EjecutarToolStripButton1.PerformClick()
                 Dim filas = f.dgCodigoMedioPago.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CType(r.DataBoundItem, DataRowView).Row).ToList()
-                Assert.Equal(2, filas.Count)
+                Assert.True(filas.Count = 2, String.Join(" | ", cajero.Vistos.Concat(cajero.Mensajes)))
                 Assert.Equal("EFECTIVO", filas(0)("DESCRIPCION").ToString())
                 Assert.Equal(121D, CDec(filas(0)("TOTAL")))
             End Using
@@ -301,7 +333,7 @@ Public Class BranchesAndElectronicPrintTests
     <Fact>
     Public Sub DDJJ_SF160_compra_de_hoja_verde_lista_sus_facturas_con_su_tipo_de_comprobante()
         Using cajero As New PointOfSaleTests.Cajero()
-            Central()
+            Central(cajero)
             ' The company's green-leaf item and a purchase invoice A of March 2026 of 1000 kg of it.
             For Each orden In {
                 "UPDATE TABLA_CUITS SET CODIGO_ITEM_HOJA_VERDE = 'HV' WHERE REGISTRO = @R",
@@ -314,7 +346,7 @@ Public Class BranchesAndElectronicPrintTests
             cajero.Acciones("frmListados_movimientos_DDJJ_SF160_facturas_compra") =
                 Sub(f)
                     For Each r As GALBERIX.DataSetListados_movimientos_DDJJ_SF160.COMPRASRow In GALBERIX.oListados_movimientos_DDJJ_SF160.dsListados_movimientos_DDJJ_SF160.COMPRAS
-                        filas.Add(r.TIPO_COMPROBANTE & " " & r.PUNTO_VENTA & "-" & r.NUMERO & " " & r.PESO)
+                        filas.Add(r.TIPO_COMPROBANTE & " " & r.PUNTO_VENTA & "-" & r.NUMERO & " " & CInt(r.PESO))
                     Next
                     f.Close()
                 End Sub
