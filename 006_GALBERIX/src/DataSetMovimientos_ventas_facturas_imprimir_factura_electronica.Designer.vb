@@ -86,6 +86,7 @@ Partial Public Class DataSetMovimientos_ventas_facturas_imprimir_factura_electro
             Me.columncodigo_barra_codificado = MyBase.Columns("codigo_barra_codificado")
         End Sub
 
+        ' The invoice's columns come with the Fill; the barcode the print code computes goes in these two.
         Private Sub InitClass()
             Me.columncodigo_barra_mas_digito = New Global.System.Data.DataColumn("codigo_barra_mas_digito", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columncodigo_barra_mas_digito)
