@@ -262,17 +262,18 @@ Public Class oTIPOS_MES
 End Class
 
 ''' <summary>
-''' Provinces (TIPOS_PROVINCIA): the program's CODIGO, the NOMBRE and the AFIP province code (the
-''' one the taxpayer register answers with).
+''' Provinces (TIPOS_PROVINCIA): the program's CODIGO, the IIBB multilateral-agreement jurisdiction code
+''' (901-924; the code reads 914 as Misiones), the NOMBRE and the AFIP province code (the one the taxpayer
+''' register answers with).
 ''' </summary>
 Public Class oTIPOS_PROVINCIA
 
     Private Shared ReadOnly FILAS As Object(,) = {
-        {1, "CIUDAD AUTONOMA DE BUENOS AIRES", 0}, {2, "BUENOS AIRES", 1}, {3, "CATAMARCA", 2}, {4, "CORDOBA", 3},
-        {5, "CORRIENTES", 4}, {6, "ENTRE RIOS", 5}, {7, "JUJUY", 6}, {8, "MENDOZA", 7}, {9, "LA RIOJA", 8},
-        {10, "SALTA", 9}, {11, "SAN JUAN", 10}, {12, "SAN LUIS", 11}, {13, "SANTA FE", 12}, {14, "SANTIAGO DEL ESTERO", 13},
-        {15, "TUCUMAN", 14}, {16, "CHACO", 16}, {17, "CHUBUT", 17}, {18, "FORMOSA", 18}, {19, "MISIONES", 19},
-        {20, "NEUQUEN", 20}, {21, "LA PAMPA", 21}, {22, "RIO NEGRO", 22}, {23, "SANTA CRUZ", 23}, {24, "TIERRA DEL FUEGO", 24}
+        {901, "CIUDAD AUTONOMA DE BUENOS AIRES", 0}, {902, "BUENOS AIRES", 1}, {903, "CATAMARCA", 2}, {904, "CORDOBA", 3},
+        {905, "CORRIENTES", 4}, {908, "ENTRE RIOS", 5}, {910, "JUJUY", 6}, {913, "MENDOZA", 7}, {912, "LA RIOJA", 8},
+        {917, "SALTA", 9}, {918, "SAN JUAN", 10}, {919, "SAN LUIS", 11}, {921, "SANTA FE", 12}, {922, "SANTIAGO DEL ESTERO", 13},
+        {924, "TUCUMAN", 14}, {906, "CHACO", 16}, {907, "CHUBUT", 17}, {909, "FORMOSA", 18}, {914, "MISIONES", 19},
+        {915, "NEUQUEN", 20}, {911, "LA PAMPA", 21}, {916, "RIO NEGRO", 22}, {920, "SANTA CRUZ", 23}, {923, "TIERRA DEL FUEGO", 24}
     }
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)

@@ -23,13 +23,13 @@ Public Class CodeKeysTests
     <Fact>
     Public Sub La_empresa_un_cliente_y_un_proveedor_se_reabren_con_su_condicion_de_iva_y_su_provincia()
         Using cajero As New PointOfSaleTests.Cajero()
-            ' The company: responsible registered, province 14, as Estacion stores it.
+            ' The company: responsible registered, province 914 (Misiones), as Estacion stores it.
             PointOfSaleTests.Estacion("GTCK", cajero)
             Using empresa As New GALBERIX.frmArchivos_admin_cuits_grabar()
                 empresa.PARAMETRO_REGISTRO = mDB.REGISTRO_CUIT
                 empresa.Show()
                 Assert.Equal(CInt(TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO), empresa.txtCondicion_iva.SelectedValue)
-                Assert.Equal(CShort(14), empresa.txtCodigo_provincia.SelectedValue)
+                Assert.Equal(CShort(914), empresa.txtCodigo_provincia.SelectedValue)
                 Assert.Equal(CShort(TiposRegimenIngresosBrutosENUM.IngresosBrutosMisiones), empresa.txtTipo_ingresos_brutos.SelectedValue)
             End Using
 
@@ -43,7 +43,7 @@ Public Class CodeKeysTests
                 alta.txtCondicion_iva.SelectedValue = CInt(TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO)
                 alta.txtCalle.Text = "RUTA 12"
                 alta.txtLocalidad.Text = "OBERA"
-                alta.txtCodigo_provincia.SelectedValue = CShort(14)
+                alta.txtCodigo_provincia.SelectedValue = CShort(914)
                 alta.txtCondicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CUENTA_CORRIENTE)
                 alta.cmdGrabar.PerformClick()
                 Assert.False(alta.CANCELADO, String.Join(" | ", cajero.Mensajes))
@@ -53,19 +53,19 @@ Public Class CodeKeysTests
                 proveedor.Show()
                 Assert.Equal("YERBATERA DEL NORTE SRL", proveedor.txtNombre.Text)
                 Assert.Equal(CInt(TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO), proveedor.txtCondicion_iva.SelectedValue)
-                Assert.Equal(CShort(14), proveedor.txtCodigo_provincia.SelectedValue)
+                Assert.Equal(CShort(914), proveedor.txtCodigo_provincia.SelectedValue)
                 Assert.Equal(CInt(TiposCondicionVentaENUM.CUENTA_CORRIENTE), proveedor.txtCondicion_venta.SelectedValue)
             End Using
 
             ' A customer on file, reopened on its screen.
             PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_CONDICION_IIBB, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, TIPO_CUENTA_CORRIENTE, CODIGO_LISTA_PRECIOS) " &
-                                      "VALUES (@R, 10, 'ALMACEN DON PEDRO', 5, 1, 96, '20111222', 'SAN MARTIN', 'POSADAS', 14, 1, 1, 1)")
+                                      "VALUES (@R, 10, 'ALMACEN DON PEDRO', 5, 1, 96, '20111222', 'SAN MARTIN', 'POSADAS', 914, 1, 1, 1)")
             Using cliente As New GALBERIX.frmArchivos_clientes_grabar()
                 cliente.PARAMETRO_NUMERO = 10
                 cliente.Show()
                 Assert.Equal("ALMACEN DON PEDRO", cliente.txtNombre.Text)
                 Assert.Equal(CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL), cliente.txtCondicion_iva.SelectedValue)
-                Assert.Equal(CShort(14), cliente.txtCodigo_provincia.SelectedValue)
+                Assert.Equal(CShort(914), cliente.txtCodigo_provincia.SelectedValue)
                 Assert.Equal(CInt(TiposCondicionVentaENUM.CONTADO), cliente.txtTipo_condicion_venta.SelectedValue)
             End Using
         End Using

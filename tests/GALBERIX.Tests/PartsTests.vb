@@ -277,7 +277,7 @@ Public Class FendeZaTests
             Dim trs As SqlClient.SqlTransaction = cn.BeginTransaction()
             Fenix_Datos_GT.oTABLA_CUITS.CREATE(trs)
             Fenix_Datos_GT.oTIPOS_PROVINCIA.CREATE(trs)
-            Using cmd As New SqlClient.SqlCommand("INSERT INTO TABLA_CUITS (REGISTRO, CUIT, NOMBRE, CALLE, LOCALIDAD, CODIGO_PROVINCIA) VALUES (7, '20-12345678-6', 'EMPRESA SA', 'SAN MARTIN', 'POSADAS', 19)", cn, trs)
+            Using cmd As New SqlClient.SqlCommand("INSERT INTO TABLA_CUITS (REGISTRO, CUIT, NOMBRE, CALLE, LOCALIDAD, CODIGO_PROVINCIA) VALUES (7, '20-12345678-6', 'EMPRESA SA', 'SAN MARTIN', 'POSADAS', 914)", cn, trs)
                 cmd.ExecuteNonQuery()
             End Using
             trs.Commit()

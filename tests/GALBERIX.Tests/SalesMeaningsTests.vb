@@ -55,7 +55,7 @@ Public Class SalesMeaningsTests
         Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             Using trs = cn.BeginTransaction()
-                mDB.REGISTRO_CUIT = oTABLA_CUITS.INSERT(trs, "EMPRESA DE PRUEBA", TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO, TiposRegimenIngresosBrutosENUM.IngresosBrutosMisiones, AfipServicesFixture.CUIT_EMISOR, "", "", Today, "", "", "", "CALLE FALSA", "123", "", "", "", "", "", "POSADAS", "3300", 14, TiposPersonaEnum.Juridica, "", "", "", "", "", "", "", "", "", Nothing)
+                mDB.REGISTRO_CUIT = oTABLA_CUITS.INSERT(trs, "EMPRESA DE PRUEBA", TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO, TiposRegimenIngresosBrutosENUM.IngresosBrutosMisiones, AfipServicesFixture.CUIT_EMISOR, "", "", Today, "", "", "", "CALLE FALSA", "123", "", "", "", "", "", "POSADAS", "3300", 914, TiposPersonaEnum.Juridica, "", "", "", "", "", "", "", "", "", Nothing)
                 Using cmd As New SqlClient.SqlCommand("UPDATE TIPOS_WEBSERVICES SET URLWSAAWSDL = @WSAA, URLWSFEV1 = @WSFE, URLWSPADRONA5 = @A5 WHERE TIPO = 1", cn, trs)
                     cmd.Parameters.AddWithValue("@WSAA", AfipServicesFixture.BASE & "/ws/services/LoginCms?WSDL")
                     cmd.Parameters.AddWithValue("@WSFE", AfipServicesFixture.BASE & "/wsfev1/service.asmx")
@@ -124,7 +124,7 @@ Public Class SalesMeaningsTests
             Elegir(f.txtTipo_documento, tipo_documento)
             f.txtNumero_documento.Text = documento
             Elegir(f.txtTipo_condicion_iibb, 1)
-            Elegir(f.txtCodigo_provincia, 14)
+            Elegir(f.txtCodigo_provincia, 914)
             Elegir(f.txtTipo_condicion_venta, TiposCondicionVentaENUM.CUENTA_CORRIENTE)
             f.txtCalle.Text = "BELGRANO"
             f.txtLocalidad.Text = "POSADAS"
@@ -176,7 +176,7 @@ Public Class SalesMeaningsTests
             escaner.Focus()
             Elegir(CType(control("txtTipo_condicion_iva"), ComboBox), condicion_iva)
             Elegir(CType(control("txtTipo_condicion_venta"), ComboBox), TiposCondicionVentaENUM.CUENTA_CORRIENTE)
-            Elegir(CType(control("txtCodigo_provincia"), ComboBox), 14)
+            Elegir(CType(control("txtCodigo_provincia"), ComboBox), 914)
             escaner.Text = "'100"
             PointOfSaleTests.Tecla(escaner, Keys.Enter)
             Assert.Equal(1, dg.Rows.Count)
