@@ -5,7 +5,7 @@
 ''' </summary>
 Friend Module mTablasTipos
 
-    ''' <summary>TIPO is SMALLINT, or INT where the screens cast a list's SelectedValue straight to the table's enum.</summary>
+    ''' <summary>TIPO is SMALLINT, or the type of the columns that store it where the screens cast a list's SelectedValue to it (INT for an enum, TINYINT for CByte).</summary>
     Friend Sub CREATE_TABLA(ByVal trs As SqlClient.SqlTransaction, ByVal tabla As String, Optional ByVal columnas As String = "", Optional ByVal tipo As String = "SMALLINT")
         Using cmd As New SqlClient.SqlCommand("CREATE TABLE " & tabla & " (TIPO " & tipo & " NOT NULL, DESCRIPCION NVARCHAR(100), COMENTARIOS NVARCHAR(255)" & columnas & ", CONSTRAINT PK_" & tabla & " PRIMARY KEY CLUSTERED (TIPO))", trs.Connection, trs)
             cmd.ExecuteNonQuery()

@@ -141,7 +141,7 @@ Public Class oTIPOS_PORCENTAJE_IVA
     }
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_PORCENTAJE_IVA", ", PORCENTAJE REAL NOT NULL DEFAULT 0, TIPO_AFIP SMALLINT")
+        mTablasTipos.CREATE_TABLA(trs, "TIPOS_PORCENTAJE_IVA", ", PORCENTAJE REAL NOT NULL DEFAULT 0, TIPO_AFIP SMALLINT", "TINYINT")
         INICIALIZA(trs)
     End Sub
 

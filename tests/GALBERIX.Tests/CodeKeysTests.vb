@@ -71,6 +71,69 @@ Public Class CodeKeysTests
         End Using
     End Sub
 
+    ''' <summary>The focus leaving a control, as the program's handlers of LostFocus expect it.</summary>
+    Private Shared Sub Salir(c As Control)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub Una_factura_de_compra_A_con_dos_conceptos_se_graba()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTCC", cajero)
+            For Each orden In {
+                "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NUMERO_INSCIIBB, CODIGO_PROVINCIA, CONDICION_VENTA) VALUES (@R, 1, 'TRANSPORTES DEL SUR SA', 1, 1, '20111111112', '', 14, 1)",
+                "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA) VALUES (@R, 'FLETE', 'FLETES', 'UN', 2)",
+                "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA) VALUES (@R, 'LUZ', 'ENERGIA ELECTRICA', 'UN', 2)"}
+                PointOfSaleTests.Ejecutar(orden)
+            Next
+
+            ' Each expense line: its concept, a quantity and a price.
+            Dim lineas As New Queue(Of String())({New String() {"FLETE", "2", "100"}, New String() {"LUZ", "1", "50,50"}})
+            cajero.Acciones("frmMovimientos_compras_facturas_A_item_gasto") =
+                Sub(f)
+                    Dim item = CType(f, GALBERIX.frmMovimientos_compras_facturas_A_item_gasto)
+                    Dim linea = lineas.Dequeue()
+                    item.txtCodigo.Text = linea(0)
+                    Salir(item.txtCodigo)
+                    item.txtCantidad.Text = linea(1)
+                    item.txtPrecio.Text = linea(2)
+                    item.cmdAceptar.PerformClick()
+                    ' A line refused (no IVA rate shown) is cancelled, so the test fails instead of waiting.
+                    If item.Visible Then item.cmdCancelar.PerformClick()
+                End Sub
+            ' No CAE written: the dialog is accepted as it opens.
+            cajero.Acciones("frmMovimientos_ventas_facturas_manual_dialogo_CAE") = Sub(f) CType(f, GALBERIX.frmMovimientos_ventas_facturas_manual_dialogo_CAE).cmdGrabar.PerformClick()
+
+            Using factura As New GALBERIX.frmMovimientos_compras_facturas_A()
+                factura.Show()
+                factura.txtTipo_comprobante.SelectedValue = CShort(TiposComprobanteENUM.FACTURA_A)
+                factura.txtFecha.Text = Format(Today, "dd/MM/yyyy")
+                factura.txtFecha_contable.Text = Format(Today, "dd/MM/yyyy")
+                factura.txtNumero1.Text = "0003"
+                factura.txtNumero2.Text = "00000123"
+                factura.opProveedor_registrado.Checked = True
+                factura.txtNumero_proveedor.Text = "1"
+                Salir(factura.txtNumero_proveedor)
+                Assert.Equal("TRANSPORTES DEL SUR SA", factura.txtNombre.Text)
+                factura.AgregarItemGastosToolStripButton1.PerformClick()
+                factura.AgregarItemGastosToolStripButton1.PerformClick()
+                ' Mono leaves a form disabled when the dialog it opened ends by Hide.
+                factura.Enabled = True
+                factura.cmdGrabar.PerformClick()
+                Assert.Empty(lineas)
+            End Using
+
+            Dim cabecera = PointOfSaleTests.Leer("SELECT NOMBRE, CONDICION_IVA, CONDICION_VENTA, CODIGO_JURISDICCION, IMPORTE_GRAVADO FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @R AND NUMERO1 = 3 AND NUMERO2 = 123")
+            Assert.Equal(1, cabecera.Rows.Count)
+            Assert.Equal(CInt(TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO), cabecera.Rows(0)("CONDICION_IVA"))
+            Assert.Equal(CInt(TiposCondicionVentaENUM.CONTADO), cabecera.Rows(0)("CONDICION_VENTA"))
+            Assert.Equal(CShort(14), cabecera.Rows(0)("CODIGO_JURISDICCION"))
+            Assert.Equal(250.5D, CDec(cabecera.Rows(0)("IMPORTE_GRAVADO")))
+            Dim items = PointOfSaleTests.Leer("SELECT CODIGO FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @R ORDER BY RENGLON")
+            Assert.Equal({"FLETE", "LUZ"}, items.Rows.Cast(Of DataRow)().Select(Function(r) r("CODIGO").ToString).ToArray())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub La_fecha_de_un_remito_de_talonario_se_escribe_dia_primero()
         Using cajero As New PointOfSaleTests.Cajero()
