@@ -135,6 +135,74 @@ Public Class CodeKeysTests
     End Sub
 
     <Fact>
+    Public Sub Una_factura_manual_A_se_graba()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTCM", cajero)
+            ' As Main sets it; the lookups bring the program back to the front by it.
+            GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+            For Each orden In {
+                "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO, TIPO_FORMA_EMISION_FACTURA) VALUES (@R, 3, 1, 1, 1)",
+                "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
+                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO) VALUES (@R, 'YER', 'YERBA MATE 1 KG', 'UN', 1, 2, 0, 0, 0, 0, 0)",
+                "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'YER', 1, 100)",
+                "INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_CONDICION_IIBB, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, TIPO_CUENTA_CORRIENTE, CODIGO_LISTA_PRECIOS) " &
+                "VALUES (@R, 20, 'DISTRIBUIDORA NORTE SA', 1, 1, 1, '20111111112', 'SAN MARTIN', 'POSADAS', 14, 2, 1, 1)"}
+                PointOfSaleTests.Ejecutar(orden)
+            Next
+
+            ' Three units of the item on the line; the goods go with the invoice; cash box 1.
+            cajero.Acciones("frmMovimientos_ventas_facturas_items_base") =
+                Sub(f)
+                    Dim item = CType(f, GALBERIX.frmMovimientos_ventas_facturas_items_base)
+                    item.txtCodigo.Text = "YER"
+                    Salir(item.txtCodigo)
+                    item.txtCantidad.Text = "3"
+                    Salir(item.txtCantidad)
+                    item.cmdAceptar.PerformClick()
+                    If item.Visible Then item.cmdCancelar.PerformClick()
+                End Sub
+            cajero.Acciones("frmBuscar_tipo_control_entrega_factura") =
+                Sub(f)
+                    Dim lv = CType(f, GALBERIX.frmBuscar_tipo_control_entrega_factura).lv
+                    lv.SelectedItems.Clear()
+                    lv.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = CInt(TiposControlEntregaFacturaVentaENUM.ENTREGAN_FACTURA).ToString).Selected = True
+                    PointOfSaleTests.Tecla(lv, Keys.Enter)
+                End Sub
+            cajero.Acciones("frmBuscar_numero_cajas") = Sub(f) PointOfSaleTests.Tecla(CType(f, GALBERIX.frmBuscar_numero_cajas).lv, Keys.Enter)
+
+            Using factura As New GALBERIX.frmMovimientos_ventas_facturas_manual_A()
+                factura.PARAMETRO_NUMERO_LOCAL = mDB.P_NUMERO_LOCAL
+                factura.PARAMETRO_REGISTRO = 0
+                factura.PARAMETRO_CODIGO_LISTA_PRECIOS = 1
+                factura.Show()
+                factura.txtTipo_comprobante.SelectedValue = CShort(TiposComprobanteENUM.FACTURA_A)
+                factura.txtTipo_regimen.SelectedValue = CShort(TiposRegimenFacturacionENUM.GENERAL)
+                factura.txtFecha.Text = Format(Today, "dd/MM/yyyy")
+                factura.txtNumero1.Text = "00003"
+                factura.txtNumero2.Text = "00000045"
+                factura.opCliente_registrado.Checked = True
+                factura.txtNumero_cliente.Text = "20"
+                Salir(factura.txtNumero_cliente)
+                Assert.Equal("DISTRIBUIDORA NORTE SA", factura.txtNombre.Text)
+                factura.txtConcepto.SelectedValue = CInt(TiposConceptoFacturaVentaENUM.Productos)
+                factura.AgregarItemToolStripButton.PerformClick()
+                ' Mono leaves a form disabled when the dialog it opened ends by Hide.
+                factura.Enabled = True
+                factura.cmdGrabar.PerformClick()
+                Assert.False(factura.CANCELADO, String.Join(" | ", cajero.Vistos))
+            End Using
+
+            Dim cabecera = PointOfSaleTests.Leer("SELECT NOMBRE, CONDICION_IVA, CONDICION_VENTA, TIPO_CONCEPTO_FE, CODIGO_PROVINCIA, IMPORTE_GRAVADO FROM VENTAS_FACTURAS WHERE REGISTRO_CUIT = @R AND NUMERO1 = 3 AND NUMERO2 = 45")
+            Assert.Equal(1, cabecera.Rows.Count)
+            Assert.Equal(CInt(TiposCondicionIVAClientesENUM.RESPONSABLE_INSCRIPTO), cabecera.Rows(0)("CONDICION_IVA"))
+            Assert.Equal(CInt(TiposCondicionVentaENUM.CUENTA_CORRIENTE), cabecera.Rows(0)("CONDICION_VENTA"))
+            Assert.Equal(CInt(TiposConceptoFacturaVentaENUM.Productos), cabecera.Rows(0)("TIPO_CONCEPTO_FE"))
+            Assert.Equal(CShort(14), cabecera.Rows(0)("CODIGO_PROVINCIA"))
+            Assert.Equal(300D, CDec(cabecera.Rows(0)("IMPORTE_GRAVADO")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub La_fecha_de_un_remito_de_talonario_se_escribe_dia_primero()
         Using cajero As New PointOfSaleTests.Cajero()
             PointOfSaleTests.Estacion("GTCF", cajero)
