@@ -275,9 +275,9 @@ Public Class frmArchivos_clientes
                                 If Not padron.datosRegimenGeneral.impuesto Is Nothing Then
                                     For Each imp As WSPadronA5.impuesto In padron.datosRegimenGeneral.impuesto
                                         If imp.idImpuesto = 30 Then
-                                            .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_INSCRIPTO
+                                            .txtCondicion_iva.SelectedValue = CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_INSCRIPTO)
                                         ElseIf imp.idImpuesto = 20 Then
-                                            .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_NO_ALCANZADO
+                                            .txtCondicion_iva.SelectedValue = CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_NO_ALCANZADO)
                                         End If
                                     Next
                                 Else
@@ -287,7 +287,7 @@ Public Class frmArchivos_clientes
                         Else
                             For Each imp As WSPadronA5.impuesto In padron.datosMonotributo.impuesto
                                 If imp.idImpuesto = 20 Then
-                                    .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.IVA_NO_ALCANZADO
+                                    .txtCondicion_iva.SelectedValue = CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.IVA_NO_ALCANZADO)
                                 End If
                             Next
                         End If
@@ -331,9 +331,9 @@ Public Class frmArchivos_clientes
                                 If Not padron.datosRegimenGeneral.impuesto Is Nothing Then
                                     For Each imp As WSPadronA5.impuesto In padron.datosRegimenGeneral.impuesto
                                         If imp.idImpuesto = 30 Then
-                                            .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_INSCRIPTO
+                                            .txtCondicion_iva.SelectedValue = CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_INSCRIPTO)
                                         ElseIf imp.idImpuesto = 20 Then
-                                            .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_NO_ALCANZADO
+                                            .txtCondicion_iva.SelectedValue = CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM.IVA_NO_ALCANZADO)
                                         End If
                                     Next
                                 Else
@@ -343,7 +343,7 @@ Public Class frmArchivos_clientes
                         Else
                             For Each imp As WSPadronA5.impuesto In padron.datosMonotributo.impuesto
                                 If imp.idImpuesto = 20 Then
-                                    .txtCondicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.IVA_NO_ALCANZADO
+                                    .txtCondicion_iva.SelectedValue = CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.IVA_NO_ALCANZADO)
                                 End If
                             Next
                         End If

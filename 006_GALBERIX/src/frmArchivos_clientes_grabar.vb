@@ -832,7 +832,7 @@ Public Class frmArchivos_clientes_grabar
     Private Sub txtCondicion_iva_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles txtCondicion_iva.SelectedIndexChanged
         If Not Me.txtCondicion_iva.SelectedValue Is Nothing Then
             If CByte(Me.txtCondicion_iva.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL Then
-                Me.txtTipo_condicion_iibb.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIIBBClientesEnum.CONSUMIDOR_FINAL
+                Me.txtTipo_condicion_iibb.SelectedValue = CShort(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIIBBClientesEnum.CONSUMIDOR_FINAL)
                 Me.txtTipo_condicion_iibb.Enabled = False
             Else
                 Me.txtTipo_condicion_iibb.Enabled = True

@@ -596,7 +596,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             txtNombre.Text = ""
             txtNumero_documento.Text = ""
             txtTipo_condicion_iva.SelectedIndex = -1
-            txtTipo_condicion_venta.SelectedValue = mTiposGeneral.TiposCondicionVentaENUM.de_contado
+            txtTipo_condicion_venta.SelectedValue = CInt(mTiposGeneral.TiposCondicionVentaENUM.de_contado)
             txtCalle.Text = ""
             txtNumero_casa.Text = ""
             txtPiso.Text = ""
@@ -607,7 +607,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
             ' The selections were cleared first so the walk-in defaults always apply: final
             ' consumer, identity document, cash sale.
-            txtTipo_condicion_iva.SelectedValue = mTiposGeneral.TiposCondicionIVAClientesENUM.Consumidor_final
+            txtTipo_condicion_iva.SelectedValue = CInt(mTiposGeneral.TiposCondicionIVAClientesENUM.Consumidor_final)
             txtTipo_documento.SelectedValue = mTiposGeneral.TiposDocumentoENUM.DU ' DU (DNI)
 
             '-------------------------------------------------------------------------------------

@@ -269,7 +269,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         txtNombre.Text = ""
         txtTipo_condicion_iva.SelectedIndex = -1
         ' Walk-in sales default to CONTADO but stay editable.
-        txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.CONTADO
+        txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CONTADO)
         txtCalle.Text = ""
         txtNumero_casa.Text = ""
         txtPiso.Text = ""
@@ -309,7 +309,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         txtTipo_documento.SelectedValue = TiposDocumentoENUM.SIN_CALIFICAR
         txtNumero_documento.Text = ""
         txtNombre.Text = "CONSUMIDOR FINAL"
-        txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL
+        txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
         txtCalle.Text = "."
         txtNumero_casa.Text = ""
         txtPiso.Text = ""
@@ -323,7 +323,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         ' condition. Others leave it editable.
         If oTIPOS_COMPROBANTE.SELECT_SIGNO(PARAMETRO_TIPO_COMPROBANTE) > 0 Then
             txtTipo_condicion_venta.Enabled = False
-            txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.CONTADO
+            txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CONTADO)
         End If
 
         If PARAMETRO_CODIGO_LISTA_PRECIOS <> Integer.MinValue Then

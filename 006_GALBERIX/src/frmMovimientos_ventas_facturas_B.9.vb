@@ -331,7 +331,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         ' The first entry of the name list presets walk-in defaults for VAT condition and document
         ' type.
         If Me.txtNombre.SelectedIndex = 0 Then
-            Me.txtTipo_condicion_iva.SelectedValue = mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL
+            Me.txtTipo_condicion_iva.SelectedValue = CInt(mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
             Me.txtTipo_documento.SelectedValue = mTiposGeneral.TiposDocumentoENUM.OTROS_DOCUMENTOS
 
         End If

@@ -627,9 +627,9 @@ Partial Public Class frmMovimientos_ventas_facturas_C
             txtNumero_cliente.Text = STRING_VACIO
             txtNumero_documento.Text = STRING_VACIO
             txtNombre.Text = STRING_VACIO
-            txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.Responsable_inscripto
+            txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.Responsable_inscripto)
 
-            txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.Efectivo
+            txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.Efectivo)
 
             txtCalle.Text = STRING_VACIO
             txtNumero_casa.Text = STRING_VACIO
@@ -677,9 +677,9 @@ Partial Public Class frmMovimientos_ventas_facturas_C
             txtNumero_documento.Text = STRING_VACIO
             txtNombre.Text = "CONSUMIDOR FINAL"
 
-            txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.Consumidor_final
+            txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.Consumidor_final)
 
-            txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.Efectivo
+            txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.Efectivo)
             txtCalle.Text = STRING_VACIO
             txtNumero_casa.Text = STRING_VACIO
             txtPiso.Text = STRING_VACIO

@@ -332,7 +332,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
         ' account before saving.
         If CByte(Me.txtTipo_condicion_venta.SelectedValue) = TiposCondicionVentaENUM.Contado Then
             If Decimal.Parse(Me.txtImporte_total.Text) - SUMA_IMPORTE_CONTADO <> 0 Then
-                Me.txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.CorrienteDeCuenta
+                Me.txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CorrienteDeCuenta)
                 oMessageBox.MostrarInformacion("La condición de venta fue cambiada a Cuenta Corriente.", "MOVIMIENTOS > VENTAS > FACTURACION > FACTURA A")
             End If
         End If

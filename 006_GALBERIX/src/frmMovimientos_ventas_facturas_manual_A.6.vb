@@ -274,8 +274,8 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
             txtNumero_documento.Text = ""
             txtNombre.Text = ""
             ' Walk-in defaults are consumer-final VAT and cash sale terms.
-            txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL
-            txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.CONTADO
+            txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+            txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CONTADO)
             txtCalle.Text = ""
             txtNumero_casa.Text = ""
             txtPiso.Text = ""

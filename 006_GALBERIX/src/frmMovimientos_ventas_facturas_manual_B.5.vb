@@ -287,7 +287,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                 ' account. For example, a total of 1000 with 600 paid leaves 400, so the condition
                 ' switches.
                 If (CType(txtTipo_condicion_venta.SelectedValue, Byte) = TiposCondicionVentaENUM.Contado AndAlso Not (Decimal.Parse(txtImporte_total.Text) - SUMA_IMPORTE_CONTADO = 0)) Then
-                    txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.CuentaCorriente
+                    txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CuentaCorriente)
                     oMessageBox.MostrarInformacion("La condición de venta fue cambiada a Cuenta Corriente.", "MOVIMIENTOS > VENTAS > FACTURACION > FACTURA A")
                 End If
 

@@ -221,8 +221,8 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
             txtTipo_documento.SelectedIndex = -1
             txtNumero_documento.Text = ""
             txtNombre.Text = ""
-            txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.NO_INFORMADO
-            txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.CONTADO
+            txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.NO_INFORMADO)
+            txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CONTADO)
 
             txtCalle.Text = ""
             txtNumero_casa.Text = ""
@@ -295,7 +295,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
         ' type. This in turn disables the document number.
         If txtNombre.SelectedIndex = 0 Then
 
-            Me.txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.Consumidor_final
+            Me.txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.Consumidor_final)
             Me.txtTipo_documento.SelectedValue = TiposDocumentoENUM.DNI_CONSUMIDOR_FINAL
 
         End If

@@ -202,8 +202,8 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_C
             txtTipo_documento.SelectedIndex = -1
             txtNumero_documento.Text = ""
             txtNombre.Text = ""
-            txtTipo_condicion_iva.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.No_categorizado
-            txtCondicion_venta.SelectedValue = Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.INDEFINIDO
+            txtTipo_condicion_iva.SelectedValue = CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.No_categorizado)
+            txtCondicion_venta.SelectedValue = CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.INDEFINIDO)
             txtCalle.Text = ""
             txtNumero_casa.Text = ""
             txtPiso.Text = ""

@@ -378,7 +378,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
 
             Me.txtTipo_condicion_iva.SelectedIndex = -1
 
-            Me.txtCondicion_venta.SelectedValue = TiposCondicionVentaENUM.Contado
+            Me.txtCondicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.Contado)
 
             Me.txtCalle.Text = ""
             Me.txtNumero_casa.Text = ""
@@ -391,7 +391,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
             ' The IVA condition is cleared above and then set to Responsable_Inscripto, so a
             ' walk-in customer always starts as that condition with a CUIT document and a cash
             ' sale.
-            Me.txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.Responsable_Inscripto
+            Me.txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.Responsable_Inscripto)
 
             Me.txtTipo_documento.SelectedValue = TiposDocumentoENUM.Cuit
 

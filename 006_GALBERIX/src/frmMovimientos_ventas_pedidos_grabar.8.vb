@@ -369,7 +369,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         ' Index 0 is treated as the walk-in customer. It resets the IVA condition to consumer and
         ' the document type to undefined.
         If txtNombre.SelectedIndex = 0 Then
-            txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL
+            txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
             txtTipo_documento.SelectedValue = TiposDocumentoENUM.NO_DEFINIDO
         End If
 

@@ -132,7 +132,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
             Me.txtNumero_cliente.Text = ""
             Me.txtNombre.Text = ""
             Me.txtTipo_condicion_iva.SelectedIndex = -1
-            Me.txtCondicion_venta.SelectedValue = TiposCondicionVentaENUM.Contado 'En la venta rapida a cliente identificado se usa siempre la cond de venta contado y no agarra de las condiciones de vta de la ficha del cliente
+            Me.txtCondicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.Contado) 'En la venta rapida a cliente identificado se usa siempre la cond de venta contado y no agarra de las condiciones de vta de la ficha del cliente
             txtCalle.Text = ""
             txtNumero_casa.Text = ""
             txtPiso.Text = ""
@@ -141,7 +141,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
             txtCP.Text = ""
             txtCodigo_provincia.SelectedIndex = -1
 
-            Me.txtTipo_condicion_iva.SelectedValue = TiposCondicionIVAClientesENUM.Inscripto
+            Me.txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.Inscripto)
             Me.txtTipo_documento.SelectedValue = TiposDocumentoENUM.Documento_nacional_de_identidad
 
             ' Restores the price list the form was given, or clears it when none was given

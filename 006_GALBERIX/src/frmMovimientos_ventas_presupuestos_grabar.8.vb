@@ -368,7 +368,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         'Si es el Primer Combo Seteo PROVEEDOR EVENTUAL
         If txtNombre.SelectedIndex = 0 Then
             ' Index 0 is taken as the eventual customer.
-            txtTipo_condicion_iva.SelectedValue = Fenix_Datos_GT.TiposCondicionIVAClientesENUM.Consumidor_final
+            txtTipo_condicion_iva.SelectedValue = CInt(Fenix_Datos_GT.TiposCondicionIVAClientesENUM.Consumidor_final)
             txtTipo_documento.SelectedValue = Fenix_Datos_GT.TiposDocumentoENUM.No_definido 'Consumidor Final
         End If
 

@@ -589,7 +589,7 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
             ' condition is reset to Contado. This keeps it clear of the condition that ValidaDatos
             ' refuses for eventual customers.
             txtNumero_cliente.Text = ""
-            txtCondicion_venta.SelectedValue = mTiposGeneral.TiposCondicionVentaENUM.Contado
+            txtCondicion_venta.SelectedValue = CInt(mTiposGeneral.TiposCondicionVentaENUM.Contado)
             txtNombre.Focus()
 
         End If

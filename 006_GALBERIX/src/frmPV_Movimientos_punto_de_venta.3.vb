@@ -239,7 +239,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
 
             .txtTipo_documento.SelectedValue = TIPO_DOCUMENTO
             .txtNumero_documento.Text = NUMERO_DOCUMENTO
-            .txtTipo_condicion_iva.SelectedValue = TIPO_CONDICION_IVA
+            .txtTipo_condicion_iva.SelectedValue = CInt(TIPO_CONDICION_IVA)
 
             .txtMail.Text = MAIL
 

@@ -221,7 +221,7 @@ Public Class frmPV_Movimientos_punto_venta_datos_cliente
         If txtNombre.Text = "CONSUMIDOR FINAL" Then
             txtTipo_documento.SelectedValue = mTiposGeneral.TiposDocumentoENUM.SinCalificador
             txtNumero_documento.Text = ""
-            txtTipo_condicion_iva.SelectedValue = mTiposGeneral.TiposCondicionIVAClientesENUM.ConsumidorFinal
+            txtTipo_condicion_iva.SelectedValue = CInt(mTiposGeneral.TiposCondicionIVAClientesENUM.ConsumidorFinal)
         End If
     End Sub
 

@@ -166,7 +166,7 @@ Public Class oTABLA_CLIENTES
         Return CShort(NUMERICO("TIPO_DOCUMENTO", numero))
     End Function
 
-    Public Shared Function SELECT_CONDICION_IVA(ByVal numero As Integer) As mTiposGeneral.TiposCondicionIVAClientesENUM
+    Public Shared Function SELECT_CONDICION_IVA(ByVal numero As Integer) As Integer
         Return CInt(NUMERICO("CONDICION_IVA", numero))
     End Function
 
@@ -174,7 +174,7 @@ Public Class oTABLA_CLIENTES
         Return CByte(NUMERICO("TIPO_CONDICION_IIBB", numero))
     End Function
 
-    Public Shared Function SELECT_CONDICION_VENTA(ByVal numero As Integer) As mTiposGeneral.TiposCondicionVentaENUM
+    Public Shared Function SELECT_CONDICION_VENTA(ByVal numero As Integer) As Integer
         Return CInt(NUMERICO("CONDICION_VENTA", numero))
     End Function
 

@@ -392,10 +392,6 @@ Public Class ElectronicInvoiceScreenTests
         Return f
     End Function
 
-    Private Shared Sub Elegir(ByVal combo As ComboBox, ByVal valor As Integer)
-        combo.SelectedIndex = Enumerable.Range(0, combo.Items.Count).First(Function(i) CInt(CType(combo.Items(i), DataRowView)(combo.ValueMember)) = valor)
-    End Sub
-
     <Fact>
     Public Sub Factura_B_grabada_por_la_pantalla_recibe_CAE_y_numero_del_servicio()
         ' The licence a granted check leaves in force.
@@ -436,10 +432,9 @@ Public Class ElectronicInvoiceScreenTests
                 f.txtNumero_cliente.Text = "10"
                 f.txtEscaner.Focus()
                 Assert.Equal("JUAN PEREZ", f.txtNombre.Text)
-                ' Mono's combo boxes match a SelectedValue only of the very type of their column, so
-                ' the values the screen copies from the customer are picked here as they show.
-                Elegir(f.txtTipo_condicion_iva, Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
-                Elegir(f.txtTipo_condicion_venta, Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE)
+                ' The screen shows the customer's IVA and sale conditions.
+                Assert.Equal(CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL), f.txtTipo_condicion_iva.SelectedValue)
+                Assert.Equal(CInt(Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE), f.txtTipo_condicion_venta.SelectedValue)
                 f.txtEscaner.Text = "'100"
                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtEscaner, {New KeyEventArgs(Keys.Enter)})
                 Assert.Equal(1, f.dg.Rows.Count)
