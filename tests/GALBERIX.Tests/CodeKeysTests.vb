@@ -81,7 +81,7 @@ Public Class CodeKeysTests
         Using cajero As New PointOfSaleTests.Cajero()
             PointOfSaleTests.Estacion("GTCC", cajero)
             For Each orden In {
-                "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NUMERO_INSCIIBB, CODIGO_PROVINCIA, CONDICION_VENTA) VALUES (@R, 1, 'TRANSPORTES DEL SUR SA', 1, 1, '20111111112', '', 14, 1)",
+                "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NUMERO_INSCIIBB, CODIGO_PROVINCIA, CONDICION_VENTA) VALUES (@R, 1, 'TRANSPORTES DEL SUR SA', 1, 1, '20111111112', '', 914, 1)",
                 "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA) VALUES (@R, 'FLETE', 'FLETES', 'UN', 2)",
                 "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA) VALUES (@R, 'LUZ', 'ENERGIA ELECTRICA', 'UN', 2)"}
                 PointOfSaleTests.Ejecutar(orden)
@@ -127,7 +127,7 @@ Public Class CodeKeysTests
             Assert.Equal(1, cabecera.Rows.Count)
             Assert.Equal(CInt(TiposCondicionIvaEmpresasENUM.RESPONSABLE_INSCRIPTO), cabecera.Rows(0)("CONDICION_IVA"))
             Assert.Equal(CInt(TiposCondicionVentaENUM.CONTADO), cabecera.Rows(0)("CONDICION_VENTA"))
-            Assert.Equal(CShort(14), cabecera.Rows(0)("CODIGO_JURISDICCION"))
+            Assert.Equal(CShort(914), cabecera.Rows(0)("CODIGO_JURISDICCION"))
             Assert.Equal(250.5D, CDec(cabecera.Rows(0)("IMPORTE_GRAVADO")))
             Dim items = PointOfSaleTests.Leer("SELECT CODIGO FROM COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @R ORDER BY RENGLON")
             Assert.Equal({"FLETE", "LUZ"}, items.Rows.Cast(Of DataRow)().Select(Function(r) r("CODIGO").ToString).ToArray())
@@ -146,7 +146,7 @@ Public Class CodeKeysTests
                 "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO) VALUES (@R, 'YER', 'YERBA MATE 1 KG', 'UN', 1, 2, 0, 0, 0, 0, 0)",
                 "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'YER', 1, 100)",
                 "INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_CONDICION_IIBB, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, TIPO_CUENTA_CORRIENTE, CODIGO_LISTA_PRECIOS) " &
-                "VALUES (@R, 20, 'DISTRIBUIDORA NORTE SA', 1, 1, 1, '20111111112', 'SAN MARTIN', 'POSADAS', 14, 2, 1, 1)"}
+                "VALUES (@R, 20, 'DISTRIBUIDORA NORTE SA', 1, 1, 1, '20111111112', 'SAN MARTIN', 'POSADAS', 914, 2, 1, 1)"}
                 PointOfSaleTests.Ejecutar(orden)
             Next
 
@@ -197,7 +197,7 @@ Public Class CodeKeysTests
             Assert.Equal(CInt(TiposCondicionIVAClientesENUM.RESPONSABLE_INSCRIPTO), cabecera.Rows(0)("CONDICION_IVA"))
             Assert.Equal(CInt(TiposCondicionVentaENUM.CUENTA_CORRIENTE), cabecera.Rows(0)("CONDICION_VENTA"))
             Assert.Equal(CInt(TiposConceptoFacturaVentaENUM.Productos), cabecera.Rows(0)("TIPO_CONCEPTO_FE"))
-            Assert.Equal(CShort(14), cabecera.Rows(0)("CODIGO_PROVINCIA"))
+            Assert.Equal(CShort(914), cabecera.Rows(0)("CODIGO_PROVINCIA"))
             Assert.Equal(300D, CDec(cabecera.Rows(0)("IMPORTE_GRAVADO")))
         End Using
     End Sub
