@@ -446,7 +446,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             ' When the total is zero, SUMA_IMPORTE_CONTADO is zero too, so the condition stays
             ' Contado.
             If Decimal.Parse(txtImporte_total.Text) - SUMA_IMPORTE_CONTADO <> 0 Then
-                txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.CuentaCorriente
+                txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CuentaCorriente)
                 oMessageBox.MostrarInformacion("La condición de venta fue cambiada a Cuenta Corriente.", "MOVIMIENTOS > VENTAS > FACTURACION > FACTURA A")
             End If
         End If

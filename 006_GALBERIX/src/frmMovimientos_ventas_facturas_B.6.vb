@@ -441,7 +441,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     ' A cash sale whose payments do not cover the total is switched to current
                     ' account instead of being rejected.
                     If CType(txtTipo_condicion_venta.SelectedValue, Byte) = TiposCondicionVentaENUM.CONTADO AndAlso (Decimal.Parse(txtImporte_total.Text) - SUMA_IMPORTE_CONTADO <> 0) Then
-                        txtTipo_condicion_venta.SelectedValue = TiposCondicionVentaENUM.CUENTA_CORRIENTE
+                        txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CUENTA_CORRIENTE)
                         Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("La condición de venta fue cambiada a Cuenta Corriente.", "MOVIMIENTOS > VENTAS > FACTURACION > FACTURA C")
                     End If
 
