@@ -820,10 +820,11 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposControlFacturacionRemitoENUM
-        PREGUNTAR = 1
+        PREGUNTAR = 0
         SIN_DEFINIR = 0
-        CANCELADO = 2
+        CANCELADO = 0
         NO_DEFINIDO = 0
+        A_FACTURAR = 1
     End Enum
 
     Public Enum TiposConversionMonetariaENUM
@@ -874,13 +875,13 @@ Partial Public Module mTiposGeneral
         CHEQUE_PROPIO = 1
         RETENCION_SUFRIDA_IIBB = 3
         CajaLocal = 4
-        CAJA_Y_BANCOS = 5
-        CHEQUES_DE_TERCEROS = 6
+        CAJA_Y_BANCOS = 2
+        CHEQUES_DE_TERCEROS = 2
         A_DECANTAR = 7
         CAJA_DE_AHORRO = 8
         CUENTA_CORRIENTE = 9
         OPCIONES = 10
-        Cartera_de_cheques = 6
+        Cartera_de_cheques = 2
         RETENCIONES_PRACTICADAS_IVA = 12
         Efectivo = 13
     End Enum
@@ -1395,7 +1396,7 @@ Partial Public Module mTiposGeneral
         NOTA_DEBITO = 47
         RETENCION_IVA = 7
         RETENCION_GANANCIAS = 9
-        Cheques_de_terceros = 4
+        Cheques_de_terceros = 29
         EFECTIVO_DOLARES = 48
         EMPRESA_ACREEDORA = 49
         CHEQUE_TERCERO = 4

@@ -639,6 +639,7 @@ Public Class oVENTAS_FACTURAS
 
     ''' <summary>Deletes the voucher (one sheet) with its lines, taxes and links.</summary>
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer)
+        oVENTAS_FACTURAS_REMITOS.SALDAR_COMPROBANTE(trs, numero_local, registro, -1)
         For Each tabla As String In TABLAS_HIJAS
             BORRAR_FILAS(trs, tabla, numero_local, registro)
         Next
@@ -757,6 +758,7 @@ Public Class oVENTAS_FACTURAS
         Next
         EJECUTAR_VENTAS(trs, "UPDATE VENTAS_FACTURAS SET " & String.Join(", ", asignaciones) & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", parametros.ToArray)
         If dataset_factura IsNot Nothing Then
+            oVENTAS_FACTURAS_REMITOS.SALDAR_COMPROBANTE(trs, numero_local, registro, -1)
             For Each tabla As String In TABLAS_HIJAS
                 BORRAR_FILAS(trs, tabla, numero_local, registro)
             Next
@@ -803,6 +805,7 @@ Public Class oVENTAS_FACTURAS
         INSERTAR_FILAS(trs, prefijo & "VENTAS_FACTURAS_ITEMS", numero_local, registro, dataset_factura.VENTAS_FACTURAS_ITEMS)
         INSERTAR_FILAS(trs, prefijo & "VENTAS_FACTURAS_IMPUESTOS", numero_local, registro, dataset_factura.VENTAS_FACTURAS_IMPUESTOS)
         INSERTAR_FILAS(trs, prefijo & "VENTAS_FACTURAS_REMITOS", numero_local, registro, dataset_factura.VENTAS_FACTURAS_REMITOS)
+        If prefijo = "" Then oVENTAS_FACTURAS_REMITOS.SALDAR_COMPROBANTE(trs, numero_local, registro, 1)
         INSERTAR_FILAS(trs, prefijo & "VENTAS_FACTURAS_PEDIDOS", numero_local, registro, dataset_factura.VENTAS_FACTURAS_PEDIDOS)
         INSERTAR_FILAS(trs, prefijo & "VENTAS_FACTURAS_FACTURAS", numero_local, registro, dataset_factura.VENTAS_FACTURAS_FACTURAS)
         INSERTAR_FILAS(trs, prefijo & "VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS", numero_local, registro, dataset_factura.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS)
@@ -876,6 +879,7 @@ Public Class oVENTAS_FACTURAS
                      " FROM " & tabla_origen & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
                      "@NUMERO_LOCAL_NUEVO", numero_local_destino, "@REGISTRO_NUEVO", registro, "@NUMERO_LOCAL", numero_local_origen, "@REGISTRO", registro_origen)
         Next
+        If prefijo_destino = "" Then oVENTAS_FACTURAS_REMITOS.SALDAR_COMPROBANTE(trs, numero_local_destino, registro, 1)
         If numero_caei IsNot Nothing Then
             EJECUTAR_VENTAS(trs, "UPDATE " & prefijo_destino & "VENTAS_FACTURAS SET NUMERO_CAEI = @CAE, FECHA_VENCE_CAEI = @VENCE, VER = @VER, F_ALTA = @F, F_MODI = @F WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
                      "@CAE", numero_caei, "@VENCE", If(TypeOf fecha_vence_caei Is Date, FECHA_O_NULO(CDate(fecha_vence_caei)), Nothing), "@VER", If(version, ""), "@F", Date.Now,

@@ -1,7 +1,9 @@
 ''' <summary>
 ''' Delivery-note lines that a voucher line invoices (VENTAS_FACTURAS_REMITOS): voucher line,
 ''' delivery-note line and quantity. Links made from the invoicing screen are written in the local
-''' transaction and, when given, in the central server's one.
+''' transaction and, when given, in the central server's one. Each link adds its quantity to the
+''' delivery-note line it invoices (CANTIDAD_FACTURADO) and to the voucher line (CANTIDAD_REMITIDO),
+''' and takes it back when it changes or goes.
 ''' </summary>
 Public Class oVENTAS_FACTURAS_REMITOS
 
@@ -32,18 +34,44 @@ Public Class oVENTAS_FACTURAS_REMITOS
         EN_AMBAS(trs, trs_central, "INSERT INTO VENTAS_FACTURAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_REMITO, REGISTRO_REMITO, RENGLON_REMITO, CANTIDAD) " &
                  "VALUES (@REGISTRO_CUIT, @NUMERO_LOCAL, @REGISTRO, @RENGLON, @NUMERO_LOCAL_REMITO, @REGISTRO_REMITO, @RENGLON_REMITO, @CANTIDAD)",
                  "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon, "@NUMERO_LOCAL_REMITO", numero_local_remito, "@REGISTRO_REMITO", registro_remito, "@RENGLON_REMITO", renglon_remito, "@CANTIDAD", cantidad)
+        SALDAR(trs, trs_central, numero_local, registro, renglon, numero_local_remito, registro_remito, renglon_remito, 1)
     End Sub
 
     Public Shared Sub UPDATE_CANTIDAD(ByVal trs As SqlClient.SqlTransaction, ByVal trs_central As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer,
                                       ByVal numero_local_remito As Integer, ByVal registro_remito As Integer, ByVal renglon_remito As Integer, ByVal cantidad As Decimal)
+        SALDAR(trs, trs_central, numero_local, registro, renglon, numero_local_remito, registro_remito, renglon_remito, -1)
         EN_AMBAS(trs, trs_central, "UPDATE VENTAS_FACTURAS_REMITOS SET CANTIDAD = @CANTIDAD WHERE " & CLAVE,
                  "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon, "@NUMERO_LOCAL_REMITO", numero_local_remito, "@REGISTRO_REMITO", registro_remito, "@RENGLON_REMITO", renglon_remito, "@CANTIDAD", cantidad)
+        SALDAR(trs, trs_central, numero_local, registro, renglon, numero_local_remito, registro_remito, renglon_remito, 1)
     End Sub
 
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal trs_central As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer,
                              ByVal numero_local_remito As Integer, ByVal registro_remito As Integer, ByVal renglon_remito As Integer)
+        SALDAR(trs, trs_central, numero_local, registro, renglon, numero_local_remito, registro_remito, renglon_remito, -1)
         EN_AMBAS(trs, trs_central, "DELETE FROM VENTAS_FACTURAS_REMITOS WHERE " & CLAVE,
                  "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon, "@NUMERO_LOCAL_REMITO", numero_local_remito, "@REGISTRO_REMITO", registro_remito, "@RENGLON_REMITO", renglon_remito)
+    End Sub
+
+    ''' <summary>
+    ''' Adds signo times the link's stored quantity to the delivery-note line it invoices
+    ''' (CANTIDAD_FACTURADO) and to the voucher line (CANTIDAD_REMITIDO), in each transaction given.
+    ''' </summary>
+    Private Shared Sub SALDAR(ByVal trs As SqlClient.SqlTransaction, ByVal trs_central As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer,
+                              ByVal numero_local_remito As Integer, ByVal registro_remito As Integer, ByVal renglon_remito As Integer, ByVal signo As Integer)
+        Dim cantidad As String = "@SIGNO * ISNULL((SELECT CANTIDAD FROM VENTAS_FACTURAS_REMITOS WHERE " & CLAVE & "), 0)"
+        Dim valores() As Object = {"@SIGNO", signo, "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@RENGLON", renglon, "@NUMERO_LOCAL_REMITO", numero_local_remito, "@REGISTRO_REMITO", registro_remito, "@RENGLON_REMITO", renglon_remito}
+        EN_AMBAS(trs, trs_central, "UPDATE VENTAS_REMITOS_ITEMS SET CANTIDAD_FACTURADO = ISNULL(CANTIDAD_FACTURADO, 0) + " & cantidad &
+                 " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL_REMITO AND REGISTRO = @REGISTRO_REMITO AND RENGLON = @RENGLON_REMITO", valores)
+        EN_AMBAS(trs, trs_central, "UPDATE VENTAS_FACTURAS_ITEMS SET CANTIDAD_REMITIDO = ISNULL(CANTIDAD_REMITIDO, 0) + " & cantidad &
+                 " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", valores)
+    End Sub
+
+    ''' <summary>SALDAR for every link of the voucher: signo 1 once its links are written, -1 before they are removed.</summary>
+    Public Shared Sub SALDAR_COMPROBANTE(ByVal trs As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal signo As Integer)
+        For Each r As DataRow In mDatosSQL.TABLA(trs, "SELECT RENGLON, NUMERO_LOCAL_REMITO, REGISTRO_REMITO, RENGLON_REMITO FROM VENTAS_FACTURAS_REMITOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO",
+                                                 "@REGISTRO_CUIT", REGISTRO_CUIT, "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro).Rows
+            SALDAR(trs, Nothing, numero_local, registro, CInt(r("RENGLON")), CInt(r("NUMERO_LOCAL_REMITO")), CInt(r("REGISTRO_REMITO")), CInt(r("RENGLON_REMITO")), signo)
+        Next
     End Sub
 
     Public Shared Function EXISTE(ByVal numero_local As Integer, ByVal registro As Integer, ByVal renglon As Integer, ByVal numero_local_remito As Integer, ByVal registro_remito As Integer, ByVal renglon_remito As Integer) As Boolean
