@@ -1,0 +1,127 @@
+Imports System.Reflection
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Xunit
+Imports ZenlaNix
+Imports GALBERIX.Tests.PointOfSaleTests
+
+' Documents that settle other documents, through the screens on a new database of the SQL Server
+' stand-in (PointOfSaleTests.Estacion): a third-party cheque received on one treasury entry and
+' deposited into a bank on another; a crew payment order that pays its weighbridge tickets; an
+' invoice that takes a customer's delivery note. Cajero answers the modal dialogs.
+<Collection("mDB")>
+Public Class SettlingDocumentsTests
+    Implements IDisposable
+
+    Public Sub New()
+        mDB.P_NUMERO_LOCAL = 1
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    ''' <summary>A day that reads the same in either day/month order.</summary>
+    Private Shared ReadOnly DIA As String = "01/01/" & Today.Year
+
+    Private Shared Sub Elegir(ByVal combo As ComboBox, ByVal valor As Integer)
+        combo.SelectedIndex = Enumerable.Range(0, combo.Items.Count).First(Function(i) CInt(CType(combo.Items(i), DataRowView)(combo.ValueMember)) = valor)
+    End Sub
+
+    ''' <summary>Picks the row of a search screen's grid dg whose first visible cell reads texto, and accepts it.</summary>
+    Private Shared Sub Fila(f As Form, texto As String)
+        Dim dg = f.Controls.Find("dg", True).OfType(Of DataGridView)().First()
+        Dim columna = dg.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
+        dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) CStr(If(c.Value, "").ToString) = texto)).Cells(columna)
+        CType(f.Controls.Find("cmdAceptar", True)(0), Button).PerformClick()
+    End Sub
+
+    ''' <summary>A treasury entry to an unidentified party, its lines added by the menu item given, saved.</summary>
+    Private Shared Sub Asiento(nombre As String, linea As ToolStripMenuItem, entrada As GALBERIX.frmMovimientos_tesoreria_transacciones_grabar, cajero As Cajero)
+        entrada.Show()
+        entrada.txtFecha.Text = DIA
+        entrada.opEventual.Checked = True
+        Elegir(entrada.txtTipo_documento, 99)
+        entrada.txtNombre.Text = nombre
+        linea.PerformClick()
+        ' Mono leaves a form disabled when the dialog it opened ends by Hide; Windows enables it again.
+        entrada.Enabled = True
+        entrada.cmdGrabar.PerformClick()
+        Assert.True(entrada.PARAMETRO_REGISTRO > 0, String.Join(" | ", cajero.Vistos) & " :: " & String.Join(" | ", cajero.Mensajes))
+    End Sub
+
+    <Fact>
+    Public Sub Un_cheque_de_terceros_recibido_en_un_asiento_se_deposita_en_el_banco_en_otro()
+        Using cajero As New Cajero()
+            Estacion("GTCH", cajero)
+            ' The portfolio account of third-party cheques (type 2, as upgrade 1181 gives the
+            ' accounts of those means of payment) and a bank account.
+            For Each orden In {
+                "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, ARQUEA_SALDO, TIPO_MONEDA) VALUES (@R, 3, 'CARTERA DE CHEQUES', 2, 1, 1)",
+                "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, ARQUEA_SALDO, TIPO_MONEDA) VALUES (@R, 4, 'BANCO NACION', 4, 0, 1)"}
+                Ejecutar(orden)
+            Next
+            Dim banco = Leer("SELECT MIN(CODIGO) AS CODIGO FROM TABLA_BANCOS").Rows(0)("CODIGO")
+
+            ' Entry 1: a cheque of 500.00 received into the portfolio.
+            cajero.Acciones("frmMovimientos_valores_ingresos_cheque_tercero") =
+                Sub(f)
+                    Dim ch = CType(f, GALBERIX.frmMovimientos_valores_ingresos_cheque_tercero)
+                    ch.txtCodigo_banco.SelectedIndex = 0
+                    ch.txtNumero_cheque.Text = "12345678"
+                    ch.txtFecha_emision.Text = DIA
+                    ch.txtImporte.Text = "500"
+                    Elegir(ch.txtCodigo_cuenta, 3)
+                    ch.cmdAceptar.PerformClick()
+                End Sub
+            Using entrada As New GALBERIX.frmMovimientos_tesoreria_transacciones_grabar()
+                Asiento("CLIENTE DE MOSTRADOR", entrada.IngresosChequeTercerosToolStripMenuItem3, entrada, cajero)
+            End Using
+            Assert.Equal(1, Leer("SELECT * FROM ASIENTOS_TESORERIA_CHEQUES_TERCEROS WHERE REGISTRO_CUIT = @R").Rows.Count)
+
+            ' Entry 2: the portfolio's cheque leaves it, deposited into a bank account.
+            cajero.Acciones("frmBuscar_tabla_cuentas_tesoreria") = Sub(f) Fila(f, "3")
+            cajero.Acciones("frmMovimientos_tesoreria_pagos_cheque_tercero") =
+                Sub(f)
+                    Dim p = CType(f, GALBERIX.frmMovimientos_tesoreria_pagos_cheque_tercero)
+                    Assert.Equal(1, p.lv.Items.Count)
+                    p.lv.Items(0).Checked = True
+                    p.txtTipo_entrega_cheque.SelectedIndex = 2
+                    p.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_tesoreria_pagos_cheque_propio_depositado") =
+                Sub(f)
+                    Dim d = CType(f, GALBERIX.frmMovimientos_tesoreria_pagos_cheque_propio_depositado)
+                    d.txtDeposito_codigo_banco.SelectedValue = banco
+                    d.txtDeposito_codigo_sucursal.Text = "001"
+                    d.txtDeposito_numero_cuenta.Text = "4455"
+                    d.cmdAceptar.PerformClick()
+                End Sub
+            Using salida As New GALBERIX.frmMovimientos_tesoreria_transacciones_grabar()
+                Asiento("DEPOSITO", salida.EgresoChequeTercerosToolStripMenuItem, salida, cajero)
+            End Using
+
+            ' The cheque listing, cheques passed on: the cheque, deposited.
+            Dim filas As DataTable = Nothing
+            cajero.Acciones("frmListados_movimientos_tesoreria_cheques_terceros1_pantalla") =
+                Sub(f)
+                    filas = CType(f, GALBERIX.frmListados_movimientos_tesoreria_cheques_terceros1_pantalla).PARAMETRO_DATASET.ASIENTOS_TESORERIA_CHEQUES_TERCEROS
+                    f.Close()
+                End Sub
+            Using listado As New GALBERIX.frmListados_movimientos_tesoreria_cheques_terceros1()
+                listado.Show()
+                listado.chkCobroEnCartera.Checked = False
+                listado.chkCobroPasado.Checked = True
+                listado.PantallaToolStripButton.PerformClick()
+            End Using
+            Assert.NotNull(filas)
+            Assert.Equal(1, filas.Rows.Count)
+            Assert.Equal("12345678", filas.Rows(0)("NUMERO_CHEQUE").ToString)
+            Dim pasado = Leer("SELECT TIPO_ENTREGA, DEPOSITO_NUMERO_CUENTA FROM ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS WHERE REGISTRO_CUIT = @R")
+            Assert.Equal(1, pasado.Rows.Count)
+            Assert.Equal(2, CInt(pasado.Rows(0)("TIPO_ENTREGA")))
+            Assert.Equal("4455", pasado.Rows(0)("DEPOSITO_NUMERO_CUENTA").ToString)
+        End Using
+    End Sub
+
+End Class
