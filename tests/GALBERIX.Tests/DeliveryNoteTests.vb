@@ -79,6 +79,15 @@ Public Class DeliveryNoteTests
                     numero.txtNumero2.Text = "00000001"
                     numero.cmdAceptar.PerformClick()
                 End Sub
+            ' The company asks each note's invoicing control (0): the note is to be invoiced. The
+            ' search brings the program's window back by the process id Main keeps.
+            GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+            cajero.Acciones("frmBuscar_tipo_control_facturacion_remito") =
+                Sub(f)
+                    Dim dg = f.Controls.Find("dg", True).OfType(Of DataGridView)().First()
+                    dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("dgcTipo").Value) = TiposControlFacturacionRemitoENUM.A_FACTURAR).Cells("dgcTipo")
+                    CType(f.Controls.Find("cmdAceptar", True)(0), Button).PerformClick()
+                End Sub
             cajero.Acciones("frmBuscar_items_venta_sin_precio") = AddressOf PrimeraFila
             cajero.Acciones("frmBuscar_numero_almacen") = AddressOf PrimeraFila
             cajero.Acciones("frmMovimientos_ventas_remitos_grabar_items") =

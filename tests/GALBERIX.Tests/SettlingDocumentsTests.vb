@@ -124,4 +124,99 @@ Public Class SettlingDocumentsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Una_orden_de_pago_al_cuadrillero_deja_sus_tiques_pagados_en_los_listados()
+        Using cajero As New Cajero()
+            Estacion("GTCU", cajero)
+            ' A till paying in cash, the supplier whose tea leaf the crew harvested, the crew, and
+            ' two tickets the weighbridge wrote with the crew's amount (120.00 and 80.00) unpaid.
+            For Each orden In {
+                "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
+                "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, ARQUEA_SALDO, TIPO_MONEDA) VALUES (@R, 1, 'CAJA', 1, 1, 1)",
+                "INSERT INTO TABLA_MEDIOS_PAGO (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_MEDIO_PAGO, COBROS, PAGOS, CODIGO_CUENTA_TESORERIA, TIPO_MONEDA, NOMBRE, ADMITE_VUELTO) VALUES (@R, 1, 'EFECTIVO', 1, 1, 1, 1, 1, 'EFECTIVO', 1)",
+                "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO (REGISTRO_CUIT, NUMERO, CODIGO) VALUES (@R, 1, 1)",
+                "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 9, 1, 1)",
+                "UPDATE TABLA_CUITS SET CUIT = '30712345671' WHERE REGISTRO = @R",
+                "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CODIGO_PROVINCIA) VALUES (@R, 5, 'PRODUCTOR CINCO', 1, 80, '20111222333', 14)",
+                "INSERT INTO TABLA_CUADRILLEROS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 8, 'CUADRILLA OCHO')",
+                "INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, PESO_NETO2, TIPO_COSECHADOR, NUMERO_CUADRILLERO, TIPO_COSTO_CUADRILLERO, COSTO_CUADRILLERO, IMPORTE_TOTAL_CUADRILLERO, IMPORTE_PAGADO_CUADRILLERO, TIPO_CONTROL_FACTURACION, ANULADO) VALUES (@R, 1, '" & Today.Year & "0101', 1, 1, 1, 5, 1200, 1, 8, 1, 0.1, 120, 0, 1, 0)",
+                "INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, PESO_NETO2, TIPO_COSECHADOR, NUMERO_CUADRILLERO, TIPO_COSTO_CUADRILLERO, COSTO_CUADRILLERO, IMPORTE_TOTAL_CUADRILLERO, IMPORTE_PAGADO_CUADRILLERO, TIPO_CONTROL_FACTURACION, ANULADO) VALUES (@R, 2, '" & Today.Year & "0101', 1, 2, 1, 5, 800, 1, 8, 1, 0.1, 80, 0, 1, 0)"}
+                Ejecutar(orden)
+            Next
+
+            ' Resumen de deuda de cuadrilleros before the payment: the crew owes 200.00 to its supplier.
+            Dim proveedores As Integer = -1
+            cajero.Acciones("frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadrilleros_pantalla") =
+                Sub(f)
+                    proveedores = CType(f, GALBERIX.frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadrilleros_pantalla).dg2.Rows.Count
+                    f.Close()
+                End Sub
+            Using listado As New GALBERIX.frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadrilleros()
+                listado.Show()
+                ' The year's dates, written so that either day/month order reads them.
+                listado.txtFecha_desde.Text = DIA
+                listado.txtFecha_hasta.Text = "12/12/" & Today.Year
+                listado.ActualizarToolStripButton1.PerformClick()
+                Assert.Equal(1, listado.lvCuadrilleros.Items.Count)
+                listado.TabControl1.SelectedIndex = 1
+                listado.PantallaToolStripButton.PerformClick()
+            End Using
+            ' The crew's supplier and the total row.
+            Assert.Equal(2, proveedores)
+
+            ' The crew payment order: both tickets, paid in cash.
+            cajero.Acciones("frmMovimientos_ordenes_pago_cuadrilleros_bascula1") =
+                Sub(f)
+                    Dim p = CType(f, GALBERIX.frmMovimientos_ordenes_pago_cuadrilleros_bascula1)
+                    p.MarcarTodosToolStripButton.PerformClick()
+                    p.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_ordenes_pago_grabar_numero") =
+                Sub(f)
+                    Dim n = CType(f, GALBERIX.frmMovimientos_ordenes_pago_grabar_numero)
+                    n.txtFecha.Text = DIA
+                    n.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_tesoreria_pagos") =
+                Sub(f)
+                    Dim p = CType(f, GALBERIX.frmMovimientos_tesoreria_pagos)
+                    p.lv.Items(0).Selected = True
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.lv, {EventArgs.Empty})
+                    p.Enabled = True
+                    p.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_valores_efectivo") =
+                Sub(f)
+                    Dim ef = CType(f, GALBERIX.frmMovimientos_valores_efectivo)
+                    ef.txtImporte.Text = "200"
+                    ef.cmdAceptar.PerformClick()
+                End Sub
+            Using op As New GALBERIX.frmMovimientos_ordenes_pago_grabar_cuadrillero()
+                op.PARAMETRO_PUNTO_VENTA = 9
+                op.PARAMETRO_NUMERO_CAJA = 1
+                op.Show()
+                op.txtNumero_proveedor.Text = "5"
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(op.txtNumero_proveedor, {EventArgs.Empty})
+                op.txtNumero_cuadrillero.Text = "8"
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(op.txtNumero_cuadrillero, {EventArgs.Empty})
+                op.AgregarTiquesBasculaToolStripButton1.PerformClick()
+                op.Enabled = True
+                ' A new order is numbered, saved and printed by Imprimir.
+                op.cmdImprimir_impresora_windows.PerformClick()
+                Assert.False(op.CANCELADO, String.Join(" | ", cajero.Vistos) & " :: " & String.Join(" | ", cajero.Mensajes))
+            End Using
+
+            ' The tickets are paid, and the listing has no crew debt left.
+            Assert.Equal({120D, 80D}, Leer("SELECT IMPORTE_PAGADO_CUADRILLERO FROM TIQUES_BASCULA WHERE REGISTRO_CUIT = @R ORDER BY REGISTRO").Rows.Cast(Of DataRow)().Select(Function(r) CDec(r(0))).ToArray())
+            Using listado As New GALBERIX.frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadrilleros()
+                listado.Show()
+                ' The year's dates, written so that either day/month order reads them.
+                listado.txtFecha_desde.Text = DIA
+                listado.txtFecha_hasta.Text = "12/12/" & Today.Year
+                listado.ActualizarToolStripButton1.PerformClick()
+                Assert.Equal(0, listado.lvCuadrilleros.Items.Count)
+            End Using
+        End Using
+    End Sub
+
 End Class
