@@ -219,4 +219,117 @@ Public Class SettlingDocumentsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Un_remito_a_facturar_queda_saldado_por_la_factura_que_lo_toma()
+        Using cajero As New Cajero()
+            Estacion("GTRF", cajero)
+            GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+            ' The delivery notes' point of sale, the user's salesperson, a warehouse, a good
+            ' (item kind 1) and a customer on file.
+            For Each orden In {
+                "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 4, 1, 1)",
+                "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO) VALUES (@R, 7, 'VENDEDOR', 'SUPERVISOR', 1, 1)",
+                "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'DEPOSITO')",
+                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_UNIDAD_MEDIDA, TIPO_ITEM, STOCK_POR_LOTE, ACTIVO, ITEM_VENTA, ITEM_PRODUCCION, ITEM_MATERIA_PRIMA, BULTO, ITEM_DEPARTAMENTO) VALUES (@R, 'YER', 'YERBA MATE 1 KG', 'UN', 1, 1, 0, 1, 1, 1, 1, 0, 1)",
+                "INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_CONDICION_IIBB, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, TIPO_CUENTA_CORRIENTE, CODIGO_LISTA_PRECIOS) " &
+                "VALUES (@R, 10, 'ALMACEN DON PEDRO', 5, 1, 4, '20111222', 'SAN MARTIN', 'POSADAS', 14, 1, 1, 1)"}
+                Ejecutar(orden)
+            Next
+            oConfiguracionLocal.INTERFAZ_MDI = True
+            oConfiguracionLocalEmpresa.PUNTO_VENTA_REMITOS_X = 4
+            oConfiguracionLocalEmpresa.TIPO_FORMA_EMISION_REMITOS_X = TiposFormaEmisionRemitosENUM.MANUAL
+
+            ' The user: remito X to customer 10, to be invoiced (the company asks each note), six units.
+            cajero.Acciones("frmMovimientos_ventas_remitos_dialogo_tipo_remito_venta") =
+                Sub(f)
+                    Dim tipo = CType(f, GALBERIX.frmMovimientos_ventas_remitos_dialogo_tipo_remito_venta)
+                    tipo.txtTipo_remito_venta.SelectedValue = CShort(TiposRemitoVentaENUM.X)
+                    tipo.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmBuscar_tipo_control_facturacion_remito") = Sub(f) Fila(f, CStr(CInt(TiposControlFacturacionRemitoENUM.A_FACTURAR)))
+            cajero.Acciones("frmMovimientos_ventas_remitos_grabar") =
+                Sub(f)
+                    Dim remito = CType(f, GALBERIX.frmMovimientos_ventas_remitos_grabar)
+                    remito.txtTipo_destinatario.SelectedValue = CShort(TiposDestinatarioRemitosVentaENUM.CLIENTE)
+                    remito.opCliente_registrado.Checked = True
+                    remito.txtNumero_cliente.Text = "10"
+                    GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(remito.txtNumero_cliente, {EventArgs.Empty})
+                    ' Mono's combo boxes match a SelectedValue only of their column's own type, so
+                    ' the customer's values are picked here as they show.
+                    remito.txtTipo_documento.SelectedValue = CShort(TiposDocumentoENUM.DNI)
+                    remito.txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+                    remito.txtCondicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CONTADO)
+                    remito.txtCodigo_provincia.SelectedValue = CShort(14)
+                    remito.AgregarToolStripButton.PerformClick()
+                    remito.Enabled = True
+                    remito.cmdGrabar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_ventas_remitos_grabar_dialogo_numero") =
+                Sub(f)
+                    Dim numero = CType(f, GALBERIX.frmMovimientos_ventas_remitos_grabar_dialogo_numero)
+                    numero.txtFecha.Text = DIA
+                    numero.txtLetra.Text = "X"
+                    numero.txtNumero1.Text = "00004"
+                    numero.txtNumero2.Text = "00000001"
+                    numero.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmBuscar_items_venta_sin_precio") = Sub(f) Fila(f, "YER")
+            cajero.Acciones("frmBuscar_numero_almacen") = Sub(f) Fila(f, "1")
+            cajero.Acciones("frmMovimientos_ventas_remitos_grabar_items") =
+                Sub(f)
+                    Dim item = CType(f, GALBERIX.frmMovimientos_ventas_remitos_grabar_items)
+                    item.txtCantidad.Text = "6"
+                    item.cmdAceptar.PerformClick()
+                End Sub
+            Using menu As New GALBERIX.frmPV_Menu()
+                menu.Show()
+                menu.RemitoToolStripMenuItem2.PerformClick()
+                Dim explorador = menu.MdiChildren.OfType(Of GALBERIX.frmMovimientos_ventas_remitos)().Single()
+                explorador.NuevoFEToolStripButton1.PerformClick()
+                explorador.Close()
+                menu.Close()
+            End Using
+            Dim remito_registro As Integer = oVENTAS_REMITOS.SELECT_REGISTRO("X", 4, 1)
+            Assert.True(remito_registro > 0, String.Join(" | ", cajero.Vistos) & " :: " & String.Join(" | ", cajero.Mensajes))
+            Assert.Equal(CInt(TiposControlFacturacionRemitoENUM.A_FACTURAR), oVENTAS_REMITOS.SELECT_TIPO_CONTROL_FACTURACION(1, remito_registro))
+
+            ' Remitos sin factura lists the customer; the invoice's Imputar remitos offers the note.
+            Using listado As New GALBERIX.frmListados_movimientos_ventas_remitos_sin_facturar()
+                listado.Show()
+                listado.txtFecha_desde.Text = DIA
+                listado.txtFecha_hasta.Text = "31/12/" & Today.Year
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(listado.txtFecha_hasta, {EventArgs.Empty})
+                Assert.Equal(1, listado.lvClientes.Items.Count)
+            End Using
+
+            ' The invoice saved with the line it took from the note, as the invoice screen hands
+            ' its data set to the data layer after Imputar remitos: the link settles both lines.
+            Dim ds As New DataSetVENTAS_FACTURAS
+            Dim linea = ds.VENTAS_FACTURAS_ITEMS.NewVENTAS_FACTURAS_ITEMSRow()
+            linea.RENGLON = 1 : linea.CODIGO = "YER" : linea.DESCRIPCION = "YERBA MATE 1 KG" : linea.CANTIDAD = 6D
+            ds.VENTAS_FACTURAS_ITEMS.Rows.Add(linea)
+            Dim vinculo = ds.VENTAS_FACTURAS_REMITOS.NewVENTAS_FACTURAS_REMITOSRow()
+            vinculo.RENGLON = 1 : vinculo.NUMERO_LOCAL_REMITO = 1 : vinculo.REGISTRO_REMITO = remito_registro : vinculo.RENGLON_REMITO = 1 : vinculo.CANTIDAD = 6D
+            ds.VENTAS_FACTURAS_REMITOS.Rows.Add(vinculo)
+            Dim factura As Integer
+            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    factura = oVENTAS_FACTURAS.INSERT(trs, 1, 1, New Date(Today.Year, 1, 1), 6, "B", 4, 1, 1, 10, 5, 4, "20111222", "ALMACEN DON PEDRO", "SAN MARTIN", "", "", "", "POSADAS", "", 14, "", 1, 1, dataset_factura:=ds)
+                    trs.Commit()
+                End Using
+            End Using
+            Assert.Equal(6D, CDec(Leer("SELECT CANTIDAD_FACTURADO FROM VENTAS_REMITOS_ITEMS WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", remito_registro).Rows(0)(0)))
+            Assert.Equal(6D, CDec(Leer("SELECT CANTIDAD_REMITIDO FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", factura).Rows(0)(0)))
+            ' Remitos sin factura: nothing pending.
+            Using listado As New GALBERIX.frmListados_movimientos_ventas_remitos_sin_facturar()
+                listado.Show()
+                listado.txtFecha_desde.Text = DIA
+                listado.txtFecha_hasta.Text = "31/12/" & Today.Year
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(listado.txtFecha_hasta, {EventArgs.Empty})
+                Assert.Equal(0, listado.lvClientes.Items.Count)
+            End Using
+        End Using
+    End Sub
+
 End Class
