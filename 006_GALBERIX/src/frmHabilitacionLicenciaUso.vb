@@ -10,9 +10,10 @@ Public Class frmHabilitacionLicenciaUso
     Public cancelado As Boolean = True
 
     Private Sub frmHabilitacionLicenciaUso_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Nothing here is the default Date, so an unset expiry date gets the generic title.
+        ' Nothing here is the default Date, so an unset expiry date gets the generic title; a
+        ' licence is in force through its expiry date, as Main checks it.
         If oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE <> Nothing AndAlso oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE <> Date.MinValue Then
-            txtTitulo.Text = "La licencia de uso ha vencido el " & Format(oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE, "dd/MM/yyyy")
+            txtTitulo.Text = "La licencia de uso " & If(Today > oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE, "ha vencido", "vence") & " el " & Format(oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE, "dd/MM/yyyy")
         Else
             txtTitulo.Text = "Extender licencia de Uso"
         End If
