@@ -356,6 +356,7 @@ Public Module VERSION
                 If version_base < 1471 Then paso = 1471 : CON_CONEXION(cnn, AddressOf oVERSION1471.ACTUALIZAR)
                 If version_base < 1472 Then paso = 1472 : CON_CONEXION(cnn, AddressOf oVERSION1472.ACTUALIZAR)
                 If version_base < 1473 Then paso = 1473 : CON_CONEXION(cnn, AddressOf oVERSION1473.ACTUALIZAR)
+                If version_base < 1474 Then paso = 1474 : CON_CONEXION(cnn, AddressOf oVERSION1474.ACTUALIZAR)
 
             End Using
 

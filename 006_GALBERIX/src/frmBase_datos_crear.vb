@@ -416,6 +416,7 @@ Public Class frmBase_datos_crear
                     oTABLA_CHACRAS.CREATE(oTRA)
 
                     oTABLA_CUADRILLEROS.CREATE(oTRA)
+                    oTABLA_OPERADORES_PRODUCTOR.CREATE(oTRA)
 
                     oTABLA_CUENTAS_COSTOS.CREATE(oTRA)
                     oTABLA_CENTROS_COSTO.CREATE(oTRA)

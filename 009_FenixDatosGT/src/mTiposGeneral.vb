@@ -369,6 +369,8 @@ Partial Public Module mTiposGeneral
 
     Public Enum TiposActualizacionStockENUM
         NINGUNO = 0
+        ACTUALIZA_STOCK = 1
+        NO_ACTUALIZA_STOCK = 2
     End Enum
 
     Public Enum TiposAltaCierreZ

@@ -37,10 +37,11 @@ Public Class oSEGURIDAD_MODULOS
         {"GESTION", "ARCHIVOS", "LOCALES", True, True, True, True, False},
         {"GESTION", "ARCHIVOS", "MEDIOS DE PAGO", True, True, True, True, False},
         {"GESTION", "ARCHIVOS", "OPERADORES PRODUCTOR", True, True, True, True, False},
-        {"GESTION", "ARCHIVOS", "PARAMETROS", True, False, False, False, False},
+        {"GESTION", "ARCHIVOS", "PARAMETROS", True, False, True, False, False},
         {"GESTION", "ARCHIVOS", "PERCEPCIONES MISIONES", True, True, True, True, False},
         {"GESTION", "ARCHIVOS", "PERCEPCIONES Y OTROS TRIBUTOS DE VENTA", True, True, True, True, False},
-        {"GESTION", "ARCHIVOS", "PROVEEDORES", True, False, False, False, False},
+        {"GESTION", "ARCHIVOS", "PERFILES DE VENTAS", True, True, True, True, False},
+        {"GESTION", "ARCHIVOS", "PROVEEDORES", True, True, True, True, False},
         {"GESTION", "ARCHIVOS", "REGIMENES DE PERCEPCION DE IVA", True, True, True, True, False},
         {"GESTION", "ARCHIVOS", "RODADOS", True, True, True, True, False},
         {"GESTION", "ARCHIVOS", "TABLA DE ESTADOS DE COMPROBANTE DE VENTA", True, True, True, True, False},
@@ -65,6 +66,7 @@ Public Class oSEGURIDAD_MODULOS
         {"GESTION", "LISTADOS", "ESTADISTICAS", True, False, False, False, False},
         {"GESTION", "LISTADOS", "FACTURAS DE COMPRA", True, False, False, False, True},
         {"GESTION", "LISTADOS", "FACTURAS DE COMPRA POR CONCEPTO", True, False, False, False, True},
+        {"GESTION", "LISTADOS", "FACTURAS DE VENTA SIN REMITIR", True, False, False, False, True},
         {"GESTION", "LISTADOS", "GENERAR ARCHIVOS ITEGRA", True, False, False, False, False},
         {"GESTION", "LISTADOS", "HERRAMIENTA DE NUMERACION DE HOJAS", True, False, False, False, True},
         {"GESTION", "LISTADOS", "INGRESOS BRUTOS CONVENIO MULTILATERAL", True, False, False, False, True},
@@ -80,8 +82,8 @@ Public Class oSEGURIDAD_MODULOS
         {"GESTION", "LISTADOS", "LISTADO DE FACTURAS POR ITEMS DE VENTA", True, False, False, False, True},
         {"GESTION", "LISTADOS", "LISTADO DE FAMILIA DE ITEMS", True, False, False, False, True},
         {"GESTION", "LISTADOS", "LISTADO DE ITEMS DE VENTA", True, False, False, False, True},
-        {"GESTION", "LISTADOS", "LISTADO DE MATERIA PRIMA", True, False, False, False, False},
-        {"GESTION", "LISTADOS", "LISTADO DE MATERIA PRIMA POR PRODUCTOR", True, False, False, False, False},
+        {"GESTION", "LISTADOS", "LISTADO DE MATERIA PRIMA", True, False, False, False, True},
+        {"GESTION", "LISTADOS", "LISTADO DE MATERIA PRIMA POR PRODUCTOR", True, False, False, False, True},
         {"GESTION", "LISTADOS", "LISTADO DE MOVIMIENTOS DE STOCK POR ITEMS", True, False, False, False, True},
         {"GESTION", "LISTADOS", "LISTADO DE ORDENES DE PAGO", True, False, False, False, True},
         {"GESTION", "LISTADOS", "LISTADO DE PEDIDOS POR APP POR ITEM DE VENTA", True, False, False, False, True},
@@ -106,6 +108,8 @@ Public Class oSEGURIDAD_MODULOS
         {"GESTION", "LISTADOS", "PLAN DE REQUERIMIENTO DE PRODUCTOS", True, False, False, False, True},
         {"GESTION", "LISTADOS", "PRECIOS POR LISTA DE ITEM", True, False, False, False, True},
         {"GESTION", "LISTADOS", "REMITOS DE COMPRA SIN FACTURA", True, False, False, False, True},
+        {"GESTION", "LISTADOS", "REMITOS DE VENTA", True, False, False, False, True},
+        {"GESTION", "LISTADOS", "REMITOS DE VENTA SIN FACTURA", True, False, False, False, True},
         {"GESTION", "LISTADOS", "RESUMEN DE CUENTA DE CLIENTES", True, False, False, False, True},
         {"GESTION", "LISTADOS", "RESUMEN DE CUENTA DE CUADRILLERO", True, False, False, False, False},
         {"GESTION", "LISTADOS", "RESUMEN DE CUENTA DE PRODUCTOR", True, False, False, False, True},
@@ -117,8 +121,8 @@ Public Class oSEGURIDAD_MODULOS
         {"GESTION", "MOVIMIENTOS", "ASIENTOS DE TESORERIA", True, True, True, True, False},
         {"GESTION", "MOVIMIENTOS", "CIERRE DE CAJA (ADMINISTRADORES)", True, True, False, True, True},
         {"GESTION", "MOVIMIENTOS", "CIERRE DE CAJA (CAJEROS)", True, True, False, False, True},
-        {"GESTION", "MOVIMIENTOS", "COMPROBANTES DE COMPRA", True, True, True, True, False},
-        {"GESTION", "MOVIMIENTOS", "CONCILIACION BANCARIA", True, False, False, False, True},
+        {"GESTION", "MOVIMIENTOS", "COMPROBANTES DE COMPRA", True, True, True, True, True},
+        {"GESTION", "MOVIMIENTOS", "CONCILIACION BANCARIA", True, False, True, False, True},
         {"GESTION", "MOVIMIENTOS", "FACTURACION POR LISTA", True, True, True, True, False},
         {"GESTION", "MOVIMIENTOS", "FACTURAS DE COMPRA", True, True, True, True, True},
         {"GESTION", "MOVIMIENTOS", "FACTURAS DE VENTA", True, True, True, True, True},
@@ -152,9 +156,11 @@ Public Class oSEGURIDAD_MODULOS
 
     ''' <summary>
     ''' Adds the program's modules that are missing and grants the SUPERVISORES group every action
-    ''' of each module that it has no permission row for.
+    ''' of each module that it has no permission row for. An action that a module lacks is added
+    ''' to the module and granted to SUPERVISORES (an existing database, by its upgrade step).
     ''' </summary>
     Public Shared Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction)
+        Dim nombres As String() = {"INGRESO", "AGREGAR", "MODIFICAR", "BORRAR", "IMPRIMIR"}
         For i As Integer = 0 To MODULOS.GetLength(0) - 1
             Dim sistema As String = CStr(MODULOS(i, 0))
             Dim menu As String = CStr(MODULOS(i, 1))
@@ -164,14 +170,44 @@ Public Class oSEGURIDAD_MODULOS
             Dim modificar As Boolean = CBool(MODULOS(i, 5))
             Dim borrar As Boolean = CBool(MODULOS(i, 6))
             Dim imprimir As Boolean = CBool(MODULOS(i, 7))
-            If Not EXISTE(trs, sistema, menu, modulo) Then
+            Dim acciones As Boolean() = {ingreso, agregar, modificar, borrar, imprimir}
+            Dim actuales As Boolean() = SELECT_ACCIONES(trs, sistema, menu, modulo)
+            If actuales Is Nothing Then
                 INSERT(trs, sistema, menu, modulo, ingreso, agregar, modificar, borrar, imprimir)
+                actuales = acciones
             End If
             If Not oSEGURIDAD_PERMISOS.EXISTE(trs, oSEGURIDAD_GRUPOS.GRUPO_SUPERVISORES, sistema, menu, modulo) Then
                 oSEGURIDAD_PERMISOS.UPDATE(trs, oSEGURIDAD_GRUPOS.GRUPO_SUPERVISORES, sistema, menu, modulo, ingreso, agregar, modificar, borrar, imprimir)
             End If
+            For a As Integer = 0 To nombres.Length - 1
+                If acciones(a) AndAlso Not actuales(a) Then
+                    For Each tabla As String In {"SEGURIDAD_MODULOS", "SEGURIDAD_PERMISOS"}
+                        Using cmd As New SqlClient.SqlCommand("UPDATE " & tabla & " SET " & nombres(a) & " = @VALOR WHERE SISTEMA = @SISTEMA AND MENU = @MENU AND MODULO = @MODULO" & If(tabla = "SEGURIDAD_PERMISOS", " AND GRUPO = @GRUPO", ""), trs.Connection, trs)
+                            cmd.Parameters.AddWithValue("@VALOR", True)
+                            cmd.Parameters.AddWithValue("@SISTEMA", sistema)
+                            cmd.Parameters.AddWithValue("@MENU", menu)
+                            cmd.Parameters.AddWithValue("@MODULO", modulo)
+                            cmd.Parameters.AddWithValue("@GRUPO", oSEGURIDAD_GRUPOS.GRUPO_SUPERVISORES)
+                            cmd.ExecuteNonQuery()
+                        End Using
+                    Next
+                End If
+            Next
         Next
     End Sub
+
+    ''' <summary>The module's INGRESO, AGREGAR, MODIFICAR, BORRAR and IMPRIMIR; Nothing when it is not there.</summary>
+    Private Shared Function SELECT_ACCIONES(ByVal trs As SqlClient.SqlTransaction, ByVal sistema As String, ByVal menu As String, ByVal modulo As String) As Boolean()
+        Using cmd As New SqlClient.SqlCommand("SELECT INGRESO, AGREGAR, MODIFICAR, BORRAR, IMPRIMIR FROM SEGURIDAD_MODULOS WHERE SISTEMA = @SISTEMA AND MENU = @MENU AND MODULO = @MODULO", trs.Connection, trs)
+            cmd.Parameters.AddWithValue("@SISTEMA", sistema)
+            cmd.Parameters.AddWithValue("@MENU", menu)
+            cmd.Parameters.AddWithValue("@MODULO", modulo)
+            Using rdr As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                If Not rdr.Read() Then Return Nothing
+                Return Enumerable.Range(0, 5).Select(Function(c) Not rdr.IsDBNull(c) AndAlso CBool(rdr(c))).ToArray()
+            End Using
+        End Using
+    End Function
 
     Public Shared Function EXISTE(ByVal sistema As String, ByVal menu As String, ByVal modulo As String) As Boolean
         Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))

@@ -49,6 +49,11 @@ Public Class oTABLA_CUITS
         End Using
     End Function
 
+    ''' <summary>True when a company has that CUIT (dashes ignored).</summary>
+    Public Shared Function EXISTE(ByVal cuit As String) As Boolean
+        Return SELECT_REGISTRO_CUIT(cuit) <> 0
+    End Function
+
     ''' <summary>REGISTRO of the company with that CUIT (dashes ignored), 0 when there is none.</summary>
     Public Shared Function SELECT_REGISTRO_CUIT(ByVal cuit As String) As Integer
         Dim limpio As String = If(cuit, "").Replace("-", "").Trim
@@ -131,7 +136,8 @@ Public Class oTABLA_CUITS
 
     ''' <summary>
     ''' Adds a company with the next free REGISTRO and returns it. It starts active, with 2 decimals
-    ''' for prices and quantities and no electronic invoicing environment.
+    ''' for prices and quantities, no electronic invoicing environment and the weighable-barcode
+    ''' settings the upgrade steps give every company (prefix 20, PLU of 5 digits, 2 decimals).
     ''' </summary>
     Public Shared Function INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal nombre As String, ByVal condicion_iva As TiposCondicionIvaEmpresasENUM, ByVal tipo_ingresos_brutos As TiposRegimenIngresosBrutosENUM, ByVal cuit As String, ByVal numero_inscripcion_rpc As String, ByVal numero_ingresos_brutos As String, ByVal fecha_inicio_actividad As Date, ByVal actividad As String, ByVal domicilio As String, ByVal domicilio2 As String, ByVal calle As String, ByVal numero_casa As String, ByVal piso As String, ByVal dpto As String, ByVal sector As String, ByVal torre As String, ByVal manzana As String, ByVal localidad As String, ByVal cp As String, ByVal codigo_provincia As Short, ByVal tipo_persona As TiposPersonaEnum, ByVal leyenda_factura1 As String, ByVal leyenda_factura2 As String, ByVal leyenda_contacto1 As String, ByVal leyenda_contacto2 As String, ByVal leyenda_otros1 As String, ByVal leyenda_obligada_factura_a As String, ByVal numero_operador_inym As String, ByVal numero_cbu As String, ByVal alias_cbu As String, ByVal logotipo As Byte()) As Integer
         Dim registro As Integer
@@ -140,12 +146,15 @@ Public Class oTABLA_CUITS
         End Using
         Dim lista As String = String.Join(", ", COLUMNAS_DATOS)
         Dim parametros As String = "@" & String.Join(", @", COLUMNAS_DATOS)
-        Using cmd As New SqlClient.SqlCommand("INSERT INTO TABLA_CUITS (REGISTRO, " & lista & ", LOGOTIPO, DECIMALES_CANTIDAD, DECIMALES_PRECIO, FE_TIPO_WEBSERVICE, ACTIVO, F_ALTA, USUARIO) VALUES (@REGISTRO, " & parametros & ", @LOGOTIPO, 2, 2, 0, 1, @F_ALTA, @USUARIO)", trs.Connection, trs)
+        Using cmd As New SqlClient.SqlCommand("INSERT INTO TABLA_CUITS (REGISTRO, " & lista & ", LOGOTIPO, DECIMALES_CANTIDAD, DECIMALES_PRECIO, FE_TIPO_WEBSERVICE, ACTIVO, F_ALTA, USUARIO, PREFIJO_CODIGO_PESABLES, LONGITUD_CODIGO_PESABLES, DECIMALES_CODIGOS_PESABLES) VALUES (@REGISTRO, " & parametros & ", @LOGOTIPO, 2, 2, 0, 1, @F_ALTA, @USUARIO, @PREFIJO_CODIGO_PESABLES, @LONGITUD_CODIGO_PESABLES, @DECIMALES_CODIGOS_PESABLES)", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             PARAMETROS_DATOS(cmd, New Object() {nombre, CByte(condicion_iva), CByte(tipo_ingresos_brutos), cuit, numero_inscripcion_rpc, numero_ingresos_brutos, fecha_inicio_actividad, actividad, domicilio, domicilio2, calle, numero_casa, piso, dpto, sector, torre, manzana, localidad, cp, codigo_provincia, CByte(tipo_persona), leyenda_factura1, leyenda_factura2, leyenda_contacto1, leyenda_contacto2, leyenda_otros1, leyenda_obligada_factura_a, numero_operador_inym, numero_cbu, alias_cbu})
             cmd.Parameters.Add("@LOGOTIPO", SqlDbType.Image).Value = If(logotipo Is Nothing, CObj(DBNull.Value), CObj(logotipo))
             cmd.Parameters.AddWithValue("@F_ALTA", Now)
             cmd.Parameters.AddWithValue("@USUARIO", mDB.USUARIO)
+            cmd.Parameters.AddWithValue("@PREFIJO_CODIGO_PESABLES", "20")
+            cmd.Parameters.AddWithValue("@LONGITUD_CODIGO_PESABLES", CByte(5))
+            cmd.Parameters.AddWithValue("@DECIMALES_CODIGOS_PESABLES", CByte(2))
             cmd.ExecuteNonQuery()
         End Using
         Return registro

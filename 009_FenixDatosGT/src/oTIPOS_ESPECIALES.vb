@@ -422,25 +422,26 @@ Public Class oTIPOS_IMPUESTO
 End Class
 
 ''' <summary>
-''' Fiscal printer models (TIPOS_IMPRESORA_FISCAL). The type code ranges are those of the fiscal
-''' driver: 100 to 199 HASAR, 200 to 299 HASAR second generation, 300 to 399 EPSON.
+''' Fiscal printer models (TIPOS_IMPRESORA_FISCAL), by brand (MARCA) and model (MODELO) as the
+''' station's printer picker lists them. The type code ranges are those of the fiscal driver: 100
+''' to 199 HASAR, 200 to 299 HASAR second generation, 300 to 399 EPSON.
 ''' </summary>
 Public Class oTIPOS_IMPRESORA_FISCAL
 
     Private Shared ReadOnly FILAS As Object(,) = {
-        {150, "HASAR", "HASAR"},
-        {250, "HASAR SEGUNDA GENERACION", "HASAR 2G"},
-        {350, "EPSON", "EPSON"}
+        {150, "HASAR", "HASAR", "HASAR"},
+        {250, "HASAR SEGUNDA GENERACION", "HASAR 2G", "HASAR"},
+        {350, "EPSON", "EPSON", "EPSON"}
     }
 
     Public Shared Sub [CREATE](ByVal trs As SqlClient.SqlTransaction)
-        mTablasTipos.CREATE_TABLA(trs, "TIPOS_IMPRESORA_FISCAL", ", MODELO NVARCHAR(50)")
+        mTablasTipos.CREATE_TABLA(trs, "TIPOS_IMPRESORA_FISCAL", ", MARCA NVARCHAR(50), MODELO NVARCHAR(50)")
         INICIALIZA(trs)
     End Sub
 
     Public Shared Sub INICIALIZA(ByVal trs As SqlClient.SqlTransaction)
         For i As Integer = 0 To FILAS.GetLength(0) - 1
-            mTablasTipos.INSERTAR_SI_FALTA(trs, "TIPOS_IMPRESORA_FISCAL", CInt(FILAS(i, 0)), CStr(FILAS(i, 1)), "", "MODELO", CStr(FILAS(i, 2)))
+            mTablasTipos.INSERTAR_SI_FALTA(trs, "TIPOS_IMPRESORA_FISCAL", CInt(FILAS(i, 0)), CStr(FILAS(i, 1)), "", "MARCA", CStr(FILAS(i, 3)), "MODELO", CStr(FILAS(i, 2)))
         Next
     End Sub
 

@@ -5,8 +5,8 @@
 ''' </summary>
 Public Class oVERSION
 
-    Public Const CONST_VERSION_NUMERO_CODIGO_FUENTE As Integer = 1473
-    Public Shared ReadOnly CONST_VERSION_FECHA_CODIGO_FUENTE As Date = New Date(2025, 2, 10)
+    Public Const CONST_VERSION_NUMERO_CODIGO_FUENTE As Integer = 1474
+    Public Shared ReadOnly CONST_VERSION_FECHA_CODIGO_FUENTE As Date = New Date(2025, 3, 3)
 
     Public Shared Sub CREATE_VERSION(ByVal trs As SqlClient.SqlTransaction)
         Using cmd As New SqlClient.SqlCommand("CREATE TABLE VERSION (VERSION INT NOT NULL, FECHA DATETIME, LLAVE NVARCHAR(8))", trs.Connection, trs)

@@ -120,12 +120,12 @@ Public Class StartupChainTests
             Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 cn.Open()
                 Using trs = cn.BeginTransaction()
-                    Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, 1472, Today)
+                    Fenix_Datos_GT.oVERSION.UPDATE_VERSION(trs, 1473, Today)
                     trs.Commit()
                 End Using
                 GALBERIX.VERSION.ACTUALIZA_BASE_DATOS()
-                Assert.Equal(1473, Fenix_Datos_GT.oVERSION.SELECT_VERSION())
-                Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM VERSION_HISTORIAL WHERE VERSION = 1473", cn)
+                Assert.Equal(1474, Fenix_Datos_GT.oVERSION.SELECT_VERSION())
+                Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM VERSION_HISTORIAL WHERE VERSION = 1474", cn)
                     Assert.Equal(1, CInt(cmd.ExecuteScalar()))
                 End Using
             End Using
