@@ -262,7 +262,7 @@ Public Class DataCoreDatabaseTests
         Assert.Equal(3, oGT_META_DATOS.SELECT_NUMERO_LOCAL())
         Assert.True(oGT_MODULOS_HABILITADOS.TESORERIA)
         Assert.False(oGT_MODULOS_HABILITADOS.YERBA_MATE)
-        Assert.Equal(0D, oTABLA_CONSTANTES.SELECT_IMPORTE_MAXIMO_EFECTIVO())
+        Assert.Equal(46360D, oTABLA_CONSTANTES.SELECT_IMPORTE_MAXIMO_EFECTIVO())
         ' the customers' IVA conditions are read by the program's statements from TIPOS_CONDICION_IVA_CLIENTES
         Assert.Equal("RI", oTIPOS_CONDICION_IVA_CLIENTE.SELECT_DESCRIPCION_CORTA(mTiposGeneral.TiposCondicionIVAClientesENUM.RESPONSABLE_INSCRIPTO))
         Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
