@@ -885,11 +885,11 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             MyBase.Columns.Add(Me.columnNUMERO)
             Me.columnNUMERO_CHEQUE = New Global.System.Data.DataColumn("NUMERO_CHEQUE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_CHEQUE)
-            Me.columnNUMERO_CONSTANCIA = New Global.System.Data.DataColumn("NUMERO_CONSTANCIA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_CONSTANCIA = New Global.System.Data.DataColumn("NUMERO_CONSTANCIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_CONSTANCIA)
             Me.columnNUMERO_CUENTA = New Global.System.Data.DataColumn("NUMERO_CUENTA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_CUENTA)
-            Me.columnNUMERO_ORDEN_PAGO = New Global.System.Data.DataColumn("NUMERO_ORDEN_PAGO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_ORDEN_PAGO = New Global.System.Data.DataColumn("NUMERO_ORDEN_PAGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_ORDEN_PAGO)
             Me.columnPUNTO_VENTA = New Global.System.Data.DataColumn("PUNTO_VENTA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPUNTO_VENTA)
@@ -905,9 +905,9 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             MyBase.Columns.Add(Me.columnTIPO_COMPROBANTE)
             Me.columnTIPO_DEPOSITO = New Global.System.Data.DataColumn("TIPO_DEPOSITO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_DEPOSITO)
-            Me.columnTIPO_PAGO = New Global.System.Data.DataColumn("TIPO_PAGO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_PAGO = New Global.System.Data.DataColumn("TIPO_PAGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_PAGO)
-            Me.columnTIPO_RETENCION = New Global.System.Data.DataColumn("TIPO_RETENCION", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_RETENCION = New Global.System.Data.DataColumn("TIPO_RETENCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_RETENCION)
             Me.columnTOTAL_FACTURA = New Global.System.Data.DataColumn("TOTAL_FACTURA", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTOTAL_FACTURA)
@@ -1127,15 +1127,15 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             End Set
         End Property
 
-        Public Property NUMERO_CONSTANCIA() As Integer
+        Public Property NUMERO_CONSTANCIA() As String
             Get
                 Try
-                    Return CType(Me(Me.tablePAGOS.NUMERO_CONSTANCIAColumn), Integer)
+                    Return CType(Me(Me.tablePAGOS.NUMERO_CONSTANCIAColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_CONSTANCIA' de la tabla 'PAGOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tablePAGOS.NUMERO_CONSTANCIAColumn) = value
             End Set
         End Property
@@ -1153,15 +1153,15 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             End Set
         End Property
 
-        Public Property NUMERO_ORDEN_PAGO() As Integer
+        Public Property NUMERO_ORDEN_PAGO() As String
             Get
                 Try
-                    Return CType(Me(Me.tablePAGOS.NUMERO_ORDEN_PAGOColumn), Integer)
+                    Return CType(Me(Me.tablePAGOS.NUMERO_ORDEN_PAGOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_ORDEN_PAGO' de la tabla 'PAGOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tablePAGOS.NUMERO_ORDEN_PAGOColumn) = value
             End Set
         End Property
@@ -1257,28 +1257,28 @@ Partial Public Class DataSetListados_movimientos_DDJJ_SF160
             End Set
         End Property
 
-        Public Property TIPO_PAGO() As Integer
+        Public Property TIPO_PAGO() As String
             Get
                 Try
-                    Return CType(Me(Me.tablePAGOS.TIPO_PAGOColumn), Integer)
+                    Return CType(Me(Me.tablePAGOS.TIPO_PAGOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_PAGO' de la tabla 'PAGOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tablePAGOS.TIPO_PAGOColumn) = value
             End Set
         End Property
 
-        Public Property TIPO_RETENCION() As Integer
+        Public Property TIPO_RETENCION() As String
             Get
                 Try
-                    Return CType(Me(Me.tablePAGOS.TIPO_RETENCIONColumn), Integer)
+                    Return CType(Me(Me.tablePAGOS.TIPO_RETENCIONColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_RETENCION' de la tabla 'PAGOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tablePAGOS.TIPO_RETENCIONColumn) = value
             End Set
         End Property

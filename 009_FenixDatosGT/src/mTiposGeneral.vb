@@ -1454,24 +1454,24 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposMovimientosTesoreriaENUM
-        ORDENES_PAGO = 1
+        ORDENES_PAGO = 4
         RECIBOS = 2
-        Ventas = 3
-        FacturasVenta = 3
+        Ventas = 1
+        FacturasVenta = 1
         Traspaso_cheque = 7
         ORDENES_PAGO_EN_TESORERIA = 6
         INGRESO_VALORES = 5
-        Venta_facturas = 3
+        Venta_facturas = 1
         RECIBO = 2
-        VENTAS_FACTURAS = 3
-        VentasFacturas = 3
-        Venta = 3
-        MOVIMIENTO_FACTURA_VENTAS = 3
-        FacturaVenta = 3
-        FACTURA_VENTA = 3
-        ORDENES_DE_PAGO = 1
-        Factura = 3
-        Pago_a_proveedor = 1
+        VENTAS_FACTURAS = 1
+        VentasFacturas = 1
+        Venta = 1
+        MOVIMIENTO_FACTURA_VENTAS = 1
+        FacturaVenta = 1
+        FACTURA_VENTA = 1
+        ORDENES_DE_PAGO = 4
+        Factura = 1
+        Pago_a_proveedor = 4
         Recibo_venta = 2
         INGRESO_EGRESO_CAJA = 8
         CobranzaCliente = 2
@@ -1481,11 +1481,11 @@ Partial Public Module mTiposGeneral
         COBRANZA = 2
         IVG = 12
         _ImporteCobroOrdenPago = 13
-        Pagos = 1
-        VentasContado = 4
-        OrdenPago = 1
-        FacturasVentas = 3
-        ORDEN_PAGO = 1
+        Pagos = 4
+        VentasContado = 1
+        OrdenPago = 4
+        FacturasVentas = 1
+        ORDEN_PAGO = 4
     End Enum
 
     ''' <summary>

@@ -7,8 +7,10 @@ Imports ZenlaNix
 ' Jobs that join a central database and its branches, print an electronic invoice and read codes
 ' back, through the program's screens on databases created by frmBase_datos_crear on the SQL Server
 ' stand-in: the central tables sent to a branch from each side's menu, an electronic invoice B
-' printed in the A4 and roll formats, a branch's queued voucher in the recovery screens, and the
-' statistics of expenses and sales receipts. The screens are driven by PointOfSaleTests.Cajero.
+' printed in the A4 and roll formats, a branch's queued voucher in the recovery screens, the
+' statistics of expenses and sales receipts, the SF160 purchases and payments, the cash closing's
+' summary by origin and the IVA book mailed to the accountant. The screens are driven by
+' PointOfSaleTests.Cajero.
 <Collection("mDB")>
 Public Class BranchesAndElectronicPrintTests
     Implements IDisposable
@@ -330,18 +332,70 @@ Public Class BranchesAndElectronicPrintTests
         End Using
     End Sub
 
+    ''' <summary>The company's green-leaf item and a purchase invoice A of March 2026 (register 1) of 1000 kg of it, to be declared in the SF160.</summary>
+    Private Shared Sub CompraDeHojaVerde()
+        For Each orden In {
+            "UPDATE TABLA_CUITS SET CODIGO_ITEM_HOJA_VERDE = 'HV' WHERE REGISTRO = @R",
+            "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA) VALUES (@R, 'HV', 'HOJA VERDE', 'KG')",
+            "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, NUMERO_DOCUMENTO, NOMBRE, IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_TOTAL, INCLUIR_SF160, ANULADO) VALUES (@R, 1, '20260310', '20260310', 5, 'A', 2, 15, 1, 3, '20123456786', 'PRODUCTOR', 10000, 1050, 11050, 1, 0)",
+            "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, CANTIDAD, PRECIO, PORCENTAJE_IVA, IMPORTE_GRAVADO) VALUES (@R, 1, 1, 1, 'HV', 'HOJA VERDE', 1000, 10, 10.5, 10000)"}
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+    End Sub
+
+    ''' <summary>Cash (code 1, account 1) for collections and payments, and till 1 of this database at its closing 1.</summary>
+    Private Shared Sub Caja()
+        For Each orden In {
+            "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 0)",
+            "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, ARQUEA_SALDO, TIPO_MONEDA) VALUES (@R, 1, 'CAJA', 1, 1, 1)",
+            "INSERT INTO TABLA_MEDIOS_PAGO (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_MEDIO_PAGO, COBROS, PAGOS, CODIGO_CUENTA_TESORERIA, TIPO_MONEDA, NOMBRE, ADMITE_VUELTO) VALUES (@R, 1, 'EFECTIVO', 1, 1, 1, 1, 1, 'EFECTIVO', 1)",
+            "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO (REGISTRO_CUIT, NUMERO, CODIGO) VALUES (@R, 1, 1)"}
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+    End Sub
+
+    ''' <summary>A payment's or a collection's cash line, as the payment screens leave it in the entry's data set.</summary>
+    Private Shared Function Efectivo(debe As Decimal, haber As Decimal) As DataSetASIENTOS_TESORERIA
+        Dim ds As New DataSetASIENTOS_TESORERIA
+        Dim linea = ds.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
+        linea.RENGLON = 1
+        linea.CODIGO_MEDIO_PAGO = 1
+        linea.DESCRIPCION_MEDIO_PAGO = "EFECTIVO"
+        linea.TIPO_MEDIO_PAGO = 1
+        linea.CODIGO_CUENTA = 1
+        linea.DETALLE = "EFECTIVO"
+        linea.IMPORTE_DEBE = debe
+        linea.IMPORTE_HABER = haber
+        linea.TIPO_MONEDA = 1
+        linea.TIPO_CAMBIO = 1
+        ds.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(linea)
+        Return ds
+    End Function
+
+    ''' <summary>A payment order of 2026-03-20 paying purchase invoice 1 in cash from till 1, as the order screen saves it.</summary>
+    Private Shared Function OrdenDePago(importe As Decimal) As Integer
+        Dim ds As New DataSetORDENES_PAGO
+        Dim factura = ds.ORDENES_PAGO_FACTURAS.NewORDENES_PAGO_FACTURASRow
+        factura.REGISTRO_FACTURA = 1
+        factura.DESCRIPCION = "FA A 0002-00000015"
+        factura.IMPORTE = importe
+        ds.ORDENES_PAGO_FACTURAS.AddORDENES_PAGO_FACTURASRow(factura)
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using trs = cn.BeginTransaction()
+                Dim registro = oORDENES_PAGO.INSERT(trs, TiposFormaEmisionOrdenPagoENUM.PROVEEDORES, New Date(2026, 3, 20), 1, 7, "", 3, "PRODUCTOR", CShort(TiposDocumentoENUM.CUIT), "20123456786", "", "", "", "", "POSADAS", "3300", 14, "",
+                                                    importe, 0D, 0D, 0D, importe, 0D, CShort(TiposMonedaENUM.PESOS), 1D, 1, 1, Integer.MinValue, ds, Efectivo(0D, importe), Nothing, Nothing, Nothing, "test")
+                trs.Commit()
+                Return registro
+            End Using
+        End Using
+    End Function
+
     <Fact>
     Public Sub DDJJ_SF160_compra_de_hoja_verde_lista_sus_facturas_con_su_tipo_de_comprobante()
         Using cajero As New PointOfSaleTests.Cajero()
             Central(cajero)
-            ' The company's green-leaf item and a purchase invoice A of March 2026 of 1000 kg of it.
-            For Each orden In {
-                "UPDATE TABLA_CUITS SET CODIGO_ITEM_HOJA_VERDE = 'HV' WHERE REGISTRO = @R",
-                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA) VALUES (@R, 'HV', 'HOJA VERDE', 'KG')",
-                "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, NUMERO_DOCUMENTO, NOMBRE, IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_TOTAL, ANULADO) VALUES (@R, 1, '20260310', '20260310', 5, 'A', 2, 15, 1, 3, '20123456786', 'PRODUCTOR', 10000, 1050, 11050, 0)",
-                "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, CANTIDAD, PRECIO, PORCENTAJE_IVA, IMPORTE_GRAVADO) VALUES (@R, 1, 1, 1, 'HV', 'HOJA VERDE', 1000, 10, 10.5, 10000)"}
-                PointOfSaleTests.Ejecutar(orden)
-            Next
+            CompraDeHojaVerde()
             Dim filas As New List(Of String)
             cajero.Acciones("frmListados_movimientos_DDJJ_SF160_facturas_compra") =
                 Sub(f)
@@ -358,6 +412,110 @@ Public Class BranchesAndElectronicPrintTests
                 GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.tv, {New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
             End Using
             Assert.Equal({"FA 2-15 1000"}, filas.ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DDJJ_SF160_pagos_lista_la_orden_que_paga_la_hoja_verde()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Central(cajero)
+            Caja()
+            CompraDeHojaVerde()
+            OrdenDePago(11050D)
+            Dim filas As New List(Of String)
+            cajero.Acciones("frmListados_movimientos_DDJJ_SF160_pagos") =
+                Sub(f)
+                    For Each r As GALBERIX.DataSetListados_movimientos_DDJJ_SF160.PAGOSRow In GALBERIX.oListados_movimientos_DDJJ_SF160.dsListados_movimientos_DDJJ_SF160.PAGOS
+                        filas.Add(r.TIPO_COMPROBANTE & " " & r.PUNTO_VENTA & "-" & r.NUMERO & " " & r.NUMERO_ORDEN_PAGO & " " & r.DETALLE & " " & CInt(r.MONTO_UTILIZADO))
+                    Next
+                    f.Close()
+                End Sub
+            Using f As New GALBERIX.frmListados_movimientos_DDJJ_SF160()
+                f.Show()
+                f.txtPeriodo.Text = "03/2026"
+                ' Pagos, double-clicked in the tree.
+                Dim nodo = f.tv.Nodes.Find("NodoPagos", True).Single()
+                GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.tv, {New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
+            End Using
+            Assert.True(filas.Count = 1, String.Join(" | ", cajero.Vistos.Concat(cajero.Mensajes)))
+            Assert.Equal("FA 2-15 X 0000100000007 EFECTIVO 11050", filas(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub El_cierre_de_caja_pone_el_cobro_de_la_factura_en_FACTURAS_y_la_orden_de_pago_aparte()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Central(cajero)
+            Caja()
+            CompraDeHojaVerde()
+            ' The day in till 1: an invoice B collected in cash (121) and a payment order paid in cash (500).
+            Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    oVENTAS_FACTURAS.INSERT(trs, TiposRegimenFacturacionENUM.FACTURA_ELECTRONICA, TiposFormaEmisionFacturaENUM.PUNTO_DE_VENTA, New Date(2026, 3, 20), CShort(TiposComprobanteENUM.Factura_electronica_B), "B", PUNTO_VENTA, 5, 5,
+                                            Integer.MinValue, CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL), CInt(TiposDocumentoENUM.DNI), "28111222", "JUAN PEREZ", "", "", "", "", "POSADAS", "3300", 14, "",
+                                            CInt(TiposCondicionVentaENUM.CONTADO), 1, importe_gravado:=100D, importe_iva:=21D, importe_total:=121D, importe_contado:=121D, importe_pagado:=121D,
+                                            numero_caja:=1, numero_cierre_caja:=1, dataset_tesoreria:=Efectivo(121D, 0D), version:="test")
+                    trs.Commit()
+                End Using
+            End Using
+            OrdenDePago(500D)
+            ' The draft of the till's next closing; its summary is the viewer's first report.
+            Dim resumen As String = Nothing
+            cajero.Acciones("frmMovimientos_tesoreria_cierres_caja3_viewer") =
+                Sub(f)
+                    resumen = CType(f, GALBERIX.frmMovimientos_tesoreria_cierres_caja3_viewer).crv1.Controls(0).Text
+                    f.Close()
+                End Sub
+            Using frm As New GALBERIX.frmMovimientos_tesoreria_cierres_caja_cajeros()
+                frm.PRAMETRO_NUMERO_CAJA = 1
+                frm.Show()
+                frm.BorradorToolStripMenuItem.PerformClick()
+            End Using
+            Assert.True(resumen IsNot Nothing, String.Join(" | ", cajero.Vistos.Concat(cajero.Mensajes)))
+            Dim porTipo = resumen.Split({vbCrLf, vbLf}, StringSplitOptions.None).SkipWhile(Function(l) Not l.StartsWith("RESUMEN_POR_TIPO_COMPROBANTE")).Skip(2).TakeWhile(Function(l) l <> "").ToList()
+            Assert.True(porTipo.Count = 2, resumen)
+            Assert.Contains(porTipo, Function(l) l.Contains(";FACTURAS;1;121"))
+            Assert.Contains(porTipo, Function(l) l.Contains(";ORDENES PAGO;1;-500"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Mi_estudio_contable_envia_el_libro_de_IVA_por_mail()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Central(cajero)
+            ' The company keeps its SMTP port as a SMALLINT, so the listener takes a free port below 32768.
+            Dim servidor As AlsaTroTests.ServidorSmtp = Nothing
+            Dim puerto = 20000 + New Random().Next(10000)
+            Do While servidor Is Nothing
+                Try
+                    servidor = New AlsaTroTests.ServidorSmtp(puerto)
+                Catch ex As Net.Sockets.SocketException
+                    puerto += 1
+                End Try
+            Loop
+            ' The company's mail as Parámetros > SMTP leaves it, and its accountant's address.
+            PointOfSaleTests.Ejecutar("UPDATE TABLA_CUITS SET FE_MAIL_SMTP_MAIL = 'empresa@example.com', FE_MAIL_SMTP_USER_NAME = 'empresa', FE_MAIL_SMTP_PASSWORD = 'clave', FE_MAIL_SMTP_HOST = '127.0.0.1', FE_MAIL_SMTP_PORT = " & servidor.Puerto & ", FE_MAIL_SMTP_ENABLE_SSL = 0, MAIL_ESTUDIO_CONTABLE = 'estudio@example.com' WHERE REGISTRO = @R")
+            Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "gt-estudio-" & Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(carpeta)
+            ' Mono's folder browser: the path is set on the dialog its tree belongs to, then OK; the mail dialog is sent as shown.
+            cajero.Acciones("DialogForm") = Sub(f)
+                                                Dim arbol = f.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "FolderBrowserTreeView")
+                                                CType(arbol.GetType().GetField("parentDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(arbol), FolderBrowserDialog).SelectedPath = carpeta
+                                                f.DialogResult = DialogResult.OK
+                                            End Sub
+            cajero.Acciones("frmMail") = Sub(f) CType(f, AlsaTro.frmMail).cmdEnviar.PerformClick()
+            Using f As New GALBERIX.frmListados_DDJJ_email_estudio_contable()
+                f.Show()
+                f.txtPeriodo.Text = "03/2026"
+                f.chkLiquidacion_iva.Checked = True
+                f.chkIngresos_brutos.Checked = False
+                f.chkRegimen_informativo.Checked = False
+                f.EnviarMailToolStripButton1.PerformClick()
+            End Using
+            servidor.Esperar()
+            Assert.True(servidor.Datos.Contains("LIBRO_IVA_VENTAS_DETALLADO_2026-03.pdf"), String.Join(" | ", cajero.Vistos.Concat(cajero.Mensajes)))
+            Assert.Contains("estudio@example.com", String.Join(" ", servidor.Destinatarios))
         End Using
     End Sub
 

@@ -108,15 +108,16 @@ End Class
 
 Public Class AlsaTroTests
 
-    ''' <summary>A loopback SMTP server that accepts one message and keeps its DATA.</summary>
-    Private Class ServidorSmtp
-        Private ReadOnly listener As New TcpListener(IPAddress.Loopback, 0)
+    ''' <summary>A loopback SMTP server that accepts one message and keeps its DATA, on the port given or any free one.</summary>
+    Friend Class ServidorSmtp
+        Private ReadOnly listener As TcpListener
         Private ReadOnly hilo As Threading.Thread
         Public Datos As String = ""
         Public Remitente As String = ""
         Public Destinatarios As New List(Of String)
 
-        Public Sub New()
+        Public Sub New(Optional puerto As Integer = 0)
+            listener = New TcpListener(IPAddress.Loopback, puerto)
             listener.Start()
             hilo = New Threading.Thread(AddressOf Atender)
             hilo.IsBackground = True
