@@ -556,7 +556,7 @@ Public Class frmArchivos_admin_cuits_grabar
         txtNombre.Text = "DEMO"
         ' Uses the CUIT that cmdAceptar_Click accepts without mDB.CuitValido.
         txtCuit.Text = "30111111118"
-        txtCondicion_iva.SelectedValue = mTiposGeneral.TiposCondicionIvaEmpresasENUM.ResponsableInscripto
+        txtCondicion_iva.SelectedValue = CInt(mTiposGeneral.TiposCondicionIvaEmpresasENUM.ResponsableInscripto)
         ' The Ingresos Brutos number is filled with the CUIT so that it passes the non-empty
         ' check.
         txtNumero_ingresos_brutos.Text = txtCuit.Text

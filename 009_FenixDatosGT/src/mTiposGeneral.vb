@@ -1446,10 +1446,10 @@ Partial Public Module mTiposGeneral
     End Enum
 
     Public Enum TiposMovimientosCuentasTesoreriaENUM
-        VENTAS = 1
-        ORDENES_PAGO = 2
-        RECIBOS = 3
-        TRANSACCIONES_TESORERIA = 4
+        VENTAS = TiposMovimientosTesoreriaENUM.Ventas
+        ORDENES_PAGO = TiposMovimientosTesoreriaENUM.ORDENES_PAGO
+        RECIBOS = TiposMovimientosTesoreriaENUM.RECIBOS
+        TRANSACCIONES_TESORERIA = TiposMovimientosTesoreriaENUM.INGRESO_EGRESO_CAJA
     End Enum
 
     Public Enum TiposMovimientosStockENUM

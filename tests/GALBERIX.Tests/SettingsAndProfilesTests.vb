@@ -77,7 +77,7 @@ Public Class SettingsAndProfilesTests
                                       0D, 0D, 0D, 0D, 1, Integer.MinValue, False, False, False, True, False, False, 0, False, 0D, 0D, False, False, "", False, "", False, Nothing)
                     oTABLA_ITEMS_VENTA_PRECIOS.INSERT(trs, "100", 1, 100D, Today, TiposActualizacionPrecioVentaENUM.PrecioEditable, 0, 0)
                     oTABLA_CLIENTES.INSERT(trs, 10, "JUAN PEREZ", TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL, 1, TiposDocumentoENUM.DNI, "28111222", "", "BELGRANO", "55", "", "", "POSADAS", "3300", 14, "",
-                                           TiposCondicionVentaENUM.CUENTA_CORRIENTE, "", "", "", 1, 0D, 0D, False, TiposCuentaCorrienteENUM.SI, 0D, "", "", Nothing)
+                                           TiposCondicionVentaENUM.CUENTA_CORRIENTE, "", "", "", 1, 0D, 0D, False, TiposCuentaCorrienteENUM.ILIMITADA, 0D, "", "", Nothing)
                     trs.Commit()
                 End Using
             End Using
