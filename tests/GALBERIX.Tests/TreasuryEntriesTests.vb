@@ -101,44 +101,90 @@ Public Class TreasuryEntriesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Ventas consumidor final on a station that prints fiscal tickets on its HASAR 2G: the
+    ''' ticket is queued (GRABAR_COLA), printed and then issued from the queue (GRABAR_TIQUE); its cash and
+    ''' debit-card payments become its treasury entry.
+    ''' </summary>
     <Fact>
-    Public Sub Un_tique_en_cola_pagado_en_efectivo_y_tarjeta_deja_su_asiento_al_grabarse()
+    Public Sub Un_tique_fiscal_pagado_en_efectivo_y_tarjeta_deja_su_asiento_de_tesoreria()
         Using cajero As New Cajero()
             Estacion("GTTQ", cajero)
             Caja()
-            ' The payments as the point of sale's payment screen leaves them: 200 cash, 42 by debit card.
-            Dim pagos As New DataSetASIENTOS_TESORERIA
-            For Each p In {New With {.Renglon = 1, .Medio = 1S, .Cuenta = 1S, .Tipo = TiposMedioPagoENUM.Efectivo, .Importe = 200D},
-                           New With {.Renglon = 2, .Medio = 2S, .Cuenta = 2S, .Tipo = TiposMedioPagoENUM.Tarjeta_de_Debito, .Importe = 42D}}
-                Dim r = pagos.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
-                r.RENGLON = p.Renglon : r.CODIGO_MEDIO_PAGO = p.Medio : r.CODIGO_CUENTA = p.Cuenta : r.TIPO_MEDIO_PAGO = p.Tipo
-                r.IMPORTE_DEBE = p.Importe : r.IMPORTE_HABER = 0 : r.TIPO_MONEDA = 1 : r.TIPO_CAMBIO = 1 : r.DETALLE = ""
-                pagos.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(r)
+            For Each orden In {
+                "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO) VALUES (@R, 7, 'CAJERO', 'SUPERVISOR', 1, 1)",
+                "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO, NUMERO_LOCAL) VALUES (@R, 1, 1, 1, 1)",
+                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO) VALUES (@R, 'ALF', 'ALFAJOR', 'UN', 2, 0, 0, 0, 0, 0)",
+                "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'ALF', 1, 100)",
+                "UPDATE TABLA_CUITS SET CODIGO_LISTA_PRECIOS_TIQUES = 1 WHERE REGISTRO = @R",
+                "UPDATE TABLA_CONSTANTES SET IMPORTE_MAXIMO_EFECTIVO = 100000, IMPORTE_MAXIMO_TARJETA = 100000, IMPORTE_MAXIMO_TIQUE = 100000, IMPORTE_PROHIBIDO_PUNTO_VENTA_MINORISTA = 1000000"}
+                Ejecutar(orden)
             Next
-            Dim cupon = pagos.ASIENTOS_TESORERIA_TARJETAS_DEBITO.NewASIENTOS_TESORERIA_TARJETAS_DEBITORow
-            cupon.NOMBRE = "DEBITO" : cupon.NUMERO_CUPON = "4321" : cupon.IMPORTE = 42D : cupon.RENGLON_IMPUTACION = 2
-            pagos.ASIENTOS_TESORERIA_TARJETAS_DEBITO.AddASIENTOS_TESORERIA_TARJETAS_DEBITORow(cupon)
+            Environment.SetEnvironmentVariable("IMPRESORA_FISCAL_SIMULADA_DIR", IO.Path.Combine(IO.Path.GetTempPath(), "ImpresoraFiscalSimulada_" & Guid.NewGuid().ToString("N")))
+            ImpresoraFiscalSimulada.ControladorFiscal.ReiniciarTodas()
+            oConfiguracionLocalEmpresa.TIPO_IMPRESORA_FISCAL = 250
+            oConfiguracionLocalEmpresa.IP_IMPRESORA_FISCAL = "127.0.0.1"
+            oConfiguracionLocalEmpresa.PUERTO_TCP_IMPRESORA_FISCAL = 1629
+            oConfiguracionLocalEmpresa.VELOCIDAD_IMPRESORA_FISCAL = 9600
+            oConfiguracionLocalEmpresa.LONGITUD_MEDIO_PAGO_IMPRESORA_FISCAL = 20
+            oConfiguracionLocalEmpresa.LONGITUD_DOMICILIO = 40
+            oConfiguracionLocalEmpresa.LONGITUD_ENCABEZADO = 40
+            oConfiguracionLocalEmpresa.LONGITUD_PIE = 40
+            oConfiguracionLocalEmpresa.NUMERO_CAJA = 1
+            oConfiguracionLocalEmpresa.PUNTO_VENTA_CAJA_TIQUE = 1
+            oConfiguracionLocalEmpresa.TIPO_COMPROBANTE_INICIAL_PUNTO_VENTA = TiposComprobanteENUM.TIQUE
+            oConfiguracionLocalEmpresa.IMPRESION_COMPROBANTE_FISCAL_INSTANTANEA = False
 
-            ' GRABAR_COLA queues the fiscal ticket with its payments, GRABAR_TIQUE moves it to the vouchers.
-            Dim en_cola, registro As Integer
-            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                cn.Open()
-                Using trs = cn.BeginTransaction()
-                    en_cola = oCOLA_VENTAS_FACTURAS.INSERT(trs, TiposRegimenFacturacionENUM.REGIMEN_NORMAL, TiposFormaEmisionFacturaENUM.IMPRESORA_FISCAL_COMANDOS_FISCALES, Today, TiposComprobanteENUM.TIQUE, "B", 9, 15, 15, Integer.MinValue, 5, 96, "", "CONSUMIDOR FINAL", "", "", "", "", "", "", 14, "", 1, 1,
-                                                         importe_total:=242D, importe_contado:=242D, importe_pagado:=242D, numero_caja:=1, numero_cierre_caja:=1, dataset_tesoreria:=pagos)
-                    trs.Commit()
-                End Using
-            End Using
-            Assert.Equal(0, Leer("SELECT * FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @R").Rows.Count)
-            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                cn.Open()
-                Using trs = cn.BeginTransaction()
-                    registro = oVENTAS_FACTURAS.INSERT_FROM_COLA_VENTAS_FACTURAS(trs, 1, en_cola, "", Date.MinValue, "test")
-                    oCOLA_VENTAS_FACTURAS.UPDATE_BORRADO_TRUE(trs, 1, en_cola, TiposEstadoColaENUM.OK)
-                    trs.Commit()
-                End Using
-            End Using
+            ' The cashier: two alfajores (2 x 121.00), F10; 200 cash and 42 by debit card (coupon 4321), F10.
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta") =
+                Sub(f)
+                    Dim pv = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta)
+                    For Each entrada In {"*2", "'ALF"}
+                        pv.txtEscaner.Text = entrada
+                        Tecla(pv.txtEscaner, Keys.Enter)
+                    Next
+                    Tecla(pv, Keys.F10)
+                    ' Escape leaves the screen; a ticket the printer refused is cancelled first (the screen won't close on an open one).
+                    Tecla(pv, Keys.Escape)
+                    If pv.Visible Then pv.Close()
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago") =
+                Sub(f)
+                    Dim pago = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago)
+                    For Each fila In {0, 1}
+                        pago.dg.CurrentCell = pago.dg.Rows(fila).Cells(pago.dgcDescripcion.Index)
+                        Tecla(pago.dg, Keys.Enter)
+                        ' Mono leaves a form disabled when the dialog it opened ends by Hide; Windows enables it again.
+                        pago.Enabled = True
+                    Next
+                    Tecla(pago.dg, Keys.F10)
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago_efectivo") =
+                Sub(f)
+                    Dim efectivo = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago_efectivo)
+                    efectivo.txtImporte.Text = "200"
+                    Tecla(efectivo.txtImporte, Keys.Enter)
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago_tarjeta_debito") =
+                Sub(f)
+                    Dim debito = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago_tarjeta_debito)
+                    debito.txtNumero_cupon.Text = "4321"
+                    debito.txtImporte.Text = "42"
+                    Tecla(debito.txtImporte, Keys.Enter)
+                End Sub
 
+            cajero.Mensajes.Clear()
+            Using menu As New GALBERIX.frmPV_Menu()
+                menu.Show()
+                menu.MovimientosVentasConsumidorFinalToolStripMenuItem.PerformClick()
+                menu.Close()
+            End Using
+            Assert.Empty(cajero.Mensajes)
+
+            ' The ticket issued from the queue, its entry (cash and card on their accounts) and the coupon.
+            Dim registro = oVENTAS_FACTURAS.SELECT_REGISTRO(TiposComprobanteENUM.TIQUE, 1, 1)
+            Assert.True(registro > 0, String.Join(" | ", cajero.Vistos))
+            Assert.Equal(242D, oVENTAS_FACTURAS.SELECT_IMPORTE_PAGADO(1, registro))
             Dim asiento = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.VENTAS_FACTURAS, 1, registro)
             Assert.True(asiento > 0)
             Dim lineas = Leer("SELECT CODIGO_CUENTA, IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0 ORDER BY CODIGO_CUENTA", asiento)
@@ -146,7 +192,9 @@ Public Class TreasuryEntriesTests
             Assert.Equal({200D, 42D}, lineas.Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("IMPORTE_DEBE"))).ToArray())
             Dim cupones = Leer("SELECT NUMERO_CUPON, IMPORTE FROM ASIENTOS_TESORERIA_TARJETAS_DEBITO WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento)
             Assert.Equal("4321", cupones.Rows(0)("NUMERO_CUPON").ToString)
-            Assert.Equal(1, oCOLA_ASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.TABLA_COLA_FACTURAS, 1, en_cola))
+            Assert.Equal(242D, ImpresoraFiscalSimulada.ControladorFiscal.Obtener("HASAR2G:127.0.0.1:1629").UltimoCerrado.Total)
+            ' The queue keeps its copy of the payments (movement TABLA_COLA_FACTURAS).
+            Assert.Equal(2, Leer("SELECT I.RENGLON FROM COLA_ASIENTOS_TESORERIA A JOIN COLA_ASIENTOS_TESORERIA_IMPUTACIONES I ON I.REGISTRO_CUIT = A.REGISTRO_CUIT AND I.NUMERO_LOCAL = A.NUMERO_LOCAL AND I.REGISTRO = A.REGISTRO WHERE A.REGISTRO_CUIT = @R AND A.TIPO_MOVIMIENTO = @P0", CByte(TiposMovimientosTesoreriaENUM.TABLA_COLA_FACTURAS)).Rows.Count)
         End Using
     End Sub
 
