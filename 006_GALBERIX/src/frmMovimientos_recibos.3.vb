@@ -148,7 +148,7 @@ Partial Public Class frmMovimientos_recibos
                 Exit For
             End If
 
-            Dim cRegistro As Integer = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.Ventas, mDB.P_NUMERO_LOCAL, REGISTRO)
+            Dim cRegistro As Integer = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, mDB.P_NUMERO_LOCAL, REGISTRO)
             ' The loop stops once third-party cheques from this receipt's treasury entry have
             ' already been passed on or deposited.
             If oASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS.SELECT_EXISTE_CHEQUES_TERCEROS_USADOS(mDB.P_NUMERO_LOCAL, cRegistro) Then
@@ -233,7 +233,7 @@ Partial Public Class frmMovimientos_recibos
 
             ' All payment detail below is loaded by this treasury register, not by the receipt
             ' register.
-            Dim cRegistro As Integer = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.Ventas, mDB.P_NUMERO_LOCAL, REGISTRO)
+            Dim cRegistro As Integer = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, mDB.P_NUMERO_LOCAL, REGISTRO)
             Dim DtsAT As New Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
             Dim RetencionSufridaIVA As New Fenix_Datos_GT.mTiposGeneral.TRetencionSufridaIVA
             Dim RetencionPracticadaGanancias As New Fenix_Datos_GT.mTiposGeneral.TRetencionPracticadaGanancias
@@ -337,7 +337,7 @@ Partial Public Class frmMovimientos_recibos
                 With frmMovimientos_tesoreria_cobros
                     .PARAMETRO_NOMBRE = oRECIBOS.SELECT_NOMBRE(REGISTRO)
                     .PARAMETRO_NUMERO_CAJA = NumeroCaja
-                    .PARAMETRO_TIPO_MOVIMIENTO = TiposMovimientosTesoreriaENUM.Ventas
+                    .PARAMETRO_TIPO_MOVIMIENTO = TiposMovimientosTesoreriaENUM.RECIBOS
                     .PARAMETRO_NUMERO_LOCAL_MOVIMIENTO = mDB.P_NUMERO_LOCAL
                     .PARAMETRO_REGISTRO_MOVIMIENTO = REGISTRO
                     .PARAMETRO_TOTAL_COMPROBANTE = oRECIBOS.SELECT_IMPORTE_TOTAL(REGISTRO)
@@ -361,7 +361,7 @@ Partial Public Class frmMovimientos_recibos
                 With frmMovimientos_tesoreria_pagos
                     .PARAMETRO_NUMERO_PROVEEDOR = Integer.MinValue
                     .PARAMETRO_NUMERO_CAJA = NumeroCaja
-                    .PARAMETRO_TIPO_MOVIMIENTO = TiposMovimientosTesoreriaENUM.Ventas
+                    .PARAMETRO_TIPO_MOVIMIENTO = TiposMovimientosTesoreriaENUM.RECIBOS
                     .PARAMETRO_NUMERO_LOCAL_MOVIMIENTO = mDB.P_NUMERO_LOCAL
                     .PARAMETRO_REGISTRO_MOVIMIENTO = REGISTRO
                     .PARAMETRO_ADMITE_RETENCIONES = (oRECIBOS.SELECT_TIPO_DOCUMENTO(REGISTRO) = 1)
@@ -399,7 +399,7 @@ Partial Public Class frmMovimientos_recibos
                 ' deleted.
                 cRegistro = oASIENTOS_TESORERIA.INSERT( _
                     oTrans, _
-                    mTiposGeneral.TiposMovimientosTesoreriaENUM.Ventas, _
+                    mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, _
                     mDB.P_NUMERO_LOCAL, _
                     REGISTRO, _
                     Int16.MinValue, _

@@ -198,6 +198,112 @@ Public Class TreasuryEntriesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Tesorería > Recibos X: a receipt for the customer's invoice, collected in cash, pays
+    ''' the invoice and leaves its entry (movement RECIBOS); Rectificar pago moves that entry to another cash box.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_recibo_en_efectivo_paga_la_factura_y_deja_su_asiento_que_rectificar_pago_reescribe()
+        Using cajero As New Cajero()
+            Estacion("GTRC", cajero)
+            Caja()
+            ' The receipt's printout reads the company's CUIT into a column of 11 characters, as the company screen saves it.
+            For Each orden In {
+                "UPDATE TABLA_CUITS SET CUIT = '30712345671' WHERE REGISTRO = @R",
+                "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 2, 'CAJA 2', 1, 1)",
+                "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO (REGISTRO_CUIT, NUMERO, CODIGO) VALUES (@R, 2, 1)",
+                "INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_CONDICION_IIBB, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, TIPO_CUENTA_CORRIENTE, CODIGO_LISTA_PRECIOS) " &
+                "VALUES (@R, 5, 'ALMACEN DON PEDRO', 5, 1, 4, '20111222', 'SAN MARTIN', 'POSADAS', 14, 2, 2, 1)",
+                "INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, NOMBRE, DESCRIPCION, CONDICION_VENTA, TIPO_INTERNO, TIPO_MONEDA, COTIZACION_MONEDA, IMPORTE_TOTAL, IMPORTE_CONTADO, IMPORTE_PAGADO, IMPORTE_OTROS_CREDITOS, INCOBRABLE, ANULADO, NUMERO_UNIDAD_NEGOCIO) " &
+                "VALUES (@R, 1, 1, GETDATE(), 6, 'B', 9, 1, 5, 'ALMACEN DON PEDRO', '', 2, 1, 1, 1, 1000, 0, 0, 0, 0, 0, 1)"}
+                Ejecutar(orden)
+            Next
+            oConfiguracionLocalEmpresa.PUNTO_VENTA_RECIBOS_X = 9
+            oConfiguracionLocalEmpresa.TIPO_FORMA_EMISION_RECIBOS_X = 1
+            oConfiguracionLocalEmpresa.NUMERO_CAJA = 1
+            ' As Main leaves it: the cash box picker brings this process back to the front.
+            GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+
+            ' The receipt: customer 5, all his invoices, Grabar; the collection: cash 1,000.00. Rectificar pago: cash box 2, the same cash.
+            Dim total As String = Nothing
+            cajero.Acciones("frmMovimientos_recibos_grabar") =
+                Sub(f)
+                    Dim r = CType(f, GALBERIX.frmMovimientos_recibos_grabar)
+                    r.opCliente_registrado.Checked = True
+                    r.txtNumero_cliente.Text = "5"
+                    GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(r.txtNumero_cliente, {EventArgs.Empty})
+                    r.AgregarFacturaToolStripButton.PerformClick()
+                    ' Mono leaves a form disabled when the dialog it opened ends by Hide; Windows enables it again.
+                    r.Enabled = True
+                    total = r.txtTotal_recibo.Text
+                    r.cmdGrabar.PerformClick()
+                    If r.Visible Then r.cmdCancelar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_recibos_grabar_imputar_facturas") =
+                Sub(f)
+                    Dim i = CType(f, GALBERIX.frmMovimientos_recibos_grabar_imputar_facturas)
+                    i.MarcarTodosToolStripButton.PerformClick()
+                    i.cmdGrabar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_tesoreria_cobros") =
+                Sub(f)
+                    Dim c = CType(f, GALBERIX.frmMovimientos_tesoreria_cobros)
+                    c.lv.Items(0).Selected = True
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.lv, {EventArgs.Empty})
+                    c.Enabled = True
+                    c.cmdAceptar.PerformClick()
+                    If c.Visible Then c.cmdCancelar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_valores_efectivo") =
+                Sub(f)
+                    Dim ef = CType(f, GALBERIX.frmMovimientos_valores_efectivo)
+                    ef.txtImporte.Text = "1000"
+                    ef.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmBuscar_numero_cajas") =
+                Sub(f)
+                    Dim b = CType(f, GALBERIX.frmBuscar_numero_cajas)
+                    b.lv.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text = "2").Selected = True
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.lv, {EventArgs.Empty})
+                End Sub
+
+            Dim recibo, asiento As Integer
+            Using lista As New GALBERIX.frmMovimientos_recibos()
+                lista.Show()
+                lista.NuevoToolStripButton.PerformClick()
+                Assert.Equal(Format(1000D, "###,###,##0.00"), total)
+
+                ' The receipt is printed and pays the invoice; its entry takes the 1,000.00 in cash on the cash account, in box 1.
+                recibo = oRECIBOS.SELECT_REGISTRO(9, 1)
+                Assert.True(recibo > 0, String.Join(" | ", cajero.Vistos) & " :: " & String.Join(" | ", cajero.Mensajes))
+                Assert.Contains("frmReportesViewerRecibos", cajero.Vistos)
+                Assert.Equal(1000D, oVENTAS_FACTURAS.SELECT_IMPORTE_PAGADO(1, 1))
+                asiento = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.RECIBOS, 1, recibo)
+                Assert.True(asiento > 0)
+                Dim lineas = Leer("SELECT CODIGO_CUENTA, IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento)
+                Assert.Equal(1, lineas.Rows.Count)
+                Assert.Equal(1, CInt(lineas.Rows(0)("CODIGO_CUENTA")))
+                Assert.Equal(1000D, CDec(lineas.Rows(0)("IMPORTE_DEBE")))
+
+                Dim fila = lista.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells(lista.dgcRegistro.Index).Value) = recibo)
+                lista.dg.CurrentCell = fila.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                ' Mono's DataGridView takes a bound row off the grid only (Windows deletes its data row too), so the
+                ' list's reload of the saved receipt meets the row it still holds; what was saved is read below.
+                Try
+                    lista.RectificarPagoToolStripMenuItem.PerformClick()
+                Catch ex As ConstraintException
+                End Try
+            End Using
+
+            ' Rectificar pago rewrote the receipt's own entry: still one, in box 2, with the same cash.
+            Dim asientos = Leer("SELECT REGISTRO, TIPO_MOVIMIENTO, NUMERO_CAJA FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL_MOVIMIENTO = 1 AND REGISTRO_MOVIMIENTO = @P0", recibo)
+            Assert.Equal({CInt(TiposMovimientosTesoreriaENUM.RECIBOS)}, asientos.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("TIPO_MOVIMIENTO"))).ToArray())
+            Assert.Equal(2, CInt(asientos.Rows(0)("NUMERO_CAJA")))
+            Assert.Equal(CShort(2), oRECIBOS.SELECT_NUMERO_CAJA(recibo))
+            Assert.Equal(1000D, CDec(Leer("SELECT IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asientos.Rows(0)("REGISTRO")).Rows(0)(0)))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Una_caja_agregada_en_su_pantalla_se_cierra_en_cierre_de_caja()
         Using cajero As New Cajero()
