@@ -199,6 +199,55 @@ Public Class TreasuryEntriesTests
     End Sub
 
     ''' <summary>
+    ''' Herramientas > Recuperar tique fiscal issues a ticket the queue kept (GRABAR_COLA queued it, paid with a
+    ''' purchase voucher, and the program stopped before GRABAR_TIQUE): the ticket takes the queue's payments as
+    ''' its entry and the voucher is marked used on the central server.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_tique_recuperado_de_la_cola_deja_su_asiento_y_marca_usado_su_vale_de_compra()
+        Using cajero As New Cajero()
+            Estacion("GTRT", cajero)
+            Caja()
+            ' The central server is, for this station, its own database; it holds the customer's voucher of 121.00.
+            oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, oConfiguracionLocal.NOMBRE_BASE_DATOS)
+            Ejecutar("INSERT INTO VALES_COMPRA (REGISTRO_CUIT, REGISTRO, FECHA, SERIE, NUMERO, NUMERO_CLIENTE, IMPORTE, IMPORTE_PAGADO, ANULADO) VALUES (@R, 1, GETDATE(), 'A', 1, 5, 121, 121, 0)")
+
+            ' The queue as GRABAR_COLA leaves a fiscal ticket of 121.00 paid with that voucher.
+            Dim pagos As New DataSetASIENTOS_TESORERIA
+            Dim r = pagos.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
+            r.RENGLON = 1 : r.CODIGO_MEDIO_PAGO = 3 : r.CODIGO_CUENTA = 2 : r.TIPO_MEDIO_PAGO = TiposMedioPagoENUM.ValeCompra
+            r.IMPORTE_DEBE = 121D : r.IMPORTE_HABER = 0 : r.TIPO_MONEDA = 1 : r.TIPO_CAMBIO = 1 : r.DETALLE = "VALE A-1"
+            pagos.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(r)
+            Dim vale = pagos.ASIENTOS_TESORERIA_VALES_COMPRA.NewASIENTOS_TESORERIA_VALES_COMPRARow
+            vale.REGISTRO_VALE_COMPRA = 1 : vale.IMPORTE = 121D : vale.RENGLON_IMPUTACION = 1
+            pagos.ASIENTOS_TESORERIA_VALES_COMPRA.AddASIENTOS_TESORERIA_VALES_COMPRARow(vale)
+            Dim en_cola As Integer
+            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    en_cola = oCOLA_VENTAS_FACTURAS.INSERT(trs, TiposRegimenFacturacionENUM.REGIMEN_NORMAL, TiposFormaEmisionFacturaENUM.IMPRESORA_FISCAL_COMANDOS_FISCALES, Today, TiposComprobanteENUM.TIQUE, "B", 9, 15, 15, Integer.MinValue, 5, 96, "", "CONSUMIDOR FINAL", "", "", "", "", "", "", 14, "", 1, 1,
+                                                         importe_total:=121D, importe_contado:=121D, importe_pagado:=121D, numero_caja:=1, numero_cierre_caja:=1, dataset_tesoreria:=pagos)
+                    trs.Commit()
+                End Using
+            End Using
+
+            Using g As New GALBERIX.frmHerramientas_recuperar_tique_fiscal_grabar()
+                g.PARAMETRO_NUMERO_LOCAL_COLA_VENTAS_FACTURAS = 1
+                g.PARAMETRO_REGISTRO_COLA_VENTAS_FACTURAS = en_cola
+                g.Show()
+                g.cmdRecuperarCAE.PerformClick()
+                Assert.Equal("RECUPERAR", g.OPCION)
+            End Using
+
+            Dim registro = oVENTAS_FACTURAS.SELECT_REGISTRO(TiposComprobanteENUM.TIQUE, 9, 15)
+            Assert.True(registro > 0)
+            Dim asiento = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.VENTAS_FACTURAS, 1, registro)
+            Assert.Equal(121D, CDec(Leer("SELECT IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento).Rows(0)(0)))
+            Assert.Equal(121D, CDec(Leer("SELECT IMPORTE_USADO FROM VALES_COMPRA WHERE REGISTRO_CUIT = @R AND REGISTRO = 1").Rows(0)(0)))
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Movimientos > Tesorería > Recibos X: a receipt for the customer's invoice, collected in cash, pays
     ''' the invoice and leaves its entry (movement RECIBOS); Rectificar pago moves that entry to another cash box.
     ''' </summary>
