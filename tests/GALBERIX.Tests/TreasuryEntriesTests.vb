@@ -101,44 +101,90 @@ Public Class TreasuryEntriesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Ventas consumidor final on a station that prints fiscal tickets on its HASAR 2G: the
+    ''' ticket is queued (GRABAR_COLA), printed and then issued from the queue (GRABAR_TIQUE); its cash and
+    ''' debit-card payments become its treasury entry.
+    ''' </summary>
     <Fact>
-    Public Sub Un_tique_en_cola_pagado_en_efectivo_y_tarjeta_deja_su_asiento_al_grabarse()
+    Public Sub Un_tique_fiscal_pagado_en_efectivo_y_tarjeta_deja_su_asiento_de_tesoreria()
         Using cajero As New Cajero()
             Estacion("GTTQ", cajero)
             Caja()
-            ' The payments as the point of sale's payment screen leaves them: 200 cash, 42 by debit card.
-            Dim pagos As New DataSetASIENTOS_TESORERIA
-            For Each p In {New With {.Renglon = 1, .Medio = 1S, .Cuenta = 1S, .Tipo = TiposMedioPagoENUM.Efectivo, .Importe = 200D},
-                           New With {.Renglon = 2, .Medio = 2S, .Cuenta = 2S, .Tipo = TiposMedioPagoENUM.Tarjeta_de_Debito, .Importe = 42D}}
-                Dim r = pagos.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
-                r.RENGLON = p.Renglon : r.CODIGO_MEDIO_PAGO = p.Medio : r.CODIGO_CUENTA = p.Cuenta : r.TIPO_MEDIO_PAGO = p.Tipo
-                r.IMPORTE_DEBE = p.Importe : r.IMPORTE_HABER = 0 : r.TIPO_MONEDA = 1 : r.TIPO_CAMBIO = 1 : r.DETALLE = ""
-                pagos.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(r)
+            For Each orden In {
+                "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO) VALUES (@R, 7, 'CAJERO', 'SUPERVISOR', 1, 1)",
+                "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO, NUMERO_LOCAL) VALUES (@R, 1, 1, 1, 1)",
+                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO) VALUES (@R, 'ALF', 'ALFAJOR', 'UN', 2, 0, 0, 0, 0, 0)",
+                "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'ALF', 1, 100)",
+                "UPDATE TABLA_CUITS SET CODIGO_LISTA_PRECIOS_TIQUES = 1 WHERE REGISTRO = @R",
+                "UPDATE TABLA_CONSTANTES SET IMPORTE_MAXIMO_EFECTIVO = 100000, IMPORTE_MAXIMO_TARJETA = 100000, IMPORTE_MAXIMO_TIQUE = 100000, IMPORTE_PROHIBIDO_PUNTO_VENTA_MINORISTA = 1000000"}
+                Ejecutar(orden)
             Next
-            Dim cupon = pagos.ASIENTOS_TESORERIA_TARJETAS_DEBITO.NewASIENTOS_TESORERIA_TARJETAS_DEBITORow
-            cupon.NOMBRE = "DEBITO" : cupon.NUMERO_CUPON = "4321" : cupon.IMPORTE = 42D : cupon.RENGLON_IMPUTACION = 2
-            pagos.ASIENTOS_TESORERIA_TARJETAS_DEBITO.AddASIENTOS_TESORERIA_TARJETAS_DEBITORow(cupon)
+            Environment.SetEnvironmentVariable("IMPRESORA_FISCAL_SIMULADA_DIR", IO.Path.Combine(IO.Path.GetTempPath(), "ImpresoraFiscalSimulada_" & Guid.NewGuid().ToString("N")))
+            ImpresoraFiscalSimulada.ControladorFiscal.ReiniciarTodas()
+            oConfiguracionLocalEmpresa.TIPO_IMPRESORA_FISCAL = 250
+            oConfiguracionLocalEmpresa.IP_IMPRESORA_FISCAL = "127.0.0.1"
+            oConfiguracionLocalEmpresa.PUERTO_TCP_IMPRESORA_FISCAL = 1629
+            oConfiguracionLocalEmpresa.VELOCIDAD_IMPRESORA_FISCAL = 9600
+            oConfiguracionLocalEmpresa.LONGITUD_MEDIO_PAGO_IMPRESORA_FISCAL = 20
+            oConfiguracionLocalEmpresa.LONGITUD_DOMICILIO = 40
+            oConfiguracionLocalEmpresa.LONGITUD_ENCABEZADO = 40
+            oConfiguracionLocalEmpresa.LONGITUD_PIE = 40
+            oConfiguracionLocalEmpresa.NUMERO_CAJA = 1
+            oConfiguracionLocalEmpresa.PUNTO_VENTA_CAJA_TIQUE = 1
+            oConfiguracionLocalEmpresa.TIPO_COMPROBANTE_INICIAL_PUNTO_VENTA = TiposComprobanteENUM.TIQUE
+            oConfiguracionLocalEmpresa.IMPRESION_COMPROBANTE_FISCAL_INSTANTANEA = False
 
-            ' GRABAR_COLA queues the fiscal ticket with its payments, GRABAR_TIQUE moves it to the vouchers.
-            Dim en_cola, registro As Integer
-            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                cn.Open()
-                Using trs = cn.BeginTransaction()
-                    en_cola = oCOLA_VENTAS_FACTURAS.INSERT(trs, TiposRegimenFacturacionENUM.REGIMEN_NORMAL, TiposFormaEmisionFacturaENUM.IMPRESORA_FISCAL_COMANDOS_FISCALES, Today, TiposComprobanteENUM.TIQUE, "B", 9, 15, 15, Integer.MinValue, 5, 96, "", "CONSUMIDOR FINAL", "", "", "", "", "", "", 14, "", 1, 1,
-                                                         importe_total:=242D, importe_contado:=242D, importe_pagado:=242D, numero_caja:=1, numero_cierre_caja:=1, dataset_tesoreria:=pagos)
-                    trs.Commit()
-                End Using
-            End Using
-            Assert.Equal(0, Leer("SELECT * FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @R").Rows.Count)
-            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                cn.Open()
-                Using trs = cn.BeginTransaction()
-                    registro = oVENTAS_FACTURAS.INSERT_FROM_COLA_VENTAS_FACTURAS(trs, 1, en_cola, "", Date.MinValue, "test")
-                    oCOLA_VENTAS_FACTURAS.UPDATE_BORRADO_TRUE(trs, 1, en_cola, TiposEstadoColaENUM.OK)
-                    trs.Commit()
-                End Using
-            End Using
+            ' The cashier: two alfajores (2 x 121.00), F10; 200 cash and 42 by debit card (coupon 4321), F10.
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta") =
+                Sub(f)
+                    Dim pv = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta)
+                    For Each entrada In {"*2", "'ALF"}
+                        pv.txtEscaner.Text = entrada
+                        Tecla(pv.txtEscaner, Keys.Enter)
+                    Next
+                    Tecla(pv, Keys.F10)
+                    ' Escape leaves the screen; a ticket the printer refused is cancelled first (the screen won't close on an open one).
+                    Tecla(pv, Keys.Escape)
+                    If pv.Visible Then pv.Close()
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago") =
+                Sub(f)
+                    Dim pago = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago)
+                    For Each fila In {0, 1}
+                        pago.dg.CurrentCell = pago.dg.Rows(fila).Cells(pago.dgcDescripcion.Index)
+                        Tecla(pago.dg, Keys.Enter)
+                        ' Mono leaves a form disabled when the dialog it opened ends by Hide; Windows enables it again.
+                        pago.Enabled = True
+                    Next
+                    Tecla(pago.dg, Keys.F10)
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago_efectivo") =
+                Sub(f)
+                    Dim efectivo = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago_efectivo)
+                    efectivo.txtImporte.Text = "200"
+                    Tecla(efectivo.txtImporte, Keys.Enter)
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago_tarjeta_debito") =
+                Sub(f)
+                    Dim debito = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago_tarjeta_debito)
+                    debito.txtNumero_cupon.Text = "4321"
+                    debito.txtImporte.Text = "42"
+                    Tecla(debito.txtImporte, Keys.Enter)
+                End Sub
 
+            cajero.Mensajes.Clear()
+            Using menu As New GALBERIX.frmPV_Menu()
+                menu.Show()
+                menu.MovimientosVentasConsumidorFinalToolStripMenuItem.PerformClick()
+                menu.Close()
+            End Using
+            Assert.Empty(cajero.Mensajes)
+
+            ' The ticket issued from the queue, its entry (cash and card on their accounts) and the coupon.
+            Dim registro = oVENTAS_FACTURAS.SELECT_REGISTRO(TiposComprobanteENUM.TIQUE, 1, 1)
+            Assert.True(registro > 0, String.Join(" | ", cajero.Vistos))
+            Assert.Equal(242D, oVENTAS_FACTURAS.SELECT_IMPORTE_PAGADO(1, registro))
             Dim asiento = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.VENTAS_FACTURAS, 1, registro)
             Assert.True(asiento > 0)
             Dim lineas = Leer("SELECT CODIGO_CUENTA, IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0 ORDER BY CODIGO_CUENTA", asiento)
@@ -146,7 +192,164 @@ Public Class TreasuryEntriesTests
             Assert.Equal({200D, 42D}, lineas.Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("IMPORTE_DEBE"))).ToArray())
             Dim cupones = Leer("SELECT NUMERO_CUPON, IMPORTE FROM ASIENTOS_TESORERIA_TARJETAS_DEBITO WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento)
             Assert.Equal("4321", cupones.Rows(0)("NUMERO_CUPON").ToString)
-            Assert.Equal(1, oCOLA_ASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.TABLA_COLA_FACTURAS, 1, en_cola))
+            Assert.Equal(242D, ImpresoraFiscalSimulada.ControladorFiscal.Obtener("HASAR2G:127.0.0.1:1629").UltimoCerrado.Total)
+            ' The queue keeps its copy of the payments (movement TABLA_COLA_FACTURAS).
+            Assert.Equal(2, Leer("SELECT I.RENGLON FROM COLA_ASIENTOS_TESORERIA A JOIN COLA_ASIENTOS_TESORERIA_IMPUTACIONES I ON I.REGISTRO_CUIT = A.REGISTRO_CUIT AND I.NUMERO_LOCAL = A.NUMERO_LOCAL AND I.REGISTRO = A.REGISTRO WHERE A.REGISTRO_CUIT = @R AND A.TIPO_MOVIMIENTO = @P0", CByte(TiposMovimientosTesoreriaENUM.TABLA_COLA_FACTURAS)).Rows.Count)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Herramientas > Recuperar tique fiscal issues a ticket the queue kept (GRABAR_COLA queued it, paid with a
+    ''' purchase voucher, and the program stopped before GRABAR_TIQUE): the ticket takes the queue's payments as
+    ''' its entry and the voucher is marked used on the central server.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_tique_recuperado_de_la_cola_deja_su_asiento_y_marca_usado_su_vale_de_compra()
+        Using cajero As New Cajero()
+            Estacion("GTRT", cajero)
+            Caja()
+            ' The central server is, for this station, its own database; it holds the customer's voucher of 121.00.
+            oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, oConfiguracionLocal.NOMBRE_BASE_DATOS)
+            Ejecutar("INSERT INTO VALES_COMPRA (REGISTRO_CUIT, REGISTRO, FECHA, SERIE, NUMERO, NUMERO_CLIENTE, IMPORTE, IMPORTE_PAGADO, ANULADO) VALUES (@R, 1, GETDATE(), 'A', 1, 5, 121, 121, 0)")
+
+            ' The queue as GRABAR_COLA leaves a fiscal ticket of 121.00 paid with that voucher.
+            Dim pagos As New DataSetASIENTOS_TESORERIA
+            Dim r = pagos.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
+            r.RENGLON = 1 : r.CODIGO_MEDIO_PAGO = 3 : r.CODIGO_CUENTA = 2 : r.TIPO_MEDIO_PAGO = TiposMedioPagoENUM.ValeCompra
+            r.IMPORTE_DEBE = 121D : r.IMPORTE_HABER = 0 : r.TIPO_MONEDA = 1 : r.TIPO_CAMBIO = 1 : r.DETALLE = "VALE A-1"
+            pagos.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(r)
+            Dim vale = pagos.ASIENTOS_TESORERIA_VALES_COMPRA.NewASIENTOS_TESORERIA_VALES_COMPRARow
+            vale.REGISTRO_VALE_COMPRA = 1 : vale.IMPORTE = 121D : vale.RENGLON_IMPUTACION = 1
+            pagos.ASIENTOS_TESORERIA_VALES_COMPRA.AddASIENTOS_TESORERIA_VALES_COMPRARow(vale)
+            Dim en_cola As Integer
+            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Using trs = cn.BeginTransaction()
+                    en_cola = oCOLA_VENTAS_FACTURAS.INSERT(trs, TiposRegimenFacturacionENUM.REGIMEN_NORMAL, TiposFormaEmisionFacturaENUM.IMPRESORA_FISCAL_COMANDOS_FISCALES, Today, TiposComprobanteENUM.TIQUE, "B", 9, 15, 15, Integer.MinValue, 5, 96, "", "CONSUMIDOR FINAL", "", "", "", "", "", "", 14, "", 1, 1,
+                                                         importe_total:=121D, importe_contado:=121D, importe_pagado:=121D, numero_caja:=1, numero_cierre_caja:=1, dataset_tesoreria:=pagos)
+                    trs.Commit()
+                End Using
+            End Using
+
+            Using g As New GALBERIX.frmHerramientas_recuperar_tique_fiscal_grabar()
+                g.PARAMETRO_NUMERO_LOCAL_COLA_VENTAS_FACTURAS = 1
+                g.PARAMETRO_REGISTRO_COLA_VENTAS_FACTURAS = en_cola
+                g.Show()
+                g.cmdRecuperarCAE.PerformClick()
+                Assert.Equal("RECUPERAR", g.OPCION)
+            End Using
+
+            Dim registro = oVENTAS_FACTURAS.SELECT_REGISTRO(TiposComprobanteENUM.TIQUE, 9, 15)
+            Assert.True(registro > 0)
+            Dim asiento = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.VENTAS_FACTURAS, 1, registro)
+            Assert.Equal(121D, CDec(Leer("SELECT IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento).Rows(0)(0)))
+            Assert.Equal(121D, CDec(Leer("SELECT IMPORTE_USADO FROM VALES_COMPRA WHERE REGISTRO_CUIT = @R AND REGISTRO = 1").Rows(0)(0)))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Movimientos > Tesorería > Recibos X: a receipt for the customer's invoice, collected in cash, pays
+    ''' the invoice and leaves its entry (movement RECIBOS); Rectificar pago moves that entry to another cash box.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_recibo_en_efectivo_paga_la_factura_y_deja_su_asiento_que_rectificar_pago_reescribe()
+        Using cajero As New Cajero()
+            Estacion("GTRC", cajero)
+            Caja()
+            ' The receipt's printout reads the company's CUIT into a column of 11 characters, as the company screen saves it.
+            For Each orden In {
+                "UPDATE TABLA_CUITS SET CUIT = '30712345671' WHERE REGISTRO = @R",
+                "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 2, 'CAJA 2', 1, 1)",
+                "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO (REGISTRO_CUIT, NUMERO, CODIGO) VALUES (@R, 2, 1)",
+                "INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_CONDICION_IIBB, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, TIPO_CUENTA_CORRIENTE, CODIGO_LISTA_PRECIOS) " &
+                "VALUES (@R, 5, 'ALMACEN DON PEDRO', 5, 1, 4, '20111222', 'SAN MARTIN', 'POSADAS', 14, 2, 2, 1)",
+                "INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, NOMBRE, DESCRIPCION, CONDICION_VENTA, TIPO_INTERNO, TIPO_MONEDA, COTIZACION_MONEDA, IMPORTE_TOTAL, IMPORTE_CONTADO, IMPORTE_PAGADO, IMPORTE_OTROS_CREDITOS, INCOBRABLE, ANULADO, NUMERO_UNIDAD_NEGOCIO) " &
+                "VALUES (@R, 1, 1, GETDATE(), 6, 'B', 9, 1, 5, 'ALMACEN DON PEDRO', '', 2, 1, 1, 1, 1000, 0, 0, 0, 0, 0, 1)"}
+                Ejecutar(orden)
+            Next
+            oConfiguracionLocalEmpresa.PUNTO_VENTA_RECIBOS_X = 9
+            oConfiguracionLocalEmpresa.TIPO_FORMA_EMISION_RECIBOS_X = 1
+            oConfiguracionLocalEmpresa.NUMERO_CAJA = 1
+            ' As Main leaves it: the cash box picker brings this process back to the front.
+            GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+
+            ' The receipt: customer 5, all his invoices, Grabar; the collection: cash 1,000.00. Rectificar pago: cash box 2, the same cash.
+            Dim total As String = Nothing
+            cajero.Acciones("frmMovimientos_recibos_grabar") =
+                Sub(f)
+                    Dim r = CType(f, GALBERIX.frmMovimientos_recibos_grabar)
+                    r.opCliente_registrado.Checked = True
+                    r.txtNumero_cliente.Text = "5"
+                    GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(r.txtNumero_cliente, {EventArgs.Empty})
+                    r.AgregarFacturaToolStripButton.PerformClick()
+                    ' Mono leaves a form disabled when the dialog it opened ends by Hide; Windows enables it again.
+                    r.Enabled = True
+                    total = r.txtTotal_recibo.Text
+                    r.cmdGrabar.PerformClick()
+                    If r.Visible Then r.cmdCancelar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_recibos_grabar_imputar_facturas") =
+                Sub(f)
+                    Dim i = CType(f, GALBERIX.frmMovimientos_recibos_grabar_imputar_facturas)
+                    i.MarcarTodosToolStripButton.PerformClick()
+                    i.cmdGrabar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_tesoreria_cobros") =
+                Sub(f)
+                    Dim c = CType(f, GALBERIX.frmMovimientos_tesoreria_cobros)
+                    c.lv.Items(0).Selected = True
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.lv, {EventArgs.Empty})
+                    c.Enabled = True
+                    c.cmdAceptar.PerformClick()
+                    If c.Visible Then c.cmdCancelar.PerformClick()
+                End Sub
+            cajero.Acciones("frmMovimientos_valores_efectivo") =
+                Sub(f)
+                    Dim ef = CType(f, GALBERIX.frmMovimientos_valores_efectivo)
+                    ef.txtImporte.Text = "1000"
+                    ef.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmBuscar_numero_cajas") =
+                Sub(f)
+                    Dim b = CType(f, GALBERIX.frmBuscar_numero_cajas)
+                    b.lv.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text = "2").Selected = True
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.lv, {EventArgs.Empty})
+                End Sub
+
+            Dim recibo, asiento As Integer
+            Using lista As New GALBERIX.frmMovimientos_recibos()
+                lista.Show()
+                lista.NuevoToolStripButton.PerformClick()
+                Assert.Equal(Format(1000D, "###,###,##0.00"), total)
+
+                ' The receipt is printed and pays the invoice; its entry takes the 1,000.00 in cash on the cash account, in box 1.
+                recibo = oRECIBOS.SELECT_REGISTRO(9, 1)
+                Assert.True(recibo > 0, String.Join(" | ", cajero.Vistos) & " :: " & String.Join(" | ", cajero.Mensajes))
+                Assert.Contains("frmReportesViewerRecibos", cajero.Vistos)
+                Assert.Equal(1000D, oVENTAS_FACTURAS.SELECT_IMPORTE_PAGADO(1, 1))
+                asiento = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.RECIBOS, 1, recibo)
+                Assert.True(asiento > 0)
+                Dim lineas = Leer("SELECT CODIGO_CUENTA, IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento)
+                Assert.Equal(1, lineas.Rows.Count)
+                Assert.Equal(1, CInt(lineas.Rows(0)("CODIGO_CUENTA")))
+                Assert.Equal(1000D, CDec(lineas.Rows(0)("IMPORTE_DEBE")))
+
+                Dim fila = lista.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells(lista.dgcRegistro.Index).Value) = recibo)
+                lista.dg.CurrentCell = fila.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                ' Mono's DataGridView takes a bound row off the grid only (Windows deletes its data row too), so the
+                ' list's reload of the saved receipt meets the row it still holds; what was saved is read below.
+                Try
+                    lista.RectificarPagoToolStripMenuItem.PerformClick()
+                Catch ex As ConstraintException
+                End Try
+            End Using
+
+            ' Rectificar pago rewrote the receipt's own entry: still one, in box 2, with the same cash.
+            Dim asientos = Leer("SELECT REGISTRO, TIPO_MOVIMIENTO, NUMERO_CAJA FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL_MOVIMIENTO = 1 AND REGISTRO_MOVIMIENTO = @P0", recibo)
+            Assert.Equal({CInt(TiposMovimientosTesoreriaENUM.RECIBOS)}, asientos.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("TIPO_MOVIMIENTO"))).ToArray())
+            Assert.Equal(2, CInt(asientos.Rows(0)("NUMERO_CAJA")))
+            Assert.Equal(CShort(2), oRECIBOS.SELECT_NUMERO_CAJA(recibo))
+            Assert.Equal(1000D, CDec(Leer("SELECT IMPORTE_DEBE FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asientos.Rows(0)("REGISTRO")).Rows(0)(0)))
         End Using
     End Sub
 
