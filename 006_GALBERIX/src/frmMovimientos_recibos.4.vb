@@ -125,8 +125,8 @@ Partial Public Class frmMovimientos_recibos
         With frmMovimientos_ordenes_pago_consulta_medios_pago
             ' Both values come from the treasury entry of this receipt. The payment-method form is
             ' keyed by that entry, not by the receipt register.
-            .PARAMETRO_NUMERO_LOCAL = oASIENTOS_TESORERIA.SELECT_NUMERO_LOCAL(TiposMovimientosTesoreriaENUM.ORDENES_PAGO_EN_TESORERIA, mDB.P_NUMERO_LOCAL, REGISTRO)
-            .PARAMETRO_REGISTRO = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.ORDENES_PAGO_EN_TESORERIA, mDB.P_NUMERO_LOCAL, REGISTRO)
+            .PARAMETRO_NUMERO_LOCAL = oASIENTOS_TESORERIA.SELECT_NUMERO_LOCAL(TiposMovimientosTesoreriaENUM.RECIBOS, mDB.P_NUMERO_LOCAL, REGISTRO)
+            .PARAMETRO_REGISTRO = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.RECIBOS, mDB.P_NUMERO_LOCAL, REGISTRO)
             .ShowDialog()
             ' The form is shown modally and disposed right after, so each opening starts with
             ' fresh parameters.
@@ -450,9 +450,9 @@ Partial Public Class frmMovimientos_recibos
         End If
 
         ' The treasury entry is found by the receipt's register under the
-        ' ORDENES_PAGO_EN_TESORERIA type. The third-party cheque check and the credit-voucher
+        ' RECIBOS type, the one it is written under. The third-party cheque check and the credit-voucher
         ' lookup below both use it.
-        Dim REGISTRO_ASIENTO_TESORERIA As Integer = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.ORDENES_PAGO_EN_TESORERIA, mDB.P_NUMERO_LOCAL, REGISTRO_RECIBO)
+        Dim REGISTRO_ASIENTO_TESORERIA As Integer = oASIENTOS_TESORERIA.SELECT_REGISTRO(TiposMovimientosTesoreriaENUM.RECIBOS, mDB.P_NUMERO_LOCAL, REGISTRO_RECIBO)
 
         Dim CHEQUES_TERCEROS_USADOS As Boolean = oASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS.SELECT_EXISTE_CHEQUES_TERCEROS_USADOS(P_NUMERO_LOCAL, REGISTRO_ASIENTO_TESORERIA)
         If CHEQUES_TERCEROS_USADOS Then
