@@ -20,7 +20,7 @@ if [ ! -f "$PGDATA_DIR/PG_VERSION" ]; then
 fi
 if ! "$PGBIN/pg_isready" -h 127.0.0.1 -p "$PG_PORT" -q; then
   $RUNAS "$PGBIN/pg_ctl" -D "$PGDATA_DIR" -l "$LOG_DIR/postgres.log" -w \
-    -o "-h 127.0.0.1 -p $PG_PORT -k $LOG_DIR -c max_connections=300 -c fsync=off -c full_page_writes=off -c synchronous_commit=off" start
+    -o "-h 127.0.0.1 -p $PG_PORT -k $LOG_DIR -c max_connections=1000 -c fsync=off -c full_page_writes=off -c synchronous_commit=off" start
 fi
 # the stand-in (dotnet, net10)
 if ! (exec 3<>/dev/tcp/127.0.0.1/$TDS_PORT) 2>/dev/null; then
