@@ -38,7 +38,8 @@ Public Class PointOfSaleTests
                 Dim nombre = f.GetType().Name
                 Vistos.Add(nombre)
                 If nombre.Contains("MessageBox") Then
-                    Mensajes.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & f.Text)
+                    Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                    Mensajes.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & f.Text & If(texto Is Nothing, "", ": " & CStr(texto.GetValue(f))))
                     f.DialogResult = DialogResult.Yes
                 ElseIf Acciones.ContainsKey(nombre) Then
                     Dim accion = Acciones(nombre)
