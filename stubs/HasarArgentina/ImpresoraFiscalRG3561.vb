@@ -398,7 +398,9 @@ Public Class ImpresoraFiscalRG3561
                          p.ErrorEstado = True : p.MensajeError = "No hay documento abierto."
                          Return False
                      End If
-                     r.Subtotal = p.Documento.Total
+                     ' The printer answers "0.00"; the OCX reads it in the station's culture (under a decimal
+                     ' comma, in hundredths), as the driver takes for granted.
+                     r.Subtotal = Decimal.Parse(p.Documento.Total.ToString("0.00", Globalization.CultureInfo.InvariantCulture), Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture)
                      r.MontoIVA = p.Documento.Iva
                      Return True
                  End Function, "ConsultarSubtotal")
