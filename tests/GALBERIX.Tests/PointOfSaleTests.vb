@@ -38,8 +38,7 @@ Public Class PointOfSaleTests
                 Dim nombre = f.GetType().Name
                 Vistos.Add(nombre)
                 If nombre.Contains("MessageBox") Then
-                    Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                    Mensajes.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & f.Text & If(texto Is Nothing, "", ": " & CStr(texto.GetValue(f))))
+                    Mensajes.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & f.Text)
                     f.DialogResult = DialogResult.Yes
                 ElseIf Acciones.ContainsKey(nombre) Then
                     Dim accion = Acciones(nombre)
