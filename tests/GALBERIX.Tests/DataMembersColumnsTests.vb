@@ -72,8 +72,8 @@ Public Class DataMembersColumnsTests
     Private Shared Sub ItemDeFamilia(Optional precio_costo As String = "NULL")
         Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA NORMAL')",
                  "INSERT INTO TABLA_FAMILIAS_ITEMS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 5, 'BEBIDAS')",
-                 "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CODIGO_FAMILIA, TIPO_PORCENTAJE_IVA, TIPO_PORCENTAJE_IVA_CF, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, PRECIO_COSTO, ITEM_VENTA, ACTIVO) " &
-                 "VALUES (@R, 'GAS', 'GASEOSA', 'UN', 5, 2, 2, 0, 0, 0, 0, " & precio_costo & ", 1, 1)",
+                 "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, CODIGO_FAMILIA, TIPO_PORCENTAJE_IVA, TIPO_PORCENTAJE_IVA_CF, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, PRECIO_COSTO, ITEM_VENTA, ACTIVO) " &
+                 "VALUES (@R, 'GAS', 'GASEOSA', 7, 'UN', 5, 2, 2, 0, 0, 0, 0, " & precio_costo & ", 1, 1)",
                  "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO, TIPO_ACTUALIZACION_PRECIO) VALUES (@R, 'GAS', 1, 50, 1)")
     End Sub
 
@@ -249,6 +249,169 @@ Public Class DataMembersColumnsTests
         End Using
         Dim detalle = IO.Directory.GetFiles(carpeta, "DuplicadoDetalle_*_20260305.txt").Single()
         Assert.Single(IO.File.ReadAllLines(detalle))
+    End Sub
+
+    <Fact>
+    Public Sub Actualizacion_de_precios_sube_una_familia_y_pasa_el_item_sin_costo()
+        ItemDeFamilia("0")
+        Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CODIGO_FAMILIA, TIPO_PORCENTAJE_IVA, TIPO_PORCENTAJE_IVA_CF, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, PRECIO_COSTO, ITEM_VENTA, ACTIVO) " &
+                 "VALUES (@R, 'JUG', 'JUGO', 'UN', 5, 2, 2, 0, 0, 0, 0, 40, 1, 1)",
+                 "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO, TIPO_ACTUALIZACION_PRECIO) VALUES (@R, 'JUG', 1, 60, 1)")
+        ' the items of family 5, then 10 % more on the final price of all of them
+        cajero.Acciones("frmBuscar_items_venta_con_precio1") =
+            Sub(f)
+                Dim buscar = CType(f, GALBERIX.frmBuscar_items_venta_con_precio1)
+                buscar.txtCodigo_familia.Text = "5"
+                buscar.cmdAceptar.PerformClick()
+            End Sub
+        cajero.Acciones("frmArchivos_ventas_actualizacion_precios_recalculo_general") =
+            Sub(f)
+                Dim recalculo = CType(f, GALBERIX.frmArchivos_ventas_actualizacion_precios_recalculo_general)
+                recalculo.txtPorcentaje.Text = "10"
+                recalculo.cmdAceptar.PerformClick()
+            End Sub
+        Using frm As New GALBERIX.frmArchivos_ventas_actualizacion_precios()
+            frm.Show()
+            frm.BuscarParametrosDeItemToolStripMenuItem.PerformClick()
+            For Each fila As DataGridViewRow In frm.dg.Rows
+                fila.Selected = True
+            Next
+            frm.RecalculoIncrementoPorcentualToolStripMenuItem.PerformClick()
+            Dim margen = frm.dg.Rows.Cast(Of DataGridViewRow)().ToDictionary(Function(r) r.Cells(frm.dgcCodigo.Index).Value.ToString, Function(r) r.Cells(frm.dgcPorcentaje_margen.Index).Value.ToString)
+            Assert.Equal("ERR!", margen("GAS"))
+            ' 60 net at 21 % is 72.60 final; 10 % more is 79.86 final, 66.00 net: 65 % over the cost of 40
+            Assert.Equal(Format(65D, "###,###,##0.00"), margen("JUG"))
+        End Using
+        ' what the increment reports, and nothing else
+        Assert.Single(cajero.Mensajes, Function(m) m.Contains("Incremento"))
+        Assert.Single(cajero.Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub Pedido_de_venta_escaneado_se_graba_con_sus_items()
+        ItemDeFamilia()
+        oConfiguracionLocalEmpresa.VENDER_CON_ESCANER = True
+        oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD = TiposActividadENUM.BLANCOS
+        Ejecutar("INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 9, 1, 1)")
+        GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+        cajero.Acciones("frmBuscar_tipo_actividad") = Sub(f) PointOfSaleTests.Tecla(f, Keys.F12)
+        ' orders are kept on the central database, which for this station is its own
+        oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, oConfiguracionLocal.NOMBRE_BASE_DATOS)
+        Using frm As New GALBERIX.frmMovimientos_ventas_pedidos_grabar()
+            frm.PARAMETRO_PUNTO_VENTA = 9
+            frm.PARAMETRO_CODIGO_LISTA_PRECIOS = 1
+            ' Mono's grid opens its empty new row through the binding source, and the scan's move
+            ' to the added line then saves that empty row; Windows leaves it to the user.
+            frm.dg.AllowUserToAddRows = False
+            frm.Show()
+            ' a final consumer without document, cash, on price list 1; two sodas scanned, F10
+            frm.opCliente_eventual.Checked = True
+            frm.txtNombre.Text = "CONSUMIDOR FINAL"
+            Elegir(frm.txtTipo_documento, 99)
+            Elegir(frm.txtTipo_condicion_iva, TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+            Elegir(frm.txtCondicion_venta, TiposCondicionVentaENUM.CONTADO)
+            Elegir(frm.txtCodigo_lista_precios, 1)
+            For Each entrada In {"*2", "'GAS"}
+                frm.txtEscaner.Text = entrada
+                PointOfSaleTests.Tecla(frm.txtEscaner, Keys.Enter)
+            Next
+            PointOfSaleTests.Tecla(frm.txtEscaner, Keys.F10)
+            Assert.False(frm.CANCELADO, String.Join(" | ", cajero.Mensajes))
+        End Using
+        Dim renglones = PointOfSaleTests.Leer("SELECT CODIGO, CANTIDAD FROM VENTAS_PEDIDOS_ITEMS WHERE REGISTRO_CUIT = @R")
+        Assert.Equal(1, renglones.Rows.Count)
+        Assert.Equal("GAS", renglones.Rows(0)("CODIGO"))
+        Assert.Equal(2D, CDec(renglones.Rows(0)("CANTIDAD")))
+    End Sub
+
+    ''' <summary>Selects the entry of a bound list whose value is the one given.</summary>
+    Private Shared Sub Elegir(combo As ComboBox, valor As Integer)
+        For i = 0 To combo.Items.Count - 1
+            combo.SelectedIndex = i
+            If combo.SelectedValue IsNot Nothing AndAlso combo.SelectedValue IsNot DBNull.Value AndAlso CInt(combo.SelectedValue) = valor Then Exit Sub
+        Next
+        Throw New ArgumentException(combo.Name & " has no " & valor)
+    End Sub
+
+    ''' <summary>Internal voucher 1001 9-1 of today to a final consumer, 302.50 in cash.</summary>
+    Private Shared Sub ComprobanteInterno()
+        EnTransaccion(Sub(trs) oVENTAS_FACTURAS.INSERT(trs, 1, 1, Date.Today, CShort(TiposComprobanteENUM._1001_COMPROBANTE_INTERNO_COMPRAS_SIMPLIFICADAS), "X", 9, 1, 1, Integer.MinValue, 5, 99, "", "CONSUMIDOR FINAL", "", "", "", "", "POSADAS", "3300", 14, "",
+                                                       1, 1, importe_gravado:=250D, importe_iva:=52.5D, importe_total:=302.5D, importe_contado:=302.5D, importe_pagado:=302.5D,
+                                                       tipo_moneda:=CInt(TiposMonedaENUM.PESOS), cotizacion_moneda:=1D, version:="test"))
+    End Sub
+
+    <Fact>
+    Public Sub Comprobante_interno_se_imprime_desde_facturacion_con_su_codigo_de_barras()
+        ComprobanteInterno()
+        mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001 = True
+        oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_X = TiposFormatoImpresionFacturasX.Crystal_NORMAL_A4
+        Dim visto As String = Nothing
+        cajero.Acciones("DialogForm") = Sub(f) Todos(f).OfType(Of Button)().First(Function(b) {"Print", "Imprimir", "OK", "Aceptar"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+        cajero.Acciones("frmReportesViewer") =
+            Sub(f)
+                visto = CType(f, GALBERIX.frmReportesViewer).crv.Controls(0).Text
+                f.Close()
+            End Sub
+        Try
+            Using frm As New GALBERIX.frmMovimientos_ventas_facturacion()
+                frm.Show()
+                Assert.Equal(1, frm.dg.Rows.Count)
+                frm.dg.CurrentCell = frm.dg.Rows(0).Cells(frm.dgcRegistro.Index)
+                frm.ImprimirToolStripButton.PerformClick()
+            End Using
+        Finally
+            mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001 = False
+        End Try
+        Assert.Empty(cajero.Mensajes)
+        Assert.NotNull(visto)
+        ' the copies the voucher prints (the third only with triplicates), each with the bar code columns
+        Assert.Contains("COPIAS_VENTAS_FACTURAS (2 filas)" & vbLf & "codigo_barra_mas_digito;codigo_barra_codificado;", visto)
+    End Sub
+
+    <Fact>
+    Public Sub Factura_manual_grabada_queda_elegida_en_facturacion()
+        ComprobanteInterno()
+        Ejecutar("INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
+                 "INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA NORMAL')",
+                 "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 9, 1, 1)")
+        oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD = TiposActividadENUM.Seleccione
+        GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+        mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001 = True
+        For Each dialogo In {"frmBuscar_tipo_actividad", "frmBuscar_listas_precios", "frmBuscar_tipo_control_entrega_factura", "frmBuscar_numero_cajas"}
+            cajero.Acciones(dialogo) = Sub(f) PointOfSaleTests.Tecla(f, Keys.F12)
+        Next
+        cajero.Acciones("frmMovimientos_ventas_facturas_manual_dialogo_tipo_comprobante") = Sub(f) CType(f, GALBERIX.frmMovimientos_ventas_facturas_manual_dialogo_tipo_comprobante).TipoCToolStripButton1.PerformClick()
+        ' invoice C 9-7 of today to a final consumer, nothing to pay
+        cajero.Acciones("frmMovimientos_ventas_facturas_manual_C") =
+            Sub(f)
+                Dim c = CType(f, GALBERIX.frmMovimientos_ventas_facturas_manual_C)
+                Elegir(c.txtTipo_comprobante, 1)
+                Elegir(c.txtTipo_regimen, TiposRegimenFacturacionENUM.Preimpreso)
+                c.txtFecha.Text = Fecha(Date.Today)
+                c.txtNumero1.Text = "9"
+                c.txtNumero2.Text = "7"
+                c.opClienteEventual.Checked = True
+                c.txtNombre.Text = "CONSUMIDOR FINAL"
+                Elegir(c.txtTipo_documento, 99)
+                Elegir(c.txtTipo_condicion_iva, TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+                Elegir(c.txtCodigo_provincia, 14)
+                Elegir(c.txtCondicion_venta, TiposCondicionVentaENUM.CONTADO)
+                Elegir(c.txtConcepto, 1)
+                c.cmdGrabar.PerformClick()
+                If c.Visible Then c.Close()
+            End Sub
+        Try
+            Using frm As New GALBERIX.frmMovimientos_ventas_facturacion()
+                frm.Show()
+                frm.ManualToolStripButton1.PerformClick()
+                Dim nuevo = PointOfSaleTests.Leer("SELECT REGISTRO FROM VENTAS_FACTURAS WHERE REGISTRO_CUIT = @R AND TIPO_COMPROBANTE = 1 AND NUMERO2 = 7")
+                Assert.True(1 = nuevo.Rows.Count, String.Join(" | ", cajero.Vistos.Concat(cajero.Mensajes)))
+                Assert.Equal(2, frm.dg.Rows.Count)
+                Assert.Equal(CInt(nuevo.Rows(0)("REGISTRO")), CInt(frm.dg.CurrentRow.Cells(frm.dgcRegistro.Index).Value))
+            End Using
+        Finally
+            mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001 = False
+        End Try
     End Sub
 
 End Class
