@@ -287,15 +287,17 @@ Public Class DataMembersColumnsTests
         Assert.Single(cajero.Mensajes)
     End Sub
 
-    <Fact>
-    Public Sub Pedido_de_venta_escaneado_se_graba_con_sus_items()
+    ''' <summary>
+    ''' Order 9-1 of today to a final consumer saved on its screen: two sodas scanned, F10; orders are
+    ''' kept on the central database, which for this station is its own.
+    ''' </summary>
+    Private Sub PedidoEscaneado()
         ItemDeFamilia()
         oConfiguracionLocalEmpresa.VENDER_CON_ESCANER = True
         oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD = TiposActividadENUM.BLANCOS
         Ejecutar("INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 9, 1, 1)")
         GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
         cajero.Acciones("frmBuscar_tipo_actividad") = Sub(f) PointOfSaleTests.Tecla(f, Keys.F12)
-        ' orders are kept on the central database, which for this station is its own
         oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, oConfiguracionLocal.NOMBRE_BASE_DATOS)
         Using frm As New GALBERIX.frmMovimientos_ventas_pedidos_grabar()
             frm.PARAMETRO_PUNTO_VENTA = 9
@@ -304,7 +306,6 @@ Public Class DataMembersColumnsTests
             ' to the added line then saves that empty row; Windows leaves it to the user.
             frm.dg.AllowUserToAddRows = False
             frm.Show()
-            ' a final consumer without document, cash, on price list 1; two sodas scanned, F10
             frm.opCliente_eventual.Checked = True
             frm.txtNombre.Text = "CONSUMIDOR FINAL"
             Elegir(frm.txtTipo_documento, 99)
@@ -318,10 +319,42 @@ Public Class DataMembersColumnsTests
             PointOfSaleTests.Tecla(frm.txtEscaner, Keys.F10)
             Assert.False(frm.CANCELADO, String.Join(" | ", cajero.Mensajes))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Pedido_de_venta_escaneado_se_graba_con_sus_items()
+        PedidoEscaneado()
         Dim renglones = PointOfSaleTests.Leer("SELECT CODIGO, CANTIDAD FROM VENTAS_PEDIDOS_ITEMS WHERE REGISTRO_CUIT = @R")
         Assert.Equal(1, renglones.Rows.Count)
         Assert.Equal("GAS", renglones.Rows(0)("CODIGO"))
         Assert.Equal(2D, CDec(renglones.Rows(0)("CANTIDAD")))
+    End Sub
+
+    <Fact>
+    Public Sub Pedido_modificado_desde_su_lista_queda_elegido()
+        PedidoEscaneado()
+        cajero.Mensajes.Clear()
+        Dim grabado As Boolean
+        cajero.Acciones("frmMovimientos_ventas_pedidos_grabar") =
+            Sub(f)
+                Dim pedido = CType(f, GALBERIX.frmMovimientos_ventas_pedidos_grabar)
+                ' Mono's combo boxes match a SelectedValue only of the very type of their column, so the
+                ' document type the screen reads back (SMALLINT) is picked here as it shows.
+                Elegir(pedido.txtTipo_documento, 99)
+                pedido.cmdGrabar.PerformClick()
+                grabado = Not pedido.CANCELADO
+                If f.Visible Then f.Hide()
+            End Sub
+        Using lista As New GALBERIX.frmMovimientos_ventas_pedidos()
+            lista.Show()
+            Assert.Equal(1, lista.dg.Rows.Count)
+            lista.dg.CurrentCell = lista.dg.Rows(0).Cells(lista.dgcRegistro.Index)
+            lista.ModificarToolStripButton1.PerformClick()
+            Assert.True(grabado, String.Join(" | ", cajero.Vistos))
+            ' the order read again in place of the one shown, and the list on it (local 1, register 1)
+            Assert.Equal(1, lista.dg.Rows.Count)
+            Assert.Equal("0011", CType(CType(lista.dg.DataSource, BindingSource).Current, DataRowView)("CLAVE_UNICA"))
+        End Using
     End Sub
 
     ''' <summary>Selects the entry of a bound list whose value is the one given.</summary>
