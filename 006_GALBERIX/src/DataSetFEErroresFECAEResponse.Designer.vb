@@ -99,7 +99,7 @@ Partial Public Class DataSetFEErroresFECAEResponse
             MyBase.Columns.Add(Me.columnCODIGO)
             Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION)
-            Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO)
         End Sub
 
@@ -148,15 +148,15 @@ Partial Public Class DataSetFEErroresFECAEResponse
             End Set
         End Property
 
-        Public Property TIPO() As Short
+        Public Property TIPO() As String
             Get
                 Try
-                    Return CType(Me(Me.tableERRORES.TIPOColumn), Short)
+                    Return CType(Me(Me.tableERRORES.TIPOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO' de la tabla 'ERRORES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tableERRORES.TIPOColumn) = value
             End Set
         End Property

@@ -191,7 +191,7 @@ Partial Public Class DataSetListados_movimientos_recibos_por_comisionista_xlsx
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
             Me.columnNUMERO_RECIBO = New Global.System.Data.DataColumn("NUMERO_RECIBO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_RECIBO)
-            Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_COMPROBANTE = New Global.System.Data.DataColumn("TIPO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_COMPROBANTE)
             Me.columnVENDEDOR_COMISION_ADELANTO = New Global.System.Data.DataColumn("VENDEDOR_COMISION_ADELANTO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnVENDEDOR_COMISION_ADELANTO)
@@ -326,15 +326,15 @@ Partial Public Class DataSetListados_movimientos_recibos_por_comisionista_xlsx
             End Set
         End Property
 
-        Public Property TIPO_COMPROBANTE() As Short
+        Public Property TIPO_COMPROBANTE() As String
             Get
                 Try
-                    Return CType(Me(Me.tableCOMISIONES.TIPO_COMPROBANTEColumn), Short)
+                    Return CType(Me(Me.tableCOMISIONES.TIPO_COMPROBANTEColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_COMPROBANTE' de la tabla 'COMISIONES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As String)
                 Me(Me.tableCOMISIONES.TIPO_COMPROBANTEColumn) = value
             End Set
         End Property

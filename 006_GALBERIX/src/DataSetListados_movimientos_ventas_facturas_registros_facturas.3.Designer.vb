@@ -1539,7 +1539,7 @@ Partial Public Class DataSetListados_movimientos_ventas_facturas_registros_factu
         End Sub
 
         Private Sub InitClass()
-            Me.columnNUMERO1 = New Global.System.Data.DataColumn("NUMERO1", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO1 = New Global.System.Data.DataColumn("NUMERO1", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO1)
         End Sub
 
@@ -1561,15 +1561,15 @@ Partial Public Class DataSetListados_movimientos_ventas_facturas_registros_factu
             Me.tableTABLA_PUNTOS_VENTA = CType(Me.Table, TABLA_PUNTOS_VENTADataTable)
         End Sub
 
-        Public Property NUMERO1() As Integer
+        Public Property NUMERO1() As String
             Get
                 Try
-                    Return CType(Me(Me.tableTABLA_PUNTOS_VENTA.NUMERO1Column), Integer)
+                    Return CType(Me(Me.tableTABLA_PUNTOS_VENTA.NUMERO1Column), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO1' de la tabla 'TABLA_PUNTOS_VENTA' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tableTABLA_PUNTOS_VENTA.NUMERO1Column) = value
             End Set
         End Property

@@ -31,12 +31,14 @@ Public Class oTABLA_ITEMS_VENTA_PRECIOS
     ''' PORCENTAJE_UTILIDADES, PORCENTAJE_DIFERENCIAL, CANTIDAD_LISTA, PORCENTAJE_IVA, the descriptions
     ''' DESCRIPCION_FAMILIA, DESCRIPCION_TIPO_PORCENTAJE_IVA(_CF), DESCRIPCION_TIPO_ACTUALIZACION_PRECIO
     ''' (also as DESCRIPCIN_TIPO_ACTUALIZACION_PRECIO, as the items screen reads it), PRECIO_NETO,
-    ''' PRECIO_FINAL and STOCK (units in the store numero_almacen, of premises numero_local or all
+    ''' PRECIO_FINAL, IMPORTE_IVA, PRECIO_FINAL_CF and STOCK (units in the store numero_almacen, of premises numero_local or all
     ''' when 0). PRECIO_NETO/PRECIO_FINAL are the price without/with IVA and internal taxes, read
-    ''' from PRECIO according to the company's IVA condition.
+    ''' from PRECIO according to the company's IVA condition; IMPORTE_IVA is the IVA of PRECIO_NETO and
+    ''' PRECIO_FINAL_CF the final price at the final consumer's IVA rate (TIPO_PORCENTAJE_IVA_CF).
     ''' </summary>
     Public Shared Function SQL(Optional ByVal numero_almacen As Integer = 0, Optional ByVal numero_local As Integer = 0) As String
         Dim porcentajes As String = "(1 + ISNULL(TIPOS_PORCENTAJE_IVA.PORCENTAJE, 0) / 100 + ISNULL(TABLA_ITEMS_VENTA.PORCENTAJE_IMPUESTO_INTERNO, 0) / 100)"
+        Dim porcentajes_cf As String = "(1 + ISNULL(TIPOS_PORCENTAJE_IVA_CF.PORCENTAJE, 0) / 100 + ISNULL(TABLA_ITEMS_VENTA.PORCENTAJE_IMPUESTO_INTERNO, 0) / 100)"
         Dim fijos As String = "(ISNULL(TABLA_ITEMS_VENTA.IMPUESTO_INTERNO_FIJO, 0) + ISNULL(TABLA_ITEMS_VENTA.IMPUESTO_ICLYGN, 0) + ISNULL(TABLA_ITEMS_VENTA.IMPUESTO_TH, 0))"
         Dim inscripto As String = "ISNULL(TABLA_CUITS.CONDICION_IVA, " & CInt(mTiposGeneral.TiposCondicionIVAEmpresasENUM.RESPONSABLE_INSCRIPTO) & ") = " & CInt(mTiposGeneral.TiposCondicionIVAEmpresasENUM.RESPONSABLE_INSCRIPTO)
         Dim precio As String = "ISNULL(TABLA_ITEMS_VENTA_PRECIOS.PRECIO, 0)"
@@ -49,6 +51,8 @@ Public Class oTABLA_ITEMS_VENTA_PRECIOS
             "TIPOS_ACTUALIZACION_PRECIOS_VENTA.DESCRIPCION AS DESCRIPCION_TIPO_ACTUALIZACION_PRECIO, TIPOS_ACTUALIZACION_PRECIOS_VENTA.DESCRIPCION AS DESCRIPCIN_TIPO_ACTUALIZACION_PRECIO, " &
             "CASE WHEN " & inscripto & " THEN " & precio & " ELSE (" & precio & " - " & fijos & ") / " & porcentajes & " END AS PRECIO_NETO, " &
             "CASE WHEN " & inscripto & " THEN " & precio & " * " & porcentajes & " + " & fijos & " ELSE " & precio & " END AS PRECIO_FINAL, " &
+            "CASE WHEN " & inscripto & " THEN " & precio & " ELSE (" & precio & " - " & fijos & ") / " & porcentajes & " END * ISNULL(TIPOS_PORCENTAJE_IVA.PORCENTAJE, 0) / 100 AS IMPORTE_IVA, " &
+            "CASE WHEN " & inscripto & " THEN " & precio & " ELSE (" & precio & " - " & fijos & ") / " & porcentajes & " END * " & porcentajes_cf & " + " & fijos & " AS PRECIO_FINAL_CF, " &
             "ISNULL((SELECT SUM(ISNULL(ASIENTOS_STOCK_ITEMS.CANTIDAD_INGRESO, 0) - ISNULL(ASIENTOS_STOCK_ITEMS.CANTIDAD_EGRESO, 0)) FROM ASIENTOS_STOCK_ITEMS " &
             "WHERE ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT = TABLA_ITEMS_VENTA.REGISTRO_CUIT AND ASIENTOS_STOCK_ITEMS.CODIGO = TABLA_ITEMS_VENTA.CODIGO AND ASIENTOS_STOCK_ITEMS.NUMERO_ALMACEN = " & CStr(CInt(numero_almacen)) &
             " AND (ASIENTOS_STOCK_ITEMS.NUMERO_LOCAL = " & CStr(CInt(numero_local)) & " OR " & CStr(CInt(numero_local)) & " = 0)), 0) AS STOCK " &

@@ -86,6 +86,9 @@ Public Class DataMembersColumnsTests
             Assert.Equal({oTIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(2)}, Celdas(frm.dg, frm.dgcDescripcion_tipo_porcentaje_iva))
             Assert.Equal({oTIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(2)}, Celdas(frm.dg, frm.dgcPorcentaje_iva_cf))
             Assert.Equal({oTIPOS_ACTUALIZACION_PRECIOS_VENTA.SELECT_DESCRIPCION(CType(1, TiposActualizacionPrecioVentaENUM))}, Celdas(frm.dg, frm.Column13))
+            ' the final consumer's rate is the same 21 %, so the final consumer's price is the final price
+            Assert.Equal(Celdas(frm.dg, frm.dgcPrecio_final), Celdas(frm.dg, frm.dgcPrecio_final_cf))
+            Assert.NotEqual("", Celdas(frm.dg, frm.dgcPrecio_final_cf)(0))
         End Using
 
         ' Listados > Ventas > Items de venta, Excel, saved where the user points the dialog.
@@ -445,6 +448,33 @@ Public Class DataMembersColumnsTests
         Finally
             mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001 = False
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Facturas_por_punto_de_venta_cierran_con_su_fila_de_total()
+        EnTransaccion(Sub(trs) oVENTAS_FACTURAS.INSERT(trs, 1, 1, Date.Today, CShort(TiposComprobanteENUM.FacturaB), "B", 9, 1, 1, Integer.MinValue, 5, 99, "", "CONSUMIDOR FINAL", "", "", "", "", "POSADAS", "3300", 14, "",
+                                                       1, 1, importe_gravado:=250D, importe_iva:=52.5D, importe_total:=302.5D, importe_contado:=302.5D, importe_pagado:=302.5D,
+                                                       tipo_moneda:=CInt(TiposMonedaENUM.PESOS), cotizacion_moneda:=1D, version:="test"))
+        Ejecutar("INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 9, 1, 1)")
+        Dim filas As String() = Nothing
+        cajero.Acciones("frmListados_movimientos_ventas_facturas_pantalla_por_punto_venta") =
+            Sub(f)
+                Dim pantalla = CType(f, GALBERIX.frmListados_movimientos_ventas_facturas_pantalla_por_punto_venta)
+                filas = pantalla.dg1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CType(r.DataBoundItem, DataRowView)("NUMERO1").ToString & "=" & CDec(CType(r.DataBoundItem, DataRowView)("SUM_TOTAL")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray()
+                f.Close()
+            End Sub
+        Using frm As New GALBERIX.frmListados_movimientos_ventas_facturas()
+            frm.Show()
+            frm.txtFecha_desde.Text = Fecha(Date.Today)
+            frm.txtFecha_hasta.Text = Fecha(Date.Today)
+            frm.tc.SelectedTab = frm.TabPagePuntoVenta
+            Assert.Equal(1, frm.lvPuntos_de_venta.Items.Count)
+            frm.PantallaToolStripButton.PerformClick()
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        ' the summary closes with its TOTAL row (the stand-in leaves out the point of sale's own row:
+        ' it compares the padded '00009' with the number 9 as text, where SQL Server converts it)
+        Assert.Equal("TOTAL", filas.Last().Split("="c)(0))
     End Sub
 
 End Class
