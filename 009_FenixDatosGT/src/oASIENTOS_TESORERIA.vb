@@ -167,10 +167,10 @@ Public Class oASIENTOS_TESORERIA
                                "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@FECHA", sufrida_iva.fecha, "@CODIGO_REGIMEN", sufrida_iva.codigo_regimen, "@NUMERO_CERTIFICADO", If(sufrida_iva.numero_certificado, ""), "@IMPORTE", sufrida_iva.importe)
         End If
         If ganancias.importe_retenido <> 0 OrElse ganancias.codigo_regimen <> 0 Then
-            EJECUTAR_TESORERIA(trs, "INSERT INTO ASIENTOS_TESORERIA_RETENCION_PRACTICADA_GANANCIAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, CODIGO_REGIMEN, NUMERO_CERTIFICADO, IMPORTE_PAGOS_MES, IMPORTE_RETENCION_ACUMULADA_MES, IMPORTE_NETO_ORDEN_PAGO, PORCENTAJE, IMPORTE_RETENCION, IMPORTE_RETENIDO, IMPORTE_NO_IMPONIBLE, CONCEPTO_RETENCION) " &
-                               "VALUES (@REGISTRO_CUIT, @NUMERO_LOCAL, @REGISTRO, @FECHA, @CODIGO_REGIMEN, @NUMERO_CERTIFICADO, @IMPORTE_PAGOS_MES, @IMPORTE_RETENCION_ACUMULADA_MES, @IMPORTE_NETO_ORDEN_PAGO, @PORCENTAJE, @IMPORTE_RETENCION, @IMPORTE_RETENIDO, @IMPORTE_NO_IMPONIBLE, @CONCEPTO_RETENCION)",
+            EJECUTAR_TESORERIA(trs, "INSERT INTO ASIENTOS_TESORERIA_RETENCION_PRACTICADA_GANANCIAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, CODIGO_REGIMEN, NUMERO_CERTIFICADO, IMPORTE_PAGOS_MES, IMPORTE_RETENCIONES_MES, IMPORTE_NETO, PORCENTAJE, IMPORTE_RETENCION, IMPORTE_RETENIDO, IMPORTE_NO_IMPONIBLE, CONCEPTO_RETENCION) " &
+                               "VALUES (@REGISTRO_CUIT, @NUMERO_LOCAL, @REGISTRO, @FECHA, @CODIGO_REGIMEN, @NUMERO_CERTIFICADO, @IMPORTE_PAGOS_MES, @IMPORTE_RETENCIONES_MES, @IMPORTE_NETO, @PORCENTAJE, @IMPORTE_RETENCION, @IMPORTE_RETENIDO, @IMPORTE_NO_IMPONIBLE, @CONCEPTO_RETENCION)",
                                "@NUMERO_LOCAL", numero_local, "@REGISTRO", registro, "@FECHA", ganancias.fecha, "@CODIGO_REGIMEN", ganancias.codigo_regimen, "@NUMERO_CERTIFICADO", ganancias.numero_certificado,
-                               "@IMPORTE_PAGOS_MES", ganancias.importe_pagos_mes, "@IMPORTE_RETENCION_ACUMULADA_MES", ganancias.importe_retencion_acumulada_mes, "@IMPORTE_NETO_ORDEN_PAGO", ganancias.importe_neto_orden_pago,
+                               "@IMPORTE_PAGOS_MES", ganancias.importe_pagos_mes, "@IMPORTE_RETENCIONES_MES", ganancias.importe_retencion_acumulada_mes, "@IMPORTE_NETO", ganancias.importe_neto_orden_pago,
                                "@PORCENTAJE", ganancias.porcentaje, "@IMPORTE_RETENCION", ganancias.importe_retencion, "@IMPORTE_RETENIDO", ganancias.importe_retenido, "@IMPORTE_NO_IMPONIBLE", ganancias.importe_no_imponible, "@CONCEPTO_RETENCION", If(ganancias.concepto_retencion, ""))
         End If
         If iva.importe_retenido <> 0 Then

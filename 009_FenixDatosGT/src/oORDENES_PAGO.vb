@@ -324,7 +324,7 @@ Public Class oORDENES_PAGO
     ''' regime, over the orders not annulled: the net each order's withholding recorded.
     ''' </summary>
     Public Shared Function SELECT_PAGOS_NETO_FACTURAS_MES_POR_REGIMEN_RETENCION_GANANCIAS(ByVal tipo_documento As Short, ByVal numero_documento As String, ByVal fecha As Date, ByVal codigo_regimen As Short) As Decimal
-        Return SUMA_GANANCIAS("IMPORTE_NETO_ORDEN_PAGO", " AND ORDENES_PAGO.TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND ORDENES_PAGO.NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO AND YEAR(ORDENES_PAGO.FECHA) = @ANIO AND MONTH(ORDENES_PAGO.FECHA) = @MES",
+        Return SUMA_GANANCIAS("IMPORTE_NETO", " AND ORDENES_PAGO.TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND ORDENES_PAGO.NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO AND YEAR(ORDENES_PAGO.FECHA) = @ANIO AND MONTH(ORDENES_PAGO.FECHA) = @MES",
                               "@CODIGO_REGIMEN", codigo_regimen, "@TIPO_DOCUMENTO", tipo_documento, "@NUMERO_DOCUMENTO", If(numero_documento, ""), "@ANIO", fecha.Year, "@MES", fecha.Month)
     End Function
 
@@ -336,7 +336,7 @@ Public Class oORDENES_PAGO
 
     ''' <summary>The net the order's own income-tax withholding recorded under the regime (left out when the order is rewritten).</summary>
     Public Shared Function SELECT_IMPORTE_PAGOS_NETO_FACTRUA_ORDEN_PAGO_RETENCION_GANANCIAS(ByVal registro As Integer, ByVal codigo_regimen As Short) As Decimal
-        Return SUMA_GANANCIAS("IMPORTE_NETO_ORDEN_PAGO", " AND ORDENES_PAGO.REGISTRO = @REGISTRO", "@CODIGO_REGIMEN", codigo_regimen, "@REGISTRO", registro)
+        Return SUMA_GANANCIAS("IMPORTE_NETO", " AND ORDENES_PAGO.REGISTRO = @REGISTRO", "@CODIGO_REGIMEN", codigo_regimen, "@REGISTRO", registro)
     End Function
 
     ''' <summary>The income tax the order itself withheld under the regime.</summary>
