@@ -430,7 +430,7 @@ Public Class DataMembersColumnsTests
                 c.txtNombre.Text = "CONSUMIDOR FINAL"
                 Elegir(c.txtTipo_documento, 99)
                 Elegir(c.txtTipo_condicion_iva, TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
-                Elegir(c.txtCodigo_provincia, 14)
+                Elegir(c.txtCodigo_provincia, 914)
                 Elegir(c.txtCondicion_venta, TiposCondicionVentaENUM.CONTADO)
                 Elegir(c.txtConcepto, 1)
                 c.cmdGrabar.PerformClick()

@@ -61,7 +61,7 @@ Public Class DeliveryNoteTests
                     remito.txtNumero_documento.Text = "20111222"
                     remito.txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
                     remito.txtCondicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CONTADO)
-                    remito.txtCodigo_provincia.SelectedValue = CShort(14)
+                    remito.txtCodigo_provincia.SelectedValue = CShort(914)
                     remito.txtCalle.Text = "SAN MARTIN"
                     remito.txtLocalidad.Text = "POSADAS"
                     remito.AgregarToolStripButton.PerformClick()

@@ -259,7 +259,7 @@ Public Class SettlingDocumentsTests
                     remito.txtTipo_documento.SelectedValue = CShort(TiposDocumentoENUM.DNI)
                     remito.txtTipo_condicion_iva.SelectedValue = CInt(TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
                     remito.txtCondicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CONTADO)
-                    remito.txtCodigo_provincia.SelectedValue = CShort(14)
+                    remito.txtCodigo_provincia.SelectedValue = CShort(914)
                     remito.AgregarToolStripButton.PerformClick()
                     remito.Enabled = True
                     remito.cmdGrabar.PerformClick()
