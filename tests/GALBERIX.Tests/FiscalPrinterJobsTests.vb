@@ -7,9 +7,10 @@ Imports ZenlaNix
 
 <Collection("mDB")>
 Public Class FiscalPrinterJobsTests
+    Implements IClassFixture(Of AfipServicesFixture)
     Implements IDisposable
 
-    Public Sub New()
+    Public Sub New(fixture As AfipServicesFixture)
         Environment.SetEnvironmentVariable("IMPRESORA_FISCAL_SIMULADA_DIR", IO.Path.Combine(IO.Path.GetTempPath(), "ImpresoraFiscalSimulada_" & Guid.NewGuid().ToString("N")))
         ControladorFiscal.ReiniciarTodas()
         mDB.P_NUMERO_LOCAL = 1
@@ -19,7 +20,7 @@ Public Class FiscalPrinterJobsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    ''' <summary>The station's printer: a HASAR 2G at 127.0.0.1:1602, point of sale 1.</summary>
+    ''' <summary>The station's printer: a HASAR 2G at 127.0.0.1:1602, point of sale 1 of the fiscal form of issue.</summary>
     Private Shared Sub Hasar2G()
         oConfiguracionLocalEmpresa.IP_IMPRESORA_FISCAL = "127.0.0.1"
         oConfiguracionLocalEmpresa.PUERTO_TCP_IMPRESORA_FISCAL = 1602
@@ -29,7 +30,7 @@ Public Class FiscalPrinterJobsTests
         oConfiguracionLocalEmpresa.LONGITUD_ENCABEZADO = 40
         oConfiguracionLocalEmpresa.LONGITUD_PIE = 40
         oConfiguracionLocalEmpresa.TIPO_IMPRESORA_FISCAL = 250
-        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 1, 1, 1)")
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO, NUMERO_LOCAL, TIPO_FORMA_EMISION_FACTURA) VALUES (@R, 1, 1, 1, 1, 2)")
     End Sub
 
     ''' <summary>
@@ -51,6 +52,58 @@ Public Class FiscalPrinterJobsTests
                 Application.DoEvents()
                 Assert.Equal(1, explorar.dg.Rows.Count)
             End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Facturación > Nuevo > TIQUE FACTURA A on the station's fiscal point of sale: the HASAR 2G prints it
+    ''' and the invoice is stored under the number the printer closed.
+    ''' </summary>
+    <Fact>
+    Public Sub La_factura_A_fiscal_queda_grabada_con_el_numero_de_la_impresora()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTFA", cajero)
+            Hasar2G()
+            For Each orden In {
+                "INSERT INTO TABLA_PERFILES_VENTAS (REGISTRO_CUIT, REGISTRO, DESCRIPCION, TIPO_CONTROL_ENTREGA_FACTURAS) VALUES (@R, 1, 'MOSTRADOR', 1)",
+                "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO) VALUES (@R, 7, 'CAJERO', 'SUPERVISOR', 1, 1)",
+                "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
+                "INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, CODIGO_LISTA_PRECIOS, TIPO_CUENTA_CORRIENTE) VALUES (@R, 10, 'CLIENTE SA', 1, 1, '30711111111', 'BELGRANO', 'POSADAS', 914, 2, 1, 1)",
+                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO, TIPO_IMPRESION_TIQUE) VALUES (@R, 'ALF', 'ALFAJOR', 1, 'UN', 2, 0, 0, 0, 0, 0, 1)",
+                "INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA GENERAL')",
+                "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'ALF', 1, 100)",
+                "UPDATE TABLA_CUITS SET CODIGO_LISTA_PRECIOS_FACTURAS_A = 1, CUIT = '20111111112' WHERE REGISTRO = @R"}
+                PointOfSaleTests.Ejecutar(orden)
+            Next
+            GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+            ' The customer's CUIT is checked in the tax authority's register, as the screen asks.
+            GALBERIX.oWSPadronA5.URL = AfipServicesFixture.BASE & "/sr-padron/webservices/personaServiceA5"
+            GALBERIX.oWSPadronA5.Init()
+            oConfiguracionLocalEmpresa.NUMERO_CAJA = 1
+            oConfiguracionLocalEmpresa.VENDER_CON_ESCANER = True
+            oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD = Fenix_Datos_GT.mTiposGeneral.TiposActividadENUM.BLANCOS
+            oConfiguracionLocalEmpresa.TIPOS_COMPROBANTES_VENTA = New List(Of ClassComprobante) From {New ClassComprobante With {.tipo = 39, .punto_venta = 1}}
+            cajero.Acciones("frmMovimientos_ventas_facturas_A") =
+                Sub(f)
+                    Dim factura = CType(f, GALBERIX.frmMovimientos_ventas_facturas_A)
+                    factura.dg.AllowUserToAddRows = False
+                    factura.txtNumero_cliente.Text = "10"
+                    factura.txtEscaner.Focus()
+                    factura.txtEscaner.Text = "'ALF"
+                    PointOfSaleTests.Tecla(factura.txtEscaner, Keys.Enter)
+                    factura.cmdImprimirImpresoraFiscal.PerformClick()
+                    factura.Close()
+                End Sub
+            cajero.Acciones("frmMovimientos_tesoreria_cobros_ctacte") = Sub(f) CType(f, GALBERIX.frmMovimientos_tesoreria_cobros_ctacte).cmdAceptar.PerformClick()
+            cajero.Acciones("frmMovimientos_ventas_facturas_dialogo_tipo_comprobante_facturacion") =
+                Sub(d) CType(d, GALBERIX.frmMovimientos_ventas_facturas_dialogo_tipo_comprobante_facturacion).ToolStrip1.Items("TIPO_0039").PerformClick()
+            Using facturacion As New GALBERIX.frmMovimientos_ventas_facturacion()
+                facturacion.Show()
+                facturacion.NuevoToolStripButton1.PerformClick()
+            End Using
+            Dim cerrado = ControladorFiscal.Obtener("HASAR2G:127.0.0.1:1602").UltimoCerrado
+            Assert.Equal(1, cerrado.Numero)
+            Assert.Equal(cerrado.Numero, oVENTAS_FACTURAS.SELECT_NUMERO2(1, GALBERIX.oMovimientosVentasFacturacion.REGISTRO_NUEVO))
         End Using
     End Sub
 
