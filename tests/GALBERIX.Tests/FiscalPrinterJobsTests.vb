@@ -34,6 +34,25 @@ Public Class FiscalPrinterJobsTests
     End Sub
 
     ''' <summary>
+    ''' A counter station with the HASAR 2G: the cashier as salesperson of SUPERVISOR, till 1, and an item of
+    ''' price list 1 at 100 plus VAT 21 %, its master-file fields as the item screen leaves them.
+    ''' </summary>
+    Private Shared Sub Mostrador(prefijo As String, cajero As PointOfSaleTests.Cajero)
+        PointOfSaleTests.Estacion(prefijo, cajero)
+        Hasar2G()
+        For Each orden In {
+            "INSERT INTO TABLA_PERFILES_VENTAS (REGISTRO_CUIT, REGISTRO, DESCRIPCION, TIPO_CONTROL_ENTREGA_FACTURAS) VALUES (@R, 1, 'MOSTRADOR', 1)",
+            "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO) VALUES (@R, 7, 'CAJERO', 'SUPERVISOR', 1, 1)",
+            "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
+            "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO, TIPO_IMPRESION_TIQUE) VALUES (@R, 'ALF', 'ALFAJOR', 1, 'UN', 2, 0, 0, 0, 0, 0, 1)",
+            "INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA GENERAL')",
+            "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'ALF', 1, 100)"}
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+        oConfiguracionLocalEmpresa.NUMERO_CAJA = 1
+    End Sub
+
+    ''' <summary>
     ''' Movimientos > Cierre Z closes the day on the HASAR 2G and stores the closing under the date the
     ''' printer reports; Explorar Cierres Z lists it among today's.
     ''' </summary>
@@ -62,24 +81,14 @@ Public Class FiscalPrinterJobsTests
     <Fact>
     Public Sub La_factura_A_fiscal_queda_grabada_con_el_numero_de_la_impresora()
         Using cajero As New PointOfSaleTests.Cajero()
-            PointOfSaleTests.Estacion("GTFA", cajero)
-            Hasar2G()
-            For Each orden In {
-                "INSERT INTO TABLA_PERFILES_VENTAS (REGISTRO_CUIT, REGISTRO, DESCRIPCION, TIPO_CONTROL_ENTREGA_FACTURAS) VALUES (@R, 1, 'MOSTRADOR', 1)",
-                "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO) VALUES (@R, 7, 'CAJERO', 'SUPERVISOR', 1, 1)",
-                "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
-                "INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, CODIGO_LISTA_PRECIOS, TIPO_CUENTA_CORRIENTE) VALUES (@R, 10, 'CLIENTE SA', 1, 1, '30711111111', 'BELGRANO', 'POSADAS', 914, 2, 1, 1)",
-                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO, TIPO_IMPRESION_TIQUE) VALUES (@R, 'ALF', 'ALFAJOR', 1, 'UN', 2, 0, 0, 0, 0, 0, 1)",
-                "INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA GENERAL')",
-                "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'ALF', 1, 100)",
-                "UPDATE TABLA_CUITS SET CODIGO_LISTA_PRECIOS_FACTURAS_A = 1, CUIT = '20111111112' WHERE REGISTRO = @R"}
-                PointOfSaleTests.Ejecutar(orden)
-            Next
+            Mostrador("GTFA", cajero)
+            ' A registered customer (VAT registered, current account) and the price list of invoices A.
+            PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, CODIGO_LISTA_PRECIOS, TIPO_CUENTA_CORRIENTE) VALUES (@R, 10, 'CLIENTE SA', 1, 1, '30711111111', 'BELGRANO', 'POSADAS', 914, 2, 1, 1)")
+            PointOfSaleTests.Ejecutar("UPDATE TABLA_CUITS SET CODIGO_LISTA_PRECIOS_FACTURAS_A = 1, CUIT = '20111111112' WHERE REGISTRO = @R")
             GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
             ' The customer's CUIT is checked in the tax authority's register, as the screen asks.
             GALBERIX.oWSPadronA5.URL = AfipServicesFixture.BASE & "/sr-padron/webservices/personaServiceA5"
             GALBERIX.oWSPadronA5.Init()
-            oConfiguracionLocalEmpresa.NUMERO_CAJA = 1
             oConfiguracionLocalEmpresa.VENDER_CON_ESCANER = True
             oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD = Fenix_Datos_GT.mTiposGeneral.TiposActividadENUM.BLANCOS
             oConfiguracionLocalEmpresa.TIPOS_COMPROBANTES_VENTA = New List(Of ClassComprobante) From {New ClassComprobante With {.tipo = 39, .punto_venta = 1}}
@@ -104,6 +113,60 @@ Public Class FiscalPrinterJobsTests
             Dim cerrado = ControladorFiscal.Obtener("HASAR2G:127.0.0.1:1602").UltimoCerrado
             Assert.Equal(1, cerrado.Numero)
             Assert.Equal(cerrado.Numero, oVENTAS_FACTURAS.SELECT_NUMERO2(1, GALBERIX.oMovimientosVentasFacturacion.REGISTRO_NUEVO))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Punto de venta > Ventas consumidor final with a ticket as the station's voucher: F10 prints the
+    ''' ticket on the HASAR 2G and the sale is stored under the number the printer closed.
+    ''' </summary>
+    <Fact>
+    Public Sub El_tique_fiscal_queda_grabado_con_el_numero_de_la_impresora()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Mostrador("GTFT", cajero)
+            ' Cash on the till, the ticket's price list and limits.
+            For Each orden In {
+                "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, ARQUEA_SALDO, TIPO_MONEDA) VALUES (@R, 1, 'CAJA', 1, 1, 1)",
+                "INSERT INTO TABLA_MEDIOS_PAGO (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_MEDIO_PAGO, COBROS, PAGOS, CODIGO_CUENTA_TESORERIA, TIPO_MONEDA, NOMBRE, ADMITE_VUELTO) VALUES (@R, 1, 'EFECTIVO', 1, 1, 1, 1, 1, 'EFECTIVO', 1)",
+                "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO (REGISTRO_CUIT, NUMERO, CODIGO) VALUES (@R, 1, 1)",
+                "UPDATE TABLA_CUITS SET CODIGO_LISTA_PRECIOS_TIQUES = 1 WHERE REGISTRO = @R",
+                "UPDATE TABLA_CONSTANTES SET IMPORTE_MAXIMO_EFECTIVO = 100000, IMPORTE_MAXIMO_TARJETA = 100000, IMPORTE_MAXIMO_TIQUE = 100000, IMPORTE_PROHIBIDO_PUNTO_VENTA_MINORISTA = 1000000"}
+                PointOfSaleTests.Ejecutar(orden)
+            Next
+            oConfiguracionLocalEmpresa.PUNTO_VENTA_CAJA_TIQUE = 1
+            oConfiguracionLocalEmpresa.TIPO_COMPROBANTE_INICIAL_PUNTO_VENTA = Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM.Tique
+            oConfiguracionLocalEmpresa.IMPRESION_COMPROBANTE_FISCAL_INSTANTANEA = False
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta") =
+                Sub(f)
+                    Dim pv = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta)
+                    pv.txtEscaner.Text = "'ALF"
+                    PointOfSaleTests.Tecla(pv.txtEscaner, Keys.Enter)
+                    PointOfSaleTests.Tecla(pv, Keys.F10)
+                    pv.Close()
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago") =
+                Sub(f)
+                    Dim pago = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago)
+                    pago.dg.CurrentCell = pago.dg.Rows(0).Cells(pago.dgcDescripcion.Index)
+                    PointOfSaleTests.Tecla(pago.dg, Keys.Enter)
+                    ' Mono leaves the form disabled after the cash dialog (see PointOfSaleTests).
+                    pago.Enabled = True
+                    PointOfSaleTests.Tecla(pago.dg, Keys.F10)
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago_efectivo") =
+                Sub(f)
+                    Dim efectivo = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago_efectivo)
+                    efectivo.txtImporte.Text = "200"
+                    PointOfSaleTests.Tecla(efectivo.txtImporte, Keys.Enter)
+                End Sub
+            Using menu As New GALBERIX.frmPV_Menu()
+                menu.Show()
+                menu.MovimientosVentasConsumidorFinalToolStripMenuItem.PerformClick()
+                menu.Close()
+            End Using
+            Dim cerrado = ControladorFiscal.Obtener("HASAR2G:127.0.0.1:1602").UltimoCerrado
+            Assert.Equal(1, cerrado.Numero)
+            Assert.True(oVENTAS_FACTURAS.SELECT_REGISTRO(Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM.Tique, 1, cerrado.Numero) > 0)
         End Using
     End Sub
 
