@@ -398,7 +398,9 @@ Public Class ImpresoraFiscalRG3561
                          p.ErrorEstado = True : p.MensajeError = "No hay documento abierto."
                          Return False
                      End If
-                     r.Subtotal = p.Documento.Total
+                     ' The OCX reads the printer's amount text ("121.00") with the current culture, as the HASAR 2G
+                     ' library does: where "." groups thousands the subtotal arrives in hundredths (the driver divides).
+                     r.Subtotal = Decimal.Parse(p.Documento.Total.ToString("0.00", Globalization.CultureInfo.InvariantCulture), Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture)
                      r.MontoIVA = p.Documento.Iva
                      Return True
                  End Function, "ConsultarSubtotal")

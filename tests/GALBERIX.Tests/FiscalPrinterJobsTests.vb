@@ -96,6 +96,8 @@ Public Class FiscalPrinterJobsTests
                 Sub(f)
                     Dim factura = CType(f, GALBERIX.frmMovimientos_ventas_facturas_A)
                     factura.dg.AllowUserToAddRows = False
+                    ' The customer's number typed, then the scanner box takes the focus.
+                    factura.txtNumero_cliente.Focus()
                     factura.txtNumero_cliente.Text = "10"
                     factura.txtEscaner.Focus()
                     factura.txtEscaner.Text = "'ALF"
