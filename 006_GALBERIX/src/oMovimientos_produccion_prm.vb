@@ -166,6 +166,8 @@ Public Class oMovimientos_produccion_prm
     Private Shared Sub PRM_MATERIALES(f1 As Date, codigo_maestro As String)
 
         Dim oMaestro As DataSetMovimientos_produccion_prm.PRMRow = oMovimientos_produccion_prm.dsPRM.PRM.FindByF1CODIGO(f1, codigo_maestro)
+        ' A parent with no row in this cycle has nothing planned.
+        Dim cantidad_planificada As Decimal = If(oMaestro Is Nothing, Decimal.Zero, oMaestro.CANTIDAD_PLANIFICADA)
 
         Dim oEstructura As New DataTable
         Using oConn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -184,11 +186,11 @@ Public Class oMovimientos_produccion_prm
 
         For Each oDR As DataRow In oEstructura.Rows
 
-            Dim codigo_material As String = oDR("CODIGO").ToString
+            Dim codigo_material As String = oDR("CODIGO_MATERIA_PRIMA").ToString
 
             ' A material's need is the parent's planned quantity times the quantity per unit. For
             ' example, 30 planned × 2 per unit needs 60.
-            Dim mCantidadNecesaria As Decimal = oMaestro.CANTIDAD_PLANIFICADA * CDec(oDR("CANTIDAD"))
+            Dim mCantidadNecesaria As Decimal = cantidad_planificada * CDec(oDR("CANTIDAD"))
 
             Dim mLote As Decimal = oTABLA_ITEMS_VENTA.SELECT_LOTE_PEDIDO(codigo_material)
             Dim mTiempoSeguridad As Integer = oTABLA_ITEMS_VENTA.SELECT_TIEMPO_REPOSICION(codigo_material)
@@ -198,6 +200,8 @@ Public Class oMovimientos_produccion_prm
 
             Dim oSTOCK As DataSetMovimientos_produccion_prm.STOCKRow = dsPRM.STOCK.FindByCODIGO(codigo_material)
 
+            ' From here oMaestro is the material's own row in this cycle.
+            oMaestro = dsPRM.PRM.FindByF1CODIGO(f1, codigo_material)
             If oMaestro Is Nothing Then
                 oMaestro = dsPRM.PRM.NewPRMRow
                 oMaestro.F1 = f1

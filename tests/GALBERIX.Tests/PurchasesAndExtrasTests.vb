@@ -395,6 +395,33 @@ Public Class PurchasesAndExtrasTests
     End Sub
 
     ''' <summary>
+    ''' PAQ2 takes 2 of MAT1 a unit (Archivos > Items de venta > Estructura); a sales order wants 25 PAQ2 next week.
+    ''' PRM plans 30 PAQ2 (lots of 10) and, through the structure, 60 of MAT1, planned as 100 (lots of 50).
+    ''' </summary>
+    <Fact>
+    Public Sub PRM_ItemConEstructura_PlanificaSusMateriales()
+        Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, PLANIFICAR_REQUERIMIENTOS, LOTE_PEDIDO, TIEMPO_REPOSICION) VALUES (1, 'PAQ2', 'YERBA X 2 KG', 'UN', 1, 10, 2)",
+                 "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, PLANIFICAR_REQUERIMIENTOS, LOTE_PEDIDO, TIEMPO_REPOSICION) VALUES (1, 'MAT1', 'BOLSA', 'UN', 0, 50, 4)",
+                 "INSERT INTO TABLA_ITEMS_VENTA_ESTRUCTURA (REGISTRO_CUIT, CODIGO, CODIGO_MATERIA_PRIMA, CANTIDAD) VALUES (1, 'PAQ2', 'MAT1', 2)",
+                 "INSERT INTO VENTAS_PEDIDOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, FECHA_VENCIMIENTO) VALUES (1, 0, 2, '" & Format(Date.Today, "yyyyMMdd") & "', '" & Format(Date.Today.AddDays(8), "yyyyMMdd") & "')",
+                 "INSERT INTO VENTAS_PEDIDOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, CANTIDAD, CANTIDAD_IMPUTADO, CANTIDAD_ANULADO) VALUES (1, 0, 2, 1, 'PAQ2', 25, 0, 0)")
+        Using respondedor As New Respondedor(), prm As New GALBERIX.frmMovimientos_produccion_prm()
+            prm.Show()
+            prm.txtFecha_desde.Text = Format(Date.Today, "dd/MM/yyyy")
+            prm.txtFecha_hasta.Text = Format(Date.Today.AddDays(14), "dd/MM/yyyy")
+            prm.txtDias_por_ciclo.Text = "7"
+            prm.ComenzarToolStripButton1.PerformClick()
+            Assert.Empty(respondedor.Mensajes)
+        End Using
+        Dim plan = GALBERIX.oMovimientos_produccion_prm.dsPRM.PRM
+        Assert.Equal(30D, plan.FindByF1CODIGO(Date.Today.AddDays(7), "PAQ2").CANTIDAD_PLANIFICADA)
+        Dim material = plan.FindByF1CODIGO(Date.Today.AddDays(7), "MAT1")
+        Assert.Equal(60D, material.CANTIDAD_PEDIDOS)
+        Assert.Equal(100D, material.CANTIDAD_PLANIFICADA)
+        Assert.Equal(Date.Today.AddDays(3), material.FECHA_ORDEN)
+    End Sub
+
+    ''' <summary>
     ''' Listados > Tesorería > Vencimientos de proveedores: supplier 40's invoice on account due this week opens on
     ''' the screen with the supplier's document kind by name.
     ''' </summary>
