@@ -486,6 +486,7 @@ Partial Public Class DataSetMovimientos_ventas_recibos
         Private columnNUMERO As Global.System.Data.DataColumn
         Private columnFECHA As Global.System.Data.DataColumn
         Private columnOBSERVACIONES As Global.System.Data.DataColumn
+        Private columnDESCRIPCION As Global.System.Data.DataColumn
         Private columnIMPORTE_SALDO As Global.System.Data.DataColumn
 
         Public Sub New()
@@ -588,6 +589,7 @@ Partial Public Class DataSetMovimientos_ventas_recibos
             Me.columnNUMERO = MyBase.Columns("NUMERO")
             Me.columnFECHA = MyBase.Columns("FECHA")
             Me.columnOBSERVACIONES = MyBase.Columns("OBSERVACIONES")
+            Me.columnDESCRIPCION = MyBase.Columns("DESCRIPCION")
             Me.columnIMPORTE_SALDO = MyBase.Columns("IMPORTE_SALDO")
         End Sub
 
@@ -606,6 +608,8 @@ Partial Public Class DataSetMovimientos_ventas_recibos
             MyBase.Columns.Add(Me.columnFECHA)
             Me.columnOBSERVACIONES = New Global.System.Data.DataColumn("OBSERVACIONES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnOBSERVACIONES)
+            Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), "OBSERVACIONES", Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION)
             Me.columnIMPORTE_SALDO = New Global.System.Data.DataColumn("IMPORTE_SALDO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_SALDO)
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnREGISTRO}
