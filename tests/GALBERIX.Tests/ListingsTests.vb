@@ -43,6 +43,11 @@ Public Class ListingsTests
                           oRECIBOS_IMPUTACIONES_PAGOS_A_CUENTA.CREATE(trs)
                           oRECIBOS_OTROS_CONCEPTOS.CREATE(trs)
                           oRECIBOS_VALES_COMPRA.CREATE(trs)
+                          ' the cash boxes, business units, accounts and suppliers the receipts name
+                          oTABLA_CAJAS.CREATE(trs)
+                          oTABLA_UNIDADES_NEGOCIO.CREATE(trs)
+                          oTABLA_CUENTAS_CONTABLES.CREATE(trs)
+                          oTABLA_PROVEEDORES.CREATE(trs)
                           ' lookups of other parts that the invoice statement reads
                           Ejecutar(trs, "CREATE TABLE TIPOS_DOCUMENTO (TIPO SMALLINT NOT NULL PRIMARY KEY, DESCRIPCION NVARCHAR(100))")
                           Ejecutar(trs, "CREATE TABLE TIPOS_CONDICION_VENTA (TIPO SMALLINT NOT NULL PRIMARY KEY, DESCRIPCION NVARCHAR(100))")
@@ -234,7 +239,6 @@ Public Class ListingsTests
     <Fact>
     Public Sub Resumen_de_deuda_con_proveedores_suma_lo_impago_menos_los_adelantos_sin_imputar()
         EnTransaccion(Sub(trs)
-                          oTABLA_PROVEEDORES.CREATE(trs)
                           oCOMPRAS_FACTURAS.CREATE(trs)
                           oORDENES_PAGO.CREATE(trs)
                           Const FACTURA As String = "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, CONDICION_VENTA, IMPORTE_TOTAL, IMPORTE_PAGADO, IMPORTE_OTROS_CREDITOS, ANULADO) VALUES "
