@@ -213,6 +213,7 @@ Partial Public Class DataSetMovimientos_stock_transacciones
             MyBase.Columns.Add(Me.columnRENGLON)
             Me.columnTIPO_ITEM_STOCK = New Global.System.Data.DataColumn("TIPO_ITEM_STOCK", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_ITEM_STOCK)
+            MyBase.Columns.Add("TIPO_STOCK_ITEM", GetType(String), "TIPO_ITEM_STOCK")
             Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnRENGLON}

@@ -21,6 +21,9 @@ Public Class oTABLA_VENDEDORES
          NOMBRE_USUARIO NVARCHAR(30),
          REGISTRO_PERFIL_VENTAS INT,
          ACTIVO BIT,
+         F_ALTA DATETIME,
+         F_MODI DATETIME,
+         USUARIO NVARCHAR(30),
          CONSTRAINT PK_TABLA_VENDEDORES PRIMARY KEY (REGISTRO_CUIT, NUMERO))", trs.Connection, trs)
             cmd.ExecuteNonQuery()
         End Using
@@ -75,12 +78,12 @@ Public Class oTABLA_VENDEDORES
 
     ''' <summary>registro_perfil_ventas Integer.MinValue stores no profile.</summary>
     Public Shared Sub INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal nombre As String, ByVal nombre_usuario As String, ByVal registro_perfil_ventas As Integer, ByVal activo As Boolean)
-        GRABAR(trs, "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO) VALUES (@REGISTRO_CUIT, @NUMERO, @NOMBRE, @NOMBRE_USUARIO, @PERFIL, @ACTIVO)",
+        GRABAR(trs, "INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS, ACTIVO, F_ALTA, F_MODI, USUARIO) VALUES (@REGISTRO_CUIT, @NUMERO, @NOMBRE, @NOMBRE_USUARIO, @PERFIL, @ACTIVO, @AHORA, @AHORA, @USUARIO)",
                numero, nombre, nombre_usuario, registro_perfil_ventas, activo)
     End Sub
 
     Public Shared Sub UPDATE(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal nombre As String, ByVal nombre_usuario As String, ByVal registro_perfil_ventas As Integer, ByVal activo As Boolean)
-        GRABAR(trs, "UPDATE TABLA_VENDEDORES SET NOMBRE = @NOMBRE, NOMBRE_USUARIO = @NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS = @PERFIL, ACTIVO = @ACTIVO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO",
+        GRABAR(trs, "UPDATE TABLA_VENDEDORES SET NOMBRE = @NOMBRE, NOMBRE_USUARIO = @NOMBRE_USUARIO, REGISTRO_PERFIL_VENTAS = @PERFIL, ACTIVO = @ACTIVO, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO",
                numero, nombre, nombre_usuario, registro_perfil_ventas, activo)
     End Sub
 
@@ -92,6 +95,8 @@ Public Class oTABLA_VENDEDORES
             cmd.Parameters.AddWithValue("@NOMBRE_USUARIO", If(nombre_usuario, ""))
             cmd.Parameters.AddWithValue("@PERFIL", If(registro_perfil_ventas = Integer.MinValue, DBNull.Value, CObj(registro_perfil_ventas)))
             cmd.Parameters.AddWithValue("@ACTIVO", activo)
+            cmd.Parameters.AddWithValue("@AHORA", Date.Now)
+            cmd.Parameters.AddWithValue("@USUARIO", mDB.USUARIO)
             cmd.ExecuteNonQuery()
         End Using
     End Sub
