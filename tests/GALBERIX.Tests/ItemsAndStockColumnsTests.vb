@@ -44,12 +44,14 @@ Public Class ItemsAndStockColumnsTests
 
     ''' <summary>
     ''' Item GAS at 50 on list 1 (the company is RESPONSABLE_INSCRIPTO, so 50 is its net price), cost 40,
-    ''' bar code type 3, ticket print type 1, department ALMACEN, cost account 1.01, stock control in
+    ''' bar code type 3, ticket print type 1, department ALMACEN, cost account 1.01, code PRV-9 at supplier 20, stock control in
     ''' store 1 with minimum 4, and 10 in, 3 out of store 1 with a remark on the entry.
     ''' </summary>
     Private Shared Sub ItemConStock()
         Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA NORMAL')",
                  "INSERT INTO TABLA_FAMILIAS_ITEMS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 5, 'BEBIDAS')",
+                 "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO) VALUES (@R, 20, 'PROVEEDOR 20', 1, 80, '30712345671')",
+                 "INSERT INTO TABLA_ITEMS_VENTA_CODIGO_PROVEEDOR (REGISTRO_CUIT, CODIGO, NUMERO_PROVEEDOR, CODIGO_ITEM_PROVEEDOR) VALUES (@R, 'GAS', 20, 'PRV-9')",
                  "INSERT INTO TABLA_DEPARTAMENTOS_ITEMS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 3, 'ALMACEN')",
                  "INSERT INTO TABLA_CUENTAS_COSTOS (REGISTRO, REGISTRO_CUIT, CODIGO, DESCRIPCION, IMPUTABLE) VALUES (9, @R, '1.01', 'MERCADERIAS', 1)",
                  "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, MARCA, UNIDAD_MEDIDA, CODIGO_FAMILIA, CODIGO_DEPARTAMENTO, TIPO_PORCENTAJE_IVA, TIPO_PORCENTAJE_IVA_CF, TIPO_CREDITO_FISCAL_IVA, " &
@@ -78,6 +80,14 @@ Public Class ItemsAndStockColumnsTests
             Assert.Equal({Descripcion("TIPOS_IMPRESION_TIQUE_ITEM_VENTA", 1)}, Celdas(frm.dg, "DESCRIPCION_TIPO_IMPRESION_TIQUE"))
             Assert.Equal({"ALMACEN"}, Celdas(frm.dg, "DESCRIPCION_DEPARTAMENTO"))
             Assert.Equal({"1.01"}, Celdas(frm.dg, "CODIGO_COSTO"))
+            ' the item's code for the supplier set from the menu shows once the list is searched again
+            Assert.Equal({""}, Celdas(frm.dg, "CODIGO_ITEM_PROVEEDOR"))
+            cajero.Acciones("frmBuscar_proveedor") = Sub(f) DirectCast(f, GALBERIX.frmBuscar_proveedor).cmdAceptar.PerformClick()
+            cajero.Acciones("frmBuscar_items_venta_con_precio1") = Sub(f) DirectCast(f, GALBERIX.frmBuscar_items_venta_con_precio1).cmdAceptar.PerformClick()
+            frm.EstablecerProveedorToolStripMenuItem.PerformClick()
+            frm.BuscarToolStripButton.PerformClick()
+            Assert.Equal({"PRV-9"}, Celdas(frm.dg, "CODIGO_ITEM_PROVEEDOR"))
+            Assert.Equal({7D.ToString("#,###,##0.00##")}, Celdas(frm.dg, "STOCK_CALCULADO"))
             ' the search box filters on what the row gives to search
             frm.txtBuscar.Text = "COLITA"
             Assert.Equal(1, frm.dg.Rows.Count)
