@@ -59,6 +59,13 @@ Public Class DataSalesDatabaseTests
                           oRECIBOS_OTROS_CONCEPTOS.CREATE(trs)
                           oRECIBOS_VALES_COMPRA.CREATE(trs)
                           Ejecutar(trs, "CREATE TABLE ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL, REGISTRO INT NOT NULL, RENGLON SMALLINT NOT NULL, CODIGO NVARCHAR(12), NUMERO_ALMACEN INT, CANTIDAD_INGRESO DECIMAL(18, 4), CANTIDAD_EGRESO DECIMAL(18, 4))")
+                          ' the item list query also reads the item's stores, supplier codes, department, cost account and bar-code and ticket types
+                          oTABLA_ITEMS_VENTA_ALMACENES.CREATE(trs)
+                          oTABLA_ITEMS_VENTA_CODIGO_PROVEEDOR.CREATE(trs)
+                          oTABLA_DEPARTAMENTOS_ITEMS.CREATE(trs)
+                          oTABLA_CUENTAS_COSTOS.CREATE(trs)
+                          oTIPOS_CODIGO_BARRA.CREATE(trs)
+                          oTIPOS_IMPRESION_TIQUE_ITEM_VENTA.CREATE(trs)
                       End Sub)
     End Sub
 
