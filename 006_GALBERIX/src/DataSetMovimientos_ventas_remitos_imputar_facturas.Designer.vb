@@ -195,6 +195,13 @@ Partial Public Class DataSetMovimientos_ventas_remitos_imputar_facturas
             MyBase.Columns.Add(Me.columnTIPO_UNIDAD_MEDIDA)
             Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
+            ' The grids read the invoice's local number as NUMERO_LOCAL and the stock item type as TIPO_ITEM_SOCK;
+            ' Rectificar imputación also fills the invoice's letter, customer and name.
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("NUMERO_LOCAL", GetType(Byte), "NUMERO_LOCAL_FACTURA", Global.System.Data.MappingType.Element))
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("TIPO_ITEM_SOCK", GetType(String), "TIPO_ITEM_STOCK", Global.System.Data.MappingType.Element))
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("LETRA", GetType(String), Nothing, Global.System.Data.MappingType.Element))
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("NUMERO_CLIENTE", GetType(Integer), Nothing, Global.System.Data.MappingType.Element))
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element))
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnNUMERO_LOCAL_FACTURA, Me.columnREGISTRO_FACTURA, Me.columnRENGLON_FACTURA}
         End Sub
 
