@@ -54,7 +54,7 @@ Public Class NotesOrdersQuotesColumnsTests
     End Sub
 
     <Fact>
-    Public Sub Remitos_muestra_sus_hojas_y_las_descripciones_de_sus_codigos()
+    Public Sub Remitos_muestra_sus_hojas_y_las_descripciones_de_sus_codigos_y_su_listado_escribe_el_Excel()
         VendedorYFactura()
         Ejecutar("INSERT INTO TABLA_TRANSPORTISTAS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 3, 'EXPRESO SUR')",
                  "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 2, 'DEPOSITO CENTRAL')",
@@ -85,7 +85,37 @@ Public Class NotesOrdersQuotesColumnsTests
             Assert.Equal("CHACRA NORTE", Celda(frm.dg, 0, "DESCRIPCION_ESTABLECIMIENTO"))
             Assert.Equal("YERBA", Celda(frm.dg, 0, "DESCRIPCION_UNIDAD_NEGOCIO"))
         End Using
+
+        ' Listados > Ventas > Remitos, Excel without grouping, saved where the user points the dialog
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "remitos-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        cajero.Acciones("DialogForm") =
+            Sub(f)
+                Dim controles = Todos(f).ToList()
+                controles.OfType(Of ComboBox)().First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = archivo
+                controles.OfType(Of Button)().First(Function(b) {"Save", "Guardar", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+            End Sub
+        Using frm As New GALBERIX.frmListados_movimientos_ventas_remitos()
+            frm.Show()
+            frm.txtFecha_desde.Text = Date.Today.ToShortDateString()
+            frm.txtFecha_hasta.Text = Date.Today.ToShortDateString()
+            Try
+                frm.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Assert.True(IO.File.Exists(archivo), String.Join(", ", cajero.Vistos))
     End Sub
+
+    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n In Todos(h)
+                Yield n
+            Next
+        Next
+    End Function
 
     <Fact>
     Public Sub Pedidos_muestra_local_de_reparto_factura_reparto_y_descripciones()
