@@ -139,6 +139,11 @@ Public Class NotesOrdersQuotesColumnsTests
             Assert.Equal(Tipo("TIPOS_CONDICION_IVA_CLIENTES", 1), Celda(frm.dg, 0, "DESCRIPCION_CONDICION_IVA"))
             Assert.Equal(Tipo("TIPOS_CONDICION_VENTA", 2), Celda(frm.dg, 0, "DESCRIPCION_CONDICION_VENTA"))
             Assert.Equal(Tipo("TIPOS_PROVINCIA", 914, "NOMBRE", "CODIGO"), Celda(frm.dg, 0, "NOMBRE_PROVINCIA"))
+            ' the search box filters on the number and the customer
+            frm.txtBuscar.Text = "00009-00000001 MOLINO"
+            Assert.Equal(1, frm.dg.Rows.Count)
+            frm.txtBuscar.Text = "OTRO"
+            Assert.Equal(0, frm.dg.Rows.Count)
         End Using
     End Sub
 
@@ -159,6 +164,8 @@ Public Class NotesOrdersQuotesColumnsTests
             Assert.Equal(Tipo("TIPOS_CONDICION_IVA_CLIENTES", 1), Celda(frm.dg, 0, "DESCRIPCION_CONDICION_IVA"))
             Assert.Equal(Tipo("TIPOS_CONDICION_VENTA", 2), Celda(frm.dg, 0, "DESCRIPCION_CONDICION_VENTA"))
             Assert.Equal(Tipo("TIPOS_PROVINCIA", 914, "NOMBRE", "CODIGO"), Celda(frm.dg, 0, "NOMBRE_PROVINCIA"))
+            frm.txtBuscar.Text = "00009-00000002"
+            Assert.Equal(1, frm.dg.Rows.Count)
         End Using
         ' the quotes still to invoice sit on the central database, which for this station is its own
         oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, oConfiguracionLocal.NOMBRE_BASE_DATOS)
@@ -170,6 +177,8 @@ Public Class NotesOrdersQuotesColumnsTests
             Assert.Equal("ANA", Celda(frm.dg, 0, "NOMBRE_VENDEDOR"))
             Assert.Equal(Tipo("TIPOS_DOCUMENTO", 1), Celda(frm.dg, 0, "DESCRIPCION_TIPO_DOCUMENTO"))
             Assert.Equal(Tipo("TIPOS_CONDICION_VENTA", 2), Celda(frm.dg, 0, "DESCRIPCION_CONDICION_VENTA"))
+            frm.txtBuscar.Text = "MOLINO"
+            Assert.Equal(1, frm.dg.Rows.Count)
         End Using
     End Sub
 
