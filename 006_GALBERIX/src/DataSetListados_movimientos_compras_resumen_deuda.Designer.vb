@@ -58,6 +58,7 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_deuda
         Private columnNUMERO_DOCUMENTO As Global.System.Data.DataColumn
         Private columnNUMERO_PROVEEDOR As Global.System.Data.DataColumn
         Private columnREGISTRO_CUIT As Global.System.Data.DataColumn
+        Private columnREGISTRO As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -215,6 +216,7 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_deuda
             Me.columnNUMERO_DOCUMENTO = MyBase.Columns("NUMERO_DOCUMENTO")
             Me.columnNUMERO_PROVEEDOR = MyBase.Columns("NUMERO_PROVEEDOR")
             Me.columnREGISTRO_CUIT = MyBase.Columns("REGISTRO_CUIT")
+            Me.columnREGISTRO = MyBase.Columns("REGISTRO")
         End Sub
 
         Private Sub InitClass()
@@ -252,6 +254,8 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_deuda
             MyBase.Columns.Add(Me.columnNUMERO_PROVEEDOR)
             Me.columnREGISTRO_CUIT = New Global.System.Data.DataColumn("REGISTRO_CUIT", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREGISTRO_CUIT)
+            Me.columnREGISTRO = New Global.System.Data.DataColumn("REGISTRO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREGISTRO)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

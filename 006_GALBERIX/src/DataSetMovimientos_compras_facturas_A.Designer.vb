@@ -639,6 +639,7 @@ Partial Public Class DataSetMovimientos_compras_facturas_A
         Private columnTIPO_PORCENTAJE_IVA As Global.System.Data.DataColumn
         Private columnUNIDAD_MEDIDA As Global.System.Data.DataColumn
         Private columnUNIDAD_MEDIDA_COMPRA As Global.System.Data.DataColumn
+        Private columnDETALLE As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -852,6 +853,7 @@ Partial Public Class DataSetMovimientos_compras_facturas_A
             Me.columnTIPO_PORCENTAJE_IVA = MyBase.Columns("TIPO_PORCENTAJE_IVA")
             Me.columnUNIDAD_MEDIDA = MyBase.Columns("UNIDAD_MEDIDA")
             Me.columnUNIDAD_MEDIDA_COMPRA = MyBase.Columns("UNIDAD_MEDIDA_COMPRA")
+            Me.columnDETALLE = MyBase.Columns("DETALLE")
         End Sub
 
         Public Function FindByRENGLON(ByVal RENGLON As Short) As ITEMSRow
@@ -917,6 +919,9 @@ Partial Public Class DataSetMovimientos_compras_facturas_A
             Me.columnUNIDAD_MEDIDA_COMPRA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA_COMPRA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA_COMPRA)
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnRENGLON}
+            Me.columnDETALLE = New Global.System.Data.DataColumn("DETALLE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnDETALLE.DefaultValue = ""
+            MyBase.Columns.Add(Me.columnDETALLE)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -632,6 +632,7 @@ Partial Public Class DataSetMovimientos_compras_facturas_CB
         Private columnTIPO_ITEM_STOCK As Global.System.Data.DataColumn
         Private columnUNIDAD_MEDIDA As Global.System.Data.DataColumn
         Private columnUNIDAD_MEDIDA_COMPRA As Global.System.Data.DataColumn
+        Private columnDETALLE As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -796,6 +797,7 @@ Partial Public Class DataSetMovimientos_compras_facturas_CB
             Me.columnTIPO_ITEM_STOCK = MyBase.Columns("TIPO_ITEM_STOCK")
             Me.columnUNIDAD_MEDIDA = MyBase.Columns("UNIDAD_MEDIDA")
             Me.columnUNIDAD_MEDIDA_COMPRA = MyBase.Columns("UNIDAD_MEDIDA_COMPRA")
+            Me.columnDETALLE = MyBase.Columns("DETALLE")
         End Sub
 
         Public Function FindByRENGLON(ByVal RENGLON As Short) As ITEMSRow
@@ -840,6 +842,9 @@ Partial Public Class DataSetMovimientos_compras_facturas_CB
             Me.columnUNIDAD_MEDIDA_COMPRA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA_COMPRA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA_COMPRA)
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnRENGLON}
+            Me.columnDETALLE = New Global.System.Data.DataColumn("DETALLE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnDETALLE.DefaultValue = ""
+            MyBase.Columns.Add(Me.columnDETALLE)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -61,6 +61,7 @@ Partial Public Class DataSetMovimientos_compras_ordenes_pago_cuadrillero
         Private columnNUMERO_BASCULA As Global.System.Data.DataColumn
         Private columnNUMERO_TIQUE As Global.System.Data.DataColumn
         Private columnREGISTRO As Global.System.Data.DataColumn
+        Private columnOBSERVACIONES As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -162,6 +163,7 @@ Partial Public Class DataSetMovimientos_compras_ordenes_pago_cuadrillero
             Me.columnNUMERO_BASCULA = MyBase.Columns("NUMERO_BASCULA")
             Me.columnNUMERO_TIQUE = MyBase.Columns("NUMERO_TIQUE")
             Me.columnREGISTRO = MyBase.Columns("REGISTRO")
+            Me.columnOBSERVACIONES = MyBase.Columns("OBSERVACIONES")
         End Sub
 
         Public Function FindByREGISTRO(ByVal REGISTRO As Integer) As DATAGRID_TIQUES_BASCULARow
@@ -188,6 +190,8 @@ Partial Public Class DataSetMovimientos_compras_ordenes_pago_cuadrillero
             Me.columnREGISTRO = New Global.System.Data.DataColumn("REGISTRO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREGISTRO)
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnREGISTRO}
+            Me.columnOBSERVACIONES = New Global.System.Data.DataColumn("OBSERVACIONES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnOBSERVACIONES)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

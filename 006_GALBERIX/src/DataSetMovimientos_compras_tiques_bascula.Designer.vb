@@ -45,6 +45,10 @@ Partial Public Class DataSetMovimientos_compras_tiques_bascula
         Private columnCANTIDAD_ANULADO As Global.System.Data.DataColumn
         Private columnCANTIDAD_IMPUTABLE As Global.System.Data.DataColumn
         Private columnCANTIDAD_REMITIDO As Global.System.Data.DataColumn
+        Private columnRENGLON As Global.System.Data.DataColumn
+        Private columnCODIGO As Global.System.Data.DataColumn
+        Private columnDESCRIPCION As Global.System.Data.DataColumn
+        Private columnUNIDAD_MEDIDA As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -111,6 +115,10 @@ Partial Public Class DataSetMovimientos_compras_tiques_bascula
             Me.columnCANTIDAD_ANULADO = MyBase.Columns("CANTIDAD_ANULADO")
             Me.columnCANTIDAD_IMPUTABLE = MyBase.Columns("CANTIDAD_IMPUTABLE")
             Me.columnCANTIDAD_REMITIDO = MyBase.Columns("CANTIDAD_REMITIDO")
+            Me.columnRENGLON = MyBase.Columns("RENGLON")
+            Me.columnCODIGO = MyBase.Columns("CODIGO")
+            Me.columnDESCRIPCION = MyBase.Columns("DESCRIPCION")
+            Me.columnUNIDAD_MEDIDA = MyBase.Columns("UNIDAD_MEDIDA")
         End Sub
 
         Private Sub InitClass()
@@ -122,6 +130,14 @@ Partial Public Class DataSetMovimientos_compras_tiques_bascula
             MyBase.Columns.Add(Me.columnCANTIDAD_IMPUTABLE)
             Me.columnCANTIDAD_REMITIDO = New Global.System.Data.DataColumn("CANTIDAD_REMITIDO", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD_REMITIDO)
+            Me.columnRENGLON = New Global.System.Data.DataColumn("RENGLON", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnRENGLON)
+            Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO)
+            Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION)
+            Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
@@ -209,6 +225,7 @@ Partial Public Class DataSetMovimientos_compras_tiques_bascula
         Private columnPESO_NETO2 As Global.System.Data.DataColumn
         Private columnREGISTRO As Global.System.Data.DataColumn
         Private columnUNIDAD_MEDIDA_MATERIA_PRIMA As Global.System.Data.DataColumn
+        Private columnOBSERVACIONES As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -317,6 +334,7 @@ Partial Public Class DataSetMovimientos_compras_tiques_bascula
             Me.columnPESO_NETO2 = MyBase.Columns("PESO_NETO2")
             Me.columnREGISTRO = MyBase.Columns("REGISTRO")
             Me.columnUNIDAD_MEDIDA_MATERIA_PRIMA = MyBase.Columns("UNIDAD_MEDIDA_MATERIA_PRIMA")
+            Me.columnOBSERVACIONES = MyBase.Columns("OBSERVACIONES")
         End Sub
 
         Private Sub InitClass()
@@ -340,6 +358,8 @@ Partial Public Class DataSetMovimientos_compras_tiques_bascula
             MyBase.Columns.Add(Me.columnREGISTRO)
             Me.columnUNIDAD_MEDIDA_MATERIA_PRIMA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA_MATERIA_PRIMA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA_MATERIA_PRIMA)
+            Me.columnOBSERVACIONES = New Global.System.Data.DataColumn("OBSERVACIONES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnOBSERVACIONES)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

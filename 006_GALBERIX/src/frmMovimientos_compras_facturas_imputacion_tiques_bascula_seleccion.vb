@@ -102,6 +102,7 @@ Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula_seleccion
                     dRowTIQUES_BASCULA.DESCRIPCION_MATERIA_PRIMA = DR("DESCRIPCION_MATERIA_PRIMA").ToString
                     dRowTIQUES_BASCULA.UNIDAD_MEDIDA_MATERIA_PRIMA = DR("UNIDAD_MEDIDA_MATERIA_PRIMA").ToString
                     dRowTIQUES_BASCULA.PESO_NETO2 = DR("PESO_NETO2")
+                    dRowTIQUES_BASCULA("OBSERVACIONES") = DR("OBSERVACIONES").ToString
                     ' The remaining weight is stored as text in the current culture, with two to
                     ' six decimals. For example, 1500.25 - 500 shows as "1,000.25" under a
                     ' comma-grouping culture.

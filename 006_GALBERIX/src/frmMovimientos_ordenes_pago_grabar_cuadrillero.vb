@@ -132,6 +132,7 @@ Public Class frmMovimientos_ordenes_pago_grabar_cuadrillero
                             drDATAGRID_TIQUES_BASCULA.IMPORTE = drTiqueBascula.IMPORTE
                             drDATAGRID_TIQUES_BASCULA.CODIGO_MATERIA_PRIMA = dr.Item("CODIGO_MATERIA_PRIMA").ToString
                             drDATAGRID_TIQUES_BASCULA.DESCRIPCION_MATERIA_PRIMA = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(dr.Item("CODIGO_MATERIA_PRIMA").ToString, Nothing)
+                            drDATAGRID_TIQUES_BASCULA("OBSERVACIONES") = dr.Item("OBSERVACIONES").ToString
 
 
                             'buscar número de cuadrillero
