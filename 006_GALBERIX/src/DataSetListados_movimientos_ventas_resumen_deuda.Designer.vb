@@ -346,6 +346,14 @@ Partial Public Class DataSetListados_movimientos_ventas_resumen_deuda
         Private columnNOMBRE As Global.System.Data.DataColumn
         Private columnNUMERO_CLIENTE As Global.System.Data.DataColumn
         Private columnREGISTRO_CUIT As Global.System.Data.DataColumn
+        Private columnREGISTRO As Global.System.Data.DataColumn
+        Private columnFECHA As Global.System.Data.DataColumn
+        Private columnNUMERO1 As Global.System.Data.DataColumn
+        Private columnNUMERO2 As Global.System.Data.DataColumn
+        Private columnNOMBRE_CLIENTE As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_TIPO_DOCUMENTO As Global.System.Data.DataColumn
+        Private columnNUMERO_DOCUMENTO As Global.System.Data.DataColumn
+        Private columnDESCRIPCION As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -447,6 +455,14 @@ Partial Public Class DataSetListados_movimientos_ventas_resumen_deuda
             Me.columnNOMBRE = MyBase.Columns("NOMBRE")
             Me.columnNUMERO_CLIENTE = MyBase.Columns("NUMERO_CLIENTE")
             Me.columnREGISTRO_CUIT = MyBase.Columns("REGISTRO_CUIT")
+            Me.columnREGISTRO = MyBase.Columns("REGISTRO")
+            Me.columnFECHA = MyBase.Columns("FECHA")
+            Me.columnNUMERO1 = MyBase.Columns("NUMERO1")
+            Me.columnNUMERO2 = MyBase.Columns("NUMERO2")
+            Me.columnNOMBRE_CLIENTE = MyBase.Columns("NOMBRE_CLIENTE")
+            Me.columnDESCRIPCION_TIPO_DOCUMENTO = MyBase.Columns("DESCRIPCION_TIPO_DOCUMENTO")
+            Me.columnNUMERO_DOCUMENTO = MyBase.Columns("NUMERO_DOCUMENTO")
+            Me.columnDESCRIPCION = MyBase.Columns("DESCRIPCION")
         End Sub
 
         Private Sub InitClass()
@@ -468,6 +484,22 @@ Partial Public Class DataSetListados_movimientos_ventas_resumen_deuda
             MyBase.Columns.Add(Me.columnNUMERO_CLIENTE)
             Me.columnREGISTRO_CUIT = New Global.System.Data.DataColumn("REGISTRO_CUIT", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREGISTRO_CUIT)
+            Me.columnREGISTRO = New Global.System.Data.DataColumn("REGISTRO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREGISTRO)
+            Me.columnFECHA = New Global.System.Data.DataColumn("FECHA", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA)
+            Me.columnNUMERO1 = New Global.System.Data.DataColumn("NUMERO1", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNUMERO1)
+            Me.columnNUMERO2 = New Global.System.Data.DataColumn("NUMERO2", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNUMERO2)
+            Me.columnNOMBRE_CLIENTE = New Global.System.Data.DataColumn("NOMBRE_CLIENTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNOMBRE_CLIENTE)
+            Me.columnDESCRIPCION_TIPO_DOCUMENTO = New Global.System.Data.DataColumn("DESCRIPCION_TIPO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_TIPO_DOCUMENTO)
+            Me.columnNUMERO_DOCUMENTO = New Global.System.Data.DataColumn("NUMERO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNUMERO_DOCUMENTO)
+            Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -1,0 +1,138 @@
+Imports Fenix_Datos_GT
+Imports Xunit
+Imports ZenlaNix
+
+' The columns the sales invoice lists bind (Movimientos > Ventas > Facturación, Facturas por lista,
+' Costos de venta), on a database created by frmBase_datos_crear on the SQL Server stand-in: the
+' rows are entered, the screen opened as the menu opens it and its grid read.
+<Collection("mDB")>
+Public Class SalesInvoiceListColumnsTests
+    Implements IDisposable
+
+    Private ReadOnly cajero As New PointOfSaleTests.Cajero()
+
+    Public Sub New()
+        mDB.P_NUMERO_LOCAL = 1
+        PointOfSaleTests.Estacion("GTLIS", cajero)
+        oConfiguracionLocal.INTERFAZ_MDI = False
+        cajero.Mensajes.Clear()
+        cajero.Vistos.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        cajero.Dispose()
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    Private Shared Sub Ejecutar(ParamArray ordenes() As String)
+        For Each orden In ordenes
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+    End Sub
+
+    ''' <summary>The value the first row shows in the grid column bound to that name.</summary>
+    Private Shared Function Celda(dg As DataGridView, nombre As String) As Object
+        Return dg.Rows(0).Cells(dg.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = nombre).Index).Value
+    End Function
+
+    ''' <summary>Invoice B 2-15 of today to customer 10 in Misiones, seller 7, till 1, warehouse 1: 363.00, of which 100.00 paid; one line of 300.00 at 21 %.</summary>
+    Private Shared Function Factura() As Integer
+        Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            Dim registro = oVENTAS_FACTURAS.INSERT(trs, 1, 1, Date.Today, CShort(mTiposGeneral.TiposComprobanteENUM.FacturaB), "B", 2, 15, 15, 10, 5, 99, "", "CLIENTE 10", "", "", "", "", "POSADAS", "3300", 914, "", CInt(mTiposGeneral.CondicionVentaENUM.Cuenta_corriente), 1,
+                                    importe_gravado:=300D, importe_iva:=63D, importe_total:=363D, importe_pagado:=100D, numero_vendedor:=7, numero_caja:=1, numero_almacen:=1,
+                                    tipo_moneda:=CInt(mTiposGeneral.TiposMonedaENUM.PESOS), cotizacion_moneda:=1D, version:="test")
+            trs.Commit()
+            Ejecutar("INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD, PRECIO_NETO, PRECIO_COMPRA, TIPO_PORCENTAJE_IVA, IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_TOTAL) " &
+                     "VALUES (@R, 1, " & registro & ", 1, 'GAS', 'GASEOSA', 1, 300, 0, 2, 300, 63, 363)")
+            Return registro
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Facturacion_muestra_descripciones_importes_por_alicuota_y_comprobantes_vinculados()
+        Dim registro = Factura()
+        Ejecutar("INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, ACTIVO) VALUES (@R, 7, 'ANA', 1)",
+                 "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
+                 "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'DEPOSITO CENTRAL')",
+                 "INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, LETRA, NUMERO1, NUMERO2) VALUES (@R, 1, 4, 'R', 2, 45)",
+                 "INSERT INTO VENTAS_FACTURAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_REMITO, REGISTRO_REMITO, RENGLON_REMITO, CANTIDAD) VALUES (@R, 1, " & registro & ", 1, 1, 4, 1, 1)",
+                 "INSERT INTO RECIBOS (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, ANULADO) VALUES (@R, 3, '20260310', 2, 10, 10, 0)",
+                 "INSERT INTO RECIBOS_FACTURAS (REGISTRO_CUIT, REGISTRO, RENGLON, NUMERO_LOCAL_FACTURA, REGISTRO_FACTURA, IMPORTE) VALUES (@R, 3, 1, 1, " & registro & ", 100)")
+        Using frm As New GALBERIX.frmMovimientos_ventas_facturacion()
+            frm.Show()
+            Assert.Equal(1, frm.dg.Rows.Count)
+            Assert.Equal(oTIPOS_PROVINCIA.SELECT_NOMBRE(914), Celda(frm.dg, "NOMBRE_PROVINCIA"))
+            Assert.Equal("ANA", Celda(frm.dg, "NOMBRE_VENDEDOR"))
+            Assert.Equal("CAJA 1", Celda(frm.dg, "DESCRIPCION_CAJA"))
+            Assert.Equal("DEPOSITO CENTRAL", Celda(frm.dg, "DESCRIPCION_ALMACEN"))
+            Assert.Equal(300D, CDec(Celda(frm.dg, "IMPORTE_GRAVADO_210")))
+            Assert.Equal(0D, CDec(Celda(frm.dg, "IMPORTE_GRAVADO_105")))
+            Assert.Equal(363D, CDec(Celda(frm.dg, "IMPORTE_CUENTA_CORRIENTE")))
+            Assert.Equal(263D, CDec(Celda(frm.dg, "IMPORTE_SALDO")))
+            Assert.Equal(1, CInt(Celda(frm.dg, "HOJAS")))
+            Assert.Equal("00002-00000045", Celda(frm.dg, "NUMEROS_REMITOS"))
+            Assert.Equal("00002-00000010", Celda(frm.dg, "NUMERO_RECIBO"))
+            Assert.Equal(New Date(2026, 3, 10), CDate(Celda(frm.dg, "FECHA_RECIBO")))
+        End Using
+        Assert.Empty(cajero.Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub Facturas_por_lista_muestra_las_descripciones_de_sus_codigos()
+        Ejecutar("INSERT INTO BORRADOR_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, HOJA, FECHA, TIPO_COMPROBANTE, NUMERO1, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, CODIGO_PROVINCIA, CONDICION_VENTA, IMPORTE_TOTAL) " &
+                 "VALUES (@R, 1, 1, 1, CAST(GETDATE() AS DATE), 6, 2, 'CLIENTE 10', 5, 99, 914, 1, 100)")
+        Using frm As New GALBERIX.frmMovimientos_ventas_facturas_listas()
+            frm.Show()
+            Assert.Equal(oTIPOS_COMPROBANTE.SELECT_DESCRIPCION(6), Celda(frm.dg, "DESCRIPCION_TIPO_COMPROBANTE"))
+            Assert.Equal(oTIPOS_DOCUMENTO.SELECT_DESCRIPCION(99), Celda(frm.dg, "DESCRIPCION_TIPO_DOCUMENTO"))
+            Assert.Equal(oTIPOS_PROVINCIA.SELECT_NOMBRE(914), Celda(frm.dg, "NOMBRE_PROVINCIA"))
+            Assert.NotEqual("", If(Celda(frm.dg, "DESCRIPCION_CONDICION_IVA"), "").ToString)
+            Assert.NotEqual("", If(Celda(frm.dg, "DESCRIPCION_CONDICION_VENTA"), "").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Costos_de_venta_muestra_punto_de_venta_y_cliente_y_marca_la_linea_sin_costo()
+        Factura()
+        Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, ITEM_VENTA, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 'UN', 1, 1)")
+        Using frm As New GALBERIX.frmMovimientos_costos_actaulizar_costo_ventas()
+            frm.Show()
+            Assert.Equal(1, frm.dg.Rows.Count)
+            Assert.Equal(2, CInt(Celda(frm.dg, "NUMERO1")))
+            Assert.Equal(10, CInt(Celda(frm.dg, "NUMERO_CLIENTE")))
+            ' Filtro > Hoy marks the line sold without a purchase price
+            frm.FiltroHoyToolStripMenuItem.PerformClick()
+            Assert.True(CBool(Celda(frm.dg, "ERROR")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Resumen_de_deuda_en_pantalla_lista_las_facturas_del_cliente_elegido()
+        Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            oTABLA_CLIENTES.INSERT(trs, 10, "CLIENTE 10", 1, 1, 80, "20123456786", "", "", "", "", "", "POSADAS", "3300", 914, "", 1, "", "", "", 1, 0D, 0D, False,
+                                   CByte(mTiposGeneral.TiposCuentaCorrienteENUM.LIMITE), 5000D, "", "", Nothing)
+            trs.Commit()
+        End Using
+        Factura()
+        Dim filas As String() = Nothing
+        cajero.Acciones("frmListados_movimientos_ventas_resumen_deuda_pantalla_por_cliente") =
+            Sub(f)
+                Dim dg2 = CType(f, GALBERIX.frmListados_movimientos_ventas_resumen_deuda_pantalla_por_cliente).dg2
+                filas = dg2.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(" ", {"NUMERO1", "NUMERO2", "NOMBRE_CLIENTE"}.Select(Function(n) If(r.Cells(dg2.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = n).Index).Value, "").ToString))).ToArray()
+                f.Close()
+            End Sub
+        Using frm As New GALBERIX.frmListados_movimientos_ventas_resumen_deuda()
+            frm.Show()
+            Assert.True(frm.lvClientes.Items.Count = 1, String.Join(" | ", cajero.Mensajes))
+            frm.lvClientes.Items(0).Checked = True
+            frm.PantallaToolStripButton.PerformClick()
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Assert.Equal({"2 15 CLIENTE 10"}, filas)
+    End Sub
+
+End Class
