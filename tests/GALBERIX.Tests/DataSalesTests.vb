@@ -59,6 +59,7 @@ Public Class DataSalesDatabaseTests
                           oRECIBOS_OTROS_CONCEPTOS.CREATE(trs)
                           oRECIBOS_VALES_COMPRA.CREATE(trs)
                           Ejecutar(trs, "CREATE TABLE ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL, REGISTRO INT NOT NULL, RENGLON SMALLINT NOT NULL, CODIGO NVARCHAR(12), NUMERO_ALMACEN INT, CANTIDAD_INGRESO DECIMAL(18, 4), CANTIDAD_EGRESO DECIMAL(18, 4))")
+                          SalesInvoiceListColumnsTests.TablasDeLaListaDeFacturas(trs)
                       End Sub)
     End Sub
 

@@ -50,6 +50,7 @@ Public Class ListingsTests
                           Ejecutar(trs, "CREATE TABLE VALES_COMPRA (REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL, REGISTRO INT NOT NULL, FECHA DATETIME, NUMERO_CLIENTE INT, IMPORTE MONEY, IMPORTE_PAGADO MONEY, ANULADO BIT, REGISTRO_PRIMITIVO INT, NUMERO_UNIDAD_NEGOCIO TINYINT)")
                           Ejecutar(trs, "CREATE TABLE TIPOS_CONDICION_IVA_CLIENTES (TIPO TINYINT NOT NULL PRIMARY KEY, DESCRIPCION NVARCHAR(100), DESCRIPCION_CORTA NVARCHAR(10))")
                           Ejecutar(trs, "INSERT INTO TIPOS_CONDICION_IVA_CLIENTES (TIPO, DESCRIPCION, DESCRIPCION_CORTA) VALUES (1, 'RESPONSABLE INSCRIPTO', 'RI')")
+                          SalesInvoiceListColumnsTests.TablasDeLaListaDeFacturas(trs)
                       End Sub)
     End Sub
 
@@ -234,7 +235,6 @@ Public Class ListingsTests
     <Fact>
     Public Sub Resumen_de_deuda_con_proveedores_suma_lo_impago_menos_los_adelantos_sin_imputar()
         EnTransaccion(Sub(trs)
-                          oTABLA_PROVEEDORES.CREATE(trs)
                           oCOMPRAS_FACTURAS.CREATE(trs)
                           oORDENES_PAGO.CREATE(trs)
                           Const FACTURA As String = "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, CONDICION_VENTA, IMPORTE_TOTAL, IMPORTE_PAGADO, IMPORTE_OTROS_CREDITOS, ANULADO) VALUES "

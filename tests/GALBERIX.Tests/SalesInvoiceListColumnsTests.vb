@@ -30,6 +30,25 @@ Public Class SalesInvoiceListColumnsTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The tables oVENTAS_FACTURAS.SQL reads for the invoice list's columns, for the tests that build
+    ''' their database table by table; con_vinculos, also the VAT rates, the voucher's links and the receipts.
+    ''' </summary>
+    Friend Shared Sub TablasDeLaListaDeFacturas(trs As SqlClient.SqlTransaction, Optional con_vinculos As Boolean = False)
+        Dim tablas As New List(Of Action(Of SqlClient.SqlTransaction)) From {
+            AddressOf oTIPOS_CONCEPTO_FE.CREATE, AddressOf oTIPOS_PROVINCIA.CREATE, AddressOf oTIPOS_FORMA_EMISION_FACTURAS.CREATE, AddressOf oTIPOS_REGIMEN_FACTURACION.CREATE,
+            AddressOf oTABLA_VENDEDORES.CREATE, AddressOf oVENTAS_REMITOS.CREATE, AddressOf oVENTAS_PRESUPUESTOS.CREATE, AddressOf oVENTAS_PEDIDOS.CREATE, AddressOf oTABLA_CAJAS.CREATE,
+            AddressOf oTIPOS_CONTROL_ENTREGA_FACTURA.CREATE, AddressOf oTABLA_ALMACENES.CREATE, AddressOf oTIPOS_COBRANZA_FACTURA_CREDITO.CREATE, AddressOf oTABLA_UNIDADES_NEGOCIO.CREATE,
+            AddressOf oTABLA_ESTABLECIMIENTOS.CREATE, AddressOf oTABLA_ESTADOS_VENTAS_FACTURAS.CREATE, AddressOf oTABLA_PROVEEDORES.CREATE}
+        If con_vinculos Then
+            tablas.AddRange({AddressOf oTIPOS_PORCENTAJE_IVA.CREATE, AddressOf oVENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.CREATE, AddressOf oVENTAS_FACTURAS_REMITOS.CREATE,
+                             AddressOf oVENTAS_FACTURAS_PEDIDOS.CREATE, AddressOf oRECIBOS.CREATE, AddressOf oRECIBOS_FACTURAS.CREATE})
+        End If
+        For Each crear In tablas
+            crear(trs)
+        Next
+    End Sub
+
     ''' <summary>The value the first row shows in the grid column bound to that name.</summary>
     Private Shared Function Celda(dg As DataGridView, nombre As String) As Object
         Return dg.Rows(0).Cells(dg.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = nombre).Index).Value

@@ -67,6 +67,7 @@ Public Class ZClosingAndPurchaseOrdersTests
             oTIPOS_CONDICION_VENTA.CREATE(trs)
             oTIPOS_MONEDA.CREATE(trs)
             oTIPOS_CONDICION_IVA_CLIENTE.CREATE(trs)
+            SalesInvoiceListColumnsTests.TablasDeLaListaDeFacturas(trs, True)
             oPUNTOS_VENTAS_CIERRES_Z.INSERT(trs, 1, 1, 1, Date.Today, 3, 27, 103, 0, 0, 0, 100, 103, 3, 3, 0, 1, 1, 0,
                                             1815D, 300D, 0D, 0D, 0D, 121D, 21D, 0D, 0D, 0D, 1)
             trs.Commit()
