@@ -66,6 +66,7 @@ Public Class DataSalesDatabaseTests
                           oTABLA_CUENTAS_COSTOS.CREATE(trs)
                           oTIPOS_CODIGO_BARRA.CREATE(trs)
                           oTIPOS_IMPRESION_TIQUE_ITEM_VENTA.CREATE(trs)
+                          SalesInvoiceListColumnsTests.TablasDeLaListaDeFacturas(trs)
                       End Sub)
     End Sub
 
