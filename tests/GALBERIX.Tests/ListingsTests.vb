@@ -43,11 +43,8 @@ Public Class ListingsTests
                           oRECIBOS_IMPUTACIONES_PAGOS_A_CUENTA.CREATE(trs)
                           oRECIBOS_OTROS_CONCEPTOS.CREATE(trs)
                           oRECIBOS_VALES_COMPRA.CREATE(trs)
-                          ' the cash boxes, business units, accounts and suppliers the receipts name
-                          oTABLA_CAJAS.CREATE(trs)
-                          oTABLA_UNIDADES_NEGOCIO.CREATE(trs)
+                          ' the accounts the receipts name (their cash boxes, units and suppliers come with the invoices' tables)
                           oTABLA_CUENTAS_CONTABLES.CREATE(trs)
-                          oTABLA_PROVEEDORES.CREATE(trs)
                           ' lookups of other parts that the invoice statement reads
                           Ejecutar(trs, "CREATE TABLE TIPOS_DOCUMENTO (TIPO SMALLINT NOT NULL PRIMARY KEY, DESCRIPCION NVARCHAR(100))")
                           Ejecutar(trs, "CREATE TABLE TIPOS_CONDICION_VENTA (TIPO SMALLINT NOT NULL PRIMARY KEY, DESCRIPCION NVARCHAR(100))")
