@@ -64,7 +64,8 @@ Public Class NotesOrdersQuotesColumnsTests
         For Each hoja In {1, 2}
             Ejecutar("INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, LETRA, NUMERO1, NUMERO2, TIPO_DESTINATARIO, NUMERO_CLIENTE, CONDICION_IVA, TIPO_DOCUMENTO, NOMBRE, " &
                      "CODIGO_PROVINCIA, NUMERO_TRANSPORTISTA, CONDICION_VENTA, NUMERO_VENDEDOR, TIPO_CONTROL_FACTURACION, NUMERO_ALMACEN, HOJA, REGISTRO_PRIMER_EJEMPLAR, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO, ANULADO) " &
-                     "VALUES (@R, 1, " & hoja & ", 1, " & hoy & ", 'R', 2, " & 344 + hoja & ", 1, 12, 1, 1, 'MOLINO SA', 914, 3, 2, 7, 1, 2, " & hoja & ", 1, 5, 4, 0)")
+                     "VALUES (@R, 1, " & hoja & ", 1, " & hoy & ", 'R', 2, " & 344 + hoja & ", 1, 12, 1, 1, 'MOLINO SA', 914, 3, 2, 7, 1, 2, " & hoja & ", 1, 5, 4, 0)",
+                     "INSERT INTO VENTAS_REMITOS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_FACTURA, REGISTRO_FACTURA, RENGLON_FACTURA, CANTIDAD) VALUES (@R, 1, " & hoja & ", 1, 1, 1, 1, 5)")
         Next
         Using frm As New GALBERIX.frmMovimientos_ventas_remitos()
             frm.Show()
@@ -84,6 +85,7 @@ Public Class NotesOrdersQuotesColumnsTests
             Assert.Equal("DEPOSITO CENTRAL", Celda(frm.dg, 0, "DESCRIPCION_ALMACEN"))
             Assert.Equal("CHACRA NORTE", Celda(frm.dg, 0, "DESCRIPCION_ESTABLECIMIENTO"))
             Assert.Equal("YERBA", Celda(frm.dg, 0, "DESCRIPCION_UNIDAD_NEGOCIO"))
+            Assert.Equal("00003-00000045", Celda(frm.dg, 0, "NUMEROS_FACTURAS"))
         End Using
 
         ' Listados > Ventas > Remitos, Excel without grouping, saved where the user points the dialog
