@@ -31,6 +31,7 @@ Partial Public Class DataSetArchivos_clientes_datagrid_impuestos
         Inherits Global.System.Data.TypedTableBase(Of IMPUESTOSRow)
 
         Private columnCODIGO As Global.System.Data.DataColumn
+        Private columnDESCRIPCION As Global.System.Data.DataColumn
         Private columnEXCLUIR As Global.System.Data.DataColumn
 
         Public Sub New()
@@ -83,12 +84,15 @@ Partial Public Class DataSetArchivos_clientes_datagrid_impuestos
 
         Friend Sub InitVars()
             Me.columnCODIGO = MyBase.Columns("CODIGO")
+            Me.columnDESCRIPCION = MyBase.Columns("DESCRIPCION")
             Me.columnEXCLUIR = MyBase.Columns("EXCLUIR")
         End Sub
 
         Private Sub InitClass()
             Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO)
+            Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION)
             Me.columnEXCLUIR = New Global.System.Data.DataColumn("EXCLUIR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnEXCLUIR)
         End Sub

@@ -709,7 +709,7 @@ Partial Public Class DataSetArchivos_parametros_disenio_factura
             Me.columnFORMULA = MyBase.Columns("FORMULA")
             Me.columnID = MyBase.Columns("ID")
             Me.columnLONGITUD = MyBase.Columns("LONGITUD")
-            Me.columnLUGAR_TITULO = MyBase.Columns("LUGAR_TITULO")
+            Me.columnLUGAR_TITULO = MyBase.Columns("LUGAR TITULO")
             Me.columnPOSICION_X = MyBase.Columns("POSICION_X")
             Me.columnPOSICION_Y = MyBase.Columns("POSICION_Y")
             Me.columnTIPO = MyBase.Columns("TIPO")
@@ -731,7 +731,7 @@ Partial Public Class DataSetArchivos_parametros_disenio_factura
             MyBase.Columns.Add(Me.columnID)
             Me.columnLONGITUD = New Global.System.Data.DataColumn("LONGITUD", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnLONGITUD)
-            Me.columnLUGAR_TITULO = New Global.System.Data.DataColumn("LUGAR_TITULO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnLUGAR_TITULO = New Global.System.Data.DataColumn("LUGAR TITULO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnLUGAR_TITULO)
             Me.columnPOSICION_X = New Global.System.Data.DataColumn("POSICION_X", GetType(Single), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPOSICION_X)
@@ -833,7 +833,7 @@ Partial Public Class DataSetArchivos_parametros_disenio_factura
                 Try
                     Return CType(Me(Me.tableCAMPOS_TOTAL.LUGAR_TITULOColumn), String)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'LUGAR_TITULO' de la tabla 'CAMPOS_TOTAL' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'LUGAR TITULO' de la tabla 'CAMPOS_TOTAL' es DBNull.", e)
                 End Try
             End Get
             Set(ByVal value As String)
