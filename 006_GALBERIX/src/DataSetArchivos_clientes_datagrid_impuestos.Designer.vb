@@ -93,7 +93,7 @@ Partial Public Class DataSetArchivos_clientes_datagrid_impuestos
             MyBase.Columns.Add(Me.columnCODIGO)
             Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION)
-            Me.columnEXCLUIR = New Global.System.Data.DataColumn("EXCLUIR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnEXCLUIR = New Global.System.Data.DataColumn("EXCLUIR", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnEXCLUIR)
         End Sub
 
@@ -129,15 +129,15 @@ Partial Public Class DataSetArchivos_clientes_datagrid_impuestos
             End Set
         End Property
 
-        Public Property EXCLUIR() As String
+        Public Property EXCLUIR() As Boolean
             Get
                 Try
-                    Return CType(Me(Me.tableIMPUESTOS.EXCLUIRColumn), String)
+                    Return CType(Me(Me.tableIMPUESTOS.EXCLUIRColumn), Boolean)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'EXCLUIR' de la tabla 'IMPUESTOS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Boolean)
                 Me(Me.tableIMPUESTOS.EXCLUIRColumn) = value
             End Set
         End Property

@@ -128,7 +128,8 @@ Public Class PointOfSaleColumnsTests
                 trs.Commit()
             End Using
         End Using
-        Ejecutar("INSERT INTO TABLA_IMPUESTOS_VENTAS (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_IMPUESTO) VALUES (@R, 1, 'PERCEPCION IIBB MISIONES', 1)")
+        Ejecutar("INSERT INTO TABLA_IMPUESTOS_VENTAS (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_IMPUESTO) VALUES (@R, 1, 'PERCEPCION IIBB MISIONES', 1)",
+                 "INSERT INTO TABLA_CLIENTES_EXCLUSION_IMPUESTOS (REGISTRO_CUIT, NUMERO, CODIGO_IMPUESTO) VALUES (@R, 10, 1)")
         ' Archivos > Clientes > Modificar, as frmArchivos_clientes opens it for the chosen client
         Using frm As New GALBERIX.frmArchivos_clientes_grabar()
             frm.PARAMETRO_NUMERO = 10
@@ -136,6 +137,8 @@ Public Class PointOfSaleColumnsTests
             frm.txtNumero.Enabled = False
             frm.Show()
             Assert.Equal({"PERCEPCION IIBB MISIONES"}, Celdas(frm.dgImpuestos, "DESCRIPCION"))
+            Assert.Equal(True, frm.dgImpuestos.Rows(0).Cells(0).FormattedValue)
+            Assert.Empty(cajero.Mensajes)
         End Using
 
         ' Archivos > Parámetros > Formato de factura A: a total placed with its title over the amount
