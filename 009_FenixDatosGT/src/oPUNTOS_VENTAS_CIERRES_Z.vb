@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Z closings of the fiscal printers (PUNTOS_VENTAS_CIERRES_Z, key REGISTRO_CUIT + NUMERO_LOCAL +
 ''' REGISTRO): the printer's own totals for tiques/invoices (DF) and credit notes (NC), the last
-''' numbers it issued, the range of tique registers the day covered (ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF
-''' to REGISTRO_ULTIMO_TIQUE_CF) and, in the _S columns, the same totals as the program's vouchers
+''' numbers it issued, the range of tique registers the day covered (ANTERIOR_ULTIMO_REGISTRO
+''' to ULTIMO_REGISTRO) and, in the _S columns, the same totals as the program's vouchers
 ''' give them, for the control of both.
 ''' </summary>
 Public Class oPUNTOS_VENTAS_CIERRES_Z
@@ -15,7 +15,7 @@ Public Class oPUNTOS_VENTAS_CIERRES_Z
          REGISTRO_CUIT INT NOT NULL, NUMERO_LOCAL TINYINT NOT NULL, REGISTRO INT NOT NULL,
          TIPO_COMPROBANTE SMALLINT, TIPO_ALTA TINYINT, FECHA DATETIME, NUMERO1 INT, NUMERO2 INT,
          NUMERO_ULTIMO_DF_BC INT, NUMERO_ULTIMO_DF_A INT, NUMERO_ULTIMO_NC_BC INT, NUMERO_ULTIMO_NC_A INT,
-         ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF INT, REGISTRO_ULTIMO_TIQUE_CF INT,
+         ANTERIOR_ULTIMO_REGISTRO INT, ULTIMO_REGISTRO INT,
          CANTIDAD_DF INT, CANTIDAD_DF_BC INT, CANTIDAD_DF_A INT, CANTIDAD_NC INT, CANTIDAD_NC_BC INT, CANTIDAD_NC_A INT,
          IMPORTE_TOTAL_FACTURADO_DF MONEY, IMPORTE_TOTAL_IVA_DF MONEY, IMPORTE_TOTAL_TRIBUTOS_DF MONEY, IMPORTE_TOTAL_IMPUESTOS_INTERNOS_DF MONEY, IMPORTE_TOTAL_PERCEPCIONES_DF MONEY,
          IMPORTE_TOTAL_FACTURADO_NC MONEY, IMPORTE_TOTAL_IVA_NC MONEY, IMPORTE_TOTAL_TRIBUTOS_NC MONEY, IMPORTE_TOTAL_IMPUESTOS_INTERNOS_NC MONEY, IMPORTE_TOTAL_PERCEPCIONES_NC MONEY,
@@ -40,8 +40,8 @@ Public Class oPUNTOS_VENTAS_CIERRES_Z
                                       tipo_actividad As Integer) As List(Of Object)
         Return New List(Of Object) From {
             "TIPO_COMPROBANTE", tipo_comprobante, "TIPO_ALTA", tipo_alta, "FECHA", fecha, "NUMERO1", numero1, "NUMERO2", numero2, "NUMERO_ULTIMO_DF_BC", numero_ultimo_df_bc,
-            "NUMERO_ULTIMO_DF_A", numero_ultimo_df_a, "NUMERO_ULTIMO_NC_BC", numero_ultimo_nc_bc, "NUMERO_ULTIMO_NC_A", numero_ultimo_nc_a, "ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF", anterior_ultimo_registro,
-            "REGISTRO_ULTIMO_TIQUE_CF", ultimo_registro, "CANTIDAD_DF", cantidad_df, "CANTIDAD_DF_BC", cantidad_df_bc, "CANTIDAD_DF_A", cantidad_df_a, "CANTIDAD_NC", cantidad_nc,
+            "NUMERO_ULTIMO_DF_A", numero_ultimo_df_a, "NUMERO_ULTIMO_NC_BC", numero_ultimo_nc_bc, "NUMERO_ULTIMO_NC_A", numero_ultimo_nc_a, "ANTERIOR_ULTIMO_REGISTRO", anterior_ultimo_registro,
+            "ULTIMO_REGISTRO", ultimo_registro, "CANTIDAD_DF", cantidad_df, "CANTIDAD_DF_BC", cantidad_df_bc, "CANTIDAD_DF_A", cantidad_df_a, "CANTIDAD_NC", cantidad_nc,
             "CANTIDAD_NC_BC", cantidad_nc_bc, "CANTIDAD_NC_A", cantidad_nc_a, "IMPORTE_TOTAL_FACTURADO_DF", total_df, "IMPORTE_TOTAL_IVA_DF", iva_df, "IMPORTE_TOTAL_TRIBUTOS_DF", tributos_df,
             "IMPORTE_TOTAL_IMPUESTOS_INTERNOS_DF", internos_df, "IMPORTE_TOTAL_PERCEPCIONES_DF", percepciones_df, "IMPORTE_TOTAL_FACTURADO_NC", total_nc, "IMPORTE_TOTAL_IVA_NC", iva_nc,
             "IMPORTE_TOTAL_TRIBUTOS_NC", tributos_nc, "IMPORTE_TOTAL_IMPUESTOS_INTERNOS_NC", internos_nc, "IMPORTE_TOTAL_PERCEPCIONES_NC", percepciones_nc, "TIPO_ACTIVIDAD", tipo_actividad,
@@ -121,11 +121,11 @@ Public Class oPUNTOS_VENTAS_CIERRES_Z
     End Function
 
     Public Shared Function SELECT_ULTIMO_REGISTRO(ByVal numero_local As Integer, ByVal registro As Integer) As Integer
-        Return CInt(N("REGISTRO_ULTIMO_TIQUE_CF", numero_local, registro))
+        Return CInt(N("ULTIMO_REGISTRO", numero_local, registro))
     End Function
 
     Public Shared Function SELECT_ANTERIOR_ULTIMO_REGISTRO(ByVal numero_local As Integer, ByVal registro As Integer) As Integer
-        Return CInt(N("ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF", numero_local, registro))
+        Return CInt(N("ANTERIOR_ULTIMO_REGISTRO", numero_local, registro))
     End Function
 
     ''' <summary>Activity of the Z closing with that point of sale and number; 0 when none.</summary>

@@ -54,8 +54,8 @@ Public Class oTABLA_PUNTOS_VENTA
          NUMERO_ORDEN_COMPRA INT NOT NULL DEFAULT 0,
          NUMERO_ORDEN_REPARTO INT NOT NULL DEFAULT 0,
          NUMERO_RETENCION_AFIP INT NOT NULL DEFAULT 0,
-         REGISTRO_ULTIMO_TIQUE_CF INT,
-         ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF INT,
+         ULTIMO_REGISTRO INT,
+         ANTERIOR_ULTIMO_REGISTRO INT,
          REGISTRO_ULTIMO_TIQUE_1001 INT,
          ANTERIOR_REGISTRO_ULTIMO_TIQUE_1001 INT,
          FECHA_CIERREZ DATETIME,
@@ -252,20 +252,20 @@ Public Class oTABLA_PUNTOS_VENTA
 
     ''' <summary>Register of the last consumer tique issued (read by the Z closing).</summary>
     Public Shared Function SELECT_ULTIMO_REGISTRO(ByVal numero As Integer) As Integer
-        Return ENTERO("REGISTRO_ULTIMO_TIQUE_CF", numero)
+        Return ENTERO("ULTIMO_REGISTRO", numero)
     End Function
 
     ''' <summary>The last-tique register as it stood at the previous Z closing.</summary>
     Public Shared Function SELECT_ANTERIOR_ULTIMO_REGISTRO(ByVal numero As Integer) As Integer
-        Return ENTERO("ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF", numero)
+        Return ENTERO("ANTERIOR_ULTIMO_REGISTRO", numero)
     End Function
 
     Public Shared Sub UPDATE_ULTIMO_REGISTRO(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal registro As Integer)
-        ASIGNA(trs, "REGISTRO_ULTIMO_TIQUE_CF", numero, registro)
+        ASIGNA(trs, "ULTIMO_REGISTRO", numero, registro)
     End Sub
 
     Public Shared Sub UPDATE_ANTERIOR_ULTIMO_REGISTRO(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal registro As Integer)
-        ASIGNA(trs, "ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF", numero, registro)
+        ASIGNA(trs, "ANTERIOR_ULTIMO_REGISTRO", numero, registro)
     End Sub
 
     Public Shared Sub UPDATE_FECHA_CIERREZ(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal fecha As DateTime)

@@ -39,7 +39,7 @@ Public Class SalesInvoiceListColumnsTests
             AddressOf oTIPOS_CONCEPTO_FE.CREATE, AddressOf oTIPOS_PROVINCIA.CREATE, AddressOf oTIPOS_FORMA_EMISION_FACTURAS.CREATE, AddressOf oTIPOS_REGIMEN_FACTURACION.CREATE,
             AddressOf oTABLA_VENDEDORES.CREATE, AddressOf oVENTAS_REMITOS.CREATE, AddressOf oVENTAS_PRESUPUESTOS.CREATE, AddressOf oVENTAS_PEDIDOS.CREATE, AddressOf oTABLA_CAJAS.CREATE,
             AddressOf oTIPOS_CONTROL_ENTREGA_FACTURA.CREATE, AddressOf oTABLA_ALMACENES.CREATE, AddressOf oTIPOS_COBRANZA_FACTURA_CREDITO.CREATE, AddressOf oTABLA_UNIDADES_NEGOCIO.CREATE,
-            AddressOf oTABLA_ESTABLECIMIENTOS.CREATE, AddressOf oTABLA_ESTADOS_VENTAS_FACTURAS.CREATE, AddressOf oTABLA_PROVEEDORES.CREATE}
+            AddressOf oTABLA_ESTABLECIMIENTOS.CREATE, AddressOf oTABLA_ESTADOS_VENTAS_FACTURAS.CREATE, AddressOf oTABLA_PROVEEDORES.CREATE, AddressOf oPUNTOS_VENTAS_CIERRES_Z.CREATE}
         If con_vinculos Then
             tablas.AddRange({AddressOf oTIPOS_PORCENTAJE_IVA.CREATE, AddressOf oVENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.CREATE, AddressOf oVENTAS_FACTURAS_REMITOS.CREATE,
                              AddressOf oVENTAS_FACTURAS_PEDIDOS.CREATE, AddressOf oRECIBOS.CREATE, AddressOf oRECIBOS_FACTURAS.CREATE})
@@ -78,7 +78,8 @@ Public Class SalesInvoiceListColumnsTests
                  "INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, LETRA, NUMERO1, NUMERO2) VALUES (@R, 1, 4, 'R', 2, 45)",
                  "INSERT INTO VENTAS_FACTURAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_REMITO, REGISTRO_REMITO, RENGLON_REMITO, CANTIDAD) VALUES (@R, 1, " & registro & ", 1, 1, 4, 1, 1)",
                  "INSERT INTO RECIBOS (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, ANULADO) VALUES (@R, 3, '20260310', 2, 10, 10, 0)",
-                 "INSERT INTO RECIBOS_FACTURAS (REGISTRO_CUIT, REGISTRO, RENGLON, NUMERO_LOCAL_FACTURA, REGISTRO_FACTURA, IMPORTE) VALUES (@R, 3, 1, 1, " & registro & ", 100)")
+                 "INSERT INTO RECIBOS_FACTURAS (REGISTRO_CUIT, REGISTRO, RENGLON, NUMERO_LOCAL_FACTURA, REGISTRO_FACTURA, IMPORTE) VALUES (@R, 3, 1, 1, " & registro & ", 100)",
+                 "INSERT INTO PUNTOS_VENTAS_CIERRES_Z (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_COMPROBANTE, NUMERO1, NUMERO2, ANTERIOR_ULTIMO_REGISTRO, ULTIMO_REGISTRO) VALUES (@R, 1, 1, 1, 2, 27, 0, " & registro & ")")
         Using frm As New GALBERIX.frmMovimientos_ventas_facturacion()
             frm.Show()
             Assert.Equal(1, frm.dg.Rows.Count)
@@ -94,6 +95,14 @@ Public Class SalesInvoiceListColumnsTests
             Assert.Equal("00002-00000045", Celda(frm.dg, "NUMEROS_REMITOS"))
             Assert.Equal("00002-00000010", Celda(frm.dg, "NUMERO_RECIBO"))
             Assert.Equal(New Date(2026, 3, 10), CDate(Celda(frm.dg, "FECHA_RECIBO")))
+            Assert.Equal(27, CInt(Celda(frm.dg, "NUMERO2_CIERRE_Z")))
+            ' Buscar by the number of the Z closing that holds it
+            cajero.Acciones("frmBuscar_ventas_factura1") = Sub(f)
+                                                               DirectCast(f, GALBERIX.frmBuscar_ventas_factura1).txtNumero2_cierrez.Text = "27"
+                                                               DirectCast(f, GALBERIX.frmBuscar_ventas_factura1).cmdAceptar.PerformClick()
+                                                           End Sub
+            frm.BuscarParametrizadoToolStripMenuItem.PerformClick()
+            Assert.Equal(1, frm.dg.Rows.Count)
         End Using
         Assert.Empty(cajero.Mensajes)
     End Sub

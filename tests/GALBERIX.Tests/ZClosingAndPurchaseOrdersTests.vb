@@ -59,7 +59,6 @@ Public Class ZClosingAndPurchaseOrdersTests
         Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             Dim trs As SqlTransaction = cn.BeginTransaction()
-            oPUNTOS_VENTAS_CIERRES_Z.CREATE(trs)
             oVENTAS_FACTURAS.CREATE(trs)
             oVENTAS_FACTURAS_ITEMS.CREATE(trs)
             oTIPOS_COMPROBANTE.CREATE(trs)
