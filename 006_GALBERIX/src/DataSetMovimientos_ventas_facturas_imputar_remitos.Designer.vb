@@ -42,6 +42,8 @@ Partial Public Class DataSetMovimientos_ventas_facturas_imputar_remitos
         Private columnRENGLON_REMITO As Global.System.Data.DataColumn
         Private columnTIPO_ITEM_STOCK As Global.System.Data.DataColumn
         Private columnUNIDAD_MEDIDA As Global.System.Data.DataColumn
+        Private columnANULADO As Global.System.Data.DataColumn
+        Private columnLETRA As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -164,6 +166,8 @@ Partial Public Class DataSetMovimientos_ventas_facturas_imputar_remitos
             Me.columnRENGLON_REMITO = MyBase.Columns("RENGLON_REMITO")
             Me.columnTIPO_ITEM_STOCK = MyBase.Columns("TIPO_ITEM_STOCK")
             Me.columnUNIDAD_MEDIDA = MyBase.Columns("UNIDAD_MEDIDA")
+            Me.columnANULADO = MyBase.Columns("ANULADO")
+            Me.columnLETRA = MyBase.Columns("LETRA")
         End Sub
 
         Public Function FindByNUMERO_LOCAL_REMITOREGISTRO_REMITORENGLON_REMITO(ByVal NUMERO_LOCAL_REMITO As Byte, ByVal REGISTRO_REMITO As Integer, ByVal RENGLON_REMITO As Short) As IMPUTACIONES_REMITOSRow
@@ -195,6 +199,10 @@ Partial Public Class DataSetMovimientos_ventas_facturas_imputar_remitos
             MyBase.Columns.Add(Me.columnTIPO_ITEM_STOCK)
             Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
+            Me.columnANULADO = New Global.System.Data.DataColumn("ANULADO", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnANULADO)
+            Me.columnLETRA = New Global.System.Data.DataColumn("LETRA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLETRA)
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.columnNUMERO_LOCAL_REMITO, Me.columnREGISTRO_REMITO, Me.columnRENGLON_REMITO}
         End Sub
 

@@ -34,6 +34,11 @@ Partial Public Class DataSetMovimientos_ventas_facturas_rectificar_imputacion_re
         Private columnCANTIDAD_ANULADO As Global.System.Data.DataColumn
         Private columnCANTIDAD_FALTA_REMITIR As Global.System.Data.DataColumn
         Private columnCANTIDAD_REMITIDO As Global.System.Data.DataColumn
+        Private columnRENGLON As Global.System.Data.DataColumn
+        Private columnCODIGO As Global.System.Data.DataColumn
+        Private columnDESCRIPCION As Global.System.Data.DataColumn
+        Private columnTIPO_UNIDAD_MEDIDA As Global.System.Data.DataColumn
+        Private columnUNIDAD_MEDIDA As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -100,6 +105,11 @@ Partial Public Class DataSetMovimientos_ventas_facturas_rectificar_imputacion_re
             Me.columnCANTIDAD_ANULADO = MyBase.Columns("CANTIDAD_ANULADO")
             Me.columnCANTIDAD_FALTA_REMITIR = MyBase.Columns("CANTIDAD_FALTA_REMITIR")
             Me.columnCANTIDAD_REMITIDO = MyBase.Columns("CANTIDAD_REMITIDO")
+            Me.columnRENGLON = MyBase.Columns("RENGLON")
+            Me.columnCODIGO = MyBase.Columns("CODIGO")
+            Me.columnDESCRIPCION = MyBase.Columns("DESCRIPCION")
+            Me.columnTIPO_UNIDAD_MEDIDA = MyBase.Columns("TIPO_UNIDAD_MEDIDA")
+            Me.columnUNIDAD_MEDIDA = MyBase.Columns("UNIDAD_MEDIDA")
         End Sub
 
         Private Sub InitClass()
@@ -111,6 +121,16 @@ Partial Public Class DataSetMovimientos_ventas_facturas_rectificar_imputacion_re
             MyBase.Columns.Add(Me.columnCANTIDAD_FALTA_REMITIR)
             Me.columnCANTIDAD_REMITIDO = New Global.System.Data.DataColumn("CANTIDAD_REMITIDO", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD_REMITIDO)
+            Me.columnRENGLON = New Global.System.Data.DataColumn("RENGLON", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnRENGLON)
+            Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO)
+            Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION)
+            Me.columnTIPO_UNIDAD_MEDIDA = New Global.System.Data.DataColumn("TIPO_UNIDAD_MEDIDA", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTIPO_UNIDAD_MEDIDA)
+            Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

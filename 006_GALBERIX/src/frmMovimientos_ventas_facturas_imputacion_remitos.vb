@@ -198,6 +198,8 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
                                 rowDATAGRID2.CODIGO = rd3.Item("CODIGO").ToString
                                 rowDATAGRID2.DESCRIPCION = rd3.Item("DESCRIPCION").ToString
                                 rowDATAGRID2.UNIDAD_MEDIDA = rd3.Item("UNIDAD_MEDIDA").ToString
+                                rowDATAGRID2("ANULADO") = rd3.Item("ANULADO")
+                                rowDATAGRID2("LETRA") = rd3.Item("LETRA").ToString
 
                                 ' The quantity shown is the one stored on the link, not the
                                 ' delivery-note line's quantity.

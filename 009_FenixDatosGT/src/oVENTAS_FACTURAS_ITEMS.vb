@@ -59,11 +59,14 @@ Public Class oVENTAS_FACTURAS_ITEMS
         EJECUTAR_VENTAS(trs, "CREATE TABLE VENTAS_FACTURAS_ITEMS (" & COLUMNAS & " CONSTRAINT PK_VENTAS_FACTURAS_ITEMS PRIMARY KEY (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON))")
     End Sub
 
+    ''' <summary>The description of the line's activity (TABLA_ACTIVIDADES), as the invoice detail shows it.</summary>
+    Private Const DESCRIPCION_ACTIVIDAD As String = "(SELECT TABLA_ACTIVIDADES.DESCRIPCION FROM TABLA_ACTIVIDADES WHERE TABLA_ACTIVIDADES.REGISTRO_CUIT = VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT AND TABLA_ACTIVIDADES.CODIGO = VENTAS_FACTURAS_ITEMS.CODIGO_ACTIVIDAD) AS DESCRIPCION_ACTIVIDAD"
+
     Private Shared ReadOnly MONTOS As String() = {"PRECIO", "PRECIO_NETO", "PRECIO_TABLA_ITEMS", "IMPORTE_BONIFICACION", "IMPORTE_BONIFICACION_NETO", "IMPORTE_DESCUENTO", "IMPORTE_GRAVADO", "IMPORTE_EXENTO",
                                                   "IMPORTE_NO_GRAVADO", "IMPORTE_IVA", "IMPORTE_IMPUESTOS_INTERNOS", "IMPORTE_IMPUESTO_ICLYGN", "IMPORTE_IMPUESTO_TH", "IMPORTE_PERCEPCION_IVA_NO_CATEGORIZADO", "IMPORTE_TOTAL"}
 
     ''' <summary>
-    ''' Lines of the vouchers with the same columns, where the amounts are signed by the voucher
+    ''' Lines of the vouchers with the same columns and DESCRIPCION_ACTIVIDAD, where the amounts are signed by the voucher
     ''' type (credit notes negative) when aplicar_signo, and turned into local currency with the
     ''' voucher's COTIZACION_MONEDA when aplicar_cotizacion and the conversion names the local
     ''' currency (see oVENTAS_FACTURAS.SQL). Callers add WHERE on VENTAS_FACTURAS_ITEMS columns or use
@@ -82,6 +85,7 @@ Public Class oVENTAS_FACTURAS_ITEMS
                 lista.Add("VENTAS_FACTURAS_ITEMS." & c)
             End If
         Next
+        lista.Add(DESCRIPCION_ACTIVIDAD)
         Return "SELECT " & String.Join(", ", lista) & " FROM VENTAS_FACTURAS_ITEMS " &
                "INNER JOIN VENTAS_FACTURAS ON VENTAS_FACTURAS.REGISTRO_CUIT = VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT AND VENTAS_FACTURAS.NUMERO_LOCAL = VENTAS_FACTURAS_ITEMS.NUMERO_LOCAL AND VENTAS_FACTURAS.REGISTRO = VENTAS_FACTURAS_ITEMS.REGISTRO " &
                "LEFT JOIN TIPOS_COMPROBANTE ON TIPOS_COMPROBANTE.TIPO = VENTAS_FACTURAS.TIPO_COMPROBANTE"
@@ -92,10 +96,10 @@ Public Class oVENTAS_FACTURAS_ITEMS
         Return SQL(tipo_conversion, aplicar_signo, aplicar_cotizacion)
     End Function
 
-    ''' <summary>Lines of every sheet of a voucher; callers filter on VENTAS_FACTURAS.REGISTRO_PRIMER_EJEMPLAR.</summary>
+    ''' <summary>Lines of every sheet of a voucher, with DESCRIPCION_ACTIVIDAD; callers filter on VENTAS_FACTURAS.REGISTRO_PRIMER_EJEMPLAR.</summary>
     Public Shared ReadOnly Property SQL_MULTIHOJAS As String
         Get
-            Return "SELECT VENTAS_FACTURAS_ITEMS.*, VENTAS_FACTURAS.HOJA FROM VENTAS_FACTURAS INNER JOIN VENTAS_FACTURAS_ITEMS ON VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT = VENTAS_FACTURAS.REGISTRO_CUIT AND " &
+            Return "SELECT VENTAS_FACTURAS_ITEMS.*, VENTAS_FACTURAS.HOJA, " & DESCRIPCION_ACTIVIDAD & " FROM VENTAS_FACTURAS INNER JOIN VENTAS_FACTURAS_ITEMS ON VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT = VENTAS_FACTURAS.REGISTRO_CUIT AND " &
                    "VENTAS_FACTURAS_ITEMS.NUMERO_LOCAL = VENTAS_FACTURAS.NUMERO_LOCAL AND VENTAS_FACTURAS_ITEMS.REGISTRO = VENTAS_FACTURAS.REGISTRO"
         End Get
     End Property

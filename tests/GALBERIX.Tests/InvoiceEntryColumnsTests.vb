@@ -1,0 +1,131 @@
+Imports System.Data.SqlClient
+Imports Fenix_Datos_GT
+Imports Fenix_Datos_GT.mTiposGeneral
+Imports Xunit
+Imports ZenlaNix
+
+' The columns that the dialogs opened from Movimientos > Ventas > Facturación on a sales invoice
+' show from their data: each test enters an invoice on a database created by frmBase_datos_crear,
+' chooses it in the invoice list and opens the dialog from its menu, as a user would.
+<Collection("mDB")>
+Public Class InvoiceEntryColumnsTests
+    Implements IDisposable
+
+    Private ReadOnly cajero As New PointOfSaleTests.Cajero()
+
+    Public Sub New()
+        mDB.P_NUMERO_LOCAL = 1
+        PointOfSaleTests.Estacion("GTIEC", cajero)
+        oConfiguracionLocal.INTERFAZ_MDI = False
+        cajero.Mensajes.Clear()
+        cajero.Vistos.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        cajero.Dispose()
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    Private Shared Function Celdas(dg As DataGridView, columna As DataGridViewColumn) As String()
+        Return dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) If(r.Cells(columna.Index).FormattedValue, "").ToString()).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Invoice A 3-11 of today to customer 10, delivered with delivery notes, with one line of 2
+    ''' sodas (GAS, activity 471); returns its REGISTRO.
+    ''' </summary>
+    Private Shared Function Factura() As Integer
+        Dim registro As Integer
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            registro = oVENTAS_FACTURAS.INSERT(trs, 1, 1, Date.Today, CShort(TiposComprobanteENUM.FacturaA), "A", 3, 11, 11, 10, 1, 80, "20123456786", "CLIENTE 10", "", "", "", "", "POSADAS", "3300", 14, "",
+                                               1, 1, importe_gravado:=100D, importe_iva:=21D, importe_total:=121D, tipo_control_entrega:=TiposControlEntregaFacturaVentaENUM.ConRemito,
+                                               tipo_moneda:=CInt(TiposMonedaENUM.PESOS), cotizacion_moneda:=1D, version:="test")
+            trs.Commit()
+        End Using
+        For Each orden In {"INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, ITEM_VENTA, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 7, 'UN', 2, 1, 1)",
+                           "INSERT INTO TABLA_ACTIVIDADES (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, '471', 'VENTA DE BEBIDAS')",
+                           "INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, CANTIDAD, PRECIO_NETO, TIPO_PORCENTAJE_IVA, PORCENTAJE_IVA, " &
+                           "IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_TOTAL, CODIGO_ACTIVIDAD, CANTIDAD_REMITIDO, CANTIDAD_ANULADO) VALUES (@R, 1, " & registro & ", 1, 'GAS', 'GASEOSA', 7, 'UN', 2, 50, 2, 21, 100, 21, 121, '471', 0, 0)"}
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+        Return registro
+    End Function
+
+    ''' <summary>Opens the invoice list, chooses its only invoice and clicks the menu item given.</summary>
+    Private Shared Sub Desde_facturacion(elegir As Func(Of GALBERIX.frmMovimientos_ventas_facturacion, ToolStripItem))
+        Using frm As New GALBERIX.frmMovimientos_ventas_facturacion()
+            frm.Show()
+            frm.dg.CurrentCell = frm.dg.Rows(0).Cells(frm.dgcRegistro.Index)
+            elegir(frm).PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Detalle_de_factura_muestra_la_actividad_de_cada_renglon()
+        Factura()
+        Dim actividades As String() = Nothing
+        cajero.Acciones("frmMovimientos_ventas_facturacion_ver_detalle_factura") =
+            Sub(f)
+                Dim detalle = CType(f, GALBERIX.frmMovimientos_ventas_facturacion_ver_detalle_factura)
+                actividades = Celdas(detalle.dg, detalle.Column17)
+                f.Close()
+            End Sub
+        Desde_facturacion(Function(frm) frm.ConsultaDetalleDeFacturaToolStripMenuItem)
+        Assert.Equal({"VENTA DE BEBIDAS"}, actividades)
+    End Sub
+
+    <Fact>
+    Public Sub Anular_facturas_sin_remitir_lista_los_renglones_y_anula_la_cantidad_del_elegido()
+        Dim registro = Factura()
+        Dim descripciones As String() = Nothing
+        cajero.Acciones("frmMovimientos_ventas_facturas_anular_cantidad_dato") =
+            Sub(f)
+                Dim dato = CType(f, GALBERIX.frmMovimientos_ventas_facturas_anular_cantidad_dato)
+                dato.txtCantidad.Text = "1"
+                dato.cmdAceptar.PerformClick()
+                ' a quantity refused leaves it open
+                If dato.Visible Then dato.Close()
+            End Sub
+        cajero.Acciones("frmMovimientos_ventas_facturas_anular_cantidad") =
+            Sub(f)
+                Dim anular = CType(f, GALBERIX.frmMovimientos_ventas_facturas_anular_cantidad)
+                descripciones = Celdas(anular.dg1, anular.dgcDescripcion).Concat(Celdas(anular.dg1, anular.dgcDescripcion_tipo_unidad_medida)).ToArray()
+                anular.dg1.CurrentCell = anular.dg1.Rows(0).Cells(anular.dgcDescripcion.Index)
+                anular.ModificarToolStripButton.PerformClick()
+                ' Mono's Close doesn't end this modal loop once the quantity's dialog hid itself in it
+                f.Hide()
+            End Sub
+        Desde_facturacion(Function(frm) frm.AnularFacturasSinRemitirToolStripMenuItem)
+        Assert.Equal({"GASEOSA", "UN"}, descripciones)
+        Assert.Equal(1D, CDec(PointOfSaleTests.Leer("SELECT CANTIDAD_ANULADO FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @R AND REGISTRO = @P0", registro).Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Imputacion_de_remitos_muestra_el_remito_de_cada_renglon_con_su_letra()
+        Dim registro = Factura()
+        ' delivery note R 3-5 of yesterday, whose line 1 the invoice's line 1 invoices
+        For Each orden In {"INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, TIPO_CONTROL_FACTURACION, ANULADO) VALUES (@R, 1, 1, '" & Date.Today.AddDays(-1).ToString("yyyyMMdd") & "', 'R', 3, 5, 10, 1, 0)",
+                           "INSERT INTO VENTAS_REMITOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CANTIDAD, CANTIDAD_FACTURADO, CANTIDAD_RECHAZADO) VALUES (@R, 1, 1, 1, 'GAS', 'GASEOSA', 'UN', 2, 2, 0)",
+                           "INSERT INTO VENTAS_FACTURAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_REMITO, REGISTRO_REMITO, RENGLON_REMITO, CANTIDAD) VALUES (@R, 1, " & registro & ", 1, 1, 1, 1, 2)"}
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+        ' the delivery notes are read from the central database, which for this station is its own
+        oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, oConfiguracionLocal.NOMBRE_BASE_DATOS)
+        Dim renglones As String() = Nothing
+        Dim remitos As String() = Nothing
+        cajero.Acciones("frmMovimientos_ventas_facturas_imputacion_remitos") =
+            Sub(f)
+                Dim imputacion = CType(f, GALBERIX.frmMovimientos_ventas_facturas_imputacion_remitos)
+                renglones = Celdas(imputacion.dg1, imputacion.dgcCodigo).Concat(Celdas(imputacion.dg1, imputacion.dgcDescripcion)).ToArray()
+                remitos = Celdas(imputacion.dg2, imputacion.Column4).Concat(Celdas(imputacion.dg2, imputacion.dgcNumero2)).ToArray()
+                f.Close()
+            End Sub
+        Desde_facturacion(Function(frm) frm.ImputacionRemitosToolStripMenuItem)
+        Assert.Empty(cajero.Mensajes)
+        Assert.Equal({"GAS", "GASEOSA"}, renglones)
+        Assert.Equal({"R", "00000005"}, remitos)
+    End Sub
+
+End Class
