@@ -916,6 +916,7 @@ Public Class frmMovimientos_ventas_pedidos
             Dim mREGISTRO As Integer = dg.CurrentRow.Cells(dgcRegistro.Name).Value
 
             Dim mFORM As frmMovimientos_ventas_pedidos_anular_cantidad = My.Forms.frmMovimientos_ventas_pedidos_anular_cantidad
+            mFORM.PARAMETRO_NUMERO_LOCAL = dg.CurrentRow.Cells(dgcNumero_local.Name).Value
             mFORM.PARAMETRO_REGISTRO = mREGISTRO
             mFORM.ShowDialog()
             mFORM.Dispose()

@@ -10,10 +10,9 @@ Public Class frmMovimientos_ventas_pedidos_anular_cantidad
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         Me.bsDATAGRID1.DataSource = Me.dtITEMS1
-        ' Set before DataSource so that only the designer columns appear, each bound by its
-        ' DataPropertyName.
+        ' Set before DataSource (given after the Fill) so that only the designer columns appear,
+        ' each bound by its DataPropertyName.
         Me.dg1.AutoGenerateColumns = False
-        Me.dg1.DataSource = Me.bsDATAGRID1
 
     End Sub
     ''' <summary>
@@ -70,6 +69,8 @@ Public Class frmMovimientos_ventas_pedidos_anular_cantidad
                 ' Fill appends rows to dtITEMS1. This only runs once, from Load.
                 da1.Fill(dtITEMS1)
             End Using
+            ' Bound once Fill has given the table its columns, which the grid's columns bind to by name.
+            Me.dg1.DataSource = Me.bsDATAGRID1
 
         End Using
     End Sub

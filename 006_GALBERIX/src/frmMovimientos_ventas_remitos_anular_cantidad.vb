@@ -16,9 +16,8 @@ Public Class frmMovimientos_ventas_remitos_anular_cantidad
     Public Sub New()
         InitializeComponent()
         bsDATAGRID1.DataSource = dtITEMS
-        ' Only the designer columns are shown, each bound by its DataPropertyName.
+        ' Only the designer columns are shown, each bound by its DataPropertyName once loaded.
         dg1.AutoGenerateColumns = False
-        dg1.DataSource = bsDATAGRID1
     End Sub
 
 	''' <summary>
@@ -65,6 +64,8 @@ Public Class frmMovimientos_ventas_remitos_anular_cantidad
                 da.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
                 da.Fill(dtITEMS)
             End Using
+            ' Bound once Fill has given the table its columns, which the grid's columns bind to by name.
+            dg1.DataSource = bsDATAGRID1
 
         End Using
     End Sub
