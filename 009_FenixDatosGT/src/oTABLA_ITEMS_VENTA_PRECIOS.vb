@@ -56,10 +56,10 @@ Public Class oTABLA_ITEMS_VENTA_PRECIOS
             "ISNULL(TABLA_ITEMS_VENTA_PRECIOS.CANTIDAD, 0) AS CANTIDAD_LISTA, ISNULL(TIPOS_PORCENTAJE_IVA.PORCENTAJE, 0) AS PORCENTAJE_IVA, " &
             "TABLA_FAMILIAS_ITEMS.DESCRIPCION AS DESCRIPCION_FAMILIA, TIPOS_PORCENTAJE_IVA.DESCRIPCION AS DESCRIPCION_TIPO_PORCENTAJE_IVA, TIPOS_PORCENTAJE_IVA_CF.DESCRIPCION AS DESCRIPCION_TIPO_PORCENTAJE_IVA_CF, " &
             "TIPOS_ACTUALIZACION_PRECIOS_VENTA.DESCRIPCION AS DESCRIPCION_TIPO_ACTUALIZACION_PRECIO, TIPOS_ACTUALIZACION_PRECIOS_VENTA.DESCRIPCION AS DESCRIPCIN_TIPO_ACTUALIZACION_PRECIO, " &
-            "CASE WHEN " & inscripto & " THEN " & precio & " ELSE (" & precio & " - " & fijos & ") / " & porcentajes & " END AS PRECIO_NETO, " &
+            neto & " AS PRECIO_NETO, " &
             "CASE WHEN " & inscripto & " THEN " & precio & " * " & porcentajes & " + " & fijos & " ELSE " & precio & " END AS PRECIO_FINAL, " &
-            "CASE WHEN " & inscripto & " THEN " & precio & " ELSE (" & precio & " - " & fijos & ") / " & porcentajes & " END * ISNULL(TIPOS_PORCENTAJE_IVA.PORCENTAJE, 0) / 100 AS IMPORTE_IVA, " &
-            "CASE WHEN " & inscripto & " THEN " & precio & " ELSE (" & precio & " - " & fijos & ") / " & porcentajes & " END * " & porcentajes_cf & " + " & fijos & " AS PRECIO_FINAL_CF, " &
+            neto & " * ISNULL(TIPOS_PORCENTAJE_IVA.PORCENTAJE, 0) / 100 AS IMPORTE_IVA, " &
+            neto & " * " & porcentajes_cf & " + " & fijos & " AS PRECIO_FINAL_CF, " &
             stock & " AS STOCK, " & stock & " AS STOCK_CALCULADO, " &
             "CAST(CASE WHEN EXISTS (SELECT * FROM TABLA_ITEMS_VENTA_ALMACENES" & almacen & ") THEN 1 ELSE 0 END AS BIT) AS STOCK_ACTIVADO, " &
             "(SELECT TABLA_ITEMS_VENTA_ALMACENES.STOCK_MINIMO FROM TABLA_ITEMS_VENTA_ALMACENES" & almacen & ") AS STOCK_MINIMO, " &
