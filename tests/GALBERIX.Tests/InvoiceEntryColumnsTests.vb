@@ -26,10 +26,6 @@ Public Class InvoiceEntryColumnsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    Private Shared Function Celdas(dg As DataGridView, columna As DataGridViewColumn) As String()
-        Return dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) If(r.Cells(columna.Index).FormattedValue, "").ToString()).ToArray()
-    End Function
-
     ''' <summary>
     ''' Invoice A 3-11 of today to customer 10, delivered with delivery notes, with one line of 2
     ''' sodas (GAS, activity 471); returns its REGISTRO.
@@ -69,7 +65,7 @@ Public Class InvoiceEntryColumnsTests
         cajero.Acciones("frmMovimientos_ventas_facturacion_ver_detalle_factura") =
             Sub(f)
                 Dim detalle = CType(f, GALBERIX.frmMovimientos_ventas_facturacion_ver_detalle_factura)
-                actividades = Celdas(detalle.dg, detalle.Column17)
+                actividades = PointOfSaleTests.Celdas(detalle.dg, detalle.Column17)
                 f.Close()
             End Sub
         Desde_facturacion(Function(frm) frm.ConsultaDetalleDeFacturaToolStripMenuItem)
@@ -91,7 +87,7 @@ Public Class InvoiceEntryColumnsTests
         cajero.Acciones("frmMovimientos_ventas_facturas_anular_cantidad") =
             Sub(f)
                 Dim anular = CType(f, GALBERIX.frmMovimientos_ventas_facturas_anular_cantidad)
-                descripciones = Celdas(anular.dg1, anular.dgcDescripcion).Concat(Celdas(anular.dg1, anular.dgcDescripcion_tipo_unidad_medida)).ToArray()
+                descripciones = PointOfSaleTests.Celdas(anular.dg1, anular.dgcDescripcion).Concat(PointOfSaleTests.Celdas(anular.dg1, anular.dgcDescripcion_tipo_unidad_medida)).ToArray()
                 anular.dg1.CurrentCell = anular.dg1.Rows(0).Cells(anular.dgcDescripcion.Index)
                 anular.ModificarToolStripButton.PerformClick()
                 ' Mono's Close doesn't end this modal loop once the quantity's dialog hid itself in it
@@ -118,8 +114,8 @@ Public Class InvoiceEntryColumnsTests
         cajero.Acciones("frmMovimientos_ventas_facturas_imputacion_remitos") =
             Sub(f)
                 Dim imputacion = CType(f, GALBERIX.frmMovimientos_ventas_facturas_imputacion_remitos)
-                renglones = Celdas(imputacion.dg1, imputacion.dgcCodigo).Concat(Celdas(imputacion.dg1, imputacion.dgcDescripcion)).ToArray()
-                remitos = Celdas(imputacion.dg2, imputacion.Column4).Concat(Celdas(imputacion.dg2, imputacion.dgcNumero2)).ToArray()
+                renglones = PointOfSaleTests.Celdas(imputacion.dg1, imputacion.dgcCodigo).Concat(PointOfSaleTests.Celdas(imputacion.dg1, imputacion.dgcDescripcion)).ToArray()
+                remitos = PointOfSaleTests.Celdas(imputacion.dg2, imputacion.Column4).Concat(PointOfSaleTests.Celdas(imputacion.dg2, imputacion.dgcNumero2)).ToArray()
                 f.Close()
             End Sub
         Desde_facturacion(Function(frm) frm.ImputacionRemitosToolStripMenuItem)

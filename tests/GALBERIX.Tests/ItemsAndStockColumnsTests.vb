@@ -26,29 +26,13 @@ Public Class ItemsAndStockColumnsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    Private Shared Sub Ejecutar(ParamArray ordenes() As String)
-        For Each orden In ordenes
-            PointOfSaleTests.Ejecutar(orden)
-        Next
-    End Sub
-
-    ''' <summary>What the grid shows in the column bound to propiedad, a row each.</summary>
-    Private Shared Function Celdas(dg As DataGridView, propiedad As String) As String()
-        Dim columna = dg.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = propiedad)
-        Return dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) If(r.Cells(columna.Index).FormattedValue, "").ToString()).ToArray()
-    End Function
-
-    Private Shared Function Descripcion(tabla As String, tipo As Integer) As String
-        Return PointOfSaleTests.Leer("SELECT DESCRIPCION FROM " & tabla & " WHERE TIPO = @P0", tipo).Rows(0)(0).ToString()
-    End Function
-
     ''' <summary>
     ''' Item GAS at 50 on list 1 (the company is RESPONSABLE_INSCRIPTO, so 50 is its net price), cost 40,
     ''' bar code type 3, ticket print type 1, department ALMACEN, cost account 1.01, code PRV-9 at supplier 20, stock control in
     ''' store 1 with minimum 4, and 10 in, 3 out of store 1 with a remark on the entry.
     ''' </summary>
     Private Shared Sub ItemConStock()
-        Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA NORMAL')",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA NORMAL')",
                  "INSERT INTO TABLA_FAMILIAS_ITEMS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 5, 'BEBIDAS')",
                  "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO) VALUES (@R, 20, 'PROVEEDOR 20', 1, 80, '30712345671')",
                  "INSERT INTO TABLA_ITEMS_VENTA_CODIGO_PROVEEDOR (REGISTRO_CUIT, CODIGO, NUMERO_PROVEEDOR, CODIGO_ITEM_PROVEEDOR) VALUES (@R, 'GAS', 20, 'PRV-9')",
@@ -73,21 +57,21 @@ Public Class ItemsAndStockColumnsTests
         Using frm As New GALBERIX.frmArchivos_items_venta()
             frm.Show()
             Assert.True(Convert.ToBoolean(frm.dg.Rows(0).Cells(frm.Column25.Index).Value))
-            Assert.Equal({4D.ToString("#,###,###,##0.00####")}, Celdas(frm.dg, "STOCK_MINIMO"))
-            Assert.Equal({7D.ToString("#,###,##0.00##")}, Celdas(frm.dg, "STOCK_CALCULADO"))
-            Assert.Equal({25D.ToString("#,###,##0.00")}, Celdas(frm.dg, "MARGEN_PRECIO"))
-            Assert.Equal({Descripcion("TIPOS_CODIGO_BARRA", 3)}, Celdas(frm.dg, "DESCRIPCION_TIPO_CODIGO_BARRA"))
-            Assert.Equal({Descripcion("TIPOS_IMPRESION_TIQUE_ITEM_VENTA", 1)}, Celdas(frm.dg, "DESCRIPCION_TIPO_IMPRESION_TIQUE"))
-            Assert.Equal({"ALMACEN"}, Celdas(frm.dg, "DESCRIPCION_DEPARTAMENTO"))
-            Assert.Equal({"1.01"}, Celdas(frm.dg, "CODIGO_COSTO"))
+            Assert.Equal({4D.ToString("#,###,###,##0.00####")}, PointOfSaleTests.Celdas(frm.dg, "STOCK_MINIMO"))
+            Assert.Equal({7D.ToString("#,###,##0.00##")}, PointOfSaleTests.Celdas(frm.dg, "STOCK_CALCULADO"))
+            Assert.Equal({25D.ToString("#,###,##0.00")}, PointOfSaleTests.Celdas(frm.dg, "MARGEN_PRECIO"))
+            Assert.Equal({PointOfSaleTests.Descripcion("TIPOS_CODIGO_BARRA", 3)}, PointOfSaleTests.Celdas(frm.dg, "DESCRIPCION_TIPO_CODIGO_BARRA"))
+            Assert.Equal({PointOfSaleTests.Descripcion("TIPOS_IMPRESION_TIQUE_ITEM_VENTA", 1)}, PointOfSaleTests.Celdas(frm.dg, "DESCRIPCION_TIPO_IMPRESION_TIQUE"))
+            Assert.Equal({"ALMACEN"}, PointOfSaleTests.Celdas(frm.dg, "DESCRIPCION_DEPARTAMENTO"))
+            Assert.Equal({"1.01"}, PointOfSaleTests.Celdas(frm.dg, "CODIGO_COSTO"))
             ' the item's code for the supplier set from the menu shows once the list is searched again
-            Assert.Equal({""}, Celdas(frm.dg, "CODIGO_ITEM_PROVEEDOR"))
+            Assert.Equal({""}, PointOfSaleTests.Celdas(frm.dg, "CODIGO_ITEM_PROVEEDOR"))
             cajero.Acciones("frmBuscar_proveedor") = Sub(f) DirectCast(f, GALBERIX.frmBuscar_proveedor).cmdAceptar.PerformClick()
             cajero.Acciones("frmBuscar_items_venta_con_precio1") = Sub(f) DirectCast(f, GALBERIX.frmBuscar_items_venta_con_precio1).cmdAceptar.PerformClick()
             frm.EstablecerProveedorToolStripMenuItem.PerformClick()
             frm.BuscarToolStripButton.PerformClick()
-            Assert.Equal({"PRV-9"}, Celdas(frm.dg, "CODIGO_ITEM_PROVEEDOR"))
-            Assert.Equal({7D.ToString("#,###,##0.00##")}, Celdas(frm.dg, "STOCK_CALCULADO"))
+            Assert.Equal({"PRV-9"}, PointOfSaleTests.Celdas(frm.dg, "CODIGO_ITEM_PROVEEDOR"))
+            Assert.Equal({7D.ToString("#,###,##0.00##")}, PointOfSaleTests.Celdas(frm.dg, "STOCK_CALCULADO"))
             ' the search box filters on what the row gives to search
             frm.txtBuscar.Text = "COLITA"
             Assert.Equal(1, frm.dg.Rows.Count)
@@ -97,7 +81,7 @@ Public Class ItemsAndStockColumnsTests
         Using frm As New GALBERIX.frmBuscar_items_venta_con_precio()
             frm.PARAMETRO_CODIGO_LISTA_PRECIOS = 1
             frm.Show()
-            Assert.Equal({"COLITA"}, Celdas(frm.dg, "DESCRIPCION_MARCA"))
+            Assert.Equal({"COLITA"}, PointOfSaleTests.Celdas(frm.dg, "DESCRIPCION_MARCA"))
         End Using
     End Sub
 
@@ -106,9 +90,9 @@ Public Class ItemsAndStockColumnsTests
         ItemConStock()
         Using frm As New GALBERIX.frmListados_archivos_materia_prima()
             frm.Show()
-            Assert.Equal({oTIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(2)}, Celdas(frm.dg, "DESCRIPCION_TIPO_PORCENTAJE_IVA"))
-            Assert.Equal({Descripcion("TIPOS_CREDITO_FISCAL_IVA", 1)}, Celdas(frm.dg, "DESCRIPCION_TIPO_CREDITO_FISCAL_IVA"))
-            Assert.NotEqual("", Celdas(frm.dg, "DESCRIPCION_TIPO_CREDITO_FISCAL_IVA")(0))
+            Assert.Equal({oTIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(2)}, PointOfSaleTests.Celdas(frm.dg, "DESCRIPCION_TIPO_PORCENTAJE_IVA"))
+            Assert.Equal({PointOfSaleTests.Descripcion("TIPOS_CREDITO_FISCAL_IVA", 1)}, PointOfSaleTests.Celdas(frm.dg, "DESCRIPCION_TIPO_CREDITO_FISCAL_IVA"))
+            Assert.NotEqual("", PointOfSaleTests.Celdas(frm.dg, "DESCRIPCION_TIPO_CREDITO_FISCAL_IVA")(0))
         End Using
     End Sub
 
@@ -123,9 +107,9 @@ Public Class ItemsAndStockColumnsTests
         Using frm As New GALBERIX.frmArchivos_vendedores()
             frm.Show()
             Assert.True(frm.dgcF_alta.Visible)
-            Assert.Equal({mDB.USUARIO}, Celdas(frm.dg, "USUARIO"))
-            Assert.NotEqual("", Celdas(frm.dg, "F_ALTA")(0))
-            Assert.NotEqual("", Celdas(frm.dg, "F_MODI")(0))
+            Assert.Equal({mDB.USUARIO}, PointOfSaleTests.Celdas(frm.dg, "USUARIO"))
+            Assert.NotEqual("", PointOfSaleTests.Celdas(frm.dg, "F_ALTA")(0))
+            Assert.NotEqual("", PointOfSaleTests.Celdas(frm.dg, "F_MODI")(0))
         End Using
     End Sub
 
@@ -135,7 +119,7 @@ Public Class ItemsAndStockColumnsTests
         Dim observaciones As String() = Nothing
         cajero.Acciones("frmListados_movimientos_stock_por_item_familia") =
             Sub(f)
-                observaciones = Celdas(DirectCast(f, GALBERIX.frmListados_movimientos_stock_por_item_familia).dg3, "OBSERVACIONES")
+                observaciones = PointOfSaleTests.Celdas(DirectCast(f, GALBERIX.frmListados_movimientos_stock_por_item_familia).dg3, "OBSERVACIONES")
                 f.Close()
             End Sub
         Using frm As New GALBERIX.frmListados_movimientos_stock_asientos_por_item()

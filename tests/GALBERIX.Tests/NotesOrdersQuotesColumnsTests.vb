@@ -25,12 +25,6 @@ Public Class NotesOrdersQuotesColumnsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    Private Shared Sub Ejecutar(ParamArray ordenes() As String)
-        For Each orden In ordenes
-            PointOfSaleTests.Ejecutar(orden)
-        Next
-    End Sub
-
     ''' <summary>The description a code table gives to a code.</summary>
     Private Shared Function Tipo(tabla As String, codigo As Integer, Optional columna As String = "DESCRIPCION", Optional clave As String = "TIPO") As String
         Dim dt = PointOfSaleTests.Leer("SELECT " & columna & " FROM " & tabla & " WHERE " & clave & " = @P0", codigo)
@@ -46,7 +40,7 @@ Public Class NotesOrdersQuotesColumnsTests
 
     ''' <summary>Seller 7 ANA and invoice A 00003-00000045 of today (local 1, register 1) with line 1 of 5 GAS.</summary>
     Private Sub VendedorYFactura(Optional registro_presupuesto As String = "NULL")
-        Ejecutar("INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, ACTIVO) VALUES (@R, 7, 'ANA', 1)",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, ACTIVO) VALUES (@R, 7, 'ANA', 1)",
                  "INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, NOMBRE, IMPORTE_TOTAL, ANULADO, REGISTRO_PRESUPUESTO) " &
                  "VALUES (@R, 1, 1, " & hoy & ", 1, 'A', 3, 45, 12, 'MOLINO SA', 100, 0, " & registro_presupuesto & ")",
                  "INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, CANTIDAD_REMITIDO, CANTIDAD_ANULADO) " &
@@ -56,13 +50,13 @@ Public Class NotesOrdersQuotesColumnsTests
     <Fact>
     Public Sub Remitos_muestra_sus_hojas_y_las_descripciones_de_sus_codigos_y_su_listado_escribe_el_Excel()
         VendedorYFactura()
-        Ejecutar("INSERT INTO TABLA_TRANSPORTISTAS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 3, 'EXPRESO SUR')",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_TRANSPORTISTAS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 3, 'EXPRESO SUR')",
                  "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 2, 'DEPOSITO CENTRAL')",
                  "INSERT INTO TABLA_ESTABLECIMIENTOS (NUMERO, DESCRIPCION) VALUES (4, 'CHACRA NORTE')",
                  "INSERT INTO TABLA_UNIDADES_NEGOCIO (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 5, 'YERBA')")
         ' a note printed on two sheets: one row a sheet, both pointing at the first
         For Each hoja In {1, 2}
-            Ejecutar("INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, LETRA, NUMERO1, NUMERO2, TIPO_DESTINATARIO, NUMERO_CLIENTE, CONDICION_IVA, TIPO_DOCUMENTO, NOMBRE, " &
+            PointOfSaleTests.Ejecutar("INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, LETRA, NUMERO1, NUMERO2, TIPO_DESTINATARIO, NUMERO_CLIENTE, CONDICION_IVA, TIPO_DOCUMENTO, NOMBRE, " &
                      "CODIGO_PROVINCIA, NUMERO_TRANSPORTISTA, CONDICION_VENTA, NUMERO_VENDEDOR, TIPO_CONTROL_FACTURACION, NUMERO_ALMACEN, HOJA, REGISTRO_PRIMER_EJEMPLAR, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO, ANULADO) " &
                      "VALUES (@R, 1, " & hoja & ", 1, " & hoy & ", 'R', 2, " & 344 + hoja & ", 1, 12, 1, 1, 'MOLINO SA', 914, 3, 2, 7, 1, 2, " & hoja & ", 1, 5, 4, 0)",
                      "INSERT INTO VENTAS_REMITOS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_FACTURA, REGISTRO_FACTURA, RENGLON_FACTURA, CANTIDAD) VALUES (@R, 1, " & hoja & ", 1, 1, 1, 1, 5)")
@@ -122,7 +116,7 @@ Public Class NotesOrdersQuotesColumnsTests
     <Fact>
     Public Sub Pedidos_muestra_local_de_reparto_factura_reparto_y_descripciones()
         VendedorYFactura()
-        Ejecutar("INSERT INTO DM_TABLA_LOCALES_REPARTO (REGISTRO_CUIT, NUMERO_CLIENTE, NUMERO, DESCRIPCION) VALUES (@R, 12, 1, 'SUCURSAL CENTRO')",
+        PointOfSaleTests.Ejecutar("INSERT INTO DM_TABLA_LOCALES_REPARTO (REGISTRO_CUIT, NUMERO_CLIENTE, NUMERO, DESCRIPCION) VALUES (@R, 12, 1, 'SUCURSAL CENTRO')",
                  "INSERT INTO VENTAS_PEDIDOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, CONDICION_IVA, TIPO_DOCUMENTO, NOMBRE, CODIGO_PROVINCIA, CONDICION_VENTA, " &
                  "IMPORTE_TOTAL, NUMERO_VENDEDOR, MAIL, FECHA_MAIL, NUMERO_LOCAL_REPARTO, ANULADO) VALUES (@R, 1, 1, " & hoy & ", 9, 1, 12, 1, 1, 'MOLINO SA', 914, 2, 100, 7, 'compras@molino.com', '20260310', 1, 0)",
                  "INSERT INTO VENTAS_FACTURAS_PEDIDOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_PEDIDO, REGISTRO_PEDIDO, RENGLON_PEDIDO, CANTIDAD) VALUES (@R, 1, 1, 1, 1, 1, 1, 5)",
@@ -153,7 +147,7 @@ Public Class NotesOrdersQuotesColumnsTests
     Public Sub Presupuestos_muestra_su_factura_y_descripciones_y_facturacion_de_presupuestos_los_pendientes()
         VendedorYFactura(registro_presupuesto:="1")
         For Each registro In {1, 2}
-            Ejecutar("INSERT INTO VENTAS_PRESUPUESTOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, CONDICION_IVA, TIPO_DOCUMENTO, NOMBRE, CODIGO_PROVINCIA, CONDICION_VENTA, " &
+            PointOfSaleTests.Ejecutar("INSERT INTO VENTAS_PRESUPUESTOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, CONDICION_IVA, TIPO_DOCUMENTO, NOMBRE, CODIGO_PROVINCIA, CONDICION_VENTA, " &
                      "IMPORTE_TOTAL, NUMERO_VENDEDOR, FECHA_MAIL, ANULADO) VALUES (@R, 1, " & registro & ", " & hoy & ", 9, " & registro & ", 12, 1, 1, 'MOLINO SA', 914, 2, 100, 7, '20260310', 0)")
         Next
         Using frm As New GALBERIX.frmMovimientos_ventas_presupuestos()
@@ -214,7 +208,7 @@ Public Class NotesOrdersQuotesColumnsTests
         End Using
 
         ' the note saved with that line linked to the invoice's line, opened as Rectificar imputación opens it
-        Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, ITEM_VENTA, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 7, 'UN', 1, 1)",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, ITEM_VENTA, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 7, 'UN', 1, 1)",
                  "INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_REMITO, FECHA, LETRA, NUMERO1, NUMERO2, TIPO_DESTINATARIO, NUMERO_CLIENTE, NOMBRE, ANULADO) VALUES (@R, 1, 1, 1, " & hoy & ", 'R', 2, 345, 1, 12, 'MOLINO SA', 0)",
                  "INSERT INTO VENTAS_REMITOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD, CANTIDAD_FACTURADO, CANTIDAD_RECHAZADO, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA) VALUES (@R, 1, 1, 1, 'GAS', 'GASEOSA', 5, 5, 0, 7, 'UN')",
                  "INSERT INTO VENTAS_REMITOS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_FACTURA, REGISTRO_FACTURA, RENGLON_FACTURA, CANTIDAD) VALUES (@R, 1, 1, 1, 1, 1, 1, 5)")

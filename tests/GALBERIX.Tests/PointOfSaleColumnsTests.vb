@@ -26,23 +26,11 @@ Public Class PointOfSaleColumnsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    Private Shared Sub Ejecutar(ParamArray ordenes() As String)
-        For Each orden In ordenes
-            PointOfSaleTests.Ejecutar(orden)
-        Next
-    End Sub
-
-    ''' <summary>What the grid shows, row by row, in the column bound to columna.</summary>
-    Private Shared Function Celdas(dg As DataGridView, columna As String) As String()
-        Dim c = dg.Columns.Cast(Of DataGridViewColumn)().Single(Function(x) x.DataPropertyName = columna)
-        Return dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) If(r.Cells(c.Index).FormattedValue, "").ToString()).ToArray()
-    End Function
-
     <Fact>
     Public Sub Recuperar_CAE_y_tique_fiscal_muestran_las_descripciones_de_lo_encolado()
-        Ejecutar("INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, ACTIVO) VALUES (@R, 7, 'ANA', 1)")
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, ACTIVO) VALUES (@R, 7, 'ANA', 1)")
         For Each forma In {TiposFormaEmisionFacturaENUM.ELECTRONICA, TiposFormaEmisionFacturaENUM.Factura_impresa_RG_1415}
-            Ejecutar("INSERT INTO COLA_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, CONDICION_IVA, TIPO_DOCUMENTO, " &
+            PointOfSaleTests.Ejecutar("INSERT INTO COLA_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, CONDICION_IVA, TIPO_DOCUMENTO, " &
                      "NUMERO_DOCUMENTO, NOMBRE, CODIGO_PROVINCIA, CONDICION_VENTA, TIPO_CONCEPTO_FE, IMPORTE_TASA_FORESTAL, IMPORTE_TOTAL, NUMERO_VENDEDOR, BORRADO, FLAG_ARCHIVAR, ESTADO) " &
                      "VALUES (@R, 1, " & CInt(forma) & ", " & CInt(forma) & ", '20260305', 1, 'A', 3, 11, 10, 1, 1, '20123456786', 'CLIENTE 10', 914, 1, 1, 12.5, 1000, 7, 0, 1, " & CInt(TiposEstadoColaENUM.ORIGINAL) & ")")
         Next
@@ -56,7 +44,7 @@ Public Class PointOfSaleColumnsTests
                 frm.Show()
                 Dim dg = DirectCast(frm.Controls.Find("dg", True).Single(), DataGridView)
                 Assert.Equal(esperado, {"DESCRIPCION_TIPO_ESTADO_COLA", "DESCRIPCION_TIPO_DOCUMENTO", "DESCRIPCION_CONDICION_IVA", "DESCRIPCION_CONDICION_VENTA", "NOMBRE_PROVINCIA",
-                                        "DESCRIPCION_TIPO_CONCEPTO_FE", "NOMBRE_VENDEDOR"}.Select(Function(c) Celdas(dg, c).Single()).ToArray())
+                                        "DESCRIPCION_TIPO_CONCEPTO_FE", "NOMBRE_VENDEDOR"}.Select(Function(c) PointOfSaleTests.Celdas(dg, c).Single()).ToArray())
                 Assert.Equal(12.5D, CDec(dg.Rows(0).Cells(dg.Columns.Cast(Of DataGridViewColumn)().Single(Function(x) x.DataPropertyName = "MONTO_TASA_FORESTAL").Index).Value))
             End Using
         Next
@@ -71,7 +59,7 @@ Public Class PointOfSaleColumnsTests
     Public Sub Cierres_Z_marcan_el_error_de_IVA_y_ventas_canceladas_su_modificacion()
         Dim hoy = "'" & Date.Today.ToString("yyyyMMdd") & "'"
         ' the printer's IVA against the vouchers': equal, off by 5 on invoices, off by 5 on credit notes (stored negative in _S)
-        Ejecutar("INSERT INTO PUNTOS_VENTAS_CIERRES_Z (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, IMPORTE_TOTAL_FACTURADO_DF, IMPORTE_TOTAL_IVA_DF, IMPORTE_TOTAL_IVA_DF_S, IMPORTE_TOTAL_IVA_NC, IMPORTE_TOTAL_IVA_NC_S) " &
+        PointOfSaleTests.Ejecutar("INSERT INTO PUNTOS_VENTAS_CIERRES_Z (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, IMPORTE_TOTAL_FACTURADO_DF, IMPORTE_TOTAL_IVA_DF, IMPORTE_TOTAL_IVA_DF_S, IMPORTE_TOTAL_IVA_NC, IMPORTE_TOTAL_IVA_NC_S) " &
                  "VALUES (@R, 1, 1, " & hoy & ", 3, 1, 121, 21, 21, 2, -2)",
                  "INSERT INTO PUNTOS_VENTAS_CIERRES_Z (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, IMPORTE_TOTAL_FACTURADO_DF, IMPORTE_TOTAL_IVA_DF, IMPORTE_TOTAL_IVA_DF_S, IMPORTE_TOTAL_IVA_NC, IMPORTE_TOTAL_IVA_NC_S) " &
                  "VALUES (@R, 1, 2, " & hoy & ", 3, 2, 121, 21, 16, 0, 0)",
@@ -99,7 +87,7 @@ Public Class PointOfSaleColumnsTests
 
     <Fact>
     Public Sub Puntos_de_venta_y_locales_muestran_sus_descripciones_y_la_ultima_transmision()
-        Ejecutar("INSERT INTO TABLA_CENTROS_COSTO (REGISTRO, REGISTRO_CUIT, CODIGO, DESCRIPCION, IMPUTABLE, TIPO) VALUES (41, @R, '01', 'ADMINISTRACION', 1, 0)",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CENTROS_COSTO (REGISTRO, REGISTRO_CUIT, CODIGO, DESCRIPCION, IMPUTABLE, TIPO) VALUES (41, @R, '01', 'ADMINISTRACION', 1, 0)",
                  "INSERT INTO TABLA_UNIDADES_NEGOCIO (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 2, 'MAYORISTA')",
                  "INSERT INTO TABLA_ESTABLECIMIENTOS (NUMERO, DESCRIPCION) VALUES (3, 'DEPOSITO CENTRAL')",
                  "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, TIPO_FORMA_EMISION_FACTURA, REGISTRO_CENTRO_COSTO, NUMERO_UNIDAD_NEGOCIO, NUMERO_LOCAL, NUMERO_ESTABLECIMIENTO) VALUES (@R, 5, " &
@@ -108,7 +96,7 @@ Public Class PointOfSaleColumnsTests
         Using frm As New GALBERIX.frmArchivos_parametros_puntos_venta()
             frm.Show()
             Assert.Equal({oTIPOS_FORMA_EMISION_FACTURAS.SELECT_DESCRIPCION(TiposFormaEmisionFacturaENUM.ELECTRONICA), "ADMINISTRACION", "MAYORISTA", "DEPOSITO CENTRAL"},
-                         {"DESCRIPCION_TIPO_FORMA_EMISION", "DESCRIPCION_CENTRO_COSTO", "DESCRIPCION_UNIDAD_NEGOCIO", "DESCRIPCION_ESTABLECIMIENTO"}.Select(Function(c) Celdas(frm.dg, c).Single()).ToArray())
+                         {"DESCRIPCION_TIPO_FORMA_EMISION", "DESCRIPCION_CENTRO_COSTO", "DESCRIPCION_UNIDAD_NEGOCIO", "DESCRIPCION_ESTABLECIMIENTO"}.Select(Function(c) PointOfSaleTests.Celdas(frm.dg, c).Single()).ToArray())
         End Using
         Using frm As New GALBERIX.frmArchivos_parametros_locales()
             frm.Show()
@@ -128,7 +116,7 @@ Public Class PointOfSaleColumnsTests
                 trs.Commit()
             End Using
         End Using
-        Ejecutar("INSERT INTO TABLA_IMPUESTOS_VENTAS (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_IMPUESTO) VALUES (@R, 1, 'PERCEPCION IIBB MISIONES', 1)",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_IMPUESTOS_VENTAS (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_IMPUESTO) VALUES (@R, 1, 'PERCEPCION IIBB MISIONES', 1)",
                  "INSERT INTO TABLA_CLIENTES_EXCLUSION_IMPUESTOS (REGISTRO_CUIT, NUMERO, CODIGO_IMPUESTO) VALUES (@R, 10, 1)")
         ' Archivos > Clientes > Modificar, as frmArchivos_clientes opens it for the chosen client
         Using frm As New GALBERIX.frmArchivos_clientes_grabar()
@@ -136,7 +124,7 @@ Public Class PointOfSaleColumnsTests
             frm.txtNumero.Text = "10"
             frm.txtNumero.Enabled = False
             frm.Show()
-            Assert.Equal({"PERCEPCION IIBB MISIONES"}, Celdas(frm.dgImpuestos, "DESCRIPCION"))
+            Assert.Equal({"PERCEPCION IIBB MISIONES"}, PointOfSaleTests.Celdas(frm.dgImpuestos, "DESCRIPCION"))
             Assert.Equal(True, frm.dgImpuestos.Rows(0).Cells(0).FormattedValue)
             Assert.Empty(cajero.Mensajes)
         End Using
@@ -159,7 +147,7 @@ Public Class PointOfSaleColumnsTests
             frm.PARAMETRO_TIPO = "FACTURA_A"
             frm.Show()
             frm.NuevaFormulaTotal1ToolStripButton3.PerformClick()
-            Assert.Equal({"1"}, Celdas(frm.dgTotales1, "LUGAR TITULO"))
+            Assert.Equal({"1"}, PointOfSaleTests.Celdas(frm.dgTotales1, "LUGAR TITULO"))
         End Using
     End Sub
 End Class

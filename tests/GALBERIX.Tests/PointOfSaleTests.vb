@@ -59,15 +59,32 @@ Public Class PointOfSaleTests
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
-    Friend Shared Sub Ejecutar(sql As String)
+    Friend Shared Sub Ejecutar(ParamArray ordenes() As String)
         Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
-            Using cmd As New SqlCommand(sql, cn)
-                cmd.Parameters.AddWithValue("@R", mDB.REGISTRO_CUIT)
-                cmd.ExecuteNonQuery()
-            End Using
+            For Each orden In ordenes
+                Using cmd As New SqlCommand(orden, cn)
+                    cmd.Parameters.AddWithValue("@R", mDB.REGISTRO_CUIT)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
         End Using
     End Sub
+
+    ''' <summary>What the grid shows in that column, a row each.</summary>
+    Friend Shared Function Celdas(dg As DataGridView, columna As DataGridViewColumn) As String()
+        Return dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) If(r.Cells(columna.Index).FormattedValue, "").ToString()).ToArray()
+    End Function
+
+    ''' <summary>What the grid shows in the column bound to propiedad, a row each.</summary>
+    Friend Shared Function Celdas(dg As DataGridView, propiedad As String) As String()
+        Return Celdas(dg, dg.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.DataPropertyName = propiedad))
+    End Function
+
+    ''' <summary>The description a code table gives to a code.</summary>
+    Friend Shared Function Descripcion(tabla As String, tipo As Integer) As String
+        Return Leer("SELECT DESCRIPCION FROM " & tabla & " WHERE TIPO = @P0", tipo).Rows(0)(0).ToString()
+    End Function
 
     Friend Shared Function Leer(sql As String, ParamArray valores() As Object) As DataTable
         Dim dt As New DataTable

@@ -24,26 +24,12 @@ Public Class PurchasesColumnsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    Private Shared Sub Ejecutar(ParamArray ordenes() As String)
-        For Each orden In ordenes
-            PointOfSaleTests.Ejecutar(orden)
-        Next
-    End Sub
-
-    Private Shared Function Celdas(dg As DataGridView, columna As DataGridViewColumn) As String()
-        Return dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) If(r.Cells(columna.Index).FormattedValue, "").ToString()).ToArray()
-    End Function
-
-    Private Shared Function Descripcion(tabla As String, tipo As Integer) As String
-        Return PointOfSaleTests.Leer("SELECT DESCRIPCION FROM " & tabla & " WHERE TIPO = @P0", tipo).Rows(0)(0).ToString()
-    End Function
-
     ''' <summary>
     ''' Supplier 20's invoice A 0001-00000045 of today from Misiones, on current account, to
     ''' warehouse 1, for 2000 kg of green leaf (HV) on weighbridge ticket 3-77, paid by payment order 2-15 of today.
     ''' </summary>
     Private Shared Sub FacturaPagadaConTique()
-        Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO) VALUES (@R, 20, 'PROVEEDOR 20', 1, 80, '30712345671')",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO) VALUES (@R, 20, 'PROVEEDOR 20', 1, 80, '30712345671')",
                  "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'DEPOSITO CENTRAL')",
                  "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, TIPO_FORMA_EMISION, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NOMBRE, CODIGO_JURISDICCION, CONDICION_VENTA, " &
                  "IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_IVA_COMPUTABLE, IMPORTE_TOTAL, IMPORTE_PAGADO, DESCRIPCION, TIPO_CONTROL_ENTREGA, NUMERO_ALMACEN, F_ALTA) " &
@@ -61,16 +47,16 @@ Public Class PurchasesColumnsTests
         FacturaPagadaConTique()
         Using frm As New GALBERIX.frmMovimientos_compras_facturas()
             frm.Show()
-            Assert.Equal({"PROVEEDOR 20"}, Celdas(frm.dg, frm.dgcNombre))
-            Assert.Equal({Descripcion("TIPOS_CONDICION_IVA_EMPRESA", 1)}, Celdas(frm.dg, frm.dgcTipo_condicion_iva))
-            Assert.Equal({Descripcion("TIPOS_CONDICION_VENTA", 2)}, Celdas(frm.dg, frm.dgcCondicion_venta))
-            Assert.Equal({"MISIONES"}, Celdas(frm.dg, frm.dgcNombre_provincia))
-            Assert.Equal({Descripcion("TIPOS_FORMA_EMISION_FACTURA_COMPRA", 1)}, Celdas(frm.dg, frm.Column2))
-            Assert.Equal({"X 0000200000015"}, Celdas(frm.dg, frm.Column4))
-            Assert.Equal({Date.Today.ToShortDateString()}, Celdas(frm.dg, frm.Column9))
-            Assert.Equal({"00003-00000077"}, Celdas(frm.dg, frm.Column23))
-            Assert.Equal({Descripcion("TIPOS_CONTROL_ENTREGA_FACTURA_COMPRA", 2)}, Celdas(frm.dg, frm.Column5))
-            Assert.Equal({"DEPOSITO CENTRAL"}, Celdas(frm.dg, frm.Column25))
+            Assert.Equal({"PROVEEDOR 20"}, PointOfSaleTests.Celdas(frm.dg, frm.dgcNombre))
+            Assert.Equal({PointOfSaleTests.Descripcion("TIPOS_CONDICION_IVA_EMPRESA", 1)}, PointOfSaleTests.Celdas(frm.dg, frm.dgcTipo_condicion_iva))
+            Assert.Equal({PointOfSaleTests.Descripcion("TIPOS_CONDICION_VENTA", 2)}, PointOfSaleTests.Celdas(frm.dg, frm.dgcCondicion_venta))
+            Assert.Equal({"MISIONES"}, PointOfSaleTests.Celdas(frm.dg, frm.dgcNombre_provincia))
+            Assert.Equal({PointOfSaleTests.Descripcion("TIPOS_FORMA_EMISION_FACTURA_COMPRA", 1)}, PointOfSaleTests.Celdas(frm.dg, frm.Column2))
+            Assert.Equal({"X 0000200000015"}, PointOfSaleTests.Celdas(frm.dg, frm.Column4))
+            Assert.Equal({Date.Today.ToShortDateString()}, PointOfSaleTests.Celdas(frm.dg, frm.Column9))
+            Assert.Equal({"00003-00000077"}, PointOfSaleTests.Celdas(frm.dg, frm.Column23))
+            Assert.Equal({PointOfSaleTests.Descripcion("TIPOS_CONTROL_ENTREGA_FACTURA_COMPRA", 2)}, PointOfSaleTests.Celdas(frm.dg, frm.Column5))
+            Assert.Equal({"DEPOSITO CENTRAL"}, PointOfSaleTests.Celdas(frm.dg, frm.Column25))
         End Using
         Assert.Empty(cajero.Mensajes)
     End Sub
@@ -78,13 +64,13 @@ Public Class PurchasesColumnsTests
     <Fact>
     Public Sub Imputacion_de_tiques_muestra_los_renglones_y_las_observaciones_de_los_tiques_libres()
         FacturaPagadaConTique()
-        Ejecutar("INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, CODIGO_MATERIA_PRIMA, PESO_NETO2, IMPORTE_TOTAL, OBSERVACIONES, ANULADO) " &
+        PointOfSaleTests.Ejecutar("INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, CODIGO_MATERIA_PRIMA, PESO_NETO2, IMPORTE_TOTAL, OBSERVACIONES, ANULADO) " &
                  "VALUES (@R, 2, CAST(GETDATE() AS DATE), 3, 78, " & CInt(TipoProductor.PRODUCTOR) & ", 20, 'HV', 500, 25, 'HOJA MOJADA', 0)")
         Dim renglones As String() = Nothing, observaciones As String() = Nothing
         cajero.Acciones("frmMovimientos_compras_facturas_imputacion_tiques_bascula") =
             Sub(f)
                 Dim imputacion = CType(f, GALBERIX.frmMovimientos_compras_facturas_imputacion_tiques_bascula)
-                renglones = {imputacion.dgcRenglon, imputacion.dgcCodigo, imputacion.dgcDescripcion, imputacion.dgcDescripcion_tipo_unidad_medida}.Select(Function(c) Celdas(imputacion.dgITEMS, c)(0)).ToArray()
+                renglones = {imputacion.dgcRenglon, imputacion.dgcCodigo, imputacion.dgcDescripcion, imputacion.dgcDescripcion_tipo_unidad_medida}.Select(Function(c) PointOfSaleTests.Celdas(imputacion.dgITEMS, c)(0)).ToArray()
                 imputacion.dgITEMS.CurrentCell = imputacion.dgITEMS.Rows(0).Cells(imputacion.dgcCodigo.Index)
                 imputacion.AgregarTodosToolStripButton.PerformClick()
                 f.Close()
@@ -92,7 +78,7 @@ Public Class PurchasesColumnsTests
         cajero.Acciones("frmMovimientos_compras_facturas_imputacion_tiques_bascula_seleccion") =
             Sub(f)
                 Dim seleccion = CType(f, GALBERIX.frmMovimientos_compras_facturas_imputacion_tiques_bascula_seleccion)
-                observaciones = Celdas(seleccion.dg, seleccion.Column17)
+                observaciones = PointOfSaleTests.Celdas(seleccion.dg, seleccion.Column17)
                 f.Close()
             End Sub
         Using frm As New GALBERIX.frmMovimientos_compras_facturas()

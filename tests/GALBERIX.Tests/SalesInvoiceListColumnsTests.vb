@@ -24,12 +24,6 @@ Public Class SalesInvoiceListColumnsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    Private Shared Sub Ejecutar(ParamArray ordenes() As String)
-        For Each orden In ordenes
-            PointOfSaleTests.Ejecutar(orden)
-        Next
-    End Sub
-
     ''' <summary>
     ''' The tables oVENTAS_FACTURAS.SQL reads for the invoice list's columns, for the tests that build
     ''' their database table by table; con_vinculos, also the VAT rates, the voucher's links and the receipts.
@@ -63,7 +57,7 @@ Public Class SalesInvoiceListColumnsTests
                                     importe_gravado:=300D, importe_iva:=63D, importe_total:=363D, importe_pagado:=100D, numero_vendedor:=7, numero_caja:=1, numero_almacen:=1,
                                     tipo_moneda:=CInt(mTiposGeneral.TiposMonedaENUM.PESOS), cotizacion_moneda:=1D, version:="test")
             trs.Commit()
-            Ejecutar("INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD, PRECIO_NETO, PRECIO_COMPRA, TIPO_PORCENTAJE_IVA, IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_TOTAL) " &
+            PointOfSaleTests.Ejecutar("INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD, PRECIO_NETO, PRECIO_COMPRA, TIPO_PORCENTAJE_IVA, IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_TOTAL) " &
                      "VALUES (@R, 1, " & registro & ", 1, 'GAS', 'GASEOSA', 1, 300, 0, 2, 300, 63, 363)")
             Return registro
         End Using
@@ -72,7 +66,7 @@ Public Class SalesInvoiceListColumnsTests
     <Fact>
     Public Sub Facturacion_muestra_descripciones_importes_por_alicuota_y_comprobantes_vinculados()
         Dim registro = Factura()
-        Ejecutar("INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, ACTIVO) VALUES (@R, 7, 'ANA', 1)",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_VENDEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, ACTIVO) VALUES (@R, 7, 'ANA', 1)",
                  "INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
                  "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'DEPOSITO CENTRAL')",
                  "INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, LETRA, NUMERO1, NUMERO2) VALUES (@R, 1, 4, 'R', 2, 45)",
@@ -109,7 +103,7 @@ Public Class SalesInvoiceListColumnsTests
 
     <Fact>
     Public Sub Facturas_por_lista_muestra_las_descripciones_de_sus_codigos()
-        Ejecutar("INSERT INTO BORRADOR_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, HOJA, FECHA, TIPO_COMPROBANTE, NUMERO1, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, CODIGO_PROVINCIA, CONDICION_VENTA, IMPORTE_TOTAL) " &
+        PointOfSaleTests.Ejecutar("INSERT INTO BORRADOR_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, HOJA, FECHA, TIPO_COMPROBANTE, NUMERO1, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, CODIGO_PROVINCIA, CONDICION_VENTA, IMPORTE_TOTAL) " &
                  "VALUES (@R, 1, 1, 1, CAST(GETDATE() AS DATE), 6, 2, 'CLIENTE 10', 5, 99, 914, 1, 100)")
         Using frm As New GALBERIX.frmMovimientos_ventas_facturas_listas()
             frm.Show()
@@ -124,7 +118,7 @@ Public Class SalesInvoiceListColumnsTests
     <Fact>
     Public Sub Costos_de_venta_muestra_punto_de_venta_y_cliente_y_marca_la_linea_sin_costo()
         Factura()
-        Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, ITEM_VENTA, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 'UN', 1, 1)")
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, ITEM_VENTA, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 'UN', 1, 1)")
         Using frm As New GALBERIX.frmMovimientos_costos_actaulizar_costo_ventas()
             frm.Show()
             Assert.Equal(1, frm.dg.Rows.Count)

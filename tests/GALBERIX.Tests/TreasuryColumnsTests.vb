@@ -26,12 +26,6 @@ Public Class TreasuryColumnsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    Private Shared Sub Ejecutar(ParamArray ordenes() As String)
-        For Each orden In ordenes
-            PointOfSaleTests.Ejecutar(orden)
-        Next
-    End Sub
-
     Private Shared Sub EnTransaccion(accion As Action(Of SqlTransaction))
         Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
@@ -41,10 +35,6 @@ Public Class TreasuryColumnsTests
         End Using
     End Sub
 
-    Private Shared Function Celdas(dg As DataGridView, columna As DataGridViewColumn) As String()
-        Return dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) If(r.Cells(columna.Index).FormattedValue, "").ToString()).ToArray()
-    End Function
-
     ''' <summary>
     ''' Movimientos > Tesorería > Recibos: today's receipt shows its cash box, business unit, account,
     ''' commission supplier and what is left of its advance; Modificar shows the observations of the
@@ -52,7 +42,7 @@ Public Class TreasuryColumnsTests
     ''' </summary>
     <Fact>
     Public Sub Recibos_muestra_caja_unidad_cuenta_comisionista_y_saldo_y_al_modificarlo_las_observaciones_del_vale()
-        Ejecutar("INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA CENTRAL', 1, 1)",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA CENTRAL', 1, 1)",
                  "INSERT INTO TABLA_UNIDADES_NEGOCIO (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'CASA CENTRAL')",
                  "INSERT INTO TABLA_CUENTAS_CONTABLES (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, '1.1.01', 'DEUDORES POR VENTAS')",
                  "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO) VALUES (@R, 20, 'COMISIONISTA SRL', 1, 80, '30712345671')",
@@ -69,16 +59,16 @@ Public Class TreasuryColumnsTests
         cajero.Acciones("frmMovimientos_recibos_grabar") =
             Sub(f)
                 Dim r = CType(f, GALBERIX.frmMovimientos_recibos_grabar)
-                observaciones = Celdas(r.dgVALES_COMPRA, r.DataGridViewTextBoxColumn15)
+                observaciones = PointOfSaleTests.Celdas(r.dgVALES_COMPRA, r.DataGridViewTextBoxColumn15)
                 r.cmdCancelar.PerformClick()
             End Sub
         Using lista As New GALBERIX.frmMovimientos_recibos()
             lista.Show()
-            Assert.Equal({"CAJA CENTRAL"}, Celdas(lista.dg, lista.Column9))
-            Assert.Equal({"CASA CENTRAL"}, Celdas(lista.dg, lista.Column11))
-            Assert.Equal({"DEUDORES POR VENTAS"}, Celdas(lista.dg, lista.Column23))
-            Assert.Equal({"COMISIONISTA SRL"}, Celdas(lista.dg, lista.Column8))
-            Assert.Equal(300D, Decimal.Parse(Celdas(lista.dg, lista.Column6)(0)))
+            Assert.Equal({"CAJA CENTRAL"}, PointOfSaleTests.Celdas(lista.dg, lista.Column9))
+            Assert.Equal({"CASA CENTRAL"}, PointOfSaleTests.Celdas(lista.dg, lista.Column11))
+            Assert.Equal({"DEUDORES POR VENTAS"}, PointOfSaleTests.Celdas(lista.dg, lista.Column23))
+            Assert.Equal({"COMISIONISTA SRL"}, PointOfSaleTests.Celdas(lista.dg, lista.Column8))
+            Assert.Equal(300D, Decimal.Parse(PointOfSaleTests.Celdas(lista.dg, lista.Column6)(0)))
             lista.dg.CurrentCell = lista.dg.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
             lista.ModificarToolStripButton.PerformClick()
         End Using
@@ -93,27 +83,27 @@ Public Class TreasuryColumnsTests
         Dim concepto = PointOfSaleTests.Leer("SELECT DESCRIPCION FROM TIPOS_FORMA_EMISION_ORDEN_PAGO WHERE TIPO = @P0", CInt(TiposFormaEmisionOrdenPagoENUM.EMISION_OFF_LINE)).Rows(0)(0).ToString
         Using lista As New GALBERIX.frmMovimientos_ordenes_pago()
             lista.Show()
-            Assert.Equal({concepto}, Celdas(lista.dg, lista.Column1))
-            Assert.Equal({"1.2.3"}, Celdas(lista.dg, lista.Column6))
+            Assert.Equal({concepto}, PointOfSaleTests.Celdas(lista.dg, lista.Column1))
+            Assert.Equal({"1.2.3"}, PointOfSaleTests.Celdas(lista.dg, lista.Column6))
         End Using
     End Sub
 
     ''' <summary>Movimientos > Tesorería > Cierre de caja: a closing of the box shows the box's description and when it was made.</summary>
     <Fact>
     Public Sub Cierre_de_caja_muestra_la_descripcion_de_la_caja_y_el_alta_del_cierre()
-        Ejecutar("INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA CENTRAL', 1, 1)")
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA CENTRAL', 1, 1)")
         EnTransaccion(Sub(trs) oCIERRES_CAJA.INSERT(trs, 1, 1, 1, Date.Now))
         Using frm As New GALBERIX.frmMovimientos_tesoreria_cierres_caja1()
             frm.Show()
-            Assert.Equal({"CAJA CENTRAL"}, Celdas(frm.dg2, frm.Column1))
-            Assert.Equal(Date.Today, Date.Parse(Celdas(frm.dg2, frm.dgcF_alta)(0)).Date)
+            Assert.Equal({"CAJA CENTRAL"}, PointOfSaleTests.Celdas(frm.dg2, frm.Column1))
+            Assert.Equal(Date.Today, Date.Parse(PointOfSaleTests.Celdas(frm.dg2, frm.dgcF_alta)(0)).Date)
         End Using
     End Sub
 
     ''' <summary>Listados > IIBB > Facturación: a ticket that covers numbers 1 to 5 shows the last one under HASTA.</summary>
     <Fact>
     Public Sub DDJJ_IIBB_facturacion_muestra_hasta_que_numero_cubre_el_comprobante()
-        Ejecutar("INSERT INTO TABLA_ACTIVIDADES (REGISTRO_CUIT, CODIGO, DESCRIPCION, PORCENTAJE_IIBB_INSCRIPTO, PORCENTAJE_IIBB_CF) VALUES (@R, '4711', 'ALMACEN', 3, 3.5)",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ACTIVIDADES (REGISTRO_CUIT, CODIGO, DESCRIPCION, PORCENTAJE_IIBB_INSCRIPTO, PORCENTAJE_IIBB_CF) VALUES (@R, '4711', 'ALMACEN', 3, 3.5)",
                  "INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NUMERO2_HASTA, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, CONDICION_VENTA, TIPO_INTERNO, IMPORTE_TOTAL, ANULADO) " &
                  "VALUES (@R, 1, 1, '20260310', 6, 'B', 9, 1, 5, 'CONSUMIDOR FINAL', 5, 99, 1, 1, 1000, 0)",
                  "INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CODIGO_ACTIVIDAD, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO) VALUES (@R, 1, 1, 1, 'GAS', 'GASEOSA', '4711', 1000, 0, 0)")
@@ -121,7 +111,7 @@ Public Class TreasuryColumnsTests
             frm.PARAMETRO_ANIO = 2026
             frm.PARAMETRO_MES = 3
             frm.Show()
-            Assert.Equal({"00000005"}, Celdas(frm.dg2, frm.Column5))
+            Assert.Equal({"00000005"}, PointOfSaleTests.Celdas(frm.dg2, frm.Column5))
         End Using
         Assert.Empty(cajero.Mensajes)
     End Sub
