@@ -104,7 +104,7 @@ Public Class frmArchivos_ventas_actualizacion_precios
                 row("PORCENTAJE_UTILIDADES") = Format(CDec(row("PORCENTAJE_UTILIDADES")), "###,###,##0.00")
                 row("PORCENTAJE_DIFERENCIAL") = Format(CDec(row("PORCENTAJE_DIFERENCIAL")), "###,###,##0.00")
 
-                If row("PORCENTAJE_MARGEN").ToString <> "" Then
+                If row("PORCENTAJE_MARGEN").ToString <> "" AndAlso row("PORCENTAJE_MARGEN").ToString <> "ERR!" Then
                     row("PORCENTAJE_MARGEN") = Format(CDec(row("PORCENTAJE_MARGEN")), "###,###,##0.00")
                 End If
 

@@ -562,12 +562,13 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
             ' The file name is fixed, so each send rewrites the same file in the application data
             ' folder.
             archivo_pdf = CONST_CARPETA_APPLICATION_DATA & "\RESUMEN DE CUENTA.PDF"
+            archivos_adjuntos = {archivo_pdf}
 
             Me.Cursor = Cursors.WaitCursor
             ProcesandoToolStripStatusLabel.Text = "Preparando adjuntos ..."
             StatusStrip1.Refresh()
             ' An empty address stops the send here, before any PDF is written.
-            cuenta_mail_hasta = oTABLA_CUITS.SELECT_MAIL_ESTUDIO_CONTABLE(REGISTRO_CUIT)
+            cuenta_mail_hasta = oTABLA_CLIENTES.SELECT_MAIL(numero_cliente)
             cuenta_mail_asunto = "RESUMEN DE CUENTA " & oTABLA_CLIENTES.SELECT_NOMBRE(numero_cliente)
             cuenta_mail_cuerpo = "Buenos días, " & vbNewLine & vbNewLine & "Adjunto RESUMEN DE CUENTA " & oTABLA_CLIENTES.SELECT_NOMBRE(numero_cliente) & vbNewLine & "Atte" & vbNewLine & vbNewLine & "Enviado automáticamente desde Nimbo Sistemas Gestión Total (GT)" & vbNewLine
 

@@ -559,7 +559,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_C
         With frmMovimientos_ventas_facturas_items_C
             .PARAMETRO_TIPO_FORMA_EMISION = TiposFormaEmisionFacturaENUM.Electronica_a_consumidores_finales_con_monotributo_sin_item_stock
             .PARAMETRO_NUMERO_CLIENTE = Numero_cliente
-            .PARAMETRO_CODIGO_LISTA_PRECIOS = Int32.MinValue
+            .PARAMETRO_CODIGO_LISTA_PRECIOS = Me.PARAMETRO_CODIGO_LISTA_PRECIOS
             .PARAMETRO_PERFIL_VENTA = Int32.MinValue
             .ShowDialog()
             If Not .CANCELADO Then
@@ -633,7 +633,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_C
                 .PARAMETRO_TIPO_FORMA_EMISION = TiposFormaEmisionFacturaENUM.Electronica_a_consumidores_finales_con_monotributo_sin_item_stock
                 .PARAMETRO_PERFIL_VENTA = Int32.MinValue
                 .PARAMETRO_NUMERO_CLIENTE = Numero_cliente
-                .PARAMETRO_CODIGO_LISTA_PRECIOS = Int32.MinValue
+                .PARAMETRO_CODIGO_LISTA_PRECIOS = Me.PARAMETRO_CODIGO_LISTA_PRECIOS
                 ' The code and the item search are locked, so an edited line keeps its item code.
                 .txtCodigo.Enabled = False
                 .cmdBuscar_item_venta.Enabled = False
