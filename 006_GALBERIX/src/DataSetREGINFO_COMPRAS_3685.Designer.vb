@@ -274,7 +274,7 @@ Partial Public Class DataSetREGINFO_COMPRAS_3685
             MyBase.Columns.Add(Me.columnIMPUESTO_LIQUIDADO)
             Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
-            Me.columnNUMERO_DOCUMENTO_VENDEDOR = New Global.System.Data.DataColumn("NUMERO_DOCUMENTO_VENDEDOR", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_DOCUMENTO_VENDEDOR = New Global.System.Data.DataColumn("NUMERO_DOCUMENTO_VENDEDOR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_DOCUMENTO_VENDEDOR)
             Me.columnPUNTO_VENTA = New Global.System.Data.DataColumn("PUNTO_VENTA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPUNTO_VENTA)
@@ -381,15 +381,15 @@ Partial Public Class DataSetREGINFO_COMPRAS_3685
             End Set
         End Property
 
-        Public Property NUMERO_DOCUMENTO_VENDEDOR() As Integer
+        Public Property NUMERO_DOCUMENTO_VENDEDOR() As String
             Get
                 Try
-                    Return CType(Me(Me.tableREGINFO_CV_COMPRAS_ALICUOTAS.NUMERO_DOCUMENTO_VENDEDORColumn), Integer)
+                    Return CType(Me(Me.tableREGINFO_CV_COMPRAS_ALICUOTAS.NUMERO_DOCUMENTO_VENDEDORColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_DOCUMENTO_VENDEDOR' de la tabla 'REGINFO_CV_COMPRAS_ALICUOTAS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tableREGINFO_CV_COMPRAS_ALICUOTAS.NUMERO_DOCUMENTO_VENDEDORColumn) = value
             End Set
         End Property

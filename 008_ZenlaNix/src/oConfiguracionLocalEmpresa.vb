@@ -601,11 +601,11 @@ Public Class oConfiguracionLocalEmpresa
         End Set
     End Property
 
-    Public Shared Property TIPO_VALIDACION_DOCUMENTOS_AFIP() As Byte
+    Public Shared Property TIPO_VALIDACION_DOCUMENTOS_AFIP() As Short
         Get
-            Return CByte(LeerNumero("TIPO_VALIDACION_DOCUMENTOS_AFIP", 0))
+            Return CShort(LeerNumero("TIPO_VALIDACION_DOCUMENTOS_AFIP", 0))
         End Get
-        Set(ByVal value As Byte)
+        Set(ByVal value As Short)
             Escribir("TIPO_VALIDACION_DOCUMENTOS_AFIP", value.ToString)
         End Set
     End Property
