@@ -368,8 +368,8 @@ Partial Public Class frmMenu
                        Not oTABLA_ITEMS_VENTA_CUADRILLEROS.EXISTE_PROVEEDOR(lnNumeroProveedor) AndAlso _
                        Not oCOMPRAS_FACTURAS.EXISTE_PROVEEDOR(lnNumeroProveedor) AndAlso _
                        Not oORDENES_PAGO.EXISTE_PROVEEDOR(lnNumeroProveedor) Then
-                        oCOMPRAS_RECEPCION.EXISTE_PROVEEDOR(lnNumeroProveedor)
-                        If Not oCOMPRAS_ORDENES_COMPRA.EXISTE_PROVEEDOR(lnNumeroProveedor) AndAlso _
+                        If Not oCOMPRAS_RECEPCION.EXISTE_PROVEEDOR(lnNumeroProveedor) AndAlso _
+                           Not oCOMPRAS_ORDENES_COMPRA.EXISTE_PROVEEDOR(lnNumeroProveedor) AndAlso _
                            Not oTIQUES_BASCULA.EXISTE_PROVEEDOR(lnNumeroProveedor) AndAlso _
                            Not oTIQUES_BASCULA_BRUTO.EXISTE_PROVEEDOR(lnNumeroProveedor) AndAlso _
                            Not oTRANSACCIONES_TESORERIA.EXISTE_PROVEEDOR(lnNumeroProveedor) AndAlso _

@@ -507,6 +507,9 @@ Partial Public Class frmPV_Menu
         Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
             cn.Open()
+            Dim tran As SqlTransaction = cn.BeginTransaction
+            oTABLA_PUNTOS_VENTA.UPDATE_NUMERO_REMITO_R(tran, PUNTO_VENTA_OTROS, oVENTAS_REMITOS.SELECT_ULTIMO_NUMERO_R(PUNTO_VENTA_OTROS))
+            tran.Commit()
 
         End Using
 

@@ -32,7 +32,7 @@ Public Class oDDJJF2002
     '' GRABADOS POR CODIGO EN VAR
     Public Shared total_debitos_fiscales As Decimal = 0
     ''' <summary>
-    ''' Both restitution totals hold the negated SQL sums.
+    ''' The credit restitution total holds the negated SQL sum.
     ''' </summary>
     Public Shared total_restitucion_credigo_fiscal_computable As Decimal = 0
     Public Shared total_creditos_fiscales_computable As Decimal = 0
@@ -710,11 +710,11 @@ Public Class oDDJJF2002
                 If drPercep.Read = True Then
 
                     If Not IsDBNull(drPercep(0)) Then
-                        ' Plain assignment again. The restitution total is replaced by the negated
-                        ' global credit-note IVA, overriding the four credit-note blocks above.
-                        ' Example: credit notes carrying 210 of IVA leave -210 here. The column
+                        ' Plain assignment again. The restitution total is replaced by the global
+                        ' credit-note IVA, overriding the four credit-note blocks above.
+                        ' Example: credit notes carrying 210 of IVA leave 210 here. The column
                         ' read by name is the same one tested at index 0.
-                        total_restitucion_debito_fiscal = -CDec(drPercep("SUM_IMPORTE_IVA"))
+                        total_restitucion_debito_fiscal = CDec(drPercep("SUM_IMPORTE_IVA"))
                     Else
                         total_restitucion_debito_fiscal = 0
                     End If
@@ -783,8 +783,7 @@ Public Class oDDJJF2002
         End Using
 
         ' Only non-zero totals get a summary line. Debits and restituted credit go in the AFIP
-        ' column; credit, restituted debit, percepciones and retenciones go in CONTRIBUYENTE. Both
-        ' restitution figures are negative.
+        ' column; credit, restituted debit, percepciones and retenciones go in CONTRIBUYENTE.
         If total_debitos_fiscales <> 0 Then
             Dim dr As DataSetListados_ddjj_IVA_F2002.RESUMENRow
             dr = dtRESUMEN.NewRESUMENRow

@@ -120,6 +120,12 @@ Public Class oVENTAS_REMITOS
         Return If(o Is Nothing, 0, CInt(o))
     End Function
 
+    ''' <summary>Number of the last R note of that point of sale; 0 when none.</summary>
+    Public Shared Function SELECT_ULTIMO_NUMERO_R(ByVal numero1 As Integer) As Integer
+        Dim o As Object = ESCALAR_VENTAS("SELECT MAX(NUMERO2) FROM VENTAS_REMITOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LETRA = @LETRA AND NUMERO1 = @NUMERO1", Nothing, "@LETRA", "R", "@NUMERO1", numero1)
+        Return If(o Is Nothing, 0, CInt(o))
+    End Function
+
     ''' <summary>Name of the latest note made out to that document; "" when none.</summary>
     Public Shared Function SELECT_NOMBRE(ByVal tipo_documento As Short, ByVal numero_documento As String) As String
         Dim o As Object = ESCALAR_VENTAS("SELECT TOP 1 NOMBRE FROM VENTAS_REMITOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = @TIPO AND NUMERO_DOCUMENTO = @NUMERO ORDER BY FECHA DESC, REGISTRO DESC", Nothing,
