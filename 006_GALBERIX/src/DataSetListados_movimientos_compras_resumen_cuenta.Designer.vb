@@ -129,9 +129,9 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_cuenta
             Me.columnIMPORTE_DEBE = MyBase.Columns("IMPORTE_DEBE")
             Me.columnIMPORTE_HABER = MyBase.Columns("IMPORTE_HABER")
             Me.columnIMPORTE_PAGO_A_CUENTA = MyBase.Columns("IMPORTE_PAGO_A_CUENTA")
-            Me.columnNUMERO_COMPROBANTE = MyBase.Columns("NUMERO_COMPROBANTE")
+            Me.columnNUMERO_COMPROBANTE = MyBase.Columns("NUMERO COMPROBANTE")
             Me.columnRENGLON = MyBase.Columns("RENGLON")
-            Me.columnSALDO_ACUMULADO = MyBase.Columns("SALDO_ACUMULADO")
+            Me.columnSALDO_ACUMULADO = MyBase.Columns("SALDO ACUMULADO")
         End Sub
 
         Private Sub InitClass()
@@ -146,11 +146,11 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_cuenta
             Me.columnIMPORTE_PAGO_A_CUENTA = New Global.System.Data.DataColumn("IMPORTE_PAGO_A_CUENTA", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_PAGO_A_CUENTA)
             Me.columnIMPORTE_PAGO_A_CUENTA.DefaultValue = CType(0D, Decimal)
-            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
             Me.columnRENGLON = New Global.System.Data.DataColumn("RENGLON", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnRENGLON)
-            Me.columnSALDO_ACUMULADO = New Global.System.Data.DataColumn("SALDO_ACUMULADO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnSALDO_ACUMULADO = New Global.System.Data.DataColumn("SALDO ACUMULADO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSALDO_ACUMULADO)
         End Sub
 

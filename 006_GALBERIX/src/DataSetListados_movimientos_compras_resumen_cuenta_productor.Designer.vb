@@ -146,7 +146,7 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_cuenta_producto
             Me.columnIMPORTE_PAGO_A_CUENTA = MyBase.Columns("IMPORTE_PAGO_A_CUENTA")
             Me.columnNUMERO_COMPROBANTE = MyBase.Columns("NUMERO_COMPROBANTE")
             Me.columnRENGLON = MyBase.Columns("RENGLON")
-            Me.columnSALDO_ACUMULADO = MyBase.Columns("SALDO_ACUMULADO")
+            Me.columnSALDO_ACUMULADO = MyBase.Columns("SALDO ACUMULADO")
             Me.columnUNIDAD_MEDIDA = MyBase.Columns("UNIDAD_MEDIDA")
         End Sub
 
@@ -167,7 +167,7 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_cuenta_producto
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
             Me.columnRENGLON = New Global.System.Data.DataColumn("RENGLON", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnRENGLON)
-            Me.columnSALDO_ACUMULADO = New Global.System.Data.DataColumn("SALDO_ACUMULADO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnSALDO_ACUMULADO = New Global.System.Data.DataColumn("SALDO ACUMULADO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSALDO_ACUMULADO)
             Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
