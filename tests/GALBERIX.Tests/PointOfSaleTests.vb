@@ -152,7 +152,7 @@ Public Class PointOfSaleTests
     ''' A branch station ready to sell, its tables and settings as the master-file and parameter
     ''' screens leave them; the station prints its non-fiscal vouchers to no printer.
     ''' </summary>
-    Private Shared Sub Sucursal(cajero As Cajero)
+    Friend Shared Sub Sucursal(cajero As Cajero)
         Estacion("GTPV", cajero)
         ' A till with cash as its means of payment, the cashier as salesperson of SUPERVISOR, the
         ' point of sale of the non-fiscal vouchers, two items of price list 1 and the ticket limits.
