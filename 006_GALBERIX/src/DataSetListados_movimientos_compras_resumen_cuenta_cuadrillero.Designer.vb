@@ -138,7 +138,7 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_cuenta_cuadrill
             Me.columnIMPORTE_HABER = MyBase.Columns("IMPORTE_HABER")
             Me.columnNUMERO_COMPROBANTE = MyBase.Columns("NUMERO_COMPROBANTE")
             Me.columnRENGLON = MyBase.Columns("RENGLON")
-            Me.columnSALDO_ACUMULADO = MyBase.Columns("SALDO_ACUMULADO")
+            Me.columnSALDO_ACUMULADO = MyBase.Columns("SALDO ACUMULADO")
             Me.columnUNIDAD_MEDIDA = MyBase.Columns("UNIDAD_MEDIDA")
         End Sub
 
@@ -157,10 +157,13 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_cuenta_cuadrill
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
             Me.columnRENGLON = New Global.System.Data.DataColumn("RENGLON", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnRENGLON)
-            Me.columnSALDO_ACUMULADO = New Global.System.Data.DataColumn("SALDO_ACUMULADO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnSALDO_ACUMULADO = New Global.System.Data.DataColumn("SALDO ACUMULADO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSALDO_ACUMULADO)
             Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
+            ' The Excel export reads the date and the number by its headers' names: computed from FECHA and NUMERO_COMPROBANTE.
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("FECHA_CONTABLE", GetType(Date), "FECHA", Global.System.Data.MappingType.Element))
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("NUMERO COMPROBANTE", GetType(String), "NUMERO_COMPROBANTE", Global.System.Data.MappingType.Element))
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -171,6 +171,9 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_cuenta_producto
             MyBase.Columns.Add(Me.columnSALDO_ACUMULADO)
             Me.columnUNIDAD_MEDIDA = New Global.System.Data.DataColumn("UNIDAD_MEDIDA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUNIDAD_MEDIDA)
+            ' The Excel export reads the date and the number by its headers' names: computed from FECHA and NUMERO_COMPROBANTE.
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("FECHA_CONTABLE", GetType(Date), "FECHA", Global.System.Data.MappingType.Element))
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("NUMERO COMPROBANTE", GetType(String), "NUMERO_COMPROBANTE", Global.System.Data.MappingType.Element))
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
