@@ -88,14 +88,16 @@ Public Class oORDENES_PAGO
         End Using
     End Sub
 
-    ''' <summary>Annuls the order on fecha; its treasury entry is marked annulled too.</summary>
+    ''' <summary>Annuls the order on fecha; its treasury entry is marked annulled too, and what it paid is unpaid.</summary>
     Public Shared Sub UPDATE_ANULAR(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal fecha As Date)
+        If Not ANULADO_EN(trs, registro) Then PAGAR(trs, registro, -1)
         EJECUTAR_TESORERIA(trs, "UPDATE ORDENES_PAGO SET ANULADO = 1, FECHA_ANULADO = @FECHA, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@FECHA", fecha, "@AHORA", Date.Now, "@USUARIO", If(USUARIO, ""), "@REGISTRO", registro)
         ANULAR_ASIENTO(trs, registro, True)
     End Sub
 
-    ''' <summary>Takes the annulment back, on the order and on its treasury entry.</summary>
+    ''' <summary>Takes the annulment back, on the order and on its treasury entry; what it pays is paid again.</summary>
     Public Shared Sub UPDATE_REVERTIR_ANULAR(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
+        If ANULADO_EN(trs, registro) Then PAGAR(trs, registro, 1)
         EJECUTAR_TESORERIA(trs, "UPDATE ORDENES_PAGO SET ANULADO = 0, FECHA_ANULADO = NULL, F_MODI = @AHORA, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@AHORA", Date.Now, "@USUARIO", If(USUARIO, ""), "@REGISTRO", registro)
         ANULAR_ASIENTO(trs, registro, False)
     End Sub
@@ -137,15 +139,7 @@ Public Class oORDENES_PAGO
     End Function
 
     Private Shared Sub BORRAR_DETALLE(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer)
-        ' The invoices the order paid take back what it paid of them.
-        For Each r As DataRow In mDatosSQL.TABLA(trs, "SELECT REGISTRO_FACTURA, IMPORTE FROM ORDENES_PAGO_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", REGISTRO_CUIT, "@REGISTRO", registro).Rows
-            EJECUTAR_TESORERIA(trs, "UPDATE COMPRAS_FACTURAS SET IMPORTE_PAGADO = IMPORTE_PAGADO - @IMPORTE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO_FACTURA", "@REGISTRO_FACTURA", r("REGISTRO_FACTURA"), "@IMPORTE", r("IMPORTE"))
-        Next
-        ' The tickets the order paid take back what it paid of them.
-        For Each r As DataRow In mDatosSQL.TABLA(trs, "SELECT REGISTRO_TIQUE_BASCULA, IMPORTE FROM ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO_CUIT", REGISTRO_CUIT, "@REGISTRO", registro).Rows
-            EJECUTAR_TESORERIA(trs, "UPDATE TIQUES_BASCULA SET IMPORTE_PAGADO_CUADRILLERO = IMPORTE_PAGADO_CUADRILLERO - @IMPORTE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO_TIQUE_BASCULA",
-                               "@REGISTRO_TIQUE_BASCULA", r("REGISTRO_TIQUE_BASCULA"), "@IMPORTE", r("IMPORTE"))
-        Next
+        If Not ANULADO_EN(trs, registro) Then PAGAR(trs, registro, -1)
         For Each tabla In {"ORDENES_PAGO_FACTURAS", "ORDENES_PAGO_OTROS_CONCEPTOS", "ORDENES_PAGO_IMPUTACIONES_PAGOS_A_CUENTA", "ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS"}
             EJECUTAR_TESORERIA(trs, "DELETE FROM " & tabla & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO", registro)
         Next
@@ -157,8 +151,6 @@ Public Class oORDENES_PAGO
             If r.RowState = DataRowState.Deleted Then Continue For
             EJECUTAR_TESORERIA(trs, "INSERT INTO ORDENES_PAGO_FACTURAS (REGISTRO_CUIT, REGISTRO, REGISTRO_FACTURA, DESCRIPCION, IMPORTE) VALUES (@REGISTRO_CUIT, @REGISTRO, @REGISTRO_FACTURA, @DESCRIPCION, @IMPORTE)",
                                "@REGISTRO", registro, "@REGISTRO_FACTURA", r("REGISTRO_FACTURA"), "@DESCRIPCION", r("DESCRIPCION"), "@IMPORTE", r("IMPORTE"))
-            ' The invoice counts as paid by what the order pays of it.
-            EJECUTAR_TESORERIA(trs, "UPDATE COMPRAS_FACTURAS SET IMPORTE_PAGADO = IMPORTE_PAGADO + @IMPORTE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO_FACTURA", "@REGISTRO_FACTURA", r("REGISTRO_FACTURA"), "@IMPORTE", r("IMPORTE"))
         Next
         For Each r As DataSetORDENES_PAGO.ORDENES_PAGO_OTROS_CONCEPTOSRow In ds.ORDENES_PAGO_OTROS_CONCEPTOS
             If r.RowState = DataRowState.Deleted Then Continue For
@@ -174,11 +166,25 @@ Public Class oORDENES_PAGO
             If r.RowState = DataRowState.Deleted Then Continue For
             EJECUTAR_TESORERIA(trs, "INSERT INTO ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS (REGISTRO_CUIT, REGISTRO, REGISTRO_TIQUE_BASCULA, IMPORTE) VALUES (@REGISTRO_CUIT, @REGISTRO, @REGISTRO_TIQUE_BASCULA, @IMPORTE)",
                                "@REGISTRO", registro, "@REGISTRO_TIQUE_BASCULA", r("REGISTRO_TIQUE_BASCULA"), "@IMPORTE", r("IMPORTE"))
-            ' The ticket's crew amount counts as paid by what the order pays of it.
-            EJECUTAR_TESORERIA(trs, "UPDATE TIQUES_BASCULA SET IMPORTE_PAGADO_CUADRILLERO = IMPORTE_PAGADO_CUADRILLERO + @IMPORTE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO_TIQUE_BASCULA",
-                               "@REGISTRO_TIQUE_BASCULA", r("REGISTRO_TIQUE_BASCULA"), "@IMPORTE", r("IMPORTE"))
         Next
+        If Not ANULADO_EN(trs, registro) Then PAGAR(trs, registro, 1)
     End Sub
+
+    ''' <summary>
+    ''' Adds (signo 1) or takes back (signo -1) what the order's stored rows pay of its invoices
+    ''' (IMPORTE_PAGADO) and of its tickets' crew amounts (IMPORTE_PAGADO_CUADRILLERO).
+    ''' </summary>
+    Private Shared Sub PAGAR(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer, ByVal signo As Integer)
+        EJECUTAR_TESORERIA(trs, "UPDATE COMPRAS_FACTURAS SET IMPORTE_PAGADO = IMPORTE_PAGADO + @SIGNO * (SELECT SUM(O.IMPORTE) FROM ORDENES_PAGO_FACTURAS O WHERE O.REGISTRO_CUIT = COMPRAS_FACTURAS.REGISTRO_CUIT AND O.REGISTRO_FACTURA = COMPRAS_FACTURAS.REGISTRO AND O.REGISTRO = @REGISTRO) " &
+                           "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO IN (SELECT REGISTRO_FACTURA FROM ORDENES_PAGO_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO)", "@SIGNO", signo, "@REGISTRO", registro)
+        EJECUTAR_TESORERIA(trs, "UPDATE TIQUES_BASCULA SET IMPORTE_PAGADO_CUADRILLERO = IMPORTE_PAGADO_CUADRILLERO + @SIGNO * (SELECT SUM(O.IMPORTE) FROM ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS O WHERE O.REGISTRO_CUIT = TIQUES_BASCULA.REGISTRO_CUIT AND O.REGISTRO_TIQUE_BASCULA = TIQUES_BASCULA.REGISTRO AND O.REGISTRO = @REGISTRO) " &
+                           "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO IN (SELECT REGISTRO_TIQUE_BASCULA FROM ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO)", "@SIGNO", signo, "@REGISTRO", registro)
+    End Sub
+
+    Private Shared Function ANULADO_EN(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer) As Boolean
+        Dim v = ESCALAR_TESORERIA(trs, "SELECT ANULADO FROM ORDENES_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", "@REGISTRO", registro)
+        Return v IsNot Nothing AndAlso CBool(v)
+    End Function
 
     Private Shared Function REGISTRO_ASIENTO(ByVal trs As SqlClient.SqlTransaction, ByVal registro As Integer) As Integer
         Dim v = ESCALAR_TESORERIA(trs, "SELECT MAX(REGISTRO) FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND TIPO_MOVIMIENTO = @TIPO_MOVIMIENTO AND REGISTRO_MOVIMIENTO = @REGISTRO_MOVIMIENTO",

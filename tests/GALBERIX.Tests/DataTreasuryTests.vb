@@ -83,6 +83,7 @@ Public Class DataTreasuryDatabaseTests
                           oTRANSACCIONES_TESORERIA.CREATE(trs)
                           oORDENES_PAGO.CREATE(trs)
                           oCOMPRAS_FACTURAS.CREATE(trs)
+                          oTIQUES_BASCULA.CREATE(trs)
                           oORDENES_PAGO_FACTURAS.CREATE_ORDENES_PAGO_FACTURAS(trs)
                           oORDENES_PAGO_OTROS_CONCEPTOS.CREATE_ORDENES_PAGO_OTROS_CONCEPTOS(trs)
                           oORDENES_PAGO_IMPUTACIONES_PAGOS_A_CUENTA.CREATE(trs)

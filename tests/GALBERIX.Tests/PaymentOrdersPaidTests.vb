@@ -3,7 +3,7 @@ Imports Xunit
 Imports GALBERIX.Tests.PointOfSaleTests
 
 ' Movimientos > Tesorería > Órdenes de pago: the invoice an order pays counts as paid, and is
-' unpaid again when the order goes.
+' unpaid again when the order is annulled or goes.
 <Collection("mDB")>
 Public Class PaymentOrdersPaidTests
     Implements IDisposable
@@ -27,7 +27,18 @@ Public Class PaymentOrdersPaidTests
             Assert.Equal(0, p.dtCOMPRAS_FACTURAS.Rows.Count)
         End Using
 
-        oORDENES_PAGO.DELETE(oORDENES_PAGO.SELECT_REGISTRO(9, 1))
+        ' Annulled, the invoice is unpaid; the annulment reverted, paid again; the order deleted, unpaid.
+        Dim registro = oORDENES_PAGO.SELECT_REGISTRO(9, 1)
+        For Each anular In {True, False}
+            Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cn.Open()
+                Dim tr = cn.BeginTransaction()
+                If anular Then oORDENES_PAGO.UPDATE_ANULAR(tr, registro, Today) Else oORDENES_PAGO.UPDATE_REVERTIR_ANULAR(tr, registro)
+                tr.Commit()
+            End Using
+            Assert.Equal(If(anular, 0D, 1000D), oCOMPRAS_FACTURAS.SELECT_IMPORTE_PAGADO(1))
+        Next
+        oORDENES_PAGO.DELETE(registro)
         Assert.Equal(0D, oCOMPRAS_FACTURAS.SELECT_IMPORTE_PAGADO(1))
     End Sub
 End Class
