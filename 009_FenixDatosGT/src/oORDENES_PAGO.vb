@@ -217,8 +217,7 @@ Public Class oORDENES_PAGO
     End Function
 
     Public Shared Function SELECT_ANULADO(ByVal registro As Integer) As Boolean
-        Dim v = CAMPO(registro, "ANULADO")
-        Return v IsNot Nothing AndAlso CBool(v)
+        Return ANULADO_EN(Nothing, registro)
     End Function
 
     Public Shared Function SELECT_FECHA(ByVal registro As Integer) As Date
