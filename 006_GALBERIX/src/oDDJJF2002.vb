@@ -31,9 +31,6 @@ Public Class oDDJJF2002
 
     '' GRABADOS POR CODIGO EN VAR
     Public Shared total_debitos_fiscales As Decimal = 0
-    ''' <summary>
-    ''' The credit restitution total holds the negated SQL sum.
-    ''' </summary>
     Public Shared total_restitucion_credigo_fiscal_computable As Decimal = 0
     Public Shared total_creditos_fiscales_computable As Decimal = 0
     Public Shared total_restitucion_debito_fiscal As Decimal = 0
@@ -408,7 +405,7 @@ Public Class oDDJJF2002
 
                     dtNOTAS_CREDITO_COMPRA.AddFACTURAS_COMPRARow(d)
 
-                    total_restitucion_credigo_fiscal_computable += -CDec(dr("TOTAL_IVA_COMPUTABLE"))
+                    total_restitucion_credigo_fiscal_computable += CDec(dr("TOTAL_IVA_COMPUTABLE"))
 
                 Next
 
