@@ -641,9 +641,10 @@ Partial Public Module mTiposGeneral
         Factura = 1
     End Enum
 
+    ' The program records neither as a purchase voucher, so no TIPOS_COMPROBANTE type holds these values.
     Public Enum TiposComprobantesComprasENUM
-        NOTAS_DE_CREDITO_POR_COMNTAB = 1
-        AJUSTES_DE_STOCKS = 2
+        NOTAS_DE_CREDITO_POR_COMNTAB = -1
+        AJUSTES_DE_STOCKS = -2
     End Enum
 
     Public Enum TiposComprobantesVentasENUM
