@@ -81,7 +81,7 @@ Public Class oVentasResumenCuenta
                     "(VENTAS_FACTURAS.TIPO_MONEDA = " & CByte(TIPO_MONEDA_EMISION) & " OR 1 = " & IIf(TIPO_MONEDA_EMISION = TiposMonedaENUM.MONEDA_LOCAL_TODAS, "1", "0").ToString & ") AND " & _
                     "(VENTAS_FACTURAS.INCOBRABLE = 0 OR 1 = " & IIf(EXCLUIR_INCOBRABLES = False, "1", "0").ToString & ") AND " & _
                     "VENTAS_FACTURAS.NUMERO_CLIENTE = " & CStr(NUMERO_CLIENTE) & " AND " & _
-                    "VENTAS_FACTURAS.CONDICION_VENTA = " & CStr(TiposCondicionVenta.OTROS_CREDITOS) & " AND " & _
+                    "VENTAS_FACTURAS.CONDICION_VENTA = " & CStr(CondicionVentaENUM.Cuenta_corriente) & " AND " & _
                     "VENTAS_FACTURAS.FECHA < '" & Format(FECHA_DESDE, "yyyyMMdd") & "'"
 
             ' Opening sums take FECHA strictly before FECHA_DESDE, while the period queries take
@@ -129,7 +129,7 @@ Public Class oVentasResumenCuenta
                    "(VENTAS_FACTURAS.TIPO_MONEDA = " & CByte(TIPO_MONEDA_EMISION) & " OR 1 = " & IIf(TIPO_MONEDA_EMISION = TiposMonedaENUM.MONEDA_LOCAL_TODAS, "1", "0").ToString & ") AND " & _
                    "(VENTAS_FACTURAS.INCOBRABLE = 0 Or 1 = " & IIf(EXCLUIR_INCOBRABLES = False, "1", "0").ToString & ") AND " & _
                    "VENTAS_FACTURAS.NUMERO_CLIENTE = " & CStr(p_numero_cliente) & " AND " & _
-                   "VENTAS_FACTURAS.CONDICION_VENTA = " & CStr(TiposCondicionVenta.OTROS_CREDITOS) & " AND " & _
+                   "VENTAS_FACTURAS.CONDICION_VENTA = " & CStr(CondicionVentaENUM.Cuenta_corriente) & " AND " & _
                    "VENTAS_FACTURAS.FECHA < '" & Format(FECHA_DESDE, "yyyyMMdd") & "'"
 
             ' The filters match the first query. This one splits the earlier invoices into cash
@@ -397,7 +397,7 @@ Public Class oVentasResumenCuenta
                "(VENTAS_FACTURAS.TIPO_COMPROBANTE <> " & mTiposGeneral.TIPO_COMPROBANTE_1001_SIN_DETERMINAR & " OR " & IIf(PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND " & _
                "VENTAS_FACTURAS.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & _
                "VENTAS_FACTURAS.NUMERO_CLIENTE = " & CStr(NUMERO_CLIENTE) & " AND " & _
-               "VENTAS_FACTURAS.CONDICION_VENTA = " & CStr(TiposCondicionVenta.OTROS_CREDITOS) & " AND " & _
+               "VENTAS_FACTURAS.CONDICION_VENTA = " & CStr(CondicionVentaENUM.Cuenta_corriente) & " AND " & _
                "VENTAS_FACTURAS.ANULADO = 0 AND " & _
                "(VENTAS_FACTURAS.TIPO_MONEDA = " & CByte(TIPO_MONEDA_EMISION) & " OR 1 = " & IIf(TIPO_MONEDA_EMISION = TiposMonedaENUM.MONEDA_LOCAL_TODAS, "1", "0").ToString & ") AND " & _
                "(VENTAS_FACTURAS.INCOBRABLE = 0 OR 1 = " & IIf(EXCLUIR_INCOBRABLES = False, "1", "0").ToString & ") AND " & _
