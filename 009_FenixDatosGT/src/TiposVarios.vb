@@ -114,10 +114,6 @@ Public Enum Tipos_condiciones_venta As Byte
     CONTADO = 1
 End Enum
 
-Public Enum TiposCondicionVenta As Byte
-    OTROS_CREDITOS = 3
-End Enum
-
 Public Enum eTIPO_COMPROBANTE As Short
     SIN_NUMERO = 0
     SUELDOS = 4000
