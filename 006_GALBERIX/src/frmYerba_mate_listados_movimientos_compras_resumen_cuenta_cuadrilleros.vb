@@ -128,7 +128,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
             txtNumero_cuadrillero.Focus()
             Exit Sub
         End If
-        If oTABLA_PROVEEDORES.EXISTE(numero_cuadrillero) = False Then
+        If oTABLA_CUADRILLEROS.EXISTE(numero_cuadrillero) = False Then
             MessageBox.Show("Número cuadrillero inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtNumero_cuadrillero.Focus()
             Exit Sub
@@ -375,7 +375,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
             txtNumero_cuadrillero.Focus()
             Exit Sub
         End If
-        If oTABLA_PROVEEDORES.EXISTE(numero_cuadrillero) = False Then
+        If oTABLA_CUADRILLEROS.EXISTE(numero_cuadrillero) = False Then
             MessageBox.Show("Número de proveedor inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtNumero_cuadrillero.Focus()
             Exit Sub
@@ -428,7 +428,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
             txtNumero_cuadrillero.Focus()
             Exit Sub
         End If
-        If oTABLA_PROVEEDORES.EXISTE(numero_cuadrillero) = False Then
+        If oTABLA_CUADRILLEROS.EXISTE(numero_cuadrillero) = False Then
             MessageBox.Show("Número de proveedor inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtNumero_cuadrillero.Focus()
             Exit Sub

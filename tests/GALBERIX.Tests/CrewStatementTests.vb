@@ -1,0 +1,98 @@
+Imports Fenix_Datos_GT
+Imports Xunit
+Imports ZenlaNix
+
+' The crew leaders' statement on a database created by frmBase_datos_crear checks its number against the crews'
+' table, where the screen also reads the name: a crew that is no supplier has its statement.
+<Collection("mDB")>
+Public Class CrewStatementTests
+    Implements IDisposable
+
+    Private ReadOnly cajero As New PointOfSaleTests.Cajero()
+
+    Public Sub New()
+        mDB.P_NUMERO_LOCAL = 1
+        PointOfSaleTests.Estacion("GTCRS", cajero)
+        oConfiguracionLocal.INTERFAZ_MDI = False
+        cajero.Mensajes.Clear()
+        ' Crew 5 (no supplier 5) harvested tickets TB 1501 and TB 1502 of producer 20; crew payment order 1-1 pays both.
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 20, 'PRODUCTOR 20')",
+                                  "INSERT INTO TABLA_CUADRILLEROS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 5, 'BENITEZ RAMON ANIBAL')",
+                                  "INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, PESO_NETO2, TIPO_COSECHADOR, NUMERO_CUADRILLERO, TIPO_COSTO_CUADRILLERO, IMPORTE_TOTAL, IMPORTE_TOTAL_CUADRILLERO) " &
+                                  "VALUES (@R, 1, '20260310', 1, 1501, 1, 20, 10961, 1, 5, 1, 0, 438440), (@R, 2, '20260311', 1, 1502, 1, 20, 13483, 1, 5, 1, 0, 539320)",
+                                  "INSERT INTO ORDENES_PAGO (REGISTRO_CUIT, REGISTRO, TIPO_FORMA_EMISION, FECHA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, DESCRIPCION, IMPORTE_PAGO_A_CUENTA, IMPORTE_TOTAL) " &
+                                  "VALUES (@R, 1, 3, '20260312', 1, 1, 20, 'PRODUCTOR 20', 'COSECHA', 977760, 977760)",
+                                  "INSERT INTO ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS (REGISTRO_CUIT, REGISTRO, REGISTRO_TIQUE_BASCULA, IMPORTE) VALUES (@R, 1, 1, 438440), (@R, 1, 2, 539320)")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        cajero.Dispose()
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    <Fact>
+    Public Sub A_crew_that_is_no_supplier_gets_its_statement_on_screen_printer_and_Excel_and_an_unknown_crew_does_not()
+        Using frm As New GALBERIX.frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrilleros()
+            frm.Show()
+            frm.txtNumero_cuadrillero.Text = "5"
+            frm.txtFecha_desde.Text = "01/01/2026"
+            frm.txtFecha_hasta.Text = "12/12/2026"
+            frm.MostrarToolStripButton.PerformClick()
+            Assert.Empty(cajero.Mensajes)
+            ' opening balance, the two tickets in DEBE, the order in HABER
+            Assert.Equal("SALDO INICIAL", PointOfSaleTests.Celdas(frm.dg, "DESCRIPCION")(0))
+            Assert.Equal(Format(438440D, "#,###,##0.00"), PointOfSaleTests.Celdas(frm.dg, "IMPORTE_DEBE")(1))
+            Assert.Equal(Format(539320D, "#,###,##0.00"), PointOfSaleTests.Celdas(frm.dg, "IMPORTE_DEBE")(2))
+            Assert.Equal(Format(977760D, "#,###,##0.00"), PointOfSaleTests.Celdas(frm.dg, "IMPORTE_HABER")(3))
+            Assert.Equal(Format(0D, "#,###,##0.00"), frm.txtImporte_saldo.Text)
+
+            frm.ImpresoraToolStripButton.PerformClick()
+            Assert.Contains("frmReportesViewer", cajero.Vistos)
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "cuadrillero-" & Guid.NewGuid().ToString("N") & ".xlsx")
+            cajero.Acciones("DialogForm") =
+                Sub(f)
+                    Dim controles = Todos(f).ToList()
+                    controles.OfType(Of ComboBox)().First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = archivo
+                    controles.OfType(Of Button)().First(Function(b) {"Save", "Guardar", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+                End Sub
+            Try
+                frm.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+            Assert.Empty(cajero.Mensajes)
+            Assert.True(IO.File.Exists(archivo))
+
+            ' no crew 77: the three buttons stop at the check. Mono's message box draws its text itself, from a private
+            ' field (as CertificateTests reads it), so a timer of this test reads and answers them instead of the cashier.
+            cajero.Dispose()
+            Dim textos As New List(Of String)
+            Using reloj As New Timer With {.Interval = 100}
+                AddHandler reloj.Tick,
+                    Sub()
+                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
+                            textos.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
+                            f.DialogResult = DialogResult.Yes
+                        Next
+                    End Sub
+                reloj.Start()
+                frm.txtNumero_cuadrillero.Text = "77"
+                frm.MostrarToolStripButton.PerformClick()
+                frm.ImpresoraToolStripButton.PerformClick()
+                frm.ExcelToolStripButton.PerformClick()
+            End Using
+            Assert.Equal("Número cuadrillero inexistente.", textos(0))
+            Assert.Equal(3, textos.Where(Function(t) t.EndsWith("inexistente.")).Count())
+        End Using
+    End Sub
+
+    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n In Todos(h)
+                Yield n
+            Next
+        Next
+    End Function
+
+End Class
