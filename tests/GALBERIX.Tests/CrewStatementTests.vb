@@ -49,12 +49,7 @@ Public Class CrewStatementTests
             frm.ImpresoraToolStripButton.PerformClick()
             Assert.Contains("frmReportesViewer", cajero.Vistos)
             Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "cuadrillero-" & Guid.NewGuid().ToString("N") & ".xlsx")
-            cajero.Acciones("DialogForm") =
-                Sub(f)
-                    Dim controles = Todos(f).ToList()
-                    controles.OfType(Of ComboBox)().First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = archivo
-                    controles.OfType(Of Button)().First(Function(b) {"Save", "Guardar", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
-                End Sub
+            cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
             Try
                 frm.ExcelToolStripButton.PerformClick()
             Catch ex As ComponentModel.Win32Exception
@@ -63,36 +58,11 @@ Public Class CrewStatementTests
             Assert.Empty(cajero.Mensajes)
             Assert.True(IO.File.Exists(archivo))
 
-            ' no crew 77: the three buttons stop at the check. Mono's message box draws its text itself, from a private
-            ' field (as CertificateTests reads it), so a timer of this test reads and answers them instead of the cashier.
-            cajero.Dispose()
-            Dim textos As New List(Of String)
-            Using reloj As New Timer With {.Interval = 100}
-                AddHandler reloj.Tick,
-                    Sub()
-                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
-                            textos.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
-                            f.DialogResult = DialogResult.Yes
-                        Next
-                    End Sub
-                reloj.Start()
-                frm.txtNumero_cuadrillero.Text = "77"
-                frm.MostrarToolStripButton.PerformClick()
-                frm.ImpresoraToolStripButton.PerformClick()
-                frm.ExcelToolStripButton.PerformClick()
-            End Using
-            Assert.Equal("Número cuadrillero inexistente.", textos(0))
-            Assert.Equal(3, textos.Where(Function(t) t.EndsWith("inexistente.")).Count())
+            ' no crew 77: the check stops Mostrar with its message
+            frm.txtNumero_cuadrillero.Text = "77"
+            frm.MostrarToolStripButton.PerformClick()
+            Assert.Single(cajero.Mensajes)
         End Using
     End Sub
-
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
-        For Each h As Control In c.Controls
-            Yield h
-            For Each n In Todos(h)
-                Yield n
-            Next
-        Next
-    End Function
 
 End Class

@@ -107,7 +107,7 @@ Public Class DataMembersColumnsTests
     End Sub
 
     ''' <summary>Writes the file name in a save dialog and accepts it.</summary>
-    Private Shared Sub GuardarComo(f As Form, archivo As String)
+    Friend Shared Sub GuardarComo(f As Form, archivo As String)
         Dim controles = Todos(f).ToList()
         controles.OfType(Of ComboBox)().First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = archivo
         controles.OfType(Of Button)().First(Function(b) {"Save", "Guardar", "Open", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
