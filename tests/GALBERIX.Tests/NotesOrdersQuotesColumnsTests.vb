@@ -84,12 +84,7 @@ Public Class NotesOrdersQuotesColumnsTests
 
         ' Listados > Ventas > Remitos, Excel without grouping, saved where the user points the dialog
         Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "remitos-" & Guid.NewGuid().ToString("N") & ".xlsx")
-        cajero.Acciones("DialogForm") =
-            Sub(f)
-                Dim controles = Todos(f).ToList()
-                controles.OfType(Of ComboBox)().First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = archivo
-                controles.OfType(Of Button)().First(Function(b) {"Save", "Guardar", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
-            End Sub
+        cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
         Using frm As New GALBERIX.frmListados_movimientos_ventas_remitos()
             frm.Show()
             frm.txtFecha_desde.Text = Date.Today.ToShortDateString()
@@ -103,15 +98,6 @@ Public Class NotesOrdersQuotesColumnsTests
         Assert.Empty(cajero.Mensajes)
         Assert.True(IO.File.Exists(archivo), String.Join(", ", cajero.Vistos))
     End Sub
-
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
-        For Each h As Control In c.Controls
-            Yield h
-            For Each n In Todos(h)
-                Yield n
-            Next
-        Next
-    End Function
 
     <Fact>
     Public Sub Pedidos_muestra_local_de_reparto_factura_reparto_y_descripciones()

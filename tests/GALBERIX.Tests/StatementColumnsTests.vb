@@ -29,12 +29,7 @@ Public Class StatementColumnsTests
     <Fact>
     Public Sub Supplier_statement_shows_voucher_number_and_running_balance_on_screen_and_in_Excel()
         Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "resumen-" & Guid.NewGuid().ToString("N") & ".xlsx")
-        cajero.Acciones("DialogForm") =
-            Sub(f)
-                Dim controles = Todos(f).ToList()
-                controles.OfType(Of ComboBox)().First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = archivo
-                controles.OfType(Of Button)().First(Function(b) {"Save", "Guardar", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
-            End Sub
+        cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
         Using frm As New GALBERIX.frmListados_movimientos_compras_resumen_cuenta()
             frm.Show()
             frm.txtNumero_proveedor.Text = "20"
@@ -79,14 +74,5 @@ Public Class StatementColumnsTests
         Assert.Empty(cajero.Mensajes)
         Assert.Equal({Format(4514D, "#,###,##0.00")}, totales)
     End Sub
-
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
-        For Each h As Control In c.Controls
-            Yield h
-            For Each n In Todos(h)
-                Yield n
-            Next
-        Next
-    End Function
 
 End Class

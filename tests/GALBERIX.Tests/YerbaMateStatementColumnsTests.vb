@@ -51,12 +51,7 @@ Public Class YerbaMateStatementColumnsTests
         Assert.Equal("TB    00001 - 00000077", PointOfSaleTests.Celdas(dg, "NUMERO_COMPROBANTE")(1))
         Assert.Equal(Format(saldo, "#,###,##0.00"), PointOfSaleTests.Celdas(dg, "SALDO ACUMULADO")(1))
         Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "resumen-" & Guid.NewGuid().ToString("N") & ".xlsx")
-        cajero.Acciones("DialogForm") =
-            Sub(f)
-                Dim controles = Todos(f).ToList()
-                controles.OfType(Of ComboBox)().First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = archivo
-                controles.OfType(Of Button)().First(Function(b) {"Save", "Guardar", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
-            End Sub
+        cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
         Try
             excel.PerformClick()
         Catch ex As ComponentModel.Win32Exception
@@ -70,14 +65,5 @@ Public Class YerbaMateStatementColumnsTests
             Assert.Equal(CDbl(saldo), libro.Worksheet(1).Cell(11, 6).GetDouble())
         End Using
     End Sub
-
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
-        For Each h As Control In c.Controls
-            Yield h
-            For Each n In Todos(h)
-                Yield n
-            Next
-        Next
-    End Function
 
 End Class
