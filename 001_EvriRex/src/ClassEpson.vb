@@ -879,8 +879,8 @@ Public Class ClassEpson
         Return Not oEpson.CanDoLineItem()
     End Function
     ''' <summary>
-    ''' Errors are swallowed and True is always returned. The page count rises only when the printer
-    ''' status after TransportOpen passes comando_ok.
+    ''' A control exception returns False; otherwise True is returned. The page count rises only when
+    ''' the printer status after TransportOpen passes comando_ok.
     ''' </summary>
     Public Overrides Function EnviarTransporteAbrir() As Boolean
         Try
@@ -889,7 +889,8 @@ Public Class ClassEpson
                 _paginas += 1
             End If
         Catch ex As Exception
-
+            oMessageBox.MostrarExepcion("Error al abrir el transporte.", "EnviarTransporteAbrir", ex, Nothing)
+            Return False
         End Try
         Return True
     End Function
@@ -1598,7 +1599,7 @@ Public Class ClassEpson
     ''' </summary>
     Public Overrides Function EnviarUltimoNumeroComprobanteA() As Integer
         oEpson.Status("A")
-        Return Short.Parse(oEpson.AnswerField_7)
+        Return Integer.Parse(oEpson.AnswerField_7)
     End Function
     Public Overrides Function EnviarUltimoNumeroNotaCreditoA() As Integer
         oEpson.Status("A")
@@ -1794,9 +1795,9 @@ Public Class ClassEpson
     ''' </summary>
     Public Overrides Property numero_documento As String
         Get
-            ' Pads on the right with zeros and cuts to 11. Example: "12345678" becomes
-            ' "12345678000". A longer value loses its tail, and Nothing becomes eleven zeros.
-            Return Left(MyBase.numero_documento & New String("0"c, 11), 11)
+            ' Pads on the left with zeros and cuts to 11. Example: "12345678" becomes
+            ' "00012345678". A longer value loses its tail, and Nothing becomes eleven zeros.
+            Return Left(If(MyBase.numero_documento, "").PadLeft(11, "0"c), 11)
         End Get
         Set(ByVal value As String)
             MyBase.numero_documento = value

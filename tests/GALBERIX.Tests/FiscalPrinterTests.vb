@@ -85,6 +85,26 @@ Public Class FiscalPrinterTests
     End Sub
 
     <Fact>
+    Public Sub Epson_lee_numeros_de_factura_A_mayores_que_32767()
+        Dim d As ClassEpson = NuevaEpson(6)
+        ControladorFiscal.Obtener("EPSON:6").UltimoNumero(ClaseDocumento.DocumentoFiscalA) = 40000
+        Assert.Equal(40000, d.EnviarUltimoNumeroComprobanteA())
+    End Sub
+
+    ''' <summary>
+    ''' The buyer's document goes to the printer with its own number: a DNI of eight digits is not
+    ''' turned into another number.
+    ''' </summary>
+    <Fact>
+    Public Sub Epson_factura_B_lleva_el_numero_de_documento_del_cliente()
+        Dim d As ClassEpson = NuevaEpson(7)
+        d.DatosComprobante("CLIENTE", TIPOS.TiposIFDocumentoEnum.DNI, "12345678", 5, "MITRE 120", "", "", TiposComprobanteENUM.TiqueFacturaB)
+        Assert.True(d.EnviarAbrirComprobanteFiscal("", "", ""))
+        Dim impreso As String = ControladorFiscal.Obtener("EPSON:7").Documento.Textos(0)
+        Assert.Equal(12345678L, CLng(impreso.Split(" "c).Last()))
+    End Sub
+
+    <Fact>
     Public Sub Hasar2G_imprime_un_tique_y_cierra_el_dia()
         Dim d As New ClassHASAR_NT_DLL("127.0.0.1", 1600, 9600, 20, 40, 40, 40, True, IO.Path.GetTempPath())
         d.Comenzar()
