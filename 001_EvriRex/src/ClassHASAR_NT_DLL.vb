@@ -214,7 +214,7 @@ Public Class ClassHASAR_NT_DLL
 
         AbortarSiHayError = False
         respConultarEstado = pHasar.ConsultarEstado()
-        Return CShort(respConultarEstado.getNumeroUltimoComprobante())
+        Return CInt(respConultarEstado.getNumeroUltimoComprobante())
 
     End Function
 
@@ -223,7 +223,7 @@ Public Class ClassHASAR_NT_DLL
 
         AbortarSiHayError = False
         respConultarEstado = pHasar.ConsultarEstado()
-        Return CShort(respConultarEstado.getNumeroUltimoComprobante())
+        Return CInt(respConultarEstado.getNumeroUltimoComprobante())
 
     End Function
     Public Overrides Function EnviarUltimoNumeroNotaCreditoBC() As Integer
@@ -231,7 +231,7 @@ Public Class ClassHASAR_NT_DLL
 
         AbortarSiHayError = False
         respConultarEstado = pHasar.ConsultarEstado()
-        Return CShort(respConultarEstado.getNumeroUltimoComprobante())
+        Return CInt(respConultarEstado.getNumeroUltimoComprobante())
 
     End Function
 
@@ -858,10 +858,9 @@ Public Class ClassHASAR_NT_DLL
                 respImprimirPago = pHasar.ImprimirPago(descripcion, monto, HasarImpresoraFiscalRG3561.ModosDePago.Pagar)
 
             Catch ex As Exception
-                ' As in EnviarPercepcion, every exception prompts, and declining still returns
-                ' True.
+                ' As in EnviarPercepcion, every exception prompts. Declining returns False.
                 If oMessageBox.MostrarErrorReintentoSiNo("Error en impresora fiscal al EnviarImprimirPagoFactura." & vbCrLf & vbCrLf & DescripcionErroresEstados(), "EnviarImprimirPagoFactura", MessageBoxDefaultButton.Button2) = DialogResult.No Then
-                    Exit Do
+                    Return False
                 End If
 
             End Try
@@ -1237,7 +1236,7 @@ Public Class ClassHASAR_NT_DLL
             Case TiposImpuestosENUM.PERCEPCION_IIBB : Return HasarImpresoraFiscalRG3561.TiposTributos.PercepcionIIBB
             Case TiposImpuestosENUM.Percepcion_Nacionales : Return HasarImpresoraFiscalRG3561.TiposTributos.PercepcionImpuestosMunicipales
 
-            Case TiposImpuestosENUM.Percepcion_IIBB_CABA : Return HasarImpresoraFiscalRG3561.TiposTributos.ImpuestosInternos
+            Case TiposImpuestosENUM.Percepcion_IIBB_CABA : Return HasarImpresoraFiscalRG3561.TiposTributos.PercepcionIIBB
             Case TiposImpuestosENUM.Percepcion_PRO_RETI : Return HasarImpresoraFiscalRG3561.TiposTributos.OtrasPercepciones
 
             Case TiposImpuestosENUM.Percepcion_OtroImpuesto : Return HasarImpresoraFiscalRG3561.TiposTributos.OtrosTributos

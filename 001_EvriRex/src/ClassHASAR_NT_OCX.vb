@@ -103,9 +103,7 @@ Partial Public Class ClassHASAR_NT_OCX
         GrabarArchivoLogComando("NumeroPuntoDeVenta()")
         AbortarSiHayError = False
         respDatosInicializacion = pHasar.ConsultarDatosInicializacion()
-        ' CShort throws an OverflowException if the point-of-sale number is above 32767. The
-        ' result then widens back to Integer.
-        Return CShort(respDatosInicializacion.NumeroPos())
+        Return CInt(respDatosInicializacion.NumeroPos())
     End Function
 
     Public Overrides Sub EnviarObtenerFecha()

@@ -105,6 +105,16 @@ Public Class FiscalPrinterTests
     End Sub
 
     <Fact>
+    Public Sub Hasar2G_lee_numeros_de_factura_A_mayores_que_32767()
+        Dim d As New ClassHASAR_NT_DLL("127.0.0.1", 1606, 9600, 20, 40, 40, 40, True, IO.Path.GetTempPath())
+        d.Comenzar()
+        ControladorFiscal.Obtener("HASAR2G:127.0.0.1:1606").UltimoNumero(ClaseDocumento.DocumentoFiscalA) = 40000
+        d.DatosComprobante("CLIENTE SA", TIPOS.TiposIFDocumentoEnum.CUIT, "30711111111", 1, "BELGRANO", "", "", TiposComprobanteENUM.TiqueFacturaA)
+        Assert.True(d.EnviarAbrirComprobanteFiscal("", "", ""))
+        Assert.Equal(40001, d.EnviarUltimoNumeroComprobanteA())
+    End Sub
+
+    <Fact>
     Public Sub Hasar2G_imprime_un_tique_y_cierra_el_dia()
         Dim d As New ClassHASAR_NT_DLL("127.0.0.1", 1600, 9600, 20, 40, 40, 40, True, IO.Path.GetTempPath())
         d.Comenzar()
