@@ -816,9 +816,9 @@ Public Class ClassHASAR_NT_DLL
 
             Catch ex As Exception
                 ' Here every exception prompts, without checking comando_ok first. Choosing No
-                ' only leaves the loop, and the method still returns True.
+                ' returns False.
                 If oMessageBox.MostrarErrorReintentoSiNo("Error en impresora fiscal al EnviarPercepcion." & vbCrLf & vbCrLf & DescripcionErroresEstados(), "EnviarPercepcion", MessageBoxDefaultButton.Button2) = DialogResult.No Then
-                    Exit Do
+                    Return False
                 End If
 
             End Try
@@ -896,9 +896,9 @@ Public Class ClassHASAR_NT_DLL
                 pHasar.ImprimirTextoGenerico(texto_fiscal_atributos, Texto)
 
             Catch ex As Exception
-                ' Choosing No leaves the loop, and the method still returns True.
+                ' Choosing No returns False.
                 If oMessageBox.MostrarErrorReintentoSiNo("Error en impresora fiscal al EnviarTextoNoFiscal." & vbCrLf & vbCrLf & DescripcionErroresEstados(), "EnviarTextoNoFiscal", MessageBoxDefaultButton.Button2) = DialogResult.No Then
-                    Exit Do
+                    Return False
                 End If
 
             End Try

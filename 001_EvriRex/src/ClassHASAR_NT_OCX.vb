@@ -764,11 +764,11 @@ Partial Public Class ClassHASAR_NT_OCX
             Try
                 AbortarSiHayError = True
                 ' Unlike the item loops, this loop asks the user on every exception, whether the
-                ' status is clean or not. Answering No leaves the loop.
+                ' status is clean or not. Answering No returns False.
                 pHasar.ImprimirOtrosTributos(TipoTributo(tipo), descripcion, base, monto)
             Catch ex As Exception
                 If oMessageBox.MostrarErrorReintentoSiNo("Error en impresora fiscal al EnviarPercepcion." & vbNewLine & vbNewLine & DescripcionErroresEstados(), "EnviarPercepcion", Windows.Forms.MessageBoxDefaultButton.Button2) = DialogResult.No Then
-                    Exit While
+                    Return False
                 End If
             End Try
             If comando_ok() Then Exit While
@@ -808,7 +808,7 @@ Partial Public Class ClassHASAR_NT_OCX
                 respImprimirPago = pHasar.ImprimirPago(descripcion, monto, HasarArgentina.ModosDePago.Pagar, HasarArgentina.ModosDeDisplay.DisplayNo, "", HasarArgentina.TiposPago.Efectivo, 0, "", "")
             Catch ex As Exception
                 If oMessageBox.MostrarErrorReintentoSiNo("Error en impresora fiscal al EnviarImprimirPagoFactura." & vbNewLine & vbNewLine & DescripcionErroresEstados(), "EnviarImprimirPagoFactura", Windows.Forms.MessageBoxDefaultButton.Button2) = DialogResult.No Then
-                    Exit While
+                    Return False
                 End If
             End Try
             If comando_ok() Then Exit While
@@ -848,7 +848,7 @@ Partial Public Class ClassHASAR_NT_OCX
                 pHasar.ImprimirTextoGenerico(attributos, Texto, HasarArgentina.ModosDeDisplay.DisplayNo)
             Catch ex As Exception
                 If oMessageBox.MostrarErrorReintentoSiNo("Error en impresora fiscal al EnviarTextoNoFiscal." & vbNewLine & vbNewLine & DescripcionErroresEstados(), "EnviarTextoNoFiscal", Windows.Forms.MessageBoxDefaultButton.Button2) = DialogResult.No Then
-                    Exit While
+                    Return False
                 End If
             End Try
             If comando_ok() Then Exit While
