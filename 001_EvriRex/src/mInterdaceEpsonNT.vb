@@ -58,7 +58,7 @@ Public Class oToolsEPSON
     End Sub
 
     Public Shared Sub ConfirmarDescargas(Fecha As DateTime)
-        Dim Fecha1 As String = Fecha.ToString("{dd/MM/yy}")
+        Dim Fecha1 As String = Fecha.ToString("dd/MM/yy", System.Globalization.CultureInfo.InvariantCulture)
         RETORNO_COMANDO = ConfimarDescarga(Fecha1)
     End Sub
 
