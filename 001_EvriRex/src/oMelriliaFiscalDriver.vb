@@ -22,6 +22,7 @@ Public Class oMelriliaFiscalDriver
         ' Default ANSI encoding keeps one byte per character, matching the Asc codes that the
         ' checksum adds.
         SerialPort.Encoding = System.Text.Encoding.Default
+        SerialPort.Open()
         ' Each open restarts the sequence number at 32.
         nsec = 32
     End Sub
@@ -39,19 +40,19 @@ Public Class oMelriliaFiscalDriver
         Comando &= Chr(ncomando)
 
 
-        ' Empty parameters are skipped with no FS, so a later parameter moves into the empty one's
-        ' position.
-        If p1 <> "" Then Comando &= EPSON_CHAR_FS & p1
-        If p2 <> "" Then Comando &= EPSON_CHAR_FS & p2
-        If p3 <> "" Then Comando &= EPSON_CHAR_FS & p3
-        If p4 <> "" Then Comando &= EPSON_CHAR_FS & p4
-        If p5 <> "" Then Comando &= EPSON_CHAR_FS & p5
-        If p6 <> "" Then Comando &= EPSON_CHAR_FS & p6
-        If p7 <> "" Then Comando &= EPSON_CHAR_FS & p7
-        If p8 <> "" Then Comando &= EPSON_CHAR_FS & p8
-        If p9 <> "" Then Comando &= EPSON_CHAR_FS & p9
-        If p10 <> "" Then Comando &= EPSON_CHAR_FS & p10
-        If p11 <> "" Then Comando &= EPSON_CHAR_FS & p11
+        ' Trailing empty parameters are left out; an empty parameter before a non-empty one still
+        ' gets its FS, so later parameters keep their positions.
+        If (p1 & p2 & p3 & p4 & p5 & p6 & p7 & p8 & p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p1
+        If (p2 & p3 & p4 & p5 & p6 & p7 & p8 & p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p2
+        If (p3 & p4 & p5 & p6 & p7 & p8 & p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p3
+        If (p4 & p5 & p6 & p7 & p8 & p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p4
+        If (p5 & p6 & p7 & p8 & p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p5
+        If (p6 & p7 & p8 & p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p6
+        If (p7 & p8 & p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p7
+        If (p8 & p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p8
+        If (p9 & p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p9
+        If (p10 & p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p10
+        If (p11 & p12) <> "" Then Comando &= EPSON_CHAR_FS & p11
         If p12 <> "" Then Comando &= EPSON_CHAR_FS & p12
 
         Comando &= Chr(3)
@@ -83,7 +84,7 @@ Public Class oMelriliaFiscalDriver
     ''' </summary>
     Public Shared Sub SerialPort_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort.DataReceived
         Try
-            Dim data As String = SerialPort.ReadExisting().Trim
+            Dim data As String = SerialPort.ReadExisting()
             For X As Integer = 0 To data.Length - 1
                 buff &= data(X)
             Next
@@ -110,8 +111,8 @@ Public Class oMelriliaFiscalDriver
         If ic > buff.Length - 1 Then Exit Sub
         Dim ir = 0
         ' Each field ends at FS or ETX, and characters after ETX form one more field. resp has 21
-        ' slots, so a reply with more fields throws here.
-        While (ic <= buff.Length - 1)
+        ' slots, so fields beyond those are not stored.
+        While (ic <= buff.Length - 1) AndAlso ir <= resp.Length - 1
             Dim isp = ic
             While ic <= buff.Length - 1
                 If Asc(buff.Substring(ic, 1)) = 28 Or Asc(buff.Substring(ic, 1)) = 3 Then
