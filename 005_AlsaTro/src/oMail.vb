@@ -72,10 +72,13 @@ Public Class oMail
         m.Headers.Add("Disposition-Notification-To", smtp_mail)
         ' Timeout is in milliseconds: 1000 * 60 * 5 = 300000, five minutes.
         s.Timeout = 1000 * 60 * 5
-        s.Send(m)
-        s.Dispose()
-        ' Disposing the message also releases the attachment files.
-        m.Dispose()
+        Try
+            s.Send(m)
+        Finally
+            s.Dispose()
+            ' Disposing the message also releases the attachment files.
+            m.Dispose()
+        End Try
         s = Nothing
         m = Nothing
     End Sub
