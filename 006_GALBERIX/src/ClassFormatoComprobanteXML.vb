@@ -153,7 +153,9 @@ Public Class ClassFormatoComprobanteXML
                     Dim Objeto_Formula As New ClassNodoDetalleXML(Nodo_campos_detalle.ChildNodes(i).ChildNodes(1).InnerText, Nodo_campos_detalle.ChildNodes(i).ChildNodes(2).InnerText, Nodo_campos_detalle.ChildNodes(i).ChildNodes(3).InnerText, CShort(Val(Nodo_campos_detalle.ChildNodes(i).ChildNodes(4).InnerText)), Nodo_campos_detalle.ChildNodes(i).ChildNodes(5).InnerText, Val(Nodo_campos_detalle.ChildNodes(i).ChildNodes(6).InnerText))
                     NodosDetalleList.Add(CType(Objeto_Formula, ClassNodoDocumentoXML))
                 ElseIf Nodo_campos_detalle.ChildNodes(i).ChildNodes(0).InnerText = NameOf(ClassNodoDetalleXML.TiposNodosDetalleENUM.TEXTO) Then
-                    Dim Objeto_Texto As New ClassNodoTexto(Nodo_campos_detalle.ChildNodes(i).ChildNodes(1).InnerText, Val(Nodo_campos_detalle.ChildNodes(i).ChildNodes(2).InnerText), Val(Nodo_campos_detalle.ChildNodes(i).ChildNodes(3).InnerText))
+                    ' Detail text fields are written with the formula layout, so X is at position 6
+                    ' and no Y is stored.
+                    Dim Objeto_Texto As New ClassNodoTexto(Nodo_campos_detalle.ChildNodes(i).ChildNodes(1).InnerText, Val(Nodo_campos_detalle.ChildNodes(i).ChildNodes(6).InnerText), 0)
                     NodosDetalleList.Add(CType(Objeto_Texto, ClassNodoDocumentoXML))
                 End If
             Next
