@@ -35,6 +35,10 @@ Public Class ClassProcesoCostos
         RaiseEvent DescripcionProceso("Insertando un campo por centro de costos ...", ds.CENTROS_COSTO.Count)
 
 
+        ' The typed allocation table has no column for the charge's branch; ImportRow copies it by name
+        ' from the allocations read, so the detail below finds the charge where it was entered.
+        ds.ASIENTOS_COSTOS_DESTINOS.Columns.Add("NUMERO_LOCAL_ASIENTOS_COSTOS_CONCEPTOS", GetType(Byte))
+
         ' Column names are "D_" plus the centre's REGISTRO, and every later D_ lookup needs them,
         ' so centres must be loaded before this loop. ds must not already hold these columns,
         ' because Columns.Add throws DuplicateNameException on a repeated name.
@@ -148,12 +152,12 @@ Public Class ClassProcesoCostos
                                          REGISTRO = @REGISTRO", cnn)
 
                     cmm.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
-                    cmm.Parameters.AddWithValue("@NUMERO_LOCAL", drowADC.NUMERO_LOCAL)
+                    cmm.Parameters.AddWithValue("@NUMERO_LOCAL", drowADC("NUMERO_LOCAL_ASIENTOS_COSTOS_CONCEPTOS"))
                     cmm.Parameters.AddWithValue("@REGISTRO", drowADC.REGISTRO_ASIENTOS_COSTOS_CONCEPTOS)
 
                     Dim drr As SqlClient.SqlDataReader = cmm.ExecuteReader
-                    ' Assumes a concept row exists for each allocation. If Read returns False, the
-                    ' drr(...) reads below throw InvalidOperationException.
+                    ' The allocations were read joined to their charge on this same key, so the
+                    ' charge's row is there.
                     drr.Read()
 
                     Dim dINFOME_DETALLADO As DataSetListados_movimientos_costos_costo_total.INFORME_DETALLADORow = ds.INFORME_DETALLADO.NewINFORME_DETALLADORow
@@ -245,6 +249,7 @@ Public Class ClassProcesoCostos
                 Importe_Cargos_Locales += 
                 total_gasto
             Next
+            cantidad_registros = n
         Else
             Using cnn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 cnn.Open()

@@ -919,9 +919,9 @@ Partial Public Class DataSetListados_movimientos_costos_costo_total
             MyBase.Columns.Add(Me.columnIMPORTE)
             Me.columnNOMBRE_PROVEEDOR = New Global.System.Data.DataColumn("NOMBRE_PROVEEDOR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNOMBRE_PROVEEDOR)
-            Me.columnNUMERO_COMPROBANTE_DESTINO = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE_DESTINO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_COMPROBANTE_DESTINO = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE_DESTINO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE_DESTINO)
-            Me.columnNUMERO_COMPROBANTE_GASTO = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE_GASTO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_COMPROBANTE_GASTO = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE_GASTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE_GASTO)
             Me.columnREGISTRO = New Global.System.Data.DataColumn("REGISTRO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREGISTRO)
@@ -1073,28 +1073,28 @@ Partial Public Class DataSetListados_movimientos_costos_costo_total
             End Set
         End Property
 
-        Public Property NUMERO_COMPROBANTE_DESTINO() As Integer
+        Public Property NUMERO_COMPROBANTE_DESTINO() As String
             Get
                 Try
-                    Return CType(Me(Me.tableINFORME_DETALLADO.NUMERO_COMPROBANTE_DESTINOColumn), Integer)
+                    Return CType(Me(Me.tableINFORME_DETALLADO.NUMERO_COMPROBANTE_DESTINOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_COMPROBANTE_DESTINO' de la tabla 'INFORME_DETALLADO' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tableINFORME_DETALLADO.NUMERO_COMPROBANTE_DESTINOColumn) = value
             End Set
         End Property
 
-        Public Property NUMERO_COMPROBANTE_GASTO() As Integer
+        Public Property NUMERO_COMPROBANTE_GASTO() As String
             Get
                 Try
-                    Return CType(Me(Me.tableINFORME_DETALLADO.NUMERO_COMPROBANTE_GASTOColumn), Integer)
+                    Return CType(Me(Me.tableINFORME_DETALLADO.NUMERO_COMPROBANTE_GASTOColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_COMPROBANTE_GASTO' de la tabla 'INFORME_DETALLADO' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tableINFORME_DETALLADO.NUMERO_COMPROBANTE_GASTOColumn) = value
             End Set
         End Property
