@@ -421,11 +421,11 @@ Public Class frmListados_movimientos_estadisticas_financiero_balanza_comercial
     End Sub
 
     Private Sub ExcelToolStripButton_Click(sender As Object, e As EventArgs) Handles ExcelToolStripButton.Click
-        ' SORT is removed before export. The Contains check lets a second export run without
-        ' failing.
-        If dtSQL.Columns.Contains("SORT") Then
-            dtSQL.Columns.Remove(dtSQL.Columns("SORT"))
+        ' SORT is removed from a copy before export, so the table bound to the grid keeps it.
+        Dim dtExportar As DataTable = dtSQL.Copy()
+        If dtExportar.Columns.Contains("SORT") Then
+            dtExportar.Columns.Remove(dtExportar.Columns("SORT"))
         End If
-        oExportaDataTableExcel.Exportar(dtSQL, txtTitulo.Text, True, "INFORME DE VENTAS COMPARATIVO", "DESDE: " & txtPeriodo_desde.Text & " - HASTA: " & txtPeriodo_hasta.Text, False, "")
+        oExportaDataTableExcel.Exportar(dtExportar, txtTitulo.Text, True, "INFORME DE VENTAS COMPARATIVO", "DESDE: " & txtPeriodo_desde.Text & " - HASTA: " & txtPeriodo_hasta.Text, False, "")
     End Sub
 End Class
