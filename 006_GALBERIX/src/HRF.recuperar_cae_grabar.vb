@@ -117,7 +117,7 @@ Public Class frmHerramientas_recuperar_tique_fiscal_grabar
                 ' new transaction. The loop repeats until one attempt commits.
                 Do
                     Try
-                        Dim oConsultaCentralValesCompra As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
+                        Using oConsultaCentralValesCompra As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
                         oConsultaCentralValesCompra.Open()
 
                         Dim oTransactionCentralValesCompra As SqlTransaction = oConsultaCentralValesCompra.BeginTransaction
@@ -127,6 +127,7 @@ Public Class frmHerramientas_recuperar_tique_fiscal_grabar
 
                         oTransactionCentralValesCompra.Commit()
                         oConsultaCentralValesCompra.Close()
+                        End Using
 
                         oMessageBox.GrabarArchivoLog("Log de control", "Los importes usado de vales de compra del tique " & NUMERO1.ToString("00000") & " - " & NUMERO2.ToString("00000000") & " han sido actualizados.", "MOVIMIENTOS > PUNTOS DE VENTA > Grabar", System.Windows.Forms.DialogResult.OK)
                         Resultado = True

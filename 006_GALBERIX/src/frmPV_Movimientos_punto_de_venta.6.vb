@@ -58,7 +58,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                     Do
                         Try
                             ' crear la conexión a la D.B. Central
-                            Dim cn_central As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
+                            Using cn_central As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
                             cn_central.Open()
                             Dim trCentral As SqlTransaction
                             trCentral = cn_central.BeginTransaction
@@ -69,6 +69,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
 
                             trCentral.Commit()
                             cn_central.Close()
+                            End Using
                             oMessageBox.GrabarArchivoLog("Log de control", "Los importes usado de vales de compra del tique " & NUMERO1.ToString("00000") & " - " & NUMERO2.ToString("00000000") & " han sido actualizados.", "MOVIMIENTOS > PUNTOS DE VENTA > Grabar", DialogResult.OK)
                             grabado_vales_usado = True
                         Catch ex As Exception
@@ -168,7 +169,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                 Do
                     Try
                         ' crear la conexión a la D.B. Central
-                        Dim cn_central As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
+                        Using cn_central As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
                         cn_central.Open()
                         Dim trCentral As SqlTransaction
                         trCentral = cn_central.BeginTransaction
@@ -179,6 +180,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
 
                         trCentral.Commit()
                         cn_central.Close()
+                        End Using
                         oMessageBox.GrabarArchivoLog("Log de control", "Los importes usado de vales de compra del tique " & NUMERO1.ToString("00000") & " - " & NUMERO2.ToString("00000000") & " han sido actualizados.", "MOVIMIENTOS > PUNTOS DE VENTA > Grabar", DialogResult.OK)
                         grabado_vales_usado = True
                     Catch ex As Exception
