@@ -260,7 +260,7 @@ Module mMovimientos_ventas_facturas_imprimir_preimpreso
                             titulo = Microsoft.VisualBasic.Left(oNodo.Titulo, oNodo.Longitud)
                             oPrinter.CurrentX = oNodo.x
                             oPrinter.CurrentY = oFormatoFacturaXML.altura_encabezado
-                            oPrinter.Print(oNodo.Titulo)
+                            oPrinter.Print(titulo)
                         Case "DERECHA"
                             oPrinter.CurrentX = oNodo.x + oPrinter.TextWidth(New String("X", oNodo.Longitud)) - oPrinter.TextWidth(oNodo.Titulo)
                             oPrinter.CurrentY = oFormatoFacturaXML.altura_encabezado
@@ -310,12 +310,12 @@ Module mMovimientos_ventas_facturas_imprimir_preimpreso
                 Next
 
                 altura_item = altura_item + oFormatoFacturaXML.interlineado_detalle
-                total_pagina = total_pagina + CType(dtVENTAS_FACTURAS_ITEMS_TOTALES.Rows(reng), DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSRow).IMPORTE_TOTAL
+                total_pagina = total_pagina + CType(dtVENTAS_FACTURAS_ITEMS_DETALLE.Rows(reng), DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSRow).IMPORTE_TOTAL
 
             Next
 
             ' Only the last sheet prints the totals block and runs the total check. Earlier sheets
-            ' print a TRANSPORTE line with their own page sum instead.
+            ' print a TRANSPORTE line with the sum carried up to this sheet instead.
             If hoja = hojas Then
 
                 ' TOTALES ************************************************************************************************************************
@@ -433,7 +433,7 @@ Module mMovimientos_ventas_facturas_imprimir_preimpreso
             Else
 
                 Dim valor_transporte As String
-                valor_transporte = Microsoft.VisualBasic.Format(total_pagina * signo_comprobante, "###,###,##0.00")
+                valor_transporte = Microsoft.VisualBasic.Format((transporte_factura + total_pagina) * signo_comprobante, "###,###,##0.00")
                 If oFormatoFacturaXML.lugar_titulo_total = mTiposGeneral.TiposLugarTituloFacturaENUM.ROTULO_ANTES_CAMPO_EN_CUERPO Then
                     Select Case oFormatoFacturaXML.alineado_campo_total
                         Case "IZQUIERDA"
