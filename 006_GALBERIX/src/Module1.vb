@@ -304,6 +304,7 @@ Module Module1
                     oDriverWSAfip.Terminar()
                     oWSFEV1.Terminar()
                     oWSPadronA5.Terminar()
+                    oWSFECred.Terminar()
 
                     If Fenix_Datos_GT.oDatosLicencia.TIPO_CONTOL_LICENCIA = "HARDKEY" Then
                         Fenix_Driver_HARDKey_GT.oHARDKEY.FinConexionHARDKey(10)
@@ -902,7 +903,7 @@ Module Module1
 
             VERSION_GT_MAS_RECIENTE = ws.VersionGT()
 
-            If Application.ProductVersion < VERSION_GT_MAS_RECIENTE Then
+            If New System.Version(Application.ProductVersion) < New System.Version(VERSION_GT_MAS_RECIENTE) Then
                 fechaVersion = ws.FechaVersionGT()
                 resumen = ws.ResumenVersionGTPreciso(Application.ProductVersion)
             Else
@@ -918,10 +919,10 @@ Module Module1
             ' this version has not been reported yet.
             If menu Then
                 mostrar = True
-            ElseIf Application.ProductVersion < VERSION_GT_MAS_RECIENTE Then
+            ElseIf New System.Version(Application.ProductVersion) < New System.Version(VERSION_GT_MAS_RECIENTE) Then
                 If ZenlaNix.oConfiguracionLocal.INFORMAR_ACTUALIZACION_DISPONIBLE Then
                     mostrar = True
-                ElseIf ZenlaNix.oConfiguracionLocal.VERSION_ACTUALIZACION_INFORMADA < VERSION_GT_MAS_RECIENTE Then
+                ElseIf ZenlaNix.oConfiguracionLocal.VERSION_ACTUALIZACION_INFORMADA = "" OrElse New System.Version(ZenlaNix.oConfiguracionLocal.VERSION_ACTUALIZACION_INFORMADA) < New System.Version(VERSION_GT_MAS_RECIENTE) Then
                     mostrar = True
                 Else
                     mostrar = False
