@@ -18,8 +18,8 @@ Module Module2
 
     Public Function Redondeo(ByVal importe As Decimal, ByVal decimales As Integer) As Decimal
         ' Rounds half away from zero: with 0 decimals, 2.5 gives 3 and -2.5 gives -3. The power of
-        ' ten is a Double, so the arithmetic runs in Double before the result returns as Decimal.
-        Return Math.Sign(importe) * Int(Math.Abs(importe) * (10 ^ decimales) + 0.5) / (10 ^ decimales)
+        ' ten is converted to Decimal, so the arithmetic runs in Decimal.
+        Return Math.Sign(importe) * Int(Math.Abs(importe) * CDec(10 ^ decimales) + 0.5D) / CDec(10 ^ decimales)
     End Function
 
 
@@ -148,7 +148,7 @@ Module Module2
         End If
         '*****************************
         ' maneja el signo
-        If SignoNumerico >= 0 Then
+        If Importe >= 0 OrElse SignoNumerico = 0 Then
             SignoLetras = ""
         Else : SignoLetras = "menos "
         End If
@@ -456,7 +456,7 @@ Module Module2
     Public Function ObtenerHoraDesdeSNTP(ByVal ntpServer As String) As Date
 
         Dim LocalEndPoint As New System.Net.IPEndPoint(IPAddress.Any, 0)
-        Dim udpClient As New System.Net.Sockets.UdpClient(LocalEndPoint) 'Creamos un cliente UDP
+        Using udpClient As New System.Net.Sockets.UdpClient(LocalEndPoint) 'Creamos un cliente UDP
         Dim ntpData(47) As Byte 'Creamos un margen de 48 bytes para datos de fecha y hora
         ntpData(0) = &HB 'Es la versión 1 y solicitud del modo 3 (cliente)
         udpClient.Client.ReceiveTimeout = 1000 'Establecemos el tiempo de espera antes de recibir un tiempo de espera de lectura
@@ -486,6 +486,7 @@ Module Module2
         ' Fixed UTC-3 offset, applied regardless of the Windows time zone.
         TiempoServidor = TiempoServidor.AddHours(-3)
         Return TiempoServidor 'devolvemos la fecha con hora
+        End Using
 
     End Function
 

@@ -247,6 +247,47 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
+    Public Sub Un_precio_final_de_medio_centavo_se_redondea_hacia_arriba()
+        Using cajero As New Cajero()
+            Sucursal(cajero)
+            ' A chocolate of 7.50 before VAT, 9.075 with VAT 21 %.
+            Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO) VALUES (@R, 'CHO', 'CHOCOLATE', 'UN', 2, 0, 0, 0, 0, 0)",
+                     "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'CHO', 1, 7.5)")
+
+            Dim total As String = Nothing
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta") =
+                Sub(f)
+                    Dim pv = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta)
+                    pv.txtEscaner.Text = "'CHO"
+                    Tecla(pv.txtEscaner, Keys.Enter)
+                    total = pv.txtImporte_total.Text
+                    Tecla(pv, Keys.F10)
+                    pv.Close()
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago") =
+                Sub(f)
+                    Dim pago = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago)
+                    pago.dg.CurrentCell = pago.dg.Rows(0).Cells(pago.dgcDescripcion.Index)
+                    Tecla(pago.dg, Keys.Enter)
+                    pago.Enabled = True
+                    Tecla(pago.dg, Keys.F10)
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago_efectivo") =
+                Sub(f)
+                    Dim efectivo = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago_efectivo)
+                    efectivo.txtImporte.Text = "10"
+                    Tecla(efectivo.txtImporte, Keys.Enter)
+                End Sub
+            Using menu As New GALBERIX.frmPV_Menu()
+                menu.Show()
+                menu.MovimientosVentasConsumidorFinalToolStripMenuItem.PerformClick()
+                menu.Close()
+            End Using
+            Assert.Equal(Format(9.08D, "###,###,##0.00"), total)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Con_la_licencia_vencida_el_primer_item_no_abre_la_venta()
         Using cajero As New Cajero()
             Sucursal(cajero)
