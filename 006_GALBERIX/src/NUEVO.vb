@@ -155,13 +155,13 @@ Public Class oMovimientos_ventas_facturas_electronicas_tipo_producto
             ' The zero date (#12:00:00 AM#, the Date default) means "no date given", so the box
             ' stays blank.
             If _fecha_desde <> #12:00:00 AM# Then
-                frmFechas.txtFecha_desde.Text = Format(FECHA_DESDE, "dd/MM/yyyy")
+                frmFechas.txtFecha_desde.Text = Format(_fecha_desde, "dd/MM/yyyy")
             End If
             If _fecha_hasta <> #12:00:00 AM# Then
-                frmFechas.txtFecha_hasta.Text = Format(FECHA_HASTA, "dd/MM/yyyy")
+                frmFechas.txtFecha_hasta.Text = Format(_fecha_hasta, "dd/MM/yyyy")
             End If
             If _fecha_vence <> #12:00:00 AM# Then
-                frmFechas.txtFecha_vencimiento_pago.Text = Format(FECHA_VENCE, "dd/MM/yyyy")
+                frmFechas.txtFecha_vencimiento_pago.Text = Format(_fecha_vence, "dd/MM/yyyy")
             End If
             frmFechas.ShowDialog()
             ' Si todo correcto, almacenamos los resultados y cerramos
