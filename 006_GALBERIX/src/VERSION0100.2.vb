@@ -236,7 +236,7 @@ Partial Public Module VERSION0100
                     ",[F_MODI] " &
                     ",[USUARIO]) " &
                     "SELECT REGISTRO_CUIT " &
-                    ",'1-' + CODIGO " &
+                    ",'0-' + CODIGO " &
                     ",NUMERO_PROVEEDOR " &
                     ",NUMERO_CUADRILLERO," &
                     "COSTO " &
@@ -261,7 +261,7 @@ Partial Public Module VERSION0100
                     ",[F_MODI] " &
                     ",[USUARIO]) " &
                     "SELECT REGISTRO_CUIT " &
-                    ",'1-' + CODIGO " &
+                    ",'0-' + CODIGO " &
                     ",NUMERO_PROVEEDOR " &
                     ",PRECIO " &
                     ",FECHA_PRECIO " &
@@ -277,6 +277,10 @@ Partial Public Module VERSION0100
         ' The source tables are dropped only after every copy above has run. Because they share
         ' trs with the copies, rolling back trs restores them along with undoing the copies.
         Using trsSQLCommand As New SqlClient.SqlCommand("DROP TABLE TABLA_MATERIA_PRIMA_CUADRILLEROS", trs.Connection, trs)
+            trsSQLCommand.ExecuteNonQuery()
+        End Using
+
+        Using trsSQLCommand As New SqlClient.SqlCommand("DROP TABLE TABLA_MATERIA_PRIMA_PROVEEDORES", trs.Connection, trs)
             trsSQLCommand.ExecuteNonQuery()
         End Using
 
