@@ -389,14 +389,24 @@ Partial Public Module VERSION0100
         Call Fenix_Datos_GT.oSEGURIDAD_PERMISOS.UPDATE(trs, "SUPERVISORES", "GESTION", "LISTADOS", "REMITOS DE COMPRA SIN FACTURA", True, False, False, False, True)
 
         Try
-            ' One Try covers all three columns. The first ALTER that fails skips the ones after
+            ' Each column has its own Try. An ALTER that fails does not skip the ones after
             ' it, and the error is discarded so the version is still recorded.
             Using cmd As New SqlClient.SqlCommand("ALTER TABLE TABLA_BASCULAS ADD DIRECCION NVARCHAR(50)", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
+        Catch ex As Exception
+
+        End Try
+
+        Try
             Using cmd As New SqlClient.SqlCommand("ALTER TABLE TABLA_BASCULAS ADD LOCALIDAD NVARCHAR(30)", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
+        Catch ex As Exception
+
+        End Try
+
+        Try
             Using cmd As New SqlClient.SqlCommand("ALTER TABLE TABLA_BASCULAS ADD PROVINCIA NVARCHAR(30)", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
