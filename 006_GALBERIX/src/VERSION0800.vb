@@ -23,7 +23,7 @@ Public Module VERSION0800
             cmd.ExecuteNonQuery()
         End Using
 
-        If oSQLServerManagement.INDICES_EXISTE(trs, "COMPRAS_RECEPCION", "IX_PUNTOS_VENTAS_TIQUES_ITEMS") Then
+        If Not oSQLServerManagement.INDICES_EXISTE(trs, "PUNTOS_VENTAS_TIQUES_ITEMS", "IX_PUNTOS_VENTAS_TIQUES_ITEMS") Then
             Using cmd As New SqlCommand("CREATE INDEX IX_PUNTOS_VENTAS_TIQUES_ITEMS ON PUNTOS_VENTAS_TIQUES_ITEMS (CODIGO)", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
@@ -130,10 +130,10 @@ Public Module VERSION0800
                 cmd.ExecuteNonQuery()
             End Using
             ' The correlated subquery leaves TIPO_MOVIMIENTO NULL where no ASIENTOS_TESORERIA row
-            ' matches. If more than one row matches, the statement throws and the Catch below
-            ' discards the error. Rows whose COMPROBANTE_TIPO is the excluded text or NULL are not
+            ' matches. If more than one row matches, TOP 1 has no ORDER BY, so any one of their
+            ' values may be taken. Rows whose COMPROBANTE_TIPO is the excluded text or NULL are not
             ' touched.
-            Using cmd As New SqlCommand("UPDATE DIARIO_TESORERIA SET TIPO_MOVIMIENTO = (SELECT TIPO_MOVIMIENTO FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = DIARIO_TESORERIA.REGISTRO_CUIT AND COMPROBANTE_TIPO = DIARIO_TESORERIA.COMPROBANTE_TIPO AND COMPROBANTE_LETRA = DIARIO_TESORERIA.COMPROBANTE_LETRA AND COMPROBANTE_NUMERO1 = DIARIO_TESORERIA.COMPROBANTE_NUMERO1 AND COMPROBANTE_NUMERO2 = DIARIO_TESORERIA.COMPROBANTE_NUMERO2) WHERE COMPROBANTE_TIPO <> 'OTRAS OPERACIONES CON CAJA Y BANCOS'", trs.Connection, trs)
+            Using cmd As New SqlCommand("UPDATE DIARIO_TESORERIA SET TIPO_MOVIMIENTO = (SELECT TOP 1 TIPO_MOVIMIENTO FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = DIARIO_TESORERIA.REGISTRO_CUIT AND COMPROBANTE_TIPO = DIARIO_TESORERIA.COMPROBANTE_TIPO AND COMPROBANTE_LETRA = DIARIO_TESORERIA.COMPROBANTE_LETRA AND COMPROBANTE_NUMERO1 = DIARIO_TESORERIA.COMPROBANTE_NUMERO1 AND COMPROBANTE_NUMERO2 = DIARIO_TESORERIA.COMPROBANTE_NUMERO2) WHERE COMPROBANTE_TIPO <> 'OTRAS OPERACIONES CON CAJA Y BANCOS'", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
         Catch ex As Exception
