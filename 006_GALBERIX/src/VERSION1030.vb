@@ -13,7 +13,7 @@ Module VERSION1030
             Using commnad As New SqlClient.SqlCommand("ALTER TABLE TABLA_ITEMS_VENTA ADD CODIGO_GONDOLA SMALLINT", trs.Connection, trs)
                 commnad.ExecuteNonQuery()
             End Using
-            oGT_TABLAS.UPDATE(trs, "ASIENTOS_STOCK_ITEMS", VERSION, FECHA_VERSION)
+            oGT_TABLAS.UPDATE(trs, "TABLA_ITEMS_VENTA", VERSION, FECHA_VERSION)
         End If
 
         oVERSION.UPDATE_VERSION(trs, VERSION, FECHA_VERSION)
