@@ -21,9 +21,9 @@ Module VERSION1032
 
         If oGT_TABLAS.SELECT_VERSION(trs, "RECIBOS") < VERSION Then
             ' IMPORTE_TIQUES is folded into IMPORTE_FACTURAS before the column is dropped;
-            ' reversing the order loses it. Example: 100 + 25 leaves 125. If either value is NULL
-            ' the sum is NULL.
-            Using commnad As New SqlClient.SqlCommand("UPDATE RECIBOS SET IMPORTE_FACTURAS = IMPORTE_FACTURAS + IMPORTE_TIQUES", trs.Connection, trs)
+            ' reversing the order loses it. Example: 100 + 25 leaves 125. A NULL IMPORTE_FACTURAS
+            ' counts as 0; rows with a NULL IMPORTE_TIQUES are left as they are.
+            Using commnad As New SqlClient.SqlCommand("UPDATE RECIBOS SET IMPORTE_FACTURAS = ISNULL(IMPORTE_FACTURAS, 0) + IMPORTE_TIQUES WHERE IMPORTE_TIQUES IS NOT NULL", trs.Connection, trs)
                 commnad.ExecuteNonQuery()
             End Using
             Using commnad As New SqlClient.SqlCommand("ALTER TABLE RECIBOS DROP COLUMN IMPORTE_TIQUES", trs.Connection, trs)
