@@ -37,6 +37,8 @@ Module VERSION1068
 			Using Command As New SqlCommand("ALTER TABLE ASIENTOS_COSTOS_DESTINOS ALTER COLUMN DESCRIPCION_COMPROBANTE NVARCHAR(160)", trs.Connection, trs)
 				Command.ExecuteNonQuery()
 			End Using
+
+			oGT_TABLAS.UPDATE(trs, "ASIENTOS_COSTOS_DESTINOS", Version, FechaVersion)
 		End If
 
 		'siempre al final
