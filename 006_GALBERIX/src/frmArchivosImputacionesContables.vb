@@ -254,6 +254,9 @@ Public Class frmArchivosImputacionesContables
     End Sub
 
     Private Sub GrabarVentasToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles GrabarVentasToolStripButton1.Click
+        ' Commits a cell still in edit mode, so its value is validated and reaches the table.
+        dgVentas.EndEdit()
+        bsVentas.EndEdit()
 
         For Each drVentas As DataSetArchivos_imputaciones_contables.VENTASRow In ds.VENTAS
             ' A null or empty code skips the account check, so a type may be saved with no
@@ -300,6 +303,8 @@ Public Class frmArchivosImputacionesContables
 
     Private Sub GrabarComprasToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles GrabarComprasToolStripButton1.Click
         ' Same check-then-save steps as the sales tab, over the purchases table.
+        dgCompras.EndEdit()
+        bsCompras.EndEdit()
         For Each drVentas As DataSetArchivos_imputaciones_contables.COMPRASRow In ds.COMPRAS
             If drVentas.IsCODIGO_IMPUTACIONNull = False AndAlso drVentas.CODIGO_IMPUTACION <> "" Then
                 If oTABLA_CUENTAS_CONTABLES.EXISTE(drVentas.CODIGO_IMPUTACION) = False Then
@@ -332,6 +337,8 @@ Public Class frmArchivosImputacionesContables
 
     Private Sub GrabarRecibosToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles GrabarRecibosToolStripButton.Click
         ' Same check-then-save steps as the sales tab, over the receipts table.
+        dgRecibos.EndEdit()
+        bsRecibos.EndEdit()
         For Each drVentas As DataSetArchivos_imputaciones_contables.RECIBOSRow In ds.RECIBOS
             If drVentas.IsCODIGO_IMPUTACIONNull = False AndAlso drVentas.CODIGO_IMPUTACION <> "" Then
                 If oTABLA_CUENTAS_CONTABLES.EXISTE(drVentas.CODIGO_IMPUTACION) = False Then
@@ -364,6 +371,8 @@ Public Class frmArchivosImputacionesContables
 
     Private Sub GrabarOrdenesPagoToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles GrabarOrdenesPagoToolStripButton.Click
         ' Same check-then-save steps as the sales tab, over the payment orders table.
+        dgOrdenes_pago.EndEdit()
+        bsOrdenesPago.EndEdit()
         For Each drVentas As DataSetArchivos_imputaciones_contables.ORDENES_PAGORow In ds.ORDENES_PAGO
             If drVentas.IsCODIGO_IMPUTACIONNull = False AndAlso drVentas.CODIGO_IMPUTACION <> "" Then
                 If oTABLA_CUENTAS_CONTABLES.EXISTE(drVentas.CODIGO_IMPUTACION) = False Then
@@ -396,6 +405,8 @@ Public Class frmArchivosImputacionesContables
 
     Private Sub GrabarImpuestosToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles GrabarImpuestosToolStripButton1.Click
         ' Same check-then-save steps as the sales tab, over the taxes table.
+        dgImpuestos.EndEdit()
+        bsImpuestos.EndEdit()
         For Each drImpuestos As DataSetArchivos_imputaciones_contables.IMPUESTOSRow In ds.IMPUESTOS
             If drImpuestos.IsCODIGO_IMPUTACIONNull = False AndAlso drImpuestos.CODIGO_IMPUTACION <> "" Then
                 If oTABLA_CUENTAS_CONTABLES.EXISTE(drImpuestos.CODIGO_IMPUTACION) = False Then
@@ -427,6 +438,8 @@ Public Class frmArchivosImputacionesContables
 
     Private Sub GrabarValesToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles GrabarValesToolStripButton.Click
         ' Same check-then-save steps as the sales tab, over the purchase vouchers table.
+        dgValesCompra.EndEdit()
+        bsValesCompra.EndEdit()
         For Each drValesCompra As DataSetArchivos_imputaciones_contables.VALES_COMPRASRow In ds.VALES_COMPRAS
             If drValesCompra.IsCODIGO_IMPUTACIONNull = False AndAlso drValesCompra.CODIGO_IMPUTACION <> "" Then
                 If oTABLA_CUENTAS_CONTABLES.EXISTE(drValesCompra.CODIGO_IMPUTACION) = False Then

@@ -39,6 +39,21 @@ Public Class OpenReadersTests
     End Sub
 
     <Fact>
+    Public Sub Imputation_code_still_being_typed_is_saved_by_Aplicar()
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CUENTAS_CONTABLES (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, '4.1.01', 'VENTAS')")
+        Using f As New GALBERIX.frmArchivosImputacionesContables()
+            f.Show()
+            Application.DoEvents()
+            Dim tipo = CInt(CType(f.dgVentas.Rows(0).DataBoundItem, DataRowView)("TIPO"))
+            f.dgVentas.CurrentCell = f.dgVentas.Rows(0).Cells("dgcCodigo_cuenta_ventas")
+            f.dgVentas.BeginEdit(True)
+            f.dgVentas.EditingControl.Text = "4.1.01"
+            f.GrabarVentasToolStripButton1.PerformClick()
+            Assert.Equal("4.1.01", oTABLA_IMPUTACIONES_CONTABLES_VENTAS.SELECT_CODIGO(CType(tipo, mTiposGeneral.TiposImputacionContableVentasENUM)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub F2002_calculation_ends_and_gives_back_its_screen()
         Mostrador()
         Factura()
