@@ -182,15 +182,21 @@ Está seguro que desea borrar la empresa de la base de datos?",
             Dim registro As Integer = Convert.ToInt32(dg.CurrentRow.Cells(dgcRegistro.Name).Value)
 
             Me.Cursor = Cursors.WaitCursor
-            Using cnSub As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-                cnSub.Open()
-                ' The delete runs in a transaction that is committed only after DELETE returns. If
-                ' it throws, disposing the connection drops the uncommitted work.
-                Dim trSub = cnSub.BeginTransaction
-                oTABLA_CUITS.DELETE(trSub, registro)
-                trSub.Commit()
-            End Using
-            Me.Cursor = Cursors.Default
+            Try
+                Using cnSub As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+                    cnSub.Open()
+                    ' The delete runs in a transaction that is committed only after DELETE returns. If
+                    ' it throws, disposing the connection drops the uncommitted work.
+                    Dim trSub = cnSub.BeginTransaction
+                    oTABLA_CUITS.DELETE(trSub, registro)
+                    trSub.Commit()
+                End Using
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            Finally
+                Me.Cursor = Cursors.Default
+            End Try
 
             ' The local row is removed only once the database delete has been committed.
             dtCUITS.Rows.Remove(dtCUITS.Rows.Find(registro))
