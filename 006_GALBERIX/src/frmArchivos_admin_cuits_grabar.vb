@@ -447,6 +447,9 @@ Public Class frmArchivos_admin_cuits_grabar
         Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
+            Dim registroAnterior As Integer = Me.PARAMETRO_REGISTRO
+            Dim registroCuitAnterior As Integer = mDB.REGISTRO_CUIT
+            Try
 
             ' A new company also gets its starting records. They are given code 1 or fixed names.
             ' oTABLA_CAJAS_MEDIOS_PAGO.INSERT(tr, 1, 1) pairs the codes given to CAJA 1 and to the
@@ -528,6 +531,12 @@ Public Class frmArchivos_admin_cuits_grabar
             End If
 
             tr.Commit()
+            Catch
+                ' The transaction is rolled back, so both keys go back to their earlier values.
+                Me.PARAMETRO_REGISTRO = registroAnterior
+                mDB.REGISTRO_CUIT = registroCuitAnterior
+                Throw
+            End Try
 
         End Using
 
