@@ -89,6 +89,7 @@ Partial Public Class DataSetArchivos_listas_precios_consumidores_finales
         Private Sub InitClass()
             Me.columnCHECKED = New Global.System.Data.DataColumn("CHECKED", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCHECKED)
+            Me.columnCHECKED.DefaultValue = CType(False, Boolean)
             Me.columnCODIGO = New Global.System.Data.DataColumn("CODIGO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO)
         End Sub

@@ -11,6 +11,8 @@ Public Class frmArchivos_cajas_listas_consumidores_finales
         Select Case e.KeyCode
             ' KeyPreview lets the form see these keys before the focused control.
             Case Keys.F12
+                dg.EndEdit()
+                CType(dg.DataSource, BindingSource).EndEdit()
                 cmdGrabar_Click(sender, e)
             Case Keys.Escape
                 cmdCancelar_Click(sender, e)

@@ -103,6 +103,25 @@ Public Class MasterFilesTests
     End Sub
 
     <Fact>
+    Public Sub F12_saves_the_final_consumer_price_list_just_ticked()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTMF", cajero)
+            PointOfSaleTests.Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA 1'), (@R, 2, 'LISTA 2')")
+            Using f As New GALBERIX.frmArchivos_cajas_listas_consumidores_finales()
+                f.Show()
+                Application.DoEvents()
+                f.dg.CurrentCell = f.dg.Rows(0).Cells(f.Column2.Index)
+                f.dg.BeginEdit(False)
+                CType(f.dg.CurrentCell, IDataGridViewEditingCell).EditingCellFormattedValue = True
+                f.dg.NotifyCurrentCellDirty(True)
+                PointOfSaleTests.Tecla(f, Keys.F12)
+            End Using
+            Assert.True(oTABLA_LISTAS_PRECIOS_CONSUMIDOR_FINAL.EXISTE(1))
+        End Using
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    <Fact>
     Public Sub A_cancelled_supplier_search_returns_zero()
         Using Atender(Of frmBuscar_proveedor)(Sub(f) f.cmdCancelar.PerformClick(), New List(Of String))
             Assert.Equal(0, oBuscar_proveedor.Buscar())
