@@ -213,8 +213,9 @@ Public Class frmArchivos_chacras
 
   Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
     ' Substring match anywhere in number or name, applied on every keystroke.
-    Dim sCadena As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text & "%'"
+    Dim sCadena As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
     bsREGISTROS.Filter = sCadena
+    TOTALIZA()
   End Sub
 
   Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress

@@ -102,6 +102,22 @@ Public Class MasterFilesTests
         Assert.Equal(2, oBuscar_proveedor.NUMERO)
     End Sub
 
+    <Theory>
+    <InlineData("frmArchivos_chacras", "INSERT INTO TABLA_CHACRAS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 1, 'LOTE 2*3')")>
+    Public Sub A_search_text_with_an_asterisk_finds_its_row_on_the_screen(pantalla As String, alta As String)
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTMF", cajero)
+            PointOfSaleTests.Ejecutar(alta)
+            Using f = DirectCast(Activator.CreateInstance(GetType(GALBERIX.frmArchivos_chacras).Assembly.GetType("GALBERIX." & pantalla)), Form)
+                f.Show()
+                Application.DoEvents()
+                f.Controls.Find("txtBuscar", True).Single().Text = "LOTE 2*3"
+                Assert.Equal(1, DirectCast(f.Controls.Find("dg", True).Single(), DataGridView).Rows.Count)
+            End Using
+        End Using
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
     <Fact>
     Public Sub F12_saves_the_final_consumer_price_list_just_ticked()
         Using cajero As New PointOfSaleTests.Cajero()
