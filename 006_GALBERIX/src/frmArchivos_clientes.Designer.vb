@@ -481,7 +481,7 @@ Partial Class frmArchivos_clientes
         'dgcF_alta
         '
         Me.dgcF_alta.DataPropertyName = "F_ALTA"
-        DataGridViewCellStyle5.Format = "dd/MM/yyyy hh:MM:ss"
+        DataGridViewCellStyle5.Format = "dd/MM/yyyy HH:mm:ss"
         Me.dgcF_alta.DefaultCellStyle = DataGridViewCellStyle5
         Me.dgcF_alta.HeaderText = "F.ALTA"
         Me.dgcF_alta.Name = "dgcF_alta"
@@ -491,7 +491,7 @@ Partial Class frmArchivos_clientes
         'dgcF_modi
         '
         Me.dgcF_modi.DataPropertyName = "F_MODI"
-        DataGridViewCellStyle4.Format = "dd/MM/yyyy hh:MM:ss"
+        DataGridViewCellStyle4.Format = "dd/MM/yyyy HH:mm:ss"
         Me.dgcF_modi.DefaultCellStyle = DataGridViewCellStyle4
         Me.dgcF_modi.HeaderText = "F.MODIF."
         Me.dgcF_modi.Name = "dgcF_modi"
