@@ -297,7 +297,8 @@ Public Class frmArchivos_clientes
                             CANCELADO = False
                             ULTIMO_NUMERO_INGRESADO = Integer.Parse(.txtNumero.Text)
                             bsClientes.Position = bsClientes.Find("NUMERO", ULTIMO_NUMERO_INGRESADO)
-                            dg.Rows.Remove(dg.CurrentRow)
+                            Dim FILA_EXISTENTE As DataRow = dtClienes.Rows.Find(ULTIMO_NUMERO_INGRESADO)
+                            If FILA_EXISTENTE IsNot Nothing Then dtClienes.Rows.Remove(FILA_EXISTENTE)
                             dtClienes.AcceptChanges()
                         Else
                             CANCELADO = True
