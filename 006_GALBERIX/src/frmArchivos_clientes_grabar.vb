@@ -189,7 +189,7 @@ Public Class frmArchivos_clientes_grabar
     ''' the button.
     ''' </summary>
     Private Sub frmArchivos_clientes2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.F12 Then Me.cmdGrabar_Click(sender, e)
+        If e.KeyCode = Keys.F12 AndAlso Me.cmdGrabar.Enabled Then Me.cmdGrabar_Click(sender, e)
     End Sub
 
     Private Sub txtCP_GotFocus(sender As System.Object, e As System.EventArgs) Handles txtCP.GotFocus
