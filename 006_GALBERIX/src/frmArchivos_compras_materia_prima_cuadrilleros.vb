@@ -126,9 +126,14 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
                     ' Assumes the saved row can be read back; if the query returns no row, Rows(0)
                     ' throws and the grid is not updated even though the dialog saved.
                     Me.dtRERGISTROS.ImportRow(dt.Rows(0))
-                    ' Find returns the first row in the current sort order with this crew number,
-                    ' so the same crew number under another supplier can be selected instead.
-                    Me.bsREGISTROS.Position = Me.bsREGISTROS.Find("NUMERO_CUADRILLERO", numero_cuadrillero)
+                    ' Selects the row that matches both this supplier and this crew number.
+                    For i As Integer = 0 To Me.bsREGISTROS.Count - 1
+                        Dim drv As DataRowView = CType(Me.bsREGISTROS(i), DataRowView)
+                        If CInt(drv("NUMERO_PROVEEDOR")) = numero_proveedor AndAlso CInt(drv("NUMERO_CUADRILLERO")) = numero_cuadrillero Then
+                            Me.bsREGISTROS.Position = i
+                            Exit For
+                        End If
+                    Next
                     TOTALIZA()
 
                 End Using
@@ -188,9 +193,14 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
                     oDataAdapter.Fill(dt)
 
                     Me.dtRERGISTROS.ImportRow(dt.Rows(0))
-                    ' Positions on the first row of this supplier in sort order, not necessarily
-                    ' the edited row.
-                    Me.bsREGISTROS.Position = Me.bsREGISTROS.Find("NUMERO_PROVEEDOR", numero_proveedor)
+                    ' Selects the row that matches both this supplier and this crew number.
+                    For i As Integer = 0 To Me.bsREGISTROS.Count - 1
+                        Dim drv As DataRowView = CType(Me.bsREGISTROS(i), DataRowView)
+                        If CInt(drv("NUMERO_PROVEEDOR")) = numero_proveedor AndAlso CInt(drv("NUMERO_CUADRILLERO")) = numero_cuadrillero Then
+                            Me.bsREGISTROS.Position = i
+                            Exit For
+                        End If
+                    Next
                     TOTALIZA()
 
                 End Using
@@ -206,6 +216,11 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
     End Sub
 
     Private Sub BorrarToolStripButton_Click(sender As Object, e As EventArgs) Handles BorrarToolStripButton.Click
+
+        If (oSeguridad.BORRAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "ITEMS DE VENTA")) Then
+        Else
+            Exit Sub
+        End If
 
         If (IsNothing(Me.dg.CurrentRow)) Then
             MessageBox.Show("No seleccionó el registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -356,6 +371,7 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
 
             If Not Integer.TryParse(Me.txtNumero_proveedor.Text, numero_proveedor) Then
                 Me.txtNombre.Text = ""
+                Me.TOTALIZA()
                 Exit Sub
             End If
 
@@ -382,6 +398,8 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
             End Using
 
         End If
+
+        Me.TOTALIZA()
 
     End Sub
 
