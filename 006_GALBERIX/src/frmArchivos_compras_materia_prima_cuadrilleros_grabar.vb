@@ -52,7 +52,11 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros_grabar
                 oDB_SELECT.Parameters.AddWithValue("@NUMERO_CUADRILLERO", PARAMETRO_NUMERO_CUADRILLERO)
 
                 Using oDB_DATAREADER As SqlDataReader = oDB_SELECT.ExecuteReader
-                    oDB_DATAREADER.Read()
+                    If Not oDB_DATAREADER.Read() Then
+                        oMessageBox.MostrarError("Registro inexistente.", "ARCHIVOS > MATERIA PRIMA > COSTO POR CUADRILLERO", "", Nothing)
+                        Me.Close()
+                        Exit Sub
+                    End If
 
                     ' The number is part of the record key, and the save reads it from this box.
                     ' If it stayed editable, the edit would be saved under a different key.

@@ -45,7 +45,11 @@ Public Class frmArchivos_compras_materia_prima_proveedores_grabar
                 CMD.Parameters.AddWithValue("@NUMERO_PROVEEDOR", PARAMETRO_NUMERO_PROVEEDOR)
 
                 Using DR As SqlClient.SqlDataReader = CMD.ExecuteReader
-                    DR.Read()
+                    If Not DR.Read() Then
+                        oMessageBox.MostrarError("Registro inexistente.", "ARCHIVOS > MATERIA PRIMA > PRECIO POR PRODUCTOR", "", Nothing)
+                        Me.Close()
+                        Exit Sub
+                    End If
 
                     txtNumero_proveedor.Text = DR("NUMERO_PROVEEDOR").ToString
                     txtNombre.Text = oTABLA_PROVEEDORES.SELECT_NOMBRE(CInt(DR("NUMERO_PROVEEDOR")))
