@@ -51,6 +51,11 @@ Public Class frmArchivos_compras_materia_prima_proveedores_grabar
                         Exit Sub
                     End If
 
+                    ' The supplier number is part of the record key, and the save reads it from this box.
+                    ' If it stayed editable, the edit would be saved under a different key.
+                    txtNumero_proveedor.Enabled = False
+                    cmdBuscarProveedor.Enabled = False
+
                     txtNumero_proveedor.Text = DR("NUMERO_PROVEEDOR").ToString
                     txtNombre.Text = oTABLA_PROVEEDORES.SELECT_NOMBRE(CInt(DR("NUMERO_PROVEEDOR")))
 
