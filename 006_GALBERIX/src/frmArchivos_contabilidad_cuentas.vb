@@ -159,6 +159,7 @@ Public Class frmArchivos_contabilidad_cuentas
         ' '%%', which shows every row.
         Dim rowFilter As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
         bsConceptos.Filter = rowFilter
+        TotalizaRegistros()
     End Sub
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress
