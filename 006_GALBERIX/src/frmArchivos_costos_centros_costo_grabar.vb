@@ -113,7 +113,7 @@ Public Class frmArchivos_costos_centros_costo_grabar
     ByVal sender As Object,
     ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescripcion.KeyPress
 
-        KeyPressed(e, KeyPressedENUM.DECIMAL_NEGATIVO)
+        KeyPressed(e, KeyPressedENUM.numberALFANUMERICO)
 
     End Sub
     Private Sub txtCodigo_cuenta_superior_GotFocus(
@@ -223,15 +223,15 @@ Public Class frmArchivos_costos_centros_costo_grabar
             Using CONEXION As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 CONEXION.Open()
 
-                Using COMANDO As New SqlClient.SqlCommand("SELECT REGISTRO_CUENTA_SUPERIOR FROM TABLA_CUENTAS_COSTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", CONEXION)
+                Using COMANDO As New SqlClient.SqlCommand(Fenix_Datos_GT.oTABLA_CENTROS_COSTO.SQL & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", CONEXION)
                     COMANDO.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
                     COMANDO.Parameters.AddWithValue("@REGISTRO", REGISTRO_CODIGO_SUPERIOR)
                     Dim dr As SqlClient.SqlDataReader
                     dr = COMANDO.ExecuteReader
 
                     If dr.Read Then
-                        If dr(0) IsNot DBNull.Value Then
-                            NIVEL = NIVEL(CInt(dr(0))) + 1
+                        If dr("REGISTRO_CODIGO_SUPERIOR") IsNot DBNull.Value Then
+                            NIVEL = NIVEL(CInt(dr("REGISTRO_CODIGO_SUPERIOR"))) + 1
                         Else
                             NIVEL = 0
                         End If
@@ -268,7 +268,7 @@ Public Class frmArchivos_costos_centros_costo_grabar
         CODIGO = oBuscar_centro_costo.Buscar()
         If CODIGO <> "" Then
             txtCodigo_superior.Text = CODIGO
-            txtDescripcion_codigo_superior.Text = Fenix_Datos_GT.oTABLA_CENTROS_COSTO.SELECT_DESCRIPCION(Fenix_Datos_GT.oTABLA_CUENTAS_COSTOS.REGISTRO(CODIGO))
+            txtDescripcion_codigo_superior.Text = Fenix_Datos_GT.oTABLA_CENTROS_COSTO.SELECT_DESCRIPCION(Fenix_Datos_GT.oTABLA_CENTROS_COSTO.SELECT_REGISTRO(CODIGO))
             txtCodigo_superior.Focus()
             ' Tabbing away raises LostFocus, which fills in the parent's type.
             SendKeys.Send("{TAB}")
