@@ -239,7 +239,7 @@ Está seguro que desea ocultar la empresa de la base de datos?",
         ' Doubling quotes stops a typed quote from ending the filter literal. For example, O'Neil
         ' becomes TEXTO_BUSCAR LIKE '%O''Neil%'. Empty text gives '%%', which matches every row
         ' with a non-null TEXTO_BUSCAR.
-        Dim filter = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim filter = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsEmpresas.Filter = filter
 
     End Sub

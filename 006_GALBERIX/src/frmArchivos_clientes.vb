@@ -383,7 +383,7 @@ Public Class frmArchivos_clientes
 
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
         Dim FILTRO As String
-        FILTRO = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text & "%'"
+        FILTRO = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsClientes.Filter = FILTRO
     End Sub
 

@@ -157,7 +157,7 @@ Public Class frmArchivos_contabilidad_cuentas
         ' Single quotes are doubled so the typed text stays inside the filter's string literal.
         ' TEXTO_BUSCAR must be a column of dtConceptos or the filter throws. Empty text gives LIKE
         ' '%%', which shows every row.
-        Dim rowFilter As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim rowFilter As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsConceptos.Filter = rowFilter
         TotalizaRegistros()
     End Sub

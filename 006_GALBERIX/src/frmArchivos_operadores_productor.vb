@@ -214,7 +214,7 @@ Public Class frmArchivos_operadores_productor
     End Sub
 
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
-        Dim sFiltro As String = "TEXTO_BUSCAR LIKE '%" + txtBuscar.Text.Replace("'", "''") + "%'"
+        Dim sFiltro As String = "TEXTO_BUSCAR LIKE '%" + txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") + "%'"
         bsREGISTROS.Filter = sFiltro
     End Sub
 

@@ -388,7 +388,7 @@ Partial Public Class frmMovimientos_compras_facturas
     Private Sub txtBuscar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuscar.TextChanged
         ' An empty box gives the pattern '%%', which shows every row whose TEXTO_BUSCAR is not
         ' null.
-        Dim f As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text & "%'"
+        Dim f As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsREGISTROS.Filter = f
     End Sub
     Private Sub txtBuscar_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBuscar.KeyPress

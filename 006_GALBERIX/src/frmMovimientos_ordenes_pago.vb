@@ -1026,7 +1026,7 @@ Public Class frmMovimientos_ordenes_pago
         ' Single quotes are doubled so that typed text cannot end the filter's string literal. For
         ' example, a'b becomes 'a''b'. An empty box gives '%%', which matches every row whose
         ' TEXTO_BUSCAR is not null.
-        Dim strFiltro As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim strFiltro As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsREGISTROS.Filter = strFiltro
     End Sub
 

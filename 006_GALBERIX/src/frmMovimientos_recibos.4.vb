@@ -409,7 +409,7 @@ Partial Public Class frmMovimientos_recibos
 
         ' The filter runs on the rows already loaded, over the TEXTO_BUSCAR column, and is
         ' reapplied on every keystroke without querying the database.
-        Dim Filtro As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text & "%'"
+        Dim Filtro As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsRegistros.Filter = Filtro
 
     End Sub

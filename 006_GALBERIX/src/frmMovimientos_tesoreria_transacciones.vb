@@ -379,7 +379,7 @@ Public Class frmMovimientos_tesoreria_transacciones
 
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
 
-        Dim mFiltroIN As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim mFiltroIN As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsREGISTROS.Filter = mFiltroIN
 
     End Sub

@@ -245,7 +245,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
         Dim FILTRO As String
         ' Each space starts another LIKE term, and all terms must match in any order. Example:
         ' "juan 0001" becomes TEXTO_BUSCAR LIKE '%juan%' AND TEXTO_BUSCAR LIKE '%0001%'.
-        FILTRO = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace(" ", "%' AND TEXTO_BUSCAR LIKE '%") & "%'"
+        FILTRO = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]").Replace(" ", "%' AND TEXTO_BUSCAR LIKE '%") & "%'"
         bsREGISTROS.Filter = FILTRO
     End Sub
 

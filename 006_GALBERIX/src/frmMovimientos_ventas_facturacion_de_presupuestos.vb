@@ -247,7 +247,7 @@ Public Class frmMovimientos_ventas_facturacion_de_presupuestos
     Private Sub txtBuscar_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBuscar.TextChanged
         ' Filters the BindingSource only, without a new query. An empty box gives LIKE '%%', which
         ' matches every non-null TEXTO_BUSCAR.
-        Dim SQL As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text & "%'"
+        Dim SQL As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsRegistros.Filter = SQL
     End Sub
     Private Sub txtBuscar_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtBuscar.KeyPress

@@ -730,9 +730,9 @@ Public Class frmMovimientos_ventas_pedidos
 
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
         Dim mFiltro As String
-        ' The typed text goes straight into a quoted LIKE pattern. TEXTO_BUSCAR must be a column
+        ' The typed text goes into a quoted LIKE pattern, its quotes and wildcards escaped. TEXTO_BUSCAR must be a column
         ' of the query, or setting the filter throws.
-        mFiltro = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text & "%'"
+        mFiltro = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
 
         bsRegistros.Filter = mFiltro
     End Sub

@@ -761,7 +761,7 @@ Public Class frmMovimientos_ventas_presupuestos
     Private Sub txtBuscar_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBuscar.TextChanged
         ' Single quotes are doubled because the text goes inside a quoted literal in a DataView
         ' filter expression. For example, it's becomes it''s.
-        Dim filterColumn As String = "TEXTO_BUSCAR LIKE '%" & Replace(txtBuscar.Text, "'", "''") & "%'"
+        Dim filterColumn As String = "TEXTO_BUSCAR LIKE '%" & Replace(txtBuscar.Text, "'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
 
         Me.bsRegistros.Filter = filterColumn
     End Sub
