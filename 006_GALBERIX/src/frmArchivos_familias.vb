@@ -174,7 +174,7 @@ Public Class frmArchivos_familias
     Private Sub txtBuscar_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBuscar.TextChanged
         ' Single quotes are doubled so the typed text stays inside the filter literal. The filter
         ' matches rows whose TEXTO_BUSCAR contains the text anywhere.
-        Dim busq = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim busq = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsFAMILIAS.Filter = busq
 
     End Sub

@@ -105,6 +105,8 @@ Public Class MasterFilesTests
     <Theory>
     <InlineData("frmArchivos_chacras", "INSERT INTO TABLA_CHACRAS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 1, 'LOTE 2*3')")>
     <InlineData("frmArchivos_cuentas_tesoreria", "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, TIPO_MONEDA) VALUES (@R, 1, 'LOTE 2*3', 1, 1)")>
+    <InlineData("frmArchivos_cuadrilleros", "INSERT INTO TABLA_CUADRILLEROS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 1, 'LOTE 2*3')")>
+    <InlineData("frmArchivos_familias", "INSERT INTO TABLA_FAMILIAS_ITEMS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LOTE 2*3')")>
     Public Sub A_search_text_with_an_asterisk_finds_its_row_on_the_screen(pantalla As String, alta As String)
         Using cajero As New PointOfSaleTests.Cajero()
             PointOfSaleTests.Estacion("GTMF", cajero)
