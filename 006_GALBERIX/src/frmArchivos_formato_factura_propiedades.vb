@@ -167,6 +167,8 @@ Public Class frmArchivos_formato_factura_propiedades
             If o.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         Catch ex As Exception
 
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         ' Font.Size.ToString formats with the current culture, so the decimal separator is the
@@ -184,6 +186,8 @@ Public Class frmArchivos_formato_factura_propiedades
             If o.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         Catch ex As Exception
 
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         txtNombre_fuente_totales.Text = o.Font.Name
@@ -202,6 +206,8 @@ Public Class frmArchivos_formato_factura_propiedades
             If o.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         Catch ex As Exception
 
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         txtNombre_Fuente_encabezado.Text = o.Font.Name
