@@ -429,7 +429,7 @@ Public Class frmArchivos_formato_preimpreso
                 rowCampos.POSICION_X = Single.Parse(frmEdit.txtPosicion_X.Text)
                 rowCampos.POSICION_Y = Single.Parse(frmEdit.txtPosicion_Y.Text)
                 'Seteo la actual posición
-                bsCampos_total1.Position = bsCampos_encabezado.Find("ID", id_campo)
+                bsCampos_total1.Position = bsCampos_total1.Find("ID", rowCampos.ID)
             End If
             frmEdit.Dispose()
             frmEdit = Nothing
@@ -450,7 +450,7 @@ Public Class frmArchivos_formato_preimpreso
                 rowCampos.POSICION_X = Single.Parse(frmEdit.txtPosicion_X.Text)
                 rowCampos.POSICION_Y = Single.Parse(frmEdit.txtPosicion_Y.Text)
                 'Seteo la actual posición
-                bsCampos_total1.Position = bsCampos_encabezado.Find("ID", id_campo)
+                bsCampos_total1.Position = bsCampos_total1.Find("ID", id_campo)
             End If
             frmEdit.Dispose()
             frmEdit = Nothing
@@ -1380,6 +1380,7 @@ Public Class frmArchivos_formato_preimpreso
         rowCampos.FORMATO = ""
         rowCampos.LONGITUD = 11
         rowCampos.ALINEADO = "IZQUIERDA"
+        dtCampos.Rows.Add(rowCampos)
 
         rowCampos = dtCampos.NewLISTARow
         rowCampos.NOMBRE = "PATENTE DEL CAMION"
@@ -1388,6 +1389,7 @@ Public Class frmArchivos_formato_preimpreso
         rowCampos.FORMATO = ""
         rowCampos.LONGITUD = 11
         rowCampos.ALINEADO = "IZQUIERDA"
+        dtCampos.Rows.Add(rowCampos)
 
         rowCampos = dtCampos.NewLISTARow
         rowCampos.NOMBRE = "PATENTE DEL ACOPLADO"
@@ -1448,7 +1450,7 @@ Public Class frmArchivos_formato_preimpreso
                 rowCampos2.POSICION_Y = Single.Parse(frmEdit.txtPosicion_Y.Text)
                 Me.dtCampos_totales1.Rows.Add(rowCampos2)
                 'Seteo la actual posición
-                bsCampos_total1.Position = bsCampos_detalle.Find("ID", id_campo)
+                bsCampos_total1.Position = bsCampos_total1.Find("ID", id_campo)
             End If
             frmEdit.Dispose()
             frmEdit = Nothing
@@ -1709,10 +1711,18 @@ Public Class frmArchivos_formato_preimpreso
             ' With no resolver, the file's DTD and external references are not fetched while
             ' loading.
             Archivo.XmlResolver = Nothing
-            Archivo.Load(OpenFileDialog.FileName)
+            Try
+                Archivo.Load(OpenFileDialog.FileName)
+            Catch ex As Exception
+                oMessageBox.MostrarExepcion("Error al leer el archivo.", "Editor de formatos de comprobante de GT.", ex, "Verifique que el archivo sea un XML válido y que cuente con permisos de lectura sobre el mismo.")
+                Exit Sub
+            End Try
             Dim Config As String = Archivo.OuterXml
             ' An empty document leaves the current layout untouched.
-            If Config <> "" Then Call InicializaDataGrid(Config)
+            If Config <> "" Then
+                Call InicializaDataGrid(Config)
+                Me.flag_modificado = True
+            End If
         End If
 
     End Sub
@@ -1917,7 +1927,7 @@ Public Class frmArchivos_formato_preimpreso
                 rowCampos.POSICION_X = Single.Parse(frmEdit.txtPosicion_X.Text)
                 rowCampos.POSICION_Y = Single.Parse(frmEdit.txtPosicion_Y.Text)
                 'Seteo la actual posición
-                bsCampos_total2.Position = bsCampos_encabezado.Find("ID", id_campo)
+                bsCampos_total2.Position = bsCampos_total2.Find("ID", rowCampos.ID)
             End If
             frmEdit.Dispose()
             frmEdit = Nothing
@@ -1938,7 +1948,7 @@ Public Class frmArchivos_formato_preimpreso
                 rowCampos.POSICION_X = Single.Parse(frmEdit.txtPosicion_X.Text)
                 rowCampos.POSICION_Y = Single.Parse(frmEdit.txtPosicion_Y.Text)
                 'Seteo la actual posición
-                bsCampos_total2.Position = bsCampos_encabezado.Find("ID", id_campo)
+                bsCampos_total2.Position = bsCampos_total2.Find("ID", id_campo)
             End If
             frmEdit.Dispose()
             frmEdit = Nothing
@@ -2005,7 +2015,7 @@ Public Class frmArchivos_formato_preimpreso
                 rowCampos2.POSICION_Y = Single.Parse(frmEdit.txtPosicion_Y.Text)
                 Me.dtCampos_totales2.Rows.Add(rowCampos2)
                 'Seteo la actual posición
-                bsCampos_total2.Position = bsCampos_detalle.Find("ID", id_campo)
+                bsCampos_total2.Position = bsCampos_total2.Find("ID", id_campo)
             End If
             frmEdit.Dispose()
             frmEdit = Nothing
