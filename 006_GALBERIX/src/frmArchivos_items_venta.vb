@@ -141,6 +141,7 @@ Public Class frmArchivos_items_venta
     Private Sub ModificarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModificarToolStripButton.Click
         If oGT_META_DATOS.SELECT_NUMERO_LOCAL <> 0 Then
             oMessageBox.MostrarError("No puede realizar la operación escogida en una base de datos de local.", "PUNTOS DE VENTA > ARCHIVOS > ITEMS DE VENTA", "", Nothing)
+            Exit Sub
         End If
 
         If oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "ITEMS DE VENTA") = True Then
@@ -200,6 +201,7 @@ Public Class frmArchivos_items_venta
                         Dim RESULT As Integer = oCmd.ExecuteScalar
                         If RESULT > 0 Then
                             oMessageBox.MostrarError("No se puede borrar el registro porque hay registros en Comprobantes de venta que referencian el código.", "ARCHIVOS > ITEMS DE VENTA > Borrar", "", Nothing)
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End Using
@@ -210,6 +212,7 @@ Public Class frmArchivos_items_venta
                         Dim RESULT As Integer = oCmd.ExecuteScalar
                         If RESULT > 0 Then
                             oMessageBox.MostrarError("No se puede borrar el registro porque hay registros en la cola de comprobantes de venta que referencian el código.", "ARCHIVOS > ITEMS DE VENTA > Borrar", "", Nothing)
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End Using
@@ -220,6 +223,7 @@ Public Class frmArchivos_items_venta
                         Dim RESULT As Integer = oCmd.ExecuteScalar
                         If RESULT > 0 Then
                             oMessageBox.MostrarError("No se puede borrar el registro porque hay registros en comprobantes borrador que referencian el código.", "ARCHIVOS > ITEMS DE VENTA > Borrar", "", Nothing)
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End Using
@@ -230,6 +234,7 @@ Public Class frmArchivos_items_venta
                         Dim RESULT As Integer = oCmd.ExecuteScalar
                         If RESULT > 0 Then
                             oMessageBox.MostrarError("No se puede borrar el registro porque hay registros en Comprobantes de compra que referencian el código.", "ARCHIVOS > ITEMS DE VENTA > Borrar", "", Nothing)
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End Using
@@ -685,6 +690,7 @@ Public Class frmArchivos_items_venta
     Private Sub StockPorTipoYoColorToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles StockPorTipoYoColorToolStripMenuItem.Click
         If oGT_META_DATOS.SELECT_NUMERO_LOCAL <> 0 Then
             oMessageBox.MostrarError("No puede realizar la operación escogida en una base de datos de punto de venta.", "PUNTOS DE VENTA > ARCHIVOS > ITEMS DE VENTA", "", Nothing)
+            Exit Sub
         End If
 
 
@@ -733,6 +739,7 @@ Public Class frmArchivos_items_venta
         If oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "ITEMS DE VENTA") = True Then
             If oGT_META_DATOS.SELECT_NUMERO_LOCAL <> 0 Then
                 oMessageBox.MostrarError("No puede realizar la operación escogida en una base de datos de punto de venta.", "ARCHIVOS > ITEMS > Códigos del proveedor", "", Nothing)
+                Exit Sub
             End If
 
             If dg.CurrentRow Is Nothing Then
