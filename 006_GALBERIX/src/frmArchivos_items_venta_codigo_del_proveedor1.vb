@@ -43,9 +43,9 @@ Public Class frmArchivos_items_venta_codigo_del_proveedor1
                     daProveedor.SelectCommand.Parameters.AddWithValue("@CODIGO", PARAMETRO_CODIGO)
                     daProveedor.SelectCommand.Parameters.AddWithValue("@CODIGO_ITEM_PROVEEDOR", ofrm.txtCodigo_item_proveedor.Text)
                     daProveedor.Fill(dtProveedor)
-                    ' Rows(0) needs the reload to find the saved code; the imported row takes its
-                    ' place in the grid by the name sort.
-                    dtProveedores.ImportRow(dtProveedor.Rows(0))
+                    ' The first row of this supplier needs the reload to find the saved code; the imported
+                    ' row takes its place in the grid by the name sort.
+                    dtProveedores.ImportRow(dtProveedor.Select("[" & dgcNumero_proveedor.DataPropertyName & "] = " & rParamNumero_Proveedor)(0))
                 End Using
             End If
             ofrm.Dispose()
