@@ -194,10 +194,8 @@ Partial Public Class frmArchivos_items_venta_grabar
         End If
         '---------------------------------------------------------------------------------------------------------
         ' Longitud de los codigos de item que son numericos
-        If PARAMETRO_CODIGO <> "" Then
-            If oTABLA_CUITS.SELECT_CODIGO_ITEM_NUMERICO(mDB.REGISTRO_CUIT) = True Then
-                txtCodigo.MaxLength = oTABLA_CUITS.SELECT_LONGITUD_CODIGO_ITEM_NUMERICO(mDB.REGISTRO_CUIT)
-            End If
+        If oTABLA_CUITS.SELECT_CODIGO_ITEM_NUMERICO(mDB.REGISTRO_CUIT) = True Then
+            txtCodigo.MaxLength = oTABLA_CUITS.SELECT_LONGITUD_CODIGO_ITEM_NUMERICO(mDB.REGISTRO_CUIT)
         End If
 
         '-----------------------------------------------------------------
