@@ -34,7 +34,11 @@ Partial Public Class frmArchivos_items_venta_grabar
                 Using oCOMMAND As New SqlClient.SqlCommand(sSQL, oConexionSQLSERVER)
                     oCOMMAND.Parameters.AddWithValue("@CODIGO", PARAMETRO_CODIGO)
                     Using oDataReader As SqlClient.SqlDataReader = oCOMMAND.ExecuteReader
-                        oDataReader.Read()
+                        If Not oDataReader.Read() Then
+                            oMessageBox.MostrarError("El registro no existe.", "ARCHIVOS > ITEMS DE VENTA", "", Nothing)
+                            Me.Close()
+                            Exit Sub
+                        End If
                         ' The code is the record key, so it cannot be edited once an existing item
                         ' is loaded.
                         txtCodigo.Enabled = False
@@ -257,7 +261,7 @@ Partial Public Class frmArchivos_items_venta_grabar
 
     Private Sub frmArchivos_items_ventaI2_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' The form receives keys pressed inside its controls only when KeyPreview is enabled.
-        If e.KeyCode = Keys.F12 Then
+        If e.KeyCode = Keys.F12 AndAlso cmdGrabar.Enabled Then
             cmdGrabar_Click(sender, e)
             Exit Sub
         End If
