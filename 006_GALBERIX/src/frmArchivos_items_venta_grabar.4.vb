@@ -191,7 +191,12 @@ Partial Public Class frmArchivos_items_venta_grabar
 
         ' An empty purchase price is sent as Decimal.MinValue and is not treated as zero.
         If txtPrecio_compra.Text <> "" Then
-            precio_compra = Decimal.Parse(txtPrecio_compra.Text)
+            If Decimal.TryParse(txtPrecio_compra.Text, precio_compra) = False Then
+                TabControl1.SelectedTab = TabPageCompra
+                oMessageBox.MostrarError("Precio de compra inválido.", "ARCHIVOS > ITEMS DE VENTA > Grabar", "", Nothing)
+                txtPrecio_compra.Focus()
+                Exit Sub
+            End If
         Else
             precio_compra = Decimal.MinValue
         End If
@@ -276,7 +281,12 @@ Partial Public Class frmArchivos_items_venta_grabar
 
         End If
 
-        precio_costo = Decimal.Parse(txtPrecio_costo.Text)
+        If Decimal.TryParse(txtPrecio_costo.Text, precio_costo) = False Then
+            TabControl1.SelectedTab = TabPageCostos
+            oMessageBox.MostrarError("Precio de costo inválido.", "ARCHIVOS > ITEMS DE VENTA > Grabar", "", Nothing)
+            txtPrecio_costo.Focus()
+            Exit Sub
+        End If
 
         ' The bundle parts are copied into a new DataSetTABLA_ITEMS_VENTA that is handed to INSERT
         ' or UPDATE. Each part's CODIGO becomes CODIGO_ELEMENTO. When the bundle box is unchecked,
@@ -299,17 +309,17 @@ Partial Public Class frmArchivos_items_venta_grabar
         dstArchivos_items_venta.TABLA_ITEMS_VENTA_PRECIOS.AcceptChanges()
 
         Dim fecha_precio As DateTime
+        Dim ignorar_precios_faltantes As Boolean = False
 
         ' On the first row with no net price the user is asked once. "No" returns to the prices
-        ' tab. "Yes" leaves the loop, so the date check is skipped for that row and every row
-        ' after it.
+        ' tab. "Yes" keeps checking the dates of every row without asking again.
         For Each fila_items_precios In dstArchivos_items_venta.TABLA_ITEMS_VENTA_PRECIOS
-            If fila_items_precios.IsPRECIO_NETONull Then
+            If fila_items_precios.IsPRECIO_NETONull AndAlso ignorar_precios_faltantes = False Then
                 If MessageBox.Show("Falta indicar el precio en una o más listas." & vbNewLine & vbNewLine & "Ignorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
                     TabControl1.SelectedIndex = 2
                     Exit Sub
                 Else
-                    Exit For
+                    ignorar_precios_faltantes = True
                 End If
             End If
             If fila_items_precios.IsFECHANull = False Then
@@ -501,7 +511,11 @@ Partial Public Class frmArchivos_items_venta_grabar
         End If
 
         If txtFecha_precio_compra.Text <> "" Then
-            fecha_precio_compra = DateTime.Parse(txtFecha_precio_compra.Text)
+            If DateTime.TryParse(txtFecha_precio_compra.Text, fecha_precio_compra) = False Then
+                oMessageBox.MostrarError("Fecha de precio de compra inválida.", "ARCHIVOS > ITEMS DE VENTA > Grabar", "", Nothing)
+                txtFecha_precio_compra.Focus()
+                Exit Sub
+            End If
         Else
             fecha_precio_compra = DateTime.MinValue
         End If
@@ -635,10 +649,13 @@ Partial Public Class frmArchivos_items_venta_grabar
             Dim cantidad_lista As Decimal
             Dim fecha_precio_lista As DateTime
 
-            ' Each list row is written inside the same transaction. The existence check is passed
-            ' the transaction, so it runs against the item that was just written and decides
-            ' between INSERT and UPDATE.
+            ' Each list row with a net price is written inside the same transaction. The existence
+            ' check is passed the transaction, so it runs against the item that was just written
+            ' and decides between INSERT and UPDATE.
             For Each fila_items_precios In dstArchivos_items_venta.TABLA_ITEMS_VENTA_PRECIOS
+
+                ' Rows without a net price were accepted by the user above and are not written.
+                If fila_items_precios.IsPRECIO_NETONull Then Continue For
 
                 ' Net price, percentages and quantity are held as text in the grid and are parsed
                 ' here. Rows without a date get DateTime.MinValue.

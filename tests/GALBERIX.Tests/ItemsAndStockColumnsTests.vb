@@ -133,4 +133,29 @@ Public Class ItemsAndStockColumnsTests
         Assert.Empty(cajero.Mensajes)
         Assert.Equal({"PALLET ROTO", ""}, observaciones)
     End Sub
+
+    ''' <summary>ItemConStock with the rest of the fields that the item's own screen saves and reads back.</summary>
+    Private Shared Sub ItemCompleto()
+        ItemConStock()
+        PointOfSaleTests.Ejecutar("UPDATE TABLA_ITEMS_VENTA SET TIPO_UNIDAD_MEDIDA = 1, TIPO_ITEM = 1, PRECIO_COMPRA = 40, TIPO_ACTUALIZACION_PRECIO_COMPRA = 2, PORCENTAJE_COSTO = 0, " &
+                 "STOCK_POR_LOTE = 0, STOCK_POR_PROVEEDOR = 0, COMPRA_GENERA_ASIENTO_COSTO = 0, PROVISION_GENERA_ASIENTO_COSTO = 0, ACTUALIZA_BALANZAS = 0, ITEM_PRODUCCION = 0, " &
+                 "TIPO_LIQUIDACION = 3, MANTENER_CTACTE_CUADRILLERO = 0, BULTO = 0, ITEM_DEPARTAMENTO = 0, PLANIFICAR_REQUERIMIENTOS = 0, COEFICIENTE_UNIDAD_MEDIDA = 1, LOTE_PEDIDO = 1, TIEMPO_REPOSICION = 0 WHERE REGISTRO_CUIT = @R AND CODIGO = 'GAS'")
+    End Sub
+
+    <Fact>
+    Public Sub Item_de_venta_grabado_con_el_precio_de_una_lista_borrado_se_graba()
+        ItemCompleto()
+        PointOfSaleTests.Ejecutar("UPDATE GT_META_DATOS SET NUMERO_LOCAL = 0")
+        Using frm As New GALBERIX.frmArchivos_items_venta_grabar()
+            frm.PARAMETRO_CODIGO = "GAS"
+            frm.Show()
+            ' the screen leaves these two types unselected for a stored item, so the user picks them
+            frm.txtTipo_item_venta.SelectedIndex = 0
+            frm.txtTipo_actualizacion_precio_compra.SelectedIndex = 0
+            frm.dgPrecios.Rows(0).Cells(frm.dgcPrecio_neto.Index).Value = DBNull.Value
+            frm.cmdGrabar.PerformClick()
+            Assert.False(frm.CANCELADO)
+        End Using
+    End Sub
+
 End Class
