@@ -181,7 +181,7 @@ Partial Public Class frmArchivos_items_venta_grabar
                 ' A typed "." is read as the decimal point whatever the Windows separator is. For
                 ' example, "12.5" becomes "12,5" where the separator is a comma.
                 entrada = Replace(dgPrecios.Rows(e.RowIndex).Cells(e.ColumnIndex).FormattedValue.ToString, ".", SeparadorDecimalWindows)
-                If Not entrada Is Nothing Then
+                If Decimal.TryParse(entrada, precio) Then
 
                     ' This truncates rather than rounds to DECIMALES_PRECIO places. With 2 places,
                     ' 12.349 becomes Fix(1234.9) / 100 = 12.34. The other price is derived from
@@ -416,7 +416,7 @@ Partial Public Class frmArchivos_items_venta_grabar
 
                     'MUESTRA EL PRECIO FINAL
                     Dim porcentaje_iva As Decimal = oTIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(CByte(txtTipo_porcentaje_iva.SelectedValue))
-                    Dim precio_final As Decimal = Redondeo(mDB.CALCULA_PRECIO_FINAL(precio_venta, porcentaje_iva, porcentaje_impuesto_interno, impuesto_interno_fijo, impuesto_cultural_clygn, impuesto_turistico_hotelero), mVariablesGlobales.DECIMALES_CANTIDAD)
+                    Dim precio_final As Decimal = Redondeo(mDB.CALCULA_PRECIO_FINAL(precio_venta, porcentaje_iva, porcentaje_impuesto_interno, impuesto_interno_fijo, impuesto_cultural_clygn, impuesto_turistico_hotelero), mVariablesGlobales.DECIMALES_PRECIO)
                     dr.PRECIO_FINAL = Format(Redondeo(precio_final, mVariablesGlobales.DECIMALES_PRECIO), "0.00##")
                 End If
                 .Dispose()
@@ -459,7 +459,7 @@ Partial Public Class frmArchivos_items_venta_grabar
             dr = dstArchivos_items_venta.TABLA_ITEMS_VENTA_PRECIOS.FindByCODIGO(codigo)
 
             'PRECIO DE VENTA ACTUAL Y SU FECHA
-            If Not dr.IsPRECIO_NETONull Then
+            If Not dr.IsNull("PRECIO_FINAL") Then
                 precio_venta = Decimal.Parse(dr.PRECIO_FINAL)
             Else
                 precio_venta = Decimal.MinValue

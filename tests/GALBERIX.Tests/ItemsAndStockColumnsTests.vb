@@ -158,4 +158,27 @@ Public Class ItemsAndStockColumnsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Item_de_venta_redondea_el_precio_final_con_los_decimales_de_precio()
+        ItemCompleto()
+        Dim decimales = mVariablesGlobales.DECIMALES_CANTIDAD
+        mVariablesGlobales.DECIMALES_CANTIDAD = 0
+        Try
+            cajero.Acciones("frmArchivos_items_ventas_grabar_precio_venta") =
+                Sub(f)
+                    DirectCast(f, GALBERIX.frmArchivos_items_ventas_grabar_precio_venta).txtPrecio.Text = 10.1D.ToString()
+                    DirectCast(f, GALBERIX.frmArchivos_items_ventas_grabar_precio_venta).cmdAceptar.PerformClick()
+                End Sub
+            Using frm As New GALBERIX.frmArchivos_items_venta_grabar()
+                frm.PARAMETRO_CODIGO = "GAS"
+                frm.Show()
+                frm.dgPrecios.CurrentCell = frm.dgPrecios.Rows(0).Cells(frm.dgcPrecio_neto.Index)
+                frm.ModificarPrecioNetoToolStripButton.PerformClick()
+                ' 10.10 plus 21 % IVA is 12.221
+                Assert.Equal({12.22D.ToString("0.00##")}, PointOfSaleTests.Celdas(frm.dgPrecios, "PRECIO_FINAL"))
+            End Using
+        Finally
+            mVariablesGlobales.DECIMALES_CANTIDAD = decimales
+        End Try
+    End Sub
 End Class
