@@ -37,12 +37,13 @@ Public Class frmArchivos_listas_facturacion_comprobante_item
 
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
 
-        ' Once set, the flag stays True until the next Load. Every later exit from the code box
-        ' with an existing code reloads the description and price, replacing what was typed there.
+        ' The flag is cleared once the description and price have been reloaded, so a later exit
+        ' from the code box without a new change keeps what was typed there.
         ' The price always comes from list 1.
         If Me.flag_cambio_codigo = True And oTABLA_ITEMS_VENTA.EXISTE(txtCodigo.Text) = True Then
             txtDescripcion.Text = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(txtCodigo.Text, Nothing)
             txtPrecio.Text = Format(oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(txtCodigo.Text, 1), FORMATO_PRECIO)
+            Me.flag_cambio_codigo = False
         End If
 
     End Sub
