@@ -126,6 +126,7 @@ Public Class frmArchivos_listas_precios_importar_excel
                         RegistrosOK = False
                         MessageBox.Show(EX.Message & vbCrLf & vbCrLf & "EN LA FILA Nº " & (i + 1).ToString & vbCrLf & vbCrLf &
                                         "Se cancela la lectura.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        dt2.Rows.Clear()
                         Exit Sub
                     End Try
 
@@ -136,12 +137,13 @@ Public Class frmArchivos_listas_precios_importar_excel
                     End If
 
                     If RegistrosOK Then
-                        ' A repeated code stops the read at that row; rows added before it remain
-                        ' in dt2.
+                        ' A repeated code stops the read at that row; rows added before it are
+                        ' removed from dt2.
                         If dt2.FindByCODIGO(CODIGO) IsNot Nothing Then
                             RegistrosOK = False
                             MessageBox.Show("Código " & CODIGO & " está duplicado." & vbCrLf & vbCrLf &
                                             "Se cancela la lectura.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            dt2.Rows.Clear()
                             Exit Sub
                         End If
                     End If

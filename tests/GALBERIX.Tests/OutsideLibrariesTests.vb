@@ -156,6 +156,40 @@ Public Class OutsideLibrariesDatabaseTests
         Assert.False(oTABLA_ITEMS_VENTA_PRECIOS.EXISTE("Z999", 3))
     End Sub
 
+    <Fact>
+    Public Sub Una_lectura_cancelada_por_un_codigo_repetido_no_graba_las_filas_leidas_antes()
+        EnTransaccion(Sub(trs)
+                          oTABLA_LISTAS_PRECIOS.CREATE(trs)
+                          oTABLA_ITEMS_VENTA.CREATE(trs)
+                          oTABLA_ITEMS_VENTA_BULTOS.CREATE(trs)
+                          oTABLA_ITEMS_VENTA_PRECIOS.CREATE(trs)
+                          oTABLA_LISTAS_PRECIOS.INSERT(trs, 3, "MAYORISTA", 0)
+                          NuevoItem(trs, "A100", "YERBA MATE 1 KG")
+                          oTABLA_ITEMS_VENTA_PRECIOS.INSERT(trs, "A100", 3, 50D, New Date(2024, 1, 2), mTiposGeneral.TiposActualizacionPrecioVentaENUM.ExcelImportacionLista, 0.0F, 0.0F, 0D)
+                      End Sub)
+
+        ' A100 twice: the read stops at its second row.
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), base)
+        IO.Directory.CreateDirectory(carpeta)
+        Using libro As New ClosedXML.Excel.XLWorkbook()
+            Dim hoja = libro.Worksheets.Add("Hoja1")
+            hoja.Cell(1, 1).Value = "CODIGO" : hoja.Cell(1, 2).Value = "PRECIO NETO"
+            hoja.Cell(2, 1).Value = "A100" : hoja.Cell(2, 2).Value = 1250.5
+            hoja.Cell(3, 1).Value = "A100" : hoja.Cell(3, 2).Value = 7
+            libro.SaveAs(IO.Path.Combine(carpeta, "LISTA 3.xlsx"))
+        End Using
+
+        Using respondedor As New Respondedor With {.Carpeta = carpeta},
+              f As New GALBERIX.frmArchivos_listas_precios_importar_excel With {.PARAMETRO_CODIGO_LISTA_PRECIOS = 3}
+            f.Show()
+            f.AbrirToolStripButton.PerformClick()
+            Assert.Contains(respondedor.Mensajes, Function(m) m.Contains("Código A100 está duplicado."))
+            f.GrabarToolStripButton1.PerformClick()
+        End Using
+
+        Assert.Equal(50D, oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO("A100", 3))
+    End Sub
+
     ''' <summary>The text of a PostScript file, as ghostscript reads it back.</summary>
     Private Shared Function TextoPostScript(ByVal archivo As String) As String
         Dim inicio As New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -dSAFER -sDEVICE=txtwrite -sOutputFile=- """ & archivo & """") With {
