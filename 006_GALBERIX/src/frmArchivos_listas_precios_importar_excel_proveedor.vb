@@ -175,6 +175,7 @@ VIENE_DESPUES:
                 ' i counts data rows, because HDR=YES turns the first sheet row into headers. For
                 ' i = 0 the message says row 1, which is sheet row 2.
                 oMessageBox.MostrarError(ex.Message + vbCrLf + vbCrLf + "EN LA FILA Nº " + (i + 1).ToString + vbCrLf + vbCrLf + "Se cancela la lectura.", "", "", Nothing)
+                cuenta_errores += 1
                 Exit For
             End Try
 
@@ -183,10 +184,12 @@ VIENE_DESPUES:
             ' and they can be saved.
             If CODIGO = "" Then
                 oMessageBox.MostrarError("El código está vacío.", "ARCHIVOS > VENTAS > ITEMS DE VENTA > Establecer precios desde Excel del proveedor.", "", Nothing)
+                cuenta_errores += 1
                 Exit Sub
             Else
                 If dt2.FindByCODIGO(CODIGO) IsNot Nothing Then
                     oMessageBox.MostrarError("Código " + CODIGO + " está duplicado." + vbCrLf + vbCrLf + "Se cancela la lectura.", "ARCHIVOS > VENTAS > ITEMS DE VENTA > Establecer precios desde Excel del proveedor.", "", Nothing)
+                    cuenta_errores += 1
                     Exit Sub
                 End If
 
@@ -236,7 +239,8 @@ VIENE_DESPUES:
         Dim SEVR As String = ""
 
         Dim objetoExcel As New Microsoft.Office.Interop.Excel.Application()
-        Dim libro As Microsoft.Office.Interop.Excel.Workbook
+        Dim libro As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Try
         libro = objetoExcel.Workbooks.Open(ArchivoXLS)
 
         Dim hoja As Microsoft.Office.Interop.Excel.Worksheet
@@ -262,9 +266,14 @@ VIENE_DESPUES:
             SEVR = CType(libro.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet).Name
         End If
 
-        libro.Close()
-
-        objetoExcel.Quit()
+        Finally
+            If libro IsNot Nothing Then
+                libro.Close()
+                If System.Runtime.InteropServices.Marshal.IsComObject(libro) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(libro)
+            End If
+            objetoExcel.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(objetoExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objetoExcel)
+        End Try
 
         Return SEVR
 
