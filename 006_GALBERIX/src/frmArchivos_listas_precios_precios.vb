@@ -194,16 +194,19 @@ Public Class frmArchivos_listas_precios_precios
                            MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         Using cnSQL As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnSQL.Open()
-            Using cmSQL As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_LISTA_PRECIOS = @CODIGO_LISTA_PRECIOS AND " & Where, cnSQL)
+            Using trSQL As SqlTransaction = cnSQL.BeginTransaction()
+            Using cmSQL As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_LISTA_PRECIOS = @CODIGO_LISTA_PRECIOS", cnSQL, trSQL)
                 cmSQL.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 cmSQL.Parameters.AddWithValue("@CODIGO_LISTA_PRECIOS", Me.PARAMETRO_CODIGO_LISTA_PRECIOS)
                 cmSQL.ExecuteNonQuery()
             End Using
-            Using cmSQL As New SqlCommand("INSERT TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) SELECT REGISTRO_CUIT, CODIGO, @CODIGO_LISTA_DESTINO, PRECIO FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_LISTA_PRECIOS = @CODIGO_LISTA_ORIGEN", cnSQL)
+            Using cmSQL As New SqlCommand("INSERT TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) SELECT REGISTRO_CUIT, CODIGO, @CODIGO_LISTA_DESTINO, PRECIO FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO_LISTA_PRECIOS = @CODIGO_LISTA_ORIGEN", cnSQL, trSQL)
                 cmSQL.Parameters.AddWithValue("@CODIGO_LISTA_DESTINO", txtCodigo_lista.Text)
                 cmSQL.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 cmSQL.Parameters.AddWithValue("@CODIGO_LISTA_ORIGEN", codigo)
                 cmSQL.ExecuteNonQuery()
+            End Using
+            trSQL.Commit()
             End Using
         End Using
         Where = "1 = 1"
