@@ -60,13 +60,13 @@ Public Class frmArchivos_parametros_firma_ordenes_pago
             Exit Sub
         End If
 
-        Dim Fs As New FileStream(dlg.FileName, FileMode.Open)
+        Dim Fs As New FileStream(dlg.FileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
 
         Dim f As FileInfo = New FileInfo(dlg.FileName)
         ' compute a file size
         Dim Size As Long = f.Length
         ' create a byte array and get file content
-        Dim Bin(Size) As Byte
+        Dim Bin(Size - 1) As Byte
         Fs.Read(Bin, 0, Size)
         Fs.Close()
 

@@ -14,7 +14,7 @@ Public Class frmArchivos_parametros_logotipo
         dlg_abrir_archivo.Filter = "Archivo de mapa de bits .BMP|*.bmp"
         ' Any result other than Cancel loads the chosen file.
         If dlg_abrir_archivo.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
-            Dim stream As New FileStream(dlg_abrir_archivo.FileName, FileMode.Open)
+            Dim stream As New FileStream(dlg_abrir_archivo.FileName, FileMode.Open, FileAccess.Read)
             Dim info As New FileInfo(dlg_abrir_archivo.FileName)
             Dim bytes As Long = info.Length
             Dim B(bytes) As Byte
