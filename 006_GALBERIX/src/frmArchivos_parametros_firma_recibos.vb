@@ -59,7 +59,7 @@ Public Class frmArchivos_parametros_firma_recibos
             Dim fi_firma_digital As New FileInfo(ofd_firma_digital.FileName)
             tamaño_archivo_leer = fi_firma_digital.Length
 
-            Dim bytes_arreglo_imagen As Byte() = New Byte(CInt(tamaño_archivo_leer)) {}
+            Dim bytes_arreglo_imagen As Byte() = New Byte(CInt(tamaño_archivo_leer) - 1) {}
 
             fs_firma_digital.Read(bytes_arreglo_imagen, 0, CInt(tamaño_archivo_leer))
             fs_firma_digital.Close()
@@ -82,7 +82,9 @@ Public Class frmArchivos_parametros_firma_recibos
             ' Shows the bytes just written rather than reading the row back.
             Dim ms_firma_digital As New MemoryStream(bytes_arreglo_imagen)
 
+            Dim imagen_anterior As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromStream(ms_firma_digital)
+            If imagen_anterior IsNot Nothing Then imagen_anterior.Dispose()
 
             MessageBox.Show("Se ha guardado la imágen.", "ATENCION", MessageBoxButtons.OK)
 
