@@ -220,7 +220,7 @@ Public Class frmArchivos_parametros_impuestos_ventas_grabar
 
         ' Type 2 requires a provincial jurisdiction and type 3 requires municipal text. Type 1
         ' needs neither.
-        If CByte(Me.txtTipo_impuesto.SelectedValue) = 2 AndAlso Me.txtCodigo_jurisdiccion_iibb.SelectedValue Is Nothing Then
+        If CByte(Me.txtTipo_impuesto.SelectedValue) = 2 AndAlso (Me.txtCodigo_jurisdiccion_iibb.SelectedValue Is Nothing OrElse IsDBNull(Me.txtCodigo_jurisdiccion_iibb.SelectedValue)) Then
             MessageBox.Show("Jurisdicción provincial inválida.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtCodigo_jurisdiccion_iibb.Focus()
             Exit Sub

@@ -227,6 +227,25 @@ Public Class SalesMeaningsTests
     End Sub
 
     <Fact>
+    Public Sub Una_percepcion_de_IIBB_sin_provincia_no_se_graba()
+        ' Archivos > Parámetros > Impuestos de ventas > Nuevo: kind 2 with the list's blank province.
+        Using f As New GALBERIX.frmArchivos_parametros_impuestos_ventas_grabar()
+            f.Show()
+            Application.DoEvents()
+            f.txtCodigo.Text = "2"
+            f.txtDescripcion.Text = "PERC.IIBB"
+            Elegir(f.txtTipo_impuesto, TiposImpuestosENUM.PERCEPCION_IIBB)
+            f.txtCodigo_jurisdiccion_iibb.SelectedIndex = Enumerable.Range(0, f.txtCodigo_jurisdiccion_iibb.Items.Count).First(Function(i) IsDBNull(CType(f.txtCodigo_jurisdiccion_iibb.Items(i), DataRowView)("CODIGO")))
+            f.txtFormula_base.Text = "NETO"
+            f.txtFormula_alicuota.Text = "3"
+            f.txtFormula_importe.Text = "BASE * ALIC / 100"
+            f.txtFormula_incluir.Text = "SI"
+            f.cmdGrabar.PerformClick()
+        End Using
+        Assert.Equal(0, PointOfSaleTests.Leer("SELECT CODIGO FROM TABLA_IMPUESTOS_VENTAS WHERE REGISTRO_CUIT = @R AND CODIGO = 2").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Una_percepcion_de_IIBB_con_su_provincia_se_cobra_y_aparece_en_el_listado_de_agentes_IIBB_Misiones_del_mes()
         ' Archivos > Parámetros > Impuestos de ventas > Nuevo: kind 2 asks for the province, not a municipality.
         Dim misiones As Integer
