@@ -70,13 +70,17 @@ Public Class frmArchivos_parametros_local_comprobantes
                     listTipos_comprobante.Add(oComprobante)
                 Next
 
+                Dim listAnterior As List(Of ClassComprobante) = oConfiguracionLocalEmpresa.TIPOS_COMPROBANTES_VENTA
                 oConfiguracionLocalEmpresa.TIPOS_COMPROBANTES_VENTA = listTipos_comprobante
 
                 Try
                     oConfiguracionLocalEmpresa.Grabar()
 
                 Catch ex As Exception
+                    dtTIPOS_COMPROBANTE.Rows.Remove(row)
+                    oConfiguracionLocalEmpresa.TIPOS_COMPROBANTES_VENTA = listAnterior
                     oMessageBox.MostrarError(ex.Message, "ARCHIVOS > PARAMETROS > PUNTO DE VENTA > RECIBOS > Aplicar", "", Nothing)
+                    .Dispose()
                     Exit Sub
                 End Try
 
@@ -109,6 +113,11 @@ Public Class frmArchivos_parametros_local_comprobantes
 
                 ' Because the grid is bound, removing the grid row also deletes it from
                 ' dtTIPOS_COMPROBANTE, so the loop below builds the list without it.
+                Dim rowQuitado As DataSetArchivos_parametros_locales_comprobantes.COMPROBANTESRow = CType(CType(dg.CurrentRow.DataBoundItem, System.Data.DataRowView).Row, DataSetArchivos_parametros_locales_comprobantes.COMPROBANTESRow)
+                Dim indiceQuitado As Integer = dtTIPOS_COMPROBANTE.Rows.IndexOf(rowQuitado)
+                Dim rowCopia As DataSetArchivos_parametros_locales_comprobantes.COMPROBANTESRow = dtTIPOS_COMPROBANTE.NewCOMPROBANTESRow
+                rowCopia.ItemArray = rowQuitado.ItemArray
+
                 dg.Rows.Remove(dg.CurrentRow)
 
                 Dim listTipos_comprobante As New List(Of ClassComprobante)
@@ -121,9 +130,17 @@ Public Class frmArchivos_parametros_local_comprobantes
                     listTipos_comprobante.Add(oComprobante)
                 Next
 
+                Dim listAnterior As List(Of ClassComprobante) = oConfiguracionLocalEmpresa.TIPOS_COMPROBANTES_VENTA
                 oConfiguracionLocalEmpresa.TIPOS_COMPROBANTES_VENTA = listTipos_comprobante
 
-                oConfiguracionLocalEmpresa.Grabar()
+                Try
+                    oConfiguracionLocalEmpresa.Grabar()
+                Catch ex As Exception
+                    dtTIPOS_COMPROBANTE.Rows.InsertAt(rowCopia, indiceQuitado)
+                    oConfiguracionLocalEmpresa.TIPOS_COMPROBANTES_VENTA = listAnterior
+                    oMessageBox.MostrarError(ex.Message, "ARCHIVOS > PARAMETROS > PUNTO DE VENTA > RECIBOS > Quitar", "", Nothing)
+                    Exit Sub
+                End Try
 
                 ' Within this form, only a saved removal sets this. A saved addition leaves it
                 ' True.
