@@ -154,7 +154,19 @@ Public Class frmArchivos_parametros_local_impresora_fiscal1
         End If
 
         ' Every value is copied into the shared configuration object before Grabar runs. If Grabar
-        ' throws, that object already holds the new values while cancelado stays True.
+        ' throws, the previous values are put back while cancelado stays True.
+        Dim ant_tipo As Short = oConfiguracionLocalEmpresa.TIPO_IMPRESORA_FISCAL
+        Dim ant_puerto As Short = oConfiguracionLocalEmpresa.PUERTO_IMPRESORA_FISCAL
+        Dim ant_velocidad As Integer = oConfiguracionLocalEmpresa.VELOCIDAD_IMPRESORA_FISCAL
+        Dim ant_descripcion_corta As Boolean = oConfiguracionLocalEmpresa.IMPRIMIR_DESCRIPCION_CORTA
+        Dim ant_longitud_domicilio As Short = oConfiguracionLocalEmpresa.LONGITUD_DOMICILIO
+        Dim ant_longitud_encabezado As Short = oConfiguracionLocalEmpresa.LONGITUD_ENCABEZADO
+        Dim ant_longitud_pie As Short = oConfiguracionLocalEmpresa.LONGITUD_PIE
+        Dim ant_longitud_medio_pago As Short = oConfiguracionLocalEmpresa.LONGITUD_MEDIO_PAGO_IMPRESORA_FISCAL
+        Dim ant_fiscalizada As Boolean = oConfiguracionLocalEmpresa.IMPRESORA_FISCALIZADA
+        Dim ant_tecnologia As Byte = oConfiguracionLocalEmpresa.TECNOLOGIA_IMPRESORA_FISCAL
+        Dim ant_ip As String = oConfiguracionLocalEmpresa.IP_IMPRESORA_FISCAL
+        Dim ant_puerto_tcp As Integer = oConfiguracionLocalEmpresa.PUERTO_TCP_IMPRESORA_FISCAL
         oConfiguracionLocalEmpresa.TIPO_IMPRESORA_FISCAL = tipo_impresora_fiscal
         oConfiguracionLocalEmpresa.PUERTO_IMPRESORA_FISCAL = puerto
         oConfiguracionLocalEmpresa.VELOCIDAD_IMPRESORA_FISCAL = velocidad
@@ -173,6 +185,18 @@ Public Class frmArchivos_parametros_local_impresora_fiscal1
         Try
             oConfiguracionLocalEmpresa.Grabar()
         Catch ex As Exception
+            oConfiguracionLocalEmpresa.TIPO_IMPRESORA_FISCAL = ant_tipo
+            oConfiguracionLocalEmpresa.PUERTO_IMPRESORA_FISCAL = ant_puerto
+            oConfiguracionLocalEmpresa.VELOCIDAD_IMPRESORA_FISCAL = ant_velocidad
+            oConfiguracionLocalEmpresa.IMPRIMIR_DESCRIPCION_CORTA = ant_descripcion_corta
+            oConfiguracionLocalEmpresa.LONGITUD_DOMICILIO = ant_longitud_domicilio
+            oConfiguracionLocalEmpresa.LONGITUD_ENCABEZADO = ant_longitud_encabezado
+            oConfiguracionLocalEmpresa.LONGITUD_PIE = ant_longitud_pie
+            oConfiguracionLocalEmpresa.LONGITUD_MEDIO_PAGO_IMPRESORA_FISCAL = ant_longitud_medio_pago
+            oConfiguracionLocalEmpresa.IMPRESORA_FISCALIZADA = ant_fiscalizada
+            oConfiguracionLocalEmpresa.TECNOLOGIA_IMPRESORA_FISCAL = ant_tecnologia
+            oConfiguracionLocalEmpresa.IP_IMPRESORA_FISCAL = ant_ip
+            oConfiguracionLocalEmpresa.PUERTO_TCP_IMPRESORA_FISCAL = ant_puerto_tcp
             oMessageBox.MostrarError(ex.Message, "ARCHIVOS > PARAMETROS > PUNTO DE VENTA > RECIBOS > Aplicar", "", Nothing)
             Exit Sub
         End Try
