@@ -35,7 +35,9 @@ Public Class frmArchivos_parametros_local_ruta_logo_comprobantes
             ' The path is kept even if the preview fails below, and Aplicar saves it.
             NombreArchivo = ofd.FileName
             Try
+                Dim imagenAnterior As Image = Me.Panel1.BackgroundImage
                 Me.Panel1.BackgroundImage = Image.FromFile(NombreArchivo)
+                If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("No se pudo importar la imágen.", "cmdBuscarLogo", ex, "Quizá no sea un archivo de imágen.")
             End Try
