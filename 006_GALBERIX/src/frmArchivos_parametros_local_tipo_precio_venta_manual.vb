@@ -45,14 +45,18 @@ Public Class frmArchivos_parametros_local_tipo_precio_venta_manual
             Exit Sub
         End If
 
+        Dim tipoAnteriorA As Integer = oConfiguracionLocalEmpresa.TIPO_PRECIO_VENTA_MANUAL_FACTURA_A
+        Dim tipoAnteriorB As Integer = oConfiguracionLocalEmpresa.TIPO_PRECIO_VENTA_MANUAL_FACTURA_B
         oConfiguracionLocalEmpresa.TIPO_PRECIO_VENTA_MANUAL_FACTURA_A = CByte(txtTipo_precio_venta_facturas_A.SelectedIndex)
         oConfiguracionLocalEmpresa.TIPO_PRECIO_VENTA_MANUAL_FACTURA_B = CByte(txtTipo_precio_venta_facturas_B.SelectedIndex)
 
         'grabamos
         Try
-            ' If Grabar throws, the new values stay set on oConfiguracionLocalEmpresa.
+            ' If Grabar throws, the previous values are put back on oConfiguracionLocalEmpresa.
             oConfiguracionLocalEmpresa.Grabar()
         Catch exception As Exception
+            oConfiguracionLocalEmpresa.TIPO_PRECIO_VENTA_MANUAL_FACTURA_A = CByte(tipoAnteriorA)
+            oConfiguracionLocalEmpresa.TIPO_PRECIO_VENTA_MANUAL_FACTURA_B = CByte(tipoAnteriorB)
             oMessageBox.MostrarError(exception.Message, "ARCHIVOS > PARAMETROS > PUNTO DE VENTA > RECIBOS > Aplicar", "", Nothing)
             Exit Sub
         End Try
