@@ -48,7 +48,8 @@ Public Class frmArchivos_parametros_locales_grabar
     End Sub
 
     Private Sub txtDescripcion_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDescripcion.KeyPress
-        KeyPressed(e, mTiposGeneral.KeyPressedENUM.SOLO_NUMEROS)
+        ' The description is free text, so every key is accepted.
+        e.Handled = False
     End Sub
 
     Private Sub frmArchivosCuentas_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
