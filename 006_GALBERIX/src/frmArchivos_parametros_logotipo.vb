@@ -17,7 +17,7 @@ Public Class frmArchivos_parametros_logotipo
             Dim stream As New FileStream(dlg_abrir_archivo.FileName, FileMode.Open, FileAccess.Read)
             Dim info As New FileInfo(dlg_abrir_archivo.FileName)
             Dim bytes As Long = info.Length
-            Dim B(bytes) As Byte
+            Dim B(bytes - 1) As Byte
             stream.Read(B, 0, bytes)
             stream.Close()
 
