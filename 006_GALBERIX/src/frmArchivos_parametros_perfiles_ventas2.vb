@@ -84,9 +84,13 @@ Public Class frmArchivos_parametros_perfiles_ventas2
         Dim MONTO_MAXIMO_ARTICULOS_VARIOS As Decimal
 
         If txtMonto_maximo_articulos_varios.Text <> "" Then
-            ' Decimal.Parse accepts the group separators added on LostFocus under the current
+            ' Decimal.TryParse accepts the group separators added on LostFocus under the current
             ' culture, e.g. "1,234.50".
-            MONTO_MAXIMO_ARTICULOS_VARIOS = Decimal.Parse(txtMonto_maximo_articulos_varios.Text)
+            If Not Decimal.TryParse(txtMonto_maximo_articulos_varios.Text, MONTO_MAXIMO_ARTICULOS_VARIOS) Then
+                MessageBox.Show("Indique un valor válido en el campo Monto máximo de artículos varios.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                txtMonto_maximo_articulos_varios.Focus()
+                Exit Sub
+            End If
         Else
             MONTO_MAXIMO_ARTICULOS_VARIOS = -1
         End If
