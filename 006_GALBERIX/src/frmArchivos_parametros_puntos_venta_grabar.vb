@@ -342,7 +342,7 @@ Public Class frmArchivos_parametros_puntos_venta_grabar
             Exit Sub
         End If
 
-        If txtDomicilio1.Text = "" Then
+        If txtDomicilio2.Text = "" Then
             Me.TabControl1.SelectedIndex = TabPageDomicilio.ImageIndex
             oMessageBox.MostrarError("Falta el domicilio para la impresión de comprobantes.", "ARCHIVOS > PARAMETROS > PUNTOS DE VENTA", "", Nothing)
             txtDomicilio2.Focus()
@@ -356,7 +356,7 @@ Public Class frmArchivos_parametros_puntos_venta_grabar
             Exit Sub
         End If
 
-        If txtNumero_unidad_negocio.SelectedValue Is DBNull.Value Then
+        If txtNumero_unidad_negocio.SelectedValue Is Nothing OrElse txtNumero_unidad_negocio.SelectedValue Is DBNull.Value Then
             If MessageBox.Show("Si no establece ahora la Unidad de negocio le será requerida en cada venta." & ControlChars.CrLf & ControlChars.CrLf & "Ignorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
@@ -539,7 +539,7 @@ Public Class frmArchivos_parametros_puntos_venta_grabar
             Exit Sub
         End If
 
-        txtDescripcion_centro_costo.Text = oTABLA_CENTROS_COSTO.SELECT_DESCRIPCION(oBuscar_centro_costo.REGISTRO)
+        txtDescripcion_centro_costo.Text = oTABLA_CENTROS_COSTO.SELECT_DESCRIPCION(oTABLA_CENTROS_COSTO.SELECT_REGISTRO(txtCodigo_centro_costo.Text))
 
     End Sub
 
