@@ -106,9 +106,6 @@ Public Class frmArchivos_parametros_puntos_venta_impuestos
             .PARAMETRO_CODIGO_IMPUESTO = codigo_impuesto
             .ShowDialog()
             If .CANCELADO = False Then
-                ' The old grid row is dropped here and the reloaded row is imported below, so the
-                ' table never holds two rows with the same code.
-                Me.dg.Rows.Remove(Me.dg.CurrentRow)
                 Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
                     Dim tr As SqlTransaction = cn.BeginTransaction
@@ -122,7 +119,11 @@ Public Class frmArchivos_parametros_puntos_venta_impuestos
                         da.SelectCommand.Parameters.AddWithValue("@CODIGO_IMPUESTO", Short.Parse(.txtCodigo_impuesto.Text))
                         Dim dtLinea1 As New DataTable
                         da.Fill(dtLinea1)
-                        Me.dtImpuestos.ImportRow(dtLinea1.Rows(0))
+                        Dim drNueva As DataRow = dtLinea1.Rows(0)
+                        ' The old grid row is dropped here, just before the reloaded row is
+                        ' imported, so the table never holds two rows with the same code.
+                        Me.dg.Rows.Remove(Me.dg.CurrentRow)
+                        Me.dtImpuestos.ImportRow(drNueva)
                         Me.bs.Position = Me.bs.Find("CODIGO_IMPUESTO", Short.Parse(.txtCodigo_impuesto.Text))
                     End Using
                 End Using
