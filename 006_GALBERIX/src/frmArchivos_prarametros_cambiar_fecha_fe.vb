@@ -32,9 +32,9 @@ Public Class frmArchivos_prarametros_cambiar_fecha_fe
         ' mode.
         If Me.txtFecha.Text <> "  /  /" Then
 
-            ' Parses with the current culture, while the mask and the load format put the day
-            ' first, e.g. 05/03/2024 is 5 March. A half-filled mask fails here.
-            If DateTime.TryParse(Me.txtFecha.Text, _Fecha) = False Then
+            ' Parses day first, as the mask and the load format put it, e.g. 05/03/2024 is
+            ' 5 March. A half-filled mask fails here.
+            If DateTime.TryParseExact(Me.txtFecha.Text, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, _Fecha) = False Then
 
                 oMessageBox.MostrarError("Fecha incorrecta.", "Cambiar fecha de facturación.", "", Nothing)
 
