@@ -129,12 +129,9 @@ Public Class frmArchivos_proveedores_excepciones_retencion
             '
             If Not .CANCELADO Then
 
-                ' The old row leaves the grid before the update and a fresh copy is imported
+                ' The old row leaves the grid after the update commits and a fresh copy is imported
                 ' afterwards, so the grid shows the stored values. AcceptChanges drops the
                 ' deletion marker, so the table keeps no pending delete.
-                dg.Rows.Remove(dg.CurrentRow)
-                dtTABLA_PROVEEDORES_EXCEPCIONES_RETENCION.AcceptChanges()
-
                 Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
                     Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
@@ -142,6 +139,9 @@ Public Class frmArchivos_proveedores_excepciones_retencion
                         CByte(.txtTipo_retencion.SelectedValue), .txtCodigo_regimen.Text, GetPeriodoYYYYMM(.txtDesde.Text), GetPeriodoYYYYMM(.txtHasta.Text), .txtObservacionesa.Text)
                     tr.Commit()
                 End Using
+
+                dg.Rows.Remove(dg.CurrentRow)
+                dtTABLA_PROVEEDORES_EXCEPCIONES_RETENCION.AcceptChanges()
 
                 Using da As New SqlClient.SqlDataAdapter(oTABLA_PROVEEDORES_EXCEPCIONES_RETENCION.SQL & " 
                WHERE 
@@ -158,7 +158,7 @@ Public Class frmArchivos_proveedores_excepciones_retencion
                     Dim dt As New DataTable
                     da.Fill(dt)
                     dtTABLA_PROVEEDORES_EXCEPCIONES_RETENCION.ImportRow(dt.Rows(0))
-                    bs.Position = bs.Find("TEXTO_CLAVE", vTIPO_RETENCION.ToString.Trim & vCODIGO_REGIMEN.ToString)
+                    bs.Position = bs.Find("TEXTO_CLAVE", CByte(vTIPO_RETENCION).ToString.Trim & vCODIGO_REGIMEN.ToString)
                     Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El registro ha sido modificado.", "ARCHIVOS > PROVEEDORES > EXCEPCION DE RETENCION")
                 End Using
 
