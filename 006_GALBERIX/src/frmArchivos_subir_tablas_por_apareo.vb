@@ -70,7 +70,6 @@ Public Class frmArchivos_subir_tablas_por_apareo
 
     Private Sub CancelarToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelarToolStripButton1.Click
 
-        Me.TransmitirToolStripButton2.Visible = True
         Me.CancelarToolStripButton1.Visible = False
 
         MessageBox.Show("Aguarde que se concluya la operación en curso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -288,6 +287,10 @@ Public Class frmArchivos_subir_tablas_por_apareo
 
             Me.PBToolStripProgressBar1.Value = c + 1
             Application.DoEvents()
+
+            If Not Me.CancelarToolStripButton1.Visible Then
+                Exit For
+            End If
         Next c
 
         Me.PBToolStripProgressBar1.Value = 0
