@@ -385,6 +385,7 @@ Public Class frmArchivos_clientes
         Dim FILTRO As String
         FILTRO = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsClientes.Filter = FILTRO
+        TOTALIZA()
     End Sub
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress

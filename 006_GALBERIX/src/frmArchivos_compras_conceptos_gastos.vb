@@ -238,6 +238,7 @@ Public Class frmArchivos_compras_conceptos_gastos
         Dim sFiltro As String
         sFiltro = "TEXTO_BUSCAR LIKE '%" & Regex.Replace(txtBuscar.Text.Replace("'", "''"), "[\[\]\*%]", "[$0]") & "%'"
         bsREGISTROS.Filter = sFiltro
+        TOTALIZA()
     End Sub
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As Windows.Forms.KeyPressEventArgs) Handles txtBuscar.KeyPress

@@ -218,6 +218,7 @@ Public Class frmArchivos_cuadrilleros
     Private Sub txtBuscar_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBuscar.TextChanged
         Dim filtroCliente As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsREGISTROS.Filter = filtroCliente
+        TOTALIZA()
 
     End Sub
 

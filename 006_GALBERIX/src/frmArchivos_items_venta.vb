@@ -678,6 +678,7 @@ Public Class frmArchivos_items_venta
 
         Try
             bsITEMS.Filter = texto
+            TOTALIZA()
         Catch ex As Exception
 
         End Try

@@ -216,6 +216,7 @@ Public Class frmArchivos_operadores_productor
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
         Dim sFiltro As String = "TEXTO_BUSCAR LIKE '%" + txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") + "%'"
         bsREGISTROS.Filter = sFiltro
+        TOTALIZA()
     End Sub
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress

@@ -212,6 +212,7 @@ Public Class frmArchivos_rodados
         ' filter throws.
         var = "TEXTO_BUSCAR LIKE '%" & texto.ToString & "%'"
         bsTABLA.Filter = var
+        TOTALIZA()
     End Sub
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress

@@ -182,6 +182,7 @@ Public Class frmArchivos_tesoreria_cajas
         ' oTABLA_CAJAS.SQL.
         Dim mFiltro As String = "TEXTO_BUSCAR LIKE '%" & sTexto & "%'"
         bsCajas.Filter = mFiltro
+        TOTALIZA()
     End Sub
 
     Private Sub txtBuscar_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBuscar.KeyPress
