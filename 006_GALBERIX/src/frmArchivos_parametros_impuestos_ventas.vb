@@ -110,7 +110,7 @@ Public Class frmArchivos_parametros_impuestos_ventas
 
         If Fenix_Datos_GT.oGT_META_DATOS.SELECT_NUMERO_LOCAL() <> 0 Then
             Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("La tabla de Impuestos debe ser actualizada en GT Central y luego actualizar tablas en el punto de venta.", "ARCHIVOS > PARAMETROS > IMPUESTOS VENTAS", "", Nothing)
-
+            Exit Sub
         End If
 
         If dg.CurrentRow Is Nothing Then Exit Sub

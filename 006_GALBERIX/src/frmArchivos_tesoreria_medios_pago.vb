@@ -91,7 +91,7 @@ LIMPIAR:
 
         If oGT_META_DATOS.SELECT_NUMERO_LOCAL <> 0 Then
             oMessageBox.MostrarError("La tabla de Impuestos debe ser actualizada en GT Central y luego actualizar tablas en el punto de venta.", "ARCHIVOS > TESORERIA > MEDIOS DE PAGO", "", Nothing)
-
+            Exit Sub
         End If
 
         If IsNothing(dg.CurrentRow) Then
@@ -208,6 +208,8 @@ LIMPIAR:
         ' value.
         strFiltro = "TEXTO_BUSCAR LIKE '%" & sbBuscar.ToString & "%'"
         bsMedios.Filter = strFiltro
+
+        TOTALIZA()
 
     End Sub
 

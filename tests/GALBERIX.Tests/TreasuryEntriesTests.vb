@@ -6,7 +6,8 @@ Imports ZenlaNix
 Imports GALBERIX.Tests.PointOfSaleTests
 
 ' Money that moves through the screens leaves its treasury entry: a payment order paid in cash,
-' the queued ticket's payments, a cash box added on its screen and closed, and the price terminal.
+' the queued ticket's payments, a cash box added on its screen and closed, a payment means that a
+' local may not edit, and the price terminal.
 ' Each test starts on a new database of the SQL Server stand-in (PointOfSaleTests.Estacion) and
 ' drives the screens as a user would; Cajero answers the modal dialogs.
 <Collection("mDB")>
@@ -374,6 +375,20 @@ Public Class TreasuryEntriesTests
             End Using
             Assert.Empty(cajero.Mensajes)
             Assert.Contains("frmMovimientos_tesoreria_cierres_caja_cajeros", cajero.Vistos)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub En_un_local_modificar_un_medio_de_pago_no_abre_su_ficha()
+        Using cajero As New Cajero()
+            Estacion("GTMP", cajero)
+            Caja()
+            Using lista As New GALBERIX.frmArchivos_tesoreria_medios_pago()
+                lista.Show()
+                lista.ModificarToolStripButton.PerformClick()
+            End Using
+            ' the station is local 1, whose payment means come from GT Central
+            Assert.DoesNotContain("frmArchivos_tesoreria_medios_pago_grabar", cajero.Vistos)
         End Using
     End Sub
 
