@@ -265,7 +265,7 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
   End Sub
 
   Private Sub frmArchivosCuentas_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-    If e.KeyCode = Keys.F12 Then
+    If e.KeyCode = Keys.F12 AndAlso cmdGrabar.Enabled Then
       ' KeyPreview is on, so F12 saves from any control. Unlike a click on Grabar, F12 does not
       ' move focus, so the LostFocus trimming and formatting of the current field have not run
       ' yet.
@@ -373,15 +373,13 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
     If CType(Me.txtTipo_medio_pago.SelectedValue, mTiposGeneral.TiposMedioPagoENUM) = mTiposGeneral.TiposMedioPagoENUM.INGRESO_CHEQUES_EN_CARTERA And Me.chkPagos.Checked = True Then
       ' Incoming cheques in portfolio cannot be used for payments.
       oMessageBox.MostrarError("El tipo de medio de pago Ingreso de cheques en cartera no es compatible con Pagos.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
-      txtTipo_moneda.SelectedIndex = 0
-      txtTipo_moneda.Focus()
+      chkPagos.Focus()
       Exit Sub
     End If
     If CType(Me.txtTipo_medio_pago.SelectedValue, mTiposGeneral.TiposMedioPagoENUM) = mTiposGeneral.TiposMedioPagoENUM.DESCUENTO_DE_CHEQUES_EN_CARTERA And Me.chkCobros.Checked = True Then
       ' Discounting cheques in portfolio cannot be used for collections.
       oMessageBox.MostrarError("El tipo de medio de pago Ingreso de cheques en cartera no es compatible con Cobros.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
-      txtTipo_moneda.SelectedIndex = 0
-      txtTipo_moneda.Focus()
+      chkCobros.Focus()
       Exit Sub
     End If
 
@@ -392,8 +390,8 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
         ' New sets SelectedIndex to -1, so SelectedValue stays Nothing until a jurisdiction is
         ' picked.
         If txtCodigo_jurisdiccion.SelectedValue Is Nothing Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIIBB)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIIBB)
           oMessageBox.MostrarError("Jurisdicción provincial inválida.", "ARCHIVOS > TESORERIA > MEDIOS DE PAGO > Grabar", "", Nothing)
           txtCodigo_jurisdiccion.Focus()
           Exit Sub
@@ -404,8 +402,8 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
         ' Integer.Parse. Both parses use the current culture, so a text accepted here parses the
         ' same way there.
         If Decimal.TryParse(txtRetencion_ingresos_brutos_porcentaje.Text, PORCENTAJE) = False Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIIBB)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIIBB)
           oMessageBox.MostrarError("Porcentaje inválido.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
           txtRetencion_ingresos_brutos_porcentaje.Focus()
           Exit Sub
@@ -413,8 +411,8 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
 
         Dim RETENCION_MINIMA As Decimal
         If Decimal.TryParse(txtRetencion_ingresos_brutos_retencion_minima.Text, RETENCION_MINIMA) = False Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIIBB)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIIBB)
           oMessageBox.MostrarError("Importe inválido.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
           txtRetencion_ingresos_brutos_retencion_minima.Focus()
           Exit Sub
@@ -422,8 +420,8 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
 
         Dim CODIGO_REGIMEN As Integer
         If Integer.TryParse(txtRetencion_iibb_Codigo_regimen.Text, CODIGO_REGIMEN) = False Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIIBB)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIIBB)
           oMessageBox.MostrarError("Código inválido.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
           txtRetencion_iibb_Codigo_regimen.Focus()
           Exit Sub
@@ -432,8 +430,8 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
       Case mTiposGeneral.TiposMedioPagoENUM.VINCULACION_ARCHIVOS_GANANCIAS_PRACTICADAS
         Dim CODIGO_REGIMEN As Integer
         If Integer.TryParse(txtRetencion_ganancias_codigo_regimen.Text, CODIGO_REGIMEN) = False Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionGanancias)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionGanancias)
           MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
           txtRetencion_ganancias_codigo_regimen.Focus()
           Exit Sub
@@ -441,8 +439,8 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
 
         Dim PORCENTAJE As Decimal
         If Decimal.TryParse(txtRetencion_ganancias_porcentaje.Text, PORCENTAJE) = False Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionGanancias)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionGanancias)
           oMessageBox.MostrarError("Porcentaje inválido.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
           txtRetencion_ganancias_porcentaje.Focus()
           Exit Sub
@@ -450,16 +448,16 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
 
         Dim IMPORTE_NO_IMPONIBLE As Decimal
         If Decimal.TryParse(txtRetencion_ganancias_importe_no_imponible.Text, IMPORTE_NO_IMPONIBLE) = False Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionGanancias)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionGanancias)
           oMessageBox.MostrarError("Importe inválido.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
           txtRetencion_ganancias_importe_no_imponible.Focus()
           Exit Sub
         End If
 
         If txtRetencion_ganancias_concepto_retencion.Text = "" Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionGanancias)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionGanancias)
           oMessageBox.MostrarError("Indique el concepto que se retiene.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
           txtRetencion_ganancias_concepto_retencion.Focus()
           Exit Sub
@@ -469,15 +467,15 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
         Dim CODIGO_REGIMEN As Integer
         If Integer.TryParse(txtRetencion_iva_codigo_regimen.Text, CODIGO_REGIMEN) = False Then
           TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIVA)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIVA)
           oMessageBox.MostrarError("Código incorrecto.", "ARCHIVOS > TESORERIA > MEDIOS DE PAGO", "", Nothing)
           txtRetencion_iva_codigo_regimen.Focus()
           Exit Sub
         End If
 
         If txtRetencion_iva_descripcion_regimen.Text = "" Then
-          TabControl1.TabPages.IndexOf(TabPageRetenciones)
-          TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIVA)
+          TabControl1.SelectedIndex = TabControl1.TabPages.IndexOf(TabPageRetenciones)
+          TabControlRetenciones.SelectedIndex = TabControlRetenciones.TabPages.IndexOf(TabPageRetencionIVA)
           oMessageBox.MostrarError("Indique la descripción de régimen.", "ARCHIVOS > MEDIOS DE PAGO > Grabar", "", Nothing)
           txtRetencion_iva_descripcion_regimen.Focus()
           Exit Sub
@@ -581,10 +579,6 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
 
         oTABLA_MEDIOS_PAGO.INSERT(Transaccion, CODIGO, txtDescripcion.Text, txtTipo_medio_pago.SelectedValue, chkCobros.Checked, chkPagos.Checked, CODIGO_CUENTA_TESORERIA, txtTipo_moneda.SelectedValue, txtNombre.Text, chkAdmiteVuelto.Checked)
 
-        ' From here on the instance is in edit mode. The caller can read the saved code, and a
-        ' second save on the same hidden form updates instead of inserting.
-        PARAMETRO_CODIGO = CODIGO
-
       Else
 
         oTABLA_MEDIOS_PAGO.UPDATE(Transaccion, PARAMETRO_CODIGO, txtDescripcion.Text, txtTipo_medio_pago.SelectedValue, chkCobros.Checked, chkPagos.Checked, CODIGO_CUENTA_TESORERIA, txtTipo_moneda.SelectedValue, txtNombre.Text, chkAdmiteVuelto.Checked)
@@ -629,6 +623,10 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
 
       Transaccion.Commit()
 
+      ' From here on the instance is in edit mode. The caller can read the saved code, and a
+      ' second save on the same hidden form updates instead of inserting.
+      PARAMETRO_CODIGO = CODIGO
+
     End Using
 
     ' This is set only after Commit, so a caller that sees CANCELADO = False knows the rows are
@@ -667,9 +665,11 @@ Public Class frmArchivos_tesoreria_medios_pago_grabar
         SQLConnectionLocal.Open()
 
         ' Cargamos el combo de cuentas de tesorería
-        Using SQLDataAdapter3 As New SqlDataAdapter("SELECT * FROM TABLA_CUENTAS_TESORERIA ORDER BY CODIGO", SQLConnectionLocal)
+        Using SQLDataAdapter3 As New SqlDataAdapter("SELECT * FROM TABLA_CUENTAS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", SQLConnectionLocal)
 
-          ' This reload reads all rows of TABLA_CUENTAS_TESORERIA with their plain DESCRIPCION.
+          SQLDataAdapter3.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+
+          ' This reload reads the rows of TABLA_CUENTAS_TESORERIA for this company with their plain DESCRIPCION.
           ' Unlike the list built in New, it adds no empty row.
           Dim dt3 As New DataTable
           SQLDataAdapter3.Fill(dt3)
