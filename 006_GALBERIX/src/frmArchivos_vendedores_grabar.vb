@@ -160,7 +160,7 @@ Public Class frmArchivos_vendedores_grabar
             ' not throw.
             Dim oTrans = oConn.BeginTransaction
             If numero = 0 Then oTABLA_VENDEDORES.INSERT(oTrans, numero_vendedor, txtNombre.Text, txtNombre_usuario.Text, registro_perfil_venta, chkActivo.Checked)
-            If numero <> 0 Then oTABLA_VENDEDORES.UPDATE(oTrans, numero_vendedor, txtNombre.Text, txtNombre_usuario.Text, registro_perfil_venta, chkActivo.Checked)
+            If numero <> 0 Then oTABLA_VENDEDORES.UPDATE(oTrans, numero, txtNombre.Text, txtNombre_usuario.Text, registro_perfil_venta, chkActivo.Checked)
 
             oTrans.Commit()
         End Using
