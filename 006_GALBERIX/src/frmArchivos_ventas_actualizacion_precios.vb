@@ -221,7 +221,7 @@ Public Class frmArchivos_ventas_actualizacion_precios
                     dg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(PRECIO_NUEVO_NETO, mVariablesGlobales.FORMATO_PRECIO)
                     PRECIO_NUEVO_FINAL = Redondeo(mDB.CALCULA_PRECIO_FINAL(PRECIO_NUEVO_NETO, PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH), mVariablesGlobales.DECIMALES_PRECIO)
                     If PRECIO_COSTO <> 0 Then
-                        PORCENTAJE_UTILIDAD = Redondeo(((((PRECIO_NUEVO_NETO - PRECIO_COSTO) / PRECIO_COSTO) * 100)) / (1 + PORCENTAJE_DIFERENCIAL / 100), 2)
+                        PORCENTAJE_UTILIDAD = Redondeo((((PRECIO_NUEVO_NETO / (1 + (PORCENTAJE_DIFERENCIAL / 100))) - PRECIO_COSTO) / PRECIO_COSTO) * 100, 2)
                     Else
                         PORCENTAJE_UTILIDAD = Decimal.MinValue
                     End If
@@ -272,7 +272,7 @@ Public Class frmArchivos_ventas_actualizacion_precios
                         PRECIO_NUEVO_NETO = Redondeo(PRECIO_COSTO * (1 + (PORCENTAJE_MARGEN / 100)), mVariablesGlobales.DECIMALES_PRECIO)
                         PRECIO_NUEVO_FINAL = Redondeo(mDB.CALCULA_PRECIO_FINAL(PRECIO_NUEVO_NETO, PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH), mVariablesGlobales.DECIMALES_PRECIO)
                         If chkCambiaPorcentajeUtilidadConPrecioFinal.Checked Then
-                            PORCENTAJE_UTILIDAD = Redondeo(((((PRECIO_NUEVO_NETO - PRECIO_COSTO) / PRECIO_COSTO) * 100)) / (1 + (PORCENTAJE_DIFERENCIAL / 100)), 2)
+                            PORCENTAJE_UTILIDAD = Redondeo((((PRECIO_NUEVO_NETO / (1 + (PORCENTAJE_DIFERENCIAL / 100))) - PRECIO_COSTO) / PRECIO_COSTO) * 100, 2)
                         End If
                     End If
             End Select
@@ -366,7 +366,7 @@ Public Class frmArchivos_ventas_actualizacion_precios
         Me.Cursor = Cursors.WaitCursor
         ToolStripProgressBar1.Visible = True
         ToolStripProgressBar1.Minimum = 0
-        ToolStripProgressBar1.Maximum = dsArchivos_ventas_actualizacion_precios.TABLA_ITEMS_VENTA_PRECIOS.Count - 1
+        ToolStripProgressBar1.Maximum = Math.Max(0, dsArchivos_ventas_actualizacion_precios.TABLA_ITEMS_VENTA_PRECIOS.Count - 1)
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
             Dim TR As SqlTransaction = cn.BeginTransaction
@@ -561,7 +561,7 @@ Public Class frmArchivos_ventas_actualizacion_precios
                         Dim dt As New DataTable
                         da.Fill(dt)
                         ToolStripProgressBar1.Visible = True
-                        ToolStripProgressBar1.Maximum = dt.Rows.Count - 1
+                        ToolStripProgressBar1.Maximum = Math.Max(0, dt.Rows.Count - 1)
                         Dim IND As Integer = 0
                         For Each row As DataRow In dt.Rows
                             If dsArchivos_ventas_actualizacion_precios.TABLA_ITEMS_VENTA_PRECIOS.FindByCODIGOCODIGO_LISTA_PRECIOS(row("CODIGO").ToString, CODIGO_LISTA_PRINCIPAL) Is Nothing Then
@@ -692,7 +692,7 @@ Public Class frmArchivos_ventas_actualizacion_precios
                         rowDg.Cells(dgcPrecio_neto.Name).Style.BackColor = System.Drawing.Color.GreenYellow
                         rowDg.Cells(dgcPrecio_final.Name).Style.BackColor = System.Drawing.Color.GreenYellow
                         'PARA ENSOMBRAR TODO EL GRUPO
-                        If CInt(Fix(rowDg.Index / 3) + 1) Mod 2 <> 0 Then
+                        If CInt(Fix(rowDg.Index / N_LISTAS_PRECIOS) + 1) Mod 2 <> 0 Then
                             rowDg.Cells(dgcFecha_costo.Name).Style.BackColor = System.Drawing.Color.LightGray
                         Else
                             rowDg.Cells(dgcFecha_costo.Name).Style.BackColor = System.Drawing.Color.White
@@ -885,6 +885,8 @@ Public Class frmArchivos_ventas_actualizacion_precios
 
                 .Dispose()
                 .Close()
+
+                If .CANCELADO Then Exit Sub
 
                 Dim TR As SqlTransaction = cn.BeginTransaction
 

@@ -5,7 +5,7 @@ Imports ZenlaNix
 ' Sales screens on a database created by frmBase_datos_crear on the SQL Server stand-in, driven as
 ' a user would through PointOfSaleTests.Cajero: the customer's statement mailed with its PDF, an
 ' item of list 1 in a manual invoice C at its list price, and the price update saved after "+ %"
-' on an item without cost.
+' on an item without cost, after a net price over a differential, and with nothing loaded.
 <Collection("mDB")>
 Public Class SlipsSalesScreensTests
     Implements IDisposable
@@ -106,6 +106,41 @@ Public Class SlipsSalesScreensTests
         ' 50 and 60 net at 21 % are 60.50 and 72.60 final; 10 % more is 66.55 and 79.86 final, 55 and 66 net
         Dim precios = PointOfSaleTests.Leer("SELECT CODIGO, PRECIO FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @R ORDER BY CODIGO")
         Assert.Equal({55D, 66D}, precios.Rows.Cast(Of DataRow)().Select(Function(r) Math.Round(CDec(r("PRECIO")), 2)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Actualizacion_de_precios_graba_la_utilidad_del_precio_neto_segun_su_diferencial()
+        PointOfSaleTests.Ejecutar("UPDATE TABLA_ITEMS_VENTA_PRECIOS SET PORCENTAJE_DIFERENCIAL = 10 WHERE REGISTRO_CUIT = @R AND CODIGO = '1002'")
+        cajero.Acciones("frmBuscar_items_venta_con_precio1") =
+            Sub(f)
+                Dim buscar = CType(f, GALBERIX.frmBuscar_items_venta_con_precio1)
+                buscar.txtCodigo_familia.Text = "5"
+                buscar.cmdAceptar.PerformClick()
+            End Sub
+        Using frm As New GALBERIX.frmArchivos_ventas_actualizacion_precios()
+            frm.Show()
+            frm.BuscarParametrosDeItemToolStripMenuItem.PerformClick()
+            Dim fila = frm.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells(frm.dgcCodigo.Index).Value.ToString = "1002")
+            frm.dg.CurrentCell = fila.Cells(frm.dgcPrecio_neto.Index)
+            frm.dg.BeginEdit(True)
+            frm.dg.EditingControl.Text = "66"
+            frm.dg.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            frm.dg.CurrentCell = fila.Cells(frm.dgcCodigo.Index)
+            frm.GrabarToolStripButton1.PerformClick()
+        End Using
+        ' 66 net over a cost of 40 with a differential of 10 %: 66 / 1.10 = 60, 50 % over the cost
+        Dim utilidad = PointOfSaleTests.Leer("SELECT PORCENTAJE_UTILIDADES FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @R AND CODIGO = '1002'")
+        Assert.Equal(50D, Math.Round(CDec(utilidad.Rows(0)(0)), 2))
+    End Sub
+
+    <Fact>
+    Public Sub Actualizacion_de_precios_graba_sin_items_en_pantalla()
+        Using frm As New GALBERIX.frmArchivos_ventas_actualizacion_precios()
+            frm.Show()
+            frm.GrabarToolStripButton1.PerformClick()
+        End Using
+        ' "Los registros han sido grabados." (Mono draws a message box's text itself: its caption is what shows)
+        Assert.EndsWith("ATENCION", cajero.Mensajes.Single())
     End Sub
 
 End Class
