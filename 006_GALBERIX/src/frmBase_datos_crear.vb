@@ -72,11 +72,14 @@ Public Class frmBase_datos_crear
             ' The progress label is shown here and hidden only on the success path.
             txtCreando_la_base.Visible = True
 
+            Dim lBaseCreada As Boolean = False
+
             ' The database is checked again after confirmation. If it exists by now, creation is
             ' skipped and the tables are built inside the existing database instead of failing.
             If oSQLServerManagement.EXISTE_DATABASE(txtNombreServidor.Text, txtNombreInstancia.Text, txtNombre_base_datos.Text, txtLogin_name.Text, txtPassword.Text) = False Then
                 Try
                     oSQLServerManagement.CREATE_DATABASE(txtNombreServidor.Text, txtNombreInstancia.Text, txtNombre_base_datos.Text, txtFolder.Text, txtLogin_name.Text, txtPassword.Text)
+                    lBaseCreada = True
                 Catch ex As Exception
                     oMessageBox.MostrarExepcion("No se pudo crear la base de datos.", "CREATE_DATABASE en el formulario Crear base de datos.", ex, "Verifique los permisos del usuario.")
                     Me.Cursor = Cursors.Default
@@ -93,9 +96,8 @@ Public Class frmBase_datos_crear
 
                 cnn.Open()
                 ' One transaction covers every table below, so a failure rolls back all of them
-                ' together. The database from CREATE_DATABASE was made outside this transaction
-                ' and stays, empty, after a rollback. A second run then stops at the existence
-                ' check with "ya fue creada".
+                ' together. The database from CREATE_DATABASE was made outside this transaction,
+                ' so after a rollback it is dropped separately when this run created it.
                 Dim oTRA As SqlClient.SqlTransaction = cnn.BeginTransaction
 
                 Try
@@ -486,6 +488,15 @@ Public Class frmBase_datos_crear
 
                 Catch ex As Exception
                     oTRA.Rollback()
+                    If lBaseCreada Then
+                        Try
+                            cnn.ChangeDatabase("master")
+                            Using cmdDrop As New SqlClient.SqlCommand("DROP DATABASE [" & txtNombre_base_datos.Text.Replace("]", "]]") & "]", cnn)
+                                cmdDrop.ExecuteNonQuery()
+                            End Using
+                        Catch
+                        End Try
+                    End If
                     ' End terminates the whole application right after the rollback, so the local
                     ' configuration is never saved and the caller never reads cancelado.
                     MessageBox.Show("No se pudo crear todas las tablas de la base de datos." & vbNewLine & vbNewLine & "Detalles: " & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
