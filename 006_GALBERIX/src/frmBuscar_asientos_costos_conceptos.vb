@@ -117,7 +117,7 @@ Public Class frmBuscar_asientos_costos_conceptos
     End Sub
 
     Private Sub txtNombre_proveedor_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtNombre_proveedor.KeyPress
-        KeyPressed(e, KeyPressedENUM.Fecha)
+        KeyPressed(e, KeyPressedENUM.Letras)
     End Sub
 
     Private Sub txtTipo_movimiento_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTipo_movimiento.KeyPress
