@@ -382,7 +382,7 @@ Partial Class frmBuscar_asientos_tesoreria1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.CancelButton = Me.cmdAceptar
+        Me.CancelButton = Me.cmdCancelar
         Me.ClientSize = New System.Drawing.Size(576, 495)
         Me.ControlBox = False
         Me.Controls.Add(Me.txtTipo_comprobante)
