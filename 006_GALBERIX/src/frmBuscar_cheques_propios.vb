@@ -51,7 +51,7 @@ Public Class frmBuscar_cheques_propios
         ' Text that is not numeric leaves the shown name unchanged.
         If Integer.TryParse(txtNumero_proveedor.Text, numero_proveedor) Then
 
-            txtNombre.Text = oTABLA_CLIENTES.SELECT_NOMBRE(numero_proveedor)
+            txtNombre.Text = oTABLA_PROVEEDORES.SELECT_NOMBRE(numero_proveedor)
 
         End If
 
