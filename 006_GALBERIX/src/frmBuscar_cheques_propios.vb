@@ -177,11 +177,11 @@ Public Class frmBuscar_cheques_propios
 
         Where = ""
 
-        ' The leading % matches bank names ending with the text typed. Single quotes are doubled
-        ' so they stay inside the literal.
+        ' The % on both sides matches bank names containing the text typed. Single quotes are
+        ' doubled so they stay inside the literal.
         If txtBanco.Text <> "" Then
 
-            Where += " AND ASIENTOS_TESORERIA_CHEQUES_PROPIOS.BANCO LIKE '%" + txtBanco.Text.Replace("'", "''") + "'"
+            Where += " AND ASIENTOS_TESORERIA_CHEQUES_PROPIOS.BANCO LIKE '%" + txtBanco.Text.Replace("'", "''") + "%'"
 
         End If
 

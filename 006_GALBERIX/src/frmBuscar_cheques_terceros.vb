@@ -151,7 +151,7 @@ Public Class frmBuscar_cheques_terceros
 
         Where = ""
         ' Single quotes are doubled so the typed text stays inside the SQL string literal.
-        If Not txtBanco.Text = "" Then Where &= " AND ASIENTOS_TESORERIA_CHEQUES_TERCEROS.BANCO LIKE '%" & txtBanco.Text.Replace("'", "''") & "'"
+        If Not txtBanco.Text = "" Then Where &= " AND ASIENTOS_TESORERIA_CHEQUES_TERCEROS.BANCO LIKE '%" & txtBanco.Text.Replace("'", "''") & "%'"
         If Not txtNumero_cheque.Text = "" Then Where &= " AND ASIENTOS_TESORERIA_CHEQUES_TERCEROS.NUMERO_CHEQUE = '" & txtNumero_cheque.Text.Replace("'", "''") & "'"
         ' These only match the dates parsed above. A 5 March 2024 date is written as '20240305'.
         If IsDate(txtFecha_emision_desde.Text) Then Where &= " AND ASIENTOS_TESORERIA_CHEQUES_TERCEROS.FECHA_EMISION >= '" & Fecha_emision_desde.ToString("yyyyMMdd") & "'"
