@@ -478,8 +478,8 @@ Public Class frmBuscar_cola_ventas_factura1
         ' flags give TIPO_MONEDA = 1 And (1 = 1) Or TIPO_MONEDA <> 1 And (1 = 0), which keeps only
         ' TIPO_MONEDA = 1. With both unchecked, both branches are false and no row matches.
         If Not chkMoneda_extranjera.Checked Or Not chkMoneda_local.Checked Then
-            SQL_WHERE = SQL_WHERE & " And COLA_VENTAS_FACTURAS.TIPO_MONEDA = 1 And (1 = " & IIf(chkMoneda_local.Checked, "1", "0").ToString + ")" &
-                                   " Or COLA_VENTAS_FACTURAS.TIPO_MONEDA <> 1 And (1 = " & IIf(chkMoneda_extranjera.Checked, "1", "0").ToString & ")"
+            SQL_WHERE = SQL_WHERE & " And (COLA_VENTAS_FACTURAS.TIPO_MONEDA = 1 And (1 = " & IIf(chkMoneda_local.Checked, "1", "0").ToString + ")" &
+                                   " Or COLA_VENTAS_FACTURAS.TIPO_MONEDA <> 1 And (1 = " & IIf(chkMoneda_extranjera.Checked, "1", "0").ToString & "))"
         End If
 
         If SQL_WHERE <> "" Then
