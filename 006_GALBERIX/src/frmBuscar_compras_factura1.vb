@@ -442,7 +442,7 @@ Public Class frmBuscar_compras_factura1
         If Integer.TryParse(Me.txtNumero_proveedor.Text, Numero_proveedor) Then
             Me.txtNombre_proveedor.Text = ""
             If oTABLA_PROVEEDORES.EXISTE(Numero_proveedor) Then
-                Me.txtNumero_proveedor.Text = oTABLA_PROVEEDORES.SELECT_NOMBRE(Numero_proveedor)
+                Me.txtNombre_proveedor.Text = oTABLA_PROVEEDORES.SELECT_NOMBRE(Numero_proveedor)
             End If
         End If
     End Sub
