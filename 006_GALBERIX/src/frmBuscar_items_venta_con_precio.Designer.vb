@@ -286,7 +286,7 @@ Partial Class frmBuscar_items_venta_con_precio
         '
         Me.Column12.DataPropertyName = "FECHA_PRECIO"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle7.Format = "dd/MM/yyyyy"
+        DataGridViewCellStyle7.Format = "dd/MM/yyyy"
         Me.Column12.DefaultCellStyle = DataGridViewCellStyle7
         Me.Column12.HeaderText = "FECHA PRECIO"
         Me.Column12.Name = "Column12"
