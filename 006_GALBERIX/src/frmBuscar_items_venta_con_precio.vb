@@ -35,7 +35,7 @@ Public Class frmBuscar_items_venta_con_precio
         ' internal tax and 2 of fixed tax gives ROUND(100 * (1 + 0.21 + 0.05) + 2 + 0 + 0, 2) =
         ' 128.00. Stock is the sum of inflows minus outflows, and 0 when the item has no stock
         ' entries.
-        Dim SQL As String = "SELECT TABLA_ITEMS_VENTA.*, TABLA_ITEMS_VENTA.CODIGO + ' ' + TABLA_ITEMS_VENTA.DESCRIPCION + ' ' + TABLA_ITEMS_VENTA.DESCRIPCION_COMPLEMENTARIA + ' ' + TABLA_ITEMS_VENTA.DESCRIPCION_TIQUE + ' ' + TABLA_ITEMS_VENTA.MARCA + ' ' + TABLA_ITEMS_VENTA.DESCRIPCION_TIQUE + ' ' + TABLA_FAMILIAS_ITEMS.DESCRIPCION + ' ' + TABLA_ITEMS_VENTA.CODIGO_BARRAS AS TEXTO_BUSCAR, " &
+        Dim SQL As String = "SELECT TABLA_ITEMS_VENTA.*, ISNULL(TABLA_ITEMS_VENTA.CODIGO, '') + ' ' + ISNULL(TABLA_ITEMS_VENTA.DESCRIPCION, '') + ' ' + ISNULL(TABLA_ITEMS_VENTA.DESCRIPCION_COMPLEMENTARIA, '') + ' ' + ISNULL(TABLA_ITEMS_VENTA.DESCRIPCION_TIQUE, '') + ' ' + ISNULL(TABLA_ITEMS_VENTA.MARCA, '') + ' ' + ISNULL(TABLA_ITEMS_VENTA.DESCRIPCION_TIQUE, '') + ' ' + ISNULL(TABLA_FAMILIAS_ITEMS.DESCRIPCION, '') + ' ' + ISNULL(TABLA_ITEMS_VENTA.CODIGO_BARRAS, '') AS TEXTO_BUSCAR, " &
             "(SELECT PRECIO FROM TABLA_ITEMS_VENTA_PRECIOS WHERE TABLA_ITEMS_VENTA_PRECIOS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND TABLA_ITEMS_VENTA_PRECIOS.CODIGO = TABLA_ITEMS_VENTA.CODIGO AND TABLA_ITEMS_VENTA_PRECIOS.CODIGO_LISTA_PRECIOS = " & PARAMETRO_CODIGO_LISTA_PRECIOS & ") AS PRECIO_NETO, (
          SELECT 
          ROUND(PRECIO * (1 + TIPOS_PORCENTAJE_IVA.PORCENTAJE / 100 + PORCENTAJE_IMPUESTO_INTERNO / 100) + IMPUESTO_INTERNO_FIJO + IMPUESTO_ICLYGN + IMPUESTO_TH, 2) 
@@ -60,6 +60,7 @@ Public Class frmBuscar_items_venta_con_precio
         Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             Using da As New SqlClient.SqlDataAdapter(SQL, cn)
+                dtITEMS.Clear()
                 da.Fill(dtITEMS)
                 bsITEMS.DataSource = dtITEMS
                 ' The sort here, and the filter in Filtro, act on the table's default view, which
