@@ -37,7 +37,7 @@ Public Class frmBuscar_items_venta_sin_precio
     ''' Poblar queries the database only when this is Nothing; otherwise the rows already in it are
     ''' shown.
     ''' </summary>
-    Public PARAMETRO_TABLA_ITEMS As New DataTable
+    Public PARAMETRO_TABLA_ITEMS As DataTable
 
     Private bsItems As New BindingSource
 
@@ -303,6 +303,7 @@ Public Class frmBuscar_items_venta_sin_precio
             .ShowDialog()
 
             If .CANCELADO = False Then
+                PARAMETRO_TABLA_ITEMS = Nothing
                 Poblar()
                 ' Setting the text fires TextChanged, so the list narrows to the description of
                 ' the new item.
