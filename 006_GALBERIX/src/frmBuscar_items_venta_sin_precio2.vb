@@ -52,6 +52,14 @@ Public Class frmBuscar_items_venta_sin_precio2
 
     End Sub
 
+    Private Sub frmBuscar_items_venta_sin_precio2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Cancelado = True
+        End If
+
+    End Sub
+
     Private Sub frmBuscarCuenta2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg.Rows.Count.ToString
