@@ -52,6 +52,13 @@ Public Class frmBuscar_reciboX1
 
     End Sub
 
+    Private Sub frmBuscar_reciboX1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        ' Cleared again once the handles exist, since creating them resyncs the combo to the first row.
+        txtTipo_documento.SelectedIndex = -1
+
+    End Sub
+
     Private Sub txtDescripcion_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescripcion.KeyPress
 
         KeyPressed(e, 3)
