@@ -54,6 +54,7 @@ Public Class frmBuscar_tipo_moneda
             ' Runs after the first-row default and marks the row whose code equals the incoming
             ' currency, so the current one shows as chosen.
             If CByte(lvi.SubItems(1).Text) = PARAMETRO_TIPO Then
+                lv.SelectedItems.Clear()
                 lvi.Selected = True
                 lvi.Focused = True
                 lvi.EnsureVisible()
