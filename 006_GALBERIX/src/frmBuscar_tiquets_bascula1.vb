@@ -201,8 +201,8 @@ Public Class frmBuscar_tiquets_bascula1
 
         ' estado
         If Not chkAnulado.Checked Or Not chkActivo.Checked Then
-            SQL_WHERE = SQL_WHERE & " AND (TIQUES_BASCULA.ANULADO = 1 AND " & IIf(chkAnulado.Checked, "TRUE", "FALSE").ToString & _
-                                      " OR TIQUES_BASCULA.ANULADO = 0 AND " & IIf(chkActivo.Checked, "TRUE", "FALSE").ToString & ")"
+            SQL_WHERE = SQL_WHERE & " AND (TIQUES_BASCULA.ANULADO = 1 AND " & IIf(chkAnulado.Checked, "1 = 1", "1 = 0").ToString & _
+                                      " OR TIQUES_BASCULA.ANULADO = 0 AND " & IIf(chkActivo.Checked, "1 = 1", "1 = 0").ToString & ")"
         End If
 
         ' These conditions reference COMPRAS_FACTURAS, so the query this clause is appended to
