@@ -547,7 +547,7 @@ Public Class frmBuscar_ventas_factura1
             SQL_WHERE = SQL_WHERE + " AND VENTAS_FACTURAS.CODIGO_ESTADO = " + txtCodigo_estado.SelectedValue.ToString
         End If
         If Not chkMoneda_extranjera.Checked Or Not chkMoneda_local.Checked Then
-            SQL_WHERE = SQL_WHERE & " AND VENTAS_FACTURAS.TIPO_MONEDA = 1 And (1 = " & CStr(IIf(chkMoneda_local.Checked, "1", "0")) & ") Or VENTAS_FACTURAS.TIPO_MONEDA <> 1 AND (1 = " & CStr(IIf(chkMoneda_extranjera.Checked, "1", "0")) & ")"
+            SQL_WHERE = SQL_WHERE & " AND (VENTAS_FACTURAS.TIPO_MONEDA = 1 And (1 = " & CStr(IIf(chkMoneda_local.Checked, "1", "0")) & ") Or VENTAS_FACTURAS.TIPO_MONEDA <> 1 AND (1 = " & CStr(IIf(chkMoneda_extranjera.Checked, "1", "0")) & "))"
         End If
         If SQL_WHERE <> "" Then
             ' Every condition starts with " AND ", which is five characters. Removing them turns "

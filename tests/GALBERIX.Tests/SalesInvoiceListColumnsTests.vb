@@ -102,6 +102,31 @@ Public Class SalesInvoiceListColumnsTests
     End Sub
 
     <Fact>
+    Public Sub Buscar_facturas_en_moneda_extranjera_de_un_cliente_trae_solo_las_suyas()
+        Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            For Each cliente In {10, 11}
+                oVENTAS_FACTURAS.INSERT(trs, 1, 1, Date.Today, CShort(mTiposGeneral.TiposComprobanteENUM.FacturaB), "B", 2, cliente, cliente, cliente, 5, 99, "", "CLIENTE " & cliente, "", "", "", "", "POSADAS", "3300", 914, "", CInt(mTiposGeneral.CondicionVentaENUM.Cuenta_corriente), 1,
+                                        importe_gravado:=300D, importe_iva:=63D, importe_total:=363D, tipo_moneda:=CInt(mTiposGeneral.TiposMonedaENUM.DOLARES), cotizacion_moneda:=1000D, version:="test")
+            Next
+            trs.Commit()
+        End Using
+        cajero.Acciones("frmBuscar_ventas_factura1") = Sub(f)
+                                                           Dim buscar = DirectCast(f, GALBERIX.frmBuscar_ventas_factura1)
+                                                           buscar.txtNumero_cliente.Text = "10"
+                                                           buscar.chkMoneda_local.Checked = False
+                                                           buscar.cmdAceptar.PerformClick()
+                                                       End Sub
+        Using frm As New GALBERIX.frmMovimientos_ventas_facturacion()
+            frm.Show()
+            frm.BuscarParametrizadoToolStripMenuItem.PerformClick()
+            Assert.Equal(1, frm.dg.Rows.Count)
+            Assert.Equal(10, CInt(Celda(frm.dg, "NUMERO_CLIENTE")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Facturas_por_lista_muestra_las_descripciones_de_sus_codigos()
         PointOfSaleTests.Ejecutar("INSERT INTO BORRADOR_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, HOJA, FECHA, TIPO_COMPROBANTE, NUMERO1, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, CODIGO_PROVINCIA, CONDICION_VENTA, IMPORTE_TOTAL) " &
                  "VALUES (@R, 1, 1, 1, CAST(GETDATE() AS DATE), 6, 2, 'CLIENTE 10', 5, 99, 914, 1, 100)")
