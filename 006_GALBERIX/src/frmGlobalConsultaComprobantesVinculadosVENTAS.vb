@@ -194,19 +194,19 @@ Public Class frmGlobalConsultaComprobantesVinculadosVENTAS
             End Using
 
 
-            ' This query filters on REGISTRO_CUIT and REGISTRO_FACTURA only, so @NUMERO_LOCAL is
-            ' not bound below. Adding a NUMERO_LOCAL condition to the SQL also requires adding the
-            ' parameter. Every row gets the same literal type text, so sorting by
+            ' This query filters on REGISTRO_CUIT, NUMERO_LOCAL_FACTURA and REGISTRO_FACTURA, so
+            ' @NUMERO_LOCAL is bound below. Every row gets the same literal type text, so sorting by
             ' DESCRIPCION_TIPO_COMPROBANTE has no effect here.
             sqlCONSULTA = "SELECT RECIBOS.REGISTRO, RECIBOS.ANULADO, " &
                           "RECIBOS.FECHA, 'REC X' AS DESCRIPCION_TIPO_COMPROBANTE, RECIBOS.NUMERO1, " &
                           "RECIBOS.NUMERO2, RECIBOS.DESCRIPCION, RECIBOS_FACTURAS.IMPORTE " &
                           "FROM RECIBOS_FACTURAS LEFT JOIN RECIBOS ON RECIBOS.REGISTRO_CUIT = RECIBOS_FACTURAS.REGISTRO_CUIT AND RECIBOS.REGISTRO = RECIBOS_FACTURAS.REGISTRO " &
-                          "WHERE RECIBOS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
+                          "WHERE RECIBOS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND RECIBOS_FACTURAS.NUMERO_LOCAL_FACTURA = @NUMERO_LOCAL AND " &
                           "RECIBOS_FACTURAS.REGISTRO_FACTURA = @REGISTRO"
 
             Using adp As New System.Data.SqlClient.SqlDataAdapter(sqlCONSULTA, cnSQL)
                 adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                adp.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", numero_local_factura)
                 adp.SelectCommand.Parameters.AddWithValue("@REGISTRO", registro_factura)
                 adp.Fill(dsDatos.RECIBOS_RECIBOS_FACTURAS)
             End Using
