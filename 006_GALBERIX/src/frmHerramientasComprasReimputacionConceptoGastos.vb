@@ -56,6 +56,15 @@ Public Class frmHerramientasComprasReimputacionConceptoGastos
 
     Private Sub cmdAceptar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAceptar.Click
 
+        If Me.txtCodigo2.Text.Trim = "" OrElse oTABLA_CONCEPTOS_GASTOS.EXISTE(Me.txtCodigo2.Text) = False Then
+            MessageBox.Show("El concepto de gasto de destino no existe.",
+                            "ATENCION",
+                            MessageBoxButtons.OK,
+                            MessageBoxIcon.Exclamation)
+            Me.txtCodigo2.Focus()
+            Exit Sub
+        End If
+
         'Para compras
         Dim mCantidadActualizados As Integer
         Using mCnn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
