@@ -55,8 +55,10 @@ Public Class frmHerramientasImportarIProductosProveedorCSV
             Cursor = Cursors.WaitCursor
             Leer(IO.Path.GetDirectoryName(file), IO.Path.GetFileName(file))
             Cursor = Cursors.Default
-            AltasModificacionesToolStripButton1.Enabled = True
-            AltasToolStripButton1.Enabled = True
+            If pregunta_grabar Then
+                AltasModificacionesToolStripButton1.Enabled = True
+                AltasToolStripButton1.Enabled = True
+            End If
 
         End If
     End Sub
@@ -119,6 +121,11 @@ Public Class frmHerramientasImportarIProductosProveedorCSV
             While Not textFieldParser.EndOfData
                 row += 1
                 Dim campos As String() = textFieldParser.ReadFields
+
+                If campos Is Nothing OrElse campos.Length < encabezado_columnas.Length Then
+                    oMessageBox.MostrarError("La cantidad de columnas no es la esperada en la fila " & row & ".", "", "", Nothing)
+                    Return
+                End If
 
                 SCANNER = campos(0)
                 CODIGO = campos(1)
@@ -270,10 +277,14 @@ Public Class frmHerramientasImportarIProductosProveedorCSV
             StatusStrip1.Refresh()
         Loop
 
-        ' Once the catalogue runs out, every imported row left is marked ALTA. So every imported
-        ' row ends with a MOVIMIENTO, which the grid colouring and Grabar read.
+        ' Once the catalogue runs out, every imported row left is marked ALTA, or as an error when
+        ' it has no barcode. So every imported row ends with a MOVIMIENTO, which the grid colouring
+        ' and Grabar read.
         Do While Ren_PRODUCTOS <= dsPRODUCTOS.PRODUCTOS.Count - 1
             dsPRODUCTOS.PRODUCTOS.Item(Ren_PRODUCTOS).MOVIMIENTO = "ALTA"
+            If dsPRODUCTOS.PRODUCTOS.Item(Ren_PRODUCTOS).SCANNER = "" Then
+                dsPRODUCTOS.PRODUCTOS.Item(Ren_PRODUCTOS).MOVIMIENTO = "### ERROR ### SIN CODIGO DE BARRAS"
+            End If
             Ren_PRODUCTOS += 1
             'modifica la barra de progreso
             ProgressToolStripProgressBar1.Value = Ren_ITEMS_VENTA + Ren_PRODUCTOS
