@@ -39,6 +39,8 @@ Public Class frmHerramientasTesoreriaCambiarCodigoCuentaTesoreria
 
         If Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.EXISTE(iCodigo) Then
             txtDescripcion1.Text = Fenix_Datos_GT.oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(iCodigo)
+        Else
+            txtDescripcion1.Text = ""
         End If
 
     End Sub
