@@ -41,9 +41,11 @@ Public Class frmHerramientasTesoreriaCambiarCodigoMedioPago
             Exit Sub
         End If
 
-        ' A well-formed code that is not in the catalogue leaves the label text as it was.
+        ' A well-formed code that is not in the catalogue clears the description.
         If Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.EXISTE(Codigo) Then
             txtDescripcion1.Text = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(Codigo)
+        Else
+            txtDescripcion1.Text = ""
         End If
     End Sub
 
