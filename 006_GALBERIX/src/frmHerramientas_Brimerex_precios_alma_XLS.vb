@@ -93,6 +93,7 @@ Public Class frmHerramientas_Brimerex_precios_alma_XLS
                     sheetE As Microsoft.Office.Interop.Excel.Worksheet
 
             apExcel = New Microsoft.Office.Interop.Excel.Application
+            Try
             bookE = apExcel.Workbooks.Add
             sheetE = CType(bookE.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet)
             sheetE.Name = "Hoja1"
@@ -231,13 +232,16 @@ Public Class frmHerramientas_Brimerex_precios_alma_XLS
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-
+                Exit Sub
             End Try
 
-            'Procesos finales de Excel
-            bookE.Close()
-            apExcel.Quit()
-            apExcel = Nothing
+            Finally
+                Me.Cursor = Cursors.Default
+                'Procesos finales de Excel
+                If bookE IsNot Nothing Then bookE.Close(False)
+                apExcel.Quit()
+                apExcel = Nothing
+            End Try
 
             Process.Start(sNombreArchivo)
             MessageBox.Show("Proceso concluido.", "ATENCION")
