@@ -114,6 +114,7 @@ Public Class frmHerramientas_Impresoras_fiscales_reporte_semanal_hasar
         If Not (dlgFolder.ShowDialog() = System.Windows.Forms.DialogResult.Cancel) Then
             'Buscando la carpeta elegida 
             nombre_carpeta = "GT SEMANAL " & Format(fecha_hasta.Year, "0000") & "-" & Format(fecha_hasta.Month, "00")
+            Me.PathArchivos = dlgFolder.SelectedPath & "\" & nombre_carpeta
             Try
                 ' Any error is swallowed here; the Exists check below is what reports it. An
                 ' existing folder is reused.
@@ -122,6 +123,7 @@ Public Class frmHerramientas_Impresoras_fiscales_reporte_semanal_hasar
             End Try
 
             If Not IO.Directory.Exists(Me.PathArchivos) Then
+                Me.EnviarMailToolStripLabel1.Enabled = False
                 Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No se pudo crear la carpeta " & Me.PathArchivos & ".", "HERRAMIENTAS > IMPRESORAS FISCALES > Reporte semanal de IF Hasar", "Verifique que la impresora está encendida y tenga conexión y reintente.", Nothing)
                 Exit Sub
             End If
@@ -148,14 +150,15 @@ Public Class frmHerramientas_Impresoras_fiscales_reporte_semanal_hasar
                 APP.Start()
                 APP.WaitForExit()
 
-                Me.EnviarMailToolStripLabel1.Enabled = True
-
                 ' The tool's exit code is not read, so the zip on disk is the only sign of
                 ' success.
                 If Not IO.File.Exists(Me.PathArchivos & "\" & Me.NombreArchivo) Then
+                    Me.EnviarMailToolStripLabel1.Enabled = False
                     Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El archivo no ha sido hallado en la ruta indicada.", "HERRAMIENTAS > IMPRESORAS FISCALES > Reporte semanal de IF Hasar", "Verifique que la impresora está encendida y tenga conexión y reintente.", Nothing)
                     Exit Sub
                 End If
+
+                Me.EnviarMailToolStripLabel1.Enabled = True
 
                 Using con As SqlClient.SqlConnection = New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     con.Open()
