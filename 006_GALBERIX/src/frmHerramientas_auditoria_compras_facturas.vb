@@ -85,7 +85,7 @@ Public Class frmHerramientas_auditoria_compras_facturas
 
         If oBusqueda.CANCELADO = False Then
             dtRegistros.Clear()
-            Dim cSQL As String = SQL_VIEW() & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND " & oBusqueda.SQL_WHERE
+            Dim cSQL As String = SQL_VIEW() & " INNER JOIN TABLA_ITEMS_VENTA ON COMPRAS_FACTURAS_ITEMS.CODIGO = TABLA_ITEMS_VENTA.CODIGO AND COMPRAS_FACTURAS_ITEMS.REGISTRO_CUIT = TABLA_ITEMS_VENTA.REGISTRO_CUIT" & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND " & oBusqueda.SQL_WHERE
             Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 da.Fill(dtRegistros)
             End Using
@@ -100,7 +100,7 @@ Public Class frmHerramientas_auditoria_compras_facturas
         txtTopToolStripTextBox1_LostFocus(sender, e)
 
         dtRegistros.Rows.Clear()
-        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
+        Dim cSQL As String = SQL_VIEW() & " WHERE COMPRAS_FACTURAS.REGISTRO_CUIT = " & Fenix_Datos_GT.mDB.REGISTRO_CUIT & " AND (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(Fenix_Datos_GT.mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "' ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.NUMERO1, COMPRAS_FACTURAS.TIPO_COMPROBANTE, COMPRAS_FACTURAS.NUMERO2"
         Using da As New SqlClient.SqlDataAdapter(cSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dtRegistros.Rows.Clear()
             da.Fill(dtRegistros)
@@ -150,7 +150,7 @@ Public Class frmHerramientas_auditoria_compras_facturas
 
     Private Sub txtTopToolStripTextBox1_LostFocus(sender As Object, e As EventArgs) Handles txtTopToolStripTextBox1.LostFocus
         Dim nValor As Integer
-        If Not Integer.TryParse(txtTopToolStripTextBox1.Text, nValor) Then
+        If Not Integer.TryParse(txtTopToolStripTextBox1.Text, nValor) OrElse nValor <= 0 Then
             txtTopToolStripTextBox1.Text = "10000"
         Else
             nTop = nValor

@@ -130,6 +130,7 @@ Public Class frmHerramientas_auditoria_ventas_facturas
             If Not .CANCELADO Then
                 dtRegistros.Clear()
                 Dim SQL As String = SQL_VIEW() +
+                                    " INNER JOIN TABLA_ITEMS_VENTA ON VENTAS_FACTURAS_ITEMS.CODIGO = TABLA_ITEMS_VENTA.CODIGO AND VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT = TABLA_ITEMS_VENTA.REGISTRO_CUIT" +
                                     " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & REGISTRO_CUIT &
                                     " AND " & .SQL_WHERE
                 Using da As New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER)
@@ -157,7 +158,7 @@ Public Class frmHerramientas_auditoria_ventas_facturas
                             " AND (VENTAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 &
                             " OR " & IIf(PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1)" +
                             " AND CAST(VENTAS_FACTURAS.FECHA AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "'" +
-                            " AND CAST(VENTAS_FACTURAS.FECHA AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'" +
+                            " AND CAST(VENTAS_FACTURAS.FECHA AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'" +
                             " AND VENTAS_FACTURAS.HOJA = 1" +
                             " ORDER BY VENTAS_FACTURAS.FECHA, VENTAS_FACTURAS.NUMERO1, VENTAS_FACTURAS.TIPO_COMPROBANTE, VENTAS_FACTURAS.NUMERO2"
 
@@ -244,7 +245,7 @@ Public Class frmHerramientas_auditoria_ventas_facturas
 
     Private Sub txtTopToolStripTextBox1_LostFocus(sender As Object, e As EventArgs) Handles txtTopToolStripTextBox1.LostFocus
         Dim n As Integer
-        If Not Integer.TryParse(Me.txtTopToolStripTextBox1.Text, n) Then
+        If Not Integer.TryParse(Me.txtTopToolStripTextBox1.Text, n) OrElse n <= 0 Then
             Me.txtTopToolStripTextBox1.Text = "10000"
         Else
             nTop = n

@@ -115,9 +115,9 @@ Public Class frmHerramientas_ventas_canceladas
 			' Sunday. So DESDE is the Sunday on or before today: Tuesday the 2nd gives 2 - 2 = 0,
 			' the last day of the previous month.
 			da.SelectCommand.Parameters.Add("@DESDE", SqlDbType.Date).Value = DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek)
-			' HASTA is DESDE plus 7. For Wednesday the 10th, DESDE is Sunday the 7th and HASTA is
-			' Sunday the 14th, both included by "<=".
-			da.SelectCommand.Parameters.Add("@HASTA", SqlDbType.Date).Value = DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7)
+			' HASTA is DESDE plus 6. For Wednesday the 10th, DESDE is Sunday the 7th and HASTA is
+			' Saturday the 13th, both included by "<=".
+			da.SelectCommand.Parameters.Add("@HASTA", SqlDbType.Date).Value = DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6)
 			dtREGISTROS.Rows.Clear()
 			da.Fill(dtREGISTROS)
 

@@ -15,7 +15,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
         ' DateSerial moves day values below 1 or past month end into the neighbouring month, so
         ' subtracting DayOfWeek (Sunday = 0) lands on the latest Sunday even across a month edge.
         Me.txtFecha_contable_desde.Text = Format$(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek), "dd/MM/yyyy")
-        Me.txtFecha_contable_hasta.Text = Format$(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek + 7), "dd/MM/yyyy")
+        Me.txtFecha_contable_hasta.Text = Format$(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek + 6), "dd/MM/yyyy")
         CargarListViews()
     End Sub
 

@@ -335,10 +335,10 @@ Public Class frmListados_movimientos_tesoreria_cheques_terceros1
     End Sub
     Private Sub FiltroEstaSemanaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltroEstaSemanaToolStripMenuItem.Click
         ' DayOfWeek is 0 on Sunday. For a Wednesday the 10th it is 3, so the range is Sunday the
-        ' 7th to the following Sunday the 14th, eight days inclusive. DateSerial carries day
+        ' 7th to Saturday the 13th, seven days inclusive. DateSerial carries day
         ' values below 1 or past month end into the adjacent month.
         txtFecha_desde.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "dd/MM/yyyy")
-        txtFecha_hasta.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "dd/MM/yyyy")
+        txtFecha_hasta.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "dd/MM/yyyy")
         PantallaToolStripButton_Click(sender, e)
     End Sub
 

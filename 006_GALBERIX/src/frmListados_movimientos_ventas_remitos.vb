@@ -906,7 +906,7 @@ Public Class frmListados_movimientos_ventas_remitos
 
     Private Sub FiltroEstaSemanaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FiltroEstaSemanaToolStripMenuItem.Click
         txtFecha_desde.Text = Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek), "dd/MM/yyyy")
-        txtFecha_hasta.Text = Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek + 7), "dd/MM/yyyy")
+        txtFecha_hasta.Text = Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek + 6), "dd/MM/yyyy")
         CargarLV()
     End Sub
 

@@ -136,7 +136,7 @@ Partial Public Class frmMovimientos_compras_facturas
             SQL = oCOMPRAS_FACTURAS.SQL & " WHERE (COMPRAS_FACTURAS.TIPO_COMPROBANTE <> " & 1001 & " OR " & IIf(mVariablesGlobales.PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1)" &
              " AND COMPRAS_FACTURAS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT &
                " AND FECHA_CONTABLE >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "'" &
-               " AND FECHA_CONTABLE <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'" &
+               " AND FECHA_CONTABLE <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'" &
                " ORDER BY COMPRAS_FACTURAS.FECHA_CONTABLE, COMPRAS_FACTURAS.REGISTRO"
             Using dp As New SqlDataAdapter(SQL, cn)
                 dtREGISTROS.Rows.Clear()

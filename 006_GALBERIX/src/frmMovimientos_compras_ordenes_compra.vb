@@ -93,7 +93,7 @@ Public Class frmMovimientos_compras_ordenes_compra
         dtREGISTROS.Rows.Clear()
         Using DB As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             DB.Open()
-            Dim SQL As String = oCOMPRAS_ORDENES_COMPRA.SQL & " WHERE COMPRAS_ORDENES_COMPRA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND COMPRAS_ORDENES_COMPRA.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND COMPRAS_ORDENES_COMPRA.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+            Dim SQL As String = oCOMPRAS_ORDENES_COMPRA.SQL & " WHERE COMPRAS_ORDENES_COMPRA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND COMPRAS_ORDENES_COMPRA.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND COMPRAS_ORDENES_COMPRA.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
             Using DA As New SqlDataAdapter(SQL, DB)
 
                 dtREGISTROS.Rows.Clear()

@@ -171,7 +171,7 @@ Public Class frmMovimientos_compras_recepcion
             Dim sql As String
             sql = oCOMPRAS_RECEPCION.SQL & " WHERE COMPRAS_RECEPCION.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND COMPRAS_RECEPCION.FECHA_RECEPCION >= '" &
                 Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND COMPRAS_RECEPCION.FECHA_RECEPCION <= '" &
-                Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+                Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
 
             Using odataAdapter As New SqlClient.SqlDataAdapter(sql, oConexion)
                 dtRegistros.Rows.Clear()

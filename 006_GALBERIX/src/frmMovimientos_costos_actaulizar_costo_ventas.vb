@@ -118,7 +118,7 @@ Public Class frmMovimientos_costos_actaulizar_costo_ventas
         Me.Cursor = Cursors.WaitCursor
 
         Dim SQL As String
-        WHERE_FACTURAS = "CAST(VENTAS_FACTURAS.FECHA AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(VENTAS_FACTURAS.FECHA AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+        WHERE_FACTURAS = "CAST(VENTAS_FACTURAS.FECHA AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(VENTAS_FACTURAS.FECHA AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
 
         dtRegistros.Rows.Clear()
         SQL = SQL_VIEW() & " WHERE VENTAS_FACTURAS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND (VENTAS_FACTURAS.TIPO_COMPROBANTE <> 1001 OR " & IIf(PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND VENTAS_FACTURAS.HOJA = 1 AND " & WHERE_FACTURAS & " AND " & FILTRO_ERROR() & " ORDER BY VENTAS_FACTURAS.FECHA, VENTAS_FACTURAS.NUMERO1, VENTAS_FACTURAS.TIPO_COMPROBANTE, VENTAS_FACTURAS.NUMERO2"

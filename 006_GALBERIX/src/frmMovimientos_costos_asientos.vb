@@ -177,7 +177,7 @@ Public Class frmMovimientos_costos_asientos
             cn.Open()
             Dim SQL As String = SQL_PIVOT() & " WHERE ASIENTOS_COSTOS_CONCEPTOS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT _
                 & " AND FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "'" _
-                & " AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+                & " AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
             Using da As New SqlDataAdapter(SQL, cn)
                 dtREGISTROS.Rows.Clear()
                 da.Fill(dtREGISTROS)

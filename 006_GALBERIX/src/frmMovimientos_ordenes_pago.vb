@@ -319,13 +319,13 @@ Public Class frmMovimientos_ordenes_pago
         Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             ' DayOfWeek counts Sunday as 0, so the range runs from the Sunday on or before today
-            ' to the Sunday seven days later, both inclusive. Example: on a Wednesday the 10th
-            ' (DayOfWeek 3) it covers days 7 to 14. DateSerial carries day numbers below 1 or past
+            ' to the Saturday six days later, both inclusive. Example: on a Wednesday the 10th
+            ' (DayOfWeek 3) it covers days 7 to 13. DateSerial carries day numbers below 1 or past
             ' month end into the next or previous month. Example: on Tuesday the 1st the start day
             ' is -1, which is the Sunday two days before the 1st in the previous month.
             SQL = oORDENES_PAGO.SQL & " WHERE ORDENES_PAGO.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT &
                   " AND ORDENES_PAGO.FECHA >= '" & Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek), "yyyyMMdd") & "'" &
-                  " AND FECHA <= '" & Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek + 7), "yyyyMMdd") & "'" &
+                  " AND FECHA <= '" & Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek + 6), "yyyyMMdd") & "'" &
                   " ORDER BY FECHA, REGISTRO"
             Using da As New SqlClient.SqlDataAdapter(SQL, cn)
                 da.Fill(dtREGISTROS)

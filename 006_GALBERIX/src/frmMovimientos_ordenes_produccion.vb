@@ -131,7 +131,7 @@ Public Class frmMovimientos_ordenes_produccion
         dtREGISTROS.Rows.Clear()
         Using oConx As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
             oConx.Open()
-            Dim SQL As String = oORDENES_PRODUCCION.SQL & " WHERE ORDENES_PRODUCCION.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+            Dim SQL As String = oORDENES_PRODUCCION.SQL & " WHERE ORDENES_PRODUCCION.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
             Using oDA As New SqlDataAdapter(SQL, oConx)
                 dtREGISTROS.Rows.Clear()
                 oDA.Fill(dtREGISTROS)

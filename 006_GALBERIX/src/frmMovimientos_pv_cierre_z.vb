@@ -93,7 +93,7 @@ Public Class frmMovimientos_pv_cierre_z
             SQL = SQL & " AND PUNTOS_VENTAS_CIERRES_Z.FECHA >= '" &
                 Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") &
                 "' AND PUNTOS_VENTAS_CIERRES_Z.FECHA <= '" &
-                Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+                Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
 
             Using da As New SqlClient.SqlDataAdapter(SQL, cn)
 

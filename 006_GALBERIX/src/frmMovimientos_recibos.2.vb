@@ -257,7 +257,7 @@ Partial Public Class frmMovimientos_recibos
                              WHERE 
                              RECIBOS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND 
                              RECIBOS.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND 
-                             RECIBOS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+                             RECIBOS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
 
             Using DA As New SqlClient.SqlDataAdapter(SQL, CN)
                 DA.Fill(dtREGISTROS)

@@ -86,7 +86,7 @@ Public Class frmMovimientos_stock_transacciones
             Using sqlDA As New SqlClient.SqlDataAdapter(mCONSTANTES.CONST_SELECT_TRANSACCIONES_STOCK & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TRANSACCIONES_STOCK.FECHA >= @FECHA_DESDE AND TRANSACCIONES_STOCK.FECHA <= @FECHA_HASTA ORDER BY FECHA, REGISTRO", Conexion)
                 sqlDA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 sqlDA.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek), "yyyyMMdd"))
-                sqlDA.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek + 7), "yyyyMMdd"))
+                sqlDA.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(DateSerial(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day - DateTime.Today.DayOfWeek + 6), "yyyyMMdd"))
                 sqlDA.Fill(dtRegistros)
 
                 dtRegistros.PrimaryKey = New DataColumn() {dtRegistros.Columns("REGISTRO")}

@@ -110,7 +110,7 @@ Public Class frmMovimientos_tesoreria_cierres_caja1
             ' DateSerial rolls a day of zero or less back into the previous month. For example,
             ' day 3 on a Thursday gives -1, which becomes the second-to-last day of the previous
             ' month.
-            cmd = oCIERRES_CAJA.SQL & " WHERE CIERRES_CAJA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) <= ' " & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+            cmd = oCIERRES_CAJA.SQL & " WHERE CIERRES_CAJA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) <= ' " & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
             Using oAdaptador As New SqlClient.SqlDataAdapter(cmd, oConexion)
                 dtCajas.Rows.Clear()
                 oAdaptador.Fill(dtCajas)

@@ -89,7 +89,7 @@ Public Class frmMovimientos_tesoreria_transacciones
         dtREGISTROS.Rows.Clear()
         SQL = oTRANSACCIONES_TESORERIA.SQL & " WHERE TRANSACCIONES_TESORERIA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT &
         " AND TRANSACCIONES_TESORERIA.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - CInt(Date.Today.DayOfWeek)), "yyyyMMdd") & "' AND TRANSACCIONES_TESORERIA.FECHA <= '" &
-        Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - CInt(Date.Today.DayOfWeek) + 7), "yyyyMMdd") & "' ORDER BY FECHA, REGISTRO"
+        Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - CInt(Date.Today.DayOfWeek) + 6), "yyyyMMdd") & "' ORDER BY FECHA, REGISTRO"
 
         Using dad As New SqlClient.SqlDataAdapter(SQL, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dad.Fill(dtREGISTROS)

@@ -137,7 +137,7 @@ Public Class frmMovimientos_tesoreria_vales_compra
             Using DA As New SqlClient.SqlDataAdapter(SQL, CN)
                 DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 DA.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd"))
-                DA.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd"))
+                DA.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd"))
                 dtREGISTROS.Rows.Clear()
                 DA.Fill(dtREGISTROS)
                 TOTALIZA()

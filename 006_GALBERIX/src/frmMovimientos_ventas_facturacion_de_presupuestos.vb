@@ -117,7 +117,7 @@ Public Class frmMovimientos_ventas_facturacion_de_presupuestos
               ) 
       AND
       VENTAS_PRESUPUESTOS.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND 
-      VENTAS_PRESUPUESTOS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, (Date.Today.Day - Date.Today.DayOfWeek) + 7), "yyyyMMdd") & "' 
+      VENTAS_PRESUPUESTOS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, (Date.Today.Day - Date.Today.DayOfWeek) + 6), "yyyyMMdd") & "' 
       ORDER BY 
       VENTAS_PRESUPUESTOS.FECHA, 
       VENTAS_PRESUPUESTOS.NUMERO1, 

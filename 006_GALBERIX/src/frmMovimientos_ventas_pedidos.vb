@@ -245,9 +245,9 @@ Public Class frmMovimientos_ventas_pedidos
             ' out-of-range days into the previous month: on Thursday the 2nd, 2 - 4 = -2 lands on
             ' the last Sunday of the prior month.
             mSql = mSql & " WHERE VENTAS_PEDIDOS.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "'"
-            ' The end is the start plus 7 days. For Wednesday the 15th, the range runs from Sunday
-            ' the 12th to Sunday the 19th, both inclusive.
-            mSql = mSql & " AND VENTAS_PEDIDOS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "'"
+            ' The end is the start plus 6 days. For Wednesday the 15th, the range runs from Sunday
+            ' the 12th to Saturday the 18th, both inclusive.
+            mSql = mSql & " AND VENTAS_PEDIDOS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
             mSql = mSql & " ORDER BY VENTAS_PEDIDOS.FECHA, VENTAS_PEDIDOS.NUMERO1, VENTAS_PEDIDOS.NUMERO2"
             Using da As New SqlClient.SqlDataAdapter(mSql, cn)
                 dtRegistros.Rows.Clear()

@@ -242,8 +242,8 @@ Public Class frmMovimientos_ventas_presupuestos
             CN.Open()
             ' DayOfWeek is 0 on Sunday, so the start is the Sunday of the current week. DateSerial
             ' rolls a day of 0 or less back into the previous month. Both ends are inclusive, so
-            ' the range runs from that Sunday through the following Sunday.
-            Dim SQL As String = oVENTAS_PRESUPUESTOS.SQL & " WHERE VENTAS_PRESUPUESTOS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND VENTAS_PRESUPUESTOS.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND VENTAS_PRESUPUESTOS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "' ORDER BY VENTAS_PRESUPUESTOS.FECHA, VENTAS_PRESUPUESTOS.NUMERO1, VENTAS_PRESUPUESTOS.NUMERO2"
+            ' the range runs from that Sunday through the following Saturday.
+            Dim SQL As String = oVENTAS_PRESUPUESTOS.SQL & " WHERE VENTAS_PRESUPUESTOS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND VENTAS_PRESUPUESTOS.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND VENTAS_PRESUPUESTOS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "' ORDER BY VENTAS_PRESUPUESTOS.FECHA, VENTAS_PRESUPUESTOS.NUMERO1, VENTAS_PRESUPUESTOS.NUMERO2"
             Using DA As New SqlClient.SqlDataAdapter(SQL, CN)
                 Me.dtRegistros.Rows.Clear()
                 DA.Fill(dtRegistros)

@@ -127,9 +127,9 @@ Partial Public Class frmMovimientos_ventas_remitos
                 ' that starts the week is found even early in a month. Example: a Wednesday the
                 ' 3rd gives day 3 - 3 = 0, which is the last day of the previous month.
                 adaptador_GRILLA.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Format(DateSerial(Date.Today().Year, Date.Today().Month, Date.Today().Day - Date.Today().DayOfWeek), "yyyyMMdd"))
-                ' Same base plus 7 gives the following Sunday. With the inclusive <= bound, the
-                ' range runs from one Sunday through the next.
-                adaptador_GRILLA.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(DateSerial(Date.Today().Year, Date.Today().Month, Date.Today().Day - Date.Today().DayOfWeek + 7), "yyyyMMdd"))
+                ' Same base plus 6 gives the following Saturday. With the inclusive <= bound, the
+                ' range runs from Sunday through Saturday.
+                adaptador_GRILLA.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(DateSerial(Date.Today().Year, Date.Today().Month, Date.Today().Day - Date.Today().DayOfWeek + 6), "yyyyMMdd"))
                 dtREGISTROS.Rows.Clear()
                 adaptador_GRILLA.Fill(dtREGISTROS)
                 TOTALIZA()
