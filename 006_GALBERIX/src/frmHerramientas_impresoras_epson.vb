@@ -42,14 +42,19 @@ Public Class frmHerramientas_impresoras_epson
 
         Try
             ' If the invoice payment command returns False, the same request is sent as a ticket
-            ' payment. The result of the second call is not checked.
-            If Not pEpson.SendInvoicePayment("x", "000", "C") Then
-                pEpson.SendTicketPayment("x", "000", "C")
+            ' payment. The success message is shown only when one of the two calls returns True.
+            Dim blnAceptado As Boolean = pEpson.SendInvoicePayment("x", "000", "C")
+            If Not blnAceptado Then
+                blnAceptado = pEpson.SendTicketPayment("x", "000", "C")
             End If
             ' The grid shows the answer fields from whichever of the two calls ran last.
             MostrarCamposResupuestas()
 
-            MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If blnAceptado Then
+                MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                MessageBox.Show("El comando no fue aceptado por la impresora.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End If
 
         Catch ex As Exception
             oMessageBox.MostrarExepcion(ex.Message, "Método TratarDeCancelarTodo de driver fiscal.", ex, "Verifique las conexiones a la impresora.")
@@ -116,6 +121,7 @@ Public Class frmHerramientas_impresoras_epson
                 Try
                     pEpson.SetGetHeaderTrailer("S", .txtNumero.Text, .txtTexto.Text)
                     MostrarCamposResupuestas()
+                    MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     oMessageBox.MostrarExepcion("Error interceptable.", "HERRAMIENTAS > IMPRESORAS FISCALES > EPSON", ex, Nothing)
                     Exit Sub
@@ -124,7 +130,6 @@ Public Class frmHerramientas_impresoras_epson
             .Dispose()
         End With
 
-        MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub CierreZToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CierreZToolStripButton1.Click
@@ -399,24 +404,23 @@ Public Class frmHerramientas_impresoras_epson
 
         With frmHerramientas_impresoras_encabezado
 
-            ' This setting stays on the default instance until Dispose. On the Exit Sub path the
-            ' instance is not disposed, so txtTexto is still disabled when Establecer encabezados
-            ' opens it next.
+            ' This setting stays on the default instance until Dispose. The instance is disposed on
+            ' every path, so Establecer encabezados opens a fresh one with txtTexto enabled.
             .txtTexto.Enabled = False
             .ShowDialog()
             If Not .CANCELADO Then
                 Try
                     pEpson.SetGetHeaderTrailer("G", .txtNumero.Text, Nothing)
                     MostrarCamposResupuestas()
+                    MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     oMessageBox.MostrarExepcion("Error interceptable.", "HERRAMIENTAS > IMPRESORAS FISCALES > EPSON", ex, Nothing)
+                    .Dispose()
                     Exit Sub
                 End Try
             End If
             .Dispose()
         End With
-
-        MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
 
