@@ -44,9 +44,8 @@ Public Class frmHerramientas_impresoras_fiscales_reporte_semanal_epson
     End Sub
 
     Private Sub DescargarReporteSemanalToolStripButton1_Click(sender As Object, e As EventArgs) Handles DescargarReporteSemanalToolStripButton1.Click
-        dlgPath.ShowDialog()
-        ' An empty path means no folder was chosen, and the printer is not touched.
-        If dlgPath.SelectedPath <> "" Then
+        ' A cancelled dialog or an empty path means no folder was chosen, and the printer is not touched.
+        If dlgPath.ShowDialog() = DialogResult.OK AndAlso dlgPath.SelectedPath <> "" Then
             Try
                 oToolsEPSON.AbrirPuerto(puerto, velocidad)
                 If oToolsEPSON.RETORNO_COMANDO <> 0 Then
@@ -123,7 +122,7 @@ Public Class frmHerramientas_impresoras_fiscales_reporte_semanal_epson
                     Fenix_Mensajes_Pantalla.oMessageBox.MostrarExepcion("No se pudo concluir el comando ConsultarJornadaPendiente.", "HERRAMIENTAS > REPORTE FISCAL EPSON > Consultar fecha de último reporte.", ex, Nothing)
                 End Try
             End If
-            If oToolsEPSON.RETORNO_COMANDO <> 0 Then
+            If oToolsEPSON.RETORNO_COMANDO = 0 Then
                 Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("Proceso concluído.", "HERRAMIENTAS > REPORTE FISCAL EPSON > Consultar fecha de último reporte.")
             End If
             Try
