@@ -47,9 +47,10 @@ Public Class frmHerramientas_impresoras_hasar
 
         Dim puerto As String
         puerto = InputBox("Ingrese el número de puerto...", "ATENCION", "")
+        If puerto = "" Then Exit Sub
 
         Try
-            ' Parse throws on empty or non-numeric input. The error is shown and the handler
+            ' Parse throws on non-numeric input. The error is shown and the handler
             ' returns before any port is opened, leaving Puerto as it was.
             pHasar.Puerto = Integer.Parse(puerto)
         Catch ex As Exception
@@ -232,7 +233,7 @@ Public Class frmHerramientas_impresoras_hasar
             Try
                 Dim NW As DataSetHerramientasImpresorasFiscales.RESPUESTASRow = dsRespuetas.RESPUESTAS.NewRESPUESTASRow
                 NW.CAMPO = i
-                NW.RESPUESTA = pHasar.Encabezado(i)
+                NW.RESPUESTA = pHasar.Respuesta(i)
                 dsRespuetas.RESPUESTAS.AddRESPUESTASRow(NW)
             Catch ex As Exception
                 Exit For
@@ -428,12 +429,11 @@ Public Class frmHerramientas_impresoras_hasar
 
     Private Sub UltimoComprobanteBCToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltimoComprobanteBCToolStripButton2.Click
         Try
-            ' Any exception is swallowed, so a failed read shows no message and leaves the grid as
-            ' it was.
+            ' A failed read is reported and leaves the grid as it was.
             MessageBox.Show(pHasar.UltimoDocumentoFiscalBC.ToString, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             MostrarCamposResupuestas()
         Catch ex As Exception
-
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarExepcion(ex.Message, "Propiedad UltimoDocumentoFiscalBC de driver fiscal.", ex, "Verifique las conexiones a la impresora.")
         End Try
 
     End Sub
@@ -555,6 +555,9 @@ Public Class frmHerramientas_impresoras_hasar
                 MessageBox.Show("Respuesta recibida: " & vbCrLf & _
                             pHasar.DescripcionEstadoControlador, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        Else
+            Me.Enabled = True
+            frmVentanaImprimiendoIF.Dispose()
         End If
 
     End Sub

@@ -93,6 +93,7 @@ Public Class HASAR
     Private conectada As Boolean
     Private ReadOnly configuracion As New Dictionary(Of ParametrosDeConfiguracion, String)
     Private datosClienteA As Boolean
+    Private respuestaCampos As String() = {}
 
     Public Property Modelo As ModelosDeImpresoras = ModelosDeImpresoras.MODELO_715
     Public Property kIVA As Boolean
@@ -133,12 +134,44 @@ Public Class HASAR
     ''' Raises the printer's refusal as the OCX does (an error the caller catches).
     ''' </summary>
     Private Sub Verificar(ok As Boolean)
+        respuestaCampos = {}
         If Not conectada Then Throw New InvalidOperationException("Controlador fiscal no inicializado (Comenzar).")
+        Responder()
         If Not ok Then Throw New InvalidOperationException(DescripcionEstadoControlador)
+    End Sub
+
+    ''' <summary>
+    ''' The answer of the last command (Respuesta): the printer and fiscal status words, then the
+    ''' command's own fields.
+    ''' </summary>
+    Private Sub Responder(ParamArray campos As String())
+        Dim p As ControladorFiscal = Impresora
+        Dim fiscal As Integer = If(p.ErrorParametro, &H10, 0) Or If(p.ErrorEstado, &H20, 0) Or If(p.HayDocumentoAbierto, &H2000, 0)
+        respuestaCampos = {"0000", fiscal.ToString("X4")}.Concat(campos).ToArray()
+    End Sub
+
+    ''' <summary>
+    ''' Answer of a status request: the last numbers of documents B/C and A, then of credit notes B/C and A.
+    ''' </summary>
+    Private Sub ResponderEstado()
+        Dim p As ControladorFiscal = Impresora
+        Responder(p.UltimoNumeroDe(ClaseDocumento.DocumentoFiscalBC).ToString, p.UltimoNumeroDe(ClaseDocumento.DocumentoFiscalA).ToString,
+                  p.UltimoNumeroDe(ClaseDocumento.NotaCreditoBC).ToString, p.UltimoNumeroDe(ClaseDocumento.NotaCreditoA).ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Answer of an X or Z report: its number, the documents cancelled, non-fiscal, B/C and A, the last
+    ''' B/C number, the amounts sold, VAT and other taxes, and the last A number.
+    ''' </summary>
+    Private Sub ResponderJornada(j As TotalesJornada)
+        Dim ic As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+        Responder(j.Numero.ToString, j.CantidadCancelados.ToString, j.CantidadDNFH.ToString, j.CantidadDF_BC.ToString, j.CantidadDF_A.ToString,
+                  j.UltimoDF_BC.ToString, j.TotalDF.ToString("0.00", ic), j.IvaDF.ToString("0.00", ic), j.TributosDF.ToString("0.00", ic), j.UltimoDF_A.ToString)
     End Sub
 
     Public Sub Comenzar()
         conectada = True
+        ResponderEstado()
     End Sub
 
     Public Sub Finalizar()
@@ -148,14 +181,17 @@ Public Class HASAR
     Public Sub AutodetectarControlador(Optional puerto As Integer = 0)
         If puerto <> 0 Then _puerto = puerto
         conectada = True
+        ResponderEstado()
     End Sub
 
     Public Function ObtenerVersionDelControlador() As String
+        Responder(Modelo.ToString)
         Return Modelo.ToString
     End Function
 
     Public Sub PedidoDeStatus()
         Verificar(True)
+        ResponderEstado()
     End Sub
 
     Public Sub ConfigurarControlador(parametro As ParametrosDeConfiguracion, valor As String)
@@ -176,6 +212,7 @@ Public Class HASAR
         Verificar(True)
         a1 = 1000 : a2 = False : a3 = 21 : a4 = False : a5 = 99999 : a6 = "N" : a7 = "N" : a8 = "S"
         a9 = "N" : a10 = "N" : a11 = "I" : a12 = PrecioBase : a13 = 1 : a14 = "N" : a15 = "N" : a16 = "N" : a17 = "N"
+        Responder({a1, a2, a3, a4, a5, a6, a7, a8, a9, a10, a11, a12, a13, a14, a15, a16, a17}.Select(Function(a) CStr(a)).ToArray())
     End Sub
 
     Public Property Encabezado(numero As Integer) As String
@@ -188,6 +225,15 @@ Public Class HASAR
             Verificar(True)
             If value = Chr(127) OrElse String.IsNullOrEmpty(value) Then Impresora.Lineas.Remove(numero) Else Impresora.Lineas(numero) = value
         End Set
+    End Property
+
+    ''' <summary>
+    ''' Field numero (from 1) of the answer to the last command; past the last field it throws.
+    ''' </summary>
+    Public ReadOnly Property Respuesta(numero As Integer) As String
+        Get
+            Return respuestaCampos(numero - 1)
+        End Get
     End Property
 
     Public ReadOnly Property FechaHoraFiscal As Date
@@ -253,6 +299,7 @@ Public Class HASAR
     Public Sub TratarDeCancelarTodo()
         Verificar(True)
         If Impresora.HayDocumentoAbierto Then Impresora.Cancelar()
+        Responder()
     End Sub
 
     ''' <summary>
@@ -264,17 +311,23 @@ Public Class HASAR
         If c.StartsWith("9") Then
             Dim j As TotalesJornada = If(c.EndsWith("Z"), Impresora.CierreZ(), Impresora.CierreX())
             Verificar(j IsNot Nothing)
+            ResponderJornada(j)
             Return j.Numero.ToString
         End If
+        If c = "*" Then ResponderEstado()
         Return "0000" & Chr(28) & "0000"
     End Function
 
     Public Sub ReporteZ()
-        Verificar(Impresora.CierreZ() IsNot Nothing)
+        Dim j As TotalesJornada = Impresora.CierreZ()
+        Verificar(j IsNot Nothing)
+        ResponderJornada(j)
     End Sub
 
     Public Sub ReporteX()
-        Verificar(Impresora.CierreX() IsNot Nothing)
+        Dim j As TotalesJornada = Impresora.CierreX()
+        Verificar(j IsNot Nothing)
+        ResponderJornada(j)
     End Sub
 
     Public Sub ObtenerCAIUltimoDocumentoA() Implements IFiscal.ObtenerCAIUltimoDocumentoA

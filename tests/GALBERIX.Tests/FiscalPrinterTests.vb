@@ -114,6 +114,24 @@ Public Class FiscalPrinterTests
         Assert.Equal(40001, d.EnviarUltimoNumeroComprobanteA())
     End Sub
 
+    ''' <summary>
+    ''' Herramientas > Impresora HASAR lists the fields of the printer's answer: the X report's number
+    ''' comes after the two status words.
+    ''' </summary>
+    <Fact>
+    Public Sub Herramientas_HASAR_lista_los_campos_de_la_respuesta()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Using f As New GALBERIX.frmHerramientas_impresoras_hasar()
+                f.Show()
+                f.AutoDetectarControladorToolStripButton2.PerformClick()
+                f.CierreXToolStripButton1.PerformClick()
+                Dim campos = f.dg.Rows.Cast(Of DataGridViewRow)().ToDictionary(Function(r) CStr(r.Cells(f.Column1.Index).Value), Function(r) CStr(r.Cells(f.Column2.Index).Value))
+                Assert.Equal(12, campos.Count)
+                Assert.Equal("1", campos("3"))
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Hasar2G_imprime_un_tique_y_cierra_el_dia()
         Dim d As New ClassHASAR_NT_DLL("127.0.0.1", 1600, 9600, 20, 40, 40, 40, True, IO.Path.GetTempPath())
