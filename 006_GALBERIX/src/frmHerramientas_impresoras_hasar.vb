@@ -176,14 +176,17 @@ Public Class frmHerramientas_impresoras_hasar
             If Not .CANCELADO Then
 
                 Try
-                    ' CInt throws on a non-numeric line number. The exception is caught and Exit
-                    ' Sub returns without reaching Dispose or the success message.
+                    ' CInt throws on a non-numeric line number. The exception is caught and the
+                    ' dialog is disposed before Exit Sub, without the success message.
                     pHasar.Encabezado(CInt(.txtNumero.Text)) = .txtTexto.Text
                     MostrarCamposResupuestas()
                 Catch ex As Exception
                     Fenix_Mensajes_Pantalla.oMessageBox.MostrarExepcion("Error interceptable.", "HERRAMIENTAS > IMPRESORAS FISCALES > HASAR", ex)
+                    .Dispose()
                     Exit Sub
                 End Try
+
+                MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             End If
             ' Disposing the default instance makes the next access create a fresh dialog with
@@ -191,7 +194,6 @@ Public Class frmHerramientas_impresoras_hasar
             .Dispose()
         End With
 
-        MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
 

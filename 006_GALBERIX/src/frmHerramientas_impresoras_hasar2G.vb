@@ -136,16 +136,17 @@ Public Class frmHerramientas_impresoras_hasar2G
                     MostrarCamposResupuestas()
                 Catch ex As Exception
                     oMessageBox.MostrarExepcion("Error interceptable.", "HERRAMIENTAS > IMPRESORAS FISCALES > HASAR", ex, Nothing)
+                    .Dispose()
                     Exit Sub
                 End Try
+
+                MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             End If
 
             .Dispose()
 
         End With
-
-        MessageBox.Show("Comando exitoso.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
 
@@ -216,7 +217,7 @@ Public Class frmHerramientas_impresoras_hasar2G
             MessageBox.Show(oEstado.NumeroUltimoComprobante.ToString(), "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             MostrarCamposResupuestas()
         Catch ex As Exception
-
+            oMessageBox.MostrarExepcion("Error interceptable.", "HERRAMIENTAS > IMPRESORAS FISCALES > HASAR", ex, Nothing)
         End Try
 
     End Sub
