@@ -132,6 +132,8 @@ Public Class frmHerramientas_impresoras_melrilia_serial_driver
             Enabled = False
             _result = True
             Try
+                ' A port left open by an earlier try is closed first, so another number can be tried.
+                If oMelriliaFiscalDriver.SerialPort.IsOpen Then oMelriliaFiscalDriver.SerialPort.Close()
                 ' A typed "3" becomes "COM3".
                 oMelriliaFiscalDriver.SerialPort.PortName = "COM" & _puerto.ToString.Trim
                 oMelriliaFiscalDriver.SerialPort.Open()
