@@ -681,7 +681,7 @@ Partial Class frmHerramientas_recuperar_fe
         'dgcF_alta
         '
         Me.dgcF_alta.DataPropertyName = "F_ALTA"
-        DataGridViewCellStyle63.NullValue = "dd/MM/yyyy HH:mm:ss"
+        DataGridViewCellStyle63.Format = "dd/MM/yyyy HH:mm:ss"
         Me.dgcF_alta.DefaultCellStyle = DataGridViewCellStyle63
         Me.dgcF_alta.HeaderText = "F.ALTA"
         Me.dgcF_alta.Name = "dgcF_alta"
