@@ -169,6 +169,7 @@ Public Class frmHerramientas_recuperar_fe
             If oCOLA_VENTAS_FACTURAS.SELECT_BORRADO(PARAMETRO_NUMERO_LOCAL, PARAMETRO_REGISTRO) Then
                 dg.Rows.Remove(dg.CurrentRow)
                 dtREGISTROS.AcceptChanges()
+                TOTALIZA()
             End If
 
             ' Disposing the default instance makes the next use start with a fresh form.
@@ -323,8 +324,9 @@ Public Class frmHerramientas_recuperar_fe
         ' Each space starts another LIKE clause, so every word must appear, in any order. For
         ' example, "ana 15" becomes TEXTO_BUSCAR LIKE '%ana%' AND TEXTO_BUSCAR LIKE '%15%'. Single
         ' quotes are doubled to keep the filter valid. Empty text gives LIKE '%%'.
-        FILTER = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace(" ", "%' AND TEXTO_BUSCAR LIKE '%") & "%'"
+        FILTER = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]").Replace(" ", "%' AND TEXTO_BUSCAR LIKE '%") & "%'"
         bsRegistros.Filter = FILTER
+        TOTALIZA()
     End Sub
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress
