@@ -156,7 +156,14 @@ Public Class frmHerramientas_recuperar_fe_grabar
 
         LogToolStripStatusLabel.Text = "Invocando FECompConsultar..."
 
-        Dim elRet As FE.Wsfev1v4.FECompConsultaResponse = service.FECompConsultar(oAuthRequest, oReq)
+        Dim elRet As FE.Wsfev1v4.FECompConsultaResponse = Nothing
+        Try
+            elRet = service.FECompConsultar(oAuthRequest, oReq)
+        Catch mi_exception As Exception
+            LogToolStripStatusLabel.Text = ""
+            MessageBox.Show(mi_exception.Message + vbCrLf + "Al invocar FECompConsultar." + vbCrLf + vbCrLf + "No se puede resolver si fue autorizado o rechazado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End Try
 
         LogToolStripStatusLabel.Text = ""
 
@@ -171,6 +178,12 @@ Public Class frmHerramientas_recuperar_fe_grabar
             '---------------------------------------------------------------------------
             'Si NO fue encontrado autorizado
             '---------------------------------------------------------------------------
+            ' Error 602 (Sin Resultados) is how the service answers for a voucher it never
+            ' authorized; any other error leaves the outcome unknown.
+            If IsNothing(elRet.ResultGet) AndAlso Not IsNothing(elRet.Errors) AndAlso elRet.Errors.Any(Function(x) x.Code <> 602) Then
+                oMessageBox.MostrarError("La respuesta del servidor contiene errores y no se puede resolver si fue autorizado o rechazado." + vbCrLf + "Podría utilizar un método manual para consultar si este comprobante fue autorizado y tiene CAE.", "", "", Nothing)
+                Return False
+            End If
             If IsNothing(elRet.ResultGet) Then
                 If oMessageBox.MostrarPregunta("El comprobante NO había sido autorizado." + vbCrLf + "Se recomienda descarta." + vbCrLf + vbCrLf + "Desea descartar el comprobante ahora ?", "HERRAMIENTAS > RECUPERAR FACTURA ELECTRONICA > Recuperar", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                     Return False
@@ -239,7 +252,7 @@ Public Class frmHerramientas_recuperar_fe_grabar
                                     ' Each attempt opens a new central connection and transaction,
                                     ' so a failed attempt leaves no partial voucher updates
                                     ' committed.
-                                    Dim SC_Local_temporal As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
+                                    Using SC_Local_temporal As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
                                     SC_Local_temporal.Open()
                                     Dim ST_TRANSACCION_CENTRAL As SqlClient.SqlTransaction = SC_Local_temporal.BeginTransaction
 
@@ -253,6 +266,7 @@ Public Class frmHerramientas_recuperar_fe_grabar
                                     ' later local failure would not undo the central balances.
                                     ST_TRANSACCION_CENTRAL.Commit()
                                     SC_Local_temporal.Close()
+                                    End Using
 
                                     oMessageBox.GrabarArchivoLog("Log de control", "Los importes usado de vales de compra del tique " + PuntoVenta.ToString("00000") + " - " + Numero2.ToString("00000000") + " han sido actualizados.", "MOVIMIENTOS > PUNTOS DE VENTA > Grabar", System.Windows.Forms.DialogResult.OK)
                                     BUCLE_ACTUALIZAR_IMPORTE = True

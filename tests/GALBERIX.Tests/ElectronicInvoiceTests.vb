@@ -523,4 +523,36 @@ Public Class ElectronicInvoiceScreenTests
         End Using
     End Sub
 
+    ''' <summary>An invoice B queued on this station whose CAE never came back, at a point of sale the service never authorised; returns its REGISTRO.</summary>
+    Private Shared Function EncolarSinCAE() As Integer
+        PointOfSaleTests.Ejecutar("INSERT INTO COLA_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NOMBRE, CONDICION_IVA, IMPORTE_TOTAL, BORRADO, FLAG_ARCHIVAR) " &
+                                  "VALUES (@R, 0, 1, " & CInt(Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.FacturacionElectronicaWSFE) & ", GETDATE(), " & FACTURA_ELECTRONICA_B & ", 'B', 4321, 1, 'JUAN PEREZ', 5, 121, 0, 1)")
+        Return 1
+    End Function
+
+    ''' <summary>Herramientas > Recuperar CAE pendiente on that queued invoice, its dialogs answered yes.</summary>
+    Private Shared Sub Recuperar(ByVal registro As Integer)
+        Using respondedor As New Respondedor(), f As New GALBERIX.frmHerramientas_recuperar_fe_grabar()
+            f.PARAMETRO_NUMERO_LOCAL_COLA_VENTAS_FACTURAS = 0
+            f.PARAMETRO_REGISTRO_COLA_VENTAS_FACTURAS = registro
+            f.Show()
+            f.cmdRecuperarCAE.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Recuperar_CAE_sin_respuesta_del_servicio_deja_el_comprobante_en_la_cola()
+        Dim registro = EncolarSinCAE()
+        PointOfSaleTests.Ejecutar("UPDATE TIPOS_WEBSERVICES SET URLWSFEV1 = 'http://127.0.0.1:9/wsfev1/service.asmx' WHERE TIPO = 1")
+        Recuperar(registro)
+        Assert.False(Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_BORRADO(0, registro))
+    End Sub
+
+    <Fact>
+    Public Sub Recuperar_CAE_de_un_comprobante_que_el_servicio_no_autorizo_lo_descarta()
+        Dim registro = EncolarSinCAE()
+        Recuperar(registro)
+        Assert.True(Fenix_Datos_GT.oCOLA_VENTAS_FACTURAS.SELECT_BORRADO(0, registro))
+    End Sub
+
 End Class
