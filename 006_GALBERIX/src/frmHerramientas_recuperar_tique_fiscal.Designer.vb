@@ -681,7 +681,7 @@ Partial Class frmHerramientas_recuperar_tique_fiscal
         'dgcF_alta
         '
         Me.dgcF_alta.DataPropertyName = "F_ALTA"
-        DataGridViewCellStyle10.NullValue = "dd/MM/yyyy HH:mm:ss"
+        DataGridViewCellStyle10.Format = "dd/MM/yyyy HH:mm:ss"
         Me.dgcF_alta.DefaultCellStyle = DataGridViewCellStyle10
         Me.dgcF_alta.HeaderText = "F.ALTA"
         Me.dgcF_alta.Name = "dgcF_alta"
