@@ -40,8 +40,8 @@ Public Class frmHerramientas_recuperar_tique_fiscal
       dtREGISTROS.Rows.Clear()
       adaptador.Fill(dtREGISTROS)
       ' Setting the key before binding makes every later Fill on this table merge rows that share
-      ' a REGISTRO instead of adding duplicates.
-      dtREGISTROS.PrimaryKey = {dtREGISTROS.Columns("REGISTRO")}
+      ' a NUMERO_LOCAL and REGISTRO instead of adding duplicates.
+      dtREGISTROS.PrimaryKey = {dtREGISTROS.Columns("NUMERO_LOCAL"), dtREGISTROS.Columns("REGISTRO")}
 
       bsRegistros.DataSource = dtREGISTROS
       ' The grid order is by REGISTRO, not by the ORDER BY of the query.
@@ -110,6 +110,7 @@ Public Class frmHerramientas_recuperar_tique_fiscal
         ' the local table; nothing is written back to the database from here.
         dg.Rows.Remove(dg.CurrentRow)
         dtREGISTROS.AcceptChanges()
+        TOTALIZA()
       ElseIf .OPCION = "DESCARTAR" Then
       End If
       .Dispose()
@@ -210,8 +211,9 @@ Public Class frmHerramientas_recuperar_tique_fiscal
     ' Each space splits the text into words, and every word must appear somewhere in TEXTO_BUSCAR,
     ' in any order. For example, "ana 12" becomes TEXTO_BUSCAR LIKE '%ana%' AND TEXTO_BUSCAR LIKE
     ' '%12%'. Empty text gives LIKE '%%'.
-    Dim cadBuscar As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace(" ", "%' AND TEXTO_BUSCAR LIKE '%") & "%'"
+    Dim cadBuscar As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]").Replace(" ", "%' AND TEXTO_BUSCAR LIKE '%") & "%'"
     bsRegistros.Filter = cadBuscar
+    TOTALIZA()
   End Sub
 
   Private Sub txtBuscar_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtBuscar.KeyPress
@@ -245,7 +247,7 @@ Public Class frmHerramientas_recuperar_tique_fiscal
         Exit Sub
       End If
 
-      Dim mTIPO_COMPROBANTE As Short, mNUMERO1 As Short, mNUMERO2 As Integer, mFECHA As DateTime
+      Dim mTIPO_COMPROBANTE As Short, mNUMERO1 As Integer, mNUMERO2 As Integer, mFECHA As DateTime
       mTIPO_COMPROBANTE = oCOLA_VENTAS_FACTURAS.SELECT_TIPO_COMPROBANTE(mNUMERO_LOCAL, mREGISTRO)
       mNUMERO1 = oCOLA_VENTAS_FACTURAS.SELECT_NUMERO1(mNUMERO_LOCAL, mREGISTRO)
       mNUMERO2 = oCOLA_VENTAS_FACTURAS.SELECT_NUMERO2(mNUMERO_LOCAL, mREGISTRO)

@@ -184,6 +184,24 @@ Public Class BranchesAndElectronicPrintTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub En_la_central_recuperar_tique_fiscal_lista_los_de_dos_sucursales_con_el_mismo_registro()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Central(cajero)
+            ' Each branch numbers its own queue, so both send their first ticket as REGISTRO 1.
+            For Each local In {1, 2}
+                PointOfSaleTests.Ejecutar("INSERT INTO COLA_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NOMBRE, IMPORTE_TOTAL, BORRADO, FLAG_ARCHIVAR) " &
+                                          "VALUES (@R, " & local & ", 1, " & CInt(TiposFormaEmisionFacturaENUM.Factura_impresa_RG_1415) & ", GETDATE(), 1, 'A', " & local & ", 11, '" & If(local = 1, "ANA", "LUIS") & "', 121, 0, 0)")
+            Next
+            Using frm As New GALBERIX.frmHerramientas_recuperar_tique_fiscal()
+                frm.Show()
+                Assert.Equal(2, frm.dg.Rows.Count)
+                frm.txtBuscar.Text = "LUIS"
+                Assert.Equal(1, frm.dg.Rows.Count)
+            End Using
+        End Using
+    End Sub
+
     ''' <summary>The text of a PostScript file, as ghostscript reads it back.</summary>
     Private Shared Function TextoPostScript(archivo As String) As String
         Dim inicio As New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -dSAFER -sDEVICE=txtwrite -sOutputFile=- """ & archivo & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
