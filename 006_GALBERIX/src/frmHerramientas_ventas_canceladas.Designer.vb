@@ -327,7 +327,7 @@ Partial Class frmHerramientas_ventas_canceladas
         'dgcF_alta
         '
         Me.dgcF_alta.DataPropertyName = "F_ALTA"
-        DataGridViewCellStyle12.NullValue = "dd/MM/yyyy HH:mm:ss"
+        DataGridViewCellStyle12.Format = "dd/MM/yyyy HH:mm:ss"
         Me.dgcF_alta.DefaultCellStyle = DataGridViewCellStyle12
         Me.dgcF_alta.HeaderText = "F.ALTA"
         Me.dgcF_alta.Name = "dgcF_alta"
