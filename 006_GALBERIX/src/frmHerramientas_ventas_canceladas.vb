@@ -41,11 +41,14 @@ Public Class frmHerramientas_ventas_canceladas
 		Using da As New SqlClient.SqlDataAdapter(sSql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 			da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
 			dtREGISTROS.Rows.Clear()
-			da.Fill(dtREGISTROS)
+			Dim dtTMP As New DataTable
+			da.Fill(dtTMP)
+			dtREGISTROS = dtTMP.Clone()
 
 			' With this key set, a later Fill merges rows that share NUMERO_LOCAL and REGISTRO
 			' instead of adding them, so duplicate pairs in one result show as a single row.
 			dtREGISTROS.PrimaryKey = New DataColumn() {dtREGISTROS.Columns("NUMERO_LOCAL"), dtREGISTROS.Columns("REGISTRO")}
+			dtREGISTROS.Merge(dtTMP)
 			bsRegistros.DataSource = dtREGISTROS
 			' This sort decides the grid order, not the SQL ORDER BY. It uses the type description
 			' rather than the type code, so the two orders can differ.
@@ -60,7 +63,7 @@ Public Class frmHerramientas_ventas_canceladas
 
 	Private Sub TOTALIZA()
 		' AllowUserToAddRows is False, so no blank new-row is counted.
-		RegistrosToolStripStatusLabel.Text = dg.Rows.Count.ToString
+		RegistrosToolStripStatusLabel.Text = bsRegistros.Count.ToString
 	End Sub
 
 	Private Sub SalirToolStripButton_Click(sender As Object, e As EventArgs) Handles SalirToolStripButton.Click
