@@ -58,7 +58,9 @@ Public Class frmInicio
             Case Keys.F11
                 ' KeyPreview is set on the form, so F11 reaches this handler whichever control has
                 ' focus.
-                IniciarPuntoVentaToolStripButton1_Click(sender, e)
+                If IniciarPuntoVentaToolStripButton1.Available Then
+                    IniciarPuntoVentaToolStripButton1_Click(sender, e)
+                End If
         End Select
 
     End Sub
