@@ -33,7 +33,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
         sArchivo_XLS = "TIQUES BASCULA POR CUADRILLERO"
 
-        objsfd.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        objsfd.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         objsfd.DefaultExt = "XLSX"
         objsfd.FileName = sArchivo_XLS
         objsfd.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -54,6 +54,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
         ' prompt after a failed save.
         oExcel.DisplayAlerts = False
 
+        Try
         For i As Integer = 0 To lvCuadrilleros.CheckedItems.Count - 1
             With lvCuadrilleros.CheckedItems(i)
                 Dim bExisten_Hojas As Boolean
@@ -123,7 +124,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 ' Row layout for n tickets: headers in row 9, data in rows 10 to 9+n, totals in
                 ' row 10+n. For example, 5 tickets give data in rows 10-14 and totals in row 15.
                 With vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila, 1), vHojas_trabajos.Cells(iFila, dtTiques_basculas.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
@@ -152,12 +153,12 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 ' The query must return a PESO_NETO2 column; otherwise Columns("PESO_NETO2") is
                 ' Nothing and .Ordinal throws. The relative range covers the n rows above. For
                 ' example, n = 5 gives R[-5]C:R[-1]C.
-                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dtTiques_basculas.Rows.Count & "]C:R[-1]C"
+                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C"
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 ' The query must also return an IMPORTE_TOTAL column, which is summed the same way
                 ' as the net weight.
-                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dtTiques_basculas.Rows.Count & "]C:R[-1]C"
+                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C"
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 ' This bottom border on the last data row separates the tickets from the totals
@@ -172,6 +173,13 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila, 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, vHojas_trabajos.Columns.Count)).Columns.AutoFit()
             End With
         Next
+        Catch
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
+            oLibros_trabajos.Close()
+            oExcel.Quit()
+            Throw
+        End Try
 
         Me.Cursor = Cursors.Default
 
@@ -219,7 +227,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
         sArchivo_XLS = "TIQUES BASCULA POR MATERIA PRIMA"
 
-        objsfd.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        objsfd.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         objsfd.DefaultExt = "XLSX"
         objsfd.FileName = sArchivo_XLS
         objsfd.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -238,6 +246,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
         oExcel.DisplayAlerts = False
 
+        Try
         For i As Integer = 0 To lvMateriaPrima.CheckedItems.Count - 1
             With lvMateriaPrima.CheckedItems(i)
                 Dim bExisten_Hojas As Boolean
@@ -298,7 +307,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 End Using
 
                 With vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila, 1), vHojas_trabajos.Cells(iFila, dtTiques_basculas.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
@@ -323,10 +332,10 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
                 ' The totals row is 10+n, summing the n rows above it. The query must return
                 ' PESO_NETO2 and IMPORTE_TOTAL.
-                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dtTiques_basculas.Rows.Count & "]C:R[-1]C"
+                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C"
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
-                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dtTiques_basculas.Rows.Count & "]C:R[-1]C"
+                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C"
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 With vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count, 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count, dtTiques_basculas.Columns.Count)).Borders(Excel.XlBordersIndex.xlEdgeBottom)
@@ -338,6 +347,13 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila, 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, vHojas_trabajos.Columns.Count)).Columns.AutoFit()
             End With
         Next
+        Catch
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
+            oLibros_trabajos.Close()
+            oExcel.Quit()
+            Throw
+        End Try
 
         Me.Cursor = Cursors.Default
 

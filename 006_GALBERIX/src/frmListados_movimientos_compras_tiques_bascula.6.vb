@@ -299,7 +299,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                     ' follows SQL_TIQUES_BASCULA's column list.
                     oRange = oSheet.Range(oSheet.Cells(nFilaInicial, 1), oSheet.Cells(nFilaInicial, oDt.Columns.Count))
 
-                    oRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    oRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With oRange.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -323,12 +323,12 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                     ' The result must contain a PESO_NETO2 column. If it doesn't,
                     ' Columns("PESO_NETO2") is Nothing and this line throws. The relative
                     ' reference R[-n]C:R[-1]C covers the n data rows just above the totals cell.
-                    oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & oDt.Rows.Count & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDt.Rows.Count, 1) & "]C:R[-1]C"
                     oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' The result must also contain an IMPORTE_TOTAL column. It is totalled the
                     ' same way as the weight.
-                    oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & oDt.Rows.Count & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDt.Rows.Count, 1) & "]C:R[-1]C"
                     oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' This draws a line under the last data row. With no rows, it lands under the

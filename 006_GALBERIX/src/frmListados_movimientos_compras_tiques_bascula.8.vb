@@ -23,7 +23,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
         'Mostramos el dialogo.
         RUTA = "TIQUES BASCULA POR MES"
-        oXSave.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        oXSave.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         oXSave.DefaultExt = "XLSX"
         oXSave.FileName = RUTA
         oXSave.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -109,7 +109,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
             'Estilos de CUERPO
             Dim ERangoCUERPO As Microsoft.Office.Interop.Excel.Range = CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila, 1), hoja.Cells(fila, dtCOMPRAS.Columns.Count))
-            ERangoCUERPO.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            ERangoCUERPO.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
             With ERangoCUERPO.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -138,7 +138,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
             Next
 
             'Totales
-            CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtCOMPRAS.Rows.Count) & "]C:R[-1]C"
+            CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C"
             ' PESO_NETO2, IMPORTE_TOTAL and IMPORTE_TOTAL2 must be in the query result. A missing
             ' name gives no column, and reading its Ordinal throws.
             CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
@@ -146,7 +146,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
             ' This range runs from the IMPORTE_TOTAL column to the IMPORTE_TOTAL2 column, and the
             ' relative formula sums each of those columns on its own. Any column between them also
             ' gets a total.
-            CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtCOMPRAS.Rows.Count) & "]C:R[-1]C"
+            CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C"
             CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
 
@@ -205,7 +205,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
         'Mostramos el dialogo.
         RUTA = "TIQUES BASCULA"
-        oXSave.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        oXSave.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         oXSave.DefaultExt = "XLSX"
         oXSave.FileName = RUTA
         oXSave.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -260,7 +260,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
         'Estilos de CUERPO
         Dim ERangoCUERPO As Microsoft.Office.Interop.Excel.Range = CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila, 1), hoja.Cells(fila, dtCOMPRAS.Columns.Count))
-        ERangoCUERPO.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+        ERangoCUERPO.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
         With ERangoCUERPO.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -286,10 +286,10 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
         Next
 
         'Totales
-        CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtCOMPRAS.Rows.Count) & "]C:R[-1]C"
+        CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C"
         CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
-        CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtCOMPRAS.Rows.Count) & "]C:R[-1]C"
+        CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C"
         CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
         'Borde superior
