@@ -185,6 +185,9 @@ Public Class frmListadosMovimientosComprasLibroIVA
                     Else
                         _membrete_activo_ = False
                     End If
+                Else
+                    .Dispose()
+                    Exit Sub
                 End If
                 ' The dialog's checkbox and page box must be read before this Dispose.
                 .Dispose()
