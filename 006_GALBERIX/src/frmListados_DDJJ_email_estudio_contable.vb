@@ -110,6 +110,7 @@ Public Class frmListados_DDJJ_email_estudio_contable
                     ' instead, so saving and mailing the same period write to different folders.
                     Dim NombreCarpeta As String = "GT MENSUAL " & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00")
 
+                    PathArchivos = FolderBrowserDlg.SelectedPath & "\" & NombreCarpeta
                     Try
                         ' Directory.CreateDirectory returns the existing folder if it is already
                         ' there. A second run for the same period reuses it, and GuardarTodo then
@@ -706,7 +707,7 @@ Public Class frmListados_DDJJ_email_estudio_contable
             End Try
             ReDim Preserve Attachments(Attachments.Length)
             Attachments(Attachments.Length - 1) = PathArchivos & "\" & oDDJJ_AGENTES_IIBB_PERCEPCIONES.NOMBRE_ARCHIVO_REPORTE_PERCEPCIONES_PRACTICADAS_PDF(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text))
-            sbResultados.Append("Informe de percepciones de IIBB practicadas : " & oDDJJ_AGENTES_IIBB_PERCEPCIONES.NOMBRE_ARCHIVO_PERCEPCIONES_PRACTICADAS_TXT(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text)) & vbNewLine)
+            sbResultados.Append("Informe de percepciones de IIBB practicadas : " & oDDJJ_AGENTES_IIBB_PERCEPCIONES.NOMBRE_ARCHIVO_REPORTE_PERCEPCIONES_PRACTICADAS_PDF(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text)) & vbNewLine)
         End If
         System.Windows.Forms.Application.DoEvents()
         If Me.ToolStrip1.Visible = True Then Return False
