@@ -117,6 +117,32 @@ Public Class ListingsTests
         End Using
     End Sub
 
+    ''' <summary>Customer 10, VAT condition 1, province 14, price list 1, with the current-account types its screens join.</summary>
+    Private Shared Sub ClienteDeMisiones()
+        EnTransaccion(Sub(trs)
+                          oTIPOS_CUENTA_CORRIENTE.CREATE(trs)
+                          oTABLA_CLIENTES.INSERT(trs, 10, "CLIENTE 10", 1, 1, 80, "20123456786", "", "", "", "", "", "POSADAS", "3300", 14, "", 1, "", "", "", 1, 0D, 0D, False,
+                                                 CByte(mTiposGeneral.TiposCuentaCorrienteENUM.LIMITE), 5000D, "", "", Nothing)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Clientes_por_condicion_de_IVA_muestra_los_clientes_de_la_fila()
+        ClienteDeMisiones()
+        Dim condiciones As New GALBERIX.DataSetListados_archivos_clientes_pantalla_por_condicion_iva
+        Dim condicion = condiciones.TIPOS_CONDICON_IVA.NewTIPOS_CONDICON_IVARow
+        condicion.TIPO = 1
+        condicion.DESCRIPCION = "RESPONSABLE INSCRIPTO"
+        condiciones.TIPOS_CONDICON_IVA.Rows.Add(condicion)
+        ' the joined price list has a company column too
+        Using pantalla As New GALBERIX.frmListados_archivos_clientes_pantalla_por_condicion_iva
+            pantalla.dtDataGrid1 = condiciones.TIPOS_CONDICON_IVA
+            pantalla.FiltroSelect = mCONSTANTES.CONST_FILTRO_NULO
+            pantalla.Show()
+            Assert.Equal("Registros 1", pantalla.RegistrosToolStripStatusLabel.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Saldos_de_clientes_de_un_rango_parten_del_saldo_anterior_y_suman_debe_y_haber()
         EnTransaccion(Sub(trs) oTABLA_CLIENTES.INSERT(trs, 10, "CLIENTE 10", 1, 1, 80, "20123456786", "", "", "", "", "", "POSADAS", "3300", 14, "", 1, "", "", "", 1, 0D, 0D, False,
