@@ -41,7 +41,7 @@ Public Class frmListados_archivos_clientes_pantalla_por_provincia
                                          "LEFT JOIN TIPOS_PROVINCIA ON TIPOS_PROVINCIA.CODIGO = TABLA_CLIENTES.CODIGO_PROVINCIA " &
                                          "LEFT JOIN TABLA_LISTAS_PRECIOS ON TABLA_LISTAS_PRECIOS.REGISTRO_CUIT = TABLA_CLIENTES.REGISTRO_CUIT AND TABLA_LISTAS_PRECIOS.CODIGO = TABLA_CLIENTES.CODIGO_LISTA_PRECIOS " &
                                          "LEFT JOIN TIPOS_CUENTA_CORRIENTE ON TIPOS_CUENTA_CORRIENTE.TIPO = TABLA_CLIENTES.TIPO_CUENTA_CORRIENTE " &
-                                    "WHERE REGISTRO_CUIT = @REGISTRO_CUIT" & _
+                                    "WHERE TABLA_CLIENTES.REGISTRO_CUIT = @REGISTRO_CUIT" & _
                                           " AND TABLA_CLIENTES.CODIGO_PROVINCIA = @CODIGO_PROVINCIA" & _
                                           " AND " & FiltroSelect
 
@@ -74,7 +74,7 @@ Public Class frmListados_archivos_clientes_pantalla_por_provincia
                                          "LEFT JOIN TIPOS_PROVINCIA ON TIPOS_PROVINCIA.CODIGO = TABLA_CLIENTES.CODIGO_PROVINCIA " &
                                          "LEFT JOIN TABLA_LISTAS_PRECIOS ON TABLA_LISTAS_PRECIOS.REGISTRO_CUIT = TABLA_CLIENTES.REGISTRO_CUIT AND TABLA_LISTAS_PRECIOS.CODIGO = TABLA_CLIENTES.CODIGO_LISTA_PRECIOS " &
                                          "LEFT JOIN TIPOS_CUENTA_CORRIENTE ON TIPOS_CUENTA_CORRIENTE.TIPO = TABLA_CLIENTES.TIPO_CUENTA_CORRIENTE " &
-                                    "WHERE REGISTRO_CUIT = @REGISTRO_CUIT" & _
+                                    "WHERE TABLA_CLIENTES.REGISTRO_CUIT = @REGISTRO_CUIT" & _
                                           " AND TABLA_CLIENTES.CODIGO_PROVINCIA IS NULL" & _
                                           " AND " & FiltroSelect
 

@@ -144,6 +144,22 @@ Public Class ListingsTests
     End Sub
 
     <Fact>
+    Public Sub Clientes_por_provincia_muestra_los_clientes_de_la_fila()
+        ClienteDeMisiones()
+        Dim provincias As New GALBERIX.DataSetListados_archivos_clientes_pantalla_por_provincia
+        Dim provincia = provincias.TIPOS_PROVINCIAS.NewTIPOS_PROVINCIASRow
+        provincia.CODIGO = 14
+        provincia.NOMBRE = "MISIONES"
+        provincias.TIPOS_PROVINCIAS.Rows.Add(provincia)
+        Using pantalla As New GALBERIX.frmListados_archivos_clientes_pantalla_por_provincia
+            pantalla.dtDataGrid1 = provincias.TIPOS_PROVINCIAS
+            pantalla.FiltroSelect = mCONSTANTES.CONST_FILTRO_NULO
+            pantalla.Show()
+            Assert.Equal("Registros 1", pantalla.RegistrosToolStripStatusLabel.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Saldos_de_clientes_de_un_rango_parten_del_saldo_anterior_y_suman_debe_y_haber()
         EnTransaccion(Sub(trs) oTABLA_CLIENTES.INSERT(trs, 10, "CLIENTE 10", 1, 1, 80, "20123456786", "", "", "", "", "", "POSADAS", "3300", 14, "", 1, "", "", "", 1, 0D, 0D, False,
                                                       CByte(mTiposGeneral.TiposCuentaCorrienteENUM.LIMITE), 5000D, "", "", Nothing))
