@@ -129,6 +129,8 @@ Public Class frmListados_archivos_conceptos_gasto
         frmReportesViewer.ShowDialog()
         ' Disposing the default instance makes the next access create a fresh viewer.
         frmReportesViewer.Dispose()
+        reporte.Close()
+        reporte.Dispose()
         Me.Cursor = Cursors.Default
 
 
@@ -142,7 +144,7 @@ Public Class frmListados_archivos_conceptos_gasto
 
         TituloReporte = "LISTADO DE CONCEPTOS DE GASTOS"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
 
         SaveDlg.FileName = TituloReporte
@@ -157,6 +159,7 @@ Public Class frmListados_archivos_conceptos_gasto
 
             Dim ExcelApp As New Microsoft.Office.Interop.Excel.Application
             Dim Libro As Microsoft.Office.Interop.Excel.Workbook = ExcelApp.Workbooks.Add()
+            Try
             ' Turning alerts off lets SaveAs overwrite an existing file, and lets Close discard an
             ' unsaved book, without Excel asking.
             ExcelApp.DisplayAlerts = False
@@ -180,7 +183,7 @@ Public Class frmListados_archivos_conceptos_gasto
                 Hoja.Cells(FilaXLSX, Columna + 1) = dtEncabezadoXLSX.Rows(Columna).Item("leyenda")
             Next
             With Hoja.Range(Hoja.Cells(FilaXLSX, 1), Hoja.Cells(FilaXLSX, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 Dim Border As Microsoft.Office.Interop.Excel.Border = .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 Border.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -246,11 +249,13 @@ Public Class frmListados_archivos_conceptos_gasto
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            ' Runs whether or not the save worked, so the Excel instance started here is always
-            ' quit.
-            Libro.Close()
-            ExcelApp.Quit()
-            ExcelApp = Nothing
+            Finally
+                ' Runs whether or not the save worked, so the Excel instance started here is always
+                ' quit.
+                Libro.Close()
+                ExcelApp.Quit()
+                ExcelApp = Nothing
+            End Try
             If TodoOk Then
                 ' Opens the saved workbook with the program associated with its extension.
                 Process.Start(TituloReporte)
