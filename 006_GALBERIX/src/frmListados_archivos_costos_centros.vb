@@ -98,6 +98,7 @@ Public Class frmListados_archivos_costos_centros
         frmReportesViewer.ShowDialog()
         ' Disposing the default instance makes the next print create a fresh viewer.
         frmReportesViewer.Dispose()
+        crListados_archivos_costos_centros.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -126,6 +127,7 @@ Public Class frmListados_archivos_costos_centros
         ' Turns off Excel's prompts, so SaveAs over an existing file and Close after a failed save
         ' do not stop on a dialog.
         appEXCEL.DisplayAlerts = False
+        Try
         wsEXCEL = bk.Sheets(1)
 
         With wsEXCEL
@@ -146,7 +148,7 @@ Public Class frmListados_archivos_costos_centros
                 .Cells(n, w + 1) = dtEncabezadoXLSX.Rows(w).Item("leyenda")
             Next
             rg = wsEXCEL.Range(.Cells(n, 1), .Cells(n, dtEncabezadoXLSX.Rows.Count))
-            rg.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            rg.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             bd = rg.Borders(Excel.XlBordersIndex.xlEdgeTop)
             bd.LineStyle = Excel.XlLineStyle.xlContinuous
             bd.ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -181,6 +183,11 @@ Public Class frmListados_archivos_costos_centros
             bd.ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
             .Range(.Cells(n, 1), .Cells(n + dtEXCEL.Rows.Count + 1, .Columns.Count)).Columns.AutoFit()
         End With
+        Catch
+            bk.Close()
+            appEXCEL.Quit()
+            Throw
+        End Try
         ' The cursor is restored before saving, so any error box shows with the normal cursor.
         Me.Cursor = Cursors.Default
 
