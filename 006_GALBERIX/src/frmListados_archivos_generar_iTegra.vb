@@ -120,7 +120,8 @@ Public Class frmListados_archivos_generar_iTegra
             Da.Fill(MiDT)
         End Using
 
-        Dim st As StreamWriter = New StreamWriter(PathFolder & "\ABMPLU.txt")
+        Dim nPLU As Integer = 0
+        Using st As StreamWriter = New StreamWriter(PathFolder & "\ABMPLU.txt")
         For Each dr As DataRow In MiDT.Rows
             ' Items with no department are left out of the file.
             If dr("CODIGO_DEPARTAMENTO").ToString <> "" Then
@@ -132,10 +133,11 @@ Public Class frmListados_archivos_generar_iTegra
                         IIf(CByte(dr("TIPO_CODIGO_BARRA")) = 2, "P", "N").ToString & "@" & _
                         dr("CODIGO_DEPARTAMENTO").ToString & "@" & dr("CODIGO_FAMILIA").ToString & "@" & clase
                 st.WriteLine(sLinea)
+                nPLU += 1
             End If
         Next
-        st.Close()
-        TextBox1.Text &= vbNewLine & vbNewLine & "Se generó el archivo " & PathFolder & "\ABMPLU.txt con " & MiDT.Rows.Count.ToString & " PLUs. (Items de venta)"
+        End Using
+        TextBox1.Text &= vbNewLine & vbNewLine & "Se generó el archivo " & PathFolder & "\ABMPLU.txt con " & nPLU.ToString & " PLUs. (Items de venta)"
     End Sub
 
     Private Sub SalirToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripButton2.Click
