@@ -131,6 +131,8 @@ Public Class frmListados_archivos_generar_qendra
         End Using
 
         Dim fsArchivoSalida As New IO.StreamWriter(PathFolder & "\ABMPLU.txt")
+        Dim nPLU As Integer = 0
+        Try
         For Each oDR As DataRow In oDT.Rows
             ' Rows with no department are not written to the file.
             If oDR.Item("CODIGO_DEPARTAMENTO").ToString <> "" Then
@@ -140,7 +142,7 @@ Public Class frmListados_archivos_generar_qendra
                 ' as "1250". Example: "3;2001234;QUESO-CREMOSO;2001234;1250;1250;P;0;;".
                 Dim NewLine = oDR.Item("CODIGO_DEPARTAMENTO").ToString & ";" & _
                     oDR.Item("CODIGO_BARRAS").ToString & ";" & _
-                    Strings.Left(oDR.Item("DESCRIPCION_TIQUE").ToString.Replace("@", "-"), 18) & ";" & _
+                    Strings.Left(oDR.Item("DESCRIPCION_TIQUE").ToString.Replace("@", "-").Replace(";", "-"), 18) & ";" & _
                     oDR.Item("CODIGO_BARRAS").ToString & ";" & _
                     LTrim(Str(CDec(oDR.Item("PRECIO_FINAL")))) & ";" & _
                     LTrim(Str(CDec(oDR.Item("PRECIO_FINAL")))) & ";" & _
@@ -148,10 +150,13 @@ Public Class frmListados_archivos_generar_qendra
                     "0;" & _
                     ";"
                 Call fsArchivoSalida.WriteLine(NewLine)
+                nPLU += 1
             End If
         Next oDR
-        fsArchivoSalida.Close()
-        TextBox1.Text &= vbCrLf & vbCrLf & "Se generó el archivo " & PathFolder & "\ABMPLU.txt con " & oDT.Rows.Count.ToString & " PLUs. (Items de venta)"
+        Finally
+            fsArchivoSalida.Close()
+        End Try
+        TextBox1.Text &= vbCrLf & vbCrLf & "Se generó el archivo " & PathFolder & "\ABMPLU.txt con " & nPLU.ToString & " PLUs. (Items de venta)"
     End Sub
 
 #End Region

@@ -324,6 +324,39 @@ Public Class PurchasesAndExtrasTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Listados > Archivos > Qendra: a ticket description with a semicolon keeps the PLU line's ten fields, and the
+    ''' summary counts the lines written (an item with no department is left out of the file).
+    ''' </summary>
+    <Fact>
+    Public Sub Qendra_DescripcionConPuntoYComa_NoCorreLosCamposYCuentaLosPLUEscritos()
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "gt-qendra-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(carpeta)
+        Ejecutar("UPDATE TABLA_CUITS SET CODIGO_LISTA_PRECIOS_TIQUES = 1 WHERE REGISTRO = 1",
+                 "INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (1, 1, 'CONSUMIDOR FINAL')",
+                 "INSERT INTO TABLA_DEPARTAMENTOS_ITEMS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (1, 3, 'FIAMBRERIA')",
+                 "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, DESCRIPCION_TIQUE, CODIGO_BARRAS, TIPO_CODIGO_BARRA, CODIGO_DEPARTAMENTO, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, TIPO_PORCENTAJE_IVA_CF, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_VENTA, ACTIVO, ACTUALIZA_BALANZAS) " &
+                 "VALUES (1, 'Q1', 'QUESO CREMOSO', 'QUESO;CREMOSO', '2001234', 2, 3, 7, 'KG', 2, 2, 0, 0, 0, 0, 1, 1, 1), (1, 'S1', 'SALAME', 'SALAME', '2001235', 2, NULL, 7, 'KG', 2, 2, 0, 0, 0, 0, 1, 1, 1)",
+                 "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO, TIPO_ACTUALIZACION_PRECIO) VALUES (1, 'Q1', 1, 1250, 1), (1, 'S1', 1, 900, 1)")
+        Using respondedor As New Respondedor(), qendra As New GALBERIX.frmListados_archivos_generar_qendra()
+            respondedor.Respuestas(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic)) =
+                Sub(f)
+                    Dim arbol = f.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "FolderBrowserTreeView")
+                    CType(arbol.GetType().GetField("parentDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(arbol), FolderBrowserDialog).SelectedPath = carpeta
+                    f.DialogResult = DialogResult.OK
+                End Sub
+            qendra.Show()
+            qendra.GenerarToolStripButton1.PerformClick()
+            Assert.Equal({"Proceso concluido."}, respondedor.Mensajes.ToArray())
+            Dim lineas = IO.File.ReadAllLines(IO.Path.Combine(carpeta, "ABMPLU.txt"))
+            Assert.Equal(1, lineas.Length)
+            Dim campos = lineas(0).Split(";"c)
+            Assert.Equal(10, campos.Length)
+            Assert.Equal({"3", "2001234", "QUESO-CREMOSO", "2001234"}, campos.Take(4).ToArray())
+            Assert.Contains("ABMPLU.txt con 1 PLUs.", qendra.TextBox1.Text)
+        End Using
+    End Sub
+
     ''' <summary>Archivos > Tesorería > Cotizaciones: the dollar at 1050,50 is stored with its cents.</summary>
     <Fact>
     Public Sub Cotizacion_ConDecimales_SeGuardaComoSeEscribio()
