@@ -161,7 +161,7 @@ Public Class frmListados_archivos_items_venta
         _XLSX_FILENAME = "LISTADO DE ITEMS DE VENTA"
 
         Try
-            SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+            SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
             ' DefaultExt adds the extension when the user types a name without one.
             SaveDlg.DefaultExt = "XLSX"
             SaveDlg.FileName = _XLSX_FILENAME
@@ -211,7 +211,7 @@ Public Class frmListados_archivos_items_venta
         Next
 
         Dim XlRange As Microsoft.Office.Interop.Excel.Range = oSheet.Range(oSheet.Cells(_FilaInicial, 1), oSheet.Cells(_FilaInicial, dtEncabezadoXLSX.Rows.Count))
-        XlRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+        XlRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
         With XlRange.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -291,7 +291,7 @@ Public Class frmListados_archivos_items_venta
         _XLSX_FILENAME = "LISTADO DE ITEMS DE VENTA POR CODIGO DE FAMILIA"
 
         Try
-            SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+            SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
             SaveDlg.DefaultExt = "XLSX"
             SaveDlg.FileName = _XLSX_FILENAME
             SaveDlg.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
@@ -348,7 +348,7 @@ Public Class frmListados_archivos_items_venta
             Next
 
             Dim XlRange As Microsoft.Office.Interop.Excel.Range = oSheet.Range(oSheet.Cells(_FilaInicial, 1), oSheet.Cells(_FilaInicial, dtEncabezadoXLSX.Rows.Count))
-            XlRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            XlRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With XlRange.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -418,12 +418,11 @@ Public Class frmListados_archivos_items_venta
         Dim _Resultado As Boolean = True
         Dim _XLSX_FILENAME As String = ""
 
-        ' The suggested file name and the error caption here are the same ones the family export
-        ' uses.
-        _XLSX_FILENAME = "LISTADO DE ITEMS DE VENTA POR CODIGO DE FAMILIA"
+        ' The error caption here is the same one the family export uses.
+        _XLSX_FILENAME = "LISTADO DE ITEMS DE VENTA POR ALICUOTA IVA"
 
         Try
-            SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+            SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
             SaveDlg.DefaultExt = "XLSX"
             SaveDlg.FileName = _XLSX_FILENAME
             SaveDlg.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
@@ -477,7 +476,7 @@ Public Class frmListados_archivos_items_venta
             Next
 
             Dim XlRange As Microsoft.Office.Interop.Excel.Range = oSheet.Range(oSheet.Cells(_FilaInicial, 1), oSheet.Cells(_FilaInicial, dtEncabezadoXLSX.Rows.Count))
-            XlRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            XlRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With XlRange.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -801,6 +800,8 @@ Public Class frmListados_archivos_items_venta
                     .ShowDialog()
                     .Dispose()
                 End With
+                oRpt.Close()
+                oRpt.Dispose()
 
             Case "TabPageFamilia"
 
@@ -847,6 +848,8 @@ Public Class frmListados_archivos_items_venta
                     .ShowDialog()
                     .Dispose()
                 End With
+                oRpt.Close()
+                oRpt.Dispose()
 
             Case "TabPageTiposPorcentaje"
 
@@ -891,6 +894,8 @@ Public Class frmListados_archivos_items_venta
                     .ShowDialog()
                     .Dispose()
                 End With
+                oRpt.Close()
+                oRpt.Dispose()
 
             Case "TabPageDepartamento"
 
@@ -935,6 +940,8 @@ Public Class frmListados_archivos_items_venta
                     .ShowDialog()
                     .Dispose()
                 End With
+                oRpt.Close()
+                oRpt.Dispose()
         End Select
     End Sub
 
