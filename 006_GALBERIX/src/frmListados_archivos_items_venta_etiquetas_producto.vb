@@ -135,10 +135,17 @@ Public Class frmListados_archivos_items_venta_etiquetas_producto
 
                     ' Characters 11 to 13 are the blank hour part. With no time typed, the lower
                     ' bound starts at 00:00 of that day.
+                    Dim bFECHA_DESDE_OK As Boolean
                     If .txtFecha_desde.Text.Substring(11, 3) <> "  :" Then
-                        DateTime.TryParse(.txtFecha_desde.Text, dtFECHA_DESDE)
+                        bFECHA_DESDE_OK = DateTime.TryParse(.txtFecha_desde.Text, dtFECHA_DESDE)
                     Else
-                        DateTime.TryParse(.txtFecha_desde.Text.Substring(0, 10) & " 00:00", dtFECHA_DESDE)
+                        bFECHA_DESDE_OK = DateTime.TryParse(.txtFecha_desde.Text.Substring(0, 10) & " 00:00", dtFECHA_DESDE)
+                    End If
+
+                    If Not bFECHA_DESDE_OK Then
+                        oMessageBox.MostrarError("Fecha desde inválida.", "LISTADOS > ARCHIVOS > Etiquetas de góndola", "", Nothing)
+                        .Dispose()
+                        Exit Sub
                     End If
 
                     ' The date is written as a yyyyMMdd HH:mm literal, so the server does not
@@ -151,12 +158,19 @@ Public Class frmListados_archivos_items_venta_etiquetas_producto
 
                     Dim dtFECHA_HASTA As DateTime
 
+                    Dim bFECHA_HASTA_OK As Boolean
                     If .txtFecha_hasta.Text.Substring(11, 3) <> "  :" Then
-                        DateTime.TryParse(.txtFecha_hasta.Text, dtFECHA_HASTA)
+                        bFECHA_HASTA_OK = DateTime.TryParse(.txtFecha_hasta.Text, dtFECHA_HASTA)
                     Else
                         ' With no time typed, the upper bound is 23:59, so the whole day is
                         ' included.
-                        DateTime.TryParse(.txtFecha_hasta.Text.Substring(0, 10) & " 23:59", dtFECHA_HASTA)
+                        bFECHA_HASTA_OK = DateTime.TryParse(.txtFecha_hasta.Text.Substring(0, 10) & " 23:59", dtFECHA_HASTA)
+                    End If
+
+                    If Not bFECHA_HASTA_OK Then
+                        oMessageBox.MostrarError("Fecha hasta inválida.", "LISTADOS > ARCHIVOS > Etiquetas de góndola", "", Nothing)
+                        .Dispose()
+                        Exit Sub
                     End If
                     sWHERE &= " AND TABLA_ITEMS_VENTA_PRECIOS.FECHA <= '" & Format(dtFECHA_HASTA, "yyyyMMdd HH:mm") & "'"
 
@@ -433,6 +447,8 @@ Public Class frmListados_archivos_items_venta_etiquetas_producto
         frmReportesViewer.ShowDialog()
         ' The viewer form is disposed after the modal dialog closes.
         frmReportesViewer.Dispose()
+        oReporte.Close()
+        oReporte.Dispose()
 
     End Sub
 
