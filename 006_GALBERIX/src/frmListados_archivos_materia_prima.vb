@@ -94,6 +94,8 @@ Public Class frmListados_archivos_materia_prima
         frmReportesViewer.ShowDialog()
         ' The default instance is disposed, so the next use creates a fresh viewer form.
         frmReportesViewer.Dispose()
+        oReporte.Close()
+        oReporte.Dispose()
 
         Cursor = Cursors.Default
     End Sub
@@ -122,9 +124,10 @@ Public Class frmListados_archivos_materia_prima
             Cursor = Cursors.WaitCursor
 
             Dim oExcel As New Microsoft.Office.Interop.Excel.Application
-            Dim oBooKs As Microsoft.Office.Interop.Excel.Workbook
+            Dim oBooKs As Microsoft.Office.Interop.Excel.Workbook = Nothing
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             oBooKs = oExcel.Workbooks.Add
 
             ' Suppresses Excel's own overwrite prompt on SaveAs. The save dialog already asked the
@@ -146,7 +149,7 @@ Public Class frmListados_archivos_materia_prima
             Dim y As Integer = 9
             With dtRegistros
                 With oSheet.Range(oSheet.Cells(y, 1), oSheet.Cells(y, .Columns.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -178,6 +181,11 @@ Public Class frmListados_archivos_materia_prima
 
                 oSheet.Range(oSheet.Cells(y, 1), oSheet.Cells(y + .Rows.Count + 1, oSheet.Columns.Count)).Columns.AutoFit()
             End With
+            Catch
+                If oBooKs IsNot Nothing Then oBooKs.Close(False)
+                oExcel.Quit()
+                Throw
+            End Try
             Cursor = Cursors.Default
 
             ' If the save fails, the message is shown but Excel is still closed. The file is
