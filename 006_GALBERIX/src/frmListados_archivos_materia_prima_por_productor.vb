@@ -140,6 +140,7 @@ Public Class frmListados_archivos_materia_prima_por_productor
         Me.Close()
     End Sub
     Private Sub ImpresoraToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImpresoraToolStripButton.Click
+        If oSeguridad.IMPRIMIR(USUARIO, "GESTION", Me.NOMBRE_MENU, Me.NOMBRE_MODULO) = True Then
         Dim crArchivosMateriaPrimaPorProductor As New crListados_archivos_materia_prima_por_productor()
 
         ' Connection and logon go on the report's first data source, and both must be set before
@@ -163,6 +164,8 @@ Public Class frmListados_archivos_materia_prima_por_productor
         ' new default instance on the next call.
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        crArchivosMateriaPrimaPorProductor.Dispose()
+        End If
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -182,9 +185,10 @@ Public Class frmListados_archivos_materia_prima_por_productor
 
                 ' Only suppliers with at least one sale item under the same REGISTRO_CUIT and
                 ' supplier number are listed. If none match, the screen gets an empty table.
-                Dim SQL As String = "SELECT NUMERO, NOMBRE FROM TABLA_PROVEEDORES WHERE EXISTS (SELECT TOP 1 * FROM TABLA_ITEMS_VENTA_PROVEEDORES WHERE REGISTRO_CUIT = TABLA_PROVEEDORES.REGISTRO_CUIT AND NUMERO_PROVEEDOR = TABLA_PROVEEDORES.NUMERO)"
+                Dim SQL As String = "SELECT NUMERO, NOMBRE FROM TABLA_PROVEEDORES WHERE TABLA_PROVEEDORES.REGISTRO_CUIT = @REGISTRO_CUIT AND EXISTS (SELECT TOP 1 * FROM TABLA_ITEMS_VENTA_PROVEEDORES WHERE REGISTRO_CUIT = TABLA_PROVEEDORES.REGISTRO_CUIT AND NUMERO_PROVEEDOR = TABLA_PROVEEDORES.NUMERO)"
 
                 Using da As New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER())
+                    da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     da.Fill(dtProveedores)
                 End Using
 
