@@ -48,7 +48,7 @@ Public Class oExportaDataTableExcel
         Dim oRange As Excel.Range
 
         oRange = oSheet.Range(oSheet.Cells(FilaColumnasNombres, 1), oSheet.Cells(FilaColumnasNombres, dtRegistros.Columns.Count))
-        oRange.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+        oRange.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
         With oRange.Borders(Excel.XlBordersIndex.xlEdgeTop)
             .LineStyle = Excel.XlLineStyle.xlContinuous
@@ -172,7 +172,7 @@ Public Class oExportaDataTableExcel
         Dim oRange As Excel.Range
 
         oRange = oSheet.Range(oSheet.Cells(FilaColumnasNombres, 1), oSheet.Cells(FilaColumnasNombres, dtMaestro.Columns.Count))
-        oRange.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+        oRange.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
         With oRange.Borders(Excel.XlBordersIndex.xlEdgeTop)
             .LineStyle = Excel.XlLineStyle.xlContinuous
@@ -293,7 +293,7 @@ Public Class oExportaDataTableExcel
         Dim oRange As Excel.Range
 
         oRange = oSheet.Range(oSheet.Cells(FilaColumnasNombres, 1), oSheet.Cells(FilaColumnasNombres, dtDetalles.Columns.Count))
-        oRange.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+        oRange.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
         With oRange.Borders(Excel.XlBordersIndex.xlEdgeTop)
             .LineStyle = Excel.XlLineStyle.xlContinuous

@@ -411,7 +411,7 @@ Public Class frmListados_archivos_clientes
         Dim Dir As String = ""
         Dir = "LISTADO DE CLIENTE"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
 
         SaveDlg.FileName = Dir
@@ -444,7 +444,7 @@ Public Class frmListados_archivos_clientes
 
         'ENCABEZADO DE COLUMNAS
         With Hoja.Range(Hoja.Cells(nFilaEncabezadosCampos, 1), Hoja.Cells(nFilaEncabezadosCampos, dtEncabezadoXLSX.Rows.Count))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -497,7 +497,7 @@ Public Class frmListados_archivos_clientes
         Dim Dir As String = ""
         Dir = "LISTADO DE CLIENTES AGRUPADO POR CONDICION EN IVA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
 
         SaveDlg.FileName = Dir
@@ -540,7 +540,7 @@ Public Class frmListados_archivos_clientes
 
             'ENCABEZADO DE COLUMNAS
             With Hoja.Range(Hoja.Cells(nFilaEncabezadosCampos, 1), Hoja.Cells(nFilaEncabezadosCampos, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -596,7 +596,7 @@ Public Class frmListados_archivos_clientes
         Dim Dir As String = ""
         Dir = "LISTADO DE CLIENTES AGRUPADO POR PROVINCIA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
 
         SaveDlg.FileName = Dir
@@ -639,7 +639,7 @@ Public Class frmListados_archivos_clientes
 
             'ENCABEZADO DE COLUMNAS
             With Hoja.Range(Hoja.Cells(nFilaEncabezadosCampos, 1), Hoja.Cells(nFilaEncabezadosCampos, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -401,7 +401,7 @@ Public Class frmListados_archivos_proveedores
 
         'Seteamos propiedades del control 'SaveFileDialog'
         nombreYrutaArchivo = "LISTADO DE PROVEEDORES"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreYrutaArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -440,7 +440,7 @@ Public Class frmListados_archivos_proveedores
             Dim xlsRa As Microsoft.Office.Interop.Excel.Range
             xlsRa = xlsWS.Range(xlsWS.Cells(ini_enc, 1), xlsWS.Cells(ini_enc, dtEncabezadoXLSX.Rows.Count))
 
-            xlsRa.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            xlsRa.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
             Dim BordeTop As Microsoft.Office.Interop.Excel.Border = xlsRa.Borders(Excel.XlBordersIndex.xlEdgeTop)
             BordeTop.LineStyle = Excel.XlLineStyle.xlContinuous
@@ -498,7 +498,7 @@ Public Class frmListados_archivos_proveedores
 
         'Seteamos propiedades del control 'SaveFileDialog'
         nombreYrutaArchivo = "LISTADO DE PROVEEDORES"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreYrutaArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -548,7 +548,7 @@ Public Class frmListados_archivos_proveedores
                     Dim xlsRa As Microsoft.Office.Interop.Excel.Range
                     xlsRa = xlsWS.Range(xlsWS.Cells(ini_enc, 1), xlsWS.Cells(ini_enc, dtEncabezadoXLSX.Rows.Count))
 
-                    xlsRa.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    xlsRa.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                     Dim BordeTop As Microsoft.Office.Interop.Excel.Border = xlsRa.Borders(Excel.XlBordersIndex.xlEdgeTop)
                     BordeTop.LineStyle = Excel.XlLineStyle.xlContinuous
@@ -611,7 +611,7 @@ Public Class frmListados_archivos_proveedores
 
         'Seteamos propiedades del control 'SaveFileDialog'
         nombreYrutaArchivo = "LISTADO DE PROVEEDORES"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreYrutaArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -661,7 +661,7 @@ Public Class frmListados_archivos_proveedores
                     Dim xlsRa As Microsoft.Office.Interop.Excel.Range
                     xlsRa = xlsWS.Range(xlsWS.Cells(ini_enc, 1), xlsWS.Cells(ini_enc, dtEncabezadoXLSX.Rows.Count))
 
-                    xlsRa.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    xlsRa.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                     Dim BordeTop As Microsoft.Office.Interop.Excel.Border = xlsRa.Borders(Excel.XlBordersIndex.xlEdgeTop)
                     BordeTop.LineStyle = Excel.XlLineStyle.xlContinuous

@@ -198,7 +198,7 @@ Public Class frmListados_ddjj_IVA_F2002_percepciones_sufridas
         ' The default name is built from the year and month of periodo.
         filename = "PERCEPCIONES_IVA_PAGADAS_" & GetAnioPeriodo(periodo) & "-" & GetMesPeriodo(periodo)
 
-        dlg1.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        dlg1.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         dlg1.DefaultExt = "XLSX"
         dlg1.FileName = filename
         dlg1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -243,7 +243,7 @@ Public Class frmListados_ddjj_IVA_F2002_percepciones_sufridas
 
             'PINTAMO LAS COLUMNAS DEL TITULO
             With hoja.Range(hoja.Cells(fila, 1), hoja.Cells(fila, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

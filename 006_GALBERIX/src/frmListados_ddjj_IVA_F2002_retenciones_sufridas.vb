@@ -241,7 +241,7 @@ Public Class frmListados_ddjj_IVA_F2002_retenciones_sufridas
             Next
 
             With ws.Range(ws.Cells(Fila_Inicial, 1), ws.Cells(Fila_Inicial, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -698,7 +698,7 @@ Public Class frmListados_movimien_tostesoreria_cheques_propios
     Dim nombre_archivo As String = ""
     nombre_archivo = "CHEQUES PROPIOS"
 
-    SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+    SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
     SaveDlg.DefaultExt = "XLSX"
     SaveDlg.FileName = nombre_archivo
     SaveDlg.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
@@ -807,7 +807,7 @@ Public Class frmListados_movimien_tostesoreria_cheques_propios
     ' The header border spans as many columns as the query returns, so it grows with the column
     ' list of ASIENTOS_TESORERIA_CHEQUES_PROPIOS.*.
     Dim rg As Microsoft.Office.Interop.Excel.Range = oSheet.Range(oSheet.Cells(fila_inicio, 1), oSheet.Cells(fila_inicio, dtReporte.Columns.Count))
-    rg.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+    rg.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
     With rg.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
       .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
       .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -21,7 +21,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
         Dim filename As String = ""
         filename = "COMPRAS POR CONDICION IVA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = filename
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -94,7 +94,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                 Next
 
                 With _XLWkSht.Range(_XLWkSht.Cells(fila, 1), _XLWkSht.Cells(fila, dtEncabezadoXLSX.Rows.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -212,7 +212,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
         Dim filename As String = ""
         filename = "COMPRAS POR PROVEEDOR"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = filename
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -266,7 +266,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                 Next
 
                 With _XLWkSht.Range(_XLWkSht.Cells(fila, 1), _XLWkSht.Cells(fila, dtEncabezadoXLSX.Rows.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -74,7 +74,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                             .Cells(fila_actual, j + 1) = dtEncabezadoXLSX.Rows(j)("leyenda")
                         Next
                         With .Range(.Cells(fila_actual, 1), .Cells(fila_actual, dtEncabezadoXLSX.Rows.Count))
-                            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -240,7 +240,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                             .Cells(fila_actual, j + 1) = dtEncabezadoXLSX.Rows(j)("leyenda")
                         Next
                         With .Range(.Cells(fila_actual, 1), .Cells(fila_actual, dtEncabezadoXLSX.Rows.Count))
-                            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -26,7 +26,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
         sNombre_Archivo = "COMPRAS POR MES"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sNombre_Archivo
         SaveDlg.InitialDirectory = (System.Environment.GetFolderPath(Environment.SpecialFolder.Personal))
@@ -111,7 +111,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                         Next
 
                         With .Range(.Cells(nColumna_actual, 1), .Cells(nColumna_actual, dtEncabezadoXLSX.Rows.Count))
-                            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -248,7 +248,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
         sNombre_Archivo = "COMPRAS NO AGRUPADO"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sNombre_Archivo
         SaveDlg.InitialDirectory = (System.Environment.GetFolderPath(Environment.SpecialFolder.Personal))
@@ -300,7 +300,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                     Next
 
                     With .Range(.Cells(nColumna_actual, 1), .Cells(nColumna_actual, dtEncabezadoXLSX.Rows.Count))
-                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                         With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

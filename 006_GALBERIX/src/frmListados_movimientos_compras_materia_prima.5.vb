@@ -42,7 +42,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
 
         xNombre_archivo = "TIQUES BASCULA POR PROVEEDOR"
 
-        xSaveFileDialog.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        xSaveFileDialog.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         xSaveFileDialog.DefaultExt = "XLSX"
         xSaveFileDialog.FileName = xNombre_archivo
         xSaveFileDialog.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -120,7 +120,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 ' the table width.
                 With xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla, 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla, xDT.Columns.Count))
 
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -191,7 +191,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
             ' titles, so the total formulas below line up the same way.
             With xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla, 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla, xDT_resumen.Columns.Count))
 
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -27,7 +27,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
 
         nLibro = "TIQUES BASCULA POR CUADRILLERO"
 
-        SaveFileDialog.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveFileDialog.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveFileDialog.DefaultExt = "XLSX"
         SaveFileDialog.FileName = nLibro
         SaveFileDialog.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -107,7 +107,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     ' The header band is as wide as the query's column count, so it can only be
                     ' formatted after Fill.
                     With .Range(.Cells(fila_encabezado, 1), .Cells(fila_encabezado, dtBase.Columns.Count))
-                        .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                         'BORDES
                         With .Borders(Excel.XlBordersIndex.xlEdgeTop)
@@ -214,7 +214,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
 
         nLibro = "TIQUES BASCULA POR CHACRA"
 
-        SaveFileDialog.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveFileDialog.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveFileDialog.DefaultExt = "XLSX"
         SaveFileDialog.FileName = nLibro
         SaveFileDialog.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -281,7 +281,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     End Using
 
                     With .Range(.Cells(fila_encabezado, 1), .Cells(fila_encabezado, dtBase.Columns.Count))
-                        .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                         'BORDES
                         With .Borders(Excel.XlBordersIndex.xlEdgeTop)

@@ -22,7 +22,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
         Dim archivo As String = ""
         archivo = "TIQUES BASCULA POR MES"
 
-        dlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        dlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         dlg.DefaultExt = "XLSX"
 
         dlg.FileName = archivo
@@ -114,7 +114,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
 
                     ' The header borders span exactly the number of columns the query returned.
                     With .Range(.Cells(PosFila, 1), .Cells(PosFila, Dt.Columns.Count))
-                        .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                         With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -208,7 +208,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
         Dim archivo As String = ""
         archivo = "TIQUES BASCULA"
 
-        dlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        dlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         dlg.DefaultExt = "XLSX"
 
         dlg.FileName = archivo
@@ -270,7 +270,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 End Using
 
                 With .Range(.Cells(PosFila, 1), .Cells(PosFila, Dt.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

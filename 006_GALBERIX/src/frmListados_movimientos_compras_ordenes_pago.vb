@@ -470,7 +470,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
 
         archivo = "ORDENES DE PAGO POR PROVEEDOR"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = archivo
 
@@ -529,7 +529,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
 
                     '··· Ponendo una linea simple arriba y abajo
                     Dim Rango As Excel.Range = .Range(.Cells(y, 1), .Cells(y, dtEncabezadoXLSX.Rows.Count))
-                    Rango.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    Rango.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With Rango
 
                         With .Borders(Excel.XlBordersIndex.xlEdgeTop)
@@ -625,7 +625,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
 
         archivo = "ORDENES DE PAGO NO AGRUPADO"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = archivo
 
@@ -668,7 +668,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
 
                 '··· Ponendo una linea simple arriba y abajo
                 Dim Rango As Excel.Range = .Range(.Cells(y, 1), .Cells(y, dtEncabezadoXLSX.Rows.Count))
-                Rango.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                Rango.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With Rango
 
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)

@@ -18,7 +18,7 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
 
         fNomFich = "COMPRAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = fNomFich
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -176,7 +176,7 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
 
         fNomFich = "COMPRAS POR ITEMS DE VENTA POR FAMILIA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = fNomFich
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)

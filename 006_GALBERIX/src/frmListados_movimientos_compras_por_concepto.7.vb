@@ -25,7 +25,7 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
         _archivo = ""
 
         _archivo = "COMPRAS POR ITEMS DE VENTA POR PROVEEDOR"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = _archivo
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -191,7 +191,7 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
         _archivo = ""
 
         _archivo = "COMPRAS POR CONCEPTOS DE GASTO"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = _archivo
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)

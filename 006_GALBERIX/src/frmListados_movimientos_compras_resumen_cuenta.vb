@@ -310,7 +310,7 @@ Public Class frmListados_movimientos_compras_resumen_cuenta
             Next
 
             range = WorkSheet.Range(WorkSheet.Cells(nRenglon, 1), WorkSheet.Cells(nRenglon, dtEncabezadoXLSX.Rows.Count))
-            range.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            range.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             borderThick = range.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
             borderThick.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             borderThick.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

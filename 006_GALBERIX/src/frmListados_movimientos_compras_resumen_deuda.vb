@@ -236,7 +236,7 @@ Public Class frmListados_movimientos_compras_resumen_deuda
         Dim nombreArchivo As String = ""
         nombreArchivo = "RESUMEN DE DEUDA POR PROVEEDOR"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -353,7 +353,7 @@ Public Class frmListados_movimientos_compras_resumen_deuda
                     Next colHeader
 
                     With .Range(.Cells(filaInicio, 1), .Cells(filaInicio, COMPROBANTES.Columns.Count))
-                        .VerticalAlignment = XlTopBottom.xlTop10Top
+                        .VerticalAlignment = XlVAlign.xlVAlignTop
                         With .Borders(XlBordersIndex.xlEdgeTop)
                             .LineStyle = XlLineStyle.xlContinuous
                             .ColorIndex = XlColorIndex.xlColorIndexAutomatic

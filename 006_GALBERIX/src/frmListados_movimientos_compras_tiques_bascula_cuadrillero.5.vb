@@ -61,7 +61,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
 
         sNombreArchivo = "TIQUES BASCULA POR PROVEEDOR"
 
-        sFile.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        sFile.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         sFile.DefaultExt = "XLSX"
         sFile.FileName = sNombreArchivo
         sFile.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -136,7 +136,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                 End Using
 
                 With oSheet.Range(oSheet.Cells(FILA_ENCABEZADO, 1), oSheet.Cells(FILA_ENCABEZADO, dt.Columns.Count))
-                    .VerticalAlignment = XlTopBottom.xlTop10Top
+                    .VerticalAlignment = XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = XlLineStyle.xlContinuous
                         .ColorIndex = XlColorIndex.xlColorIndexAutomatic
@@ -214,7 +214,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
 
         sNombreArchivo = "TIQUES BASCULA POR CUADRILLERO"
 
-        sFile.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        sFile.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         sFile.DefaultExt = "XLSX"
         sFile.FileName = sNombreArchivo
         sFile.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -289,7 +289,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                 End Using
 
                 With oSheet.Range(oSheet.Cells(FILA_ENCABEZADO, 1), oSheet.Cells(FILA_ENCABEZADO, dt.Columns.Count))
-                    .VerticalAlignment = XlTopBottom.xlTop10Top
+                    .VerticalAlignment = XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = XlLineStyle.xlContinuous
                         .ColorIndex = XlColorIndex.xlColorIndexAutomatic

@@ -14,7 +14,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
         Dim Se_pudo_generar As Boolean = True
         Dim file As String = ""
         file = "TIQUES BASCULA POR CHACRA"
-        SFD_excel.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SFD_excel.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SFD_excel.DefaultExt = "XLSX"
         SFD_excel.FileName = file
         SFD_excel.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -79,7 +79,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     ' The header band is as wide as the query's column list, so adding columns to
                     ' SQL widens the sheet.
                     With worksheet.Range(worksheet.Cells(Desde_Grilla, 1), worksheet.Cells(Desde_Grilla, DataAux_es.Columns.Count))
-                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                         With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -149,7 +149,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
         Dim Se_pudo_generar As Boolean = True
         Dim file As String = ""
         file = "TIQUES BASCULA POR MES"
-        SFD_excel.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SFD_excel.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SFD_excel.DefaultExt = "XLSX"
         SFD_excel.FileName = file
         SFD_excel.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -202,7 +202,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                         End Using
                     End Using
                     With worksheet.Range(worksheet.Cells(Desde_Grilla, 1), worksheet.Cells(Desde_Grilla, DataAux_es.Columns.Count))
-                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                         With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

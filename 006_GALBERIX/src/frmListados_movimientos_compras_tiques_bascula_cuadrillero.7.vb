@@ -30,7 +30,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
         End If
 
         RUTA_GUARDAR_EXCEL = "TIQUES BASCULA"
-        ofd.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        ofd.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         ofd.DefaultExt = "XLSX"
         ofd.FileName = RUTA_GUARDAR_EXCEL
         ofd.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -93,7 +93,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
             End Using
             With oSheet
                 With .Range(.Cells(numero_fila_comienzo, 1), .Cells(numero_fila_comienzo, dt.Columns.Count)) 'cabeceras de la tabla
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -247,7 +247,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_para_imputacion
 
         sFile = "TIQUES BASCULA POR PROVEEDOR"
 
-        archivo.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        archivo.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         archivo.DefaultExt = "XLSX"
         archivo.FileName = sFile
         archivo.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -328,7 +328,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_para_imputacion
                         .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop).ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
                         .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom).LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom).ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
-                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     End With
 
                     For x As Integer = 0 To oDT.Columns.Count - 1

@@ -254,7 +254,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_para_liquidacion
         Dim archivo As String = ""
         archivo = "TIQUES BASCULA POR PROVEEDOR"
 
-        dialog.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        dialog.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         dialog.DefaultExt = "XLSX"
         dialog.FileName = archivo
         dialog.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -314,7 +314,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_para_liquidacion
 
             With exSheet.Range(exSheet.Cells(fila, 1), exSheet.Cells(fila, DT.Columns.Count))
 
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 Dim border As Microsoft.Office.Interop.Excel.Border = .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 border.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 border.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -422,7 +422,7 @@ Public Class frmListados_movimientos_conceptos_por_cliente
         ' A fixed name stops the dialog from proposing the last file chosen.
         nombreArchivoXLS = "VENTAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivoXLS
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -470,7 +470,7 @@ Public Class frmListados_movimientos_conceptos_por_cliente
             Next indexCol
 
             With oSheet.Range(oSheet.Cells(Fila, 1), oSheet.Cells(Fila, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 'línea horizontal superior del rango
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)

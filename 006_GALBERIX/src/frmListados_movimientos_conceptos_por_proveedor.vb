@@ -354,7 +354,7 @@ Public Class frmListados_movimientos_conceptos_por_proveedor
                 oSheet1.Cells(i, c + 1) = dtEncabezadoXLSX.Rows(c).Item("leyenda")
             Next c
             With oSheet1.Range(oSheet1.Cells(i, 1), oSheet1.Cells(i, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

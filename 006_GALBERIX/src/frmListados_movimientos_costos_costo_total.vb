@@ -323,7 +323,7 @@ Public Class frmListados_movimientos_costos_costo_total
                 oHoja.Cells(fila, i + 5) = oTABLA_CENTROS_COSTO.SELECT_CODIGO(ds.CENTROS_COSTO(i).REGISTRO) & " - " & oTABLA_CENTROS_COSTO.SELECT_DESCRIPCION(ds.CENTROS_COSTO(i).REGISTRO)
             Next
             With oHoja.Range(oHoja.Cells(fila, 1), oHoja.Cells(fila, 4 + ds.CENTROS_COSTO.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -362,7 +362,7 @@ Public Class frmListados_movimientos_costos_costo_total
             Next
 
             With oHoja.Range(oHoja.Cells(fila + arrCuentas.Count + 1, 1), oHoja.Cells(fila + arrCuentas.Count + 1, 4 + ds.CENTROS_COSTO.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -438,7 +438,7 @@ Public Class frmListados_movimientos_costos_costo_total
                     End If
                 Next
                 With oHoja.Range(oHoja.Cells(fila, 1), oHoja.Cells(fila, 11 + n))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -491,7 +491,7 @@ Public Class frmListados_movimientos_costos_costo_total
                 Next
 
                 With oHoja.Range(oHoja.Cells(fila + arrInforme_detallado.Count + 1, 1), oHoja.Cells(fila + arrInforme_detallado.Count + 1, 11 + n))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -155,7 +155,7 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_practicadas_misiones
         ' A shorter string makes Substring throw.
         mArchivo = "PERCEPCIONES_IIBB_MISIONES_PRACTICADAS_" & PARAMETRO_PERIODO.Substring(3, 4) & "-" & PARAMETRO_PERIODO.Substring(0, 2)
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = mArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -189,7 +189,7 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_practicadas_misiones
                 oSheet.Cells(iRen, i + 1) = dtEncabezadoXLSX.Rows(i).Item("leyenda")
             Next
             Dim mRango As Excel.Range = oSheet.Range(oSheet.Cells.Item(iRen, 1), oSheet.Cells.Item(iRen, dtEncabezadoXLSX.Rows.Count))
-            mRango.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            mRango.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             With mRango.Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -171,7 +171,7 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
                 objHoja.Cells(FilaDatos, fila + 1) = dtEncabezadoXLSX.Rows(fila)("leyenda")
             Next
             With objHoja.Range(objHoja.Cells(FilaDatos, 1), objHoja.Cells(FilaDatos, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

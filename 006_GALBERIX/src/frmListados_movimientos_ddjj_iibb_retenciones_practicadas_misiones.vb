@@ -55,7 +55,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_practicadas_misiones
         ' For example, "03/2024" gives RETENCIONES_IIBB_MISIONES_PRACTICADAS_2024-03. A shorter
         ' period throws ArgumentOutOfRangeException here.
         pArchivo = "RETENCIONES_IIBB_MISIONES_PRACTICADAS_" & PARAMETRO_PERIODO.Substring(3, 4) & "-" & PARAMETRO_PERIODO.Substring(0, 2)
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = pArchivo
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -89,7 +89,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_practicadas_misiones
         Next
 
         With oSheet.Range(oSheet.Cells(row, 1), oSheet.Cells(row, dg.Columns.Count))
-            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -151,7 +151,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             Next
 
             With ws.Range(ws.Cells(FILA_INICIO, 1), ws.Cells(FILA_INICIO, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic 'xlAutomatic

@@ -156,7 +156,7 @@ Public Class frmListados_movimientos_tesoreria_cheques_terceros1
 
         NOMBRE_ARCHIVO = "CHEQUES DE TERCEROS"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = NOMBRE_ARCHIVO
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

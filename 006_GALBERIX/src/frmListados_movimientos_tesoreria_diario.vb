@@ -189,7 +189,7 @@ Public Class frmListados_movimientos_tesoreria_diario
 
         Dim NOMBRE_ARCHIVO As String = ""
         NOMBRE_ARCHIVO = "DIARIO DE TESORERIA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = NOMBRE_ARCHIVO
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -222,7 +222,7 @@ Public Class frmListados_movimientos_tesoreria_diario
 
         Dim NOMBRE_ARCHIVO As String = ""
         NOMBRE_ARCHIVO = "DIARIO DE TESORERIA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = NOMBRE_ARCHIVO
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -255,7 +255,7 @@ Public Class frmListados_movimientos_tesoreria_diario
 
         Dim NOMBRE_ARCHIVO As String = ""
         NOMBRE_ARCHIVO = "DIARIO DE TESORERIA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = NOMBRE_ARCHIVO
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -322,7 +322,7 @@ Public Class frmListados_movimientos_tesoreria_diario
         Next
 
         With ws.Range(ws.Cells(inicio_fila, 1), ws.Cells(inicio_fila, TABLA.Columns.Count))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -421,7 +421,7 @@ Public Class frmListados_movimientos_tesoreria_diario
             Next
 
             With ws.Range(ws.Cells(inicio_fila, 1), ws.Cells(inicio_fila, TABLA.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -522,7 +522,7 @@ Public Class frmListados_movimientos_tesoreria_diario
             Next
 
             With ws.Range(ws.Cells(inicio_fila, 1), ws.Cells(inicio_fila, TABLA.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

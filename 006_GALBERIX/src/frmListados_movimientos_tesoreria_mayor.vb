@@ -406,7 +406,7 @@ Public Class frmListados_movimientos_tesoreria_mayor
                     XcelWorkSheet.Cells(fila_encabezado, c + 1) = dtEncabezadoXLSX.Rows(c).Item("leyenda")
                 Next
                 With XcelWorkSheet.Range(XcelWorkSheet.Cells(fila_encabezado, 1), XcelWorkSheet.Cells(fila_encabezado, dtData.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -307,7 +307,7 @@ Public Class frmListados_movimientos_tesoreria_mayor2
 
         wAux = "MAYOR DE TESORERIA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = wAux
 
@@ -442,7 +442,7 @@ Public Class frmListados_movimientos_tesoreria_mayor2
                 Next
 
                 With oSheet.Range(oSheet.Cells(r, 1), oSheet.Cells(r, dt.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

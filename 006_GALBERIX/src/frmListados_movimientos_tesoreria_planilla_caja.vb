@@ -268,7 +268,7 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
         Next
 
         With EXCEL_WORKSHEET.Range(EXCEL_WORKSHEET.Cells(FILA_EXCEL, 1), EXCEL_WORKSHEET.Cells(FILA_EXCEL, DT_SQL.Columns.Count))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -348,7 +348,7 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
         EXCEL_WORKSHEET.Cells(FILA_EXCEL, 6) = "SALDO FINAL"
 
         With EXCEL_WORKSHEET.Range(EXCEL_WORKSHEET.Cells(FILA_EXCEL, 1), EXCEL_WORKSHEET.Cells(FILA_EXCEL, 6))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -33,7 +33,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         Dim vNombre_Archivo As String = ""
 
         vNombre_Archivo = "FACTURACION POR UNIDAD DE NEGOCIO"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         ' Appended when the user types a name without an extension.
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = vNombre_Archivo
@@ -150,7 +150,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         Dim vNombre_Archivo As String = ""
 
         vNombre_Archivo = "FACTURACION POR CONDICION IVA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = vNombre_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -246,7 +246,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         Dim vNombre_Archivo As String = ""
 
         vNombre_Archivo = "FACTURACION POR CLIENTE"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = vNombre_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -342,7 +342,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         Dim vNombre_Archivo As String = ""
 
         vNombre_Archivo = "FACTURACION POR CONDICION DE VENTA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = vNombre_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

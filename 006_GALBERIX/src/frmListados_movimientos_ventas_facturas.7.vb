@@ -18,7 +18,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         Dim bReturn As Boolean = True
         Dim sDatos_archivo As String = ""
         sDatos_archivo = "FACTURACION POR MES"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sDatos_archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -145,7 +145,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         Dim bReturn As Boolean = True
         Dim sDatos_archivo As String = ""
         sDatos_archivo = "FACTURACION NO AGRUPADO"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sDatos_archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -207,7 +207,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         Dim bReturn As Boolean = True
         Dim sDatos_archivo As String = ""
         sDatos_archivo = "FACTURACION POR VENDEDOR"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sDatos_archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

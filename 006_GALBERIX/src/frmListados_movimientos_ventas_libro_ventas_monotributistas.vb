@@ -229,7 +229,7 @@ Public Class frmListados_movimientos_ventas_libro_ventas_monotributistas
         Dim ArchivoXLSX As String = ""
         ' The suggested name puts the year first, as "LIBRO IVA PERIODO YYYY-MM".
         ArchivoXLSX = "LIBRO IVA PERIODO " & txtPeriodo.Text.Substring(3, 4) & "-" & txtPeriodo.Text.Substring(0, 2)
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = ArchivoXLSX
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -262,7 +262,7 @@ Public Class frmListados_movimientos_ventas_libro_ventas_monotributistas
                 xlsWorksheet.Cells(FilaEnc, ColEnc + 1) = dtEncabezadoXLSX.Rows(ColEnc).Item("leyenda")
             Next
             With xlsWorksheet.Range(xlsWorksheet.Cells(FilaEnc, 1), xlsWorksheet.Cells(FilaEnc, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

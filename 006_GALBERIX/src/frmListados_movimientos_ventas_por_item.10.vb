@@ -27,7 +27,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
 
         nom_arch = "VENTAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nom_arch
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -115,7 +115,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             Next
 
             With Hoja.Range(Hoja.Cells(xx, 1), Hoja.Cells(xx, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 Dim borde_Top As Microsoft.Office.Interop.Excel.Border = .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 borde_Top.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 borde_Top.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -16,7 +16,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         sArchivo = "VENTAS POR ITEMS DE VENTA"
 
         'seteo los filtros del cuadro de dialogo
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -101,7 +101,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             Next
 
             With oSheet.Range(oSheet.Cells(iIndiceFilaInicial, 1), oSheet.Cells(iIndiceFilaInicial, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -20,7 +20,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         Dim nameFile As String = ""
         nameFile = "VENTAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nameFile
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
@@ -110,7 +110,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                     Next
 
                     With .Range(.Cells(y, 1), .Cells(y, dtEncabezadoXLSX.Rows.Count))
-                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                         With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -22,7 +22,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
 
         sArchivo = "VENTAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivo
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -119,7 +119,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 Next
 
                 With excelSheet.Range(excelSheet.Cells(CURRENT_ROW, 1), excelSheet.Cells(CURRENT_ROW, dtEncabezadoXLSX.Rows.Count))  'With 1
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     'Borde superior.
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)  'With 2
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

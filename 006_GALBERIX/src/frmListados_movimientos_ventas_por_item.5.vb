@@ -166,7 +166,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         Dim titulo As String = ""
         titulo = "VENTAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = titulo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
@@ -243,7 +243,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                         Next
 
                         With .Range(.Cells(fila_cabecera, 1), .Cells(fila_cabecera, dtEncabezadoXLSX.Rows.Count))
-                            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -111,7 +111,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                     Next
 
                     With .Range(.Cells(y_Counter, 1), .Cells(y_Counter, dtEncabezadoXLSX.Rows.Count))
-                        .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                         With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -22,7 +22,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         Dim file As String = ""
         file = "VENTAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = file
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -91,7 +91,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                     sheet.Cells(i, j + 1) = dtEncabezadoXLSX.Rows(j)!leyenda
                 Next
                 With sheet.Range(sheet.Cells(i, 1), sheet.Cells(i, dtEncabezadoXLSX.Rows.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

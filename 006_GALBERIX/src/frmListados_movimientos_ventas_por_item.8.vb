@@ -23,7 +23,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
 
         xlML_Exportar = "VENTAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = xlML_Exportar
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -99,7 +99,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                         xlWS.Cells(iXlsFilaTotales, iE + 1) = dtEncabezadoXLSX.Rows(iE).Item("leyenda")
                     Next iE
                     With xlWS.Range(xlWS.Cells(iXlsFilaTotales, 1), xlWS.Cells(iXlsFilaTotales, dtEncabezadoXLSX.Rows.Count))
-                        .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                         With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

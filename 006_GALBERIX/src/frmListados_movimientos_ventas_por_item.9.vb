@@ -27,7 +27,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         '#####################################################################################
         NombreArchivo = "VENTAS POR ITEMS DE VENTA"
         '#####################################################################################
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = NombreArchivo
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -115,7 +115,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 Next
 
                 With Hoja.Range(Hoja.Cells(FilaAux1, 1), Hoja.Cells(FilaAux1, dtEncabezadoXLSX.Rows.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -593,7 +593,7 @@ Public Class frmListados_movimientos_ventas_remitos
                 Next
 
                 With ExcelHoja.Range(ExcelHoja.Cells(fila, 1), ExcelHoja.Cells(fila, dtEncabezadoXLSX.Rows.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -751,7 +751,7 @@ Public Class frmListados_movimientos_ventas_remitos
             Next
 
             With ExcelHoja.Range(ExcelHoja.Cells(fila, 1), ExcelHoja.Cells(fila, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

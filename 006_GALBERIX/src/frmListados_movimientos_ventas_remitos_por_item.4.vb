@@ -110,7 +110,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
                 Next
 
                 Dim Linea As Microsoft.Office.Interop.Excel.Range = ExcHoja.Range(ExcHoja.Cells(fila_data, 1), ExcHoja.Cells(fila_data, info_cod.Columns.Count))
-                Linea.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                Linea.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With Linea.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -289,7 +289,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
                 Next
 
                 Dim Linea As Microsoft.Office.Interop.Excel.Range = ExcHoja.Range(ExcHoja.Cells(fila_data, 1), ExcHoja.Cells(fila_data, info_cod.Columns.Count))
-                Linea.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                Linea.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With Linea.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -115,7 +115,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
                 Next
 
                 With excelWorkSheet.Range(excelWorkSheet.Cells(ina_fila_tabla, 1), excelWorkSheet.Cells(ina_fila_tabla, dt.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -280,7 +280,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
                 Next
 
                 With excelWorkSheet.Range(excelWorkSheet.Cells(ina_fila_tabla, 1), excelWorkSheet.Cells(ina_fila_tabla, dt.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -295,7 +295,7 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
         Dim todo_ok As Boolean = True
         Dim f As String = ""
         f = "RESUMEN DE CUENTA " & txtNombre.Text
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = f
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -334,7 +334,7 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
             Next
 
             With ws.Range(ws.Cells(fila_excel, 1), ws.Cells(fila_excel, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -296,7 +296,7 @@ Public Class frmListados_movimientos_ventas_resumen_deuda
 
         nombre_reporte = "RESUMEN DE DEUDA POR CLIENTE"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombre_reporte
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -363,7 +363,7 @@ Public Class frmListados_movimientos_ventas_resumen_deuda
                     .Cells(fila_actual_excel, columnas + 1) = DT.Columns.Item(columnas).Caption
                 Next
                 With .Range(.Cells(fila_actual_excel, 1), .Cells(fila_actual_excel, DT.Columns.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

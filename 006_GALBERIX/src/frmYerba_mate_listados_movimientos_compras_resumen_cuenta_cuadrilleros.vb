@@ -450,7 +450,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
         Dim blnClose As Boolean = True
         Dim strFileName As String = ""
         strFileName = "RESUMEN DE CUENTA " & txtNombre_cuadrillero.Text
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = strFileName
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -488,7 +488,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
         Next
 
         Dim rng As Microsoft.Office.Interop.Excel.Range = mWorksheet.Range(mWorksheet.Cells(fila, 1), mWorksheet.Cells(fila, dtEncabezadoXLSX.Rows.Count))
-        rng.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+        rng.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
         With rng.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -710,7 +710,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
 
         nombre_archivo = "RESUMEN DE CUENTA " & txtNombre.Text
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombre_archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -753,7 +753,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
 
         rango = oWorkSheet.Range(oWorkSheet.Cells(renglon, 1), oWorkSheet.Cells(renglon, dtEncabezadoXLSX.Rows.Count))
 
-        rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+        rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
         ' Definir el Borde superior.
         With rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)

@@ -551,7 +551,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
         Dim sFileName As String = ""
         sFileName = "PLANILLA DE CAJA"
 
-        sd.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        sd.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         sd.DefaultExt = "XLSX"
         sd.FileName = sFileName
         sd.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -608,7 +608,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
                 oSheet.Cells(iRenglon, Columnas + 1) = dt.Columns(Columnas).ColumnName
             Next
             With oSheet.Range(oSheet.Cells(iRenglon, 1), oSheet.Cells(iRenglon, dt.Columns.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

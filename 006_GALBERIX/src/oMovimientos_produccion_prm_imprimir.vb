@@ -11,7 +11,7 @@ Public Class oMovimientos_produccion_prm_imprimir
     Public Shared Sub EXCEL()
         Dim SF As New SaveFileDialog
         Dim Ok As Boolean = True
-        SF.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SF.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SF.DefaultExt = "XLSX"
         SF.FileName = "PRM"
         SF.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -45,11 +45,6 @@ Public Enum XlVAlign
     xlVAlignTop = -4160
 End Enum
 
-Public Enum XlTopBottom
-    xlTop10Bottom = 0
-    xlTop10Top = 1
-End Enum
-
 Public Enum XlUnderlineStyle
     xlUnderlineStyleDouble = -4119
     xlUnderlineStyleDoubleAccounting = 5

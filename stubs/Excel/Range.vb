@@ -349,7 +349,7 @@ Public Class Range
         End Set
     End Property
 
-    ''' <summary>Arriba, centro o abajo. El programa pasa XlTopBottom.xlTop10Top (1), que aquí vale arriba.</summary>
+    ''' <summary>Arriba, centro o abajo.</summary>
     Public Property VerticalAlignment() As Object
         Get
             Select Case _hoja.Xl.Cell(Fila1, Columna1).Style.Alignment.Vertical
@@ -360,7 +360,7 @@ Public Class Range
         End Get
         Set(value As Object)
             Select Case CInt(value)
-                Case XlVAlign.xlVAlignTop, XlTopBottom.xlTop10Top
+                Case XlVAlign.xlVAlignTop
                     Estilo.Alignment.Vertical = XLAlignmentVerticalValues.Top
                 Case XlVAlign.xlVAlignCenter
                     Estilo.Alignment.Vertical = XLAlignmentVerticalValues.Center
