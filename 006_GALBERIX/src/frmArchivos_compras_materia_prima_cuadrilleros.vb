@@ -126,14 +126,7 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
                     ' Assumes the saved row can be read back; if the query returns no row, Rows(0)
                     ' throws and the grid is not updated even though the dialog saved.
                     Me.dtRERGISTROS.ImportRow(dt.Rows(0))
-                    ' Selects the row that matches both this supplier and this crew number.
-                    For i As Integer = 0 To Me.bsREGISTROS.Count - 1
-                        Dim drv As DataRowView = CType(Me.bsREGISTROS(i), DataRowView)
-                        If CInt(drv("NUMERO_PROVEEDOR")) = numero_proveedor AndAlso CInt(drv("NUMERO_CUADRILLERO")) = numero_cuadrillero Then
-                            Me.bsREGISTROS.Position = i
-                            Exit For
-                        End If
-                    Next
+                    SELECCIONAR_FILA(numero_proveedor, numero_cuadrillero)
                     TOTALIZA()
 
                 End Using
@@ -193,14 +186,7 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
                     oDataAdapter.Fill(dt)
 
                     Me.dtRERGISTROS.ImportRow(dt.Rows(0))
-                    ' Selects the row that matches both this supplier and this crew number.
-                    For i As Integer = 0 To Me.bsREGISTROS.Count - 1
-                        Dim drv As DataRowView = CType(Me.bsREGISTROS(i), DataRowView)
-                        If CInt(drv("NUMERO_PROVEEDOR")) = numero_proveedor AndAlso CInt(drv("NUMERO_CUADRILLERO")) = numero_cuadrillero Then
-                            Me.bsREGISTROS.Position = i
-                            Exit For
-                        End If
-                    Next
+                    SELECCIONAR_FILA(numero_proveedor, numero_cuadrillero)
                     TOTALIZA()
 
                 End Using
@@ -310,6 +296,19 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
 
     Private Sub cmdSalir_Click(sender As Object, e As EventArgs) Handles cmdSalir.Click
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Selects the row that matches both this supplier and this crew number.
+    ''' </summary>
+    Private Sub SELECCIONAR_FILA(ByVal numero_proveedor As Integer, ByVal numero_cuadrillero As Integer)
+        For i As Integer = 0 To Me.bsREGISTROS.Count - 1
+            Dim drv As DataRowView = CType(Me.bsREGISTROS(i), DataRowView)
+            If CInt(drv("NUMERO_PROVEEDOR")) = numero_proveedor AndAlso CInt(drv("NUMERO_CUADRILLERO")) = numero_cuadrillero Then
+                Me.bsREGISTROS.Position = i
+                Exit For
+            End If
+        Next
     End Sub
 
     Private Sub TOTALIZA()
