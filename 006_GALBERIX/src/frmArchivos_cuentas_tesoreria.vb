@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Text.RegularExpressions
 
 Public Class frmArchivos_cuentas_tesoreria
 
@@ -159,7 +158,7 @@ Public Class frmArchivos_cuentas_tesoreria
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
         ' Doubling single quotes keeps the filter expression valid when the text contains an
         ' apostrophe. An empty box gives LIKE '%%', which shows every row.
-        Dim fila As String = "TEXTO_BUSCAR LIKE '%" & Regex.Replace(txtBuscar.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%'"
+        Dim fila As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         bsCuentas.Filter = fila
     End Sub
 
