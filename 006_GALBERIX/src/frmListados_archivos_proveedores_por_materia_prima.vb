@@ -147,6 +147,7 @@ Public Class frmListados_archivos_proveedores_por_materia_prima
     frmReportesViewer.ShowDialog()
     ' Disposing the default instance means the next use of frmReportesViewer builds a new form.
     frmReportesViewer.Dispose()
+    rpt.Dispose()
     Me.Cursor = Windows.Forms.Cursors.Default
   End Sub
 
@@ -166,10 +167,11 @@ Public Class frmListados_archivos_proveedores_por_materia_prima
       ' An item is listed only if at least one supplier row exists with the same REGISTRO_CUIT and
       ' CODIGO. Items with no suppliers are left out, and an item with several suppliers still
       ' appears once.
-      cQue = "SELECT CODIGO, DESCRIPCION, UNIDAD_MEDIDA FROM TABLA_ITEMS_VENTA WHERE EXISTS (SELECT TOP 1 * FROM TABLA_ITEMS_VENTA_PROVEEDORES WHERE REGISTRO_CUIT = TABLA_ITEMS_VENTA.REGISTRO_CUIT AND CODIGO = TABLA_ITEMS_VENTA.CODIGO)"
+      cQue = "SELECT CODIGO, DESCRIPCION, UNIDAD_MEDIDA FROM TABLA_ITEMS_VENTA WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = @REGISTRO_CUIT AND EXISTS (SELECT TOP 1 * FROM TABLA_ITEMS_VENTA_PROVEEDORES WHERE REGISTRO_CUIT = TABLA_ITEMS_VENTA.REGISTRO_CUIT AND CODIGO = TABLA_ITEMS_VENTA.CODIGO)"
       ' Given a connection string, the adapter opens and closes its own connection. If no items
       ' match, the table is empty and the screen still opens.
       Using da As New SqlDataAdapter(cQue, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
         da.Fill(dt)
       End Using
       With frmListados_archivos_proveedores_por_materia_prima_pantalla
