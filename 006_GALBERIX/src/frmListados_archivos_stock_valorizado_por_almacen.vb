@@ -145,12 +145,16 @@ Public Class frmListados_archivos_stock_valorizado_por_almacen
     frmReportesViewerConResumen.Text = Me.Text
     frmReportesViewerConResumen.ShowDialog()
     frmReportesViewerConResumen.Dispose()
+    oReporte.Close()
+    oReporte.Dispose()
+    oReporteResumido.Close()
+    oReporteResumido.Dispose()
     Me.Cursor = Cursors.Default
   End Sub
   ''' <summary>
-  ''' Builds both tables the reports read. For every item-warehouse row of the current REGISTRO_CUIT
+  ''' Builds both tables the reports read. For every item row of the chosen warehouse of the current REGISTRO_CUIT
   ''' it runs three queries (opening stock, period totals, period movements), so N rows cost 3N
-  ''' round trips. Callers must have validated the date and price-list text first, because the Parse
+  ''' round trips. Callers must have validated the date, price-list and warehouse text first, because the Parse
   ''' calls here do not handle bad input.
   ''' </summary>
   Private Function GetDataSet() As DataSetListados_movimientos_stock_valorizado
@@ -180,8 +184,10 @@ Public Class frmListados_archivos_stock_valorizado_por_almacen
       TABLA_ALMACENES.REGISTRO_CUIT = TABLA_ITEMS_VENTA_ALMACENES.REGISTRO_CUIT AND 
       TABLA_ALMACENES.NUMERO = TABLA_ITEMS_VENTA_ALMACENES.NUMERO_ALMACEN  
       WHERE 
-      TABLA_ITEMS_VENTA_ALMACENES.REGISTRO_CUIT = @REGISTRO_CUIT", mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+      TABLA_ITEMS_VENTA_ALMACENES.REGISTRO_CUIT = @REGISTRO_CUIT AND
+      TABLA_ITEMS_VENTA_ALMACENES.NUMERO_ALMACEN = @NUMERO_ALMACEN", mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
       da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+      da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", Int16.Parse(Me.txtNumero_almacen.Text))
       da.Fill(ITEMS)
     End Using
 
@@ -202,6 +208,7 @@ Public Class frmListados_archivos_stock_valorizado_por_almacen
             REGISTRO_CUIT = @REGISTRO_CUIT AND 
             CODIGO = @CODIGO AND 
             TIPO_ITEM_STOCK = @TIPO_ITEM_STOCK AND
+            NUMERO_ALMACEN = @NUMERO_ALMACEN AND
             FECHA < @FECHA_DESDE
             "
       Using da As New SqlClient.SqlDataAdapter(SELECT_STOCK_INICIAL, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -209,6 +216,7 @@ Public Class frmListados_archivos_stock_valorizado_por_almacen
         da.SelectCommand.Parameters.AddWithValue("@CODIGO", row("CODIGO").ToString)
         da.SelectCommand.Parameters.AddWithValue("@TIPO_ITEM_STOCK", row("TIPO_ITEM_STOCK").ToString)
         da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Date.Parse(Me.txtFecha_desde.Text))
+        da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", CShort(row("NUMERO_ALMACEN")))
         da.Fill(STOCK_INICIAL)
       End Using
       ' The period runs from FECHA_DESDE to FECHA_HASTA, with both ends included. Both bounds are
@@ -223,7 +231,8 @@ Public Class frmListados_archivos_stock_valorizado_por_almacen
             CODIGO = @CODIGO AND 
             TIPO_ITEM_STOCK = @TIPO_ITEM_STOCK AND
             FECHA >= @FECHA_DESDE AND  
-            FECHA <= @FECHA_HASTA
+            FECHA <= @FECHA_HASTA AND
+            NUMERO_ALMACEN = @NUMERO_ALMACEN
             "
       Using da As New SqlClient.SqlDataAdapter(SELECT_ENTRADAS_Y_SALIDAS, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
         da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
@@ -231,6 +240,7 @@ Public Class frmListados_archivos_stock_valorizado_por_almacen
         da.SelectCommand.Parameters.AddWithValue("@TIPO_ITEM_STOCK", row("TIPO_ITEM_STOCK").ToString)
         da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Date.Parse(Me.txtFecha_desde.Text))
         da.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Date.Parse(Me.txtFecha_hasta.Text))
+        da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", CShort(row("NUMERO_ALMACEN")))
         da.Fill(ENTRADAS_Y_SALIDAS)
       End Using
       Dim ROW_NEW As DataSetListados_movimientos_stock_valorizado.STOCK_ITEMSRow = ds.STOCK_ITEMS.NewSTOCK_ITEMSRow
@@ -254,7 +264,7 @@ Public Class frmListados_archivos_stock_valorizado_por_almacen
 
       ' Movements of all items pile up in one table, which feeds the subreport. F_ALTA orders
       ' movements that share the same FECHA.
-      Dim SELECT_ASIENTOS_DEL_PERIODO As String = "SELECT * FROM (" & SELECT_ASIENTOS & ") AS STOCK_ACUMULADO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO AND TIPO_ITEM_STOCK = @TIPO_ITEM_STOCK AND FECHA >= @FECHA_DESDE AND FECHA <= @FECHA_HASTA ORDER BY FECHA, F_ALTA"
+      Dim SELECT_ASIENTOS_DEL_PERIODO As String = "SELECT * FROM (" & SELECT_ASIENTOS & ") AS STOCK_ACUMULADO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO AND TIPO_ITEM_STOCK = @TIPO_ITEM_STOCK AND NUMERO_ALMACEN = @NUMERO_ALMACEN AND FECHA >= @FECHA_DESDE AND FECHA <= @FECHA_HASTA ORDER BY FECHA, F_ALTA"
 
       Using da As New SqlClient.SqlDataAdapter(SELECT_ASIENTOS_DEL_PERIODO, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
         da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
@@ -262,6 +272,7 @@ Public Class frmListados_archivos_stock_valorizado_por_almacen
         da.SelectCommand.Parameters.AddWithValue("@TIPO_ITEM_STOCK", row("TIPO_ITEM_STOCK").ToString)
         da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Date.Parse(Me.txtFecha_desde.Text))
         da.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Date.Parse(Me.txtFecha_hasta.Text))
+        da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", CShort(row("NUMERO_ALMACEN")))
         ' Fill appends rows on each pass; it does not replace the earlier ones.
         da.Fill(ds.ASIENTOS_STOCK_ITEMS)
       End Using
