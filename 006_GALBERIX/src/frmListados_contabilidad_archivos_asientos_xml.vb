@@ -286,6 +286,8 @@ Public Class frmListados_contabilidad_archivos_asientos_xml
             ' The viewer is disposed as soon as its dialog closes.
             .Dispose()
         End With
+        oRpt.Close()
+        oRpt.Dispose()
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -343,7 +345,7 @@ Public Class frmListados_contabilidad_archivos_asientos_xml
             oMessageBox.MostrarError("No existen asientos para grabar.", "LISTADOS > CONTABILIDAD > GENERAR ARCHIVOS DE ASIENTOS XML", "", Nothing)
             Exit Sub
         End If
-        Dim oDialogo As New FolderBrowserDialog
+        Using oDialogo As New FolderBrowserDialog
         ' The dialog result is not read. Only an empty SelectedPath is taken as a cancel, and in
         ' that case no file is written, although the results stay in the list.
         oDialogo.ShowDialog()
@@ -384,6 +386,7 @@ Public Class frmListados_contabilidad_archivos_asientos_xml
         Else
             oMessageBox.MostrarInformacion("Los archivos ha sido genrados.", "LISTADOS > CONTABILIDAD > GENERAR ASIENTOS XML")
         End If
+        End Using
     End Sub
 
 End Class
