@@ -191,6 +191,8 @@ Public Class frmListados_ddjj_IVA_F2002_retenciones_sufridas
         ' Disposing the default instance makes the next use of frmReportesViewer create a fresh
         ' form.
         frmReportesViewer.Dispose()
+        oListadosCrystal.Close()
+        oListadosCrystal.Dispose()
 
     End Sub
 
@@ -221,6 +223,7 @@ Public Class frmListados_ddjj_IVA_F2002_retenciones_sufridas
             app.DisplayAlerts = False
             Dim ws As Microsoft.Office.Interop.Excel.Worksheet = wb.Sheets(1)
 
+            Try
             ws.Cells(1, 1) = oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT)
             ws.Cells(2, 1) = oTABLA_CUITS.SELECT_CALLE(mDB.REGISTRO_CUIT) & " - " & oTABLA_CUITS.SELECT_LOCALIDAD(mDB.REGISTRO_CUIT) & " - " & oTIPOS_PROVINCIA.SELECT_NOMBRE(oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(mDB.REGISTRO_CUIT))
             ' The leading apostrophe makes Excel store the cell as text.
@@ -325,8 +328,11 @@ Public Class frmListados_ddjj_IVA_F2002_retenciones_sufridas
 
             End Try
 
-            wb.Close()
-            app.Quit()
+            Finally
+                Me.Cursor = Cursors.Default
+                wb.Close()
+                app.Quit()
+            End Try
             app = Nothing
 
             If lc_informo_resultado Then
@@ -334,7 +340,7 @@ Public Class frmListados_ddjj_IVA_F2002_retenciones_sufridas
                 System.Diagnostics.Process.Start(lc_filename)
             End If
 
-            Me.ProcesandoToolStripStatusLabel.Text = "Procesando..."
+            Me.ProcesandoToolStripStatusLabel.Text = ""
 
         End If
 
@@ -380,6 +386,7 @@ Public Class frmListados_ddjj_IVA_F2002_retenciones_sufridas
                 oDDJJF2002.EXPORTAR_RETENCIONES_SUFRIDAS_TXT(dtDATAGRID, Me.SaveDlg.FileName)
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("Error al grabar el archivo.", "LISTADOS > MOVIMIENTOS > Retenciones sufridas iva", ex, Nothing)
+                Exit Sub
             End Try
 
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
