@@ -53,12 +53,15 @@ Public Class frmListados_ddjj_f2002_calculos
         End If
 
         ' Imprimir en pantalla
-        frmReportesViewer.crv.ReportSource = oDDJJF2002.CREATE_REPORT_2002_PDF(PERIODO)
+        Dim rptVista As ReportDocument = oDDJJF2002.CREATE_REPORT_2002_PDF(PERIODO)
+        frmReportesViewer.crv.ReportSource = rptVista
 
 
         frmReportesViewer.Text = Me.Text
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        rptVista.Close()
+        rptVista.Dispose()
 
 
     End Sub
@@ -213,6 +216,8 @@ Public Class frmListados_ddjj_f2002_calculos
              "EnviarEnFormatoPDF en Listados_movimientos_ventas_libro_iva.", ex, "")
             error_exportar = False
         End Try
+        rptDoc.Close()
+        rptDoc.Dispose()
 
         Me.ProcesandoToolStripStatusLabel.Text = ""
         Me.StatusStrip1.Refresh()
@@ -265,9 +270,9 @@ Public Class frmListados_ddjj_f2002_calculos
         ' The calculation runs on a pool thread so the form keeps painting. Progress reports go
         ' through the Progress instance created with the form.
         Await Task.Run(Sub()
-                           Me.PBToolStripProgressBar1.Visible = True
+                           Me.Invoke(New MethodInvoker(Sub() Me.PBToolStripProgressBar1.Visible = True))
                            oDDJJF2002.CALCULOS_F2002(PERIODO, progreso, cancelarTokenSource.Token)
-                           Me.PBToolStripProgressBar1.Visible = False
+                           Me.Invoke(New MethodInvoker(Sub() Me.PBToolStripProgressBar1.Visible = False))
                        End Sub)
 
 
