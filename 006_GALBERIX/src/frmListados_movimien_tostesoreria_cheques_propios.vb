@@ -492,9 +492,16 @@ Public Class frmListados_movimien_tostesoreria_cheques_propios
       End If
     End If
 
-    ' Reloading resets the list from the current filters, with every account checked again, before
-    ' the checked rows are read below.
+    ' Reloading resets the list from the current filters before the checked rows are read below.
+    ' Accounts the user had unchecked stay unchecked after the reload.
+    Dim cuentas_sin_marcar As New System.Collections.Generic.List(Of String)
+    For Each item As ListViewItem In lv.Items
+      If Not item.Checked Then cuentas_sin_marcar.Add(item.SubItems(1).Text)
+    Next
     CargarListView()
+    For Each item As ListViewItem In lv.Items
+      If cuentas_sin_marcar.Contains(item.SubItems(1).Text) Then item.Checked = False
+    Next
 
     Dim dsreporte As New DataSetListados_movimientos_tesoreria_cheques_propios
     Dim registros As New DataTable
@@ -715,6 +722,7 @@ Public Class frmListados_movimien_tostesoreria_cheques_propios
     Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
 
     oXL = New Microsoft.Office.Interop.Excel.Application
+    Try
     oWB = oXL.Workbooks.Add
     ' With alerts off, SaveAs replaces an existing file of the same name without asking.
     oXL.DisplayAlerts = False
@@ -856,9 +864,12 @@ Public Class frmListados_movimien_tostesoreria_cheques_propios
 
     ' The workbook is closed and Excel is told to quit whether or not the save succeeded.
     oWB.Close()
+    Finally
+    Me.Cursor = Cursors.Default
     oXL.Quit()
 
     oXL = Nothing
+    End Try
 
     ' Opens the saved file with the program the system associates with it.
     If ok Then Call Diagnostics.Process.Start(nombre_archivo)
