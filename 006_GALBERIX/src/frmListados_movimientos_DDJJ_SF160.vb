@@ -17,9 +17,8 @@ Public Class frmListados_movimientos_DDJJ_SF160
 
         If PeriodoOk(txtPeriodo.Text) = False Then MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error) : txtPeriodo.Focus() : Exit Sub
 
-        ' This check runs before the node is known, so a missing green-leaf code blocks canchada,
-        ' payments and even the root node, not just the green-leaf report.
-        If oTABLA_CUITS.SELECT_CODIGO_ITEM_HOJA_VERDE(mDB.REGISTRO_CUIT) = "" Then
+        ' This check applies only to the green-leaf report node; other nodes do not need the code.
+        If e.Node.Name = "NodoCompraHojaVerde" AndAlso oTABLA_CUITS.SELECT_CODIGO_ITEM_HOJA_VERDE(mDB.REGISTRO_CUIT) = "" Then
 
             oMessageBox.MostrarError("No ha establecido el código que corresponde al item hoja verde.", "LISTADOS > MOVIMIENTOS > DDJJ SF 160 - COMPRA DE HOJA VERDE", "", Nothing)
             Exit Sub
