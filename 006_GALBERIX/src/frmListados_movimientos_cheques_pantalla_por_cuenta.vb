@@ -8,12 +8,6 @@ Public Class frmListados_movimientos_cheques_pantalla_por_cuenta
     Private bs2 As New BindingSource
 
     Private Sub frmListados_movimien_tostesoreria_cheques_propios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim bs As New BindingSource
-        bs.DataSource = PARAMETRO_CUENTAS
-        bs.Sort = "CODIGO"
-        dg1.AutoGenerateColumns = False
-        dg1.DataSource = bs
-
         bs2.DataSource = PARAMETRO_REGISTROS
         bs2.Sort = "FECHA_EMISION, REGISTRO"
         dg2.AutoGenerateColumns = False
@@ -21,6 +15,11 @@ Public Class frmListados_movimientos_cheques_pantalla_por_cuenta
         ' Until an account row is entered, this filter shows no cheques.
         bs2.Filter = "CODIGO_CUENTA = 0"
         Me.RegistrosToolStripStatusLabel.Text = "REGISTROS:  " & dg2.Rows.Count
+        Dim bs As New BindingSource
+        bs.DataSource = PARAMETRO_CUENTAS
+        bs.Sort = "CODIGO"
+        dg1.AutoGenerateColumns = False
+        dg1.DataSource = bs
     End Sub
     Private Sub dg1_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg1.RowEnter
         If dg1.RowCount = 0 Then
@@ -34,8 +33,8 @@ Public Class frmListados_movimientos_cheques_pantalla_por_cuenta
         TOTALIZA(dg1.Rows(e.RowIndex).Cells("dgc1Codigo").Value.ToString)
     End Sub
     Private Sub TOTALIZA(ByVal codigo As String)
-        ' With no current account row, the total and count keep their previous text.
-        If Me.dg1.CurrentRow Is Nothing Then Exit Sub
+        ' With no current account row and no account code, the total and count keep their previous text.
+        If Me.dg1.CurrentRow Is Nothing AndAlso codigo = "" Then Exit Sub
         Dim total As Decimal = 0
         For Each dRow As DataRow In PARAMETRO_REGISTROS.Rows
             ' Sums every row of PARAMETRO_REGISTROS for the account, not just the filtered grid
@@ -45,6 +44,6 @@ Public Class frmListados_movimientos_cheques_pantalla_por_cuenta
             End If
         Next
         Me.txtImporte_total.Text = Format(total, "#,###,##0.00")
-        RegistrosToolStripStatusLabel.Text = dg2.Rows.Count.ToString
+        RegistrosToolStripStatusLabel.Text = "REGISTROS:  " & dg2.Rows.Count
     End Sub
 End Class
