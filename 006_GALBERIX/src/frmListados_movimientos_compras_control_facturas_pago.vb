@@ -284,6 +284,8 @@ Public Class frmListados_movimientos_compras_control_facturas_pago
         frmReportesViewer.ShowDialog()
 
         frmReportesViewer.Dispose()
+        oReporte1.Close()
+        oReporte1.Dispose()
     End Sub
 #End Region
 
