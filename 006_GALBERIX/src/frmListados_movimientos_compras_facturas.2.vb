@@ -252,6 +252,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
         End If
 
         Cursor = Cursors.WaitCursor
+        Try
 
         ' The detailed and the summary report are both bound to the same REGISTROS_FACTURAS table,
         ' so they always cover the same invoices.
@@ -305,7 +306,11 @@ Partial Public Class frmListados_movimientos_compras_facturas
         frmReportesViewerConResumen.Text = Me.Text
         frmReportesViewerConResumen.ShowDialog()
 
-        ' The cursor is restored only after the modal viewer has been closed.
-        Cursor = Cursors.Default
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            ' The cursor is restored once the modal viewer has been closed or printing has failed.
+            Cursor = Cursors.Default
+        End Try
     End Sub
 End Class
