@@ -26,6 +26,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
         End If
 
         Cursor = Cursors.WaitCursor
+        Try
 
         Dim r As New crListados_movimientos_compras_facturas_por_condicion_iva_detallado
         Dim r_resumen As New crListados_movimientos_compras_facturas_por_condicion_iva_resumido
@@ -45,7 +46,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                 ' SQL_WHERE is appended after " AND " on every pass, so it must already hold a
                 ' complete SQL condition when printing starts.
                 Dim SQL As String = "SELECT REGISTRO_CUIT, REGISTRO" _
-                    & " FROM " & CONSULTA_SQL() & " AS COMPRAS_FACTURAS" _
+                    & " FROM (" & CONSULTA_SQL() & ") AS COMPRAS_FACTURAS" _
                     & " WHERE COMPRAS_FACTURAS.CONDICION_IVA = @CONDICION_IVA" _
                     & " AND " & SQL_WHERE
 
@@ -57,8 +58,6 @@ Partial Public Class frmListados_movimientos_compras_facturas
             Next
 
         End Using
-
-        Try
 
             r.DataSourceConnections.Item(0).SetConnection(SERVIDOR_SET_CONECTION_CRYSTAL, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
             r.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
@@ -114,6 +113,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
         End If
 
         Cursor = Cursors.WaitCursor
+        Try
 
         Dim r As New crListados_movimientos_compras_facturas_por_almacen_detallado
         Dim r_resumen As New crListados_movimientos_compras_facturas_por_almacen_resumido
@@ -168,6 +168,10 @@ Partial Public Class frmListados_movimientos_compras_facturas
         frmReportesViewerConResumen.ShowDialog()
         frmReportesViewerConResumen.Dispose()
 
+        Catch ex As System.Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
         Cursor = Cursors.Default
 
     End Sub
@@ -183,6 +187,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
         End If
 
         Cursor = Cursors.WaitCursor
+        Try
 
         Dim r As New crListados_movimientos_compras_facturas_por_condicion_venta_detallado
         Dim r_resumen As New crListados_movimientos_compras_facturas_por_condicion_venta_resumido
@@ -196,7 +201,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
             For Each i As ListViewItem In Me.lvCondicion_venta.CheckedItems
 
                 Dim SQL As String = "SELECT REGISTRO_CUIT, REGISTRO" _
-                    & " FROM " & CONSULTA_SQL() & " AS COMPRAS_FACTURAS" _
+                    & " FROM (" & CONSULTA_SQL() & ") AS COMPRAS_FACTURAS" _
                     & " WHERE COMPRAS_FACTURAS.CONDICION_VENTA = @CONDICION_VENTA" _
                     & " AND " & SQL_WHERE
 
@@ -208,8 +213,6 @@ Partial Public Class frmListados_movimientos_compras_facturas
             Next
 
         End Using
-
-        Try
 
             r.DataSourceConnections.Item(0).SetConnection(SERVIDOR_SET_CONECTION_CRYSTAL, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
             r.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
@@ -258,6 +261,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
         End If
 
         Cursor = Cursors.WaitCursor
+        Try
 
         Dim r As New crListados_movimientos_compras_facturas_por_mes_detallado
         Dim r_resumen As New crListados_movimientos_compras_facturas_por_mes_resumido
@@ -314,6 +318,10 @@ Partial Public Class frmListados_movimientos_compras_facturas
         frmReportesViewerConResumen.Text = Me.Text
         frmReportesViewerConResumen.ShowDialog()
 
+        Catch ex As System.Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
         Cursor = Cursors.Default
 
     End Sub
@@ -353,7 +361,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
     End Sub
     Private Sub SeleccionarTodoToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SeleccionarTodoToolStripButton.Click
 
-        ' Tab order is 1 suppliers, 2 IVA condition, 3 sale condition, 4 month; the export button
+        ' Tab order is 1 suppliers, 2 IVA condition, 3 sale condition, 4 month, 5 warehouse; the export button
         ' uses the same indexes.
         Dim pagina As Integer = Me.tc.SelectedIndex
 
@@ -380,6 +388,12 @@ Partial Public Class frmListados_movimientos_compras_facturas
             Case 4
 
                 For Each i As ListViewItem In Me.lvPorMes.Items
+                    i.Checked = True
+                Next
+
+            Case 5
+
+                For Each i As ListViewItem In Me.lvPorAlmacen.Items
                     i.Checked = True
                 Next
 
@@ -413,6 +427,12 @@ Partial Public Class frmListados_movimientos_compras_facturas
             Case 4
 
                 For Each i As ListViewItem In Me.lvPorMes.Items
+                    i.Checked = False
+                Next
+
+            Case 5
+
+                For Each i As ListViewItem In Me.lvPorAlmacen.Items
                     i.Checked = False
                 Next
 
