@@ -167,7 +167,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
         dRow = dtEncabezadoXLSX.NewRow()
         dRow("campo") = "IMPORTE_PERCEPCION_NACIONAL"
-        dRow("leyenda") = "PERCEPCION IIBB"
+        dRow("leyenda") = "PERCEPCION NACIONAL"
         dRow("alineado") = "DERECHA"
         dRow("totaliza") = True
         dRow("formato") = "###,###,##0.00"
