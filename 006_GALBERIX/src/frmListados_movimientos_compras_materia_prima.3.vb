@@ -72,11 +72,11 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
         lvMeses.Items.Clear()
         ' Builds an "MM/YYYY" label: STR and LTRIM turn March into "3", and RIGHT('00' + ..., 2)
         ' pads it to "03", so March 2024 becomes "03/2024". The same expression is repeated in
-        ' GROUP BY and ORDER BY, so all three must change together.
+        ' GROUP BY, so both must change together.
         Dim SQL As String = "SELECT RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA))) AS MES " &
                             "FROM (" & SQL_TIQUES_BASCULA() & ") AS TIQUES_BASCULA " &
                             "GROUP BY RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA))) " &
-                            "ORDER BY RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA)))"
+                            "ORDER BY MIN(TIQUES_BASCULA.FECHA)"
         Using DA = New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim DT = New DataTable
             DA.Fill(DT)
@@ -215,29 +215,47 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 frmReportesViewerConResumen.crv2.ReportSource = CrearReportePorProveedorResumido()
                 frmReportesViewerConResumen.Text = Text
                 frmReportesViewerConResumen.ShowDialog()
+                frmReportesViewerConResumen.crv1.ReportSource.Close()
+                frmReportesViewerConResumen.crv1.ReportSource.Dispose()
+                frmReportesViewerConResumen.crv2.ReportSource.Close()
+                frmReportesViewerConResumen.crv2.ReportSource.Dispose()
                 frmReportesViewerConResumen.Dispose()
             Case 1
                 frmReportesViewerConResumen.crv1.ReportSource = CrearReportePorCuadrilleroDetallado()
                 frmReportesViewerConResumen.crv2.ReportSource = CrearReportePorCuadrilleroResumido()
                 frmReportesViewerConResumen.Text = Text
                 frmReportesViewerConResumen.ShowDialog()
+                frmReportesViewerConResumen.crv1.ReportSource.Close()
+                frmReportesViewerConResumen.crv1.ReportSource.Dispose()
+                frmReportesViewerConResumen.crv2.ReportSource.Close()
+                frmReportesViewerConResumen.crv2.ReportSource.Dispose()
                 frmReportesViewerConResumen.Dispose()
             Case 2
                 frmReportesViewerConResumen.crv1.ReportSource = CrearReportePorChacraDetallado()
                 frmReportesViewerConResumen.crv2.ReportSource = CrearReportePorChacraResumido()
                 frmReportesViewerConResumen.Text = Text
                 frmReportesViewerConResumen.ShowDialog()
+                frmReportesViewerConResumen.crv1.ReportSource.Close()
+                frmReportesViewerConResumen.crv1.ReportSource.Dispose()
+                frmReportesViewerConResumen.crv2.ReportSource.Close()
+                frmReportesViewerConResumen.crv2.ReportSource.Dispose()
                 frmReportesViewerConResumen.Dispose()
             Case 3
                 frmReportesViewerConResumen.crv1.ReportSource = CrearReportePorMesDetallado()
                 frmReportesViewerConResumen.crv2.ReportSource = CrearReportePorMesResumido()
                 frmReportesViewerConResumen.Text = Text
                 frmReportesViewerConResumen.ShowDialog()
+                frmReportesViewerConResumen.crv1.ReportSource.Close()
+                frmReportesViewerConResumen.crv1.ReportSource.Dispose()
+                frmReportesViewerConResumen.crv2.ReportSource.Close()
+                frmReportesViewerConResumen.crv2.ReportSource.Dispose()
                 frmReportesViewerConResumen.Dispose()
             Case 4
                 frmReportesViewer.crv.ReportSource = CrearReporteNoAgrupado()
                 frmReportesViewer.Text = Text
                 frmReportesViewer.ShowDialog()
+                frmReportesViewer.crv.ReportSource.Close()
+                frmReportesViewer.crv.ReportSource.Dispose()
                 frmReportesViewer.Dispose()
         End Select
     End Sub
