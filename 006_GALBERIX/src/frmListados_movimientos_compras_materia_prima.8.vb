@@ -35,7 +35,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
         ' zero-padded string, so comparing it as text orders the same as comparing dates.
         ' SQL_PARAMETROS_BUSCAR follows a trailing AND, so it must hold a condition before this
         ' runs.
-        Return oTIQUES_BASCULA.SQL & " WHERE TIQUES_BASCULA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND TIQUES_BASCULA.ANULADO = 0 AND TIQUES_BASCULA.CODIGO_MATERIA_PRIMA = '" & Replace(txtCodigo_materia_prima.Text, "'", "''") & "' AND TIQUES_BASCULA.FECHA >= ' " & Format(Date.Parse(txtFecha_desde.Text), "yyyyMMdd") & "' AND TIQUES_BASCULA.FECHA <= ' " & Format(Date.Parse(txtFecha_hasta.Text), "yyyyMMdd") & "' AND " & SQL_PARAMETROS_BUSCAR
+        Return oTIQUES_BASCULA.SQL & " WHERE TIQUES_BASCULA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND TIQUES_BASCULA.ANULADO = 0 AND TIQUES_BASCULA.CODIGO_MATERIA_PRIMA = '" & Replace(txtCodigo_materia_prima.Text, "'", "''") & "' AND TIQUES_BASCULA.FECHA >= '" & Format(Date.Parse(txtFecha_desde.Text), "yyyyMMdd") & "' AND TIQUES_BASCULA.FECHA <= '" & Format(Date.Parse(txtFecha_hasta.Text), "yyyyMMdd") & "' AND " & SQL_PARAMETROS_BUSCAR
 
     End Function
 
