@@ -265,6 +265,11 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
             .Dispose()
         End With
 
+        oRptDetallado.Close()
+        oRptDetallado.Dispose()
+        oRptResumido.Close()
+        oRptResumido.Dispose()
+
         ' The cursor is already default at this point. This second reset leaves it default after
         ' the viewer closes as well.
         Me.Cursor = Cursors.Default
@@ -327,6 +332,11 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
             .Dispose()
         End With
 
+        oRptDetallado.Close()
+        oRptDetallado.Dispose()
+        oRptResumido.Close()
+        oRptResumido.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -386,6 +396,11 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
             .ShowDialog()
             .Dispose()
         End With
+
+        oRptDetallado.Close()
+        oRptDetallado.Dispose()
+        oRptResumido.Close()
+        oRptResumido.Dispose()
 
         Me.Cursor = Cursors.Default
 
