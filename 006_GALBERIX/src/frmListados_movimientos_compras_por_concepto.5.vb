@@ -129,7 +129,7 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
           COMPRAS_FACTURAS.ANULADO = 0 AND
           CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) >= '" & Format(DateTime.Parse(txtFecha_desde.Text), "yyyyMMdd") & "' AND 
           CAST(COMPRAS_FACTURAS.FECHA_CONTABLE AS DATE) <= '" & Format(DateTime.Parse(txtFecha_hasta.Text), "yyyyMMdd") & "' AND " &
-          SQL_WHERE_COMPRAS_FACTURAS & " AND " & SQL_WHERE_ITEMS_VENTA
+          SQL_WHERE_COMPRAS_FACTURAS
 
     End Function
 
