@@ -140,10 +140,12 @@ Public Class frmListados_movimientos_compras_por_concepto_no_agrupado_pantalla
             Else
                 dg2.AutoGenerateColumns = False
                 dg2.DataSource = Nothing
+                Me.RegistrosToolStripStatusLabel2.Text = "0 registros"
             End If
         Else
             dg2.AutoGenerateColumns = False
             dg2.DataSource = Nothing
+            Me.RegistrosToolStripStatusLabel2.Text = "0 registros"
         End If
     End Sub
 
