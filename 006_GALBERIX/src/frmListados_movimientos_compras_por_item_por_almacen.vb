@@ -12,6 +12,7 @@ Public Class frmListados_movimientos_compras_por_item_por_almacen
     Public PARAMETRO_CONSULTA_SQL As String
 
     Private ds As New DataSetListados_movimientos_compras_facturas_por_item
+    Private mNumeroAlmacen As Object
 
     Public Sub New()
 
@@ -131,12 +132,13 @@ Public Class frmListados_movimientos_compras_por_item_por_almacen
                 DESCRIPCION_ITEM"
                 Using myDataAdapter As SqlDataAdapter = New SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER())
                     myDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
+                    mNumeroAlmacen = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value
                     myDataAdapter.SelectCommand.Parameters.AddWithValue("@TIPO_CONCEPTO", mTiposGeneral.TiposConceptoCompraENUM.COMPRA)
                     Dim dt As New DataTable
                     myDataAdapter.Fill(dt)
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt
                     dg3.DataSource = Nothing
+                    dg2.DataSource = dt
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
@@ -169,9 +171,9 @@ Public Class frmListados_movimientos_compras_por_item_por_almacen
                 NUMERO2"
                 Using myDataAdapter As SqlDataAdapter = New SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER())
                     myDataAdapter.SelectCommand.Parameters.AddWithValue("@TIPO_CONCEPTO", mTiposGeneral.TiposConceptoCompraENUM.COMPRA)
-                    ' The warehouse is read from the row currently selected in dg1, because dg2
+                    ' The warehouse is the one kept when dg1 entered its row, because dg2
                     ' only holds items for that row.
-                    myDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", dg1.CurrentRow.Cells("dgc1Numero").Value)
+                    myDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", mNumeroAlmacen)
                     myDataAdapter.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                     myDataAdapter.Fill(dt)
                 End Using
