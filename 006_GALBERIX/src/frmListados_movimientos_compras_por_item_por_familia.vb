@@ -12,6 +12,8 @@ Public Class frmListados_movimientos_compras_por_item_por_familia
     Public PARAMETRO_SQL_SUBCONSULTA As String
     ''DATA SET PARA GENERAR LOS DATOS
     Dim ds As New DataSetListados_movimientos_compras_facturas_por_item
+    ''CODIGO DE LA FAMILIA ELEGIDA EN EL GRID SUPERIOR
+    Private codigo_familia_actual As String
 
     Public Sub New()
 
@@ -101,6 +103,7 @@ Public Class frmListados_movimientos_compras_por_item_por_familia
 
                 ''OBTENGO EL CODIGO DE FAMILIA
                 Dim _REGISTRO As String = dg1.Rows(e.RowIndex).Cells("dgc1Codigo_familia").Value.ToString
+                Me.codigo_familia_actual = _REGISTRO
                 ''GENERO LA CONSULTA
                 Dim sql_concepto As String = "SELECT CODIGO, DESCRIPCION_ITEM AS DESCRIPCION, UNIDAD_MEDIDA_ITEMS AS UNIDAD_MEDIDA, ISNULL(SUM(CANTIDAD), 0) AS SUM_CANTIDAD, " & _
                   "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA), 0) AS SUM_IMPORTE_TOTAL " & _
@@ -113,8 +116,8 @@ Public Class frmListados_movimientos_compras_por_item_por_familia
                     da_concepto.Fill(dt_concepto)
                     ''CARGO EN EL GRID
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt_concepto
                     dg3.DataSource = Nothing
+                    dg2.DataSource = dt_concepto
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
@@ -134,8 +137,8 @@ Public Class frmListados_movimientos_compras_por_item_por_familia
 
     Private Sub dg2_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dg2.RowEnter
         ' RowEnter can fire while dg2 is binding, before dg1 has a current row. The family code is
-        ' taken from that row.
-        If Me.dg1.CurrentRow Is Nothing Then Exit Sub
+        ' taken from the family row last entered in dg1.
+        If Me.codigo_familia_actual Is Nothing Then Exit Sub
         ''SI ESTOY PARADO EN UN ITEM LLENADOS EL GRID INFERIOR
         If dg2.Rows.Count > 0 Then
             Dim dt_item As New DataTable
@@ -147,7 +150,7 @@ Public Class frmListados_movimientos_compras_por_item_por_familia
 
             ''EJECUTO LA CONSULTA
             Using da_item As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(sql_item, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                da_item.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", Me.dg1.CurrentRow.Cells.Item("dgc1Codigo_familia").Value.ToString)
+                da_item.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", Me.codigo_familia_actual)
                 da_item.SelectCommand.Parameters.AddWithValue("@CODIGO", _codigo_item)
                 da_item.Fill(dt_item)
             End Using
