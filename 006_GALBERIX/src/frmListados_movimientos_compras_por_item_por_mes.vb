@@ -11,6 +11,7 @@ Public Class frmListados_movimientos_compras_por_item_por_mes
     Public PARAMETRO_CONSULTA_SQL As String
 
     Private ds As DataSetListados_movimientos_compras_facturas_por_item = New DataSetListados_movimientos_compras_facturas_por_item
+    Private mes_seleccionado As String = ""
 
     Public Sub New()
         InitializeComponent()
@@ -114,12 +115,13 @@ Public Class frmListados_movimientos_compras_por_item_por_mes
                 Using da As SqlDataAdapter = New SqlDataAdapter(SQL, mDB.CADENA_CONEXION_SQLSERVER())
                     ' RowEnter fires before CurrentRow moves, so the month is read from
                     ' e.RowIndex, not from CurrentRow.
-                    da.SelectCommand.Parameters.AddWithValue("@MES", dg1.Rows(e.RowIndex).Cells("dgc1Mes").Value.ToString)
+                    mes_seleccionado = dg1.Rows(e.RowIndex).Cells("dgc1Mes").Value.ToString
+                    da.SelectCommand.Parameters.AddWithValue("@MES", mes_seleccionado)
                     Dim dt As DataTable = New DataTable
                     da.Fill(dt)
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt
                     dg3.DataSource = Nothing
+                    dg2.DataSource = dt
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
@@ -153,9 +155,9 @@ Public Class frmListados_movimientos_compras_por_item_por_mes
                                 "               NUMERO2"
 
             Using da As SqlDataAdapter = New SqlDataAdapter(SQL, mDB.CADENA_CONEXION_SQLSERVER())
-                ' Here dg1.CurrentRow is the month already entered, while dg2's new row is only
-                ' known through e.RowIndex.
-                da.SelectCommand.Parameters.AddWithValue("@MES", dg1.CurrentRow.Cells("dgc1Mes").Value.ToString)
+                ' The month is the one last entered in dg1, since dg1.CurrentRow may not have moved
+                ' yet, while dg2's new row is only known through e.RowIndex.
+                da.SelectCommand.Parameters.AddWithValue("@MES", mes_seleccionado)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                 da.Fill(dt)
             End Using
