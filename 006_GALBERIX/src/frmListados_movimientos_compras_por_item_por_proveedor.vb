@@ -10,6 +10,7 @@ Public Class frmListados_movimientos_compras_por_item_por_proveedor
     Public PARAMETRO_CONSULTA_SQL As String
 
     Private ds As New DataSetListados_movimientos_compras_facturas_por_item()
+    Private numero_proveedor_actual As String
 
     Public Sub New()
 
@@ -131,14 +132,15 @@ Public Class frmListados_movimientos_compras_por_item_por_proveedor
                         "DESCRIPCION_ITEM"
 
                 Using ssql_adapter As New SqlClient.SqlDataAdapter(ssql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                    ssql_adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", dg1.Rows(e.RowIndex).Cells("dgc1Numero_proveedor").Value.ToString)
+                    numero_proveedor_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero_proveedor").Value.ToString
+                    ssql_adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", numero_proveedor_actual)
                     Dim dt As New DataTable
                     ssql_adapter.Fill(dt)
 
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt
-
                     dg3.DataSource = Nothing
+
+                    dg2.DataSource = dt
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
@@ -174,7 +176,7 @@ Public Class frmListados_movimientos_compras_por_item_por_proveedor
                 "NUMERO2"
 
             Using sql_adapter As New SqlClient.SqlDataAdapter(ssql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                sql_adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", dg1.CurrentRow.Cells("dgc1Numero_proveedor").Value.ToString)
+                sql_adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", numero_proveedor_actual)
                 sql_adapter.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                 sql_adapter.Fill(dt)
             End Using
