@@ -194,6 +194,10 @@ Public Class frmListados_movimientos_compras_remitos_sin_facturar
         ' Disposing the viewer afterwards makes My.Forms give a fresh one next time.
         My.Forms.frmReportesViewerConResumen.ShowDialog()
         My.Forms.frmReportesViewerConResumen.Dispose()
+        rptListadoDetallado.Close()
+        rptListadoDetallado.Dispose()
+        rptListadoResumido.Close()
+        rptListadoResumido.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
