@@ -158,7 +158,7 @@ Public Class frmListados_movimientos_compras_resumen_deuda_pantalla_por_proveedo
                       "ORDENES_PAGO.* " & _
                       "FROM (" & oListados_movimientos_compras_resumen_deuda.CONSULTA_ORDENES_PAGO(PARAMETRO_FECHA_DESDE, PARAMETRO_FECHA_HASTA) & ") AS ORDENES_PAGO " & _
                       "WHERE " & _
-                      "ORDENES_PAGO.NUMERO_PROVEEDOR = " & iPROVEEDOR & " " & _
+                      "ISNULL(ORDENES_PAGO.NUMERO_PROVEEDOR, 0) = " & iPROVEEDOR & " " & _
                       "ORDER BY " & _
                       "ORDENES_PAGO.FECHA, " & _
                       "ORDENES_PAGO.REGISTRO"
@@ -175,7 +175,7 @@ Public Class frmListados_movimientos_compras_resumen_deuda_pantalla_por_proveedo
                     oRow.NUMERO1 = oRowOP.Item("NUMERO1")
                     oRow.NUMERO2 = oRowOP.Item("NUMERO2")
                     oRow.DESCRIPCION = oRowOP.Item("DESCRIPCION").ToString
-                    oRow.NUMERO_PROVEEDOR = oRowOP.Item("NUMERO_PROVEEDOR")
+                    If Not IsDBNull(oRowOP.Item("NUMERO_PROVEEDOR")) Then oRow.NUMERO_PROVEEDOR = oRowOP.Item("NUMERO_PROVEEDOR")
                     oRow.NOMBRE = oRowOP.Item("NOMBRE").ToString
                     oRow.DESCRIPCION_TIPO_DOCUMENTO = oTIPOS_DOCUMENTO.SELECT_DESCRIPCION(oRowOP.Item("TIPO_DOCUMENTO"))
                     oRow.NUMERO_DOCUMENTO = oRowOP.Item("NUMERO_DOCUMENTO").ToString
