@@ -118,6 +118,8 @@ Public Class frmListados_movimientos_compras_tiques_bascula_chacras
                 dg2.AutoGenerateColumns = False
                 dg2.DataSource = Nothing
 
+                RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
+
                 Exit Sub
 
             End If
@@ -128,6 +130,8 @@ Public Class frmListados_movimientos_compras_tiques_bascula_chacras
             dg2.DataSource = Nothing
 
         End If
+
+        RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
 
     End Sub
 
