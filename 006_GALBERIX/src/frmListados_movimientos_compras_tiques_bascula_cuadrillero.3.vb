@@ -54,6 +54,14 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
 
     End Sub
 
+    Private Sub CerrarReporte(ByVal Reporte As Object)
+        Dim oRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Reporte, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If oRpt IsNot Nothing Then
+            oRpt.Close()
+            oRpt.Dispose()
+        End If
+    End Sub
+
     Private Sub tc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tc.SelectedIndexChanged
         Me.PoblarListViews()
     End Sub
@@ -182,7 +190,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
         Dim SQL As String = "SELECT RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA))) AS MES " _
                             & "FROM (" & Me.SQL_TIQUES_BASCULA() & ") AS TIQUES_BASCULA " _
                             & "GROUP BY RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA))) " _
-                            & "ORDER BY RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA)))"
+                            & "ORDER BY MIN(TIQUES_BASCULA.FECHA)"
 
         Using da As New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
@@ -401,6 +409,8 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     .Text = Me.Text
 
                     .ShowDialog()
+                    Me.CerrarReporte(.crv1.ReportSource)
+                    Me.CerrarReporte(.crv2.ReportSource)
                     .Dispose()
 
                 End With
@@ -414,6 +424,8 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     .Text = Me.Text
 
                     .ShowDialog()
+                    Me.CerrarReporte(.crv1.ReportSource)
+                    Me.CerrarReporte(.crv2.ReportSource)
                     .Dispose()
 
                 End With
@@ -427,6 +439,8 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     .Text = Me.Text
 
                     .ShowDialog()
+                    Me.CerrarReporte(.crv1.ReportSource)
+                    Me.CerrarReporte(.crv2.ReportSource)
                     .Dispose()
 
                 End With
@@ -440,6 +454,8 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     .Text = Me.Text
 
                     .ShowDialog()
+                    Me.CerrarReporte(.crv1.ReportSource)
+                    Me.CerrarReporte(.crv2.ReportSource)
                     .Dispose()
 
                 End With
@@ -453,6 +469,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     .Text = Me.Text
 
                     .ShowDialog()
+                    Me.CerrarReporte(.crv.ReportSource)
                     .Dispose()
 
                 End With
