@@ -106,5 +106,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero_por_chac
             dg2.AutoGenerateColumns = False
             dg2.DataSource = Nothing
         End If
+
+        RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
     End Sub
 End Class
