@@ -120,16 +120,19 @@ Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero_por_mate
 
                     dg2.AutoGenerateColumns = False
                     dg2.DataSource = bs
+                    RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
 
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
                 dg2.DataSource = Nothing
+                RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
                 Exit Sub
             End If
         Else
             dg2.AutoGenerateColumns = False
             dg2.DataSource = Nothing
+            RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
         End If
 
     End Sub
