@@ -105,5 +105,6 @@ Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero_por_prov
             dg2.AutoGenerateColumns = False
             dg2.DataSource = Nothing
         End If
+        RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
     End Sub
 End Class
