@@ -89,10 +89,12 @@ Public Class frmListados_movimientos_compras_tiques_bascula_materia_prima
                     BS.Sort = "FECHA, NUMERO_BASCULA, NUMERO_TIQUE"
                     dg2.AutoGenerateColumns = False
                     dg2.DataSource = BS
+                    RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
                 dg2.DataSource = Nothing
+                RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
                 Exit Sub
             End If
         Else
