@@ -80,10 +80,12 @@ Public Class frmListados_movimientos_compras_tiques_bascula_numero_bascula
 
                     dg2.AutoGenerateColumns = False
                     dg2.DataSource = bs
+                    RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
                 dg2.DataSource = Nothing
+                RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
                 Exit Sub
             End If
 
