@@ -91,6 +91,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_proveedores
             Me.dg2.AutoGenerateColumns = False
             Me.dg2.DataSource = Nothing
         End If
+        RegistrosToolStripStatusLabel.Text = "REGISTROS: " & Me.dg2.Rows.Count
     End Sub
 
 End Class
