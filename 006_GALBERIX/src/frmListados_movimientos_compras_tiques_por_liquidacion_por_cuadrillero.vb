@@ -278,14 +278,14 @@ Public Class frmListados_movimientos_compras_tiques_por_liquidacion_por_cuadrill
         If txtCodigo_materia_prima.Text = "" Then
             If desactivar_messagebox = False Then
                 MessageBox.Show("Código de materia prima inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Return False
             End If
+            Return False
         End If
         If oTABLA_ITEMS_VENTA.EXISTE(txtCodigo_materia_prima.Text) = False Then
             If desactivar_messagebox = False Then
                 MessageBox.Show("Código de materia inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Return False
             End If
+            Return False
         End If
         Dim fecha_desde As DateTime
         If DateTime.TryParse(Me.txtFecha_desde.Text, fecha_desde) = False Then
