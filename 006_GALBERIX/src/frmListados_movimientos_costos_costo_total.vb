@@ -357,8 +357,8 @@ Public Class frmListados_movimientos_costos_costo_total
             oHoja.Range(oHoja.Cells(fila + arrCuentas.Count + 1, 3), oHoja.Cells(fila + arrCuentas.Count + 1, 4 + ds.CENTROS_COSTO.Count)).NumberFormat = "#,###,###,##0.00"
 
             '# Formateo columnas detalladas
-            For j As Integer = 1 To ds.CENTROS_COSTO.Count - 1
-                oHoja.Range(oHoja.Cells(fila + 1, j + 2), oHoja.Cells(fila + ds.INFORME_DETALLADO.Rows.Count, j + 2)).NumberFormat = "#,###,###,##0.00"
+            For j As Integer = 1 To ds.CENTROS_COSTO.Count + 2
+                oHoja.Range(oHoja.Cells(fila + 1, j + 2), oHoja.Cells(fila + arrCuentas.Count, j + 2)).NumberFormat = "#,###,###,##0.00"
             Next
 
             With oHoja.Range(oHoja.Cells(fila + arrCuentas.Count + 1, 1), oHoja.Cells(fila + arrCuentas.Count + 1, 4 + ds.CENTROS_COSTO.Count))
@@ -687,6 +687,7 @@ Public Class frmListados_movimientos_costos_costo_total
     End Sub
 
     Private Sub txtTipo_costo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtTipo_costo.SelectedIndexChanged
+        PoblarArbolCentrosCostos()
         PantallaToolStripButton.Enabled = False
         ExcelToolStripButton.Enabled = False
     End Sub

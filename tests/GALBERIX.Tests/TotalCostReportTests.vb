@@ -1,5 +1,6 @@
 ' Tests of Listados > Movimientos > Costos > Costo total (ClassProcesoCostos, as its screen runs it) against the SQL
-' Server stand-in (127.0.0.1:1433): the local charges counted on a parent account.
+' Server stand-in (127.0.0.1:1433): the local charges counted on a parent account,
+' and the centres that the screen lists for the chosen cost type.
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT
 Imports Xunit
@@ -83,6 +84,27 @@ Public Class TotalCostReportTests
         Dim detalle = ds.INFORME_DETALLADO.Single()
         Assert.Equal("FLETE", detalle.DESCRIPCION_CONCEPTO)
         Assert.Equal(80D, detalle.IMPORTE)
+    End Sub
+
+    ''' <summary>
+    ''' A centre of each cost type: the screen opens on operation costs and lists that type's centre; choosing production
+    ''' costs lists the other one alone, the centres the calculation then filters by.
+    ''' </summary>
+    <Fact>
+    Public Sub Al_cambiar_el_tipo_de_costo_la_lista_muestra_los_centros_de_ese_tipo()
+        EnTransaccion(Function(trs) oTABLA_CENTROS_COSTO.INSERT(trs, "01", "PLANTA", Integer.MinValue, True, mTiposGeneral.TiposCentroCostoENUM.Parcial))
+        EnTransaccion(Function(trs) oTABLA_CENTROS_COSTO.INSERT(trs, "02", "FABRICA", Integer.MinValue, True, CType(2, mTiposGeneral.TiposCentroCostoENUM)))
+
+        ZenlaNix.oConfiguracionPATHs.Init()
+        ZenlaNix.oConfiguracionPATHs.PATH_ACTUAL = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), base)).FullName
+        ZenlaNix.oConfiguracionLocal.Init()
+        ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI = True
+        Using pantalla As New GALBERIX.frmListados_movimientos_costos_costo_total
+            pantalla.Show()
+            Assert.Equal("PLANTA", pantalla.lvFiltroCentrosCosto.Items.Cast(Of ListViewItem).Single().SubItems(2).Text)
+            pantalla.txtTipo_costo.SelectedIndex = 2
+            Assert.Equal("FABRICA", pantalla.lvFiltroCentrosCosto.Items.Cast(Of ListViewItem).Single().SubItems(2).Text)
+        End Using
     End Sub
 
 End Class
