@@ -316,8 +316,9 @@ Public Class frmListados_movimientos_estadisticas_compras_gastos
     End Sub
 
     Private Sub ExcelToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton.Click
-        dtSQL.Columns.Remove(dtSQL.Columns(dtSQL.Columns.Count - 1))
-        oExportaDataTableExcel.Exportar(dtSQL, txtTitulo.Text, True, "INFORME DE VENTAS COMPARATIVO", "DESDE: " & txtPeriodo_desde.Text & " - HASTA: " & txtPeriodo_hasta.Text, False, "")
+        Dim dtExportar As DataTable = dtSQL.Copy
+        dtExportar.Columns.Remove(dtExportar.Columns(dtExportar.Columns.Count - 1))
+        oExportaDataTableExcel.Exportar(dtExportar, txtTitulo.Text, True, "INFORME DE VENTAS COMPARATIVO", "DESDE: " & txtPeriodo_desde.Text & " - HASTA: " & txtPeriodo_hasta.Text, False, "")
     End Sub
 
     Private Sub txtNumero_proveedor_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNumero_proveedor.GotFocus
