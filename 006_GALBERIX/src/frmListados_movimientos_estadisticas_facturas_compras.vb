@@ -157,7 +157,7 @@ Public Class frmListados_movimientos_estadisticas_facturas_compras
 
                     dtSQL.Columns.Add("SORT", GetType(String))
                     For I As Integer = 0 To dtSQL.Rows.Count - 2
-                        dtSQL.Rows(I)("SORT") = dtSQL.Rows(I)("CODIGO")
+                        dtSQL.Rows(I)("SORT") = I.ToString("D10")
                     Next
                     dtSQL.Rows(dtSQL.Rows.Count - 1)("SORT") = "ZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZ"
                     oGrilla = Me.dgFamilia
@@ -488,13 +488,13 @@ Public Class frmListados_movimientos_estadisticas_facturas_compras
     End Sub
 
     Private Sub ExcelToolStripButton_Click(sender As Object, e As EventArgs) Handles ExcelToolStripButton.Click
-        ' SORT exists only for the grid. It is removed from the bound table before export, which
-        ' also drops it from the grid. The name check keeps a second export from removing a month
-        ' column. dtSQL is always set here, since the button starts disabled.
-        If dtSQL.Columns(dtSQL.Columns.Count - 1).ColumnName = "SORT" Then
-            dtSQL.Columns.Remove(dtSQL.Columns(dtSQL.Columns.Count - 1))
+        ' SORT exists only for the grid. It is removed from a copy of the bound table, so the grid
+        ' keeps it. dtSQL is always set here, since the button starts disabled.
+        Dim dtExportar As DataTable = dtSQL.Copy
+        If dtExportar.Columns(dtExportar.Columns.Count - 1).ColumnName = "SORT" Then
+            dtExportar.Columns.Remove(dtExportar.Columns(dtExportar.Columns.Count - 1))
         End If
-        oExportaDataTableExcel.Exportar(dtSQL, txtTitulo.Text, True, "INFORME DE VENTAS COMPARATIVO", "DESDE: " & Me.txtPeriodo_desde.Text & " - HASTA: " & Me.txtPeriodo_hasta.Text, False, "")
+        oExportaDataTableExcel.Exportar(dtExportar, txtTitulo.Text, True, "INFORME DE VENTAS COMPARATIVO", "DESDE: " & Me.txtPeriodo_desde.Text & " - HASTA: " & Me.txtPeriodo_hasta.Text, False, "")
     End Sub
 
 
