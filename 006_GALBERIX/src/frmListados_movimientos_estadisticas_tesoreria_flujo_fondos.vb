@@ -118,14 +118,14 @@ Public Class frmListados_movimientos_estadisticas_tesoreria_flujo_fondos
 
                         Next
 
-                        ' SORT is a string column, so codes are compared character by character.
-                        dtSQL.Columns.Add("SORT", GetType(String))
+                        ' SORT is a numeric column, so codes are compared by value.
+                        dtSQL.Columns.Add("SORT", GetType(Decimal))
                         For I As Integer = 0 To dtSQL.Rows.Count - 2
                             dtSQL.Rows(I).Item("SORT") = dtSQL.Rows(I).Item("CODIGO")
                         Next
                         ' This value sorts after any code, which keeps the totals row at the
                         ' bottom of the grid.
-                        dtSQL.Rows(dtSQL.Rows.Count - 1).Item("SORT") = "ZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZ"
+                        dtSQL.Rows(dtSQL.Rows.Count - 1).Item("SORT") = Decimal.MaxValue
                         dg = dgCodigoCuentaTesoreria
 
                     Case Else
@@ -235,11 +235,12 @@ Public Class frmListados_movimientos_estadisticas_tesoreria_flujo_fondos
     Private Sub ExcelToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton.Click
 
         'ELIMINO LA ULTIMA COLUMNA PORQUE ES UN DATA HELPER PARA EL SORT
-        If dtSQL.Columns(dtSQL.Columns.Count - 1).ColumnName = "SORT" Then
-            dtSQL.Columns.Remove(dtSQL.Columns(dtSQL.Columns.Count - 1))
+        Dim dtExportar As DataTable = dtSQL.Copy
+        If dtExportar.Columns(dtExportar.Columns.Count - 1).ColumnName = "SORT" Then
+            dtExportar.Columns.Remove(dtExportar.Columns(dtExportar.Columns.Count - 1))
         End If
 
-        oExportaDataTableExcel.Exportar(dtSQL, txtTitulo.Text, True, "INFORME DE INGRESOS POR VENTAS COMPARATIVO", "DESDE: " & txtPeriodo_desde.Text & " - HASTA: " & txtPeriodo_hasta.Text, False, "")
+        oExportaDataTableExcel.Exportar(dtExportar, txtTitulo.Text, True, "INFORME DE INGRESOS POR VENTAS COMPARATIVO", "DESDE: " & txtPeriodo_desde.Text & " - HASTA: " & txtPeriodo_hasta.Text, False, "")
 
     End Sub
     Private Sub cmdBuscarCuentaTesoreria_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscarCuentaTesoreria.Click
