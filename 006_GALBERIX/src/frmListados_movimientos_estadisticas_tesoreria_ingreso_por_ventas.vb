@@ -173,11 +173,11 @@ Public Class frmListados_movimientos_estadisticas_tesoreria_ingreso_por_ventas
                                 dtSQL.Rows(dtSQL.Rows.Count - 1)(C) = TOTAL_COLUMNA
                             Next
                         Next
-                        dtSQL.Columns.Add("SORT", GetType(String))
+                        dtSQL.Columns.Add("SORT", GetType(Int32))
                         For R As System.Int32 = 0 To dtSQL.Rows.Count - 2
                             dtSQL.Rows(R)("SORT") = dtSQL.Rows(R)("CODIGO")
                         Next
-                        dtSQL.Rows(dtSQL.Rows.Count - 1)("SORT") = "ZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZ"
+                        dtSQL.Rows(dtSQL.Rows.Count - 1)("SORT") = Int32.MaxValue
                         dg = dgCodigoCuentaTesoreria
 
                     Case "TabPagePuntoVenta"
@@ -670,11 +670,12 @@ Public Class frmListados_movimientos_estadisticas_tesoreria_ingreso_por_ventas
 
     Private Sub ExcelToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles ExcelToolStripButton.Click
 
-        ' Removing SORT leaves only the report columns for the export. It stays removed, so a
-        ' second export skips this step. Rows go out in DataTable order, with TOTAL last. The
-        ' button is enabled only at the end of a run, so dtSQL holds a result here.
-        If dtSQL.Columns.Contains("SORT") Then dtSQL.Columns.Remove("SORT")
-        oExportaDataTableExcel.Exportar(dtSQL, txtTitulo.Text, True, "INFORME DE INGRESOS POR VENTAS COMPARATIVO", "DESDE: " + txtPeriodo_desde.Text + " - HASTA: " + txtPeriodo_hasta.Text, False, "")
+        ' Removing SORT from a copy leaves only the report columns for the export, while dtSQL,
+        ' still the grid's data source, keeps it. Rows go out in DataTable order, with TOTAL last.
+        ' The button is enabled only at the end of a run, so dtSQL holds a result here.
+        Dim dtExportar As DataTable = dtSQL.Copy()
+        If dtExportar.Columns.Contains("SORT") Then dtExportar.Columns.Remove("SORT")
+        oExportaDataTableExcel.Exportar(dtExportar, txtTitulo.Text, True, "INFORME DE INGRESOS POR VENTAS COMPARATIVO", "DESDE: " + txtPeriodo_desde.Text + " - HASTA: " + txtPeriodo_hasta.Text, False, "")
 
     End Sub
 
