@@ -24,7 +24,7 @@ Public Class frmListados_movimientos_estadisticas_ventas
 
     ''' <summary>
     ''' The last result, shared by the grid binding and the Excel export. It is replaced on every
-    ''' run that reaches a query, and the export removes its SORT column.
+    ''' run that reaches a query, and the export leaves out its SORT column.
     ''' </summary>
     Private dtSQL As DataTable
 
@@ -260,9 +260,8 @@ Public Class frmListados_movimientos_estadisticas_ventas
 
                     dtSQL.Columns.Add("SORT", GetType(String))
                     For i As Integer = 0 To dtSQL.Rows.Count - 2
-                        ' Family codes are copied into a text column, so they sort as text: "10"
-                        ' comes before "9".
-                        dtSQL.Rows(i).Item("SORT") = dtSQL.Rows(i).Item("CODIGO")
+                        ' The row's position keeps the query's numeric ORDER BY CODIGO.
+                        dtSQL.Rows(i).Item("SORT") = i.ToString("D10")
                     Next
                     ' Same text placeholder as the item tab, keeping the total row last.
                     dtSQL.Rows(dtSQL.Rows.Count - 1).Item("SORT") = "ZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZ"
@@ -1260,6 +1259,9 @@ Public Class frmListados_movimientos_estadisticas_ventas
         ' establecimiento
         If txtNumero_establecimiento.Text <> "" Then : SQL += " AND TABLA_ESTABLECIMIENTOS.NUMERO = @NUMERO_ESTABLECIMIENTO" : End If
 
+        ' unidad de negocio
+        If txtNumero_unidad_negocio.Text <> "" Then : SQL += " AND VENTAS_FACTURAS.NUMERO_UNIDAD_NEGOCIO = @NUMERO_UNIDAD_NEGOCIO" : End If
+
         ' Any filter makes the string longer than the five characters of "1 = 1". Substring(10)
         ' then drops "1 = 1 AND ", which is exactly 10 characters, and leaves only the filters.
         If SQL.Length > 5 Then
@@ -1284,6 +1286,10 @@ Public Class frmListados_movimientos_estadisticas_ventas
 
         If txtNumero_establecimiento.Text <> "" Then
             cmd.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", txtNumero_establecimiento.Text)
+        End If
+
+        If txtNumero_unidad_negocio.Text <> "" Then
+            cmd.Parameters.AddWithValue("@NUMERO_UNIDAD_NEGOCIO", txtNumero_unidad_negocio.Text)
         End If
     End Sub
 #End Region
@@ -1374,17 +1380,18 @@ Public Class frmListados_movimientos_estadisticas_ventas
     End Sub
 
     ''' <summary>
-    ''' Removing SORT changes dtSQL itself, which is still the grid's data source. The Contains test
-    ''' lets a second export run without error. Exported rows follow dtSQL's own order, so on the
+    ''' SORT is removed from a copy, so dtSQL, still the grid's data source, keeps it. The Contains
+    ''' test guards the removal. Exported rows follow dtSQL's own order, so on the
     ''' item tab they come in code order rather than the grid's description order.
     ''' </summary>
     Private Sub ExcelToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton.Click
         ' remuevo la columna de ordenamiento
-        If dtSQL.Columns.Contains("SORT") Then
-            dtSQL.Columns.Remove("SORT")
+        Dim dtExportar As DataTable = dtSQL.Copy()
+        If dtExportar.Columns.Contains("SORT") Then
+            dtExportar.Columns.Remove("SORT")
         End If
 
-        oExportaDataTableExcel.Exportar(dtSQL, txtTitulo.Text, True, "INFORME DE VENTAS COMPARATIVO", "DESDE: " + txtPeriodo_desde.Text + " - HASTA: " + txtPeriodo_hasta.Text, False, "")
+        oExportaDataTableExcel.Exportar(dtExportar, txtTitulo.Text, True, "INFORME DE VENTAS COMPARATIVO", "DESDE: " + txtPeriodo_desde.Text + " - HASTA: " + txtPeriodo_hasta.Text, False, "")
     End Sub
 
     Private Sub cmdBuscarNumeroUnidadNegocio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscarNumeroUnidadNegocio.Click
