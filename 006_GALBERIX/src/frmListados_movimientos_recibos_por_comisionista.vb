@@ -150,6 +150,8 @@ Public Class frmListados_movimientos_recibos_por_comisionista
         frmReportesViewer.Text = Me.Text
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        R.Close()
+        R.Dispose()
     End Sub
     Private Sub SalirToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripButton.Click
         Me.Close()
@@ -183,7 +185,7 @@ Public Class frmListados_movimientos_recibos_por_comisionista
         Using DA As New SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER)
             DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             DA.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", Integer.Parse(txtNumero_proveedor.Text))
-            DA.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE ", Date.Parse(txtFecha_desde.Text))
+            DA.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Date.Parse(txtFecha_desde.Text))
             DA.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Date.Parse(txtFecha_hasta.Text))
             DA.Fill(dsMovimientos_tesoreria_adelantos_comisiones.RECIBOS)
         End Using
