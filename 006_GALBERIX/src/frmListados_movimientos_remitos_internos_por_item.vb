@@ -133,7 +133,11 @@ Public Class frmListados_movimientos_remitos_internos_por_item
                 ImprimirNoAgrupado()
 
             Case "TabPagePorCliente"
-                ImprimirPorCliente()
+                If lvClientes.CheckedItems.Count = 0 Then
+                    MostrarError("Seleccione un cliente.", "LISTADOS > MOVIMIENTOS > VENTAS POR ITEM", "", Nothing)
+                Else
+                    ImprimirPorCliente()
+                End If
         End Select
 
         Cursor = Cursors.Default
@@ -198,6 +202,10 @@ Public Class frmListados_movimientos_remitos_internos_por_item
 
             .ShowDialog()
             .Dispose()
+            oReporteDetallado.Close()
+            oReporteDetallado.Dispose()
+            oReporteResumido.Close()
+            oReporteResumido.Dispose()
         End With
 
         Cursor = Cursors.Default
@@ -263,6 +271,10 @@ Public Class frmListados_movimientos_remitos_internos_por_item
 
             .ShowDialog()
             .Dispose()
+            oReporteDetallado.Close()
+            oReporteDetallado.Dispose()
+            oReporteResumido.Close()
+            oReporteResumido.Dispose()
         End With
 
         Cursor = Cursors.Default
@@ -299,8 +311,13 @@ Public Class frmListados_movimientos_remitos_internos_por_item
                     Using SQLAdapter As New SqlClient.SqlDataAdapter(consultaSQL, CADENA_CONEXION_SQLSERVER())
                         SQLAdapter.Fill(dtData)
 
-                        ' The list is rebuilt and every client is checked again, so any date or
-                        ' tab change discards the user's unchecks.
+                        ' The list is rebuilt; the clients the user had unchecked stay unchecked
+                        ' after a date or tab change.
+                        Dim clientesSinMarcar As New System.Collections.Generic.List(Of String)
+                        For Each oItem As ListViewItem In lvClientes.Items
+                            If Not oItem.Checked Then clientesSinMarcar.Add(oItem.SubItems(1).Text)
+                        Next
+
                         lvClientes.Items.Clear()
 
                         For f = 0 To dtData.Rows.Count - 1
@@ -308,7 +325,7 @@ Public Class frmListados_movimientos_remitos_internos_por_item
                                 .SubItems.Add(dtData.Rows(f).Item("NUMERO").ToString)
                                 .SubItems.Add(dtData.Rows(f).Item("NOMBRE").ToString)
 
-                                .Checked = True
+                                .Checked = Not clientesSinMarcar.Contains(dtData.Rows(f).Item("NUMERO").ToString)
                             End With
                         Next
                     End Using
