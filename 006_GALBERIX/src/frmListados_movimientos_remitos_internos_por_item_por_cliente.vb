@@ -9,6 +9,7 @@ Public Class frmListados_movimientos_remitos_internos_por_item_por_cliente
     Public lv As ListView
     Public PARAMETRO_CONSULTA_SQL As String
     Private ds As New DataSetListados_movimientos_remitos_internos_por_item
+    Private NUMERO_CLIENTE_ACTUAL As String
 
     Public Sub New()
 
@@ -132,16 +133,17 @@ Public Class frmListados_movimientos_remitos_internos_por_item_por_cliente
 
                 Using da As New SqlClient.SqlDataAdapter(c, mDB.CADENA_CONEXION_SQLSERVER)
 
-                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", dg1.Rows.Item(e.RowIndex).Cells("dgc1Numero_cliente").Value.ToString)
+                    NUMERO_CLIENTE_ACTUAL = dg1.Rows.Item(e.RowIndex).Cells("dgc1Numero_cliente").Value.ToString
+                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", NUMERO_CLIENTE_ACTUAL)
 
                     Dim dt As New DataTable
 
                     da.Fill(dt)
 
+                    dg3.DataSource = Nothing
+
                     dg2.AutoGenerateColumns = False
                     dg2.DataSource = dt
-
-                    dg3.DataSource = Nothing
 
                 End Using
 
@@ -183,8 +185,8 @@ Public Class frmListados_movimientos_remitos_internos_por_item_por_cliente
 
             Using da As New SqlClient.SqlDataAdapter(s, mDB.CADENA_CONEXION_SQLSERVER)
 
-                ' Uses the current customer row, since dg2 only holds items for that customer.
-                da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", dg1.CurrentRow.Cells("dgc1Numero_cliente").Value.ToString)
+                ' Uses the customer last entered in dg1, since dg2 only holds items for that customer.
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", NUMERO_CLIENTE_ACTUAL)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows.Item(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
 
                 da.Fill(dt)
