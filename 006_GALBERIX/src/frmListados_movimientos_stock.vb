@@ -137,6 +137,11 @@ Public Class frmListados_movimientos_stock
 
     Private Sub CargarListViews()
 
+        Dim almacenesSinMarcar As New System.Collections.Generic.List(Of String)
+        For Each oItem As ListViewItem In lvAlmacenes.Items
+            If Not oItem.Checked Then almacenesSinMarcar.Add(oItem.SubItems(1).Text)
+        Next
+
         lvAlmacenes.Items.Clear()
 
         Dim fecha_desde As DateTime
@@ -162,9 +167,9 @@ Public Class frmListados_movimientos_stock
                         Dim oLI As ListViewItem = lvAlmacenes.Items.Add("")
                         oLI.SubItems.Add(oDR.Item("NUMERO").ToString)
                         oLI.SubItems.Add(oDR.Item("DESCRIPCION").ToString)
-                        ' Every warehouse starts checked, and each reload on leaving a date box
-                        ' re-checks them all, discarding any unchecking done before.
-                        oLI.Checked = True
+                        ' Every warehouse starts checked; a reload on leaving a date box keeps
+                        ' unchecked the warehouses that were unchecked before.
+                        oLI.Checked = Not almacenesSinMarcar.Contains(oDR.Item("NUMERO").ToString)
                     Next
                 End Using
             End Using
@@ -401,6 +406,10 @@ Public Class frmListados_movimientos_stock
             .Text = Me.Text
             .ShowDialog()
             .Dispose()
+            oRP_detallado.Close()
+            oRP_detallado.Dispose()
+            oRP_resumido.Close()
+            oRP_resumido.Dispose()
         End With
         Me.Cursor = Cursors.Default
 
@@ -525,6 +534,10 @@ Public Class frmListados_movimientos_stock
             .Text = Me.Text
             .ShowDialog()
             .Dispose()
+            oRP_detallado.Close()
+            oRP_detallado.Dispose()
+            oRP_resumido.Close()
+            oRP_resumido.Dispose()
         End With
 
         Me.Cursor = Cursors.Default
