@@ -90,10 +90,12 @@ Public Class frmListados_movimientos_stock_asientos_por_item
 
                     Dim DataRowfamilias As DataSetListados_movimientos_stock_por_item.TABLA_FAMILIAS_ITEMSRow = DataTableTablaFamilias.NewTABLA_FAMILIAS_ITEMSRow
 
-                    DataRowfamilias.CODIGO = Integer.Parse(lvi.SubItems(1).Text)
-                    DataRowfamilias.DESCRIPCION = lvi.SubItems(2).Text
+                    If lvi.SubItems(1).Text <> "" Then
+                        DataRowfamilias.CODIGO = Integer.Parse(lvi.SubItems(1).Text)
+                        DataRowfamilias.DESCRIPCION = lvi.SubItems(2).Text
 
-                    DataTableTablaFamilias.AddTABLA_FAMILIAS_ITEMSRow(DataRowfamilias)
+                        DataTableTablaFamilias.AddTABLA_FAMILIAS_ITEMSRow(DataRowfamilias)
+                    End If
 
                 Next
 
@@ -267,6 +269,11 @@ Public Class frmListados_movimientos_stock_asientos_por_item
             .Text = Me.Text
             .ShowDialog()
 
+            Rep1.Close()
+            Rep1.Dispose()
+            Rep2.Close()
+            Rep2.Dispose()
+
             Me.Cursor = Cursors.Default
 
         End With
@@ -294,9 +301,11 @@ Public Class frmListados_movimientos_stock_asientos_por_item
         For i As Integer = 0 To lvFamilias.CheckedItems.Count - 1
 
             Dim DataRowFamilia As DataSetListados_movimientos_stock_por_item.TABLA_FAMILIAS_ITEMSRow = ds.TABLA_FAMILIAS_ITEMS.NewTABLA_FAMILIAS_ITEMSRow
-            DataRowFamilia.CODIGO = Integer.Parse(lvFamilias.CheckedItems.Item(i).SubItems(1).Text)
-            DataRowFamilia.DESCRIPCION = lvFamilias.CheckedItems.Item(i).SubItems(2).Text
-            ds.TABLA_FAMILIAS_ITEMS.AddTABLA_FAMILIAS_ITEMSRow(DataRowFamilia)
+            If lvFamilias.CheckedItems.Item(i).SubItems(1).Text <> "" Then
+                DataRowFamilia.CODIGO = Integer.Parse(lvFamilias.CheckedItems.Item(i).SubItems(1).Text)
+                DataRowFamilia.DESCRIPCION = lvFamilias.CheckedItems.Item(i).SubItems(2).Text
+                ds.TABLA_FAMILIAS_ITEMS.AddTABLA_FAMILIAS_ITEMSRow(DataRowFamilia)
+            End If
 
         Next
 
@@ -346,6 +355,11 @@ Public Class frmListados_movimientos_stock_asientos_por_item
             .crv2.ReportSource = Rep2
             .Text = Me.Text
             .ShowDialog()
+
+            Rep1.Close()
+            Rep1.Dispose()
+            Rep2.Close()
+            Rep2.Dispose()
 
             Me.Cursor = Cursors.Default
 
@@ -427,6 +441,11 @@ Public Class frmListados_movimientos_stock_asientos_por_item
             .Text = Me.Text
             .ShowDialog()
 
+            Rep1.Close()
+            Rep1.Dispose()
+            Rep2.Close()
+            Rep2.Dispose()
+
             Me.Cursor = Cursors.Default
 
         End With
@@ -458,6 +477,11 @@ Public Class frmListados_movimientos_stock_asientos_por_item
 
             Case "TabPageFamilia"
 
+                Dim familiasSinMarcar As New System.Collections.Generic.List(Of String)
+                For Each lv As ListViewItem In lvFamilias.Items
+                    If Not lv.Checked Then familiasSinMarcar.Add(lv.SubItems(1).Text)
+                Next
+
                 lvFamilias.Items.Clear()
 
                 Dim DataTable As New DataTable
@@ -476,11 +500,16 @@ Public Class frmListados_movimientos_stock_asientos_por_item
                     Dim lvItem As ListViewItem = lvFamilias.Items.Add("")
                     lvItem.SubItems.Add(fila.Item("CODIGO_FAMILIA").ToString)
                     lvItem.SubItems.Add(fila.Item("DESCRIPCION_FAMILIA").ToString)
-                    lvItem.Checked = True
+                    lvItem.Checked = Not familiasSinMarcar.Contains(fila.Item("CODIGO_FAMILIA").ToString)
 
                 Next
 
             Case "TabPageVendedor"
+
+                Dim vendedoresSinMarcar As New System.Collections.Generic.List(Of String)
+                For Each lv As ListViewItem In lvVendedores.Items
+                    If Not lv.Checked Then vendedoresSinMarcar.Add(lv.SubItems(1).Text)
+                Next
 
                 lvVendedores.Items.Clear()
 
@@ -501,7 +530,7 @@ Public Class frmListados_movimientos_stock_asientos_por_item
                     Dim lvItem As ListViewItem = lvVendedores.Items.Add("")
                     lvItem.SubItems.Add(fila.Item("NUMERO_VENDEDOR").ToString)
                     lvItem.SubItems.Add(fila.Item("NOMBRE_VENDEDOR").ToString)
-                    lvItem.Checked = True
+                    lvItem.Checked = Not vendedoresSinMarcar.Contains(fila.Item("NUMERO_VENDEDOR").ToString)
 
                 Next
 
