@@ -201,7 +201,7 @@ Public Class frmListados_movimientos_stock_pantalla_por_almacen
 
             dg2.DataSource = Nothing
 
-            TOTALIZA(e.RowIndex, dt)
+            TOTALIZA(-1, dt)
 
         End If
 
