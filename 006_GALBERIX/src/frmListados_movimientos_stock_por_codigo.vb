@@ -211,7 +211,7 @@ Public Class frmListados_movimientos_stock_por_codigo
     End Sub
 
     ''' <summary>
-    ''' Builds one STOCK_ALMACENES row per warehouse in the list, plus the period's movement rows.
+    ''' Builds one STOCK_ALMACENES row per checked warehouse, plus the period's movement rows.
     ''' Feeds a detailed report and a summary report shown together in a two-viewer form.
     ''' </summary>
     Private Sub Imprimir_por_almacen()
@@ -223,10 +223,10 @@ Public Class frmListados_movimientos_stock_por_codigo
 
         ' Each warehouse costs two database round trips: opening stock, then period receipts and
         ' issues.
-        For n As Integer = 0 To Me.lvAlmacenes.Items.Count - 1
+        For n As Integer = 0 To Me.lvAlmacenes.CheckedItems.Count - 1
             Dim dt_stock_items_1 As New DataTable
             Dim dt_stock_items_2 As New DataTable
-            Dim lvi_almancen As ListViewItem = Me.lvAlmacenes.Items(n)
+            Dim lvi_almancen As ListViewItem = Me.lvAlmacenes.CheckedItems.Item(n)
             Dim sql As String
 
             sql = "SELECT ISNULL(SUM(CANTIDAD_INGRESO), 0) - ISNULL(SUM(CANTIDAD_EGRESO), 0) AS STOCK_INICIAL " & _
@@ -256,7 +256,7 @@ Public Class frmListados_movimientos_stock_por_codigo
             With dr_almacen
                 .NUMERO = Integer.Parse(lvi_almancen.SubItems(1).Text)
                 .DESCRIPCION = lvi_almancen.SubItems(2).Text
-                .UNIDAD_MEDIDA = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(lvi_almancen.SubItems(1).Text)
+                .UNIDAD_MEDIDA = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(txtCodigo.Text)
                 .STOCK_INICIAL = CType(dt_stock_items_1.Rows(0).Item("STOCK_INICIAL"), Decimal)
 
                 .CANTIDAD_INGRESO = CType(dt_stock_items_2.Rows(0).Item("CANTIDAD_INGRESO"), Decimal)
@@ -329,6 +329,10 @@ Public Class frmListados_movimientos_stock_por_codigo
         ' report gets a new viewer.
         frmReportesViewerConResumen.ShowDialog()
         frmReportesViewerConResumen.Dispose()
+        crd_listados_movimientos_stock_por_codigo_almacenes.Close()
+        crd_listados_movimientos_stock_por_codigo_almacenes.Dispose()
+        crd_listados_movimientos_stock_por_codigo_almacenes_resumido.Close()
+        crd_listados_movimientos_stock_por_codigo_almacenes_resumido.Dispose()
 
         Me.Cursor = Cursors.Default
 
@@ -378,7 +382,7 @@ Public Class frmListados_movimientos_stock_por_codigo
             Dim dr_tipo As DataSetListados_movimientos_stock_por_codigo.STOCK_TIPOS_ITEM_STOCKRow = ods.STOCK_TIPOS_ITEM_STOCK.NewSTOCK_TIPOS_ITEM_STOCKRow
             With dr_tipo
                 .TIPO = lvi_item_stock.SubItems(1).Text
-                .UNIDAD_MEDIDA = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(lvi_item_stock.SubItems(1).Text)
+                .UNIDAD_MEDIDA = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(txtCodigo.Text)
                 .STOCK_INICIAL = CType(dt_stock_items_1.Rows(0).Item("STOCK_INICIAL"), Decimal)
 
                 .CANTIDAD_INGRESO = CType(dt_stock_items_2.Rows(0).Item("CANTIDAD_INGRESO"), Decimal)
@@ -444,13 +448,17 @@ Public Class frmListados_movimientos_stock_por_codigo
 
         frmReportesViewerConResumen.ShowDialog()
         frmReportesViewerConResumen.Dispose()
+        crd_listados_movimientos_stock_por_codigo_tipo_item_stock.Close()
+        crd_listados_movimientos_stock_por_codigo_tipo_item_stock.Dispose()
+        crd_listados_movimientos_stock_por_codigo_tipo_item_stock_resumido.Close()
+        crd_listados_movimientos_stock_por_codigo_tipo_item_stock_resumido.Dispose()
 
         Me.Cursor = Cursors.Default
 
     End Sub
 
     ''' <summary>
-    ''' Same scheme as Imprimir_por_almacen, one STOCK_PROVEEDORES row per supplier in the list.
+    ''' Same scheme as Imprimir_por_almacen, one STOCK_PROVEEDORES row per checked supplier.
     ''' </summary>
     Private Sub Imprimir_por_proveedor()
         Dim ods As New DataSetListados_movimientos_stock_por_codigo
@@ -459,10 +467,10 @@ Public Class frmListados_movimientos_stock_por_codigo
 
         Me.Cursor = Cursors.WaitCursor
 
-        For n As Integer = 0 To Me.lvProveedores.Items.Count - 1
+        For n As Integer = 0 To Me.lvProveedores.CheckedItems.Count - 1
             Dim dt_stock_items_1 As New DataTable
             Dim dt_stock_items_2 As New DataTable
-            Dim lvi_proveedor As ListViewItem = Me.lvProveedores.Items(n)
+            Dim lvi_proveedor As ListViewItem = Me.lvProveedores.CheckedItems.Item(n)
             Dim sql As String
 
             ' Opening stock per supplier is every movement strictly before the start date, net of
@@ -496,7 +504,7 @@ Public Class frmListados_movimientos_stock_por_codigo
             With dr_proveedor
                 .NUMERO = Integer.Parse(lvi_proveedor.SubItems(1).Text)
                 .NOMBRE = lvi_proveedor.SubItems(2).Text
-                .UNIDAD_MEDIDA = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(lvi_proveedor.SubItems(1).Text)
+                .UNIDAD_MEDIDA = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(txtCodigo.Text)
                 .STOCK_INICIAL = CType(dt_stock_items_1.Rows(0).Item("STOCK_INICIAL"), Decimal)
 
                 .CANTIDAD_INGRESO = CType(dt_stock_items_2.Rows(0).Item("CANTIDAD_INGRESO"), Decimal)
@@ -562,6 +570,10 @@ Public Class frmListados_movimientos_stock_por_codigo
 
         frmReportesViewerConResumen.ShowDialog()
         frmReportesViewerConResumen.Dispose()
+        crd_listados_movimientos_stock_por_codigo_proveedoes.Close()
+        crd_listados_movimientos_stock_por_codigo_proveedoes.Dispose()
+        crd_listados_movimientos_stock_por_codigo_proveedoes_resumido.Close()
+        crd_listados_movimientos_stock_por_codigo_proveedoes_resumido.Dispose()
 
         Me.Cursor = Cursors.Default
 
@@ -615,13 +627,15 @@ Public Class frmListados_movimientos_stock_por_codigo
         frmReportesViewer.Text = Me.Text
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        crd_listados_movimientos_stock_por_codigo.Close()
+        crd_listados_movimientos_stock_por_codigo.Dispose()
 
         Me.Cursor = Cursors.Default
 
     End Sub
 
     ''' <summary>
-    ''' Same scheme as Imprimir_por_almacen, one STOCK_LOTES row per lot in the list. The lot number
+    ''' Same scheme as Imprimir_por_almacen, one STOCK_LOTES row per checked lot. The lot number
     ''' is parsed as an integer for the queries but stored as text in the row.
     ''' </summary>
     Private Sub Imprimir_por_lotes()
@@ -631,10 +645,10 @@ Public Class frmListados_movimientos_stock_por_codigo
 
         Me.Cursor = Cursors.WaitCursor
 
-        For n As Integer = 0 To Me.lvLotes.Items.Count - 1
+        For n As Integer = 0 To Me.lvLotes.CheckedItems.Count - 1
             Dim dt_stock_items_1 As New DataTable
             Dim dt_stock_items_2 As New DataTable
-            Dim lvi_lote As ListViewItem = Me.lvLotes.Items(n)
+            Dim lvi_lote As ListViewItem = Me.lvLotes.CheckedItems.Item(n)
             Dim sql As String
 
             sql = "SELECT ISNULL(SUM(CANTIDAD_INGRESO), 0) - ISNULL(SUM(CANTIDAD_EGRESO), 0) AS STOCK_INICIAL " & _
@@ -663,7 +677,7 @@ Public Class frmListados_movimientos_stock_por_codigo
             Dim dr_lote As DataSetListados_movimientos_stock_por_codigo.STOCK_LOTESRow = ods.STOCK_LOTES.NewSTOCK_LOTESRow
             With dr_lote
                 .NUMERO_LOTE = lvi_lote.SubItems(1).Text
-                .UNIDAD_MEDIDA = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(lvi_lote.SubItems(1).Text)
+                .UNIDAD_MEDIDA = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(txtCodigo.Text)
                 .STOCK_INICIAL = CType(dt_stock_items_1.Rows(0).Item("STOCK_INICIAL"), Decimal)
 
                 .CANTIDAD_INGRESO = CType(dt_stock_items_2.Rows(0).Item("CANTIDAD_INGRESO"), Decimal)
@@ -729,6 +743,10 @@ Public Class frmListados_movimientos_stock_por_codigo
 
         frmReportesViewerConResumen.ShowDialog()
         frmReportesViewerConResumen.Dispose()
+        crd_listados_movimientos_stock_por_codigo_lotes.Close()
+        crd_listados_movimientos_stock_por_codigo_lotes.Dispose()
+        crd_listados_movimientos_stock_por_codigo_lotes_resumido.Close()
+        crd_listados_movimientos_stock_por_codigo_lotes_resumido.Dispose()
 
         Me.Cursor = Cursors.Default
 
@@ -870,7 +888,7 @@ Public Class frmListados_movimientos_stock_por_codigo
 
                         sql = "SELECT NUMERO_LOTE " & _
                               "FROM (" & VISTA_SQL() & ") ASIENTOS_STOCK_ITEMS " & _
-                              "WHERE FECHA >='" & Format(fecha_desde, "yyyyMMdd") & "' AND FECHA <='" & Format(fecha_hasta, "yyyyMMdd") & "' " & _
+                              "WHERE ISNULL(NUMERO_LOTE, '') <> '' AND FECHA >='" & Format(fecha_desde, "yyyyMMdd") & "' AND FECHA <='" & Format(fecha_hasta, "yyyyMMdd") & "' " & _
                               "GROUP BY NUMERO_LOTE"
 
                         Using da As New SqlClient.SqlDataAdapter(sql, CADENA_CONEXION_SQLSERVER)
