@@ -50,6 +50,7 @@ Public Class frmListados_movimientos_stock_por_item_familia
         ' leaves rows from the previous family on screen.
         dtTabla_items_venta.Rows.Clear()
         dtVentas_remitos_items.Rows.Clear()
+        RegistrosToolStripStatusLabel2.Text = dtVentas_remitos_items.Rows.Count & " REGISTROS"
 
         If dg1.Rows.Count = 0 Then Exit Sub
 
