@@ -39,17 +39,18 @@ Public Class frmListados_movimientos_stock_por_item_vendedor
         ' Both tables are emptied so no movements remain from the previous salesperson.
         dtTabla_items_venta.Rows.Clear()
         dtVentas_remitos_items.Rows.Clear()
+        RegistrosToolStripStatusLabel2.Text = dtVentas_remitos_items.Rows.Count & " REGISTROS"
         If e.RowIndex < dg1.Rows.Count Then
 
             ' PARAMETRO_SUBCONSULTA_SQL is pasted in as text, so it must return REGISTRO_CUIT,
             ' CODIGO, NUMERO_VENDEDOR and CANTIDAD. With the LEFT JOIN, codes missing from
-            ' TABLA_ITEMS_VENTA still add to a total, under an empty code and description.
-            Dim sSQL As String = "SELECT TABLA_ITEMS_VENTA.CODIGO, TABLA_ITEMS_VENTA.DESCRIPCION, TABLA_ITEMS_VENTA.UNIDAD_MEDIDA, " _
+            ' TABLA_ITEMS_VENTA still add to a total, under their own code with an empty description.
+            Dim sSQL As String = "SELECT T.CODIGO, TABLA_ITEMS_VENTA.DESCRIPCION, TABLA_ITEMS_VENTA.UNIDAD_MEDIDA, " _
                                  & "T.NUMERO_VENDEDOR, SUM(T.CANTIDAD) AS SUM_CANTIDAD " _
                                  & "FROM (" + PARAMETRO_SUBCONSULTA_SQL + ") AS T " _
                                  & "LEFT JOIN TABLA_ITEMS_VENTA ON TABLA_ITEMS_VENTA.REGISTRO_CUIT = T.REGISTRO_CUIT AND TABLA_ITEMS_VENTA.CODIGO = T.CODIGO " _
                                  & "WHERE NUMERO_VENDEDOR = @NUMERO_VENDEDOR " _
-                                 & "GROUP BY TABLA_ITEMS_VENTA.CODIGO, TABLA_ITEMS_VENTA.DESCRIPCION, TABLA_ITEMS_VENTA.UNIDAD_MEDIDA, T.NUMERO_VENDEDOR " _
+                                 & "GROUP BY T.CODIGO, TABLA_ITEMS_VENTA.DESCRIPCION, TABLA_ITEMS_VENTA.UNIDAD_MEDIDA, T.NUMERO_VENDEDOR " _
                                  & "ORDER BY TABLA_ITEMS_VENTA.DESCRIPCION"
             Using dataAdapter As New SqlClient.SqlDataAdapter(sSQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 dataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_VENDEDOR", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
