@@ -29,7 +29,7 @@ Public Class frmListados_movimientos_tesoreria_diario_no_agrupado_pantalla
 
         Dim sSQL = PARAMETRO_SQL_PIVOT & " ORDER BY FECHA, F_ALTA"
 
-        Using daR As New SqlDataAdapter(PARAMETRO_SQL_PIVOT, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using daR As New SqlDataAdapter(sSQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             daR.SelectCommand.CommandTimeout = oConfiguracionLocal.COMMAND_TIMEOUT
             dtRegistros.Rows.Clear()
             daR.Fill(dtRegistros)
@@ -82,7 +82,7 @@ Public Class frmListados_movimientos_tesoreria_diario_no_agrupado_pantalla
         Next
         dr("TOTAL") = totalFila
         '
-        RegistrosToolStripStatusLabel.Text = dtRegistros.Rows.Count.ToString
+        RegistrosToolStripStatusLabel.Text = (dtRegistros.Rows.Count - 1).ToString
         '
     End Sub
 
