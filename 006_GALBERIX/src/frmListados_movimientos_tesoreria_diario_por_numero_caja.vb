@@ -198,6 +198,9 @@ Public Class frmListados_movimientos_tesoreria_diario_por_numero_caja
 
                 End Using
 
+            Else
+
+                dg2.DataSource = Nothing
 
             End If
         Else
