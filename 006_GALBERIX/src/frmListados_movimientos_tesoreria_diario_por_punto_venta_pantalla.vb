@@ -149,6 +149,9 @@ Public Class frmListados_movimientos_tesoreria_diario_por_punto_venta_pantalla
                     Me.dg2.AutoGenerateColumns = False
                     Me.dg2.DataSource = bs1
                 End Using
+            Else
+                Me.dg2.AutoGenerateColumns = False
+                Me.dg2.DataSource = Nothing
             End If
         Else    'limpia el DataGrid
             Me.dg2.AutoGenerateColumns = False
