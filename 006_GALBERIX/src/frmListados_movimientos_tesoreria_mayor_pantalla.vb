@@ -42,8 +42,8 @@ Public Class frmListados_movimientos_tesoreria_mayor_pantalla
                                     "INNER JOIN TABLA_CUENTAS_TESORERIA ON TABLA_CUENTAS_TESORERIA.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND TABLA_CUENTAS_TESORERIA.CODIGO = ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA " &
                                     "WHERE ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
                                     "ASIENTOS_TESORERIA.ANULADO = 0 AND " &
-                                    "ASIENTOS_TESORERIA.FECHA >= @FECHA_DESDE AND " &
-                                    "ASIENTOS_TESORERIA.FECHA <= @FECHA_HASTA AND " &
+                                    "CAST(ASIENTOS_TESORERIA.FECHA AS DATE) >= @FECHA_DESDE AND " &
+                                    "CAST(ASIENTOS_TESORERIA.FECHA AS DATE) <= @FECHA_HASTA AND " &
                                     "ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA = @CODIGO_CUENTA AND " &
                                     SQL_WHERE
 
