@@ -174,6 +174,9 @@ Public Class frmListados_archivos_proveedores
             .Dispose()
         End With
 
+        rpt.Close()
+        rpt.Dispose()
+
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -222,6 +225,9 @@ Public Class frmListados_archivos_proveedores
             .ShowDialog()
             .Dispose()
         End With
+
+        rpt.Close()
+        rpt.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -279,6 +285,9 @@ Public Class frmListados_archivos_proveedores
             .ShowDialog()
             .Dispose()
         End With
+
+        rpt.Close()
+        rpt.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -418,6 +427,7 @@ Public Class frmListados_archivos_proveedores
 
             Dim xlsWS As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             xlsWS = xlsWB.Sheets(1)
 
             xlsWS.Cells(1, 1) = oTABLA_CUITS.SELECT_NOMBRE(REGISTRO_CUIT)
@@ -479,16 +489,18 @@ Public Class frmListados_archivos_proveedores
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            xlsWB.Close()
-            xlsApp.Quit()
+            Finally
+                Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                xlsWB.Close()
+                xlsApp.Quit()
+            End Try
 
             xlsApp = Nothing
 
             If blnFormatoXLSX Then
                 System.Diagnostics.Process.Start(nombreYrutaArchivo)
             End If
-
-            ProcesandoToolStripStatusLabel.Text = ""
         End If
     End Sub
 
@@ -515,6 +527,7 @@ Public Class frmListados_archivos_proveedores
 
             Dim xlsWS As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             For n As Integer = 0 To lvCondicion_iva.CheckedItems.Count - 1
                 Dim lvi As ListViewItem = lvCondicion_iva.CheckedItems(n)
 
@@ -592,16 +605,18 @@ Public Class frmListados_archivos_proveedores
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            xlsWB.Close()
-            xlsApp.Quit()
+            Finally
+                Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                xlsWB.Close()
+                xlsApp.Quit()
+            End Try
 
             xlsApp = Nothing
 
             If blnFormatoXLSX Then
                 System.Diagnostics.Process.Start(nombreYrutaArchivo)
             End If
-
-            ProcesandoToolStripStatusLabel.Text = ""
         End If
     End Sub
 
@@ -628,6 +643,7 @@ Public Class frmListados_archivos_proveedores
 
             Dim xlsWS As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             For n As Integer = 0 To lvProvincia.CheckedItems.Count - 1
                 Dim lvi As ListViewItem = lvProvincia.CheckedItems(n)
 
@@ -716,16 +732,18 @@ Public Class frmListados_archivos_proveedores
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            xlsWB.Close()
-            xlsApp.Quit()
+            Finally
+                Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                xlsWB.Close()
+                xlsApp.Quit()
+            End Try
 
             xlsApp = Nothing
 
             If blnFormatoXLSX Then
                 System.Diagnostics.Process.Start(nombreYrutaArchivo)
             End If
-
-            ProcesandoToolStripStatusLabel.Text = ""
         End If
     End Sub
 
