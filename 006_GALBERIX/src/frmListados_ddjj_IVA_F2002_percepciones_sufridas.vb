@@ -92,7 +92,7 @@ Public Class frmListados_ddjj_IVA_F2002_percepciones_sufridas
 
         rowXLS = dtEncabezadoXLSX.NewRow()
         rowXLS("campo") = "CODIGO_REGIMEN_PERCEPCION_IVA"
-        rowXLS("leyenda") = "NUMERO"
+        rowXLS("leyenda") = "CODIGO REGIMEN"
         rowXLS("alineado") = "IZQUIERDA"
         rowXLS("totaliza") = False
         rowXLS("formato") = "000"
@@ -154,13 +154,13 @@ Public Class frmListados_ddjj_IVA_F2002_percepciones_sufridas
             Try
                 ' The whole loaded table is written, regardless of the grid's view.
                 oDDJJF2002.EXPORTAR_PERCEPCIONES_SUFRIDAS_TXT_PARA_F2002(dtPERCEPCIONES, dlg2.SelectedPath & "\" & oDDJJF2002.NOMBRE_ARCHIVO_PERCEPCIONES_SUFRIDAS_TXT(periodo))
+                MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("Error al grabar el archivo.", "LISTADOS > MOVIMIENTOS > Percepciones sufridas iva", ex, Nothing)
             End Try
 
-            MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-
         End If
+        dlg2.Dispose()
 
     End Sub
 
@@ -187,6 +187,8 @@ Public Class frmListados_ddjj_IVA_F2002_percepciones_sufridas
         frmReportesViewer.ShowDialog()
         ' Disposing the default viewer instance makes the next access create a fresh one.
         frmReportesViewer.Dispose()
+        oReporte.Close()
+        oReporte.Dispose()
     End Sub
 
     Private Sub ExcelToolStripButton_Click(sender As Object, e As EventArgs) Handles ExcelToolStripButton.Click
@@ -215,6 +217,7 @@ Public Class frmListados_ddjj_IVA_F2002_percepciones_sufridas
             ' without prompting.
             xls.DisplayAlerts = False
             Dim hoja As Microsoft.Office.Interop.Excel.Worksheet
+            Try
             hoja = libro.Sheets(1)
 
             'CABEZAL
@@ -317,9 +320,12 @@ Public Class frmListados_ddjj_IVA_F2002_percepciones_sufridas
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            ' Closing the workbook and quitting lets the Excel instance started above shut down.
-            libro.Close()
-            xls.Quit()
+            Finally
+                Cursor = Cursors.Default
+                ' Closing the workbook and quitting lets the Excel instance started above shut down.
+                libro.Close()
+                xls.Quit()
+            End Try
             xls = Nothing
 
             If Resp = True Then
@@ -327,7 +333,7 @@ Public Class frmListados_ddjj_IVA_F2002_percepciones_sufridas
                 Process.Start(filename)
             End If
 
-            ProcesandoToolStripStatusLabel.Text = "Procesando..."
+            ProcesandoToolStripStatusLabel.Text = ""
 
         End If
     End Sub
