@@ -40,6 +40,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
             Dim _XLWkSht As Excel.Worksheet
 
             _XLWkBk = _XLApp.Workbooks.Add
+            Try
 
             ' With alerts off, Excel shows no prompts, so SaveAs replaces an existing file without
             ' asking again.
@@ -138,7 +139,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                         ' 1. R1C1 offsets keep it relative. For example, with 5 rows the data sits
                         ' in rows 10 to 14, the total in row 15, and R[-5]C:R[-1]C covers rows 10
                         ' to 14.
-                        _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                        _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).FormulaR1C1 = If(dt.Rows.Count = 0, "=0", "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C")
                         _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).NumberFormat = dtEncabezadoXLSX.Rows(_campo).Item("formato").ToString
                     End If
                 Next
@@ -185,16 +186,18 @@ Partial Public Class frmListados_movimientos_compras_facturas
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
             ' Excel is closed and quit whether or not the save succeeded, so no hidden instance is
             ' left running from this export.
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
             _XLWkBk.Close()
             _XLApp.Quit()
             _XLApp = Nothing
+            End Try
 
             ' The file is opened with its associated program only when SaveAs succeeded.
             If isOK Then System.Diagnostics.Process.Start(filename)
-
-            ProcesandoToolStripStatusLabel.Text = ""
         End If
 
     End Sub
@@ -230,6 +233,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
             Dim _XLWkSht As Excel.Worksheet
 
             _XLWkBk = _XLApp.Workbooks.Add
+            Try
 
             _XLApp.DisplayAlerts = False
 
@@ -319,7 +323,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                     If CBool(dtEncabezadoXLSX.Rows(_campo).Item("totaliza")) Then
                         ' Same totals layout as the VAT condition export: the sum row sits
                         ' directly under the data, with offsets counted back from it.
-                        _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                        _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).FormulaR1C1 = If(dt.Rows.Count = 0, "=0", "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C")
                         _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).NumberFormat = dtEncabezadoXLSX.Rows(_campo).Item("formato").ToString
                     End If
                 Next
@@ -358,13 +362,15 @@ Partial Public Class frmListados_movimientos_compras_facturas
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
             _XLWkBk.Close()
             _XLApp.Quit()
             _XLApp = Nothing
+            End Try
 
             If isOK Then System.Diagnostics.Process.Start(filename)
-
-            ProcesandoToolStripStatusLabel.Text = ""
         End If
 
     End Sub
