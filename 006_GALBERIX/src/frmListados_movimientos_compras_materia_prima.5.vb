@@ -59,6 +59,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
             Dim xHojaExcel_para_Listado As Microsoft.Office.Interop.Excel.Worksheet
 
             xAplicacionExcel_para_listado = New Microsoft.Office.Interop.Excel.Application
+            Try
             xLibroExcel_para_listado = xAplicacionExcel_para_listado.Workbooks.Add
 
             ' With alerts off, SaveAs replaces an existing file without asking Excel's own
@@ -149,9 +150,9 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 ' R[-n]C:R[-1]C spans the n data rows above. For example, 3 rows give a total in
                 ' row 13 summing rows 10 to 12. The query must return PESO_NETO2 and IMPORTE_TOTAL
                 ' columns, or Columns(...) yields Nothing here.
-                xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("PESO_NETO2").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & xDT.Rows.Count & "]C:R[-1]C"
+                xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("PESO_NETO2").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(xDT.Rows.Count, 1) & "]C:R[-1]C)"
                 xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("PESO_NETO2").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
-                xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("IMPORTE_TOTAL").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & xDT.Rows.Count & "]C:R[-1]C"
+                xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("IMPORTE_TOTAL").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(xDT.Rows.Count, 1) & "]C:R[-1]C)"
                 xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("IMPORTE_TOTAL").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT.Rows.Count + 1, xDT.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 ' The bottom border goes under the last data row, row 9 + n, to separate the data
@@ -215,9 +216,9 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
             Next
 
 
-            xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("PESO_NETO2").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & xDT_resumen.Rows.Count & "]C:R[-1]C"
+            xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("PESO_NETO2").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & xDT_resumen.Rows.Count & "]C:R[-1]C)"
             xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("PESO_NETO2").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
-            xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("IMPORTE_TOTAL").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & xDT_resumen.Rows.Count & "]C:R[-1]C"
+            xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("IMPORTE_TOTAL").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & xDT_resumen.Rows.Count & "]C:R[-1]C)"
             xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("IMPORTE_TOTAL").Ordinal + 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count + 1, xDT_resumen.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
             With xHojaExcel_para_Listado.Range(xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count, 1), xHojaExcel_para_Listado.Cells(xFila_inicial_tabla + xDT_resumen.Rows.Count, xDT_resumen.Columns.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
@@ -238,10 +239,14 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            ' The workbook is closed and Excel quit whether or not the save worked.
-            xLibroExcel_para_listado.Close()
+            Finally
+            ' The workbook is closed and Excel quit whether or not the build and save worked.
+            If xLibroExcel_para_listado IsNot Nothing Then xLibroExcel_para_listado.Close()
             xAplicacionExcel_para_listado.Quit()
             xAplicacionExcel_para_listado = Nothing
+            Me.Cursor = Cursors.Default
+            Me.ProcesandoToolStripStatusLabel.Text = ""
+            End Try
 
             ' Opened with the file's associated program only when SaveAs did not throw.
             If xSW_Bien_Reporte Then System.Diagnostics.Process.Start(xNombre_archivo)
