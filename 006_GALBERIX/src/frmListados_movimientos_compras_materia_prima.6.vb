@@ -45,6 +45,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
             ' save dialog is the only overwrite check the user sees.
             xlAplicacion.DisplayAlerts = False
 
+            Try
             For n As Integer = 0 To lvCuadrilleros.CheckedItems.Count - 1 Step 1
                 Dim oItem As ListViewItem = lvCuadrilleros.CheckedItems(n)
                 ' A new workbook already holds some sheets, so those are reused first. Further
@@ -94,8 +95,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     Using cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
                         ' Both date bounds are inclusive and are rewritten as yyyyMMdd.
                         ' DateTime.Parse reads the box text in the current culture and throws on
-                        ' text that is not a date. That happens after Excel has started and
-                        ' outside the Try around SaveAs.
+                        ' text that is not a date.
                         Using cmd As New SqlClient.SqlDataAdapter(oTIQUES_BASCULA.SQL & " WHERE TIQUES_BASCULA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND TIQUES_BASCULA.ANULADO = 0 AND TIQUES_BASCULA.CODIGO_MATERIA_PRIMA = @CODIGO_MATERIA_PRIMA AND TIQUES_BASCULA.NUMERO_CUADRILLERO = @NUMERO_CUADRILLERO AND TIQUES_BASCULA.FECHA >= '" & Format(DateTime.Parse(txtFecha_desde.Text), "yyyyMMdd") & "' AND TIQUES_BASCULA.FECHA <= '" & Format(DateTime.Parse(txtFecha_hasta.Text), "yyyyMMdd") & "' ORDER BY TIQUES_BASCULA.FECHA, TIQUES_BASCULA.REGISTRO", cnn)
                             cmd.SelectCommand.Parameters.AddWithValue("@CODIGO_MATERIA_PRIMA", txtCodigo_materia_prima.Text)
                             cmd.SelectCommand.Parameters.AddWithValue("@NUMERO_CUADRILLERO", oItem.SubItems(1).Text)
@@ -173,10 +173,14 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
             'CERRAMOS EXCEL
             xlLibros.Close()
             ' Quit runs after Close so that the Excel instance started above does not stay open.
             xlAplicacion.Quit()
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
+            End Try
 
             xlAplicacion = Nothing
 
@@ -231,6 +235,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
             ' file already exists.
             xlAplicacion.DisplayAlerts = False
 
+            Try
             For n As Integer = 0 To lvChacra.CheckedItems.Count - 1 Step 1
                 Dim oItem As ListViewItem = lvChacra.CheckedItems(n)
                 ' Existing sheets are reused first, and each new sheet goes after the previous
@@ -270,8 +275,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     '***************************************************************************************/
                     dtBase = New DataTable
                     Using cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
-                        ' Both date bounds are inclusive. An unparsable date throws here, outside
-                        ' the Try around SaveAs.
+                        ' Both date bounds are inclusive. An unparsable date throws here.
                         Using cmd As New SqlClient.SqlDataAdapter(oTIQUES_BASCULA.SQL & " WHERE TIQUES_BASCULA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND TIQUES_BASCULA.ANULADO = 0 AND TIQUES_BASCULA.CODIGO_MATERIA_PRIMA = @CODIGO_MATERIA_PRIMA AND TIQUES_BASCULA.TIPO_PRODUCTOR = " & 2 & " AND TIQUES_BASCULA.NUMERO_PROVEEDOR = @NUMERO_PROVEEDOR AND TIQUES_BASCULA.FECHA >= '" & Format(DateTime.Parse(txtFecha_desde.Text), "yyyyMMdd") & "' AND TIQUES_BASCULA.FECHA <= '" & Format(DateTime.Parse(txtFecha_hasta.Text), "yyyyMMdd") & "' ORDER BY TIQUES_BASCULA.FECHA, TIQUES_BASCULA.REGISTRO", cnn)
                             cmd.SelectCommand.Parameters.AddWithValue("@CODIGO_MATERIA_PRIMA", txtCodigo_materia_prima.Text)
                             cmd.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", oItem.SubItems(1).Text)
@@ -341,9 +345,15 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                Throw
+            Finally
             'CERRAMOS EXCEL
             xlLibros.Close()
             xlAplicacion.Quit()
+            End Try
 
             xlAplicacion = Nothing
 
