@@ -40,6 +40,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
             miExcel = New Microsoft.Office.Interop.Excel.Application
             ' Creo un nuevo libro de trabajo.
             Dim miLibro As Microsoft.Office.Interop.Excel.Workbook
+            Try
             miLibro = miExcel.Workbooks.Add
             ' With alerts off, SaveAs overwrites an existing file of the same name without asking.
             miExcel.DisplayAlerts = False
@@ -141,12 +142,12 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     ' 9, the data is rows 10-14 and the total is row 15, so R[-5]C:R[-1]C covers
                     ' rows 10 to 14. Columns("PESO_NETO2") returns Nothing if the query has no
                     ' such column, so .Ordinal would throw.
-                    .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Dt.Rows.Count & "]C:R[-1]C"
+                    .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(Dt.Rows.Count, 1) & "]C:R[-1]C"
                     .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                     ' This range runs from the IMPORTE_TOTAL column to the IMPORTE_TOTAL2 column.
                     ' Every column between them gets the same relative sum, so both columns must
                     ' come back from oTIQUES_BASCULA.SQL in that order.
-                    .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Dt.Rows.Count & "]C:R[-1]C"
+                    .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(Dt.Rows.Count, 1) & "]C:R[-1]C"
                     .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' This bottom border sits under the last data row, or under the header row
@@ -177,10 +178,14 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
             ' The workbook is closed and Excel quit whether or not the save succeeded.
-            miLibro.Close()
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
+            If miLibro IsNot Nothing Then miLibro.Close()
             miExcel.Quit()
             miExcel = Nothing
+            End Try
 
             If excel_ok Then
                 ' The saved file opens in its associated program only after a save with no
@@ -224,6 +229,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
             miExcel = New Microsoft.Office.Interop.Excel.Application
             ' Creo un nuevo libro de trabajo.
             Dim miLibro As Microsoft.Office.Interop.Excel.Workbook
+            Try
             miLibro = miExcel.Workbooks.Add
             miExcel.DisplayAlerts = False
 
@@ -320,9 +326,13 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            miLibro.Close()
+            Finally
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
+            If miLibro IsNot Nothing Then miLibro.Close()
             miExcel.Quit()
             miExcel = Nothing
+            End Try
 
             If excel_ok Then
                 Diagnostics.Process.Start(archivo)
