@@ -136,7 +136,9 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
             Next
 
             For i = 0 To _TD.Rows.Count - 1
-                _TD(i)("FILA") = i + 1
+                For _j As Integer = _TD2.Rows.Count - 1 To 0 Step -1
+                    If _TD2.Rows(_j)("NUMERO_PROVEEDOR").ToString = _TD(i)("NUMERO_PROVEEDOR").ToString Then _TD(i)("FILA") = _j + 1
+                Next
             Next
             ' The summary is added only after every detail sheet exists, so the positional reuse
             ' above is not shifted. Inserting it before sheet 1 makes RESUMEN the first tab.
