@@ -236,6 +236,9 @@ Public Class frmListados_movimientos_compras_resumen_cuenta
             frmReportesViewer.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            oReporte.Close()
+            oReporte.Dispose()
         End Try
     End Sub
 
@@ -289,6 +292,7 @@ Public Class frmListados_movimientos_compras_resumen_cuenta
             Dim nColumna As Integer = 0
             ExcelApp = New Microsoft.Office.Interop.Excel.Application
             WorkBook = ExcelApp.Workbooks.Add
+            Try
             ' With alerts off, SaveAs overwrites an existing file without asking.
             ExcelApp.DisplayAlerts = False
 
@@ -383,10 +387,14 @@ Public Class frmListados_movimientos_compras_resumen_cuenta
 
             ' Excel is closed and quit whether or not the save worked. The file is opened only
             ' after a save that worked.
+            Finally
+            Me.Cursor = Cursors.Default
+            ProgresoToolStripProgressBar.Visible = False
             WorkBook.Close()
             ExcelApp.Quit()
 
             ExcelApp = Nothing
+            End Try
 
             If result = True Then
                 ' Opens the saved file with the program Windows has set for .XLSX.
