@@ -32,6 +32,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
             ' SaveFileDialog has already asked about overwriting.
             app.DisplayAlerts = False
 
+            Try
             With Me.lvChacra.CheckedItems
                 For I = 0 To .Count - 1
                     Dim Item As ListViewItem
@@ -101,12 +102,12 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     ' IMPORTE_TOTAL2, or Columns(...) returns Nothing and .Ordinal throws. The
                     ' R1C1 offsets are relative to the totals row: R[-25]C:R[-1]C covers the 25
                     ' rows just above it.
-                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & DataAux_es.Rows.Count & "]C:R[-1]C"
+                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C"
                     worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                     ' The range runs from IMPORTE_TOTAL to IMPORTE_TOTAL2 inclusive. A relative
                     ' R1C1 formula applies to each cell, so every column between the two gets its
                     ' own total.
-                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & DataAux_es.Rows.Count & "]C:R[-1]C"
+                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C"
                     worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                     ' This draws a line under the last data row (row 9+n), separating the data
                     ' from the totals. With no rows, the line falls under the header row.
@@ -119,6 +120,18 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     worksheet.Range(worksheet.Cells(Desde_Grilla, 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, worksheet.Columns.Count)).Columns.AutoFit()
                 Next
             End With
+            Catch
+                Me.Cursor = Cursors.Default
+                Me.ProcesandoToolStripStatusLabel.Text = ""
+                Workbook.Close(False)
+                app.Quit()
+                worksheet = Nothing
+                Workbook = Nothing
+                app = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+                Throw
+            End Try
             ' The cursor is reset before SaveAs, so a save error is shown with the normal cursor.
             Me.Cursor = Cursors.Default
             ' A failed save, for example when the target file is open elsewhere, is reported here.
@@ -132,7 +145,11 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
             End Try
             Workbook.Close()
             app.Quit()
+            worksheet = Nothing
+            Workbook = Nothing
             app = Nothing
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
             ' Only a successful save opens the file, using the program associated with its
             ' extension.
             If Se_pudo_generar = True Then Process.Start(file)
@@ -165,6 +182,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
             Dim J As Integer
             app.DisplayAlerts = False
 
+            Try
             With Me.lvMeses.CheckedItems
                 For I = 0 To .Count - 1
                     Dim Item As ListViewItem
@@ -220,9 +238,9 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                             worksheet.Cells(Desde_Grilla + 1 + J, K + 1) = DataAux_es.Rows(J).Item(K)
                         Next
                     Next
-                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & DataAux_es.Rows.Count & "]C:R[-1]C"
+                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C"
                     worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
-                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & DataAux_es.Rows.Count & "]C:R[-1]C"
+                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C"
                     worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                     With worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count, 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count, DataAux_es.Columns.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -231,6 +249,18 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     worksheet.Range(worksheet.Cells(Desde_Grilla, 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, worksheet.Columns.Count)).Columns.AutoFit()
                 Next
             End With
+            Catch
+                Me.Cursor = Cursors.Default
+                Me.ProcesandoToolStripStatusLabel.Text = ""
+                Workbook.Close(False)
+                app.Quit()
+                worksheet = Nothing
+                Workbook = Nothing
+                app = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+                Throw
+            End Try
             Me.Cursor = Cursors.Default
             Try
                 Workbook.SaveAs(file)
@@ -241,7 +271,11 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
             End Try
             Workbook.Close()
             app.Quit()
+            worksheet = Nothing
+            Workbook = Nothing
             app = Nothing
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
             If Se_pudo_generar = True Then Process.Start(file)
             Me.ProcesandoToolStripStatusLabel.Text = ""
         End If
