@@ -45,8 +45,9 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
 
             'creamos las variables
             Dim oExcel As New Microsoft.Office.Interop.Excel.Application
-            Dim oBooks As Microsoft.Office.Interop.Excel.Workbook
+            Dim oBooks As Microsoft.Office.Interop.Excel.Workbook = Nothing
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+            Try
 
             'abrimos el libro
             oBooks = oExcel.Workbooks.Add
@@ -117,11 +118,11 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                 ' Rows.Count + 1. With 3 tickets the header is row 9, the data is rows 10 to 12
                 ' and the total is row 13, so R[-3]C:R[-1]C covers rows 10 to 12. The result must
                 ' contain a PESO_NETO2 column, because looking up a missing name gives Nothing.
-                .Range(.Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                .Range(.Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dt.Rows.Count, 1) & "]C:R[-1]C)"
                 .Range(.Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                 ' The range runs from IMPORTE_TOTAL to IMPORTE_TOTAL2. The formula is relative
                 ' (R1C1), so every column in that span gets a sum of its own column.
-                .Range(.Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                .Range(.Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dt.Rows.Count, 1) & "]C:R[-1]C)"
                 .Range(.Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(numero_fila_comienzo + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                 ' Draws a line under the last data row, at row numero_fila_comienzo + Rows.Count.
                 ' With no rows it falls on the header row.
@@ -146,12 +147,16 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                 continuar_impresion = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
-            'cerramos el libro
-            oBooks.Close()
+            Finally
+                Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                'cerramos el libro
+                If oBooks IsNot Nothing Then oBooks.Close()
 
-            'cerramos el libro de Excel
-            oExcel.Quit()
-            oExcel = Nothing
+                'cerramos el libro de Excel
+                oExcel.Quit()
+                oExcel = Nothing
+            End Try
             If continuar_impresion Then
                 ' Opens the saved file with the program Windows associates with it.
                 Process.Start(RUTA_GUARDAR_EXCEL)
