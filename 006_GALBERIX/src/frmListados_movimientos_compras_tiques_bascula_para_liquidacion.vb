@@ -301,10 +301,15 @@ Public Class frmListados_movimientos_compras_tiques_bascula_para_liquidacion
                         " WHERE TIQUES_BASCULA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & _
                         " AND TIQUES_BASCULA.ANULADO = 0" & _
                         " AND TIQUES_BASCULA.CODIGO_MATERIA_PRIMA = '" & txtCodigo_materia_prima.Text.Replace("'", "''") & "'" & _
+                        " AND TIQUES_BASCULA.TIPO_CONTROL_FACTURACION = " & eTipoTiqueBascula.FACTURACION & _
                         " AND TIQUES_BASCULA.TIPO_PRODUCTOR = " & eTipoProductor.PROVEEDOR & _
                         " AND TIQUES_BASCULA.NUMERO_PROVEEDOR = " & item.SubItems(1).Text & _
                         " AND TIQUES_BASCULA.FECHA >= '" & Format(DateTime.Parse(txtFecha_desde.Text), "yyyyMMdd") & _
                         "' AND TIQUES_BASCULA.FECHA <= '" & Format(DateTime.Parse(txtFecha_hasta.Text), "yyyyMMdd") & "'" & _
+                        " AND " & SQL_PARAMETROS_BUSCAR & "" & _
+                        " AND NOT EXISTS (SELECT * FROM COMPRAS_FACTURAS_TIQUES_BASCULA " & _
+                        "WHERE REGISTRO_CUIT = TIQUES_BASCULA.REGISTRO_CUIT " & _
+                        "AND REGISTRO_TIQUE_BASCULA = TIQUES_BASCULA.REGISTRO)" & _
                         " ORDER BY TIQUES_BASCULA.FECHA, TIQUES_BASCULA.REGISTRO"
 
                 Using ADAptador As New SqlClient.SqlDataAdapter(sql, con)
