@@ -152,6 +152,7 @@ Public Class frmListados_movimientos_conceptos_por_cliente
         fila("alineado") = "DERECHA"
         fila("totaliza") = True
         fila("formato") = "###,###,##0.00"
+        dtEncabezadoXLSX.Rows.Add(fila)
 
         ' An empty FORMATO makes the number-format loop skip this column.
         fila = dtEncabezadoXLSX.NewRow
@@ -335,6 +336,8 @@ Public Class frmListados_movimientos_conceptos_por_cliente
         frmReportesViewer.ShowDialog()
         ' Disposing the default instance makes the next print get a fresh viewer.
         frmReportesViewer.Dispose()
+        oReport.Close()
+        oReport.Dispose()
 
         Me.Cursor = Cursors.Default
 
@@ -435,10 +438,11 @@ Public Class frmListados_movimientos_conceptos_por_cliente
             Me.Cursor = Cursors.WaitCursor
 
             Dim oXL As Microsoft.Office.Interop.Excel.Application
-            Dim oWB As Microsoft.Office.Interop.Excel.Workbook
+            Dim oWB As Microsoft.Office.Interop.Excel.Workbook = Nothing
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
 
             oXL = New Microsoft.Office.Interop.Excel.Application
+            Try
             oWB = oXL.Workbooks.Add
             ' With alerts off, SaveAs overwrites an existing file without a second prompt, and
             ' Close does not ask to save.
@@ -590,10 +594,13 @@ Public Class frmListados_movimientos_conceptos_por_cliente
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            oWB.Close()
-            oXL.Quit()
+            Finally
+                Me.Cursor = Cursors.Default
+                If oWB IsNot Nothing Then oWB.Close()
+                oXL.Quit()
 
-            oXL = Nothing
+                oXL = Nothing
+            End Try
 
 
             If okExcel Then
