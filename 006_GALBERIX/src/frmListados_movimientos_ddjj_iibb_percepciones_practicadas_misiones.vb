@@ -166,10 +166,13 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_practicadas_misiones
             Cursor = Cursors.WaitCursor
 
             Dim oExcel = New Excel.Application
-            Dim oBooks = oExcel.Workbooks.Add
+            Dim oBooks As Excel.Workbook = Nothing
+            Dim oSheet As Excel.Worksheet = Nothing
+            Try
+            oBooks = oExcel.Workbooks.Add
             ' With alerts off, SaveAs overwrites an existing file of the same name without asking.
             oExcel.DisplayAlerts = False
-            Dim oSheet As Excel.Worksheet = oBooks.Worksheets.Item(1)
+            oSheet = oBooks.Worksheets.Item(1)
 
             oSheet.Cells(1, 1) = oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT)
             oSheet.Cells(2, 1) = oTABLA_CUITS.SELECT_CALLE(mDB.REGISTRO_CUIT) & " - " & oTABLA_CUITS.SELECT_LOCALIDAD(mDB.REGISTRO_CUIT) & " - " & oTIPOS_PROVINCIA.SELECT_NOMBRE(oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(mDB.REGISTRO_CUIT))
@@ -254,18 +257,23 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_practicadas_misiones
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
             ' The workbook is closed and Excel quit even when SaveAs failed, so no Excel instance
             ' is left open from this export.
-            oBooks.Close()
+            If oBooks IsNot Nothing Then oBooks.Close()
             oExcel.Quit()
+            If oSheet IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheet)
+            If oBooks IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
+            If System.Runtime.InteropServices.Marshal.IsComObject(oExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
 
             oExcel = Nothing
+            End Try
 
             If mGenerarOK Then
                 ' The saved file is opened only when SaveAs succeeded.
                 Process.Start(mArchivo)
             End If
-            ProcesandoToolStripStatusLabel.Text = "Procesando..."
+            ProcesandoToolStripStatusLabel.Text = ""
 
         End If
 
@@ -335,9 +343,9 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_practicadas_misiones
                             FECHA >= #" & Format(DateTime.Parse(txtFecha_desde.Text), "MM/dd/yyyy") & "# AND 
                             FECHA <= #" & Format(DateTime.Parse(txtFecha_hasta.Text), "MM/dd/yyyy") & "#"
 
-            RegistrosToolStripStatusLabel.Text = dg.Rows.Count.ToString
 
         End If
+        RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg.Rows.Count.ToString
     End Sub
 
     Private Sub dtpDesde_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFecha_desde.CloseUp
@@ -394,13 +402,12 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_practicadas_misiones
                 oDDJJ_AGENTES_IIBB_PERCEPCIONES.EXPORTAR_ARCHIVO_PERCEPCIONES_PRACTICADAS_MISIONES_TXT(dtRegistros, mFolder.SelectedPath & "\" &
                     oDDJJ_AGENTES_IIBB_PERCEPCIONES.NOMBRE_ARCHIVO_PERCEPCIONES_PRACTICADAS_TXT(GetAnioPeriodo(PARAMETRO_PERIODO), GetMesPeriodo(PARAMETRO_PERIODO)),
                     GetPeriodoYYYYMM(PARAMETRO_PERIODO))
+                MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("Error al grabar el archivo.", "DDJJ - CM - Percepciones practicadas.", ex, Nothing)
             End Try
 
-
-            MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End If
 
