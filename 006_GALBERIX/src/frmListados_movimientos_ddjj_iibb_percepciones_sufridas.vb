@@ -127,6 +127,8 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
         ' Disposing the default instance makes the next access to frmReportesViewer create a fresh
         ' form.
         frmReportesViewer.Dispose()
+        REPORTE.Close()
+        REPORTE.Dispose()
     End Sub
     Private Sub ExcelToolStripButton_Click(sender As Object, e As EventArgs) Handles ExcelToolStripButton.Click
 
@@ -192,7 +194,7 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
                 If dtEncabezadoXLSX.Rows(datagrid)("totaliza") Then
                     ' The R1C1 formula is relative to the total cell. With 3 rows it reads
                     ' =SUM(R[-3]C:R[-1]C), which covers exactly rows 10-12.
-                    objHoja.Range(objHoja.Cells(FilaDatos + dtPERCEPCIONES.Rows.Count + 1, datagrid + 1), objHoja.Cells(FilaDatos + dtPERCEPCIONES.Rows.Count + 1, datagrid + 1)).FormulaR1C1 = "=SUM(R[-" & dtPERCEPCIONES.Rows.Count & "]C:R[-1]C)"
+                    objHoja.Range(objHoja.Cells(FilaDatos + dtPERCEPCIONES.Rows.Count + 1, datagrid + 1), objHoja.Cells(FilaDatos + dtPERCEPCIONES.Rows.Count + 1, datagrid + 1)).FormulaR1C1 = If(dtPERCEPCIONES.Rows.Count = 0, "=0", "=SUM(R[-" & dtPERCEPCIONES.Rows.Count & "]C:R[-1]C)")
                     ' Takes the total's number format from the same column definition, so any
                     ' column marked "totaliza" needs a "formato".
                     objHoja.Range(objHoja.Cells(FilaDatos + dtPERCEPCIONES.Rows.Count + 1, datagrid + 1), objHoja.Cells(FilaDatos + dtPERCEPCIONES.Rows.Count + 1, datagrid + 1)).NumberFormat = dtEncabezadoXLSX.Rows(datagrid)("formato").ToString
@@ -235,7 +237,7 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
             objApp.Quit()
             objApp = Nothing
             If ok Then Process.Start(archivoXLSX)
-            ProcesandoToolStripStatusLabel.Text = "Procesando..."
+            ProcesandoToolStripStatusLabel.Text = ""
         End If
     End Sub
 
@@ -311,6 +313,8 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
             oMessageBox.MostrarExepcion("No se pudo generar el archivo PDF detallado.", "EnviarMail en ListadosMovimientosDDJJ_IIBB_facturacion.", ex, "")
             ok = False
         End Try
+        REPORTE_DETALLE.Close()
+        REPORTE_DETALLE.Dispose()
         Cursor = Cursors.Default
 
         If Not ok Then Exit Sub
@@ -388,10 +392,10 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
                 'EXPORTAR
                 'Doy Forma al Archivo de Texto
                 oDDJJIIBB.EXPORTAR_PERCEPCIONES_SUFRIDAS_MISIONES_TXT(dtPERCEPCIONES, Directorio.SelectedPath + "\" + oDDJJIIBB.NOMBRE_ARCHIVO_PERCEPCIONES_SUFRIDAS_TXT(GetAnioPeriodo(PARAMETRO_PERIODO), GetMesPeriodo(PARAMETRO_PERIODO)))
+                MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex
                 oMessageBox.MostrarExepcion("Error al grabar el archivo.", "DDJJ - IIBB Misiones - Percepciones sufridas.", ex, "")
             End Try
-            MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
 
