@@ -65,8 +65,9 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_practicadas_misiones
         pArchivo = SaveDlg.FileName
         Me.Cursor = Cursors.WaitCursor
         Dim oExcel As New Excel.Application
-        Dim oBooK As Excel.Workbook
+        Dim oBooK As Excel.Workbook = Nothing
         Dim oSheet As Excel.Worksheet
+        Try
         oBooK = oExcel.Workbooks.Add
         ' With alerts off, SaveAs overwrites an existing file without asking.
         oExcel.DisplayAlerts = False
@@ -110,17 +111,17 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_practicadas_misiones
         ' This sums the n cells above the total row. With 3 records, data fills rows 10-12, the
         ' total goes in row 13, and R[-3]C:R[-1]C covers rows 10-12.
         oSheet.Range(oSheet.Cells(row + dg.Rows.Count + 1, 9), oSheet.Cells(row + dg.Rows.Count + 1, 9)).FormulaR1C1 = _
-    "=SUM(R[-" & dg.Rows.Count & "]C:R[-1]C"
+    "=SUM(R[-" & dg.Rows.Count & "]C:R[-1]C)"
         oSheet.Range(oSheet.Cells(row + dg.Rows.Count + 1, 9), oSheet.Cells(row + dg.Rows.Count + 1, 9)).NumberFormat = "###,###,##0.00"
 
         oSheet.Range(oSheet.Cells(row + dg.Rows.Count + 1, 11), oSheet.Cells(row + dg.Rows.Count + 1, 11)).FormulaR1C1 = _
-    "=SUM(R[-" & dg.Rows.Count & "]C:R[-1]C"
+    "=SUM(R[-" & dg.Rows.Count & "]C:R[-1]C)"
         oSheet.Range(oSheet.Cells(row + dg.Rows.Count + 1, 11), oSheet.Cells(row + dg.Rows.Count + 1, 11)).NumberFormat = "###,###,##0.00"
 
         For j = 0 To dg.Columns.Count - 1
-            oSheet.Range(oSheet.Cells(row + 1, 9), oSheet.Cells(row + dg.Columns.Count, 9)).NumberFormat = "###,###,##0.00"
-            oSheet.Range(oSheet.Cells(row + 1, 10), oSheet.Cells(row + dg.Columns.Count, 10)).NumberFormat = "###,###,##0.00"
-            oSheet.Range(oSheet.Cells(row + 1, 11), oSheet.Cells(row + dg.Columns.Count, 11)).NumberFormat = "###,###,##0.00"
+            oSheet.Range(oSheet.Cells(row + 1, 9), oSheet.Cells(row + dg.Rows.Count, 9)).NumberFormat = "###,###,##0.00"
+            oSheet.Range(oSheet.Cells(row + 1, 10), oSheet.Cells(row + dg.Rows.Count, 10)).NumberFormat = "###,###,##0.00"
+            oSheet.Range(oSheet.Cells(row + 1, 11), oSheet.Cells(row + dg.Rows.Count, 11)).NumberFormat = "###,###,##0.00"
         Next
         oSheet.Range(oSheet.Cells(row, 9), oSheet.Cells(row + dg.Columns.Count, 9)).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
         oSheet.Range(oSheet.Cells(row, 11), oSheet.Cells(row + dg.Columns.Count, 11)).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
@@ -140,13 +141,16 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_practicadas_misiones
             oArchivoOPEN = False
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        oBooK.Close()
+        Finally
+        If oBooK IsNot Nothing Then oBooK.Close()
         oExcel.Quit()
         oExcel = Nothing
+        Me.Cursor = Cursors.Default
+        End Try
         If oArchivoOPEN Then
             Process.Start(pArchivo)
         End If
-        ProcesandoToolStripStatusLabel.Text = "Procesando..."
+        ProcesandoToolStripStatusLabel.Text = ""
     End Sub
     Private Sub SalirToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles SalirToolStripButton.Click
         cmdSalir_Click(sender, e)
@@ -164,6 +168,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_practicadas_misiones
         Dim FBD As New FolderBrowserDialog
         Dim oEx As Exception
         ' An empty table stops the export before the folder dialog opens.
+        Mostrar()
         If dtRegistros.Rows.Count = 0 Then
             MessageBox.Show("No hay registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -177,11 +182,11 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_practicadas_misiones
         End If
         Try
             EXPORTAR_ARCHIVO_RETENCIONES_PRACTICADAS_MISIONES_TXT(dtRegistros, FBD.SelectedPath & "\" & NOMBRE_ARCHIVO_RETENCIONES_PRACTICADAS_TXT(GetAnioPeriodo(PARAMETRO_PERIODO), GetMesPeriodo(PARAMETRO_PERIODO), Me.txtCodigo_regimen_iibb.Text), GetPeriodoYYYYMM(Me.PARAMETRO_PERIODO))
+            MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             oEx = ex
             oMessageBox.MostrarExepcion("Error al grabar el archivo.", "DDJJ - CM - Retenciones practicadas misiones.", oEx, "")
         End Try
-        MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     Private Sub cmdBuscar_Click(sender As System.Object, e As System.EventArgs) Handles cmdBuscar.Click
         Dim iCod As String = ""
