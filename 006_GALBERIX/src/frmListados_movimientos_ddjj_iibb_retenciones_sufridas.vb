@@ -74,7 +74,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             ' type throws and aborts the load.
             Select Case CType(drDDJJ_IIBB_MISIONES_DETALLE.Item("tipo_movimiento"), mTiposGeneral.TiposMovimientosTesoreriaENUM)
                 Case mTiposGeneral.TiposMovimientosTesoreriaENUM.VENTAS
-                    drDDJJ_IIBB_MISIONES_DETALLE.Item("domicilio") = oVENTAS_FACTURAS.SELECT_CALLE(NUMERO_LOCAL, REGISTRO_INTERNO) + " " + oVENTAS_FACTURAS.SELECT_NUMERO_CASA(NUMERO_LOCAL, REGISTRO_INTERNO) + "PISO: " + oVENTAS_FACTURAS.SELECT_DPTO(NUMERO_LOCAL, REGISTRO_INTERNO) + " DPTO: " + oVENTAS_FACTURAS.SELECT_DPTO(NUMERO_LOCAL, REGISTRO_INTERNO)
+                    drDDJJ_IIBB_MISIONES_DETALLE.Item("domicilio") = oVENTAS_FACTURAS.SELECT_CALLE(NUMERO_LOCAL, REGISTRO_INTERNO) + " " + oVENTAS_FACTURAS.SELECT_NUMERO_CASA(NUMERO_LOCAL, REGISTRO_INTERNO) + "PISO: " + oVENTAS_FACTURAS.SELECT_PISO(NUMERO_LOCAL, REGISTRO_INTERNO) + " DPTO: " + oVENTAS_FACTURAS.SELECT_DPTO(NUMERO_LOCAL, REGISTRO_INTERNO)
                     drDDJJ_IIBB_MISIONES_DETALLE.Item("importe_total") = oVENTAS_FACTURAS.SELECT_IMPORTE_TOTAL(NUMERO_LOCAL, REGISTRO_INTERNO)
                 Case mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS
                     drDDJJ_IIBB_MISIONES_DETALLE.Item("domicilio") = oRECIBOS.SELECT_CALLE(REGISTRO_INTERNO) + " " + oRECIBOS.SELECT_NUMERO_CASA(REGISTRO_INTERNO) + "PISO: " + oRECIBOS.SELECT_PISO(REGISTRO_INTERNO) + " DPTO: " + oRECIBOS.SELECT_DPTO(REGISTRO_INTERNO)
@@ -128,6 +128,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             Dim wb As Microsoft.Office.Interop.Excel.Workbook = appXls.Workbooks.Add
             Dim ws As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             appXls.DisplayAlerts = False 'formula para no mostrar la alerta de sobre escritura del archivo
 
             ws = CType(wb.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet)
@@ -177,7 +178,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
                 If CType(dtEncabezadoXLSX.Rows(i).Item("totaliza"), Boolean) Then
                     ' R1C1 offsets are relative to the total row itself. With 3 data rows in sheet
                     ' rows 10-12, the total goes in row 13, R[-3] is row 10 and R[-1] is row 12.
-                    ws.Range(ws.Cells(FILA_INICIO + DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count + 1, i + 1), ws.Cells(FILA_INICIO + DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count + 1, i + 1)).FormulaR1C1 = "=SUM(R[-" + CType(DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count, String) + "]C:R[-1]C"
+                    ws.Range(ws.Cells(FILA_INICIO + DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count + 1, i + 1), ws.Cells(FILA_INICIO + DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count + 1, i + 1)).FormulaR1C1 = "=SUM(R[-" + CType(DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count, String) + "]C:R[-1]C)"
                     ' A column marked TOTALIZA also needs a FORMATO, or the total cell gets an
                     ' empty number format.
                     ws.Range(ws.Cells(FILA_INICIO + DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count + 1, i + 1), ws.Cells(FILA_INICIO + DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count + 1, i + 1)).NumberFormat = dtEncabezadoXLSX.Rows(i).Item("formato").ToString
@@ -210,6 +211,13 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             ' widen column A.
             ws.Range(ws.Cells(FILA_INICIO, 1), ws.Cells(FILA_INICIO + DATATABLE_RETENCIONES_SUFRIDAS.Rows.Count + 1, ws.Columns.Count)).Columns.AutoFit()
 
+            Catch
+                Cursor = Cursors.Default
+                wb.Close(False)
+                appXls.Quit()
+                Throw
+            End Try
+
             ' The cursor is restored before saving, so a save error message appears with the
             ' normal cursor.
             Cursor = Cursors.Default
@@ -231,7 +239,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             ' Opens the saved file with its associated program only when SaveAs did not throw.
             If GRABA_ARCHIVO = True Then Process.Start(ARCHIVO_XlSX)
 
-            ProcesandoToolStripStatusLabel.Text = "Procesando..."
+            ProcesandoToolStripStatusLabel.Text = ""
 
         End If
     End Sub
@@ -257,11 +265,10 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             Try
                 NOMBRE_ARCHIVO = RUTA + "\" + oDDJJIIBB.NOMBRE_ARCHIVO_RETENCIONES_SUFRIDAS_TXT(GetAnioPeriodo(PARAMETRO_PERIODO), GetMesPeriodo(PARAMETRO_PERIODO))
                 Exportar(NOMBRE_ARCHIVO)
+                MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("Error al grabar el archivo.", "DDJJ - IIBB Misiones - Retenciones sufridas.", ex, "")
             End Try
-            ' This runs after the Catch as well, so it also appears after the error message.
-            MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
     Private Sub Exportar(NombreArchivo As String)
