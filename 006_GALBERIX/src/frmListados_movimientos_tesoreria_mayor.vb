@@ -119,9 +119,9 @@ Public Class frmListados_movimientos_tesoreria_mayor
         r = dtEncabezadoXLSX.NewRow
         r.Item("campo") = "SALDO_ACUMULADO"
         r.Item("leyenda") = "SALDO ACUMULADO"
-        r.Item("totaliza") = True
+        r.Item("totaliza") = False
         r.Item("alineado") = "DERECHA"
-        r.Item("totaliza") = True
+        r.Item("totaliza") = False
         r.Item("formato") = "###,###,##0.00"
         dtEncabezadoXLSX.Rows.Add(r)
 
@@ -177,7 +177,7 @@ Public Class frmListados_movimientos_tesoreria_mayor
                     "INNER JOIN TABLA_CUENTAS_TESORERIA ON TABLA_CUENTAS_TESORERIA.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND TABLA_CUENTAS_TESORERIA.CODIGO = ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA " & _
                     "WHERE ASIENTOS_TESORERIA.REGISTRO_CUIT = " & REGISTRO_CUIT & _
                     " AND ASIENTOS_TESORERIA.FECHA >= '" & Format(DateTime.Parse(txtFecha_desde.Text), "yyyyMMdd") & _
-                    "' AND ASIENTOS_TESORERIA.FECHA <= '" & Format(DateTime.Parse(txtFecha_hasta.Text), "yyyyMMdd") & _
+                    "' AND CAST(ASIENTOS_TESORERIA.FECHA AS DATE) <= '" & Format(DateTime.Parse(txtFecha_hasta.Text), "yyyyMMdd") & _
                     "' AND " & SQL_WHERE & _
                     " GROUP BY ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA, TABLA_CUENTAS_TESORERIA.DESCRIPCION ORDER BY ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA"
 
@@ -291,6 +291,7 @@ Public Class frmListados_movimientos_tesoreria_mayor
 
             Me.Cursor = Cursors.WaitCursor 'Change the form to wait format
             Dim XcelApp As New Microsoft.Office.Interop.Excel.Application
+            Try
             Dim XcelWorkBook As Microsoft.Office.Interop.Excel.Workbook = XcelApp.Workbooks.Add 'add a workbook
             XcelApp.DisplayAlerts = False 'don't display alerts
 
@@ -384,7 +385,7 @@ Public Class frmListados_movimientos_tesoreria_mayor
         LEFT JOIN TIPOS_MEDIO_PAGO ON TIPOS_MEDIO_PAGO.TIPO = ASIENTOS_TESORERIA_IMPUTACIONES.TIPO_MEDIO_PAGO" & _
                     " WHERE ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = " & REGISTRO_CUIT & _
                     " AND ASIENTOS_TESORERIA_IMPUTACIONES.CODIGO_CUENTA = " & cuenta.SubItems(1).Text & _
-                    " AND ASIENTOS_TESORERIA.FECHA >= '" & Format(DateTime.Parse(txtFecha_desde.Text), "yyyyMMdd") & "' AND ASIENTOS_TESORERIA.FECHA <= '" & Format(DateTime.Parse(txtFecha_hasta.Text), "yyyyMMdd") & "' AND ANULADO = 0 AND " & SQL_WHERE & _
+                    " AND ASIENTOS_TESORERIA.FECHA >= '" & Format(DateTime.Parse(txtFecha_desde.Text), "yyyyMMdd") & "' AND CAST(ASIENTOS_TESORERIA.FECHA AS DATE) <= '" & Format(DateTime.Parse(txtFecha_hasta.Text), "yyyyMMdd") & "' AND ANULADO = 0 AND " & SQL_WHERE & _
                     " ORDER BY FECHA, ASIENTOS_TESORERIA.REGISTRO"
                     Using dr As New SqlClient.SqlDataAdapter(sql, oConexion)
                         dr.Fill(dtData)
@@ -405,7 +406,7 @@ Public Class frmListados_movimientos_tesoreria_mayor
                 For c As Integer = 0 To dtEncabezadoXLSX.Rows.Count - 1
                     XcelWorkSheet.Cells(fila_encabezado, c + 1) = dtEncabezadoXLSX.Rows(c).Item("leyenda")
                 Next
-                With XcelWorkSheet.Range(XcelWorkSheet.Cells(fila_encabezado, 1), XcelWorkSheet.Cells(fila_encabezado, dtData.Columns.Count))
+                With XcelWorkSheet.Range(XcelWorkSheet.Cells(fila_encabezado, 1), XcelWorkSheet.Cells(fila_encabezado, dtEncabezadoXLSX.Rows.Count))
                     .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
@@ -460,8 +461,11 @@ Public Class frmListados_movimientos_tesoreria_mayor
                 MessageBox.Show(xx.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             XcelWorkBook.Close()
+            Finally
+            Me.Cursor = Cursors.Default
             XcelApp.Quit()
             XcelApp = Nothing
+            End Try
 
             If todoOK Then
                 System.Diagnostics.Process.Start(NombreArchivo)
