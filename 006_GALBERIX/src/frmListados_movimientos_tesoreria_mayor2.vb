@@ -141,9 +141,9 @@ Public Class frmListados_movimientos_tesoreria_mayor2
         r = dtEncabezadoXLSX.NewRow
         r("campo") = "SALDO_ACUMULADO"
         r("leyenda") = "SALDO ACUMULADO"
-        r("totaliza") = True
+        r("totaliza") = False
         r("alineado") = "DERECHA"
-        r("totaliza") = True
+        r("totaliza") = False
         r("formato") = "###,###,##0.00"
         dtEncabezadoXLSX.Rows.Add(r)
 
@@ -322,6 +322,7 @@ Public Class frmListados_movimientos_tesoreria_mayor2
             Dim oBook As Excel.Workbook
             Dim oSheet As Excel.Worksheet
 
+            Try
             oBook = oExcel.Workbooks.Add
 
             oExcel.DisplayAlerts = False
@@ -441,7 +442,7 @@ Public Class frmListados_movimientos_tesoreria_mayor2
                     oSheet.Cells(r, nx + 1) = dtEncabezadoXLSX.Rows(nx).Item("leyenda")
                 Next
 
-                With oSheet.Range(oSheet.Cells(r, 1), oSheet.Cells(r, dt.Columns.Count))
+                With oSheet.Range(oSheet.Cells(r, 1), oSheet.Cells(r, dtEncabezadoXLSX.Rows.Count))
                     .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
@@ -505,8 +506,11 @@ Public Class frmListados_movimientos_tesoreria_mayor2
 
             oBook.Close()
 
+            Finally
+            Cursor = Cursors.Default
             oExcel.Quit()
             oExcel = Nothing
+            End Try
 
             If bAux Then Process.Start(wAux)
 
