@@ -111,9 +111,10 @@ Public Class frmListados_movimientos_compras_resumen_deuda
                 ' The list number comes from ISNULL(NUMERO_PROVEEDOR, 0), so the same ISNULL in
                 ' this query makes rows without a supplier number match the entry numbered 0.
                 da.SelectCommand.Parameters.AddWithValue("@NUMERO_PROVEEDOR", CInt(item.SubItems.Item(1).Text))
+                Dim primeraFilaProveedor As Integer = COMPROBANTES.Count
                 da.Fill(COMPROBANTES)
-                For Each rowT As DataSetListados_movimientos_compras_resumen_deuda.COMPROBANTESRow In COMPROBANTES
-                    rowT.IMPORTE_PAGO_A_CUENTA_IMPUTADO = 0
+                For indiceFila As Integer = primeraFilaProveedor To COMPROBANTES.Count - 1
+                    COMPROBANTES(indiceFila).IMPORTE_PAGO_A_CUENTA_IMPUTADO = 0
                 Next
             End Using
 
@@ -137,7 +138,7 @@ Public Class frmListados_movimientos_compras_resumen_deuda
                     newRowComprobantes.LETRA = "X"
                     newRowComprobantes.NUMERO1 = rowOrdenes.Item("NUMERO1")
                     newRowComprobantes.NUMERO2 = rowOrdenes.Item("NUMERO2")
-                    newRowComprobantes.NUMERO_PROVEEDOR = rowOrdenes.Item("NUMERO_PROVEEDOR")
+                    If Not IsDBNull(rowOrdenes.Item("NUMERO_PROVEEDOR")) Then newRowComprobantes.NUMERO_PROVEEDOR = rowOrdenes.Item("NUMERO_PROVEEDOR")
                     newRowComprobantes.NOMBRE = rowOrdenes.Item("NOMBRE").ToString
                     newRowComprobantes.DESCRIPCION_TIPO_DOCUMENTO = oTIPOS_DOCUMENTO.SELECT_DESCRIPCION(CShort(rowOrdenes.Item("tipo_documento")))
                     newRowComprobantes.NUMERO_DOCUMENTO = rowOrdenes.Item("NUMERO_DOCUMENTO").ToString
@@ -192,6 +193,10 @@ Public Class frmListados_movimientos_compras_resumen_deuda
             .ShowDialog()
             .Dispose()
         End With
+        rpt_D.Close()
+        rpt_D.Dispose()
+        rpt_R.Close()
+        rpt_R.Dispose()
 
         Cursor = Cursors.Default
     End Sub
@@ -252,7 +257,9 @@ Public Class frmListados_movimientos_compras_resumen_deuda
             Dim appXL As New Application
             ' Create a new instance of Excel and start using it. 
 
-            Dim IBook As Workbook = appXL.Workbooks.Add
+            Dim IBook As Workbook = Nothing
+            Try
+            IBook = appXL.Workbooks.Add
             ' With alerts off, SaveAs overwrites an existing file and Close does not ask about
             ' unsaved changes.
             appXL.DisplayAlerts = False
@@ -320,7 +327,7 @@ Public Class frmListados_movimientos_compras_resumen_deuda
 
                     ' ORDENES DE PAGO
                     consulta_reportes_sql = "SELECT * FROM (" & oListados_movimientos_compras_resumen_deuda.CONSULTA_ORDENES_PAGO(fecha_desde_controles,
-                                                                                      fecha_hasta_controles) & ") AS ORDENES_PAGO WHERE NUMERO_PROVEEDOR = " & numeroProveedorActual.ToString & " ORDER BY ORDENES_PAGO.FECHA, ORDENES_PAGO.REGISTRO"
+                                                                                      fecha_hasta_controles) & ") AS ORDENES_PAGO WHERE ISNULL(NUMERO_PROVEEDOR, 0) = " & numeroProveedorActual.ToString & " ORDER BY ORDENES_PAGO.FECHA, ORDENES_PAGO.REGISTRO"
                     Using daOrden As New SqlClient.SqlDataAdapter(consulta_reportes_sql, CADENA_CONEXION_SQLSERVER())
                         Dim DT_ORDENES_PAGO As New System.Data.DataTable
                         daOrden.Fill(DT_ORDENES_PAGO)
@@ -332,7 +339,7 @@ Public Class frmListados_movimientos_compras_resumen_deuda
                             newRowComprobantes.NUMERO1 = rowOrdenes.Item("NUMERO1")
                             newRowComprobantes.NUMERO2 = rowOrdenes.Item("NUMERO2")
                             newRowComprobantes.DESCRIPCION = rowOrdenes.Item("DESCRIPCION").ToString
-                            newRowComprobantes.NUMERO_PROVEEDOR = rowOrdenes.Item("NUMERO_PROVEEDOR")
+                            If Not IsDBNull(rowOrdenes.Item("NUMERO_PROVEEDOR")) Then newRowComprobantes.NUMERO_PROVEEDOR = rowOrdenes.Item("NUMERO_PROVEEDOR")
                             newRowComprobantes.NOMBRE = rowOrdenes.Item("NOMBRE").ToString
                             newRowComprobantes.DESCRIPCION_TIPO_DOCUMENTO = oTIPOS_DOCUMENTO.SELECT_DESCRIPCION(CShort(rowOrdenes.Item("TIPO_DOCUMENTO")))
                             newRowComprobantes.NUMERO_DOCUMENTO = rowOrdenes.Item("NUMERO_DOCUMENTO").ToString
@@ -438,13 +445,17 @@ Public Class frmListados_movimientos_compras_resumen_deuda
 
             ' Close and Quit run whether or not the save succeeded, so no Excel process is left
             ' open by this method on that path.
-            IBook.Close()
-            appXL.Quit()
-            appXL = Nothing
+            Finally
+                Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                If IBook IsNot Nothing Then IBook.Close()
+                appXL.Quit()
+                If System.Runtime.InteropServices.Marshal.IsComObject(appXL) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(appXL)
+                appXL = Nothing
+            End Try
 
             ' Opens the saved workbook with the program associated with the file type.
             If crearArchivo Then Process.Start(nombreArchivo)
-            ProcesandoToolStripStatusLabel.Text = ""
         End If
     End Sub
 
