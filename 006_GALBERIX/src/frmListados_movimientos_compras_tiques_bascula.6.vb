@@ -224,13 +224,14 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 Me.Cursor = Cursors.WaitCursor
 
                 Dim oExcel As Microsoft.Office.Interop.Excel.Application
-                Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks
-                Dim oBook As Microsoft.Office.Interop.Excel.Workbook
-                Dim oSheets As Microsoft.Office.Interop.Excel.Sheets
-                Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
-                Dim oRange As Microsoft.Office.Interop.Excel.Range
+                Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks = Nothing
+                Dim oBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+                Dim oSheets As Microsoft.Office.Interop.Excel.Sheets = Nothing
+                Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+                Dim oRange As Microsoft.Office.Interop.Excel.Range = Nothing
 
                 oExcel = New Microsoft.Office.Interop.Excel.Application
+                Try
                 oBooks = oExcel.Workbooks
                 oBook = oBooks.Add
                 ' With alerts off, SaveAs overwrites an existing file without asking Excel's
@@ -323,12 +324,12 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                     ' The result must contain a PESO_NETO2 column. If it doesn't,
                     ' Columns("PESO_NETO2") is Nothing and this line throws. The relative
                     ' reference R[-n]C:R[-1]C covers the n data rows just above the totals cell.
-                    oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDt.Rows.Count, 1) & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDt.Rows.Count, 1) & "]C:R[-1]C)"
                     oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' The result must also contain an IMPORTE_TOTAL column. It is totalled the
                     ' same way as the weight.
-                    oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDt.Rows.Count, 1) & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDt.Rows.Count, 1) & "]C:R[-1]C)"
                     oSheet.Range(oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(nFilaInicial + oDt.Rows.Count + 1, oDt.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' This draws a line under the last data row. With no rows, it lands under the
@@ -355,10 +356,22 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 End Try
 
                 ' The workbook is closed and Excel quit whether or not the save succeeded.
-                oBook.Close()
-                oExcel.Quit()
+                Finally
+                    Me.Cursor = Cursors.Default
+                    ProcesandoToolStripStatusLabel.Text = ""
+                    If oBook IsNot Nothing Then oBook.Close()
+                    oExcel.Quit()
 
-                oExcel = Nothing
+                    LiberarObjetoCom(oRange)
+                    LiberarObjetoCom(oSheet)
+                    LiberarObjetoCom(oSheets)
+                    LiberarObjetoCom(oBook)
+                    LiberarObjetoCom(oBooks)
+                    LiberarObjetoCom(oExcel)
+                    oExcel = Nothing
+                    GC.Collect()
+                    GC.WaitForPendingFinalizers()
+                End Try
 
                 If bGrabado = True Then
                     ' The file is opened with its associated program only if SaveAs did not throw.
@@ -368,6 +381,10 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 ProcesandoToolStripStatusLabel.Text = ""
             End If
         End If
+    End Sub
+
+    Private Sub LiberarObjetoCom(ByVal oObjeto As Object)
+        If oObjeto IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oObjeto) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oObjeto)
     End Sub
 
 End Class
