@@ -45,6 +45,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
             'Esto es para que no nos salga el mensaje aviso cuando
             'Sobreescribimos un libro
             oExcel.DisplayAlerts = False
+            Try
             For vlIndex As Integer = 0 To Me.lvChacra.CheckedItems.Count - 1
                 Dim vlItem As ListViewItem = Me.lvChacra.CheckedItems(vlIndex)
                 ' A new workbook may already hold sheets. Those are reused in order (Worksheets is
@@ -146,6 +147,13 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                     'su ancho adecuado
                 End With
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                Me.ProcesandoToolStripStatusLabel.Text = ""
+                oBook.Close()
+                oExcel.Quit()
+                Throw
+            End Try
             ' The wait cursor goes back before SaveAs, because a failure there shows a message
             ' box.
             Me.Cursor = Cursors.Default
@@ -208,6 +216,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
             'Esto es para que no nos salga el mensaje aviso cuando
             'Sobreescribimos un libro
             oExcel.DisplayAlerts = False
+            Try
             For vlIndex As Integer = 0 To Me.lvBascula.CheckedItems.Count - 1
                 Dim vlItem As ListViewItem = Me.lvBascula.CheckedItems(vlIndex)
                 ' Reuse the sheets the new workbook already has, then add each further one after
@@ -289,6 +298,13 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                     'su ancho adecuado
                 End With
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                Me.ProcesandoToolStripStatusLabel.Text = ""
+                oBook.Close()
+                oExcel.Quit()
+                Throw
+            End Try
             Me.Cursor = Cursors.Default
             'Lo guardo
             Try
