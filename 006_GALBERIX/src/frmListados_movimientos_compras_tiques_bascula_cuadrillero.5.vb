@@ -159,11 +159,11 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     Next
                 Next
                 '//suma del PESO NETO2
-                oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dt.Rows.Count, 1) & "]C:R[-1]C)"
                 oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 '//suma del IMPORTE_TOTAL
-                oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dt.Rows.Count, 1) & "]C:R[-1]C)"
                 oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                 '//borde del total
                 With oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count, 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count, dt.Columns.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
@@ -312,11 +312,11 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     Next
                 Next
                 '//suma del PESO NETO2
-                oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dt.Rows.Count, 1) & "]C:R[-1]C)"
                 oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 '//suma del IMPORTE_TOTAL
-                oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dt.Rows.Count, 1) & "]C:R[-1]C)"
                 oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count + 1, dt.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                 '//borde del total
                 With oSheet.Range(oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count, 1), oSheet.Cells(FILA_ENCABEZADO + dt.Rows.Count, dt.Columns.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
