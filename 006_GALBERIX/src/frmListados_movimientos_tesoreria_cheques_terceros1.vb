@@ -189,6 +189,7 @@ Public Class frmListados_movimientos_tesoreria_cheques_terceros1
             Dim Ws As Microsoft.Office.Interop.Excel.Worksheet
 
             appXL = New Microsoft.Office.Interop.Excel.Application
+            Try
             Wb = appXL.Workbooks.Add
             ' With alerts off, SaveAs overwrites an existing file of the same name without asking.
             appXL.DisplayAlerts = False
@@ -197,7 +198,7 @@ Public Class frmListados_movimientos_tesoreria_cheques_terceros1
             Dim dt As New DataTable
 
             Using CN As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                Dim SQL As String = "Select * FROM (" & oASIENTOS_TESORERIA_CHEQUES_TERCEROS.SQL & ") As T WHERE " & SQL_WHERE() & " ORDER BY T.FECHA_MOVIMIENTO, T.F_ALTA"
+                Dim SQL As String = "Select * FROM (" & oASIENTOS_TESORERIA_CHEQUES_TERCEROS.SQL & " WHERE " & FILTRO_SQL & ") As T WHERE " & SQL_WHERE() & " ORDER BY T.FECHA_MOVIMIENTO, T.F_ALTA"
                 Using DA As New SqlDataAdapter(SQL, CN)
                     DA.Fill(dt)
                 End Using
@@ -216,11 +217,19 @@ Public Class frmListados_movimientos_tesoreria_cheques_terceros1
                 MessageBox.Show(exs.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
             ' The workbook and Excel are closed whether or not the save succeeded. The file is
             ' opened only if it was saved.
-            Wb.Close()
-            appXL.Quit()
-            appXL = Nothing
+                Me.Cursor = Cursors.Default
+                If Ws IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(Ws) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(Ws)
+                If Wb IsNot Nothing Then
+                    Wb.Close()
+                    If System.Runtime.InteropServices.Marshal.IsComObject(Wb) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(Wb)
+                End If
+                appXL.Quit()
+                If System.Runtime.InteropServices.Marshal.IsComObject(appXL) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(appXL)
+                appXL = Nothing
+            End Try
 
             If RESPONDE = True Then Process.Start(NOMBRE_ARCHIVO)
         End If
@@ -250,7 +259,7 @@ Public Class frmListados_movimientos_tesoreria_cheques_terceros1
         ' Here FECHA_ENDOSO is compared without ISNULL, so rows with a NULL endorsement date never
         ' satisfy this condition.
         If txtFecha_endoso_hasta.Text <> "  /  /" Then
-            msSQL &= " AND FECHA_ENDOSO <= '" & Format(Date.Parse(txtFecha_endoso_hasta.Text), "yyyyMMdd") & "'"
+            msSQL &= " AND CAST(FECHA_ENDOSO AS DATE) <= '" & Format(Date.Parse(txtFecha_endoso_hasta.Text), "yyyyMMdd") & "'"
         End If
         If txtFecha_emision_desde.Text <> "  /  /" Then
             msSQL &= " AND CAST(FECHA_EMISION AS DATE) >= '" & Format(Date.Parse(txtFecha_emision_desde.Text), "yyyyMMdd") & "'"
