@@ -41,6 +41,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
             Dim ExcelApp As New Microsoft.Office.Interop.Excel.Application
             Dim Libro As Microsoft.Office.Interop.Excel.Workbook = ExcelApp.Workbooks.Add
+            Try
 
             ' Suppresses Excel's own prompts, such as the overwrite confirmation on SaveAs and the
             ' save question on Close.
@@ -162,7 +163,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                                 ' The relative R1C1 range sums the cells above the totals cell.
                                 ' With 3 data rows the formula is =SUM(R[-3]C:R[-1]C), covering
                                 ' exactly the data rows.
-                                .Range(.Cells(nColumna_actual + oDatos.Rows.Count + 1, z + 1), .Cells(nColumna_actual + oDatos.Rows.Count + 1, z + 1)).FormulaR1C1 = "=SUM(R[-" & oDatos.Rows.Count & "]C:R[-1]C)"
+                                .Range(.Cells(nColumna_actual + oDatos.Rows.Count + 1, z + 1), .Cells(nColumna_actual + oDatos.Rows.Count + 1, z + 1)).FormulaR1C1 = If(oDatos.Rows.Count = 0, "=0", "=SUM(R[-" & oDatos.Rows.Count & "]C:R[-1]C)")
                                 ' The totals cell gets its own format here, because the data
                                 ' formatting below stops at the last data row.
                                 .Range(.Cells(nColumna_actual + oDatos.Rows.Count + 1, z + 1), .Cells(nColumna_actual + oDatos.Rows.Count + 1, z + 1)).NumberFormat = dtEncabezadoXLSX.Rows(z).Item("formato").ToString()
@@ -220,16 +221,18 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
             ' The workbook is closed and Excel quit whether or not the save succeeded. Because
             ' DisplayAlerts is off, Close does not ask to save.
+            Finally
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
             Libro.Close()
             ExcelApp.Quit()
             ExcelApp = Nothing
+            End Try
 
             If bExito = True Then
                 ' The file opens with its associated program only when the save succeeded.
                 Process.Start(sNombre_Archivo)
             End If
-
-            ProcesandoToolStripStatusLabel.Text = ""
 
         End If
 
@@ -263,6 +266,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
             Dim ExcelApp As New Microsoft.Office.Interop.Excel.Application
             Dim Libro As Microsoft.Office.Interop.Excel.Workbook = ExcelApp.Workbooks.Add
+            Try
 
             ExcelApp.DisplayAlerts = False
 
@@ -349,7 +353,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
 
                             ' This is the same relative total as in the monthly export. The
                             ' formula spans exactly the data rows above it.
-                            .Range(.Cells(nColumna_actual + oDatos.Rows.Count + 1, y + 1), .Cells(nColumna_actual + oDatos.Rows.Count + 1, y + 1)).FormulaR1C1 = "=SUM(R[-" & oDatos.Rows.Count & "]C:R[-1]C)"
+                            .Range(.Cells(nColumna_actual + oDatos.Rows.Count + 1, y + 1), .Cells(nColumna_actual + oDatos.Rows.Count + 1, y + 1)).FormulaR1C1 = If(oDatos.Rows.Count = 0, "=0", "=SUM(R[-" & oDatos.Rows.Count & "]C:R[-1]C)")
                             .Range(.Cells(nColumna_actual + oDatos.Rows.Count + 1, y + 1), .Cells(nColumna_actual + oDatos.Rows.Count + 1, y + 1)).NumberFormat = dtEncabezadoXLSX.Rows(y).Item("formato").ToString()
 
                         End If
@@ -393,15 +397,17 @@ Partial Public Class frmListados_movimientos_compras_facturas
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
             Libro.Close()
             ExcelApp.Quit()
             ExcelApp = Nothing
+            End Try
 
             If bExito = True Then
                 Process.Start(sNombre_Archivo)
             End If
-
-            ProcesandoToolStripStatusLabel.Text = ""
 
         End If
 
