@@ -486,6 +486,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
             Dim hoja As Excel.Worksheet
 
             libro = xlsApp.Workbooks.Add
+            Try
             xlsApp.DisplayAlerts = False
 
 
@@ -568,7 +569,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
                     '··· Totalizadores
                     For x = 0 To dtEncabezadoXLSX.Rows.Count - 1
                         If dtEncabezadoXLSX.Rows(x)("totaliza") Then
-                            .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).FormulaR1C1 = "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C"
+                            .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).FormulaR1C1 = If(dtRegistros.Rows.Count = 0, "=0", "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C")
                             .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).NumberFormat = dtEncabezadoXLSX.Rows(x)("formato").ToString
                         End If
                     Next
@@ -607,9 +608,12 @@ Public Class frmListados_movimientos_compras_ordenes_pago
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
 
+            Finally
+            Me.Cursor = Cursors.Default
             libro.Close()
             xlsApp.Quit()
             xlsApp = Nothing
+            End Try
 
             If Grabo_archivo Then
                 Process.Start(archivo)
@@ -641,6 +645,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
             Dim hoja As Excel.Worksheet
 
             libro = xlsApp.Workbooks.Add
+            Try
             xlsApp.DisplayAlerts = False
             hoja = libro.Sheets(1)
 
@@ -705,7 +710,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
                 '··· Totalizadores
                 For x = 0 To dtEncabezadoXLSX.Rows.Count - 1
                     If dtEncabezadoXLSX.Rows(x)("totaliza") Then
-                        .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).FormulaR1C1 = "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C"
+                        .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).FormulaR1C1 = If(dtRegistros.Rows.Count = 0, "=0", "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C")
                         .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).NumberFormat = dtEncabezadoXLSX.Rows(x)("formato").ToString
                     End If
                 Next
@@ -743,9 +748,12 @@ Public Class frmListados_movimientos_compras_ordenes_pago
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
 
+            Finally
+            Me.Cursor = Cursors.Default
             libro.Close()
             xlsApp.Quit()
             xlsApp = Nothing
+            End Try
 
             If Grabo_archivo Then
                 Process.Start(archivo)
