@@ -510,4 +510,146 @@ Public Class PurchasesAndExtrasTests
         Assert.Equal(0, visto.CENTROS_COSTO(0).CANTIDAD_REGISTROS)
     End Sub
 
+    ''' <summary>Supplier 40's invoice A 0002-00000100 of 1210.00 on current account, unpaid, of IVA condition 1, dated today.</summary>
+    Private Shared Sub FacturaDeHoy()
+        Ejecutar("INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NOMBRE, CONDICION_VENTA, IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_TOTAL, IMPORTE_PAGADO, ANULADO) VALUES (1, 1, '" &
+                 Format(Date.Today, "yyyyMMdd") & "', '" & Format(Date.Today, "yyyyMMdd") & "', 5, 'A', 2, 100, 1, 40, 1, " & CInt(mTiposGeneral.TiposDocumentoENUM.CUIT) & ", '20111111112', 'TRANSPORTES DEL SUR', " & CInt(mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE) & ", 1000, 210, 1210, 0, 0)")
+    End Sub
+
+    ''' <summary>The text a report viewer shows: the report's title, parameters and rows.</summary>
+    Private Shared Function Informe(visor As CrystalDecisions.Windows.Forms.CrystalReportViewer) As String
+        Return visor.Controls(0).Text
+    End Function
+
+    ''' <summary>The form of a save dialog under Mono, answered with the file name the test gives.</summary>
+    Private Shared ReadOnly DialogoGuardar As Type = GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic)
+
+    ''' <summary>
+    ''' Listados > Compras > Facturas printed by IVA condition and by sale condition: the report of each grouping opens
+    ''' with supplier 40's invoice (the grouped query is a derived table and needs its parentheses).
+    ''' </summary>
+    <Fact>
+    Public Sub FacturasDeCompra_ImpresasPorCondicionDeIvaYDeVenta_DanElInformeConLaFactura()
+        FacturaDeHoy()
+        Dim informes As New List(Of String)
+        Using respondedor As New Respondedor(), listado As New GALBERIX.frmListados_movimientos_compras_facturas()
+            respondedor.Respuestas(GetType(GALBERIX.frmReportesViewerConResumen)) =
+                Sub(f)
+                    informes.Add(Informe(CType(f, GALBERIX.frmReportesViewerConResumen).crv1))
+                    f.Close()
+                End Sub
+            listado.Show()
+            listado.txtFecha_contable_desde.Text = Format(Date.Today, "dd/MM/yyyy")
+            listado.txtFecha_contable_hasta.Text = Format(Date.Today, "dd/MM/yyyy")
+            For Each pagina In {2, 3}
+                listado.tc.SelectedIndex = pagina
+                Application.DoEvents()
+                listado.ImpresoraToolStripButton.PerformClick()
+            Next
+            Assert.Empty(respondedor.Mensajes)
+        End Using
+        Assert.Equal(2, informes.Count)
+        Assert.All(informes, Sub(texto) Assert.Contains("REGISTROS_FACTURAS (1 filas)", texto))
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Compras > Facturas exported by IVA condition after the dates were typed anew for a day without
+    ''' purchases: the condition's sheet has no rows and its total row holds 0, not a sum that takes in its own cell.
+    ''' </summary>
+    <Fact>
+    Public Sub FacturasDeCompra_ExcelPorCondicionDeIvaSinComprasEnElPeriodo_TotalEnCero()
+        FacturaDeHoy()
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "compras-iva-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using respondedor As New Respondedor(), listado As New GALBERIX.frmListados_movimientos_compras_facturas()
+            respondedor.Respuestas(DialogoGuardar) = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+            listado.Show()
+            listado.txtFecha_contable_desde.Text = Format(Date.Today, "dd/MM/yyyy")
+            listado.txtFecha_contable_hasta.Text = Format(Date.Today, "dd/MM/yyyy")
+            listado.tc.SelectedIndex = 2
+            Application.DoEvents()
+            Assert.Equal(1, listado.lvCondicion_iva.CheckedItems.Count)
+            ' the dates typed again, a year back, and the export clicked straight away
+            listado.txtFecha_contable_desde.Text = Format(Date.Today.AddYears(-1), "dd/MM/yyyy")
+            listado.txtFecha_contable_hasta.Text = Format(Date.Today.AddYears(-1), "dd/MM/yyyy")
+            Try
+                listado.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+            Assert.Empty(respondedor.Mensajes)
+        End Using
+        Using libro As New ClosedXML.Excel.XLWorkbook(archivo)
+            Dim hoja = libro.Worksheet(1)
+            Dim columna = hoja.Row(9).CellsUsed().First(Function(c) c.GetString() = "TOTAL").Address.ColumnNumber
+            Dim total = hoja.Cell(10, columna)
+            Assert.True(total.HasFormula)
+            Assert.DoesNotContain(total.Address.ToStringRelative(), total.FormulaA1)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Compras > Resumen de deuda printed for two suppliers: supplier 40's advance of 250.00 with 100.00
+    ''' applied keeps its 100.00 applied after the next supplier's invoices are read in.
+    ''' </summary>
+    <Fact>
+    Public Sub ResumenDeDeuda_ImpresoConDosProveedores_ConservaLoImputadoDelPrimero()
+        Dim hoy = Format(Date.Today, "yyyyMMdd")
+        Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CONDICION_IVA, CODIGO_PROVINCIA) VALUES (1, 41, 'ZONDA SRL', " & CInt(mTiposGeneral.TiposDocumentoENUM.CUIT) & ", '20222222223', 1, 14)",
+                 "INSERT INTO ORDENES_PAGO (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, TIPO_DOCUMENTO, IMPORTE_PAGO_A_CUENTA, IMPORTE_PAGO_A_CUENTA_IMPUTADO, ANULADO, F_ALTA) VALUES (1, 1, '" & hoy & "', 1, 1, 40, 'TRANSPORTES DEL SUR', " & CInt(mTiposGeneral.TiposDocumentoENUM.CUIT) & ", 250, 100, 0, '" & hoy & "')",
+                 "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NOMBRE, CONDICION_VENTA, IMPORTE_TOTAL, IMPORTE_PAGADO, IMPORTE_OTROS_CREDITOS, ANULADO, F_ALTA) VALUES (1, 2, '" &
+                 hoy & "', '" & hoy & "', 5, 'A', 3, 7, 1, 41, 1, " & CInt(mTiposGeneral.TiposDocumentoENUM.CUIT) & ", '20222222223', 'ZONDA SRL', " & CInt(mTiposGeneral.CondicionVentaENUM.Cuenta_corriente) & ", 500, 0, 0, 0, '" & hoy & "')")
+        Dim texto As String = Nothing
+        Using respondedor As New Respondedor(), listado As New GALBERIX.frmListados_movimientos_compras_resumen_deuda()
+            respondedor.Respuestas(GetType(GALBERIX.frmReportesViewerConResumen)) =
+                Sub(f)
+                    texto = Informe(CType(f, GALBERIX.frmReportesViewerConResumen).crv1)
+                    f.Close()
+                End Sub
+            listado.Show()
+            Assert.Equal({"40", "41"}, listado.lvProveedores.CheckedItems.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray())
+            listado.ImpresoraToolStripButton.PerformClick()
+            Assert.Empty(respondedor.Mensajes)
+        End Using
+        Dim lineas = texto.Split({ControlChars.CrLf, ControlChars.Lf}, StringSplitOptions.None).ToList()
+        Dim columnas = lineas(lineas.FindIndex(Function(l) l.StartsWith("COMPROBANTES (")) + 1).Split(";"c).ToList()
+        Dim orden = lineas.Single(Function(l) l.Split(";"c).Length = columnas.Count AndAlso l.Split(";"c)(columnas.IndexOf("DESCRIPCION_CORTA_TIPO_COMPROBANTE")) = "OP").Split(";"c)
+        Assert.Equal(100D, Decimal.Parse(orden(columnas.IndexOf("IMPORTE_PAGO_A_CUENTA_IMPUTADO"))))
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Compras > Resumen de deuda, entry 0: a payment order saved without a supplier, an advance of 300.00,
+    ''' is in the print and in the Excel sheet.
+    ''' </summary>
+    <Fact>
+    Public Sub ResumenDeDeuda_OrdenSinProveedor_SaleImpresaYEnExcel()
+        Dim hoy = Format(Date.Today, "yyyyMMdd")
+        Ejecutar("INSERT INTO ORDENES_PAGO (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, IMPORTE_PAGO_A_CUENTA, IMPORTE_PAGO_A_CUENTA_IMPUTADO, ANULADO, F_ALTA) VALUES (1, 1, '" & hoy & "', 1, 9, NULL, 'PAGOS VARIOS', " & CInt(mTiposGeneral.TiposDocumentoENUM.CUIT) & ", '20333333334', 300, 0, 0, '" & hoy & "')")
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "deuda-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim texto As String = Nothing
+        Using respondedor As New Respondedor(), listado As New GALBERIX.frmListados_movimientos_compras_resumen_deuda()
+            respondedor.Respuestas(GetType(GALBERIX.frmReportesViewerConResumen)) =
+                Sub(f)
+                    texto = Informe(CType(f, GALBERIX.frmReportesViewerConResumen).crv1)
+                    f.Close()
+                End Sub
+            respondedor.Respuestas(DialogoGuardar) = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+            listado.Show()
+            Assert.Equal({"0"}, listado.lvProveedores.CheckedItems.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray())
+            listado.ImpresoraToolStripButton.PerformClick()
+            Try
+                listado.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+            Assert.Empty(respondedor.Mensajes)
+        End Using
+        Assert.Contains("COMPROBANTES (1 filas)", texto)
+        Using libro As New ClosedXML.Excel.XLWorkbook(archivo)
+            ' the captions on row 9, the order on row 10
+            Dim hoja = libro.Worksheet(1)
+            Dim columna = hoja.Row(9).CellsUsed().First(Function(c) c.GetString() = "DESCRIPCION_CORTA_TIPO_COMPROBANTE").Address.ColumnNumber
+            Assert.Equal("OP", hoja.Cell(10, columna).GetString())
+        End Using
+    End Sub
+
 End Class
