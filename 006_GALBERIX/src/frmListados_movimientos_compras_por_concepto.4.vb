@@ -85,6 +85,11 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
             .Dispose()
         End With
 
+        oReporteSeleccionadoV2_DETALLADO.Close()
+        oReporteSeleccionadoV2_DETALLADO.Dispose()
+        oReporteSeleccionadoV2_RESUMIDO.Close()
+        oReporteSeleccionadoV2_RESUMIDO.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -157,6 +162,11 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
             .ShowDialog()
             .Dispose()
         End With
+
+        oReporteSeleccionadoV2_DETALLADO.Close()
+        oReporteSeleccionadoV2_DETALLADO.Dispose()
+        oReporteSeleccionadoV2_RESUMIDO.Close()
+        oReporteSeleccionadoV2_RESUMIDO.Dispose()
 
         Me.Cursor = Cursors.Default
 
@@ -232,6 +242,11 @@ Partial Public Class frmListados_movimientos_compras_por_concepto
             .ShowDialog()
             .Dispose()
         End With
+
+        oReporteSeleccionadoV2_DETALLADO.Close()
+        oReporteSeleccionadoV2_DETALLADO.Dispose()
+        oReporteSeleccionadoV2_RESUMIDO.Close()
+        oReporteSeleccionadoV2_RESUMIDO.Dispose()
 
         Me.Cursor = Cursors.Default
 
