@@ -91,4 +91,53 @@ Public Class PurchasesColumnsTests
         Assert.Equal({"HOJA MOJADA"}, observaciones)
     End Sub
 
+    <Fact>
+    Public Sub Tiques_por_materia_prima_lista_los_meses_en_orden_de_calendario()
+        ' green leaf (HV) of supplier 20 weighed in November 2025 and February 2026
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 'HV', 'HOJA VERDE')",
+                 "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 20, 'PROVEEDOR 20')",
+                 "INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, CODIGO_MATERIA_PRIMA, PESO_NETO2, IMPORTE_TOTAL) " &
+                 "VALUES (@R, 1, '20251110', 3, 77, 1, 20, 'HV', 1000, 50), (@R, 2, '20260205', 3, 78, 1, 20, 'HV', 500, 25)")
+        Using frm As New GALBERIX.frmListados_movimientos_compras_materia_prima()
+            frm.Show()
+            frm.txtCodigo_materia_prima.Text = "HV"
+            frm.txtFecha_desde.Text = "01/01/2025"
+            frm.txtFecha_hasta.Text = "31/12/2026"
+            frm.tc.SelectedIndex = 3
+            Assert.Equal({"11/2025", "02/2026"}, frm.lvMeses.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray())
+        End Using
+        Assert.Empty(cajero.Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub Compras_por_concepto_de_gasto_en_pantalla_con_un_filtro_de_items_de_venta()
+        ' supplier 20's invoice A 0001-00000045 of 10 March 2026 for freight (FLETE, an expense concept)
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA) VALUES (@R, 'FLETE', 'FLETES', 'UN')",
+                 "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, NOMBRE) VALUES (@R, 1, '20260310', '20260310', 1, 'A', 1, 45, 1, 20, 'PROVEEDOR 20')",
+                 "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, CANTIDAD, PRECIO, IMPORTE_GRAVADO, IMPORTE_TOTAL) VALUES (@R, 1, 1, 2, 'FLETE', 'FLETE MARZO', 1, 300, 300, 300)")
+        Dim conceptos As String() = Nothing
+        cajero.Acciones("frmBuscar_items_venta_sin_precio1") =
+            Sub(f)
+                Dim buscar = CType(f, GALBERIX.frmBuscar_items_venta_sin_precio1)
+                buscar.txtCodigo.Text = "YB"
+                buscar.cmdAceptar.PerformClick()
+            End Sub
+        cajero.Acciones("frmListados_movimientos_compras_por_concepto_no_agrupado_pantalla") =
+            Sub(f)
+                Dim pantalla = CType(f, GALBERIX.frmListados_movimientos_compras_por_concepto_no_agrupado_pantalla)
+                conceptos = PointOfSaleTests.Celdas(pantalla.dg1, pantalla.dgc1Codigo)
+                f.Close()
+            End Sub
+        Using frm As New GALBERIX.frmListados_movimientos_compras_por_concepto()
+            frm.Show()
+            frm.txtFecha_desde.Text = "01/03/2026"
+            frm.txtFecha_hasta.Text = "31/03/2026"
+            frm.ItemsDeVentaToolStripMenuItem.PerformClick()
+            frm.TabControl1.SelectedTab = frm.TabPageConceptosGasto
+            frm.PantallaToolStripButton.PerformClick()
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Assert.Equal({"FLETE", ""}, conceptos)
+    End Sub
+
 End Class
