@@ -231,7 +231,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
         SQL = "SELECT RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA))) AS MES " & _
               "FROM (" & SQL_TIQUES_BASCULA() & ") AS TIQUES_BASCULA " & _
               "GROUP BY RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA))) " & _
-              "ORDER BY RIGHT('00' + LTRIM(STR(MONTH(TIQUES_BASCULA.FECHA))), 2) + '/' + LTRIM(STR(YEAR(TIQUES_BASCULA.FECHA)))"
+              "ORDER BY MIN(TIQUES_BASCULA.FECHA)"
 
         Using DA As New SqlDataAdapter(SQL, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim DT As New DataTable
