@@ -284,3 +284,90 @@ Public Class WeighbridgeSettlementTests
         End Using
     End Sub
 End Class
+
+' The weighbridge ticket listings (grouped, by crew leader) on a database created by frmBase_datos_crear: tickets of
+' December 2025 and January 2026 from supplier 20 and farms 30 and 31, harvested by crew leader 20.
+<Collection("mDB")>
+Public Class WeighbridgeListingsTests
+    Implements IDisposable
+
+    Private ReadOnly cajero As New PointOfSaleTests.Cajero()
+    Private ReadOnly cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-AR")
+        mDB.P_NUMERO_LOCAL = 1
+        PointOfSaleTests.Estacion("GTTBL", cajero)
+        ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI = False
+        cajero.Mensajes.Clear()
+        Dim tique = Function(registro As Integer, fecha As String, productor As Integer, proveedor As Integer) "INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, PESO_NETO2, TIPO_COSECHADOR, NUMERO_CUADRILLERO, TIPO_COSTO_CUADRILLERO, IMPORTE_TOTAL, IMPORTE_TOTAL_CUADRILLERO) " &
+                                                                                                              "VALUES (@R, " & registro & ", '" & fecha & "', 1, " & registro & ", " & productor & ", " & proveedor & ", 1000, 1, 20, 1, 4514, 600)"
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 20, 'PRODUCTOR 20')",
+                                  "INSERT INTO TABLA_CUADRILLEROS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 20, 'CUADRILLERO 20')",
+                                  "INSERT INTO TABLA_CHACRAS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 30, 'CHACRA A')",
+                                  "INSERT INTO TABLA_CHACRAS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 31, 'CHACRA B')",
+                                  tique(1, "20251215", 1, 20), tique(2, "20260115", 1, 20),
+                                  tique(3, "20251216", 2, 30), tique(4, "20260116", 2, 30), tique(5, "20260117", 2, 31))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        cajero.Dispose()
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+        Thread.CurrentThread.CurrentCulture = cultura
+    End Sub
+
+    Private Shared Function Meses(lista As ListView) As String()
+        Return lista.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Month_lists_run_in_date_order_over_the_turn_of_the_year()
+        Using frm As New GALBERIX.frmListados_movimientos_compras_tiques_bascula()
+            frm.Show()
+            frm.txtFecha_desde.Text = "01/12/2025"
+            frm.txtFecha_hasta.Text = "31/01/2026"
+            frm.tc.SelectedTab = frm.TabPageMes
+            Assert.Equal({"12/2025", "01/2026"}, Meses(frm.lvMeses))
+        End Using
+        Using frm As New GALBERIX.frmListados_movimientos_compras_tiques_bascula_cuadrillero()
+            frm.Show()
+            frm.txtTipo_cosechador.SelectedIndex = 0
+            frm.txtNumero_cuadrillero.Text = "20"
+            frm.txtFecha_desde.Text = "01/12/2025"
+            frm.txtFecha_hasta.Text = "31/01/2026"
+            frm.tc.SelectedIndex = 3
+            Assert.Equal({"12/2025", "01/2026"}, Meses(frm.lvMeses))
+        End Using
+        Assert.Empty(cajero.Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub Crew_Excel_totals_a_checked_supplier_without_tickets_in_the_range_as_zero()
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "tiques-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+        Using frm As New GALBERIX.frmListados_movimientos_compras_tiques_bascula_cuadrillero()
+            frm.Show()
+            frm.txtTipo_cosechador.SelectedIndex = 0
+            frm.txtNumero_cuadrillero.Text = "20"
+            frm.txtFecha_desde.Text = "01/12/2025"
+            frm.txtFecha_hasta.Text = "31/01/2026"
+            frm.tc.SelectedIndex = -1
+            frm.tc.SelectedIndex = 0
+            Assert.Equal({"20"}, Meses(frm.lvProveedores))
+            ' the user narrows the range to a day without tickets and exports the list as it stands
+            frm.txtFecha_hasta.Text = "01/12/2025"
+            Try
+                frm.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        ' headers on row 9, no ticket rows, the totals on row 10
+        Using libro As New ClosedXML.Excel.XLWorkbook(archivo)
+            Dim hoja = libro.Worksheet(1)
+            Dim columna = hoja.Row(9).CellsUsed().First(Function(c) c.GetString() = "PESO_NETO2").Address.ColumnNumber
+            Assert.Equal(0.0, CDbl(hoja.Cell(10, columna).Value))
+        End Using
+    End Sub
+End Class
