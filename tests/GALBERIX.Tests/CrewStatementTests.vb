@@ -65,4 +65,44 @@ Public Class CrewStatementTests
         End Using
     End Sub
 
+    ''' <summary>Raw material 100 from producer 20: TB 2001 billable and not invoiced, TB 2002 already invoiced, TB 2003 not billable; raw material 200: TB 2004.</summary>
+    Private Shared Sub TiquesMateriaPrima()
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA) VALUES (@R, '100', 'HOJA VERDE', 'KG', 2), (@R, '200', 'CANCHADA', 'KG', 2)",
+                                  "INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, CODIGO_MATERIA_PRIMA, PESO_NETO2, IMPORTE_TOTAL, TIPO_CONTROL_FACTURACION) " &
+                                  "VALUES (@R, 11, '20260401', 1, 2001, 1, 20, '100', 1000, 5000, 1), (@R, 12, '20260402', 1, 2002, 1, 20, '100', 1000, 5000, 1), " &
+                                  "(@R, 13, '20260403', 1, 2003, 1, 20, '100', 1000, 5000, 0), (@R, 14, '20260404', 1, 2004, 1, 20, '200', 1000, 5000, 1)",
+                                  "INSERT INTO COMPRAS_FACTURAS_TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, RENGLON, REGISTRO_TIQUE_BASCULA, IMPORTE, PESO) VALUES (@R, 1, 1, 12, 5000, 1000)")
+    End Sub
+
+    <Fact>
+    Public Sub The_Excel_export_for_settlement_lists_the_same_tickets_as_the_screen_billable_and_not_yet_invoiced()
+        TiquesMateriaPrima()
+        Using frm As New GALBERIX.frmListados_movimientos_compras_tiques_bascula_para_liquidacion()
+            frm.Show()
+            frm.txtCodigo_materia_prima.Text = "100"
+            frm.txtFecha_desde.Text = "01/01/2026"
+            frm.txtFecha_hasta.Text = "31/12/2026"
+            frm.ActualizarToolStripButton1.PerformClick()
+            Assert.Equal(1, frm.lvProveedores.Items.Count)
+
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "liquidacion-" & Guid.NewGuid().ToString("N") & ".xlsx")
+            cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+            Try
+                frm.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+            Assert.Empty(cajero.Mensajes)
+            Using libro As New ClosedXML.Excel.XLWorkbook(archivo)
+                Dim hoja = libro.Worksheet(1)
+                Dim columna = Function(nombre As String) hoja.Row(9).CellsUsed().First(Function(c) c.GetString() = nombre).Address.ColumnNumber
+                ' only TB 2001: TB 2002 is invoiced and TB 2003 is not billable; the totals row sums it alone
+                Assert.Equal(2001.0, hoja.Cell(10, columna("NUMERO_TIQUE")).GetDouble())
+                Assert.True(hoja.Cell(11, columna("NUMERO_TIQUE")).IsEmpty())
+                Assert.Equal(5000.0, hoja.Cell(11, columna("IMPORTE_TOTAL")).Value.GetNumber())
+            End Using
+            IO.File.Delete(archivo)
+        End Using
+    End Sub
+
 End Class
