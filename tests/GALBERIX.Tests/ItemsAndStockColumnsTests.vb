@@ -181,4 +181,153 @@ Public Class ItemsAndStockColumnsTests
             mVariablesGlobales.DECIMALES_CANTIDAD = decimales
         End Try
     End Sub
+
+    ''' <summary>The tables of the report that the two-pane viewer shows on its first pane, as the stand-in writes them.</summary>
+    Private Function VerInforme() As Func(Of String)
+        Dim visto As String = Nothing
+        cajero.Acciones("frmReportesViewerConResumen") =
+            Sub(f)
+                visto = DirectCast(f, GALBERIX.frmReportesViewerConResumen).crv1.Controls(0).Text
+                f.Close()
+            End Sub
+        Return Function() visto
+    End Function
+
+    ''' <summary>The rows that the stand-in wrote for a table of the report, each split into its values.</summary>
+    Private Shared Function Filas(informe As String, tabla As String) As String()()
+        Dim lineas = informe.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+        Dim i = Array.FindIndex(lineas, Function(l) l.StartsWith(tabla & " ("))
+        Dim n = Integer.Parse(lineas(i).Substring(tabla.Length + 2).Split(" "c)(0))
+        Return lineas.Skip(i + 2).Take(n).Select(Function(l) l.Split(";"c)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Movimientos_de_stock_por_codigo_imprime_los_lotes_marcados_con_la_unidad_del_item()
+        ItemConStock()
+        ' lot 7 in, lot 8 in, and an out with no lot, written empty as the movement screens write it
+        PointOfSaleTests.Ejecutar("UPDATE TABLA_ITEMS_VENTA SET STOCK_POR_LOTE = 1 WHERE REGISTRO_CUIT = @R AND CODIGO = 'GAS'",
+                 "UPDATE ASIENTOS_STOCK_ITEMS SET NUMERO_LOTE = '7' WHERE REGISTRO_CUIT = @R AND RENGLON = 1",
+                 "UPDATE ASIENTOS_STOCK_ITEMS SET NUMERO_LOTE = '' WHERE REGISTRO_CUIT = @R AND RENGLON = 2",
+                 "INSERT INTO ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, NUMERO_ALMACEN, NUMERO_LOTE, CANTIDAD_INGRESO, CANTIDAD_EGRESO, PRECIO_COMPRA) " &
+                 "VALUES (@R, 1, 1, 3, 'GAS', 'GASEOSA', 'UN', 1, '8', 5, 0, 40)")
+        Dim informe = VerInforme()
+        Using frm As New GALBERIX.frmListados_movimientos_stock_por_codigo()
+            frm.Show()
+            frm.txtFecha_desde.Text = Today.ToString("dd/MM/yyyy")
+            frm.txtFecha_hasta.Text = Today.ToString("dd/MM/yyyy")
+            frm.txtCodigo.Text = "GAS"
+            frm.tc.SelectedTab = frm.TabPageLotes
+            Assert.Equal({"7", "8"}, frm.lvLotes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).OrderBy(Function(t) t).ToArray())
+            frm.lvLotes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "8").Checked = False
+            frm.ImpresoraToolStripButton.PerformClick()
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Dim lotes = Filas(informe(), "STOCK_LOTES")
+        Assert.Single(lotes)
+        Assert.Contains("7", lotes(0))
+        Assert.Contains("UN", lotes(0))
+    End Sub
+
+    <Fact>
+    Public Sub Movimientos_de_stock_por_item_y_familia_con_un_item_sin_familia_se_ve_y_se_imprime()
+        ItemConStock()
+        ' a movement of a code that is no longer among the items, so it has no family
+        PointOfSaleTests.Ejecutar("INSERT INTO ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, NUMERO_ALMACEN, CANTIDAD_INGRESO, CANTIDAD_EGRESO, PRECIO_COMPRA) " &
+                 "VALUES (@R, 1, 1, 3, 'VIEJO', 'BORRADO', 'UN', 1, 2, 0, 10)")
+        Dim familias As String() = Nothing
+        cajero.Acciones("frmListados_movimientos_stock_por_item_familia") =
+            Sub(f)
+                familias = PointOfSaleTests.Celdas(DirectCast(f, GALBERIX.frmListados_movimientos_stock_por_item_familia).dg1, "DESCRIPCION")
+                f.Close()
+            End Sub
+        Dim informe = VerInforme()
+        Using frm As New GALBERIX.frmListados_movimientos_stock_asientos_por_item()
+            frm.Show()
+            frm.txtFecha_desde.Text = Today.ToString("dd/MM/yyyy")
+            frm.txtFecha_hasta.Text = Today.ToString("dd/MM/yyyy")
+            frm.tc.SelectedTab = frm.TabPageFamilia
+            Assert.Equal(2, frm.lvFamilias.CheckedItems.Count)
+            frm.PantallaToolStripButton.PerformClick()
+            frm.ImpresoraToolStripButton.PerformClick()
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Assert.Equal({"BEBIDAS"}, familias)
+        Assert.Single(Filas(informe(), "TABLA_FAMILIAS_ITEMS"))
+    End Sub
+
+    <Fact>
+    Public Sub Movimientos_de_stock_por_almacen_conserva_los_almacenes_desmarcados_al_salir_de_una_fecha()
+        ItemConStock()
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'CENTRAL')",
+                 "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 2, 'DEPOSITO')")
+        Dim almacenes As String() = Nothing
+        cajero.Acciones("frmListados_movimientos_stock_pantalla_por_almacen") =
+            Sub(f)
+                almacenes = DirectCast(f, GALBERIX.frmListados_movimientos_stock_pantalla_por_almacen).txtNumero_almacen.Items.Cast(Of Object)().Select(Function(o) CType(o, DataRowView)("DESCRIPCION").ToString()).ToArray()
+                f.Close()
+            End Sub
+        Dim salir = GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using frm As New GALBERIX.frmListados_movimientos_stock()
+            frm.Show()
+            frm.tc.SelectedTab = frm.TabPagePorAlmacen
+            frm.txtFecha_desde.Text = Today.ToString("dd/MM/yyyy")
+            frm.txtFecha_hasta.Text = Today.ToString("dd/MM/yyyy")
+            salir.Invoke(frm.txtFecha_hasta, {EventArgs.Empty})
+            frm.lvAlmacenes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "2").Checked = False
+            ' the user goes back to the start date and leaves it again
+            salir.Invoke(frm.txtFecha_desde, {EventArgs.Empty})
+            frm.PantallaToolStripButton.PerformClick()
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Assert.Equal({"CENTRAL"}, almacenes)
+    End Sub
+
+    <Fact>
+    Public Sub Remitos_internos_por_item_y_cliente_muestra_los_remitos_del_primer_item()
+        ItemConStock()
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'CENTRAL')",
+                 "INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, TIPO_DESTINATARIO, ANULADO) " &
+                 "VALUES (@R, 1, 1, '" & Today.ToString("yyyyMMdd") & "', 1, 15, 1, 3, 0)",
+                 "INSERT INTO VENTAS_REMITOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD, PRECIO_NETO_COMPRA) VALUES (@R, 1, 1, 1, 'GAS', 'GASEOSA', 2, 40)")
+        Dim remitos As String() = Nothing
+        cajero.Acciones("frmListados_movimientos_remitos_internos_por_item_por_cliente") =
+            Sub(f)
+                remitos = PointOfSaleTests.Celdas(DirectCast(f, GALBERIX.frmListados_movimientos_remitos_internos_por_item_por_cliente).dg3, "NUMERO2")
+                f.Close()
+            End Sub
+        Using frm As New GALBERIX.frmListados_movimientos_remitos_internos_por_item()
+            frm.Show()
+            frm.txtFecha_desde.Text = Today.ToString("dd/MM/yyyy")
+            frm.txtFecha_hasta.Text = Today.ToString("dd/MM/yyyy")
+            frm.tc.SelectedTab = frm.TabPagePorCliente
+            Assert.Equal(1, frm.lvClientes.CheckedItems.Count)
+            frm.PantallaToolStripButton.PerformClick()
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Assert.Equal(1, remitos.Length)
+    End Sub
+
+    <Fact>
+    Public Sub Recibos_por_comisionista_imprime_las_comisiones_del_periodo()
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO) VALUES (@R, 20, 'PROVEEDOR 20', 1, 80, '30712345671')",
+                 "INSERT INTO RECIBOS (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, NOMBRE, ANULADO, VENDEDOR_NUMERO_PROVEEDOR, VENDEDOR_COMISION_FACTURAS, VENDEDOR_COMISION_ADELANTO, VENDEDOR_COMISION_IMPUTACION_ADELANTOS) " &
+                 "VALUES (@R, 1, '" & Today.ToString("yyyyMMdd") & "', 1, 1, 1, 'CLIENTE', 0, 20, 100, 20, 30)")
+        Dim visto As String = Nothing
+        cajero.Acciones("frmReportesViewer") =
+            Sub(f)
+                visto = DirectCast(f, GALBERIX.frmReportesViewer).crv.Controls(0).Text
+                f.Close()
+            End Sub
+        Using frm As New GALBERIX.frmListados_movimientos_recibos_por_comisionista()
+            frm.Show()
+            frm.txtNumero_proveedor.Text = "20"
+            frm.txtFecha_desde.Text = Today.ToString("dd/MM/yyyy")
+            frm.txtFecha_hasta.Text = Today.ToString("dd/MM/yyyy")
+            frm.ImpresoraToolStripButton.PerformClick()
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Dim recibos = Filas(visto, "RECIBOS")
+        Assert.Single(recibos)
+        Assert.Contains("CLIENTE", recibos(0))
+    End Sub
 End Class
