@@ -106,6 +106,7 @@ Public Class frmListados_movimientos_compras_materia_prima_por_chacra
             dg2.AutoGenerateColumns = False
             dg2.DataSource = Nothing
         End If
+        RegistrosToolStripStatusLabel.Text = "REGISTROS: " & CStr(dg2.Rows.Count)
     End Sub
 
 End Class

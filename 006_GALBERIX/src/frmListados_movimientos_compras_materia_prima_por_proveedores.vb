@@ -117,6 +117,7 @@ Public Class frmListados_movimientos_compras_materia_prima_por_proveedores
             Me.dg2.AutoGenerateColumns = False
             Me.dg2.DataSource = Nothing
         End If
+        Me.RegistrosToolStripStatusLabel.Text = "REGISTROS: " & Me.dg2.Rows.Count
     End Sub
 
 End Class

@@ -141,6 +141,7 @@ Public Class frmListados_movimientos_compras_tiques_bascula_grupo1_proveedores
             dg2.DataSource = Nothing
 
         End If
+        RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dg2.Rows.Count
 
     End Sub
 
