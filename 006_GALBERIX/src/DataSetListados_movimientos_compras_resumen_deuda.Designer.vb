@@ -606,14 +606,14 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_deuda
             Me.columnSUM_TOTAL = MyBase.Columns("SUM_TOTAL")
         End Sub
 
-        Public Function FindByNUMERO(ByVal NUMERO As Integer) As PROVEEDORESRow
+        Public Function FindByNUMERO(ByVal NUMERO As String) As PROVEEDORESRow
             Return CType(Me.Rows.Find(New Object() {NUMERO}), PROVEEDORESRow)
         End Function
 
         Private Sub InitClass()
             Me.columnNOMBRE = New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNOMBRE)
-            Me.columnNUMERO = New Global.System.Data.DataColumn("NUMERO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO = New Global.System.Data.DataColumn("NUMERO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO)
             Me.columnSALDO_INICIAL = New Global.System.Data.DataColumn("SALDO_INICIAL", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSALDO_INICIAL)
@@ -662,15 +662,15 @@ Partial Public Class DataSetListados_movimientos_compras_resumen_deuda
             End Set
         End Property
 
-        Public Property NUMERO() As Integer
+        Public Property NUMERO() As String
             Get
                 Try
-                    Return CType(Me(Me.tablePROVEEDORES.NUMEROColumn), Integer)
+                    Return CType(Me(Me.tablePROVEEDORES.NUMEROColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO' de la tabla 'PROVEEDORES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me(Me.tablePROVEEDORES.NUMEROColumn) = value
             End Set
         End Property
