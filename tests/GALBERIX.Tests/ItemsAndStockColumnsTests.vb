@@ -202,20 +202,23 @@ Public Class ItemsAndStockColumnsTests
     End Function
 
     <Fact>
-    Public Sub Movimientos_de_stock_por_codigo_imprime_los_lotes_marcados_con_la_unidad_del_item()
+    Public Sub Movimientos_de_stock_por_codigo_lista_sus_almacenes_e_imprime_los_lotes_marcados_con_la_unidad_del_item()
         ItemConStock()
         ' lot 7 in, lot 8 in, and an out with no lot, written empty as the movement screens write it
         PointOfSaleTests.Ejecutar("UPDATE TABLA_ITEMS_VENTA SET STOCK_POR_LOTE = 1 WHERE REGISTRO_CUIT = @R AND CODIGO = 'GAS'",
                  "UPDATE ASIENTOS_STOCK_ITEMS SET NUMERO_LOTE = '7' WHERE REGISTRO_CUIT = @R AND RENGLON = 1",
                  "UPDATE ASIENTOS_STOCK_ITEMS SET NUMERO_LOTE = '' WHERE REGISTRO_CUIT = @R AND RENGLON = 2",
                  "INSERT INTO ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, NUMERO_ALMACEN, NUMERO_LOTE, CANTIDAD_INGRESO, CANTIDAD_EGRESO, PRECIO_COMPRA) " &
-                 "VALUES (@R, 1, 1, 3, 'GAS', 'GASEOSA', 'UN', 1, '8', 5, 0, 40)")
+                 "VALUES (@R, 1, 1, 3, 'GAS', 'GASEOSA', 'UN', 1, '8', 5, 0, 40)",
+                 "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 1, 'CENTRAL')")
         Dim informe = VerInforme()
         Using frm As New GALBERIX.frmListados_movimientos_stock_por_codigo()
             frm.Show()
             frm.txtFecha_desde.Text = Today.ToString("dd/MM/yyyy")
             frm.txtFecha_hasta.Text = Today.ToString("dd/MM/yyyy")
             frm.txtCodigo.Text = "GAS"
+            frm.tc.SelectedTab = frm.TabPageAlmacenes
+            Assert.Equal({"CENTRAL"}, frm.lvAlmacenes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text).ToArray())
             frm.tc.SelectedTab = frm.TabPageLotes
             Assert.Equal({"7", "8"}, frm.lvLotes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).OrderBy(Function(t) t).ToArray())
             frm.lvLotes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "8").Checked = False
@@ -308,7 +311,7 @@ Public Class ItemsAndStockColumnsTests
     End Sub
 
     <Fact>
-    Public Sub Recibos_por_comisionista_imprime_las_comisiones_del_periodo()
+    Public Sub Recibos_por_comisionista_muestra_e_imprime_las_comisiones_del_periodo()
         PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO) VALUES (@R, 20, 'PROVEEDOR 20', 1, 80, '30712345671')",
                  "INSERT INTO RECIBOS (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, NOMBRE, ANULADO, VENDEDOR_NUMERO_PROVEEDOR, VENDEDOR_COMISION_FACTURAS, VENDEDOR_COMISION_ADELANTO, VENDEDOR_COMISION_IMPUTACION_ADELANTOS) " &
                  "VALUES (@R, 1, '" & Today.ToString("yyyyMMdd") & "', 1, 1, 1, 'CLIENTE', 0, 20, 100, 20, 30)")
@@ -318,14 +321,24 @@ Public Class ItemsAndStockColumnsTests
                 visto = DirectCast(f, GALBERIX.frmReportesViewer).crv.Controls(0).Text
                 f.Close()
             End Sub
+        Dim pantalla As String() = Nothing
+        cajero.Acciones("frmListados_movimientos_recibos_por_comisionista_pantalla") =
+            Sub(f)
+                Dim p = DirectCast(f, GALBERIX.frmListados_movimientos_recibos_por_comisionista_pantalla)
+                pantalla = {PointOfSaleTests.Celdas(p.dg, "NUMERO_RECIBO").Single(), p.txtImporte_adelantos_comision.Text}
+                f.Close()
+            End Sub
         Using frm As New GALBERIX.frmListados_movimientos_recibos_por_comisionista()
             frm.Show()
             frm.txtNumero_proveedor.Text = "20"
             frm.txtFecha_desde.Text = Today.ToString("dd/MM/yyyy")
             frm.txtFecha_hasta.Text = Today.ToString("dd/MM/yyyy")
+            frm.PantallaToolStripButton.PerformClick()
             frm.ImpresoraToolStripButton.PerformClick()
         End Using
         Assert.Empty(cajero.Mensajes)
+        ' 100 on invoices plus 20 in advance less 30 of advances applied
+        Assert.Equal({"00001-00000001", Format(90D, "###,###,##0.00")}, pantalla)
         Dim recibos = Filas(visto, "RECIBOS")
         Assert.Single(recibos)
         Assert.Contains("CLIENTE", recibos(0))
