@@ -27,6 +27,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
             Me.Cursor = Cursors.WaitCursor
             Dim xlsApp As New Microsoft.Office.Interop.Excel.Application
             Dim xlsWB As Microsoft.Office.Interop.Excel.Workbook = xlsApp.Workbooks.Add
+            Try
             ' Without alerts, SaveAs overwrites an existing file without asking, and Close does
             ' not prompt to save.
             xlsApp.DisplayAlerts = False
@@ -123,7 +124,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                                 ' relative R1C1 reference sums every data row above it. Example:
                                 ' with 3 invoices, fila_actual 9 puts the formula in row 13 as
                                 ' R[-3]C:R[-1]C, i.e. rows 10 to 12.
-                                .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).FormulaR1C1 = "=SUM(R[-" & dtResultado.Rows.Count & "]C:R[-1]C"
+                                .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).FormulaR1C1 = If(dtResultado.Rows.Count = 0, "=0", "=SUM(R[-" & dtResultado.Rows.Count & "]C:R[-1]C")
                                 ' The total uses the same number format as its column, so sums
                                 ' look like the figures above them.
                                 .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).NumberFormat = dtEncabezadoXLSX.Rows(f)("formato").ToString
@@ -175,12 +176,15 @@ Partial Public Class frmListados_movimientos_compras_facturas
             End Try
             ' Close and Quit run whether or not the save worked, so the Excel instance does not
             ' stay open.
+            Finally
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
             xlsWB.Close()
             xlsApp.Quit()
             xlsApp = Nothing
+            End Try
             ' Opens the file with its default application, and only when SaveAs succeeded.
             If exportado = True Then Process.Start(archivo)
-            ProcesandoToolStripStatusLabel.Text = ""
         End If
     End Sub
 
@@ -203,6 +207,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
             Me.Cursor = Cursors.WaitCursor
             Dim xlsApp As New Microsoft.Office.Interop.Excel.Application
             Dim xlsWB As Microsoft.Office.Interop.Excel.Workbook = xlsApp.Workbooks.Add
+            Try
             xlsApp.DisplayAlerts = False
             With xlsApp
                 Dim xlsWS As Microsoft.Office.Interop.Excel.Worksheet
@@ -281,7 +286,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                                 ' Same relative sum as in the sale condition export: with n
                                 ' invoices, R[-n]C:R[-1]C covers the n data rows above the totals
                                 ' row.
-                                .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).FormulaR1C1 = "=SUM(R[-" & dtResultado.Rows.Count & "]C:R[-1]C"
+                                .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).FormulaR1C1 = If(dtResultado.Rows.Count = 0, "=0", "=SUM(R[-" & dtResultado.Rows.Count & "]C:R[-1]C")
                                 .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).NumberFormat = dtEncabezadoXLSX.Rows(f)("formato").ToString
                             End If
                         Next
@@ -321,11 +326,14 @@ Partial Public Class frmListados_movimientos_compras_facturas
                 exportado = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+            Finally
+            Me.Cursor = Cursors.Default
+            ProcesandoToolStripStatusLabel.Text = ""
             xlsWB.Close()
             xlsApp.Quit()
             xlsApp = Nothing
+            End Try
             If exportado = True Then Process.Start(archivo)
-            ProcesandoToolStripStatusLabel.Text = ""
         End If
     End Sub
 
