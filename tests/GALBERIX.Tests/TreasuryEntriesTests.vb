@@ -409,4 +409,178 @@ Public Class TreasuryEntriesTests
         End Using
     End Sub
 
+    ''' <summary>A date as the screens' date boxes take it in the station's culture.</summary>
+    Private Shared Function Fecha(d As Date) As String
+        Return d.ToString(If(Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.StartsWith("M"), "MM/dd/yyyy", "dd/MM/yyyy"))
+    End Function
+
+    ''' <summary>
+    ''' A treasury entry of till 1 and point of sale 9 on that date ('yyyyMMdd HH:mm'), with one line
+    ''' of cash (means 1) on that account.
+    ''' </summary>
+    Private Shared Sub Asiento(registro As Integer, fecha As String, cuenta As Integer, debe As Integer, haber As Integer)
+        Ejecutar("INSERT INTO ASIENTOS_TESORERIA (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_MOVIMIENTO, COMPROBANTE_TIPO, COMPROBANTE_LETRA, COMPROBANTE_NUMERO1, COMPROBANTE_NUMERO2, NOMBRE, DESCRIPCION, IMPORTE_TOTAL, TIPO_MONEDA, NUMERO_CAJA, ANULADO, F_ALTA) " &
+                 "VALUES (@R, 1, " & registro & ", '" & fecha & "', " & CInt(TiposMovimientosTesoreriaENUM.ORDENES_PAGO) & ", 'OP', 'X', 9, " & registro & ", 'NOMBRE', 'ASIENTO', " & (debe + haber) & ", 1, 1, 0, '" & fecha & "')",
+                 "INSERT INTO ASIENTOS_TESORERIA_IMPUTACIONES (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, TIPO_MEDIO_PAGO, CODIGO_MEDIO_PAGO, CODIGO_CUENTA, DETALLE, IMPORTE_DEBE, IMPORTE_HABER, TIPO_MONEDA, TIPO_CAMBIO, ESTADO_CONCILIACION) " &
+                 "VALUES (@R, 1, " & registro & ", 1, 1, 1, " & cuenta & ", '', " & debe & ", " & haber & ", 1, 1, 0)")
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Cheques propios, by account: the user unchecks account 2 and asks for the screen; only
+    ''' account 1 is listed, and its total and count show as the screen opens on it.
+    ''' </summary>
+    <Fact>
+    Public Sub Cheques_propios_por_cuenta_lista_solo_las_cuentas_marcadas_y_totaliza_la_primera()
+        Using cajero As New Cajero()
+            Estacion("GTCP", cajero)
+            Caja()
+            oConfiguracionLocal.INTERFAZ_MDI = False
+            cajero.Mensajes.Clear()
+            For Each c In {Tuple.Create(1, 1, "1001", 300), Tuple.Create(2, 2, "1002", 200), Tuple.Create(3, 1, "1003", 100)}
+                Asiento(c.Item1, "20260310", c.Item2, 0, c.Item4)
+                Ejecutar("INSERT INTO ASIENTOS_TESORERIA_CHEQUES_PROPIOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, BANCO, NUMERO_CHEQUE, FECHA_EMISION, FECHA_COBRO, IMPORTE, RENGLON_IMPUTACION, REGISTRO_INTERNO) " &
+                         "VALUES (@R, 1, " & c.Item1 & ", 'BANCO', '" & c.Item3 & "', '20260310', '20260410', " & c.Item4 & ", 1, " & c.Item1 & ")")
+            Next
+            Dim cuentas As String() = Nothing, total As String = Nothing, registros As String = Nothing
+            cajero.Acciones("frmListados_movimientos_cheques_pantalla_por_cuenta") =
+                Sub(f)
+                    Dim p = CType(f, GALBERIX.frmListados_movimientos_cheques_pantalla_por_cuenta)
+                    cuentas = p.PARAMETRO_CUENTAS.Rows.Cast(Of DataRow)().Select(Function(r) r("CODIGO").ToString()).ToArray()
+                    total = p.txtImporte_total.Text
+                    registros = p.RegistrosToolStripStatusLabel.Text
+                    p.Close()
+                End Sub
+            Using listado As New GALBERIX.frmListados_movimien_tostesoreria_cheques_propios()
+                listado.Show()
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(listado.txtFecha_emision_desde, {EventArgs.Empty})
+                Assert.Equal({"1", "2"}, listado.lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray())
+                listado.lv.Items(1).Checked = False
+                listado.PantallaToolStripButton.PerformClick()
+            End Using
+            Assert.Empty(cajero.Mensajes)
+            Assert.Equal({"1"}, cuentas)
+            Assert.Equal(Format(400D, "#,###,##0.00"), total)
+            Assert.Equal("REGISTROS:  2", registros)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Cheques de terceros: a parameterized search for one cheque, then Excel; the workbook
+    ''' holds that cheque only, as the screen list does.
+    ''' </summary>
+    <Fact>
+    Public Sub Cheques_de_terceros_a_Excel_respeta_la_busqueda_parametrizada()
+        Using cajero As New Cajero()
+            Estacion("GTCT", cajero)
+            Caja()
+            oConfiguracionLocal.INTERFAZ_MDI = False
+            cajero.Mensajes.Clear()
+            For Each c In {Tuple.Create(1, "11111111"), Tuple.Create(2, "22222222")}
+                Asiento(c.Item1, "20260310", 1, 500, 0)
+                Ejecutar("INSERT INTO ASIENTOS_TESORERIA_CHEQUES_TERCEROS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, BANCO, NUMERO_CHEQUE, FECHA_EMISION, FECHA_COBRO, IMPORTE, RENGLON_IMPUTACION, REGISTRO_INTERNO) " &
+                         "VALUES (@R, 1, " & c.Item1 & ", 'BANCO', '" & c.Item2 & "', '20260310', '20260410', 500, 1, " & c.Item1 & ")")
+            Next
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "cheques-" & Guid.NewGuid().ToString("N") & ".xlsx")
+            cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+            cajero.Acciones("frmBuscar_cheques_terceros") =
+                Sub(f)
+                    Dim b = CType(f, GALBERIX.frmBuscar_cheques_terceros)
+                    b.txtNumero_cheque.Text = "22222222"
+                    b.cmdAceptar.PerformClick()
+                End Sub
+            cajero.Acciones("frmTituloFiltro") =
+                Sub(f)
+                    Dim t = CType(f, GALBERIX.frmTituloFiltro)
+                    t.txtTituloFiltro.Text = "CHEQUE 22222222"
+                    t.cmdAceptar.PerformClick()
+                End Sub
+            Using listado As New GALBERIX.frmListados_movimientos_tesoreria_cheques_terceros1()
+                listado.Show()
+                listado.BuscarParametrizadoToolStripMenuItem.PerformClick()
+                ' Mono leaves a form disabled when the dialog it opened ends by Hide; Windows enables it again.
+                listado.Enabled = True
+                Try
+                    listado.ExcelToolStripButton.PerformClick()
+                Catch ex As ComponentModel.Win32Exception
+                    ' the workbook written is then opened with the desktop's program for it, which this station lacks
+                End Try
+            End Using
+            Assert.Empty(cajero.Mensajes)
+            Using libro As New ClosedXML.Excel.XLWorkbook(archivo)
+                Dim textos = libro.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+                Assert.Contains("22222222", textos)
+                Assert.DoesNotContain("11111111", textos)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Diario de tesoreria, not grouped: the entries come by date, whatever the order they
+    ''' were recorded in, and the count leaves out the totals row.
+    ''' </summary>
+    <Fact>
+    Public Sub Diario_de_tesoreria_sin_agrupar_ordena_por_fecha_y_cuenta_los_asientos()
+        Using cajero As New Cajero()
+            Estacion("GTDT", cajero)
+            Caja()
+            oConfiguracionLocal.INTERFAZ_MDI = False
+            cajero.Mensajes.Clear()
+            Asiento(1, "20260320", 1, 100, 0)
+            Asiento(2, "20260310", 1, 50, 0)
+            Dim orden As String() = Nothing, registros As String = Nothing
+            cajero.Acciones("frmListados_movimientos_tesoreria_diario_no_agrupado_pantalla") =
+                Sub(f)
+                    Dim p = CType(f, GALBERIX.frmListados_movimientos_tesoreria_diario_no_agrupado_pantalla)
+                    orden = CType(p.dg.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("REGISTRO").ToString()).ToArray()
+                    registros = p.RegistrosToolStripStatusLabel.Text
+                    p.Close()
+                End Sub
+            Using listado As New GALBERIX.frmListados_movimientos_tesoreria_diario()
+                listado.Show()
+                listado.txtFecha_desde.Text = Fecha(New Date(2026, 3, 1))
+                listado.txtFecha_hasta.Text = Fecha(New Date(2026, 3, 31))
+                listado.tc.SelectedTab = listado.TabPageSinAgrupar
+                listado.PantallaToolStripButton.PerformClick()
+            End Using
+            Assert.Empty(cajero.Mensajes)
+            Assert.Equal({"2", "1", ""}, orden)
+            Assert.Equal("2", registros)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Mayores de tesoreria: an entry of the last day, recorded in the afternoon, lists its
+    ''' account and counts in the account's totals, as it does in the account's detail.
+    ''' </summary>
+    <Fact>
+    Public Sub Mayor_de_tesoreria_cuenta_los_asientos_de_la_tarde_del_ultimo_dia()
+        Using cajero As New Cajero()
+            Estacion("GTMY", cajero)
+            Caja()
+            oConfiguracionLocal.INTERFAZ_MDI = False
+            cajero.Mensajes.Clear()
+            Asiento(1, "20260310", 1, 100, 0)
+            Asiento(2, "20260331 14:30", 1, 500, 0)
+            Asiento(3, "20260331 16:00", 2, 70, 0)
+            Dim debe As Decimal() = Nothing
+            cajero.Acciones("frmListados_movimientos_tesoreria_mayor_pantalla") =
+                Sub(f)
+                    Dim p = CType(f, GALBERIX.frmListados_movimientos_tesoreria_mayor_pantalla)
+                    debe = CType(p.dg1.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("IMPORTE_DEBE"))).ToArray()
+                    p.Close()
+                End Sub
+            Using listado As New GALBERIX.frmListados_movimientos_tesoreria_mayor()
+                listado.Show()
+                listado.txtFecha_desde.Text = Fecha(New Date(2026, 3, 1))
+                listado.txtFecha_hasta.Text = Fecha(New Date(2026, 3, 31))
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(listado.txtFecha_hasta, {EventArgs.Empty})
+                Assert.Equal({"1", "2"}, listado.lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray())
+                listado.PantallaToolStripButton.PerformClick()
+            End Using
+            Assert.Empty(cajero.Mensajes)
+            ' accounts 1 and 2, then the totals row
+            Assert.Equal({600D, 70D, 670D}, debe)
+        End Using
+    End Sub
+
 End Class
