@@ -550,7 +550,8 @@ Public Class TreasuryEntriesTests
 
     ''' <summary>
     ''' Listados > Mayores de tesoreria: an entry of the last day, recorded in the afternoon, lists its
-    ''' account and counts in the account's totals, as it does in the account's detail.
+    ''' account and counts in the account's totals, on screen as in the account's detail and in Excel,
+    ''' whose totals row leaves the running balance alone.
     ''' </summary>
     <Fact>
     Public Sub Mayor_de_tesoreria_cuenta_los_asientos_de_la_tarde_del_ultimo_dia()
@@ -563,6 +564,7 @@ Public Class TreasuryEntriesTests
             Asiento(2, "20260331 14:30", 1, 500, 0)
             Asiento(3, "20260331 16:00", 2, 70, 0)
             Dim debe As Decimal() = Nothing
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "mayor-" & Guid.NewGuid().ToString("N") & ".xlsx")
             cajero.Acciones("frmListados_movimientos_tesoreria_mayor_pantalla") =
                 Sub(f)
                     Dim p = CType(f, GALBERIX.frmListados_movimientos_tesoreria_mayor_pantalla)
@@ -576,10 +578,24 @@ Public Class TreasuryEntriesTests
                 GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(listado.txtFecha_hasta, {EventArgs.Empty})
                 Assert.Equal({"1", "2"}, listado.lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray())
                 listado.PantallaToolStripButton.PerformClick()
+                cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+                Try
+                    listado.ExcelToolStripButton.PerformClick()
+                Catch ex As ComponentModel.Win32Exception
+                    ' the workbook written is then opened with the desktop's program for it, which this station lacks
+                End Try
             End Using
             Assert.Empty(cajero.Mensajes)
             ' accounts 1 and 2, then the totals row
             Assert.Equal({600D, 70D, 670D}, debe)
+            ' Account 1's sheet: headers on row 9, its two entries on rows 10 and 11, the totals on row
+            ' 12; DEBE is column 8 and the running balance column 10, which has no total.
+            Using libro As New ClosedXML.Excel.XLWorkbook(archivo)
+                Dim hoja = libro.Worksheet(1)
+                Assert.Equal(600.0, hoja.Cell(11, 10).GetDouble())
+                Assert.Equal(600.0, hoja.Cell(12, 8).GetDouble())
+                Assert.True(hoja.Cell(12, 10).IsEmpty())
+            End Using
         End Using
     End Sub
 
