@@ -7,6 +7,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_cliente
     Public lv As ListView
     Public PARAMETRO_CONSULTA_SQL As String
     Dim ds As New DataSetListados_movimientos_ventas_por_item_registros
+    Private numero_cliente_actual As String
 #End Region
 
     Public Sub New()
@@ -121,14 +122,15 @@ Public Class frmListados_movimientos_ventas_por_item_por_cliente
                       & "GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEMS ORDER BY DESCRIPCION_ITEM_VENTA"
 
                 Using da As New SqlClient.SqlDataAdapter(query, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", dg1.Rows(e.RowIndex).Cells("dgc1Numero_cliente").Value.ToString())
+                    numero_cliente_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero_cliente").Value.ToString()
+                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", numero_cliente_actual)
                     Dim dataTable As New DataTable
                     da.Fill(dataTable)
 
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dataTable
-
                     dg3.DataSource = Nothing
+
+                    dg2.DataSource = dataTable
 
                 End Using
             Else
@@ -161,9 +163,8 @@ Public Class frmListados_movimientos_ventas_por_item_por_cliente
               & "ORDER BY FECHA, NUMERO1, TIPO_COMPROBANTE, NUMERO2"
 
             Using da As New SqlClient.SqlDataAdapter(q, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                ' The customer is taken from dg1's current row, which must be the customer whose
-                ' items dg2 shows.
-                da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", dg1.CurrentRow.Cells("dgc1Numero_cliente").Value.ToString())
+                ' The customer is the one kept when dg1 entered its row, whose items dg2 shows.
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", numero_cliente_actual)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString())
                 da.Fill(dataTable)
 
