@@ -11,6 +11,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_establecimiento
     Public lv As ListView
     Public PARAMETRO_SQL_SUBCONSULTA As String
     Dim ds As New DataSetListados_movimientos_ventas_por_item_registros
+    Private numero_establecimiento_actual As String
 
     Public Sub New()
 
@@ -134,13 +135,14 @@ Public Class frmListados_movimientos_ventas_por_item_por_establecimiento
                                            " ORDER BY DESCRIPCION_ITEM_VENTA"
 
                 Using adapter As New SqlClient.SqlDataAdapter(Select_SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                    adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
+                    numero_establecimiento_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString
+                    adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", numero_establecimiento_actual)
                     Dim dt_new As New DataTable
                     adapter.Fill(dt_new)
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt_new
                     ' The previous item's invoices no longer belong to the new item list.
                     dg3.DataSource = Nothing
+                    dg2.DataSource = dt_new
                 End Using
             Else
                 'estamos en la última fila, que pertenece a la fila de totales
@@ -174,9 +176,8 @@ Public Class frmListados_movimientos_ventas_por_item_por_establecimiento
                                        " ORDER BY FECHA, NUMERO1, TIPO_COMPROBANTE, NUMERO2"
 
             Using adapter As New SqlClient.SqlDataAdapter(Select_SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                ' The establishment is read from dg1.CurrentRow, so the items shown in dg2 must
-                ' come from the row that is current in dg1.
-                adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", dg1.CurrentRow.Cells("dgc1Numero").Value.ToString)
+                ' The establishment is the one kept when dg1 entered its row, whose items dg2 shows.
+                adapter.SelectCommand.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", numero_establecimiento_actual)
                 adapter.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                 adapter.Fill(dt_new1)
             End Using
