@@ -17,6 +17,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_familia
     Public PARAMETRO_SQL_SUBCONSULTA As String
 
     Private ds As New DataSetListados_movimientos_ventas_por_item_registros
+    Private codigo_familia_actual As String
 
     Public Sub New()
 
@@ -145,14 +146,15 @@ Public Class frmListados_movimientos_ventas_por_item_por_familia
                                     "GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEMS ORDER BY DESCRIPCION_ITEM_VENTA"
 
         Using DA As New SqlClient.SqlDataAdapter(SQL, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            DA.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", dg1.Rows(e.RowIndex).Cells("dgc1Codigo_familia").Value.ToString)
+            codigo_familia_actual = dg1.Rows(e.RowIndex).Cells("dgc1Codigo_familia").Value.ToString
+            DA.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", codigo_familia_actual)
             Dim DT As New DataTable
             DA.Fill(DT)
 
             dg2.AutoGenerateColumns = False
-            dg2.DataSource = DT
-
             dg3.DataSource = Nothing
+
+            dg2.DataSource = DT
         End Using
 
     End Sub
@@ -168,9 +170,9 @@ Public Class frmListados_movimientos_ventas_por_item_por_familia
             Dim DT As New DataTable
 
             Using DA As New SqlClient.SqlDataAdapter(SQL, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                ' The family is taken from dg1's current row, so dg3 matches the family whose
-                ' items dg2 shows.
-                DA.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", dg1.CurrentRow.Cells("dgc1Codigo_familia").Value.ToString)
+                ' The family is the one kept when dg1 entered its row, so dg3 matches the family
+                ' whose items dg2 shows.
+                DA.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", codigo_familia_actual)
                 DA.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                 DA.Fill(DT)
             End Using
