@@ -7,6 +7,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_mes
     Public lv As ListView
     Public PARAMETRO_SQL_SUBCONSULTA As String
     Private ds As New DataSetListados_movimientos_ventas_por_item_registros
+    Private mes_seleccionado As String = ""
 
     Public Sub New()
 
@@ -145,7 +146,8 @@ Public Class frmListados_movimientos_ventas_por_item_por_mes
 
                     ' The month text ("2023/03") is sent as @MES and compared with the same
                     ' expression used in Load.
-                    DA.SelectCommand.Parameters.AddWithValue("@MES", Me.dg1.Rows(e.RowIndex).Cells("dgc1Mes").Value.ToString)
+                    mes_seleccionado = Me.dg1.Rows(e.RowIndex).Cells("dgc1Mes").Value.ToString
+                    DA.SelectCommand.Parameters.AddWithValue("@MES", mes_seleccionado)
 
                     Dim dt As New DataTable
 
@@ -154,9 +156,9 @@ Public Class frmListados_movimientos_ventas_por_item_por_mes
                     ' Only the designer columns, bound by DataPropertyName, are shown. Extra
                     ' columns from the query stay hidden.
                     Me.dg2.AutoGenerateColumns = False
-                    Me.dg2.DataSource = dt
-
                     Me.dg3.DataSource = Nothing
+
+                    Me.dg2.DataSource = dt
 
                 End Using
             Else
@@ -203,8 +205,8 @@ Public Class frmListados_movimientos_ventas_por_item_por_mes
 
             Using DA = New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
-                ' The month is read from dg1's current row, not from an event argument.
-                DA.SelectCommand.Parameters.AddWithValue("@MES", Me.dg1.CurrentRow.Cells.Item("dgc1Mes").Value.ToString)
+                ' The month is the one last entered in dg1, since dg1.CurrentRow may not have moved yet.
+                DA.SelectCommand.Parameters.AddWithValue("@MES", mes_seleccionado)
                 DA.SelectCommand.Parameters.AddWithValue("@CODIGO", Me.dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
 
                 DA.Fill(dt)
