@@ -12,6 +12,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_numero_almacen
     Public PARAMETRO_SQL_SUBCONSULTA As String
 
     Private ds As DataSetListados_movimientos_ventas_por_item_registros = New DataSetListados_movimientos_ventas_por_item_registros
+    Private mNumeroAlmacen As String
 
 
     Public Sub New()
@@ -135,12 +136,13 @@ Public Class frmListados_movimientos_ventas_por_item_por_numero_almacen
                                              "ORDER BY DESCRIPCION_ITEM_VENTA"
 
                 Using da As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(CONSULTA_SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
+                    mNumeroAlmacen = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString
+                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", mNumeroAlmacen)
                     Dim dt As DataTable = New DataTable
                     da.Fill(dt)
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt
                     dg3.DataSource = Nothing
+                    dg2.DataSource = dt
                 End Using
 
             Else
@@ -170,9 +172,9 @@ Public Class frmListados_movimientos_ventas_por_item_por_numero_almacen
                                          "ORDER BY FECHA, NUMERO1, TIPO_COMPROBANTE, NUMERO2"
 
             Using da As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(CONSULTA_SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                ' The warehouse comes from dg1's current row, not from the event, so it follows
-                ' whichever warehouse is selected.
-                da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", dg1.CurrentRow.Cells("dgc1Numero").Value.ToString)
+                ' The warehouse is the one kept when dg1 entered its row, because dg2 only holds
+                ' items for that row.
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", mNumeroAlmacen)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                 da.Fill(dt)
                 dg3.AutoGenerateColumns = False
