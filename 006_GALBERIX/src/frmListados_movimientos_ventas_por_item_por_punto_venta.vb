@@ -13,6 +13,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_punto_venta
     ''' </summary>
     Public PARAMETRO_SQL_SUBCONSULTA As String
     Dim ds As DataSetListados_movimientos_ventas_por_item_registros = New DataSetListados_movimientos_ventas_por_item_registros
+    Private numero_punto_venta_actual As String
 
     Public Sub New()
         InitializeComponent()
@@ -125,12 +126,13 @@ Public Class frmListados_movimientos_ventas_por_item_por_punto_venta
                     & "ORDER BY " _
                         & "DESCRIPCION_ITEM_VENTA"
                 Using sqlDataAdapter As New SqlDataAdapter(sqlCommand, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                    sqlDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PUNTO_VENTA", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
+                    numero_punto_venta_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString
+                    sqlDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PUNTO_VENTA", numero_punto_venta_actual)
                     Dim dt As New DataTable
                     sqlDataAdapter.Fill(dt)
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt
                     dg3.DataSource = Nothing
+                    dg2.DataSource = dt
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
@@ -163,9 +165,9 @@ Public Class frmListados_movimientos_ventas_por_item_por_punto_venta
                 & "ORDER BY " _
                     & "FECHA, NUMERO1, TIPO_COMPROBANTE, NUMERO2"
             Using sqlDataAdapter As New SqlDataAdapter(sqlCommand, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                ' The point comes from dg1's current row, not from the dg2 event, so the documents
-                ' match the point dg1 shows.
-                sqlDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PUNTO_VENTA", dg1.CurrentRow.Cells("dgc1Numero").Value.ToString)
+                ' The point is the one kept when dg1 entered its row, so the documents match the
+                ' point whose items dg2 shows.
+                sqlDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PUNTO_VENTA", numero_punto_venta_actual)
                 sqlDataAdapter.SelectCommand.Parameters.AddWithValue("@CODIGO_ITEM", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                 sqlDataAdapter.Fill(dt)
             End Using
