@@ -13,6 +13,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_tipo_comprobante
     ''' </summary>
     Public PARAMETRO_SQL_SUBCONSULTA As String
     Dim ds As New DataSetListados_movimientos_ventas_por_item_registros
+    Private tipo_comprobante_actual As String
 
 
     ''' <summary>
@@ -127,17 +128,19 @@ Public Class frmListados_movimientos_ventas_por_item_por_tipo_comprobante
 
                 Using da As New SqlClient.SqlDataAdapter(sql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
-                    da.SelectCommand.Parameters.AddWithValue("@TIPO_COMPROBANTE", dg1.Rows(e.RowIndex).Cells("dgc1Tipo").Value.ToString())
+                    tipo_comprobante_actual = dg1.Rows(e.RowIndex).Cells("dgc1Tipo").Value.ToString()
+                    da.SelectCommand.Parameters.AddWithValue("@TIPO_COMPROBANTE", tipo_comprobante_actual)
 
                     Dim dt As New DataTable
                     da.Fill(dt)
 
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt
 
                     ' Vouchers shown for a previous item do not belong to the new type, so the
                     ' list is emptied.
                     dg3.DataSource = Nothing
+
+                    dg2.DataSource = dt
 
                 End Using
 
@@ -169,8 +172,8 @@ Public Class frmListados_movimientos_ventas_por_item_por_tipo_comprobante
 
             Using da As New SqlClient.SqlDataAdapter(sql, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
-                ' The type comes from the current dg1 row, so dg2 must hold the items of that row.
-                da.SelectCommand.Parameters.AddWithValue("@TIPO_COMPROBANTE", dg1.CurrentRow.Cells("dgc1Tipo").Value.ToString())
+                ' The type is the one kept when dg1 entered its row, whose items dg2 holds.
+                da.SelectCommand.Parameters.AddWithValue("@TIPO_COMPROBANTE", tipo_comprobante_actual)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString())
                 da.Fill(dt)
 
