@@ -8,6 +8,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_unidad_negocio
     Public lv As ListView
     Public PARAMETRO_SQL_SUBCONSULTA As String
     Dim ds As New DataSetListados_movimientos_ventas_por_item_registros
+    Private numero_unidad_negocio_actual As Object
 
     ''' <summary>
     ''' These formats replace the ones set in the designer for quantity and price, so they must be
@@ -138,16 +139,17 @@ Public Class frmListados_movimientos_ventas_por_item_por_unidad_negocio
 
                 Using da As New SqlClient.SqlDataAdapter(sSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     ' e.RowIndex is used because CurrentRow may still point at the row being left.
-                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_UNIDAD_NEGOCIO", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value)
+                    numero_unidad_negocio_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value
+                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_UNIDAD_NEGOCIO", numero_unidad_negocio_actual)
 
                     Dim dt As New DataTable
 
                     da.Fill(dt)
 
                     dg2.AutoGenerateColumns = False
-                    dg2.DataSource = dt
-
                     dg3.DataSource = Nothing
+
+                    dg2.DataSource = dt
                 End Using
             Else
                 dg2.AutoGenerateColumns = False
@@ -180,7 +182,8 @@ Public Class frmListados_movimientos_ventas_por_item_por_unidad_negocio
                     " ORDER BY FECHA, NUMERO1, TIPO_COMPROBANTE, NUMERO2"
 
             Using da As New SqlClient.SqlDataAdapter(sSQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                da.SelectCommand.Parameters.AddWithValue("@NUMERO_UNIDAD_NEGOCIO", dg1.CurrentRow.Cells("dgc1Numero").Value)
+                ' The unit is the one kept when dg1 entered its row, whose items dg2 shows.
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO_UNIDAD_NEGOCIO", numero_unidad_negocio_actual)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                 da.Fill(dt)
             End Using
