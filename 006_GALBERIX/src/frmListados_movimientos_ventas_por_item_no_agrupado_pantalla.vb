@@ -135,6 +135,7 @@ Public Class frmListados_movimientos_ventas_por_item_no_agrupado_pantalla
             Else
                 dg2.AutoGenerateColumns = False
                 dg2.DataSource = Nothing
+                RegistrosToolStripStatusLabel2.Text = CStr(0) & " registros"
             End If
         Else
             dg2.AutoGenerateColumns = False
