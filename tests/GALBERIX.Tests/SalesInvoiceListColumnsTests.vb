@@ -182,4 +182,44 @@ Public Class SalesInvoiceListColumnsTests
         Assert.Equal({"2 15 CLIENTE 10"}, filas)
     End Sub
 
+    <Fact>
+    Public Sub Ventas_por_item_muestran_los_comprobantes_del_item_de_la_fila_elegida()
+        ' Sales lines as the calling screen's query gives them: group 1 (customer, family, point of sale, ... 1, March)
+        ' sold item A on documents 11 and 12; group 2 (all 2, April) sold item A on document 21 and item B on 22.
+        PointOfSaleTests.Ejecutar("CREATE TABLE VENTAS_POR_ITEM (NUMERO_CLIENTE INT, NOMBRE NVARCHAR(50), CODIGO_FAMILIA INT, DESCRIPCION_FAMILIA NVARCHAR(50), NUMERO_ESTABLECIMIENTO INT, DESCRIPCION_ESTABLECIMIENTO NVARCHAR(50), " &
+                 "NUMERO_ALMACEN INT, DESCRIPCION_ALMACEN NVARCHAR(50), NUMERO_UNIDAD_NEGOCIO INT, DESCRIPCION_UNIDAD_NEGOCIO NVARCHAR(50), OBSERVACIONES_PUNTO_VENTA NVARCHAR(50), TIPO_COMPROBANTE SMALLINT, DESCRIPCION_CORTA_TIPO_COMPROBANTE NVARCHAR(10), " &
+                 "CODIGO NVARCHAR(20), DESCRIPCION_ITEM_VENTA NVARCHAR(50), UNIDAD_MEDIDA_ITEMS NVARCHAR(10), CANTIDAD DECIMAL(18,4), IMPORTE_NETO MONEY, IMPORTE_IVA MONEY, IMPORTE_IMPUESTOS MONEY, FECHA DATETIME, NUMERO1 INT, NUMERO2 INT)",
+                 "INSERT INTO VENTAS_POR_ITEM VALUES (1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 'UNO', 1, 'UNO', 'A', 'ITEM A', 'UN', 1, 100, 21, 0, '20260305', 1, 11), (1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 'UNO', 1, 'UNO', 'A', 'ITEM A', 'UN', 1, 100, 21, 0, '20260306', 1, 12)",
+                 "INSERT INTO VENTAS_POR_ITEM VALUES (2, 'DOS', 2, 'DOS', 2, 'DOS', 2, 'DOS', 2, 'DOS', 'DOS', 2, 'DOS', 'A', 'ITEM A', 'UN', 1, 100, 21, 0, '20260405', 2, 21), (2, 'DOS', 2, 'DOS', 2, 'DOS', 2, 'DOS', 2, 'DOS', 'DOS', 2, 'DOS', 'B', 'ITEM B', 'UN', 1, 100, 21, 0, '20260406', 2, 22)")
+        Dim consulta As String = "SELECT * FROM VENTAS_POR_ITEM"
+        Dim marcados = Function(uno As String, dos As String)
+                           Dim lv As New ListView With {.CheckBoxes = True}
+                           For Each clave In {uno, dos}
+                               lv.Items.Add(New ListViewItem({clave, clave}) With {.Checked = True})
+                           Next
+                           Return lv
+                       End Function
+        Dim pantallas As Form() = {
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_cliente With {.lv = marcados("1", "2"), .PARAMETRO_CONSULTA_SQL = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_establecimiento With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_familia With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_mes With {.lv = marcados("2026/03", "2026/04"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_numero_almacen With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_punto_venta With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_tipo_comprobante With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_unidad_negocio With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta}}
+        For Each pantalla In pantallas
+            Using pantalla
+                pantalla.Show()
+                Dim dg1 = CType(pantalla.Controls.Find("dg1", True)(0), DataGridView)
+                Dim dg3 = CType(pantalla.Controls.Find("dg3", True)(0), DataGridView)
+                Dim comprobantes = Function() If(dg3.DataSource Is Nothing, Nothing, String.Join(";", CType(dg3.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("NUMERO2").ToString())))
+                ' on opening, the documents of the first item of the first row; then those of the second row's first item
+                Assert.True("11;12" = comprobantes(), pantalla.Name & ": " & comprobantes())
+                dg1.CurrentCell = dg1.Rows(1).Cells(0)
+                Assert.True("21" = comprobantes(), pantalla.Name & ": " & comprobantes())
+            End Using
+        Next
+    End Sub
+
 End Class
