@@ -164,9 +164,9 @@ Public Class frmListados_movimientos_estadisticas_financiero_balanza_comercial
 
                     dtSQL.Columns.Add("SORT", GetType(String))
 
-                    ' SORT is a String column, so family codes are compared as text here.
+                    ' SORT holds each row's place in the query, which orders the numeric family codes by value.
                     For Y As Integer = 0 To dtSQL.Rows.Count - 2
-                        dtSQL.Rows(Y)("SORT") = dtSQL.Rows(Y)("CODIGO")
+                        dtSQL.Rows(Y)("SORT") = Y.ToString("D10")
                     Next
                     dtSQL.Rows(dtSQL.Rows.Count - 1)("SORT") = "ZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZZ"
 
