@@ -12,6 +12,7 @@ Public Class frmListados_movimientos_ventas_por_porcentaje_iva
     ''' </summary>
     Public PARAMETRO_SQL_SUBCONSULTA As String
     Private ds As New DataSetListados_movimientos_ventas_por_item_registros
+    Private tipo_porcentaje_iva_actual As String
 
     Public Sub New()
 
@@ -139,13 +140,14 @@ Public Class frmListados_movimientos_ventas_por_porcentaje_iva
                         "ORDER BY DESCRIPCION_ITEM_VENTA"
 
                 Using SDA As New SqlClient.SqlDataAdapter(Qry, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                    SDA.SelectCommand.Parameters.AddWithValue("@TIPO_PORCENTAJE_IVA", Me.dg1.Rows.Item(e.RowIndex).Cells.Item("dgc1Tipo").Value.ToString)
+                    Me.tipo_porcentaje_iva_actual = Me.dg1.Rows.Item(e.RowIndex).Cells.Item("dgc1Tipo").Value.ToString
+                    SDA.SelectCommand.Parameters.AddWithValue("@TIPO_PORCENTAJE_IVA", Me.tipo_porcentaje_iva_actual)
                     Dim DT As New DataTable
                     SDA.Fill(DT)
                     Me.dg2.AutoGenerateColumns = False
-                    Me.dg2.DataSource = DT
-
                     Me.dg3.DataSource = Nothing
+
+                    Me.dg2.DataSource = DT
                 End Using
 
             Else
@@ -191,8 +193,8 @@ Public Class frmListados_movimientos_ventas_por_porcentaje_iva
 
 
             Using SDA As New SqlClient.SqlDataAdapter(Qry, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                ' The rate comes from dg1's current row, so dg3 matches the rate chosen in dg1.
-                SDA.SelectCommand.Parameters.AddWithValue("@TIPO_PORCENTAJE_IVA", Me.dg1.CurrentRow.Cells.Item("dgc1Tipo").Value.ToString)
+                ' The rate is the one last entered in dg1, since dg1.CurrentRow may not have moved yet.
+                SDA.SelectCommand.Parameters.AddWithValue("@TIPO_PORCENTAJE_IVA", Me.tipo_porcentaje_iva_actual)
                 SDA.SelectCommand.Parameters.AddWithValue("@CODIGO", Me.dg2.Rows.Item(e.RowIndex).Cells.Item("dgc2Codigo").Value.ToString)
                 SDA.Fill(DT)
             End Using
