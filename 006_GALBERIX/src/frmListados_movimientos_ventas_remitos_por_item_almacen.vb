@@ -5,6 +5,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_almacen
     Public PARAMETRO_SUBCONSULTA_SQL As String
     Public lv As ListView
     Public ds As New DataSetListados_movimientos_ventas_remitos_por_item
+    Private numero_almacen_actual As String
 
     Sub New()
 
@@ -64,7 +65,8 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_almacen
                 Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
                     Dim SQL As String = "SELECT CODIGO, DESCRIPCION_ITEM_VENTA AS DESCRIPCION, UNIDAD_MEDIDA_ITEM_VENTA AS UNIDAD_MEDIDA, SUM(CANTIDAD) AS SUM_CANTIDAD FROM (" & PARAMETRO_SUBCONSULTA_SQL & ") AS SQL WHERE NUMERO_ALMACEN = @NUMERO_ALMACEN GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEM_VENTA ORDER BY DESCRIPCION_ITEM_VENTA"
                     Using da As New SqlClient.SqlDataAdapter(SQL, cn)
-                        da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
+                        numero_almacen_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString
+                        da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", numero_almacen_actual)
                         ' Fill adds to the shared table; without clearing, the previous
                         ' warehouse's items would remain.
                         ds.TABLA_ITEMS_VENTA.Clear()
@@ -90,13 +92,14 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_almacen
 
         Dim SQL As String
 
-        If dg1.CurrentRow IsNot Nothing Then
+        If numero_almacen_actual IsNot Nothing Then
             If dg2.Rows.Count > 0 Then
                 If e.RowIndex < dg2.Rows.Count Then
                     Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
                         SQL = "SELECT * FROM (" & PARAMETRO_SUBCONSULTA_SQL & ") AS T WHERE NUMERO_ALMACEN = @NUMERO_ALMACEN AND CODIGO = @CODIGO ORDER BY FECHA, NUMERO1, LETRA, NUMERO2"
                         Using da As New SqlClient.SqlDataAdapter(SQL, cn)
-                            da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", dg1.CurrentRow.Cells("dgc1Numero").Value.ToString)
+                            ' The warehouse is the one last entered in dg1, since dg1.CurrentRow may not have moved yet.
+                            da.SelectCommand.Parameters.AddWithValue("@NUMERO_ALMACEN", numero_almacen_actual)
                             da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                             ' A new table per row, so no clearing is needed here.
                             Dim dt As New DataTable
