@@ -19,6 +19,8 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_cliente
     Public lv As ListView        'creo una variable de tipo listview
 
     Public ds As New DataSetListados_movimientos_ventas_remitos_por_item
+    Private tipo_destinatario_actual As String
+    Private numero_cliente_actual As String
 
     Public Sub New()
         MyBase.New()
@@ -112,8 +114,10 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_cliente
 
                     ' Cells are found by the column Name, not DataPropertyName. dgc1Numero already
                     ' holds the 0 for customers with no number.
-                    da.SelectCommand.Parameters.AddWithValue("@TIPO_DESTINATARIO", dg1.Rows(e.RowIndex).Cells("dgc1Tipo_destinatario").Value.ToString)
-                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
+                    tipo_destinatario_actual = dg1.Rows(e.RowIndex).Cells("dgc1Tipo_destinatario").Value.ToString
+                    numero_cliente_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString
+                    da.SelectCommand.Parameters.AddWithValue("@TIPO_DESTINATARIO", tipo_destinatario_actual)
+                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", numero_cliente_actual)
 
                     '---Lleno la tabla de los items de ventas------------------------
                     da.Fill(ds.TABLA_ITEMS_VENTA)
@@ -134,7 +138,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_cliente
     Private Sub dg2_RowEnter(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg2.RowEnter
 
         '---Controla que el datagridview maestro tenga la fila actual---------
-        If dg1.CurrentRow Is Nothing Then
+        If numero_cliente_actual Is Nothing Then
             Exit Sub
         End If
 
@@ -169,8 +173,9 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_cliente
             '---Genero un adaptador sqlcon la consulta sql--------
             Using da As New SqlDataAdapter(SQL, cn)
 
-                da.SelectCommand.Parameters.AddWithValue("@TIPO_DESTINATARIO", dg1.CurrentRow.Cells("dgc1Tipo_destinatario").Value.ToString)
-                da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", dg1.CurrentRow.Cells("dgc1Numero").Value.ToString)
+                ' The customer is the one last entered in dg1, since dg1.CurrentRow may not have moved yet.
+                da.SelectCommand.Parameters.AddWithValue("@TIPO_DESTINATARIO", tipo_destinatario_actual)
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO_CLIENTE", numero_cliente_actual)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
 
                 '---Genero un nueva tabla 
