@@ -12,6 +12,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_establecimiento
     Public PARAMETRO_SUBCONSULTA_SQL As String
     Public lv As ListView
     Public ds As New DataSetListados_movimientos_ventas_remitos_por_item
+    Private numero_establecimiento_actual As String
 
     Sub New()
         ' Llamada necesaria para el diseñador.
@@ -59,9 +60,9 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_establecimiento
                     " GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEM_VENTA" + _
                     " ORDER BY DESCRIPCION_ITEM_VENTA"
                     Using da As New SqlDataAdapter(SQL, CNx)
-                        ' The cell is looked up by column name, so renaming dgc1Numero also breaks
-                        ' the matching lookup in dg2_RowEnter.
-                        da.SelectCommand.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
+                        ' The branch is kept for dg2_RowEnter, since dg1.CurrentRow may not have moved yet.
+                        numero_establecimiento_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString
+                        da.SelectCommand.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", numero_establecimiento_actual)
                         ' Without this Clear, Fill would add the new branch's items to the
                         ' previous branch's rows.
                         ds.TABLA_ITEMS_VENTA.Clear()
@@ -85,8 +86,8 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_establecimiento
     Private Sub dg2_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg2.RowEnter
         'no pongo elseif xq si ejecuto el rowenter de la primera grilla las 2 columnas va a estar en nothing 
         'al estar nothing el elseif qdaria como un true
-        'entonces simplemente evaluo con el currentrow si es nothing o no
-        If dg1.CurrentRow Is Nothing = False Then
+        'entonces simplemente evaluo con el numero_establecimiento_actual si es nothing o no
+        If numero_establecimiento_actual Is Nothing = False Then
             If dg2.Rows.Count > 0 Then
                 If e.RowIndex < dg2.Rows.Count Then
                     Using CNx As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -97,7 +98,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_establecimiento
                         SQL = "SELECT * FROM (" + PARAMETRO_SUBCONSULTA_SQL + ") AS T" + " WHERE NUMERO_ESTABLECIMIENTO = @NUMERO_ESTABLECIMIENTO AND CODIGO = @CODIGO" + _
                         " ORDER BY FECHA, NUMERO1, LETRA, NUMERO2"
                         Using da As New SqlDataAdapter(SQL, CNx)
-                            da.SelectCommand.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", dg1.CurrentRow.Cells("dgc1Numero").Value.ToString)
+                            da.SelectCommand.Parameters.AddWithValue("@NUMERO_ESTABLECIMIENTO", numero_establecimiento_actual)
                             da.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                             da.Fill(tabla_comprobantes)
                             dg3.AutoGenerateColumns = False
