@@ -4,6 +4,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_familia
     Public PARAMETRO_SUBCONSULTA_SQL As String
     Public lv As ListView
     Public ds As DataSetListados_movimientos_ventas_remitos_por_item = New DataSetListados_movimientos_ventas_remitos_por_item
+    Private codigo_familia_actual As String
 
 
     Public Sub New()
@@ -65,7 +66,8 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_familia
                     Using dad As New SqlClient.SqlDataAdapter(SQL, cn)
                         ' During RowEnter, CurrentRow still points to the row being left, so the
                         ' row is taken from e.RowIndex.
-                        dad.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", dg1.Rows(e.RowIndex).Cells("dgc1Codigo").Value.ToString)
+                        codigo_familia_actual = dg1.Rows(e.RowIndex).Cells("dgc1Codigo").Value.ToString
+                        dad.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", codigo_familia_actual)
                         dad.Fill(ds.TABLA_ITEMS_VENTA)
                         dg2.AutoGenerateColumns = False
                         dg2.DataSource = ds.TABLA_ITEMS_VENTA
@@ -79,7 +81,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_familia
     Private Sub dg2_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dg2.RowEnter
 
         Dim SQL As String
-        If dg1.CurrentRow IsNot Nothing Then
+        If codigo_familia_actual IsNot Nothing Then
             If dg2.Rows.Count > 0 Then
                 If e.RowIndex < dg2.Rows.Count Then
                     Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -88,7 +90,8 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_familia
                         SQL = "SELECT * FROM (" + PARAMETRO_SUBCONSULTA_SQL + _
                                 ") AS T WHERE CODIGO_FAMILIA = @CODIGO_FAMILIA AND CODIGO = @CODIGO ORDER BY FECHA, NUMERO1, LETRA, NUMERO2"
                         Using dad As New SqlClient.SqlDataAdapter(SQL, cn)
-                            dad.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", dg1.CurrentRow.Cells("dgc1Codigo").Value.ToString)
+                            ' The family is the one last entered in dg1, since dg1.CurrentRow may not have moved yet.
+                            dad.SelectCommand.Parameters.AddWithValue("@CODIGO_FAMILIA", codigo_familia_actual)
                             dad.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
                             ' A new table on each row change replaces the previous delivery-note
                             ' list instead of adding to it.
