@@ -20,6 +20,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_tipos_destino
     ''' </summary>
     Public lv As ListView
     Public ds As New DataSetListados_movimientos_ventas_remitos_por_item
+    Private tipo_destinatario_actual As String
 
     Public Sub New()
 
@@ -97,7 +98,8 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_tipos_destino
 
                     Using DA As New SqlDataAdapter(SQL, CNN)
 
-                        DA.SelectCommand.Parameters.AddWithValue("@TIPO_DESTINATARIO", dg1.Rows(e.RowIndex).Cells("dgc1Tipo").Value.ToString())
+                        tipo_destinatario_actual = dg1.Rows(e.RowIndex).Cells("dgc1Tipo").Value.ToString()
+                        DA.SelectCommand.Parameters.AddWithValue("@TIPO_DESTINATARIO", tipo_destinatario_actual)
 
                         ' Fill adds to existing rows, so without this the previous type's items
                         ' would stay in the grid.
@@ -137,7 +139,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_tipos_destino
 
     Private Sub dg2_RowEnter(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg2.RowEnter
 
-        If dg1.CurrentRow IsNot Nothing Then
+        If tipo_destinatario_actual IsNot Nothing Then
 
             If dg2.Rows.Count > 0 Then
 
@@ -155,9 +157,9 @@ Public Class frmListados_movimientos_ventas_remitos_por_item_tipos_destino
 
                         Using DA As New SqlDataAdapter(SQL, CNN)
 
-                            ' dg1's row was entered earlier, so its CurrentRow is already the
-                            ' chosen destination type.
-                            DA.SelectCommand.Parameters.AddWithValue("@TIPO_DESTINATARIO", dg1.CurrentRow.Cells("dgc1Tipo").Value.ToString())
+                            ' The destination type is the one last entered in dg1, since dg1's
+                            ' CurrentRow may not have moved yet.
+                            DA.SelectCommand.Parameters.AddWithValue("@TIPO_DESTINATARIO", tipo_destinatario_actual)
                             DA.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString())
 
                             Dim DT As New DataTable
