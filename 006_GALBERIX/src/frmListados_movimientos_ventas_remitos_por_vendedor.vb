@@ -5,6 +5,7 @@ Imports System.Data.SqlClient
 Public Class frmListados_movimientos_ventas_remitos_por_vendedor
 
     Public ds As New DataSetListados_movimientos_ventas_remitos_por_item
+    Private numero_vendedor_actual As String
 
     Public Sub New()
         ' Llamada necesaria para el Diseñador de Windows Forms.
@@ -82,7 +83,8 @@ Public Class frmListados_movimientos_ventas_remitos_por_vendedor
                     Using DA As New SqlDataAdapter(SQL_ITEMS_VENTA, CN)
                         ' RowEnter fires before CurrentRow moves, so the seller number comes from
                         ' e.RowIndex, the row being entered.
-                        DA.SelectCommand.Parameters.AddWithValue("@NUMERO_VENDEDOR", dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString)
+                        numero_vendedor_actual = dg1.Rows(e.RowIndex).Cells("dgc1Numero").Value.ToString
+                        DA.SelectCommand.Parameters.AddWithValue("@NUMERO_VENDEDOR", numero_vendedor_actual)
                         DA.Fill(ds.TABLA_ITEMS_VENTA)
 
                         dg2.AutoGenerateColumns = False
@@ -96,7 +98,7 @@ Public Class frmListados_movimientos_ventas_remitos_por_vendedor
 
     Private Sub dg2_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dg2.RowEnter
 
-        If dg1.CurrentRow IsNot Nothing Then
+        If numero_vendedor_actual IsNot Nothing Then
             If dg2.Rows.Count > 0 Then
                 If e.RowIndex < dg2.Rows.Count Then
                     Using CN As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -108,7 +110,8 @@ Public Class frmListados_movimientos_ventas_remitos_por_vendedor
 
                         Using DA As New SqlDataAdapter(SQL3, CN)
 
-                            DA.SelectCommand.Parameters.AddWithValue("@NUMERO_VENDEDOR", dg1.CurrentRow.Cells("dgc1Numero").Value.ToString)
+                            ' The seller is the one last entered in dg1, since dg1.CurrentRow may not have moved yet.
+                            DA.SelectCommand.Parameters.AddWithValue("@NUMERO_VENDEDOR", numero_vendedor_actual)
                             ' The item code is read from e.RowIndex for the same reason as the
                             ' seller number.
                             DA.SelectCommand.Parameters.AddWithValue("@CODIGO", dg2.Rows(e.RowIndex).Cells("dgc2Codigo").Value.ToString)
