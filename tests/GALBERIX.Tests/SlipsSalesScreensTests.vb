@@ -5,7 +5,8 @@ Imports ZenlaNix
 ' Sales screens on a database created by frmBase_datos_crear on the SQL Server stand-in, driven as
 ' a user would through PointOfSaleTests.Cajero: the customer's statement mailed with its PDF, an
 ' item of list 1 in a manual invoice C at its list price, and the price update saved after "+ %"
-' on an item without cost, after a net price over a differential, and with nothing loaded.
+' on an item without cost, after a net price over a differential, and with nothing loaded. Then the
+' sales-by-VAT-rate drill-down, which shows the documents of the chosen rate's item.
 <Collection("mDB")>
 Public Class SlipsSalesScreensTests
     Implements IDisposable
@@ -141,6 +142,29 @@ Public Class SlipsSalesScreensTests
         End Using
         ' "Los registros han sido grabados." (Mono draws a message box's text itself: its caption is what shows)
         Assert.EndsWith("ATENCION", cajero.Mensajes.Single())
+    End Sub
+
+    <Fact>
+    Public Sub Ventas_por_porcentaje_de_IVA_muestran_los_comprobantes_del_item_de_la_tasa_elegida()
+        ' Lines as the calling screen's query gives them: rate 1 sold item A on documents 11 and 12; rate 2 sold
+        ' item A on 21 and item B on 22.
+        PointOfSaleTests.Ejecutar("CREATE TABLE VENTAS_POR_IVA (T INT, CODIGO NVARCHAR(20), FECHA DATETIME, NUMERO2 INT)",
+                                  "INSERT INTO VENTAS_POR_IVA VALUES (1, 'A', '20260305', 11), (1, 'A', '20260306', 12), (2, 'A', '20260405', 21), (2, 'B', '20260406', 22)")
+        Dim lv As New ListView With {.CheckBoxes = True}
+        For Each tasa In {"1", "2"}
+            lv.Items.Add(New ListViewItem({tasa, tasa}) With {.Checked = True})
+        Next
+        Using f As New GALBERIX.frmListados_movimientos_ventas_por_porcentaje_iva With {.lv = lv, .PARAMETRO_SQL_SUBCONSULTA =
+            "SELECT T AS TIPO_PORCENTAJE_IVA, 'TASA ' + LTRIM(STR(T)) AS DESCRIPCION_TIPO_PORCENTAJE_IVA, CODIGO, 'ITEM ' + CODIGO AS DESCRIPCION_ITEM_VENTA, 'UN' AS UNIDAD_MEDIDA_ITEMS, " &
+            "1.00 AS CANTIDAD, 100.00 AS IMPORTE_NETO, 21.00 AS IMPORTE_IVA, 0.00 AS IMPORTE_IMPUESTOS, FECHA, 1 AS NUMERO1, 1 AS TIPO_COMPROBANTE, NUMERO2 FROM VENTAS_POR_IVA"}
+            f.Show()
+            Dim comprobantes = Function() If(f.dg3.DataSource Is Nothing, Nothing, String.Join(";", CType(f.dg3.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("NUMERO2").ToString())))
+            ' the first item of the first rate is entered on opening, and its documents show
+            Assert.Equal("11;12", comprobantes())
+            ' entering the second rate shows that rate's documents of its first item
+            f.dg1.CurrentCell = f.dg1.Rows(1).Cells(0)
+            Assert.Equal("21", comprobantes())
+        End Using
     End Sub
 
 End Class
