@@ -1,6 +1,7 @@
 ' Tests of the listings of 006 (GALBERIX) against the SQL Server stand-in (127.0.0.1:1433): the sales VAT book of a
 ' month, shown on screen through the screen's own button, the customers' current-account balances of a range, the
-' receipts of a range, the suppliers' debt summary, and the tool that finds the voucher numbers missing in a range.
+' receipts of a range, the suppliers' debt summary, the tool that finds the voucher numbers missing in a range, the
+' valued stock of one warehouse and the SF160 payments of a company with no green-leaf item code.
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT
 Imports Xunit
@@ -317,6 +318,80 @@ Public Class ListingsTests
             da.Fill(todas)
             Assert.Equal(2, CInt(todas.Rows(0)("N")))
         End Using
+    End Sub
+
+    ''' <summary>A database made by frmBase_datos_crear with SUPERVISOR logged in and a company chosen; the screen is run in the user's culture.</summary>
+    Private Shared Sub EnLaEstacion(ByVal accion As Action(Of PointOfSaleTests.Cajero))
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-AR")
+        Try
+            Using cajero As New PointOfSaleTests.Cajero()
+                PointOfSaleTests.Estacion("GTLIS", cajero)
+                accion(cajero)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Stock_valorizado_por_almacen_lista_y_suma_solo_el_almacen_elegido()
+        EnLaEstacion(
+            Sub(cajero)
+                ' Yerba in warehouses 5 and 6: 100 and 40 in before February, then 30 out of 5 and 7 into 6 in February.
+                Dim tipo As Integer = CInt(mTiposGeneral.TiposMovimientoStockENUM.TIPO_COMPRAS_FACTURAS)
+                For Each orden In {
+                    "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 5, 'DEPOSITO 5')",
+                    "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 6, 'DEPOSITO 6')",
+                    "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA) VALUES (@R, 'YER', 'YERBA', 'KG')",
+                    "INSERT INTO TABLA_ITEMS_VENTA_ALMACENES (REGISTRO_CUIT, CODIGO, NUMERO_ALMACEN) VALUES (@R, 'YER', 5)",
+                    "INSERT INTO TABLA_ITEMS_VENTA_ALMACENES (REGISTRO_CUIT, CODIGO, NUMERO_ALMACEN) VALUES (@R, 'YER', 6)",
+                    "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'YER', 1, 10)",
+                    "INSERT INTO ASIENTOS_STOCK (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_MOVIMIENTO, REGISTRO_MOVIMIENTO, F_ALTA) VALUES (@R, 1, 1, '20260110', " & tipo & ", 1, '20260110')",
+                    "INSERT INTO ASIENTOS_STOCK (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_MOVIMIENTO, REGISTRO_MOVIMIENTO, F_ALTA) VALUES (@R, 1, 2, '20260210', " & tipo & ", 2, '20260210')",
+                    "INSERT INTO ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, NUMERO_ALMACEN, TIPO_ITEM_STOCK, CANTIDAD_INGRESO, CANTIDAD_EGRESO) VALUES (@R, 1, 1, 1, 'YER', 5, '', 100, 0)",
+                    "INSERT INTO ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, NUMERO_ALMACEN, TIPO_ITEM_STOCK, CANTIDAD_INGRESO, CANTIDAD_EGRESO) VALUES (@R, 1, 1, 2, 'YER', 6, '', 40, 0)",
+                    "INSERT INTO ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, NUMERO_ALMACEN, TIPO_ITEM_STOCK, CANTIDAD_INGRESO, CANTIDAD_EGRESO) VALUES (@R, 1, 2, 1, 'YER', 5, '', 0, 30)",
+                    "INSERT INTO ASIENTOS_STOCK_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, NUMERO_ALMACEN, TIPO_ITEM_STOCK, CANTIDAD_INGRESO, CANTIDAD_EGRESO) VALUES (@R, 1, 2, 2, 'YER', 6, '', 7, 0)"}
+                    PointOfSaleTests.Ejecutar(orden)
+                Next
+                Dim ds As GALBERIX.DataSetListados_movimientos_stock_valorizado = Nothing
+                cajero.Acciones("frmListados_archivos_stock_valorizado_por_almacen_pantalla") =
+                    Sub(f)
+                        ds = CType(f, GALBERIX.frmListados_archivos_stock_valorizado_por_almacen_pantalla).ds
+                        f.Close()
+                    End Sub
+                Using listado As New GALBERIX.frmListados_archivos_stock_valorizado_por_almacen
+                    listado.txtFecha_desde.Text = "01/02/2026"
+                    listado.txtFecha_hasta.Text = "28/02/2026"
+                    listado.txtCodigo_lista_precios.Text = "1"
+                    listado.txtNumero_almacen.Text = "5"
+                    listado.PantallaToolStripButton.PerformClick()
+                End Using
+                Assert.True(ds IsNot Nothing, String.Join(" | ", cajero.Vistos.Concat(cajero.Mensajes)))
+                Assert.Equal(1, ds.STOCK_ITEMS.Count)
+                Dim fila = ds.STOCK_ITEMS(0)
+                Assert.Equal(5, CInt(fila.NUMERO_ALMACEN))
+                Assert.Equal({100D, 0D, 30D, 70D, 700D}, {fila.STOCK_INICIAL, fila.CANTIDAD_INGRESO, fila.CANTIDAD_EGRESO, fila.STOCK_FINAL, fila.IMPORTE_FINAL})
+                ' the subreport's movements: February's one of warehouse 5, once
+                Assert.Equal(1, ds.ASIENTOS_STOCK_ITEMS.Rows.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DDJJ_SF160_pagos_abre_sin_codigo_de_hoja_verde()
+        EnLaEstacion(
+            Sub(cajero)
+                ' The company has no green-leaf item code; the payments report does not need it.
+                Using f As New GALBERIX.frmListados_movimientos_DDJJ_SF160()
+                    f.Show()
+                    f.txtPeriodo.Text = "03/2026"
+                    Dim nodo = f.tv.Nodes.Find("NodoPagos", True).Single()
+                    GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.tv, {New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
+                End Using
+                Assert.Contains("frmListados_movimientos_DDJJ_SF160_pagos", cajero.Vistos)
+            End Sub)
     End Sub
 
 End Class
