@@ -1,7 +1,8 @@
 ' Tests of the listings of 006 (GALBERIX) against the SQL Server stand-in (127.0.0.1:1433): the sales VAT book of a
 ' month, shown on screen through the screen's own button, the customers' current-account balances of a range, the
 ' receipts of a range, the suppliers' debt summary, the tool that finds the voucher numbers missing in a range, the
-' valued stock of one warehouse and the SF160 payments of a company with no green-leaf item code.
+' valued stock of one warehouse, the suppliers by raw material of one company and the SF160 payments of a company with
+' no green-leaf item code.
 Imports System.Data.SqlClient
 Imports Fenix_Datos_GT
 Imports Xunit
@@ -391,6 +392,27 @@ Public Class ListingsTests
                     GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.tv, {New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
                 End Using
                 Assert.Contains("frmListados_movimientos_DDJJ_SF160_pagos", cajero.Vistos)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Proveedores_por_materia_prima_en_pantalla_no_lista_los_items_de_otra_empresa()
+        EnLaEstacion(
+            Sub(cajero)
+                ' Company 999 has an item with a supplier; this company has none.
+                PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA) VALUES (999, 'HV', 'HOJA VERDE', 'KG')",
+                                          "INSERT INTO TABLA_ITEMS_VENTA_PROVEEDORES (REGISTRO_CUIT, CODIGO, NUMERO_PROVEEDOR) VALUES (999, 'HV', 3)")
+                Dim items As DataTable = Nothing
+                cajero.Acciones("frmListados_archivos_proveedores_por_materia_prima_pantalla") =
+                    Sub(f)
+                        items = CType(f, GALBERIX.frmListados_archivos_proveedores_por_materia_prima_pantalla).dt1
+                        f.Close()
+                    End Sub
+                Using listado As New GALBERIX.frmListados_archivos_proveedores_por_materia_prima
+                    listado.PantallaToolStripButton.PerformClick()
+                End Using
+                Assert.True(items IsNot Nothing, String.Join(" | ", cajero.Vistos.Concat(cajero.Mensajes)))
+                Assert.Equal(0, items.Rows.Count)
             End Sub)
     End Sub
 
