@@ -170,23 +170,22 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
     Private Sub ExcelToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton.Click
         ' AndAlso means ValidaParametros runs only after the print permission check passes.
         If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE TIQUES DE BASCULA AGRUPADOS") AndAlso ValidaParametros(False) Then
-            ' Export picks the tab by position, so these numbers follow the current tab order: 0
-            ' provider through 6 ungrouped. Reordering the tabs changes which export runs. Any
-            ' other index does nothing.
-            Select Case tc.SelectedIndex
-                Case 0
+            ' Export picks the tab by its Name, as the print does. A tab with no export (the
+            ' group tab) does nothing.
+            Select Case tc.SelectedTab.Name
+                Case TabPageProveedor.Name
                     Excel_por_proveedor()
-                Case 1
+                Case TabPageMateriaPrima.Name
                     Excel_por_materia_prima()
-                Case 2
+                Case TabPageCuadrillero.Name
                     Excel_por_cuadrillero()
-                Case 3
+                Case TabPageChacra.Name
                     Excel_por_chacra()
-                Case 4
+                Case TabPageMes.Name
                     Excel_por_mes()
-                Case 5
+                Case TabPageBascula.Name
                     Excel_por_bascula()
-                Case 6
+                Case TabPageNoAgrupado.Name
                     Excel_no_agrupado()
                 Case Else
             End Select

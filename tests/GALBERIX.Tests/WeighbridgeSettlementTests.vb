@@ -370,4 +370,29 @@ Public Class WeighbridgeListingsTests
             Assert.Equal(0.0, CDbl(hoja.Cell(10, columna).Value))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Excel_of_the_farm_tab_writes_each_checked_farm_with_its_tickets_total()
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "chacras-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+        Using frm As New GALBERIX.frmListados_movimientos_compras_tiques_bascula()
+            frm.Show()
+            frm.txtFecha_desde.Text = "01/12/2025"
+            frm.txtFecha_hasta.Text = "31/01/2026"
+            frm.tc.SelectedTab = frm.TabPageChacra
+            Try
+                frm.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        ' farm A: its two tickets on rows 10 and 11, their amounts summed on row 12
+        Using libro As New ClosedXML.Excel.XLWorkbook(archivo)
+            Dim hoja = libro.Worksheet(1)
+            Assert.Equal("LISTADO DE TIQUES DE BASCULA POR MATERIA PRIMA (POR CHACRA)", hoja.Cell(5, 1).GetString())
+            Dim columna = hoja.Row(9).CellsUsed().First(Function(c) c.GetString() = "IMPORTE_TOTAL").Address.ColumnNumber
+            Assert.Equal(9028.0, CDbl(hoja.Cell(12, columna).Value))
+        End Using
+    End Sub
 End Class
