@@ -109,17 +109,6 @@ Public Class ReportsTests
         End Try
     End Sub
 
-    Private Shared Sub Ejecutar(ParamArray ordenes() As String)
-        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cn.Open()
-            For Each orden In ordenes
-                Using cmd As New SqlCommand(orden, cn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
-
     Private Shared Sub Crear(ParamArray tablas() As Action(Of SqlTransaction))
         Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
@@ -132,7 +121,7 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>The checked list of the calling screen: the key in the second column of each item.</summary>
-    Private Shared Function Marcados(ParamArray claves() As String) As ListView
+    Friend Shared Function Marcados(ParamArray claves() As String) As ListView
         Dim lv As New ListView With {.CheckBoxes = True}
         For Each clave In claves
             Dim item As New ListViewItem(clave)
@@ -149,7 +138,7 @@ Public Class ReportsTests
     End Function
 
     ''' <summary>The documents (NUMERO2) the lowest grid shows, or Nothing when it is empty.</summary>
-    Private Shared Function Comprobantes(dg As DataGridView) As String
+    Friend Shared Function Comprobantes(dg As DataGridView) As String
         If dg.DataSource Is Nothing Then Return Nothing
         Return String.Join(";", CType(dg.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("NUMERO2").ToString()))
     End Function
@@ -158,7 +147,7 @@ Public Class ReportsTests
     Public Sub Compras_por_item_muestran_los_comprobantes_del_item_del_proveedor_familia_o_mes_elegido()
         ' Purchase lines as the calling screen's query gives them: supplier 1 (family 1, March) bought item A on
         ' documents 11 and 12; supplier 2 (family 2, April) bought item A on document 21 and item B on 22.
-        Ejecutar("CREATE TABLE COMPRAS_POR_ITEM (TIPO_CONCEPTO TINYINT, NUMERO_PROVEEDOR INT, NOMBRE_PROVEEDOR NVARCHAR(50), CODIGO_FAMILIA INT, DESCRIPCION_FAMILIA NVARCHAR(50), CODIGO NVARCHAR(20), DESCRIPCION_ITEM NVARCHAR(50), UNIDAD_MEDIDA_ITEMS NVARCHAR(10), CANTIDAD DECIMAL(18,4), IMPORTE_NETO MONEY, IMPORTE_IVA MONEY, FECHA DATETIME, FECHA_CONTABLE DATETIME, NUMERO1 INT, TIPO_COMPROBANTE SMALLINT, NUMERO2 INT)",
+        PointOfSaleTests.Ejecutar("CREATE TABLE COMPRAS_POR_ITEM (TIPO_CONCEPTO TINYINT, NUMERO_PROVEEDOR INT, NOMBRE_PROVEEDOR NVARCHAR(50), CODIGO_FAMILIA INT, DESCRIPCION_FAMILIA NVARCHAR(50), CODIGO NVARCHAR(20), DESCRIPCION_ITEM NVARCHAR(50), UNIDAD_MEDIDA_ITEMS NVARCHAR(10), CANTIDAD DECIMAL(18,4), IMPORTE_NETO MONEY, IMPORTE_IVA MONEY, FECHA DATETIME, FECHA_CONTABLE DATETIME, NUMERO1 INT, TIPO_COMPROBANTE SMALLINT, NUMERO2 INT)",
                  "INSERT INTO COMPRAS_POR_ITEM VALUES (1, 1, 'PROVEEDOR UNO', 1, 'YERBAS', 'A', 'ITEM A', 'KG', 1, 100, 21, '20260305', '20260305', 1, 1, 11)",
                  "INSERT INTO COMPRAS_POR_ITEM VALUES (1, 1, 'PROVEEDOR UNO', 1, 'YERBAS', 'A', 'ITEM A', 'KG', 1, 100, 21, '20260306', '20260306', 1, 1, 12)",
                  "INSERT INTO COMPRAS_POR_ITEM VALUES (1, 2, 'PROVEEDOR DOS', 2, 'ENVASES', 'A', 'ITEM A', 'KG', 1, 100, 21, '20260405', '20260405', 1, 1, 21)",
@@ -185,7 +174,7 @@ Public Class ReportsTests
     Private Shared Sub ComprasDeMarzoYAbril()
         Crear(AddressOf oCOMPRAS_FACTURAS.CREATE, AddressOf oCOMPRAS_FACTURAS_ITEMS.CREATE, AddressOf oTABLA_ITEMS_VENTA.CREATE, AddressOf oTABLA_PROVEEDORES.CREATE,
               AddressOf oTABLA_FAMILIAS_ITEMS.CREATE, AddressOf oTABLA_CONCEPTOS_GASTOS.CREATE, AddressOf oTIPOS_PROVINCIA.CREATE)
-        Ejecutar("INSERT INTO TABLA_FAMILIAS_ITEMS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (1, 2, 'YERBAS'), (1, 10, 'ENVASES')",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_FAMILIAS_ITEMS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (1, 2, 'YERBAS'), (1, 10, 'ENVASES')",
                  "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, CODIGO_FAMILIA) VALUES (1, 'A', 'BOLSA', 10), (1, 'B', 'YERBA', 2)",
                  "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (1, 'FLETE', 'FLETES')",
                  "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, IMPORTE_GRAVADO, IMPORTE_TOTAL, ANULADO) VALUES (1, 1, '20260310', '20260310', 1, 'A', 1, 77, 1, 3, 350, 350, 0)",
@@ -208,7 +197,7 @@ Public Class ReportsTests
 
         ' treasury accounts 2 and 10 moved in March 2026
         Crear(AddressOf oTABLA_CUENTAS_TESORERIA.CREATE, AddressOf oASIENTOS_TESORERIA.CREATE, AddressOf oASIENTOS_TESORERIA_IMPUTACIONES.CREATE)
-        Ejecutar("INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (1, 2, 'BANCO'), (1, 10, 'CAJA')",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (1, 2, 'BANCO'), (1, 10, 'CAJA')",
                  "INSERT INTO ASIENTOS_TESORERIA (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA) VALUES (1, 1, 1, '20260310')",
                  "INSERT INTO ASIENTOS_TESORERIA_IMPUTACIONES (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO_CUENTA, IMPORTE_DEBE, IMPORTE_HABER) VALUES (1, 1, 1, 1, 2, 100, 0), (1, 1, 1, 2, 10, 0, 100)")
         Using f As New GALBERIX.frmListados_movimientos_estadisticas_tesoreria_flujo_fondos()
@@ -257,7 +246,7 @@ Public Class ReportsTests
         Crear(AddressOf oVENTAS_FACTURAS.CREATE, AddressOf oVENTAS_FACTURAS_ITEMS.CREATE, AddressOf oTABLA_ITEMS_VENTA.CREATE, AddressOf oTABLA_PUNTOS_VENTA.CREATE,
               AddressOf oTABLA_ESTABLECIMIENTOS.CREATE, AddressOf oTABLA_UNIDADES_NEGOCIO.CREATE)
         ' two invoices of March 2026 of the same item, one of each business unit
-        Ejecutar("INSERT INTO TABLA_UNIDADES_NEGOCIO (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (1, 1, 'MAYORISTA'), (1, 2, 'MINORISTA')",
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_UNIDADES_NEGOCIO (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (1, 1, 'MAYORISTA'), (1, 2, 'MINORISTA')",
                  "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO) VALUES (1, 3)",
                  "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (1, 'A', 'YERBA')",
                  "INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_INTERNO, NUMERO1, NUMERO2, ANULADO, NUMERO_UNIDAD_NEGOCIO) VALUES (1, 1, 1, '20260305', 1, 3, 1, 0, 1), (1, 1, 2, '20260306', 1, 3, 2, 0, 2)",

@@ -192,32 +192,24 @@ Public Class SalesInvoiceListColumnsTests
                  "INSERT INTO VENTAS_POR_ITEM VALUES (1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 'UNO', 1, 'UNO', 'A', 'ITEM A', 'UN', 1, 100, 21, 0, '20260305', 1, 11), (1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 'UNO', 1, 'UNO', 'A', 'ITEM A', 'UN', 1, 100, 21, 0, '20260306', 1, 12)",
                  "INSERT INTO VENTAS_POR_ITEM VALUES (2, 'DOS', 2, 'DOS', 2, 'DOS', 2, 'DOS', 2, 'DOS', 'DOS', 2, 'DOS', 'A', 'ITEM A', 'UN', 1, 100, 21, 0, '20260405', 2, 21), (2, 'DOS', 2, 'DOS', 2, 'DOS', 2, 'DOS', 2, 'DOS', 'DOS', 2, 'DOS', 'B', 'ITEM B', 'UN', 1, 100, 21, 0, '20260406', 2, 22)")
         Dim consulta As String = "SELECT * FROM VENTAS_POR_ITEM"
-        Dim marcados = Function(uno As String, dos As String)
-                           Dim lv As New ListView With {.CheckBoxes = True}
-                           For Each clave In {uno, dos}
-                               lv.Items.Add(New ListViewItem({clave, clave}) With {.Checked = True})
-                           Next
-                           Return lv
-                       End Function
         Dim pantallas As Form() = {
-            New GALBERIX.frmListados_movimientos_ventas_por_item_por_cliente With {.lv = marcados("1", "2"), .PARAMETRO_CONSULTA_SQL = consulta},
-            New GALBERIX.frmListados_movimientos_ventas_por_item_por_establecimiento With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
-            New GALBERIX.frmListados_movimientos_ventas_por_item_por_familia With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
-            New GALBERIX.frmListados_movimientos_ventas_por_item_por_mes With {.lv = marcados("2026/03", "2026/04"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
-            New GALBERIX.frmListados_movimientos_ventas_por_item_por_numero_almacen With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
-            New GALBERIX.frmListados_movimientos_ventas_por_item_por_punto_venta With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
-            New GALBERIX.frmListados_movimientos_ventas_por_item_por_tipo_comprobante With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
-            New GALBERIX.frmListados_movimientos_ventas_por_item_por_unidad_negocio With {.lv = marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta}}
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_cliente With {.lv = ReportsTests.Marcados("1", "2"), .PARAMETRO_CONSULTA_SQL = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_establecimiento With {.lv = ReportsTests.Marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_familia With {.lv = ReportsTests.Marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_mes With {.lv = ReportsTests.Marcados("2026/03", "2026/04"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_numero_almacen With {.lv = ReportsTests.Marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_punto_venta With {.lv = ReportsTests.Marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_tipo_comprobante With {.lv = ReportsTests.Marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_unidad_negocio With {.lv = ReportsTests.Marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA = consulta}}
         For Each pantalla In pantallas
             Using pantalla
                 pantalla.Show()
                 Dim dg1 = CType(pantalla.Controls.Find("dg1", True)(0), DataGridView)
                 Dim dg3 = CType(pantalla.Controls.Find("dg3", True)(0), DataGridView)
-                Dim comprobantes = Function() If(dg3.DataSource Is Nothing, Nothing, String.Join(";", CType(dg3.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("NUMERO2").ToString())))
                 ' on opening, the documents of the first item of the first row; then those of the second row's first item
-                Assert.True("11;12" = comprobantes(), pantalla.Name & ": " & comprobantes())
+                Assert.True("11;12" = ReportsTests.Comprobantes(dg3), pantalla.Name & ": " & ReportsTests.Comprobantes(dg3))
                 dg1.CurrentCell = dg1.Rows(1).Cells(0)
-                Assert.True("21" = comprobantes(), pantalla.Name & ": " & comprobantes())
+                Assert.True("21" = ReportsTests.Comprobantes(dg3), pantalla.Name & ": " & ReportsTests.Comprobantes(dg3))
             End Using
         Next
     End Sub

@@ -150,20 +150,15 @@ Public Class SlipsSalesScreensTests
         ' item A on 21 and item B on 22.
         PointOfSaleTests.Ejecutar("CREATE TABLE VENTAS_POR_IVA (T INT, CODIGO NVARCHAR(20), FECHA DATETIME, NUMERO2 INT)",
                                   "INSERT INTO VENTAS_POR_IVA VALUES (1, 'A', '20260305', 11), (1, 'A', '20260306', 12), (2, 'A', '20260405', 21), (2, 'B', '20260406', 22)")
-        Dim lv As New ListView With {.CheckBoxes = True}
-        For Each tasa In {"1", "2"}
-            lv.Items.Add(New ListViewItem({tasa, tasa}) With {.Checked = True})
-        Next
-        Using f As New GALBERIX.frmListados_movimientos_ventas_por_porcentaje_iva With {.lv = lv, .PARAMETRO_SQL_SUBCONSULTA =
+        Using f As New GALBERIX.frmListados_movimientos_ventas_por_porcentaje_iva With {.lv = ReportsTests.Marcados("1", "2"), .PARAMETRO_SQL_SUBCONSULTA =
             "SELECT T AS TIPO_PORCENTAJE_IVA, 'TASA ' + LTRIM(STR(T)) AS DESCRIPCION_TIPO_PORCENTAJE_IVA, CODIGO, 'ITEM ' + CODIGO AS DESCRIPCION_ITEM_VENTA, 'UN' AS UNIDAD_MEDIDA_ITEMS, " &
             "1.00 AS CANTIDAD, 100.00 AS IMPORTE_NETO, 21.00 AS IMPORTE_IVA, 0.00 AS IMPORTE_IMPUESTOS, FECHA, 1 AS NUMERO1, 1 AS TIPO_COMPROBANTE, NUMERO2 FROM VENTAS_POR_IVA"}
             f.Show()
-            Dim comprobantes = Function() If(f.dg3.DataSource Is Nothing, Nothing, String.Join(";", CType(f.dg3.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("NUMERO2").ToString())))
             ' the first item of the first rate is entered on opening, and its documents show
-            Assert.Equal("11;12", comprobantes())
+            Assert.Equal("11;12", ReportsTests.Comprobantes(f.dg3))
             ' entering the second rate shows that rate's documents of its first item
             f.dg1.CurrentCell = f.dg1.Rows(1).Cells(0)
-            Assert.Equal("21", comprobantes())
+            Assert.Equal("21", ReportsTests.Comprobantes(f.dg3))
         End Using
     End Sub
 
