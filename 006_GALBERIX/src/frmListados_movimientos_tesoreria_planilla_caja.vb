@@ -15,7 +15,7 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
     Private dtAJUSTES_CAJA As New DataTable
     Private bs As New BindingSource
     ''' <summary>
-    ''' Shared by the constructor, UpdateDataGridAjustesCaja and Modificar, each of which overwrites
+    ''' Shared by the constructor, Load, UpdateDataGridAjustesCaja and Modificar, each of which overwrites
     ''' it before use.
     ''' </summary>
     Private SQL As String
@@ -34,6 +34,16 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
             Me.Height = _HEIGHT_VENTANA : Me.Width = _WIDTH_VENTANA
             Me.Top = frmMenu.Top + 110 : Me.Left = frmMenu.Left
         End If
+
+        dtAJUSTES_CAJA.Rows.Clear()
+        SQL = oAJUSTES_CAJA_INTERNO.SQL & " WHERE 
+                           REGISTRO_CUIT = @REGISTRO_CUIT AND 
+                           NUMERO_CAJA = @NUMERO_CAJA"
+        Using DA As New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            DA.SelectCommand.Parameters.AddWithValue("@NUMERO_CAJA", Me.PARAMETRO_NUMERO_CAJA)
+            DA.Fill(dtAJUSTES_CAJA)
+        End Using
 
     End Sub
 
@@ -191,8 +201,10 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
         End Try
 
         'Liberando 
+        Dim EXCEL_APP As Microsoft.Office.Interop.Excel.Application = EXCEL_WORKBOOK.Application
         EXCEL_WORKBOOK.Close()
         EXCEL_WORKBOOK = Nothing
+        EXCEL_APP.Quit()
 
         'Llamo a Excel para ver el archivo 
         If GUARDADO Then
@@ -229,6 +241,7 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
         ' This stops Excel prompts, such as the overwrite confirmation when SaveAs targets an
         ' existing file.
         EXCEL_APP.DisplayAlerts = False
+        Try
 
         'traigo la página excel activa
         EXCEL_WORKSHEET = EXCEL_WORKBOOK.Worksheets(1)
@@ -295,8 +308,8 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
             ' text columns.
             If DT_SQL.Columns(CONTADOR_COLUMNAS).DataType Is GetType(Decimal) Then
                 ' The R1C1 offsets are relative to the totals cell, running from n rows up to 1
-                ' row up, so the sum covers exactly the data rows whatever n is.
-                EXCEL_WORKSHEET.Range(EXCEL_WORKSHEET.Cells(FILA_EXCEL + DT_SQL.Rows.Count + 1, CONTADOR_COLUMNAS + 1), EXCEL_WORKSHEET.Cells(FILA_EXCEL + DT_SQL.Rows.Count + 1, CONTADOR_COLUMNAS + 1)).FormulaR1C1 = "=SUM(R[-" & DT_SQL.Rows.Count & "]C:R[-1]C"
+                ' row up, so the sum covers exactly the data rows; with no rows the total is 0.
+                EXCEL_WORKSHEET.Range(EXCEL_WORKSHEET.Cells(FILA_EXCEL + DT_SQL.Rows.Count + 1, CONTADOR_COLUMNAS + 1), EXCEL_WORKSHEET.Cells(FILA_EXCEL + DT_SQL.Rows.Count + 1, CONTADOR_COLUMNAS + 1)).FormulaR1C1 = If(DT_SQL.Rows.Count = 0, "=0", "=SUM(R[-" & DT_SQL.Rows.Count & "]C:R[-1]C)")
                 EXCEL_WORKSHEET.Range(EXCEL_WORKSHEET.Cells(FILA_EXCEL + DT_SQL.Rows.Count + 1, CONTADOR_COLUMNAS + 1), EXCEL_WORKSHEET.Cells(FILA_EXCEL + DT_SQL.Rows.Count + 1, CONTADOR_COLUMNAS + 1)).NumberFormat = "#,###,##0.00"
             End If
         Next
@@ -321,9 +334,10 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
         EXCEL_WORKSHEET.Cells(FILA_EXCEL + DT_SQL.Rows.Count + 2, 1) = "NOTA: LAS MONEDAS EXTRANJERAS SE MUESTRAN EN FORMA NOMINAL"
         EXCEL_WORKSHEET.PageSetup.Orientation = Microsoft.Office.Interop.Excel.XlPageOrientation.xlLandscape
 
-        ' The balance sheet is inserted after the first sheet and reuses FILA_EXCEL = 8 as its
-        ' header row.
+        ' The balance sheet is inserted after the first sheet and uses FILA_EXCEL = 9 as its
+        ' header row, below the date range in row 8.
         EXCEL_WORKSHEET = EXCEL_WORKBOOK.Worksheets.Add(, EXCEL_WORKBOOK.Worksheets(1), , )
+        FILA_EXCEL = 9
 
         'escribo los datos de los encabezados 
         EXCEL_WORKSHEET.Cells(1, 1) = oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT)
@@ -382,11 +396,17 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
         EXCEL_WORKSHEET.Range(EXCEL_WORKSHEET.Cells(FILA_EXCEL, 1), EXCEL_WORKSHEET.Cells(FILA_EXCEL + 1 + dsMovimientosTesoreriaPlanillaCaja.SALDOS_CUENTAS.Count, EXCEL_WORKSHEET.Columns.Count)).Columns.AutoFit()
 
         ' The note goes in the row right after the last account. For example, with 4 accounts in
-        ' rows 9 to 12 it lands in row 13.
+        ' rows 10 to 13 it lands in row 14.
         EXCEL_WORKSHEET.Cells(FILA_EXCEL + dsMovimientosTesoreriaPlanillaCaja.SALDOS_CUENTAS.Count + 1, 1) = "NOTA: LAS MONEDAS EXTRANJERAS SE MUESTRAN EN FORMA NOMINAL"
         EXCEL_WORKSHEET.PageSetup.Orientation = Microsoft.Office.Interop.Excel.XlPageOrientation.xlLandscape
 
         Return EXCEL_WORKBOOK
+
+        Catch
+            ' A failed query or write quits this instance before the error goes on to the caller.
+            EXCEL_APP.Quit()
+            Throw
+        End Try
 
     End Function
 
@@ -570,7 +590,7 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
                 Dim oTrans As SqlClient.SqlTransaction
                 oTrans = oCon.BeginTransaction
 
-                oAJUSTES_CAJA_INTERNO.UPDATE(oTrans, mDB.P_NUMERO_LOCAL, REGISTRO, FECHA, .txtNombre.Text, Short.Parse(.txtCodigo_cuenta.Text), oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(Short.Parse(.txtCodigo_cuenta.Text)), IMPORTE_DEBE, IMPORTE_HABER, TIPO_CAMBIO, Me.PARAMETRO_NUMERO_CAJA, oTABLA_CAJAS.SELECT_NUMERO_CIERRE(Me.PARAMETRO_NUMERO_CAJA), .txtObservaciones.Text)
+                oAJUSTES_CAJA_INTERNO.UPDATE(oTrans, NUMERO_LOCAL, REGISTRO, FECHA, .txtNombre.Text, Short.Parse(.txtCodigo_cuenta.Text), oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(Short.Parse(.txtCodigo_cuenta.Text)), IMPORTE_DEBE, IMPORTE_HABER, TIPO_CAMBIO, Me.PARAMETRO_NUMERO_CAJA, oTABLA_CAJAS.SELECT_NUMERO_CIERRE(Me.PARAMETRO_NUMERO_CAJA), .txtObservaciones.Text)
 
                 oTrans.Commit()
 
