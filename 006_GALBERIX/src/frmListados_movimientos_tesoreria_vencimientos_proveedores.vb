@@ -168,6 +168,12 @@ Public Class frmListados_movimientos_tesoreria_vencimientos_proveedores
             MessageBox.Show("Seleccione los grupos.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        Dim dFecha_desde As DateTime
+        Dim dFecha_hasta As DateTime
+        If Not DateTime.TryParse(txtFecha_vencimiento_desde.Text, dFecha_desde) OrElse Not DateTime.TryParse(txtFecha_vencimiento_hasta.Text, dFecha_hasta) Then
+            MessageBox.Show("Fecha de vencimiento inválida.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         Me.Cursor = Cursors.WaitCursor
         'LISTADOS
         Dim CrListados_movimientos_tesoreria_vencimientos_proveedores_detallado As New crListados_movimientos_tesoreria_vencimientos_proveedores_detallado
@@ -216,6 +222,10 @@ Public Class frmListados_movimientos_tesoreria_vencimientos_proveedores
 
         ' The wait cursor stays until the viewer dialog closes.
         Me.Cursor = Cursors.Default
+        CrListados_movimientos_tesoreria_vencimientos_proveedores_detallado.Close()
+        CrListados_movimientos_tesoreria_vencimientos_proveedores_detallado.Dispose()
+        CrListados_movimientos_tesoreria_vencimientos_proveedores_resumido.Close()
+        CrListados_movimientos_tesoreria_vencimientos_proveedores_resumido.Dispose()
 
 
     End Sub
