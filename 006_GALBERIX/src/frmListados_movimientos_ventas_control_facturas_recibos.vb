@@ -248,6 +248,8 @@ Public Class frmListados_movimientos_ventas_control_facturas_recibos
         frmReportesViewer.Text = Me.Text
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        cr.Close()
+        cr.Dispose()
     End Sub
 
     Public Sub New()
