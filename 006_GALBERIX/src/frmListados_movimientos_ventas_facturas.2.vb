@@ -267,6 +267,8 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            oLibro_iva_ventas_detallado.Dispose()
         End Try
 
     End Sub
@@ -286,6 +288,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         Dim oListados_movimientos_ventas_facturas_por_punto_venta_resumido As New cListados_movimientos_ventas_facturas_por_punto_venta_resumido
         Dim ds As New DataSetListados_movimientos_ventas_facturas_registros_facturas
 
+        Try
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
             Dim consulta_sql As String
@@ -304,7 +307,6 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             Next
         End Using
 
-        Try
             oListados_movimientos_ventas_facturas_por_punto_venta_detallado.DataSourceConnections.Item(0).SetConnection(SERVIDOR_SET_CONECTION_CRYSTAL, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
             oListados_movimientos_ventas_facturas_por_punto_venta_detallado.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
             oListados_movimientos_ventas_facturas_por_punto_venta_detallado.Database.Tables("REGISTROS_VENTAS_FACTURAS").SetDataSource(ds.REGISTROS_VENTAS_FACTURAS)
@@ -328,9 +330,13 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             frmReportesViewerConResumen.crv2.ReportSource = oListados_movimientos_ventas_facturas_por_punto_venta_resumido
             frmReportesViewerConResumen.Text = Me.Text
             frmReportesViewerConResumen.ShowDialog()
+            frmReportesViewerConResumen.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            oListados_movimientos_ventas_facturas_por_punto_venta_detallado.Dispose()
+            oListados_movimientos_ventas_facturas_por_punto_venta_resumido.Dispose()
         End Try
         Me.Cursor = Cursors.Default
     End Sub
