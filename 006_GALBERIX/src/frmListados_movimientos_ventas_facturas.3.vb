@@ -18,6 +18,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Dim report As New cListados_movimientos_ventas_facturas_por_cliente_detallado
         Dim report_resumido As New cListados_movimientos_ventas_facturas_por_cliente_resumido
+        Try
 
         Dim dsReporte As New DataSetListados_movimientos_ventas_facturas_registros_facturas
         Using SQLCnx As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER())
@@ -47,7 +48,6 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         End Using
 
-        Try
             report.DataSourceConnections.Item(0).SetConnection(Fenix_Datos_GT.mDB.SERVIDOR_SET_CONECTION_CRYSTAL, Fenix_Datos_GT.mDB.NOMBRE_BASE_DATOS, Fenix_Datos_GT.mDB.INTEGRATED_SECURITY)
             report.DataSourceConnections.Item(0).SetLogon(Fenix_Datos_GT.mDB.LOGIN_NAME_SQLSERVER, Fenix_Datos_GT.mDB.PASSWORD_SQLSERVER)
             ' Both reports are bound to this same DataTable, so the detailed and summary views
@@ -85,6 +85,11 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Catch ex As System.Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            report.Close()
+            report.Dispose()
+            report_resumido.Close()
+            report_resumido.Dispose()
         End Try
 
         ' This is placed after Try so the cursor is restored both when the viewer was shown and
@@ -102,6 +107,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Dim report As New cListados_movimientos_ventas_facturas_por_condicion_iva_detallado
         Dim report_resumido As New cListados_movimientos_ventas_facturas_por_condicion_iva_resumido
+        Try
 
         Dim dsReporte As New DataSetListados_movimientos_ventas_facturas_registros_facturas
         Using SQLCnx As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER())
@@ -125,7 +131,6 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         End Using
 
 
-        Try
             report.DataSourceConnections.Item(0).SetConnection(Fenix_Datos_GT.mDB.SERVIDOR_SET_CONECTION_CRYSTAL, Fenix_Datos_GT.mDB.NOMBRE_BASE_DATOS, Fenix_Datos_GT.mDB.INTEGRATED_SECURITY)
             report.DataSourceConnections.Item(0).SetLogon(Fenix_Datos_GT.mDB.LOGIN_NAME_SQLSERVER, Fenix_Datos_GT.mDB.PASSWORD_SQLSERVER)
             report.Database.Tables("REGISTROS_VENTAS_FACTURAS").SetDataSource(dsReporte.REGISTROS_VENTAS_FACTURAS)
@@ -157,6 +162,11 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             frmReportesViewerConResumen.Dispose()
         Catch ex As System.Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            report.Close()
+            report.Dispose()
+            report_resumido.Close()
+            report_resumido.Dispose()
         End Try
 
         Me.Cursor = Cursors.Default
@@ -172,6 +182,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Dim report As New cListados_movimientos_ventas_facturas_por_condicion_venta_detallado
         Dim report_resumido As New cListados_movimientos_ventas_facturas_por_condicion_venta_resumido
+        Try
 
         Dim dsReporte As New DataSetListados_movimientos_ventas_facturas_registros_facturas
         Using SQLCnx As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER())
@@ -192,7 +203,6 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         End Using
 
 
-        Try
             report.DataSourceConnections.Item(0).SetConnection(Fenix_Datos_GT.mDB.SERVIDOR_SET_CONECTION_CRYSTAL, Fenix_Datos_GT.mDB.NOMBRE_BASE_DATOS, Fenix_Datos_GT.mDB.INTEGRATED_SECURITY)
             report.DataSourceConnections.Item(0).SetLogon(Fenix_Datos_GT.mDB.LOGIN_NAME_SQLSERVER, Fenix_Datos_GT.mDB.PASSWORD_SQLSERVER)
             report.Database.Tables("REGISTROS_VENTAS_FACTURAS").SetDataSource(dsReporte.REGISTROS_VENTAS_FACTURAS)
@@ -220,6 +230,11 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             frmReportesViewerConResumen.ShowDialog()
         Catch ex As System.Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            report.Close()
+            report.Dispose()
+            report_resumido.Close()
+            report_resumido.Dispose()
         End Try
 
         Me.Cursor = Cursors.Default
@@ -237,6 +252,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Dim report As New cListados_movimientos_ventas_facturas_por_provincia_detallado
         Dim report_resumido As New cListados_movimientos_ventas_facturas_por_provincia_resumido
+        Try
 
         Dim dsReporte As New DataSetListados_movimientos_ventas_facturas_registros_facturas
         Using SQLCnx As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER())
@@ -257,7 +273,6 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         End Using
 
-        Try
             report.DataSourceConnections.Item(0).SetConnection(Fenix_Datos_GT.mDB.SERVIDOR_SET_CONECTION_CRYSTAL, Fenix_Datos_GT.mDB.NOMBRE_BASE_DATOS, Fenix_Datos_GT.mDB.INTEGRATED_SECURITY)
             report.DataSourceConnections.Item(0).SetLogon(Fenix_Datos_GT.mDB.LOGIN_NAME_SQLSERVER, Fenix_Datos_GT.mDB.PASSWORD_SQLSERVER)
             report.Database.Tables("REGISTROS_VENTAS_FACTURAS").SetDataSource(dsReporte.REGISTROS_VENTAS_FACTURAS)
@@ -286,6 +301,11 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             frmReportesViewerConResumen.ShowDialog()
         Catch ex As System.Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            report.Close()
+            report.Dispose()
+            report_resumido.Close()
+            report_resumido.Dispose()
         End Try
 
         Me.Cursor = Cursors.Default
