@@ -36,6 +36,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         ' Each print creates a new dataset, so rows from an earlier print never carry over.
         Dim _DataSetListados_movimientos_ventas_facturas_registros_facturas As New DataSetListados_movimientos_ventas_facturas_registros_facturas
 
+        Try
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnn.Open()
             ' Runs one query per checked item on a single open connection. Each Fill appends to
@@ -54,7 +55,6 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             Next
         End Using
 
-        Try
             oReporte.DataSourceConnections.Item(0).SetConnection(SERVIDOR_SET_CONECTION_CRYSTAL, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
             oReporte.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
             ' SetDataSource feeds the report from the table filled above instead of its own query.
@@ -93,6 +93,9 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            oReporte.Dispose()
+            oReporteResumido.Dispose()
         End Try
 
         ' Reached after the viewer closes, or after the Catch has shown an error.
@@ -120,6 +123,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Dim _DataSetListados_movimientos_ventas_facturas_registros_facturas As New DataSetListados_movimientos_ventas_facturas_registros_facturas
 
+        Try
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnn.Open()
             For Each lvw As ListViewItem In lvEstablecimiento.CheckedItems
@@ -131,7 +135,6 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             Next
         End Using
 
-        Try
             oReporte.DataSourceConnections.Item(0).SetConnection(SERVIDOR_SET_CONECTION_CRYSTAL, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
             oReporte.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
             oReporte.Database.Tables.Item("REGISTROS_VENTAS_FACTURAS").SetDataSource(_DataSetListados_movimientos_ventas_facturas_registros_facturas.REGISTROS_VENTAS_FACTURAS)
@@ -160,6 +163,9 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            oReporte.Dispose()
+            oReporteResumido.Dispose()
         End Try
 
         Me.Cursor = Cursors.Default
@@ -185,6 +191,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Dim _DataSetListados_movimientos_ventas_facturas_registros_facturas As New DataSetListados_movimientos_ventas_facturas_registros_facturas
 
+        Try
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnn.Open()
             For Each lvw As ListViewItem In lvPorMes.CheckedItems
@@ -227,6 +234,13 @@ Partial Public Class frmListados_movimientos_ventas_facturas
         frmReportesViewerConResumen.Text = Me.Text
         frmReportesViewerConResumen.ShowDialog()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            oReporte.Dispose()
+            oReporteResumido.Dispose()
+        End Try
+
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -251,6 +265,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Dim _DataSetListados_movimientos_ventas_facturas_registros_facturas As New DataSetListados_movimientos_ventas_facturas_registros_facturas
 
+        Try
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnn.Open()
             For Each lvw As ListViewItem In lvVendedores.CheckedItems
@@ -264,7 +279,6 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             Next
         End Using
 
-        Try
             oReporte.DataSourceConnections.Item(0).SetConnection(SERVIDOR_SET_CONECTION_CRYSTAL, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
             oReporte.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
             oReporte.Database.Tables.Item("REGISTROS_VENTAS_FACTURAS").SetDataSource(_DataSetListados_movimientos_ventas_facturas_registros_facturas.REGISTROS_VENTAS_FACTURAS)
@@ -293,6 +307,9 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            oReporte.Dispose()
+            oReporteResumido.Dispose()
         End Try
 
         Me.Cursor = Cursors.Default
