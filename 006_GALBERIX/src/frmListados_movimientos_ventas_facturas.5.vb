@@ -94,7 +94,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
                 Excel_por_condicion_venta()
 
-            Case "TabPageProvincias"
+            Case "TabPageProvincia"
 
                 Excel_por_provincia()
 
@@ -157,6 +157,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             objExcel.DisplayAlerts = False
 
             ' Sheet i + 1 holds the i-th checked item, in list order.
+            Try
             For i = 0 To lvPorProvincia.CheckedItems.Count - 1
 
                 Dim li As ListViewItem = lvPorProvincia.CheckedItems(i)
@@ -202,6 +203,14 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                                         "DESDE: " & txtFecha_desde.Text & " - HASTA: " & txtFecha_hasta.Text,
                                         tabla, False)
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                objBooK.Close()
+                objExcel.Quit()
+                objExcel = Nothing
+                Throw
+            End Try
 
             ' Restored before SaveAs so that a save error message is not shown under the wait
             ' cursor.
@@ -267,6 +276,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             Dim objBooK As Microsoft.Office.Interop.Excel.Workbook = objExcel.Workbooks.Add
             objExcel.DisplayAlerts = False
 
+            Try
             For i = 0 To lvPuntos_de_venta.CheckedItems.Count - 1
 
                 Dim li As ListViewItem = lvPuntos_de_venta.CheckedItems(i)
@@ -303,6 +313,14 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                                         "DESDE: " & txtFecha_desde.Text & " - HASTA: " & txtFecha_hasta.Text,
                                         tabla, False)
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                objBooK.Close()
+                objExcel.Quit()
+                objExcel = Nothing
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
 
@@ -366,6 +384,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             Dim objBooK As Microsoft.Office.Interop.Excel.Workbook = objExcel.Workbooks.Add
             objExcel.DisplayAlerts = False
 
+            Try
             For i = 0 To lvEstablecimiento.CheckedItems.Count - 1
 
                 Dim li As ListViewItem = lvEstablecimiento.CheckedItems(i)
@@ -402,6 +421,14 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                                         "DESDE: " & txtFecha_desde.Text & " - HASTA: " & txtFecha_hasta.Text,
                                         tabla, False)
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                objBooK.Close()
+                objExcel.Quit()
+                objExcel = Nothing
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
 
