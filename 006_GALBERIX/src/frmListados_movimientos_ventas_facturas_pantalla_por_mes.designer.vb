@@ -517,7 +517,7 @@ Partial Class frmListados_movimientos_ventas_facturas_pantalla_por_mes
         '
         'Column14
         '
-        Me.Column14.DataPropertyName = "MONTO_IMPUESTO_ICLYGN"
+        Me.Column14.DataPropertyName = "MONTO_IMPUESTO_TH"
         DataGridViewCellStyle23.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle23.Format = "#,###,##0.00"
         Me.Column14.DefaultCellStyle = DataGridViewCellStyle23
@@ -538,7 +538,7 @@ Partial Class frmListados_movimientos_ventas_facturas_pantalla_por_mes
         '
         'Column16
         '
-        Me.Column16.DataPropertyName = "MONTO_TASA_FORESTAL" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        Me.Column16.DataPropertyName = "MONTO_TASA_FORESTAL"
         DataGridViewCellStyle25.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle25.Format = "###,###,##0.00"
         Me.Column16.DefaultCellStyle = DataGridViewCellStyle25
