@@ -664,7 +664,7 @@ Partial Class frmListados_movimientos_ventas_facturas_pantalla_por_provincia
         '
         'Column14
         '
-        Me.Column14.DataPropertyName = "MONTO_IMPUESTO_ICLYGN"
+        Me.Column14.DataPropertyName = "MONTO_IMPUESTO_TH"
         DataGridViewCellStyle34.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle34.Format = "#,###,##0.00"
         Me.Column14.DefaultCellStyle = DataGridViewCellStyle34
