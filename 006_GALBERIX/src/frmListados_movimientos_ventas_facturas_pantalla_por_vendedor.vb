@@ -17,7 +17,7 @@ Public Class frmListados_movimientos_ventas_facturas_pantalla_por_vendedor
         For Each l As ListViewItem In lv.CheckedItems
 
             SQL = "SELECT " & _
-                  "NUMERO_VENDEDOR AS NUMERO, " & _
+                  "ISNULL(NUMERO_VENDEDOR, 0) AS NUMERO, " & _
                   "NOMBRE_VENDEDOR AS NOMBRE, " & _
                   "ISNULL(SUM(CASE WHEN ANULADO = 0 THEN IMPORTE_GRAVADO ELSE 0 END), 0) AS SUM_GRAVADO, " & _
                   "ISNULL(SUM(CASE WHEN ANULADO = 0 THEN IMPORTE_EXENTO ELSE 0 END), 0) AS SUM_EXENTO, " & _
@@ -33,7 +33,7 @@ Public Class frmListados_movimientos_ventas_facturas_pantalla_por_vendedor
                   "ISNULL(SUM(CASE WHEN ANULADO = 0 THEN IMPORTE_TASA_FORESTAL ELSE 0 END), 0) AS SUM_TASA_FORESTAL, " & _
                   "ISNULL(SUM(CASE WHEN ANULADO = 0 THEN IMPORTE_TOTAL ELSE 0 END), 0) AS SUM_TOTAL " & _
                   "FROM (" & PARAMETRO_SUBCONSULTA_SQL & ") AS SQL " & _
-                  "WHERE NUMERO_VENDEDOR = @NUMERO_VENDEDOR " & _
+                  "WHERE ISNULL(NUMERO_VENDEDOR, 0) = @NUMERO_VENDEDOR " & _
                   "GROUP BY NUMERO_VENDEDOR, " & _
                   "NOMBRE_VENDEDOR"
 
@@ -93,8 +93,7 @@ Public Class frmListados_movimientos_ventas_facturas_pantalla_por_vendedor
                     con.Open()
 
                     Dim sql As String
-                    ' Here a null salesperson number is matched as 0. The summary query has no
-                    ' such rule.
+                    ' A null salesperson number is matched as 0, as in the summary and the list.
                     sql = "SELECT *" & _
                            " FROM" & _
                            " (" & PARAMETRO_SUBCONSULTA_SQL & ") AS PARAMETRO_SUBCONSULTASQL" & _
