@@ -220,6 +220,10 @@ Public Class frmListados_movimientos_ventas_pedidos_sin_imputar
             .ShowDialog()
             .Dispose()
         End With
+        oCrListados_movimientos_ventas_pedidos_sin_imputar_detallado.Close()
+        oCrListados_movimientos_ventas_pedidos_sin_imputar_detallado.Dispose()
+        oCrListados_movimientos_ventas_pedidos_sin_imputar_resumido.Close()
+        oCrListados_movimientos_ventas_pedidos_sin_imputar_resumido.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
