@@ -98,6 +98,11 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             .Dispose()
         End With
 
+        oReporte_detallado.Close()
+        oReporte_detallado.Dispose()
+        oReporte_resumido.Close()
+        oReporte_resumido.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -181,6 +186,11 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             .Dispose()
         End With
 
+        oReporte_detallado.Close()
+        oReporte_detallado.Dispose()
+        oReporte_resumido.Close()
+        oReporte_resumido.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -260,6 +270,11 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             .Dispose()
         End With
 
+        oReporte_detallado.Close()
+        oReporte_detallado.Dispose()
+        oReporte_resumido.Close()
+        oReporte_resumido.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -338,6 +353,11 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             .ShowDialog()
             .Dispose()
         End With
+
+        oReporte_detallado.Close()
+        oReporte_detallado.Dispose()
+        oReporte_resumido.Close()
+        oReporte_resumido.Dispose()
 
         Me.Cursor = Cursors.Default
 
