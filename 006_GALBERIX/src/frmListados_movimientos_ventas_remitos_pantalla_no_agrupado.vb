@@ -18,6 +18,7 @@ Public Class frmListados_movimientos_ventas_remitos_pantalla_no_agrupado
     End Sub
 
     Private Sub frmListadosMovimientosFacturas_no_agrupado_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Cursor = Cursors.WaitCursor
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             Using da As New SqlDataAdapter(Fenix_Datos_GT.oVENTAS_REMITOS.SQL & " WHERE VENTAS_REMITOS.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND VENTAS_REMITOS.FECHA >= '" & Format(fecha_desde, "yyyyMMdd") & "' AND VENTAS_REMITOS.FECHA <= '" & Format(fecha_hasta, "yyyyMMdd") & "' AND " & Me.SQL & " ORDER BY VENTAS_REMITOS.FECHA, VENTAS_REMITOS.REGISTRO", cn)
