@@ -228,6 +228,10 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
         frm.Text = Me.Text
         frm.ShowDialog()
         frm.Dispose()
+        cr.Close()
+        cr.Dispose()
+        cr2.Close()
+        cr2.Dispose()
 
         Me.Cursor = Cursors.Default
 
@@ -289,6 +293,10 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
         frm.Text = Me.Text
         frm.ShowDialog()
         frm.Dispose()
+        cr.Close()
+        cr.Dispose()
+        cr2.Close()
+        cr2.Dispose()
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -345,6 +353,10 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
         frm.Text = Me.Text
         frm.ShowDialog()
         frm.Dispose()
+        cr.Close()
+        cr.Dispose()
+        cr2.Close()
+        cr2.Dispose()
         Me.Cursor = Cursors.Default
 
     End Sub
