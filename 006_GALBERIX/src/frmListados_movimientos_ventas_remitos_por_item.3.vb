@@ -33,6 +33,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
         Dim rpt As New crListados_movimientos_remitos_por_item_tipos_destinatario
         'REPORTE RESUMIDO
         Dim rptr As New crListados_movimientos_remitos_por_item_tipos_destinatario_resumido
+        Try
 
         'REPORTE 
         rpt.DataSourceConnections(0).SetConnection(mDB.SERVIDOR_SET_CONECTION_CRYSTAL, mDB.NOMBRE_BASE_DATOS, mDB.INTEGRATED_SECURITY)
@@ -80,6 +81,12 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
             .ShowDialog()
             .Dispose()
         End With
+        Finally
+            rpt.Close()
+            rpt.Dispose()
+            rptr.Close()
+            rptr.Dispose()
+        End Try
 
 
         ' Not reached if anything above throws, so the cursor then keeps whatever it was set to.
@@ -108,6 +115,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
         Dim rpt As New crListados_movimientos_remitos_por_item_tipos_destinatario
         'REPORTE RESUMIDO
         Dim rptr As New crListados_movimientos_remitos_por_item_tipos_destinatario_resumido
+        Try
 
         'REPORTE 
         rpt.DataSourceConnections(0).SetConnection(mDB.SERVIDOR_SET_CONECTION_CRYSTAL, mDB.NOMBRE_BASE_DATOS, mDB.INTEGRATED_SECURITY)
@@ -143,6 +151,12 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
             .ShowDialog()
             .Dispose()
         End With
+        Finally
+            rpt.Close()
+            rpt.Dispose()
+            rptr.Close()
+            rptr.Dispose()
+        End Try
 
 
         Me.Cursor = Cursors.Default
@@ -168,6 +182,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
         Dim rpt As New crListados_movimientos_remitos_por_item_almacen_detallado
         'REPORTE RESUMIDO
         Dim rptr As New crListados_movimientos_remitos_por_item_almacen_resumido
+        Try
 
         'REPORTE 
         rpt.DataSourceConnections(0).SetConnection(mDB.SERVIDOR_SET_CONECTION_CRYSTAL, mDB.NOMBRE_BASE_DATOS, mDB.INTEGRATED_SECURITY)
@@ -203,6 +218,12 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
             .ShowDialog()
             .Dispose()
         End With
+        Finally
+            rpt.Close()
+            rpt.Dispose()
+            rptr.Close()
+            rptr.Dispose()
+        End Try
 
 
         Me.Cursor = Cursors.Default
@@ -239,6 +260,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
         Dim rpt As New crListados_movimientos_remitos_por_item_cliente_detallado
         'REPORTE RESUMIDO
         Dim rptr As New crListados_movimientos_remitos_por_item_cliente_resumido
+        Try
 
         'REPORTE 
         rpt.DataSourceConnections(0).SetConnection(mDB.SERVIDOR_SET_CONECTION_CRYSTAL, mDB.NOMBRE_BASE_DATOS, mDB.INTEGRATED_SECURITY)
@@ -274,6 +296,12 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
             .ShowDialog()
             .Dispose()
         End With
+        Finally
+            rpt.Close()
+            rpt.Dispose()
+            rptr.Close()
+            rptr.Dispose()
+        End Try
 
 
         Me.Cursor = Cursors.Default
