@@ -52,6 +52,10 @@ Public Class frmListados_movimientos_ventas_remitos_sin_facturar
             MessageBox.Show("Seleccione los clientes.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        If Not FECHAS_VALIDAS() Then
+            MessageBox.Show("Ingrese una fecha válida.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         ' Disposing after ShowDialog means the next use of this default instance starts from a new
         ' form.
         With frmListados_movimientos_ventas_remitos_sin_facturar_detallado_pantalla
@@ -79,6 +83,10 @@ Public Class frmListados_movimientos_ventas_remitos_sin_facturar
     Private Sub ImpresoraToolStripButton_Click(sender As Object, e As EventArgs) Handles ImpresoraToolStripButton.Click
         If lvClientes.CheckedItems.Count = 0 Then
             MessageBox.Show("Seleccione los clientes.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        If Not FECHAS_VALIDAS() Then
+            MessageBox.Show("Ingrese una fecha válida.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
@@ -188,6 +196,10 @@ Public Class frmListados_movimientos_ventas_remitos_sin_facturar
             .Text = Me.Text
             .ShowDialog()
             .Dispose()
+            rpt_detallado.Close()
+            rpt_detallado.Dispose()
+            rpt_resumido.Close()
+            rpt_resumido.Dispose()
 
             ' Restores the cursor once the viewer has closed.
             Me.Cursor = Cursors.Default
@@ -224,6 +236,11 @@ Public Class frmListados_movimientos_ventas_remitos_sin_facturar
             End Using
         End Using
     End Sub
+
+    Private Function FECHAS_VALIDAS() As Boolean
+        Return (txtFecha_desde.Text = "  /  /" OrElse DateTime.TryParse(txtFecha_desde.Text, Nothing)) AndAlso
+               (txtFecha_hasta.Text = "  /  /" OrElse DateTime.TryParse(txtFecha_hasta.Text, Nothing))
+    End Function
 
     Private Function SQL_VENTAS_REMITOS_ITEMS() As String
         ' An empty masked box reads "  /  /"; an empty bound falls back to the wide 1900 or 2090
