@@ -249,6 +249,8 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
         ' The viewer is shown modally and disposed afterwards. The next use of the default form
         ' instance creates a fresh viewer.
         frmReportesViewer.Dispose()
+        report.Close()
+        report.Dispose()
 
     End Sub
 
@@ -306,6 +308,7 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
 
             Dim appl As New Microsoft.Office.Interop.Excel.Application
             Dim wb As Microsoft.Office.Interop.Excel.Workbook = appl.Workbooks.Add()
+            Try
             ' With alerts off, SaveAs replaces an existing file without an Excel prompt. The save
             ' dialog is the only overwrite confirmation.
             appl.DisplayAlerts = False
@@ -418,10 +421,13 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
             ' The workbook is closed and Excel is quit whether or not the save succeeded.
+            Me.Cursor = Cursors.Default
             wb.Close()
             appl.Quit()
             appl = Nothing
+            End Try
 
             ' The file is opened with its associated program only after a successful save.
             If todo_ok = True Then Process.Start(f)
@@ -574,6 +580,9 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
 
             If cuenta_mail_hasta = "" Then
                 oMessageBox.MostrarError("No se estableció el Mail del cliente.", "LISTADOS > MOVIMIENTOS > VENTAS > Resúmen de cuenta.", "", Nothing)
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                StatusStrip1.Refresh()
                 Exit Sub
             End If
 
@@ -621,6 +630,8 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
                 oMessageBox.MostrarExepcion("No se pudo generar el archivo PDF.", "Enviar recibo por e-mail.", ex, "")
                 genero_pdf = False
             End Try
+            report.Close()
+            report.Dispose()
             ProcesandoToolStripStatusLabel.Text = ""
             StatusStrip1.Refresh()
             '* *************************************************************************************************************
@@ -658,6 +669,7 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
                     Me.Cursor = Cursors.Default
                 End If
             End If
+            Me.Cursor = Cursors.Default
         End If
 
     End Sub
