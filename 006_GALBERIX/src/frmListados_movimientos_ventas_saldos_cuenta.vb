@@ -100,6 +100,10 @@ Public Class frmListados_movimientos_ventas_saldos_cuenta
         CalcularToolStripButton.Visible = False
         CancelarToolStripButton1.Visible = True
 
+        PantallaToolStripButton1.Enabled = False
+        ImpresoraToolStripButton.Enabled = False
+        ExcelToolStripButton.Enabled = False
+
         oListados_movimientos_ventas_cuentas.Calcular(FechaDesde, FechaHasta, chkExcluirIncobrables.Checked, chkResumenDeuda.Checked, CByte(txtTipo_moneda.Text))
 
         ' A cancelled run leaves the outputs disabled, so they never read a partial result.
@@ -125,6 +129,11 @@ Public Class frmListados_movimientos_ventas_saldos_cuenta
             .ShowDialog()
             .Dispose()
         End With
+
+    End Sub
+    Private Sub frmListados_movimientos_ventas_saldos_cuenta_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+
+        RemoveHandler oListados_movimientos_ventas_cuentas.EventoProgreso, AddressOf Me.EventoProceso
 
     End Sub
     Private Sub SalirToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripButton.Click
@@ -192,6 +201,8 @@ Public Class frmListados_movimientos_ventas_saldos_cuenta
             .ShowDialog()
             .Dispose()
         End With
+        report.Close()
+        report.Dispose()
 
     End Sub
     Private Sub ExcelToolStripButton_Click(sender As Object, e As EventArgs) Handles ExcelToolStripButton.Click
@@ -246,6 +257,7 @@ Public Class frmListados_movimientos_ventas_saldos_cuenta
             Dim oApp As New Microsoft.Office.Interop.Excel.Application
             Dim oLIBRO As Microsoft.Office.Interop.Excel.Workbook = oApp.Workbooks.Add
             Dim oHOJA As Microsoft.Office.Interop.Excel.Worksheet = oLIBRO.Worksheets(1)
+            Try
 
             ' Rows come from the data set of the last calculation. Each field name added above
             ' must match a column of CUENTAS_CORRIENTE. The heading uses the raw box text, so an
@@ -262,10 +274,13 @@ Public Class frmListados_movimientos_ventas_saldos_cuenta
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
+            Cursor = Cursors.Default
             oLIBRO.Close()
 
             oApp.Quit()
             oApp = Nothing
+            End Try
 
             If ArchivoGuardadoExitoso Then
                 ' The file is opened with its associated program only if SaveAs succeeded.
