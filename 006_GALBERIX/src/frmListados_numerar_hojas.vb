@@ -69,6 +69,8 @@ Public Class frmListados_numerar_hojas
         ' next print gets a fresh viewer.
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        crListado.Close()
+        crListado.Dispose()
     End Sub
 
     Private Sub txtNumero_pagina_desde_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNumero_pagina_desde.GotFocus
