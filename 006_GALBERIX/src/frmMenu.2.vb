@@ -90,9 +90,9 @@ Partial Public Class frmMenu
 
         ' The two branches set most IVA items in opposite ways. ToolStripSeparator33,
         ' ToolStripSeparator31 and ListadosRegimenInformativoRG3685ToolStripMenuItem3 are set only
-        ' in the non-monotributista branch. For a monotributista company they keep whatever
+        ' in the monotributista branch. For any other company they keep whatever
         ' visibility they already had.
-        If oTABLA_CUITS.SELECT_CONDICION_IVA(mDB.REGISTRO_CUIT) = TiposCondicionIvaEmpresasENUM.MONOTRIBUTISTA Then
+        If oTABLA_CUITS.SELECT_CONDICION_IVA(mDB.REGISTRO_CUIT) <> TiposCondicionIvaEmpresasENUM.MONOTRIBUTISTA Then
             ListadosVentasLibroVentasMonotributistasToolStripMenuItem.Visible = False
             ListadosComprasLibroIVAToolStripMenuItem1.Visible = True
             ToolStripSeparator23.Visible = True
