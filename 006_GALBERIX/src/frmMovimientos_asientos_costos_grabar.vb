@@ -141,7 +141,7 @@ Public Class frmMovimientos_asientos_costos_grabar
 
     Private Sub txtCantidad_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCantidad.KeyPress
 
-        KeyPressed(e, mTiposGeneral.KeyPressedENUM.Entero)
+        KeyPressed(e, mTiposGeneral.KeyPressedENUM.Decimales)
 
     End Sub
 
