@@ -77,8 +77,9 @@ Public Class frmMovimientos_cierreZ
             mClassFiscal.Comenzar()
             mClassFiscal.CancelarTodo()
         Catch ex As Exception
-            ' Comenzar or CancelarTodo failed, so the driver is finalized before leaving.
-            mClassFiscal.Finalizar()
+            ' Comenzar or CancelarTodo failed, so the driver is finalized and disposed before
+            ' leaving.
+            LiberarDriver(mClassFiscal)
             oMessageBox.MostrarExepcion("No se pudo realizar el cierre Z.", "oHerramientasCierreZ", ex, Nothing)
             Exit Sub
         End Try
@@ -88,21 +89,29 @@ Public Class frmMovimientos_cierreZ
             NUMERO1 = mClassFiscal.NumeroPuntoDeVenta()
         Catch ex As Exception
             oMessageBox.MostrarExepcion("No se pudo completar el comando", "CierreZ", ex, "Verifique las conexiones a la impresora y si ha especificado el controlador y parámetros correctos en la sección Imprsora fiscal del menú Parámetros en Archivos.")
+            LiberarDriver(mClassFiscal)
             Exit Sub
         End Try
 
         'Obtengo la fecha del equipo
         Try
             mClassFiscal.EnviarObtenerFecha()
+            FECHA_Z = mClassFiscal.Respuesta_EnviarObtenerFecha()
         Catch ex As Exception
             'Muestro lo obtenido de la computadora.
             FECHA_Z = Date.Today
         End Try
-        FECHA_Z = mClassFiscal.Respuesta_EnviarObtenerFecha()
 
         ' When the printer reports that the closing failed, nothing is saved and the form stays
         ' open.
-        If mClassFiscal.CierreZ() Then
+        Dim CIERRE_OK As Boolean
+        Try
+            CIERRE_OK = mClassFiscal.CierreZ()
+        Catch ex As Exception
+            LiberarDriver(mClassFiscal)
+            Throw
+        End Try
+        If CIERRE_OK Then
 
             'Recupero la información del cierre de la impresora fiscal
             Try
@@ -130,6 +139,9 @@ Public Class frmMovimientos_cierreZ
                 Z_IMPORTE_TOTAL_NC_TRI = mClassFiscal.Respuesta_CierreZ_Importe_total_tributos_nc()
 
             Catch ex As Exception
+                oMessageBox.MostrarExepcion("No se pudieron leer los totales del cierre Z.", "CierreZ", ex, Nothing)
+                LiberarDriver(mClassFiscal)
+                Exit Sub
             End Try
 
             Try
@@ -171,6 +183,8 @@ Public Class frmMovimientos_cierreZ
             ' the stored closing.
             oMovimientos_cierreZ.ControlCierreZ(mDB.P_NUMERO_LOCAL, REGISTRO_CIERRE_Z)
             Me.Close()
+        Else
+            LiberarDriver(mClassFiscal)
         End If
     End Sub
 
@@ -179,9 +193,14 @@ Public Class frmMovimientos_cierreZ
         ' Disabling the form blocks a second click or F10 while the printer and database work is
         ' running.
         Me.Enabled = False
-        CierreZ()
-        Me.Enabled = True
-        Me.Cursor = Cursors.Default
+        Try
+            CierreZ()
+        Catch ex As Exception
+            oMessageBox.MostrarExepcion("No se pudo realizar el cierre Z.", "CierreZ", ex, Nothing)
+        Finally
+            Me.Enabled = True
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub SalirToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripButton1.Click
@@ -209,6 +228,7 @@ Public Class frmMovimientos_cierreZ
                 FUNCION_OK = True
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("Error al intentar la conexión con la impresora fiscal. ", "Comenzar", ex, "Verifique las conexiones cableadas de su impresora fiscal, las luces de encendido y estado de online y reintente.")
+                LiberarDriver(mClassFiscal)
                 Exit Sub
             End Try
         Loop Until FUNCION_OK
@@ -226,6 +246,14 @@ Public Class frmMovimientos_cierreZ
         mClassFiscal.Finalizar()
         mClassFiscal.Dispose()
         mClassFiscal = Nothing
+    End Sub
+
+    Private Sub LiberarDriver(ByVal mClassFiscal As EvriRex.ClassFiscal)
+        Try
+            mClassFiscal.Finalizar()
+        Catch ex As Exception
+        End Try
+        mClassFiscal.Dispose()
     End Sub
 
 End Class
