@@ -185,6 +185,7 @@ Public Class frmMovimientos_cierre_z_nuevo
                 ' Decimal.Zero.
                 PARAMETRO_REGISTRO = oPUNTOS_VENTAS_CIERRES_Z.INSERT(oTR, NUMERO_LOCAL, TIPO_COMPROBANTE, mTiposGeneral.TiposAltaCierreZ.Manual, FECHA, NUMERO1, NUMERO2, NUMERO_ULTIMO_DF_BC, NUMERO_ULTIMO_DF_A, NUMERO_ULTIMO_NC_BC, NUMERO_ULTIMO_NC_A, 0, 0, 0, CANTIDAD_DF_BC, CANTIDAD_DF_A, 0, CANTIDAD_NC_BC, CANTIDAD_NC_A, IMPORTE_TOTAL_FACTURADO_DF _
                                     , IMPORTE_TOTAL_IVA_DF, Decimal.Zero, IMPORTE_TOTAL_IMPUESTOSINTERNOS_DF, IMPORTE_TOTAL_PERCEPCIONES_DF, IMPORTE_TOTAL_FACTURADO_NC, IMPORTE_TOTAL_IVA_NC, Decimal.Zero, IMPORTE_TOTAL_IMPUESTOSINTERNOS_NC, IMPORTE_TOTAL_PERCEPCIONES_NC, PARAMETRO_TIPO_ACTIVIDAD)
+                PARAMETRO_NUMERO_LOCAL = NUMERO_LOCAL
             Else
                 ' The row is located by PARAMETRO_NUMERO_LOCAL, so changing the local number box
                 ' does not move an existing record to another local.
