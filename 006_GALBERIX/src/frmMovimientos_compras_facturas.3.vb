@@ -49,7 +49,8 @@ Partial Public Class frmMovimientos_compras_facturas
 
             If oORDENES_PAGO_FACTURAS.SELECT_COUNT_REGISTRO_FACTURA(REGISTRO_COMPROBANTE, True) > 0 Then
                 ' Exit Sub ends the whole run. Invoices deleted in earlier passes stay deleted,
-                ' and the totals are not recalculated.
+                ' and the totals are recalculated for them.
+                TOTALIZA()
                 oMessageBox.MostrarError("No se pueden borrar porque se encontraron referencias en ordenes de pago.", NOMBRE_MODULO)
                 Exit Sub
             End If
@@ -383,8 +384,8 @@ Partial Public Class frmMovimientos_compras_facturas
         Dim REGISTRO As Integer = dg.CurrentRow.Cells(dgcRegistro.Name).Value
 
         With frmMovimientos_compras_facturas_actualizaciones_fecha_contable
-            ' The date is written as dd/MM/yyyy and read back with Date.Parse, which uses the
-            ' current culture. The two agree only where that culture reads day before month.
+            ' The date is written as dd/MM/yyyy and read back with the same pattern and the
+            ' current culture, so day and month keep their places.
             .txtFecha_contable.Text = Format(oCOMPRAS_FACTURAS.SELECT_FECHA_CONTABLE(REGISTRO), "dd/MM/yyyy")
 
             .ShowDialog()
@@ -394,7 +395,7 @@ Partial Public Class frmMovimientos_compras_facturas
                     conn.Open()
                     Dim tr As SqlClient.SqlTransaction = conn.BeginTransaction
 
-                    oCOMPRAS_FACTURAS.UPDATE_FECHA_CONTABLE(tr, REGISTRO, Date.Parse(.txtFecha_contable.Text))
+                    oCOMPRAS_FACTURAS.UPDATE_FECHA_CONTABLE(tr, REGISTRO, Date.ParseExact(.txtFecha_contable.Text, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture))
 
                     tr.Commit()
                 End Using
