@@ -12,7 +12,7 @@ Partial Public Class frmMovimientos_compras_facturas_A
         dtImputaciones_recepcion_A.Rows.Clear()
 
         'remover en la grilla aquellos items seleccionados por la imputacion que cargo
-        For Each RAux_del As DataSetMovimientos_compras_facturas_A.ITEMSRow In dsMovimientos_compras_facturas_A.ITEMS
+        For Each RAux_del As DataSetMovimientos_compras_facturas_A.ITEMSRow In dsMovimientos_compras_facturas_A.ITEMS.Select()
             If RAux_del.TIPO_IMPUTACION = 3 Then
                 RAux_del.Delete()
             End If
@@ -75,9 +75,10 @@ Partial Public Class frmMovimientos_compras_facturas_A
             dtImputaciones_recepcion_A.AddIMPUTACIONES_RECEPCIONRow(r)
         Next
 
-        ' Every line is recomputed here, not only the imported ones. For example, price 12.40 ×
+        ' Only the imported lines are recomputed here. For example, price 12.40 ×
         ' quantity 3 gives a total of 37.20, and at 21% the VAT is 7.812, rounded to 7.81.
         For Each dtITEMS_row As DataSetMovimientos_compras_facturas_A.ITEMSRow In dsMovimientos_compras_facturas_A.ITEMS
+            If dtImputaciones_recepcion_A.Select("RENGLON = " & dtITEMS_row.RENGLON).Length = 0 Then Continue For
             dtITEMS_row.IMPORTE_TOTAL = Redondeo(dtITEMS_row.PRECIO * dtITEMS_row.CANTIDAD, 2)
             Select Case dtITEMS_row.TIPO_PORCENTAJE_IVA
                 Case mTiposGeneral.TiposPorcentajeIvaENUM.PORCENTAJE_IVA_21,
@@ -263,7 +264,7 @@ Partial Public Class frmMovimientos_compras_facturas_A
     End Sub
 
     Private Sub dg_LostFocus(sender As Object, e As EventArgs) Handles dg.LostFocus
-        dg.BorderStyle = BorderStyle.FixedSingle
+        dg.BorderStyle = BorderStyle.None
     End Sub
 
     Private Sub dg_KeyDown(sender As Object, e As KeyEventArgs) Handles dg.KeyDown
