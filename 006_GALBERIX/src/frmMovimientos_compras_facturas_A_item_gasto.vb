@@ -51,7 +51,7 @@ Public Class frmMovimientos_compras_facturas_A_item_gasto
         txtPrecio.Text = Format(0, "#,###,###,##0.00####")
         ' This runs after quantity and price are set, because their TextChanged handlers would
         ' clear it. Because the IVA box is not empty, TOTALIZA uses 0.00 as a typed amount until
-        ' quantity or price text changes.
+        ' quantity or price text or the IVA rate changes.
         txtImporte_iva.Text = Format(0, "###,###,##0.00")
         txtImporte_neto.Text = Format(0, "###,###,##0.00")
     End Sub
@@ -187,8 +187,13 @@ Public Class frmMovimientos_compras_facturas_A_item_gasto
 
         Dim VALOR_IVA As Decimal
         Dim VALOR_IVA_COMPUTABLE As Decimal
-        ' A failed parse leaves zero, so an empty or unreadable box compares as 0.00.
-        Decimal.TryParse(txtImporte_iva.Text, VALOR_IVA)
+        ' A failed parse leaves zero, so an empty IVA box, or an empty or unreadable deductible
+        ' box, compares as 0.00.
+        If txtImporte_iva.Text <> "" AndAlso Not Decimal.TryParse(txtImporte_iva.Text, VALOR_IVA) Then
+            MessageBox.Show("Importe IVA inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtImporte_iva.Focus()
+            Exit Sub
+        End If
         Decimal.TryParse(txtImporte_iva_computable.Text, VALOR_IVA_COMPUTABLE)
 
         If VALOR_IVA <> VALOR_IVA_COMPUTABLE Then
@@ -235,6 +240,7 @@ Public Class frmMovimientos_compras_facturas_A_item_gasto
     End Sub
 
     Private Sub txtTipo_porcentaje_iva_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtTipo_porcentaje_iva.SelectedIndexChanged
+        txtImporte_iva.Text = ""
         TOTALIZA()
     End Sub
 
