@@ -267,6 +267,9 @@ Public Class frmMovimientos_compras_facturas_A_item_venta
         Dim CANTIDAD As Decimal
         Dim PRECIO As Decimal
 
+        ' Moving focus runs the LostFocus handler of the field being edited, as a click would.
+        cmdAceptar.Focus()
+
         If oTABLA_ITEMS_VENTA.EXISTE(txtCodigo.Text) = False Then
             MessageBox.Show("Concepto inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
@@ -316,6 +319,7 @@ Public Class frmMovimientos_compras_facturas_A_item_venta
             TIPO_ITEM_STOCK = String.Empty
         End If
 
+        TOTALIZA()
         IMPORTE_IVA = Decimal.Parse(txtImporte_iva.Text)
         IMPORTE_COMPUTABLE_IVA = Decimal.Parse(txtImporte_iva_computable.Text)
 
@@ -423,7 +427,7 @@ Public Class frmMovimientos_compras_facturas_A_item_venta
         Dim CANTIDAD As Decimal
 
         If Decimal.TryParse(txtCantidad_ingresada_stock.Text, UNIDADES_QUE_INGRESAN_STOCK) Then
-            If Decimal.TryParse(txtCantidad.Text, CANTIDAD) Then
+            If Decimal.TryParse(txtCantidad.Text, CANTIDAD) AndAlso CANTIDAD <> 0 Then
                 txtCoeficiente_unidad_medida.Text = UNIDADES_QUE_INGRESAN_STOCK / CANTIDAD
             End If
         End If
