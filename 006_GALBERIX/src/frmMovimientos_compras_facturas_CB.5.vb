@@ -290,7 +290,7 @@ Partial Public Class frmMovimientos_compras_facturas_CB
                 f.txtImporte_bonificacion.Text = Format(FILA_ITEM.IMPORTE_BONIFICACION, "###,###,##0.00")
                 ' The percentage is worked back from the stored amounts. For example, a discount
                 ' of 15 on a price of 150 gives 15 / 150 * 100 = 10.00.
-                f.txtPorcentaje_bonificacion.Text = Format(FILA_ITEM.IMPORTE_BONIFICACION / FILA_ITEM.PRECIO * 100, "###,###,##0.00")
+                f.txtPorcentaje_bonificacion.Text = Format(If(FILA_ITEM.PRECIO = 0D, 0D, FILA_ITEM.IMPORTE_BONIFICACION / FILA_ITEM.PRECIO * 100), "###,###,##0.00")
                 f.txtImporte_total.Text = Format(FILA_ITEM.IMPORTE_TOTAL, "###,###,##0.00")
 
                 If opProveedor_registrado.Checked Then
