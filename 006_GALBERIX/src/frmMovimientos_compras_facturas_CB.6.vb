@@ -197,7 +197,7 @@ Partial Public Class frmMovimientos_compras_facturas_CB
                 ' The line amount is rounded to 2 decimal places. For example, a price of 1.25
                 ' times a quantity of 3 gives 3.75.
                 oRow.IMPORTE_TOTAL = Redondeo(oRowParametroItems.PRECIO * oRowParametroItems.CANTIDAD, 2)
-                oRow.TIPO_IMPUTACION = TIPO_IMPUTACIONES.SIN_IMPUTACION
+                oRow.TIPO_IMPUTACION = TIPO_IMPUTACIONES.ORDEN_COMPRA
 
 
                 'Recuperar las Ordenes de compra y sus valores para éste código de ítem.
@@ -328,8 +328,8 @@ Partial Public Class frmMovimientos_compras_facturas_CB
 
             Dim oRowItems As DataSetMovimientos_compras_facturas_CB.ITEMSRow = Nothing
             Dim renglon_item As Short
-            ' Several receipt lines with the same code are merged into one invoice line. Price and
-            ' amount come from the first of them, and CANTIDAD is summed below, starting from 0 on
+            ' Several receipt lines with the same code are merged into one invoice line. Price
+            ' comes from the first of them, and CANTIDAD is summed below, starting from 0 on
             ' a new line.
             Dim aRows() As DataRow = dsMovimientos_compras_facturas_CB.ITEMS.Select("CODIGO = '" & oRow.CODIGO & "'" & "AND TIPO_IMPUTACION = " & TIPO_IMPUTACIONES.RECEPCION)
 
@@ -358,6 +358,7 @@ Partial Public Class frmMovimientos_compras_facturas_CB
 
             ' Adds this receipt line's quantity onto the merged invoice line.
             oRowItems.CANTIDAD = oRowItems.CANTIDAD + oRow.CANTIDAD
+            oRowItems.IMPORTE_TOTAL = oRowItems.PRECIO * oRowItems.CANTIDAD
             Dim oRowImputacionesRecepcion As DataSetMovimientos_compras_facturas_CB.IMPUTACIONES_RECEPCIONRow = dtImputaciones_recepcion_CB.NewIMPUTACIONES_RECEPCIONRow
             ' Links the receipt line to the invoice line through RENGLON, so they are marked as
             ' invoiced when the record is saved.
