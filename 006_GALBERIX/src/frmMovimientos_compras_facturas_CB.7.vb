@@ -75,7 +75,11 @@ Partial Public Class frmMovimientos_compras_facturas_CB
 							rowITEMS.CODIGO_ITEM_PROVEEDOR = .txtCodigo_item_proveedor.Text
 							rowITEMS.CANTIDAD = Decimal.Parse(.txtCantidad.Text)
 							rowITEMS.PRECIO = Decimal.Parse(.txtPrecio.Text)
+							rowITEMS.IMPORTE_BONIFICACION = Decimal.Parse(.txtImporte_bonificacion.Text)
 							rowITEMS.IMPORTE_TOTAL = Decimal.Parse(.txtImporte_total.Text)
+							rowITEMS.CANTIDAD_ANULADO = 0
+							rowITEMS.CANTIDAD_REMITIDO = 0
+							rowITEMS.TIPO_ITEM_STOCK = .TIPO_ITEM_STOCK
 							Me.dsMovimientos_compras_facturas_CB.ITEMS.AddITEMSRow(rowITEMS)
 							' This moves the grid selection onto the row just added, located by
 							' its unique RENGLON.
