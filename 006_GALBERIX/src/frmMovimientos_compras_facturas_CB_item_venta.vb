@@ -145,6 +145,7 @@ Public Class frmMovimientos_compras_facturas_CB_item_venta
 
         If Decimal.TryParse(txtCantidad.Text, CANTIDAD) Then
             txtCantidad.Text = Format(CANTIDAD, FORMATO_CANTIDAD())
+            txtCoeficiente_unidad_medida_LostFocus(sender, e)
             TOTALIZA()
         End If
 
@@ -180,10 +181,10 @@ Public Class frmMovimientos_compras_facturas_CB_item_venta
 
             txtCodigo.Text = Filtro
 
+            txtCodigo_LostFocus(sender, e)
+
             txtDescripcion.Text = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(Filtro, Nothing)
             txtUnidad_medida.Text = oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(txtCodigo.Text, Nothing)
-
-            txtCodigo_LostFocus(sender, e)
 
             txtCodigo.Focus()
             SendKeys.Send("{TAB}")
