@@ -112,7 +112,7 @@ Public Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion
             fila_imputar_recepcion.UNIDAD_MEDIDA_COMPRA = oCOMPRAS_RECEPCION_ITEMS.SELECT_UNIDAD_MEDIDA_COMPRA(REGISTRO, RENGLON)
             fila_imputar_recepcion.COEFICIENTE_UNIDAD_MEDIDA = oCOMPRAS_RECEPCION_ITEMS.SELECT_COEFICIENTE_UNIDAD_MEDIDA(REGISTRO, RENGLON)
 
-            fila_imputar_recepcion.CANTIDAD = oCOMPRAS_RECEPCION_ITEMS.SELECT_CANTIDAD_ACEPTADA(REGISTRO, RENGLON)
+            fila_imputar_recepcion.CANTIDAD = CDec(fila("CANTIDAD_FALTA_FACTURAR"))
             ' Nothing is preselected. Only rows the user checks are copied back at 441.
             fila_imputar_recepcion.CHECKED = False
             frmMovimientos_ventas_facturas_dialogo_imputar_recepcion_agregar1.PARAMETRO_DATATASET_IMPUTACIONES_RECEPCION.IMPUTACIONES_RECEPCION.AddIMPUTACIONES_RECEPCIONRow(fila_imputar_recepcion)
@@ -137,7 +137,7 @@ Public Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion
                     NUEVA_FILA_IMPUTACIONES_RECEPCION.COEFICIENTE_UNIDAD_MEDIDA = oCOMPRAS_RECEPCION_ITEMS.SELECT_COEFICIENTE_UNIDAD_MEDIDA(fila.REGISTRO_RECEPCION, fila.RENGLON_RECEPCION)
 
                     ' The quantity comes from the add dialog row, which the user may have changed
-                    ' from the accepted quantity.
+                    ' from the pending quantity.
                     NUEVA_FILA_IMPUTACIONES_RECEPCION.CANTIDAD = fila.CANTIDAD
                     ' One price from the add dialog is applied to every checked line.
                     ' Decimal.Parse uses the current culture and throws on empty or non-numeric
@@ -209,5 +209,6 @@ Public Class frmMovimientos_compras_facturas_dialogo_imputar_recepcion
         ' Rows for good. It also commits every pending add and edit, so RowState can no longer
         ' tell new lines from loaded ones.
         PARAMETRO_DATASET_IMPUTACIONES_RECEPCION.IMPUTACIONES_RECEPCION.AcceptChanges()
+        TOTALIZA()
     End Sub
 End Class
