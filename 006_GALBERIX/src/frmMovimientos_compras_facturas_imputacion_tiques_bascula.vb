@@ -252,6 +252,9 @@ Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula
                 da2.SelectCommand.Parameters.AddWithValue("@RENGLON", RENGLON)
                 Dim dt As New DataTable
                 da2.Fill(dt)
+                For Each sCOLUMNA As String In New String() {"CANTIDAD", "CANTIDAD_REMITIDO", "CANTIDAD_ANULADO", "CANTIDAD_IMPUTABLE"}
+                    dt.Rows(0)(sCOLUMNA) = CDec(dt.Rows(0)(sCOLUMNA)) * signo_comprobante
+                Next
                 dsMovimientos_compras_tiques_bascula.ITEMS.ImportRow(dt.Rows(0))
             End Using
 
@@ -280,7 +283,7 @@ Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula
         Dim REGISTRO As Integer = dgTIQUES_BASCULA.CurrentRow.Cells(dgc2Registro.Index).Value
         If oMessageBox.MostrarPregunta("Está seguro que desea borrar el registro ?", "MOVIMIENTOS > COMPROBANTES DE COMPRA > IMPUTACION DE TIQUES DE BASCULA > Borrar", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then Exit Sub
 
-        Using cn As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
             cn.Open()
             Dim lTransaction As SqlClient.SqlTransaction = cn.BeginTransaction
@@ -304,6 +307,9 @@ Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula
             da2.SelectCommand.Parameters.AddWithValue("@RENGLON", RENGLON)
             Dim dt As New DataTable
             da2.Fill(dt)
+            For Each sCOLUMNA As String In New String() {"CANTIDAD", "CANTIDAD_REMITIDO", "CANTIDAD_ANULADO", "CANTIDAD_IMPUTABLE"}
+                dt.Rows(0)(sCOLUMNA) = CDec(dt.Rows(0)(sCOLUMNA)) * signo_comprobante
+            Next
             dsMovimientos_compras_tiques_bascula.ITEMS.ImportRow(dt.Rows(0))
         End Using
 
@@ -329,16 +335,17 @@ Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula
 
         If Not frmModificar.cancelado Then
 
-            Dim cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            Dim lTransaction As SqlClient.SqlTransaction
+            Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Dim lTransaction As SqlClient.SqlTransaction
 
-            cn.Open()
-            lTransaction = cn.BeginTransaction
+                cn.Open()
+                lTransaction = cn.BeginTransaction
 
-            ' Only the one link identified by invoice, line and ticket record gets the new weight.
-            Call oCOMPRAS_FACTURAS_TIQUES_BASCULA.UPDATE_PESO(lTransaction, PARAMETRO_REGISTRO, RENGLON, REGISTRO, Decimal.Parse(frmModificar.txtCantidad.Text))
+                ' Only the one link identified by invoice, line and ticket record gets the new weight.
+                Call oCOMPRAS_FACTURAS_TIQUES_BASCULA.UPDATE_PESO(lTransaction, PARAMETRO_REGISTRO, RENGLON, REGISTRO, Decimal.Parse(frmModificar.txtCantidad.Text))
 
-            lTransaction.Commit()
+                lTransaction.Commit()
+            End Using
 
             ' The line is refreshed the same way as after adding, since the weight change alters
             ' its imputed quantity.
@@ -351,6 +358,9 @@ Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula
                 da2.SelectCommand.Parameters.AddWithValue("@RENGLON", RENGLON)
                 Dim dt As New DataTable
                 da2.Fill(dt)
+                For Each sCOLUMNA As String In New String() {"CANTIDAD", "CANTIDAD_REMITIDO", "CANTIDAD_ANULADO", "CANTIDAD_IMPUTABLE"}
+                    dt.Rows(0)(sCOLUMNA) = CDec(dt.Rows(0)(sCOLUMNA)) * signo_comprobante
+                Next
                 dsMovimientos_compras_tiques_bascula.ITEMS.ImportRow(dt.Rows(0))
             End Using
 
