@@ -115,7 +115,7 @@ Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula_seleccion
         dg.AutoGenerateColumns = False
         bsTIQUES_BASCULA.DataSource = dsMovimientos_compras_tiques_bascula.TIQUES_BASCULA
         bsTIQUES_BASCULA.Sort = "FECHA, NUMERO_BASCULA, NUMERO_TIQUE"
-        dg.DataSource = dsMovimientos_compras_tiques_bascula.TIQUES_BASCULA
+        dg.DataSource = bsTIQUES_BASCULA
 
 
     End Sub
@@ -182,7 +182,9 @@ Public Class frmMovimientos_compras_facturas_imputacion_tiques_bascula_seleccion
             If e.ColumnIndex = dgcPesoImputable.Index Then
                 sColumnValue = dg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString
 
-                dg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Replace(sColumnValue, ".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+                If Not sColumnValue.Contains(CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then
+                    dg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Replace(sColumnValue, ".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+                End If
             End If
         End If
     End Sub
