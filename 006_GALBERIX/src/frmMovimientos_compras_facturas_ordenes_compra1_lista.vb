@@ -75,8 +75,9 @@ Public Class frmMovimientos_compras_facturas_ordenes_compra1_lista
 
         Using DA As New SqlClient.SqlDataAdapter(MNU_SQL, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
-            ' The table is not cleared first; with REGISTRO as key, Fill refreshes rows already
-            ' present instead of adding duplicates.
+            ' The table is cleared first so only the current range is listed; with REGISTRO as key,
+            ' a later Fill refreshes rows already present instead of adding duplicates.
+            DATASET_MOVIMIENTOS_COMPRAS_FACTURAS_ORDENES_COMPRA.ORDENES_COMPRA.Clear()
             DA.Fill(DATASET_MOVIMIENTOS_COMPRAS_FACTURAS_ORDENES_COMPRA.ORDENES_COMPRA)
         End Using
 
