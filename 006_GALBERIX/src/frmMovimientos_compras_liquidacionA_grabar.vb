@@ -212,6 +212,7 @@ Public Class frmMovimientos_compras_liquidacionA_grabar
         For Each ro As DataSetMovimientos_compras_liquidacion_compra.TIQUES_IMPUTADOSRow In row
             dsLIQUIDACION_COMPRA.TIQUES_IMPUTADOS.Rows.Remove(ro)
         Next
+        TOTALIZA()
     End Sub
 
     Private Sub TiquesToolStripButton1_Click(sender As Object, e As EventArgs) Handles TiquesToolStripButton1.Click
@@ -324,6 +325,7 @@ Public Class frmMovimientos_compras_liquidacionA_grabar
 
         'LLAMADO DE LA PANTALLA PARA LA CARGA DE LA FECHA DE VENCIMIENTO
         Dim frm As frmMovimientos_compras_facturas_fecha_vence = frmMovimientos_compras_facturas_fecha_vence
+        Dim FECHA_CANCELADA As Boolean
         ' A Date holding Nothing equals Date.MinValue, which this form uses as "no due date". A
         ' date already set is shown again for editing.
         If FECHA_VENCE <> Nothing Then
@@ -343,13 +345,13 @@ Public Class frmMovimientos_compras_liquidacionA_grabar
             Else
                 FECHA_VENCE = Nothing
             End If
-            CANCELADO = False
+            FECHA_CANCELADA = False
         Else
-            CANCELADO = True
+            FECHA_CANCELADA = True
         End If
         frm.Dispose()
         frm = Nothing
-        If Not CANCELADO Then
+        If Not FECHA_CANCELADA Then
             ' The same type code 68 is passed to INSERT and UPDATE. The broker dialog opens only
             ' when its AFIP type is one of the listed codes.
             Dim TIPO_COMPROBANTE_AFIP As Short = oTIPOS_COMPROBANTE.SELECT_TIPO_AFIP(68)
@@ -657,7 +659,7 @@ Public Class frmMovimientos_compras_liquidacionA_grabar
     End Sub
 
     Private Sub dg_LostFocus(sender As Object, e As EventArgs) Handles dg.LostFocus
-        dg.BorderStyle = BorderStyle.FixedSingle
+        dg.BorderStyle = BorderStyle.None
     End Sub
 
     Private Sub dg_KeyDown(sender As Object, e As KeyEventArgs) Handles dg.KeyDown
