@@ -149,9 +149,9 @@ Public Class frmMovimientos_compras_liquidacion_imputar_tiques1
 
         For Each oDATAGRID As DataSetMovimientos_compras_liquidacion_compra.DATAGRID_TIQUES_BASCULARow In dtREGISTROS.Rows
             TOTAL_CANTIDAD = TOTAL_CANTIDAD + oDATAGRID.PESO_NETO2
-            ' Amount total is built from quantity times price, e.g. 12.50 × 3.1234 = 39.0425, and
+            ' Amount total is built from the per-row amounts, net of the cuadrillero payment, and
             ' is rounded to 2 decimals only once, on the final sum.
-            TOTAL_IMPORTE = TOTAL_IMPORTE + oDATAGRID.PESO_NETO2 * oDATAGRID.PRECIO_MATERIA_PRIMA
+            TOTAL_IMPORTE = TOTAL_IMPORTE + oDATAGRID.IMPORTE
         Next
 
         txtTotal_cantidad.Text = Format(TOTAL_CANTIDAD, "###,###,##0.00")
