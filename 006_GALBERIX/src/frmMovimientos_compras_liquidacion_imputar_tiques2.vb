@@ -138,7 +138,7 @@ Public Class frmMovimientos_compras_liquidacion_imputar_tiques2
         dg.AutoGenerateColumns = False
         bsRegistros.DataSource = dtREGISTROS
         bsRegistros.Sort = "FECHA, NUMERO_BASCULA, NUMERO_TIQUE"
-        dg.DataSource = dtREGISTROS
+        dg.DataSource = bsRegistros
 
     End Sub
 
