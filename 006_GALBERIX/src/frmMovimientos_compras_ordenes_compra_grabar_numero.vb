@@ -51,7 +51,7 @@ Public Class frmMovimientos_compras_ordenes_compra_grabar_numero
         Hide()
     End Sub
 
-    Private Sub txtNumero2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtNumero2_LostFocus(sender As Object, e As EventArgs) Handles txtNumero2.LostFocus
         Dim numero As Integer
 
         If Integer.TryParse(txtNumero2.Text, numero) Then
