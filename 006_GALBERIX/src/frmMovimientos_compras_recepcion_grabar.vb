@@ -31,9 +31,6 @@ Public Class frmMovimientos_compras_recepcion_grabar
     ''' the largest RENGLON read from the database so added lines follow the stored ones.
     ''' </summary>
     Dim RENGLON As Short = 0
-    Dim LONGITUD_PLU_BARRAS_PESABLES As Integer
-    Dim LONGITUD_IMPORTE_BARRAS_PESABLES As Integer
-    Dim PREFIJO_CODIGO_BARRA_PESABLES As String
 
 
     Public Sub New()
@@ -656,7 +653,7 @@ Public Class frmMovimientos_compras_recepcion_grabar
             With My.Forms.frmMovimientos_compras_recepcion_grabar_item_inexistente
                 .txtDescripcion.Text = ITEMS.DESCRIPCION
                 .txtCodigo_barras.Text = ITEMS.CODIGO_BARRAS
-                .txtUnidad_medida.Text = Fenix_Datos_GT.oTABLA_ITEMS_VENTA.SELECT_UNIDAD_MEDIDA(ITEMS.CODIGO)
+                .txtUnidad_medida.Text = ITEMS.UNIDAD_MEDIDA
                 .txtCantidad_aceptado.Text = ITEMS.CANTIDAD_ACEPTADO.ToString
                 .txtCantidad_rechazado.Text = ITEMS.CANTIDAD_RECHAZADO.ToString
 
@@ -904,7 +901,7 @@ Public Class frmMovimientos_compras_recepcion_grabar
             ' Only a 13-character entry that starts with PREFIJO_CODIGO_BARRA_PESABLES is read as
             ' a weighed-item barcode.
             If codigo_escaner.Length = 13 Then
-                If txtEscaner.Text.Substring(0, PREFIJO_CODIGO_BARRA_PESABLES.Length) = PREFIJO_CODIGO_BARRA_PESABLES Then
+                If Not String.IsNullOrEmpty(PREFIJO_CODIGO_BARRA_PESABLES) AndAlso txtEscaner.Text.Substring(0, PREFIJO_CODIGO_BARRA_PESABLES.Length) = PREFIJO_CODIGO_BARRA_PESABLES Then
                     ES_CODIGO_BARRA_PESABLES = True
                 Else
                     ES_CODIGO_BARRA_PESABLES = False
@@ -1024,8 +1021,6 @@ Public Class frmMovimientos_compras_recepcion_grabar
         cantidad = Redondeo(Decimal.Parse(CantidadEscaner2ToolStripStatusLabel.Text), Fenix_Datos_GT.mVariablesGlobales.DECIMALES_CANTIDAD)
         CantidadEscaner2ToolStripStatusLabel.Text = Format(cantidad, Fenix_Datos_GT.mVariablesGlobales.FORMATO_CANTIDAD)
 
-
-        RENGLON += 1
 
         ADD_ITEM(CODIGO_grabar, cantidad)
 
@@ -1267,9 +1262,8 @@ Public Class frmMovimientos_compras_recepcion_grabar
             'buscar el renglon por codigo del articulo
             If drItemArray.Length > 0 Then
                 drItem = drItemArray(0)
-                ' RENGLON here carries the line number used to link the imputation row created
+                ' drItem.RENGLON carries the line number used to link the imputation row created
                 ' below.
-                RENGLON = drItem.RENGLON
             Else
                 RENGLON += 1
                 drItem = Me.dsMovimientos_compras_recepcion.ITEMS.NewITEMSRow
@@ -1308,7 +1302,7 @@ Public Class frmMovimientos_compras_recepcion_grabar
             End If
             drItem.CANTIDAD_ACEPTADO = Decimal.Add(drItem.CANTIDAD_ACEPTADO, dr.CANTIDAD)
             Dim drOrdenesCompra As DataSetMovimientos_compras_recepcion_compra.COMPRAS_RECEPCION_ORDENES_COMPRARow = Me.dsMovimientos_compras_recepcion.COMPRAS_RECEPCION_ORDENES_COMPRA.NewCOMPRAS_RECEPCION_ORDENES_COMPRARow
-            drOrdenesCompra.RENGLON = RENGLON
+            drOrdenesCompra.RENGLON = drItem.RENGLON
             drOrdenesCompra.REGISTRO_ORDEN_COMPRA = dr.REGISTRO_ORDEN_COMPRA
             drOrdenesCompra.RENGLON_ORDEN_COMPRA = dr.RENGLON_ORDEN_COMPRA
             drOrdenesCompra.CANTIDAD = dr.CANTIDAD
@@ -1326,7 +1320,7 @@ Public Class frmMovimientos_compras_recepcion_grabar
     End Sub
 
     Private Sub dg_LostFocus(sender As Object, e As EventArgs) Handles dg.LostFocus
-        dg.BorderStyle = BorderStyle.FixedSingle
+        dg.BorderStyle = BorderStyle.None
     End Sub
 
     Private Sub dg_KeyDown(sender As Object, e As KeyEventArgs) Handles dg.KeyDown
