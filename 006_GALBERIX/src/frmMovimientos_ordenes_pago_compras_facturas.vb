@@ -111,7 +111,7 @@ Public Class frmMovimientos_ordenes_pago_compras_facturas
             ' Lists invoices already on this order. The amount assigned on this order is added
             ' back to the balance: a balance of 600 with 300 on the order shows 900. The ANULADO,
             ' TIPO_INTERNO and nonzero-balance filters do not apply here.
-            Dim SQL_COMPRAS_FACTURAS_con_Facturas_en_cuestion As String = "SELECT COMPRAS_FACTURAS.*, TIPOS_COMPROBANTE.DESCRIPCION AS DESCRIPCION_TIPO_COMPROBANTE, " &
+            Dim SQL_COMPRAS_FACTURAS_con_Facturas_en_cuestion As String = "SELECT COMPRAS_FACTURAS.*, TIPOS_COMPROBANTE.DESCRIPCION_CORTA AS DESCRIPCION_CORTA_TIPO_COMPROBANTE, " &
                 "COMPRAS_FACTURAS.IMPORTE_TOTAL - COMPRAS_FACTURAS.IMPORTE_PAGADO - COMPRAS_FACTURAS.IMPORTE_OTROS_CREDITOS + (" & SubSelectImporteOrdenPagoFacturas & ") AS IMPORTE, " &
                 "COMPRAS_FACTURAS.IMPORTE_TOTAL - COMPRAS_FACTURAS.IMPORTE_PAGADO - COMPRAS_FACTURAS.IMPORTE_OTROS_CREDITOS + (" & SubSelectImporteOrdenPagoFacturas & ") AS SALDO_FACTURA, " &
                 "0 AS CHECKED " &
