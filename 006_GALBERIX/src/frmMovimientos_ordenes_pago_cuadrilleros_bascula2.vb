@@ -23,7 +23,7 @@ Public Class frmMovimientos_ordenes_pago_cuadrilleros_bascula2
 
     Private Sub ActualizarToolStripButton1_Click(sender As Object, e As EventArgs) Handles ActualizarToolStripButton1.Click
 
-        If Not oTABLA_ITEMS_VENTA.EXISTE(txtCodigo.Text) Then
+        If txtCodigo.Text <> "" AndAlso Not oTABLA_ITEMS_VENTA.EXISTE(txtCodigo.Text) Then
             oMessageBox.MostrarError("Código de materia prima inexistente.", NOMBRE_MODULO & " > Actualizar", "", Nothing)
             Return
 
