@@ -85,7 +85,7 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
 
                     Dim dtrORDENES_PAGO As SqlDataReader = ComandoSQL.ExecuteReader
 
-                    dtrORDENES_PAGO.Read()
+                    If dtrORDENES_PAGO.Read() Then
 
                     FECHA = dtrORDENES_PAGO.Item("FECHA")
 
@@ -152,6 +152,8 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
                         Me.txtDescripcion_regimen_retencion_ganancias.Text =
                             oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_CONCEPTO_RETENCION(
                             oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_CODIGO(dtrORDENES_PAGO.Item("CODIGO_REGIMEN_RETENCION_GANANCIAS")))
+
+                    End If
 
                     End If
 
