@@ -475,7 +475,7 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
     End Sub
 
     Private Sub dg_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgCOMPRAS_FACTURAS.LostFocus
-        dgCOMPRAS_FACTURAS.BorderStyle = BorderStyle.FixedSingle
+        dgCOMPRAS_FACTURAS.BorderStyle = BorderStyle.Fixed3D
     End Sub
 
 End Class
