@@ -78,7 +78,7 @@ Partial Public Class frmMovimientos_ordenes_pago_grabar
 
             .PARAMETRO_NUMERO_PROVEEDOR = _Numero_proveedor
 
-            .PARAMETRO_DATATABLE_REMOVES = dsMovimientos_ordenes_pago.VENDEDOR_VENTAS_FACTURAS
+            .PARAMETRO_DATATABLE_REMOVES = dsMovimientos_ordenes_pago.COMPRAS_FACTURAS
 
             .ShowDialog()
 
