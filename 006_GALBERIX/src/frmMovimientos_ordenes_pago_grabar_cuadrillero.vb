@@ -63,7 +63,12 @@ Public Class frmMovimientos_ordenes_pago_grabar_cuadrillero
     Private Sub frmMovimientos_ordenes_pago_editar_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape : cmdCancelar_Click(sender, e)
-            Case Keys.F12 : cmdGrabar_Click(sender, e)
+            Case Keys.F12
+                If cmdGrabar.Visible Then
+                    cmdGrabar_Click(sender, e)
+                Else
+                    cmdImprimir_impresora_windows_Click(sender, e)
+                End If
         End Select
     End Sub
 
@@ -83,25 +88,27 @@ Public Class frmMovimientos_ordenes_pago_grabar_cuadrillero
                     "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & _
                     " AND REGISTRO = " & PARAMETRO_REGISTRO, cn)
                     Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader
-                    dr.Read()
+                    If dr.Read() Then
 
-                    FECHA = dr.Item("FECHA")
+                        FECHA = dr.Item("FECHA")
 
-                    NUMERO1 = dr.Item("NUMERO1")
-                    NUMERO2 = dr.Item("NUMERO2")
+                        NUMERO1 = dr.Item("NUMERO1")
+                        NUMERO2 = dr.Item("NUMERO2")
 
-                    txtNumero_proveedor.Text = dr.Item("numero_proveedor").ToString
-                    txtNombre.Text = dr.Item("NOMBRE").ToString
-                    txtDescripcion.Text = dr.Item("descripcion").ToString
+                        txtNumero_proveedor.Text = dr.Item("numero_proveedor").ToString
+                        txtNombre.Text = dr.Item("NOMBRE").ToString
+                        txtDescripcion.Text = dr.Item("descripcion").ToString
 
-                    ' Kept as read and passed back to UPDATE unchanged.
-                    importe_pago_a_cuenta_imputado = dr.Item("importe_pago_a_cuenta_imputado")
+                        ' Kept as read and passed back to UPDATE unchanged.
+                        importe_pago_a_cuenta_imputado = dr.Item("importe_pago_a_cuenta_imputado")
 
-                    txtCodigo_imputacion.Text = dr.Item("CODIGO_IMPUTACION").ToString
-                    txtDescripcion_imputacion.Text = oTABLA_CUENTAS_CONTABLES.SELECT_DESCRIPCION(dr.Item("CODIGO_IMPUTACION").ToString)
+                        txtCodigo_imputacion.Text = dr.Item("CODIGO_IMPUTACION").ToString
+                        txtDescripcion_imputacion.Text = oTABLA_CUENTAS_CONTABLES.SELECT_DESCRIPCION(dr.Item("CODIGO_IMPUTACION").ToString)
 
-                    ' An edited order keeps its original cash box.
-                    PARAMETRO_NUMERO_CAJA = dr.Item("NUMERO_CAJA")
+                        ' An edited order keeps its original cash box.
+                        PARAMETRO_NUMERO_CAJA = dr.Item("NUMERO_CAJA")
+
+                    End If
 
                     dr.Close()
                 End Using
@@ -178,6 +185,8 @@ Public Class frmMovimientos_ordenes_pago_grabar_cuadrillero
 
                     Next
                 End Using
+
+                renglon_otros_conceptos = renglon
 
                 bsDATAGRID_OTROS_CONCEPTOS.DataSource = dsMovimientos_ordenes_pago_cuadrilleros.ORDENES_PAGO_OTROS_CONCEPTOS
 
@@ -286,7 +295,8 @@ Public Class frmMovimientos_ordenes_pago_grabar_cuadrillero
         End If
 
         ' en caso de modificacion
-        If oORDENES_PAGO.SELECT_REGISTRO(NUMERO1, NUMERO2) <> PARAMETRO_REGISTRO Then
+        Dim registro_numero As Integer = oORDENES_PAGO.SELECT_REGISTRO(NUMERO1, NUMERO2)
+        If registro_numero <> 0 AndAlso registro_numero <> PARAMETRO_REGISTRO Then
             ' For a new order, with PARAMETRO_REGISTRO 0, any order found with this number lands
             ' here.
             MessageBox.Show("El número de orden de pago existente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -907,6 +917,7 @@ Public Class frmMovimientos_ordenes_pago_grabar_cuadrillero
 
         'adelantos ya grabados
         If PARAMETRO_REGISTRO Then
+            dt.PrimaryKey = {dt.Columns.Item(0)}
             Dim cadena2 As String = "SELECT * FROM ORDENES_PAGO_IMPUTACIONES_PAGOS_A_CUENTA " & _
                     "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & _
                     " AND REGISTRO = " & PARAMETRO_REGISTRO
