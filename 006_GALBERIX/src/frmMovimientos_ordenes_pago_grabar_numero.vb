@@ -49,7 +49,7 @@ Public Class frmMovimientos_ordenes_pago_grabar_numero
 
     End Sub
 
-    Private Sub txtNumero2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtNumero2_LostFocus(sender As Object, e As EventArgs) Handles txtNumero2.LostFocus
         Dim numero As Int32
         If Int32.TryParse(txtNumero2.Text, numero) Then
             txtNumero2.Text = Format(numero, "00000000")
