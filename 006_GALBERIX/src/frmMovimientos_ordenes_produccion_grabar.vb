@@ -39,7 +39,10 @@ Public Class frmMovimientos_ordenes_produccion_grabar
                     cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     cm.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
                     Dim dr As SqlDataReader = cm.ExecuteReader()
-                    dr.Read()
+                    If Not dr.Read() Then
+                        dr.Close()
+                        Exit Sub
+                    End If
                     'CABECERA
                     txtFecha.Text = Format(dr.Item("FECHA"), "dd/MM/yyyy")
                     ' Null voucher numbers leave the box empty. Otherwise they are padded to the
