@@ -175,7 +175,7 @@ Partial Public Class frmMovimientos_recibos
         ' drops them, so TOTALIZA, which reads every row, never touches a deleted row.
         dtREGISTROS.AcceptChanges()
         TOTALIZA()
-        MessageBox.Show("El registro ha sido borrado.", "ATENCION", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If Contador > 0 Then MessageBox.Show("El registro ha sido borrado.", "ATENCION", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Information)
         ' Contador counts only receipts actually deleted. It is lower than the number confirmed
         ' when a check stopped the loop early.
         oMessageBox.MostrarInformacion(Contador.ToString & " registros han sido eliminados.", "MOVIMIENTOS > ORDENES DE PAGO > Borrar")
