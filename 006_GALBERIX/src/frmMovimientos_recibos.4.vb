@@ -307,12 +307,10 @@ Partial Public Class frmMovimientos_recibos
             cnt.Open()
             SQL = oRECIBOS.get_SQL(TiposConversionMonetariaENUM.OPERATIVA_EN_GESTION) & " 
                              WHERE 
-                             RECIBOS.REGISTRO_CUIT = @REGISTRO_CUIT AND 
-                             RECIBOS.VENDEDOR_NUMERO_PROVEEDOR = @VENDEDOR_NUMERO_PROVEEDOR"
+                             RECIBOS.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND 
+                             RECIBOS.VENDEDOR_NUMERO_PROVEEDOR = " & REGISTRO_DE_COMISIONISTA
 
             Using dad As New SqlClient.SqlDataAdapter(SQL, cnt)
-                dad.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                dad.SelectCommand.Parameters.AddWithValue("@VENDEDOR_NUMERO_PROVEEDOR", REGISTRO_DE_COMISIONISTA)
                 dad.Fill(dtREGISTROS)
             End Using
 
@@ -456,11 +454,9 @@ Partial Public Class frmMovimientos_recibos
 
         Dim CHEQUES_TERCEROS_USADOS As Boolean = oASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS.SELECT_EXISTE_CHEQUES_TERCEROS_USADOS(P_NUMERO_LOCAL, REGISTRO_ASIENTO_TESORERIA)
         If CHEQUES_TERCEROS_USADOS Then
-            ' Only answering No stops here. Answering Yes still reaches the general confirmation
-            ' below.
-            If MessageBox.Show("No se puede anular el comprobante porque se encontraron cheques de terceros usados.", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Stop) = Windows.Forms.DialogResult.No Then
-                Exit Sub
-            End If
+            ' Used third-party cheques always stop the void here.
+            MessageBox.Show("No se puede anular el comprobante porque se encontraron cheques de terceros usados.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Exit Sub
         End If
 
         If MessageBox.Show("Ha seleccionado anular el registro. Está seguro?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
