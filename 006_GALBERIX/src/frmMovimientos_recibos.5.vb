@@ -70,10 +70,9 @@ Partial Public Class frmMovimientos_recibos
                             Dim cmd2 As SqlTransaction
                             cmd2 = cn2.BeginTransaction
                             For Each row As DataRow In dtVALES_COMPRAS.Rows
-                                ' CInt rounds to the nearest whole number, with halves going to
-                                ' the even number. For example, 12.5 becomes 12 and 13.5 becomes
-                                ' 14.
-                                oVALES_COMPRA.UPDATE_IMPORTE_USADO(cmd2, row("REGISTRO_VALE_COMPRA"), CInt(row("IMPORTE")))
+                                ' CDec keeps the amount with its cents. For example, 12.5 stays
+                                ' 12.5 and 13.75 stays 13.75.
+                                oVALES_COMPRA.UPDATE_IMPORTE_USADO(cmd2, row("REGISTRO_VALE_COMPRA"), CDec(row("IMPORTE")))
                             Next
                             ' The central server commits before the local commit, so a failure on
                             ' the central side can still roll back the receipt change.
@@ -159,6 +158,9 @@ Partial Public Class frmMovimientos_recibos
                 oMail.Send(oTABLA_CUITS.SELECT_FE_MAIL_SMTP_USERNAME(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_PASSWORD(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_HOST(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_PORT(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_ENABLE_SSL(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_MAIL(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT), CORREOS, "", SUJETO, MENSAJE, ARCHIVOS)
             Catch ex As Exception
                 oMessageBox.MostrarError("No se pudo enviar el mail.", "MOVIMIENTOS > FACTURACIÓN > Enviar por e-mail")
+                Me.dtREGISTROS.AcceptChanges()
+                Me.ProcesandoToolStripStatusLabel.Text = ""
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
             Me.Cursor = Cursors.Default
@@ -233,6 +235,8 @@ Partial Public Class frmMovimientos_recibos
                     oMessageBox.MostrarExepcion("No se pudo generar el archivo PDF.", "Enviar recibo por e-mail.", ex, "")
                     Correcto = False
                 End Try
+                CR.Close()
+                CR.Dispose()
                 ' A failed export stops the batch, and the receipts already sent stay recorded.
                 If Correcto = False Then Exit For
 
@@ -243,6 +247,9 @@ Partial Public Class frmMovimientos_recibos
                     oMail.Send(oTABLA_CUITS.SELECT_FE_MAIL_SMTP_USERNAME(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_PASSWORD(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_HOST(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_PORT(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_ENABLE_SSL(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_FE_MAIL_SMTP_MAIL(mDB.REGISTRO_CUIT), oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT), mail, oTABLA_CUITS.SELECT_FE_MAIL_SMTP_MAIL(mDB.REGISTRO_CUIT), "RECIBO X FECHA: " & Format(oRECIBOS.SELECT_FECHA(REGISTRO), "dd/MM/yyyy") & " - " & oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT), "Buenos días, " & vbNewLine & vbNewLine & "Adjunto recibo RECIBO X Nº " & Format(oRECIBOS.SELECT_NUMERO1(REGISTRO), "00000") & "-" & Format(oRECIBOS.SELECT_NUMERO2(REGISTRO), "00000000") & " del " & Format(oRECIBOS.SELECT_FECHA(REGISTRO), "dd/MM/yyyy") & " por pago de facturas y/o conceptos que éste se detallan." & vbNewLine & "Atte" & vbNewLine & vbNewLine & "Enviado automáticamente desde Fénix Software Gestión Total (GT)" & vbNewLine, New String() {mCONSTANTES.CONST_CARPETA_APPLICATION_DATA & "\" & ARCHIVO_TEMPORAL})
                 Catch ex As Exception
                     oMessageBox.MostrarError("No se pudo enviar el mail.", "MOVIMIENTOS > FACTURACIÓN > Enviar por e-mail")
+                    Me.dtREGISTROS.AcceptChanges()
+                    Me.ProcesandoToolStripStatusLabel.Text = ""
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End Try
 
