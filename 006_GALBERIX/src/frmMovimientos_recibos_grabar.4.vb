@@ -261,6 +261,10 @@ Partial Public Class frmMovimientos_recibos_grabar
                 txtNumero_cliente.Enabled = False
                 cmdBuscarCliente.Enabled = False
                 cmdNuevo_cliente.Enabled = False
+            Else
+                txtNumero_cliente.Enabled = opCliente_registrado.Checked
+                cmdBuscarCliente.Enabled = True
+                cmdNuevo_cliente.Enabled = True
             End If
 
             TOTALIZA()
@@ -289,9 +293,10 @@ Partial Public Class frmMovimientos_recibos_grabar
                     ' The row exists because the grid row being edited is bound to it.
                     Dim drRECIBOS_FACTURAS_FILA As DataSetMovimientos_ventas_recibos.RECIBOS_FACTURASRow = dsMovimientos_recibos.RECIBOS_FACTURAS.FindByNUMERO_LOCAL_FACTURAREGISTRO_FACTURA(NUMERO_LOCAL, REGISTRO)
                     drRECIBOS_FACTURAS_FILA.IMPORTE = Decimal.Parse(.txtImporte.Text)
-                    ' Both amounts are recalculated from the typed text. Example: 50 at a receipt
+                    ' The amounts are recalculated from the typed text. Example: 50 at an invoice
                     ' rate of 12 gives 600 in pesos.
-                    drRECIBOS_FACTURAS_FILA.IMPORTE_PESOS = Decimal.Parse(.txtImporte.Text) * drRECIBOS_FACTURAS_FILA.COTIZACION_MONEDA_RECIBO
+                    drRECIBOS_FACTURAS_FILA.IMPORTE_PESOS = Decimal.Parse(.txtImporte.Text) * drRECIBOS_FACTURAS_FILA.COTIZACION_MONEDA_FACTURA
+                    drRECIBOS_FACTURAS_FILA.IMPORTE_DIFERENCIA_CAMBIO = Decimal.Parse(.txtImporte.Text) * (drRECIBOS_FACTURAS_FILA.COTIZACION_MONEDA_RECIBO - drRECIBOS_FACTURAS_FILA.COTIZACION_MONEDA_FACTURA)
 
                     TOTALIZA()
 
