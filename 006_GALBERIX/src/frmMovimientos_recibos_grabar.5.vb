@@ -35,7 +35,7 @@ Partial Public Class frmMovimientos_recibos_grabar
         End If
 
         Dim L_PROVINCIA As Short
-        If txtCodigo_provincia.SelectedValue IsNot DBNull.Value Then
+        If txtCodigo_provincia.SelectedValue IsNot DBNull.Value AndAlso txtCodigo_provincia.SelectedValue IsNot Nothing Then
             L_PROVINCIA = txtCodigo_provincia.SelectedValue
         Else
             ' Short.MinValue marks that no province was selected.
@@ -461,6 +461,8 @@ Partial Public Class frmMovimientos_recibos_grabar
             txtNumero_casa.Text = ""
             txtPiso.Text = ""
             txtDpto.Text = ""
+            txtLocalidad.Text = ""
+            txtCP.Text = ""
             txtCodigo_provincia.SelectedValue = -1
             txtTotal_facturas.Text = Format(0, "0.00")
             txtTotal_otros.Text = Format(0, "0.00")
