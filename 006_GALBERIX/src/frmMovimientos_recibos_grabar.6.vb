@@ -186,6 +186,8 @@ Partial Public Class frmMovimientos_recibos_grabar
 
             End With
 
+            If report IsNot Nothing Then report.Dispose()
+
         Else
             If GRABAR_RECIBO() = False Then Exit Sub
         End If
@@ -213,8 +215,8 @@ Partial Public Class frmMovimientos_recibos_grabar
         Dim tableRecibos As DataTable
         Dim cSQL As String
 
-        ' The customer number must parse as an integer. Empty or non-numeric text throws.
-        NUMERO_CLIENTE = Int32.Parse(txtNumero_cliente.Text)
+        ' The customer number must parse as an integer. Empty or non-numeric text leaves it at 0.
+        Int32.TryParse(txtNumero_cliente.Text, NUMERO_CLIENTE)
 
         If NUMERO_CLIENTE = 0 Then
 
@@ -239,6 +241,7 @@ Partial Public Class frmMovimientos_recibos_grabar
                "WHERE RECIBOS.REGISTRO_CUIT = @REGISTRO_CUIT AND " & _
                "RECIBOS.NUMERO_CLIENTE = @NUMERO_CLIENTE AND " & _
                "RECIBOS.REGISTRO <> @REGISTRO AND " & _
+               "RECIBOS.REGISTRO NOT IN (SELECT RECIBOS_IMPUTACIONES_PAGOS_A_CUENTA.REGISTRO_RECIBO FROM RECIBOS_IMPUTACIONES_PAGOS_A_CUENTA WHERE RECIBOS_IMPUTACIONES_PAGOS_A_CUENTA.REGISTRO_CUIT = @REGISTRO_CUIT AND RECIBOS_IMPUTACIONES_PAGOS_A_CUENTA.REGISTRO = @REGISTRO) AND " & _
                "RECIBOS.IMPORTE_PAGO_A_CUENTA - RECIBOS.IMPORTE_PAGO_A_CUENTA_IMPUTADO <> 0 AND " & _
                "RECIBOS.ANULADO = 0"
 
