@@ -161,7 +161,7 @@ Partial Public Class frmMovimientos_recibos_grabar
     End Sub
 
     Private Sub dg_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgFACTURAS.LostFocus
-        dgFACTURAS.BorderStyle = BorderStyle.FixedSingle
+        dgFACTURAS.BorderStyle = BorderStyle.None
     End Sub
 
     Private Sub NoCalcularDiferenciaDeCambioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoCalcularDiferenciaDeCambioToolStripMenuItem.Click
@@ -220,9 +220,9 @@ Partial Public Class frmMovimientos_recibos_grabar
             Dim cot As String
 
             If TIPO_MONEDA_SELECCIONADO <> MONEDA_LOCAL Then
-                cot = Str(oTIPOS_MONEDA.SELECT_COTIZACION(CByte(TIPO_MONEDA_SELECCIONADO)))
+                cot = CStr(oTIPOS_MONEDA.SELECT_COTIZACION(CByte(TIPO_MONEDA_SELECCIONADO)))
                 cot = InputBox("Ingrese la cotización por " _
-                       & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(CByte(TIPO_MONEDA_SELECCIONADO)), , , -1, -1)
+                       & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(CByte(TIPO_MONEDA_SELECCIONADO)), , cot, -1, -1)
 
                 'SI CANCELA EL INGRESO DE LA COTIZACION, SALE DE LA FUNCION SIN CONCEPTUAR EL CAMBIO DE LA MONEDA
                 If cot = "" Then
