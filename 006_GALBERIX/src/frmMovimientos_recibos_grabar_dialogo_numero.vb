@@ -38,7 +38,7 @@ Public Class frmMovimientos_recibos_grabar_dialogo_numero
         cancelado = False
         Me.Hide()
     End Sub
-    Private Sub txtNumero2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtNumero2_LostFocus(sender As Object, e As EventArgs) Handles txtNumero2.LostFocus
         Dim a As Integer
         If Integer.TryParse(txtNumero2.Text, a) Then
             txtNumero2.Text = Format(a, "00000000")
