@@ -264,9 +264,8 @@ Public Class frmMovimientos_stock_transacciones_grabar
                         Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader
                         If dr.Read Then
                             txtNombre.Text = dr("NOMBRE").ToString
-                            ' Clients are always shown with the CUIT document type, whatever their
-                            ' record holds. Suppliers use their stored type.
-                            txtTipo_documento.SelectedValue = mTiposGeneral.TiposDocumentoENUM.CUIT
+                            ' Clients and suppliers are shown with their stored document type.
+                            txtTipo_documento.SelectedValue = dr("TIPO_DOCUMENTO")
                             txtNumero_documento.Text = dr("numero_documento").ToString
                         End If
                         dr.Close()
@@ -493,6 +492,7 @@ Public Class frmMovimientos_stock_transacciones_grabar
                     r.CODIGO = .txtCodigo.Text
                     r.DESCRIPCION = .txtDescripcion.Text
                     r.UNIDAD_MEDIDA = .txtUnidad_medida.Text
+                    r.NUMERO_ALMACEN = Short.Parse(.txtNumero_almacen.Text)
                     r.TIPO_ITEM_STOCK = .TIPO_ITEM_STOCK
                     r.NUMERO_LOTE = .txtNumero_lote.Text
                     If .txtNumero_proveedor.Text <> "" Then
@@ -513,6 +513,7 @@ Public Class frmMovimientos_stock_transacciones_grabar
                     r.OBSERVACIONES = .txtObservaciones.Text
                     ' The purchase price is reread from the item each time a line is modified.
                     r.PRECIO_COMPRA = oTABLA_ITEMS_VENTA.SELECT_PRECIO_COMPRA(.txtCodigo.Text)
+                    r.FECHA_PRECIO_COMPRA = oTABLA_ITEMS_VENTA.SELECT_FECHA_COSTO(.txtCodigo.Text)
                     ' Reselects the edited line in the grid.
                     bsRenglones.Position = bsRenglones.Find("RENGLON", renglonActual)
                 End If
