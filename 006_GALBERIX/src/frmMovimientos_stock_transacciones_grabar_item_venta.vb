@@ -180,7 +180,8 @@ Public Class frmMovimientos_stock_transacciones_grabar_item_venta
         ' For an outflow, a missing lot and too little stock are only warnings. Both questions
         ' default to No, and answering Yes lets the movement through.
         If txtOperacion.SelectedIndex = 2 Then
-            If Not oASIENTOS_STOCK_ITEMS.EXISTE_NUMERO_LOTE(txtCodigo.Text, Numero_almacen, txtNumero_lote.Text, Numero_proveedor) Then
+            Dim Numero_lote As String = If(txtNumero_lote.Enabled, txtNumero_lote.Text, "")
+            If Not oASIENTOS_STOCK_ITEMS.EXISTE_NUMERO_LOTE(txtCodigo.Text, Numero_almacen, Numero_lote, Numero_proveedor) Then
                 If oMessageBox.MostrarPregunta("El número de lote indicado es inexistente." & vbCrLf & vbCrLf & "Ignorar y continuar ?", "MOVIMIENTOS > STOCK > TRANSACCIONES DE STOCK", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
@@ -188,7 +189,7 @@ Public Class frmMovimientos_stock_transacciones_grabar_item_venta
 
             Dim stock_nro_lote As Decimal
 
-            stock_nro_lote = oASIENTOS_STOCK_ITEMS.CALCULAR_STOCK(txtCodigo.Text, Short.Parse(txtNumero_almacen.Text), txtNumero_lote.Text, Numero_proveedor)
+            stock_nro_lote = oASIENTOS_STOCK_ITEMS.CALCULAR_STOCK(txtCodigo.Text, Short.Parse(txtNumero_almacen.Text), Numero_lote, Numero_proveedor)
 
             ' For example, stock 10 and quantity 12 gives -2 and a warning. Stock 10 and quantity
             ' 10 gives 0 and no warning.
