@@ -271,6 +271,7 @@ Me.dgcF_alta.Width = 120
 '
 'dgcF_modi
 '
+Me.dgcF_modi.DataPropertyName = "F_MODI"
 DataGridViewCellStyle4.Format = "dd/MM/yyyy HH:mm:ss"
 Me.dgcF_modi.DefaultCellStyle = DataGridViewCellStyle4
 Me.dgcF_modi.HeaderText = "F_MODI"
