@@ -55,6 +55,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             ' the same name without asking.
             oExcel.DisplayAlerts = False
 
+            Try
             For x As Integer = 0 To lvUnidadNegocios.CheckedItems.Count - 1
                 Dim vItem As ListViewItem = lvUnidadNegocios.CheckedItems(x)
 
@@ -101,6 +102,13 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                                         data, _
                                         False)
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                oBooks.Close(False)
+                oExcel.Quit()
+                Throw
+            End Try
 
 
             ' Reset before saving so any error message appears with the normal cursor.
@@ -167,6 +175,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
             oExcel.DisplayAlerts = False
 
+            Try
             For x As Integer = 0 To lvCondicion_iva.CheckedItems.Count - 1
                 Dim vItem As ListViewItem = lvCondicion_iva.CheckedItems(x)
 
@@ -204,6 +213,13 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                                         data, _
                                         False)
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                oBooks.Close(False)
+                oExcel.Quit()
+                Throw
+            End Try
 
 
             Me.Cursor = Cursors.Default
@@ -263,6 +279,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
             oExcel.DisplayAlerts = False
 
+            Try
             For x As Integer = 0 To lvClientes.CheckedItems.Count - 1
                 Dim vItem As ListViewItem = lvClientes.CheckedItems(x)
 
@@ -301,6 +318,13 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                                         data, _
                                         False)
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                oBooks.Close(False)
+                oExcel.Quit()
+                Throw
+            End Try
 
 
             Me.Cursor = Cursors.Default
@@ -359,6 +383,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
 
             oExcel.DisplayAlerts = False
 
+            Try
             For x As Integer = 0 To lvCondicion_venta.CheckedItems.Count - 1
                 Dim vItem As ListViewItem = lvCondicion_venta.CheckedItems(x)
 
@@ -398,6 +423,13 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                                         data, _
                                         False)
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                oBooks.Close(False)
+                oExcel.Quit()
+                Throw
+            End Try
 
 
             Me.Cursor = Cursors.Default
