@@ -31,6 +31,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             '----------------------------------------------
             Dim appl As Microsoft.Office.Interop.Excel.Application
             appl = New Microsoft.Office.Interop.Excel.Application()
+            Try
             Dim wkbk As Microsoft.Office.Interop.Excel.Workbook = appl.Workbooks.Add()
             appl.DisplayAlerts = False
             Dim wksh As Microsoft.Office.Interop.Excel.Worksheet
@@ -131,7 +132,10 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             wkbk.Close()
-            appl.Quit()
+            Finally
+                Me.Cursor = Cursors.Default
+                appl.Quit()
+            End Try
             appl = Nothing
             '-------------------------------------------------------------
             If bReturn Then
@@ -158,6 +162,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             '----------------------------------------------
             Dim appl As Microsoft.Office.Interop.Excel.Application
             appl = New Microsoft.Office.Interop.Excel.Application()
+            Try
             Dim wkbk As Microsoft.Office.Interop.Excel.Workbook = appl.Workbooks.Add()
             appl.DisplayAlerts = False
             Dim wksh As Microsoft.Office.Interop.Excel.Worksheet
@@ -188,7 +193,10 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             wkbk.Close()
-            appl.Quit()
+            Finally
+                Me.Cursor = Cursors.Default
+                appl.Quit()
+            End Try
             appl = Nothing
             '-------------------------------------------------------------
             If bReturn Then
@@ -220,6 +228,7 @@ Partial Public Class frmListados_movimientos_ventas_facturas
             '----------------------------------------------
             Dim appl As Microsoft.Office.Interop.Excel.Application
             appl = New Microsoft.Office.Interop.Excel.Application()
+            Try
             Dim wkbk As Microsoft.Office.Interop.Excel.Workbook = appl.Workbooks.Add()
             appl.DisplayAlerts = False
             Dim wksh As Microsoft.Office.Interop.Excel.Worksheet
@@ -275,7 +284,10 @@ Partial Public Class frmListados_movimientos_ventas_facturas
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             wkbk.Close()
-            appl.Quit()
+            Finally
+                Me.Cursor = Cursors.Default
+                appl.Quit()
+            End Try
             appl = Nothing
             '-------------------------------------------------------------
             If bReturn Then
