@@ -219,11 +219,18 @@ Public Class frmListados_movimientos_ventas_libro_ventas_monotributistas
         ' The viewer is a default form instance. Once disposed, the next reference creates a fresh
         ' one.
         frmReportesViewer.Dispose()
+        R.Close()
+        R.Dispose()
     End Sub
 
     Dim SaveDlg As New SaveFileDialog
 
     Private Sub ExcelToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton.Click
+        If PeriodoOk(txtPeriodo.Text) = False Then
+            MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtPeriodo.Focus()
+            Exit Sub
+        End If
         Dim resTransfer As Boolean = True
 
         Dim ArchivoXLSX As String = ""
@@ -241,6 +248,7 @@ Public Class frmListados_movimientos_ventas_libro_ventas_monotributistas
             Dim xlsWorkbook As Microsoft.Office.Interop.Excel.Workbook = xlsApp.Workbooks.Add
             ' With alerts off, SaveAs overwrites an existing file of the same name without asking.
             xlsApp.DisplayAlerts = False
+            Try
 
             Dim xlsWorksheet As Excel.Worksheet = xlsWorkbook.Sheets(1)
 
@@ -301,7 +309,7 @@ Public Class frmListados_movimientos_ventas_libro_ventas_monotributistas
                     ' The footer sits right below the data, and the relative range spans exactly
                     ' the data rows. With 5 rows: footer at row 7+5+1 = 13, and R[-5]C:R[-1]C
                     ' covers rows 8 to 12. Annulled invoices are included in these sums.
-                    xlsWorksheet.Range(xlsWorksheet.Cells(FilaEnc + oData.Rows.Count + 1, ColEnc + 1), xlsWorksheet.Cells(FilaEnc + oData.Rows.Count + 1, ColEnc + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(oData.Rows.Count) & "]C:R[-1]C"
+                    xlsWorksheet.Range(xlsWorksheet.Cells(FilaEnc + oData.Rows.Count + 1, ColEnc + 1), xlsWorksheet.Cells(FilaEnc + oData.Rows.Count + 1, ColEnc + 1)).FormulaR1C1 = If(oData.Rows.Count = 0, "=0", "=SUM(R[-" & CStr(oData.Rows.Count) & "]C:R[-1]C)")
                     xlsWorksheet.Range(xlsWorksheet.Cells(FilaEnc + oData.Rows.Count + 1, ColEnc + 1), xlsWorksheet.Cells(FilaEnc + oData.Rows.Count + 1, ColEnc + 1)).NumberFormat = dtEncabezadoXLSX.Rows(ColEnc).Item("formato").ToString
                 End If
             Next
@@ -345,8 +353,10 @@ Public Class frmListados_movimientos_ventas_libro_ventas_monotributistas
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            xlsWorkbook.Close()
-            xlsApp.Quit()
+            Finally
+                xlsWorkbook.Close()
+                xlsApp.Quit()
+            End Try
 
             xlsApp = Nothing
 
