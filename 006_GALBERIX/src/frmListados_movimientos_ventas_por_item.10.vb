@@ -45,6 +45,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
 
         'LANZO EXCEL
         xls = New Microsoft.Office.Interop.Excel.Application
+        Try
 
         'AGREGO UN LIBRO
         Libro = xls.Workbooks.Add
@@ -206,10 +207,12 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         End Try
 
 
+        Finally
         ' Excel is closed even when SaveAs fails, so no hidden Excel instance stays running.
-        Libro.Close()
+        If Libro IsNot Nothing Then Libro.Close()
         xls.Quit()
         xls = Nothing
+        End Try
 
         ' The file is opened only after a successful save. It opens with the program Windows
         ' associates with .xlsx.
