@@ -33,6 +33,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         Dim oBook As Microsoft.Office.Interop.Excel.Workbook
         Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
 
+        Try
         oBook = oExcel.Workbooks.Add
 
         ' This lets SaveAs overwrite an existing file without an Excel prompt, since the save
@@ -144,7 +145,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                     ' R1C1 offsets are relative to the totals row, so the sum covers exactly the
                     ' detail rows above it. With 5 rows, the total lands in row 16 and
                     ' R[-5]C:R[-1]C spans rows 11 to 15.
-                    oSheet.Range(oSheet.Cells(iIndiceFilaInicial + dtDetalle.Rows.Count + 1, iIndiceEncabezado + 1), oSheet.Cells(iIndiceFilaInicial + dtDetalle.Rows.Count + 1, iIndiceEncabezado + 1)).FormulaR1C1 = "=SUM(R[-" & dtDetalle.Rows.Count & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(iIndiceFilaInicial + dtDetalle.Rows.Count + 1, iIndiceEncabezado + 1), oSheet.Cells(iIndiceFilaInicial + dtDetalle.Rows.Count + 1, iIndiceEncabezado + 1)).FormulaR1C1 = "=SUM(R[-" & dtDetalle.Rows.Count & "]C:R[-1]C)"
                     ' The totals cell gets its format here because the column formatting below
                     ' only reaches the detail rows.
                     oSheet.Range(oSheet.Cells(iIndiceFilaInicial + dtDetalle.Rows.Count + 1, iIndiceEncabezado + 1), oSheet.Cells(iIndiceFilaInicial + dtDetalle.Rows.Count + 1, iIndiceEncabezado + 1)).NumberFormat = dtEncabezadoXLSX.Rows(iIndiceEncabezado)("formato").ToString()
@@ -193,7 +194,9 @@ Partial Public Class frmListados_movimientos_ventas_por_item
 
         '<----ESTA PARTE CIERRA EL LIBRO EXCEL
         oBook.Close()
-        oExcel.Quit()
+        Finally
+            oExcel.Quit()
+        End Try
         oExcel = Nothing
 
         ' The file is opened with its associated program only if SaveAs succeeded.
