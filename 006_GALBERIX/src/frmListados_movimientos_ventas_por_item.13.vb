@@ -37,8 +37,9 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             ' Starts an Excel instance through COM, so Excel must be installed on this machine.
             ' The instance is shut down after the save attempt.
             Dim excelApp As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application
-            Dim excelBook As Microsoft.Office.Interop.Excel.Workbook
+            Dim excelBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
             Dim excelSheet As Microsoft.Office.Interop.Excel.Worksheet
+            Try
 
             'Codigo
             excelBook = excelApp.Workbooks.Add()
@@ -150,7 +151,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 For f = 0 To dt.Rows.Count - 1
                     For j = 0 To dtEncabezadoXLSX.Rows.Count - 1
                         ' "campo" must name a column returned by SQL_VISTA. If it does not, the
-                        ' row lookup throws and the export stops with Excel still open.
+                        ' row lookup throws and the export stops.
                         excelSheet.Cells(CURRENT_ROW + 1 + f, j + 1) = dt.Rows(f)(dtEncabezadoXLSX.Rows(j).Item("campo").ToString())
                     Next
                 Next
@@ -160,7 +161,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                         ' Relative R1C1 reference to the rows above. For example, 3 data rows at
                         ' 11-13 put the total on row 14, summing R[-3]C:R[-1]C, which is rows 11
                         ' to 13.
-                        excelSheet.Range(excelSheet.Cells(CURRENT_ROW + dt.Rows.Count + 1, j + 1), excelSheet.Cells(CURRENT_ROW + dt.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C"
+                        excelSheet.Range(excelSheet.Cells(CURRENT_ROW + dt.Rows.Count + 1, j + 1), excelSheet.Cells(CURRENT_ROW + dt.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C)"
                         ' The totals row gets its format here. The loop below formats only the
                         ' data rows.
                         excelSheet.Range(excelSheet.Cells(CURRENT_ROW + dt.Rows.Count + 1, j + 1), excelSheet.Cells(CURRENT_ROW + dt.Rows.Count + 1, j + 1)).NumberFormat = dtEncabezadoXLSX.Rows(j).Item("formato").ToString
@@ -214,9 +215,12 @@ Partial Public Class frmListados_movimientos_ventas_por_item
 
             ' Close and Quit run whether or not the save worked, so no Excel instance is left
             ' running either way.
-            excelBook.Close()
+            Finally
+            Cursor = Cursors.Default
+            If excelBook IsNot Nothing Then excelBook.Close()
             excelApp.Quit()
             excelApp = Nothing
+            End Try
 
             If bRetorno = True Then
                 ' Opens the saved file with its associated program, and only when SaveAs
