@@ -83,6 +83,12 @@ Partial Public Class frmListados_movimientos_ventas_por_item
         ofrm.Text = Me.Text
         ofrm.ShowDialog()
         ofrm.Dispose()
+
+        reporte_detallado.Close()
+        reporte_detallado.Dispose()
+        reporte_resumido.Close()
+        reporte_resumido.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -194,6 +200,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             ' Crea una nueva instancia de excel y un libro de trabajo
             objApp = New Microsoft.Office.Interop.Excel.Application
 
+            Try
             objBoo = objApp.Workbooks.Add
             ' Turning alerts off stops Excel from showing prompts, such as the overwrite
             ' confirmation in SaveAs.
@@ -275,7 +282,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                             If CBool(dtEncabezadoXLSX.Rows(c)!totaliza) Then
                                 ' The R1C1 range is relative to the totals cell. With 4 data rows,
                                 ' the totals are on row 14 and R[-4]C:R[-1]C covers rows 10 to 13.
-                                .Range(.Cells(fila_cabecera + tabla_items.Rows.Count + 1, c + 1), .Cells(fila_cabecera + tabla_items.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & tabla_items.Rows.Count & "]C:R[-1]C"
+                                .Range(.Cells(fila_cabecera + tabla_items.Rows.Count + 1, c + 1), .Cells(fila_cabecera + tabla_items.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & tabla_items.Rows.Count & "]C:R[-1]C)"
                                 .Range(.Cells(fila_cabecera + tabla_items.Rows.Count + 1, c + 1), .Cells(fila_cabecera + tabla_items.Rows.Count + 1, c + 1)).NumberFormat = dtEncabezadoXLSX.Rows(c)!formato.ToString
                             End If
                         Next
@@ -325,9 +332,12 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            objBoo.Close()
-            objApp.Quit()
-            objApp = Nothing
+            Finally
+                If objBoo IsNot Nothing Then objBoo.Close()
+                objApp.Quit()
+                objApp = Nothing
+                Me.Cursor = Cursors.Default
+            End Try
 
             ' The file is opened with its associated program only when SaveAs succeeded.
             If descargo_correctamente Then
