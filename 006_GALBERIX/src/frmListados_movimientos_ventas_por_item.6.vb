@@ -41,6 +41,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             Dim app As New Microsoft.Office.Interop.Excel.Application
             ' Creo el libro
             Dim libro As Microsoft.Office.Interop.Excel.Workbook = app.Workbooks.Add()
+            Try
 
             Dim hoja As Microsoft.Office.Interop.Excel.Worksheet
 
@@ -147,7 +148,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                             ' 10 and 3 data rows, the data fills rows 11 to 13, the total goes in
                             ' row 14, and R[-3]C:R[-1]C points at rows 11 to 13 of the same
                             ' column.
-                            .Range(.Cells(y_Counter + (dt_tabla.Rows.Count + 1), y + 1), .Cells(y_Counter + (dt_tabla.Rows.Count + 1), y + 1)).FormulaR1C1 = "=SUM(R[-" & dt_tabla.Rows.Count & "]C:R[-1]C"
+                            .Range(.Cells(y_Counter + (dt_tabla.Rows.Count + 1), y + 1), .Cells(y_Counter + (dt_tabla.Rows.Count + 1), y + 1)).FormulaR1C1 = "=SUM(R[-" & dt_tabla.Rows.Count & "]C:R[-1]C)"
                             .Range(.Cells(y_Counter + (dt_tabla.Rows.Count + 1), y + 1), .Cells(y_Counter + (dt_tabla.Rows.Count + 1), y + 1)).NumberFormat = dtEncabezadoXLSX.Rows(y).Item("formato").ToString
                         End If
                     Next
@@ -180,6 +181,14 @@ Partial Public Class frmListados_movimientos_ventas_por_item
 
                 End With
             Next
+            Catch
+                libro.Close(False)
+                app.Quit()
+                app = Nothing
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
 
