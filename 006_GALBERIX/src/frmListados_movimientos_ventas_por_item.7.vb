@@ -33,7 +33,9 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             Me.Cursor = Cursors.WaitCursor
 
             Dim appXl As New Excel.Application
-            Dim book As Excel.Workbook = appXl.Workbooks.Add(System.Reflection.Missing.Value)
+            Dim book As Excel.Workbook = Nothing
+            Try
+            book = appXl.Workbooks.Add(System.Reflection.Missing.Value)
             ' With alerts off, SaveAs replaces an existing file without an Excel prompt.
             appXl.DisplayAlerts = False
             Dim sheet As Excel.Worksheet
@@ -130,7 +132,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                         ' Offsets are relative to the total cell, so with 3 data rows in rows 11
                         ' to 13 the total lands in row 14 and covers R[-3]C to R[-1]C, which is
                         ' rows 11 to 13.
-                        Dim totaltxt = "=SUM(R[-" & CStr(dtListado.Rows.Count) & "]C:R[-1]C"
+                        Dim totaltxt = "=SUM(R[-" & CStr(dtListado.Rows.Count) & "]C:R[-1]C)"
                         sheet.Range(sheet.Cells(i + dtListado.Rows.Count + 1, j + 1), sheet.Cells(i + dtListado.Rows.Count + 1, j + 1)).FormulaR1C1 = totaltxt
                         sheet.Range(sheet.Cells(i + dtListado.Rows.Count + 1, j + 1), sheet.Cells(i + dtListado.Rows.Count + 1, j + 1)).NumberFormat = dtEncabezadoXLSX.Rows(j)!formato.ToString
                     End If
@@ -172,11 +174,14 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 MessageBox.Show(exp.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
             ' The workbook is closed and Excel quit before the file is opened through its file
             ' association.
-            book.Close()
+            Me.Cursor = Cursors.Default
+            If book IsNot Nothing Then book.Close()
             appXl.Quit()
             appXl = Nothing
+            End Try
 
             ' The file is opened only when SaveAs did not throw.
             If Ok Then
