@@ -36,7 +36,8 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             ProcesandoToolStripStatusLabel.Text = "Procesando..."
             Me.Cursor = Cursors.WaitCursor
             Dim xlApp As New Excel.Application
-            Dim xlWB As Excel.Workbook
+            Dim xlWB As Excel.Workbook = Nothing
+            Try
             xlWB = xlApp.Workbooks.Add
             ' Lets SaveAs replace an existing file without Excel's own prompt.
             xlApp.DisplayAlerts = False
@@ -137,7 +138,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                             ' range always covers exactly the detail rows. For example, with 3
                             ' rows the details are rows 11–13, the total is in row 14, and it sums
                             ' R[-3]C:R[-1]C.
-                            xlWS.Range(xlWS.Cells(iXlsFilaTotales + DT.Rows.Count + 1, iE + 1), xlWS.Cells(iXlsFilaTotales + DT.Rows.Count + 1, iE + 1)).FormulaR1C1 = "=SUM(R[-" & DT.Rows.Count & "]C:R[-1]C"
+                            xlWS.Range(xlWS.Cells(iXlsFilaTotales + DT.Rows.Count + 1, iE + 1), xlWS.Cells(iXlsFilaTotales + DT.Rows.Count + 1, iE + 1)).FormulaR1C1 = "=SUM(R[-" & DT.Rows.Count & "]C:R[-1]C)"
                             xlWS.Range(xlWS.Cells(iXlsFilaTotales + DT.Rows.Count + 1, iE + 1), xlWS.Cells(iXlsFilaTotales + DT.Rows.Count + 1, iE + 1)).NumberFormat = dtEncabezadoXLSX.Rows(iE).Item("formato").ToString
                         End If
                     Next iE
@@ -179,10 +180,13 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 blnPudoCrearExcel = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+            Finally
             ' Runs whether or not the save succeeded, so Excel is closed either way.
-            xlWB.Close()
+            Me.Cursor = Cursors.Default
+            If xlWB IsNot Nothing Then xlWB.Close()
             xlApp.Quit()
             xlApp = Nothing
+            End Try
 
             If blnPudoCrearExcel Then
                 ' The file is opened only after a successful save.
