@@ -45,14 +45,14 @@ Public Class frmListados_movimientos_ventas_por_item_por_familia
         For ind As Integer = 0 To lv.CheckedItems.Count - 1
             Dim itm As ListViewItem = lv.CheckedItems(ind)
 
-            ' A source row with any of the three amounts NULL adds nothing to SUM_IMPORTE_TOTAL
-            ' but still counts in the separate sums: net 100, IVA 21, taxes NULL gives 100 and 21
-            ' but a total of 0.
+            ' A source row with any of the three amounts NULL still adds its other amounts to
+            ' SUM_IMPORTE_TOTAL, as in the separate sums: net 100, IVA 21, taxes NULL gives 100
+            ' and 21 and a total of 121.
             Dim SQL1 As String = "SELECT CODIGO_FAMILIA AS CODIGO, DESCRIPCION_FAMILIA AS DESCRIPCION, " & _
                                     "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " & _
                                     "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " & _
                                     "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " & _
-                                    "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " & _
+                                    "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " & _
                                     "FROM (" & PARAMETRO_SQL_SUBCONSULTA & ") AS SQL " & _
                                     "WHERE CODIGO_FAMILIA = @CODIGO_FAMILIA " & _
                                     "GROUP BY CODIGO_FAMILIA, DESCRIPCION_FAMILIA"
@@ -96,7 +96,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_familia
 
         dg1.DataSource = BS
 
-        For Each col As DataGridViewColumn In dg2.Columns
+        For Each col As DataGridViewColumn In dg1.Columns
             col.SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
@@ -140,7 +140,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_familia
                                     "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " & _
                                     "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " & _
                                     "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " & _
-                                    "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " & _
+                                    "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " & _
                                     "FROM (" & PARAMETRO_SQL_SUBCONSULTA & ") AS SQL " & _
                                     "WHERE CODIGO_FAMILIA = @CODIGO_FAMILIA " & _
                                     "GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEMS ORDER BY DESCRIPCION_ITEM_VENTA"
