@@ -29,6 +29,8 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
             Dim ExcApp As New Microsoft.Office.Interop.Excel.Application
             Dim ExcLibro As Microsoft.Office.Interop.Excel.Workbook = ExcApp.Workbooks.Add
 
+            Try
+
             ' With alerts off, SaveAs replaces an existing file without Excel asking again, since
             ' the save dialog already handled the overwrite choice.
             ExcApp.DisplayAlerts = False
@@ -103,24 +105,6 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
                 ' row 10.
                 Dim fila_data As Integer = 9
 
-                ' Headers and column count come from the summary table, while detail values are
-                ' taken by position from the per-item rows.
-                For columnas As Integer = 0 To info_cod.Columns.Count - 1
-                    ExcHoja.Cells(fila_data, columnas + 1) = info_cod.Columns(columnas).ColumnName
-                Next
-
-                Dim Linea As Microsoft.Office.Interop.Excel.Range = ExcHoja.Range(ExcHoja.Cells(fila_data, 1), ExcHoja.Cells(fila_data, info_cod.Columns.Count))
-                Linea.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
-
-                With Linea.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
-                    .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
-                    .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
-                End With
-                With Linea.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
-                    .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
-                    .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
-                End With
-
                 Dim info As New DataTable
                 ' A fresh connection is opened per item, because the summary connection was closed
                 ' before the loop.
@@ -139,22 +123,39 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
 
                 End Using
 
+                ' Headers, column count and detail values all come from the per-item rows.
+                For columnas As Integer = 0 To info.Columns.Count - 1
+                    ExcHoja.Cells(fila_data, columnas + 1) = info.Columns(columnas).ColumnName
+                Next
+
+                Dim Linea As Microsoft.Office.Interop.Excel.Range = ExcHoja.Range(ExcHoja.Cells(fila_data, 1), ExcHoja.Cells(fila_data, info.Columns.Count))
+                Linea.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
+
+                With Linea.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
+                    .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+                    .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
+                End With
+                With Linea.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
+                    .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+                    .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
+                End With
+
                 For filas As Integer = 0 To info.Rows.Count - 1
-                    For columnas As Integer = 0 To info_cod.Columns.Count - 1
+                    For columnas As Integer = 0 To info.Columns.Count - 1
                         ExcHoja.Cells(fila_data + 1 + filas, columnas + 1) = info.Rows(filas).Item(info.Columns(columnas).ColumnName)
                     Next
                 Next
 
-                For columnas As Integer = 0 To info_cod.Columns.Count - 1
-                    If info_cod.Columns(columnas).DataType Is GetType(Decimal) Then
+                For columnas As Integer = 0 To info.Columns.Count - 1
+                    If info.Columns(columnas).DataType Is GetType(Decimal) Then
                         ' The format covers data rows only. For example, 3 detail rows format rows
                         ' 10 to 12.
                         ExcHoja.Range(ExcHoja.Cells(fila_data + 1, columnas + 1), ExcHoja.Cells(fila_data + info.Rows.Count, columnas + 1)).NumberFormat = "#,###,###,##0.00"
                     End If
                 Next
 
-                For columnas As Integer = 0 To info_cod.Columns.Count - 1
-                    If info_cod.Columns(columnas).DataType Is GetType(Decimal) Then
+                For columnas As Integer = 0 To info.Columns.Count - 1
+                    If info.Columns(columnas).DataType Is GetType(Decimal) Then
                         ' Alignment starts at the header row, so each header sits over its
                         ' right-aligned numbers.
                         ExcHoja.Range(ExcHoja.Cells(fila_data, columnas + 1), ExcHoja.Cells(fila_data + info.Rows.Count, columnas + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
@@ -163,7 +164,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
 
                 ' The border goes under the last data row. With zero detail rows it lands on the
                 ' header row.
-                With ExcHoja.Range(ExcHoja.Cells(fila_data + info.Rows.Count, 1), ExcHoja.Cells(fila_data + info.Rows.Count, info_cod.Columns.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
+                With ExcHoja.Range(ExcHoja.Cells(fila_data + info.Rows.Count, 1), ExcHoja.Cells(fila_data + info.Rows.Count, info.Columns.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
                 End With
@@ -192,11 +193,14 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
 
             End Try
 
+            Finally
             ' Close and Quit run whether or not the save succeeded, so the hidden Excel instance
             ' is ended either way.
+            Me.Cursor = Cursors.Default
             ExcLibro.Close()
             ExcApp.Quit()
             ExcApp = Nothing
+            End Try
 
             If bien_guardado = True Then
                 ' The file is opened with its associated application only after a successful save.
@@ -232,6 +236,8 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
 
             Dim ExcApp As New Microsoft.Office.Interop.Excel.Application
             Dim ExcLibro As Microsoft.Office.Interop.Excel.Workbook = ExcApp.Workbooks.Add
+
+            Try
 
             ExcApp.DisplayAlerts = False
 
@@ -345,9 +351,12 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
 
             End Try
 
+            Finally
+            Me.Cursor = Cursors.Default
             ExcLibro.Close()
             ExcApp.Quit()
             ExcApp = Nothing
+            End Try
 
             If bien_guardado = True Then
                 Process.Start(Archivo)
