@@ -37,9 +37,10 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
             Me.Cursor = Cursors.WaitCursor
 
             Dim excelApp As New Excel.Application
-            Dim excelWorkBook As Excel.Workbook
+            Dim excelWorkBook As Excel.Workbook = Nothing
             Dim excelWorkSheet As Excel.Worksheet
 
+            Try
             excelWorkBook = excelApp.Workbooks.Add()
 
             ' Suppresses Excel prompts, so SaveAs replaces an existing file at the chosen path
@@ -175,9 +176,12 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
             End Try
 
 
-            excelWorkBook.Close()
-            excelApp.Quit()
-            excelApp = Nothing
+            Finally
+                Me.Cursor = Cursors.Default
+                If excelWorkBook IsNot Nothing Then excelWorkBook.Close()
+                excelApp.Quit()
+                excelApp = Nothing
+            End Try
 
             ' The file is opened with its associated program only after a successful save. Close
             ' and Quit above run either way, so a failed save discards the workbook.
@@ -220,6 +224,7 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
 
             excelWorkBook = excelApp.Workbooks.Add()
 
+            Try
             excelApp.DisplayAlerts = False
 
             For index As Integer = 0 To lvAlmacen.CheckedItems.Count - 1
@@ -332,9 +337,12 @@ Partial Public Class frmListados_movimientos_ventas_remitos_por_item
             End Try
 
 
-            excelWorkBook.Close()
-            excelApp.Quit()
-            excelApp = Nothing
+            Finally
+                Me.Cursor = Cursors.Default
+                excelWorkBook.Close()
+                excelApp.Quit()
+                excelApp = Nothing
+            End Try
 
             ' The file is opened only after a successful save. A failed save has already discarded
             ' the workbook.
