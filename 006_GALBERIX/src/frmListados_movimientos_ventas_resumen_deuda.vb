@@ -247,6 +247,10 @@ Public Class frmListados_movimientos_ventas_resumen_deuda
             .ShowDialog()
             .Dispose()
         End With
+        crReporte_detallado.Close()
+        crReporte_detallado.Dispose()
+        crReporte_resumido.Close()
+        crReporte_resumido.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -316,6 +320,7 @@ Public Class frmListados_movimientos_ventas_resumen_deuda
 
         libroExcel = appExcel.Workbooks.Add
 
+        Try
         ' With alerts off, SaveAs writes over an existing file of the same name without asking.
         appExcel.DisplayAlerts = False
 
@@ -432,10 +437,13 @@ Public Class frmListados_movimientos_ventas_resumen_deuda
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
+        Finally
         ' Excel is closed and quit whether or not the save succeeded, so no hidden Excel process
         ' is left running after a failed save.
+        Me.Cursor = Cursors.Default
         libroExcel.Close()
         appExcel.Quit()
+        End Try
 
         appExcel = Nothing
 
@@ -443,7 +451,7 @@ Public Class frmListados_movimientos_ventas_resumen_deuda
             ' The saved file opens in whatever program is associated with .xlsx.
             Process.Start(nombre_reporte)
         End If
-        ProcesandoToolStripStatusLabel.Text = "Procesando..."
+        ProcesandoToolStripStatusLabel.Text = ""
     End Sub
 
     ''' <summary>
