@@ -81,7 +81,7 @@ Public Class frmMovimientos_compras_recepcion
 
 
     Private Sub NuevoToolStripButton2_Click(sender As Object, e As EventArgs) Handles NuevoFEToolStripButton1.Click
-        If oSeguridad.AGREGAR(mDB.USUARIO, "GESTION", "MOVIMIENTOS", "FACTURAS DE VENTA") Then
+        If oSeguridad.AGREGAR(mDB.USUARIO, "GESTION", "MOVIMIENTOS", "RECEPCION DE COMPRA") Then
             Dim parametroTipoControlFacturacion As TiposControlFacturacionRemitoENUM
             ' ver si se pide el tipo de control de facturacion
             parametroTipoControlFacturacion = oTABLA_CUITS.SELECT_TIPO_CONTROL_FACTURACION_RECEPCION_COMPRA(mDB.REGISTRO_CUIT)

@@ -137,7 +137,7 @@ Public Class oSEGURIDAD_MODULOS
         {"GESTION", "MOVIMIENTOS", "PROVISION INTERNA", True, True, True, True, False},
         {"GESTION", "MOVIMIENTOS", "PROVISIONES INTERNAS", True, True, True, True, True},
         {"GESTION", "MOVIMIENTOS", "PROVISIONES RODADOS", True, True, True, True, True},
-        {"GESTION", "MOVIMIENTOS", "RECEPCION DE COMPRA", True, False, True, True, False},
+        {"GESTION", "MOVIMIENTOS", "RECEPCION DE COMPRA", True, True, True, True, False},
         {"GESTION", "MOVIMIENTOS", "RECIBOS X", True, True, True, True, True},
         {"GESTION", "MOVIMIENTOS", "REMITOS DE VENTA", True, True, True, True, True},
         {"GESTION", "MOVIMIENTOS", "TIQUES CONSUMIDOR FINAL", True, True, True, True, True},
