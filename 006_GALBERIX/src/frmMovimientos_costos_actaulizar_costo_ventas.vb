@@ -101,7 +101,7 @@ Public Class frmMovimientos_costos_actaulizar_costo_ventas
 
             dtRegistros.Clear()
             Dim SQL As String
-            SQL = SQL_VIEW() & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & WHERE_FACTURAS & " AND " & WHERE_ITEMS & " AND " & FILTRO_ERROR()
+            SQL = SQL_VIEW() & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND VENTAS_FACTURAS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND (VENTAS_FACTURAS.TIPO_COMPROBANTE <> 1001 OR " & IIf(PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND VENTAS_FACTURAS.HOJA = 1 AND " & WHERE_FACTURAS & " AND " & WHERE_ITEMS & " AND " & FILTRO_ERROR()
             Using DataAdapter As New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 DataAdapter.Fill(dtRegistros)
             End Using
@@ -181,6 +181,7 @@ Public Class frmMovimientos_costos_actaulizar_costo_ventas
     Private Sub BuscarElMesPasadoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuscarElMesPasadoToolStripMenuItem1.Click
 
         Dim SQL As String
+        WHERE_FACTURAS = "CAST(VENTAS_FACTURAS.FECHA AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month - 1, 1), "yyyyMMdd") & "' AND CAST(VENTAS_FACTURAS.FECHA AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, 0), "yyyyMMdd") & "'"
 
         dtRegistros.Rows.Clear()
         SQL = SQL_VIEW() & " WHERE VENTAS_FACTURAS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND (VENTAS_FACTURAS.TIPO_COMPROBANTE <> 1001 OR " & IIf(PUBLIC_FLAG_COMPROBANTES_1001, 1, 0).ToString & " = 1) AND CAST(VENTAS_FACTURAS.FECHA AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month - 1, 1), "yyyyMMdd") & "' AND CAST(VENTAS_FACTURAS.FECHA AS DATE) <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, 0), "yyyyMMdd") & "' AND VENTAS_FACTURAS.HOJA = 1 AND " & FILTRO_ERROR() & " ORDER BY VENTAS_FACTURAS.FECHA, VENTAS_FACTURAS.NUMERO1, VENTAS_FACTURAS.TIPO_COMPROBANTE, VENTAS_FACTURAS.NUMERO2"
@@ -234,8 +235,12 @@ Public Class frmMovimientos_costos_actaulizar_costo_ventas
             Dim NUMERO_LOCAL As Byte = fila.Cells(dgcNumero_local.Name).Value
             Dim REGISTRO As Integer = fila.Cells(dgcRegistro.Name).Value
             Dim RENGLON As Short = fila.Cells(dgcRenglon.Name).Value
-            Dim PRECIO_VENTA As Decimal = CType(fila.Cells("dgcPrecio_venta").Value, Decimal)
-            Dim PRECIO_COMPRA As Decimal = CType(fila.Cells("dgcPrecio_compra").Value, Decimal)
+            Dim PRECIO_VENTA As Decimal = If(IsDBNull(fila.Cells("dgcPrecio_venta").Value), 0D, CType(fila.Cells("dgcPrecio_venta").Value, Decimal))
+            Dim PRECIO_COMPRA As Decimal = If(IsDBNull(fila.Cells("dgcPrecio_compra").Value), 0D, CType(fila.Cells("dgcPrecio_compra").Value, Decimal))
+
+            dg.Rows(i).Cells("dgcError").Value = False
+            dg.Rows(i).DefaultCellStyle.BackColor = Color.Empty
+            dg.Rows(i).DefaultCellStyle.ForeColor = Color.Empty
 
             If PRECIO_COMPRA <> 0 Then 'Si o si tiene que ingresar un precio de costo o nunca va a actualizar el costo del item.
 
