@@ -143,6 +143,7 @@ Public Class frmMovimientos_costos_asientos
         End With
         Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
             Dim SQL As String = SQL_PIVOT() & " WHERE ASIENTOS_COSTOS_CONCEPTOS.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT _
+                & " AND ASIENTOS_COSTOS_CONCEPTOS.NUMERO_LOCAL = " & mDB.P_NUMERO_LOCAL _
                 & " AND ASIENTOS_COSTOS_CONCEPTOS.REGISTRO = " & REGISTRO
 
             Using da As New SqlDataAdapter(SQL, cn)
@@ -386,6 +387,10 @@ Public Class frmMovimientos_costos_asientos
                                                  Nothing)
                         Exit Sub
                     End If
+                Next
+                For Fila As Integer = 0 To dg.SelectedRows.Count - 1
+                    Dim NUMERO_LOCAL As Byte = dg.SelectedRows(Fila).Cells(Me.dgcNumero_local.Name).Value
+                    Dim REGISTRO As Integer = dg.SelectedRows(Fila).Cells(Me.dgcRegistro.Name).Value
                     Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
                         cn.Open()
                         Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
