@@ -408,15 +408,15 @@ Public Class frmMovimientos_ordenes_pago
 
     ''' <summary>
     ''' The dialog's SQL_WHERE is joined to the CUIT condition with AND, and the binding source's
-    ''' sort decides the row order. The rows are cleared before the dialog opens, so cancelling
-    ''' leaves the grid empty while SQL still holds the previous filter.
+    ''' sort decides the row order. The rows are cleared only when a search runs, so cancelling
+    ''' leaves the list, its total and SQL as they were.
     ''' </summary>
     Private Sub EstablecerFiltroToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles BuscarParametrizadoToolStripMenuItem.Click
         txtBuscar.Text = ""
-        dtREGISTROS.Rows.Clear()
         With frmBuscar_orden_pago
             .ShowDialog()
             If Not .cancelado Then
+                dtREGISTROS.Rows.Clear()
                 Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
                     SQL = oORDENES_PAGO.SQL & " WHERE ORDENES_PAGO.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & .SQL_WHERE

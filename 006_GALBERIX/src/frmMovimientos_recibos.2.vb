@@ -206,6 +206,11 @@ Partial Public Class frmMovimientos_recibos
             .Dispose()
         End With
 
+        If Rpt IsNot Nothing Then
+            Rpt.Close()
+            Rpt.Dispose()
+        End If
+
     End Sub
 
     Private Sub FiltroHoyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltroHoyToolStripMenuItem.Click
@@ -332,11 +337,11 @@ Partial Public Class frmMovimientos_recibos
     Private Sub EstablecerFiltroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuscarParametrizadoToolStripMenuItem.Click
         ' carga de grilla
         txtBuscar.Text = ""
-        dtREGISTROS.Rows.Clear()
 
         With frmBuscar_reciboX1
             .ShowDialog()
             If Not .cancelado Then
+                dtREGISTROS.Rows.Clear()
                 Using CN As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
 
                     CN.Open()
