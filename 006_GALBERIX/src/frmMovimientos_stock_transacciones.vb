@@ -7,7 +7,7 @@ Public Class frmMovimientos_stock_transacciones
     Dim dtRegistros As New DataTable
     Dim bsRegistros As New BindingSource
     Public NOMBRE_MENU As String = "MOVIMIENTOS"
-    Public NOMBRE_MODULO As String = "ASIENTOS DE TESORERIA"
+    Public NOMBRE_MODULO As String = "ASIENTOS DE STOCK"
     Private NOMBRE_VISTA As String = "Movimientos_stock_transacciones"
 
     Public Sub New()
@@ -192,12 +192,12 @@ Public Class frmMovimientos_stock_transacciones
 
     Private Sub EstablecerFiltroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuscarParametrizadoToolStripMenuItem.Click
 
-        dtRegistros.Rows.Clear()
-
         With frmBuscar_transacciones_stock
             .ShowDialog()
 
             If Not .cancelado Then
+                dtRegistros.Rows.Clear()
+
                 Using Conexion As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     Conexion.Open()
 

@@ -117,7 +117,7 @@ Public Class oSEGURIDAD_MODULOS
         {"GESTION", "LISTADOS", "RESUMEN DE DEUDA DE CLIENTES", True, False, False, False, True},
         {"GESTION", "LISTADOS", "RESUMEN DE DEUDA DE CUADRILLERO", True, False, False, False, False},
         {"GESTION", "LISTADOS", "RESUMEN DE DEUDA DE PROVEEDORES", True, False, False, False, True},
-        {"GESTION", "MOVIMIENTOS", "ASIENTOS DE STOCK", True, False, False, True, False},
+        {"GESTION", "MOVIMIENTOS", "ASIENTOS DE STOCK", True, True, True, True, False},
         {"GESTION", "MOVIMIENTOS", "ASIENTOS DE TESORERIA", True, True, True, True, False},
         {"GESTION", "MOVIMIENTOS", "CIERRE DE CAJA (ADMINISTRADORES)", True, True, False, True, True},
         {"GESTION", "MOVIMIENTOS", "CIERRE DE CAJA (CAJEROS)", True, True, False, False, True},
