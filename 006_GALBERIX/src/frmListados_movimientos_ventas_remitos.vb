@@ -367,6 +367,8 @@ Public Class frmListados_movimientos_ventas_remitos
             frmReportesViewer.Text = Me.Text
             frmReportesViewer.ShowDialog()
             frmReportesViewer.Dispose()
+            cmRpt.Close()
+            cmRpt.Dispose()
 
         Catch ex As Exception
 
@@ -434,6 +436,8 @@ Public Class frmListados_movimientos_ventas_remitos
             frmReportesViewer.Text = Me.Text
             frmReportesViewer.ShowDialog()
             frmReportesViewer.Dispose()
+            cmRpt.Close()
+            cmRpt.Dispose()
 
         Catch ex As Exception
 
@@ -552,6 +556,7 @@ Public Class frmListados_movimientos_ventas_remitos
             Dim ExcelHoja As Excel.Worksheet
 
             ExcelLibro = ExcelApp.Workbooks.Add
+            Try
             ExcelApp.DisplayAlerts = False
 
             Dim i As Integer
@@ -686,10 +691,13 @@ Public Class frmListados_movimientos_ventas_remitos
 
             End Try
 
+            Finally
+            Cursor = Cursors.Default
             ExcelLibro.Close()
             ExcelApp.Quit()
 
             ExcelApp = Nothing
+            End Try
 
             If prosiga Then Process.Start(Archivo)
 
@@ -722,6 +730,7 @@ Public Class frmListados_movimientos_ventas_remitos
             Dim ExcelHoja As Excel.Worksheet
 
             ExcelLibro = ExcelApp.Workbooks.Add
+            Try
             ExcelApp.DisplayAlerts = False
 
             ExcelHoja = ExcelLibro.Sheets(1)
@@ -836,10 +845,13 @@ Public Class frmListados_movimientos_ventas_remitos
 
             End Try
 
+            Finally
+            Cursor = Cursors.Default
             ExcelLibro.Close()
             ExcelApp.Quit()
 
             ExcelApp = Nothing
+            End Try
 
             If prosiga Then Process.Start(Archivo)
 
