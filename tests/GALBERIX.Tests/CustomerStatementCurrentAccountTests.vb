@@ -45,4 +45,76 @@ Public Class CustomerStatementCurrentAccountTests
         Xunit.Assert.Empty(cajero.Mensajes)
     End Sub
 
+    <Xunit.Fact>
+    Public Sub Remitos_sin_facturar_con_una_fecha_invalida_avisa_en_lugar_de_caer()
+        Fenix_Datos_GT.mDB.P_NUMERO_LOCAL = 1
+        PointOfSaleTests.Estacion("GTRSF", cajero)
+        cajero.Mensajes.Clear()
+        Using frm As New GALBERIX.frmListados_movimientos_ventas_remitos_sin_facturar()
+            frm.Show()
+            Dim li = frm.lvClientes.Items.Add("")
+            li.SubItems.Add("42")
+            li.SubItems.Add("CLIENTE 42")
+            li.Checked = True
+            ' Typed into the box, which keeps the focus: the toolbar button takes none, so no LostFocus runs.
+            frm.txtFecha_desde.Text = "31/02/2026"
+            frm.ImpresoraToolStripButton.PerformClick()
+            frm.PantallaToolStripButton.PerformClick()
+        End Using
+        ' One warning each (Mono's message box shows its button and caption to the test, not its text).
+        Xunit.Assert.Equal({"OKATENCION", "OKATENCION"}, cajero.Mensajes.ToArray())
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub El_menu_muestra_el_libro_de_IVA_segun_la_condicion_de_la_empresa()
+        Fenix_Datos_GT.mDB.P_NUMERO_LOCAL = 1
+        PointOfSaleTests.Estacion("GTMNU", cajero)
+        Using menu As New GALBERIX.frmMenu()
+            menu.Show()
+            Xunit.Assert.False(menu.ListadosVentasLibroVentasMonotributistasToolStripMenuItem.Available)
+            Xunit.Assert.True(menu.ListadosComprasLibroIVAToolStripMenuItem1.Available)
+            menu.Close()
+        End Using
+        PointOfSaleTests.Ejecutar("UPDATE TABLA_CUITS SET CONDICION_IVA = 6 WHERE REGISTRO = @R")
+        Using menu As New GALBERIX.frmMenu()
+            menu.Show()
+            Xunit.Assert.True(menu.ListadosVentasLibroVentasMonotributistasToolStripMenuItem.Available)
+            Xunit.Assert.False(menu.ListadosComprasLibroIVAToolStripMenuItem1.Available)
+            Xunit.Assert.False(menu.ListadosMovimientosIVAF2002ToolStripMenuItem.Available)
+            menu.Close()
+        End Using
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub Remitos_por_item_sin_agrupar_en_Excel_titula_las_columnas_del_detalle()
+        Fenix_Datos_GT.mDB.P_NUMERO_LOCAL = 1
+        PointOfSaleTests.Estacion("GTRPI", cajero)
+        cajero.Mensajes.Clear()
+        PointOfSaleTests.Ejecutar("INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, TIPO_DESTINATARIO, ANULADO) VALUES (@R, 1, 1, '20260305', 'R', 3, 5, 42, 1, 0)",
+                                  "INSERT INTO VENTAS_REMITOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CANTIDAD, CANTIDAD_FACTURADO, CANTIDAD_RECHAZADO) VALUES (@R, 1, 1, 1, 'GAS', 'GASEOSA', 'UN', 2, 0, 0)")
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "remitos-item-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+        Using frm As New GALBERIX.frmListados_movimientos_ventas_remitos_por_item()
+            frm.Show()
+            frm.txtFecha_desde.Text = "01/03/2026"
+            frm.txtFecha_hasta.Text = "31/03/2026"
+            Try
+                frm.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+        End Using
+        Xunit.Assert.Empty(cajero.Mensajes)
+        Using libro As New ClosedXML.Excel.XLWorkbook(archivo)
+            Dim hoja = libro.Worksheet(1)
+            Dim titulos = hoja.Row(9).CellsUsed().Select(Function(c) c.GetString()).ToList()
+            ' The detail row (SELECT * of the listing's query) under its own column names, not the per-item summary's.
+            Dim columna = Function(nombre As String) titulos.IndexOf(nombre) + 1
+            Xunit.Assert.Contains("FECHA", titulos)
+            Xunit.Assert.Equal(2.0, hoja.Cell(10, columna("CANTIDAD")).GetDouble())
+            Xunit.Assert.Equal("GASEOSA", hoja.Cell(10, columna("DESCRIPCION")).GetString())
+        End Using
+        IO.File.Delete(archivo)
+    End Sub
+
 End Class
