@@ -1,6 +1,7 @@
 ' Tests of the jobs that came in with the Z-closing control report, the purchase invoice's second purchase-order
-' dialog and the delivery note's route sheet, on the SQL Server stand-in (127.0.0.1:1433) and the Crystal Reports
-' stand-in; screens are shown under Xvfb and the report viewer is read as the user sees it.
+' dialog and the delivery note's route sheet, and of the hand-typed Z closing and the automatic stock adjustment, on
+' the SQL Server stand-in (127.0.0.1:1433) and the Crystal Reports stand-in; screens are shown under Xvfb and the
+' report viewer is read as the user sees it.
 Imports System.Data.SqlClient
 Imports System.IO
 Imports Fenix_Datos_GT
@@ -112,6 +113,103 @@ Public Class ZClosingAndPurchaseOrdersTests
                     Assert.Equal(-121D, CDec(dr(2)))
                 End Using
             End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Z closing 3-27 of local 1 typed in by hand from the Z closings screen (Nuevo, Grabar, the activity
+    ''' confirmed): it is stored under local 1 and the list shows it with its billed total.
+    ''' </summary>
+    <Fact>
+    Public Sub CierreZManual_DesdeSuPantalla_QuedaGrabadoYSeMuestraEnLaLista()
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim trs As SqlTransaction = cn.BeginTransaction()
+            oPUNTOS_VENTAS_CIERRES_Z.CREATE(trs)
+            oTIPOS_ACTIVIDAD.CREATE(trs)
+            trs.Commit()
+        End Using
+        ZenlaNix.oConfiguracionLocalEmpresa.Init(mDB.REGISTRO_CUIT)
+        ZenlaNix.oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD = mTiposGeneral.TiposActividadENUM.BLANCOS
+        GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+
+        Using cajero As New PointOfSaleTests.Cajero(), pantalla As New GALBERIX.frmMovimientos_pv_cierre_z()
+            cajero.Acciones("frmBuscar_tipo_actividad") = Sub(f) PointOfSaleTests.Tecla(f, Keys.F12)
+            cajero.Acciones("frmMovimientos_cierre_z_nuevo") =
+                Sub(f)
+                    Dim z = CType(f, GALBERIX.frmMovimientos_cierre_z_nuevo)
+                    z.txtNumero_local.Text = "001"
+                    z.txtFecha.Text = "05/05/2026"
+                    z.txtNumero1.Text = "3"
+                    z.txtNumero2.Text = "27"
+                    For Each caja In {z.txtNumero_ultimo_df_bc, z.txtNumero_ultimo_df_a, z.txtNumero_ultimo_nc_bc, z.txtNumero_ultimo_nc_a, z.txtCantidad_df_bc, z.txtCantidad_df_a, z.txtCantidad_nc_bc, z.txtCantidad_nc_a,
+                                      z.txtImporte_total_impuestos_internos_df, z.txtImporte_total_percepciones_df, z.txtImporte_total_nc, z.txtImporte_total_iva_nc, z.txtImporte_total_impuestos_internos_nc, z.txtImporte_total_percepciones_nc}
+                        caja.Text = "0"
+                    Next
+                    z.txtImporte_total_df.Text = "1815"
+                    z.txtImporte_total_iva_df.Text = "315"
+                    z.cmdGrabar.PerformClick()
+                End Sub
+            pantalla.Show()
+            Application.DoEvents()
+            pantalla.NuevoToolStripButton1.PerformClick()
+
+            Assert.Empty(cajero.Mensajes)
+            Assert.Equal(1, pantalla.dg.Rows.Count)
+            Assert.Equal(1815D, CDec(pantalla.dg.Rows(0).Cells(pantalla.dgcImporte_total_facturado_df.Index).Value))
+        End Using
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cmd As New SqlCommand("SELECT NUMERO_LOCAL, NUMERO2, IMPORTE_TOTAL_IVA_DF FROM PUNTOS_VENTAS_CIERRES_Z WHERE REGISTRO_CUIT = 1", cn)
+                Using dr As SqlDataReader = cmd.ExecuteReader()
+                    Assert.True(dr.Read())
+                    Assert.Equal(1, CInt(dr(0)))
+                    Assert.Equal(27, CInt(dr(1)))
+                    Assert.Equal(315D, CDec(dr(2)))
+                    Assert.False(dr.Read())
+                End Using
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Yerba YER counted on 1 January in warehouse 5; since then an invoice and a reception brought 4 and 3
+    ''' into warehouse 5, and another invoice and reception 10 and 20 into warehouse 6. The automatic stock
+    ''' adjustment of warehouse 5 adds only the 4 and the 3 of its own purchases.
+    ''' </summary>
+    <Fact>
+    Public Sub AjusteAutomaticoDeStock_SumaSoloLasComprasDeSuAlmacen()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTAJ", cajero)
+            cajero.Mensajes.Clear()
+            PointOfSaleTests.Ejecutar(
+                "INSERT INTO TABLA_ALMACENES (REGISTRO_CUIT, NUMERO, DESCRIPCION) VALUES (@R, 5, 'DEPOSITO'), (@R, 6, 'SECADERO')",
+                "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_DEPARTAMENTO) VALUES (@R, 'YER', 'YERBA', 'KG', 2, 0, 0, 0, 0, 0)",
+                "INSERT INTO TABLA_ITEMS_VENTA_ALMACENES (REGISTRO_CUIT, CODIGO, NUMERO_ALMACEN) VALUES (@R, 'YER', 5)",
+                "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, NUMERO_ALMACEN, ANULADO, BORRADO, F_ALTA) VALUES (@R, 1, 5, 0, 0, GETDATE()), (@R, 2, 6, 0, 0, GETDATE())",
+                "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, CODIGO, CANTIDAD, COEFICIENTE_UNIDAD_MEDIDA, TIPO_ITEM_STOCK) VALUES (@R, 1, 1, 'YER', 4, 1, ''), (@R, 2, 1, 'YER', 10, 1, '')",
+                "INSERT INTO COMPRAS_RECEPCION (REGISTRO_CUIT, REGISTRO, NUMERO_ALMACEN, ANULADO, F_ALTA) VALUES (@R, 1, 5, 0, GETDATE()), (@R, 2, 6, 0, GETDATE())",
+                "INSERT INTO COMPRAS_RECEPCION_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, CODIGO, CANTIDAD_ACEPTADO, COEFICIENTE_UNIDAD_MEDIDA, TIPO_ITEM_STOCK) VALUES (@R, 1, 1, 'YER', 3, 1, ''), (@R, 2, 1, 'YER', 20, 1, '')")
+            Dim facturas As String = Nothing, recepciones As String = Nothing
+            cajero.Acciones("frmMovimientos_stock_transacciones_ajuste_automatico_grabar") =
+                Sub(f)
+                    Dim confirmar = CType(f, GALBERIX.frmMovimientos_stock_transacciones_ajuste_automatico_grabar)
+                    facturas = confirmar.txtAltas_compras_facturas.Text
+                    recepciones = confirmar.txtAltas_compras_recepcion.Text
+                    confirmar.Close()
+                End Sub
+            Using ajuste As New GALBERIX.frmMovimientos_stock_transacciones_ajuste_automatico()
+                ajuste.Show()
+                ajuste.txtCodigo.Text = "YER"
+                ajuste.txtStock_fisico.Text = "0"
+                ajuste.txtFecha_recuento.Text = "01/01/2026 00:00"
+                ajuste.txtNumero_almacen.Text = "5"
+                ajuste.cmdAceptar.PerformClick()
+            End Using
+
+            Assert.Empty(cajero.Mensajes)
+            Assert.Equal(4D, Decimal.Parse(facturas))
+            Assert.Equal(3D, Decimal.Parse(recepciones))
         End Using
     End Sub
 
