@@ -375,6 +375,43 @@ Public Class PurchasesAndExtrasTests
     End Sub
 
     ''' <summary>
+    ''' Movimientos > Compras > Comprobantes, a sale item on an A and on a B/C invoice: item Y01 (21 %, 12 units a
+    ''' box) is loaded and 3 boxes at 100 are typed, the quantity last. The A line is accepted with the quantity's
+    ''' box still in hand and comes out at 300 with 63 of VAT; the B/C line brings 36 units into stock, not 12.
+    ''' </summary>
+    <Fact>
+    Public Sub ItemDeVentaDeFacturaDeCompra_ConLaCantidadCambiada_SeTotalizaYEntraAlStock()
+        Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, UNIDAD_MEDIDA_COMPRA, COEFICIENTE_UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, BULTO) VALUES (1, 'Y01', 'YERBA X 1 KG', 'UN', 'CAJA', 12, " & CInt(mTiposGeneral.TiposPorcentajeIvaENUM.IVA_21) & ", 0)")
+        Using respondedor As New Respondedor(), item As New GALBERIX.frmMovimientos_compras_facturas_A_item_venta()
+            item.PARAMETRO_NUMERO_PROVEEDOR = 40
+            item.txtCodigo.Text = "Y01"
+            item.Show()
+            item.txtPrecio.Focus()
+            item.txtPrecio.Text = "100"
+            item.txtCantidad.Focus()
+            item.txtCantidad.Text = "3"
+            item.cmdAceptar.PerformClick()
+            Assert.Empty(respondedor.Mensajes)
+            Assert.False(item.cancelado)
+            Assert.Equal(300D, item.IMPORTE_SUBTOTAL)
+            Assert.Equal(63D, item.IMPORTE_IVA)
+        End Using
+        Using respondedor As New Respondedor(), item As New GALBERIX.frmMovimientos_compras_facturas_CB_item_venta()
+            item.PARAMETRO_NUMERO_PROVEEDOR = 40
+            item.txtCodigo.Text = "Y01"
+            item.Show()
+            item.txtCantidad.Focus()
+            item.txtCantidad.Text = "3"
+            item.txtPrecio.Focus()
+            item.txtPrecio.Text = "100"
+            item.cmdAceptar.PerformClick()
+            Assert.Empty(respondedor.Mensajes)
+            Assert.False(item.CANCELADO)
+            Assert.Equal(36D, Decimal.Parse(item.txtCantidad_ingresada_stock.Text))
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Movimientos > Producción > Órdenes de producción: two orders for 5 of PAQ1 with no plant number, finishing
     ''' this week; a sales order wants 25 next week. Listados > Producción > PRM, by weeks: next week 10 come from
     ''' the orders and 15 are missing, planned as 20 (lots of 10) to be ordered 2 days before.
