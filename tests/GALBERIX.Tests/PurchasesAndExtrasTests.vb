@@ -412,6 +412,43 @@ Public Class PurchasesAndExtrasTests
     End Sub
 
     ''' <summary>
+    ''' Movimientos > Compras > Comprobantes B/C: item Y01 taken free (price 0) on supplier 40's invoice opens again on
+    ''' Modificar, with a 0,00 % discount.
+    ''' </summary>
+    <Fact>
+    Public Sub FacturaBC_ItemSinCargo_SeAbreParaModificar()
+        Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, UNIDAD_MEDIDA_COMPRA, COEFICIENTE_UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, BULTO) VALUES (1, 'Y01', 'YERBA X 1 KG', 'UN', 'CAJA', 12, " & CInt(mTiposGeneral.TiposPorcentajeIvaENUM.IVA_21) & ", 0)")
+        Dim porcentajes As New List(Of String)
+        Using respondedor As New Respondedor(), factura As New GALBERIX.frmMovimientos_compras_facturas_CB()
+            respondedor.Respuestas(GetType(GALBERIX.frmMovimientos_compras_facturas_CB_item_venta)) =
+                Sub(f)
+                    Dim item = CType(f, GALBERIX.frmMovimientos_compras_facturas_CB_item_venta)
+                    If item.txtCodigo.Text = "" Then
+                        item.txtCodigo.Focus()
+                        item.txtCodigo.Text = "Y01"
+                        item.txtCantidad.Focus()
+                        item.cmdAceptar.PerformClick()
+                    Else
+                        porcentajes.Add(item.txtPorcentaje_bonificacion.Text)
+                        item.cmdCancelar.PerformClick()
+                    End If
+                End Sub
+            factura.PARAMETRO_REGISTRO = 0
+            factura.PARAMETRO_TIPO_CONTROL_ENTREGA = mTiposGeneral.TiposControlEntregaFacturaCompraENUM.FACTURA
+            factura.Show()
+            factura.opProveedor_registrado.Checked = True
+            factura.txtNumero_proveedor.Text = "40"
+            factura.AgregarItemVentaToolStripButton.PerformClick()
+            factura.Enabled = True
+            Assert.Equal(1, factura.dg.Rows.Count)
+            factura.dg.CurrentCell = factura.dg.Rows(0).Cells(factura.dgcCodigo.Index)
+            factura.ModificarToolStripButton.PerformClick()
+            Assert.Empty(respondedor.Mensajes)
+        End Using
+        Assert.Equal({"0,00"}, porcentajes)
+    End Sub
+
+    ''' <summary>
     ''' Movimientos > Producción > Órdenes de producción: two orders for 5 of PAQ1 with no plant number, finishing
     ''' this week; a sales order wants 25 next week. Listados > Producción > PRM, by weeks: next week 10 come from
     ''' the orders and 15 are missing, planned as 20 (lots of 10) to be ordered 2 days before.
