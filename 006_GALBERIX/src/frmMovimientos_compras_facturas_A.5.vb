@@ -255,7 +255,7 @@ Partial Public Class frmMovimientos_compras_facturas_A
                 oFormItemsVenta.txtImporte_bonificacion.Text = Format(oItemRow.IMPORTE_BONIFICACION, "###,###,##0.00")
                 ' The percentage is not stored. It is derived from the stored discount amount and
                 ' the price, so a discount of 5 on a price of 50 shows 10.00.
-                oFormItemsVenta.txtPorcentaje_bonificacion.Text = Format((oItemRow.IMPORTE_BONIFICACION / oItemRow.PRECIO) * 100, "###,###,##0.00")
+                oFormItemsVenta.txtPorcentaje_bonificacion.Text = Format(If(oItemRow.PRECIO = 0D, 0D, (oItemRow.IMPORTE_BONIFICACION / oItemRow.PRECIO) * 100), "###,###,##0.00")
                 oFormItemsVenta.txtTipo_porcentaje_iva.SelectedValue = oItemRow.TIPO_PORCENTAJE_IVA
                 oFormItemsVenta.txtImporte_iva.Text = Format(oItemRow.IMPORTE_IVA, "###,###,##0.00")
                 oFormItemsVenta.txtImporte_iva_computable.Text = Format(oItemRow.IMPORTE_IVA_COMPUTABLE, "###,###,##0.00")
