@@ -42,6 +42,7 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             '#####################################################################################
             Clase = Runtime.InteropServices.Marshal.GetTypeFromCLSID(New Guid("00024500-0000-0000-C000-000000000046"))
             objetoEx = Activator.CreateInstance(Clase)
+            Try
             Libro = objetoEx.Workbooks.Add 'agregamos nuevo libro de trabajo
             ' With alerts off, Excel does not prompt during SaveAs or Close, so SaveAs overwrites
             ' an existing file and Close discards without asking.
@@ -211,11 +212,14 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 Resultado = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+            Finally
             ' Close and Quit run whether or not the save worked, so Excel is not left open after a
-            ' failed save.
-            Libro.Close()
+            ' failed save or an error while the sheets are built.
+            Me.Cursor = Cursors.Default
+            If Libro IsNot Nothing Then Libro.Close()
             objetoEx.Quit()
             objetoEx = Nothing
+            End Try
             If Resultado = True Then
                 ' The file is opened with its associated program only after a successful save.
                 Process.Start(NombreArchivo)
