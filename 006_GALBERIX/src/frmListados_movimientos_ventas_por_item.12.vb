@@ -34,12 +34,13 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             Me.Cursor = Cursors.WaitCursor
 
             Dim xlsApp As New Microsoft.Office.Interop.Excel.Application
-            Dim wbk As Microsoft.Office.Interop.Excel.Workbook
+            Dim wbk As Microsoft.Office.Interop.Excel.Workbook = Nothing
             Dim wks As Microsoft.Office.Interop.Excel.Worksheet
 
             Dim x As Integer
             Dim y As Integer
 
+            Try
             wbk = xlsApp.Workbooks.Add
 
             ' This stops Excel from showing its own prompts, such as the overwrite confirmation on
@@ -193,11 +194,14 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 blnExport = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
-            ' Excel is closed and quit whether or not the save succeeded. The file is opened only
-            ' after a successful save.
-            wbk.Close()
+            Finally
+            ' Excel is closed and quit whether or not the save succeeded, or when building the
+            ' sheets fails. The file is opened only after a successful save.
+            Me.Cursor = Cursors.Default
+            If wbk IsNot Nothing Then wbk.Close()
             xlsApp.Quit()
             xlsApp = Nothing
+            End Try
             If blnExport Then
                 System.Diagnostics.Process.Start(nameFile)
             End If
