@@ -44,7 +44,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_cliente
               & "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " _
               & "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " _
               & "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " _
-              & "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " _
+              & "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " _
               & "FROM (" & PARAMETRO_CONSULTA_SQL & ") AS SQL " _
               & "WHERE NUMERO_CLIENTE = @NUMERO_CLIENTE " _
               & "GROUP BY NUMERO_CLIENTE, NOMBRE"
@@ -116,7 +116,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_cliente
                       & "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " _
                       & "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " _
                       & "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " _
-                      & "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " _
+                      & "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " _
                       & "FROM (" & PARAMETRO_CONSULTA_SQL & ") AS SQL " _
                       & "WHERE NUMERO_CLIENTE = @NUMERO_CLIENTE " _
                       & "GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEMS ORDER BY DESCRIPCION_ITEM_VENTA"
