@@ -42,13 +42,13 @@ Public Class frmListados_movimientos_ventas_por_item_por_establecimiento
             ' PARAMETRO_SQL_SUBCONSULTA is inserted as a derived table. It must expose
             ' NUMERO_ESTABLECIMIENTO, DESCRIPCION_ESTABLECIMIENTO and the three IMPORTE columns,
             ' and the detail queries also need CODIGO, CANTIDAD and the ORDER BY columns. A line
-            ' whose neto, IVA or impuestos is NULL makes its sum NULL, so it adds nothing to
-            ' SUM_IMPORTE_TOTAL. For example, 100 + 21 + 5 gives 126, while 100 + 21 + NULL gives
-            ' nothing.
+            ' whose neto, IVA or impuestos is NULL still adds its other amounts to
+            ' SUM_IMPORTE_TOTAL. For example, 100 + 21 + 5 gives 126, and 100 + 21 + NULL gives
+            ' 121.
             Dim Select_SQL As String = "SELECT " &
                                        "NUMERO_ESTABLECIMIENTO" &
                                        " AS NUMERO, DESCRIPCION_ESTABLECIMIENTO" &
-                                       " AS DESCRIPCION, ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL" &
+                                       " AS DESCRIPCION, ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL" &
                                        " FROM" &
                                        " (" & PARAMETRO_SQL_SUBCONSULTA & ")" &
                                        " AS SQL" &
@@ -125,7 +125,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_establecimiento
             ' than by its NUMERO of 0. Entering it clears both detail grids instead of querying
             ' establishment 0.
             If e.RowIndex < dg1.Rows.Count - 1 Then
-                Dim Select_SQL As String = "SELECT CODIGO, DESCRIPCION_ITEM_VENTA AS DESCRIPCION, UNIDAD_MEDIDA_ITEMS AS UNIDAD_MEDIDA, ISNULL(SUM(CANTIDAD), 0) AS SUM_CANTIDAD, ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL" &
+                Dim Select_SQL As String = "SELECT CODIGO, DESCRIPCION_ITEM_VENTA AS DESCRIPCION, UNIDAD_MEDIDA_ITEMS AS UNIDAD_MEDIDA, ISNULL(SUM(CANTIDAD), 0) AS SUM_CANTIDAD, ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL" &
                                            " FROM" &
                                            " (" & PARAMETRO_SQL_SUBCONSULTA & ")" &
                                            " AS SQL" &
