@@ -46,7 +46,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_mes
                                 "           ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " + vbNewLine + _
                                 "           ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " + vbNewLine + _
                                 "           ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " + vbNewLine + _
-                                "           ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " + vbNewLine + _
+                                "           ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " + vbNewLine + _
                                 "           FROM (" + Me.PARAMETRO_SQL_SUBCONSULTA + ") AS SQL " + vbNewLine + _
                                 "           WHERE " + vbNewLine + _
                                 "           LTRIM(STR(YEAR(FECHA))) + '/' + RIGHT('00' + LTRIM(STR(MONTH(FECHA))), 2) = @MES " + vbNewLine + _
@@ -131,7 +131,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_mes
                                     "               ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " + vbNewLine + _
                                     "               ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " + vbNewLine + _
                                     "               ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " + vbNewLine + _
-                                    "               ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " + vbNewLine + _
+                                    "               ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " + vbNewLine + _
                                     "               FROM (" + Me.PARAMETRO_SQL_SUBCONSULTA + ") AS SQL " + vbNewLine + _
                                     "               WHERE " + vbNewLine + _
                                     "               LTRIM(STR(YEAR(FECHA))) + '/' + RIGHT('00' + LTRIM(STR(MONTH(FECHA))), 2) = @MES " + vbNewLine + _
