@@ -48,7 +48,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_numero_almacen
             ' the amount columns and the item and document columns used here and below.
             Dim CONSULTA_SQL As String = "SELECT NUMERO_ALMACEN AS NUMERO, DESCRIPCION_ALMACEN AS DESCRIPCION, ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " + _
                                          "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " + _
-                                         "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " + _
+                                         "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " + _
                                          "FROM (" + PARAMETRO_SQL_SUBCONSULTA + ") AS SQL " + _
                                          "WHERE NUMERO_ALMACEN = @NUMERO_ALMACEN " + _
                                          "GROUP BY NUMERO_ALMACEN, DESCRIPCION_ALMACEN"
@@ -129,7 +129,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_numero_almacen
 
                 Dim CONSULTA_SQL As String = "SELECT CODIGO, DESCRIPCION_ITEM_VENTA AS DESCRIPCION, UNIDAD_MEDIDA_ITEMS AS UNIDAD_MEDIDA, ISNULL(SUM(CANTIDAD), 0) AS SUM_CANTIDAD, " + _
                                              "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " + _
-                                             "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " + _
+                                             "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " + _
                                              "FROM (" + PARAMETRO_SQL_SUBCONSULTA + ") AS SQL " + _
                                              "WHERE NUMERO_ALMACEN = @NUMERO_ALMACEN " + _
                                              "GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEMS " + _
