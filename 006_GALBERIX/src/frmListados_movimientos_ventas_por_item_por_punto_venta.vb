@@ -45,7 +45,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_punto_venta
                     & "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " _
                     & "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " _
                     & "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " _
-                    & "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " _
+                    & "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " _
                 & "FROM " _
                     & "(" & Me.PARAMETRO_SQL_SUBCONSULTA & ") AS SQL " _
                 & "WHERE " _
@@ -114,7 +114,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_punto_venta
                         & "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " _
                         & "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " _
                         & "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " _
-                        & "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " _
+                        & "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " _
                     & "FROM " _
                         & "(" & Me.PARAMETRO_SQL_SUBCONSULTA & ") AS SQL " _
                     & "WHERE " _
