@@ -46,15 +46,15 @@ Public Class frmListados_movimientos_ventas_por_item_por_unidad_negocio
 
             ' The caller's query is wrapped as a derived table, so SQL Server will reject it if it
             ' has an ORDER BY without TOP. A unit with no matching rows returns no row here and is
-            ' left out of dg1. A row where net, VAT or taxes is NULL adds nothing to
-            ' SUM_IMPORTE_TOTAL, but still counts in the other sums.
+            ' left out of dg1. A row where net, VAT or taxes is NULL still adds its other amounts
+            ' to SUM_IMPORTE_TOTAL, as in the other sums.
             sSQL = "SELECT " & _
                     "NUMERO_UNIDAD_NEGOCIO AS NUMERO, " & _
                     "DESCRIPCION_UNIDAD_NEGOCIO AS DESCRIPCION, " & _
                     "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " & _
                     "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " & _
                     "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " & _
-                    "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " & _
+                    "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " & _
                     "FROM (" & PARAMETRO_SQL_SUBCONSULTA & ") AS SQL " & _
                     "WHERE NUMERO_UNIDAD_NEGOCIO = @NUMERO_UNIDAD_NEGOCIO " & _
                     "GROUP BY NUMERO_UNIDAD_NEGOCIO, DESCRIPCION_UNIDAD_NEGOCIO"
@@ -131,7 +131,7 @@ Public Class frmListados_movimientos_ventas_por_item_por_unidad_negocio
                         "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " & _
                         "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " & _
                         "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " & _
-                        "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " & _
+                        "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " & _
                         "FROM (" & PARAMETRO_SQL_SUBCONSULTA & ") AS SQL " & _
                         "WHERE NUMERO_UNIDAD_NEGOCIO = @NUMERO_UNIDAD_NEGOCIO " & _
                         "GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEMS " & _
