@@ -52,7 +52,7 @@ Public Class frmListados_movimientos_ventas_por_porcentaje_iva
                   "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " & _
                   "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " & _
                   "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " & _
-                  "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " & _
+                  "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " & _
                   "FROM (" & PARAMETRO_SQL_SUBCONSULTA & ") " & _
                   "AS SQL " & _
                   "WHERE TIPO_PORCENTAJE_IVA = @TIPO_PORCENTAJE_IVA " & _
@@ -98,7 +98,7 @@ Public Class frmListados_movimientos_ventas_por_porcentaje_iva
         Me.dg1.DataSource = BS_dg1
 
         'Impide el ordenamiento por columna
-        For Each column As DataGridViewColumn In Me.dg2.Columns
+        For Each column As DataGridViewColumn In Me.dg1.Columns
             column.SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
@@ -132,7 +132,7 @@ Public Class frmListados_movimientos_ventas_por_porcentaje_iva
                         "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " & _
                         "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " & _
                         "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " & _
-                        "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " & _
+                        "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " & _
                         "FROM (" & PARAMETRO_SQL_SUBCONSULTA & ") " & _
                         "AS SQL " & _
                         "WHERE TIPO_PORCENTAJE_IVA = @TIPO_PORCENTAJE_IVA " & _
