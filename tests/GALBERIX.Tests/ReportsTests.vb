@@ -1,8 +1,8 @@
 ' Test of a listing run from its screen over the Crystal Reports stand-in: the purchase vouchers listing of
 ' frmListados_movimientos_tesoreria_vales_compra, on data in the SQL Server stand-in (127.0.0.1:1433), shown in
 ' frmReportesViewer and exported from there to a PDF file whose text the test reads. Then the purchases-by-item
-' drill-down screens and the monthly statistics screens (order, business-unit filter, Excel export), on tables of
-' their own in the same database.
+' drill-down screens, the totals of the sales-by-item drill-down screens and the monthly statistics screens (order,
+' business-unit filter, Excel export), on tables of their own in the same database.
 Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.IO
@@ -166,6 +166,37 @@ Public Class ReportsTests
                 ' entering the second row shows that row's documents of its first item
                 dg1.CurrentCell = dg1.Rows(1).Cells(0)
                 Assert.Equal("21", Comprobantes(dg3))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Ventas_por_item_suman_en_el_total_la_venta_sin_impuestos()
+        ' one sale line of item A (net 100, VAT 21) whose taxes are NULL, in every group of the sales-by-item screens
+        PointOfSaleTests.Ejecutar("CREATE TABLE VENTAS_POR_ITEM (NUMERO_CLIENTE INT, NOMBRE NVARCHAR(50), CODIGO_FAMILIA INT, DESCRIPCION_FAMILIA NVARCHAR(50), NUMERO_ESTABLECIMIENTO INT, DESCRIPCION_ESTABLECIMIENTO NVARCHAR(50), " &
+                 "NUMERO_ALMACEN INT, DESCRIPCION_ALMACEN NVARCHAR(50), NUMERO_UNIDAD_NEGOCIO INT, DESCRIPCION_UNIDAD_NEGOCIO NVARCHAR(50), OBSERVACIONES_PUNTO_VENTA NVARCHAR(50), TIPO_COMPROBANTE SMALLINT, DESCRIPCION_CORTA_TIPO_COMPROBANTE NVARCHAR(10), " &
+                 "TIPO_PORCENTAJE_IVA INT, DESCRIPCION_TIPO_PORCENTAJE_IVA NVARCHAR(20), CODIGO NVARCHAR(20), DESCRIPCION_ITEM_VENTA NVARCHAR(50), UNIDAD_MEDIDA_ITEMS NVARCHAR(10), CANTIDAD DECIMAL(18,4), IMPORTE_NETO MONEY, IMPORTE_IVA MONEY, IMPORTE_IMPUESTOS MONEY, FECHA DATETIME, NUMERO1 INT, NUMERO2 INT)",
+                 "INSERT INTO VENTAS_POR_ITEM VALUES (1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 1, 'UNO', 'UNO', 1, 'UNO', 1, 'UNO', 'A', 'ITEM A', 'UN', 1, 100, 21, NULL, '20260305', 1, 11)")
+        Dim consulta As String = "SELECT * FROM VENTAS_POR_ITEM"
+        Dim totales = Function(dg As DataGridView) String.Join(";", Columna(dg, "SUM_IMPORTE_TOTAL").Split(";"c).Select(Function(v) CDec(v).ToString("0")))
+        Dim pantallas As Form() = {
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_familia With {.lv = Marcados("1"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_tipo_comprobante With {.lv = Marcados("1"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_cliente With {.lv = Marcados("1"), .PARAMETRO_CONSULTA_SQL = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_establecimiento With {.lv = Marcados("1"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_mes With {.lv = Marcados("2026/03"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_numero_almacen With {.lv = Marcados("1"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_punto_venta With {.lv = Marcados("1"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_item_por_unidad_negocio With {.lv = Marcados("1"), .PARAMETRO_SQL_SUBCONSULTA = consulta},
+            New GALBERIX.frmListados_movimientos_ventas_por_porcentaje_iva With {.lv = Marcados("1"), .PARAMETRO_SQL_SUBCONSULTA = consulta}}
+        For Each pantalla In pantallas
+            Using pantalla
+                pantalla.Show()
+                Dim dg1 = CType(pantalla.Controls.Find("dg1", True)(0), DataGridView)
+                Dim dg2 = CType(pantalla.Controls.Find("dg2", True)(0), DataGridView)
+                ' the group and the TOTAL row (dg1), and the item (dg2), each total net plus VAT: 121
+                Assert.True("121;121" = totales(dg1), pantalla.Name & ": " & totales(dg1))
+                Assert.True("121" = totales(dg2), pantalla.Name & ": " & totales(dg2))
             End Using
         Next
     End Sub
