@@ -267,6 +267,44 @@ Public Class WeighbridgeSettlementTests
     End Sub
 
     <Fact>
+    Public Sub Deleting_a_ticket_link_of_a_credit_note_frees_the_ticket_and_keeps_the_line_as_shown()
+        ' purchase credit note A (sign -1) whose line of 17500 kg settles tickets 1 and 2 (9500 + 8000 kg)
+        Dim ds As New DataSetCOMPRAS_FACTURAS
+        For Each t In {New Integer() {1, 9500}, New Integer() {2, 8000}}
+            Dim link = ds.COMPRAS_FACTURAS_TIQUES_BASCULA.NewCOMPRAS_FACTURAS_TIQUES_BASCULARow
+            link.RENGLON = 1 : link.REGISTRO_TIQUE_BASCULA = t(0) : link.IMPORTE = 0 : link.PESO = t(1)
+            ds.COMPRAS_FACTURAS_TIQUES_BASCULA.AddCOMPRAS_FACTURAS_TIQUES_BASCULARow(link)
+        Next
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            For Each orden In {"INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, NOMBRE) VALUES (7, 1, '20240310', '20240310', 10, 'A', 3, 1, 1, 10, 'ACOPIO SRL')",
+                             "INSERT INTO COMPRAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, TIPO_CONCEPTO, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CANTIDAD, PRECIO, IMPORTE_GRAVADO, IMPORTE_TOTAL) VALUES (7, 1, 1, 1, '0-100', 'HOJA VERDE', 'KG', -17500, 0.3, -5250, -5250)"}
+                Using cmd As New SqlCommand(orden, cn, trs)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            oCOMPRAS_FACTURAS_TIQUES_BASCULA.INSERT(trs, 1, ds)
+            trs.Commit()
+        End Using
+
+        Using respondedor As New Respondedor
+            Using f As New GALBERIX.frmMovimientos_compras_facturas_imputacion_tiques_bascula With {.PARAMETRO_REGISTRO = 1}
+                f.Show()
+                Application.DoEvents()
+                f.dgITEMS.CurrentCell = f.dgITEMS.Rows(0).Cells(f.dgcCodigo.Index)
+                Assert.Equal(17500D, CDec(f.dgITEMS.Rows(0).Cells(f.dgcCantidad.Index).Value))
+                f.dgTIQUES_BASCULA.CurrentCell = f.dgTIQUES_BASCULA.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(f.dgc2Registro.Index).Value) = 2).Cells(f.dgc2Registro.Index)
+                f.BorrarToolStripButton.PerformClick()
+                ' the line is read again as it was shown, and ticket 2 has its whole weight to invoice again
+                Assert.Equal(17500D, CDec(f.dgITEMS.Rows(f.dgITEMS.Rows.Count - 1).Cells(f.dgcCantidad.Index).Value))
+                Assert.Equal({"1 9500"}, Leer("SELECT REGISTRO_TIQUE_BASCULA, PESO FROM COMPRAS_FACTURAS_TIQUES_BASCULA WHERE REGISTRO = 1").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString & " " & CDec(r(1)).ToString("0.##", CultureInfo.InvariantCulture)).ToArray())
+                Assert.Equal(0D, CDec(Leer("SELECT PESO_FACTURADO FROM TIQUES_BASCULA WHERE REGISTRO = 2").Rows(0)(0)))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub A_type_A_settlement_is_refused_to_a_supplier_not_registered_for_VAT()
         Using respondedor As New Respondedor
             Dim f As New frmMovimientos_compras_liquidacionA_grabar
