@@ -88,6 +88,50 @@ Public Class TreasuryColumnsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Tesorería > Órdenes de pago > Agregar factura: an invoice already on the order
+    ''' shows its short type like the invoice still to add.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturas_de_la_orden_de_pago_muestran_el_tipo_corto_tambien_las_ya_imputadas()
+        PointOfSaleTests.Ejecutar("INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, FECHA, FECHA_CONTABLE, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_INTERNO, NUMERO_PROVEEDOR, IMPORTE_TOTAL, IMPORTE_PAGADO, IMPORTE_OTROS_CREDITOS, ANULADO) " &
+                 "VALUES (@R, 1, '20260320', '20260320', 1, 'A', 1, 2, 1, 5, 500, 0, 0, 0), (@R, 2, '20260310', '20260310', 1, 'A', 1, 1, 1, 5, 300, 300, 0, 0)",
+                 "INSERT INTO ORDENES_PAGO_FACTURAS (REGISTRO_CUIT, REGISTRO, REGISTRO_FACTURA, IMPORTE) VALUES (@R, 1, 2, 300)")
+        Dim corta = PointOfSaleTests.Leer("SELECT DESCRIPCION_CORTA FROM TIPOS_COMPROBANTE WHERE TIPO = 1").Rows(0)(0).ToString
+        Assert.NotEqual("", corta)
+        Using p As New GALBERIX.frmMovimientos_ordenes_pago_compras_facturas()
+            p.PARAMETRO_REGISTRO_ORDEN_PAGO = 1
+            p.PARAMETRO_NUMERO_PROVEEDOR = 5
+            p.PARAMETRO_DATATABLE_REMOVES = New DataTable()
+            p.Show()
+            p.ActualizarToolStripButton1.PerformClick()
+            Assert.Equal({corta, corta}, PointOfSaleTests.Celdas(p.dg, p.Column3))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Movimientos > Tesorería > Recibos > Anular: a receipt whose third-party cheque was passed on
+    ''' is not voided, whatever button closes the warning.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_recibo_con_cheques_de_terceros_usados_no_se_anula()
+        PointOfSaleTests.Ejecutar("INSERT INTO RECIBOS (REGISTRO_CUIT, REGISTRO, TIPO_FORMA_EMISION, FECHA, NUMERO1, NUMERO2, CODIGO_IMPUTACION, NUMERO_CLIENTE, NOMBRE, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CODIGO_PROVINCIA, DESCRIPCION, " &
+                 "IMPORTE_FACTURAS, IMPORTE_VALES_COMPRA, IMPORTE_OTROS, IMPORTE_PAGO_A_CUENTA, IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA, IMPORTE_TOTAL, IMPORTE_PAGO_A_CUENTA_IMPUTADO, IMPORTE_RETENCIONES, IMPORTE_ADELANTO_CTACTE, IMPORTE_ADELANTO_DIFERENCIA_CAMBIO, " &
+                 "TIPO_MONEDA, COTIZACION_MONEDA, NUMERO_CAJA, NUMERO_CIERRE_CAJA, NUMERO_UNIDAD_NEGOCIO, ANULADO, F_ALTA) " &
+                 "VALUES (@R, 1, 1, CAST(GETDATE() AS DATE), 9, 1, '1.1.01', 5, 'ALMACEN DON PEDRO', 4, '20111222', 14, '', 0, 0, 600, 0, 0, 600, 0, 0, 0, 0, 1, 1, 1, 1, 1, 0, GETDATE())",
+                 "INSERT INTO ASIENTOS_TESORERIA (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_MOVIMIENTO, NUMERO_LOCAL_MOVIMIENTO, REGISTRO_MOVIMIENTO, IMPORTE_TOTAL, ANULADO) VALUES (@R, 1, 1, GETDATE(), 2, 1, 1, 600, 0)",
+                 "INSERT INTO ASIENTOS_TESORERIA_CHEQUES_TERCEROS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, BANCO, NUMERO_CHEQUE, IMPORTE, REGISTRO_INTERNO) VALUES (@R, 1, 1, 'NACION', '12345678', 600, 1)",
+                 "INSERT INTO ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, NUMERO_LOCAL_CHEQUE, REGISTRO_INTERNO_CHEQUE, BANCO, NUMERO_CHEQUE, IMPORTE) VALUES (@R, 1, 2, 1, 1, 'NACION', '12345678', 600)")
+        Using lista As New GALBERIX.frmMovimientos_recibos()
+            lista.Show()
+            lista.dg.CurrentCell = lista.dg.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+            lista.AnularToolStripMenuItem.PerformClick()
+        End Using
+        ' One stop warning and nothing after it: no confirmation, no "voided" message.
+        Assert.Single(cajero.Mensajes)
+        Assert.False(oRECIBOS.SELECT_ANULADO(1))
+    End Sub
+
     ''' <summary>Movimientos > Tesorería > Cierre de caja: a closing of the box shows the box's description and when it was made.</summary>
     <Fact>
     Public Sub Cierre_de_caja_muestra_la_descripcion_de_la_caja_y_el_alta_del_cierre()
