@@ -132,6 +132,32 @@ Public Class TreasuryColumnsTests
         Assert.False(oRECIBOS.SELECT_ANULADO(1))
     End Sub
 
+    ''' <summary>
+    ''' Modificar on a payment order, a crew payment order or a production order that another user
+    ''' deleted meanwhile opens the screen instead of failing while it loads.
+    ''' </summary>
+    <Fact>
+    Public Sub Ordenes_borradas_entretanto_abren_su_pantalla_sin_fallar()
+        ' An error raised while a form loads reaches Application.ThreadException.
+        Dim fallos As New List(Of String)
+        Dim actual As String = ""
+        Dim anotar As Threading.ThreadExceptionEventHandler = Sub(s, e) fallos.Add(actual & ": " & e.Exception.Message)
+        AddHandler Application.ThreadException, anotar
+        Try
+            For Each pantalla As Form In {New GALBERIX.frmMovimientos_ordenes_pago_grabar() With {.PARAMETRO_REGISTRO = 99, .PARAMETRO_PUNTO_VENTA = 9, .PARAMETRO_NUMERO_CAJA = 1},
+                                          New GALBERIX.frmMovimientos_ordenes_pago_grabar_cuadrillero() With {.PARAMETRO_REGISTRO = 99, .PARAMETRO_PUNTO_VENTA = 9, .PARAMETRO_NUMERO_CAJA = 1},
+                                          New GALBERIX.frmMovimientos_ordenes_produccion_grabar() With {.PARAMETRO_REGISTRO = 99}}
+                Using pantalla
+                    actual = pantalla.GetType().Name
+                    pantalla.Show()
+                End Using
+            Next
+        Finally
+            RemoveHandler Application.ThreadException, anotar
+        End Try
+        Assert.Empty(fallos)
+    End Sub
+
     ''' <summary>Movimientos > Tesorería > Cierre de caja: a closing of the box shows the box's description and when it was made.</summary>
     <Fact>
     Public Sub Cierre_de_caja_muestra_la_descripcion_de_la_caja_y_el_alta_del_cierre()
