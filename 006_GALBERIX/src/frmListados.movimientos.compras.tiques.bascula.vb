@@ -153,12 +153,12 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                 ' The query must return a PESO_NETO2 column; otherwise Columns("PESO_NETO2") is
                 ' Nothing and .Ordinal throws. The relative range covers the n rows above. For
                 ' example, n = 5 gives R[-5]C:R[-1]C.
-                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C"
+                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C)"
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 ' The query must also return an IMPORTE_TOTAL column, which is summed the same way
                 ' as the net weight.
-                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C"
+                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C)"
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 ' This bottom border on the last data row separates the tickets from the totals
@@ -332,10 +332,10 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
 
                 ' The totals row is 10+n, summing the n rows above it. The query must return
                 ' PESO_NETO2 and IMPORTE_TOTAL.
-                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C"
+                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C)"
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
-                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C"
+                vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(dtTiques_basculas.Rows.Count, 1) & "]C:R[-1]C)"
                 vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count + 1, dtTiques_basculas.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 With vHojas_trabajos.Range(vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count, 1), vHojas_trabajos.Cells(iFila + dtTiques_basculas.Rows.Count, dtTiques_basculas.Columns.Count)).Borders(Excel.XlBordersIndex.xlEdgeBottom)

@@ -839,7 +839,7 @@ Public Class frmListados_movimien_tostesoreria_cheques_propios
     ' SELECT. The relative R1C1 range runs from Rows.Count rows up to one row up. With 25 rows and
     ' the total in row 35, R[-25]C:R[-1]C covers rows 10 to 34.
     oSheet.Range(oSheet.Cells(fila_inicio + dtReporte.Rows.Count + 1, dtReporte.Columns("IMPORTE").Ordinal + 1), _
-                    oSheet.Cells(fila_inicio + dtReporte.Rows.Count + 1, dtReporte.Columns("IMPORTE").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dtReporte.Rows.Count & "]C:R[-1]C"
+                    oSheet.Cells(fila_inicio + dtReporte.Rows.Count + 1, dtReporte.Columns("IMPORTE").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & dtReporte.Rows.Count & "]C:R[-1]C)"
     oSheet.Range(oSheet.Cells(fila_inicio + dtReporte.Rows.Count + 1, dtReporte.Columns("IMPORTE").Ordinal + 1), _
                     oSheet.Cells(fila_inicio + dtReporte.Rows.Count + 1, dtReporte.Columns("IMPORTE").Ordinal + 1)).NumberFormat = "###,###,##0.00"
     ' Bottom border under the last data row, fila_inicio + Rows.Count; with 25 rows that is row

@@ -139,7 +139,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                         ' 1. R1C1 offsets keep it relative. For example, with 5 rows the data sits
                         ' in rows 10 to 14, the total in row 15, and R[-5]C:R[-1]C covers rows 10
                         ' to 14.
-                        _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).FormulaR1C1 = If(dt.Rows.Count = 0, "=0", "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C")
+                        _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).FormulaR1C1 = If(dt.Rows.Count = 0, "=0", "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C)")
                         _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).NumberFormat = dtEncabezadoXLSX.Rows(_campo).Item("formato").ToString
                     End If
                 Next
@@ -323,7 +323,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                     If CBool(dtEncabezadoXLSX.Rows(_campo).Item("totaliza")) Then
                         ' Same totals layout as the VAT condition export: the sum row sits
                         ' directly under the data, with offsets counted back from it.
-                        _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).FormulaR1C1 = If(dt.Rows.Count = 0, "=0", "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C")
+                        _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).FormulaR1C1 = If(dt.Rows.Count = 0, "=0", "=SUM(R[-" & dt.Rows.Count & "]C:R[-1]C)")
                         _XLWkSht.Range(_XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1), _XLWkSht.Cells(fila + dt.Rows.Count + 1, _campo + 1)).NumberFormat = dtEncabezadoXLSX.Rows(_campo).Item("formato").ToString
                     End If
                 Next

@@ -124,7 +124,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                                 ' relative R1C1 reference sums every data row above it. Example:
                                 ' with 3 invoices, fila_actual 9 puts the formula in row 13 as
                                 ' R[-3]C:R[-1]C, i.e. rows 10 to 12.
-                                .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).FormulaR1C1 = If(dtResultado.Rows.Count = 0, "=0", "=SUM(R[-" & dtResultado.Rows.Count & "]C:R[-1]C")
+                                .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).FormulaR1C1 = If(dtResultado.Rows.Count = 0, "=0", "=SUM(R[-" & dtResultado.Rows.Count & "]C:R[-1]C)")
                                 ' The total uses the same number format as its column, so sums
                                 ' look like the figures above them.
                                 .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).NumberFormat = dtEncabezadoXLSX.Rows(f)("formato").ToString
@@ -286,7 +286,7 @@ Partial Public Class frmListados_movimientos_compras_facturas
                                 ' Same relative sum as in the sale condition export: with n
                                 ' invoices, R[-n]C:R[-1]C covers the n data rows above the totals
                                 ' row.
-                                .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).FormulaR1C1 = If(dtResultado.Rows.Count = 0, "=0", "=SUM(R[-" & dtResultado.Rows.Count & "]C:R[-1]C")
+                                .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).FormulaR1C1 = If(dtResultado.Rows.Count = 0, "=0", "=SUM(R[-" & dtResultado.Rows.Count & "]C:R[-1]C)")
                                 .Range(.Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1), .Cells(fila_actual + dtResultado.Rows.Count + 1, f + 1)).NumberFormat = dtEncabezadoXLSX.Rows(f)("formato").ToString
                             End If
                         Next

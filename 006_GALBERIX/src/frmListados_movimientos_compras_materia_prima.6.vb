@@ -136,14 +136,14 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     Next
 
                     'CREAMOS LA FORMULA PARA LA SUMA
-                    .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtBase.Rows.Count) & "]C:R[-1]C"
+                    .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtBase.Rows.Count) & "]C:R[-1]C)"
                     ' The totals cells rely on the query returning columns named PESO_NETO2 and
                     ' IMPORTE_TOTAL. If a name is missing, Columns(...) gives Nothing and the
                     ' lookup fails.
                     .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     'CREAMOS LA FORMULA PARA LA SUMA
-                    .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtBase.Rows.Count) & "]C:R[-1]C"
+                    .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtBase.Rows.Count) & "]C:R[-1]C)"
                     .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     'AGREGAR BORDE A LA TABLA
@@ -312,13 +312,13 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     Next
 
                     'CREAMOS LA FORMULA PARA LA SUMA
-                    .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtBase.Rows.Count) & "]C:R[-1]C"
+                    .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtBase.Rows.Count) & "]C:R[-1]C)"
                     ' This formats only the net weight total cell. The column must exist in the
                     ' query result.
                     .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     'CREAMOS LA FORMULA PARA LA SUMA
-                    .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtBase.Rows.Count) & "]C:R[-1]C"
+                    .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(dtBase.Rows.Count) & "]C:R[-1]C)"
                     .Range(.Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(fila_encabezado + dtBase.Rows.Count + 1, dtBase.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     'AGREGAR BORDE A LA TABLA

@@ -142,12 +142,12 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     ' 9, the data is rows 10-14 and the total is row 15, so R[-5]C:R[-1]C covers
                     ' rows 10 to 14. Columns("PESO_NETO2") returns Nothing if the query has no
                     ' such column, so .Ordinal would throw.
-                    .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(Dt.Rows.Count, 1) & "]C:R[-1]C"
+                    .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(Dt.Rows.Count, 1) & "]C:R[-1]C)"
                     .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                     ' This range runs from the IMPORTE_TOTAL column to the IMPORTE_TOTAL2 column.
                     ' Every column between them gets the same relative sum, so both columns must
                     ' come back from oTIQUES_BASCULA.SQL in that order.
-                    .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(Dt.Rows.Count, 1) & "]C:R[-1]C"
+                    .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(Dt.Rows.Count, 1) & "]C:R[-1]C)"
                     .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' This bottom border sits under the last data row, or under the header row
@@ -299,9 +299,9 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
                     Next
                 Next
 
-                .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Dt.Rows.Count & "]C:R[-1]C"
+                .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Dt.Rows.Count & "]C:R[-1]C)"
                 .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
-                .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Dt.Rows.Count & "]C:R[-1]C"
+                .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Dt.Rows.Count & "]C:R[-1]C)"
                 .Range(.Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(PosFila + Dt.Rows.Count + 1, Dt.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                 With .Range(.Cells(PosFila + Dt.Rows.Count, 1), .Cells(PosFila + Dt.Rows.Count, Dt.Columns.Count))

@@ -569,7 +569,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
                     '··· Totalizadores
                     For x = 0 To dtEncabezadoXLSX.Rows.Count - 1
                         If dtEncabezadoXLSX.Rows(x)("totaliza") Then
-                            .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).FormulaR1C1 = If(dtRegistros.Rows.Count = 0, "=0", "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C")
+                            .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).FormulaR1C1 = If(dtRegistros.Rows.Count = 0, "=0", "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C)")
                             .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).NumberFormat = dtEncabezadoXLSX.Rows(x)("formato").ToString
                         End If
                     Next
@@ -710,7 +710,7 @@ Public Class frmListados_movimientos_compras_ordenes_pago
                 '··· Totalizadores
                 For x = 0 To dtEncabezadoXLSX.Rows.Count - 1
                     If dtEncabezadoXLSX.Rows(x)("totaliza") Then
-                        .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).FormulaR1C1 = If(dtRegistros.Rows.Count = 0, "=0", "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C")
+                        .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).FormulaR1C1 = If(dtRegistros.Rows.Count = 0, "=0", "=SUM(R[-" & dtRegistros.Rows.Count & "]C:R[-1]C)")
                         .Range(.Cells(y + dtRegistros.Rows.Count + 1, x + 1), .Cells(y + dtRegistros.Rows.Count + 1, x + 1)).NumberFormat = dtEncabezadoXLSX.Rows(x)("formato").ToString
                     End If
                 Next

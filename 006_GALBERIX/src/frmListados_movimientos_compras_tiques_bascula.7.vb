@@ -127,12 +127,12 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                     ' exactly over the data rows. For example, with 3 rows the data sits in sheet
                     ' rows 10 to 12, the total goes in row 13, and R[-3]C:R[-1]C covers rows 10 to
                     ' 12.
-                    .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDataTable.Rows.Count, 1) & "]C:R[-1]C"
+                    .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDataTable.Rows.Count, 1) & "]C:R[-1]C)"
                     .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' The range runs from IMPORTE_TOTAL to IMPORTE_TOTAL2, so every column between
                     ' them also gets a total. This depends on the column order of the query.
-                    .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDataTable.Rows.Count, 1) & "]C:R[-1]C"
+                    .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDataTable.Rows.Count, 1) & "]C:R[-1]C)"
                     .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' This line is drawn under the last data row, which separates the data from
@@ -282,12 +282,12 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
                     Next
                     ' Same relative total as the chacra sheet: the data starts in row 10 and the
                     ' total sits in the row after the last ticket.
-                    .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDataTable.Rows.Count, 1) & "]C:R[-1]C"
+                    .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDataTable.Rows.Count, 1) & "]C:R[-1]C)"
                     .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' Every column from IMPORTE_TOTAL to IMPORTE_TOTAL2 gets totaled, so the
                     ' column order of the query matters here too.
-                    .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDataTable.Rows.Count, 1) & "]C:R[-1]C"
+                    .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(oDataTable.Rows.Count, 1) & "]C:R[-1]C)"
                     .Range(.Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL").Ordinal + 1), .Cells(vlFila + oDataTable.Rows.Count + 1, oDataTable.Columns.Item("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     With .Range(.Cells(vlFila + oDataTable.Rows.Count, 1), .Cells(vlFila + oDataTable.Rows.Count, oDataTable.Columns.Count)).Borders(XlBordersIndex.xlEdgeBottom)

@@ -138,7 +138,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
             Next
 
             'Totales
-            CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C"
+            CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C)"
             ' PESO_NETO2, IMPORTE_TOTAL and IMPORTE_TOTAL2 must be in the query result. A missing
             ' name gives no column, and reading its Ordinal throws.
             CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
@@ -146,7 +146,7 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
             ' This range runs from the IMPORTE_TOTAL column to the IMPORTE_TOTAL2 column, and the
             ' relative formula sums each of those columns on its own. Any column between them also
             ' gets a total.
-            CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C"
+            CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C)"
             CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
 
@@ -286,10 +286,10 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula
         Next
 
         'Totales
-        CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C"
+        CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C)"
         CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
-        CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C"
+        CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & CStr(Math.Max(dtCOMPRAS.Rows.Count, 1)) & "]C:R[-1]C)"
         CType(hoja, Microsoft.Office.Interop.Excel._Worksheet).Range(hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL").Ordinal + 1), hoja.Cells(fila + dtCOMPRAS.Rows.Count + 1, dtCOMPRAS.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
         'Borde superior

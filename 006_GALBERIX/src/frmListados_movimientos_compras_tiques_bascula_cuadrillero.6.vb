@@ -102,12 +102,12 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                     ' IMPORTE_TOTAL2, or Columns(...) returns Nothing and .Ordinal throws. The
                     ' R1C1 offsets are relative to the totals row: R[-25]C:R[-1]C covers the 25
                     ' rows just above it.
-                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C"
+                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C)"
                     worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                     ' The range runs from IMPORTE_TOTAL to IMPORTE_TOTAL2 inclusive. A relative
                     ' R1C1 formula applies to each cell, so every column between the two gets its
                     ' own total.
-                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C"
+                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C)"
                     worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                     ' This draws a line under the last data row (row 9+n), separating the data
                     ' from the totals. With no rows, the line falls under the header row.
@@ -238,9 +238,9 @@ Partial Public Class frmListados_movimientos_compras_tiques_bascula_cuadrillero
                             worksheet.Cells(Desde_Grilla + 1 + J, K + 1) = DataAux_es.Rows(J).Item(K)
                         Next
                     Next
-                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C"
+                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C)"
                     worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
-                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C"
+                    worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & Math.Max(DataAux_es.Rows.Count, 1) & "]C:R[-1]C)"
                     worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL").Ordinal + 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count + 1, DataAux_es.Columns("IMPORTE_TOTAL2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
                     With worksheet.Range(worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count, 1), worksheet.Cells(Desde_Grilla + DataAux_es.Rows.Count, DataAux_es.Columns.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

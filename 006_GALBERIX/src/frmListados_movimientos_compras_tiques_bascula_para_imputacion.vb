@@ -346,9 +346,9 @@ Public Class frmListados_movimientos_compras_tiques_bascula_para_imputacion
                     Next
 
                     ' Formato numérico para los totales finales.
-                    .Range(.Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("PESO_NETO2").Ordinal + 1), .Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & oDT.Rows.Count & "]C:R[-1]C"
+                    .Range(.Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("PESO_NETO2").Ordinal + 1), .Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & oDT.Rows.Count & "]C:R[-1]C)"
                     .Range(.Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("PESO_NETO2").Ordinal + 1), .Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
-                    .Range(.Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & oDT.Rows.Count & "]C:R[-1]C"
+                    .Range(.Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & oDT.Rows.Count & "]C:R[-1]C)"
                     .Range(.Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("IMPORTE_TOTAL").Ordinal + 1), .Cells(iRow + oDT.Rows.Count + 1, oDT.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
                     ' Borde superior .....................................................................................................

@@ -341,10 +341,10 @@ Public Class frmListados_movimientos_compras_tiques_bascula_para_liquidacion
             Next
 
             ' TOTALES DE LIQUIDACION DE COMPRA
-            exSheet.Range(exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("PESO_NETO2").Ordinal + 1), exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & DT.Rows.Count & "]C:R[-1]C"
+            exSheet.Range(exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("PESO_NETO2").Ordinal + 1), exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("PESO_NETO2").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & DT.Rows.Count & "]C:R[-1]C)"
             exSheet.Range(exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("PESO_NETO2").Ordinal + 1), exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("PESO_NETO2").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
-            exSheet.Range(exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("IMPORTE_TOTAL").Ordinal + 1), exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & DT.Rows.Count & "]C:R[-1]C"
+            exSheet.Range(exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("IMPORTE_TOTAL").Ordinal + 1), exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("IMPORTE_TOTAL").Ordinal + 1)).FormulaR1C1 = "=SUM(R[-" & DT.Rows.Count & "]C:R[-1]C)"
             exSheet.Range(exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("IMPORTE_TOTAL").Ordinal + 1), exSheet.Cells(fila + DT.Rows.Count + 1, DT.Columns("IMPORTE_TOTAL").Ordinal + 1)).NumberFormat = "###,###,##0.00"
 
             With exSheet.Range(exSheet.Cells(fila + DT.Rows.Count, 1), exSheet.Cells(fila + DT.Rows.Count, DT.Columns.Count))

@@ -353,7 +353,7 @@ Public Class frmListados_movimientos_costos_costo_total
 
             ' R1C1 offsets are relative to the totals row. With 3 accounts, R[-3]C:R[-1]C covers
             ' rows 10 to 12 of each column from TOTAL GASTO onward.
-            oHoja.Range(oHoja.Cells(fila + arrCuentas.Count + 1, 3), oHoja.Cells(fila + arrCuentas.Count + 1, 4 + ds.CENTROS_COSTO.Count)).FormulaR1C1 = "=SUM(R[-" & arrCuentas.Count & "]C:R[-1]C"
+            oHoja.Range(oHoja.Cells(fila + arrCuentas.Count + 1, 3), oHoja.Cells(fila + arrCuentas.Count + 1, 4 + ds.CENTROS_COSTO.Count)).FormulaR1C1 = "=SUM(R[-" & arrCuentas.Count & "]C:R[-1]C)"
             oHoja.Range(oHoja.Cells(fila + arrCuentas.Count + 1, 3), oHoja.Cells(fila + arrCuentas.Count + 1, 4 + ds.CENTROS_COSTO.Count)).NumberFormat = "#,###,###,##0.00"
 
             '# Formateo columnas detalladas
@@ -482,7 +482,7 @@ Public Class frmListados_movimientos_costos_costo_total
                 ' The totals run from CANTIDAD (column 10) to the last cost-center column, 11 + n.
                 ' Example: 4 entries and 2 centers total rows 10 to 13 in columns 10 to 13.
                 oHoja.Range(oHoja.Cells(fila + arrInforme_detallado.Count + 1, 10), _
-                            oHoja.Cells(fila + arrInforme_detallado.Count + 1, 11 + n)).FormulaR1C1 = "=SUM(R[-" & arrInforme_detallado.Count & "]C:R[-1]C"
+                            oHoja.Cells(fila + arrInforme_detallado.Count + 1, 11 + n)).FormulaR1C1 = "=SUM(R[-" & arrInforme_detallado.Count & "]C:R[-1]C)"
                 oHoja.Range(oHoja.Cells(fila + arrInforme_detallado.Count + 1, 10), oHoja.Cells(fila + arrInforme_detallado.Count + 1, 11 + n)).NumberFormat = "#,###,###,##0.00"
 
                 '# Formateo columnas detalladas

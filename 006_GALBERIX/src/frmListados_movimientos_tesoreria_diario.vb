@@ -344,7 +344,7 @@ Public Class frmListados_movimientos_tesoreria_diario
         'creamos los totales y damos formato numerico a los datos numericos
         For j = 0 To TABLA.Columns.Count - 1
             If TABLA.Columns(j).DataType Is GetType(Decimal) Then
-                ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[-" & TABLA.Rows.Count & "]C:R[-1]C"
+                ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[-" & TABLA.Rows.Count & "]C:R[-1]C)"
                 ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).NumberFormat = "#,###,##0.00"
             End If
         Next
@@ -443,7 +443,7 @@ Public Class frmListados_movimientos_tesoreria_diario
             'creamos los totales y damos formato numerico a los datos numericos
             For j = 0 To TABLA.Columns.Count - 1
                 If TABLA.Columns(j).DataType Is GetType(Decimal) Then
-                    ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[-" & TABLA.Rows.Count & "]C:R[-1]C"
+                    ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[-" & TABLA.Rows.Count & "]C:R[-1]C)"
                     ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).NumberFormat = "#,###,##0.00"
                 End If
             Next
@@ -544,7 +544,7 @@ Public Class frmListados_movimientos_tesoreria_diario
             'creamos los totales y damos formato numerico a los datos numericos
             For j = 0 To TABLA.Columns.Count - 1
                 If TABLA.Columns(j).DataType Is GetType(Decimal) Then
-                    ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[-" & TABLA.Rows.Count & "]C:R[-1]C"
+                    ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[-" & TABLA.Rows.Count & "]C:R[-1]C)"
                     ws.Range(ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1), ws.Cells(inicio_fila + TABLA.Rows.Count + 1, j + 1)).NumberFormat = "#,###,##0.00"
                 End If
             Next

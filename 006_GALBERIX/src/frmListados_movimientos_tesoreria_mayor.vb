@@ -428,7 +428,7 @@ Public Class frmListados_movimientos_tesoreria_mayor
                 For c = 0 To dtEncabezadoXLSX.Rows.Count - 1 'por cada columna
                     If dtEncabezadoXLSX.Rows(c).Item("totaliza") Then
                         With XcelWorkSheet.Range(XcelWorkSheet.Cells(fila_encabezado + dtData.Rows.Count + 1, c + 1), XcelWorkSheet.Cells(fila_encabezado + dtData.Rows.Count + 1, c + 1))
-                            .FormulaR1C1 = "=SUM(R[-" & dtData.Rows.Count & "]C:R[-1]C"
+                            .FormulaR1C1 = "=SUM(R[-" & dtData.Rows.Count & "]C:R[-1]C)"
                             .NumberFormat = dtEncabezadoXLSX.Rows(c).Item("formato").ToString
                         End With
                     End If

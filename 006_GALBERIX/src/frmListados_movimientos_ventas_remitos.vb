@@ -644,7 +644,7 @@ Public Class frmListados_movimientos_ventas_remitos
                     If CBool(dtEncabezadoXLSX.Rows(jj).Item("totaliza")) Then
                         ExcelHoja.Range(ExcelHoja.Cells(fila + dt.Rows.Count + 1, jj + 1), _
                         ExcelHoja.Cells(fila + dt.Rows.Count + 1, jj + 1)).FormulaR1C1 = _
-                        "=SUM(R[-" & CType(dt.Rows.Count, String) & "]C:R[-1]C"
+                        "=SUM(R[-" & CType(dt.Rows.Count, String) & "]C:R[-1]C)"
 
                         ExcelHoja.Range(ExcelHoja.Cells(fila + dt.Rows.Count + 1, jj + 1), _
                         ExcelHoja.Cells(fila + dt.Rows.Count + 1, jj + 1)).NumberFormat = _
@@ -800,7 +800,7 @@ Public Class frmListados_movimientos_ventas_remitos
                 If CBool(dtEncabezadoXLSX.Rows(jj).Item("totaliza")) Then
                     ExcelHoja.Range(ExcelHoja.Cells(fila + dt.Rows.Count + 1, jj + 1), _
                     ExcelHoja.Cells(fila + dt.Rows.Count + 1, jj + 1)).FormulaR1C1 = _
-                    "=SUM(R[-" & CType(dt.Rows.Count, String) & "]C:R[-1]C"
+                    "=SUM(R[-" & CType(dt.Rows.Count, String) & "]C:R[-1]C)"
 
                     ExcelHoja.Range(ExcelHoja.Cells(fila + dt.Rows.Count + 1, jj + 1), _
                     ExcelHoja.Cells(fila + dt.Rows.Count + 1, jj + 1)).NumberFormat = _

@@ -374,7 +374,7 @@ Public Class frmListados_movimientos_ventas_resumen_cuenta
                 ' to 14. Only columns whose "totaliza" is True get a total, so DEBE and HABER do
                 ' and the running balance does not.
                 If dtEncabezadoXLSX.Rows(posicion_columna_grilla).Item("totaliza") Then
-                    ws.Range(ws.Cells(fila_excel + dtRESUMEN2.Rows.Count + 1, posicion_columna_grilla + 1), ws.Cells(fila_excel + dtRESUMEN2.Rows.Count + 1, posicion_columna_grilla + 1)).FormulaR1C1 = "=SUM(R[-" & dtRESUMEN2.Rows.Count & "]C:R[-1]C"
+                    ws.Range(ws.Cells(fila_excel + dtRESUMEN2.Rows.Count + 1, posicion_columna_grilla + 1), ws.Cells(fila_excel + dtRESUMEN2.Rows.Count + 1, posicion_columna_grilla + 1)).FormulaR1C1 = "=SUM(R[-" & dtRESUMEN2.Rows.Count & "]C:R[-1]C)"
                     ws.Range(ws.Cells(fila_excel + dtRESUMEN2.Rows.Count + 1, posicion_columna_grilla + 1), ws.Cells(fila_excel + dtRESUMEN2.Rows.Count + 1, posicion_columna_grilla + 1)).NumberFormat = dtEncabezadoXLSX.Rows(posicion_columna_grilla).Item("formato").ToString
                 End If
             Next

@@ -515,7 +515,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
 
         For columna As Integer = 0 To dtEncabezadoXLSX.Rows.Count - 1
             If CBool(dtEncabezadoXLSX.Rows(columna).Item("totaliza")) Then
-                mWorksheet.Range(mWorksheet.Cells(fila + dtResumen_cuenta.Rows.Count + 1, columna + 1), mWorksheet.Cells(fila + dtResumen_cuenta.Rows.Count + 1, columna + 1)).FormulaR1C1 = "=SUM(R[-" & dtResumen_cuenta.Rows.Count & "]C:R[-1]C"
+                mWorksheet.Range(mWorksheet.Cells(fila + dtResumen_cuenta.Rows.Count + 1, columna + 1), mWorksheet.Cells(fila + dtResumen_cuenta.Rows.Count + 1, columna + 1)).FormulaR1C1 = "=SUM(R[-" & dtResumen_cuenta.Rows.Count & "]C:R[-1]C)"
                 mWorksheet.Range(mWorksheet.Cells(fila + dtResumen_cuenta.Rows.Count + 1, columna + 1), mWorksheet.Cells(fila + dtResumen_cuenta.Rows.Count + 1, columna + 1)).NumberFormat = dtEncabezadoXLSX.Rows(columna).Item("formato").ToString
             End If
         Next

@@ -789,7 +789,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
             If CBool(dtEncabezadoXLSX.Rows(columna)("totaliza")) Then
                 ' Relative R1C1 reference. With 5 data rows in rows 10 to 14, the total in row 15
                 ' covers R[-5]C:R[-1]C, which is rows 10 to 14 of the same column.
-                oWorkSheet.Cells(renglon + dtRESUMEN_CUENTA2.Rows.Count + 1, columna + 1).FormulaR1C1 = "=SUM(R[-" & dtRESUMEN_CUENTA2.Rows.Count & "]C:R[-1]C"
+                oWorkSheet.Cells(renglon + dtRESUMEN_CUENTA2.Rows.Count + 1, columna + 1).FormulaR1C1 = "=SUM(R[-" & dtRESUMEN_CUENTA2.Rows.Count & "]C:R[-1]C)"
                 oWorkSheet.Cells(renglon + dtRESUMEN_CUENTA2.Rows.Count + 1, columna + 1).NumberFormat = dtEncabezadoXLSX.Rows(columna)("formato").ToString
             End If
         Next
