@@ -492,7 +492,7 @@ salida2:
     End Sub
 
     Private Sub dg_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dg.LostFocus
-        dg.BorderStyle = BorderStyle.FixedSingle
+        dg.BorderStyle = BorderStyle.None
     End Sub
 
 End Class

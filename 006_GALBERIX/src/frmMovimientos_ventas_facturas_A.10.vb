@@ -229,7 +229,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
     End Sub
 
     Private Sub dg_LostFocus(sender As Object, e As EventArgs) Handles dg.LostFocus
-        dg.BorderStyle = BorderStyle.FixedSingle
+        dg.BorderStyle = BorderStyle.Fixed3D
     End Sub
 
     ''' <summary>

@@ -526,7 +526,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
     End Sub
 
     Private Sub dg_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dg.LostFocus
-        dg.BorderStyle = BorderStyle.FixedSingle
+        dg.BorderStyle = BorderStyle.Fixed3D
     End Sub
 
     Private Sub dg_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dg.KeyDown

@@ -380,7 +380,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
     End Sub
 
     Private Sub dg_LostFocus(sender As Object, e As System.EventArgs) Handles dg.LostFocus
-        dg.BorderStyle = BorderStyle.FixedSingle
+        dg.BorderStyle = BorderStyle.Fixed3D
     End Sub
 
 

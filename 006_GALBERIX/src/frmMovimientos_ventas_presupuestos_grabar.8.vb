@@ -379,7 +379,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
 
     End Sub
     Private Sub dg_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dg.LostFocus
-        dg.BorderStyle = BorderStyle.FixedSingle
+        dg.BorderStyle = BorderStyle.Fixed3D
     End Sub
     Private Sub BeneficioDto5672019ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BeneficioDto5672019ToolStripMenuItem.Click
 

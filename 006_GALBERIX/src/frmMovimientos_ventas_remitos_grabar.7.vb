@@ -733,7 +733,7 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
   End Sub
 
   Private Sub dg_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dg.LostFocus
-    dg.BorderStyle = BorderStyle.FixedSingle
+    dg.BorderStyle = BorderStyle.None
   End Sub
 
   Private Sub dg_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dg.KeyDown
