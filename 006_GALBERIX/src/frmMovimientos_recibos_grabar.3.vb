@@ -31,8 +31,8 @@ Partial Public Class frmMovimientos_recibos_grabar
                     cmdRECIBOS.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                     cmdRECIBOS.Parameters.AddWithValue("@REGISTRO", Me.PARAMETRO_REGISTRO)
                     Dim drRECIBOS As SqlDataReader = cmdRECIBOS.ExecuteReader
-                    ' The receipt must exist. If Read finds no row, the first Item access throws.
-                    drRECIBOS.Read()
+                    ' A receipt deleted meanwhile finds no row and leaves the fields empty.
+                    If drRECIBOS.Read() Then
                     'recibo
                     TIPO_FORMA_EMISION_RECIBO_X = drRECIBOS.Item("TIPO_FORMA_EMISION")
                     ' The point of sale and cash register passed in by the caller are overwritten
@@ -77,6 +77,8 @@ Partial Public Class frmMovimientos_recibos_grabar
                     txtSigno_moneda.Text = oTIPOS_MONEDA.SELECT_SIGNO(drRECIBOS.Item("TIPO_MONEDA"))
                     ' The exchange rate is shown with four decimals, e.g. 350.5 becomes 350.5000.
                     txtCotizacion_moneda.Text = Format(drRECIBOS.Item("COTIZACION_MONEDA"), "0.0000")
+
+                    End If
 
                     ' The reader must be closed before cnSQL runs another command, because one
                     ' connection allows only one open reader here.
