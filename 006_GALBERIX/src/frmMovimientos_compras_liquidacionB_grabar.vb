@@ -234,6 +234,7 @@ Public Class frmMovimientos_compras_liquidacionB_grabar
         For Each oTIQUES_IMPUTADO As DataSetMovimientos_compras_liquidacion_compra.TIQUES_IMPUTADOSRow In dsLIQUIDACION_COMPRA.TIQUES_IMPUTADOS.Select("RENGLON = " & oRENGLON_BORRAR)
             dsLIQUIDACION_COMPRA.TIQUES_IMPUTADOS.Rows.Remove(oTIQUES_IMPUTADO)
         Next
+        TOTALIZA()
 
     End Sub
 
