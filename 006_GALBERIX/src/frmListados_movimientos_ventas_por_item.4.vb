@@ -85,6 +85,11 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             .Dispose()
         End With
 
+        rDetallado.Close()
+        rDetallado.Dispose()
+        rResumido.Close()
+        rResumido.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -151,6 +156,11 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             .Dispose()
         End With
 
+        rDetallado.Close()
+        rDetallado.Dispose()
+        rResumido.Close()
+        rResumido.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -216,6 +226,11 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             .Dispose()
         End With
 
+        rDetallado.Close()
+        rDetallado.Dispose()
+        rResumido.Close()
+        rResumido.Dispose()
+
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -280,6 +295,11 @@ Partial Public Class frmListados_movimientos_ventas_por_item
             .ShowDialog()
             .Dispose()
         End With
+
+        rDetallado.Close()
+        rDetallado.Dispose()
+        rResumido.Close()
+        rResumido.Dispose()
 
         Me.Cursor = Cursors.Default
 
