@@ -36,16 +36,15 @@ Public Class frmListados_movimientos_ventas_por_item_no_agrupado_pantalla
             Dim CadenaSQL As String
 
             ' ISNULL keeps an item with no non-null amounts at 0 rather than NULL. A row where any
-            ' one of the three amounts is NULL drops out of SUM_IMPORTE_TOTAL but still counts in
-            ' the other sums. For example, with net 100, VAT 21 and taxes NULL, the row adds 100
-            ' to net and 21 to VAT but nothing to the total.
+            ' one of the three amounts is NULL still adds its other amounts to SUM_IMPORTE_TOTAL.
+            ' For example, with net 100, VAT 21 and taxes NULL, the total is 121.
             CadenaSQL = "SELECT CODIGO, DESCRIPCION_ITEM_VENTA AS DESCRIPCION, " & _
                               "UNIDAD_MEDIDA_ITEMS AS UNIDAD_MEDIDA, " & _
                               "ISNULL(SUM(CANTIDAD), 0) AS SUM_CANTIDAD, " & _
                               "ISNULL(SUM(IMPORTE_NETO), 0) AS SUM_IMPORTE_NETO, " & _
                               "ISNULL(SUM(IMPORTE_IVA), 0) AS SUM_IMPORTE_IVA, " & _
                               "ISNULL(SUM(IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_IMPUESTOS, " & _
-                              "ISNULL(SUM(IMPORTE_NETO + IMPORTE_IVA + IMPORTE_IMPUESTOS), 0) AS SUM_IMPORTE_TOTAL " & _
+                              "ISNULL(SUM(ISNULL(IMPORTE_NETO, 0) + ISNULL(IMPORTE_IVA, 0) + ISNULL(IMPORTE_IMPUESTOS, 0)), 0) AS SUM_IMPORTE_TOTAL " & _
                               "FROM (" + PARAMETRO_SQL_SUBCONSULTA + ") AS SQL " & _
                               "GROUP BY CODIGO, DESCRIPCION_ITEM_VENTA, UNIDAD_MEDIDA_ITEMS " & _
                               "ORDER BY DESCRIPCION_ITEM_VENTA"
