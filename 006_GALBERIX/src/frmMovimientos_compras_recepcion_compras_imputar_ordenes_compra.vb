@@ -53,7 +53,7 @@ Public Class frmMovimientos_compras_recepcion_compras_imputar_ordenes_compra
             dr.RENGLON_ORDEN_COMPRA = oCroRow.RENGLON_ORDEN_COMPRA
             dr.CANTIDAD = oCroRow.CANTIDAD
 
-            Using oSQLConnection As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
+            Using oSQLConnection As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
                 oSQLConnection.Open()
 
