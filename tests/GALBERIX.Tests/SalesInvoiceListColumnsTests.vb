@@ -214,4 +214,46 @@ Public Class SalesInvoiceListColumnsTests
         Next
     End Sub
 
+    ''' <summary>Clicks the button while the database server cannot be reached; what the click throws, or Nothing.</summary>
+    Private Shared Function SinServidor(boton As ToolStripButton) As Exception
+        Dim servidor = mDB.SERVIDOR_SQLSERVER
+        mDB.SERVIDOR_SQLSERVER = "127.0.0.1,1"
+        Try
+            Return Record.Exception(Sub() boton.PerformClick())
+        Finally
+            mDB.SERVIDOR_SQLSERVER = servidor
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Facturacion_impresa_por_cliente_sin_servidor_avisa_y_devuelve_el_cursor()
+        Factura()
+        Using frm As New GALBERIX.frmListados_movimientos_ventas_facturas()
+            frm.Show()
+            frm.FiltroHoyToolStripMenuItem.PerformClick()
+            frm.tc.SelectedTab = frm.TabPageCliente
+            Assert.Equal(1, frm.lvClientes.CheckedItems.Count)
+            Assert.Null(SinServidor(frm.ImpresoraToolStripButton))
+            Assert.Equal(Cursors.Default, frm.Cursor)
+        End Using
+        Assert.Single(cajero.Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub Facturacion_a_Excel_por_cliente_y_por_vendedor_sin_servidor_devuelve_el_cursor()
+        Factura()
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "gt-facturacion-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+        For Each pagina In {"TabPageCliente", "TabPageVendedor"}
+            Using frm As New GALBERIX.frmListados_movimientos_ventas_facturas()
+                frm.Show()
+                frm.FiltroHoyToolStripMenuItem.PerformClick()
+                frm.tc.SelectedTab = frm.tc.TabPages(pagina)
+                Assert.IsAssignableFrom(Of SqlClient.SqlException)(SinServidor(frm.ExcelToolStripButton))
+                Assert.True(Cursors.Default Is frm.Cursor, pagina)
+            End Using
+        Next
+        Assert.False(IO.File.Exists(archivo))
+    End Sub
+
 End Class
