@@ -381,4 +381,16 @@ Public Class NewDatabaseTests
         End Using
     End Sub
 
+    ' Nuevo and Modificar of the stock entries and Nuevo of the purchase receptions ask for these rights
+    ' on their own modules.
+    <Fact>
+    Public Sub SUPERVISOR_agrega_y_modifica_asientos_de_stock_y_agrega_recepciones_de_compra()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PrimerArranque(cajero, 0)
+            Assert.True(Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR("SUPERVISOR", "GESTION", "MOVIMIENTOS", "ASIENTOS DE STOCK"))
+            Assert.True(Fenix_Seguridad_SQLServer_GT.oSeguridad.MODIFICAR("SUPERVISOR", "GESTION", "MOVIMIENTOS", "ASIENTOS DE STOCK"))
+            Assert.True(Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR("SUPERVISOR", "GESTION", "MOVIMIENTOS", "RECEPCION DE COMPRA"))
+        End Using
+    End Sub
+
 End Class
