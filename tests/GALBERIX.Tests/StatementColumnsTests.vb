@@ -182,4 +182,26 @@ Public Class StatementColumnsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Sales_by_province_in_Excel_writes_the_checked_province()
+        FacturaConImpuestos()
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "provincias-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        cajero.Acciones("DialogForm") = Sub(f) DataMembersColumnsTests.GuardarComo(f, archivo)
+        Using frm As New GALBERIX.frmListados_movimientos_ventas_facturas()
+            frm.Show()
+            frm.txtFecha_desde.Text = "03/03/2026"
+            frm.txtFecha_hasta.Text = "03/03/2026"
+            frm.tc.SelectedTab = frm.TabPageProvincia
+            Assert.Equal(1, frm.lvPorProvincia.Items.Count)
+            frm.lvPorProvincia.Items(0).Checked = True
+            Try
+                frm.ExcelToolStripButton.PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' the workbook written is then opened with the desktop's program for it, which this station lacks
+            End Try
+        End Using
+        Assert.Empty(cajero.Mensajes)
+        Assert.True(IO.File.Exists(archivo))
+    End Sub
+
 End Class
