@@ -164,9 +164,9 @@ Public Class frmMovimientos_tesoreria_cobros
                 drAsientos_tesoreria_imputaciones.IMPORTE_HABER = 0
             Else
                 Dim CODIGO_MEDIO_PAGO_EFECTIVO As Int16 = oTABLA_MEDIOS_PAGO.SELECT_CODIGO_TIPO_MEDIO_PAGO(mTiposGeneral.TiposMedioPagoENUM.Efectivo)
-                ' When the lookup reports no cash method, nothing is added and the form stays
-                ' open.
-                If CODIGO_MEDIO_PAGO_EFECTIVO = Integer.MinValue Then
+                ' The lookup returns 0 when there is no cash method. Then nothing is added and the
+                ' form stays open.
+                If CODIGO_MEDIO_PAGO_EFECTIVO = 0 Then
                     oMessageBox.MostrarError("Medio de pago en efectivo inexistente.", "MOVIMIENTOS > TESORERIA > COBROS", "Ingrese a la tabla de medios de pago y agregue el medio de pago en efectivo.", Nothing)
                     Exit Sub
                 End If
@@ -176,7 +176,7 @@ Public Class frmMovimientos_tesoreria_cobros
                 drAsientos_tesoreria_imputaciones = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow
                 drAsientos_tesoreria_imputaciones.CODIGO_CUENTA = oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(CODIGO_MEDIO_PAGO_EFECTIVO)
                 drAsientos_tesoreria_imputaciones.DESCRIPCION_CUENTA = oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(CODIGO_MEDIO_PAGO_EFECTIVO))
-                drAsientos_tesoreria_imputaciones.TIPO_MEDIO_PAGO = oTABLA_MEDIOS_PAGO.SELECT_TIPO_MEDIO_PAGO(oTABLA_MEDIOS_PAGO.SELECT_CODIGO_CUENTA_TESORERIA(CODIGO_MEDIO_PAGO_EFECTIVO))
+                drAsientos_tesoreria_imputaciones.TIPO_MEDIO_PAGO = oTABLA_MEDIOS_PAGO.SELECT_TIPO_MEDIO_PAGO(CODIGO_MEDIO_PAGO_EFECTIVO)
                 drAsientos_tesoreria_imputaciones.DESCRIPCION_TIPO_MEDIO_PAGO = oTIPOS_MEDIO_PAGO.SELECT_DESCRIPCION(mTiposGeneral.TiposMedioPagoENUM.Efectivo)
                 drAsientos_tesoreria_imputaciones.CODIGO_MEDIO_PAGO = CODIGO_MEDIO_PAGO_EFECTIVO
                 drAsientos_tesoreria_imputaciones.DESCRIPCION_MEDIO_PAGO = oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(CODIGO_MEDIO_PAGO_EFECTIVO)
@@ -217,7 +217,7 @@ Public Class frmMovimientos_tesoreria_cobros
                         drSelect(0).Item("RENGLON_IMPUTACION") = indice + 1
                     End If
                 Case mTiposGeneral.TiposMedioPagoENUM.Cheques_propios_pagaderos_ente_local
-                    drSelect = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROS.Select("RENGLON_IMPUTACION = " & asientos_tesoreria_imputaciones(indice).RENGLON)
+                    drSelect = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOS.Select("RENGLON_IMPUTACION = " & asientos_tesoreria_imputaciones(indice).RENGLON)
                     If drSelect.Count > 0 Then
                         drSelect(0).Item("RENGLON_IMPUTACION") = indice + 1
                     End If
@@ -228,6 +228,16 @@ Public Class frmMovimientos_tesoreria_cobros
                     End If
                 Case mTiposGeneral.TiposMedioPagoENUM.Tarjeta_de_Credito
                     drSelect = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITO.Select("RENGLON_IMPUTACION = " & asientos_tesoreria_imputaciones(indice).RENGLON)
+                    If drSelect.Count > 0 Then
+                        drSelect(0).Item("RENGLON_IMPUTACION") = indice + 1
+                    End If
+                Case mTiposGeneral.TiposMedioPagoENUM.Retención_sufrida_II_BB
+                    drSelect = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_RETENCION_SUFRIDA_IIBB.Select("RENGLON_IMPUTACION = " & asientos_tesoreria_imputaciones(indice).RENGLON)
+                    If drSelect.Count > 0 Then
+                        drSelect(0).Item("RENGLON_IMPUTACION") = indice + 1
+                    End If
+                Case mTiposGeneral.TiposMedioPagoENUM.INT_VALE_D_COMPRA
+                    drSelect = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_VALES_COMPRA.Select("RENGLON_IMPUTACION = " & asientos_tesoreria_imputaciones(indice).RENGLON)
                     If drSelect.Count > 0 Then
                         drSelect(0).Item("RENGLON_IMPUTACION") = indice + 1
                     End If
@@ -257,7 +267,7 @@ Public Class frmMovimientos_tesoreria_cobros
     End Sub
 
     Private Sub ModificarImporteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModificarImporteToolStripMenuItem.Click
-        ModificarImporteToolStripMenuItem_Click(sender, e)
+        ModificarToolStripButton1_Click(sender, e)
 
     End Sub
 
@@ -299,6 +309,10 @@ Public Class frmMovimientos_tesoreria_cobros
 
     Private Sub lv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lv.Click
         If PARAMETRO_FLAG_MODIFICA = False Then
+            Exit Sub
+        End If
+
+        If lv.SelectedItems.Count = 0 Then
             Exit Sub
         End If
 
@@ -425,12 +439,12 @@ Public Class frmMovimientos_tesoreria_cobros
                         drAsientos_tesoreria_imputaciones.RENGLON = RENGLON_IMPUTACION
                         dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(drAsientos_tesoreria_imputaciones)
 
-                        Dim drtarjeta_debito As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_DEBITORow = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_DEBITO.NewRow
+                        Dim drtarjeta_debito As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITORow = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITO.NewRow
                         drtarjeta_debito.NOMBRE = .txtNombre.Text
                         drtarjeta_debito.NUMERO_CUPON = .txtNumero_cupon.Text
                         drtarjeta_debito.IMPORTE = Decimal.Parse(.txtImporte.Text)
                         drtarjeta_debito.RENGLON_IMPUTACION = drAsientos_tesoreria_imputaciones.RENGLON
-                        dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_DEBITO.Rows.Add(drtarjeta_debito)
+                        dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITO.Rows.Add(drtarjeta_debito)
 
                         actualiza_totales = False
                     End If
@@ -812,8 +826,8 @@ Public Class frmMovimientos_tesoreria_cobros
                End With
 
             Case mTiposGeneral.TiposMedioPagoENUM.Tarjeta_de_Credito
-                Dim drtarjeta_debito As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_DEBITORow = _
-                CType(dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_DEBITO.Select("RENGLON_IMPUTACION = " & drAsientos_tesoreria_imputaciones.RENGLON)(0), Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_DEBITORow)
+                Dim drtarjeta_debito As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITORow = _
+                CType(dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITO.Select("RENGLON_IMPUTACION = " & drAsientos_tesoreria_imputaciones.RENGLON)(0), Fenix_Datos_GT.DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITORow)
                 With frmMovimientos_valores_ingresos_tarjeta
                     .txtCodigo_cuenta.SelectedValue = drAsientos_tesoreria_imputaciones.CODIGO_CUENTA
                     .txtNombre.Text = drtarjeta_debito.NOMBRE
@@ -1077,9 +1091,15 @@ Public Class frmMovimientos_tesoreria_cobros
                 dg.Rows.Remove(dg.CurrentRow)
 
             Case mTiposGeneral.TiposMedioPagoENUM.Tarjeta_de_Debito
+                For Each DrTarjeta As DataRow In dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_DEBITO.Select("RENGLON_IMPUTACION = " & renglon)
+                    dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_DEBITO.Rows.Remove(DrTarjeta)
+                Next
                 dg.Rows.Remove(dg.CurrentRow)
 
             Case mTiposGeneral.TiposMedioPagoENUM.Tarjeta_de_Credito
+                For Each DrTarjeta As DataRow In dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITO.Select("RENGLON_IMPUTACION = " & renglon)
+                    dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_TARJETAS_CREDITO.Rows.Remove(DrTarjeta)
+                Next
                 dg.Rows.Remove(dg.CurrentRow)
 
             Case mTiposGeneral.TiposMedioPagoENUM.Otros_valores
