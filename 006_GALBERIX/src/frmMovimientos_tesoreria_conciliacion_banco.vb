@@ -245,6 +245,8 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
                 Exit Sub
             End If
 
+            PantallaToolStripButton_Click(sender, e)
+
             Me.Cursor = Cursors.WaitCursor
 
             Dim cr As New crMovimientos_tesoreria_conciliacion_banco
