@@ -259,7 +259,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
     ''' F12 runs the same code as the accept button.
     ''' </summary>
     Private Sub frmGlobal_tesoreria_pagos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.F12 Then
+        If e.KeyCode = Keys.F12 AndAlso cmdAceptar.Enabled Then
             cmdAceptar_Click(sender, e)
             e.Handled = True
         End If
