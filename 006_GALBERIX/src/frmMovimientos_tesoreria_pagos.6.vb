@@ -351,6 +351,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         RENGLON_IMPUTACION += 1
                         row.DETALLE = .txtDetalle.Text
                         row.CODIGO_CUENTA = CShort(.txtCodigo_cuenta.SelectedValue)
+                        row.DESCRIPCION_CUENTA = oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(CShort(.txtCodigo_cuenta.SelectedValue))
                         row.IMPORTE_DEBE = 0
                         row.IMPORTE_HABER = Decimal.Parse(.txtImporte.Text)
                         rowOtras.IMPORTE_RETENIDO = Decimal.Parse(.txtImporte.Text)
