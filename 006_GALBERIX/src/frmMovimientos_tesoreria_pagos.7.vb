@@ -179,6 +179,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
             ' existing line.
             RENGLON_IMPUTACION += 1
             renglon.RENGLON = RENGLON_IMPUTACION
+            RENGLON_RETENCION_PRACTICADA_IIBB.RENGLON_IMPUTACION = renglon.RENGLON
             dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(renglon)
         End If
     End Sub
