@@ -118,6 +118,7 @@ Public Class frmMovimientos_tesoreria_pagos_retencion_practicada_IVA
 
         If PARAMETRO_IMPORTE_IVA025 Then
             Dim row As DataSetMovimientos_tesoreria_pagos.ASIENTOS_TESORERIA_RETENCION_IVA_PRACTICADARow = ds.ASIENTOS_TESORERIA_RETENCION_IVA_PRACTICADA.NewASIENTOS_TESORERIA_RETENCION_IVA_PRACTICADARow
+            row.TIPO_PORCENTAJE_IVA = mTiposGeneral.TiposPorcentajeIvaENUM.SUPERREDUCIDO_ESPECIAL_05
             row.DESCRIPCION_TIPO_PORCENTAJE_IVA = oTIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(mTiposGeneral.TiposPorcentajeIvaENUM.SUPERREDUCIDO_ESPECIAL_05)
             row.IMPORTE_IVA = PARAMETRO_IMPORTE_IVA025
             row.PORCENTAJE_RETENCION = Str(PARAMETRO_PORCENTAJE_IVA025)
@@ -249,7 +250,7 @@ Public Class frmMovimientos_tesoreria_pagos_retencion_practicada_IVA
         ' Recomputes the withheld amount as IVA amount times percentage / 100 after any cell
         ' validates. Val reads the leading number and always takes "." as the decimal point.
         ' Example: IVA 1000 and percentage "10.5" give 105.
-        Me.dg.Rows(e.RowIndex).Cells("dgcImporte_retencion").Value = CDec(Me.dg.Rows(e.RowIndex).Cells(Me.dgcImporte_iva.Index).Value) * Val(Me.dg.Rows(e.RowIndex).Cells(Me.dgcPorcentaje_retencion.Index).Value) / 100
+        Me.dg.Rows(e.RowIndex).Cells("dgcImporte_retencion").Value = CDec(Me.dg.Rows(e.RowIndex).Cells(Me.dgcImporte_iva.Index).Value) * Val(Replace(Convert.ToString(Me.dg.Rows(e.RowIndex).Cells(Me.dgcPorcentaje_retencion.Index).Value), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")) / 100
 
     End Sub
 
