@@ -10,6 +10,7 @@ Public Class frmMovimientos_tesoreria_planilla_caja_ajustes_caja
     Private Sub frmMovimientos_tesoreria_planilla_caja_ajustes_caja_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Defaults to 1 so an untouched rate field means no conversion.
         txtTipo_cambio.Text = "1"
+        Me.KeyPreview = True
     End Sub
 
 #End Region
