@@ -44,7 +44,7 @@ Partial Public Class frmMovimientos_tesoreria_transacciones_grabar
                         txtNumero_cliente_proveedor.Text = ""
                         opEventual.Checked = True
                     End If
-                    txtNumero_documento.Text = dr.Item("NUMERO_CLIENTE").ToString
+                    txtNumero_documento.Text = dr.Item("NUMERO_DOCUMENTO").ToString
                     ' TIPO_DOCUMENTO must not be null here, since CShort of DBNull throws. The
                     ' combo matches SelectedValue as a Short.
                     txtTipo_documento.SelectedValue = CShort(dr.Item("TIPO_DOCUMENTO"))
