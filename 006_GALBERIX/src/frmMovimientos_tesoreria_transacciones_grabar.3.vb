@@ -244,11 +244,11 @@ Partial Public Class frmMovimientos_tesoreria_transacciones_grabar
                         'Agrego el cheque a la tabla de cheques propios
                         Dim regCHEQUE As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOSRow
                         regCHEQUE = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOS.NewRow
+                        regCHEQUE.CODIGO_BANCO = ""
                         If Not .txtCodigo_banco.SelectedValue Is Nothing Then
                             regCHEQUE.CODIGO_BANCO = .txtCodigo_banco.SelectedValue.ToString
                         End If
                         regCHEQUE.BANCO = .txtCodigo_banco.Text
-                        regCHEQUE.CODIGO_BANCO = ""
                         regCHEQUE.CODIGO_SUCURSAL = ""
                         regCHEQUE.NUMERO_CUENTA = ""
                         regCHEQUE.NUMERO_CHEQUE = .txtNumero_cheque.Text
