@@ -136,7 +136,7 @@ Partial Public Class frmMovimientos_tesoreria_transacciones_grabar
                     renglon_asiento.TIPO_MONEDA = MONEDA_LOCAL
                     renglon_asiento.TIPO_CAMBIO = Decimal.One
                     renglon_asiento.ESTADO_CONCILIACION = 1
-                    renglon_asiento.RENGLON = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Rows.Count + 1
+                    renglon_asiento.RENGLON = cheque_tercero.RENGLON_IMPUTACION
 
                     'MODIFICA EL CHEQUE TERCERO
 
@@ -164,7 +164,7 @@ Partial Public Class frmMovimientos_tesoreria_transacciones_grabar
                     End If
                     cheque_tercero.IMPORTE = Decimal.Parse(frmMovimientos_valores_ingresos_cheque_tercero.txtImporte.Text)
                     cheque_tercero.HABILITADO_PARA_PAGO = frmMovimientos_valores_ingresos_cheque_tercero.chkHabilitado_para_pago.Checked
-                    ' This must run after the line is renumbered at 122, so the cheque stays
+                    ' The line keeps its number, so the cheque stays
                     ' joined to its imputation line through RENGLON_IMPUTACION.
                     cheque_tercero.RENGLON_IMPUTACION = renglon_asiento.RENGLON
 
