@@ -350,10 +350,8 @@ Partial Public Class frmMovimientos_tesoreria_transacciones_grabar
                 dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOS_ANULADOS.Select("RENGLON_IMPUTACION = " & RENGLON)(0).Delete()
                 dg.Rows.Remove(dg.CurrentRow)
                 dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_PROPIOS_ANULADOS.AcceptChanges()
-            Case TiposMedioPagoENUM.NOTA_CREDITO
-            Case TiposMedioPagoENUM.NOTA_DEBITO
-            Case TiposMedioPagoENUM.RETENCION_IVA
-            Case TiposMedioPagoENUM.RETENCION_GANANCIAS
+            Case TiposMedioPagoENUM.NOTA_CREDITO, TiposMedioPagoENUM.NOTA_DEBITO, TiposMedioPagoENUM.RETENCION_IVA, TiposMedioPagoENUM.RETENCION_GANANCIAS
+                dg.Rows.Remove(dg.CurrentRow)
         End Select
 
         Dim RENG() As DataRow
