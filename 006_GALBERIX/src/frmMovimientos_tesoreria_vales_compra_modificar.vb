@@ -13,7 +13,7 @@ Public Class frmMovimientos_tesoreria_vales_compra_modificar
     Private Sub frmMovimientos_tesoreria_vales_compra_modificar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Zero means no voucher was passed, so the form keeps its designer placeholders (00000000,
-        ' A, __/__/____). Any other value must name an existing row for the current REGISTRO_CUIT.
+        ' A, __/__/____). They stay too when no row of the current REGISTRO_CUIT has that record.
         If PARAMETRO_REGISTRO = 0 Then Exit Sub
 
         Using SQLConexion As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -27,7 +27,7 @@ Public Class frmMovimientos_tesoreria_vales_compra_modificar
 
                 Dim SQLRegistro As SqlDataReader = SQLComando.ExecuteReader()
 
-                SQLRegistro.Read()
+                If Not SQLRegistro.Read() Then SQLRegistro.Close() : Exit Sub
                 'CONSTRUCCION DEL FORMULARIO
 
                 txtFecha.Text = Format(SQLRegistro("FECHA"), "dd/MM/yyyy")
