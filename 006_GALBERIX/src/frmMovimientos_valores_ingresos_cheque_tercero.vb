@@ -154,7 +154,7 @@ Public Class frmMovimientos_valores_ingresos_cheque_tercero
         If txtTipo_clausula.Text <> "" Then
             If txtTipo_clausula.SelectedValue Is Nothing Then
                 oMessageBox.MostrarError("Debe indicar la cláusula.", "MOVIMIENTOS > PAGO CON CHEQUE PROPIO > Aceptar.")
-                txtCodigo_cuenta.Focus()
+                txtTipo_clausula.Focus()
                 Exit Sub
             End If
 
