@@ -451,10 +451,11 @@ Partial Public Class frmMovimientos_ventas_facturacion
         ' SELECT_HOJAS gives how many sheet rows the loop below has to update.
         CANTIDAD_REGISTROS = oVENTAS_FACTURAS.SELECT_HOJAS(NUMERO_LOCAL, REGISTRO)
 
-        ' The central connection is opened outside the Using block and is closed explicitly after
-        ' both commits.
+        ' The central connection is opened outside the Using block and is closed explicitly in
+        ' the Finally block.
         Dim oCon2 As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
         oCon2.Open()
+        Try
 
 
         Using oCon1 As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -484,8 +485,10 @@ Partial Public Class frmMovimientos_ventas_facturacion
             oTrans1.Commit()
 
         End Using
+        Finally
         oCon2.Close()
         oCon2 = Nothing
+        End Try
 
 
         ' Only the anulado cell changes in place instead of reloading the row. TOTALIZA then drops
@@ -549,6 +552,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
 
         Dim oCon2 As New SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
         oCon2.Open()
+        Try
 
 
         Using oCon1 As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -574,8 +578,10 @@ Partial Public Class frmMovimientos_ventas_facturacion
             oTrans1.Commit()
 
         End Using
+        Finally
         oCon2.Close()
         oCon2 = Nothing
+        End Try
 
 
         dg.CurrentRow.Cells("dgcAnulado").Value = False
