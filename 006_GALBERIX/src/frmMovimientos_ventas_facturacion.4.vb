@@ -59,8 +59,8 @@ Partial Public Class frmMovimientos_ventas_facturacion
         ' One row takes the interactive path. Any other count takes the batch path, which reports
         ' per-invoice errors instead of stopping.
         If dg.SelectedRows.Count = 1 Then
-            Dim NUMERO_LOCAL As Byte = dg.CurrentRow.Cells(dgcNumero_local.Index).Value
-            Dim REGISTRO As Integer = dg.CurrentRow.Cells(dgcRegistro.Index).Value
+            Dim NUMERO_LOCAL As Byte = dg.SelectedRows(0).Cells(dgcNumero_local.Index).Value
+            Dim REGISTRO As Integer = dg.SelectedRows(0).Cells(dgcRegistro.Index).Value
 
             ' Only ElectronicaTradicional invoices can be mailed. Here that aborts; in the batch
             ' such rows are skipped silently.
@@ -72,8 +72,8 @@ Partial Public Class frmMovimientos_ventas_facturacion
             Dim NOMBRE_ARCHIVO_PDF As String = "FACTURA.PDF"
             Try
                 ' Every letter writes to the same FACTURA.PDF in the application data folder, so
-                ' each send overwrites the previous file. A letter other than A, B or C generates
-                ' no file.
+                ' each send overwrites the previous file. A letter other than A, B or C is refused,
+                ' so no leftover file is sent.
                 Select Case oTIPOS_COMPROBANTE.SELECT_LETRA(oVENTAS_FACTURAS.SELECT_TIPO_COMPROBANTE(NUMERO_LOCAL, REGISTRO))
                     Case "A"
                         oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4.PDF_FE_A(NUMERO_LOCAL, REGISTRO, mCONSTANTES.CONST_CARPETA_APPLICATION_DATA, NOMBRE_ARCHIVO_PDF, SELECTED_PRINTER_NAME)
@@ -84,6 +84,9 @@ Partial Public Class frmMovimientos_ventas_facturacion
                         oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4.PDF_FE_B(NUMERO_LOCAL, REGISTRO, mCONSTANTES.CONST_CARPETA_APPLICATION_DATA, "FACTURA.PDF", SELECTED_PRINTER_NAME)
                     Case "C"
                         oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4.PDF_FE_C(NUMERO_LOCAL, REGISTRO, mCONSTANTES.CONST_CARPETA_APPLICATION_DATA, "FACTURA.PDF", SELECTED_PRINTER_NAME)
+                    Case Else
+                        oMessageBox.MostrarError("El tipo de comprobante no puede enviarse por e-mail.", "MOVIMIENTOS > VENTAS > Facturación", "", Nothing)
+                        Exit Sub
                 End Select
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("Error al generar el archivo PDF.", "MOVIMIENTOS > VENTAS > FACTURACION", ex, Nothing)
@@ -180,6 +183,8 @@ Partial Public Class frmMovimientos_ventas_facturacion
                             Case "C"
                                 oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4.PDF_FE_C(NUMERO_LOCAL, REGISTRO, mCONSTANTES.CONST_CARPETA_APPLICATION_DATA, "FACTURA.PDF", SELECTED_PRINTER_NAME)
                                 oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4.MAIL_FE(Destinotario, New String() {mCONSTANTES.CONST_CARPETA_APPLICATION_DATA + "\FACTURA.PDF"})
+                            Case Else
+                                Throw New Exception("El tipo de comprobante no puede enviarse por e-mail.")
                         End Select
 
                         ' This update is inside the same Try. If it fails, the invoice is listed
