@@ -225,7 +225,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                     Exit For
                 End If
 
-                If oTIPOS_COMPROBANTE.SELECT_SIGNO(oVENTAS_FACTURAS.SELECT_TIPO_COMPROBANTE(numero_local, registro)) >= 0 Then
+                If oTIPOS_COMPROBANTE.SELECT_SIGNO(oVENTAS_FACTURAS.SELECT_TIPO_COMPROBANTE(numero_local, registro)) < 0 Then
 
                     Dim NUMERO_LOCAL_FACTURA As Byte
                     Dim REGISTRO_FACTURA As Integer
