@@ -241,8 +241,9 @@ Partial Public Class frmMovimientos_ventas_facturacion
                         ' Withholdings are allowed here only when the customer's document type is
                         ' CUIT.
                         .PARAMETRO_ADMITE_RETENCIONES = (oVENTAS_FACTURAS.SELECT_TIPO_DOCUMENTO(vNumeroLocalVenta, vRegistroVenta) = mTiposGeneral.TiposCodigoDocumentoENUM.CUIT)
-                        ' The total is passed negated and without the exchange rate applied.
-                        .PARAMETRO_TOTAL_COMPROBANTE = -oVENTAS_FACTURAS.SELECT_IMPORTE_TOTAL(vNumeroLocalVenta, vRegistroVenta)
+                        ' The total is passed negated and converted with the exchange rate, as in
+                        ' the cobros dialog.
+                        .PARAMETRO_TOTAL_COMPROBANTE = -vTotalVenta
                         .PARAMETRO_DATASET_ASIENTOS_TESORERIA = vDataSetAsientosTesoreria
                         .PARAMETRO_FECHA = oVENTAS_FACTURAS.SELECT_FECHA(vNumeroLocalVenta, vRegistroVenta)
                         .PARAMETRO_FLAG_MODIFICA = vFlagModificar
@@ -252,8 +253,8 @@ Partial Public Class frmMovimientos_ventas_facturacion
                         If Not .CANCELADO Then
                             vDataSetAsientosTesoreria = .PARAMETRO_DATASET_ASIENTOS_TESORERIA
                             ' Credit-type invoices get the total negated, so their payments are
-                            ' stored as a negative amount, in the same currency as the cobros
-                            ' branch.
+                            ' stored as a negative amount. As in the cobros branch, the dialog's
+                            ' figure is divided by the rate to get back to invoice currency.
                             vTotalPagos = Decimal.Negate(Decimal.Parse(.txtTotal_pagos.Text) / oVENTAS_FACTURAS.SELECT_COTIZACION_MONEDA(vNumeroLocalVenta, vRegistroVenta))
                             vCancelado = False
                         Else
@@ -303,7 +304,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
 
                         ' The match must be exact. Any difference between payments and the total,
                         ' even a small rounding difference, sets the condition to Cuotas.
-                        If vTotalPagos = vTotalVenta Then
+                        If Math.Abs(vTotalPagos) = Math.Abs(oVENTAS_FACTURAS.SELECT_IMPORTE_TOTAL(vNumeroLocalVenta, vRegistroVenta)) Then
                             oVENTAS_FACTURAS.UPDATE_CONDICION_VENTA(vTR, vNumeroLocalVenta, vRegistroVenta, mTiposGeneral.TiposCondicionVentaENUM.Contado)
                         Else
                             oVENTAS_FACTURAS.UPDATE_CONDICION_VENTA(vTR, vNumeroLocalVenta, vRegistroVenta, mTiposGeneral.TiposCondicionVentaENUM.Cuotas)
@@ -321,7 +322,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                             Dim vGrabado As Boolean
                             Do
                                 Try
-                                    Dim vCNC As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
+                                    Using vCNC As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
                                     vCNC.Open()
 
                                     Dim vTRC As SqlClient.SqlTransaction = vCNC.BeginTransaction
@@ -333,6 +334,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                                     vTRC.Commit()
                                     vCNC.Close()
                                     vGrabado = True
+                                    End Using
 
                                 Catch ex As Exception
                                     vGrabado = False
