@@ -88,8 +88,8 @@ Public Class frmMovimientos_ventas_facturacion_comision_venta
 
         ' The limit is PARAMETRO_TOTAL_FACTURA. Zero passes, which the on-screen text describes as
         ' removing the commission.
-        If LIMPORTE > PARAMETRO_TOTAL_FACTURA Then
-            oMessageBox.MostrarError("El importe no puede superar el monto de venta.", "MOVIMIENTOS > FACTURACION > Liquidación de comisión por venta.")
+        If LIMPORTE < 0 OrElse LIMPORTE > PARAMETRO_TOTAL_FACTURA Then
+            oMessageBox.MostrarError("El importe debe estar entre cero y el monto de venta.", "MOVIMIENTOS > FACTURACION > Liquidación de comisión por venta.")
             txtImporte_comision.Focus()
             Exit Sub
         End If
