@@ -236,7 +236,7 @@ Public Class frmMovimientos_ventas_facturacion_grabar_tool_calculo_cantidad_comb
     Private Sub txtPorcentaje_precepcion_LostFocus(sender As Object, e As EventArgs) Handles txtPorcentaje_precepcion.LostFocus
         Dim valor As Decimal
         If Decimal.TryParse(txtPorcentaje_precepcion.Text, valor) Then
-            txtPorcentaje_precepcion.Text = Format(valor, "###,###,##0.00")
+            txtPorcentaje_precepcion.Text = Format(valor, "###,###,##0.0000")
             DespejaCantidad()
         End If
     End Sub
