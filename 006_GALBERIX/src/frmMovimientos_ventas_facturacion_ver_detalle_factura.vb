@@ -71,6 +71,9 @@ Public Class frmMovimientos_ventas_facturacion_ver_detalle_factura
         ' RENGLON is read from the hidden column. It identifies the line for the lookup, the
         ' update and the re-read.
         Dim RENGLON_ACTUALIZAR As Short = CType(dg.CurrentRow.Cells(dgcRenglon.Name).Value, Short)
+        ' On a multi-sheet invoice each sheet has its own REGISTRO, so the line's sheet is taken
+        ' from the bound row.
+        Dim REGISTRO_ACTUALIZAR As Integer = CType(CType(dg.CurrentRow.DataBoundItem, DataRowView)("REGISTRO"), Integer)
 
         ' The transmission check runs only when the local number is not zero. A False flag means
         ' the invoice was already sent, and no change is allowed.
@@ -87,7 +90,7 @@ Public Class frmMovimientos_ventas_facturacion_ver_detalle_factura
 
         Dim oAntes, oDespues As String
 
-        Call oBuscar_tabla_actividades.Buscar(oVENTAS_FACTURAS_ITEMS.SELECT_CODIGO_ACTIVIDAD(PARAMETRO_NUMERO_LOCAL, PARAMETRO_REGISTRO, RENGLON_ACTUALIZAR))
+        Call oBuscar_tabla_actividades.Buscar(oVENTAS_FACTURAS_ITEMS.SELECT_CODIGO_ACTIVIDAD(PARAMETRO_NUMERO_LOCAL, REGISTRO_ACTUALIZAR, RENGLON_ACTUALIZAR))
         oDespues = oBuscar_tabla_actividades.CODIGO
 
         ' An empty code from the search means nothing was chosen, so no update is made.
@@ -100,7 +103,7 @@ Public Class frmMovimientos_ventas_facturacion_ver_detalle_factura
                 ' If the update throws, Commit is skipped and disposing the connection rolls the
                 ' transaction back.
                 Dim tr As SqlTransaction = cn.BeginTransaction
-                oVENTAS_FACTURAS_ITEMS.UPDATE_CODIGO_ACTIVIDAD(tr, PARAMETRO_NUMERO_LOCAL, PARAMETRO_REGISTRO, RENGLON_ACTUALIZAR, oDespues)
+                oVENTAS_FACTURAS_ITEMS.UPDATE_CODIGO_ACTIVIDAD(tr, PARAMETRO_NUMERO_LOCAL, REGISTRO_ACTUALIZAR, RENGLON_ACTUALIZAR, oDespues)
                 tr.Commit()
             End Using
 
@@ -118,7 +121,7 @@ Public Class frmMovimientos_ventas_facturacion_ver_detalle_factura
                                      VENTAS_FACTURAS_ITEMS.RENGLON = @RENGLON", mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 da.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", PARAMETRO_NUMERO_LOCAL)
-                da.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO", REGISTRO_ACTUALIZAR)
                 da.SelectCommand.Parameters.AddWithValue("@RENGLON", RENGLON_ACTUALIZAR)
                 Dim dtRegistroRecuperado As New DataTable
                 da.Fill(dtRegistroRecuperado)
