@@ -96,10 +96,10 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                             mITEMSROW.PORCENTAJE_IVA = .PORCENTAJE_IVA()
                             ' The tax figures always come from the item master for the chosen
                             ' code. Values shown in the dialog's tax fields are not read back.
-                            mITEMSROW.PORCENTAJE_IMPUESTO_INTERNO = oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(CODIGO_ITEM_VENTA)
-                            mITEMSROW.IMPUESTO_INTERNO_FIJO = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(CODIGO_ITEM_VENTA)
-                            mITEMSROW.IMPUESTO_ICLYGN = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(CODIGO_ITEM_VENTA)
-                            mITEMSROW.IMPUESTO_TH = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(CODIGO_ITEM_VENTA)
+                            mITEMSROW.PORCENTAJE_IMPUESTO_INTERNO = oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(.txtCodigo.Text)
+                            mITEMSROW.IMPUESTO_INTERNO_FIJO = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(.txtCodigo.Text)
+                            mITEMSROW.IMPUESTO_ICLYGN = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(.txtCodigo.Text)
+                            mITEMSROW.IMPUESTO_TH = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(.txtCodigo.Text)
                             mITEMSROW.CANTIDAD = Format(Decimal.Parse(.txtCantidad.Text), mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
                             mITEMSROW.PRECIO_NETO = Format(Decimal.Parse(.txtPrecio_neto.Text), mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_PRECIO))
                             mITEMSROW.PORCENTAJE_BONIFICACION = Format(Decimal.Parse(.txtPorcentaje_bonificacion.Text), mDB.FORMATO_NUMERICO_SIMPLE(2))
