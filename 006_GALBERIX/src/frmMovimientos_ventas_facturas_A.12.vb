@@ -20,7 +20,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
         ' A line number of 0 marks a grid row not yet committed as an item, so only its pending
         ' edit is discarded.
-        If CInt(dg.CurrentRow.Cells(dgcRenglon.Name).Value) = 0 Then
+        If IsDBNull(dg.CurrentRow.Cells(dgcRenglon.Name).Value) OrElse CInt(dg.CurrentRow.Cells(dgcRenglon.Name).Value) = 0 Then
             dg.CancelEdit()
             Exit Sub
         End If
@@ -235,7 +235,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             ' 1.5 under a comma locale.
             If Decimal.TryParse(Fenix_Datos_GT.Module2.ReemplazoPuntoDecimalConSeparadorDecimalWindows(txtEscaner.Text.Substring(1, txtEscaner.Text.Length - 1)), _
                 Cantidad) Then
-                CantidadEscaner2ToolStripStatusLabel.Text = Format(Fenix_Datos_GT.Module2.Redondeo(Cantidad, mVariablesGlobales.DECIMALES_PRECIO), _
+                CantidadEscaner2ToolStripStatusLabel.Text = Format(Fenix_Datos_GT.Module2.Redondeo(Cantidad, mVariablesGlobales.DECIMALES_CANTIDAD), _
                                     mDB.FORMATO_NUMERICO_SIMPLE(mVariablesGlobales.DECIMALES_CANTIDAD))
             End If
             txtEscaner.Text = ""
