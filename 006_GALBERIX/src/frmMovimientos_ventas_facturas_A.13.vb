@@ -148,7 +148,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
                     precio_final = Redondeo(CALCULA_PRECIO_FINAL(precio_neto, porcentaje_iva_venta, porcentaje_impuesto_interno, impuesto_interno_fijo, impuesto_iclygn, impuesto_th), 2) * (1 - porcentaje_bonificacion / 100)
 
-                    cantidad = Redondeo(importe_sin_iva / precio_final, DECIMALES_CANTIDAD)
+                    If precio_final <> 0 Then cantidad = Redondeo(importe_sin_iva / precio_final, DECIMALES_CANTIDAD)
 
                 Else
 
@@ -278,7 +278,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
     Private Sub ActualizarImporteUsadoValesCompra()
 
         Dim resultado As Boolean
-        Dim con As SqlConnection
+        Dim con As SqlConnection = Nothing
         Dim tran As SqlTransaction
 
         ' All voucher amounts are written in one transaction on the central database, so either
@@ -311,6 +311,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
             Catch ex As Exception
 
+                If con IsNot Nothing Then con.Dispose()
                 resultado = False
                 If MostrarErrorReintentoSiNo("ERROR CRITICO: Falló la operación de actualizar Vales de Compra en Servidor Central." & vbCrLf & _
                                              "No será posible emitir contravale. Tome nota del tique/factura de venta y comuníquelo a administración de inmediato." & vbCrLf & vbCrLf & _
