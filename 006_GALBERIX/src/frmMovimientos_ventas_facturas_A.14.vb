@@ -273,10 +273,16 @@ Partial Public Class frmMovimientos_ventas_facturas_A
         Dim cancelado As Boolean = True
         Dim ds_comprobantes_seleccionados_original As New DataSetMovimientos_ventas_facturas_calculo_diferencia_precios()
 
+        Dim NUMERO_CLIENTE_SELECCION As Integer
+        If Integer.TryParse(txtNumero_cliente.Text, NUMERO_CLIENTE_SELECCION) = False Then
+            oMessageBox.MostrarError("Número de cliente inválido.", "MOVIMIENTOS > VENTAS > FACTURAS > Factura por cambios de precio.")
+            Exit Sub
+        End If
+
         With frmMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas
-            ' Integer.Parse throws if the client box is empty or not a number, so this action
-            ' needs a client entered first.
-            .PARAMETRO_NUMERO_CLIENTE = Integer.Parse(txtNumero_cliente.Text)
+            ' This action needs a client number entered first; otherwise it ends with a
+            ' message.
+            .PARAMETRO_NUMERO_CLIENTE = NUMERO_CLIENTE_SELECCION
             .ShowDialog()
             cancelado = .CANCELADO
             If Not .CANCELADO Then
@@ -300,7 +306,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             oMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas_buscar.CalcularDiferencia(ds_comprobantes_seleccionados_original)
 
             Dim totalDiferencia As Decimal = 0
-            For I As Integer = 0 To datasetImportes.FACTURAS.Count - 1
+            For I As Integer = 0 To datasetImportes.IMPORTES_DIFERENCIA.Count - 1
                 totalDiferencia += datasetImportes.IMPORTES_DIFERENCIA(I).IMPORTE_DIFERENCIA
             Next
 
