@@ -301,7 +301,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             If Not oTIPOS_COMPROBANTE.SELECT_SIGNO(PARAMETRO_TIPO_COMPROBANTE) = -1 And PARAMETRO_REGISTRO_PEDIDO = 0 And PARAMETRO_REGISTRO_PRESUPUESTO = 0 Then
 
                 txtTipo_condicion_venta.SelectedValue = oTABLA_CLIENTES.SELECT_CONDICION_VENTA(NUMERO_CLIENTE)
-                txtImporte_descuento.Text = Format(oTABLA_CLIENTES.SELECT_PORCENTAJE_DESCUENTO(NUMERO_CLIENTE), "###,###,##0.00")
+                txtPorcentaje_descuento.Text = Format(oTABLA_CLIENTES.SELECT_PORCENTAJE_DESCUENTO(NUMERO_CLIENTE), "###,###,##0.00")
 
             End If
 
@@ -460,6 +460,13 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             oDriverImpresoraFiscal.Comenzar()
         Catch ex As Exception
             oMessageBox.MostrarExepcion("Error al intentar la conexión con la impresora fiscal", "Método Comenzar de driver fiscal en Imprimir comprobante A", ex, "Verifique las conexiones a la impresora y si ha especificado el controlador y parámetros correctos en la sección Imprsora fiscal del menú Parámetros en Archivos.")
+
+            Try
+                oDriverImpresoraFiscal.Finalizar()
+            Catch
+            End Try
+            oDriverImpresoraFiscal.Dispose()
+            oDriverImpresoraFiscal = Nothing
 
             Return False
         End Try
