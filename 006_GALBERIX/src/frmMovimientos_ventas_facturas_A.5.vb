@@ -188,7 +188,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                             Return (False)
                         End If
                     Case TiposImpresionTiqueItemVentaENUM.DESCRIPCION_AGREGADA_A_LA_DESCRIPCION_ITEM
-                        If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(.DESCRIPCION & "  " & .TIPO_ITEM_STOCK), Redondeo(.PRECIO - (.IMPORTE_BONIFICACION / .CANTIDAD), DECIMALES_PRECIO), .CANTIDAD, .TIPO_PORCENTAJE_IVA, .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO + .IMPUESTO_ICLYGN + .IMPUESTO_TH, .CODIGO, oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION_COMPLEMENTARIA(.CODIGO), Strings.Left("C.: " & Format(.CANTIDAD, "0.00##") & " " & .UNIDAD_MEDIDA, 20), Strings.Left("P: $ " & Format(mDB.CALCULA_PRECIO_FINAL(.PRECIO_NETO - (.IMPORTE_BONIFICACION / .CANTIDAD), .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO, .IMPUESTO_ICLYGN, .IMPUESTO_TH), "0.00##"), 20)) Then
+                        If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(.DESCRIPCION & "  " & .TIPO_ITEM_STOCK), .CANTIDAD, Redondeo(.PRECIO - (.IMPORTE_BONIFICACION / .CANTIDAD), DECIMALES_PRECIO), .TIPO_PORCENTAJE_IVA, .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO + .IMPUESTO_ICLYGN + .IMPUESTO_TH, .CODIGO, oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION_COMPLEMENTARIA(.CODIGO), Strings.Left("C.: " & Format(.CANTIDAD, "0.00##") & " " & .UNIDAD_MEDIDA, 20), Strings.Left("P: $ " & Format(mDB.CALCULA_PRECIO_FINAL(.PRECIO_NETO - (.IMPORTE_BONIFICACION / .CANTIDAD), .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO, .IMPUESTO_ICLYGN, .IMPUESTO_TH), "0.00##"), 20)) Then
                             mDriverIF.oDriverImpresoraFiscal.CancelarTodo()
                             Return (False)
                         End If
@@ -234,8 +234,9 @@ Partial Public Class frmMovimientos_ventas_facturas_A
         Diferencia_impresora_sistema = _
                   (Decimal.Parse(txtImporte_total.Text) - Decimal.Parse(txtImporte_otros_impuestos.Text)) - Fix(Subtotal_leido_impresora * 100) / 100
         ' The gap is taken as a percentage of the printer subtotal. Over 0.09% aborts. Example: on
-        ' 1200.00 the limit is 1.08. The receipt stays open on this path.
+        ' 1200.00 the limit is 1.08. The receipt is voided on this path.
         If Math.Abs(Diferencia_impresora_sistema / Subtotal_leido_impresora * 100) > 0.09 Then
+            mDriverIF.oDriverImpresoraFiscal.CancelarTodo()
             oMessageBox.MostrarError("El subtotal informado por la impresora difiere significativamente con el software.", "MOVIMIENTOS > VENTAS FACTURAS B > IF_Imprimir_por_controlador_fiacal_factura", "Se recomienda informar al soporte técnico.", Nothing)
             Return (False)
         Else
