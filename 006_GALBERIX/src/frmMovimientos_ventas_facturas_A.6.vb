@@ -146,11 +146,11 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
                 Case TiposImpresionTiqueItemVentaENUM.Descripcion_TipoItem_InformacionComplementaria_Cantidad_CantidadxPrecioUnitario_PrecioUnitario ' 2 Descripcion, Tipo de Item / Descripcion item complementaria / C:9.99## UNIDAD DE MEDIDA / P: $ 999999999.99##'
 
-                    ' This mode passes the price in the second argument and the quantity in the
+                    ' This mode passes the quantity in the second argument and the price in the
                     ' third.
                     mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(oRow.DESCRIPCION & "  " & oRow.TIPO_ITEM_STOCK),
+                                                                                    oRow.CANTIDAD,
                                                                                     oRow.PRECIO_NETO - (oRow.IMPORTE_BONIFICACION / oRow.CANTIDAD),
-                                                                                    CType(oRow.CANTIDAD, Decimal),
                                                                                     CType(oRow.TIPO_PORCENTAJE_IVA, TiposPorcentajeIvaENUM),
                                                                                     CType(oRow.PORCENTAJE_IVA, Decimal),
                                                                                     CType(oRow.PORCENTAJE_IMPUESTO_INTERNO, Decimal),
