@@ -132,9 +132,9 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                             End Try
 
                             Dim decPrecio As Decimal
-                            ' If the net price cell does not parse, the method exits without
-                            ' touching the quantity.
-                            If Decimal.TryParse(row.Cells(dgcPrecio_neto.Name).Value.ToString, decPrecio) = False Then
+                            ' If the net price cell does not parse or is zero, the method exits
+                            ' without touching the quantity.
+                            If Decimal.TryParse(row.Cells(dgcPrecio_neto.Name).Value.ToString, decPrecio) = False OrElse decPrecio = 0 Then
                                 GoTo SALIR
                             End If
                             ' Items whose ticket printing handles decimals in quantity and price
@@ -247,7 +247,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                                 Dim TIPO_IMPRESION As TiposImpresionTiqueItemVentaENUM = oTABLA_ITEMS_VENTA.SELECT_TIPO_IMPRESION_ITEM(strCodigo)
                                 ' Items with decimal ticket printing round to 4 places. Other
                                 ' items round to DECIMALES_CANTIDAD.
-                                If TIPO_IMPRESION = TiposImpresionTiqueItemVentaENUM.IMPRESION_MANEJA_DECIMALES_CANTIDAD_PRECIO Then
+                                If TIPO_IMPRESION = TiposImpresionTiqueItemVentaENUM.IMPRESION_MANEJA_DECIMALES_CANTIDAD_PRECIO AndAlso decPrecio <> 0 Then
                                     decCantidad = Redondeo(decImporteTotal / decPrecio, 4)
                                 Else
                                     ' A zero final price would make the division fail. Instead,
@@ -272,7 +272,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     Return
             End Select
         End If
-' This is the exit point when the net price cannot be parsed.
+' This is the exit point when the net price cannot be parsed or is zero.
 SALIR:
     End Sub
 End Class
