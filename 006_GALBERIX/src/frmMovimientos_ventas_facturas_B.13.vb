@@ -162,6 +162,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         If Not codigo_par = "" Then
             ' The setting chooses between two item dialogs. Both build the same ITEMS row, but
             ' some values are read from different dialog members.
+            Dim renglon_anterior As Integer = renglon
             If TIPO_PRECIO_VENTA_MANUAL_FACTURA_B = mTiposGeneral.TiposPrecioManualVentaENUM.CON_AUTOCOMPLETADO Then
                 With frmMovimientos_ventas_facturas_items_base
                     .PARAMETRO_NUEVO = True
@@ -262,7 +263,12 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                             ' Example: a price set 40 days ago on a list valid for 30 days expired
                             ' 10 days ago, so the message reports 10.
                             If fecha_precio.AddDays(dias_vencimiento) < Today Then
-                                MessageBox.Show("El precio del producto expiró hace " & DateDiff(DateInterval.Day, fecha_precio.AddDays(dias_vencimiento), Today) & " días." & vbCrLf & vbCrLf & "Ignorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+                                If MessageBox.Show("El precio del producto expiró hace " & DateDiff(DateInterval.Day, fecha_precio.AddDays(dias_vencimiento), Today) & " días." & vbCrLf & vbCrLf & "Ignorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No AndAlso renglon <> renglon_anterior Then
+                                    Dim rows_agregados() As DataRow = Me.dsMovimientos_ventas_factura.ITEMS.Select("RENGLON = " & renglon.ToString)
+                                    If rows_agregados.Length > 0 Then rows_agregados(0).Delete()
+                                    renglon = renglon_anterior
+                                    TOTALIZA()
+                                End If
                             End If
                         End If
                     End If
@@ -337,7 +343,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     ' The quantity stays in the status label and applies to every later scan until
                     ' another "*" entry replaces it; nothing here resets it. Text that does not
                     ' parse leaves the previous quantity in place.
-                    CantidadEscaner2ToolStripStatusLabel.Text = Format(Redondeo(cantidad_agregar, DECIMALES_PRECIO), FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
+                    CantidadEscaner2ToolStripStatusLabel.Text = Format(Redondeo(cantidad_agregar, DECIMALES_CANTIDAD), FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
                 End If
                 txtEscaner.Text = ""
             ElseIf codigo_escaner.Substring(0, 1) = "'" Then
