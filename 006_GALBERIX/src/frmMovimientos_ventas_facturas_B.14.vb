@@ -59,9 +59,14 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                 Return False
             End If
 
-            ' Integer.Parse drops leading zeros, so "00123" is looked up as "123". A non-numeric
-            ' PLU throws here.
-            PLU = Integer.Parse(codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length, LONGITUD_PLU_BARRAS_PESABLES)).ToString.Trim
+            ' Parsing drops leading zeros, so "00123" is looked up as "123". A non-numeric
+            ' PLU is rejected here.
+            Dim PLU_NUMERO As Integer
+            If Not Integer.TryParse(codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length, LONGITUD_PLU_BARRAS_PESABLES), PLU_NUMERO) Then
+                oMessageBox.MostrarError("Código de PLU incorrecto.", "MOVIMIENTOS > VENTAS > FACTURACION > FACTURAS A > Codigo pesable", "", Nothing)
+                Return False
+            End If
+            PLU = PLU_NUMERO.ToString.Trim
 
             Dim IMPORTE_STR As String = codigo_escanner.Substring(2 + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
 
@@ -167,6 +172,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                 Else
 
                     PRECIO_TABLA = Redondeo(Fenix_Datos_GT.mDB.CALCULA_PRECIO_NETO(importe_venta, PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH), 2)
+                    PRECIO_FINAL = Redondeo(importe_venta, 2)
                     CANTIDAD = 1
 
                 End If
@@ -234,8 +240,6 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                 CantidadEscaner2ToolStripStatusLabel.Text = Format(CANTIDAD, Fenix_Datos_GT.mDB.FORMATO_NUMERICO_SIMPLE(Fenix_Datos_GT.mVariablesGlobales.DECIMALES_CANTIDAD))
                 txtDescripcion.Text = DESCRIPCION
                 Dim DEBE_HABER As String = ""
-
-                renglon += 1
 
                 ' The last argument is the current list price re-read from the table. It can
                 ' differ from PRECIO_TABLA when that value was rebuilt from the barcode amount.
@@ -387,6 +391,8 @@ Partial Public Class frmMovimientos_ventas_facturas_B
             Catch ex As Exception
 
                 SERVER_VALES_CONECTADO = False
+
+                If sqlcon IsNot Nothing Then sqlcon.Dispose()
 
                 ' Yes retries. No stops the whole application through End, leaving the voucher
                 ' amounts unrecorded.
