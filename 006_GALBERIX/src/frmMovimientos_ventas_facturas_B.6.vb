@@ -54,7 +54,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
             Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Seleccione la condición frente al IVA.", "ATENCION", "MOVIMIENTOS > FACTURACION > FACTURAS B > Grabar", Nothing)
             txtTipo_condicion_iva.Focus()
             Return False
-        ElseIf CType(txtTipo_condicion_iva.SelectedValue, Byte) <> TiposCondicionIvaReceptorENUM.CONSUMIDOR_FINAL And (txtCalle.Text.Trim & txtNumero_casa.Text.Trim & txtPiso.Text.Trim & txtDpto.Text.Trim) = (txtLocalidad.Text.Trim & "") Then
+        ElseIf CType(txtTipo_condicion_iva.SelectedValue, Byte) <> TiposCondicionIvaReceptorENUM.CONSUMIDOR_FINAL And (txtCalle.Text.Trim & txtNumero_casa.Text.Trim & txtPiso.Text.Trim & txtDpto.Text.Trim) = "" Then
             Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Indique el domicilio del cliente.", "MOVIMIENTOS > FACTURACION > Nuevo > factura B", "", Nothing)
             txtCalle.Focus()
             Return False
@@ -188,14 +188,14 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                         If Me.dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Count > 1 Then
                             Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No puede emitir Notas de crédito de más de una factura de crédito.", "MOVIMIENTOS > FACTURACION.", "", Nothing)
                             Return False
+                        ElseIf Me.dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Count = 1 Then
+                            With Me.dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Item(0)
+                                If oVENTAS_FACTURAS.EXISTE(.TIPO, .NUMERO1, .NUMERO2) = False Then
+                                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El comprobantes no se encuentra. Es necesario para establecer el estado de rechazo o aceptación en el cual está dicho documento.", "MOVIMIENTOS > FACTURACION.", "", Nothing)
+                                    Return False
+                                End If
+                            End With
                         End If
-
-                        With Me.dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Item(0)
-                            If oVENTAS_FACTURAS.EXISTE(.TIPO, .NUMERO1, .NUMERO2) = False Then
-                                Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El comprobantes no se encuentra. Es necesario para establecer el estado de rechazo o aceptación en el cual está dicho documento.", "MOVIMIENTOS > FACTURACION.", "", Nothing)
-                                Return False
-                            End If
-                        End With
                     End If
 
                     ' The tax dialog appears only for customers who are not final consumers, and
