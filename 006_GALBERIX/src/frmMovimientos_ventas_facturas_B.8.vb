@@ -179,7 +179,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                         End If
 
                     Case mTiposGeneral.TiposImpresionTiqueItemVentaENUM.DescripcionesDivididas
-                        If oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(.DESCRIPCION & "  " & .TIPO_ITEM_STOCK), .PRECIO - (.IMPORTE_BONIFICACION / .CANTIDAD), .CANTIDAD, .TIPO_PORCENTAJE_IVA, .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO + .IMPUESTO_ICLYGN + .IMPUESTO_TH, .CODIGO, Strings.Left("C.: " & Format(.CANTIDAD, "0.00##") & " " & .UNIDAD_MEDIDA, 20), Strings.Left("P: $ " & Format(.PRECIO - (.IMPORTE_BONIFICACION / .CANTIDAD), "0.00##"), 20), "") = False Then
+                        If oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(.DESCRIPCION & "  " & .TIPO_ITEM_STOCK), .CANTIDAD, .PRECIO - (.IMPORTE_BONIFICACION / .CANTIDAD), .TIPO_PORCENTAJE_IVA, .PORCENTAJE_IVA, .PORCENTAJE_IMPUESTO_INTERNO, .IMPUESTO_INTERNO_FIJO + .IMPUESTO_ICLYGN + .IMPUESTO_TH, .CODIGO, Strings.Left("C.: " & Format(.CANTIDAD, "0.00##") & " " & .UNIDAD_MEDIDA, 20), Strings.Left("P: $ " & Format(.PRECIO - (.IMPORTE_BONIFICACION / .CANTIDAD), "0.00##"), 20), "") = False Then
                             oDriverImpresoraFiscal.CancelarTodo()
                             Return False
                         End If
@@ -234,6 +234,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         ' this division throw.
         If Math.Abs((SubTotalReal / SubTotalIF) * 100) > 0.09 Then
             oMessageBox.MostrarError("El subtotal informado por la impresora difiere significativamente con el software.", "MOVIMIENTOS > VENTAS FACTURAS B > IF_Imprimir_por_controlador_fiacal_factura", "Se recomienda informar al soporte técnico.", Nothing)
+            oDriverImpresoraFiscal.CancelarTodo()
             Return False
         End If
 
