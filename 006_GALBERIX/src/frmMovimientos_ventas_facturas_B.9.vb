@@ -154,7 +154,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                     ' Adds two text lines of at most 20 characters each, showing the quantity with
                     ' its unit of measure and the net unit price.
                     oDriverImpresoraFiscal.EnviarImprimirRenglonFactura(Trim(rwitem.DESCRIPCION & "  " & rwitem.TIPO_ITEM_STOCK),
-                                  rwitem.PRECIO - (rwitem.IMPORTE_BONIFICACION / rwitem.CANTIDAD), rwitem.CANTIDAD,
+                                  rwitem.CANTIDAD, rwitem.PRECIO - (rwitem.IMPORTE_BONIFICACION / rwitem.CANTIDAD),
                                   rwitem.TIPO_PORCENTAJE_IVA,
                                   rwitem.PORCENTAJE_IVA,
                                   rwitem.PORCENTAJE_IMPUESTO_INTERNO, rwitem.IMPUESTO_INTERNO_FIJO + rwitem.IMPUESTO_ICLYGN + rwitem.IMPUESTO_TH, rwitem.CODIGO, Strings.Left("C.: " & Format(rwitem.CANTIDAD, "0.00##") & " " & rwitem.UNIDAD_MEDIDA, 20), Strings.Left("P: $ " & Format(rwitem.PRECIO - (rwitem.IMPORTE_BONIFICACION / rwitem.CANTIDAD), "0.00##"), 20),
