@@ -199,7 +199,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
             CantidadEscaner2ToolStripStatusLabel.Text = Format(1, FORMATO_CANTIDAD)
 
-            txtEscaner.Focus()
+            Me.ActiveControl = txtEscaner
 
         End If
 
