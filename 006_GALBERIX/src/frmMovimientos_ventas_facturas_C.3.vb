@@ -188,6 +188,10 @@ Partial Public Class frmMovimientos_ventas_facturas_C
             dsVENTAS_FACTURAS.VENTAS_FACTURAS_PEDIDOS.Rows.Add(pedidoNewRow)
         Next
 
+        For Each iRow As DataSetMovimientos_ventas_facturas_C.ITEMSRow In dsMovimientos_ventas_facturas.ITEMS.Rows
+            iRow.IMPORTE_TOTAL = Redondeo(Decimal.Parse(iRow.PRECIO) * Decimal.Parse(iRow.CANTIDAD), 2)
+        Next
+
         TOTALIZA()
 
         MessageBox.Show("Se han incluído todos los ítems de los pedidos seleccionados." + vbCrLf + vbCrLf + "Al grabar este registro, todos los pedidos incluídos serán marcados como facturados.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
