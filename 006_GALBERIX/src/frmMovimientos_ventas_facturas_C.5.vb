@@ -394,7 +394,6 @@ Partial Public Class frmMovimientos_ventas_facturas_C
         txtCP.Enabled = habilitar
         txtCodigo_provincia.Enabled = habilitar
         txtTipo_condicion_venta.Enabled = habilitar
-        cmdBuscarCliente.Enabled = habilitar
         cmdCancelar.Enabled = habilitar
         Me.cmdImprimir_impresora_fiscal.Enabled = habilitar
         opCliente_registrado.Enabled = habilitar
