@@ -283,7 +283,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
                                 oRow.Cells(dgcCantidad_remitida.Name).Value = 0
 
-                                oRow.Cells(dgcCodigo_actividad.Name).Value = oTABLA_ITEMS_VENTA.SELECT_CODIGO_ACTIVIDAD(CODIGO, PARAMETRO_TIPO_ACTIVIDAD)
+                                oRow.Cells(dgcCodigo_actividad.Name).Value = oTABLA_ITEMS_VENTA.SELECT_CODIGO_ACTIVIDAD(oReader.Item("codigo").ToString, PARAMETRO_TIPO_ACTIVIDAD)
 
                                 oRow.Cells(dgcCantidad_rechazado.Name).Value = 0
 
@@ -294,8 +294,8 @@ Partial Public Class frmMovimientos_ventas_facturas_C
                                 oRow.Cells(dgcNumero_lote.Name).Value = STRING_VACIO
 
                                 Dim TIPO_ITEM_STOCK As String
-                                If oTABLA_ITEMS_VENTA_TIPOS_ITEM_STOCK.EXISTE(CODIGO) Then
-                                    oBuscarTiposItemStock.Buscar(CODIGO)
+                                If oTABLA_ITEMS_VENTA_TIPOS_ITEM_STOCK.EXISTE(oReader.Item("codigo").ToString) Then
+                                    oBuscarTiposItemStock.Buscar(oReader.Item("codigo").ToString)
                                     ' A stock-typed item must get a type from the search. An empty
                                     ' answer cancels validation and keeps the code cell in edit.
                                     If oBuscarTiposItemStock.TIPO = String.Empty Then
@@ -310,7 +310,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
                                 oRow.Cells(dgcTipo_item_stock.Name).Value = TIPO_ITEM_STOCK
 
-                                oRow.Cells(dgcPrecio_tabla_items.Name).Value = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(CODIGO, txtCodigo_lista_precios.SelectedValue)
+                                oRow.Cells(dgcPrecio_tabla_items.Name).Value = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(oReader.Item("codigo").ToString, txtCodigo_lista_precios.SelectedValue)
 
                                 oRow.Cells(dgcCodigo_lista_precios.Name).Value = CInt(txtCodigo_lista_precios.SelectedValue)
 
@@ -348,7 +348,12 @@ Partial Public Class frmMovimientos_ventas_facturas_C
                             ' Example: amount 150 at price 60 gives a quantity of 2.5. Items
                             ' printed by amount keep 4 decimals; the others use
                             ' DECIMALES_CANTIDAD.
-                            cantidad = Redondeo(importe / precio_unitario, 4)
+                            If precio_unitario <> 0 Then
+                                cantidad = Redondeo(importe / precio_unitario, 4)
+                            Else
+                                cantidad = 1
+                                dg.Rows(e.RowIndex).Cells(dgcPrecio.Name).Value = Format(importe, mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_PRECIO))
+                            End If
 
                         Case Else
 
