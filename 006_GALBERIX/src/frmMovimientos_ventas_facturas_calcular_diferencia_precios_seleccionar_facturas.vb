@@ -173,5 +173,13 @@ Public Class frmMovimientos_ventas_facturas_calcular_diferencia_precios_seleccio
         For I As Integer = 1 To lv.SelectedItems.Count
             lv.Items.Remove(lv.SelectedItems(0))
         Next
+
+        Dim TOTAL_UNIDADES As Decimal = 0
+        For Each Item As ListViewItem In Me.lv.Items
+            TOTAL_UNIDADES += Decimal.Parse(Item.SubItems(8).Text)
+        Next
+        Me.txtTotal_unidades.Text = Format(TOTAL_UNIDADES, "###,###,##0.00")
+
+        TOTALIZA()
     End Sub
 End Class
