@@ -182,7 +182,9 @@ Public Class frmMovimientos_ventas_facturas_calcular_diferencia_precios_seleccio
     End Sub
 
     Private Sub txtLetra_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtLetra.KeyPress
-        KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.Numeros_Enteros)
+        If Not Char.IsLetter(e.KeyChar) Then
+            KeyPressed(e, Fenix_Datos_GT.mTiposGeneral.KeyPressedENUM.Numeros_Enteros)
+        End If
     End Sub
 
     Private Sub txtCondicion_venta_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtCondicion_venta.KeyPress
