@@ -47,9 +47,11 @@ Public Class frmMovimientos_ventas_facturas_dialogo_factura_remitos
                 Dim SSQL_1 As String = "SELECT * " &
                                        "FROM VENTAS_REMITOS " &
                                        "WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
+                                       " AND NUMERO_LOCAL = @NUMERO_LOCAL" &
                                        " AND REGISTRO = @REGISTRO"
                 Using oComando As New SqlClient.SqlCommand(SSQL_1, oConexion)
                     oComando.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                    oComando.Parameters.AddWithValue("@NUMERO_LOCAL", rVENTAS_FACTURAS_REMITOS.NUMERO_LOCAL_REMITO)
                     oComando.Parameters.AddWithValue("@REGISTRO", rVENTAS_FACTURAS_REMITOS.REGISTRO_REMITO)
                     Dim rdVENTAS_REMITOS As SqlClient.SqlDataReader = oComando.ExecuteReader
                     ' Read's result is not checked. If no remito matches, reading FECHA below
@@ -63,10 +65,12 @@ Public Class frmMovimientos_ventas_facturas_dialogo_factura_remitos
                     Dim SSQL_2 As String = "SELECT * " &
                                            "FROM VENTAS_REMITOS_ITEMS " &
                                            "WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
+                                           " AND NUMERO_LOCAL = @NUMERO_LOCAL" &
                                            " AND REGISTRO = @REGISTRO" &
                                            " AND RENGLON = @RENGLON"
                     Using oComando_2 As New SqlClient.SqlCommand(SSQL_2, oConexion)
                         oComando_2.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                        oComando_2.Parameters.AddWithValue("@NUMERO_LOCAL", rVENTAS_FACTURAS_REMITOS.NUMERO_LOCAL_REMITO)
                         oComando_2.Parameters.AddWithValue("@REGISTRO", rVENTAS_FACTURAS_REMITOS.REGISTRO_REMITO)
                         oComando_2.Parameters.AddWithValue("@RENGLON", CInt(rVENTAS_FACTURAS_REMITOS.RENGLON_REMITO))
                         Dim rdVENTAS_REMITOS_ITEMS As SqlClient.SqlDataReader = oComando_2.ExecuteReader
