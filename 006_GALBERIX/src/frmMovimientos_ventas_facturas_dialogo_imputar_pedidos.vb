@@ -78,6 +78,7 @@ Public Class frmMovimientos_ventas_facturas_dialogo_imputar_pedidos
             oVentas_pedidos_items_facturas_padre.CANTIDAD = oVENTA_FACTURA_PEDIDO.CANTIDAD
             RETORNO_IMPUTACIONES_PEDIDOS.IMPUTACIONES_PEDIDOS.AddIMPUTACIONES_PEDIDOSRow(oVentas_pedidos_items_facturas_padre)
         Next
+        Totaliza()
     End Sub
     Private Sub frmMovimientos_ventas_facturas_dialogo_imputar_pedidos_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' F12 accepts like the Aceptar button; KeyPreview lets the form see the key before the
@@ -240,5 +241,6 @@ Public Class frmMovimientos_ventas_facturas_dialogo_imputar_pedidos
         ' them. It also marks every remaining row Unchanged, so RowState cannot tell lines loaded
         ' in Load from lines added later.
         RETORNO_IMPUTACIONES_PEDIDOS.AcceptChanges()
+        Totaliza()
     End Sub
 End Class
