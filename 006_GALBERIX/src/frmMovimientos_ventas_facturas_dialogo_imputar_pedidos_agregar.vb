@@ -59,5 +59,9 @@ Public Class frmMovimientos_ventas_facturas_dialogo_imputar_pedidos_agregar
     Private Sub Totaliza()
         TotalMarcadosToolStripStatusLabel.Text = CStr(lv.CheckedItems.Count)
     End Sub
+
+    Private Sub lv_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles lv.ItemChecked
+        Totaliza()
+    End Sub
   
 End Class
