@@ -38,6 +38,8 @@ Public Class frmMovimientos_ventas_facturas_dialogo_imputar_remitos
         frmEsperaConsultaServidorCentral.Show()
         frmEsperaConsultaServidorCentral.Refresh()
 
+        Try
+
         ' PARAMETRO_DATATABLE_VENTAS_FACTURAS_REMITOS must be set before the form loads. Each line
         ' costs one connection and one query to the central server.
         For Each fila_ventas_remitos As Fenix_Datos_GT.DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_REMITOSRow In PARAMETRO_DATATABLE_VENTAS_FACTURAS_REMITOS.Rows
@@ -103,7 +105,11 @@ Public Class frmMovimientos_ventas_facturas_dialogo_imputar_remitos
 
         Next
 
-        frmEsperaConsultaServidorCentral.Dispose()
+        Totaliza()
+
+        Finally
+            frmEsperaConsultaServidorCentral.Dispose()
+        End Try
 
     End Sub
 
@@ -202,6 +208,8 @@ Public Class frmMovimientos_ventas_facturas_dialogo_imputar_remitos
             ' a new instance with an empty list view.
             With frmMovimientos_ventas_facturas_dialogo_imputar_remitos_agregar
 
+                Try
+
                 For i As Integer = 0 To t_remitos_faltan.Rows.Count - 1
 
                     Dim dr As DataRow = t_remitos_faltan.Rows(i)
@@ -257,7 +265,9 @@ Public Class frmMovimientos_ventas_facturas_dialogo_imputar_remitos
 
                 End If
 
-                .Dispose()
+                Finally
+                    .Dispose()
+                End Try
 
             End With
 
@@ -366,6 +376,8 @@ Public Class frmMovimientos_ventas_facturas_dialogo_imputar_remitos
         ' Deleted rows stay in the table, marked Deleted, until AcceptChanges drops them. It also
         ' resets every remaining row to Unchanged.
         RETORNO_IMPUTACIONES_REMITOS.AcceptChanges()
+
+        Totaliza()
 
     End Sub
 
