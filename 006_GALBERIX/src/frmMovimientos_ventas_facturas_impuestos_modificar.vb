@@ -131,6 +131,9 @@ Public Class frmMovimientos_ventas_facturas_impuestos_modificar
     End Sub
     Private Sub frmMovimientos_ventas_facturas_dialogo_impuestos_editar_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F12 Then
+            ' Recalculates the amount first when F12 is pressed while still in the base or rate field.
+            If txtBase_imponible.Focused Then txtBase_imponible_LostFocus(txtBase_imponible, EventArgs.Empty)
+            If txtAlicuota.Focused Then txtAlicuota_LostFocus(txtAlicuota, EventArgs.Empty)
             ' Needs KeyPreview, set in the designer, so F12 reaches the form from any control and
             ' runs the same checks as the button.
             Me.cmdAceptar_Click(sender, e)
