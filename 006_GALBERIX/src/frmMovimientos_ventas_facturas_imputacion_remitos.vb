@@ -308,6 +308,8 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
             'iterador de datos...
             With frmMovimientos_ventas_facturas_imputacion_remitos_agregar_imputacion
 
+                Try
+
                 For i As Integer = 0 To dt2.Rows.Count - 1
 
                     Dim row As DataRow = dt2.Rows(i)
@@ -341,6 +343,8 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
 
                     With frmMovimientos_ventas_facturas_imputacion_remitos_agregar_imputacion_cantidad
 
+                        Try
+
                         .PARAMETRO_NUMERO_LOCAL = PARAMETRO_NUMERO_LOCAL
                         .PARAMETRO_REGISTRO = PARAMETRO_REGISTRO
 
@@ -358,6 +362,8 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
                             ' local ones, and both transactions go to INSERT so it can work on
                             ' both databases. The central one is committed first.
                             Dim cn2 As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
+
+                            Try
 
                             cn2.Open()
 
@@ -387,6 +393,10 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
 
                             cn2 = Nothing
 
+                            Finally
+                                If cn2 IsNot Nothing Then cn2.Dispose()
+                            End Try
+
                             ' Reloading the lines resets the grid position. The Find below brings
                             ' the edited line back as current.
                             Me.MostrarItemsFactura()
@@ -402,15 +412,21 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
 
                         End If
 
-                        .Dispose()
+                        Finally
+                            .Dispose()
+                        End Try
 
                     End With
 
                 End If
 
+                Finally
+
                 ' The default instance is disposed so the next open creates a new picker with an
                 ' empty list.
                 .Dispose()
+
+                End Try
 
             End With
 
@@ -453,6 +469,8 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
 
             Dim cn2 As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
 
+            Try
+
             cn2.Open()
 
             Using cnn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER())
@@ -479,9 +497,15 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
 
             cn2 = Nothing
 
+            Finally
+                If cn2 IsNot Nothing Then cn2.Dispose()
+            End Try
+
         Catch ex As Exception
 
             MostrarExepcion("Error al intentar la operación Agregar imputación de remito.", "MOVIMIENTOS > VENTAS > FACTURAS > RECTIFICAR IMPUTACION DE REMITOS", ex, "Verifique conectividad con el Servidor central")
+
+            Exit Sub
 
         End Try
 
@@ -540,6 +564,8 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
 
                     Dim cn2 As New SqlClient.SqlConnection(oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL)
 
+                    Try
+
                     cn2.Open()
 
                     Using cnn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER())
@@ -568,9 +594,17 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos
 
                     cn2 = Nothing
 
+                    Finally
+                        If cn2 IsNot Nothing Then cn2.Dispose()
+                    End Try
+
                 Catch ex As Exception
 
                     MostrarExepcion("Error al intentar la operación Agregar imputación de remito.", "MOVIMIENTOS > VENTAS > FACTURAS > RECTIFICAR IMPUTACION DE REMITOS", ex, "Verifique conectividad con el Servidor central")
+
+                    .Dispose()
+
+                    Exit Sub
 
                 End Try
 
