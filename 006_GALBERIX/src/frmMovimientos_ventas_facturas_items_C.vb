@@ -44,9 +44,9 @@ Public Class frmMovimientos_ventas_facturas_items_C
             PanelBonificacion.Visible = True
         End If
         If txtCodigo.Text <> "" Then System.Windows.Forms.SendKeys.Send("{TAB}")
-        ' With the short-description setting, the ticket description is used, or else the first 20
-        ' characters of the full one.
-        If oConfiguracionLocalEmpresa.IMPRIMIR_DESCRIPCION_CORTA = False Then
+        ' On ticket copies with the short-description setting, the ticket description is used, or
+        ' else the first 20 characters of the full one.
+        If oConfiguracionLocalEmpresa.IMPRIMIR_DESCRIPCION_CORTA = False OrElse PARAMETRO_TIPO_FORMA_EMISION <> TiposFormaEmisionFacturaENUM.TIPO_TIQUE_COPIA Then
             txtDescripcion.Text = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(txtCodigo.Text, Nothing)
         Else
             If oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION_TIQUE(txtCodigo.Text) <> "" Then
@@ -139,6 +139,7 @@ Public Class frmMovimientos_ventas_facturas_items_C
                     If PARAMETRO_NUMERO_CLIENTE <> 0 Then
                         If oTABLA_CLIENTES_ITEMS_PRECIOS.EXISTE(PARAMETRO_NUMERO_CLIENTE, txtCodigo.Text) Then
                             PRECIO = oTABLA_CLIENTES_ITEMS_PRECIOS.SELECT_TABLA_CLIENTES_ITEMS_PRECIOS_PRECIO(PARAMETRO_NUMERO_CLIENTE, txtCodigo.Text)
+                            EstadoPrecioToolStripStatusLabel1.Text = "El precio se encontró en los precios del cliente"
                         Else
                             If oTABLA_ITEMS_VENTA_PRECIOS.EXISTE(txtCodigo.Text, PARAMETRO_CODIGO_LISTA_PRECIOS) Then
                                 PRECIO = Redondeo(oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(txtCodigo.Text, PARAMETRO_CODIGO_LISTA_PRECIOS), mVariablesGlobales.DECIMALES_PRECIO)
