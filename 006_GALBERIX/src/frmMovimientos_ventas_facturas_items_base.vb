@@ -538,13 +538,13 @@ Public Class frmMovimientos_ventas_facturas_items_base
     End Function
 
     ''' <summary>
-    ''' Returns 0 only for these three texts. Any other text in the VAT field is parsed and must be
+    ''' Returns 0 only for these four texts. Any other text in the VAT field is parsed and must be
     ''' numeric.
     ''' </summary>
     Public Function PORCENTAJE_IVA() As Decimal
         '
         Select Case txtPorcentaje_iva.Text
-            Case "INDETERMINADO", "EXENTO", "NO GRAVADO"
+            Case "INDETERMINADO", "EXENTO", "NO GRAVADO", "MONOTRIBUTO"
                 Return 0
             Case Else
                 Return Decimal.Parse(txtPorcentaje_iva.Text)
