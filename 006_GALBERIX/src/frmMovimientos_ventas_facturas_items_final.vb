@@ -302,7 +302,7 @@ Public Class frmMovimientos_ventas_facturas_items_final
         ' The quantity must cover the remitted quantity on the same sign side. Remitted 5 with
         ' quantity 3 is rejected, and so is remitted -5 with quantity -3. Quantity 0 passes only
         ' when nothing is remitted or the remitted value is negative.
-        If Decimal.Parse(txtCantidad.Text) > 0 Then
+        If Decimal.Parse(txtCantidad.Text) >= 0 Then
             If PARAMETRO_CANTIDAD_REMITIDO > Decimal.Parse(txtCantidad.Text) Then
                 oMessageBox.MostrarError("No admitido porque existen imputaciones por " & PARAMETRO_CANTIDAD_REMITIDO.ToString & " superior a la cantidad ingresada.", "Modificar renglón.", "Incremente la cantidad o elimine imputaciones de remitos a esta factura.", Nothing)
                 Exit Sub
