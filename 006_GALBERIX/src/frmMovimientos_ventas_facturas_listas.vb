@@ -302,7 +302,16 @@ Para evitar futuros mensajes así debe establecer la pertenencia a un establecim
             ' year 2024, month 2 it yields 29 Feb, and for month 12 it rolls over to 31 Dec of the
             ' same year.
             If fecha_desde >= DateSerial(vigencia_desde_anio, vigencia_desde_mes, 1) And fecha_hasta <= DateSerial(vigencia_hasta_anio, vigencia_hasta_mes + 1, 0) Then
-                Call Me.GenerarBorradorVentasFactura(registro_lista, registro_comprobante, fecha, tipo_concepto, fecha_desde, fecha_hasta, fecha_vencimiento_pago, descripcion, numero_vendedor, tipo_control_entrega, tipo_actualizacion_stock, tipo_actividad, numero_unidad_negocio, numero_establecimiento)
+                If Me.GenerarBorradorVentasFactura(registro_lista, registro_comprobante, fecha, tipo_concepto, fecha_desde, fecha_hasta, fecha_vencimiento_pago, descripcion, numero_vendedor, tipo_control_entrega, tipo_actualizacion_stock, tipo_actividad, numero_unidad_negocio, numero_establecimiento) = False Then
+                    'si no se pudo generar el borrador grabo un registro en errores
+                    contador_errores += 1
+                    Dim row As DataSetListados_movimientos_facturas_listas_errores_ws.ERRORESRow = dsListados_movimientos_facturas_listas_errores_ws.ERRORES.NewERRORESRow
+                    row.REGISTRO = registro_comprobante
+                    row.NUMERO_CLIENTE = oTABLA_LISTAS_FACTURACION_COMPROBANTES.SELECT_NUMERO_CLIENTE(registro_lista, registro_comprobante)
+                    row.NOMBRE = oTABLA_CLIENTES.SELECT_NOMBRE(row.NUMERO_CLIENTE)
+                    row.ERRORES = "No se pudo generar el comprobante borrador."
+                    dsListados_movimientos_facturas_listas_errores_ws.ERRORES.AddERRORESRow(row)
+                End If
             Else
                 'si la fecha de vencimeinto está fuera de los períodos facturados grabo un registro en errores
                 contador_errores += 1
@@ -552,10 +561,6 @@ Ha ga click en aceptar para ver los detalles.", "ATENCION", MessageBoxButtons.OK
             End Select
         End Using
 
-        If generacion_borrador_satisfactoria = False Then
-            End
-        End If
-
         Return generacion_borrador_satisfactoria
     End Function
 
@@ -611,7 +616,7 @@ Ha ga click en aceptar para ver los detalles.", "ATENCION", MessageBoxButtons.OK
             Exit Sub
         End If
 
-        If oConfiguracionLocalEmpresa.PUNTO_VENTA_FACTURA_LISTAS = Short.MinValue Then
+        If oConfiguracionLocalEmpresa.PUNTO_VENTA_FACTURA_LISTAS = Short.MinValue OrElse oConfiguracionLocalEmpresa.PUNTO_VENTA_FACTURA_LISTAS = Integer.MinValue Then
             oMessageBox.MostrarError("No ha configurado el punto de venta para facturación por listas.", "MOVIMIENTOS > VENTAS > FACTURACION POR LISTA", "Ingrese a parámetros y establezca el punto de venta para facturación por lista.")
             Exit Sub
         End If
@@ -743,7 +748,7 @@ Detalles: " & ex.Message & vbCrLf & vbCrLf, "ATENCION", MessageBoxButtons.OK, Me
         End If
 
         If contador_errores > 0 Then
-            oMessageBox.MostrarError("0 comprobantes han sido autorizados.", "MOVIMIENTOS > FACTURACION POR LISTAS")
+            oMessageBox.MostrarError(contador_errores & " comprobantes han sido rechazados.", "MOVIMIENTOS > FACTURACION POR LISTAS")
 
             If MessageBox.Show("Desea ver los errores que informó el Web Service?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
@@ -1010,6 +1015,12 @@ Detalles: " & ex.Message & vbCrLf & vbCrLf, "ATENCION", MessageBoxButtons.OK, Me
                 Next
             Else
                 mensaje_error += "El comprobante fue rechazado por el Web Service pero no devolvió información detallda sobre el error." & Chr(13) & Chr(10)
+                Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+                    cnn.Open()
+                    Dim tran As SqlTransaction = cnn.BeginTransaction
+                    oCOLA_VENTAS_FACTURAS.UPDATE_BORRADO_TRUE(tran, P_NUMERO_LOCAL, registro_cola, TiposEstadoColaENUM.DDJJIVA_RECHAZADAS)
+                    tran.Commit()
+                End Using
             End If
 
             Return False
