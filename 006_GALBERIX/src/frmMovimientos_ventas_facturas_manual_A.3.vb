@@ -54,7 +54,12 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
 
                     Dim oDataReaderFacturas_manual_ventas As SqlClient.SqlDataReader = cm.ExecuteReader
 
-                    oDataReaderFacturas_manual_ventas.Read()
+                    If Not oDataReaderFacturas_manual_ventas.Read() Then
+                        oDataReaderFacturas_manual_ventas.Close()
+                        oMessageBox.MostrarError("El comprobante no existe.", "Cargando comprobante en formulario para emisión Comprobantes A", "Actualizar la lista de comprobantes.", Nothing)
+                        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                        Exit Sub
+                    End If
 
                     ' The sign for this comprobante type is read first because every amount loaded
                     ' below is multiplied by it. For example, a factor of -1 turns a stored
