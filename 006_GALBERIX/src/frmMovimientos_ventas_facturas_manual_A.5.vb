@@ -238,10 +238,10 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
                                                                         mNumero2,
                                                                         Year(mFecha))
             If mRegistro <> 0 Then
-                ' When editing, a match is rejected only if both its local number and its register
-                ' differ from the voucher being edited. Finding the edited voucher itself lets the
+                ' When editing, a match is rejected if either its local number or its register
+                ' differs from the voucher being edited. Finding the edited voucher itself lets the
                 ' save go on.
-                If mNumeroLocal <> PARAMETRO_NUMERO_LOCAL And mRegistro <> PARAMETRO_REGISTRO Then
+                If mNumeroLocal <> PARAMETRO_NUMERO_LOCAL Or mRegistro <> PARAMETRO_REGISTRO Then
                     oMessageBox.MostrarError("Factura existente.", "Modificar factura de venta.", "", Nothing)
                     Exit Sub
                 End If
@@ -329,9 +329,14 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
 
         ' A cash sale must be covered exactly by the payment dialog. A total of 1000 with 600 paid
         ' leaves 400, and so does an overpayment, and either one switches the sale to current
-        ' account before saving.
+        ' account before saving, or stops the save for an occasional customer.
         If CByte(Me.txtTipo_condicion_venta.SelectedValue) = TiposCondicionVentaENUM.Contado Then
             If Decimal.Parse(Me.txtImporte_total.Text) - SUMA_IMPORTE_CONTADO <> 0 Then
+                If Me.opClienteEventual.Checked = True Then
+                    MessageBox.Show("No puede emitir facturas en cuenta corriente a clientes eventuales.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Me.txtTipo_condicion_venta.Focus()
+                    Exit Sub
+                End If
                 Me.txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CorrienteDeCuenta)
                 oMessageBox.MostrarInformacion("La condición de venta fue cambiada a Cuenta Corriente.", "MOVIMIENTOS > VENTAS > FACTURACION > FACTURA A")
             End If
