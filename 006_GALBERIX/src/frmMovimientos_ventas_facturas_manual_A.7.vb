@@ -252,12 +252,12 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
         ' of 10.00 give 3.33 each, so HABER has 90.00 net against 89.99 in DEBE, and the
         ' difference is -0.01.
         REDONDEO_CONTABLE = SUMATORIA_IMPORTE_DEBE - SUMATORIA_IMPORTE_HABER
-        ' Only a positive difference above 1 stops here, and End ends the whole application at
-        ' once without closing the form or keeping anything entered. Negative differences and
-        ' differences up to 1 stay in REDONDEO_CONTABLE and the invoice goes on.
+        ' Only a positive difference above 1 stops here: the error is shown and TOTALIZA leaves
+        ' without updating the boxes or copying the taxes, while the form stays open. Negative
+        ' differences and differences up to 1 stay in REDONDEO_CONTABLE and the invoice goes on.
         If REDONDEO_CONTABLE > 1 Then
             oMessageBox.MostrarError("Error en el control REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER de TOTALIZA. COMUNIQUESE CON EL SOPORTE TECNICO.", "MOVIMIENTOS > FACTURACION MANUAL", "", Nothing)
-            End
+            Exit Sub
         End If
 
         '9) SE VACIA Y SE VUELVE A CARGAR TABLA DE IMPUESTOS
