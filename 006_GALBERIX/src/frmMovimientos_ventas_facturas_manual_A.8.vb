@@ -395,9 +395,9 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_A
         End If
 
         Dim COTIZACION As Decimal = Decimal.One
-        Dim COTIZACION_STRING As String = Str(oTIPOS_MONEDA.SELECT_COTIZACION(TIPO))
+        Dim COTIZACION_STRING As String = Format(oTIPOS_MONEDA.SELECT_COTIZACION(TIPO), "0.0000")
 
-        COTIZACION_STRING = InputBox("Ingrese la cotización por " & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(TIPO))
+        COTIZACION_STRING = InputBox("Ingrese la cotización por " & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(TIPO), DefaultResponse:=COTIZACION_STRING)
 
         ' Empty input, which is also what InputBox returns on Cancel, leaves the currency
         ' unchanged. The rate is parsed with the current culture.
