@@ -284,9 +284,13 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
                 End If
 
                 ' If the cash collected does not equal the total, the sale becomes current
-                ' account. For example, a total of 1000 with 600 paid leaves 400, so the condition
-                ' switches.
+                ' account, which occasional customers cannot have. For example, a total of 1000
+                ' with 600 paid leaves 400, so the condition switches.
                 If (CType(txtTipo_condicion_venta.SelectedValue, Byte) = TiposCondicionVentaENUM.Contado AndAlso Not (Decimal.Parse(txtImporte_total.Text) - SUMA_IMPORTE_CONTADO = 0)) Then
+                    If opClienteEventual.Checked Then
+                        MessageBox.Show("No puede emitir facturas en cuenta corriente a clientes eventuales.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
+                    End If
                     txtTipo_condicion_venta.SelectedValue = CInt(TiposCondicionVentaENUM.CuentaCorriente)
                     oMessageBox.MostrarInformacion("La condición de venta fue cambiada a Cuenta Corriente.", "MOVIMIENTOS > VENTAS > FACTURACION > FACTURA A")
                 End If
