@@ -110,7 +110,7 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
 			'3 - FIN
 
 			'4 - CALCULAR EL 'PRECIO_NETO_BONIFICACION' PARA CALCULAR EL IMPUESTO INTERNO EN FORMA DINAMICA
-			Dim IMPORTE_BONIFICACION_NETO As Decimal = ROW_ITEMS.IMPORTE_BONIFICACION / (1 + ROW_ITEMS.PORCENTAJE_IVA / 100 + ROW_ITEMS.PORCENTAJE_BONIFICACION / 100)
+			Dim IMPORTE_BONIFICACION_NETO As Decimal = ROW_ITEMS.IMPORTE_BONIFICACION / (1 + ROW_ITEMS.PORCENTAJE_IVA / 100 + ROW_ITEMS.PORCENTAJE_IMPUESTO_INTERNO / 100)
 
 			'5 - CALCULA IMPORTE_IMPUESTOS_INTERNOS EN DINAMICA CON EL DESCUENTO APLICADO
 			ROW_ITEMS.IMPORTE_IMPUESTOS_INTERNOS = Fenix_Datos_GT.mDB.CalculaImporteImpuestosInternos(ROW_ITEMS.CANTIDAD, ROW_ITEMS.PRECIO_NETO, IMPORTE_BONIFICACION_NETO, ROW_ITEMS.IMPORTE_DESCUENTO, ROW_ITEMS.PORCENTAJE_IMPUESTO_INTERNO, ROW_ITEMS.IMPUESTO_INTERNO_FIJO)
@@ -194,7 +194,12 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
 		Next
 
 		' All internal tax is gathered into one calculated tax row of type 4, with base and rate
-		' left at 0.
+		' left at 0. The calculated rows of an earlier run are removed first, so running TOTALIZA
+		' again does not stack duplicates; rows entered in the tax dialog stay.
+		Dim ROWS_CALCULADOS() As DataRow = dsMovimientos_ventas_facturas_impuestos.VENTAS_FACTURAS_IMPUESTOS.Select("TIPO_DETERMINACION = 1")
+		For i As Integer = 0 To ROWS_CALCULADOS.Length - 1
+			dsMovimientos_ventas_facturas_impuestos.VENTAS_FACTURAS_IMPUESTOS.Rows.Remove(ROWS_CALCULADOS(i))
+		Next
 		If SUMA_IMPORTE_IMPUESTOS_INTERNOS <> 0 Then
 			'CUANDO EXISTE ESTE IMPORTE GENERA UN NUEVO REGISTRO EN IMPUESTOS
 
