@@ -302,9 +302,9 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
             ' The local currency always uses a rate of 1 without asking.
             Dim cotizacion As Decimal = 1
             If moneda <> Fenix_Datos_GT.mVariablesGlobales.MONEDA_LOCAL Then
-                Dim cotizacion_s As String = Str(oTIPOS_MONEDA.SELECT_COTIZACION(moneda))
+                Dim cotizacion_s As String = CStr(oTIPOS_MONEDA.SELECT_COTIZACION(moneda))
 
-                cotizacion_s = InputBox("Ingrese la cotización por " & vbCrLf & oTIPOS_MONEDA.SELECT_DESCRIPCION(moneda))
+                cotizacion_s = InputBox("Ingrese la cotización por " & vbCrLf & oTIPOS_MONEDA.SELECT_DESCRIPCION(moneda), "", cotizacion_s)
 
                 ' InputBox returns an empty string on Cancel too. In both cases the current
                 ' currency, sign and rate stay unchanged.
