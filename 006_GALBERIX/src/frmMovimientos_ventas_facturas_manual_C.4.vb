@@ -335,7 +335,11 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_C
             rFactura_item.PORCENTAJE_BONIFICACION = Decimal.Parse(rItem.PORCENTAJE_BONIFICACION)
             rFactura_item.IMPORTE_TOTAL = rItem.IMPORTE_TOTAL
             'PRORRATEA EL IMPORTE DE DESCUENTO
-            rFactura_item.IMPORTE_DESCUENTO = Redondeo(rItem.IMPORTE_TOTAL * (IMPORTE_DESCUENTO / importe_subtotal), 2)
+            If importe_subtotal <> 0 Then
+                rFactura_item.IMPORTE_DESCUENTO = Redondeo(rItem.IMPORTE_TOTAL * (IMPORTE_DESCUENTO / importe_subtotal), 2)
+            Else
+                rFactura_item.IMPORTE_DESCUENTO = 0
+            End If
             rFactura_item.TIPO_PORCENTAJE_IVA = mTiposGeneral.TiposPorcentajesIVAENUM.TASA_0
             rFactura_item.PORCENTAJE_IVA = 0
             rFactura_item.PORCENTAJE_IMPUESTO_INTERNO = 0
