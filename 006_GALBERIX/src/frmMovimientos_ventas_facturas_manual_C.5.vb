@@ -78,8 +78,8 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_C
         ' Zero means no currency was picked, so nothing changes.
         If _TipoMoneda <> 0 Then
             Dim vcotiz As Decimal = 1
-            Dim vCotizacion As String = Str(oTIPOS_MONEDA.SELECT_COTIZACION(_TipoMoneda))
-            vCotizacion = InputBox("Ingrese la cotización por " & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(_TipoMoneda))
+            Dim vCotizacion As String = oTIPOS_MONEDA.SELECT_COTIZACION(_TipoMoneda).ToString
+            vCotizacion = InputBox("Ingrese la cotización por " & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(_TipoMoneda), , vCotizacion)
             ' InputBox returns an empty string on cancel, which leaves the currency, sign and rate
             ' unchanged.
             If vCotizacion <> "" Then
