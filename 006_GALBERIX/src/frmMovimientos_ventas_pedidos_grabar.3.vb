@@ -156,7 +156,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                         Dim PRECIO_FINAL As Decimal
                         ' PRECIO_FINAL is recalculated here from the item's stored net price and
                         ' tax fields through mDB.CALCULA_PRECIO_FINAL, not read from the database.
-                        PRECIO_FINAL = mDB.CALCULA_PRECIO_FINAL(rowITEMS.PRECIO_NETO, rowITEMS.PORCENTAJE_IVA, rowITEMS.IMPUESTO_INTERNO_FIJO, rowITEMS.IMPUESTO_INTERNO_FIJO, rowITEMS.IMPUESTO_ICLYGN, rowITEMS.IMPUESTO_TH)
+                        PRECIO_FINAL = mDB.CALCULA_PRECIO_FINAL(rowITEMS.PRECIO_NETO, rowITEMS.PORCENTAJE_IVA, rowITEMS.PORCENTAJE_IMPUESTO_INTERNO, rowITEMS.IMPUESTO_INTERNO_FIJO, rowITEMS.IMPUESTO_ICLYGN, rowITEMS.IMPUESTO_TH)
                         newrowITEMS.RENGLON = rowITEMS.RENGLON
                         newrowITEMS.CODIGO = rowITEMS.CODIGO
                         newrowITEMS.DESCRIPCION = rowITEMS.DESCRIPCION
