@@ -227,7 +227,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
             ValidaDatos = False
         ElseIf Decimal.TryParse(txtPorcentaje_descuento.Text, porc) = False Then
             oMessageBox.MostrarError("Porcentaje inválido.", "MOVIMIENTOS > VENTAS > PEDIDOS > Grabar", "", Nothing)
-            txtCondicion_venta.Focus()
+            txtPorcentaje_descuento.Focus()
             ValidaDatos = False
         ElseIf Date.TryParse(txtFecha_vencimiento.Text, f) = False Then
             oMessageBox.MostrarError("Fecha inválida.", "MOVIMIENTOS > VENTAS > PEDIDOS > Grabar", "", Nothing)
