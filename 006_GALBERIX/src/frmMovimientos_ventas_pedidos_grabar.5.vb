@@ -100,7 +100,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                         row_.CODIGO_LISTA_PRECIOS = Me.txtCodigo_lista_precios.SelectedValue
 
                         'Precio sin descuento por cantidad y sin porcentaje de recargo
-                        row_.PRECIO_TABLA_ITEMS = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(Me.txtCodigo_lista_precios.Text, Me.txtCodigo_lista_precios.SelectedValue)
+                        row_.PRECIO_TABLA_ITEMS = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(codigo, Me.txtCodigo_lista_precios.SelectedValue)
 
                         dtITEMS.AddITEMSRow(row_)
 
