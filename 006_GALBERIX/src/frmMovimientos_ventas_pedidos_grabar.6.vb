@@ -60,6 +60,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                 Dim oTransaccion As SqlClient.SqlTransaction
                 oTransaccion = oConexion.BeginTransaction()
 
+                Try
                 If PARAMETRO_REGISTRO = 0 Then
 
                     ' The returned record number is kept in PARAMETRO_REGISTRO. A second save from
@@ -162,10 +163,14 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                 End If
 
 
-                ' Nothing is caught here. If any call above throws, Commit is skipped, the
-                ' exception reaches the caller, and disposing the connection rolls back the open
-                ' transaction.
+                ' If any call above throws, Commit is skipped, a new order's record number goes
+                ' back to 0, the exception reaches the caller, and disposing the connection rolls
+                ' back the open transaction.
                 oTransaccion.Commit()
+                Catch
+                    If ES_NUEVO Then PARAMETRO_REGISTRO = 0
+                    Throw
+                End Try
 
 
             End Using
@@ -372,7 +377,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                     ' times price, so a quotient cut to a few decimals can shift the total
                     ' slightly.
                     If Decimal.TryParse(e.FormattedValue.ToString, IMPORTE_TOTAL) Then   ' IMPORTE TOTAL ES VALIDO
-                        If Decimal.TryParse(dgr.Cells(dgcPrecio_neto.Index).Value.ToString, PRECIO) Then   ' PRECIO NETO ES VALIDO
+                        If Decimal.TryParse(dgr.Cells(dgcPrecio_neto.Index).Value.ToString, PRECIO) AndAlso PRECIO <> 0 Then   ' PRECIO NETO ES VALIDO
 
                             Dim TIPO_UNIDAD_MEDIDA As mTiposGeneral.TiposImpresionTiqueItemVentaENUM = oTABLA_ITEMS_VENTA.SELECT_TIPO_IMPRESION_ITEM(CODIGO)
                             Dim CANTIDAD As Decimal
@@ -431,6 +436,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                 ' it belongs to, so scanned barcodes and typed codes end up stored the same way.
                 If dg.Rows(e.RowIndex).Cells(dgcCodigo.Index).Value.ToString.Length = 13 AndAlso oTABLA_ITEMS_VENTA.EXISTE_CODIGO_BARRAS(TiposCodigoBarraENUM.EAN13, CODIGO) Then
                     dg.Rows(e.RowIndex).Cells(dgcCodigo.Name).Value = oTABLA_ITEMS_VENTA.SELECT_CODIGO_POR_CODIGO_BARRAS(TiposCodigoBarraENUM.EAN13, CODIGO)
+                    CODIGO = dg.Rows(e.RowIndex).Cells(dgcCodigo.Name).Value.ToString
                 End If
 
                 If Not oTABLA_ITEMS_VENTA.EXISTE(CODIGO) Then
