@@ -22,7 +22,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
             ' If the text after "*" does not parse, the previous quantity stays, and the box is
             ' cleared all the same.
             If Decimal.TryParse(ReemplazoPuntoDecimalConSeparadorDecimalWindows(txtEscaner.Text.Substring(1, txtEscaner.Text.Length - 1)), expected_cantidad) Then
-                CantidadEscaner2ToolStripStatusLabel.Text = CStr(Format(Redondeo(expected_cantidad, mVariablesGlobales.DECIMALES_PRECIO), mVariablesGlobales.FORMATO_CANTIDAD))
+                CantidadEscaner2ToolStripStatusLabel.Text = CStr(Format(Redondeo(expected_cantidad, mVariablesGlobales.DECIMALES_CANTIDAD), mVariablesGlobales.FORMATO_CANTIDAD))
             End If
 
             txtEscaner.Text = ""
@@ -95,7 +95,6 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
 
     'Buscar en el form principal el metodo Private Sub ParseEscanerCodigoNormal()
     Private Function ParseEscanerCodigoNormal(ByVal escaner As String) As Boolean
-        Dim PORCENTAJE_BONIFICACION As Decimal
         Dim PRECIO_NETO As Decimal
         Dim PORCENTAJE_IMPUESTO_INTERNO, PORCENTAJE_IMPUESTO_INTERNO_FIJO, PORCENTAJE_ICLYGN, PORCENTAJE_IMPUESTO_TH As Decimal
         Dim PRECIO_FINAL As Decimal
@@ -107,6 +106,11 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         Dim TIPO_ITEM_STOCK As String
 
         'Controles
+        If txtCodigo_lista_precios.SelectedValue Is Nothing Then
+            oMessageBox.MostrarError("Código de lista de precios inválido.", "MOVIMIENTOS > VENTAS > FACTURA B > Escaner", "", Nothing)
+            txtCodigo_lista_precios.Focus()
+            Return False
+        End If
         'Verifico que este ingresada la condicion frente al IVA del cliente.
         If txtTipo_condicion_iva.SelectedValue Is Nothing Then
             oMessageBox.MostrarError("No ha seleccionado la condicón frente al IVA.", "MOVIMIENTOS > VENTAS > FACTURA B > Escaner", "", Nothing)
@@ -163,11 +167,6 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         'LISTAS DE PRECIOS DISCRIMINADAS
         PRECIO_NETO = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(tmp_escaner, txtCodigo_lista_precios.SelectedValue)
 
-        '*********************
-        'El precio venta final.
-        PRECIO_FINAL = CALCULA_PRECIO_FINAL(PRECIO_NETO, PORCENTAJE_BONIFICACION, _
-            PORCENTAJE_IMPUESTO_INTERNO, PORCENTAJE_IMPUESTO_INTERNO_FIJO, PORCENTAJE_ICLYGN, PORCENTAJE_IMPUESTO_TH)
-
         'Verifico que sea responsable inscripto para determinar el porcentaje de iva.
         If CByte(txtTipo_condicion_iva.SelectedValue) <> mTiposGeneral.TiposCondicionIVAClientesENUM.RESPONSABLE_INSCRIPTO Then
             '30/jul/2015
@@ -181,9 +180,15 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         PORCENTAJE_IVA = oTIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(TIPO_PORCENTAJE_IVA)
 
         'Impuestos internos.
+        PORCENTAJE_IMPUESTO_INTERNO = CDec(items_venta_renglon.Item("PORCENTAJE_IMPUESTO_INTERNO"))
         PORCENTAJE_IMPUESTO_INTERNO_FIJO = items_venta_renglon.Item("IMPUESTO_INTERNO_FIJO")
         PORCENTAJE_ICLYGN = items_venta_renglon.Item("IMPUESTO_ICLYGN")
         PORCENTAJE_IMPUESTO_TH = items_venta_renglon.Item("IMPUESTO_TH")
+
+        '*********************
+        'El precio venta final.
+        PRECIO_FINAL = CALCULA_PRECIO_FINAL(PRECIO_NETO, PORCENTAJE_IVA, _
+            PORCENTAJE_IMPUESTO_INTERNO, PORCENTAJE_IMPUESTO_INTERNO_FIJO, PORCENTAJE_ICLYGN, PORCENTAJE_IMPUESTO_TH)
 
         ' A zero price only warns; the line is still added at zero.
         If PRECIO_NETO = 0 Then
@@ -233,8 +238,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
 
         ' The caller only sends 13-character labels. The layout is prefix, then PLU of
         ' LONGITUD_PLU_BARRAS_PESABLES digits, then LONGITUD_IMPORTE_BARRAS_PESABLES digits of
-        ' amount. The amount offset below uses a literal 2, so it lines up with the PLU end only
-        ' while the prefix is two characters long.
+        ' amount. The amount offset below starts right after the PLU.
         If codigo_escanner.Length < 12 Then
             MessageBox.Show("Código de pesables incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
@@ -243,7 +247,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         '1/dic/2016
         Dim codigo_de_plu As String = Integer.Parse(codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length, LONGITUD_PLU_BARRAS_PESABLES)).ToString.Trim
         '
-        Dim importe As String = codigo_escanner.Substring((2 + LONGITUD_PLU_BARRAS_PESABLES), LONGITUD_IMPORTE_BARRAS_PESABLES)
+        Dim importe As String = codigo_escanner.Substring((PREFIJO_CODIGO_BARRA_PESABLES.Length + LONGITUD_PLU_BARRAS_PESABLES), LONGITUD_IMPORTE_BARRAS_PESABLES)
 
         'Si el código es cero, estamos trabajando con descuentos y recargos.
         If Integer.Parse(codigo_de_plu) <> 0 Then
