@@ -39,18 +39,6 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
             End If
         End If
 
-        ' The early exit above only looks at RowState, so changes must be accepted before
-        ' returning True. Otherwise the next call would recalculate again even when nothing
-        ' changed.
-        dtITEMS.AcceptChanges()
-
-        'SE CONTROLA DE NUEVO POR SI SE GRABO MAL ALGUN ITEM
-        For Each _DR_ITEMS_BORRAR As DataSetMovimientos_ventas_pedidos.ITEMSRow In dtITEMS.Select("RENGLON = 0")
-            dtITEMS.Rows.Remove(_DR_ITEMS_BORRAR)
-        Next
-
-        dtITEMS.AcceptChanges()
-
         ' Both early returns happen before any table is cleared, so a failed call leaves the
         ' previous totals in place.
         If CByte(txtTipo_condicion_iva.SelectedValue) <> TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL Then
@@ -65,6 +53,18 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         If Not Decimal.TryParse(txtPorcentaje_descuento.Text, 0) Then
             Return False
         End If
+
+        ' The early exit above only looks at RowState, so changes must be accepted before
+        ' returning True. Otherwise the next call would recalculate again even when nothing
+        ' changed.
+        dtITEMS.AcceptChanges()
+
+        'SE CONTROLA DE NUEVO POR SI SE GRABO MAL ALGUN ITEM
+        For Each _DR_ITEMS_BORRAR As DataSetMovimientos_ventas_pedidos.ITEMSRow In dtITEMS.Select("RENGLON = 0")
+            dtITEMS.Rows.Remove(_DR_ITEMS_BORRAR)
+        Next
+
+        dtITEMS.AcceptChanges()
 
         'saca el iva a los items
         For Each _oItems As DataSetMovimientos_ventas_pedidos.ITEMSRow In dtITEMS
@@ -157,27 +157,27 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_EXENTO = 0
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_NO_GRAVADO = 0
 
-                    ' Taxed items add their formatted IMPORTE_TOTAL here, unlike the exempt and
-                    ' non-taxed branches, which add the rounded net value.
+                    ' Taxed items add their formatted IMPORTE_TOTAL here, as do the exempt and
+                    ' non-taxed branches.
                     SUMA_IMPORTE_GRAVADO += _IMPORTE_TOTAL
 
                 Case TiposPorcentajeIvaENUM.EXENTO
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_GRAVADO = 0
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_EXENTO = Redondeo(IMPORTE_TOTAL_GRABAR, 2)
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_NO_GRAVADO = 0
-                    SUMA_IMPORTE_EXENTO += Redondeo(IMPORTE_TOTAL_GRABAR, 2)
+                    SUMA_IMPORTE_EXENTO += _IMPORTE_TOTAL
 
                 Case TiposPorcentajeIvaENUM.NO_GRAVADO
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_GRAVADO = 0
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_EXENTO = 0
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_NO_GRAVADO = Redondeo(IMPORTE_TOTAL_GRABAR, 2)
-                    SUMA_IMPORTE_NO_GRAVADO += Redondeo(IMPORTE_TOTAL_GRABAR, 2)
+                    SUMA_IMPORTE_NO_GRAVADO += _IMPORTE_TOTAL
 
                 Case TiposPorcentajeIvaENUM.CERO
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_GRAVADO = Redondeo(IMPORTE_TOTAL_GRABAR, 2)
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_EXENTO = 0
                     _DR_VENTAS_PEDIDOS_ITEMS.IMPORTE_NO_GRAVADO = 0
-                    SUMA_IMPORTE_NO_GRAVADO += Redondeo(IMPORTE_TOTAL_GRABAR, 2)
+                    SUMA_IMPORTE_NO_GRAVADO += _IMPORTE_TOTAL
 
             End Select
 
