@@ -52,7 +52,7 @@ Public Class frmMovimientos_ventas_pedidos_modificar_numero
 
             ' Counts orders of the current CUIT that already use this point of sale and number,
             ' leaving out the order being edited.
-            Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM VENTAS_PEDIDOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO1 = @NUMERO1 AND NUMERO2 = @NUMERO2 AND NUMERO_LOCAL <> @NUMERO_LOCAL AND REGISTRO <> @REGISTRO", cnn)
+            Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM VENTAS_PEDIDOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO1 = @NUMERO1 AND NUMERO2 = @NUMERO2 AND NOT (NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO)", cnn)
 
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 cmd.Parameters.AddWithValue("@NUMERO1", num_punto_de_venta)
