@@ -433,7 +433,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
                 R.PORCENTAJE_IVA = .PORCENTAJE_IVA
                 R.TIPO_ITEM_STOCK = .TIPO_ITEM_STOCK
                 R.CODIGO_LISTA_PRECIOS = CInt(txtCodigo_lista_precios.SelectedValue)
-                R.PRECIO_TABLA_ITEMS = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(txtCodigo_lista_precios.Text, CInt(txtCodigo_lista_precios.SelectedValue))
+                R.PRECIO_TABLA_ITEMS = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(CODIGO_ITEM, CInt(txtCodigo_lista_precios.SelectedValue))
 
                 ' Totals must be recalculated after the row changes.
                 TOTALIZA(True)
