@@ -18,9 +18,9 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         Dim PARAMETRO_CODIGO_ITEM_RESULTANTE As String
         If dg.IsCurrentRowDirty Then
             dg.CancelEdit()
-            ' RejectChanges reverts every pending change in dtITEMS, not just the edited row. The
+            ' CancelEdit reverts only the pending edit of the current row. The
             ' click then ends without searching, so the user must press again.
-            dtITEMS.RejectChanges()
+            bsITEMS.CancelEdit()
             Exit Sub
         End If
 
@@ -362,7 +362,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
                     Dim PARAMETRO_PRECIO_NETO As Decimal
                     PARAMETRO_CODIGO = oRow.Cells(Me.dgcCodigo.Index).Value.ToString
                     If Decimal.TryParse(e.FormattedValue.ToString, PARAMETRO_IMPORTE_VENTA) Then
-                        If Decimal.TryParse(oRow.Cells(Me.dgcPrecio_neto.Index).Value.ToString, PARAMETRO_PRECIO_NETO) Then
+                        If Decimal.TryParse(oRow.Cells(Me.dgcPrecio_neto.Index).Value.ToString, PARAMETRO_PRECIO_NETO) AndAlso PARAMETRO_PRECIO_NETO <> 0 Then
                             If oTABLA_ITEMS_VENTA.SELECT_TIPO_IMPRESION_ITEM(PARAMETRO_CODIGO) = TiposImpresionTiqueItemVentaENUM.CantidadTiempo Then
                                 ' Quantity is derived from the typed amount, so an amount of 150
                                 ' at a net price of 12.5 gives 12. CantidadTiempo items keep 4
