@@ -40,12 +40,13 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         'Verifico que no se callo al escanearlo como alfanumerico
         If dg.Rows(e.RowIndex).Cells(dgcCodigo.Index).Value.ToString.Length() = 13 Then
             If oTABLA_ITEMS_VENTA.EXISTE_CODIGO_BARRAS(TiposCodigoBarraENUM.NORMAL13, vCodigo) Then
-                dg.Rows(e.RowIndex).Cells(dgcCodigo.Name).Value = oTABLA_ITEMS_VENTA.SELECT_CODIGO_POR_CODIGO_BARRAS(TiposCodigoBarraENUM.NORMAL13, vCodigo)
+                vCodigo = oTABLA_ITEMS_VENTA.SELECT_CODIGO_POR_CODIGO_BARRAS(TiposCodigoBarraENUM.NORMAL13, vCodigo)
+                dg.Rows(e.RowIndex).Cells(dgcCodigo.Name).Value = vCodigo
             End If
         End If
 
         'COLUMNA: Codigo
-        If oTABLA_ITEMS_VENTA.EXISTE(vCodigo) = False Then      'Aquí vCodigo puede ser el codigo de barras
+        If oTABLA_ITEMS_VENTA.EXISTE(vCodigo) = False Then
             MostrarError("Código inexistente.", "Evento de validación de fila en grilla de datos.", "Ingrese un valor válido o pulse Escape para anular eliminar la fila.")
             dg.Rows(e.RowIndex).ErrorText = "Código inexistente."
             e.Cancel = True
@@ -233,7 +234,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
             ' punto de *
             If Decimal.TryParse(ReemplazoPuntoDecimalConSeparadorDecimalWindows(txtEscaner.Text.Substring(1, txtEscaner.Text.Length - 1)), CantidadProducto) Then
                 'Cargar el label de cantidades
-                CantidadEscaner2ToolStripStatusLabel.Text = Format(Redondeo(CantidadProducto, DECIMALES_PRECIO), mVariablesGlobales.FORMATO_CANTIDAD)
+                CantidadEscaner2ToolStripStatusLabel.Text = Format(Redondeo(CantidadProducto, DECIMALES_CANTIDAD), mVariablesGlobales.FORMATO_CANTIDAD)
             End If
 
             txtEscaner.Text = ""
@@ -361,7 +362,6 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         End If
 
         PRECIO_NETO = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(vCodigo, CInt(txtCodigo_lista_precios.SelectedValue))
-        PRECIO_FINAL = mDB.CALCULA_PRECIO_FINAL(PRECIO_NETO, PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH)
 
         ' Condition value 1 takes the path that also uses TIPO_BENEFICIO_INSCRIPTOS_DCTO_567_2019.
         If CByte(txtTipo_condicion_iva.SelectedValue) <> 1 Then
@@ -371,9 +371,11 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         End If
 
         PORCENTAJE_IVA = oTIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(TIPO_PORCENTAJE_IVA)
+        PORCENTAJE_IMPUESTO_INTERNO = oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(vCodigo)
         IMPUESTO_INTERNO_FIJO = CDec(dr("IMPUESTO_INTERNO_FIJO"))
         IMPUESTO_ICLYGN = CDec(dr("IMPUESTO_ICLYGN"))
         IMPUESTO_TH = CDec(dr("IMPUESTO_TH"))
+        PRECIO_FINAL = mDB.CALCULA_PRECIO_FINAL(PRECIO_NETO, PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH)
 
         ' A zero price only warns, and the item is still added.
         If PRECIO_NETO = 0 Then
