@@ -214,7 +214,6 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         Me.txtDescripcion.Text = DESCRIPCION_ENCONTRADO
 
         '...........................................................................
-        renglon += 1
 
         ' The last argument asks for the list price again, because PRECIO_NETO_UNITARIO may have
         ' been replaced by the price derived from the scanned amount.
