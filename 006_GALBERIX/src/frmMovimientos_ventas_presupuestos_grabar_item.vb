@@ -50,6 +50,11 @@ Public Class frmMovimientos_ventas_presupuestos_grabar_item
     Public PARAMETRO_TIPO_BENEFICIO_DCTO_567_2019 As TiposBeneficioInscriptosIVADto5672019
 
     ''' <summary>
+    ''' Código cuyos datos se muestran actualmente en el renglón.
+    ''' </summary>
+    Private mCodigoCargado As String
+
+    ''' <summary>
     ''' The quantity starts at 1, the prices and totals at 0, and the IVA type at Indeterminado, so
     ''' the parsers in TOTALIZA and PORCENTAJE_IVA find numbers before any item is loaded.
     ''' </summary>
@@ -82,6 +87,8 @@ Public Class frmMovimientos_ventas_presupuestos_grabar_item
         If txtCodigo.Text <> "" Then
             If txtDescripcion.Text = "" Then
                 txtCodigo_LostFocus(sender, e)
+            Else
+                mCodigoCargado = txtCodigo.Text
             End If
             txtDescripcion.Focus()
         End If
@@ -111,6 +118,12 @@ Public Class frmMovimientos_ventas_presupuestos_grabar_item
     End Sub
 
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
+        ' Sin cambio de código se conservan los datos del renglón
+        If txtCodigo.Text = mCodigoCargado Then
+            Exit Sub
+        End If
+        mCodigoCargado = txtCodigo.Text
+
         ' Borra anterior búsqueda
         txtDescripcion.Text = ""
         txtTipo_unidad_medida.Text = ""
@@ -137,6 +150,7 @@ Public Class frmMovimientos_ventas_presupuestos_grabar_item
                 If oRegistro.Read Then
                     ' Proceso registro
                     txtCodigo.Text = oRegistro("codigo").ToString()
+                    mCodigoCargado = txtCodigo.Text
                     ' On tickets with short descriptions enabled, DESCRIPCION_TIQUE is used. If it
                     ' is empty, the first 20 characters of DESCRIPCION are used instead.
                     If PARAMETRO_TIPO_FORMA_EMISION <> TiposFormaEmisionFacturaENUM.Ticket Then
@@ -387,8 +401,8 @@ Public Class frmMovimientos_ventas_presupuestos_grabar_item
         ' Proceso resultado de la búsqueda
         If oCodigo <> "" Then
             txtCodigo.Text = oCodigo
-            ' The lookup runs here, and the TAB below leaves txtCodigo, so LostFocus runs it a
-            ' second time.
+            ' The lookup runs here. The TAB below leaves txtCodigo, and LostFocus then finds the
+            ' code already loaded and keeps the line as it is.
             txtCodigo_LostFocus(sender,
                                 e)
             txtCodigo.Focus()
