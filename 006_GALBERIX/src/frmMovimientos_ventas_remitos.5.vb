@@ -72,7 +72,7 @@ Partial Public Class frmMovimientos_ventas_remitos
     ''' warehouse number is passed to the lookup.
     ''' </summary>
     Private Sub ModificarNúmeroDeAlmacenQueEntregoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificarNúmeroDeAlmacenQueEntregoToolStripMenuItem.Click
-        If Fenix_Seguridad_SQLServer_GT.oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", "MOVIMIENTOS", "FACTURAS DE VENTA") = False Then Exit Sub
+        If Fenix_Seguridad_SQLServer_GT.oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", "MOVIMIENTOS", "REMITOS DE VENTA") = False Then Exit Sub
         If dg.CurrentRow Is Nothing Then oMessageBox.MostrarError("Seleccione un comprobante.", "MOVIMIENTOS > REMITOS DE VENTA > Modificar número de Almacén", "", Nothing) : Exit Sub
         Dim NUMERO_LOCAL As Byte = dg.CurrentRow.Cells(dgcNumero_local.Name).Value
         Dim REGISTRO As Integer = dg.CurrentRow.Cells(dgcRegistro.Name).Value
