@@ -195,5 +195,6 @@ Public Class frmMovimientos_ventas_remitos_dialogo_imputar_facturas
         ' Removing a bound grid row deletes its DataRow. AcceptChanges then drops deleted rows
         ' from the table and resets every remaining row to Unchanged.
         IMPUTACIONES_FACTURAS.AcceptChanges()
+        Totaliza()
     End Sub
 End Class
