@@ -128,6 +128,8 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
                     iniciado_ok = True
                 Catch error_Renamed As Exception
                     If System.Windows.Forms.MessageBox.Show("Error al intentar la conexión con la impresora fiscal. " & Chr(13) & Chr(10) & error_Renamed.Message, "ATENCION", MessageBoxButtons.RetryCancel, MessageBoxIcon.Stop) = Windows.Forms.DialogResult.Cancel Then
+                        mDriverIF.oDriverImpresoraFiscal.Dispose()
+                        mDriverIF.oDriverImpresoraFiscal = Nothing
                         Exit Sub
                     End If
                 End Try
@@ -179,6 +181,9 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
 
             Me.CANCELADO = False
             Me.Hide()
+        Else
+            mDriverIF.oDriverImpresoraFiscal.Dispose()
+            mDriverIF.oDriverImpresoraFiscal = Nothing
         End If
     End Sub
 
@@ -257,7 +262,11 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
 
                         ' This runs in its own transaction, separate from the counter update made
                         ' inside GRABAR_REMITO_PRESIMPRESO.
-                        oTABLA_PUNTOS_VENTA.UPDATE_NUMERO_REMITO_X(transaccionSQLSERVER, Me.PARAMETRO_PUNTO_VENTA, Me.NUMERO2)
+                        If Me.PARAMETRO_TIPO_REMITO_VENTA = TiposRemitoVentaENUM.R_remito_trazabilidad Then
+                            oTABLA_PUNTOS_VENTA.UPDATE_NUMERO_REMITO_R(transaccionSQLSERVER, Me.PARAMETRO_PUNTO_VENTA, Me.NUMERO2 + XML_R.cantidad_hojas(Me.dtITEMS.Rows.Count) - 1)
+                        Else
+                            oTABLA_PUNTOS_VENTA.UPDATE_NUMERO_REMITO_X(transaccionSQLSERVER, Me.PARAMETRO_PUNTO_VENTA, Me.NUMERO2 + XML_R.cantidad_hojas(Me.dtITEMS.Rows.Count) - 1)
+                        End If
 
                         transaccionSQLSERVER.Commit()
                     End Using
@@ -310,7 +319,11 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
 
             ' Each pre-printed sheet uses up one number, so the counter ends on the last sheet.
             ' For example, NUMERO2 = 101 with 3 sheets uses 101 to 103 and stores 103.
-            oTABLA_PUNTOS_VENTA.UPDATE_NUMERO_REMITO_R(transaccionSQLSERVER, Me.PARAMETRO_PUNTO_VENTA, Me.NUMERO2 + hojas - 1)
+            If Me.PARAMETRO_TIPO_REMITO_VENTA = TiposRemitoVentaENUM.R_remito_trazabilidad Then
+                oTABLA_PUNTOS_VENTA.UPDATE_NUMERO_REMITO_R(transaccionSQLSERVER, Me.PARAMETRO_PUNTO_VENTA, Me.NUMERO2 + hojas - 1)
+            Else
+                oTABLA_PUNTOS_VENTA.UPDATE_NUMERO_REMITO_X(transaccionSQLSERVER, Me.PARAMETRO_PUNTO_VENTA, Me.NUMERO2 + hojas - 1)
+            End If
 
         transaccionSQLSERVER.Commit()
         End Using
