@@ -76,14 +76,16 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
 
             SQLTransaction = SQLConexion.BeginTransaction
 
+            Dim REGISTRO_GRABADO As Integer = PARAMETRO_REGISTRO
+
             ' A PARAMETRO_REGISTRO of 0 means the note does not exist yet. Any other value is
             ' taken as the registro of an existing note.
             If PARAMETRO_REGISTRO = 0 Then
 
-                ' The new registro is written back to PARAMETRO_REGISTRO. The cost-entry insert
-                ' and the item query after the commit need it, and a later save of the same form
-                ' then goes down the UPDATE branch.
-                PARAMETRO_REGISTRO = oVENTAS_REMITOS.INSERT(SQLTransaction,
+                ' The new registro is kept in REGISTRO_GRABADO for the cost-entry insert and is
+                ' copied to PARAMETRO_REGISTRO after the commit. The item query after the commit
+                ' needs it, and a later save of the same form then goes down the UPDATE branch.
+                REGISTRO_GRABADO = oVENTAS_REMITOS.INSERT(SQLTransaction,
                                                             PARAMETRO_TIPO_REMITO_VENTA,
                                                             PARAMETRO_TIPO_FORMA_EMISION,
                                                             FECHA,
@@ -193,7 +195,7 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
 
                 oVENTAS_REMITOS.INSERT_ASIENTOS_COSTOS_DESTINOS(SQLTransaction,
                                                             PARAMETRO_NUMERO_LOCAL,
-                                                            PARAMETRO_REGISTRO,
+                                                            REGISTRO_GRABADO,
                                                             REGISTRO_CENTRO_COSTO)
 
             End If
@@ -201,6 +203,8 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
             ' Commit is the last step on this connection. The item check below opens its own
             ' connection, after the commit, so it reads the rows just saved.
             SQLTransaction.Commit()
+
+            PARAMETRO_REGISTRO = REGISTRO_GRABADO
 
         End Using
 
@@ -468,6 +472,7 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
                         ' Answering No abandons the save. Answering Yes continues with whatever
                         ' transport values were held before.
                         If MessageBox.Show("Desea omitir los datos del transporte?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
+                            .Dispose()
                             Return False
                         End If
                     End If
