@@ -258,7 +258,6 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
         txtCP.Enabled = habilitar
         txtCodigo_provincia.Enabled = habilitar
         txtCondicion_venta.Enabled = habilitar
-        cmdBuscarCliente.Enabled = habilitar
         cmdCancelar.Enabled = habilitar
         cmdImprimir_impresora_fiscal.Enabled = habilitar
         opCliente_registrado.Enabled = habilitar
