@@ -87,8 +87,8 @@ Public Class frmMovimientos_ventas_remitos_grabar_dialogo_numero
     Private Sub txtNumero1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNumero1.LostFocus
         Dim n As Integer
         If Integer.TryParse(txtNumero1.Text, n) Then
-            ' Also pads to eight digits, e.g. 3 becomes "00000003".
-            txtNumero1.Text = Format(n, "00000000")
+            ' Pads to five digits, e.g. 3 becomes "00003".
+            txtNumero1.Text = Format(n, "00000")
         End If
     End Sub
 
