@@ -218,6 +218,15 @@ Public Class frmMovimientos_ventas_remitos_grabar_transporte
     End Sub
 
     ''' <summary>
+    ''' Every showing starts as cancelled, so only a new Aceptar turns CANCELADO False.
+    ''' </summary>
+    Private Sub frmMovimientos_ventas_remitos_grabar_transporte_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then
+            CANCELADO = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Selecting all on focus lets typing replace the previous value instead of appending to it.
     ''' </summary>
     Private Sub txtPeso_bruto_GotFocus(sender As Object, e As EventArgs) Handles txtPeso_bruto.GotFocus
