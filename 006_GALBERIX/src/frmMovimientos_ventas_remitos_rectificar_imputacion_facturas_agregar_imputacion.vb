@@ -59,6 +59,6 @@ Public Class frmMovimientos_ventas_remitos_rectificar_imputacion_facturas_agrega
     End Sub
 
     Private Sub Totaliza()
-        CountToolStripStatusLabel2.Text = lv.CheckedItems.Count.ToString
+        CountToolStripStatusLabel2.Text = lv.Items.Count.ToString
     End Sub
 End Class
