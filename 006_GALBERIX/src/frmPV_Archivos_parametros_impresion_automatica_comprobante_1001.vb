@@ -23,13 +23,15 @@ Public Class frmPV_Archivos_parametros_impresion_automatica_comprobante_1001
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdAplicar.Click
 
-        ' The shared configuration object takes the new value before saving and keeps it even if
-        ' Grabar fails.
+        ' The shared configuration object takes the new value before saving and gets the previous
+        ' value back if Grabar fails.
+        Dim valorAnterior As Boolean = ZenlaNix.oConfiguracionLocalEmpresa.IMPRIMIR_TIQUES_1001_CONTADO
         ZenlaNix.oConfiguracionLocalEmpresa.IMPRIMIR_TIQUES_1001_CONTADO = chkImprimir_tiques_1001_contado.Checked
 
         Try
             ZenlaNix.oConfiguracionLocalEmpresa.Grabar()
         Catch ex As Exception
+            ZenlaNix.oConfiguracionLocalEmpresa.IMPRIMIR_TIQUES_1001_CONTADO = valorAnterior
             Fenix_Mensajes_Pantalla.oMessageBox.MostrarError(ex.Message, "ARCHIVOS > PARAMETROS > PUNTO DE VENTA > RECIBOS > Aplicar", "", Nothing)
             ' On failure the dialog stays open and CANCELADO is unchanged, so the user can retry
             ' or cancel.
