@@ -72,6 +72,8 @@ Public Class frmPV_Archivos_parametros_tipo_comprobante_inicial
     End Sub
 
     Private Sub cmdAplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAplicar.Click
+        Dim tipoAnterior = oConfiguracionLocalEmpresa.TIPO_COMPROBANTE_INICIAL_PUNTO_VENTA
+
         ' An empty selection is stored as None instead of being converted.
         If txtTipo_comprobante.SelectedValue IsNot DBNull.Value Then
             oConfiguracionLocalEmpresa.TIPO_COMPROBANTE_INICIAL_PUNTO_VENTA = CShort(txtTipo_comprobante.SelectedValue)
@@ -84,6 +86,8 @@ Public Class frmPV_Archivos_parametros_tipo_comprobante_inicial
             oConfiguracionLocalEmpresa.Grabar()
 
         Catch ex As Exception
+            oConfiguracionLocalEmpresa.TIPO_COMPROBANTE_INICIAL_PUNTO_VENTA = tipoAnterior
+
             oMessageBox.MostrarError(ex.Message, "ARCHIVOS > PARAMETROS > PUNTO DE VENTA > Tipo de comprobante inicial de punto de venta", "", Nothing)
 
             Exit Sub
