@@ -82,8 +82,8 @@ Partial Public Class frmPV_Menu
                     If oMessageBox.MostrarPregunta("La fecha y hora de su PC " & Format(DateTime.Now, "dd/MM/yyyy HH:mm") & " comparada con " & vbNewLine _
                          & "la fecha y hora de su servidor de red " & Format(aHora, "dd/MM/yyyy HH:mm") & vbNewLine _
                          & "no coinciden." & vbNewLine & vbNewLine _
-                         & "Se sugiere cerrar el sistema y corregir el problema antes de continuar.", "Control de hora de PC" & vbNewLine & vbNewLine _
-                         & "Ignorar y continuar?", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = DialogResult.No Then
+                         & "Se sugiere cerrar el sistema y corregir el problema antes de continuar." & vbNewLine & vbNewLine _
+                         & "Ignorar y continuar?", "Control de hora de PC", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = DialogResult.No Then
                         Return
                     End If
                 End If
