@@ -252,6 +252,8 @@ Partial Public Class frmPV_Menu
             ' Finalizar is called on each failure path after Comenzar, so the session is closed
             ' before the error is shown.
             oDriverImpresoraFiscal.Finalizar()
+            oDriverImpresoraFiscal.Dispose()
+            oDriverImpresoraFiscal = Nothing
             oMessageBox.MostrarExepcion("No se pudo realizar el cierre Z.", "oHerramientasCierreZ", ex, Nothing)
             Return
         End Try
@@ -260,6 +262,8 @@ Partial Public Class frmPV_Menu
             oDriverImpresoraFiscal.CierreX()
         Catch ex As Exception
             oDriverImpresoraFiscal.Finalizar()
+            oDriverImpresoraFiscal.Dispose()
+            oDriverImpresoraFiscal = Nothing
             oMessageBox.MostrarExepcion("No se pudo realizar el cierre Z.", "CierreX", ex, Nothing)
             Return
         End Try
