@@ -67,7 +67,12 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                             Dim rpt = oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4.ImprimirFacturaElectronicaCrearReport(mDB.P_NUMERO_LOCAL, REGISTRO, 1, imp)
 
                             ' One copy, not collated, pages 1 to 99.
-                            rpt.PrintToPrinter(1, False, 1, 99)
+                            Try
+                                rpt.PrintToPrinter(1, False, 1, 99)
+                            Finally
+                                rpt.Close()
+                                rpt.Dispose()
+                            End Try
 
                         Case 2
                             oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica.Imprimir(mDB.P_NUMERO_LOCAL, REGISTRO, imp)
@@ -473,9 +478,8 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                 .ShowDialog()
 
                 If Not .CANCELADO Then
-                    ' Computed while the surcharge is 0, so this is the unsurcharged total minus
-                    ' payments.
-                    IMPORTE_CUENTA_CORRIENTE = IMPORTE_TOTAL - IMPORTE_PAGOS
+                    ' Uses the surcharged total captured above, minus payments.
+                    IMPORTE_CUENTA_CORRIENTE = importe_total_con_recargo - IMPORTE_PAGOS
                     VENTANA_PAGOS_resultado = True
                 Else
                     VENTANA_PAGOS_resultado = False
