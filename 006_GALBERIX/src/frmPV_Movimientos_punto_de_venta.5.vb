@@ -101,8 +101,8 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
         Numero1TiqueToolStripStatusLabel4.Text = Format(NUMERO1, "00000")
         Numero2TiqueToolStripStatusLabel4.Text = Format(NUMERO2, "00000000")
         FechaTiqueToolStripStatusLabel2.Text = Format(FECHA, "dd/MM/yyyy")
-        ' "hh" is a 12-hour clock with no AM/PM marker, so 14:05:09 shows as 02:05:09.
-        HoraToolStripStatusLabel5.Text = Format(Now, "hh:mm:ss")
+        ' "HH" is a 24-hour clock, so 14:05:09 shows as 14:05:09.
+        HoraToolStripStatusLabel5.Text = Format(Now, "HH:mm:ss")
 
         ResetVariablesItem()
         ResetVariablesTique()
@@ -132,9 +132,11 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
             Or TIPO_COMPROBANTE = TiposComprobanteENUM.CBTE_NOTA_DE_CREDITO_TIQUE_FISCAL Then
             DeshabilitarControles()
             Try
-                ' This runs without checking for Nothing; if the driver is missing, the call
-                ' throws and the Catch reports it.
-                oDriverImpresoraFiscal.CancelarTodo()
+                ' The driver only exists when fiscal printing is instant, so it is used only when
+                ' it is assigned.
+                If oDriverImpresoraFiscal IsNot Nothing Then
+                    oDriverImpresoraFiscal.CancelarTodo()
+                End If
                 Using oConnection As New Data.SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     oConnection.Open()
                     Dim oTransacction As SqlClient.SqlTransaction = oConnection.BeginTransaction
@@ -151,9 +153,11 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
 
                 ' The driver is released only after the cancellation row has been committed. If
                 ' the insert fails, the driver stays assigned.
-                oDriverImpresoraFiscal.Finalizar()
-                oDriverImpresoraFiscal.Dispose()
-                oDriverImpresoraFiscal = Nothing
+                If oDriverImpresoraFiscal IsNot Nothing Then
+                    oDriverImpresoraFiscal.Finalizar()
+                    oDriverImpresoraFiscal.Dispose()
+                    oDriverImpresoraFiscal = Nothing
+                End If
 
                 ESTADO_PUNTO_VENTA = TiposEstadoPuntoVentaENUM.LIBRE
             Catch ex As Exception
