@@ -174,7 +174,9 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
         RENGLON_IMPUTACION += 1
         Select Case TIPO_MEDIO_PAGO
             Case TiposMedioPagoENUM.Efectivo
-                ModificaEfectivo()
+                If oPV_Movimientos_punto_de_venta.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Select("CODIGO_MEDIO_PAGO = " & dg.CurrentRow.Cells(dgcCodigo.Index).Value).Count > 0 Then
+                    ModificaEfectivo()
+                End If
             Case TiposMedioPagoENUM.TarjetaDebito
                 ModificaPagoTarjetaDebito()
             Case TiposMedioPagoENUM.TarjetaCredito
@@ -182,7 +184,9 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
             Case TiposMedioPagoENUM.Cheque
                 ModificarPagoCheque()
             Case TiposMedioPagoENUM.CreditoBancario
-                ModificarPagoCreditoBancario()
+                If oPV_Movimientos_punto_de_venta.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Select("CODIGO_MEDIO_PAGO = " & dg.CurrentRow.Cells(dgcCodigo.Index).Value).Count > 0 Then
+                    ModificarPagoCreditoBancario()
+                End If
             Case TiposMedioPagoENUM.ValeCompra
                 If Not oSERVIDOR_CENTRAL.TratarDeAbrirConexion Then
                     oMessageBox.MostrarError("No se pudo establecer conexión con el Servidor Central.",
@@ -192,7 +196,9 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
                     ModificarPagoValeCompra()
                 End If
             Case TiposMedioPagoENUM.OtrosValores
-                ModificaPagoOtrosValores()
+                If oPV_Movimientos_punto_de_venta.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Select("CODIGO_MEDIO_PAGO = " & dg.CurrentRow.Cells(dgcCodigo.Index).Value).Count > 0 Then
+                    ModificaPagoOtrosValores()
+                End If
             Case TiposMedioPagoENUM.Mercadopago
 
         End Select
@@ -353,6 +359,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
                 Else
                     oMessageBox.MostrarError("Número de cheque repetido.",
                                              "PUNTO DE VENTA > TIQUES CONSUMIDOR FINAL > Pagos", "", Nothing)
+                    .Dispose()
                     Exit Sub
                 End If
             End If
@@ -571,7 +578,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
             If Not .CANCELADO Then
                 Dim TOTAL_ADMITE_VUELTO As Boolean
                 If Not oTABLA_MEDIOS_PAGO.SELECT_ADMITE_VUELTO(CODIGO_MEDIO_PAGO) Then
-                    If Decimal.Parse(txtImporte_pagos.Text) + Decimal.Parse(.txtImporte.Text) <= Decimal.Parse(txtImporte_total.Text) Then
+                    If Decimal.Parse(txtImporte_pagos.Text) + Decimal.Parse(.txtImporte.Text) - CType(ASIENTOS_TESORERIA_IMPUTACIONESRow.Item("IMPORTE_DEBE"), Decimal) <= Decimal.Parse(txtImporte_total.Text) Then
                         TOTAL_ADMITE_VUELTO = True
                     Else
                         oMessageBox.MostrarError("El importe supera saldo del comprobante lo que no está admitido para este medio de pago.",
@@ -620,7 +627,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
                     TOTAL_ADMITE_VUELTO = True
                 End If
                 If TOTAL_ADMITE_VUELTO Then
-                    MODIFICA_ASIENTOS_TESORERIA_IMPUTACIONES(ASIENTOS_TESORERIA_IMPUTACIONESRow.Item("RENGLON"), CODIGO_MEDIO_PAGO, ASIENTOS_TESORERIA_IMPUTACIONESRow.Item("DETALLE").ToString, Decimal.Parse(.txtImporte.Text))
+                    MODIFICA_ASIENTOS_TESORERIA_IMPUTACIONES(ASIENTOS_TESORERIA_IMPUTACIONESRow.Item("RENGLON"), CODIGO_MEDIO_PAGO, .txtDetalle.Text, Decimal.Parse(.txtImporte.Text))
                 End If
             End If
             .Dispose()
