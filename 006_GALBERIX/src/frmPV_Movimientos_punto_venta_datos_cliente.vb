@@ -226,6 +226,6 @@ Public Class frmPV_Movimientos_punto_venta_datos_cliente
     End Sub
 
     Private Sub txtMail_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMail.KeyPress
-        KeyPressed(e, mTiposGeneral.KeyPressedENUM.SoloNumerosEnterosAfip)
+        KeyPressed(e, mTiposGeneral.KeyPressedENUM.LetrasNumerosPuntuacion)
     End Sub
 End Class
