@@ -15,9 +15,12 @@ Public Class frmTestMelrilia_Driver_IF
         ' until the driver calls return.
         Me.Enabled = False
         ProgressBar1.Visible = True
-        Tique()
-        ProgressBar1.Visible = False
-        Me.Enabled = True
+        Try
+            Tique()
+        Finally
+            ProgressBar1.Visible = False
+            Me.Enabled = True
+        End Try
         MostrarInformacion("Proceso concluido.", "HERRAMIENTAS > TEST Fénix IF.DLL")
     End Sub
 
@@ -25,9 +28,12 @@ Public Class frmTestMelrilia_Driver_IF
         MostrarInformacion("Se dará inicio al test ...", "HERRAMIENTAS > TEST Fénix IF.DLL")
         Me.Enabled = False
         ProgressBar1.Visible = True
-        TestSolicitudEstado()
-        ProgressBar1.Visible = False
-        Me.Enabled = True
+        Try
+            TestSolicitudEstado()
+        Finally
+            ProgressBar1.Visible = False
+            Me.Enabled = True
+        End Try
         MostrarInformacion("Proceso concluido.", "HERRAMIENTAS > TEST Fénix IF.DLL")
     End Sub
 
@@ -35,9 +41,12 @@ Public Class frmTestMelrilia_Driver_IF
         MostrarInformacion("Se dará inicio al test ...", "HERRAMIENTAS > TEST Fénix IF.DLL")
         Me.Enabled = False
         ProgressBar1.Visible = True
-        DNF()
-        ProgressBar1.Visible = False
-        Me.Enabled = True
+        Try
+            DNF()
+        Finally
+            ProgressBar1.Visible = False
+            Me.Enabled = True
+        End Try
         MostrarInformacion("Proceso concluido.", "HERRAMIENTAS > TEST Fénix IF.DLL")
     End Sub
 
@@ -77,7 +86,13 @@ Public Class frmTestMelrilia_Driver_IF
         End Try
         GrabarLog("Inicio de TestSolicitudEstado")
         GrabarLog("oDriverImpresoraFiscal.Comenzar()")
-        mDriverIF.oDriverImpresoraFiscal.Comenzar()
+        Try
+            mDriverIF.oDriverImpresoraFiscal.Comenzar()
+        Catch ex
+            MessageBox.Show("Excepción durante Comenzar()" & vbCrLf & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            GrabarLog("Excepcion: Ex.Message = " & ex.Message)
+            Exit Sub
+        End Try
         ' Sends up to 100 status requests. The loop stops early on the first request whose
         ' comando_ok is False, or on an exception. Both paths still reach SALIR.
         For i = 1 To 100
@@ -119,7 +134,7 @@ SALIR:
             Exit Sub
         End Try
         ' Finalizar is called first and its errors are ignored. This closes any session a previous
-        ' test left open (for example after an early exit below) before Comenzar starts a new one.
+        ' test left open before Comenzar starts a new one.
         hay_error = False
         Try
             Try
@@ -137,85 +152,88 @@ SALIR:
 
         ' When Comenzar failed, nothing more is sent and no completion message is shown.
         If Not hay_error Then
-            GrabarLog("CancelarTodo()")
-            mDriverIF.oDriverImpresoraFiscal.CancelarTodo()
             Try
-                GrabarLog("NumeroPuntoDeVenta()")
-                mDriverIF.oDriverImpresoraFiscal.NumeroPuntoDeVenta()
-            Catch ex
-                GrabarLog("EXPECION: " & ex.Message)
-                Exit Sub
-            End Try
-            ' Positions 11 to 14 are cleared before 12 is set again. If any clear throws, the
-            ' remaining clears are skipped without logging and the receipt continues.
-            Try
-                GrabarLog("EnviarBorrarDatosfijos()")
-                mDriverIF.oDriverImpresoraFiscal.EnviarBorrarDatosfijos(11)
-                GrabarLog("EnviarBorrarDatosfijos()")
-                mDriverIF.oDriverImpresoraFiscal.EnviarBorrarDatosfijos(12)
-                GrabarLog("EnviarBorrarDatosfijos()")
-                mDriverIF.oDriverImpresoraFiscal.EnviarBorrarDatosfijos(13)
-                GrabarLog("EnviarBorrarDatosfijos()")
-                mDriverIF.oDriverImpresoraFiscal.EnviarBorrarDatosfijos(14)
-            Catch ex
-            End Try
-            Try
-                GrabarLog("EnviarPonerDatosFijo()")
-                mDriverIF.oDriverImpresoraFiscal.EnviarPonerDatosFijo(12, "VENDEDOR: XXXXXXXXXXXXXXX")
-            Catch ex
-                GrabarLog("EXPECION: " & ex.Message)
-                Exit Sub
-            End Try
-            GrabarLog("EnviarAbrirTique()")
-            ' Every early exit from here on returns without calling Finalizar.
-            If Not mDriverIF.oDriverImpresoraFiscal.EnviarAbrirTique Then
-                GrabarLog("ERROR: EnviarAbrirTique devuelve False")
-                Exit Sub
-            End If
-            ' The return value is not checked, so a failure here does not stop the receipt.
-            mDriverIF.oDriverImpresoraFiscal.EnviarUltimoNumeroComprobanteBC()
-            GrabarLog("EnviarObtenerFecha()")
-            Try
-                mDriverIF.oDriverImpresoraFiscal.EnviarObtenerFecha()
-                ' The returned date is discarded. Only the request/response pair is exercised.
-                mDriverIF.oDriverImpresoraFiscal.Respuesta_EnviarObtenerFecha()
-            Catch ex
-                GrabarLog("EXPECION: " & ex.Message)
-                Exit Sub
-            End Try
-            ' The amounts balance. Twenty lines of 1 × 0.01 give 0.20. The -0.01 discount and the
-            ' +0.01 surcharge cancel out, and two payments of 0.10 cover the 0.20.
-            For i = 1 To 20
-                GrabarLog("EnviarImprimirRenglonTique()")
-                If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonTique("ITEM: " & i.ToString, 1D, 0.01D, TiposPorcentajeIvaENUM.Tasa_21, 21D, 0D, 0D, "1", "", "", "") Then
-                    GrabarLog("ERROR: EnviarImprimirRenglonTique devuelve False")
+                GrabarLog("CancelarTodo()")
+                mDriverIF.oDriverImpresoraFiscal.CancelarTodo()
+                Try
+                    GrabarLog("NumeroPuntoDeVenta()")
+                    mDriverIF.oDriverImpresoraFiscal.NumeroPuntoDeVenta()
+                Catch ex
+                    GrabarLog("EXPECION: " & ex.Message)
+                    Exit Sub
+                End Try
+                ' Positions 11 to 14 are cleared before 12 is set again. If any clear throws, the
+                ' remaining clears are skipped without logging and the receipt continues.
+                Try
+                    GrabarLog("EnviarBorrarDatosfijos()")
+                    mDriverIF.oDriverImpresoraFiscal.EnviarBorrarDatosfijos(11)
+                    GrabarLog("EnviarBorrarDatosfijos()")
+                    mDriverIF.oDriverImpresoraFiscal.EnviarBorrarDatosfijos(12)
+                    GrabarLog("EnviarBorrarDatosfijos()")
+                    mDriverIF.oDriverImpresoraFiscal.EnviarBorrarDatosfijos(13)
+                    GrabarLog("EnviarBorrarDatosfijos()")
+                    mDriverIF.oDriverImpresoraFiscal.EnviarBorrarDatosfijos(14)
+                Catch ex
+                End Try
+                Try
+                    GrabarLog("EnviarPonerDatosFijo()")
+                    mDriverIF.oDriverImpresoraFiscal.EnviarPonerDatosFijo(12, "VENDEDOR: XXXXXXXXXXXXXXX")
+                Catch ex
+                    GrabarLog("EXPECION: " & ex.Message)
+                    Exit Sub
+                End Try
+                GrabarLog("EnviarAbrirTique()")
+                ' Every early exit from here on still calls Finalizar on the way out.
+                If Not mDriverIF.oDriverImpresoraFiscal.EnviarAbrirTique Then
+                    GrabarLog("ERROR: EnviarAbrirTique devuelve False")
                     Exit Sub
                 End If
-            Next
-            GrabarLog("EnviarDescuentoGeneralTique()")
-            If Not mDriverIF.oDriverImpresoraFiscal.EnviarDescuentoGeneralTique("DESCUENTO", -0.01D) Then
-                GrabarLog("ERROR: EnviarDescuentoGeneralTique devuelve False")
-                Exit Sub
-            End If
-            GrabarLog("EnviarDescuentoGeneralTique()")
-            If Not mDriverIF.oDriverImpresoraFiscal.EnviarDescuentoGeneralTique("RECARGO", 0.01D) Then
-                GrabarLog("ERROR: EnviarDescuentoGeneralTique (recargo)  devuelve False")
-                Exit Sub
-            End If
-            For i = 1 To 2
-                GrabarLog("EnviarImprimirPagoTique()")
-                If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirPagoTique("MEDIO PAGO: " & i.ToString, 0.1D) Then
-                    GrabarLog("ERROR: EnviarImprimirPagoTique (recargo)  devuelve False")
+                ' The return value is not checked, so a failure here does not stop the receipt.
+                mDriverIF.oDriverImpresoraFiscal.EnviarUltimoNumeroComprobanteBC()
+                GrabarLog("EnviarObtenerFecha()")
+                Try
+                    mDriverIF.oDriverImpresoraFiscal.EnviarObtenerFecha()
+                    ' The returned date is discarded. Only the request/response pair is exercised.
+                    mDriverIF.oDriverImpresoraFiscal.Respuesta_EnviarObtenerFecha()
+                Catch ex
+                    GrabarLog("EXPECION: " & ex.Message)
+                    Exit Sub
+                End Try
+                ' The amounts balance. Twenty lines of 1 × 0.01 give 0.20. The -0.01 discount and the
+                ' +0.01 surcharge cancel out, and two payments of 0.10 cover the 0.20.
+                For i = 1 To 20
+                    GrabarLog("EnviarImprimirRenglonTique()")
+                    If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirRenglonTique("ITEM: " & i.ToString, 1D, 0.01D, TiposPorcentajeIvaENUM.Tasa_21, 21D, 0D, 0D, "1", "", "", "") Then
+                        GrabarLog("ERROR: EnviarImprimirRenglonTique devuelve False")
+                        Exit Sub
+                    End If
+                Next
+                GrabarLog("EnviarDescuentoGeneralTique()")
+                If Not mDriverIF.oDriverImpresoraFiscal.EnviarDescuentoGeneralTique("DESCUENTO", -0.01D) Then
+                    GrabarLog("ERROR: EnviarDescuentoGeneralTique devuelve False")
                     Exit Sub
                 End If
-            Next
-            GrabarLog("EnviarCerrarComprobanteFiscal()")
-            If Not mDriverIF.oDriverImpresoraFiscal.EnviarCerrarComprobanteFiscal() Then
-                GrabarLog("ERROR: EnviarCerrarComprobanteFiscal devuelve False")
-                Exit Sub
-            End If
-            GrabarLog("Finalizar()")
-            mDriverIF.oDriverImpresoraFiscal.Finalizar()
+                GrabarLog("EnviarDescuentoGeneralTique()")
+                If Not mDriverIF.oDriverImpresoraFiscal.EnviarDescuentoGeneralTique("RECARGO", 0.01D) Then
+                    GrabarLog("ERROR: EnviarDescuentoGeneralTique (recargo)  devuelve False")
+                    Exit Sub
+                End If
+                For i = 1 To 2
+                    GrabarLog("EnviarImprimirPagoTique()")
+                    If Not mDriverIF.oDriverImpresoraFiscal.EnviarImprimirPagoTique("MEDIO PAGO: " & i.ToString, 0.1D) Then
+                        GrabarLog("ERROR: EnviarImprimirPagoTique (recargo)  devuelve False")
+                        Exit Sub
+                    End If
+                Next
+                GrabarLog("EnviarCerrarComprobanteFiscal()")
+                If Not mDriverIF.oDriverImpresoraFiscal.EnviarCerrarComprobanteFiscal() Then
+                    GrabarLog("ERROR: EnviarCerrarComprobanteFiscal devuelve False")
+                    Exit Sub
+                End If
+            Finally
+                GrabarLog("Finalizar()")
+                mDriverIF.oDriverImpresoraFiscal.Finalizar()
+            End Try
             MessageBox.Show("Proceso concluido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
@@ -250,6 +268,7 @@ SALIR:
         Catch ex
             MessageBox.Show("Excepción durante CancelarTodo()" & vbCrLf & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             GrabarLog("Excepcion: Ex.Message = " & ex.Message)
+            mDriverIF.oDriverImpresoraFiscal.Finalizar()
             Exit Sub
         End Try
         ' Success is judged by comando_ok read right after the call, not by a return value.
@@ -268,6 +287,7 @@ SALIR:
         Catch ex
             MessageBox.Show("Excepción durante NumeroPuntoDeVenta()" & vbCrLf & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             GrabarLog("Excepcion: Ex.Message = " & ex.Message)
+            mDriverIF.oDriverImpresoraFiscal.Finalizar()
             Exit Sub
         End Try
         GrabarLog("EnviarAbrirDNF()")
@@ -348,6 +368,7 @@ SALIR:
         Catch ex
             MessageBox.Show("Excepción durante CancelarTodo()" & vbCrLf & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             GrabarLog("Excepcion: Ex.Message = " & ex.Message)
+            mDriverIF.oDriverImpresoraFiscal.Finalizar()
             Exit Sub
         End Try
         mDriverIF.oDriverImpresoraFiscal.EnviarSolicitudDeEstado()
@@ -402,6 +423,7 @@ SALIR:
         Catch ex
             MessageBox.Show("Excepción durante CancelarTodo()" & vbCrLf & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             GrabarLog("Excepcion: Ex.Message = " & ex.Message)
+            mDriverIF.oDriverImpresoraFiscal.Finalizar()
             Exit Sub
         End Try
         mDriverIF.oDriverImpresoraFiscal.EnviarSolicitudDeEstado()
