@@ -117,6 +117,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadriller
             .ShowDialog()
             If Not .CANCELADO Then
                 SQL_PARAMETROS_BUSCAR = .SQL_WHERE
+                PoblarLiProveedores()
                 PoblarLiCuadrilleros()
             End If
             .Dispose()
@@ -339,13 +340,17 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadriller
     End Sub
 
     Private Sub SeleccionarTodoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeleccionarTodoToolStripButton.Click
-        For Each litem As ListViewItem In lvCuadrilleros.Items
+        Dim lista As ListView = lvCuadrilleros
+        If TabControl1.SelectedIndex = 0 Then lista = lvProveedores
+        For Each litem As ListViewItem In lista.Items
             litem.Checked = True
         Next
     End Sub
 
     Private Sub DeseleccionarTodoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeseleccionarTodoToolStripButton.Click
-        For Each litem As ListViewItem In lvCuadrilleros.Items
+        Dim lista As ListView = lvCuadrilleros
+        If TabControl1.SelectedIndex = 0 Then lista = lvProveedores
+        For Each litem As ListViewItem In lista.Items
             litem.Checked = False
         Next
     End Sub
