@@ -120,9 +120,6 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadriller
                     Dim bs As BindingSource = New BindingSource
                     bs.DataSource = dt
 
-                    Me.dg2.AutoGenerateColumns = False
-                    Me.dg2.DataSource = bs
-
                     ' These sums run before the "SALDO" row is added, so the total row is not
                     ' counted in itself.
                     Dim Importe_total_sumatoria As Decimal = 0
@@ -141,6 +138,9 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_deuda_cuadriller
                     oDataRow("IMPORTE_SALDO_CUADRILLERO") = Importe_total_sumatoria - Importe_pagado_sumatoria
 
                     dt.Rows.Add(oDataRow)
+
+                    Me.dg2.AutoGenerateColumns = False
+                    Me.dg2.DataSource = bs
 
                     For Each oDataGridViewColumn As DataGridViewColumn In Me.dg2.Columns
                         oDataGridViewColumn.SortMode = DataGridViewColumnSortMode.NotSortable
