@@ -89,13 +89,19 @@ Module mMovimientos_compras_imprimir_liquidacion
 
         With frmReportViewerLiquidacionCompra
             .WindowState = FormWindowState.Maximized
-            .crv1.ReportSource = CrearReportDocumentLiquidacion(Registro)
-            .crv2.ReportSource = CrearReportDocumentDetalleAdjunto(Registro)
+            Dim rptLiquidacion As CrystalDecisions.CrystalReports.Engine.ReportDocument = CrearReportDocumentLiquidacion(Registro)
+            Dim rptDetalle As CrystalDecisions.CrystalReports.Engine.ReportDocument = CrearReportDocumentDetalleAdjunto(Registro)
+            .crv1.ReportSource = rptLiquidacion
+            .crv2.ReportSource = rptDetalle
             .Text = "LIQUIDACION DE COMPRA"
             .ShowDialog()
             ' After the modal dialog closes, the form is disposed, so the next call gets a fresh
             ' default instance.
             .Dispose()
+            rptLiquidacion.Close()
+            rptLiquidacion.Dispose()
+            rptDetalle.Close()
+            rptDetalle.Dispose()
         End With
 
     End Sub
@@ -104,10 +110,13 @@ Module mMovimientos_compras_imprimir_liquidacion
 
         With frmReportesViewer
             .WindowState = FormWindowState.Maximized
-            .crv.ReportSource = CrearReportDocumentDetalleAdjunto(Registro)
+            Dim rptDetalle As CrystalDecisions.CrystalReports.Engine.ReportDocument = CrearReportDocumentDetalleAdjunto(Registro)
+            .crv.ReportSource = rptDetalle
             .Text = "IMPUTACION DE TIQUES DE BASCULA"
             .ShowDialog()
             .Dispose()
+            rptDetalle.Close()
+            rptDetalle.Dispose()
         End With
 
     End Sub
