@@ -37,12 +37,14 @@ Module mMovimientos_compras_ordnes_compra_imprimir
 
     Public Sub ImprimirOrdenCompra(Registro As Integer)
 
-        frmReportesViewer.crv.ReportSource = CrearReportDocumentOrdenCompra(Registro)
+        Dim RP As ReportDocument = CrearReportDocumentOrdenCompra(Registro)
+        frmReportesViewer.crv.ReportSource = RP
         frmReportesViewer.Text = "ORDEN DE COMPRA"
         frmReportesViewer.ShowDialog()
         ' Disposing the default form instance after the dialog closes makes the next call create a
         ' new viewer.
         frmReportesViewer.Dispose()
+        RP.Close()
 
     End Sub
 
@@ -76,11 +78,11 @@ Module mMovimientos_compras_ordnes_compra_imprimir
             'EXPORTO
             RP.Export()
 
-            'CIERRO REPORTE
-            RP.Close()
-
         Catch ex As Exception
             Throw ex
+        Finally
+            'CIERRO REPORTE
+            RP.Close()
         End Try
 
         RP = Nothing
