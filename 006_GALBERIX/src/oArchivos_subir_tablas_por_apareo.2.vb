@@ -579,9 +579,9 @@ Public Class oArchivos_subir_tablas_por_apareo
     Private Shared Sub DELETE_TABLA_CUENTAS_COSTOS(trs2 As SqlTransaction, dt As DataTable)
         'Borro los datos dados de Baja
         For i = 0 To dt.Rows.Count - 1
-            Using cmd As New SqlCommand("DELETE FROM TABLA_CUENTAS_COSTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CUENTAS_COSTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", trs2.Connection, trs2)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
-                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.Parameters.AddWithValue("@REGISTRO", dt.Rows(i)("REGISTRO"))
                 cmd.ExecuteNonQuery()
             End Using
         Next
@@ -1018,6 +1018,11 @@ Public Class oArchivos_subir_tablas_por_apareo
                 cmd.ExecuteNonQuery()
             End Using
             Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS_OTROS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
                 cmd.ExecuteNonQuery()
