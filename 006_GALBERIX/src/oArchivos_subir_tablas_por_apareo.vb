@@ -48,7 +48,7 @@ Module oArchivos_subir_tablas_por_apareo
                         "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                         ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                              "BEGIN " & _
                                              "    UPDATE TABLA_ITEMS_VENTA" & _
                                              "        SET " & _
@@ -133,7 +133,7 @@ Module oArchivos_subir_tablas_por_apareo
                         "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                         ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                              "BEGIN " & _
                                              "    UPDATE TABLA_FAMILIAS_ITEMS" & _
                                              "        SET " & _
@@ -211,7 +211,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "CODIGO_PAIS_RECEPTOR, CODIGO_SUCURSAL_DGI, DELIVERY_ADDRESS_ID, DELIVERY_ENTITY_ID, DESCRIPCION_COMERCIAL, " & _
                                 "DESCUENTO_EN_PRECIO, DIRECCION, DIRECCION_ENVIO, DIRECCION_ENVIO_COMPLETA, ENVIO_POR_EMPRESA_ENVIO, " & _
                                 "EMAIL, EMAIL_ENVIO_FE, FAX, TIPO_DOCUMENTO, GLN_CODE, ID_CLASIFICACION_SUNAT, " & _
-                                "ID_RECEPTOR, NRO_DOCUMENTO, TELEFONO, TELEFONO_EMPRESA_ENVIO, CIUDAD, d, " & _
+                                "ID_RECEPTOR, NRO_DOCUMENTO, TELEFONO, TELEFONO_EMPRESA_ENVIO, CIUDAD, " & _
                                 "DATOS_DIRECCION_ENVIO, LISTA_PRECIOS, PORCENTAJE_DESCUENTO, PORCENTAJE_SOBRECARGO, CODIGO_POSTAL, " & _
                                 "CONDICION_PAGO, DIAS_VENCIMIENTO, CONDICION_PAGO_VENCIMIENTO_ESPECIFICO, EXONERADO, MONTO_EXONERADO, " & _
                                 "VENDEDOR, FECHA_EXONERADO_DESDE, FECHA_EXONERADO_HASTA, TIPO_TICKET, IMPRIMIR_REMITO_ENVIO_POR_EMPRESA_ENVIO, " & _
@@ -227,7 +227,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@CODIGO_PAIS_RECEPTOR, @CODIGO_SUCURSAL_DGI, @DELIVERY_ADDRESS_ID, @DELIVERY_ENTITY_ID, @DESCRIPCION_COMERCIAL, " & _
                                 "@DESCUENTO_EN_PRECIO, @DIRECCION, @DIRECCION_ENVIO, @DIRECCION_ENVIO_COMPLETA, @ENVIO_POR_EMPRESA_ENVIO, " & _
                                 "@EMAIL, @EMAIL_ENVIO_FE, @FAX, @TIPO_DOCUMENTO, @GLN_CODE, @ID_CLASIFICACION_SUNAT, " & _
-                                "@ID_RECEPTOR, @NRO_DOCUMENTO, @TELEFONO, @TELEFONO_EMPRESA_ENVIO, @CIUDAD, @d, " & _
+                                "@ID_RECEPTOR, @NRO_DOCUMENTO, @TELEFONO, @TELEFONO_EMPRESA_ENVIO, @CIUDAD, " & _
                                 "@DATOS_DIRECCION_ENVIO, @LISTA_PRECIOS, @PORCENTAJE_DESCUENTO, @PORCENTAJE_SOBRECARGO, @CODIGO_POSTAL, " & _
                                 "@CONDICION_PAGO, @DIAS_VENCIMIENTO, @CONDICION_PAGO_VENCIMIENTO_ESPECIFICO, @EXONERADO, @MONTO_EXONERADO, " & _
                                 "@VENDEDOR, @FECHA_EXONERADO_DESDE, @FECHA_EXONERADO_HASTA, @TIPO_TICKET, @IMPRIMIR_REMITO_ENVIO_POR_EMPRESA_ENVIO, " & _
@@ -235,7 +235,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@NOMBRE_PC, @USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    Dim SQL_UPDATE As String = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_CLIENTES" & _
                                               "        SET " & _
@@ -299,7 +299,7 @@ Module oArchivos_subir_tablas_por_apareo
                                               "        TABLA_CLIENTES.ID_LOCAL=@ID_LOCAL," & _
                                               "        TABLA_CLIENTES.permite_solicitud_pedido_por_internet=@permite_solicitud_pedido_por_internet,"
 
-                    SQL_INSERT = SQL_INSERT & "        TABLA_CLIENTES.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
+                    SQL_INSERT = SQL_UPDATE & "        TABLA_CLIENTES.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                               " WHERE TABLA_CLIENTES.CLIENTE=@CLIENTE" & _
                                               "    IF @@ROWCOUNT = 0" & _
                                               "    BEGIN" & _
@@ -425,7 +425,7 @@ Module oArchivos_subir_tablas_por_apareo
                         "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                         ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                              "BEGIN " & _
                                              "    UPDATE TABLA_LISTAS_PRECIOS" & _
                                              "        SET " & _
@@ -493,7 +493,7 @@ Module oArchivos_subir_tablas_por_apareo
                                     "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                     ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                              "BEGIN " & _
                                              "    UPDATE TABLA_ALMACENES" & _
                                              "        SET " & _
@@ -574,7 +574,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_MEDIOS_PAGO" & _
                                               "        SET " & _
@@ -662,7 +662,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_CUENTAS_TESORERIA" & _
                                               "        SET " & _
@@ -745,7 +745,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION " & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_IMPUESTOS_VENTAS" & _
                                               "        SET " & _
@@ -819,7 +819,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_CUENTAS_COSTOS" & _
                                               "        SET " & _
@@ -881,7 +881,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_CENTROS_COSTO" & _
                                               "        SET " & _
@@ -945,7 +945,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_ACTIVIDADES" & _
                                               "        SET " & _
@@ -1009,7 +1009,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_PUNTOS_VENTA" & _
                                               "        SET " & _
@@ -1073,7 +1073,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 "@USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_CAJAS_MEDIOS_PAGO" & _
                                               "        SET " & _
@@ -1130,7 +1130,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 " VALUES (@MONEDA, @DESCRIPCION, @TIPO_CAMBIO" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TIPOS_MONEDA" & _
                                               "        SET " & _
@@ -1181,7 +1181,7 @@ Module oArchivos_subir_tablas_por_apareo
                                 " VALUES (@IFRECHA, @BASE_DATOS_DINAMICA" & _
                                 ")"
 
-                    SQL_INSERT = SQL_INSERT & " IF @@ROWCOUNT = 0 " & _
+                    SQL_INSERT = "" & _
                                               "BEGIN " & _
                                               "    UPDATE TABLA_CONSTANTES" & _
                                               "        SET " & _
