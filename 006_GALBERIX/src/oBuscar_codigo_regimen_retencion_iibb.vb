@@ -32,6 +32,7 @@ Friend Class oBuscar_codigo_regimen_retencion_iibb
                 .Dispose()
             End With
         Else
+            CODIGO_REWGIMEN = ""
             oMessageBox.MostrarError("No se encontraron registros.", "Buscar regímenes de retención de ganancias.", "Los regímenes de retención se incorporan desde la tabla de Medios de Pago.")
         End If
 
