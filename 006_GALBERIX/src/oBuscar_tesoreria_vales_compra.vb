@@ -57,7 +57,7 @@ Public Class oBuscar_tesoreria_vales_compra
 		Loop While Not salir
 
 
-		frmBuscar_ventas_remitos1.Dispose()
+		frmBuscar_tesoreria_vales_compra1.Dispose()
 
 
 
