@@ -91,9 +91,9 @@ Public Class frmMovimientos_tesoreria_cierres_caja1
             ' language or date-format setting.
             cmd = oCIERRES_CAJA.SQL & " WHERE CIERRES_CAJA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) = '" & Format(Date.Today, "yyyyMMdd") & "'"
             Using oAdaptador As New SqlClient.SqlDataAdapter(cmd, oConexion)
-                dtCajas.Rows.Clear()
-                oAdaptador.Fill(dtCajas)
-                If dg1.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                dtCierres.Rows.Clear()
+                oAdaptador.Fill(dtCierres)
+                If dg2.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Using
         End Using
     End Sub
@@ -112,9 +112,9 @@ Public Class frmMovimientos_tesoreria_cierres_caja1
             ' month.
             cmd = oCIERRES_CAJA.SQL & " WHERE CIERRES_CAJA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) <= ' " & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "'"
             Using oAdaptador As New SqlClient.SqlDataAdapter(cmd, oConexion)
-                dtCajas.Rows.Clear()
-                oAdaptador.Fill(dtCajas)
-                If dg1.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                dtCierres.Rows.Clear()
+                oAdaptador.Fill(dtCierres)
+                If dg2.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Using
         End Using
     End Sub
@@ -127,9 +127,9 @@ Public Class frmMovimientos_tesoreria_cierres_caja1
             ' month 13 rolls over to January, so day 0 becomes December 31.
             cmd = oCIERRES_CAJA.SQL & " WHERE CIERRES_CAJA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, 1), "yyyyMMdd") & "' AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) <= ' " & Format(DateSerial(Date.Today.Year, Date.Today.Month + 1, 0), "yyyyMMdd") & "'"
             Using oAdaptador As New SqlClient.SqlDataAdapter(cmd, oConexion)
-                dtCajas.Rows.Clear()
-                oAdaptador.Fill(dtCajas)
-                If dg1.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                dtCierres.Rows.Clear()
+                oAdaptador.Fill(dtCierres)
+                If dg2.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Using
         End Using
     End Sub
@@ -140,9 +140,9 @@ Public Class frmMovimientos_tesoreria_cierres_caja1
             Dim cmd As String
             cmd = oCIERRES_CAJA.SQL & " WHERE CIERRES_CAJA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) >= '" & Format(DateSerial(Date.Today.Year, 1, 1), "yyyyMMdd") & "' AND CAST(CIERRES_CAJA.HORA_ABRIO AS DATE) <= ' " & Format(DateSerial(Date.Today.Year, 12, 31), "yyyyMMdd") & "'"
             Using oAdaptador As New SqlClient.SqlDataAdapter(cmd, oConexion)
-                dtCajas.Rows.Clear()
-                oAdaptador.Fill(dtCajas)
-                If dg1.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                dtCierres.Rows.Clear()
+                oAdaptador.Fill(dtCierres)
+                If dg2.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Using
         End Using
     End Sub
@@ -153,9 +153,9 @@ Public Class frmMovimientos_tesoreria_cierres_caja1
             Dim cmd As String
             cmd = oCIERRES_CAJA.SQL & " WHERE CIERRES_CAJA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT
             Using oAdaptador As New SqlClient.SqlDataAdapter(cmd, oConexion)
-                dtCajas.Rows.Clear()
-                oAdaptador.Fill(dtCajas)
-                If dg1.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                dtCierres.Rows.Clear()
+                oAdaptador.Fill(dtCierres)
+                If dg2.Rows.Count = 0 Then MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Using
         End Using
     End Sub
