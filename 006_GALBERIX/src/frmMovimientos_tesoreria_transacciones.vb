@@ -183,10 +183,10 @@ Public Class frmMovimientos_tesoreria_transacciones
 
         txtBuscar.Text = ""
 
-        dtREGISTROS.Rows.Clear()
         Dim frmBuscar As frmBuscar_asientos_tesoreria2 = frmBuscar_asientos_tesoreria2
         frmBuscar.ShowDialog()
         If (frmBuscar.cancelado = False) Then
+            dtREGISTROS.Rows.Clear()
             SQL = oTRANSACCIONES_TESORERIA.SQL &
             " WHERE TRANSACCIONES_TESORERIA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT &
             " AND " & frmBuscar.where
