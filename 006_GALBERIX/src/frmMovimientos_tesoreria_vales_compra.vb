@@ -317,6 +317,7 @@ Public Class frmMovimientos_tesoreria_vales_compra
                             _BORRADOS += 1
                         End Using
                     Else
+                        dg.SelectedRows(0).Selected = False
                         If MessageBox.Show("Desea suspender el proceso?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = vbYes Then
                             Exit For
                         End If
@@ -383,7 +384,7 @@ Public Class frmMovimientos_tesoreria_vales_compra
             End If
             If dg.SelectedRows.Count = 0 Then dg.CurrentRow.Selected = True
 
-            Dim REGISTROS_A_IMPRIMIR(dg.SelectedRows.Count) As Integer
+            Dim REGISTROS_A_IMPRIMIR(dg.SelectedRows.Count - 1) As Integer
             For a = 0 To dg.SelectedRows.Count - 1
                 REGISTROS_A_IMPRIMIR(a) = dg.SelectedRows(a).Cells(dgcRegistro.Name).Value
                 If oVALES_COMPRA.SELECT_IMPRESO(REGISTROS_A_IMPRIMIR(a)) = True Then
@@ -408,7 +409,7 @@ Public Class frmMovimientos_tesoreria_vales_compra
             End If
             If dg.SelectedRows.Count = 0 Then dg.CurrentRow.Selected = True
 
-            Dim REGISTROS_A_IMPRIMIR(dg.SelectedRows.Count) As Integer
+            Dim REGISTROS_A_IMPRIMIR(dg.SelectedRows.Count - 1) As Integer
             For a = 0 To dg.SelectedRows.Count - 1
                 REGISTROS_A_IMPRIMIR(a) = dg.SelectedRows(a).Cells(dgcRegistro.Name).Value
             Next
@@ -478,6 +479,7 @@ Public Class frmMovimientos_tesoreria_vales_compra
                             _ANULADOS += 1
                         End Using
                     Else
+                        dg.SelectedRows(0).Selected = False
                         If MessageBox.Show("Desea interrumpir el proceso ?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = vbYes Then
                             Exit For
                         End If
@@ -525,6 +527,7 @@ Public Class frmMovimientos_tesoreria_vales_compra
                                 dtREGISTROS.ImportRow(dt.Rows(0))
                             End Using
                         Else
+                            dg.SelectedRows(0).Selected = False
                             If MessageBox.Show("Desea interrumpir el proceso ?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = vbYes Then
                                 Exit For
                             End If
