@@ -294,6 +294,7 @@ Public Class frmMovimientos_ventas_facturacion_de_presupuestos
                 If Fenix_Datos_GT.oVENTAS_FACTURAS.EXISTE_REGISTRO_PRESUPUESTO(REGISTRO_PRESUPUESTO) Then
                     dg.Rows.Remove(dg.CurrentRow)
                     dtRegistros.AcceptChanges()
+                    TOTALIZA()
                 End If
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("No se pudo iniciar una nueva factura desde Presupuestos.", "PUNTO DE VENTA > FACTURACION DE PRESUPUESTOS > Facturar", ex, "Es posible que se haya perdido conexión con el Servidor central.")
@@ -337,6 +338,7 @@ Public Class frmMovimientos_ventas_facturacion_de_presupuestos
                         ' Commits the removal in dtRegistros so the row does not stay behind in
                         ' Deleted state.
                         dtRegistros.AcceptChanges()
+                        TOTALIZA()
                     End If
                 Catch ex As Exception
                     oMessageBox.MostrarExepcion("No se pudo iniciar una nueva factura desde Presupuestos.", "PUNTO DE VENTA > FACTURACION DE PRESUPUESTOS > Facturar", ex, "Es posible que se haya perdido conexión con el Servidor central.")
