@@ -243,8 +243,8 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         Dim COTIZACION As Decimal = 1
         ' Local currency keeps a rate of 1 and asks for nothing.
         If TIPO_MONEDA <> MONEDA_LOCAL Then
-            Dim IMPORTE As String = Str(SELECT_COTIZACION(TIPO_MONEDA))
-            IMPORTE = InputBox("Ingrese la cotización por " & vbCrLf & oTIPOS_MONEDA.SELECT_DESCRIPCION(TIPO_MONEDA))
+            Dim IMPORTE As String = CStr(SELECT_COTIZACION(TIPO_MONEDA))
+            IMPORTE = InputBox("Ingrese la cotización por " & vbCrLf & oTIPOS_MONEDA.SELECT_DESCRIPCION(TIPO_MONEDA), "", IMPORTE)
             ' InputBox returns an empty string on Cancel, so nothing changes.
             If IMPORTE = "" Then
                 Exit Sub
@@ -289,10 +289,16 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         'Verifica que se ingresaron facturas para hacer el calculo de diferencia
         Dim FACTURAS As New DataSetMovimientos_ventas_facturas_calculo_diferencia_precios
 
+        Dim NUMERO_CLIENTE_FACTURAS As Integer
+        If Not Integer.TryParse(Me.txtNumero_cliente.Text, NUMERO_CLIENTE_FACTURAS) Then
+            oMessageBox.MostrarError("Número de cliente inválido.", "MOVIMIENTOS > VENTAS > FACTURAS > Factura por cambios de precio.", "", Nothing)
+            Exit Sub
+        End If
+
         'Busca las facturas que se van a analizar
         With frmMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas
-            ' Requires a numeric client number in the text box; Integer.Parse throws otherwise.
-            .PARAMETRO_NUMERO_CLIENTE = Integer.Parse(Me.txtNumero_cliente.Text)
+            ' Requires a numeric client number in the text box.
+            .PARAMETRO_NUMERO_CLIENTE = NUMERO_CLIENTE_FACTURAS
             .ShowDialog()
             CANCELADO = .CANCELADO
             If Not .CANCELADO Then
