@@ -199,7 +199,6 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
             Dim IUC As String = ""
 
-            renglon += 1S
 
             ' Barcode lines carry no discount and an empty lot number. The total is price times
             ' the displayed quantity, rounded to 2 decimals.
@@ -339,6 +338,8 @@ Partial Public Class frmMovimientos_ventas_facturas_C
                             If MessageBox.Show("El precio del producto expiró hace " & DateDiff(DateInterval.Day, fecha_precio.AddDays(dias_vigencia), Date.Today) & " días." & vbNewLine & vbNewLine & "Ignorar y continuar?", _
                                             "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
 
+                                frm.Dispose()
+                                frm = Nothing
                                 Exit Sub
                             End If
 
@@ -547,8 +548,8 @@ Partial Public Class frmMovimientos_ventas_facturas_C
         Dim valor As String
 
         tipo_moneda = oBuscar_tipos_moneda.Buscar(True, mTiposGeneral.TiposMonedaENUM.SIN_ESPECIFICAR)
-        valor = Str(oTIPOS_MONEDA.SELECT_COTIZACION(tipo_moneda))
-        valor = InputBox("Ingrese la cotización por " & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(tipo_moneda), "", "")
+        valor = oTIPOS_MONEDA.SELECT_COTIZACION(tipo_moneda).ToString
+        valor = InputBox("Ingrese la cotización por " & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(tipo_moneda), "", valor)
 
         ' An empty input, such as from Cancel, leaves the current currency unchanged.
         If Not valor = "" Then
