@@ -443,10 +443,6 @@ Public Class frmMovimientos_ventas_pedidos
                         Dim CADENA_MAIL_ATTACH(0) As String
                         CADENA_MAIL_ATTACH(0) = Fenix_Datos_GT.mCONSTANTES.CONST_CARPETA_APPLICATION_DATA & "\" & nombreAttachment_PDF
 
-                        '.. AGREGO EL PDF AL ENVIO DE MAIL
-                        ReDim Preserve CADENA_MAIL_ATTACH(UBound(CADENA_MAIL_ATTACH, 1) + 1)
-                        CADENA_MAIL_ATTACH(UBound(CADENA_MAIL_ATTACH, 1)) = Fenix_Datos_GT.mCONSTANTES.CONST_CARPETA_APPLICATION_DATA & "\" & nombreAttachment_PDF
-
                         oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4.MAIL_FE(mMail, CADENA_MAIL_ATTACH)
 
                         '.. GRABO LA FECHA DE ENVIO DE MAIL
