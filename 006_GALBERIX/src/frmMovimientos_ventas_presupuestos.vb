@@ -170,7 +170,7 @@ Public Class frmMovimientos_ventas_presupuestos
             .PARAMETRO_NUMERO_VENDEDOR = NUMERO_VENDEDOR
             .PARAMETRO_PUNTO_VENTA = PUNTO_VENTA
             .PARAMETRO_CODIGO_LISTA_PRECIOS = NUMERO_LOCAL
-            .PARAMETRO_TIPO_ACTIVIDAD = oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD
+            .PARAMETRO_TIPO_ACTIVIDAD = TIPO_ACTIVIDAD
 
             .ShowDialog()
 
@@ -449,7 +449,7 @@ Public Class frmMovimientos_ventas_presupuestos
 
                     'Genero el archivo pdf
                     oMovimientos_ventas_presupuestos_imprimir.PDF_PRESUPUESTO(NUMERO_LOCAL, REGISTRO, CONST_CARPETA_APPLICATION_DATA, PDF_FILE_PATH)
-                    Dim LISTA_ARCHIVOS() As String = {CONST_CARPETA_APPLICATION_DATA & "\" & PDF_FILE_PATH}
+                    Dim LISTA_ARCHIVOS() As String = {}
 
                     'Si existen los archivos Generados
                     ReDim Preserve LISTA_ARCHIVOS(UBound(LISTA_ARCHIVOS) + 1)
