@@ -677,10 +677,8 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
 
       Else
 
-        ' The weighed quantity is left in the status label. ParseEscanerCodigoNormal reads that
-        ' label, so the next ordinary scan is added with this same quantity unless a "*" entry
-        ' changes it.
-        CantidadEscaner2ToolStripStatusLabel.Text = Format(cantidad, FORMATO_CANTIDAD)
+        ' The weighed quantity is not written to the status label. ParseEscanerCodigoNormal reads
+        ' that label, so the next ordinary scan keeps the quantity chosen with "*".
 
         txtDescripcion.Text = descripcion
 
