@@ -582,7 +582,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
             Dim FS As System.IO.FileStream
             ' The file is read fully into memory and closed, so the Image depends only on the
             ' MemoryStream and not on the file.
-            FS = New System.IO.FileStream(IMAGEN_PATH, IO.FileMode.Open, IO.FileAccess.Read)
+            FS = New System.IO.FileStream(IMAGEN_PATH, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
             Dim fi As New System.IO.FileInfo(IMAGEN_PATH)
             Dim Size As Long
             Size = fi.Length
@@ -627,7 +627,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
 
             txtEscaner.Focus()
 
-            SendKeys.Send(e.KeyChar)
+            SendKeys.Send(If("+^%~(){}[]".IndexOf(e.KeyChar) >= 0, "{" & e.KeyChar & "}", e.KeyChar.ToString()))
 
         End If
 
