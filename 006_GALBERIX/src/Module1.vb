@@ -203,7 +203,7 @@ Module Module1
                     ' Tolerance is 15 minutes in either direction. A PC at 10:00 against a
                     ' server at 10:16 triggers the question, and answering No leaves Main
                     ' without opening a menu.
-                    If Math.Abs(DateDiff(DateInterval.Minute, Now, fechaServidor)) > 15 AndAlso Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("La fecha y hora de su PC " & Format(Now, "dd/MM/yyyy HH:mm") & " comparada con " & vbCrLf & "la fecha y hora de su servidor de red " & ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER_CENTRAL & " " & Format(fechaServidor, "dd/MM/yyyy HH:mm") & vbCrLf & "no coinciden." & vbCrLf & vbCrLf & "Se sugiere cerrar el sistema y corregir el problema antes de continuar.", "Control de hora de PC" & vbCrLf & vbCrLf & "Ignorar y continuar?", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = DialogResult.No Then
+                    If Math.Abs(DateDiff(DateInterval.Minute, Now, fechaServidor)) > 15 AndAlso Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("La fecha y hora de su PC " & Format(Now, "dd/MM/yyyy HH:mm") & " comparada con " & vbCrLf & "la fecha y hora de su servidor de red " & ZenlaNix.oConfiguracionLocal.SERVIDOR_SQLSERVER_CENTRAL & " " & Format(fechaServidor, "dd/MM/yyyy HH:mm") & vbCrLf & "no coinciden." & vbCrLf & vbCrLf & "Se sugiere cerrar el sistema y corregir el problema antes de continuar." & vbCrLf & vbCrLf & "Ignorar y continuar?", "Control de hora de PC", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question) = DialogResult.No Then
                         Exit Sub
                     End If
                 Else
