@@ -288,6 +288,49 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
+    Public Sub F2_sobre_un_medio_de_pago_aun_sin_pago_no_corta_el_cobro()
+        Using cajero As New Cajero()
+            Sucursal(cajero)
+            Dim fallo As Exception = Nothing
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta") =
+                Sub(f)
+                    Dim pv = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta)
+                    pv.txtEscaner.Text = "'ALF"
+                    Tecla(pv.txtEscaner, Keys.Enter)
+                    Tecla(pv, Keys.F10)
+                    pv.Close()
+                End Sub
+            ' F2 (modify) on cash before anything was paid with it, then the cash payment.
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago") =
+                Sub(f)
+                    Dim pago = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago)
+                    pago.dg.CurrentCell = pago.dg.Rows(0).Cells(pago.dgcDescripcion.Index)
+                    Try
+                        Tecla(pago.dg, Keys.F2)
+                    Catch ex As Exception
+                        fallo = ex
+                    End Try
+                    Tecla(pago.dg, Keys.Enter)
+                    pago.Enabled = True
+                    Tecla(pago.dg, Keys.F10)
+                End Sub
+            cajero.Acciones("frmPV_Movimientos_punto_de_venta_pago_efectivo") =
+                Sub(f)
+                    Dim efectivo = CType(f, GALBERIX.frmPV_Movimientos_punto_de_venta_pago_efectivo)
+                    efectivo.txtImporte.Text = "200"
+                    Tecla(efectivo.txtImporte, Keys.Enter)
+                End Sub
+            Using menu As New GALBERIX.frmPV_Menu()
+                menu.Show()
+                menu.MovimientosVentasConsumidorFinalToolStripMenuItem.PerformClick()
+                menu.Close()
+            End Using
+            Assert.Null(fallo)
+            Assert.Equal(121D, oVENTAS_FACTURAS.SELECT_IMPORTE_PAGADO(1, oVENTAS_FACTURAS.SELECT_REGISTRO(TiposComprobanteENUM.COMPROBANTE_1001, 9, 1)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Con_la_licencia_vencida_el_primer_item_no_abre_la_venta()
         Using cajero As New Cajero()
             Sucursal(cajero)
