@@ -89,6 +89,8 @@ Public Class frmMovimientos_ventas_remitos_dialogo_imputar_facturas
             IMPUTACIONES_FACTURAS.AddIMPUTACIONES_FACTURASRow(imputacion_factura_row)
 
         Next
+
+        Totaliza()
     End Sub
 
     Private Sub AgregarTodosToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles AgregarTodosToolStripButton.Click
