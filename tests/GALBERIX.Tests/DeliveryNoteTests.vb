@@ -134,4 +134,64 @@ Public Class DeliveryNoteTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A branch station with invoice A 3-11 (local 1, register 1) whose line 1 invoices line 1 of a
+    ''' delivery note of local 2, register 1, X 4-22 (GASEOSA); local 1 holds its own note with the
+    ''' same register, X 4-21 (YERBA). The central database is the station's own.
+    ''' </summary>
+    Private Shared Sub Factura_con_remito_de_otro_local(cajero As PointOfSaleTests.Cajero)
+        PointOfSaleTests.Estacion("GTRF", cajero)
+        Dim fecha = "'" & Date.Today.ToString("yyyyMMdd") & "'"
+        For Each orden In {
+            "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, ITEM_VENTA, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 7, 'UN', 1, 1)",
+            "INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_COMPROBANTE, FECHA, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE) VALUES (@R, 1, 1, " & CShort(TiposComprobanteENUM.FacturaA) & ", " & fecha & ", 'A', 3, 11, 10)",
+            "INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, CANTIDAD, CANTIDAD_REMITIDO, CANTIDAD_ANULADO) VALUES (@R, 1, 1, 1, 'GAS', 'GASEOSA', 7, 'UN', 2, 2, 0)",
+            "INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, TIPO_CONTROL_FACTURACION, ANULADO) VALUES (@R, 1, 1, " & fecha & ", 'X', 4, 21, 10, 1, 0)",
+            "INSERT INTO VENTAS_REMITOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CANTIDAD, CANTIDAD_FACTURADO, CANTIDAD_RECHAZADO) VALUES (@R, 1, 1, 1, 'YER', 'YERBA', 'UN', 5, 0, 0)",
+            "INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, LETRA, NUMERO1, NUMERO2, NUMERO_CLIENTE, TIPO_CONTROL_FACTURACION, ANULADO) VALUES (@R, 2, 1, " & fecha & ", 'X', 4, 22, 10, 1, 0)",
+            "INSERT INTO VENTAS_REMITOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, CANTIDAD, CANTIDAD_FACTURADO, CANTIDAD_RECHAZADO) VALUES (@R, 2, 1, 1, 'GAS', 'GASEOSA', 'UN', 2, 2, 0)",
+            "INSERT INTO VENTAS_FACTURAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, NUMERO_LOCAL_REMITO, REGISTRO_REMITO, RENGLON_REMITO, CANTIDAD) VALUES (@R, 1, 1, 1, 2, 1, 1, 2)"}
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+        oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, oConfiguracionLocal.NOMBRE_BASE_DATOS)
+    End Sub
+
+    <Fact>
+    Public Sub Los_remitos_de_una_factura_muestran_el_remito_de_su_local()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Factura_con_remito_de_otro_local(cajero)
+            Using dialogo As New GALBERIX.frmMovimientos_ventas_facturas_dialogo_factura_remitos()
+                dialogo.PARAMETRO_NUMERO_LOCAL = 1
+                dialogo.PARAMETRO_REGISTRO = 1
+                dialogo.Show()
+                Assert.Equal(1, dialogo.dg.Rows.Count)
+                Assert.Equal(22, CInt(dialogo.dg.Rows(0).Cells(dialogo.dgcNumero2.Index).Value))
+                Assert.Equal("GAS", dialogo.dg.Rows(0).Cells(dialogo.dgcCodigo.Index).Value.ToString)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Un_remito_que_no_se_pudo_desimputar_de_la_factura_sigue_en_la_lista()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Factura_con_remito_de_otro_local(cajero)
+            Using imputacion As New GALBERIX.frmMovimientos_ventas_facturas_imputacion_remitos()
+                imputacion.PARAMETRO_NUMERO_LOCAL = 1
+                imputacion.PARAMETRO_REGISTRO = 1
+                imputacion.Show()
+                imputacion.dg1.CurrentCell = imputacion.dg1.Rows(0).Cells(imputacion.dgcCodigo.Index)
+                Assert.Equal(1, imputacion.dg2.Rows.Count)
+                imputacion.dg2.CurrentCell = imputacion.dg2.Rows(0).Cells(imputacion.dgcNumero2.Index)
+                ' The central server goes away before the user deletes the link.
+                oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, "GTNOEXISTE")
+                cajero.Mensajes.Clear()
+                imputacion.BorrarToolStripButton.PerformClick()
+                Assert.Equal(1, imputacion.dg2.Rows.Count)
+                Assert.DoesNotContain(cajero.Mensajes, Function(m) m.Contains("borrado"))
+            End Using
+            Assert.Equal(1, PointOfSaleTests.Leer("SELECT * FROM VENTAS_FACTURAS_REMITOS WHERE REGISTRO_CUIT = @R").Rows.Count)
+            oDBCentral.ParametrosConexionBaseDatosCentral("", "", "", "", "")
+        End Using
+    End Sub
+
 End Class
