@@ -62,7 +62,7 @@ Public Class frmMovimientos_ventas_facturas_imputacion_remitos_agregar_imputacio
     End Sub
 
     Private Sub Totaliza()
-        CountToolStripStatusLabel2.Text = lv.CheckedItems.Count.ToString
+        CountToolStripStatusLabel2.Text = lv.Items.Count.ToString
     End Sub
 
 End Class

@@ -63,7 +63,7 @@ Public Class frmMovimientos_ventas_facturas_rectificar_imputacion_facturas_agreg
     End Sub
 
     Private Sub Totaliza()
-        CountToolStripStatusLabel2.Text = Me.lv.CheckedItems.Count.ToString
+        CountToolStripStatusLabel2.Text = Me.lv.Items.Count.ToString
     End Sub
 
 End Class
