@@ -167,7 +167,7 @@ Public Class frmMovimientos_ventas_pedidos
             FORM.PARAMETRO_NUMERO_VENDEDOR = mNumeroVendedor
             FORM.PARAMETRO_PUNTO_VENTA = mPuntoVenta
             FORM.PARAMETRO_CODIGO_LISTA_PRECIOS = mCodigoListaPrecios
-            FORM.PARAMETRO_TIPO_ACTIVIDAD = ZenlaNix.oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD
+            FORM.PARAMETRO_TIPO_ACTIVIDAD = If(ZenlaNix.oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD = 0, oBuscar_tipos_actividad.TIPO, ZenlaNix.oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD)
             FORM.ShowDialog()
             ' Results are read before Dispose. This form is the My.Forms default instance, and
             ' disposing it discards these values.
