@@ -529,7 +529,6 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         txtCP.Enabled = habilitar
         txtCodigo_provincia.Enabled = habilitar
         txtCondicion_venta.Enabled = habilitar
-        cmdBuscarCliente.Enabled = habilitar
         cmdCancelar.Enabled = habilitar
         opCliente_registrado.Enabled = habilitar
         opCliente_eventual.Enabled = habilitar
