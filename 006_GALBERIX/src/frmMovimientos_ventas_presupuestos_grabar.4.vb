@@ -226,7 +226,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         If Decimal.TryParse(txtPorcentaje_descuento.Text, PORCENTAJE) = False Then
             oMessageBox.MostrarError("Porcentaje inválido.",
                                    "Grabar presupuesto.", "", Nothing)
-            txtCondicion_venta.Focus()
+            txtPorcentaje_descuento.Focus()
             Return False
         End If
 
