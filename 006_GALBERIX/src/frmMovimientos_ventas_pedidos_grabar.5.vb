@@ -10,12 +10,11 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
 
     Private Sub BuscarItemVentaToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuscarItemVentaToolStripButton1.Click
 
-        ' A half-edited grid row must not mix with a new item. RejectChanges rolls back every
-        ' uncommitted change in dtITEMS, not only the current row, and the user has to click again
-        ' to search.
+        ' A half-edited grid row must not mix with a new item. CancelEdit reverts only the pending
+        ' edit of the current row, and the user has to click again to search.
         If dg.IsCurrentRowDirty Then
             dg.CancelEdit()
-            dtITEMS.RejectChanges()
+            bsITEMS.CancelEdit()
             Exit Sub
         End If
 
