@@ -397,7 +397,6 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
         CantidadEscaner2ToolStripStatusLabel.Text = CStr(Format(dato_cantidad, mVariablesGlobales.FORMATO_CANTIDAD))
         txtDescripcion.Text = descripcion
 
-        renglon += 1
         ADD_ITEM(codigo_item, descripcion, fila.Item("TIPO_UNIDAD_MEDIDA"), fila.Item("UNIDAD_MEDIDA").ToString, dato_cantidad, PRECIO_NETO, PRECIO_FINAL, tipo_porcentaje_iva, Redondeo(PRECIO_NETO * dato_cantidad, 2), porcentaje_impuesto_interno, impuesto_interno_fijo, iclygn, TH, TIPO_ITEM_STOCK, txtCodigo_lista_precios.SelectedValue, oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(codigo_item, txtCodigo_lista_precios.SelectedValue))
 
         TOTALIZA(True)
