@@ -58,10 +58,9 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         PLU_ENCONTRADO = CInt(codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length, LONGITUD_PLU_BARRAS_PESABLES)).ToString.Trim()
 
         Dim IMPORTE_CODIGO As String
-        ' The amount field is taken to start right after a two-character prefix and the PLU. The
-        ' last two digits of the amount are read as cents below, so they are split and rejoined
-        ' before parsing.
-        IMPORTE_CODIGO = codigo_escanner.Substring(2 + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
+        ' The amount field starts right after the prefix and the PLU. The last two digits of the
+        ' amount are read as cents below, so they are split and rejoined before parsing.
+        IMPORTE_CODIGO = codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
 
 
         'SI EL PLU NO FUE DEFINIDO EXISTEN DOS OPCIONES
