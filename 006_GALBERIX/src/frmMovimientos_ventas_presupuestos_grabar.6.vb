@@ -303,6 +303,13 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         Dim IMPUESTO_ICLYGN As Decimal
         Dim IMPUESTO_TH As Decimal
 
+        '¿Falta la lista?
+        If txtCodigo_lista_precios.SelectedValue Is Nothing Then
+            MostrarError("Código de lista de precios inválido.", Me.Text & " > Escaner", "")
+            txtCodigo_lista_precios.Focus()
+            Return False
+        End If
+
         '¿Falta la condición frente al IVA?
         If txtTipo_condicion_iva.SelectedValue Is Nothing Then
             MostrarError("No ha seleccionado la condicón frente al IVA.", "MOVIMIENTOS > VENTAS > FACTURA B > Escaner", "")
