@@ -29,6 +29,15 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
 
         End If
 
+        'Si no tiene condicion de iva
+        If txtTipo_condicion_iva.SelectedValue Is Nothing Then Return False
+
+        'Si el porcentaje de descuento no es valido
+        Dim PorcDescuentoNumerico As Decimal
+        If Not Decimal.TryParse(txtPorcentaje_descuento.Text, PorcDescuentoNumerico) Then
+            Return False
+        End If
+
         'Actualizo el Dataset y el DataTable
         dtITEMS.AcceptChanges()
 
@@ -39,15 +48,6 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         Next
 
         dtITEMS.AcceptChanges()
-
-        'Si no tiene condicion de iva
-        If txtTipo_condicion_iva.SelectedValue Is Nothing Then Return False
-
-        'Si el porcentaje de descuento no es valido
-        Dim PorcDescuentoNumerico As Decimal
-        If Not Decimal.TryParse(txtPorcentaje_descuento.Text, PorcDescuentoNumerico) Then
-            Return False
-        End If
 
         'Calculo los Importes Totales Individuales
         For Each oRow As ITEMSRow In dtITEMS
