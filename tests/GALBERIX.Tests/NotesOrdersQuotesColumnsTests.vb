@@ -211,4 +211,80 @@ Public Class NotesOrdersQuotesColumnsTests
         End Using
         Assert.Equal(0, PointOfSaleTests.Leer("SELECT * FROM VENTAS_REMITOS_FACTURAS WHERE REGISTRO_CUIT = @R").Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub Modificar_numero_de_pedido_avisa_el_numero_de_otro_pedido_del_mismo_local()
+        ' orders 9-1 and 9-5 of local 1; the first is given the second's number
+        For Each registro In {1, 2}
+            PointOfSaleTests.Ejecutar("INSERT INTO VENTAS_PEDIDOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, NOMBRE, ANULADO) VALUES (@R, 1, " & registro & ", " & hoy & ", 9, " & 4 * registro - 3 & ", 'MOLINO SA', 0)")
+        Next
+        Using frm As New GALBERIX.frmMovimientos_ventas_pedidos_modificar_numero()
+            frm.PARAMETRO_NUMERO_LOCAL = 1
+            frm.PARAMETRO_REGISTRO = 1
+            frm.Show()
+            frm.txtPunto_de_venta.Text = "9"
+            frm.txtNumero_comprobante.Text = "5"
+            frm.cmdAceptar.PerformClick()
+        End Using
+        ' the duplicate is asked about (Yes/No) before the number is saved (OK)
+        Assert.Equal(2, cajero.Mensajes.Count)
+        Assert.StartsWith("Yes No", cajero.Mensajes(0))
+    End Sub
+
+    ''' <summary>
+    ''' A new order to a final consumer on its screen, list 1 at point of sale 9, with a 10 %
+    ''' discount, and two of the code given entered in the scanner box at a price of 50 each.
+    ''' </summary>
+    Private Function PedidoEscaneado(codigo As String, tipo_porcentaje_iva As Integer) As GALBERIX.frmMovimientos_ventas_pedidos_grabar
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA NORMAL')",
+                 "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, TIPO_PORCENTAJE_IVA_CF, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_VENTA, ACTIVO) " &
+                 "VALUES (@R, '" & codigo & "', 'ARTICULO', 7, 'UN', " & tipo_porcentaje_iva & ", " & tipo_porcentaje_iva & ", 0, 0, 0, 0, 1, 1)",
+                 "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO, TIPO_ACTUALIZACION_PRECIO) VALUES (@R, '" & codigo & "', 1, 50, 1)",
+                 "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 9, 1, 1)")
+        oConfiguracionLocalEmpresa.VENDER_CON_ESCANER = True
+        oConfiguracionLocalEmpresa.TIPO_ACTIVIDAD = TiposActividadENUM.BLANCOS
+        GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+        oDBCentral.ParametrosConexionBaseDatosCentral(oConfiguracionLocal.SERVIDOR_SQLSERVER, oConfiguracionLocal.INSTANCIA_SQLSERVER, oConfiguracionLocal.LOGIN_NAME_SQLSERVER, oConfiguracionLocal.PASSWORD_SQLSERVER, oConfiguracionLocal.NOMBRE_BASE_DATOS)
+        Dim frm As New GALBERIX.frmMovimientos_ventas_pedidos_grabar()
+        frm.PARAMETRO_PUNTO_VENTA = 9
+        frm.PARAMETRO_CODIGO_LISTA_PRECIOS = 1
+        ' Mono's grid opens its empty new row through the binding source (see DataMembersColumnsTests.PedidoEscaneado)
+        frm.dg.AllowUserToAddRows = False
+        frm.Show()
+        frm.opCliente_eventual.Checked = True
+        frm.txtNombre.Text = "CONSUMIDOR FINAL"
+        Elegir(frm.txtTipo_condicion_iva, TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+        Elegir(frm.txtCodigo_lista_precios, 1)
+        frm.txtPorcentaje_descuento.Text = "10"
+        For Each entrada In {"*2", "'" & codigo}
+            frm.txtEscaner.Text = entrada
+            PointOfSaleTests.Tecla(frm.txtEscaner, Keys.Enter)
+        Next
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub Pedido_escaneado_muestra_el_precio_final_con_su_iva()
+        Using frm = PedidoEscaneado("GAS", TiposPorcentajeIvaENUM.IVA_21)
+            ' 50 net at 21 %
+            Assert.Equal(60.5D, Decimal.Parse(Celda(frm.dg, 0, "PRECIO_FINAL")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Pedido_de_items_exentos_con_descuento_lo_resta_una_vez()
+        Using frm = PedidoEscaneado("EXE", TiposPorcentajeIvaENUM.Exento)
+            ' 2 x 50 exempt, less 10 %
+            Assert.Equal(90D, Decimal.Parse(frm.txtImporte_total.Text))
+        End Using
+    End Sub
+
+    ''' <summary>Selects the entry of a bound list whose value is the one given.</summary>
+    Private Shared Sub Elegir(combo As ComboBox, valor As Integer)
+        For i = 0 To combo.Items.Count - 1
+            combo.SelectedIndex = i
+            If combo.SelectedValue IsNot Nothing AndAlso combo.SelectedValue IsNot DBNull.Value AndAlso CInt(combo.SelectedValue) = valor Then Exit Sub
+        Next
+        Throw New ArgumentException(combo.Name & " has no " & valor)
+    End Sub
 End Class
