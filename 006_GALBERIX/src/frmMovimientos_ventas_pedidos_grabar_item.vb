@@ -41,6 +41,11 @@ Public Class frmMovimientos_ventas_pedidos_grabar_item
     Public PARAMETRO_CANTIDAD_IMPUTADO As Decimal
     Public PARAMETRO_CANTIDAD_ANULADO As Decimal
 
+    ''' <summary>
+    ''' The code whose data the line shows now.
+    ''' </summary>
+    Private mCodigoCargado As String
+
 
     ''' <summary>
     ''' These defaults must stay parseable, because TOTALIZA and PORCENTAJE_IVA parse the same
@@ -75,6 +80,8 @@ Public Class frmMovimientos_ventas_pedidos_grabar_item
             If txtDescripcion.Text = "" Then
                 'MODIFICACION
                 txtCodigo_LostFocus(sender, e)
+            Else
+                mCodigoCargado = txtCodigo.Text
             End If
             txtDescripcion.Focus()
         End If
@@ -100,12 +107,15 @@ Public Class frmMovimientos_ventas_pedidos_grabar_item
         KeyPressed(e, KeyPressedENUM.SoloEnteros)
     End Sub
     ''' <summary>
-    ''' This runs every time the code box loses focus. It reloads the item, overwriting any
-    ''' hand-edited description, unit and net price. Those three fields are blanked first, so an
-    ''' unknown code leaves them empty.
+    ''' This runs every time the code box loses focus. A code other than the one loaded reloads
+    ''' the item; the same code keeps the line's description, unit and net price. Those three
+    ''' fields are blanked first, so an unknown code leaves them empty.
     ''' </summary>
     Private Sub txtCodigo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
-
+        If txtCodigo.Text = mCodigoCargado Then
+            Exit Sub
+        End If
+        mCodigoCargado = txtCodigo.Text
 
         txtDescripcion.Text = ""
         txtTipo_unidad_medida.Text = ""
@@ -129,6 +139,7 @@ Public Class frmMovimientos_ventas_pedidos_grabar_item
 
                         'CODIGO
                         txtCodigo.Text = DR_("codigo").ToString
+                        mCodigoCargado = txtCodigo.Text
 
                         'DESCRIPCION
                         If PARAMETRO_TIPO_FORMA_EMISION <> TiposFormaEmisionFacturaENUM.LibrePreimpresoTicketTicketFacturaA Then
