@@ -488,10 +488,8 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
       ' characters throw FormatException instead of returning False.
       PLU = Integer.Parse(codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length, LONGITUD_PLU_BARRAS_PESABLES)).ToString.Trim
 
-      ' The amount offset is fixed at 2 plus the PLU length, so it lines up only with a
-      ' two-character prefix. With a 5-digit PLU and a 5-digit amount, characters 0 to 11 are read
-      ' and the 13th is ignored.
-      Dim importe As String = codigo_escanner.Substring(2 + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
+      ' The amount starts right after the prefix and the PLU.
+      Dim importe As String = codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
 
 
       If oTABLA_ITEMS_VENTA.EXISTE_CODIGO_BARRAS(TiposCodigoBarraENUM.PesablesPesos, PLU) = False Then
