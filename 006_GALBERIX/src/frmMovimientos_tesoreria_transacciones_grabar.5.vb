@@ -294,7 +294,7 @@ Partial Public Class frmMovimientos_tesoreria_transacciones_grabar
         Select Case TIPO_MOVIMIENTO
             Case TiposMedioPagoENUM.TRANSFERENCIA, TiposMedioPagoENUM.DEBITO_BANCARIO
                 dg.Rows.Remove(dg.CurrentRow)
-            Case TiposMedioPagoENUM.SIN_ESPECIFICAR
+            Case TiposMedioPagoENUM.SIN_ESPECIFICAR, TiposMedioPagoENUM.EFECTIVO, TiposMedioPagoENUM.OTROS_VALORES
                 dg.Rows.Remove(dg.CurrentRow)
             Case TiposMedioPagoENUM.CHEQUES_TERCEROS
                 Dim CHEQUE_TERCEROS As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROSRow
@@ -310,7 +310,7 @@ Partial Public Class frmMovimientos_tesoreria_transacciones_grabar
                 End If
                 dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROS.RemoveASIENTOS_TESORERIA_CHEQUES_TERCEROSRow(CHEQUE_TERCEROS)
                 dg.Rows.Remove(dg.CurrentRow)
-            Case TiposMedioPagoENUM.CHEQUES_TERCEROS_PASADOS
+            Case TiposMedioPagoENUM.CHEQUES_TERCEROS_PASADOS, TiposMedioPagoENUM.Cheques_de_terceros
                 Dim CHEQUE_TERCEROS_PASADO As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOSRow
                 CHEQUE_TERCEROS_PASADO = dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS.Select("RENGLON_IMPUTACION = " & RENGLON)(0)
                 dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS.RemoveASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOSRow(CHEQUE_TERCEROS_PASADO)
