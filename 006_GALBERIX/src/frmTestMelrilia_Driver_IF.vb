@@ -384,6 +384,7 @@ SALIR:
         Catch ex
             MessageBox.Show("Excepción durante EnviarObtenerFecha()" & vbCrLf & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             GrabarLog("Excepcion: Ex.Message = " & ex.Message)
+            mDriverIF.oDriverImpresoraFiscal.Finalizar()
             Exit Sub
         End Try
         ' fecha is shown with the current culture's default formatting.
@@ -441,6 +442,7 @@ SALIR:
         Catch ex
             MessageBox.Show("Excepción durante EnviarConsultarVigenciaCertificados()" & vbCrLf & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             GrabarLog("Excepcion: Ex.Message = " & ex.Message)
+            mDriverIF.oDriverImpresoraFiscal.Finalizar()
             Exit Sub
         End Try
         MessageBox.Show("Fecha: " & fecha.ToString)
