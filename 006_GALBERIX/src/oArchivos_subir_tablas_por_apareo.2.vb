@@ -273,6 +273,16 @@ Public Class oArchivos_subir_tablas_por_apareo
                 cmd.Parameters.AddWithValue("CODIGO", dt.Rows(i)("CODIGO"))
                 cmd.ExecuteNonQuery()
             End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_MEDIOS_PAGO_RETENCION_GANANCIAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_MEDIOS_PAGO_RETENCION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
 
         Next
     End Sub
@@ -1273,12 +1283,22 @@ Public Class oArchivos_subir_tablas_por_apareo
                 cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
                 cmd.ExecuteNonQuery()
             End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_BULTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
             Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_ESTRUCTURA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
                 cmd.ExecuteNonQuery()
             End Using
             Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_TIPOS_ITEM_STOCK WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
                 cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
                 cmd.ExecuteNonQuery()
