@@ -599,4 +599,44 @@ Public Class TreasuryEntriesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Asientos de tesorería: an entry to an unidentified party with a DNI, paid in cash,
+    ''' shows that document number again when it is opened to be modified.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_asiento_de_tesoreria_abierto_para_modificar_muestra_su_numero_de_documento()
+        Using cajero As New Cajero()
+            Estacion("GTAD", cajero)
+            Caja()
+            cajero.Acciones("frmMovimientos_valores_efectivo_con_codigo_cuenta") =
+                Sub(f)
+                    Dim efectivo = CType(f, GALBERIX.frmMovimientos_valores_efectivo_con_codigo_cuenta)
+                    efectivo.txtCodigo_cuenta.SelectedIndex = 0
+                    efectivo.txtImporte.Text = "50"
+                    Tecla(efectivo.txtImporte, Keys.Enter)
+                End Sub
+            Dim registro As Integer
+            Using entrada As New GALBERIX.frmMovimientos_tesoreria_transacciones_grabar()
+                entrada.PARAMETRO_NUMERO_CAJA = 1
+                entrada.Show()
+                entrada.txtFecha.Text = Format(Today, "dd/MM/yyyy")
+                entrada.opEventual.Checked = True
+                entrada.txtTipo_documento.SelectedValue = CShort(TiposDocumentoENUM.DNI)
+                entrada.txtNumero_documento.Text = "20333444"
+                entrada.txtNombre.Text = "APORTE"
+                entrada.IngresosEfectivoToolStripMenuItem1.PerformClick()
+                ' Mono leaves a form disabled when the dialog it opened ends by Hide; Windows enables it again.
+                entrada.Enabled = True
+                entrada.cmdGrabar.PerformClick()
+                registro = entrada.PARAMETRO_REGISTRO
+                Assert.True(registro > 0, String.Join(" | ", cajero.Mensajes))
+            End Using
+            Using edicion As New GALBERIX.frmMovimientos_tesoreria_transacciones_grabar()
+                edicion.PARAMETRO_REGISTRO = registro
+                edicion.Show()
+                Assert.Equal("20333444", edicion.txtNumero_documento.Text)
+            End Using
+        End Using
+    End Sub
+
 End Class
