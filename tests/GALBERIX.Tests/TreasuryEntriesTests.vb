@@ -639,4 +639,24 @@ Public Class TreasuryEntriesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Asientos de tesorería: the list of today's entries keeps them when its parametrized
+    ''' search is opened and closed without accepting.
+    ''' </summary>
+    <Fact>
+    Public Sub La_lista_de_asientos_de_tesoreria_conserva_sus_filas_al_cancelar_la_busqueda()
+        Using cajero As New Cajero()
+            Estacion("GTAB", cajero)
+            Ejecutar("INSERT INTO TRANSACCIONES_TESORERIA (REGISTRO_CUIT, REGISTRO, FECHA, NOMBRE, TIPO_DOCUMENTO, IMPORTE_INGRESO, NUMERO_CAJA) VALUES (@R, 1, '" & Format(Today, "yyyyMMdd") & "', 'APORTE', 99, 500, 1)")
+            Using lista As New GALBERIX.frmMovimientos_tesoreria_transacciones()
+                lista.Show()
+                Dim antes = Celdas(lista.dg, lista.dgcRegistro)
+                Assert.Single(antes)
+                lista.BuscarParametrizadoToolStripMenuItem.PerformClick()
+                Assert.Contains("frmBuscar_asientos_tesoreria2", cajero.Vistos)
+                Assert.Equal(antes, Celdas(lista.dg, lista.dgcRegistro))
+            End Using
+        End Using
+    End Sub
+
 End Class
