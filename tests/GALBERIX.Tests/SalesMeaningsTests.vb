@@ -299,4 +299,44 @@ Public Class SalesMeaningsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub La_factura_manual_B_lleva_un_solo_renglon_de_impuestos_internos_sobre_el_neto_bonificado_y_ninguno_sin_items()
+        ' The item pays a 10% internal tax.
+        PointOfSaleTests.Ejecutar("UPDATE TABLA_ITEMS_VENTA SET PORCENTAJE_IMPUESTO_INTERNO = 10 WHERE REGISTRO_CUIT = @R AND CODIGO = '100'")
+        Dim perderFoco = Sub(c As Control) GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        ' The item dialog: its code, final price (100 net, 21% IVA, 10% internal tax) and a 20% bonus typed and accepted.
+        cajero.Acciones("frmMovimientos_ventas_facturas_items_final") =
+            Sub(d)
+                Dim i = CType(d, GALBERIX.frmMovimientos_ventas_facturas_items_final)
+                i.txtCodigo.Text = "100"
+                perderFoco(i.txtCodigo)
+                i.ActiveControl = i.txtPrecio_final
+                i.txtPrecio_final.Text = "131"
+                i.txtPorcentaje_bonificacion.Text = "20"
+                i.cmdAceptar.PerformClick()
+            End Sub
+        Using f As New GALBERIX.frmMovimientos_ventas_facturas_manual_B()
+            f.PARAMETRO_TIPO_ACTIVIDAD = TiposActividadENUM.BLANCOS
+            f.PARAMETRO_CODIGO_LISTA_PRECIOS = 1
+            f.Show()
+            Application.DoEvents()
+            f.opClienteEventual.Checked = True
+            Elegir(f.txtTipo_condicion_iva, TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL)
+            f.AgregarItemVentaToolStripButton.PerformClick()
+            Assert.Equal(1, f.dg.Rows.Count)
+            ' The discount box left twice: the invoice is totalled each time.
+            perderFoco(f.txtImporte_descuento)
+            perderFoco(f.txtImporte_descuento)
+            Dim impuestos = CType(GetType(GALBERIX.frmMovimientos_ventas_facturas_manual_B).GetField("dsVENTAS_FACTURAS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataSetVENTAS_FACTURAS).VENTAS_FACTURAS_IMPUESTOS
+            ' One row, 10% of the 80 net left after the bonus.
+            Assert.Equal(1, impuestos.Select("TIPO_IMPUESTO = 4").Length)
+            Assert.Equal(8D, CDec(impuestos.Select("TIPO_IMPUESTO = 4")(0)("IMPORTE")))
+            ' With the item taken out there is no internal tax left to carry.
+            f.dg.CurrentCell = f.dg.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+            f.QuitarToolStripButton1.PerformClick()
+            Assert.Equal(0, f.dg.Rows.Count)
+            Assert.Equal(0, impuestos.Select("TIPO_IMPUESTO = 4").Length)
+        End Using
+    End Sub
+
 End Class
