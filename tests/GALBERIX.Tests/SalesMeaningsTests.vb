@@ -339,4 +339,18 @@ Public Class SalesMeaningsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub La_diferencia_de_precios_sin_cliente_en_la_factura_B_avisa_y_no_busca_facturas()
+        ' An internal voucher 1001 on invoice B shows the price-difference button; the customer box is left empty.
+        Using f = CType(Pantalla(FACTURA_ELECTRONICA_B), GALBERIX.frmMovimientos_ventas_facturas_B)
+            f.PARAMETRO_TIPO_COMPROBANTE = 1001
+            f.Show()
+            Application.DoEvents()
+            Assert.Equal("", f.txtNumero_cliente.Text)
+            f.ImputarFacturaConDiferenciasToolStripButton1.PerformClick()
+        End Using
+        Assert.Contains(cajero.Mensajes, Function(m) m.Contains("Factura por cambios de precio"))
+        Assert.DoesNotContain("frmMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas", cajero.Vistos)
+    End Sub
+
 End Class
