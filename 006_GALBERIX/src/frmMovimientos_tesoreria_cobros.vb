@@ -121,10 +121,10 @@ Public Class frmMovimientos_tesoreria_cobros
 
     ''' <summary>
     ''' KeyPreview is on, so these keys reach the form before the focused control. F10 and F12
-    ''' accept, F11 charges the remainder to the account.
+    ''' accept while Aceptar is enabled, F11 charges the remainder to the account.
     ''' </summary>
     Private Sub frmGlobal_tesoreria_cobros_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.F12 Or e.KeyCode = Keys.F10 Then
+        If (e.KeyCode = Keys.F12 Or e.KeyCode = Keys.F10) AndAlso cmdAceptar.Enabled Then
             cmdAceptar_Click(sender, e)
             e.Handled = True
             Exit Sub
