@@ -41,7 +41,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             Call GrabarFacturaPreimpresa(LINEAS_DETALLE)
 
             Try
-               Call Imprimir_factura_formulario_preimpreso(oMovimientosVentasFacturacion.ObtenerDefaultPrinterName, mDB.P_NUMERO_LOCAL, REGISTRO_VENTAS_FACTURAS_GRABADO, oClassFormatoComprobanteXML)
+               Call Imprimir_factura_formulario_preimpreso(impresora_windows, mDB.P_NUMERO_LOCAL, REGISTRO_VENTAS_FACTURAS_GRABADO, oClassFormatoComprobanteXML)
 
                With frmMovimientos_ventas_facturas_mostrar_numero_factura_generado
                   .txtTipo.Text = oTIPOS_COMPROBANTE.SELECT_DESCRIPCION(PARAMETRO_TIPO_COMPROBANTE)
