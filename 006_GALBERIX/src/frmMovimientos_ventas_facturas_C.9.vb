@@ -15,8 +15,14 @@ Partial Public Class frmMovimientos_ventas_facturas_C
         Dim CANCELADO As Boolean
         Dim facturas As DataSetMovimientos_ventas_facturas_calculo_diferencia_precios = New DataSetMovimientos_ventas_facturas_calculo_diferencia_precios
 
+        Dim NUMERO_CLIENTE_FACTURAS As Integer
+        If Not Integer.TryParse(Me.txtNumero_cliente.Text, NUMERO_CLIENTE_FACTURAS) Then
+            oMessageBox.MostrarError("Número de cliente inválido.", "MOVIMIENTOS > VENTAS > FACTURAS > Factura por cambios de precio.", "", Nothing)
+            Exit Sub
+        End If
+
         With frmMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas
-            .PARAMETRO_NUMERO_CLIENTE = Integer.Parse(txtNumero_cliente.Text)
+            .PARAMETRO_NUMERO_CLIENTE = NUMERO_CLIENTE_FACTURAS
 
             .ShowDialog()
 
