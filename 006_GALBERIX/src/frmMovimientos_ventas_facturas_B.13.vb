@@ -112,12 +112,11 @@ Partial Public Class frmMovimientos_ventas_facturas_B
             Exit Sub
         End If
 
-        ' A pending grid edit is discarded here instead of searching. RejectChanges reverts every
-        ' uncommitted change in ITEMS, not only the current row, and the button has to be pressed
-        ' again to search.
+        ' A pending grid edit is discarded here instead of searching. CancelEdit reverts only the
+        ' pending edit of the current row, and the button has to be pressed again to search.
         If Me.dg.IsCurrentRowDirty = True Then
             Me.dg.CancelEdit()
-            Me.dsMovimientos_ventas_factura.ITEMS.RejectChanges()
+            Me.bsITEMS.CancelEdit()
             Exit Sub
         End If
 
