@@ -68,7 +68,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
             End If
             PLU = PLU_NUMERO.ToString.Trim
 
-            Dim IMPORTE_STR As String = codigo_escanner.Substring(2 + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
+            Dim IMPORTE_STR As String = codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
 
             ' A PLU of zero has no item of its own, so the item is chosen by department search
             ' instead.
