@@ -153,10 +153,10 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                         ventasRenglonRow.DESCRIPCION = .txtDescripcion.Text
                         ventasRenglonRow.TIPO_UNIDAD_MEDIDA = Short.Parse(.txtTipo_unidad_medida.Text)
                         ventasRenglonRow.UNIDAD_MEDIDA = .txtUnidad_medida.Text
-                        ventasRenglonRow.PORCENTAJE_IMPUESTO_INTERNO = oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(CODIGO_ITEM_VENTA)
-                        ventasRenglonRow.IMPUESTO_INTERNO_FIJO = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(CODIGO_ITEM_VENTA)
-                        ventasRenglonRow.IMPUESTO_ICLYGN = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(CODIGO_ITEM_VENTA)
-                        ventasRenglonRow.IMPUESTO_TH = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(CODIGO_ITEM_VENTA)
+                        ventasRenglonRow.PORCENTAJE_IMPUESTO_INTERNO = oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(.txtCodigo.Text)
+                        ventasRenglonRow.IMPUESTO_INTERNO_FIJO = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(.txtCodigo.Text)
+                        ventasRenglonRow.IMPUESTO_ICLYGN = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(.txtCodigo.Text)
+                        ventasRenglonRow.IMPUESTO_TH = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(.txtCodigo.Text)
                         ventasRenglonRow.CANTIDAD = Format(Decimal.Parse(.txtCantidad.Text), mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
                         ventasRenglonRow.PRECIO_NETO = Format(.PRECIO_NETO(), mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_PRECIO))
                         ventasRenglonRow.PORCENTAJE_BONIFICACION = Format(Decimal.Parse(.txtPorcentaje_bonificacion.Text), mDB.FORMATO_NUMERICO_SIMPLE(2))
