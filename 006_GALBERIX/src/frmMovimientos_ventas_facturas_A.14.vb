@@ -139,11 +139,11 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
         ' This is kept in a field, so the difference outlives this call.
         REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER
-        ' A difference above 1 shows the error and then End stops the whole application at
-        ' once. TOTALIZA does not return False here, and no form gets to close or save.
+        ' A difference above 1 shows the error and TOTALIZA returns False, leaving the totals
+        ' as they were, as its other early returns do; the form stays open.
         If REDONDEO_CONTABLE > 1 Then
             oMessageBox.MostrarError("Error en el control REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER de TOTALIZA. COMUNIQUESE CON EL SOPORTE TECNICO.", "MOVIMIENTOS > FACTURACION")
-            End
+            Return False
         End If
 
         txtImporte_subtotal.Text = Format(SUMA_IMPORTE_SUBTOTAL, "###,###,##0.00")
