@@ -226,8 +226,8 @@ Partial Public Class frmMovimientos_ventas_facturas_A
         Dim TIPO_MONEDA_EXTANJERO As mTiposGeneral.TiposMonedaENUM = oBuscar_tipos_moneda.Buscar(True, Nothing)
         If TIPO_MONEDA_EXTANJERO Then
             Dim COTIZACION_EXTRANJERA As Decimal = 1
-            Dim RESPUESTA As String = Str(oTIPOS_MONEDA.SELECT_COTIZACION(TIPO_MONEDA_EXTANJERO))
-            RESPUESTA = InputBox("Ingrese la cotización por " & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(TIPO_MONEDA_EXTANJERO))
+            Dim RESPUESTA As String = Format(oTIPOS_MONEDA.SELECT_COTIZACION(TIPO_MONEDA_EXTANJERO), "0.0000")
+            RESPUESTA = InputBox("Ingrese la cotización por " & vbNewLine & oTIPOS_MONEDA.SELECT_DESCRIPCION(TIPO_MONEDA_EXTANJERO), DefaultResponse:=RESPUESTA)
             ' InputBox returns an empty string on Cancel, which leaves the currency unchanged.
             If RESPUESTA <> "" Then
                 ' TryParse uses the current culture, so the decimal separator follows Windows
