@@ -124,4 +124,36 @@ Public Class InvoiceEntryColumnsTests
         Assert.Equal({"R", "00000005"}, remitos)
     End Sub
 
+    ''' <summary>Invoice A as Facturación > Nuevo opens it: no quote, no order, no credit note.</summary>
+    Private Shared Function Factura_A_nueva() As GALBERIX.frmMovimientos_ventas_facturas_A
+        Dim f As New GALBERIX.frmMovimientos_ventas_facturas_A With {
+            .PARAMETRO_TIPO_COMPROBANTE = CShort(TiposComprobanteENUM.FacturaA),
+            .PARAMETRO_PUNTO_VENTA = 1,
+            .PARAMETRO_NUMERO_CAJA = 1,
+            .PARAMETRO_NUMERO_ALMACEN = Short.MinValue,
+            .PARAMETRO_NUMERO_VENDEDOR = 1,
+            .PARAMETRO_TIPO_FORMA_EMISION = TiposFormaEmisionFacturaENUM.CONTROLADOR_FISCAL,
+            .PARAMETRO_CODIGO_LISTA_PRECIOS = 1,
+            .PARAMETRO_TIPO_CONTROL_ENTREGA = TiposControlEntregaFacturaVentaENUM.ENTREGAN_FACTURA,
+            .PARAMETRO_NUMERO_LOCAL_NC = 0,
+            .PARAMETRO_REGISTRO_FACTURA_NC = Integer.MinValue,
+            .PARAMETRO_REGISTRO_PRESUPUESTO = Integer.MinValue,
+            .PARAMETRO_REGISTRO_PEDIDO = Integer.MinValue,
+            .PARAMETRO_NUMERO_UNIDAD_NEGOCIO = 1,
+            .PARAMETRO_NUMERO_ESTABLECIMIENTO = 1}
+        f.dg.AllowUserToAddRows = False
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Facturar_diferencias_de_precio_sin_cliente_avisa_en_vez_de_fallar()
+        Using f = Factura_A_nueva()
+            f.Show()
+            Application.DoEvents()
+            f.ImputarFacturaConDiferenciasToolStripButton1.PerformClick()
+        End Using
+        Assert.Contains(cajero.Mensajes, Function(m) m.Contains("Factura por cambios de precio"))
+        Assert.DoesNotContain("frmMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas", cajero.Vistos)
+    End Sub
+
 End Class
