@@ -156,4 +156,42 @@ Public Class InvoiceEntryColumnsTests
         Assert.DoesNotContain("frmMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas", cajero.Vistos)
     End Sub
 
+    <Fact>
+    Public Sub Un_renglon_cuyo_codigo_se_cambia_en_el_dialogo_lleva_los_impuestos_internos_del_codigo_final()
+        ' Soda without internal taxes and wine with 8 %, both on price list 1; the simple line dialog.
+        For Each orden In {"INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA GENERAL')",
+                           "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_VENTA, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 7, 'UN', 2, 0, 0, 0, 0, 1, 1)",
+                           "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_VENTA, ACTIVO) VALUES (@R, 'VIN', 'VINO', 7, 'UN', 2, 8, 0, 0, 0, 1, 1)",
+                           "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'GAS', 1, 100)",
+                           "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'VIN', 1, 200)"}
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+        oConfiguracionLocalEmpresa.TIPO_PRECIO_VENTA_MANUAL_FACTURA_A = TiposPrecioManualVentaENUM.SIMPLE
+        GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+        ' The soda is searched, then its code is changed to the wine's in the line dialog.
+        cajero.Acciones("frmBuscar_items_venta_con_precio") =
+            Sub(f)
+                Dim buscar = CType(f, GALBERIX.frmBuscar_items_venta_con_precio)
+                buscar.dg.CurrentCell = buscar.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells(buscar.dgcCodigo.Index).Value.ToString() = "GAS").Cells(buscar.dgcCodigo.Index)
+                buscar.cmdAceptar.PerformClick()
+            End Sub
+        cajero.Acciones("frmMovimientos_ventas_facturas_items_base") =
+            Sub(f)
+                Dim renglon = CType(f, GALBERIX.frmMovimientos_ventas_facturas_items_base)
+                renglon.txtCodigo.Focus()
+                renglon.txtCodigo.Text = "VIN"
+                renglon.txtCantidad.Focus()
+                renglon.txtCantidad.Text = "1"
+                renglon.cmdAceptar.PerformClick()
+            End Sub
+        Using f = Factura_A_nueva()
+            f.Show()
+            Application.DoEvents()
+            f.opCliente_eventual.Checked = True
+            f.BuscarItemVentaToolStripButton1.PerformClick()
+            Assert.Equal({"VIN"}, PointOfSaleTests.Celdas(f.dg, f.dgcCodigo))
+            Assert.Equal(8D, CDec(f.dg.Rows(0).Cells(f.dgcPorcentaje_impuesto_interno.Index).Value))
+        End Using
+    End Sub
+
 End Class
