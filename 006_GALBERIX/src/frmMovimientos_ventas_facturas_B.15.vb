@@ -158,11 +158,11 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         ' The debit side is the invoice total and the credit side is the sum of every base and
         ' tax, each rounded to 2 decimals. This value is what is left over after that rounding.
         Me.REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER
-        ' Only a positive difference greater than 1 is treated as fatal, and the End after the
-        ' message closes the whole application, not just this form.
+        ' Only a positive difference greater than 1 stops here: the message is shown and TOTALIZA
+        ' returns False, as its other early returns do; the form stays open.
         If Me.REDONDEO_CONTABLE > 1 Then
             oMessageBox.MostrarError("Redondeo contable necesario REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER es muy grande. COMUNIQUESE CON EL SOPORTE TECNICO.", "MOVIMIENTOS > FACTURACION", "", Nothing)
-            End
+            Return False
         End If
 
         txtImporte_subtotal.Text = Format(Me.SUMA_IMPORTE_SUBTOTAL, "###,###,##0.00")

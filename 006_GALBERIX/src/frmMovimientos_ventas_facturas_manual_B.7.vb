@@ -276,11 +276,12 @@ Partial Public Class frmMovimientos_ventas_facturas_manual_B
 
 		'External ISSUE #388
 		REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER
-		' A difference above 1 ends the whole application through End. A negative difference, or
-		' one up to 1, passes and stays in REDONDEO_CONTABLE.
+		' A difference above 1 shows the error and TOTALIZA leaves without updating the boxes, while
+		' the form stays open. A negative difference, or one up to 1, passes and stays in
+		' REDONDEO_CONTABLE.
 		If REDONDEO_CONTABLE > 1 Then
 			Call Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Error en el control REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER de TOTALIZA. COMUNIQUESE CON EL SOPORTE TECNICO.", "MOVIMIENTOS > FACTURACION MANUAL", "", Nothing)
-			End
+			Exit Sub
 		End If
 
 		' The subtotal is the sum of the items before the overall discount.

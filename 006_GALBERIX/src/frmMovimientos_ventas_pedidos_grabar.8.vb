@@ -312,7 +312,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
 
         If REDONDEO_CONTABLE > 1 Then
             MostrarError("Error en el control REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER de TOTALIZA. COMUNIQUESE CON EL SOPORTE TECNICO.", "MOVIMIENTOS > PEDIDOS DE VENTA", "", Nothing)
-            End
+            Return False
         End If
 
         txtImporte_subtotal.Text = Format(SUMA_IMPORTE_SUBTOTAL_CON_IVA, "###,###,##0.00")

@@ -302,14 +302,13 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
             + SUMA_IMPORTE_PERCEPCION_MUNICIPAL
 
         ' The rounded buckets are compared against the sum of the rounded row totals. Only a
-        ' difference above 1 is checked. End stops the whole application at once, without going
-        ' back to the caller.
+        ' difference above 1 is checked; it shows the error and TOTALIZA returns False.
         REDONDEO_CONTABLE = Subtotal_Neto - SUMA_IMPORTE_SUBTOTAL_CON_REDONDEO
 
         If REDONDEO_CONTABLE > 1 Then
             '                             1234567890123456789012345678901234567890123456789012345678900
             oMessageBox.MostrarError("Error en el control REDONDEO_CONTABLE = IMPORTE_DEBE - IMPORTE_HABER de TOTALIZA. COMUNIQUESE CON EL SOPORTE TECNICO.", "MOVIMIENTOS > PRESUPUESTOS", "", Nothing)
-            End
+            Return False
 
         End If
 
