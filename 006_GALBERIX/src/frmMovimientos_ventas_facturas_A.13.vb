@@ -71,7 +71,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             ' the form in which it is looked up in the barcode table.
             codigo_plu = Integer.Parse(codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length, LONGITUD_PLU_BARRAS_PESABLES)).ToString.Trim
 
-            Dim peso_str As String = codigo_escanner.Substring(2 + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
+            Dim peso_str As String = codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length + LONGITUD_PLU_BARRAS_PESABLES, LONGITUD_IMPORTE_BARRAS_PESABLES)
 
             ' A PLU of zero carries no product, so the user picks an item by department instead;
             ' an empty code means the search was cancelled and nothing is added.
