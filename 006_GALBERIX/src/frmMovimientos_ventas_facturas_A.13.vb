@@ -210,10 +210,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             End If
 
 
-            CantidadEscaner2ToolStripStatusLabel.Text = Format(cantidad, FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
             txtDescripcion.Text = descripcion
-
-            renglon += 1
 
             ' The line total is net price times quantity rounded to 2 decimals. The last argument
             ' rereads the list price, so it stays the table price even when precio_neto was
