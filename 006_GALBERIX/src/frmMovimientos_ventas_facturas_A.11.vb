@@ -21,10 +21,9 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
         If dg.IsCurrentRowDirty Then
             dg.CancelEdit()
-            ' RejectChanges rolls back every change in ITEMS since the last AcceptChanges, not
-            ' only the current row, and the click then ends without opening the search, so the
-            ' user has to click again.
-            Me.dsMovimientos_ventas_factura.ITEMS.RejectChanges()    ' Si no hago esto lanza un input de datos en el renglon anterior innecesario luego de presionar enter y agregar el renglón 2do.
+            ' CancelEdit reverts only the pending edit of the current row, and the click then ends
+            ' without opening the search, so the user has to click again.
+            Me.bsITEMS.CancelEdit()    ' Si no hago esto lanza un input de datos en el renglon anterior innecesario luego de presionar enter y agregar el renglón 2do.
             Return
         End If
 
