@@ -58,6 +58,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
         ' An empty code means the search was closed without choosing an item, so nothing is added
         ' and no price warning is shown.
         If CODIGO_ITEM_VENTA <> "" Then
+            Dim renglon_anterior As Integer = renglon
 
             ' The configuration picks the line dialog. SIMPLE uses the base dialog, whose net
             ' price and discount fields are read directly. The other dialog hands back net amounts
@@ -177,7 +178,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             End If
 
             ' This check runs whenever an item was picked, whether or not the line dialog was
-            ' accepted. It comes after the line is already in ITEMS, so it can only warn.
+            ' accepted. It comes after the line is already in ITEMS, so No takes that line out.
             If oConfiguracionLocalEmpresa.ALERTA_POR_PRECIO_VENCIDO Then
                 Dim dias_vigencia_precio_item_venta As Integer
 
@@ -197,7 +198,12 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                             ' 30-day validity, a price dated 35 days ago expired 30 days after its
                             ' date, so the message reports 5 days.
                             If FECHA_PRECIO.AddDays(dias_vigencia_precio_item_venta) < Date.Today Then  ' Si es diferente agrego el dias_vigencia_precio a la fecha del precio y lo resto contra la fecha actual?
-                                Dim result = MessageBox.Show("El precio del producto expiró hace " & DateDiff(DateInterval.Day, FECHA_PRECIO.AddDays(dias_vigencia_precio_item_venta), Date.Today) & " días." & vbCrLf & vbCrLf & "Ignorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+                                If MessageBox.Show("El precio del producto expiró hace " & DateDiff(DateInterval.Day, FECHA_PRECIO.AddDays(dias_vigencia_precio_item_venta), Date.Today) & " días." & vbCrLf & vbCrLf & "Ignorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No AndAlso renglon <> renglon_anterior Then
+                                    Dim rows_agregados() As DataRow = Me.dsMovimientos_ventas_factura.ITEMS.Select("RENGLON = " & renglon.ToString)
+                                    If rows_agregados.Length > 0 Then rows_agregados(0).Delete()
+                                    renglon = renglon_anterior
+                                    TOTALIZA()
+                                End If
                             End If
                         End If
                     End If
