@@ -523,6 +523,81 @@ Public Class ElectronicInvoiceScreenTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Factura_C_con_pedidos_imputados_suma_sus_renglones_al_total()
+        ' Customer 10 ordered 3 of item 100, listed at 100, at this station's local.
+        Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using trs = cn.BeginTransaction()
+                Fenix_Datos_GT.oTABLA_LISTAS_PRECIOS.INSERT(trs, 1, "LISTA GENERAL", 0)
+                Fenix_Datos_GT.oTABLA_ITEMS_VENTA.INSERT(trs, "100", "YERBA MATE 1KG", "", "", "YERBA MATE", "7790000000100", Fenix_Datos_GT.mTiposGeneral.TiposCodigoBarraENUM.EAN13, 1S, "UN", "CAJA", 12D,
+                                  Integer.MinValue, Short.MinValue, Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM.IVA_21, Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM.IVA_21, 1, False, False, "",
+                                  Fenix_Datos_GT.mTiposGeneral.TiposItemsVentaENUM.PRODUCTO, 80D, Fenix_Datos_GT.mTiposGeneral.TiposActualizacionPrecioCompraENUM.INFORMADO_1, 25D, 100D, Today,
+                                  0D, 0D, 0D, 0D, 1, Integer.MinValue, False, False, False, True, False, False, 0, False, 0D, 0D, False, False, "", False, "", False, Nothing)
+                Fenix_Datos_GT.oTABLA_ITEMS_VENTA_PRECIOS.INSERT(trs, "100", 1, 100D, Today, Fenix_Datos_GT.mTiposGeneral.TiposActualizacionPrecioVentaENUM.PrecioEditable, 0, 0)
+                Fenix_Datos_GT.oTABLA_CLIENTES.INSERT(trs, 10, "JUAN PEREZ", Fenix_Datos_GT.mTiposGeneral.TiposCondicionIVAClientesENUM.CONSUMIDOR_FINAL, 1, Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.DNI, "28111222", "", "BELGRANO", "55", "", "", "POSADAS", "3300", 14, "",
+                                                      Fenix_Datos_GT.mTiposGeneral.TiposCondicionVentaENUM.CUENTA_CORRIENTE, "", "", "", 1, 0D, 0D, False, Fenix_Datos_GT.mTiposGeneral.TiposCuentaCorrienteENUM.ILIMITADA, 0D, "", "", Nothing)
+                trs.Commit()
+            End Using
+        End Using
+        PointOfSaleTests.Ejecutar("INSERT INTO VENTAS_PEDIDOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, NUMERO_CLIENTE, NOMBRE, IMPORTE_TOTAL, ANULADO) " &
+                                  "VALUES (@R, " & Fenix_Datos_GT.mDB.P_NUMERO_LOCAL & ", 1, '" & Format(Today, "yyyyMMdd") & "', 9, 1, 10, 'JUAN PEREZ', 300, 0)",
+                                  "INSERT INTO VENTAS_PEDIDOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_ITEM_STOCK, CANTIDAD, CANTIDAD_IMPUTADO, CANTIDAD_ANULADO) " &
+                                  "VALUES (@R, " & Fenix_Datos_GT.mDB.P_NUMERO_LOCAL & ", 1, 1, '100', 'YERBA MATE 1KG', 1, 'UN', '', 3, 0, 0)")
+        ' Imputar pedidos: Agregar todos, every pending line ticked, both dialogs accepted.
+        Dim fallas As New List(Of String)
+        Using cajero As New PointOfSaleTests.Cajero(), f As New GALBERIX.frmMovimientos_ventas_facturas_C
+            cajero.Acciones("frmMovimientos_ventas_facturas_dialogo_imputar_pedidos_agregar") =
+                Sub(d)
+                    Try
+                        CType(d, GALBERIX.frmMovimientos_ventas_facturas_dialogo_imputar_pedidos_agregar).MarcarTodosToolStripButton.PerformClick()
+                        PointOfSaleTests.Tecla(d, Keys.F12)
+                    Catch ex As Exception
+                        fallas.Add(ex.ToString())
+                        d.Hide()
+                    End Try
+                End Sub
+            cajero.Acciones("frmMovimientos_ventas_facturas_dialogo_imputar_pedidos") =
+                Sub(d)
+                    Try
+                        CType(d, GALBERIX.frmMovimientos_ventas_facturas_dialogo_imputar_pedidos).AgregarTodosToolStripButton.PerformClick()
+                        PointOfSaleTests.Tecla(d, Keys.F12)
+                    Catch ex As Exception
+                        fallas.Add(ex.ToString())
+                        d.Hide()
+                    End Try
+                End Sub
+            f.PARAMETRO_TIPO_COMPROBANTE = 30
+            f.PARAMETRO_PUNTO_VENTA = PUNTO_VENTA
+            f.PARAMETRO_NUMERO_CAJA = 1
+            f.PARAMETRO_NUMERO_ALMACEN = Short.MinValue
+            f.PARAMETRO_NUMERO_VENDEDOR = 1
+            f.PARAMETRO_TIPO_FORMA_EMISION = Fenix_Datos_GT.mTiposGeneral.TiposFormaEmisionFacturaENUM.FacturacionElectronicaWSFE
+            f.PARAMETRO_CODIGO_LISTA_PRECIOS = 1
+            f.PARAMETRO_TIPO_CONTROL_ENTREGA = Fenix_Datos_GT.mTiposGeneral.TiposControlEntregaFacturaVentaENUM.ENTREGAN_FACTURA
+            f.PARAMETRO_NUMERO_LOCAL_NC = 0
+            f.PARAMETRO_REGISTRO_FACTURA_NC = Integer.MinValue
+            f.PARAMETRO_REGISTRO_PRESUPUESTO = Integer.MinValue
+            f.PARAMETRO_REGISTRO_PEDIDO = Integer.MinValue
+            f.PARAMETRO_NUMERO_UNIDAD_NEGOCIO = 1
+            f.PARAMETRO_NUMERO_ESTABLECIMIENTO = 1
+            ' Mono's grid keeps no empty new row on a bound grid (see above).
+            f.dg.AllowUserToAddRows = False
+            f.Show()
+            Application.DoEvents()
+            ' The customer's number typed in its box, then on to the grid.
+            f.txtNumero_cliente.Focus()
+            f.txtNumero_cliente.Text = "10"
+            f.dg.Focus()
+            Assert.Equal("JUAN PEREZ", f.txtNombre.Text)
+            f.ImputacionPedidosToolStripButton1.PerformClick()
+            Assert.Empty(fallas)
+            ' The new line is priced from the list: 3 x 100.
+            Assert.Equal(1, f.dg.Rows.Count)
+            Assert.Equal(Format(300, "###,###,##0.00"), f.txtImporte_total.Text)
+        End Using
+    End Sub
+
     ''' <summary>An invoice B queued on this station whose CAE never came back, at a point of sale the service never authorised; returns its REGISTRO.</summary>
     Private Shared Function EncolarSinCAE() As Integer
         PointOfSaleTests.Ejecutar("INSERT INTO COLA_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NOMBRE, CONDICION_IVA, IMPORTE_TOTAL, BORRADO, FLAG_ARCHIVAR) " &
