@@ -138,4 +138,8 @@ Public Class frmMovimientos_ventas_remitos_dialogo_imputar_facturas_agregar
     Private Sub Totaliza()
         TotalMarcadosToolStripStatusLabel.Text = lv.CheckedItems.Count.ToString
     End Sub
+
+    Private Sub lv_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles lv.ItemChecked
+        Totaliza()
+    End Sub
 End Class
