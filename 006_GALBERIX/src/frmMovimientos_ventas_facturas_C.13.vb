@@ -161,7 +161,11 @@ Partial Public Class frmMovimientos_ventas_facturas_C
 
         ' A positive amount is a discount, sent negated (50 becomes -50). A negative amount is a
         ' surcharge, sent positive (-20 becomes 20).
-        Dim IMPORTE_DESCUENTO As Decimal = Decimal.Parse(txtImporte_descuento.Text)
+        Dim IMPORTE_DESCUENTO As Decimal
+        If Not Decimal.TryParse(txtImporte_descuento.Text, IMPORTE_DESCUENTO) Then
+            oDriverImpresoraFiscal.CancelarTodo()
+            Return False
+        End If
 
         If IMPORTE_DESCUENTO <> 0 Then
             If IMPORTE_DESCUENTO > 0 Then
