@@ -184,7 +184,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
             CantidadEscaner1ToolStripStatusLabel.Visible = True
             ' The scanner quantity starts at 1 per scan, shown with DECIMALES_CANTIDAD decimals.
             CantidadEscaner2ToolStripStatusLabel.Text = Strings.Format(1, mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
-            txtEscaner.Focus()
+            Me.ActiveControl = txtEscaner
         End If
 
         TIPO_BENEFICIO_DCTO_567_2019 = TiposBeneficioInscriptosIVADto5672019.DESACTIVADO

@@ -186,7 +186,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
             ' Each scan counts one unit unless the quantity is changed, shown with the quantity
             ' decimals.
             CantidadEscaner2ToolStripStatusLabel.Text = Format(1, mDB.FORMATO_NUMERICO_SIMPLE(DECIMALES_CANTIDAD))
-            txtEscaner.Focus()
+            Me.ActiveControl = txtEscaner
         End If
 
         ' The form always opens in local currency with a rate of 1. Switching to a foreign
