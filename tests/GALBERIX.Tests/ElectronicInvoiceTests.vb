@@ -428,7 +428,8 @@ Public Class ElectronicInvoiceScreenTests
                 f.Show()
                 Application.DoEvents()
                 Assert.True(f.cmdSolicitarCAE.Visible)
-                ' The customer's number typed, then the scanner box takes the focus.
+                ' The customer's number typed in its box, then the scanner box takes the focus.
+                f.txtNumero_cliente.Focus()
                 f.txtNumero_cliente.Text = "10"
                 f.txtEscaner.Focus()
                 Assert.Equal("JUAN PEREZ", f.txtNombre.Text)

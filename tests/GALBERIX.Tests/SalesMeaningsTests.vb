@@ -172,6 +172,7 @@ Public Class SalesMeaningsTests
             dg.AllowUserToAddRows = False
             f.Show()
             Application.DoEvents()
+            control("txtNumero_cliente").Focus()
             control("txtNumero_cliente").Text = cliente.ToString()
             escaner.Focus()
             Elegir(CType(control("txtTipo_condicion_iva"), ComboBox), condicion_iva)

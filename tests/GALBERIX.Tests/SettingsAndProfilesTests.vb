@@ -103,6 +103,7 @@ Public Class SettingsAndProfilesTests
                 f.dg.AllowUserToAddRows = False
                 f.Show()
                 Application.DoEvents()
+                f.txtNumero_cliente.Focus()
                 f.txtNumero_cliente.Text = "10"
                 f.txtEscaner.Focus()
                 Assert.Equal("JUAN PEREZ", f.txtNombre.Text)
