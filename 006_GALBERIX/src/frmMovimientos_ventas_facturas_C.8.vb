@@ -67,7 +67,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
         ' Non-digit characters throw a FormatException.
         plu_barra = Integer.Parse(codigo_escanner.Substring(PREFIJO_CODIGO_BARRA_PESABLES.Length, LONGITUD_PLU_BARRAS_PESABLES)).ToString.Trim
 
-        Dim UP_importe_barra_pesables As String = codigo_escanner.Substring((2 + LONGITUD_PLU_BARRAS_PESABLES), LONGITUD_IMPORTE_BARRAS_PESABLES)
+        Dim UP_importe_barra_pesables As String = codigo_escanner.Substring((PREFIJO_CODIGO_BARRA_PESABLES.Length + LONGITUD_PLU_BARRAS_PESABLES), LONGITUD_IMPORTE_BARRAS_PESABLES)
 
 
         'Existe el plu?
