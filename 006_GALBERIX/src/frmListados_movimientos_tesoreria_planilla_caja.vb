@@ -15,7 +15,7 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
     Private dtAJUSTES_CAJA As New DataTable
     Private bs As New BindingSource
     ''' <summary>
-    ''' Shared by the constructor, Load, UpdateDataGridAjustesCaja and Modificar, each of which overwrites
+    ''' Shared by Load, UpdateDataGridAjustesCaja and Modificar, each of which overwrites
     ''' it before use.
     ''' </summary>
     Private SQL As String
@@ -36,24 +36,6 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
         End If
 
         dtAJUSTES_CAJA.Rows.Clear()
-        SQL = oAJUSTES_CAJA_INTERNO.SQL & " WHERE 
-                           REGISTRO_CUIT = @REGISTRO_CUIT AND 
-                           NUMERO_CAJA = @NUMERO_CAJA"
-        Using DA As New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
-            DA.SelectCommand.Parameters.AddWithValue("@NUMERO_CAJA", Me.PARAMETRO_NUMERO_CAJA)
-            DA.Fill(dtAJUSTES_CAJA)
-        End Using
-
-    End Sub
-
-    Public Sub New()
-
-        ' Llamada necesaria para el diseñador.
-        InitializeComponent()
-
-        ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-        dtAJUSTES_CAJA.Rows.Clear()
         ' There are no date bounds here. The date-filtered reload is UpdateDataGridAjustesCaja,
         ' which runs once both date boxes parse.
         SQL = oAJUSTES_CAJA_INTERNO.SQL & " WHERE 
@@ -73,6 +55,14 @@ Public Class frmListados_movimientos_tesoreria_planilla_caja
             dg.DataSource = bs
         End Using
 
+    End Sub
+
+    Public Sub New()
+
+        ' Llamada necesaria para el diseñador.
+        InitializeComponent()
+
+        ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
     End Sub
 
     Private Sub txtFecha_desde_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_desde.KeyPress
