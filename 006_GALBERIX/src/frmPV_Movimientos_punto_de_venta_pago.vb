@@ -172,11 +172,11 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
         ' The modify paths reuse the RENGLON stored in the row, so this increment only leaves a
         ' gap in the numbering.
         RENGLON_IMPUTACION += 1
+        ' Cash, bank credit and other values edit the payment already made with this method.
+        Dim CON_PAGO As Boolean = oPV_Movimientos_punto_de_venta.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Select("CODIGO_MEDIO_PAGO = " & dg.CurrentRow.Cells(dgcCodigo.Index).Value).Count > 0
         Select Case TIPO_MEDIO_PAGO
             Case TiposMedioPagoENUM.Efectivo
-                If oPV_Movimientos_punto_de_venta.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Select("CODIGO_MEDIO_PAGO = " & dg.CurrentRow.Cells(dgcCodigo.Index).Value).Count > 0 Then
-                    ModificaEfectivo()
-                End If
+                If CON_PAGO Then ModificaEfectivo()
             Case TiposMedioPagoENUM.TarjetaDebito
                 ModificaPagoTarjetaDebito()
             Case TiposMedioPagoENUM.TarjetaCredito
@@ -184,9 +184,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
             Case TiposMedioPagoENUM.Cheque
                 ModificarPagoCheque()
             Case TiposMedioPagoENUM.CreditoBancario
-                If oPV_Movimientos_punto_de_venta.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Select("CODIGO_MEDIO_PAGO = " & dg.CurrentRow.Cells(dgcCodigo.Index).Value).Count > 0 Then
-                    ModificarPagoCreditoBancario()
-                End If
+                If CON_PAGO Then ModificarPagoCreditoBancario()
             Case TiposMedioPagoENUM.ValeCompra
                 If Not oSERVIDOR_CENTRAL.TratarDeAbrirConexion Then
                     oMessageBox.MostrarError("No se pudo establecer conexión con el Servidor Central.",
@@ -196,9 +194,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
                     ModificarPagoValeCompra()
                 End If
             Case TiposMedioPagoENUM.OtrosValores
-                If oPV_Movimientos_punto_de_venta.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Select("CODIGO_MEDIO_PAGO = " & dg.CurrentRow.Cells(dgcCodigo.Index).Value).Count > 0 Then
-                    ModificaPagoOtrosValores()
-                End If
+                If CON_PAGO Then ModificaPagoOtrosValores()
             Case TiposMedioPagoENUM.Mercadopago
 
         End Select
