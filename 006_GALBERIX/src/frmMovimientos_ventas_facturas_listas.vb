@@ -301,25 +301,22 @@ Para evitar futuros mensajes así debe establecer la pertenencia a un establecim
             ' DateSerial with day 0 of the next month gives the last day of the hasta month: for
             ' year 2024, month 2 it yields 29 Feb, and for month 12 it rolls over to 31 Dec of the
             ' same year.
+            Dim error_comprobante As String = ""
             If fecha_desde >= DateSerial(vigencia_desde_anio, vigencia_desde_mes, 1) And fecha_hasta <= DateSerial(vigencia_hasta_anio, vigencia_hasta_mes + 1, 0) Then
                 If Me.GenerarBorradorVentasFactura(registro_lista, registro_comprobante, fecha, tipo_concepto, fecha_desde, fecha_hasta, fecha_vencimiento_pago, descripcion, numero_vendedor, tipo_control_entrega, tipo_actualizacion_stock, tipo_actividad, numero_unidad_negocio, numero_establecimiento) = False Then
-                    'si no se pudo generar el borrador grabo un registro en errores
-                    contador_errores += 1
-                    Dim row As DataSetListados_movimientos_facturas_listas_errores_ws.ERRORESRow = dsListados_movimientos_facturas_listas_errores_ws.ERRORES.NewERRORESRow
-                    row.REGISTRO = registro_comprobante
-                    row.NUMERO_CLIENTE = oTABLA_LISTAS_FACTURACION_COMPROBANTES.SELECT_NUMERO_CLIENTE(registro_lista, registro_comprobante)
-                    row.NOMBRE = oTABLA_CLIENTES.SELECT_NOMBRE(row.NUMERO_CLIENTE)
-                    row.ERRORES = "No se pudo generar el comprobante borrador."
-                    dsListados_movimientos_facturas_listas_errores_ws.ERRORES.AddERRORESRow(row)
+                    error_comprobante = "No se pudo generar el comprobante borrador."
                 End If
             Else
-                'si la fecha de vencimeinto está fuera de los períodos facturados grabo un registro en errores
+                error_comprobante = "Vigencia entre " & vigencia_desde & "-" & vigencia_hasta & " fura del período facturado."
+            End If
+            'si no se pudo generar el borrador o la fecha de vencimeinto está fuera de los períodos facturados grabo un registro en errores
+            If error_comprobante <> "" Then
                 contador_errores += 1
                 Dim row As DataSetListados_movimientos_facturas_listas_errores_ws.ERRORESRow = dsListados_movimientos_facturas_listas_errores_ws.ERRORES.NewERRORESRow
                 row.REGISTRO = registro_comprobante
                 row.NUMERO_CLIENTE = oTABLA_LISTAS_FACTURACION_COMPROBANTES.SELECT_NUMERO_CLIENTE(registro_lista, registro_comprobante)
                 row.NOMBRE = oTABLA_CLIENTES.SELECT_NOMBRE(oTABLA_LISTAS_FACTURACION_COMPROBANTES.SELECT_NUMERO_CLIENTE(registro_lista, registro_comprobante))
-                row.ERRORES = "Vigencia entre " & vigencia_desde & "-" & vigencia_hasta & " fura del período facturado."
+                row.ERRORES = error_comprobante
                 dsListados_movimientos_facturas_listas_errores_ws.ERRORES.AddERRORESRow(row)
             End If
 
