@@ -221,7 +221,7 @@ Public Class oDDJJIIBB
                 ' Decimal throws on those rows.
                 Select Case CType(DR("tipo_movimiento"), mTiposGeneral.TiposMovimientosTesoreriaENUM)
                     Case mTiposGeneral.TiposMovimientosTesoreriaENUM.COBRANZA
-                        DR("domicilio") = oVENTAS_FACTURAS.SELECT_CALLE(numero_local, registro_movimiento) & " " & oVENTAS_FACTURAS.SELECT_NUMERO_CASA(numero_local, registro_movimiento) & "PISO: " & oVENTAS_FACTURAS.SELECT_DPTO(numero_local, registro_movimiento) & " DPTO: " & oVENTAS_FACTURAS.SELECT_DPTO(numero_local, registro_movimiento)
+                        DR("domicilio") = oVENTAS_FACTURAS.SELECT_CALLE(numero_local, registro_movimiento) & " " & oVENTAS_FACTURAS.SELECT_NUMERO_CASA(numero_local, registro_movimiento) & "PISO: " & oVENTAS_FACTURAS.SELECT_PISO(numero_local, registro_movimiento) & " DPTO: " & oVENTAS_FACTURAS.SELECT_DPTO(numero_local, registro_movimiento)
                         DR("importe_total") = oVENTAS_FACTURAS.SELECT_IMPORTE_TOTAL(numero_local, registro_movimiento)
                     Case mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS
                         DR("domicilio") = oRECIBOS.SELECT_CALLE(registro_movimiento) & " " & oRECIBOS.SELECT_NUMERO_CASA(registro_movimiento) & "PISO: " & oRECIBOS.SELECT_PISO(registro_movimiento) & " DPTO: " & oRECIBOS.SELECT_DPTO(registro_movimiento)
@@ -291,9 +291,9 @@ Public Class oDDJJIIBB
                 nRow.DESCRIPCION = oTABLA_ACTIVIDADES.SELECT_DESCRIPCION(nRow.CODIGO)
                 nRow.TIPO_CONDICION_IIBB = CByte(DR("TIPO_CONDICION_IIBB"))
                 nRow.DESCRIPCION_TIPO_CONDICION_IIBB = DR("DESCRIPCION_TIPO_CONDICION_IIBB").ToString
-                ' CDec throws on DBNull, which is what PORCENTAJE_IIBB holds when the activity
-                ' code has no TABLA_ACTIVIDADES row.
-                nRow.PORCENTAJE_IIBB = CDec(DR("PORCENTAJE_IIBB"))
+                ' PORCENTAJE_IIBB holds DBNull when the activity code has no TABLA_ACTIVIDADES
+                ' row, and then stays unset.
+                If Not IsDBNull(DR("PORCENTAJE_IIBB")) Then nRow.PORCENTAJE_IIBB = CDec(DR("PORCENTAJE_IIBB"))
                 nRow.TOTAL_NETO = CDec(DR("TOTAL_NETO"))
 
                 ' The rate is looked up again through oTABLA_ACTIVIDADES by code instead of
@@ -490,6 +490,7 @@ Public Class oDDJJIIBB
         Dim renglon As Integer = 0
 
         Dim DR As DataRow
+        Try
         For Each DR In dtPercepciones_sufridas.Rows
             renglon += 1
             ' Writes the line number back into the caller's table, which therefore needs a RENGLON
@@ -508,7 +509,9 @@ Public Class oDDJJIIBB
 
         Next
 
-        sw_rentas.Close()
+        Finally
+            sw_rentas.Close()
+        End Try
 
     End Sub
 
@@ -524,6 +527,7 @@ Public Class oDDJJIIBB
         Dim renglon As Integer = 0
 
         Dim DR As DataRow
+        Try
         For Each DR In dt.Rows
             renglon += 1
             DR("renglon") = renglon
@@ -540,7 +544,9 @@ Public Class oDDJJIIBB
 
         Next
 
-        sw_rentas.Close()
+        Finally
+            sw_rentas.Close()
+        End Try
 
     End Sub
 
