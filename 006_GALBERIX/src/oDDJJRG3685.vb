@@ -393,13 +393,17 @@ Public Class oDDJJRG3685
                 End If
 
                 Dim sqlCantidadIva As String
-                ' Counts distinct rates only among items stored under this REGISTRO.
-                sqlCantidadIva = "SELECT COUNT(DISTINCT PORCENTAJE_IVA) 
+                ' Counts distinct rates among items on every sheet that belongs to this first-sheet invoice.
+                sqlCantidadIva = "SELECT COUNT(DISTINCT VENTAS_FACTURAS_ITEMS.PORCENTAJE_IVA) 
                                  FROM VENTAS_FACTURAS_ITEMS 
+                                 INNER JOIN VENTAS_FACTURAS ON 
+                                 VENTAS_FACTURAS.REGISTRO_CUIT = VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT AND 
+                                 VENTAS_FACTURAS.NUMERO_LOCAL = VENTAS_FACTURAS_ITEMS.NUMERO_LOCAL AND 
+                                 VENTAS_FACTURAS.REGISTRO = VENTAS_FACTURAS_ITEMS.REGISTRO 
                                  WHERE 
-                                 REGISTRO_CUIT = @REGISTRO_CUIT AND 
-                                 NUMERO_LOCAL = @NUMERO_LOCAL AND 
-                                 REGISTRO = @REGISTRO"
+                                 VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT AND 
+                                 VENTAS_FACTURAS_ITEMS.NUMERO_LOCAL = @NUMERO_LOCAL AND 
+                                 VENTAS_FACTURAS.REGISTRO_PRIMER_EJEMPLAR = @REGISTRO"
 
                 Using comando As New SqlCommand(sqlCantidadIva, cn)
                     comando.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
@@ -796,7 +800,7 @@ Public Class oDDJJRG3685
 
                     drAlicuotasIva.NUMERO_COMPROBANTE = P_dr.NUMERO
 
-                    drAlicuotasIva.TIPO_COMPROBANTE_GT = drAlicuotasIva.TIPO_COMPROBANTE_GT - P_dr.TIPO_DOCUMENTO_GT
+                    drAlicuotasIva.TIPO_COMPROBANTE_GT = P_dr.TIPO_COMPROBANTE_GT
 
                     drAlicuotasIva.CODIGO_DOCUMENTO_AFIP = P_dr.CODIGO_DOCUMENTO_AFIP
                     drAlicuotasIva.NUMERO_DOCUMENTO_VENDEDOR = P_dr.NUMERO_DOCUMENTO
@@ -821,7 +825,8 @@ Public Class oDDJJRG3685
     ''' </summary>
     Private Shared Sub GrabarArchivosSalida(ByVal CarpetaDestino As String)
 
-        Dim sw As System.IO.StreamWriter
+        Dim sw As System.IO.StreamWriter = Nothing
+        Try
 
         ' Only the sales header file is skipped when empty. The other three files are always
         ' created, and may be zero bytes long.
@@ -955,6 +960,10 @@ Public Class oDDJJRG3685
 
         Next
         sw.Close()
+
+        Finally
+            If sw IsNot Nothing Then sw.Close()
+        End Try
 
     End Sub
 
