@@ -53,7 +53,7 @@ Public Class oDDJJ_AGENTES_IIBB_PERCEPCIONES
     End Function
 
     Public Shared Function NOMBRE_ARCHIVO_REPORTE_PERCEPCIONES_PRACTICADAS_PDF(anio As Short, mes As Short) As String
-        NOMBRE_ARCHIVO_REPORTE_PERCEPCIONES_PRACTICADAS_PDF = "INGRESOS_BRUTOS_PERCEPCIONES_PRACTICADAS_REGIMEN_" & Format(anio, "0000") & "-" & Format(Format(mes, "0000"), "00") & ".pdf"
+        NOMBRE_ARCHIVO_REPORTE_PERCEPCIONES_PRACTICADAS_PDF = "INGRESOS_BRUTOS_PERCEPCIONES_PRACTICADAS_REGIMEN_" & Format(anio, "0000") & "-" & Format(mes, "00") & ".pdf"
     End Function
 
     Public Shared Function NOMBRE_ARCHIVO_PERCEPCIONES_PRACTICADAS_TXT(anio As Short, mes As Short) As String
@@ -93,7 +93,7 @@ Public Class oDDJJ_AGENTES_IIBB_PERCEPCIONES
         ' at ALICUOTA.
         If periodo >= "2023/05" Then
             registros = dtPercepciones_practicadas.Rows.Count
-            Dim vArchivo As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+            Using vArchivo As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
             nroRegistro = 0
             For Each row As DataRow In dtPercepciones_practicadas.Rows
                 nroRegistro = nroRegistro + 1
@@ -150,9 +150,10 @@ Public Class oDDJJ_AGENTES_IIBB_PERCEPCIONES
                 End If
             Next
             vArchivo.Close()
+            End Using
         Else
             registros = dtPercepciones_practicadas.Rows.Count
-            Dim vArchivo As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+            Using vArchivo As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
             nroRegistro = 0
             For Each row As DataRow In dtPercepciones_practicadas.Rows
                 nroRegistro = nroRegistro + 1
@@ -182,6 +183,7 @@ Public Class oDDJJ_AGENTES_IIBB_PERCEPCIONES
                 vArchivo.WriteLine(FormatSeparadorDecimalPunto(row("alicuota")))
             Next
             vArchivo.Close()
+            End Using
         End If
 
     End Sub
