@@ -81,6 +81,7 @@ Friend Class oDDJJ_CM
                            ASIENTOS_TESORERIA.REGISTRO,
                            ASIENTOS_TESORERIA.TIPO_MOVIMIENTO,
                            ASIENTOS_TESORERIA.REGISTRO_MOVIMIENTO,
+                           ASIENTOS_TESORERIA.NUMERO_LOCAL_MOVIMIENTO,
                            ASIENTOS_TESORERIA.COMPROBANTE_TIPO,
                            ASIENTOS_TESORERIA.COMPROBANTE_LETRA,
                            ASIENTOS_TESORERIA.COMPROBANTE_NUMERO1,
@@ -158,7 +159,7 @@ Friend Class oDDJJ_CM
     Public Shared Sub EXPORTAR_RETENCIONES_SUFRIDAS_TXT(ByVal dtRetenciones_sufridas As DataTable, ByVal NombreArchivo As String)
 
         Dim cant As Integer = dtRetenciones_sufridas.Rows.Count
-        Dim str As New IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+        Using str As New IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
 
         Dim i As Integer = 0
         For Each row As DataRow In dtRetenciones_sufridas.Rows
@@ -198,7 +199,7 @@ Friend Class oDDJJ_CM
 
         Next
 
-        str.Close()
+        End Using
 
     End Sub
 
