@@ -17,7 +17,7 @@ Public Class oDDJJ_F404
         Dim dt As New DataTable
         ' Correlated to the outer invoice row; yields NULL when no payment order references the
         ' invoice.
-        Dim sql_fecha_orden_pago = "SELECT TOP 1 FECHA FROM ORDENES_PAGO_FACTURAS INNER JOIN ORDENES_PAGO ON ORDENES_PAGO.REGISTRO_CUIT = ORDENES_PAGO_FACTURAS.REGISTRO_CUIT AND ORDENES_PAGO.REGISTRO = ORDENES_PAGO_FACTURAS.REGISTRO WHERE ORDENES_PAGO_FACTURAS.REGISTRO_CUIT = COMPRAS_FACTURAS.REGISTRO_CUIT AND ORDENES_PAGO_FACTURAS.REGISTRO_FACTURA = COMPRAS_FACTURAS.REGISTRO"
+        Dim sql_fecha_orden_pago = "SELECT TOP 1 FECHA FROM ORDENES_PAGO_FACTURAS INNER JOIN ORDENES_PAGO ON ORDENES_PAGO.REGISTRO_CUIT = ORDENES_PAGO_FACTURAS.REGISTRO_CUIT AND ORDENES_PAGO.REGISTRO = ORDENES_PAGO_FACTURAS.REGISTRO WHERE ORDENES_PAGO_FACTURAS.REGISTRO_CUIT = COMPRAS_FACTURAS.REGISTRO_CUIT AND ORDENES_PAGO_FACTURAS.REGISTRO_FACTURA = COMPRAS_FACTURAS.REGISTRO ORDER BY ORDENES_PAGO.FECHA, ORDENES_PAGO.REGISTRO"
 
         ' Dates are cast to DATE so invoices booked later on the last day still fall inside the
         ' range. IMPORTE_NETO is gravado plus exento plus no gravado, e.g. 1000 + 50 + 0 = 1050.
@@ -52,6 +52,7 @@ Public Class oDDJJ_F404
 
         ' ASCII output turns accented letters into '?'. An existing file is overwritten.
         Dim w As New StreamWriter(nombre_archivo, False, System.Text.Encoding.ASCII)
+        Try
         Dim renglon As Integer = 0
         For Each row As DataRow In dtComprobantes.Rows
 
@@ -163,8 +164,10 @@ Public Class oDDJJ_F404
 
         Next
 
+        Finally
         ' Closing flushes the buffered writer; without it the end of the file is lost.
         w.Close()
+        End Try
 
 
     End Sub
