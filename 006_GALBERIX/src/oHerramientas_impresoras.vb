@@ -36,6 +36,8 @@ Public Class oHerramientas_impresoras
             Exit Sub
         End Try
 
+        Try
+
         Dim FechaHoraServidor_IF As Date
 
         Try
@@ -516,6 +518,13 @@ Public Class oHerramientas_impresoras
 Error_Imprimir_Constancia:
 
         Exit Sub
+
+        Finally
+            Try
+                If mDriverIF.oDriverImpresoraFiscal IsNot Nothing Then mDriverIF.oDriverImpresoraFiscal.Finalizar()
+            Catch ex As Exception
+            End Try
+        End Try
 
     End Sub
 
