@@ -331,6 +331,8 @@ Public Class oListados_archivos_items_venta_etiquetas_producto
             ' viewer instead of a disposed one.
             .Dispose()
         End With
+        rptDocument.Close()
+        rptDocument.Dispose()
     End Sub
 
 End Class
