@@ -404,11 +404,12 @@ Public Class oListados_movimientos_DDJJ_SF160
 
       ' Encoding.ASCII writes any non-ASCII character, such as an accented letter in a name or
       ' description, as "?". Passing False overwrites an existing file.
-      Dim FILE_TXT As New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.ASCII)
+      Using FILE_TXT As New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.ASCII)
 
       ' RECORRO DATATABLE DE COMPRAS DE CANCHADA
       For i = 0 To dtCOMPRAS.Rows.Count - 1
          With dtCOMPRAS.Rows(i)
+            If CBool(.Item("INCLUIR_SF160")) Then
             FILE_TXT.Write(FormatoCuit(.Item("NUMERO_DOCUMENTO").ToString) + "@") ' Cuit de proveedor, a.k.a. Productor
             FILE_TXT.Write(TipoComprobanteMisiones(CShort(.Item("TIPO_COMPROBANTE"))) + "@") ' Tipo comprobante
             FILE_TXT.Write(Format(.Item("FECHA"), "dd/MM/yyyy") + "@") ' Fecha de comprobante
@@ -425,16 +426,17 @@ Public Class oListados_movimientos_DDJJ_SF160
             ' number; 21 gives "21".
             FILE_TXT.Write(Format(.Item("PORCENTAJE_IVA"), "00") + "@")  ' % IVA
             FILE_TXT.WriteLine(FormatoConPuntoDecimal(Format(.Item("IMPORTE_PERCEPCIONES"), "0.00"))) ' Percepciones
+            End If
          End With
       Next
 
-      FILE_TXT.Close()
+      End Using
 
    End Sub
 
 
    Public Shared Sub EXPORTAR_COMPRA_HOJA_VERDE(ByVal FullPath As String, ByVal periodo As String)
-      Dim FILE_TXT As New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.ASCII)
+      Using FILE_TXT As New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.ASCII)
       For i = 0 To dtCOMPRAS.Rows.Count - 1
          With dtCOMPRAS.Rows(i)
             ' Rows not flagged INCLUIR_SF160 are skipped, matching the rows numbered 0 in the
@@ -455,11 +457,11 @@ Public Class oListados_movimientos_DDJJ_SF160
             End If
          End With
       Next
-      FILE_TXT.Close()
+      End Using
    End Sub
 
    Public Shared Sub EXPORTAR_PAGOS(ByVal FullPath As String, ByVal periodo As String)
-      Dim FILE_TXT As New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.ASCII)
+      Using FILE_TXT As New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.ASCII)
       For i = 0 To dtPAGOS.Rows.Count - 1
          With dtPAGOS.Rows(i)
 
@@ -473,7 +475,7 @@ Public Class oListados_movimientos_DDJJ_SF160
             FILE_TXT.Write(TipoComprobanteMisiones(CShort(.Item("TIPO_COMPROBANTE"))) + "@") ' tipo de comprobante
             FILE_TXT.Write(Format(.Item("NUMERO1"), "0000") + "@") ' Punto de venta
             FILE_TXT.Write(Format(.Item("NUMERO2"), "00000000") + "@") ' Numero de comprobante
-            FILE_TXT.Write(Format(.Item("TIPO_DE_PAGO"), "0") + "@") ' Tipo de operacion
+            FILE_TXT.Write(.Item("TIPO_DE_PAGO").ToString + "@") ' Tipo de operacion
             ' Bank and branch are three digits each: bank 7, branch 20 gives "007020". If either
             ' one is empty, six zeros are written instead.
             If (.Item("CODIGO_BANCO").ToString <> "" And .Item("CODIGO_SUCURSAL").ToString <> "") Then
@@ -483,7 +485,7 @@ Public Class oListados_movimientos_DDJJ_SF160
             End If
             ' Type 3 writes the constancia number. Other types write the cheque number, which is
             ' blank when the payment means has no cheque.
-            If CInt(.Item("TIPO_DE_PAGO")) = 3 Then
+            If If(IsDBNull(.Item("TIPO_DE_PAGO")), 0, CInt(.Item("TIPO_DE_PAGO"))) = 3 Then
                FILE_TXT.Write(.Item("NUMERO_CONSTANCIA").ToString + "@") ' N° de constancia u otra identificacion
             Else
                FILE_TXT.Write(.Item("NUMERO_CHEQUE").ToString + "@") ' N° de constancia u otra identificacion
@@ -492,7 +494,7 @@ Public Class oListados_movimientos_DDJJ_SF160
             ' Types 1 and 4 write a fixed "1", type 2 writes the cheque type and clause from the
             ' query, and type 3 writes the retention type. The clause column stays empty except
             ' for type 2.
-            Select Case CInt(.Item("TIPO_DE_PAGO"))
+            Select Case If(IsDBNull(.Item("TIPO_DE_PAGO")), 0, CInt(.Item("TIPO_DE_PAGO")))
                Case 1
                   FILE_TXT.Write("1@") ' Tipo de cheque/documento
                   FILE_TXT.Write("@") ' Clausula
@@ -516,7 +518,7 @@ Public Class oListados_movimientos_DDJJ_SF160
 
          End With
       Next
-      FILE_TXT.Close()
+      End Using
    End Sub
 
    ''' <summary>
