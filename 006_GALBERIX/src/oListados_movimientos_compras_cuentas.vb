@@ -20,9 +20,9 @@ Public Class oListados_movimientos_compras_cuentas
 		End Using
 
 		PB.Minimum = 0
-		' Maximum is the last row index, so PB.Value = fila always stays in range. With no
-		' suppliers the loop body never runs and ds stays empty.
-		PB.Maximum = dt.Rows.Count - 1
+		' Maximum is the last row index (zero when there are no rows), so PB.Value = fila always
+		' stays in range. With no suppliers the loop body never runs and ds stays empty.
+		PB.Maximum = Math.Max(0, dt.Rows.Count - 1)
 
 		For fila As Integer = 0 To dt.Rows.Count - 1
 
