@@ -267,8 +267,8 @@ Public Class oListados_movimientos_recibos_por_comisionista
          dr.TIPO_COMPROBANTE = "FACTURA"
          dr.NUMERO_COMPROBANTE = "REC X " & Format(numero_recibo_imputacion_2, "00000") & "-" & Format(numero_recibo_imputacion_3, "00000000")
          dr.IMPORTE_FACTURAS = 0
-         dr.IMPORTE_ADELANTO_CTACTE = RECIBOS_IMPUTACIONES_PAGOS_A_CUENTA.Item("IMPORTE")
-         dr.IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA = 0
+         dr.IMPORTE_ADELANTO_CTACTE = 0
+         dr.IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA = RECIBOS_IMPUTACIONES_PAGOS_A_CUENTA.Item("IMPORTE")
          dr.VENDEDOR_COMISION_FACTURAS = 0
          dr.VENDEDOR_COMISION_ADELANTO = 0
          dr.VENDEDOR_COMISION_IMPUTACION_ADELANTOS = VENDEDOR_COMISION_IMPUTACION_ADELANTOS
@@ -353,10 +353,13 @@ Public Class oListados_movimientos_recibos_por_comisionista
       '==========================================
 
       Try
-         ' A save error is shown in a message box and does not stop the steps that follow.
+         ' A save error is shown in a message box, then the unsaved workbook is closed and Excel quit.
          libro.SaveAs(NombreXLSX)
       Catch ex As Exception
          MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+         libro.Close(False)
+         appExcel.Quit()
+         Exit Sub
       End Try
 
       ' The workbook is closed and Excel quit before the file is opened with its associated
