@@ -266,19 +266,18 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
 
                 R_comprobantes.NUMERO_COMPROBANTE_REGISTRADO = numero_de_comprobante_original
                 dsDUPLICADOS.CABECERAS.AddCABECERASRow(R_comprobantes)
-                I += 1
                 count += 1
 
-                suma_importe_total += suma_importe_total_comprobante
-                suma_importe_no_gravado_items += suma_importe_items_no_gravado
-                suma_importe_neto_gravado_items += suma_importe_items_gravado
-                suma_importe_iva_items += suma_importe_items_iva_liquidado
-                suma_importe_percepcion_no_categorizados_items += suma_importe_items_percepcion_no_categorizado
-                suma_importe_exento_items += suma_importe_items_exento
-                suma_importe_impuestos_internos_items += suma_importe_impuestos_internos
-                suma_importe_percepcion_nacional += suma_importe_percepcion_iva
-                suma_importe_percepcion_ingresos_brutos += suma_importe_percepcion_iibb
-                suma_importe_percepcion_municipal += suma_importe_percepcion_municipal_comprobante
+                suma_importe_total += suma_importe_total_comprobante * signo_tipo_comprobante
+                suma_importe_no_gravado_items += suma_importe_items_no_gravado * signo_tipo_comprobante
+                suma_importe_neto_gravado_items += suma_importe_items_gravado * signo_tipo_comprobante
+                suma_importe_iva_items += suma_importe_items_iva_liquidado * signo_tipo_comprobante
+                suma_importe_percepcion_no_categorizados_items += suma_importe_items_percepcion_no_categorizado * signo_tipo_comprobante
+                suma_importe_exento_items += suma_importe_items_exento * signo_tipo_comprobante
+                suma_importe_impuestos_internos_items += suma_importe_impuestos_internos * signo_tipo_comprobante
+                suma_importe_percepcion_nacional += suma_importe_percepcion_iva * signo_tipo_comprobante
+                suma_importe_percepcion_ingresos_brutos += suma_importe_percepcion_iibb * signo_tipo_comprobante
+                suma_importe_percepcion_municipal += suma_importe_percepcion_municipal_comprobante * signo_tipo_comprobante
 
             Next
         End Using
@@ -393,7 +392,12 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
             For X = 0 To dsDUPLICADOS.CABECERAS.Count - 1
                 Dim C As DataSetAlmacenamiento_de_duplicados_RG3685.CABECERASRow = dsDUPLICADOS.CABECERAS(X)
 
-                signo_tipo_comprobante = oTIPOS_COMPROBANTE.SELECT_SIGNO(C.TIPO_COMPROBANTE)
+                Using cm_tipo As New SqlClient.SqlCommand("SELECT TIPO_COMPROBANTE FROM VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", cn)
+                    cm_tipo.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                    cm_tipo.Parameters.AddWithValue("@NUMERO_LOCAL", C.NUMERO_LOCAL)
+                    cm_tipo.Parameters.AddWithValue("@REGISTRO", C.REGISTRO)
+                    signo_tipo_comprobante = oTIPOS_COMPROBANTE.SELECT_SIGNO(cm_tipo.ExecuteScalar())
+                End Using
 
                 Dim tabla_items As New DataTable
                 Using da As New SqlClient.SqlDataAdapter("SELECT * FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", cn)
@@ -582,7 +586,11 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
                 otras_percep.Write(Format(R.TIPO_COMPROBANTE, "00"))
                 otras_percep.Write(Format(R.PUNTO_VENTA, "00000"))
                 otras_percep.Write(Format(R.NUMERO_COMPROBANTE, "00000000"))
-                otras_percep.Write(Format(R.CODIGO_JURISDICCION_INGRESOS_BRUTOS, "00"))
+                If R.CODIGO_JURISDICCION_INGRESOS_BRUTOS = -32768 Then
+                    otras_percep.Write("00")
+                Else
+                    otras_percep.Write(Format(R.CODIGO_JURISDICCION_INGRESOS_BRUTOS, "00"))
+                End If
                 ' "0.00" sets no minimum width, so the length of this field follows the amount.
                 otras_percep.Write(SinSeparadorDecimal(Format(R.IMPORTE_PERCEPCION_INGRESOS_BRUTOS, "0.00")))
                 ' The municipal jurisdiction is padded on the right with spaces and cut to 40
