@@ -532,6 +532,8 @@ Inicio:
                 End With
             End If
 
+            lista_precios = oTABLA_CUITS.SELECT_CODIGO_LISTA_PRECIOS_FACTURAS_B(REGISTRO_CUIT)
+
             'RESP INSCRIPTO
             If oTABLA_CUITS.SELECT_CONDICION_IVA(REGISTRO_CUIT) = 1 Then '1.-	Responsable Inscripto
 
