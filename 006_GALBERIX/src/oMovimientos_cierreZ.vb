@@ -323,5 +323,7 @@ Public Class oMovimientos_cierreZ
         My.Forms.frmReportesViewer.ShowDialog()
         ' Disposing the default instance lets My.Forms create a fresh viewer on the next call.
         My.Forms.frmReportesViewer.Dispose()
+        oRpt.Close()
+        oRpt.Dispose()
     End Sub
 End Class
