@@ -91,42 +91,47 @@ Friend Class oMovimientos_ordenes_pago
         Next
 
         'LLENANDO TABLA TEMPORAL ASIENTOS_TESORERIA
-        Dim sqlAT As String = "SELECT * FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = 0 AND REGISTRO = @REGISTRO"
+        Dim sqlAT As String = "SELECT * FROM ASIENTOS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO"
         ' Keyed by numeroAsiento, the treasury entry found above, not by the order's registro.
         Using daAT As SqlDataAdapter = New SqlDataAdapter(sqlAT, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             daAT.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            daAT.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", mDB.P_NUMERO_LOCAL)
             daAT.SelectCommand.Parameters.AddWithValue("@REGISTRO", numeroAsiento)
             daAT.Fill(DS.ASIENTOS_TESORERIA)
         End Using
 
         'LLENANDO TABLA TEMPORAL ASIENTOS_TESORERIA_IMPUTACIONES
-        Dim sqlATI As String = "SELECT * FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = 0 AND REGISTRO = @REGISTRO"
+        Dim sqlATI As String = "SELECT * FROM ASIENTOS_TESORERIA_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO"
         Using daATI As SqlDataAdapter = New SqlDataAdapter(sqlATI, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             daATI.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            daATI.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", mDB.P_NUMERO_LOCAL)
             daATI.SelectCommand.Parameters.AddWithValue("@REGISTRO", numeroAsiento)
             daATI.Fill(DS.ASIENTOS_TESORERIA_IMPUTACIONES)
         End Using
 
         'LLENANDO TABLA TEMPORAL  ASIENTOS_TESORERIA_CHEQUES_PROPIOS
-        Dim sqlATCP As String = "SELECT * FROM ASIENTOS_TESORERIA_CHEQUES_PROPIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = 0 AND REGISTRO = @REGISTRO"
+        Dim sqlATCP As String = "SELECT * FROM ASIENTOS_TESORERIA_CHEQUES_PROPIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO"
         Using daATCP As SqlDataAdapter = New SqlDataAdapter(sqlATCP, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             daATCP.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            daATCP.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", mDB.P_NUMERO_LOCAL)
             daATCP.SelectCommand.Parameters.AddWithValue("@REGISTRO", numeroAsiento)
             daATCP.Fill(DS.ASIENTOS_TESORERIA_CHEQUES_PROPIOS)
         End Using
 
         'LLENANDO TABLA TEMPORAL ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS
-        Dim sqlATCTP As String = "SELECT * FROM ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = 0 AND REGISTRO = @REGISTRO"
+        Dim sqlATCTP As String = "SELECT * FROM ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO"
         Using daATCTP As SqlDataAdapter = New SqlDataAdapter(sqlATCTP, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             daATCTP.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            daATCTP.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", mDB.P_NUMERO_LOCAL)
             daATCTP.SelectCommand.Parameters.AddWithValue("@REGISTRO", numeroAsiento)
             daATCTP.Fill(DS.ASIENTOS_TESORERIA_CHEQUES_TERCEROS_PASADOS)
         End Using
 
         'LLENAMOS TABLA TEMPORAL ASIENTOS TESORERIA RETENCION PRACTICADA IIBB
-        Dim sqlATRPIIBB As String = "SELECT * FROM ASIENTOS_TESORERIA_RETENCION_PRACTICADA_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = 0 AND REGISTRO = @REGISTRO"
+        Dim sqlATRPIIBB As String = "SELECT * FROM ASIENTOS_TESORERIA_RETENCION_PRACTICADA_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO"
         Using daATRPIIBB As SqlDataAdapter = New SqlDataAdapter(sqlATRPIIBB, mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             daATRPIIBB.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            daATRPIIBB.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", mDB.P_NUMERO_LOCAL)
             daATRPIIBB.SelectCommand.Parameters.AddWithValue("@REGISTRO", numeroAsiento)
             daATRPIIBB.Fill(DS.ASIENTOS_TESORERIA_RETENCION_PRACTICADA_IIBB)
         End Using
