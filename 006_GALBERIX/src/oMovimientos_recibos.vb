@@ -165,7 +165,7 @@ Class oMovimientos_recibos
                          TIPOS_MONEDA ON ASIENTOS_TESORERIA.TIPO_MONEDA = TIPOS_MONEDA.TIPO
          WHERE 
          ASIENTOS_TESORERIA.REGISTRO_CUIT = @REGISTRO_CUIT AND 
-         ASIENTOS_TESORERIA.NUMERO_LOCAL = 0  AND 
+         ASIENTOS_TESORERIA.NUMERO_LOCAL = @NUMERO_LOCAL  AND 
          ASIENTOS_TESORERIA.REGISTRO = @REGISTRO
          "
       '  ASIENTOS_TESORERIA
@@ -175,12 +175,13 @@ Class oMovimientos_recibos
          SELECT * FROM ASIENTOS_TESORERIA_IMPUTACIONES 
          WHERE 
          ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = @REGISTRO_CUIT AND 
-         ASIENTOS_TESORERIA_IMPUTACIONES.NUMERO_LOCAL = 0  AND 
+         ASIENTOS_TESORERIA_IMPUTACIONES.NUMERO_LOCAL = @NUMERO_LOCAL  AND 
          ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO = @REGISTRO
          "
       Using da As New SqlClient.SqlDataAdapter(SQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER)
          da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
          da.SelectCommand.Parameters.AddWithValue("@REGISTRO", REGISTRO_ASIENTO_TESORERIA)
+         da.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", Fenix_Datos_GT.mDB.P_NUMERO_LOCAL)
          da.Fill(ds.ASIENTOS_TESORERIA_IMPUTACIONES)
       End Using
       '  ASIENTOS_TESORERIA_IMPUTACIONES
@@ -189,6 +190,7 @@ Class oMovimientos_recibos
       Using da As New SqlClient.SqlDataAdapter(SQL_ASIENTOS_TESORERIA, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER)
          da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
          da.SelectCommand.Parameters.AddWithValue("@REGISTRO", REGISTRO_ASIENTO_TESORERIA)
+         da.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", Fenix_Datos_GT.mDB.P_NUMERO_LOCAL)
          da.Fill(ds.ASIENTOS_TESORERIA)
       End Using
       '  ASIENTOS_TESORERIA
@@ -199,12 +201,13 @@ Class oMovimientos_recibos
          FROM ASIENTOS_TESORERIA_CHEQUES_TERCEROS
          WHERE 
          REGISTRO_CUIT = @REGISTRO_CUIT AND 
-         NUMERO_LOCAL = 0  AND 
+         NUMERO_LOCAL = @NUMERO_LOCAL  AND 
          REGISTRO = @REGISTRO
          "
       Using da As New SqlClient.SqlDataAdapter(SQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER)
          da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
          da.SelectCommand.Parameters.AddWithValue("@REGISTRO", REGISTRO_ASIENTO_TESORERIA)
+         da.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", Fenix_Datos_GT.mDB.P_NUMERO_LOCAL)
          da.Fill(ds.ASIENTOS_TESORERIA_CHEQUES_TERCEROS)
       End Using
       '  ASIENTOS_TESORERIA_CHEQUES_TERCEROS
@@ -215,12 +218,13 @@ Class oMovimientos_recibos
          SELECT * FROM ASIENTOS_TESORERIA_VALES_COMPRA 
          WHERE 
          ASIENTOS_TESORERIA_VALES_COMPRA.REGISTRO_CUIT = @REGISTRO_CUIT AND 
-         ASIENTOS_TESORERIA_VALES_COMPRA.NUMERO_LOCAL = 0  AND 
+         ASIENTOS_TESORERIA_VALES_COMPRA.NUMERO_LOCAL = @NUMERO_LOCAL  AND 
          ASIENTOS_TESORERIA_VALES_COMPRA.REGISTRO = @REGISTRO
          "
       Using da As New SqlClient.SqlDataAdapter(SQL, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER)
          da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
          da.SelectCommand.Parameters.AddWithValue("@REGISTRO", REGISTRO_ASIENTO_TESORERIA)
+         da.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", Fenix_Datos_GT.mDB.P_NUMERO_LOCAL)
          da.Fill(ds.ASIENTOS_TESORERIA_VALES_COMPRA)
       End Using
       '  ASIENTOS_TESORERIA_VALES_COMPRA
@@ -399,10 +403,12 @@ Class oMovimientos_recibos
 
       End With
 
-      Reporte.Export()
-
-      ' This releases the report's resources once the file has been written.
-      Reporte.Close()
+      Try
+         Reporte.Export()
+      Finally
+         ' This releases the report's resources once the export finishes or fails.
+         Reporte.Close()
+      End Try
 
    End Sub
 
