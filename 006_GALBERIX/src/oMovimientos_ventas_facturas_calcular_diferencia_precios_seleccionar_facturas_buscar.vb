@@ -2,6 +2,7 @@ Imports Fenix_Datos_GT
 Imports Fenix_Mensajes_Pantalla
 Imports System.Data
 Imports System.Data.SqlClient
+Imports System.Collections.Generic
 Public Class oMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas_buscar
 
     ''' <summary>
@@ -12,6 +13,7 @@ Public Class oMovimientos_ventas_facturas_calcular_diferencia_precios_selecciona
     Public Shared Function CalcularDiferencia(ByRef dsFACTURAS As DataSetMovimientos_ventas_facturas_calculo_diferencia_precios) As DataSetMovimientos_ventas_facturas_calculo_diferencia_precios
         Dim dsImportes_Diferencias As New DataSetMovimientos_ventas_facturas_calculo_diferencia_precios
         Dim dsFactura As New DataSetVENTAS_FACTURAS
+        Dim signos_facturas As New Dictionary(Of String, Integer)
         Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER())
             cn.Open()
             Using cms As New SqlCommand("SELECT * FROM TIPOS_PORCENTAJE_IVA", cn)
@@ -42,6 +44,7 @@ Public Class oMovimientos_ventas_facturas_calcular_diferencia_precios_selecciona
                     Dim dr As SqlDataReader = cms2.ExecuteReader
                     dr.Read()
                     Dim signo_comprobante As Integer = oTIPOS_COMPROBANTE.SELECT_SIGNO(CInt(dr("TIPO_COMPROBANTE")))
+                    signos_facturas(CInt(DR_FACTURAS("NUMERO_LOCAL")).ToString & "|" & CInt(DR_FACTURAS("REGISTRO")).ToString) = signo_comprobante
                     dr.Close()
 
 
@@ -74,11 +77,11 @@ Public Class oMovimientos_ventas_facturas_calcular_diferencia_precios_selecciona
                 ' (list price - PRECIO_NETO). For example, 3 units invoiced at 100, listed at 120,
                 ' with a 30 discount give (360-30)-(300-30) = 60.
                 Dim Importe_Diferencia_Precios As Decimal = (DR_FACTURA.CANTIDAD * PrecioDerivado) - DR_FACTURA.IMPORTE_BONIFICACION - Neto_Item
-                ' Only increases count, so items that are now cheaper never lower a rate's total.
+                ' Only increases count, taken with the sign of the item's voucher.
                 If Importe_Diferencia_Precios > 0 Then
                     ' The item's VAT rate must be one of those loaded from TIPOS_PORCENTAJE_IVA,
                     ' because only those rows exist here.
-                    dsImportes_Diferencias.IMPORTES_DIFERENCIA.FindByTIPO_PORCENTAJE_IVA(DR_FACTURA.TIPO_PORCENTAJE_IVA).IMPORTE_DIFERENCIA += Importe_Diferencia_Precios
+                    dsImportes_Diferencias.IMPORTES_DIFERENCIA.FindByTIPO_PORCENTAJE_IVA(DR_FACTURA.TIPO_PORCENTAJE_IVA).IMPORTE_DIFERENCIA += Importe_Diferencia_Precios * signos_facturas(CInt(DR_FACTURA("NUMERO_LOCAL")).ToString & "|" & CInt(DR_FACTURA("REGISTRO")).ToString)
                 End If
             End If
         Next
