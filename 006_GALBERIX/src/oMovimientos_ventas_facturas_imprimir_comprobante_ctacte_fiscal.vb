@@ -41,6 +41,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_comprobante_ctacte_fiscal
         End Try
 
         Try
+        Try
             ' Runs after Comenzar and before the status request, so nothing left pending on the
             ' printer carries into this document.
             oDriverImpresoraFiscal.CancelarTodo()
@@ -179,5 +180,15 @@ Public Class oMovimientos_ventas_facturas_imprimir_comprobante_ctacte_fiscal
         oDriverImpresoraFiscal.Dispose()
         oDriverImpresoraFiscal = Nothing
         Return True
+        Finally
+            If oDriverImpresoraFiscal IsNot Nothing Then
+                Try
+                    oDriverImpresoraFiscal.Finalizar()
+                Catch ex As Exception
+                End Try
+                oDriverImpresoraFiscal.Dispose()
+                oDriverImpresoraFiscal = Nothing
+            End If
+        End Try
     End Function
 End Class
