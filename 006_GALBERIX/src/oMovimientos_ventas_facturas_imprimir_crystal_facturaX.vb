@@ -164,11 +164,12 @@ Friend Class oMovimientos_ventas_facturas_imprimir_crystal_facturaX
         End If
 
         ' The main report's own tables read from the configured server. Only
-        ' COPIAS_VENTAS_FACTURAS is replaced with the in-memory data on the next line.
+        ' COPIAS_VENTAS_FACTURAS and VENTAS_FACTURAS_IMPUESTOS are replaced with the in-memory data below.
         report.DataSourceConnections.Item(0).SetConnection(mDB.SERVIDOR_SET_CONECTION_CRYSTAL, mDB.NOMBRE_BASE_DATOS, mDB.INTEGRATED_SECURITY)
         report.DataSourceConnections.Item(0).SetLogon(mDB.LOGIN_NAME_SQLSERVER, mDB.PASSWORD_SQLSERVER)
 
         report.Database.Tables("COPIAS_VENTAS_FACTURAS").SetDataSource(Table.Tables("COPIAS_VENTAS_FACTURAS"))
+        report.Database.Tables("VENTAS_FACTURAS_IMPUESTOS").SetDataSource(Table.Tables("VENTAS_FACTURAS_IMPUESTOS"))
         ' Run after the data source swap, so the report's table definitions are checked against
         ' the data it will actually use.
         report.VerifyDatabase()
@@ -319,6 +320,7 @@ Friend Class oMovimientos_ventas_facturas_imprimir_crystal_facturaX
         report.DataSourceConnections.Item(0).SetLogon(mDB.LOGIN_NAME_SQLSERVER, mDB.PASSWORD_SQLSERVER)
 
         report.Database.Tables("COPIAS_VENTAS_FACTURAS").SetDataSource(Table.Tables("COPIAS_VENTAS_FACTURAS"))
+        report.Database.Tables("VENTAS_FACTURAS_IMPUESTOS").SetDataSource(Table.Tables("VENTAS_FACTURAS_IMPUESTOS"))
         report.VerifyDatabase()
 
 
