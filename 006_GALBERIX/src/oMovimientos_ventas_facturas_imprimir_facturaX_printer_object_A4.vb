@@ -30,14 +30,17 @@ Class oMovimientos_ventas_facturas_imprimir_facturaX_printer_object_A4
             da.Fill(dtItems)
         End Using
 
-        ' The printer is matched by exact DeviceName. If no name matches, oPrinter keeps whatever
-        ' an earlier call stored, because it is Shared.
+        ' The printer is matched by exact DeviceName. If no name matches, nothing is printed.
+        oPrinter = Nothing
         For Each pk As Printer In Printers
             If pk.DeviceName = PrinterName Then
                 oPrinter = pk
                 Exit For
             End If
         Next
+        If oPrinter Is Nothing Then
+            Throw New InvalidOperationException("No se encontró la impresora " & PrinterName)
+        End If
 
         ' The font must be fixed pitch, because all column positions and right alignments assume
         ' every character has the width of "X".
@@ -113,7 +116,7 @@ Class oMovimientos_ventas_facturas_imprimir_facturaX_printer_object_A4
         Dim ILinea2 As String
 
         ILinea2 = ""
-        If oVENTAS_FACTURAS.SELECT_CALLE(numero_local, registro) & oVENTAS_FACTURAS.SELECT_NUMERO_CASA(numero_local, registro) & oVENTAS_FACTURAS.SELECT_PISO(numero_local, registro) & oVENTAS_FACTURAS.SELECT_DPTO(numero_local, registro) & " LOCALIDAD: " & oVENTAS_FACTURAS.SELECT_LOCALIDAD(numero_local, registro) <> "" Then
+        If oVENTAS_FACTURAS.SELECT_CALLE(numero_local, registro) & oVENTAS_FACTURAS.SELECT_NUMERO_CASA(numero_local, registro) & oVENTAS_FACTURAS.SELECT_PISO(numero_local, registro) & oVENTAS_FACTURAS.SELECT_DPTO(numero_local, registro) & oVENTAS_FACTURAS.SELECT_LOCALIDAD(numero_local, registro) <> "" Then
             ILinea2 = oVENTAS_FACTURAS.SELECT_CALLE(numero_local, registro) & oVENTAS_FACTURAS.SELECT_NUMERO_CASA(numero_local, registro) & oVENTAS_FACTURAS.SELECT_PISO(numero_local, registro) & oVENTAS_FACTURAS.SELECT_DPTO(numero_local, registro) & " LOCALIDAD: " & oVENTAS_FACTURAS.SELECT_LOCALIDAD(numero_local, registro)
         End If
 
