@@ -12,10 +12,12 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
     ''' </summary>
     Public Shared Sub Imprimir(ByVal numero_local As Byte, ByVal registro As Integer, ByVal copias As Integer, ByVal PrinterName As String)
 
-        frmReportesViewer.crv.ReportSource = ImprimirFacturaElectronicaCrearReport(numero_local, registro, copias, PrinterName)
+        Dim reporte As ReportDocument = ImprimirFacturaElectronicaCrearReport(numero_local, registro, copias, PrinterName)
+        frmReportesViewer.crv.ReportSource = reporte
         frmReportesViewer.Text = "FACTURA ELECTRÓNICA"
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        reporte.Close()
 
     End Sub
 
@@ -313,9 +315,10 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
                 .FormatOptions = PdfRtfWordFormatOptions
             End With
             reporte.Export()
-            reporte.Close()
         Catch ex As Exception
             Throw ex
+        Finally
+            reporte.Close()
         End Try
 
         reporte = Nothing
@@ -338,9 +341,10 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
                 .FormatOptions = PdfRtfWordFormatOptions
             End With
             reporte.Export()
-            reporte.Close()
         Catch ex As Exception
             Throw ex
+        Finally
+            reporte.Close()
         End Try
 
         reporte = Nothing
@@ -364,9 +368,10 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
                 .FormatOptions = PdfRtfWordFormatOptions
             End With
             reporte.Export()
-            reporte.Close()
         Catch ex As Exception
             Throw ex
+        Finally
+            reporte.Close()
         End Try
 
         reporte = Nothing
@@ -709,7 +714,7 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
                         Det_Orig_Cbte_ALICUOTAS_IVA_NUMERIC_5_DOS_DECIMALES = SinSeparadorDecimal(Format(CDec(reader_SELECT_VENTAS_FACTURAS_ITEMS.Item("porcentaje_iva")), "00.00"))
 
                         Dim Det_Orig_Cbte_IMPORTE_IVA As String
-                        Det_Orig_Cbte_IMPORTE_IVA = SinSeparadorDecimal(Format((CDec(reader_SELECT_VENTAS_FACTURAS_ITEMS.Item("precio")) * EMISOR_RECEPTOR_SIGNO * CDec(reader_SELECT_VENTAS_FACTURAS_ITEMS.Item("cantidad"))) - (EMISOR_RECEPTOR_SIGNO * CDec(reader_SELECT_VENTAS_FACTURAS_ITEMS.Item("importe_bonificacion"))), "00000000000000.00"))
+                        Det_Orig_Cbte_IMPORTE_IVA = SinSeparadorDecimal(Format(EMISOR_RECEPTOR_SIGNO * CDec(reader_SELECT_VENTAS_FACTURAS_ITEMS.Item("importe_iva")), "00000000000000.00"))
 
                         Dim Det_Orig_Cbte_CODIGO_DE_OPERACION As String
                         ' E for exempt items, N for non-taxed items, and G for every other rate.
