@@ -108,12 +108,17 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_facturaX
         End Using
 
         ' Chooses the printer whose DeviceName equals PrinterName exactly.
+        oPrinter = Nothing
         For Each oPrint As Printer In Printers
             If oPrint.DeviceName = PrinterName Then
                 oPrinter = oPrint
                 Exit For
             End If
         Next
+        If oPrinter Is Nothing Then
+            If Not oImagen Is Nothing Then oImagen.Dispose()
+            Throw New InvalidOperationException("No se encontró la impresora " & PrinterName)
+        End If
 
 
         ' Height must be set before the rescale at 118, which derives ScaleHeight from it. Every
@@ -313,6 +318,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_facturaX
         Else
             oPrinter.EndDoc()
         End If
+        If Not oImagen Is Nothing Then oImagen.Dispose()
 
     End Sub
 
@@ -465,6 +471,8 @@ Public Class oMovimientos_ventas_facturas_imprimir_crystal_comprobante_ctacte
         ' ShowDialog blocks until the viewer is closed. The form is disposed only afterwards.
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        rpt.Close()
+        rpt.Dispose()
     End Sub
 
 End Class
