@@ -90,6 +90,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
             End Select
         Catch ex As Exception
             oMessageBox.MostrarExepcion("El comprobante no pudo imprimirse.", "MOVIMIENTOS > VENTAS > FACTURAS > IMPRIMIR > FE FORMATO TIQUE > Imprimir", ex)
+            If oPrinter IsNot Nothing Then oPrinter.KillDoc()
 
         End Try
     End Sub
@@ -589,6 +590,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         Else
             oPrinter.EndDoc()
         End If
+        If imagenImpresa IsNot Nothing Then imagenImpresa.Dispose()
 
 
     End Sub
@@ -1305,7 +1307,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         ' Compares total minus the discount with IMPORTE_TOTAL at 0.1 tolerance. KillDoc discards
         ' the job when they differ by more.
         If Math.Abs((total - total_iva) - drowVENTAS_FACTURAS("IMPORTE_TOTAL")) > 0.1 Then
-            oMessageBox.MostrarError("Error por diferencia de sumas TOTAL COMPROBANTE " & drowVENTAS_FACTURAS("IMPORTE_TOTAL").ToString & " contra suma " & total.ToString, "MOVIMIENTOS > FACTURACION > Imprimir factura electrónica C")
+            oMessageBox.MostrarError("Error por diferencia de sumas TOTAL COMPROBANTE " & drowVENTAS_FACTURAS("IMPORTE_TOTAL").ToString & " contra suma " & (total - total_iva).ToString, "MOVIMIENTOS > FACTURACION > Imprimir factura electrónica C")
             oPrinter.KillDoc()
         Else
             oPrinter.EndDoc()
