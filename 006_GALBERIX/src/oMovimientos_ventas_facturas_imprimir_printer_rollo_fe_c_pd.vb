@@ -7,15 +7,19 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_c_pd
     Private ReadOnly dtVENTAS_FACTURAS_ITEMS As DataTable
     Private ReadOnly dtVENTAS_FACTURAS_IMPUESTOS As DataTable
     ''' <summary>
-    ''' Shared, so every new instance replaces the payments for all instances of this class.
+    ''' Payments of the invoice printed by this instance.
     ''' </summary>
-    Private Shared dsASIENTOS_TESORERIA As DataSetASIENTOS_TESORERIA
+    Private ReadOnly dsASIENTOS_TESORERIA As DataSetASIENTOS_TESORERIA
     Private ReadOnly printerName As String
     ''' <summary>
     ''' Kept between PrintPage calls so that the next page resumes at the first item not yet
     ''' printed.
     ''' </summary>
     Private currentItemIndex As Integer = 0
+    ''' <summary>
+    ''' Sum of the items printed so far, kept between PrintPage calls like currentItemIndex.
+    ''' </summary>
+    Private total As Decimal = 0
     Private ReadOnly ivaGrupos As List(Of Tuple(Of String, Decimal, Decimal))
     Private ReadOnly logoImage As Image
 
@@ -64,14 +68,14 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_c_pd
         Dim width As Integer = e.MarginBounds.Width
         Dim maxHeight As Integer = e.MarginBounds.Height
 
-        Dim fuenteTitulo As New Font("Calibri", 8)
-        Dim fuenteNormal As New Font("Calibri", 9)
-        Dim fuenteNormal2 As New Font("Calibri", 10)
-        Dim fuenteGrande = New Font("Calibri", 12, FontStyle.Bold)
-        Dim fuenteChica As New Font("Calibri", 9, FontStyle.Bold)
-        Dim fuenteGordo As New Font("Calibri", 10, FontStyle.Bold)
-        Dim fuenteMono As New Font("Courier New", 9)
-        Dim fuenteMonoB As New Font("Courier New", 9, FontStyle.Bold)
+        Using fuenteTitulo As New Font("Calibri", 8),
+              fuenteNormal As New Font("Calibri", 9),
+              fuenteNormal2 As New Font("Calibri", 10),
+              fuenteGrande As New Font("Calibri", 12, FontStyle.Bold),
+              fuenteChica As New Font("Calibri", 9, FontStyle.Bold),
+              fuenteGordo As New Font("Calibri", 10, FontStyle.Bold),
+              fuenteMono As New Font("Courier New", 9),
+              fuenteMonoB As New Font("Courier New", 9, FontStyle.Bold)
 
         Dim pincel As Brush = Brushes.Black
 
@@ -157,7 +161,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_c_pd
         WriteLine("Descripción / % IVA", fuenteChica)
         WriteLine("Total", fuenteChica)
 
-        Dim total As Decimal = 0
+        Dim yInicioItems As Integer = y
 
         ' Each page redraws the logo and header above, then continues the item list from
         ' currentItemIndex.
@@ -202,6 +206,14 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_c_pd
             total += Redondeo(CDec(item("CANTIDAD")) * CDec(item("PRECIO_NETO")), 2)
         Loop
 
+        ' The lines after the items are kept together: if they do not all fit below items printed
+        ' on this page, they continue on a new page.
+        Dim lineasFinales As Integer = dtVENTAS_FACTURAS_IMPUESTOS.Rows.Count + 2 * dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Count + 9
+        If y > yInicioItems AndAlso y + lineasFinales * CInt(fuenteNormal.GetHeight(g)) + 2 * CInt(fuenteGordo.GetHeight(g)) + Math.Max(100, 3 * CInt(fuenteNormal.GetHeight(g)) + CInt(fuenteTitulo.GetHeight(g))) > top + maxHeight Then
+            e.HasMorePages = True
+            Exit Sub
+        End If
+
         Dim totalimpuestosinternos As Decimal = 0
         If CDec(drowVENTAS_FACTURAS("IMPORTE_IMPUESTO_ICLYGN")) <> 0 Then
             WriteLine("ICL: $ " & CDec(drowVENTAS_FACTURAS("IMPORTE_IMPUESTO_ICLYGN")).ToString("0.00"), fuenteNormal)
@@ -227,6 +239,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_c_pd
         Dim descuento As Decimal = 0
         If CDec(drowVENTAS_FACTURAS("IMPORTE_DESCUENTO")) <> 0 Then
             WriteLine("DESCUENTO: $ " & CDec(drowVENTAS_FACTURAS("IMPORTE_DESCUENTO")).ToString("0.00"), fuenteNormal)
+            descuento = CDec(drowVENTAS_FACTURAS("IMPORTE_DESCUENTO"))
         End If
 
         ' The total heading and amount are only drawn if two bold lines still fit; otherwise
@@ -274,10 +287,11 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_c_pd
         "E", drowVENTAS_FACTURAS("NUMERO_CAEI").ToString())
 
         ' Genera el Base64 desde la cadena que contiene
-        Dim bitmapQR As Bitmap = oQr_encoder.BitmapQR(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(stringQr)), 9)
-        ' The QR is drawn 100x100 at the current y, and y is not moved past it. The text beside it
-        ' starts 20 units to its right.
-        g.DrawImage(bitmapQR, x, y, 100, 100)
+        Using bitmapQR As Bitmap = oQr_encoder.BitmapQR(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(stringQr)), 9)
+            ' The QR is drawn 100x100 at the current y, and y is not moved past it. The text beside it
+            ' starts 20 units to its right.
+            g.DrawImage(bitmapQR, x, y, 100, 100)
+        End Using
 
         Dim posicionDeTexto As Single = x + 120
         ' The CAE lines are only printed when the row's table has a CAE column. The labels below
@@ -295,5 +309,6 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_c_pd
 
         ' Reaching this point ends the print job.
         e.HasMorePages = False
+        End Using
     End Sub
 End Class
