@@ -16,6 +16,9 @@ Friend Class oMovimientos_ventas_pedidos_imprimir
 
     My.Forms.frmReportesViewer.Text = "PEDIDOS"
     My.Forms.frmReportesViewer.ShowDialog()
+    Dim rd As ReportDocument = CType(My.Forms.frmReportesViewer.crv.ReportSource, ReportDocument)
+    rd.Close()
+    rd.Dispose()
     ' Disposing the default form instance makes the next use of My.Forms.frmReportesViewer create
     ' a new one, so each call starts with a fresh viewer.
     My.Forms.frmReportesViewer.Dispose()
@@ -49,6 +52,7 @@ Friend Class oMovimientos_ventas_pedidos_imprimir
 
     Catch ex As Exception
 
+      rd.Close()
       Throw ex
 
     End Try
