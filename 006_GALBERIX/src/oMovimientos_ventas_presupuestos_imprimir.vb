@@ -32,9 +32,10 @@ Friend Class oMovimientos_ventas_presupuestos_imprimir
             End With
 
             miReportDocument.Export()
-            miReportDocument.Close()
         Catch ex As Exception
             Throw ex
+        Finally
+            miReportDocument.Close()
         End Try
         miReportDocument = Nothing
 
@@ -52,9 +53,12 @@ Friend Class oMovimientos_ventas_presupuestos_imprimir
 
         frmReportesViewer.Text = "PRESUPUESTO"
         frmReportesViewer.ShowDialog()
+        Dim miReportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = CType(frmReportesViewer.crv.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         ' Disposing the default form instance after the modal dialog closes means the next call
         ' gets a new viewer.
         frmReportesViewer.Dispose()
+        miReportDocument.Close()
+        miReportDocument.Dispose()
     End Sub
 
     ''' <summary>
@@ -257,7 +261,7 @@ Friend Class oMovimientos_ventas_presupuestos_imprimir
             entro.Open()
             Dim cantidad_alicuotas As Integer = 0
             ' GROUP BY returns each rate once, so a rate repeated across rows counts only once.
-            Using cm As New SqlClient.SqlCommand("SELECT TIPO_PORCENTAJE_IVA FROM VENTAS_PRESUPUESTOS WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND REGISTRO = " & registro & " GROUP BY TIPO_PORCENTAJE_IVA", entro)
+            Using cm As New SqlClient.SqlCommand("SELECT TIPO_PORCENTAJE_IVA FROM VENTAS_PRESUPUESTOS_ITEMS WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND REGISTRO = " & registro & " GROUP BY TIPO_PORCENTAJE_IVA", entro)
                 Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader()
                 While dr.Read()
                     Dim tipo_porcentaje_iva As Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM = dr.Item("TIPO_PORCENTAJE_IVA")
