@@ -141,7 +141,7 @@ Friend Class oMovimientos_ventas_remito_imprimir_preimpreso
                         Return False
                     End If
                 Else
-                    i = Nothing
+                    i = String.Empty
                 End If
 
                 If oNodoDocumentoXML.Formato <> "" Then
@@ -251,7 +251,7 @@ Friend Class oMovimientos_ventas_remito_imprimir_preimpreso
                             Return False
                         End If
                     Else
-                        i = Nothing
+                        i = String.Empty
                     End If
 
                     If oNodoDocumentoXML.Formato <> "" Then
@@ -314,6 +314,8 @@ Friend Class oMovimientos_ventas_remito_imprimir_preimpreso
                             Return False
                         End If
                         If IsNumeric(i) Then total1 += CDec(i)
+                    Else
+                        i = String.Empty
                     End If
 
                     ' Formato is applied only to numeric values. Text is printed as it is.
