@@ -242,7 +242,7 @@ Public Class oMovimientos_ventas_remitos_X_printer_object_media_hojaA4
         ' pagina restarts at zero so that no NewPage is issued before the first sheet.
         pagina = 0
 
-        Do
+        Do While fila <= dtItems.Rows.Count - 1
             drItem = dtItems.Rows(fila)
 
 
@@ -285,7 +285,7 @@ Public Class oMovimientos_ventas_remitos_X_printer_object_media_hojaA4
             y = y + 1
 
 
-        Loop While fila <= dtItems.Rows.Count - 1
+        Loop
 
         ' EndDoc sends all the pages to the printer as a single job.
         oPrinter.EndDoc()
