@@ -35,6 +35,13 @@ Public Class oPV_Movimientos_punto_venta_impresion_fiscal
         Try
             ' A driver left from an earlier sale is replaced here, so a close that returned False
             ' early does not block the next open.
+            If oDriverImpresoraFiscal IsNot Nothing Then
+                Try
+                    oDriverImpresoraFiscal.Finalizar()
+                Catch exc As Exception
+                End Try
+                oDriverImpresoraFiscal.Dispose()
+            End If
             oDriverImpresoraFiscal = GetObjectImpresoraFiscal()
         Catch ex As Exception
             oMessageBox.MostrarExepcion("Error al intentar iniciar objeto Impresora Fiscal (GetObjectImpresoraFiscal).", "Abrir comprobante tique en controlador fiscal.", ex, "Verifique si se han instalado los OCX y si la impresora conicide con el driver configurado." & vbCrLf & "Verifique las conexiones de los cables, la impresora debe estar encedida, y el puerto serial debe estar habilitado y funcionando.")
@@ -371,7 +378,7 @@ Public Class oPV_Movimientos_punto_venta_impresion_fiscal
                 Else
                     leyenda = "RECARGO VTA CTA CTE"
                 End If
-                If oDriverImpresoraFiscal.EnviarDescuentoGeneralTique(leyenda, importe_descuento * -1) = False Then
+                If oDriverImpresoraFiscal.EnviarDescuentoGeneralFactura(leyenda, importe_descuento * -1) = False Then
                     Return False
                 End If
             End If
@@ -383,7 +390,7 @@ Public Class oPV_Movimientos_punto_venta_impresion_fiscal
         ' them yet. Their sum is taken off importe_total before comparing.
         For Each ofilaVENTAS_FACTURAS_IMPUESTOS As DataSetVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOSRow In dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS
             Select Case CType(ofilaVENTAS_FACTURAS_IMPUESTOS.TIPO_IMPUESTO, TiposImpuestosENUM)
-                Case TiposImpuestosENUM.IMPUESTO_A_NO_GRAVADO, TiposImpuestosENUM.IMPUESTO_A_EXENTO, TiposImpuestosENUM.IMPUESTO_A_PERCEPCION_IB
+                Case TiposImpuestosENUM.IMPUESTO_A_NO_GRAVADO, TiposImpuestosENUM.IMPUESTO_A_EXENTO, TiposImpuestosENUM.IMPUESTO_A_PERCEPCION_IB, TiposImpuestosENUM.IMPUESTO_A_INTERES
                     importe_impuestos_exentos += ofilaVENTAS_FACTURAS_IMPUESTOS.IMPORTE
             End Select
         Next
@@ -452,7 +459,7 @@ Public Class oPV_Movimientos_punto_venta_impresion_fiscal
             End If
         Next
 
-        For Each oASIENTOS_TESORERIA_IMPUTACIONESRow As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow In oPV_Movimientos_punto_de_venta.dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES
+        For Each oASIENTOS_TESORERIA_IMPUTACIONESRow As DataSetASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONESRow In dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES
             'Esta posici¢n no sera analizada para impresi¢n o no cuando el usuario haga delete de filas en la grilla.
             If oASIENTOS_TESORERIA_IMPUTACIONESRow.IMPORTE_DEBE > 0 Then
                 If oDriverImpresoraFiscal.EnviarImprimirPagoFactura(oASIENTOS_TESORERIA_IMPUTACIONESRow.DESCRIPCION_MEDIO_PAGO, oASIENTOS_TESORERIA_IMPUTACIONESRow.IMPORTE_DEBE * oASIENTOS_TESORERIA_IMPUTACIONESRow.TIPO_CAMBIO) = False Then
