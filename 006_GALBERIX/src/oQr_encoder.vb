@@ -3,7 +3,9 @@ Public Class oQr_encoder
     Public Shared Function QR(ByVal texto As String, ByVal moduleSize As Integer) As String
 
         ' Only the temp name is reused, with a .jpeg extension.
-        Dim FullPathName As String = IO.Path.GetTempFileName.Replace(".tmp", ".jpeg")
+        Dim TempName As String = IO.Path.GetTempFileName
+        IO.File.Delete(TempName)
+        Dim FullPathName As String = TempName.Replace(".tmp", ".jpeg")
 
         ArchivoQR(texto, moduleSize, FullPathName)
 
@@ -29,11 +31,13 @@ Public Class oQr_encoder
         ' moduleSize. For example, a 25-module matrix at moduleSize 4 gives (25 + 4) * 4 = 116
         ' pixels.
         Dim size As Gma.QrCodeNet.Encoding.Windows.Render.DrawingSize = render.SizeCalculator.GetSize(qrcode.Matrix.Width)
-        Dim bmp As New Bitmap(size.CodeWidth, size.CodeWidth)
-        Dim g As Graphics = Graphics.FromImage(bmp)
-        render.Draw(g, qrcode.Matrix)
+        Using bmp As New Bitmap(size.CodeWidth, size.CodeWidth)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                render.Draw(g, qrcode.Matrix)
+            End Using
 
-        bmp.Save(FullPathName)
+            bmp.Save(FullPathName)
+        End Using
     End Sub
 
     Public Shared Function BitmapQR(ByVal texto As String, ByVal moduleSize As Integer) As System.Drawing.Bitmap
