@@ -338,12 +338,15 @@ Public Class oVERSION1238
         End Using
       Catch ex As Exception
       End Try
-      ' Both ADDs share one Try. If NUMERO_DISPOSITIVO cannot be added, NUMERO_PREVENTA is not
-      ' attempted either.
+      ' Each ADD has its own Try. If NUMERO_DISPOSITIVO cannot be added, NUMERO_PREVENTA is still
+      ' attempted.
       Try
         Using cmd As SqlCommand = New SqlCommand("ALTER TABLE VENTAS_PEDIDOS ADD NUMERO_DISPOSITIVO INTEGER", trs.Connection, trs)
           cmd.ExecuteNonQuery()
         End Using
+      Catch ex As Exception
+      End Try
+      Try
         Using cmd As SqlCommand = New SqlCommand("ALTER TABLE VENTAS_PEDIDOS ADD NUMERO_PREVENTA BIGINT", trs.Connection, trs)
           cmd.ExecuteNonQuery()
         End Using
