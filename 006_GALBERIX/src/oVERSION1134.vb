@@ -44,7 +44,7 @@ Public Class oVERSION1134
     End Sub
 
     Private Shared Sub BORRADOR_VENTAS_FACTURAS_ITEMS(trs As SqlClient.SqlTransaction)
-        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "BORRADOR_VENTAS_FACTURAS_ITEMS_ITEMS") < numero_version Then
+        If Fenix_Datos_GT.oGT_TABLAS.SELECT_VERSION(trs, "BORRADOR_VENTAS_FACTURAS_ITEMS") < numero_version Then
             Using cmd As New SqlClient.SqlCommand("ALTER TABLE BORRADOR_VENTAS_FACTURAS_ITEMS ADD NUMERO_LOTE NVARCHAR(12)", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
