@@ -269,7 +269,7 @@ Public Class oVERSION1183
          Using cmmMP_PAGOS As New SqlClient.SqlCommand("UPDATE TABLA_MEDIOS_PAGO SET PAGOS = 0 WHERE TIPO_MEDIO_PAGO = " & TiposMedioPagoENUM.CHEQUES_PROPIOS, trs.Connection, trs)
             cmmMP_PAGOS.ExecuteNonQuery()
          End Using
-         oGT_TABLAS.UPDATE(trs, "ASIENTOS_TESORERIA_CHEQUES_TERCEROS", numero_version, fecha_version)
+         oGT_TABLAS.UPDATE(trs, "ASIENTOS_TESORERIA_IMPUTACIONES", numero_version, fecha_version)
       End If
    End Sub
 
