@@ -22,9 +22,9 @@ Public Class oVERSION1189
    End Sub
 
    Private Shared Sub TIPOS_MEDIO_PAGO(ByVal trs As SqlClient.SqlTransaction)
-      If oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_MEDIOS_PAGO") < numero_version Then
+      If oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_MEDIO_PAGO") < numero_version Then
          oTIPOS_MEDIO_PAGO.INICIALIZA(trs)
-         oGT_TABLAS.UPDATE(trs, "TIPOS_MEDIOS_PAGO", numero_version, fecha_version)
+         oGT_TABLAS.UPDATE(trs, "TIPOS_MEDIO_PAGO", numero_version, fecha_version)
       End If
    End Sub
     Private Shared Sub ASIENTOS_TESORERIA_RETENCION_PRACTICADA_OTROS(ByVal trs As SqlClient.SqlTransaction)
@@ -36,10 +36,10 @@ Public Class oVERSION1189
     End Sub
     Private Shared Sub TABLA_CLIENTES(ByVal trs As SqlClient.SqlTransaction)
         If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CLIENTES") < numero_version Then
-            ' The version check and record use the key TABLA_CLIENTES, while the column is added
-            ' to TABLA_IMPUESTOS_VENTAS. Existing rows get NULL in the new column because nothing
+            ' The version check and record use the key TABLA_CLIENTES, and the column is added
+            ' to TABLA_CLIENTES. Existing rows get NULL in the new column because nothing
             ' fills it.
-            Using cmd As New SqlClient.SqlCommand("ALTER TABLE TABLA_IMPUESTOS_VENTAS ADD FECHA_MAIL_RESUMEN DATETIME", trs.Connection, trs)
+            Using cmd As New SqlClient.SqlCommand("ALTER TABLE TABLA_CLIENTES ADD FECHA_MAIL_RESUMEN DATETIME", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
             oGT_TABLAS.UPDATE(trs, "TABLA_CLIENTES", numero_version, fecha_version)
