@@ -211,7 +211,7 @@ Public Class oVERSION1191
         End If
         ' This check runs on every pass, whatever version is recorded for the bank table.
         If oGT_TABLAS.EXISTE(trs, "TIPOS_BANCOS") Then
-            Using cmd As New SqlClient.SqlCommand("DROP TABLE TIPOS_BANCO", trs.Connection, trs)
+            Using cmd As New SqlClient.SqlCommand("DROP TABLE TIPOS_BANCOS", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
         End If
