@@ -60,7 +60,7 @@ Public Class oVERSION1210
 		Dim version_actual As Integer = oGT_TABLAS.SELECT_VERSION(trs, "TABLA_CONSTANTES")
 		If version_actual < numero_version Then
 
-			If Not oSQLServerManagement.EXISTE_TABLA(trs, "TABLA_CONSTANTES") Then
+			If oSQLServerManagement.EXISTE_TABLA(trs, "TABLA_CONSTANTES") AndAlso oSQLServerManagement.COLUMNA_EXISTE(trs, "TABLA_CONSTANTES", "IMPORTE_MAXIMO_CONSUMIDOR_FINAL_SIN_IDENTIFICAR") Then
 				Using cmd As New SqlClient.SqlCommand("ALTER TABLE TABLA_CONSTANTES DROP COLUMN IMPORTE_MAXIMO_CONSUMIDOR_FINAL_SIN_IDENTIFICAR", trs.Connection, trs)
 					cmd.ExecuteNonQuery()
 				End Using
