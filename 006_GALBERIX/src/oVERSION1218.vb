@@ -33,6 +33,7 @@ Public Class oVERSION1218
 
         If oGT_TABLAS.SELECT_VERSION(trs, "TIPOS_CODIGO_BARRA") < numero_version Then
             oTIPOS_CODIGO_BARRA.INICIALIZA(trs)
+            oGT_TABLAS.UPDATE(trs, "TIPOS_CODIGO_BARRA", numero_version, fecha_version)
         End If
 
     End Sub
