@@ -31,13 +31,13 @@ Public Class oVERSION1318
     End Sub
 
     Private Shared Sub COLA_VENTAS_FACTURAS_ERRORES(trs As SqlClient.SqlTransaction)
-        ' Both the gate and the recorded version use the COLA_VENTAS_FACTURAS entry, which 1316
-        ' raises to 1316, so this step runs while that entry is below 1318.
-        If oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS") < numero_version Then
+        ' Both the gate and the recorded version use the COLA_VENTAS_FACTURAS_ERRORES entry,
+        ' so this step runs while that entry is below 1318.
+        If oGT_TABLAS.SELECT_VERSION(trs, "COLA_VENTAS_FACTURAS_ERRORES") < numero_version Then
             Using cmd As New SqlClient.SqlCommand("ALTER TABLE COLA_VENTAS_FACTURAS_ERRORES ALTER COLUMN DESCRIPCION NVARCHAR(MAX)", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
-            Call oGT_TABLAS.UPDATE(trs, "COLA_VENTAS_FACTURAS", numero_version, fecha_version)
+            Call oGT_TABLAS.UPDATE(trs, "COLA_VENTAS_FACTURAS_ERRORES", numero_version, fecha_version)
         End If
     End Sub
 
