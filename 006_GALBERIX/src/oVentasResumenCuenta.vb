@@ -202,7 +202,11 @@ Public Class oVentasResumenCuenta
         ' DateSerial rolls day 0 back into the previous month, so a period starting on the 1st
         ' dates this row on the last day of the month before. This date precedes every period row,
         ' which keeps the opening row first after the sort.
-        resumen_cuenta_row.FECHA = DateSerial(FECHA_DESDE.Year, FECHA_DESDE.Month, FECHA_DESDE.Day - 1)
+        If FECHA_DESDE = Nothing Then
+            resumen_cuenta_row.FECHA = FECHA_DESDE
+        Else
+            resumen_cuenta_row.FECHA = DateSerial(FECHA_DESDE.Year, FECHA_DESDE.Month, FECHA_DESDE.Day - 1)
+        End If
         resumen_cuenta_row.NUMERO_COMPROBANTE = ""
         resumen_cuenta_row.DESCRIPCION = "SALDO INICIAL"
         resumen_cuenta_row.TIPO_MONEDA = TIPO_MONEDA_EMISION
@@ -315,9 +319,9 @@ Public Class oVentasResumenCuenta
                 resumen_cuenta_row.F_ALTA = .Item("F_ALTA")
                 resumen_cuenta_row.NUMERO_COMPROBANTE = .Item("NUMERO_COMPROBANTE").ToString
                 resumen_cuenta_row.DESCRIPCION = .Item("DESCRIPCION").ToString
-                resumen_cuenta_row.TIPO_MONEDA = TiposMonedaENUM.MONEDA_LOCAL
+                resumen_cuenta_row.TIPO_MONEDA = .Item("TIPO_MONEDA")
                 resumen_cuenta_row.COTIZACION_MONEDA = .Item("COTIZACION_MONEDA")
-                resumen_cuenta_row.SIGNO_MONEDA = oTIPOS_MONEDA.SELECT_SIGNO(TIPO_MONEDA_EMISION)
+                resumen_cuenta_row.SIGNO_MONEDA = oTIPOS_MONEDA.SELECT_SIGNO(CType(.Item("TIPO_MONEDA"), TiposMonedaENUM))
                 resumen_cuenta_row.IMPORTE_DEBE = .Item("IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA")
                 ' Example: a receipt applying 400 to invoices, 0 to vouchers and 100 on account,
                 ' with 50 of imputations, gives a debit of 50 and a credit of 500, a net effect of
