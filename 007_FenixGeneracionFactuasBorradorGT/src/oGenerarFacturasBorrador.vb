@@ -1169,7 +1169,8 @@ Public Class oGenerarFacturasBorrador
     ''' Adds one row to VENTAS_FACTURAS_IMPUESTOS for each point-of-sale tax that applies to this
     ''' client and yields a nonzero amount. The generated tax functions are given
     ''' VENTAS_FACTURAS_ITEMS, so every item row must be in the dataset before this is called.
-    ''' Returns False only when a tax calculation reports a failure.
+    ''' Returns False when the generated tax code does not compile or a tax calculation reports a
+    ''' failure.
     ''' </summary>
     Private Shared Function TOTALIZA_VENTAS_FACTURAS_IMPUESTOS(numero_cliente As Integer, tipo_condicion_iva_cliente As mTiposGeneral.TiposCondicionIVAClientesENUM, punto_venta As Integer, dsVENTAS_FACTURAS As DataSetVENTAS_FACTURAS) As Boolean
 
@@ -1178,10 +1179,12 @@ Public Class oGenerarFacturasBorrador
         IniciaCompilador()
         GenerarCodigoDinamico()
 
-        ' A compile failure is shown to the user but does not return. The method goes on with the
-        ' tax collection as it stands.
+        ' A compile failure is shown to the user, the dynamic code is unloaded and False is
+        ' returned.
         If Not CompilarCodigoDinamico() Then
             MostrarError(sbErroresCompilacion.ToString, "Compilando código dinámico de tabla de impuestos en evento New de formulario para emisión Comprobantes A", "Corregir la tabla de impuestos en Percepciones e impuestos en Parámetros.")
+            TerminaCompilador()
+            Return False
         End If
 
         'PONE EL FLAG EN FALSO PARA QUE SOLO EVALUE LA FORMA AUTOMATICA...
@@ -1344,30 +1347,35 @@ Public Class oGenerarFacturasBorrador
                     ' in the dataset, and the callers then return without saving.
                     If FALLA_CALCULO Then
                         MessageBox.Show(FALLA_MENSAJE, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        TerminaCompilador()
                         Return False
                     End If
 
                     base_impuesto = CLASSIMPUESTO_ACTIVO.BASE()
                     If FALLA_CALCULO Then
                         MessageBox.Show(FALLA_MENSAJE, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        TerminaCompilador()
                         Return False
                     End If
 
                     alicuota = CLASSIMPUESTO_ACTIVO.ALIC()
                     If FALLA_CALCULO Then
                         MessageBox.Show(FALLA_MENSAJE, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        TerminaCompilador()
                         Return False
                     End If
 
                     importe_impuesto = CLASSIMPUESTO_ACTIVO.IMPORTE()
                     If FALLA_CALCULO Then
                         MessageBox.Show(FALLA_MENSAJE, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        TerminaCompilador()
                         Return False
                     End If
 
                     Dim incluye_impuesto As Boolean = CLASSIMPUESTO_ACTIVO.INCLUIR() = INCLUID.SI
                     If FALLA_CALCULO Then
                         MessageBox.Show(FALLA_MENSAJE, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        TerminaCompilador()
                         Return False
                     End If
 
