@@ -38,7 +38,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
             Dim oCIERRES_CAJARow As DataSetMovimientos_tesoreria_cierres_caja.CIERRES_CAJARow
             oCIERRES_CAJARow = oDataSetMovimientos_tesoreria_cierres_caja.CIERRES_CAJA.NewCIERRES_CAJARow
             oCIERRES_CAJARow.REGISTRO_CUIT = Fenix_Datos_GT.mDB.REGISTRO_CUIT
-            oCIERRES_CAJARow.NUMERO_LOCAL = Fenix_Datos_GT.mDB.P_NUMERO_LOCAL
+            oCIERRES_CAJARow.NUMERO_LOCAL = numero_local
             oCIERRES_CAJARow.NUMERO_CAJA = numero_caja
             oCIERRES_CAJARow.NUMERO_CIERRE = numero_cierre
             oCIERRES_CAJARow.HORA_CIERRE = Date.Now
@@ -455,7 +455,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
                                     "ASIENTOS_TESORERIA.REGISTRO_MOVIMIENTO = VENTAS_FACTURAS.REGISTRO AND " & _
                                     "ASIENTOS_TESORERIA.TIPO_MOVIMIENTO = 1 " & _
                                     "LEFT JOIN ASIENTOS_TESORERIA_IMPUTACIONES ON " & _
-                                    "ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND " & _
+                                    "ASIENTOS_TESORERIA.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND " & _
                                     "ASIENTOS_TESORERIA.NUMERO_LOCAL = ASIENTOS_TESORERIA_IMPUTACIONES.NUMERO_LOCAL AND " & _
                                     "ASIENTOS_TESORERIA.REGISTRO = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO " & _
                                     "LEFT JOIN TABLA_MEDIOS_PAGO ON " & _
@@ -495,7 +495,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
                                    "ASIENTOS_TESORERIA.REGISTRO_MOVIMIENTO = RECIBOS.REGISTRO AND " & _
                                    "ASIENTOS_TESORERIA.TIPO_MOVIMIENTO = 2 " & _
                                    "LEFT JOIN ASIENTOS_TESORERIA_IMPUTACIONES ON " & _
-                                   "ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND " & _
+                                   "ASIENTOS_TESORERIA.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND " & _
                                    "ASIENTOS_TESORERIA.NUMERO_LOCAL = ASIENTOS_TESORERIA_IMPUTACIONES.NUMERO_LOCAL AND " & _
                                    "ASIENTOS_TESORERIA.REGISTRO = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO " & _
                                    "LEFT JOIN TABLA_MEDIOS_PAGO ON " & _
@@ -531,7 +531,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
                                     "ASIENTOS_TESORERIA.REGISTRO_MOVIMIENTO = ORDENES_PAGO.REGISTRO AND " & _
                                     "ASIENTOS_TESORERIA.TIPO_MOVIMIENTO = 4 " & _
                                     "LEFT JOIN ASIENTOS_TESORERIA_IMPUTACIONES ON " & _
-                                    "ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND " & _
+                                    "ASIENTOS_TESORERIA.REGISTRO_CUIT = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO_CUIT AND " & _
                                     "ASIENTOS_TESORERIA.NUMERO_LOCAL = ASIENTOS_TESORERIA_IMPUTACIONES.NUMERO_LOCAL AND " & _
                                     "ASIENTOS_TESORERIA.REGISTRO = ASIENTOS_TESORERIA_IMPUTACIONES.REGISTRO " & _
                                     "LEFT JOIN TABLA_MEDIOS_PAGO ON " & _
