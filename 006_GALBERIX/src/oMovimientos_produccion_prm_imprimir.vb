@@ -31,6 +31,7 @@ Public Class oMovimientos_produccion_prm_imprimir
             'EN LA DOCUMENTACION DE MICROSOFT HACE USO DE LOS OBJETOS MISSING
             'PARA MAYOR COMPATIBILIDAD CON VERSIONES
             Dim oBook As Excel.Workbook = oExcel.Workbooks.Add(Missing.Value)
+            Try
             Dim oSheet As Excel.Worksheet = oBook.Sheets(1)
             oSheet.Cells(1, 1) = oTABLA_CUITS.SELECT_NOMBRE(mDB.REGISTRO_CUIT)
             oSheet.Cells(2, 1) = oTABLA_CUITS.SELECT_CALLE(mDB.REGISTRO_CUIT) & " - " & oTABLA_CUITS.SELECT_LOCALIDAD(mDB.REGISTRO_CUIT) & " - " & oTIPOS_PROVINCIA.SELECT_NOMBRE(oTABLA_CUITS.SELECT_CODIGO_PROVINCIA(mDB.REGISTRO_CUIT))
@@ -55,13 +56,13 @@ Public Class oMovimientos_produccion_prm_imprimir
             Dim dr() As DataRow = oMovimientos_produccion_prm.dsPRM.PRM.Select("", "FECHA_ORDEN")
             For reg As Integer = 0 To dr.Count - 1
                 Dim r As DataSetMovimientos_produccion_prm.PRMRow = dr(reg)
-                oSheet.Cells(Fila_Actual + reg + 1, 1) = r.FECHA_ORDEN
+                If Not r.IsNull("FECHA_ORDEN") Then oSheet.Cells(Fila_Actual + reg + 1, 1) = r.FECHA_ORDEN
                 oSheet.Cells(Fila_Actual + reg + 1, 2) = r.CODIGO
                 oSheet.Cells(Fila_Actual + reg + 1, 3) = r.DESCRIPCION
                 oSheet.Cells(Fila_Actual + reg + 1, 4) = r.UNIDAD_MEDIDA
 
                 oSheet.Cells(Fila_Actual + reg + 1, 5) = r.CANTIDAD_PLANIFICADA
-                oSheet.Cells(Fila_Actual + reg + 1, 6) = r.FECHA_NECESIDAD
+                If Not r.IsNull("FECHA_NECESIDAD") Then oSheet.Cells(Fila_Actual + reg + 1, 6) = r.FECHA_NECESIDAD
             Next reg
 
             CType(oSheet.Range(oSheet.Cells(Fila_Actual + 1, 5),
@@ -86,11 +87,13 @@ Public Class oMovimientos_produccion_prm_imprimir
                 Ok = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+            Finally
             ' The workbook is closed whether or not the save succeeded.
             oBook.Close(Missing.Value, Missing.Value, Missing.Value)
 
             oExcel.Quit()
             oExcel = Nothing
+            End Try
 
             ' The file is opened only when SaveAs did not throw.
             If Ok = True Then
