@@ -239,7 +239,7 @@ Partial Public Class DataSetListados_movimientos_agentes_afip
             MyBase.Columns.Add(Me.columnDESCRIPCION_TIPO_COMPROBANTE)
             Me.columnFECHA = New Global.System.Data.DataColumn("FECHA", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA)
-            Me.columnFECHA_BOLETIN = New Global.System.Data.DataColumn("FECHA_BOLETIN", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnFECHA_BOLETIN = New Global.System.Data.DataColumn("FECHA_BOLETIN", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA_BOLETIN)
             Me.columnIMPORTE_COMPROBANTE = New Global.System.Data.DataColumn("IMPORTE_COMPROBANTE", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_COMPROBANTE)
@@ -386,15 +386,15 @@ Partial Public Class DataSetListados_movimientos_agentes_afip
             End Set
         End Property
 
-        Public Property FECHA_BOLETIN() As Date
+        Public Property FECHA_BOLETIN() As String
             Get
                 Try
-                    Return CType(Me(Me.tableF744.FECHA_BOLETINColumn), Date)
+                    Return CType(Me(Me.tableF744.FECHA_BOLETINColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_BOLETIN' de la tabla 'F744' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As Date)
+            Set(ByVal value As String)
                 Me(Me.tableF744.FECHA_BOLETINColumn) = value
             End Set
         End Property
