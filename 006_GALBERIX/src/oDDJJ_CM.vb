@@ -124,7 +124,7 @@ Friend Class oDDJJ_CM
     Public Shared Sub EXPORTAR_PERCEPCIONES_SUFRIDAS_TXT(ByVal dtPercepciones_sufridas As DataTable, ByVal NombreArchivo As String)
 
         Dim cant As Integer = dtPercepciones_sufridas.Rows.Count
-        Dim str As New IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+        Using str As New IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
 
         Dim i As Integer = 0
         For Each row As DataRow In dtPercepciones_sufridas.Rows
@@ -148,7 +148,7 @@ Friend Class oDDJJ_CM
 
         Next
 
-        str.Close()
+        End Using
 
     End Sub
 
