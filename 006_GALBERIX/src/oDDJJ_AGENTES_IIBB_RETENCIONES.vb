@@ -172,7 +172,7 @@ Public Class oDDJJ_AGENTES_IIBB_RETENCIONES
       Dim rows_count As Integer = dtRetenciones_practicadas.Rows.Count
       ' False overwrites any existing file. With ASCII encoding, accented letters and Ñ in names
       ' or addresses are written as "?".
-      Dim sw As New IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+      Using sw As New IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
       Dim fila As Integer = 0
       'Campo 1	Fecha de carga	Debe indicarse en formato dd-mm-aaaa.
       'Campo 2	Tipo de comprobante	Tipo de comprobante asociado a la retención (CR)
@@ -221,11 +221,12 @@ Public Class oDDJJ_AGENTES_IIBB_RETENCIONES
       Next
       ' Close flushes the buffered text; until it runs the file may be incomplete.
       sw.Close()
+      End Using
     Else
       ' This is the layout for periods before 2023/06. It has seven fields per line, and the last
       ' one has no trailing comma.
       Dim rows_count As Integer = dtRetenciones_practicadas.Rows.Count
-      Dim sw As New IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+      Using sw As New IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
       Dim fila As Integer = 0
       'CABECERA ********************************************************
       'Campo 1	Fecha de carga	Debe indicarse en formato dd-mm-aaaa.
@@ -252,6 +253,7 @@ Public Class oDDJJ_AGENTES_IIBB_RETENCIONES
         sw.WriteLine(mFormat.FormatSeparadorDecimalPunto(row("PORCENTAJE")))
       Next
       sw.Close()
+      End Using
     End If
   End Sub
   Public Shared Function NOMBRE_ARCHIVO_REPORTE_RETENCIONES_PRACTICADAS_PDF(anio As Int16, mes As Int16, codigo_regimen As String) As String
