@@ -1130,7 +1130,7 @@ Public Class oDDJJF2002
 
         Dim totalRegistros As Integer = dtPercepciones_sufridas.Rows.Count
 
-        Dim objArchivo As New StreamWriter(NombreArchivoTXT, False, System.Text.Encoding.ASCII)
+        Using objArchivo As New StreamWriter(NombreArchivoTXT, False, System.Text.Encoding.ASCII)
 
         Dim renglon As Integer = 0
 
@@ -1180,7 +1180,7 @@ Public Class oDDJJF2002
 
         Next
 
-        objArchivo.Close()
+        End Using
 
     End Sub
 
@@ -1192,7 +1192,7 @@ Public Class oDDJJF2002
 
         Dim totalRegistros As Integer = dtPercepciones_sufridas.Rows.Count
 
-        Dim objArchivo As New StreamWriter(NombreArchivoTXT, False, System.Text.Encoding.ASCII)
+        Using objArchivo As New StreamWriter(NombreArchivoTXT, False, System.Text.Encoding.ASCII)
 
         Dim renglon As Integer = 0
 
@@ -1227,7 +1227,7 @@ Public Class oDDJJF2002
 
         Next
 
-        objArchivo.Close()
+        End Using
 
     End Sub
 
@@ -1268,7 +1268,7 @@ Public Class oDDJJF2002
     Public Shared Sub EXPORTAR_RETENCIONES_SUFRIDAS_TXT(ByVal dtRetenciones_sufridas As DataTable, ByVal NombreArchivoTXT As String)
 
         Dim totalRegistros As Integer = dtRetenciones_sufridas.Rows.Count
-        Dim objArchivo As New StreamWriter(NombreArchivoTXT, False, System.Text.Encoding.ASCII)
+        Using objArchivo As New StreamWriter(NombreArchivoTXT, False, System.Text.Encoding.ASCII)
         Dim renglon As Integer = 0
 
         For Each dr As DataRow In dtRetenciones_sufridas.Rows
@@ -1292,7 +1292,7 @@ Public Class oDDJJF2002
 
         Next
 
-        objArchivo.Close()
+        End Using
 
     End Sub
 

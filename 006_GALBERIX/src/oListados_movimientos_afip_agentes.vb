@@ -365,7 +365,7 @@ Friend Class oListados_movimientos_afip_agentes
       ' DEFINICION DEL LAYAOUT ****************************************************************
       ' **********************************************************************************
 
-      Dim SW As New System.IO.StreamWriter(NomnbreArchivo, False, System.Text.Encoding.ASCII)
+      Using SW As New System.IO.StreamWriter(NomnbreArchivo, False, System.Text.Encoding.ASCII)
 
       ' The file is ASCII, so characters outside ASCII in a written text field are replaced.
       ' NOMBRE and DESCRIPCION_TIPO_COMPROBANTE are never written; they serve only the report.
@@ -398,7 +398,7 @@ Friend Class oListados_movimientos_afip_agentes
          End With
       Next
 
-      SW.Close()
+      End Using
 
    End Sub
 
