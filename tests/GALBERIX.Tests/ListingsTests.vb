@@ -416,4 +416,33 @@ Public Class ListingsTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DDJJ_IIBB_resumen_y_retenciones_sufridas_de_convenio_con_un_item_sin_actividad_y_una_compensacion()
+        Dim factura = NuevaFactura(CShort(mTiposGeneral.TiposComprobanteENUM.FacturaA), 123, New Date(2026, 3, 5), 121D)
+        EnTransaccion(Sub(trs)
+                          oTABLA_ACTIVIDADES.CREATE(trs)
+                          oASIENTOS_TESORERIA.CREATE(trs)
+                          oASIENTOS_TESORERIA_RETENCION_IIBB.CREATE(trs)
+                          ' an item whose activity code has no row in the activity table
+                          Ejecutar(trs, "INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO_ACTIVIDAD, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO) VALUES (7, " & mDB.P_NUMERO_LOCAL & ", " & factura & ", 1, 'X99', 100, 0, 0)")
+                          ' a withholding suffered on a compensation of that invoice
+                          Ejecutar(trs, "INSERT INTO ASIENTOS_TESORERIA (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_MOVIMIENTO, NUMERO_LOCAL_MOVIMIENTO, REGISTRO_MOVIMIENTO, COMPROBANTE_NUMERO1, COMPROBANTE_NUMERO2, NUMERO_DOCUMENTO, NOMBRE) VALUES (7, 0, 1, '20260310', " &
+                                        CInt(mTiposGeneral.TiposMovimientosTesoreriaENUM.Compensacion__Orden_Pago) & ", " & mDB.P_NUMERO_LOCAL & ", " & factura & ", 1, 123, '20123456786', 'CLIENTE 10')")
+                          Ejecutar(trs, "INSERT INTO ASIENTOS_TESORERIA_RETENCION_IIBB (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, CODIGO_JURISDICCION, FECHA, NUMERO_SUCURSAL, NUMERO_CONSTANCIA, IMPORTE) VALUES (7, 0, 1, 914, '20260310', '1', 42, 3.5)")
+                      End Sub)
+
+        Dim resumen = oDDJJIIBB.RESUMEN(2026, 3)
+        Assert.Equal({"X99", "TOTAL"}, {resumen(0).CODIGO, resumen(1).DESCRIPCION})
+        Assert.Equal({100D, 0D}, {resumen(1).TOTAL_NETO, resumen(1).TOTAL_IMPUESTO})
+
+        Dim archivo = IO.Path.GetTempFileName()
+        Try
+            oDDJJ_CM.EXPORTAR_RETENCIONES_SUFRIDAS_TXT(oDDJJ_CM.SELECT_RETENCIONES(2026, 3), archivo)
+            ' the compensation writes the type and letter of the invoice it compensates
+            Assert.EndsWith("FA00000000000100000123" & Replace(Format(3.5D, "00000000.00"), ".", ","), IO.File.ReadAllLines(archivo).Single())
+        Finally
+            IO.File.Delete(archivo)
+        End Try
+    End Sub
+
 End Class
