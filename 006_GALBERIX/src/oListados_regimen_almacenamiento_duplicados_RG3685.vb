@@ -283,7 +283,7 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
         End Using
 
 
-        Dim rei As New StreamWriter(PathDestino & "\DuplicadosCabecera_" & oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT) & "_" & Format(fecha, "yyyyMMdd") & ".txt")
+        Using rei As New StreamWriter(PathDestino & "\DuplicadosCabecera_" & oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT) & "_" & Format(fecha, "yyyyMMdd") & ".txt")
 
 
         For A = 0 To dsDUPLICADOS.CABECERAS.Count - 1
@@ -367,7 +367,7 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
 
 
         rei.WriteLine(SinSeparadorDecimal(Format(suma_otros_tributos, "0000000000000.00")))
-        rei.Close()
+        End Using
 
 
     End Sub
@@ -473,7 +473,7 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
         End Using
         ' No items means no detail file at all, not an empty one.
         If dsDUPLICADOS.DETALLE.Count > 0 Then
-            Dim detalle As New StreamWriter(PathDestino & "\DuplicadoDetalle_" & oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT) & "_" & Format(fecha, "yyyyMMdd") & ".txt", False, System.Text.Encoding.ASCII)
+            Using detalle As New StreamWriter(PathDestino & "\DuplicadoDetalle_" & oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT) & "_" & Format(fecha, "yyyyMMdd") & ".txt", False, System.Text.Encoding.ASCII)
 
             For X = 0 To dsDUPLICADOS.DETALLE.Rows.Count - 1
                 Dim DT As DataSetAlmacenamiento_de_duplicados_RG3685.DETALLERow = dsDUPLICADOS.DETALLE.Rows(X)
@@ -498,7 +498,7 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
                 detalle.WriteLine(Space(75))
 
             Next
-            detalle.Close()
+            End Using
         End If
     End Sub
 
@@ -577,7 +577,7 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
 
         ' No jurisdiction groups means no perception file is written.
         If dsDUPLICADOS.OTRAS_PERCEPCIONES.Rows.Count > 0 Then
-            Dim otras_percep As New StreamWriter(PathDestino & "\DuplicadoOtrasPercep_" & oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT) & "_" & Format(fecha, "yyyyMMdd") & ".txt", False, System.Text.Encoding.ASCII)
+            Using otras_percep As New StreamWriter(PathDestino & "\DuplicadoOtrasPercep_" & oTABLA_CUITS.SELECT_CUIT(mDB.REGISTRO_CUIT) & "_" & Format(fecha, "yyyyMMdd") & ".txt", False, System.Text.Encoding.ASCII)
 
             For I = 0 To dsDUPLICADOS.OTRAS_PERCEPCIONES.Rows.Count - 1
 
@@ -599,7 +599,7 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
                 otras_percep.WriteLine(SinSeparadorDecimal(Format(R.IMPORTE_PERCEPCION_MUNICIPAL, "0.00")))
 
             Next
-            otras_percep.Close()
+            End Using
         End If
 
     End Sub
