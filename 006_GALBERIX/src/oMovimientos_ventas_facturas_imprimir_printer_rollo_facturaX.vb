@@ -82,6 +82,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_facturaX
 
         Catch ex As Exception
             MostrarExepcion("El comprobante no pudo imprimirse.", "MOVIMIENTOS > VENTAS > FACTURAS > IMPRIMIR > FE FORMATO TIQUE > Imprimir", ex, Nothing)
+            If oPrinter IsNot Nothing Then oPrinter.KillDoc()
         End Try
     End Sub
 
