@@ -585,7 +585,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         ' stored IMPORTE_TOTAL by more than 0.01, KillDoc discards the whole job, including pages
         ' already started, and an error is shown instead.
         If Math.Abs(total + total_iva + total_impuestos + total_otros_impuestos - importe_descuento - drowVENTAS_FACTURAS("IMPORTE_TOTAL")) > 0.01 Then
-            oMessageBox.MostrarError("Error por diferencia de sumas TOTAL COMPROBANTE " & drowVENTAS_FACTURAS("IMPORTE_TOTAL").ToString & " contra suma " & (total + total_iva + total_impuestos + total_otros_impuestos).ToString, "MOVIMIENTOS > FACTURACION > Imprimir factura electrónica A")
+            oMessageBox.MostrarError("Error por diferencia de sumas TOTAL COMPROBANTE " & drowVENTAS_FACTURAS("IMPORTE_TOTAL").ToString & " contra suma " & (total + total_iva + total_impuestos + total_otros_impuestos - importe_descuento).ToString, "MOVIMIENTOS > FACTURACION > Imprimir factura electrónica A")
             oPrinter.KillDoc()
         Else
             oPrinter.EndDoc()
@@ -958,6 +958,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         Else
             oPrinter.EndDoc()
         End If
+        If imagenImpresa IsNot Nothing Then imagenImpresa.Dispose()
 
     End Sub
 
@@ -1312,6 +1313,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         Else
             oPrinter.EndDoc()
         End If
+        If imagenImpresa IsNot Nothing Then imagenImpresa.Dispose()
 
     End Sub
 
