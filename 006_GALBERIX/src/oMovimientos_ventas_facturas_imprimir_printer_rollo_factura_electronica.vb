@@ -117,8 +117,9 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         End Using
 
 
-        ' PrinterName must equal a DeviceName exactly. With no match, oPrinter keeps the printer
-        ' from the previous call, or Nothing on the first one.
+        ' PrinterName must equal a DeviceName exactly. With no match, oPrinter stays Nothing and
+        ' the print fails with the message in Imprimir.
+        oPrinter = Nothing
         For Each p As Printer In Printers
             If p.DeviceName = PrinterName Then
                 oPrinter = p
@@ -619,6 +620,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         End Using
 
 
+        oPrinter = Nothing
         For Each p As Printer In Printers
             If p.DeviceName = PrinterName Then
                 oPrinter = p
@@ -986,6 +988,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         End Using
 
 
+        oPrinter = Nothing
         For Each p As Printer In Printers
             If p.DeviceName = PrinterName Then
                 oPrinter = p
@@ -1332,6 +1335,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         End Using
 
 
+        oPrinter = Nothing
         For Each p As Printer In Printers
             If p.DeviceName = PrinterName Then
                 oPrinter = p
