@@ -591,6 +591,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         Else
             oPrinter.EndDoc()
         End If
+        bitmapQR.Dispose()
         If imagenImpresa IsNot Nothing Then imagenImpresa.Dispose()
 
 
@@ -960,6 +961,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         Else
             oPrinter.EndDoc()
         End If
+        bitmapQR.Dispose()
         If imagenImpresa IsNot Nothing Then imagenImpresa.Dispose()
 
     End Sub
@@ -1316,6 +1318,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         Else
             oPrinter.EndDoc()
         End If
+        bitmapQR.Dispose()
         If imagenImpresa IsNot Nothing Then imagenImpresa.Dispose()
 
     End Sub
@@ -1567,6 +1570,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_factura_electronica
         Else
             oPrinter.EndDoc()
         End If
+        bitmapQR.Dispose()
     End Sub
 
     Private Shared Sub Pagos()
