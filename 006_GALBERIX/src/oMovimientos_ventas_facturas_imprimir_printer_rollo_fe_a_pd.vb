@@ -9,15 +9,19 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
     Private ReadOnly dtVENTAS_FACTURAS_ITEMS As DataTable
     Private ReadOnly dtVENTAS_FACTURAS_IMPUESTOS As DataTable
     ''' <summary>
-    ''' Shared, so every instance reads the payments passed to the most recently constructed one.
+    ''' Payments of the invoice printed by this instance.
     ''' </summary>
-    Private Shared dsASIENTOS_TESORERIA As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
+    Private ReadOnly dsASIENTOS_TESORERIA As Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
     Private ReadOnly printerName As String
     ''' <summary>
     ''' Persists across PrintPage calls and is never reset here, so items resume where the previous
     ''' page stopped.
     ''' </summary>
     Private currentItemIndex As Integer = 0 ' Índice para rastrear el progreso
+    ''' <summary>
+    ''' Sum of the items printed so far, kept between PrintPage calls like currentItemIndex.
+    ''' </summary>
+    Private totalSinIVA As Decimal = 0
     Private ReadOnly ivaGrupos As List(Of Tuple(Of String, Decimal, Decimal))
     Private ReadOnly logoImage As Image
 
@@ -62,15 +66,14 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
         Dim printHeight As Integer = e.MarginBounds.Height
 
         ' Fuentes
-        Dim fontSizeSmall As New Font("Calibri", 8)
-        Dim fontSizeMedium As New Font("Calibri", 9)
-        Dim fontSizeLarge As New Font("Calibri", 10)
-        Dim fontSizeTitle As New Font("Calibri", 12, FontStyle.Bold)
-
-        Dim fontTitleLeft As New Font("Calibri", 9, FontStyle.Bold)
-        Dim fontTitleCenter As New Font("Calibri", 10, FontStyle.Bold)
-        Dim ConsolasFont As New Font("Courier New", 9)
-        Dim ConsolasBoldFont As New Font("Courier New", 9, FontStyle.Bold)
+        Using fontSizeSmall As New Font("Calibri", 8),
+              fontSizeMedium As New Font("Calibri", 9),
+              fontSizeLarge As New Font("Calibri", 10),
+              fontSizeTitle As New Font("Calibri", 12, FontStyle.Bold),
+              fontTitleLeft As New Font("Calibri", 9, FontStyle.Bold),
+              fontTitleCenter As New Font("Calibri", 10, FontStyle.Bold),
+              ConsolasFont As New Font("Courier New", 9),
+              ConsolasBoldFont As New Font("Courier New", 9, FontStyle.Bold)
 
         Dim textBrush As Brush = Brushes.Black
 
@@ -162,7 +165,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
         EscribirLinea("Descripción / % IVA", fontTitleLeft)
         EscribirLinea("Total", fontTitleLeft)
 
-        Dim totalSinIVA As Decimal = 0
+        Dim yInicioItems As Integer = yPosition
         ' Each item prints three lines, plus a fourth when TIPO_ITEM_STOCK is not empty.
         While currentItemIndex < dtVENTAS_FACTURAS_ITEMS.Rows.Count
             Dim item As DataRow = dtVENTAS_FACTURAS_ITEMS.Rows(currentItemIndex)
@@ -244,6 +247,14 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
             ivaArray(filaItem.TIPO_PORCENTAJE_IVA, 2) = ivaArray(filaItem.TIPO_PORCENTAJE_IVA, 2) + filaItem.IMPORTE_IVA
 
         Next
+
+        ' The lines after the items are kept together: if they do not all fit below items printed
+        ' on this page, they continue on a new page.
+        Dim lineasFinales As Integer = 4 * Enumerable.Range(0, 7).Count(Function(t) ivaArray(t, 1) <> 0) + dtVENTAS_FACTURAS_IMPUESTOS.Rows.Count + 2 * dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_IMPUTACIONES.Count + 10
+        If yPosition > yInicioItems AndAlso yPosition + lineasFinales * CInt(fontSizeMedium.GetHeight(grafico)) + 2 * CInt(fontTitleCenter.GetHeight(grafico)) + Math.Max(100, 4 * CInt(fontSizeMedium.GetHeight(grafico)) + CInt(fontSizeSmall.GetHeight(grafico))) > e.MarginBounds.Top + e.MarginBounds.Height Then
+            e.HasMorePages = True
+            Return
+        End If
         For i = 0 To 6
 
             ' Rates with a zero taxable amount are left out, even if their VAT is not zero.
@@ -290,6 +301,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
         Dim descuento As Decimal = 0
         If CDec(drowVENTAS_FACTURAS("IMPORTE_DESCUENTO")) <> 0 Then
             EscribirLinea("DESCUENTO: $ " & CType(drowVENTAS_FACTURAS("IMPORTE_DESCUENTO"), Decimal).ToString("0.00"), fontSizeMedium)
+            descuento = CDec(drowVENTAS_FACTURAS("IMPORTE_DESCUENTO"))
         End If
 
         ' The total needs two title-font lines. If they don't fit, the whole page is redrawn on
@@ -345,11 +357,12 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
                                           drowVENTAS_FACTURAS("NUMERO_CAEI").ToString)
 
         ' The QR encodes the Base64 of the UTF-8 bytes of the string, not the raw string.
-        Dim imagen As Bitmap = oQr_encoder.BitmapQR(Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(cadena)), 9)
+        Using imagen As Bitmap = oQr_encoder.BitmapQR(Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(cadena)), 9)
 
-        ' The QR is always drawn 100x100. The text next to it starts at 120, leaving a 20-unit
-        ' gap.
-        grafico.DrawImage(imagen, xPosition, yPosition, 100, 100)
+            ' The QR is always drawn 100x100. The text next to it starts at 120, leaving a 20-unit
+            ' gap.
+            grafico.DrawImage(imagen, xPosition, yPosition, 100, 100)
+        End Using
 
         ''''''''''''''''''''''''''''''''''''''''''''''''
         Dim xCAE As Single = xPosition + 120
@@ -367,6 +380,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_a_pd
         grafico.DrawString("Comprobante Autorizado", fontSizeSmall, textBrush, xCAE, yPosition + CInt(3 * fontSizeMedium.GetHeight(grafico)))
         ' Ends the print job. Every early Return above sets it to True instead.
         e.HasMorePages = False
+        End Using
     End Sub
 
 End Class
