@@ -122,4 +122,30 @@ Public Class FormsOfIssueTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Un_tique_X_pedido_a_una_impresora_que_no_existe_avisa_y_no_sale_por_la_anterior()
+        ' A non-fiscal voucher (1001) of one item, reprinted on the wide roll without letterhead.
+        PointOfSaleTests.Ejecutar(
+            "INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, FECHA, F_ALTA, NOMBRE, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CONDICION_VENTA, IMPORTE_TOTAL, ANULADO) VALUES (@R, 0, 1, 1001, 'X', 3, 45, GETDATE(), GETDATE(), 'JUAN PEREZ', 96, '28111222', 1, 121, 0)",
+            "INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD, PRECIO, IMPORTE_BONIFICACION, IMPORTE_DESCUENTO, PORCENTAJE_IVA) VALUES (@R, 0, 1, 1, 'YER', 'YERBA MATE', 1, 121, 0, 0, 21)")
+        ZenlaNix.oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_X = Fenix_Datos_GT.mTiposGeneral.TiposFormatoImpresionFacturasX.Punteo_ROLLO_ANCHO_sin_membrete
+        ' GT_ARCHIVO, the station's default printer, writes here.
+        Dim archivo = IO.Path.Combine(IO.Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "GT_ARCHIVO.ps")
+        IO.File.Delete(archivo)
+        Using respondedor As New Respondedor()
+            GALBERIX.oMovimientosVentasFacturacion.imprimir(0, 1, GALBERIX.oMovimientosVentasFacturacion.ObtenerDefaultPrinterName())
+            For intento As Integer = 1 To 50
+                If IO.File.Exists(archivo) AndAlso New IO.FileInfo(archivo).Length > 0 Then Exit For
+                Threading.Thread.Sleep(200)
+            Next
+            Assert.True(IO.File.Exists(archivo))
+            IO.File.Delete(archivo)
+
+            GALBERIX.oMovimientosVentasFacturacion.imprimir(0, 1, "IMPRESORA_QUE_NO_EXISTE")
+            Assert.Contains(respondedor.Vistos, Function(v) v.Contains("IMPRESORA_QUE_NO_EXISTE"))
+        End Using
+        Threading.Thread.Sleep(3000)
+        Assert.False(IO.File.Exists(archivo))
+    End Sub
+
 End Class
