@@ -6,12 +6,14 @@ Friend Class oMovimientos_ventas_facturas_imprimir_crystal_facturaX
     ''' whatever the document type.
     ''' </summary>
     Public Shared Sub ImprimirA4SinMembreteCrystal(ByVal numero_local As Byte, ByVal Registro As Int32)
-        frmReportesViewer.crv.ReportSource = CreateReportA4SinMembrete(numero_local, Registro)
+        Dim report As crFacturaX_A4Sin_membrete = CreateReportA4SinMembrete(numero_local, Registro)
+        frmReportesViewer.crv.ReportSource = report
         frmReportesViewer.Text = "REMITO"
         frmReportesViewer.ShowDialog()
-        ' Disposing the default form instance frees the loaded report; the next use of
-        ' frmReportesViewer creates a fresh form.
+        ' Disposing the default form instance makes the next use of frmReportesViewer create a
+        ' fresh form; the report is closed on its own.
         frmReportesViewer.Dispose()
+        report.Close()
     End Sub
 
 
@@ -19,10 +21,12 @@ Friend Class oMovimientos_ventas_facturas_imprimir_crystal_facturaX
     ''' Same as the letterhead-less print but with the letterhead layout.
     ''' </summary>
     Public Shared Sub ImprimirA4NormalCrystal(ByVal numero_local As Byte, ByVal Registro As Int32)
-        frmReportesViewer.crv.ReportSource = CreateReportA4Normal(numero_local, Registro)
+        Dim report As crFacturaX_A4Normal = CreateReportA4Normal(numero_local, Registro)
+        frmReportesViewer.crv.ReportSource = report
         frmReportesViewer.Text = "REMITO"
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        report.Close()
     End Sub
 
     ''' <summary>
