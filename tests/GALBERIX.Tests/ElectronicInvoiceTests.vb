@@ -599,6 +599,55 @@ Public Class ElectronicInvoiceScreenTests
         End Using
     End Sub
 
+    ''' <summary>A voucher of this station's local with one line of item 100 at list 1, IVA 21%: quantity, net price and IVA given.</summary>
+    Private Shared Sub Comprobante(ByVal registro As Integer, ByVal tipo As Integer, ByVal cantidad As Integer, ByVal precio As Decimal, ByVal iva As Decimal)
+        Dim local As String = Fenix_Datos_GT.mDB.P_NUMERO_LOCAL.ToString()
+        PointOfSaleTests.Ejecutar("INSERT INTO VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NOMBRE, CONDICION_IVA, CALLE, NUMERO_CASA, PISO, CODIGO_PROVINCIA, CP, LOCALIDAD, IMPORTE_TOTAL, IMPORTE_GRAVADO, IMPORTE_IVA, IMPORTE_EXENTO, NUMERO_CAEI, FECHA_VENCE_CAEI) " &
+                                  "VALUES (@R, " & local & ", " & registro & ", GETDATE(), " & tipo & ", 'B', " & PUNTO_VENTA & ", " & registro & ", 4, '28111222', 'JUAN PEREZ', 5, 'BELGRANO', '55', '', 14, '3300', 'POSADAS', " & cantidad * precio + iva & ", " & cantidad * precio & ", " & iva & ", 0, '12345678901234', GETDATE())",
+                                  "INSERT INTO VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD, TIPO_UNIDAD_MEDIDA, PRECIO, PRECIO_NETO, IMPORTE_BONIFICACION, TIPO_PORCENTAJE_IVA, PORCENTAJE_IVA, IMPORTE_IVA, CODIGO_LISTA_PRECIOS) " &
+                                  "VALUES (@R, " & local & ", " & registro & ", 1, '100', 'YERBA MATE 1KG', " & cantidad & ", 1, " & precio & ", " & precio & ", 0, 2, 21, " & iva & ", 1)")
+    End Sub
+
+    <Fact>
+    Public Sub Archivo_de_detalle_de_la_factura_lleva_el_IVA_de_cada_renglon()
+        ' 2 x 100 at 21%: the line's IVA is 42, its subtotal 200.
+        Comprobante(1, FACTURA_ELECTRONICA_B, 2, 100D, 42D)
+        Dim carpeta = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "gt-txt-" & Guid.NewGuid().ToString("N"))).FullName
+        Try
+            Dim archivos = GALBERIX.oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4.GenerarFacturaElectronicaTXT(Fenix_Datos_GT.mDB.P_NUMERO_LOCAL, 1, carpeta)
+            Dim renglon = IO.File.ReadAllLines(archivos(2)).Single()
+            ' Subtotal, rate 21.00, IVA, operation code.
+            Assert.EndsWith("00000000000200002100" & "0000000000004200" & "G", renglon)
+        Finally
+            IO.Directory.Delete(carpeta, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Diferencia_de_precios_resta_la_nota_de_credito_elegida()
+        ' Item 100 now listed at 120; invoiced 3 at 100, and 1 of them credited back at 100.
+        Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using trs = cn.BeginTransaction()
+                Fenix_Datos_GT.oTABLA_ITEMS_VENTA_PRECIOS.INSERT(trs, "100", 1, 120D, Today, Fenix_Datos_GT.mTiposGeneral.TiposActualizacionPrecioVentaENUM.PrecioEditable, 0, 0)
+                trs.Commit()
+            End Using
+        End Using
+        Comprobante(1, Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM.FACTURA_B, 3, 100D, 63D)
+        Comprobante(2, Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM.NotaCreditoB, 1, 100D, 21D)
+        ' The invoices the selection screen hands on when both are ticked.
+        Dim elegidas As New GALBERIX.DataSetMovimientos_ventas_facturas_calculo_diferencia_precios
+        For registro As Integer = 1 To 2
+            Dim fila = elegidas.FACTURAS.NewFACTURASRow
+            fila.NUMERO_LOCAL = Fenix_Datos_GT.mDB.P_NUMERO_LOCAL
+            fila.REGISTRO = registro
+            elegidas.FACTURAS.AddFACTURASRow(fila)
+        Next
+        Dim diferencias = GALBERIX.oMovimientos_ventas_facturas_calcular_diferencia_precios_seleccionar_facturas_buscar.CalcularDiferencia(elegidas)
+        ' 3 x 20 less 1 x 20.
+        Assert.Equal(40D, diferencias.IMPORTES_DIFERENCIA.FindByTIPO_PORCENTAJE_IVA(2).IMPORTE_DIFERENCIA)
+    End Sub
+
     ''' <summary>An invoice B queued on this station whose CAE never came back, at a point of sale the service never authorised; returns its REGISTRO.</summary>
     Private Shared Function EncolarSinCAE() As Integer
         PointOfSaleTests.Ejecutar("INSERT INTO COLA_VENTAS_FACTURAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, TIPO_FORMA_EMISION, FECHA, TIPO_COMPROBANTE, LETRA, NUMERO1, NUMERO2, NOMBRE, CONDICION_IVA, IMPORTE_TOTAL, BORRADO, FLAG_ARCHIVAR) " &
