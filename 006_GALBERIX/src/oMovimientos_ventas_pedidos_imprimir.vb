@@ -327,7 +327,7 @@ Friend Class oMovimientos_ventas_pedidos_imprimir
   End Function
 
   ''' <summary>
-  ''' Counts the distinct VAT rates in VENTAS_PEDIDOS for a registro, leaving out EXENTO and
+  ''' Counts the distinct VAT rates in VENTAS_PEDIDOS_ITEMS for a registro, leaving out EXENTO and
   ''' NO_GRAVADO. For example, rates 21%, 10.5% and EXENTO give 2. No matching rows give 0.
   ''' </summary>
   Public Shared Function CantidadAlicuotasIVAVentasFacturasItems(ByVal registro As Long) As Integer
@@ -340,7 +340,7 @@ Friend Class oMovimientos_ventas_pedidos_imprimir
 
       ' There is no NUMERO_LOCAL filter, so rows from every local with this REGISTRO are counted.
       ' GROUP BY makes each rate count once.
-      Using cmd As New SqlCommand("SELECT TIPO_PORCENTAJE_IVA FROM VENTAS_PEDIDOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO GROUP BY TIPO_PORCENTAJE_IVA", cn)
+      Using cmd As New SqlCommand("SELECT TIPO_PORCENTAJE_IVA FROM VENTAS_PEDIDOS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO GROUP BY TIPO_PORCENTAJE_IVA", cn)
 
         cmd.Parameters.AddWithValue("@REGISTRO_CUIT", Fenix_Datos_GT.mDB.REGISTRO_CUIT)
         cmd.Parameters.AddWithValue("@REGISTRO", registro)
