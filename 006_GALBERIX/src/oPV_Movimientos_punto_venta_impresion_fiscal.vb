@@ -246,6 +246,13 @@ Public Class oPV_Movimientos_punto_venta_impresion_fiscal
 
         'Creo objeto impresora fiscal
         Try
+            If oDriverImpresoraFiscal IsNot Nothing Then
+                Try
+                    oDriverImpresoraFiscal.Finalizar()
+                Catch exc As Exception
+                End Try
+                oDriverImpresoraFiscal.Dispose()
+            End If
             oDriverImpresoraFiscal = GetObjectImpresoraFiscal()
         Catch ex As Exception
             oMessageBox.MostrarExepcion("Error al intentar iniciar objeto Impresora Fiscal (GetObjectImpresoraFiscal).", "Abrir comprobante tique en controlador fiscal.", ex, "Verifique si se han instalado los OCX y si la impresora conicide con el driver configurado." & vbCrLf & "Verifique las conexiones de los cables, la impresora debe estar encedida, y el puerto serial debe estar habilitado y funcionando.")
