@@ -2,6 +2,7 @@
 ' and the HASAR 2G printer stand-in (stubs/HasarArgentina over ImpresoraFiscalSimulada).
 Imports Fenix_Datos_GT
 Imports ImpresoraFiscalSimulada
+Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 Imports Xunit
 Imports ZenlaNix
 
@@ -169,6 +170,51 @@ Public Class FiscalPrinterJobsTests
             Dim cerrado = ControladorFiscal.Obtener("HASAR2G:127.0.0.1:1602").UltimoCerrado
             Assert.Equal(1, cerrado.Numero)
             Assert.True(oVENTAS_FACTURAS.SELECT_REGISTRO(Fenix_Datos_GT.mTiposGeneral.TiposComprobanteENUM.Tique, 1, cerrado.Numero) > 0)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Remitos > Imprimir of a note R on pre-printed paper whose layout has fixed texts (TEXTO fields) in its header
+    ''' and in its footer: the note prints on the station's file printer with its customer and item.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_remito_preimpreso_con_textos_fijos_se_imprime()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTRP", cajero)
+            PointOfSaleTests.Ejecutar(
+                "INSERT INTO VENTAS_REMITOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, REGISTRO_PRIMER_EJEMPLAR, NUMERO2, NOMBRE) VALUES (@R, 1, 1, 1, 21, 'ALMACEN DON PEDRO')",
+                "INSERT INTO VENTAS_REMITOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD) VALUES (@R, 1, 1, 1, 'YER', 'YERBA MATE 1 KG', 3)")
+            Dim diseno As New GALBERIX.ClassFormatoComprobanteXML With {
+                .tipo_documento = "REMITO_R", .pagina_altura = 29.7F, .NombreFuenteEncabezado = "Arial", .TamanoFuenteEncabezado = 9, .altura_encabezado = 8,
+                .NombreFuenteDetalle = "Arial", .TamanoFuenteDetalle = 9, .interlineado_detalle = 0.6F, .totales_altura = 5, .NombreFuenteTotales = "Arial", .TamanoFuenteTotales = 9}
+            diseno.NodosEncabezadoList.Add(New GALBERIX.ClassNodoTexto("ORIGINAL", 14, 1))
+            diseno.NodosEncabezadoList.Add(New GALBERIX.ClassNodoEncabezadoXML("SEÑOR/ES:", "NOCLI", "", 40, "IZQUIERDA", 2, 5, True))
+            diseno.NodosDetalleList.Add(New GALBERIX.ClassNodoDetalleXML("DESCRIPCION", "DESCD", "", 25, "IZQUIERDA", 3))
+            diseno.NodosTotalesList2.Add(New GALBERIX.ClassNodoTexto("RECIBI CONFORME", 2, 1))
+            ' The layout as the explorer reads it back from the company's saved format.
+            Dim formato As New GALBERIX.ClassFormatoComprobanteXML With {.CadenaXML = diseno.CodificarXML.OuterXml}
+            Dim archivo = IO.Path.Combine(IO.Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "GT_ARCHIVO.ps")
+            IO.File.Delete(archivo)
+            ' The default printer as frmMovimientos_ventas_remitos sets it up: the layout's height, in centimetres.
+            Dim impresora = Printers.Cast(Of Printer)().First(Function(p) p.DeviceName = New Drawing.Printing.PrinterSettings().PrinterName)
+            impresora.Height = Fix(formato.pagina_altura * 567)
+            impresora.ScaleMode = 7
+            impresora.ScaleHeight = formato.pagina_altura
+            cajero.Mensajes.Clear()
+            GALBERIX.oMovimientos_ventas_remito_imprimir_preimpreso.Imprimir(impresora, 1, 1, formato)
+            Assert.Empty(cajero.Mensajes)
+            Dim texto As String = ""
+            For intento As Integer = 1 To 50
+                If IO.File.Exists(archivo) AndAlso New IO.FileInfo(archivo).Length > 0 Then
+                    Using gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -dSAFER -sDEVICE=txtwrite -sOutputFile=- """ & archivo & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                        texto = gs.StandardOutput.ReadToEnd()
+                    End Using
+                    If texto.Contains("YERBA") Then Exit For
+                End If
+                Threading.Thread.Sleep(200)
+            Next
+            Assert.Contains("ALMACEN DON PEDRO", texto)
+            Assert.Contains("YERBA MATE 1 KG", texto)
         End Using
     End Sub
 
