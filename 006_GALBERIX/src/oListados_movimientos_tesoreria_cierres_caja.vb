@@ -473,7 +473,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
 
         ' Receipts use the same column names and order as the invoice query, because both are
         ' filled into one DataTable. They link to their treasury entry with
-        ' NUMERO_LOCAL_MOVIMIENTO = 0 and TIPO_MOVIMIENTO = 2. Their [CUENTA CORRIENTE] is always
+        ' NUMERO_LOCAL_MOVIMIENTO = the closing's local and TIPO_MOVIMIENTO = 2. Their [CUENTA CORRIENTE] is always
         ' 0.
         Dim sSelect_recibos As String = "SELECT * FROM (" & _
                                    "SELECT " & _
@@ -491,7 +491,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
                                    "FROM RECIBOS " & _
                                    "LEFT JOIN ASIENTOS_TESORERIA ON " & _
                                    "ASIENTOS_TESORERIA.REGISTRO_CUIT = RECIBOS.REGISTRO_CUIT AND " & _
-                                   "ASIENTOS_TESORERIA.NUMERO_LOCAL_MOVIMIENTO = 0 AND " & _
+                                   "ASIENTOS_TESORERIA.NUMERO_LOCAL_MOVIMIENTO = @NUMERO_LOCAL AND " & _
                                    "ASIENTOS_TESORERIA.REGISTRO_MOVIMIENTO = RECIBOS.REGISTRO AND " & _
                                    "ASIENTOS_TESORERIA.TIPO_MOVIMIENTO = 2 " & _
                                    "LEFT JOIN ASIENTOS_TESORERIA_IMPUTACIONES ON " & _
@@ -510,7 +510,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
                                    " ) AS P PIVOT (SUM(PIVOTE) FOR CODIGO_DESCRIPCION_MEDIOS_PAGO IN " & columns & ") AS T"
 
         ' Payment orders follow the same column layout so they append to the same DataTable. They
-        ' link to their treasury entry with NUMERO_LOCAL_MOVIMIENTO = 0 and TIPO_MOVIMIENTO = 4.
+        ' link to their treasury entry with NUMERO_LOCAL_MOVIMIENTO = the closing's local and TIPO_MOVIMIENTO = 4.
         Dim sSelect_ordenes_pago As String = "SELECT * FROM (" & _
                                     "SELECT " & _
                                     "ISNULL(LTRIM(STR(TABLA_MEDIOS_PAGO.CODIGO)) + ' ' + TABLA_MEDIOS_PAGO.DESCRIPCION, 'CUENTA CORRIENTE') AS CODIGO_DESCRIPCION_MEDIOS_PAGO, " & _
@@ -527,7 +527,7 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
                                     "FROM ORDENES_PAGO " & _
                                     "LEFT JOIN ASIENTOS_TESORERIA ON " & _
                                     "ASIENTOS_TESORERIA.REGISTRO_CUIT = ORDENES_PAGO.REGISTRO_CUIT AND " & _
-                                    "ASIENTOS_TESORERIA.NUMERO_LOCAL_MOVIMIENTO = 0 AND " & _
+                                    "ASIENTOS_TESORERIA.NUMERO_LOCAL_MOVIMIENTO = @NUMERO_LOCAL AND " & _
                                     "ASIENTOS_TESORERIA.REGISTRO_MOVIMIENTO = ORDENES_PAGO.REGISTRO AND " & _
                                     "ASIENTOS_TESORERIA.TIPO_MOVIMIENTO = 4 " & _
                                     "LEFT JOIN ASIENTOS_TESORERIA_IMPUTACIONES ON " & _
@@ -589,11 +589,13 @@ Public Class oListados_movimientos_tesoreria_cierres_caja
 
             Dim sSelect_recibos_para_exportar As String = "SELECT * FROM (" & sSelect_recibos & ") AS T"
             Using sda As New SqlDataAdapter(sSelect_recibos_para_exportar, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                sda.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", numero_local)
                 sda.Fill(dt)
             End Using
 
             Dim sSelect_ordenes_pago_para_exportar As String = "SELECT * FROM (" & sSelect_ordenes_pago & ") AS T"
             Using sda As New SqlDataAdapter(sSelect_ordenes_pago_para_exportar, Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                sda.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", numero_local)
                 sda.Fill(dt)
             End Using
 
