@@ -70,6 +70,13 @@ Public Class TreasuryEntriesTests
                     ef.txtImporte.Text = "1000"
                     ef.cmdAceptar.PerformClick()
                 End Sub
+            ' The order printed after Grabar, as its viewer shows it.
+            Dim impresa As String = Nothing
+            cajero.Acciones("frmMovimientos_tesoreria_ordenes_pago_view_report") =
+                Sub(f)
+                    impresa = CType(f, GALBERIX.frmMovimientos_tesoreria_ordenes_pago_view_report).crv1.Controls(0).Text
+                    f.Close()
+                End Sub
 
             Dim deuda As String
             Using op As New GALBERIX.frmMovimientos_ordenes_pago_grabar()
@@ -99,6 +106,8 @@ Public Class TreasuryEntriesTests
             Assert.Equal(1, CInt(lineas.Rows(0)("CODIGO_CUENTA")))
             Assert.Equal(1000D, CDec(lineas.Rows(0)("IMPORTE_HABER")))
             Assert.Equal(0D, oTABLA_PROVEEDORES.SELECT_SALDO_CTACTE(5))
+            ' The printout reads that entry on the station's local (1): its cash line is printed.
+            Assert.Contains("ASIENTOS_TESORERIA_IMPUTACIONES (1 filas)", impresa)
         End Using
     End Sub
 
@@ -317,6 +326,14 @@ Public Class TreasuryEntriesTests
                     GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.lv, {EventArgs.Empty})
                 End Sub
 
+            ' The receipt printed after Grabar, as its viewer shows it.
+            Dim impreso As String = Nothing
+            cajero.Acciones("frmReportesViewerRecibos") =
+                Sub(f)
+                    impreso = CType(f, GALBERIX.frmReportesViewerRecibos).crv1.Controls(0).Text
+                    f.Close()
+                End Sub
+
             Dim recibo, asiento As Integer
             Using lista As New GALBERIX.frmMovimientos_recibos()
                 lista.Show()
@@ -334,6 +351,8 @@ Public Class TreasuryEntriesTests
                 Assert.Equal(1, lineas.Rows.Count)
                 Assert.Equal(1, CInt(lineas.Rows(0)("CODIGO_CUENTA")))
                 Assert.Equal(1000D, CDec(lineas.Rows(0)("IMPORTE_DEBE")))
+                ' The printout reads that entry on the station's local (1): its cash line is printed.
+                Assert.Contains("ASIENTOS_TESORERIA_IMPUTACIONES (1 filas)", impreso)
 
                 Dim fila = lista.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells(lista.dgcRegistro.Index).Value) = recibo)
                 lista.dg.CurrentCell = fila.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
