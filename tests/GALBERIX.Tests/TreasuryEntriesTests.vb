@@ -373,6 +373,22 @@ Public Class TreasuryEntriesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Listados > Saldos de proveedores on a company that has no suppliers yet: Calcular ends and
+    ''' enables the screen's output.
+    ''' </summary>
+    <Fact>
+    Public Sub Saldos_de_proveedores_sin_proveedores_se_calculan()
+        Using cajero As New Cajero()
+            Estacion("GTSP", cajero)
+            Using listado As New GALBERIX.frmListados_movimientos_compras_saldos_cuenta()
+                listado.Show()
+                listado.CalcularToolStripButton.PerformClick()
+                Assert.True(listado.PantallaToolStripButton1.Enabled)
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Una_caja_agregada_en_su_pantalla_se_cierra_en_cierre_de_caja()
         Using cajero As New Cajero()
