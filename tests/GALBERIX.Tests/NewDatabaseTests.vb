@@ -296,10 +296,17 @@ Public Class NewDatabaseTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Una_lista_de_facturacion_genera_sus_facturas_borrador()
+    ' With a tax whose formula does not compile, the list saves no draft with its taxes left unworked.
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub Una_lista_de_facturacion_genera_sus_facturas_borrador(formulaRota As Boolean)
         Using cajero As New PointOfSaleTests.Cajero()
             PrimerArranque(cajero, 0)
+            If formulaRota Then
+                PointOfSaleTests.Ejecutar("INSERT INTO TABLA_IMPUESTOS_VENTAS (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_IMPUESTO) VALUES (@R, 5, 'PERCEPCION IIBB', 2)",
+                    "INSERT INTO TABLA_IMPUESTOS_VENTAS_OTROS (REGISTRO_CUIT, CODIGO, FORMULA_PORCIVA, FORMULA_BASE, FORMULA_ALICUOTA, FORMULA_IMPORTE, FORMULA_INCLUIR) VALUES (@R, 5, '0', 'NETO *', '3', 'BASE * ALIC / 100', 'SI')")
+            End If
             ' A list with one client's invoice A of a monthly service, its point of sale set for billing by list.
             For Each orden In {
                 "INSERT INTO TABLA_PUNTOS_VENTA (REGISTRO_CUIT, NUMERO, NUMERO_UNIDAD_NEGOCIO, NUMERO_ESTABLECIMIENTO) VALUES (@R, 5, 1, 1)",
@@ -345,8 +352,8 @@ Public Class NewDatabaseTests
                 Dim listas = Application.OpenForms.OfType(Of GALBERIX.frmMovimientos_ventas_facturas_listas)().Single()
                 listas.GenerarDesdeListaToolStripButton.PerformClick()
                 Assert.Equal({1, 2}, tipos)
-                Assert.Equal(1, PointOfSaleTests.Leer("SELECT * FROM BORRADOR_VENTAS_FACTURAS WHERE REGISTRO_CUIT = @R AND NUMERO_CLIENTE = 1").Rows.Count)
-                Assert.Equal(1, listas.dg.Rows.Count)
+                Assert.Equal(If(formulaRota, 0, 1), PointOfSaleTests.Leer("SELECT * FROM BORRADOR_VENTAS_FACTURAS WHERE REGISTRO_CUIT = @R AND NUMERO_CLIENTE = 1").Rows.Count)
+                Assert.Equal(If(formulaRota, 0, 1), listas.dg.Rows.Count)
                 listas.Close()
                 menu.Close()
             End Using
@@ -378,6 +385,39 @@ Public Class NewDatabaseTests
             Assert.True(Fenix_Seguridad_SQLServer_GT.oSeguridad.AGREGAR("SUPERVISOR", "GESTION", "ARCHIVOS", "PERFILES DE VENTAS"))
             Assert.True(oSEGURIDAD_MODULOS.EXISTE("GESTION", "ARCHIVOS", "PERFILES DE VENTAS"))
             Assert.False(CBool(PointOfSaleTests.Leer("SELECT MODIFICAR FROM SEGURIDAD_PERMISOS WHERE GRUPO = 'CAJEROS' AND MODULO = 'PARAMETROS'").Rows(0)(0)))
+        End Using
+    End Sub
+
+    ' A database older than 1128 still holding the bank types table, with a payment of two IIBB
+    ' retention lines: the upgrade steps 1128, 1189 and 1191 as VERSION runs them.
+    <Fact>
+    Public Sub Una_base_anterior_a_1128_pasa_los_pasos_1128_1189_y_1191()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PrimerArranque(cajero, 0)
+            PointOfSaleTests.Ejecutar(
+                "ALTER TABLE ASIENTOS_TESORERIA_RETENCION_IIBB DROP COLUMN RENGLON_IMPUTACION",
+                "ALTER TABLE ENVIANDO_ASIENTOS_TESORERIA_RETENCION_IIBB DROP COLUMN RENGLON_IMPUTACION",
+                "ALTER TABLE TABLA_CLIENTES DROP COLUMN FECHA_MAIL_RESUMEN",
+                "UPDATE GT_TABLAS SET VERSION = 1127 WHERE TABLA IN ('ASIENTOS_TESORERIA_RETENCION_IIBB', 'ENVIANDO_ASIENTOS_TESORERIA_RETENCION_IIBB', 'TABLA_CLIENTES')",
+                "CREATE TABLE TIPOS_BANCOS (TIPO SMALLINT NOT NULL, DESCRIPCION NVARCHAR(100))",
+                "INSERT INTO GT_TABLAS (TABLA, VERSION) VALUES ('TIPOS_BANCOS', 1100)",
+                "INSERT INTO ASIENTOS_TESORERIA_IMPUTACIONES (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, TIPO_MEDIO_PAGO) VALUES (@R, 0, 1, 1, 8)",
+                "INSERT INTO ASIENTOS_TESORERIA_IMPUTACIONES (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, TIPO_MEDIO_PAGO) VALUES (@R, 0, 1, 2, 8)",
+                "INSERT INTO ASIENTOS_TESORERIA_RETENCION_IIBB (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, CODIGO_JURISDICCION, IMPORTE) VALUES (@R, 0, 1, 914, 10)")
+
+            Using cnn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cnn.Open()
+                Dim trs = cnn.BeginTransaction()
+                GALBERIX.oVERSIONI1128.ACTUALIZAR1128(trs)
+                trs.Commit()
+                GALBERIX.oVERSION1189.ACTUALIZAR(cnn)
+                GALBERIX.oVERSION1191.ACTUALIZAR(cnn)
+            End Using
+
+            Assert.Equal(1191, oVERSION.SELECT_VERSION())
+            Assert.Equal(1, CInt(PointOfSaleTests.Leer("SELECT RENGLON_IMPUTACION FROM ASIENTOS_TESORERIA_RETENCION_IIBB WHERE REGISTRO_CUIT = @R").Rows(0)(0)))
+            Assert.Equal(1, PointOfSaleTests.Leer("SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TABLA_CLIENTES' AND COLUMN_NAME = 'FECHA_MAIL_RESUMEN'").Rows.Count)
+            Assert.Equal(0, PointOfSaleTests.Leer("SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'TIPOS_BANCOS'").Rows.Count)
         End Using
     End Sub
 
