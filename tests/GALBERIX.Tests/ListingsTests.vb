@@ -445,4 +445,31 @@ Public Class ListingsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Retenciones_de_ganancias_de_una_orden_sin_facturas_se_exportan_al_archivo()
+        EnTransaccion(Sub(trs)
+                          oASIENTOS_TESORERIA.CREATE(trs)
+                          oASIENTOS_TESORERIA_RETENCION_PRACTICADA_GANANCIAS.CREATE(trs)
+                          oORDENES_PAGO.CREATE(trs)
+                          oORDENES_PAGO_FACTURAS.CREATE_ORDENES_PAGO_FACTURAS(trs)
+                          ' a payment order with no invoices (all on account) that withheld income tax
+                          Ejecutar(trs, "INSERT INTO ORDENES_PAGO (REGISTRO_CUIT, REGISTRO) VALUES (7, 5)")
+                          Ejecutar(trs, "INSERT INTO ASIENTOS_TESORERIA (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, REGISTRO_MOVIMIENTO, COMPROBANTE_NUMERO1, COMPROBANTE_NUMERO2, NUMERO_DOCUMENTO, NOMBRE) VALUES (7, 0, 2, '20260315', 5, 1, 9, '20123456786', 'PROVEEDOR 1')")
+                          Ejecutar(trs, "INSERT INTO ASIENTOS_TESORERIA_RETENCION_PRACTICADA_GANANCIAS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, CODIGO_REGIMEN, IMPORTE_NETO, IMPORTE_RETENIDO) VALUES (7, 0, 2, '20260315', 78, 1000, 20)")
+                      End Sub)
+
+        oListados_movimientos_afip_agentes.NuevoDSF744()
+        oListados_movimientos_afip_agentes.CalculosRetencionesGanancias("03/2026")
+        Dim archivo = IO.Path.GetTempFileName()
+        Try
+            oListados_movimientos_afip_agentes.GrabarTXT(archivo)
+            Dim linea = IO.File.ReadAllLines(archivo).Single()
+            ' the order's operation amount is 0, and the bulletin date is ten spaces at 100-109
+            Assert.Equal(Space(12) & "0.00", linea.Substring(28, 16))
+            Assert.Equal(Space(10), linea.Substring(99, 10))
+        Finally
+            IO.File.Delete(archivo)
+        End Try
+    End Sub
+
 End Class
