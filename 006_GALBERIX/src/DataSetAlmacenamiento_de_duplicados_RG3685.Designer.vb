@@ -403,7 +403,7 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             MyBase.Columns.Add(Me.columnNOMBRE)
             Me.columnNUMERO_CAEI = New Global.System.Data.DataColumn("NUMERO_CAEI", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_CAEI)
-            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
             Me.columnNUMERO_COMPROBANTE_REGISTRADO = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE_REGISTRADO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE_REGISTRADO)
@@ -743,15 +743,15 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             End Set
         End Property
 
-        Public Property NUMERO_COMPROBANTE() As String
+        Public Property NUMERO_COMPROBANTE() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tableCABECERAS.NUMERO_COMPROBANTEColumn), String)
+                    Return CType(Me(Me.tableCABECERAS.NUMERO_COMPROBANTEColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_COMPROBANTE' de la tabla 'CABECERAS' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Integer)
                 Me(Me.tableCABECERAS.NUMERO_COMPROBANTEColumn) = value
             End Set
         End Property
@@ -1070,7 +1070,7 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             MyBase.Columns.Add(Me.columnIMPORTE_AJUSTE)
             Me.columnIMPORTE_BONIFICACION = New Global.System.Data.DataColumn("IMPORTE_BONIFICACION", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_BONIFICACION)
-            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
             Me.columnNUMERO_COMPROBANTE_REGISTRADO = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE_REGISTRADO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE_REGISTRADO)
@@ -1213,15 +1213,15 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             End Set
         End Property
 
-        Public Property NUMERO_COMPROBANTE() As String
+        Public Property NUMERO_COMPROBANTE() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tableDETALLE.NUMERO_COMPROBANTEColumn), String)
+                    Return CType(Me(Me.tableDETALLE.NUMERO_COMPROBANTEColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_COMPROBANTE' de la tabla 'DETALLE' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Integer)
                 Me(Me.tableDETALLE.NUMERO_COMPROBANTEColumn) = value
             End Set
         End Property
@@ -1457,7 +1457,7 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             MyBase.Columns.Add(Me.columnIMPORTE_PERCEPCION_MUNICIPAL)
             Me.columnJURISDICCION_PERCEPCION_MUNICIPAL = New Global.System.Data.DataColumn("JURISDICCION_PERCEPCION_MUNICIPAL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnJURISDICCION_PERCEPCION_MUNICIPAL)
-            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
             Me.columnPUNTO_VENTA = New Global.System.Data.DataColumn("PUNTO_VENTA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPUNTO_VENTA)
@@ -1551,15 +1551,15 @@ Partial Public Class DataSetAlmacenamiento_de_duplicados_RG3685
             End Set
         End Property
 
-        Public Property NUMERO_COMPROBANTE() As String
+        Public Property NUMERO_COMPROBANTE() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tableOTRAS_PERCEPCIONES.NUMERO_COMPROBANTEColumn), String)
+                    Return CType(Me(Me.tableOTRAS_PERCEPCIONES.NUMERO_COMPROBANTEColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_COMPROBANTE' de la tabla 'OTRAS_PERCEPCIONES' es DBNull.", e)
                 End Try
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Integer)
                 Me(Me.tableOTRAS_PERCEPCIONES.NUMERO_COMPROBANTEColumn) = value
             End Set
         End Property
