@@ -85,9 +85,9 @@ Public Class Rg3685AndSettingsTests
         Assert.Contains(Space(22) & "000000000012100", cabecera.Last())
         ' The credit note (last: its type, 11, sorts after 6) returns its unit.
         Assert.Contains("-000000100000", archivo("DuplicadoDetalle")(2))
-        ' Its municipal perception: after date, type, point of sale and number, a two-digit "00" for
+        ' Its municipal perception: after date, type and point of sale, its number 3, a two-digit "00" for
         ' no IIBB jurisdiction, the IIBB amount "000" and the municipality.
-        Assert.Equal("00000POSADAS", archivo("DuplicadoOtrasPercep").Single().Substring(23, 12))
+        Assert.Equal("0000000300000POSADAS", archivo("DuplicadoOtrasPercep").Single().Substring(15, 20))
     End Sub
 
     <Fact>
