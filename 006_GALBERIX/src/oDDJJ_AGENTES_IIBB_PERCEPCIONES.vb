@@ -149,7 +149,6 @@ Public Class oDDJJ_AGENTES_IIBB_PERCEPCIONES
                     vArchivo.WriteLine("")
                 End If
             Next
-            vArchivo.Close()
             End Using
         Else
             registros = dtPercepciones_practicadas.Rows.Count
@@ -182,7 +181,6 @@ Public Class oDDJJ_AGENTES_IIBB_PERCEPCIONES
                 'ALICUOTA
                 vArchivo.WriteLine(FormatSeparadorDecimalPunto(row("alicuota")))
             Next
-            vArchivo.Close()
             End Using
         End If
 

@@ -219,8 +219,7 @@ Public Class oDDJJ_AGENTES_IIBB_RETENCIONES
         ''******************************************
         sw.WriteLine("")
       Next
-      ' Close flushes the buffered text; until it runs the file may be incomplete.
-      sw.Close()
+      ' End Using flushes the buffered text; until it runs the file may be incomplete.
       End Using
     Else
       ' This is the layout for periods before 2023/06. It has seven fields per line, and the last
@@ -252,7 +251,6 @@ Public Class oDDJJ_AGENTES_IIBB_RETENCIONES
         ' WriteLine ends the record here, so no comma follows the percentage.
         sw.WriteLine(mFormat.FormatSeparadorDecimalPunto(row("PORCENTAJE")))
       Next
-      sw.Close()
       End Using
     End If
   End Sub
