@@ -35,13 +35,7 @@ Public Class oPV_Movimientos_punto_venta_impresion_fiscal
         Try
             ' A driver left from an earlier sale is replaced here, so a close that returned False
             ' early does not block the next open.
-            If oDriverImpresoraFiscal IsNot Nothing Then
-                Try
-                    oDriverImpresoraFiscal.Finalizar()
-                Catch exc As Exception
-                End Try
-                oDriverImpresoraFiscal.Dispose()
-            End If
+            LiberarDriver()
             oDriverImpresoraFiscal = GetObjectImpresoraFiscal()
         Catch ex As Exception
             oMessageBox.MostrarExepcion("Error al intentar iniciar objeto Impresora Fiscal (GetObjectImpresoraFiscal).", "Abrir comprobante tique en controlador fiscal.", ex, "Verifique si se han instalado los OCX y si la impresora conicide con el driver configurado." & vbCrLf & "Verifique las conexiones de los cables, la impresora debe estar encedida, y el puerto serial debe estar habilitado y funcionando.")
@@ -221,6 +215,19 @@ Public Class oPV_Movimientos_punto_venta_impresion_fiscal
     End Function
 
     ''' <summary>
+    ''' Releases a driver left from an earlier sale, if any; it is disposed even when Finalizar fails.
+    ''' </summary>
+    Private Shared Sub LiberarDriver()
+        If oDriverImpresoraFiscal IsNot Nothing Then
+            Try
+                oDriverImpresoraFiscal.Finalizar()
+            Catch exc As Exception
+            End Try
+            oDriverImpresoraFiscal.Dispose()
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Opens an invoice. It first checks the configuration and point of sale, then follows the same
     ''' connection and point-of-sale checks as ABRIR_TIQUE before sending the customer data.
     ''' </summary>
@@ -246,13 +253,7 @@ Public Class oPV_Movimientos_punto_venta_impresion_fiscal
 
         'Creo objeto impresora fiscal
         Try
-            If oDriverImpresoraFiscal IsNot Nothing Then
-                Try
-                    oDriverImpresoraFiscal.Finalizar()
-                Catch exc As Exception
-                End Try
-                oDriverImpresoraFiscal.Dispose()
-            End If
+            LiberarDriver()
             oDriverImpresoraFiscal = GetObjectImpresoraFiscal()
         Catch ex As Exception
             oMessageBox.MostrarExepcion("Error al intentar iniciar objeto Impresora Fiscal (GetObjectImpresoraFiscal).", "Abrir comprobante tique en controlador fiscal.", ex, "Verifique si se han instalado los OCX y si la impresora conicide con el driver configurado." & vbCrLf & "Verifique las conexiones de los cables, la impresora debe estar encedida, y el puerto serial debe estar habilitado y funcionando.")
