@@ -1,4 +1,4 @@
-' AFIP's certificate procedure as Herramientas > Certificado digital X509 runs it (issue 19): the
+' AFIP's certificate procedure as Herramientas > Certificado digital X509 runs it: the
 ' company's key and signing request (frmHerramientas_certificado_x509_pedido_csr), a test CA that
 ' signs the request into a .crt, and the .pfx made from .crt and key (frmHerramientas_certificado_x509_convertir),
 ' stored as the company's certificate. One database on the SQL Server stand-in with one company.

@@ -1,7 +1,7 @@
 Imports Fenix_Datos_GT
 Imports Xunit
 
-' Issue 42, item 1: Listados > DDJJ > IVA F.2002 with a purchase credit note, through its own screen
+' Listados > DDJJ > IVA F.2002 with a purchase credit note, through its own screen
 ' on a station made by PointOfSaleTests.Estacion.
 <Collection("mDB")>
 Public Class F2002PurchaseCreditNoteTests

@@ -1,6 +1,6 @@
 Imports Xunit
 
-' frmMenu's options that no code handled (issue 19), clicked on the menu that Main opens behind the
+' frmMenu's options that no code handled, clicked on the menu that Main opens behind the
 ' licence check for a central database (created by frmBase_datos_crear against the SQL Server
 ' stand-in, SUPERVISOR logged in, one company). Modal screens and message boxes are noted and
 ' answered by Respondedor; the screens an option shows are found among the open forms.

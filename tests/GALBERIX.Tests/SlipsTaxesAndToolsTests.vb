@@ -1,7 +1,7 @@
 Imports Fenix_Datos_GT
 Imports Xunit
 
-' Issue 39, items 1, 4 and 6: the F.2002 balance with a credit note, Herramientas > Otros > Depurar
+' The F.2002 balance with a credit note, Herramientas > Otros > Depurar
 ' proveedores no utilizados, and the branch menu's Corregir último número remito, each through its
 ' own screen on a station made by PointOfSaleTests.Estacion.
 <Collection("mDB")>
