@@ -1,1211 +1,1703 @@
 Imports System.Data.SqlClient
+Imports Fenix_Datos_GT
+''' <summary>
+''' Pairs the master tables of two databases record by record for mDB.REGISTRO_CUIT. It copies the
+''' differences from the source, read with trs1, to the target, written with trs2. All members are
+''' Shared and keep no state between calls. Opening, committing and rolling back both transactions
+''' is left to the caller.
+''' </summary>
+Public Class oArchivos_subir_tablas_por_apareo
 
-Imports Fenix_Seguridad_SQLServer_GT.oUSUARIOS_LOCALES
-Imports ValleVo
-Imports Fenix_Datos_GT.Module1
-Imports Fenix_Encripta_Lib.Module1
-Imports Fenix_Datos_GT.oTABLA_LOCALES
+    Public Shared Sub APAREO_TABLA_ACTIVIDADES(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        ' Source side, read through trs1. Only rows of the current REGISTRO_CUIT take part.
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_ACTIVIDADES WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
+
+        Dim dt2 As New DataTable()
+        ' Target side, read inside trs2 so that these reads see the same transaction the writes
+        ' below use.
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_ACTIVIDADES WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
 
 
-Imports Fenix_Mensajes_Pantalla
-Imports System.Net.NetworkInformation
-
-
-Module oArchivos_subir_tablas_por_apareo
-
-    Private SQL_INSERT As String
-
-
-    Public Sub APAREO_TABLA_ITEMS_VENTA(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
-
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_ITEMS_VENTA"
-        Else
-            SQL = "SELECT * FROM TABLA_ITEMS_VENTA WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+        ' The three work tables are clones of the target table, structure only and no rows. The
+        ' INSERT column list is later built from this target structure, while the values come from
+        ' the source rows imported into it.
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        ' This is a merge of two lists sorted by the same key. Equal keys mean the record exists
+        ' on both sides. A smaller source key exists only in the source and is new. Otherwise the
+        ' target key exists only in the target and has been removed. Example: source 1,3,4 and
+        ' target 1,2,4 give 1 and 4 matched, 2 to dtBaja and 3 to dtAlta. Both queries must return
+        ' rows in the order this comparison assumes, or the walk pairs the wrong rows.
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If dt1.Rows(i1)("CODIGO").ToString = dt2.Rows(i2)("CODIGO").ToString Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                ' CODIGO is compared here as text with the VB operator, while the rows arrived in
+                ' the server collation's order. The walk stays correct only for codes that both
+                ' rank the same way. Codes that the two rank differently, for instance by letter
+                ' case, would be paired wrongly.
+                If dt1.Rows(i1)("CODIGO").ToString < dt2.Rows(i2)("CODIGO").ToString Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        ' Once one side runs out, every remaining source row is new and every remaining target row
+        ' is removed. An empty source therefore empties this table in the target for the current
+        ' REGISTRO_CUIT.
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
-
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                        "INSERT INTO TABLA_ITEMS_VENTA(" & _
-                        "ITEM, IVENTA, CANTIDAD, IDESCUENTO, DESCRIPCION_ADIC,ITEM_CLIENTE," & _
-                        "ULTIMO_COSTO, PDESCUENTO1, FECHA_ULTIMA_MODIFICACION," & _
-                        "ULTIMO_COSTO_PESOS, ULTIMO_COSTO_DOLAR, NOMBRE_PC, USUARIO_SQL_SERVER," & _
-                        "FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                        ")" & _
-                        " VALUES (@ITEM, @IVENTA, @CANTIDAD, @IDESCUENTO, @DESCRIPCION_ADIC,@ITEM_CLIENTE," & _
-                        "@ULTIMO_COSTO, @PDESCUENTO1, @FECHA_ULTIMA_MODIFICACION," & _
-                        "@ULTIMO_COSTO_PESOS, @ULTIMO_COSTO_DOLAR, @NOMBRE_PC, @USUARIO_SQL_SERVER," & _
-                        "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                        ")"
-
-                    SQL_INSERT = "" & _
-                                             "BEGIN " & _
-                                             "    UPDATE TABLA_ITEMS_VENTA" & _
-                                             "        SET " & _
-                                             "        TABLA_ITEMS_VENTA.IVENTA=@IVENTA, " & _
-                                             "        TABLA_ITEMS_VENTA.CANTIDAD=@CANTIDAD, " & _
-                                             "        TABLA_ITEMS_VENTA.IDESCUENTO=@IDESCUENTO, " & _
-                                             "        TABLA_ITEMS_VENTA.ITEM_CLIENTE=@ITEM_CLIENTE," & _
-                                             "        TABLA_ITEMS_VENTA.ULTIMO_COSTO=@ULTIMO_COSTO," & _
-                                             "        TABLA_ITEMS_VENTA.PDESCUENTO1=@PDESCUENTO1," & _
-                                             "        TABLA_ITEMS_VENTA.FECHA_ULTIMA_MODIFICACION=@FECHA_ULTIMA_MODIFICACION," & _
-                                             "        TABLA_ITEMS_VENTA.ULTIMO_COSTO_PESOS=@ULTIMO_COSTO_PESOS," & _
-                                             "        TABLA_ITEMS_VENTA.ULTIMO_COSTO_DOLAR=@ULTIMO_COSTO_DOLAR," & _
-                                             "        TABLA_ITEMS_VENTA.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                             " WHERE TABLA_ITEMS_VENTA.ITEM = @ITEM AND TABLA_ITEMS_VENTA.DESCRIPCION_ADIC = @DESCRIPCION_ADIC" & _
-                                             "    IF @@ROWCOUNT = 0" & _
-                                             "    BEGIN" & _
-                                             "         " & SQL_INSERT & _
-                                             "    END" & _
-                                             " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@ITEM", rd("ITEM"))
-                        cmd_upinst.Parameters.AddWithValue("@IVENTA", rd("IVENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@CANTIDAD", rd("CANTIDAD"))
-                        cmd_upinst.Parameters.AddWithValue("@ITEM_CLIENTE", rd("ITEM_CLIENTE"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION_ADIC", rd("DESCRIPCION_ADIC"))
-                        cmd_upinst.Parameters.AddWithValue("@IDESCUENTO", rd("IDESCUENTO"))
-                        cmd_upinst.Parameters.AddWithValue("@ULTIMO_COSTO", rd("ULTIMO_COSTO"))
-                        cmd_upinst.Parameters.AddWithValue("@PDESCUENTO1", rd("PDESCUENTO1"))
-                        cmd_upinst.Parameters.AddWithValue("@ULTIMO_COSTO_PESOS", rd("ULTIMO_COSTO_PESOS"))
-                        cmd_upinst.Parameters.AddWithValue("@ULTIMO_COSTO_DOLAR", rd("ULTIMO_COSTO_DOLAR"))
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", rd("FECHA_ULTIMA_MODIFICACION"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        UPDATE_TABLA_ACTIVIDADES(trs1, trs2, dtAlta)
+        ' New and modified rows go through the same routine; for new rows the leading delete
+        ' simply finds nothing. The three work tables hold different keys, so running the rewrites
+        ' before the deletes does not change the result.
+        UPDATE_TABLA_ACTIVIDADES(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de baja
+        DELETE_TABLA_ACTIVIDADES(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    ''' <summary>
+    ''' Deletes from the target only the rows the merge found missing in the source, one statement
+    ''' per row, all inside trs2.
+    ''' </summary>
+    Private Shared Sub DELETE_TABLA_ACTIVIDADES(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ACTIVIDADES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
             End Using
-
-        End Using
-
+        Next
+    End Sub
+    ''' <summary>
+    ''' Rewrites each row as a delete followed by an insert rather than an UPDATE, so every column,
+    ''' F_MODI included, ends up as in the source. All deletes run first, so no insert meets a row
+    ''' with the same key. Every write goes through trs2 and nothing here commits, so after an
+    ''' exception the owner of the transaction decides what is kept.
+    ''' </summary>
+    Private Shared Sub UPDATE_TABLA_ACTIVIDADES(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ACTIVIDADES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
+        'Actualizo los datos Nuevos y Modificados
+        '-------------------------------------------
+        Dim sql = SQL_INSERTAR("TABLA_ACTIVIDADES", dt)
+        ' One INSERT text serves all rows. Each row gets a fresh command with one parameter per
+        ' column, named "@" plus the column name exactly as SQL_INSERTAR wrote it. Null values
+        ' travel as DBNull and are stored as NULL.
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_FAMILIAS_ITEMS(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
+    ''' <summary>
+    ''' Same merge as APAREO_TABLA_ACTIVIDADES, keyed by CODIGO compared as an Integer. The
+    ''' retention child tables travel with each rewritten row.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_MEDIOS_PAGO(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_MEDIOS_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
 
-        Dim SQL As String
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_MEDIOS_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_FAMILIAS_ITEMS"
-        Else
-            SQL = "SELECT * FROM TABLA_FAMILIAS_ITEMS WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
 
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            ' CODIGO is compared as an Integer. A null or non-numeric value throws
+            ' InvalidCastException and ends the run. The column must sort numerically in SQL so
+            ' that the ORDER BY and this comparison agree.
+            If CInt(dt1.Rows(i1)("CODIGO")) = CInt(dt2.Rows(i2)("CODIGO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("CODIGO")) < CInt(dt2.Rows(i2)("CODIGO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_MEDIOS_PAGO(trs1, trs2, dtAlta)
+        UPDATE_TABLA_MEDIOS_PAGO(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                        "INSERT INTO TABLA_FAMILIAS_ITEMS(" & _
-                        "ITEM, NUMERO_LINEA, IVENTA, CANTIDAD, " & _
-                        "ULTIMO_COSTO, PDESCUENTO1, FECHA_ULTIMA_MODIFICACION," & _
-                        "ULTIMO_COSTO_PESOS, ULTIMO_COSTO_DOLAR, NOMBRE_PC, USUARIO_SQL_SERVER," & _
-                        "FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                        ")" & _
-                        " VALUES (@ITEM, @NUMERO_LINEA, @IVENTA, @CANTIDAD, " & _
-                        "@ULTIMO_COSTO, @PDESCUENTO1, @FECHA_ULTIMA_MODIFICACION," & _
-                        "@ULTIMO_COSTO_PESOS, @ULTIMO_COSTO_DOLAR, @NOMBRE_PC, @USUARIO_SQL_SERVER," & _
-                        "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                        ")"
-
-                    SQL_INSERT = "" & _
-                                             "BEGIN " & _
-                                             "    UPDATE TABLA_FAMILIAS_ITEMS" & _
-                                             "        SET " & _
-                                             "        TABLA_FAMILIAS_ITEMS.IVENTA=@IVENTA, " & _
-                                             "        TABLA_FAMILIAS_ITEMS.CANTIDAD=@CANTIDAD, " & _
-                                             "        TABLA_FAMILIAS_ITEMS.ULTIMO_COSTO=@ULTIMO_COSTO," & _
-                                             "        TABLA_FAMILIAS_ITEMS.PDESCUENTO1=@PDESCUENTO1," & _
-                                             "        TABLA_FAMILIAS_ITEMS.FECHA_ULTIMA_MODIFICACION=@FECHA_ULTIMA_MODIFICACION," & _
-                                             "        TABLA_FAMILIAS_ITEMS.ULTIMO_COSTO_PESOS=@ULTIMO_COSTO_PESOS," & _
-                                             "        TABLA_FAMILIAS_ITEMS.ULTIMO_COSTO_DOLAR=@ULTIMO_COSTO_DOLAR," & _
-                                             "        TABLA_FAMILIAS_ITEMS.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                             " WHERE TABLA_FAMILIAS_ITEMS.ITEM=@ITEM AND TABLA_FAMILIAS_ITEMS.NUMERO_LINEA=@NUMERO_LINEA" & _
-                                             "    IF @@ROWCOUNT = 0" & _
-                                             "    BEGIN" & _
-                                             "         " & SQL_INSERT & _
-                                             "    END" & _
-                                             " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@ITEM", rd("ITEM"))
-                        cmd_upinst.Parameters.AddWithValue("@NUMERO_LINEA", rd("NUMERO_LINEA"))
-                        cmd_upinst.Parameters.AddWithValue("@IVENTA", rd("IVENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@CANTIDAD", rd("CANTIDAD"))
-                        cmd_upinst.Parameters.AddWithValue("@ULTIMO_COSTO", rd("ULTIMO_COSTO"))
-                        cmd_upinst.Parameters.AddWithValue("@PDESCUENTO1", rd("PDESCUENTO1"))
-                        cmd_upinst.Parameters.AddWithValue("@ULTIMO_COSTO_PESOS", rd("ULTIMO_COSTO_PESOS"))
-                        cmd_upinst.Parameters.AddWithValue("@ULTIMO_COSTO_DOLAR", rd("ULTIMO_COSTO_DOLAR"))
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", rd("FECHA_ULTIMA_MODIFICACION"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_MEDIOS_PAGO(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    ''' <summary>
+    ''' Works like the other rewrites, but the delete and insert for each row run inside one loop.
+    ''' For every touched medio de pago it also deletes the target's rows in both retention tables
+    ''' and copies them again from the source. Afterwards those children match the source for every
+    ''' row passed in.
+    ''' </summary>
+    Private Shared Sub UPDATE_TABLA_MEDIOS_PAGO(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Actualizo los datos Nuevos y Modificados
+        '-------------------------------------------
+        Dim sql = SQL_INSERTAR("TABLA_MEDIOS_PAGO", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_MEDIOS_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_MEDIOS_PAGO_RETENCION_GANANCIAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_MEDIOS_PAGO_RETENCION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
             End Using
 
-        End Using
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
 
+            ' Children are read from the source with trs1 and inserted with trs2. Their column
+            ' list comes from the source child table, so every source column must also exist in
+            ' the target table.
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_MEDIOS_PAGO_RETENCION_GANANCIAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt1 As New DataTable
+                da.Fill(dt1)
+                Dim sql1 = SQL_INSERTAR("TABLA_MEDIOS_PAGO_RETENCION_GANANCIAS", dt1)
+                For j = 0 To dt1.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                        For k = 0 To dt1.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_MEDIOS_PAGO_RETENCION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt1 As New DataTable
+                da.Fill(dt1)
+                Dim sql1 = SQL_INSERTAR("TABLA_MEDIOS_PAGO_RETENCION_IIBB", dt1)
+                For j = 0 To dt1.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                        For k = 0 To dt1.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_MEDIOS_PAGO(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_MEDIOS_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_MEDIOS_PAGO_RETENCION_GANANCIAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_MEDIOS_PAGO_RETENCION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_CLIENTES(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-
-        Dim SQL As String
-
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_CLIENTES"
-        Else
-            SQL = "SELECT * FROM TABLA_CLIENTES WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+    ''' <summary>
+    ''' Same merge, keyed by NUMERO and CODIGO together. New rows are also subject to the rule that
+    ''' their caja must exist in the target.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_CAJAS_MEDIOS_PAGO(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        ' STR(NUMERO) returns right-aligned text, and LTRIM strips the spaces so the zero padding
+        ' matches what the loop builds from NUMERO.ToString. This ORDER BY expression and the key
+        ' built in the loop must stay identical. If they drift apart, rows get paired with the
+        ' wrong partner, and existing records are deleted and added again.
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CAJAS_MEDIOS_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY RIGHT('0000000000' + LTRIM(STR(NUMERO)), 10) + '-' + LTRIM(STR(CODIGO))", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
+        Dim dt2 As New DataTable()
+        ' Must keep the very same ORDER BY as the source query above, or the merge walk falls out
+        ' of step.
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CAJAS_MEDIOS_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY RIGHT('0000000000' + LTRIM(STR(NUMERO)), 10) + '-' + LTRIM(STR(CODIGO))", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            ' The key is NUMERO left-padded with zeros to ten characters, then a hyphen, then
+            ' CODIGO. NUMERO 7 with CODIGO 3 gives "0000000007-3", and NUMERO 12 with CODIGO 1
+            ' gives "0000000012-1", so text order follows numeric NUMERO order. CODIGO is not
+            ' padded, so within one NUMERO the codes run as text ("10" before "2"). That works
+            ' only because both queries and both comparisons build the key exactly the same way.
+            If Right("0000000000" & dt1.Rows(i1)("NUMERO").ToString, 10) & "-" & dt1.Rows(i1)("CODIGO").ToString.Trim = Right("0000000000" & dt2.Rows(i2)("NUMERO").ToString, 10) & "-" & dt2.Rows(i2)("CODIGO").ToString.Trim Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If Right("0000000000" & dt1.Rows(i1)("NUMERO").ToString, 10) & "-" & dt1.Rows(i1)("CODIGO").ToString.Trim < Right("0000000000" & dt2.Rows(i2)("NUMERO").ToString, 10) & "-" & dt2.Rows(i2)("CODIGO").ToString.Trim Then
+                    ' A source-only row is added only if its NUMERO already exists in TABLA_CAJAS
+                    ' of the target. Otherwise it is skipped without any message, neither inserted
+                    ' nor deleted, and it stays pending until that caja exists in the target.
+                    ' Modified rows do not go through this check.
+                    Using cmd As New SqlCommand("SELECT COUNT(*) FROM TABLA_CAJAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO =  @NUMERO", trs2.Connection, trs2)
+                        cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                        cmd.Parameters.AddWithValue("@NUMERO", dt1.Rows(i1)("NUMERO"))
+                        If CInt(cmd.ExecuteScalar) > 0 Then
+                            dtAlta.ImportRow(dt1.Rows(i1))
+                        End If
+                    End Using
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        ' Same rule for the leftover source rows: each is added only when its caja NUMERO exists
+        ' in the target.
+        Do While i1 < dt1.Rows.Count
+            Using cmd As New SqlCommand("SELECT COUNT(*) FROM TABLA_CAJAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO =  @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt1.Rows(i1)("NUMERO"))
+                If CInt(cmd.ExecuteScalar) > 0 Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                End If
+            End Using
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_CAJAS_MEDIOS_PAGO(trs1, trs2, dtAlta)
+        UPDATE_TABLA_CAJAS_MEDIOS_PAGO(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_CLIENTES(" & _
-                                "IVENTA, CLIENTE,  DESCRIPCION, NOMBRE_FANTASIA, MODO_APLICACION, " & _
-                                "MONEDAS_IDS," & _
-                                "MARGEN_GANANCIA, SALDO, LIMITE_CREDITO, SALDO_A_FACTURAR, DIAS_SEGUNDO_RECORDATORIO, " & _
-                                "ENVIAR_MAIL_RECORDATORIO, TIPO_RECARGO_FINANCIERO, RECARGO_FINANCIERO, DIAS_PRIMER_RECORDATORIO, " & _
-                                "FECHA_ULTIMO_RECORDATORIO, TIPO_PERSONERIA, CENTRO_EMISOR_URUGUAY, CODIGO_DEPARTAMENTO, CODIGO_PAIS, " & _
-                                "CODIGO_PAIS_RECEPTOR, CODIGO_SUCURSAL_DGI, DELIVERY_ADDRESS_ID, DELIVERY_ENTITY_ID, DESCRIPCION_COMERCIAL, " & _
-                                "DESCUENTO_EN_PRECIO, DIRECCION, DIRECCION_ENVIO, DIRECCION_ENVIO_COMPLETA, ENVIO_POR_EMPRESA_ENVIO, " & _
-                                "EMAIL, EMAIL_ENVIO_FE, FAX, TIPO_DOCUMENTO, GLN_CODE, ID_CLASIFICACION_SUNAT, " & _
-                                "ID_RECEPTOR, NRO_DOCUMENTO, TELEFONO, TELEFONO_EMPRESA_ENVIO, CIUDAD, " & _
-                                "DATOS_DIRECCION_ENVIO, LISTA_PRECIOS, PORCENTAJE_DESCUENTO, PORCENTAJE_SOBRECARGO, CODIGO_POSTAL, " & _
-                                "CONDICION_PAGO, DIAS_VENCIMIENTO, CONDICION_PAGO_VENCIMIENTO_ESPECIFICO, EXONERADO, MONTO_EXONERADO, " & _
-                                "VENDEDOR, FECHA_EXONERADO_DESDE, FECHA_EXONERADO_HASTA, TIPO_TICKET, IMPRIMIR_REMITO_ENVIO_POR_EMPRESA_ENVIO, " & _
-                                "ESTADO_CREDITOS, RSOCIAL, ID_LOCAL, permite_solicitud_pedido_por_internet," & _
-                                "NOMBRE_PC, USUARIO_SQL_SERVER, FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ") " & _
-                                "VALUES (" & _
-                                "@IVENTA, @CLIENTE, @DESCRIPCION, @NOMBRE_FANTASIA, @MODO_APLICACION, " & _
-                                "@MONEDAS_IDS," & _
-                                "@MARGEN_GANANCIA, @SALDO, @LIMITE_CREDITO, @SALDO_A_FACTURAR, @DIAS_SEGUNDO_RECORDATORIO, " & _
-                                "@ENVIAR_MAIL_RECORDATORIO, @TIPO_RECARGO_FINANCIERO, @RECARGO_FINANCIERO, @DIAS_PRIMER_RECORDATORIO, " & _
-                                "@FECHA_ULTIMO_RECORDATORIO, @TIPO_PERSONERIA, @CENTRO_EMISOR_URUGUAY, @CODIGO_DEPARTAMENTO, @CODIGO_PAIS, " & _
-                                "@CODIGO_PAIS_RECEPTOR, @CODIGO_SUCURSAL_DGI, @DELIVERY_ADDRESS_ID, @DELIVERY_ENTITY_ID, @DESCRIPCION_COMERCIAL, " & _
-                                "@DESCUENTO_EN_PRECIO, @DIRECCION, @DIRECCION_ENVIO, @DIRECCION_ENVIO_COMPLETA, @ENVIO_POR_EMPRESA_ENVIO, " & _
-                                "@EMAIL, @EMAIL_ENVIO_FE, @FAX, @TIPO_DOCUMENTO, @GLN_CODE, @ID_CLASIFICACION_SUNAT, " & _
-                                "@ID_RECEPTOR, @NRO_DOCUMENTO, @TELEFONO, @TELEFONO_EMPRESA_ENVIO, @CIUDAD, " & _
-                                "@DATOS_DIRECCION_ENVIO, @LISTA_PRECIOS, @PORCENTAJE_DESCUENTO, @PORCENTAJE_SOBRECARGO, @CODIGO_POSTAL, " & _
-                                "@CONDICION_PAGO, @DIAS_VENCIMIENTO, @CONDICION_PAGO_VENCIMIENTO_ESPECIFICO, @EXONERADO, @MONTO_EXONERADO, " & _
-                                "@VENDEDOR, @FECHA_EXONERADO_DESDE, @FECHA_EXONERADO_HASTA, @TIPO_TICKET, @IMPRIMIR_REMITO_ENVIO_POR_EMPRESA_ENVIO, " & _
-                                "@ESTADO_CREDITOS, @RSOCIAL, @ID_LOCAL, @permite_solicitud_pedido_por_internet," & _
-                                "@NOMBRE_PC, @USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")"
-
-                    Dim SQL_UPDATE As String = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_CLIENTES" & _
-                                              "        SET " & _
-                                              "        TABLA_CLIENTES.IVENTA=@IVENTA, " & _
-                                              "        TABLA_CLIENTES.DESCRIPCION=@DESCRIPCION, " & _
-                                              "        TABLA_CLIENTES.NOMBRE_FANTASIA=@NOMBRE_FANTASIA, " & _
-                                              "        TABLA_CLIENTES.MODO_APLICACION=@MODO_APLICACION," & _
-                                              "        TABLA_CLIENTES.MONEDAS_IDS=@MONEDAS_IDS," & _
-                                              "        TABLA_CLIENTES.MARGEN_GANANCIA=@MARGEN_GANANCIA," & _
-                                              "        TABLA_CLIENTES.SALDO=@SALDO," & _
-                                              "        TABLA_CLIENTES.LIMITE_CREDITO=@LIMITE_CREDITO," & _
-                                              "        TABLA_CLIENTES.SALDO_A_FACTURAR=@SALDO_A_FACTURAR," & _
-                                              "        TABLA_CLIENTES.DIAS_SEGUNDO_RECORDATORIO=@DIAS_SEGUNDO_RECORDATORIO," & _
-                                              "        TABLA_CLIENTES.ENVIAR_MAIL_RECORDATORIO=@ENVIAR_MAIL_RECORDATORIO," & _
-                                              "        TABLA_CLIENTES.TIPO_RECARGO_FINANCIERO=@TIPO_RECARGO_FINANCIERO," & _
-                                              "        TABLA_CLIENTES.RECARGO_FINANCIERO=@RECARGO_FINANCIERO," & _
-                                              "        TABLA_CLIENTES.DIAS_PRIMER_RECORDATORIO=@DIAS_PRIMER_RECORDATORIO," & _
-                                              "        TABLA_CLIENTES.FECHA_ULTIMO_RECORDATORIO=@FECHA_ULTIMO_RECORDATORIO," & _
-                                              "        TABLA_CLIENTES.TIPO_PERSONERIA=@TIPO_PERSONERIA," & _
-                                              "        TABLA_CLIENTES.CENTRO_EMISOR_URUGUAY=@CENTRO_EMISOR_URUGUAY," & _
-                                              "        TABLA_CLIENTES.CODIGO_DEPARTAMENTO=@CODIGO_DEPARTAMENTO," & _
-                                              "        TABLA_CLIENTES.CODIGO_PAIS=@CODIGO_PAIS," & _
-                                              "        TABLA_CLIENTES.CODIGO_PAIS_RECEPTOR=@CODIGO_PAIS_RECEPTOR," & _
-                                              "        TABLA_CLIENTES.CODIGO_SUCURSAL_DGI=@CODIGO_SUCURSAL_DGI," & _
-                                              "        TABLA_CLIENTES.DELIVERY_ADDRESS_ID=@DELIVERY_ADDRESS_ID," & _
-                                              "        TABLA_CLIENTES.DELIVERY_ENTITY_ID=@DELIVERY_ENTITY_ID," & _
-                                              "        TABLA_CLIENTES.DESCRIPCION_COMERCIAL=@DESCRIPCION_COMERCIAL," & _
-                                              "        TABLA_CLIENTES.DESCUENTO_EN_PRECIO=@DESCUENTO_EN_PRECIO," & _
-                                              "        TABLA_CLIENTES.DIRECCION=@DIRECCION," & _
-                                              "        TABLA_CLIENTES.DIRECCION_ENVIO=@DIRECCION_ENVIO," & _
-                                              "        TABLA_CLIENTES.DIRECCION_ENVIO_COMPLETA=@DIRECCION_ENVIO_COMPLETA," & _
-                                              "        TABLA_CLIENTES.ENVIO_POR_EMPRESA_ENVIO=@ENVIO_POR_EMPRESA_ENVIO," & _
-                                              "        TABLA_CLIENTES.EMAIL=@EMAIL," & _
-                                              "        TABLA_CLIENTES.EMAIL_ENVIO_FE=@EMAIL_ENVIO_FE," & _
-                                              "        TABLA_CLIENTES.FAX=@FAX," & _
-                                              "        TABLA_CLIENTES.TIPO_DOCUMENTO=@TIPO_DOCUMENTO," & _
-                                              "        TABLA_CLIENTES.GLN_CODE=@GLN_CODE," & _
-                                              "        TABLA_CLIENTES.ID_CLASIFICACION_SUNAT=@ID_CLASIFICACION_SUNAT," & _
-                                              "        TABLA_CLIENTES.ID_RECEPTOR=@ID_RECEPTOR," & _
-                                              "        TABLA_CLIENTES.NRO_DOCUMENTO=@NRO_DOCUMENTO," & _
-                                              "        TABLA_CLIENTES.TELEFONO=@TELEFONO," & _
-                                              "        TABLA_CLIENTES.TELEFONO_EMPRESA_ENVIO=@TELEFONO_EMPRESA_ENVIO," & _
-                                              "        TABLA_CLIENTES.CIUDAD=@CIUDAD," & _
-                                              "        TABLA_CLIENTES.DATOS_DIRECCION_ENVIO=@DATOS_DIRECCION_ENVIO," & _
-                                              "        TABLA_CLIENTES.LISTA_PRECIOS=@LISTA_PRECIOS," & _
-                                              "        TABLA_CLIENTES.PORCENTAJE_DESCUENTO=@PORCENTAJE_DESCUENTO," & _
-                                              "        TABLA_CLIENTES.PORCENTAJE_SOBRECARGO=@PORCENTAJE_SOBRECARGO," & _
-                                              "        TABLA_CLIENTES.CODIGO_POSTAL=@CODIGO_POSTAL," & _
-                                              "        TABLA_CLIENTES.CONDICION_PAGO=@CONDICION_PAGO," & _
-                                              "        TABLA_CLIENTES.DIAS_VENCIMIENTO=@DIAS_VENCIMIENTO," & _
-                                              "        TABLA_CLIENTES.CONDICION_PAGO_VENCIMIENTO_ESPECIFICO=@CONDICION_PAGO_VENCIMIENTO_ESPECIFICO," & _
-                                              "        TABLA_CLIENTES.EXONERADO=@EXONERADO," & _
-                                              "        TABLA_CLIENTES.MONTO_EXONERADO=@MONTO_EXONERADO," & _
-                                              "        TABLA_CLIENTES.VENDEDOR=@VENDEDOR," & _
-                                              "        TABLA_CLIENTES.FECHA_EXONERADO_DESDE=@FECHA_EXONERADO_DESDE," & _
-                                              "        TABLA_CLIENTES.FECHA_EXONERADO_HASTA=@FECHA_EXONERADO_HASTA," & _
-                                              "        TABLA_CLIENTES.TIPO_TICKET=@TIPO_TICKET," & _
-                                              "        TABLA_CLIENTES.IMPRIMIR_REMITO_ENVIO_POR_EMPRESA_ENVIO=@IMPRIMIR_REMITO_ENVIO_POR_EMPRESA_ENVIO," & _
-                                              "        TABLA_CLIENTES.ESTADO_CREDITOS=@ESTADO_CREDITOS," & _
-                                              "        TABLA_CLIENTES.RSOCIAL=@RSOCIAL," & _
-                                              "        TABLA_CLIENTES.ID_LOCAL=@ID_LOCAL," & _
-                                              "        TABLA_CLIENTES.permite_solicitud_pedido_por_internet=@permite_solicitud_pedido_por_internet,"
-
-                    SQL_INSERT = SQL_UPDATE & "        TABLA_CLIENTES.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_CLIENTES.CLIENTE=@CLIENTE" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@IVENTA", rd("IVENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@CLIENTE", rd("CLIENTE"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION", rd("DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_FANTASIA", rd("NOMBRE_FANTASIA"))
-                        cmd_upinst.Parameters.AddWithValue("@MODO_APLICACION", rd("MODO_APLICACION"))
-                        cmd_upinst.Parameters.AddWithValue("@MONEDAS_IDS", rd("MONEDAS_IDS"))
-
-                        cmd_upinst.Parameters.AddWithValue("@MARGEN_GANANCIA", rd("MARGEN_GANANCIA"))
-                        cmd_upinst.Parameters.AddWithValue("@SALDO", rd("SALDO"))
-                        cmd_upinst.Parameters.AddWithValue("@LIMITE_CREDITO", rd("LIMITE_CREDITO"))
-                        cmd_upinst.Parameters.AddWithValue("@SALDO_A_FACTURAR", rd("SALDO_A_FACTURAR"))
-                        cmd_upinst.Parameters.AddWithValue("@DIAS_SEGUNDO_RECORDATORIO", rd("DIAS_SEGUNDO_RECORDATORIO"))
-
-                        cmd_upinst.Parameters.AddWithValue("@ENVIAR_MAIL_RECORDATORIO", rd("ENVIAR_MAIL_RECORDATORIO"))
-                        cmd_upinst.Parameters.AddWithValue("@TIPO_RECARGO_FINANCIERO", rd("TIPO_RECARGO_FINANCIERO"))
-                        cmd_upinst.Parameters.AddWithValue("@RECARGO_FINANCIERO", rd("RECARGO_FINANCIERO"))
-                        cmd_upinst.Parameters.AddWithValue("@DIAS_PRIMER_RECORDATORIO", rd("DIAS_PRIMER_RECORDATORIO"))
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_ULTIMO_RECORDATORIO", rd("FECHA_ULTIMO_RECORDATORIO"))
-
-                        cmd_upinst.Parameters.AddWithValue("@TIPO_PERSONERIA", rd("TIPO_PERSONERIA"))
-                        cmd_upinst.Parameters.AddWithValue("@CENTRO_EMISOR_URUGUAY", rd("CENTRO_EMISOR_URUGUAY"))
-                        cmd_upinst.Parameters.AddWithValue("@CODIGO_DEPARTAMENTO", rd("CODIGO_DEPARTAMENTO"))
-                        cmd_upinst.Parameters.AddWithValue("@CODIGO_PAIS", rd("CODIGO_PAIS"))
-                        cmd_upinst.Parameters.AddWithValue("@CODIGO_PAIS_RECEPTOR", rd("CODIGO_PAIS_RECEPTOR"))
-
-                        cmd_upinst.Parameters.AddWithValue("@CODIGO_SUCURSAL_DGI", rd("CODIGO_SUCURSAL_DGI"))
-                        cmd_upinst.Parameters.AddWithValue("@DELIVERY_ADDRESS_ID", rd("DELIVERY_ADDRESS_ID"))
-                        cmd_upinst.Parameters.AddWithValue("@DELIVERY_ENTITY_ID", rd("DELIVERY_ENTITY_ID"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION_COMERCIAL", rd("DESCRIPCION_COMERCIAL"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCUENTO_EN_PRECIO", rd("DESCUENTO_EN_PRECIO"))
-
-                        cmd_upinst.Parameters.AddWithValue("@DIRECCION", rd("DIRECCION"))
-                        cmd_upinst.Parameters.AddWithValue("@DIRECCION_ENVIO", rd("DIRECCION_ENVIO"))
-                        cmd_upinst.Parameters.AddWithValue("@DIRECCION_ENVIO_COMPLETA", rd("DIRECCION_ENVIO_COMPLETA"))
-                        cmd_upinst.Parameters.AddWithValue("@ENVIO_POR_EMPRESA_ENVIO", rd("ENVIO_POR_EMPRESA_ENVIO"))
-
-                        cmd_upinst.Parameters.AddWithValue("@EMAIL", rd("EMAIL"))
-                        cmd_upinst.Parameters.AddWithValue("@EMAIL_ENVIO_FE", rd("EMAIL_ENVIO_FE"))
-                        cmd_upinst.Parameters.AddWithValue("@FAX", rd("FAX"))
-                        cmd_upinst.Parameters.AddWithValue("@TIPO_DOCUMENTO", rd("TIPO_DOCUMENTO"))
-                        cmd_upinst.Parameters.AddWithValue("@GLN_CODE", rd("GLN_CODE"))
-                        cmd_upinst.Parameters.AddWithValue("@ID_CLASIFICACION_SUNAT", rd("ID_CLASIFICACION_SUNAT"))
-                        cmd_upinst.Parameters.AddWithValue("@ID_RECEPTOR", rd("ID_RECEPTOR"))
-                        cmd_upinst.Parameters.AddWithValue("@NRO_DOCUMENTO", rd("NRO_DOCUMENTO"))
-                        cmd_upinst.Parameters.AddWithValue("@TELEFONO", rd("TELEFONO"))
-                        cmd_upinst.Parameters.AddWithValue("@TELEFONO_EMPRESA_ENVIO", rd("TELEFONO_EMPRESA_ENVIO"))
-                        cmd_upinst.Parameters.AddWithValue("@CIUDAD", rd("CIUDAD"))
-                        cmd_upinst.Parameters.AddWithValue("@DATOS_DIRECCION_ENVIO", rd("DATOS_DIRECCION_ENVIO"))
-                        cmd_upinst.Parameters.AddWithValue("@LISTA_PRECIOS", rd("LISTA_PRECIOS"))
-                        cmd_upinst.Parameters.AddWithValue("@PORCENTAJE_DESCUENTO", rd("PORCENTAJE_DESCUENTO"))
-                        cmd_upinst.Parameters.AddWithValue("@PORCENTAJE_SOBRECARGO", rd("PORCENTAJE_SOBRECARGO"))
-                        cmd_upinst.Parameters.AddWithValue("@CODIGO_POSTAL", rd("CODIGO_POSTAL"))
-                        cmd_upinst.Parameters.AddWithValue("@CONDICION_PAGO", rd("CONDICION_PAGO"))
-                        cmd_upinst.Parameters.AddWithValue("@DIAS_VENCIMIENTO", rd("DIAS_VENCIMIENTO"))
-                        cmd_upinst.Parameters.AddWithValue("@CONDICION_PAGO_VENCIMIENTO_ESPECIFICO", rd("CONDICION_PAGO_VENCIMIENTO_ESPECIFICO"))
-                        cmd_upinst.Parameters.AddWithValue("@EXONERADO", rd("EXONERADO"))
-                        cmd_upinst.Parameters.AddWithValue("@MONTO_EXONERADO", rd("MONTO_EXONERADO"))
-                        cmd_upinst.Parameters.AddWithValue("@VENDEDOR", rd("VENDEDOR"))
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_EXONERADO_DESDE", rd("FECHA_EXONERADO_DESDE"))
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_EXONERADO_HASTA", rd("FECHA_EXONERADO_HASTA"))
-                        cmd_upinst.Parameters.AddWithValue("@TIPO_TICKET", rd("TIPO_TICKET"))
-                        cmd_upinst.Parameters.AddWithValue("@IMPRIMIR_REMITO_ENVIO_POR_EMPRESA_ENVIO", rd("IMPRIMIR_REMITO_ENVIO_POR_EMPRESA_ENVIO"))
-                        cmd_upinst.Parameters.AddWithValue("@ESTADO_CREDITOS", rd("ESTADO_CREDITOS"))
-                        cmd_upinst.Parameters.AddWithValue("@RSOCIAL", rd("RSOCIAL"))
-                        cmd_upinst.Parameters.AddWithValue("@ID_LOCAL", rd("ID_LOCAL"))
-
-                        cmd_upinst.Parameters.AddWithValue("@permite_solicitud_pedido_por_internet", rd("permite_solicitud_pedido_por_internet"))
-
-
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_CAJAS_MEDIOS_PAGO(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    ''' <summary>
+    ''' Here the delete and the insert run for each row before the next row starts.
+    ''' </summary>
+    Private Shared Sub UPDATE_TABLA_CAJAS_MEDIOS_PAGO(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_CAJAS_MEDIOS_PAGO", dt)
+        For i = 0 To dt.Rows.Count - 1
+            ' The key is NUMERO and CODIGO together; both must match for the old row to be
+            ' removed.
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CAJAS_MEDIOS_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
             End Using
 
-        End Using
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_CAJAS_MEDIOS_PAGO(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CAJAS_MEDIOS_PAGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.Parameters.AddWithValue("NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
+            End Using
 
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_LISTAS_PRECIO(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
 
-        Dim SQL As String
+    ''' <summary>
+    ''' Same merge, keyed by REGISTRO compared as an Integer.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_CENTROS_COSTO(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CENTROS_COSTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY REGISTRO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_LISTAS_PRECIOS"
-        Else
-            SQL = "SELECT * FROM TABLA_LISTAS_PRECIOS WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CENTROS_COSTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY REGISTRO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
 
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
 
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            ' REGISTRO is compared as an Integer. A null or non-numeric value throws and ends the
+            ' run. The ORDER BY must sort it numerically for the walk to hold.
+            If CInt(dt1.Rows(i1)("REGISTRO")) = CInt(dt2.Rows(i2)("REGISTRO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("REGISTRO")) < CInt(dt2.Rows(i2)("REGISTRO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_CENTROS_COSTO(trs1, trs2, dtAlta)
+        UPDATE_TABLA_CENTROS_COSTO(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                        "INSERT INTO TABLA_LISTAS_PRECIOS(" & _
-                        "LISTA_PRECIOS, RENGLON, ITEM, PRECIO, NOMBRE_PC, USUARIO_SQL_SERVER," & _
-                        "FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                        ")" & _
-                        " VALUES (@LISTA_PRECIOS, @RENGLON, @ITEM, @PRECIO, @NOMBRE_PC, @USUARIO_SQL_SERVER," & _
-                        "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                        ")"
-
-                    SQL_INSERT = "" & _
-                                             "BEGIN " & _
-                                             "    UPDATE TABLA_LISTAS_PRECIOS" & _
-                                             "        SET " & _
-                                             "        TABLA_LISTAS_PRECIOS.PRECIO=@PRECIO," & _
-                                             "        TABLA_LISTAS_PRECIOS.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                             " WHERE TABLA_LISTAS_PRECIOS.LISTA_PRECIOS=@LISTA_PRECIOS AND TABLA_LISTAS_PRECIOS.RENGLON=@RENGLON" & _
-                                             "    IF @@ROWCOUNT = 0" & _
-                                             "    BEGIN" & _
-                                             "         " & SQL_INSERT & _
-                                             "    END" & _
-                                             " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@LISTA_PRECIOS", rd("LISTA_PRECIOS"))
-                        cmd_upinst.Parameters.AddWithValue("@RENGLON", rd("RENGLON"))
-                        cmd_upinst.Parameters.AddWithValue("@ITEM", rd("ITEM"))
-                        cmd_upinst.Parameters.AddWithValue("@PRECIO", rd("PRECIO"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
+        DELETE_TABLA_CENTROS_COSTO(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    Private Shared Sub UPDATE_TABLA_CENTROS_COSTO(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CENTROS_COSTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@REGISTRO", dt.Rows(i)("REGISTRO"))
+                cmd.ExecuteNonQuery()
 
             End Using
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_CENTROS_COSTO", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_CENTROS_COSTO(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CENTROS_COSTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@REGISTRO", dt.Rows(i)("REGISTRO"))
+                cmd.ExecuteNonQuery()
 
-        End Using
-
+            End Using
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_ALMACENES(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-
-        Dim SQL As String
-
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_ALMACENES"
-        Else
-            SQL = "SELECT * FROM TABLA_ALMACENES WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+    ''' <summary>
+    ''' Same merge, keyed by REGISTRO compared as an Integer.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_CUENTAS_COSTOS(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CUENTAS_COSTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY REGISTRO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CUENTAS_COSTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY REGISTRO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If CInt(dt1.Rows(i1)("REGISTRO")) = CInt(dt2.Rows(i2)("REGISTRO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("REGISTRO")) < CInt(dt2.Rows(i2)("REGISTRO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_CUENTAS_COSTOS(trs1, trs2, dtAlta)
+        UPDATE_TABLA_CUENTAS_COSTOS(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                    "INSERT INTO TABLA_ALMACENES(" & _
-                                    "ALMACEN, DESCRIPCION, O1, O2, O3," & _
-                                    "O4, O5, DESCRIPCION2, NOMBRE_PC, USUARIO_SQL_SERVER," & _
-                                    "FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                    ")" & _
-                                    " VALUES (@ALMACEN, @DESCRIPCION, @O1, @O2, @O3," & _
-                                    "@O4, @O5, @DESCRIPCION2, @NOMBRE_PC, @USUARIO_SQL_SERVER," & _
-                                    "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                    ")"
-
-                    SQL_INSERT = "" & _
-                                             "BEGIN " & _
-                                             "    UPDATE TABLA_ALMACENES" & _
-                                             "        SET " & _
-                                             "        TABLA_ALMACENES.DESCRIPCION=@DESCRIPCION, " & _
-                                             "        TABLA_ALMACENES.O1=@O1," & _
-                                             "        TABLA_ALMACENES.O2=@O2," & _
-                                             "        TABLA_ALMACENES.O3=@O3," & _
-                                             "        TABLA_ALMACENES.O4=@O4," & _
-                                             "        TABLA_ALMACENES.O5=@O5," & _
-                                             "        TABLA_ALMACENES.DESCRIPCION2=@DESCRIPCION2," & _
-                                             "        TABLA_ALMACENES.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                             " WHERE TABLA_ALMACENES.ALMACEN=@ALMACEN" & _
-                                             "    IF @@ROWCOUNT = 0" & _
-                                             "    BEGIN" & _
-                                             "         " & SQL_INSERT & _
-                                             "    END" & _
-                                             " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@ALMACEN", rd("ALMACEN"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION", rd("DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@O1", rd("O1"))
-                        cmd_upinst.Parameters.AddWithValue("@O2", rd("O2"))
-                        cmd_upinst.Parameters.AddWithValue("@O3", rd("O3"))
-                        cmd_upinst.Parameters.AddWithValue("@O4", rd("O4"))
-                        cmd_upinst.Parameters.AddWithValue("@O5", rd("O5"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION2", rd("DESCRIPCION2"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_CUENTAS_COSTOS(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    Private Shared Sub UPDATE_TABLA_CUENTAS_COSTOS(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CUENTAS_COSTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@REGISTRO", dt.Rows(i)("REGISTRO"))
+                cmd.ExecuteNonQuery()
             End Using
-
-        End Using
-
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_CUENTAS_COSTOS", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_CUENTAS_COSTOS(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CUENTAS_COSTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@REGISTRO", dt.Rows(i)("REGISTRO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_MEDIOS_PAGO(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_MEDIOS_PAGO"
-        Else
-            SQL = "SELECT * FROM TABLA_MEDIOS_PAGO WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+    ''' <summary>
+    ''' Same merge, keyed by CODIGO compared as an Integer.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_CUENTAS_TESORERIA(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CUENTAS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Parameters.AddWithValue("@", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CUENTAS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If CInt(dt1.Rows(i1)("CODIGO")) = CInt(dt2.Rows(i2)("CODIGO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("CODIGO")) < CInt(dt2.Rows(i2)("CODIGO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_CUENTAS_TESORERIA(trs1, trs2, dtAlta)
+        UPDATE_TABLA_CUENTAS_TESORERIA(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_MEDIOS_PAGO(" & _
-                                "IDMEDIOPAGO, DESCRIPCION_MEDIO_PAGO, ICUENTA_TESORERIA, NOMBRE_TARJETA," & _
-                                "INTERES," & _
-                                "INTERES_POR_CUOTA, TIPO_RECARGO_FINANCIERO, DESCUENTO_EN_LINEA, PORCENTAJE_DESCUENTO_EN_LINEA," & _
-                                "RECARGO_FINANCIERO, PLAN_PAGO_CUOTAS, PARA_MONEDA_LOCAL, NUMERO_CUENTA, NOMBRE_PC," & _
-                                "USUARIO_SQL_SERVER, FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")" & _
-                                " VALUES (@IDMEDIOPAGO, @DESCRIPCION_MEDIO_PAGO, @ICUENTA_TESORERIA, @NOMBRE_TARJETA," & _
-                                "@INTERES," & _
-                                "@INTERES_POR_CUOTA, @TIPO_RECARGO_FINANCIERO, @DESCUENTO_EN_LINEA, @PORCENTAJE_DESCUENTO_EN_LINEA," & _
-                                "@RECARGO_FINANCIERO, @PLAN_PAGO_CUOTAS, @PARA_MONEDA_LOCAL, @NUMERO_CUENTA, @NOMBRE_PC," & _
-                                "@USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_MEDIOS_PAGO" & _
-                                              "        SET " & _
-                                              "        TABLA_MEDIOS_PAGO.DESCRIPCION_MEDIO_PAGO=@DESCRIPCION_MEDIO_PAGO," & _
-                                              "        TABLA_MEDIOS_PAGO.ICUENTA_TESORERIA=@ICUENTA_TESORERIA," & _
-                                              "        TABLA_MEDIOS_PAGO.NOMBRE_TARJETA=@NOMBRE_TARJETA," & _
-                                              "        TABLA_MEDIOS_PAGO.INTERES=@INTERES," & _
-                                              "        TABLA_MEDIOS_PAGO.INTERES_POR_CUOTA=@INTERES_POR_CUOTA," & _
-                                              "        TABLA_MEDIOS_PAGO.TIPO_RECARGO_FINANCIERO=@TIPO_RECARGO_FINANCIERO," & _
-                                              "        TABLA_MEDIOS_PAGO.DESCUENTO_EN_LINEA=@DESCUENTO_EN_LINEA," & _
-                                              "        TABLA_MEDIOS_PAGO.PORCENTAJE_DESCUENTO_EN_LINEA=@PORCENTAJE_DESCUENTO_EN_LINEA," & _
-                                              "        TABLA_MEDIOS_PAGO.RECARGO_FINANCIERO=@RECARGO_FINANCIERO," & _
-                                              "        TABLA_MEDIOS_PAGO.PLAN_PAGO_CUOTAS=@PLAN_PAGO_CUOTAS," & _
-                                              "        TABLA_MEDIOS_PAGO.PARA_MONEDA_LOCAL=@PARA_MONEDA_LOCAL," & _
-                                              "        TABLA_MEDIOS_PAGO.NUMERO_CUENTA=@NUMERO_CUENTA," & _
-                                              "        TABLA_MEDIOS_PAGO.NOMBRE_PC=@NOMBRE_PC," & _
-                                              "        TABLA_MEDIOS_PAGO.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_MEDIOS_PAGO.IDMEDIOPAGO=@IDMEDIOPAGO" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@IDMEDIOPAGO", rd("IDMEDIOPAGO"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION_MEDIO_PAGO", rd("DESCRIPCION_MEDIO_PAGO"))
-                        cmd_upinst.Parameters.AddWithValue("@ICUENTA_TESORERIA", rd("ICUENTA_TESORERIA"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_TARJETA", rd("NOMBRE_TARJETA"))
-                        cmd_upinst.Parameters.AddWithValue("@INTERES", rd("INTERES"))
-                        cmd_upinst.Parameters.AddWithValue("@INTERES_POR_CUOTA", rd("INTERES_POR_CUOTA"))
-                        cmd_upinst.Parameters.AddWithValue("@TIPO_RECARGO_FINANCIERO", rd("TIPO_RECARGO_FINANCIERO"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCUENTO_EN_LINEA", rd("DESCUENTO_EN_LINEA"))
-                        cmd_upinst.Parameters.AddWithValue("@PORCENTAJE_DESCUENTO_EN_LINEA", rd("PORCENTAJE_DESCUENTO_EN_LINEA"))
-                        cmd_upinst.Parameters.AddWithValue("@RECARGO_FINANCIERO", rd("RECARGO_FINANCIERO"))
-                        cmd_upinst.Parameters.AddWithValue("@PLAN_PAGO_CUOTAS", rd("PLAN_PAGO_CUOTAS"))
-                        cmd_upinst.Parameters.AddWithValue("@PARA_MONEDA_LOCAL", rd("PARA_MONEDA_LOCAL"))
-                        cmd_upinst.Parameters.AddWithValue("@NUMERO_CUENTA", rd("NUMERO_CUENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_CUENTAS_TESORERIA(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    Private Shared Sub UPDATE_TABLA_CUENTAS_TESORERIA(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CUENTAS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO").ToString)
+                cmd.ExecuteNonQuery()
             End Using
-
-        End Using
-
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_CUENTAS_TESORERIA", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_CUENTAS_TESORERIA(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CUENTAS_TESORERIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_CUENTAS_TESORERIA(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_CUENTAS_TESORERIA"
-        Else
-            SQL = "SELECT * FROM TABLA_CUENTAS_TESORERIA WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
+    ''' <summary>
+    ''' Same merge, keyed by NUMERO compared as an Integer.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_ALMACENES(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_ALMACENES WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY NUMERO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
 
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_ALMACENES WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY NUMERO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If CInt(dt1.Rows(i1)("NUMERO")) = CInt(dt2.Rows(i2)("NUMERO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("NUMERO")) < CInt(dt2.Rows(i2)("NUMERO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_ALMACENES(trs1, trs2, dtAlta)
+        UPDATE_TABLA_ALMACENES(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_CUENTAS_TESORERIA(" & _
-                                "ICUENTA, NUMERO_CUENTA_TESORERIA, DESCRIPCION, STIPC, IMONEDA," & _
-                                "TESORERIA, TIPO_CUENTA, ISUELDO_PRIMA_AGUI, TES, SALARIO_MINIMO, NOMBRE_PC," & _
-                                "USUARIO_SQL_SERVER, FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")" & _
-                                " VALUES (@ICUENTA, @NUMERO_CUENTA_TESORERIA, @DESCRIPCION, @STIPC, @IMONEDA," & _
-                                "@TESORERIA, @TIPO_CUENTA, @ISUELDO_PRIMA_AGUI, @TES, @SALARIO_MINIMO, @NOMBRE_PC," & _
-                                "@USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_CUENTAS_TESORERIA" & _
-                                              "        SET " & _
-                                              "        TABLA_CUENTAS_TESORERIA.NUMERO_CUENTA_TESORERIA=@NUMERO_CUENTA_TESORERIA," & _
-                                              "        TABLA_CUENTAS_TESORERIA.DESCRIPCION=@DESCRIPCION," & _
-                                              "        TABLA_CUENTAS_TESORERIA.STIPC=@STIPC," & _
-                                              "        TABLA_CUENTAS_TESORERIA.IMONEDA=@IMONEDA," & _
-                                              "        TABLA_CUENTAS_TESORERIA.TESORERIA=@TESORERIA," & _
-                                              "        TABLA_CUENTAS_TESORERIA.TIPO_CUENTA=@TIPO_CUENTA," & _
-                                              "        TABLA_CUENTAS_TESORERIA.ISUELDO_PRIMA_AGUI=@ISUELDO_PRIMA_AGUI," & _
-                                              "        TABLA_CUENTAS_TESORERIA.TES=@TES," & _
-                                              "        TABLA_CUENTAS_TESORERIA.SALARIO_MINIMO=@SALARIO_MINIMO," & _
-                                              "        TABLA_CUENTAS_TESORERIA.NOMBRE_PC=@NOMBRE_PC," & _
-                                              "        TABLA_CUENTAS_TESORERIA.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_CUENTAS_TESORERIA.ICUENTA=@ICUENTA" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@ICUENTA", rd("ICUENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@NUMERO_CUENTA_TESORERIA", rd("NUMERO_CUENTA_TESORERIA"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION", rd("DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@STIPC", rd("STIPC"))
-                        cmd_upinst.Parameters.AddWithValue("@IMONEDA", rd("IMONEDA"))
-                        cmd_upinst.Parameters.AddWithValue("@TESORERIA", rd("TESORERIA"))
-                        cmd_upinst.Parameters.AddWithValue("@TIPO_CUENTA", rd("TIPO_CUENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@ISUELDO_PRIMA_AGUI", rd("ISUELDO_PRIMA_AGUI"))
-                        cmd_upinst.Parameters.AddWithValue("@TES", rd("TES"))
-                        cmd_upinst.Parameters.AddWithValue("@SALARIO_MINIMO", rd("SALARIO_MINIMO"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_ALMACENES(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    Private Shared Sub UPDATE_TABLA_ALMACENES(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ALMACENES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
             End Using
-
-        End Using
-
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_ALMACENES", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_ALMACENES(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ALMACENES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_IMPUESTOS_VENTAS(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
-
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_IMPUESTOS_VENTAS"
-        Else
-            SQL = "SELECT * FROM TABLA_IMPUESTOS_VENTAS WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+    ''' <summary>
+    ''' Same merge over TABLA_LISTAS_PRECIOS, keyed by CODIGO compared as an Integer.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_LISTAS_PRECIO(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_LISTAS_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_LISTAS_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If CInt(dt1.Rows(i1)("CODIGO")) = CInt(dt2.Rows(i2)("CODIGO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("CODIGO")) < CInt(dt2.Rows(i2)("CODIGO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_LISTAS_PRECIOS(trs1, trs2, dtAlta)
+        UPDATE_TABLA_LISTAS_PRECIOS(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_IMPUESTOS_VENTAS(" & _
-                                "IVENTA, DESCRIPCION, TIPO_APLICACION, PORCENTAJE_IVENTA, IVENTA_ALICUOTAS, " & _
-                                "IVENTA_DGI_URUGUAY, IVENTA_DGI_ARGENTINA, NOMBRE_PC, " & _
-                                "USUARIO_SQL_SERVER, FECHA_SERVIDOR_ULTIMA_MODIFICACION " & _
-                                ") " & _
-                                "VALUES " & _
-                                "(@IVENTA, @DESCRIPCION, @TIPO_APLICACION, @PORCENTAJE_IVENTA, @IVENTA_ALICUOTAS, " & _
-                                "@IVENTA_DGI_URUGUAY, @IVENTA_DGI_ARGENTINA, @NOMBRE_PC, " & _
-                                "@USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION " & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_IMPUESTOS_VENTAS" & _
-                                              "        SET " & _
-                                              "        TABLA_IMPUESTOS_VENTAS.DESCRIPCION=@DESCRIPCION," & _
-                                              "        TABLA_IMPUESTOS_VENTAS.TIPO_APLICACION=@TIPO_APLICACION," & _
-                                              "        TABLA_IMPUESTOS_VENTAS.PORCENTAJE_IVENTA=@PORCENTAJE_IVENTA," & _
-                                              "        TABLA_IMPUESTOS_VENTAS.IVENTA_ALICUOTAS=@IVENTA_ALICUOTAS," & _
-                                              "        TABLA_IMPUESTOS_VENTAS.IVENTA_DGI_URUGUAY=@IVENTA_DGI_URUGUAY," & _
-                                              "        TABLA_IMPUESTOS_VENTAS.IVENTA_DGI_ARGENTINA=@IVENTA_DGI_ARGENTINA," & _
-                                              "        TABLA_IMPUESTOS_VENTAS.NOMBRE_PC=@NOMBRE_PC," & _
-                                              "        TABLA_IMPUESTOS_VENTAS.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_IMPUESTOS_VENTAS.IVENTA=@IVENTA" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@IVENTA", rd("IVENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION", rd("DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@TIPO_APLICACION", rd("TIPO_APLICACION"))
-                        cmd_upinst.Parameters.AddWithValue("@PORCENTAJE_IVENTA", rd("PORCENTAJE_IVENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@IVENTA_ALICUOTAS", rd("IVENTA_ALICUOTAS"))
-                        cmd_upinst.Parameters.AddWithValue("@IVENTA_DGI_URUGUAY", rd("IVENTA_DGI_URUGUAY"))
-                        cmd_upinst.Parameters.AddWithValue("@IVENTA_DGI_ARGENTINA", rd("IVENTA_DGI_ARGENTINA"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_LISTAS_PRECIOS(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    Private Shared Sub UPDATE_TABLA_LISTAS_PRECIOS(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_LISTAS_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
             End Using
-
-        End Using
-
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_LISTAS_PRECIOS", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_LISTAS_PRECIOS(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_LISTAS_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_CUENTAS_COSTOS(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_CUENTAS_COSTOS"
-        Else
-            SQL = "SELECT * FROM TABLA_CUENTAS_COSTOS WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
+    ''' <summary>
+    ''' Same merge, keyed by CODIGO compared as an Integer. Each rewritten tax carries its OTROS,
+    ''' CONDICION_IIBB and CONDICION_IVA rows.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_IMPUESTOS_VENTAS(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_IMPUESTOS_VENTAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
 
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_IMPUESTOS_VENTAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If CInt(dt1.Rows(i1)("CODIGO")) = CInt(dt2.Rows(i2)("CODIGO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("CODIGO")) < CInt(dt2.Rows(i2)("CODIGO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_IMPUESTOS_VENTAS(trs1, trs2, dtAlta)
+        UPDATE_TABLA_IMPUESTOS_VENTAS(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_CUENTAS_COSTOS(" & _
-                                "CODIGO_CUENTA, NOMBRE_PC, USUARIO_SQL_SERVER," & _
-                                "FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")" & _
-                                " VALUES (@CODIGO_CUENTA, @NOMBRE_PC, @USUARIO_SQL_SERVER," & _
-                                "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_CUENTAS_COSTOS" & _
-                                              "        SET " & _
-                                              "        TABLA_CUENTAS_COSTOS.NOMBRE_PC=@NOMBRE_PC," & _
-                                              "        TABLA_CUENTAS_COSTOS.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_CUENTAS_COSTOS.CODIGO_CUENTA=@CODIGO_CUENTA" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@CODIGO_CUENTA", rd("CODIGO_CUENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_IMPUESTOS_VENTAS(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    ''' <summary>
+    ''' For every tax passed in, its OTROS and condition rows are deleted first, all before any
+    ''' insert. Then each tax row is inserted together with its children read from the source.
+    ''' </summary>
+    Private Shared Sub UPDATE_TABLA_IMPUESTOS_VENTAS(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS_OTROS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IVA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_IMPUESTOS_VENTAS", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
             End Using
 
-        End Using
 
+
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_IMPUESTOS_VENTAS_OTROS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt1 As New DataTable
+                da.Fill(dt1)
+                Dim sql1 = SQL_INSERTAR("TABLA_IMPUESTOS_VENTAS_OTROS", dt1)
+                For j = 0 To dt1.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                        For k = 0 To dt1.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt1 As New DataTable
+                da.Fill(dt1)
+                Dim sql1 = SQL_INSERTAR("TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IIBB", dt1)
+                For j = 0 To dt1.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                        For k = 0 To dt1.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IVA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt1 As New DataTable
+                da.Fill(dt1)
+                Dim sql1 = SQL_INSERTAR("TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IVA", dt1)
+                For j = 0 To dt1.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                        For k = 0 To dt1.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_IMPUESTOS_VENTAS(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS_OTROS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_IMPUESTOS_VENTAS_OTROS_CONDICION_IVA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_CENTROS_COSTO(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
+    ''' <summary>
+    ''' Same merge, but the rows are paired by the CLAVE column computed in both queries instead of
+    ''' by CODIGO itself.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_ITEMS_VENTA(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        ' CLAVE is CODIGO with every '-' turned into a space. The same expression drives the ORDER
+        ' BY, and the loop pairs rows by it; for example "AB-12" becomes "AB 12". Two codes that
+        ' differ only by '-' versus ' ' get the same CLAVE and are paired as one record.
+        Using da As New SqlDataAdapter("SELECT REPLACE(CODIGO, '-', ' ') AS CLAVE, * FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY REPLACE(CODIGO, '-', ' ')", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_CENTROS_COSTO"
-        Else
-            SQL = "SELECT * FROM TABLA_CENTROS_COSTO WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT REPLACE(CODIGO, '-', ' ') AS CLAVE, * FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY REPLACE(CODIGO, '-', ' ')", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            ' Pairing uses CLAVE, the same text the rows were sorted by. Each row still carries
+            ' its real CODIGO for the writes.
+            If dt1.Rows(i1)("CLAVE").ToString = dt2.Rows(i2)("CLAVE").ToString Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If dt1.Rows(i1)("CLAVE").ToString < dt2.Rows(i2)("CLAVE").ToString Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        ' CLAVE is not a column of TABLA_ITEMS_VENTA. It must be dropped before SQL_INSERTAR
+        ' builds the column list, or the INSERT would name a column the table lacks. The writes
+        ' key on the untouched CODIGO, hyphens included.
+        dtAlta.Columns.Remove("CLAVE")
+        dtMod.Columns.Remove("CLAVE")
+        dtBaja.Columns.Remove("CLAVE")
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-                While rd.Read
+        UPDATE_TALBA_ITEMS(trs1, trs2, dtAlta)
+        UPDATE_TALBA_ITEMS(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_CENTROS_COSTO(" & _
-                                "CENTRO_COSTO, DESCRIPCION, NOMBRE_PC, USUARIO_SQL_SERVER," & _
-                                "FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")" & _
-                                " VALUES (@CENTRO_COSTO, @DESCRIPCION, @NOMBRE_PC, @USUARIO_SQL_SERVER," & _
-                                "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_CENTROS_COSTO" & _
-                                              "        SET " & _
-                                              "        TABLA_CENTROS_COSTO.DESCRIPCION=@DESCRIPCION," & _
-                                              "        TABLA_CENTROS_COSTO.NOMBRE_PC=@NOMBRE_PC," & _
-                                              "        TABLA_CENTROS_COSTO.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_CENTROS_COSTO.CENTRO_COSTO=@CENTRO_COSTO" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@CENTRO_COSTO", rd("CENTRO_COSTO"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION", rd("DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_ITEMS_VENTA(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    ''' <summary>
+    ''' Before an item is rewritten, its rows in the ALMACENES, BULTOS, ESTRUCTURA, PRECIOS and
+    ''' TIPOS_ITEM_STOCK tables are deleted from the target. The item and its source children are
+    ''' then inserted, so those children match the source for every item passed in.
+    ''' </summary>
+    Public Shared Sub UPDATE_TALBA_ITEMS(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_ALMACENES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_BULTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_ESTRUCTURA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_TIPOS_ITEM_STOCK WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_ITEMS_VENTA", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
             End Using
 
-        End Using
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_ITEMS_VENTA_ALMACENES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt2 As New DataTable
+                da.Fill(dt2)
+                Dim sql2 = SQL_INSERTAR("TABLA_ITEMS_VENTA_ALMACENES", dt2)
+                For j = 0 To dt2.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql2, trs2.Connection, trs2)
+                        For k = 0 To dt2.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt2.Columns(k).ColumnName, dt2.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_ITEMS_VENTA_BULTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt1 As New DataTable
+                da.Fill(dt1)
+                Dim sql1 = SQL_INSERTAR("TABLA_ITEMS_VENTA_BULTOS", dt1)
+                For j = 0 To dt1.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                        For k = 0 To dt1.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_ITEMS_VENTA_ESTRUCTURA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt1 As New DataTable
+                da.Fill(dt1)
+                Dim sql1 = SQL_INSERTAR("TABLA_ITEMS_VENTA_ESTRUCTURA", dt1)
+                For j = 0 To dt1.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                        For k = 0 To dt1.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
 
+            ' The source price lists are read again for each item, and prices are copied one list
+            ' at a time. A TABLA_ITEMS_VENTA_PRECIOS row whose CODIGO_LISTA_PRECIOS is not a list
+            ' in the source is not copied.
+            Dim dt11 As New DataTable
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_LISTAS_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Transaction = trs1
+                da.Fill(dt11)
+            End Using
+            ' One read per source price list, limited to this item's CODIGO. Both keys are passed
+            ' as text.
+            For Each row As DataRow In dt11.Rows
+                Using da As New SqlDataAdapter("SELECT * FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO AND CODIGO_LISTA_PRECIOS = @CODIGO_LISTA_PRECIOS", trs1.Connection)
+                    da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                    da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO").ToString)
+                    da.SelectCommand.Parameters.AddWithValue("@CODIGO_LISTA_PRECIOS", row("CODIGO").ToString)
+                    da.SelectCommand.Transaction = trs1
+                    Dim dt1 As New DataTable
+                    da.Fill(dt1)
+                    Dim sql1 = SQL_INSERTAR("TABLA_ITEMS_VENTA_PRECIOS", dt1)
+                    For j = 0 To dt1.Rows.Count - 1
+                        Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                            For k = 0 To dt1.Columns.Count - 1
+                                cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                            Next
+                            cmd2.ExecuteNonQuery()
+                        End Using
+                    Next
+                End Using
+            Next
+
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_ITEMS_VENTA_TIPOS_ITEM_STOCK WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                da.SelectCommand.Transaction = trs1
+                Dim dt1 As New DataTable
+                da.Fill(dt1)
+                Dim sql1 = SQL_INSERTAR("TABLA_ITEMS_VENTA_TIPOS_ITEM_STOCK", dt1)
+                For j = 0 To dt1.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sql1, trs2.Connection, trs2)
+                        For k = 0 To dt1.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+
+        Next
+    End Sub
+    ''' <summary>
+    ''' Deletes each removed item from the target, along with the child rows named below that share
+    ''' its CODIGO.
+    ''' </summary>
+    Private Shared Sub DELETE_TABLA_ITEMS_VENTA(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_ALMACENES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_BULTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_ESTRUCTURA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA_TIPOS_ITEM_STOCK WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_ACTIVIDADES(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_ACTIVIDADES"
-        Else
-            SQL = "SELECT * FROM TABLA_ACTIVIDADES WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+    ''' <summary>
+    ''' Same merge, keyed by CODIGO compared as an Integer.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_FAMILIAS_ITEMS(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_FAMILIAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_FAMILIAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY CODIGO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If CInt(dt1.Rows(i1)("CODIGO")) = CInt(dt2.Rows(i2)("CODIGO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("CODIGO")) < CInt(dt2.Rows(i2)("CODIGO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TABLA_FAMILIAS_ITEMS(trs1, trs2, dtAlta)
+        UPDATE_TABLA_FAMILIAS_ITEMS(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_ACTIVIDADES(" & _
-                                "IACTIVIDAD, DESCRIPCION, NOMBRE_PC, USUARIO_SQL_SERVER," & _
-                                "FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")" & _
-                                " VALUES (@IACTIVIDAD, @DESCRIPCION, @NOMBRE_PC, @USUARIO_SQL_SERVER," & _
-                                "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_ACTIVIDADES" & _
-                                              "        SET " & _
-                                              "        TABLA_ACTIVIDADES.DESCRIPCION=@DESCRIPCION," & _
-                                              "        TABLA_ACTIVIDADES.NOMBRE_PC=@NOMBRE_PC," & _
-                                              "        TABLA_ACTIVIDADES.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_ACTIVIDADES.IACTIVIDAD=@IACTIVIDAD" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@IACTIVIDAD", rd("IACTIVIDAD"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION", rd("DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_FAMILIAS_ITEMS(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    ''' <summary>
+    ''' Works like the other single-table rewrites: delete by CODIGO, then insert all columns from
+    ''' the source row.
+    ''' </summary>
+    Public Shared Sub UPDATE_TABLA_FAMILIAS_ITEMS(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_FAMILIAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO").ToString)
+                cmd.ExecuteNonQuery()
             End Using
-
-        End Using
-
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_FAMILIAS_ITEMS", dt)
+        ' Runs only after every delete above, so keys shared between rows of dt cannot collide.
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+    Private Shared Sub DELETE_TABLA_FAMILIAS_ITEMS(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_FAMILIAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@CODIGO", dt.Rows(i)("CODIGO"))
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_PUNTOS_VENTA(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_PUNTOS_VENTA"
-        Else
-            SQL = "SELECT * FROM TABLA_PUNTOS_VENTA WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+    ''' <summary>
+    ''' Same merge, keyed by NUMERO compared as an Integer. Each rewritten client carries its tax
+    ''' exclusions and item prices.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_CLIENTES(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY NUMERO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY NUMERO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If CInt(dt1.Rows(i1)("NUMERO")) = CInt(dt2.Rows(i2)("NUMERO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                If CInt(dt1.Rows(i1)("NUMERO")) < CInt(dt2.Rows(i2)("NUMERO")) Then
+                    dtAlta.ImportRow(dt1.Rows(i1))
+                    i1 = i1 + 1
+                Else
+                    dtBaja.ImportRow(dt2.Rows(i2))
+                    i2 = i2 + 1
+                End If
             End If
+        Loop
+        Do While i1 < dt1.Rows.Count
+            dtAlta.ImportRow(dt1.Rows(i1))
+            i1 = i1 + 1
+        Loop
+        Do While i2 < dt2.Rows.Count
+            dtBaja.ImportRow(dt2.Rows(i2))
+            i2 = i2 + 1
+        Loop
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
 
-            Using rd As SqlDataReader = cmd.ExecuteReader
+        UPDATE_TALBA_CLIENTES(trs1, trs2, dtAlta)
+        UPDATE_TALBA_CLIENTES(trs1, trs2, dtMod)
+        '-------------------------------------------
+        'Borro los datos dados de Baja
 
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_PUNTOS_VENTA(" & _
-                                "PUNTO_VENTA, DESCRIPCION, NOMBRE_PC, USUARIO_SQL_SERVER," & _
-                                "FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")" & _
-                                " VALUES (@PUNTO_VENTA, @DESCRIPCION, @NOMBRE_PC, @USUARIO_SQL_SERVER," & _
-                                "@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_PUNTOS_VENTA" & _
-                                              "        SET " & _
-                                              "        TABLA_PUNTOS_VENTA.DESCRIPCION=@DESCRIPCION," & _
-                                              "        TABLA_PUNTOS_VENTA.NOMBRE_PC=@NOMBRE_PC," & _
-                                              "        TABLA_PUNTOS_VENTA.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_PUNTOS_VENTA.PUNTO_VENTA=@PUNTO_VENTA" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@PUNTO_VENTA", rd("PUNTO_VENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION", rd("DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        DELETE_TABLA_CLIENTES(trs2, dtBaja)
+        '-------------------------------------------
+    End Sub
+    ''' <summary>
+    ''' The main row, the exclusions and the item prices are all deleted for each client before any
+    ''' insert. They are then inserted again from the source, so for every client passed in they
+    ''' match the source.
+    ''' </summary>
+    Public Shared Sub UPDATE_TALBA_CLIENTES(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos Nuevos y Modificados
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
             End Using
 
-        End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CLIENTES_EXCLUSION_IMPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CLIENTES_ITEMS_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
+            End Using
 
+        Next
+        '-------------------------------------------
+        'Actualizo los datos Nuevos y Modificados
+        Dim sql = SQL_INSERTAR("TABLA_CLIENTES", dt)
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd2 As New SqlCommand(sql, trs2.Connection, trs2)
+                For j = 0 To dt.Columns.Count - 1
+                    cmd2.Parameters.AddWithValue("@" & dt.Columns(j).ColumnName, dt.Rows(i)(j))
+                Next
+                cmd2.ExecuteNonQuery()
+            End Using
+            ' Columns come from the source child table, so each of them must also exist in the
+            ' target table.
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_CLIENTES_EXCLUSION_IMPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                da.SelectCommand.Transaction = trs1
+                Dim DTM As New DataTable
+                da.Fill(DTM)
+                Dim sq = SQL_INSERTAR("TABLA_CLIENTES_EXCLUSION_IMPUESTOS", DTM)
+                For j = 0 To DTM.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sq, trs2.Connection, trs2)
+                        For k = 0 To DTM.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & DTM.Columns(k).ColumnName, DTM.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_CLIENTES_ITEMS_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                da.SelectCommand.Transaction = trs1
+                Dim DTM As New DataTable
+                da.Fill(DTM)
+                Dim sq = SQL_INSERTAR("TABLA_CLIENTES_ITEMS_PRECIOS", DTM)
+                For j = 0 To DTM.Rows.Count - 1
+                    Using cmd2 As New SqlCommand(sq, trs2.Connection, trs2)
+                        For k = 0 To DTM.Columns.Count - 1
+                            cmd2.Parameters.AddWithValue("@" & DTM.Columns(k).ColumnName, DTM.Rows(j)(k))
+                        Next
+                        cmd2.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+        Next
+    End Sub
+    ''' <summary>
+    ''' Removing a client also removes its exclusion and item price rows in the target.
+    ''' </summary>
+    Private Shared Sub DELETE_TABLA_CLIENTES(trs2 As SqlTransaction, dt As DataTable)
+        'Borro los datos dados de Baja
+        For i = 0 To dt.Rows.Count - 1
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
+
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CLIENTES_EXCLUSION_IMPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New SqlCommand("DELETE FROM TABLA_CLIENTES_ITEMS_PRECIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", dt.Rows(i)("NUMERO"))
+                cmd.ExecuteNonQuery()
+            End Using
+
+        Next
     End Sub
 
-    Public Sub APAREO_TABLA_CAJAS_MEDIOS_PAGO(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction, ByVal actualizo_todo As Boolean)
-        Dim SQL As String
+    Private Shared Function SQL_INSERTAR(Tabla As String, dt As DataTable) As String
+        Dim sql = "INSERT INTO " & Tabla & " ("
+        For j = 0 To dt.Columns.Count - 1
+            sql = sql & dt.Columns(j).ColumnName & ", "
+        Next
+        ' Cuts off the trailing ", " left by the loop. This expects at least one column. Fill adds
+        ' the schema even when no rows come back, so callers get a usable text for an empty result
+        ' as well.
+        sql = sql.Substring(0, sql.Length - 2)
+        sql = sql & ") "
+        sql = sql & "VALUES ("
+        For j = 0 To dt.Columns.Count - 1
+            sql = sql & "@" & dt.Columns(j).ColumnName & ", "
+        Next
+        ' Same trim for the parameter list.
+        sql = sql.Substring(0, sql.Length - 2)
+        sql = sql & ")"
+        Return sql
+    End Function
 
-        If actualizo_todo Then
-            SQL = "SELECT * FROM TABLA_CAJAS_MEDIOS_PAGO"
-        Else
-            SQL = "SELECT * FROM TABLA_CAJAS_MEDIOS_PAGO WHERE FECHA_ULTIMA_MODIFICACION >= @FECHA_ULTIMA_MODIFICACION"
-        End If
+    Public Shared Sub APAREO_TABLA_PUNTOS_VENTA(trs1 As SqlTransaction, trs2 As SqlTransaction, todo As Boolean)
+        Dim dt1 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY NUMERO", trs1.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt1)
+        End Using
 
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            If Not actualizo_todo Then
-                cmd.Parameters.AddWithValue("@FECHA_ULTIMA_MODIFICACION", Dame_Fecha(Now))
+        Dim dt2 As New DataTable()
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT ORDER BY NUMERO", trs2.Connection)
+            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+            da.SelectCommand.Transaction = trs2
+            da.Fill(dt2)
+        End Using
+        Dim dtAlta As DataTable = dt2.Clone
+        Dim dtMod As DataTable = dt2.Clone
+        Dim dtBaja As DataTable = dt2.Clone
+        Dim i1 = 0
+        Dim i2 = 0
+        Do While i1 < dt1.Rows.Count And i2 < dt2.Rows.Count
+            If CInt(dt1.Rows(i1)("NUMERO")) = CInt(dt2.Rows(i2)("NUMERO")) Then
+                If dt1.Rows(i1)("F_MODI").ToString <> dt2.Rows(i2)("F_MODI").ToString Or todo = True Then
+                    dtMod.ImportRow(dt1.Rows(i1))
+                End If
+                i1 = i1 + 1
+                i2 = i2 + 1
+            Else
+                ' This NUMERO exists on one side only; step past it without recording anything.
+                If CInt(dt1.Rows(i1)("NUMERO")) < CInt(dt2.Rows(i2)("NUMERO")) Then
+                    i1 = i1 + 1
+                Else
+                    i2 = i2 + 1
+                End If
             End If
-
-            Using rd As SqlDataReader = cmd.ExecuteReader
-
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO(" & _
-                                "PUNTO_VENTA, CAJA_DESCRIPCION, MEDIO_PAGO, ICUENTA_TESORERIA, NUMERO_CUENTA, NOMBRE_PC," & _
-                                "USUARIO_SQL_SERVER, FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")" & _
-                                " VALUES (@PUNTO_VENTA, @CAJA_DESCRIPCION, @MEDIO_PAGO, @ICUENTA_TESORERIA, @NUMERO_CUENTA, @NOMBRE_PC," & _
-                                "@USUARIO_SQL_SERVER, @FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_CAJAS_MEDIOS_PAGO" & _
-                                              "        SET " & _
-                                              "        TABLA_CAJAS_MEDIOS_PAGO.MEDIO_PAGO=@MEDIO_PAGO," & _
-                                              "        TABLA_CAJAS_MEDIOS_PAGO.ICUENTA_TESORERIA=@ICUENTA_TESORERIA," & _
-                                              "        TABLA_CAJAS_MEDIOS_PAGO.NUMERO_CUENTA=@NUMERO_CUENTA," & _
-                                              "        TABLA_CAJAS_MEDIOS_PAGO.NOMBRE_PC=@NOMBRE_PC," & _
-                                              "        TABLA_CAJAS_MEDIOS_PAGO.FECHA_SERVIDOR_ULTIMA_MODIFICACION=@FECHA_SERVIDOR_ULTIMA_MODIFICACION" & _
-                                              " WHERE TABLA_CAJAS_MEDIOS_PAGO.PUNTO_VENTA=@PUNTO_VENTA AND TABLA_CAJAS_MEDIOS_PAGO.CAJA_DESCRIPCION=@CAJA_DESCRIPCION" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@PUNTO_VENTA", rd("PUNTO_VENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@CAJA_DESCRIPCION", rd("CAJA_DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@MEDIO_PAGO", rd("MEDIO_PAGO"))
-                        cmd_upinst.Parameters.AddWithValue("@ICUENTA_TESORERIA", rd("ICUENTA_TESORERIA"))
-                        cmd_upinst.Parameters.AddWithValue("@NUMERO_CUENTA", rd("NUMERO_CUENTA"))
-                        cmd_upinst.Parameters.AddWithValue("@NOMBRE_PC", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@USUARIO_SQL_SERVER", "SERVIDOR CENTRAL")
-                        cmd_upinst.Parameters.AddWithValue("@FECHA_SERVIDOR_ULTIMA_MODIFICACION", Dame_Fecha_y_Hora_SQLServer_Actual)
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-
-                End While
-
-                rd.Close()
-
+        Loop
+        ' Only dtMod is built and passed on.
+        UPDATE_TABLA_PUNTOS_VENTA(trs1, trs2, dtMod)
+    End Sub
+    ''' <summary>
+    ''' Replaces only the target's TABLA_PUNTOS_VENTA_IMPUESTOS rows for each NUMERO, using the
+    ''' source rows; the point of sale row itself is not rewritten here. The source F_MODI and
+    ''' mDB.USUARIO are then handed to oTABLA_PUNTOS_VENTA.UPDATE_F_MODI on trs2.
+    ''' </summary>
+    Public Shared Sub UPDATE_TABLA_PUNTOS_VENTA(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+        For Each row As DataRow In dt.Rows
+            Using cmd As New SqlCommand("DELETE FROM TABLA_PUNTOS_VENTA_IMPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                cmd.Parameters.AddWithValue("@NUMERO", row("NUMERO"))
+                cmd.ExecuteNonQuery()
             End Using
+            Dim dt1 As New DataTable
+            Using da As New SqlDataAdapter("SELECT * FROM TABLA_PUNTOS_VENTA_IMPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs1.Connection)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO", row("NUMERO"))
+                da.SelectCommand.Transaction = trs1
+                da.Fill(dt1)
+            End Using
+            Dim sq = SQL_INSERTAR("TABLA_PUNTOS_VENTA_IMPUESTOS", dt1)
+            For j = 0 To dt1.Rows.Count - 1
+                Using cmd2 As New SqlCommand(sq, trs2.Connection, trs2)
+                    For k = 0 To dt1.Columns.Count - 1
+                        cmd2.Parameters.AddWithValue("@" & dt1.Columns(k).ColumnName, dt1.Rows(j)(k))
+                    Next
+                    cmd2.ExecuteNonQuery()
+                End Using
+            Next
+            ' Runs only after the children are copied. CInt throws on a null or non-numeric
+            ' NUMERO.
+            oTABLA_PUNTOS_VENTA.UPDATE_F_MODI(trs2, CInt(row("NUMERO")), row("F_MODI"), mDB.USUARIO)
 
-        End Using
-
+        Next
     End Sub
 
-    Public Sub APAREO_TIPOS_MONEDA(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction)
-        Dim SQL As String = "SELECT * FROM TIPOS_MONEDA"
 
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            Using rd As SqlDataReader = cmd.ExecuteReader
-
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TIPOS_MONEDA(" & _
-                                "MONEDA, DESCRIPCION, TIPO_CAMBIO" & _
-                                ")" & _
-                                " VALUES (@MONEDA, @DESCRIPCION, @TIPO_CAMBIO" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TIPOS_MONEDA" & _
-                                              "        SET " & _
-                                              "        TIPOS_MONEDA.DESCRIPCION=@DESCRIPCION," & _
-                                              "        TIPOS_MONEDA.TIPO_CAMBIO=@TIPO_CAMBIO" & _
-                                              " WHERE TIPOS_MONEDA.MONEDA=@MONEDA" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@MONEDA", rd("MONEDA"))
-                        cmd_upinst.Parameters.AddWithValue("@DESCRIPCION", rd("DESCRIPCION"))
-                        cmd_upinst.Parameters.AddWithValue("@TIPO_CAMBIO", rd("TIPO_CAMBIO"))
-
-                        cmd_upinst.ExecuteNonQuery()
-
-                    End Using
-                End While
-
-                rd.Close()
-
-            End Using
-
+    ''' <summary>
+    ''' Copies the rate and its date for each currency TIPO. This is an UPDATE only, so a TIPO
+    ''' missing in the target is not created. Neither side is filtered by REGISTRO_CUIT.
+    ''' </summary>
+    Public Shared Sub APAREO_TIPOS_MONEDA(trs1 As SqlTransaction, trs2 As SqlTransaction)
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter("SELECT * FROM TIPOS_MONEDA", trs1.Connection)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt)
         End Using
-
-    End Sub
-
-    Public Sub APAREO_TABLA_CONSTANTES(ByVal TRS_SQLSERVER_CENTRAL As SqlTransaction, ByVal TRS_SQLSERVER_LOCALES As SqlTransaction)
-
-        Dim SQL_INSERT As String
-
-        Dim SQL As String = "SELECT * FROM TABLA_CONSTANTES"
-
-        Using cmd As New SqlCommand(SQL, TRS_SQLSERVER_CENTRAL.Connection, TRS_SQLSERVER_CENTRAL)
-
-            Using rd As SqlDataReader = cmd.ExecuteReader
-
-                While rd.Read
-
-                    SQL_INSERT = "" & _
-                                "INSERT INTO TABLA_CONSTANTES(" & _
-                                "IFRECHA,BASE_DATOS_DINAMICA" & _
-                                ")" & _
-                                " VALUES (@IFRECHA, @BASE_DATOS_DINAMICA" & _
-                                ")"
-
-                    SQL_INSERT = "" & _
-                                              "BEGIN " & _
-                                              "    UPDATE TABLA_CONSTANTES" & _
-                                              "        SET " & _
-                                              "        TABLA_CONSTANTES.IFRECHA=@IFRECHA" & _
-                                              "    IF @@ROWCOUNT = 0" & _
-                                              "    BEGIN" & _
-                                              "         " & SQL_INSERT & _
-                                              "    END" & _
-                                              " END "
-
-                    Using cmd_upinst As New SqlCommand(SQL_INSERT, TRS_SQLSERVER_LOCALES.Connection, TRS_SQLSERVER_LOCALES)
-
-                        cmd_upinst.Parameters.AddWithValue("@IFRECHA", rd("IFRECHA"))
-                        cmd_upinst.Parameters.AddWithValue("@BASE_DATOS_DINAMICA", rd("BASE_DATOS_DINAMICA"))
-                        cmd_upinst.ExecuteNonQuery()
-                    End Using
-                End While
-
-                rd.Close()
-
+        ' One UPDATE per source currency. A target TIPO with no source row keeps its values.
+        For Each row As DataRow In dt.Rows
+            Using cmd As New SqlCommand("UPDATE TIPOS_MONEDA SET FECHA_COTIZACION = @FECHA_COTIZACION, COTIZACION = @COTIZACION WHERE TIPO = @TIPO", trs2.Connection, trs2)
+                cmd.Parameters.AddWithValue("@TIPO", row("TIPO"))
+                cmd.Parameters.AddWithValue("@COTIZACION", row("COTIZACION"))
+                If row("FECHA_COTIZACION") IsNot System.DBNull.Value Then
+                    cmd.Parameters.AddWithValue("@FECHA_COTIZACION", row("FECHA_COTIZACION"))
+                Else
+                    cmd.Parameters.AddWithValue("@FECHA_COTIZACION", System.DBNull.Value)
+                End If
+                cmd.ExecuteNonQuery()
             End Using
-
-        End Using
-
+        Next
     End Sub
-
-End Module
+    ''' <summary>
+    ''' Copies the system constants from source to target one column at a time. The read is not
+    ''' limited to a REGISTRO_CUIT, so these values are the same for every company in the target.
+    ''' </summary>
+    Public Shared Sub APAREO_TABLA_CONSTANTES(trs1 As SqlTransaction, trs2 As SqlTransaction)
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter("SELECT * FROM TABLA_CONSTANTES", trs1.Connection)
+            da.SelectCommand.Transaction = trs1
+            da.Fill(dt)
+        End Using
+        For Each row As DataRow In dt.Rows
+            For i = 0 To dt.Columns.Count - 1
+                ' One UPDATE runs per column and has no WHERE, so every row of TABLA_CONSTANTES in
+                ' the target gets the value. If the source holds several rows, the last one read
+                ' wins. The value is written into the SQL text by Str, which always uses a period
+                ' as decimal separator and puts a leading space before non-negative numbers. For
+                ' example 12.5 becomes " 12.5" and -3 becomes "-3". Every column must convert with
+                ' CDec; a null or non-numeric column throws and stops the run.
+                Using cmd As New SqlCommand("UPDATE TABLA_CONSTANTES SET " & dt.Columns(i).ColumnName & "=" & Str(CDec(row(dt.Columns(i).ColumnName))), trs2.Connection, trs2)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        Next
+    End Sub
+End Class
