@@ -7,7 +7,7 @@ Public Class frmListados_movimientos_cheques_pantalla_por_cuenta
     Dim SaveDlg As New Windows.Forms.SaveFileDialog()
     Private bs2 As New BindingSource
 
-    Private Sub frmListados_movimien_tostesoreria_cheques_propios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmListados_movimientos_tesoreria_cheques_propios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         bs2.DataSource = PARAMETRO_REGISTROS
         bs2.Sort = "FECHA_EMISION, REGISTRO"
         dg2.AutoGenerateColumns = False

@@ -6,7 +6,7 @@ Public Class frmListados_movimientos_cheques_propios_pantalla_no_agrupado
     Public PARAMETRO_REGISTROS As DataTable        'Parametro de ENTRADA VECTOR de registros
     Dim SaveDlg As New SaveFileDialog
 
-    Private Sub frmListados_movimien_tostesoreria_cheques_propios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmListados_movimientos_tesoreria_cheques_propios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dtsource As New BindingSource
 
         '---------------------------------------------------------------------------------------------------

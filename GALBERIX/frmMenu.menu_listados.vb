@@ -281,7 +281,7 @@ Partial Public Class frmMenu
     End Sub
     Private Sub ListadosTesoreriaChequesPropiosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosTesoreriaChequesPropiosToolStripMenuItem.Click
         If Fenix_Seguridad_SQLServer_GT.oSeguridad.IMPRIMIR(Fenix_Datos_GT.mDB.USUARIO, "GESTION", "LISTADOS", "LISTADO DE CHEQUES PROPIOS") Then
-            With frmListados_movimien_tostesoreria_cheques_propios
+            With frmListados_movimientos_tesoreria_cheques_propios
                 'Si es SDI debo setear el Parent
                 If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
                     .MdiParent = Me

@@ -485,7 +485,7 @@ Public Class TreasuryEntriesTests
                     registros = p.RegistrosToolStripStatusLabel.Text
                     p.Close()
                 End Sub
-            Using listado As New GALBERIX.frmListados_movimien_tostesoreria_cheques_propios()
+            Using listado As New GALBERIX.frmListados_movimientos_tesoreria_cheques_propios()
                 listado.Show()
                 GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(listado.txtFecha_emision_desde, {EventArgs.Empty})
                 Assert.Equal({"1", "2"}, listado.lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray())

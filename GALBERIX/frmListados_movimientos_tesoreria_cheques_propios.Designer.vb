@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmListados_movimien_tostesoreria_cheques_propios
+Partial Class frmListados_movimientos_tesoreria_cheques_propios
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class frmListados_movimien_tostesoreria_cheques_propios
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmListados_movimien_tostesoreria_cheques_propios))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmListados_movimientos_tesoreria_cheques_propios))
         Me.Label1 = New System.Windows.Forms.Label()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.PantallaToolStripButton = New System.Windows.Forms.ToolStripButton()
@@ -475,7 +475,7 @@ Partial Class frmListados_movimien_tostesoreria_cheques_propios
         Me.Label11.TabIndex = 10248
         Me.Label11.Text = "DESDE"
         '
-        'frmListados_movimien_tostesoreria_cheques_propios
+        'frmListados_movimientos_tesoreria_cheques_propios
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -511,7 +511,7 @@ Partial Class frmListados_movimien_tostesoreria_cheques_propios
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.Label1)
-        Me.Name = "frmListados_movimien_tostesoreria_cheques_propios"
+        Me.Name = "frmListados_movimientos_tesoreria_cheques_propios"
         Me.Text = "Cheques propios"
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()

@@ -3,7 +3,7 @@
 ''' one base query and the SQL_WHERE filter. The account list on the first tab is rebuilt from the
 ''' same filter whenever a date field loses focus or a status box changes.
 ''' </summary>
-Public Class frmListados_movimien_tostesoreria_cheques_propios
+Public Class frmListados_movimientos_tesoreria_cheques_propios
 
   ''' <summary>
   ''' Kept as a field, so every export from this form uses the same dialog object. Its file name and
@@ -16,7 +16,7 @@ Public Class frmListados_movimien_tostesoreria_cheques_propios
   ''' Otherwise it takes the fixed window size and sits 110 pixels below the top of frmMenu, aligned
   ''' with its left edge.
   ''' </summary>
-  Private Sub frmListados_movimien_tostesoreria_cheques_propios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub frmListados_movimientos_tesoreria_cheques_propios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     If ZenlaNix.oConfiguracionLocal.INTERFAZ_MDI Then
       Me.Top = 0
