@@ -11,7 +11,7 @@ Public Class frmBuscar_ventas_tiques_consumidor_final1
     ''' <summary>
     ''' True until Aceptar succeeds. Callers use it to tell a cancelled search from a built filter.
     ''' </summary>
-    Public CNACELADO As Boolean = True
+    Public CANCELADO As Boolean = True
     ''' <summary>
     ''' Holds a condition without the WHERE keyword, with clauses joined by AND. It is set to
     ''' CONST_FILTRO_NULO when it would otherwise be empty.
@@ -346,9 +346,9 @@ Public Class frmBuscar_ventas_tiques_consumidor_final1
             SQL_WHERE = CONST_FILTRO_NULO
         End If
 
-        ' Hide keeps the instance alive so the caller can read CNACELADO and SQL_WHERE. CNACELADO
+        ' Hide keeps the instance alive so the caller can read CANCELADO and SQL_WHERE. CANCELADO
         ' becomes False only here, after every check has passed.
-        CNACELADO = False
+        CANCELADO = False
         Me.Hide()
     End Sub
 
@@ -364,7 +364,7 @@ Public Class frmBuscar_ventas_tiques_consumidor_final1
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         ' Reset explicitly because a reused instance may still hold False from an earlier accepted
         ' search.
-        CNACELADO = True
+        CANCELADO = True
         Me.Hide()
     End Sub
 

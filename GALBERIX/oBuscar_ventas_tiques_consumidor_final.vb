@@ -14,7 +14,7 @@ Public Class oBuscar_ventas_tiques_consumidor_final
 
             f.ShowDialog()
 
-            If f.CNACELADO = False Then
+            If f.CANCELADO = False Then
                 Using oConnection As New SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     oConnection.Open()
                     Using oAdapter As New SqlDataAdapter("SELECT PUNTOS_VENTAS_TIQUES.*, 'TIQUE' AS DESCRIPCION_TIPO_COMPROBANTE, TIPOS_CONDICION_VENTA.DESCRIPCION AS DESCRIPCION_CONDICION_VENTA FROM PUNTOS_VENTAS_TIQUES LEFT JOIN TIPOS_CONDICION_VENTA ON TIPOS_CONDICION_VENTA.TIPO = PUNTOS_VENTAS_TIQUES.CONDICION_VENTA WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & f.SQL_WHERE, oConnection)
