@@ -558,7 +558,7 @@ Module Module1
         End Select
     End Sub
 
-    Public Sub DeleteMialFacturasElectronicas()
+    Public Sub DeleteMailFacturasElectronicas()
         ' Deletes every file directly in that folder, not in subfolders. A file that cannot be
         ' deleted throws and the remaining files are left in place.
         Dim archivos() As String = IO.Directory.GetFiles(Fenix_Datos_GT.mCONSTANTES.CONST_CARPETA_APPLICATION_DATA)

@@ -219,7 +219,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                 ' Cleanup errors are swallowed so one leftover file cannot stop the rest of the
                 ' batch.
                 Try
-                    DeleteMialFacturasElectronicas()
+                    DeleteMailFacturasElectronicas()
                 Catch ex As Exception
 
                 End Try

@@ -81,7 +81,7 @@ Public Class frmMovimientos_ventas_facturas_mostrar_fe_generado
         'BORRAR TEMABLEROS DE MAIL
         Try
             ' Cleanup errors are swallowed so they never show a message after the send result.
-            Call Module1.DeleteMialFacturasElectronicas()
+            Call Module1.DeleteMailFacturasElectronicas()
         Catch ex As Exception
 
         End Try

@@ -480,7 +480,7 @@ Public Class frmMovimientos_ventas_pedidos
                 Try
                     ' Exceptions here are ignored so that cleanup never stops the remaining rows
                     ' from being sent.
-                    DeleteMialFacturasElectronicas()
+                    DeleteMailFacturasElectronicas()
                 Catch ex As Exception
                 End Try
 

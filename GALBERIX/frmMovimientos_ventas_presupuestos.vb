@@ -505,7 +505,7 @@ Public Class frmMovimientos_ventas_presupuestos
             Try
                 ' Clean-up errors are swallowed so that a file that cannot be deleted never stops
                 ' the remaining mails.
-                DeleteMialFacturasElectronicas()
+                DeleteMailFacturasElectronicas()
             Catch ex As Exception
 
             End Try
