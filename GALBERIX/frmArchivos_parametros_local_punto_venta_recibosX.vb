@@ -17,8 +17,8 @@ Public Class frmArchivos_parametros_local_punto_venta_recibosX
             oConn.Open()
             ' Pads the number to five digits, so 7 with observations "Caja" shows as "00007 Caja".
             ' A NULL OBSERVACIONES makes the whole description NULL.
-            Dim SQLqueryPunotsVenta As String = "SELECT NUMERO, RIGHT('00000' + LTRIM(STR(NUMERO)), 5) + ' ' + OBSERVACIONES AS DESCRIPCION FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL ORDER BY NUMERO"
-            Using cmdPuntosVenta As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(SQLqueryPunotsVenta, oConn)
+            Dim SQLqueryPuntosVenta As String = "SELECT NUMERO, RIGHT('00000' + LTRIM(STR(NUMERO)), 5) + ' ' + OBSERVACIONES AS DESCRIPCION FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL ORDER BY NUMERO"
+            Using cmdPuntosVenta As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(SQLqueryPuntosVenta, oConn)
                 cmdPuntosVenta.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cmdPuntosVenta.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", P_NUMERO_LOCAL)
                 Dim tablePuntosVenta As New Data.DataTable()

@@ -41,14 +41,14 @@ Public Class frmBuscar_orden_pago
             ' register". The DBNull check when the filter is built relies on it.
             MyTable.Rows.Add(MyTable.NewRow())
 
-            Dim BindingSoruce As New BindingSource With {
+            Dim oBindingSource As New BindingSource With {
                 .DataSource = MyTable,
                 .Sort = "NUMERO"
             }
 
             txtNumero_caja.ValueMember = "NUMERO"
             txtNumero_caja.DisplayMember = "DESCRIPCION"
-            txtNumero_caja.DataSource = BindingSoruce
+            txtNumero_caja.DataSource = oBindingSource
 
             ' No se visualiza por defecto
             txtNumero_caja.SelectedIndex = 0
