@@ -495,7 +495,7 @@ Module Module2
     Public Sub COMPATIBILITY_LEVEL(ByVal nombre_base_datos As String, ByVal nivel As Integer)
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(0))
             cn.Open()
-            Using cmd As New SqlClient.SqlCommand("ALTER DATABASE [" & nombre_base_datos.Replace("]", "]]") & "] SET COMPATIBILITY_LEVEL = " & CInt(nivel), cn)
+            Using cmd As New SqlClient.SqlCommand("ALTER DATABASE [" & nombre_base_datos.Replace("]", "]]") & "] SET COMPATIBILITY_LEVEL = " & nivel, cn)
                 cmd.ExecuteNonQuery()
             End Using
         End Using

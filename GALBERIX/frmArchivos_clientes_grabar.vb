@@ -410,7 +410,7 @@ Public Class frmArchivos_clientes_grabar
 
         ' An unidentified document type must carry no number. Entering one stops the save, so the
         ' user has to clear the field or pick another type.
-        If CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.SIN_IDENTIFICAR And CStr(Me.txtNumero_documento.Text) <> "" Then
+        If CShort(Me.txtTipo_documento.SelectedValue) = Fenix_Datos_GT.mTiposGeneral.TiposDocumentoENUM.SIN_IDENTIFICAR And Me.txtNumero_documento.Text <> "" Then
             Me.TabControl1.SelectTab(Me.TabPageGeneral)
             MessageBox.Show("No puede indicar un número de documento para tipos de documento sin identificar.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Me.txtNumero_documento.Focus()

@@ -179,7 +179,7 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros_grabar
         If oNUMERO_RESERVA = 0 Then Exit Sub
 
         txtNumero_cuadrillero.Text = oNUMERO_RESERVA.ToString
-        txtNombre.Text = oTABLA_CUADRILLEROS.SELECT_NOMBRE(CInt(oNUMERO_RESERVA))
+        txtNombre.Text = oTABLA_CUADRILLEROS.SELECT_NOMBRE(oNUMERO_RESERVA)
 
         txtNumero_cuadrillero.Focus()
         ' TAB moves focus to the next field. The number box then raises LostFocus, which looks the

@@ -19,16 +19,16 @@ Public Class frmListadosMovimientosComprasLibroIVA
         ' In MDI mode the form sits at the parent's origin. Otherwise it takes the fixed window
         ' size and opens 110 pixels below the menu form.
         If oConfiguracionLocal.INTERFAZ_MDI Then
-            Me.Top = CType(0, Integer)
-            Me.Left = CType(0, Integer)
+            Me.Top = 0
+            Me.Left = 0
             If oConfiguracionLocal.FORMS_MAXIMIZED Then
                 Me.WindowState = FormWindowState.Maximized
             End If
         Else
-            Me.Height = CType(mCONSTANTES._HEIGHT_VENTANA, Integer)
-            Me.Width = CType(mCONSTANTES._WIDTH_VENTANA, Integer)
-            Me.Top = CType(frmMenu.Top + 110, Integer)
-            Me.Left = CType(frmMenu.Left, Integer)
+            Me.Height = mCONSTANTES._HEIGHT_VENTANA
+            Me.Width = mCONSTANTES._WIDTH_VENTANA
+            Me.Top = frmMenu.Top + 110
+            Me.Left = frmMenu.Left
         End If
         ' Starts on the period one month back.
         txtPeriodo.Text = PeriodoUnMesAtras()
