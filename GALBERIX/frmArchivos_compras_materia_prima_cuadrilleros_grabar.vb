@@ -173,13 +173,13 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros_grabar
     Private Sub cmdBuscarCuadrillero_Click(sender As Object, e As EventArgs) Handles cmdBuscarCuadrillero.Click
         txtNumero_cuadrillero.Focus()
 
-        Dim oNUMERO_RESERVA As Integer = mBuscarCuadrillero.BuscarCuadrillero()
+        Dim oNUMERO_CUADRILLERO As Integer = mBuscarCuadrillero.BuscarCuadrillero()
 
         ' A result of zero means nothing was chosen.
-        If oNUMERO_RESERVA = 0 Then Exit Sub
+        If oNUMERO_CUADRILLERO = 0 Then Exit Sub
 
-        txtNumero_cuadrillero.Text = oNUMERO_RESERVA.ToString
-        txtNombre.Text = oTABLA_CUADRILLEROS.SELECT_NOMBRE(oNUMERO_RESERVA)
+        txtNumero_cuadrillero.Text = oNUMERO_CUADRILLERO.ToString
+        txtNombre.Text = oTABLA_CUADRILLEROS.SELECT_NOMBRE(oNUMERO_CUADRILLERO)
 
         txtNumero_cuadrillero.Focus()
         ' TAB moves focus to the next field. The number box then raises LostFocus, which looks the
@@ -193,16 +193,16 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros_grabar
     End Sub
 
     Private Sub txtNumero_cuadrillero_LostFocus(sender As Object, e As EventArgs) Handles txtNumero_cuadrillero.LostFocus
-        Dim oNUMERO_RESERVA As Integer
+        Dim oNUMERO_CUADRILLERO As Integer
 
         ' The name is cleared first, so an invalid or unknown number leaves no stale name showing.
         txtNombre.Text = ""
 
-        If Not Integer.TryParse(txtNumero_cuadrillero.Text, oNUMERO_RESERVA) Then Exit Sub
+        If Not Integer.TryParse(txtNumero_cuadrillero.Text, oNUMERO_CUADRILLERO) Then Exit Sub
 
-        If Not oTABLA_CUADRILLEROS.EXISTE(oNUMERO_RESERVA) Then Exit Sub
+        If Not oTABLA_CUADRILLEROS.EXISTE(oNUMERO_CUADRILLERO) Then Exit Sub
 
-        txtNombre.Text = oTABLA_CUADRILLEROS.SELECT_NOMBRE(oNUMERO_RESERVA)
+        txtNombre.Text = oTABLA_CUADRILLEROS.SELECT_NOMBRE(oNUMERO_CUADRILLERO)
     End Sub
 
     Private Sub txtFecha_precio_unico_GotFocus(sender As Object, e As EventArgs) Handles txtFecha_costo.GotFocus

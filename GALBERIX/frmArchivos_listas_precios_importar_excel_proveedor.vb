@@ -236,7 +236,7 @@ VIENE_DESPUES:
 
     Private Function QueLibro(ByVal ArchivoXLS As String) As String
 
-        Dim SEVR As String = ""
+        Dim nombreHoja As String = ""
 
         Dim objetoExcel As New Microsoft.Office.Interop.Excel.Application()
         Dim libro As Microsoft.Office.Interop.Excel.Workbook = Nothing
@@ -257,13 +257,13 @@ VIENE_DESPUES:
                 .ShowDialog()
 
                 If Not .Libro = "" Then
-                    SEVR = .Libro
+                    nombreHoja = .Libro
                 End If
                 .Dispose()
             End With
 
         Else
-            SEVR = CType(libro.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet).Name
+            nombreHoja = CType(libro.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet).Name
         End If
 
         Finally
@@ -275,7 +275,7 @@ VIENE_DESPUES:
             If System.Runtime.InteropServices.Marshal.IsComObject(objetoExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objetoExcel)
         End Try
 
-        Return SEVR
+        Return nombreHoja
 
     End Function
 
