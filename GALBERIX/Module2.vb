@@ -306,7 +306,7 @@ Module Module2
         '********************************************
         tmp = "901" & Format(Long.Parse(codigo_item_venta), "000000000")
         '********************************************
-        Return tmp & oBarcode.DigitoVerificaciorEAN13(tmp)
+        Return tmp & oBarcode.DigitoVerificadorEAN13(tmp)
         '********************************************
 
     End Function

@@ -36,7 +36,7 @@ Public Class oBarcode
 
 	' Devuelve la cadena del codigo para código de barras EAN, UPCE y UPCA.
 
-	Public Shared Function DigitoVerificaciorEAN13(ByVal codigo As String) As String
+	Public Shared Function DigitoVerificadorEAN13(ByVal codigo As String) As String
 
 		Dim sumaimpares As Integer = 0
 		Dim leido As Integer = 0
