@@ -10,7 +10,7 @@ Public Class frmArchivos_contabilidad_cuentas_grabar
 
     Private Sub frmArchivos_contabilidad_cuentas_grabar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If codigo <> "" Then
-            txtCodigo.Text = codigo.ToString
+            txtCodigo.Text = codigo
             txtCodigo.Enabled = False
             Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 cn.Open()

@@ -114,7 +114,7 @@ Public Class frmArchivos_proveedores_excepciones_retencion
             '
             .PARAMETRO_NUMERO = PARAMETRO_NUMERO
             .txtTipo_retencion.SelectedValue = vTIPO_RETENCION
-            .txtCodigo_regimen.Text = vCODIGO_REGIMEN.ToString
+            .txtCodigo_regimen.Text = vCODIGO_REGIMEN
             ' The dialog holds periods as MMYYYY, while saves convert them back with
             ' GetPeriodoYYYYMM.
             .txtDesde.Text = GetPeriodoMMYYYY(oTABLA_PROVEEDORES_EXCEPCIONES_RETENCION.DESDE(PARAMETRO_NUMERO, vTIPO_RETENCION, vCODIGO_REGIMEN))
@@ -158,7 +158,7 @@ Public Class frmArchivos_proveedores_excepciones_retencion
                     Dim dt As New DataTable
                     da.Fill(dt)
                     dtTABLA_PROVEEDORES_EXCEPCIONES_RETENCION.ImportRow(dt.Rows(0))
-                    bs.Position = bs.Find("TEXTO_CLAVE", CByte(vTIPO_RETENCION).ToString.Trim & vCODIGO_REGIMEN.ToString)
+                    bs.Position = bs.Find("TEXTO_CLAVE", CByte(vTIPO_RETENCION).ToString.Trim & vCODIGO_REGIMEN)
                     Fenix_Mensajes_Pantalla.oMessageBox.MostrarInformacion("El registro ha sido modificado.", "ARCHIVOS > PROVEEDORES > EXCEPCION DE RETENCION")
                 End Using
 

@@ -135,7 +135,7 @@ Public Class frmHerramientas_impresoras_melrilia_serial_driver
                 ' A port left open by an earlier try is closed first, so another number can be tried.
                 If oMelriliaFiscalDriver.SerialPort.IsOpen Then oMelriliaFiscalDriver.SerialPort.Close()
                 ' A typed "3" becomes "COM3".
-                oMelriliaFiscalDriver.SerialPort.PortName = "COM" & _puerto.ToString.Trim
+                oMelriliaFiscalDriver.SerialPort.PortName = "COM" & _puerto.Trim
                 oMelriliaFiscalDriver.SerialPort.Open()
                 ' Same request as the status button, sent at once so the grid shows whether the
                 ' printer answers on this port.
