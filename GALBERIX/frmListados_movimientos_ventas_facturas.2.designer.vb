@@ -1,4 +1,0 @@
-Partial Class frmListados_movimientos_ventas_facturas
-    Inherits System.Windows.Forms.Form
-
-End Class
