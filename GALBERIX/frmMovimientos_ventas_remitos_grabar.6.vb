@@ -563,7 +563,7 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
         frm.ShowDialog()
         If Not frm.CANCELADO Then
             ' Imputations are processed only when the dialog was not cancelled.
-            PROCESAR_REFERENICA_FACTURA(frm.IMPUTACIONES_FACTURAS)
+            PROCESAR_REFERENCIA_FACTURA(frm.IMPUTACIONES_FACTURAS)
         End If
         frm.Dispose()
         frm = Nothing

@@ -12,7 +12,7 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
 
   ' AGREGADO 02/12/2022 --------------------- INICIO ------------------- 
 
-  Private Sub PROCESAR_REFERENICA_FACTURA(ByVal dtIMPUTACIONES_FACTURAS As DataSetMovimientos_ventas_remitos_imputar_facturas.IMPUTACIONES_FACTURASDataTable)
+  Private Sub PROCESAR_REFERENCIA_FACTURA(ByVal dtIMPUTACIONES_FACTURAS As DataSetMovimientos_ventas_remitos_imputar_facturas.IMPUTACIONES_FACTURASDataTable)
 
 
     ' Undoes the links saved by a previous run. Each linked quantity is taken back off its item
