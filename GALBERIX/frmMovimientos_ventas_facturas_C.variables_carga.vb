@@ -310,9 +310,9 @@ Partial Public Class frmMovimientos_ventas_facturas_C
         ' affected. An exception during the version query is reported as an unreachable server.
         If oDBCentral.CADENA_CONEXION_SQLSERVER_CENTRAL <> "" Then
             Try
-                Dim VERISON_SC = oVERSION_SERVIDOR_CENTRAL.SELECT_VERSION()
+                Dim VERSION_SC = oVERSION_SERVIDOR_CENTRAL.SELECT_VERSION()
 
-                If oVERSION.SELECT_VERSION() <> VERISON_SC Then
+                If oVERSION.SELECT_VERSION() <> VERSION_SC Then
                     oMessageBox.MostrarInformacion("No se podrá calcular el saldo en la cuenta corriente debido a que la versión del punto de venta difiere de la versión del servidor." & vbCrLf & vbCrLf & "Ya puede continuar...", "MOVIMIENTOS > VENTAS > FACTURAS C")
                 End If
             Catch ex As Exception
