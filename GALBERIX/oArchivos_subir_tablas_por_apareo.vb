@@ -1109,8 +1109,8 @@ Public Class oArchivos_subir_tablas_por_apareo
         '-------------------------------------------
         'Actualizo los datos Nuevos y Modificados
 
-        UPDATE_TALBA_ITEMS(trs1, trs2, dtAlta)
-        UPDATE_TALBA_ITEMS(trs1, trs2, dtMod)
+        UPDATE_TABLA_ITEMS(trs1, trs2, dtAlta)
+        UPDATE_TABLA_ITEMS(trs1, trs2, dtMod)
         '-------------------------------------------
         'Borro los datos dados de Baja
 
@@ -1122,7 +1122,7 @@ Public Class oArchivos_subir_tablas_por_apareo
     ''' TIPOS_ITEM_STOCK tables are deleted from the target. The item and its source children are
     ''' then inserted, so those children match the source for every item passed in.
     ''' </summary>
-    Public Shared Sub UPDATE_TALBA_ITEMS(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+    Public Shared Sub UPDATE_TABLA_ITEMS(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
         'Borro los datos Nuevos y Modificados
         For i = 0 To dt.Rows.Count - 1
             Using cmd As New SqlCommand("DELETE FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", trs2.Connection, trs2)
@@ -1452,8 +1452,8 @@ Public Class oArchivos_subir_tablas_por_apareo
         '-------------------------------------------
         'Actualizo los datos Nuevos y Modificados
 
-        UPDATE_TALBA_CLIENTES(trs1, trs2, dtAlta)
-        UPDATE_TALBA_CLIENTES(trs1, trs2, dtMod)
+        UPDATE_TABLA_CLIENTES(trs1, trs2, dtAlta)
+        UPDATE_TABLA_CLIENTES(trs1, trs2, dtMod)
         '-------------------------------------------
         'Borro los datos dados de Baja
 
@@ -1465,7 +1465,7 @@ Public Class oArchivos_subir_tablas_por_apareo
     ''' insert. They are then inserted again from the source, so for every client passed in they
     ''' match the source.
     ''' </summary>
-    Public Shared Sub UPDATE_TALBA_CLIENTES(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
+    Public Shared Sub UPDATE_TABLA_CLIENTES(trs1 As SqlTransaction, trs2 As SqlTransaction, dt As DataTable)
         'Borro los datos Nuevos y Modificados
         For i = 0 To dt.Rows.Count - 1
             Using cmd As New SqlCommand("DELETE FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs2.Connection, trs2)
