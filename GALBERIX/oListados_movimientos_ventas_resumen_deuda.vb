@@ -16,14 +16,14 @@ Public Class oListados_movimientos_ventas_resumen_deuda
 
    Private Shared TIPO_MONEDA As TiposMonedaENUM
 
-   Public Shared Function CONSULTA_UNION(ByVal p_tipo_moneda As TiposMonedaENUM, ByVal p_fecha_desde As Date, ByVal p_fecha_hasta As Date, ByVal p_exlcuir_incobrables As Boolean, ByVal p_numero_unidad_negocio As Byte) As String
+   Public Shared Function CONSULTA_UNION(ByVal p_tipo_moneda As TiposMonedaENUM, ByVal p_fecha_desde As Date, ByVal p_fecha_hasta As Date, ByVal p_excluir_incobrables As Boolean, ByVal p_numero_unidad_negocio As Byte) As String
 
       ' The private builders read these shared fields, not parameters, so all of them must be set
       ' here before any query text is assembled.
       fecha_desde = p_fecha_desde
       fecha_hasta = p_fecha_hasta
       numero_unidad_negocio = p_numero_unidad_negocio
-      excluir_incobrables = p_exlcuir_incobrables
+      excluir_incobrables = p_excluir_incobrables
       TIPO_MONEDA = p_tipo_moneda
 
       ' UNION ALL pairs columns by position, so the three SELECTs must keep the same seventeen
