@@ -90,7 +90,7 @@ Public Class frmListados_movimientos_ventas_resumen_deuda
             .PARAMETRO_FECHA_DESDE = FECHA_DESDE
             .PARAMETRO_FECHA_HASTA = FECHA_HASTA
             .PARAMETRO_NUMERO_UNIDAD_NEGOCIO = numero_unidad_negocio
-            .PARAMETRO_EXLUIR_INCOBRABLES = chkExcluirIncobrables.Checked
+            .PARAMETRO_EXCLUIR_INCOBRABLES = chkExcluirIncobrables.Checked
             ' The pantalla form receives the currency through its own label, just as this form
             ' keeps it.
             .txtTipo_moneda.Text = txtTipo_moneda.Text

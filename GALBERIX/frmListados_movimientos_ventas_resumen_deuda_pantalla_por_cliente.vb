@@ -11,7 +11,7 @@ Public Class frmListados_movimientos_ventas_resumen_deuda_pantalla_por_cliente
     Public lv As Windows.Forms.ListView
     Public PARAMETRO_FECHA_DESDE As Date
     Public PARAMETRO_FECHA_HASTA As Date
-    Public PARAMETRO_EXLUIR_INCOBRABLES As Boolean
+    Public PARAMETRO_EXCLUIR_INCOBRABLES As Boolean
     Public PARAMETRO_NUMERO_UNIDAD_NEGOCIO As Byte
 #End Region
 
@@ -54,7 +54,7 @@ Public Class frmListados_movimientos_ventas_resumen_deuda_pantalla_por_cliente
                 "       ISNULL(SUM(MONTO_OTROS_CREDITOS),0) AS SUM_OTROS_CREDITOS, " & _
                 "       ISNULL(SUM(MONTO_PAGO_A_CUENTA_IMPUTADO),0) AS SUM_PAGO_A_CUENTA_IMPUTADO, " & _
                 "       ISNULL(SUM(MONTO_SALDO),0) AS SUM_SALDO " & _
-                "FROM (" & oListados_movimientos_ventas_resumen_deuda.CONSULTA_UNION(txtTipo_moneda.Text, PARAMETRO_FECHA_DESDE, PARAMETRO_FECHA_HASTA, PARAMETRO_EXLUIR_INCOBRABLES, PARAMETRO_NUMERO_UNIDAD_NEGOCIO) & ") AS T " & _
+                "FROM (" & oListados_movimientos_ventas_resumen_deuda.CONSULTA_UNION(txtTipo_moneda.Text, PARAMETRO_FECHA_DESDE, PARAMETRO_FECHA_HASTA, PARAMETRO_EXCLUIR_INCOBRABLES, PARAMETRO_NUMERO_UNIDAD_NEGOCIO) & ") AS T " & _
                 "WHERE NUMERO_CLIENTE = @NUMERO_CLIENTE"
             Using da As New SqlClient.SqlDataAdapter(SQL, mDB.CADENA_CONEXION_SQLSERVER)
                 ' Sub-item 1 of each checked item must hold the numeric customer number;
@@ -160,7 +160,7 @@ Public Class frmListados_movimientos_ventas_resumen_deuda_pantalla_por_cliente
                     con.Open()
                     Dim SQL As String = _
                         "SELECT * " & _
-                        "FROM (" & oListados_movimientos_ventas_resumen_deuda.CONSULTA_UNION(txtTipo_moneda.Text, PARAMETRO_FECHA_DESDE, PARAMETRO_FECHA_HASTA, PARAMETRO_EXLUIR_INCOBRABLES, PARAMETRO_NUMERO_UNIDAD_NEGOCIO) & ") AS PARAMETRO_SUBCONSULTA_UNION " & _
+                        "FROM (" & oListados_movimientos_ventas_resumen_deuda.CONSULTA_UNION(txtTipo_moneda.Text, PARAMETRO_FECHA_DESDE, PARAMETRO_FECHA_HASTA, PARAMETRO_EXCLUIR_INCOBRABLES, PARAMETRO_NUMERO_UNIDAD_NEGOCIO) & ") AS PARAMETRO_SUBCONSULTA_UNION " & _
                         "WHERE NUMERO_CLIENTE = " & numero_cliente.ToString & " " & _
                         "ORDER BY FECHA, F_ALTA"
                     Using da As New SqlClient.SqlDataAdapter(SQL, con)
