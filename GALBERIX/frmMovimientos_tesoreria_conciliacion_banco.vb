@@ -381,13 +381,13 @@ Public Class frmMovimientos_tesoreria_conciliacion_banco
 
                 For Each lvi As ListViewItem In lv.CheckedItems
 
-                    Using oCommnad As New SqlCommand("UPDATE ASIENTOS_TESORERIA_IMPUTACIONES SET ESTADO_CONCILIACION = 1 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", oConnection)
+                    Using oCommand As New SqlCommand("UPDATE ASIENTOS_TESORERIA_IMPUTACIONES SET ESTADO_CONCILIACION = 1 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND RENGLON = @RENGLON", oConnection)
 
-                        oCommnad.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
-                        oCommnad.Parameters.AddWithValue("@REGISTRO", lvi.SubItems(11).Text)
-                        oCommnad.Parameters.AddWithValue("@RENGLON", lvi.SubItems(12).Text)
+                        oCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                        oCommand.Parameters.AddWithValue("@REGISTRO", lvi.SubItems(11).Text)
+                        oCommand.Parameters.AddWithValue("@RENGLON", lvi.SubItems(12).Text)
 
-                        oCommnad.ExecuteNonQuery()
+                        oCommand.ExecuteNonQuery()
 
                         lvi.SubItems(1).Text = "√"
                         lvi.ForeColor = Color.Blue
