@@ -105,7 +105,7 @@ Public Class oListadosComprasResumenCuenta
             End Using
         End Using
 
-        Dim errror_al_actualizar_saldo As Boolean = False
+        Dim error_al_actualizar_saldo As Boolean = False
         Dim indice_compras As Integer = 0
         Dim indice_ordenes_pago As Integer = 0
         Dim renglon As Integer = 0
@@ -164,7 +164,7 @@ Public Class oListadosComprasResumenCuenta
 
                 indice_ordenes_pago += 1
             End If
-        Loop Until errror_al_actualizar_saldo
+        Loop Until error_al_actualizar_saldo
 
         'COMPRAS
         If Not indice_compras > compras.Rows.Count - 1 Then
