@@ -359,13 +359,13 @@ Friend Class oListados_movimientos_afip_agentes
 
    End Function
 
-   Public Shared Sub GrabarTXT(ByVal NomnbreArchivo As String)
+   Public Shared Sub GrabarTXT(ByVal NombreArchivo As String)
 
       ' **********************************************************************************
       ' DEFINICION DEL LAYAOUT ****************************************************************
       ' **********************************************************************************
 
-      Using SW As New System.IO.StreamWriter(NomnbreArchivo, False, System.Text.Encoding.ASCII)
+      Using SW As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
 
       ' The file is ASCII, so characters outside ASCII in a written text field are replaced.
       ' NOMBRE and DESCRIPCION_TIPO_COMPROBANTE are never written; they serve only the report.
