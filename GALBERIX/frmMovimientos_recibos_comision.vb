@@ -199,12 +199,12 @@ Public Class frmMovimientos_recibos_comision
 		txtImporte_comision_adelanto.Focus()
 
 	End Sub
-	Private Sub txtImporte_comsion_adelanto_GotFocus(sender As Object, e As EventArgs) Handles txtImporte_comision_adelanto.GotFocus
+	Private Sub txtImporte_comision_adelanto_GotFocus(sender As Object, e As EventArgs) Handles txtImporte_comision_adelanto.GotFocus
 
 		txtImporte_comision_adelanto.SelectAll()
 
 	End Sub
-	Private Sub txtImporte_comsion_adelanto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtImporte_comision_adelanto.KeyPress
+	Private Sub txtImporte_comision_adelanto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtImporte_comision_adelanto.KeyPress
 
 		KeyPressed(e, KeyPressedENUM.Decimales)
 
