@@ -343,7 +343,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
             If ABRIR_COMPROBANTE_TIQUE() = False Then Return False
 
         ElseIf TIPO_COMPROBANTE = TiposComprobanteENUM.TiqueFacturaB Or TIPO_COMPROBANTE = TiposComprobanteENUM.TiqueFacturaA Then
-            If ABRIR_COMPROBANTE_TIQUE_FACTUTRA() = False Then Return False
+            If ABRIR_COMPROBANTE_TIQUE_FACTURA() = False Then Return False
 
         ElseIf TIPO_COMPROBANTE = TiposComprobanteENUM.FacturaElectronicaB Then
             If ABRIR_COMPROBANTE_FACTURA_E() = False Then Return False
@@ -395,7 +395,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
         End If
         Return True
     End Function
-    Private Function ABRIR_COMPROBANTE_TIQUE_FACTUTRA() As Boolean
+    Private Function ABRIR_COMPROBANTE_TIQUE_FACTURA() As Boolean
 
         If oConfiguracionLocalEmpresa.IMPRESION_COMPROBANTE_FISCAL_INSTANTANEA Then
             Me.Cursor = Cursors.WaitCursor
