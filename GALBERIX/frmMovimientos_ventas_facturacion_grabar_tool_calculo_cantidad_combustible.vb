@@ -209,13 +209,13 @@ Public Class frmMovimientos_ventas_facturacion_grabar_tool_calculo_cantidad_comb
         CANTIDAD = IMPORTE_TOTAL / ((PRECIO_NETO * 1.21) + IMPUESTO_INTERNO_FIJO_TODOS)
 
 
-        Dim IMPORTE_TOTAL_CON_PERCECPCION_CALCULADO As Decimal
+        Dim IMPORTE_PERCEPCION_CALCULADO As Decimal
         ' The perception is estimated on the quantity without perception. In the example, 10.2527
         ' × 100 × 3.31 / 100 = 33.94.
-        IMPORTE_TOTAL_CON_PERCECPCION_CALCULADO = CANTIDAD * PRECIO_NETO * PORCENTAJE_PERCEPCION / 100
+        IMPORTE_PERCEPCION_CALCULADO = CANTIDAD * PRECIO_NETO * PORCENTAJE_PERCEPCION / 100
         ' Perception counts only from the minimum up. With 33.94 below a minimum of 50, the
         ' quantity without perception is shown.
-        If IMPORTE_TOTAL_CON_PERCECPCION_CALCULADO >= IMPORTE_PERCEPCION_MINIMO Then
+        If IMPORTE_PERCEPCION_CALCULADO >= IMPORTE_PERCEPCION_MINIMO Then
             txtCantidad_buscada.Text = Format(CANTIDAD_INCLUYE_PERCEPCIONES, "###,###,##0.0000")
         Else
             txtCantidad_buscada.Text = Format(CANTIDAD, "###,###,##0.0000")
