@@ -74,7 +74,7 @@ Ignorar y continuar?", MessageBoxDefaultButton.Button2, MessageBoxIcon.Question)
         Dim numero_caja As Int16
         Dim numero_vendedor As Integer
         Dim numero_almacen As Int16
-        Dim tipo_control_entega_factura As TiposControlEntregaFacturaVentaENUM
+        Dim tipo_control_entrega_factura As TiposControlEntregaFacturaVentaENUM
         Dim TIPO_ACTIVIDAD As TiposActividadENUM
         Dim NUMERO_UNIDAD_NEGOCIO As Byte
         Dim NUMERO_ESTABLECIMIENTO As Int16
@@ -267,22 +267,22 @@ Inicio:
 
         'BUSCAR TIPO_CONTROL_ENTREGA----------------------------------------------------------
 
-        tipo_control_entega_factura = oTABLA_PERFILES_VENTA.SELECT_TIPO_CONTROL_ENTREGA_FACTURAS(REGISTRO)
+        tipo_control_entrega_factura = oTABLA_PERFILES_VENTA.SELECT_TIPO_CONTROL_ENTREGA_FACTURAS(REGISTRO)
 
         ' Nothing (0) means the sales profile has no delivery-control type, so one must be picked
         ' for this invoice.
-        If tipo_control_entega_factura = Nothing Then
-            oBuscar_tipo_control_entrega_factura.Buscar(tipo_control_entega_factura)
+        If tipo_control_entrega_factura = Nothing Then
+            oBuscar_tipo_control_entrega_factura.Buscar(tipo_control_entrega_factura)
             If oBuscar_tipo_control_entrega_factura.TIPO = Nothing Then
                 Return False
             Else
-                tipo_control_entega_factura = oBuscar_tipo_control_entrega_factura.TIPO
+                tipo_control_entrega_factura = oBuscar_tipo_control_entrega_factura.TIPO
             End If
         End If
 
         'FIN BUSCAR CONTROL DE ENTREGA RENGIONES------------------------------------------------
         'BUSCAR ALMACEN-----------------------------------------------------------------------
-        If tipo_control_entega_factura = TiposControlEntregaFacturaVentaENUM.ENTREGAN_FACTURA Then
+        If tipo_control_entrega_factura = TiposControlEntregaFacturaVentaENUM.ENTREGAN_FACTURA Then
             If Not oConfiguracionLocalEmpresa.NUMERO_ALMACEN = Int16.MinValue Then
                 ' Only the configured warehouse is checked for existence here. A picked one is
                 ' used as returned.
@@ -433,7 +433,7 @@ Inicio:
                     .PARAMETRO_NUMERO_VENDEDOR = numero_vendedor
                     .PARAMETRO_TIPO_FORMA_EMISION = oTABLA_PUNTOS_VENTA.SELECT_TIPO_FORMA_EMISION_FACTURA(punto_venta_tabla)
                     .PARAMETRO_CODIGO_LISTA_PRECIOS = lista_precios
-                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entega_factura
+                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entrega_factura
                     .PARAMETRO_NUMERO_LOCAL_NC = NUMERO_LOCAL_FACTURA
                     .PARAMETRO_REGISTRO_FACTURA_NC = REGISTRO_FACTURA
                     .PARAMETRO_REGISTRO_PERFIL_VENTAS = REGISTRO
@@ -461,7 +461,7 @@ Inicio:
                     .PARAMETRO_NUMERO_VENDEDOR = numero_vendedor
                     .PARAMETRO_TIPO_FORMA_EMISION = oTABLA_PUNTOS_VENTA.SELECT_TIPO_FORMA_EMISION_FACTURA(punto_venta_tabla)
                     .PARAMETRO_CODIGO_LISTA_PRECIOS = lista_precios
-                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entega_factura
+                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entrega_factura
                     .PARAMETRO_NUMERO_LOCAL_NC = NUMERO_LOCAL_FACTURA
                     .PARAMETRO_REGISTRO_FACTURA_NC = REGISTRO_FACTURA
                     .PARAMETRO_REGISTRO_PERFIL_VENTAS = REGISTRO
@@ -491,7 +491,7 @@ Inicio:
                     .PARAMETRO_NUMERO_VENDEDOR = numero_vendedor
                     .PARAMETRO_TIPO_FORMA_EMISION = oTABLA_PUNTOS_VENTA.SELECT_TIPO_FORMA_EMISION_FACTURA(punto_venta_tabla)
                     .PARAMETRO_CODIGO_LISTA_PRECIOS = lista_precios
-                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entega_factura
+                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entrega_factura
                     .PARAMETRO_NUMERO_LOCAL_NC = NUMERO_LOCAL_FACTURA
                     .PARAMETRO_REGISTRO_FACTURA_NC = REGISTRO_FACTURA
                     .PARAMETRO_REGISTRO_PERFIL_VENTAS = REGISTRO
@@ -544,7 +544,7 @@ Inicio:
                     .PARAMETRO_PUNTO_VENTA = oConfiguracionLocalEmpresa.PUNTO_VENTA_OTROS
                     .PARAMETRO_TIPO_FORMA_EMISION = mTiposGeneral.TiposFormaEmisionFacturaENUM.FacturaManualNoFiscal 'FORMA EMISION
                     .PARAMETRO_CODIGO_LISTA_PRECIOS = lista_precios
-                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entega_factura
+                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entrega_factura
                     .PARAMETRO_NUMERO_LOCAL_NC = Nothing
                     .PARAMETRO_REGISTRO_FACTURA_NC = Integer.MinValue
                     .PARAMETRO_REGISTRO_PERFIL_VENTAS = REGISTRO
@@ -570,7 +570,7 @@ Inicio:
                     .PARAMETRO_PUNTO_VENTA = oConfiguracionLocalEmpresa.PUNTO_VENTA_OTROS
                     .PARAMETRO_TIPO_FORMA_EMISION = TiposFormaEmisionFacturaENUM.FacturaManualNoFiscal 'FORMA EMISION
                     .PARAMETRO_CODIGO_LISTA_PRECIOS = lista_precios
-                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entega_factura
+                    .PARAMETRO_TIPO_CONTROL_ENTREGA = tipo_control_entrega_factura
                     .PARAMETRO_NUMERO_LOCAL_NC = Nothing
                     .PARAMETRO_REGISTRO_FACTURA_NC = Integer.MinValue
                     .PARAMETRO_REGISTRO_PERFIL_VENTAS = REGISTRO
