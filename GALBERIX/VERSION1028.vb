@@ -12,13 +12,13 @@ Module VERSION1028
         ' units to 0..255.
         If oGT_TABLAS.SELECT_VERSION(trs, "RECIBOS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE RECIBOS ADD NUMERO_UNIDAD_NEGOCIO TINYINT", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE RECIBOS ADD NUMERO_UNIDAD_NEGOCIO TINYINT", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE RECIBOS SET NUMERO_UNIDAD_NEGOCIO = (SELECT NUMERO_UNIDAD_NEGOCIO FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = RECIBOS.REGISTRO_CUIT AND NUMERO = RECIBOS.NUMERO1)", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE RECIBOS SET NUMERO_UNIDAD_NEGOCIO = (SELECT NUMERO_UNIDAD_NEGOCIO FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = RECIBOS.REGISTRO_CUIT AND NUMERO = RECIBOS.NUMERO1)", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "RECIBOS", VERSION, FECHA_VERSION)
@@ -26,13 +26,13 @@ Module VERSION1028
         ' VENTAS_FACTURAS and PUNTOS_VENTAS_TIQUES use the same lookup as RECIBOS.
         If oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS ADD NUMERO_UNIDAD_NEGOCIO TINYINT", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS ADD NUMERO_UNIDAD_NEGOCIO TINYINT", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE VENTAS_FACTURAS SET NUMERO_UNIDAD_NEGOCIO = (SELECT NUMERO_UNIDAD_NEGOCIO FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = VENTAS_FACTURAS.REGISTRO_CUIT AND NUMERO = VENTAS_FACTURAS.NUMERO1)", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE VENTAS_FACTURAS SET NUMERO_UNIDAD_NEGOCIO = (SELECT NUMERO_UNIDAD_NEGOCIO FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = VENTAS_FACTURAS.REGISTRO_CUIT AND NUMERO = VENTAS_FACTURAS.NUMERO1)", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "VENTAS_FACTURAS", VERSION, FECHA_VERSION)
@@ -40,13 +40,13 @@ Module VERSION1028
 
         If oGT_TABLAS.SELECT_VERSION(trs, "PUNTOS_VENTAS_TIQUES") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE PUNTOS_VENTAS_TIQUES ADD NUMERO_UNIDAD_NEGOCIO TINYINT", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE PUNTOS_VENTAS_TIQUES ADD NUMERO_UNIDAD_NEGOCIO TINYINT", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE PUNTOS_VENTAS_TIQUES SET NUMERO_UNIDAD_NEGOCIO = (SELECT NUMERO_UNIDAD_NEGOCIO FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = PUNTOS_VENTAS_TIQUES.REGISTRO_CUIT AND NUMERO = PUNTOS_VENTAS_TIQUES.NUMERO1)", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE PUNTOS_VENTAS_TIQUES SET NUMERO_UNIDAD_NEGOCIO = (SELECT NUMERO_UNIDAD_NEGOCIO FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = PUNTOS_VENTAS_TIQUES.REGISTRO_CUIT AND NUMERO = PUNTOS_VENTAS_TIQUES.NUMERO1)", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "PUNTOS_VENTAS_TIQUES", VERSION, FECHA_VERSION)
@@ -55,12 +55,12 @@ Module VERSION1028
         ' VALES_COMPRA has no point-of-sale link here, so every row is set to unit 1.
         If oGT_TABLAS.SELECT_VERSION(trs, "VALES_COMPRA") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE VALES_COMPRA ADD NUMERO_UNIDAD_NEGOCIO TINYINT", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE VALES_COMPRA ADD NUMERO_UNIDAD_NEGOCIO TINYINT", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
-            Using commnad As New SqlClient.SqlCommand("UPDATE VALES_COMPRA SET NUMERO_UNIDAD_NEGOCIO = 1", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE VALES_COMPRA SET NUMERO_UNIDAD_NEGOCIO = 1", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
 

@@ -9,27 +9,27 @@ Module VERSION1029
         ' The literal 1029 matches VERSION.
         If oGT_TABLAS.SELECT_VERSION(trs, "ASIENTOS_STOCK_ITEMS") < 1029 Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE ASIENTOS_STOCK_ITEMS ADD PRECIO_COMPRA MONEY", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE ASIENTOS_STOCK_ITEMS ADD PRECIO_COMPRA MONEY", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE ASIENTOS_STOCK_ITEMS SET PRECIO_COMPRA = (SELECT PRECIO_COSTO FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT AND CODIGO = ASIENTOS_STOCK_ITEMS.CODIGO)", trs.Connection, trs)
+            Using command As New SqlClient.SqlCommand("UPDATE ASIENTOS_STOCK_ITEMS SET PRECIO_COMPRA = (SELECT PRECIO_COSTO FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT AND CODIGO = ASIENTOS_STOCK_ITEMS.CODIGO)", trs.Connection, trs)
                 ' Copies the item's current PRECIO_COSTO into each existing stock row, so older
                 ' rows get the cost at upgrade time, not when they were booked. Rows with no
                 ' matching item get NULL; more than one match makes the update fail.
-                commnad.ExecuteNonQuery()
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE ASIENTOS_STOCK_ITEMS ADD FECHA_PRECIO_COMPRA DATETIME", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE ASIENTOS_STOCK_ITEMS ADD FECHA_PRECIO_COMPRA DATETIME", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE ASIENTOS_STOCK_ITEMS SET FECHA_PRECIO_COMPRA = (SELECT FECHA_COSTO FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT AND CODIGO = ASIENTOS_STOCK_ITEMS.CODIGO)", trs.Connection, trs)
+            Using command As New SqlClient.SqlCommand("UPDATE ASIENTOS_STOCK_ITEMS SET FECHA_PRECIO_COMPRA = (SELECT FECHA_COSTO FROM TABLA_ITEMS_VENTA WHERE REGISTRO_CUIT = ASIENTOS_STOCK_ITEMS.REGISTRO_CUIT AND CODIGO = ASIENTOS_STOCK_ITEMS.CODIGO)", trs.Connection, trs)
                 ' Same lookup for FECHA_COSTO, under the same NULL and duplicate rules.
-                commnad.ExecuteNonQuery()
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "ASIENTOS_STOCK_ITEMS", VERSION, FECHA_VERSION)

@@ -10,8 +10,8 @@ Module VERSION1030
         ' codes to -32768..32767.
         If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_ITEMS_VENTA") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE TABLA_ITEMS_VENTA ADD CODIGO_GONDOLA SMALLINT", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE TABLA_ITEMS_VENTA ADD CODIGO_GONDOLA SMALLINT", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
             oGT_TABLAS.UPDATE(trs, "TABLA_ITEMS_VENTA", VERSION, FECHA_VERSION)
         End If

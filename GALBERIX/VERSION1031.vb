@@ -11,13 +11,13 @@ Module VERSION1031
         ' so the new column name resolves.
         If oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS_ITEMS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS_ITEMS ADD PRECIO_TABLA_ITEMS MONEY", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS_ITEMS ADD PRECIO_TABLA_ITEMS MONEY", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE VENTAS_FACTURAS_ITEMS SET PRECIO_TABLA_ITEMS = PRECIO", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE VENTAS_FACTURAS_ITEMS SET PRECIO_TABLA_ITEMS = PRECIO", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "VENTAS_FACTURAS_ITEMS", VERSION, FECHA_VERSION)

@@ -9,13 +9,13 @@ Module VERSION1033
         ' TINYINT holds 0 to 255, which bounds the TIPO_INTERNO codes.
         If oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS ADD TIPO_INTERNO TINYINT", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE VENTAS_FACTURAS ADD TIPO_INTERNO TINYINT", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
             ' No WHERE: the column was just added, so every existing row is NULL and all are set
             ' to FISCAL.
-            Using commnad As New SqlClient.SqlCommand("UPDATE VENTAS_FACTURAS SET TIPO_INTERNO = " & TIPOS_TIPO_COMPROBANTE_INTERNO.FISCAL, trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE VENTAS_FACTURAS SET TIPO_INTERNO = " & TIPOS_TIPO_COMPROBANTE_INTERNO.FISCAL, trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "VENTAS_FACTURAS", VERSION, FECHA_VERSION)

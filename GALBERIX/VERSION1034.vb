@@ -13,8 +13,8 @@ Module VERSION1034
                 ' block is caught and ignored, and the table version is still recorded, so the
                 ' block is not retried.
                 If oSQLServerManagement.OBJECT_ID(trs, "VENTAS_PRESUPUESTOS.IMPORTE_PERCEPCION_IVA_NO_CATEGORIZADO") IsNot DBNull.Value Then
-                    Using commnad As New SqlClient.SqlCommand("ALTER TABLE VENTAS_PRESUPUESTOS DROP COLUMN IMPORTE_PERCEPCION_IVA_NO_CATEGORIZADO", trs.Connection, trs)
-                        commnad.ExecuteNonQuery()
+                    Using command As New SqlClient.SqlCommand("ALTER TABLE VENTAS_PRESUPUESTOS DROP COLUMN IMPORTE_PERCEPCION_IVA_NO_CATEGORIZADO", trs.Connection, trs)
+                        command.ExecuteNonQuery()
                     End Using
                 End If
             Catch ex As Exception
@@ -29,11 +29,11 @@ Module VERSION1034
             Try
                 ' Unlike the other item tables, existing rows get 0 rather than PRECIO as
                 ' PRECIO_TABLA_ITEMS; an exception here is also caught and ignored.
-                Using commnad As New SqlClient.SqlCommand("ALTER TABLE VENTAS_PRESUPUESTOS_ITEMS ADD PRECIO_TABLA_ITEMS MONEY", trs.Connection, trs)
-                    commnad.ExecuteNonQuery()
+                Using command As New SqlClient.SqlCommand("ALTER TABLE VENTAS_PRESUPUESTOS_ITEMS ADD PRECIO_TABLA_ITEMS MONEY", trs.Connection, trs)
+                    command.ExecuteNonQuery()
                 End Using
-                Using commnad As New SqlClient.SqlCommand("UPDATE VENTAS_PRESUPUESTOS_ITEMS SET PRECIO_TABLA_ITEMS = 0", trs.Connection, trs)
-                    commnad.ExecuteNonQuery()
+                Using command As New SqlClient.SqlCommand("UPDATE VENTAS_PRESUPUESTOS_ITEMS SET PRECIO_TABLA_ITEMS = 0", trs.Connection, trs)
+                    command.ExecuteNonQuery()
                 End Using
             Catch ex As Exception
 

@@ -11,13 +11,13 @@ Module VERSION1035
         ' rows get their PRECIO as PRECIO_TABLA_ITEMS.
         If oGT_TABLAS.SELECT_VERSION(trs, "ENVIANDO_FE_ITEMS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE ENVIANDO_FE_ITEMS ADD PRECIO_TABLA_ITEMS MONEY", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE ENVIANDO_FE_ITEMS ADD PRECIO_TABLA_ITEMS MONEY", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE ENVIANDO_FE_ITEMS SET PRECIO_TABLA_ITEMS = PRECIO", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE ENVIANDO_FE_ITEMS SET PRECIO_TABLA_ITEMS = PRECIO", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "ENVIANDO_FE_ITEMS", VERSION, FECHA_VERSION)
@@ -25,13 +25,13 @@ Module VERSION1035
 
         If oGT_TABLAS.SELECT_VERSION(trs, "BORRADOR_VENTAS_FACTURAS_ITEMS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE BORRADOR_VENTAS_FACTURAS_ITEMS ADD PRECIO_TABLA_ITEMS MONEY", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE BORRADOR_VENTAS_FACTURAS_ITEMS ADD PRECIO_TABLA_ITEMS MONEY", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE BORRADOR_VENTAS_FACTURAS_ITEMS SET PRECIO_TABLA_ITEMS = PRECIO", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE BORRADOR_VENTAS_FACTURAS_ITEMS SET PRECIO_TABLA_ITEMS = PRECIO", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "BORRADOR_VENTAS_FACTURAS_ITEMS", VERSION, FECHA_VERSION)
@@ -41,8 +41,8 @@ Module VERSION1035
         ' the same default used for PUNTOS_VENTAS_TIQUES_ITEMS below.
         If oGT_TABLAS.SELECT_VERSION(trs, "VENTAS_FACTURAS_ITEMS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE VENTAS_FACTURAS_ITEMS SET TIPO_UNIDAD_MEDIDA = 98 WHERE TIPO_UNIDAD_MEDIDA IS NULL", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE VENTAS_FACTURAS_ITEMS SET TIPO_UNIDAD_MEDIDA = 98 WHERE TIPO_UNIDAD_MEDIDA IS NULL", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "VENTAS_FACTURAS_ITEMS", VERSION, FECHA_VERSION)
@@ -52,13 +52,13 @@ Module VERSION1035
         ' on the first run.
         If oGT_TABLAS.SELECT_VERSION(trs, "PUNTOS_VENTAS_TIQUES_ITEMS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE PUNTOS_VENTAS_TIQUES_ITEMS ADD TIPO_UNIDAD_MEDIDA SMALLINT", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE PUNTOS_VENTAS_TIQUES_ITEMS ADD TIPO_UNIDAD_MEDIDA SMALLINT", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE PUNTOS_VENTAS_TIQUES_ITEMS SET TIPO_UNIDAD_MEDIDA = 98 WHERE TIPO_UNIDAD_MEDIDA IS NULL", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE PUNTOS_VENTAS_TIQUES_ITEMS SET TIPO_UNIDAD_MEDIDA = 98 WHERE TIPO_UNIDAD_MEDIDA IS NULL", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "PUNTOS_VENTAS_TIQUES_ITEMS", VERSION, FECHA_VERSION)

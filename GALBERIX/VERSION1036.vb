@@ -21,8 +21,8 @@ Module VERSION1036
         ' condition keep it. The value is a code constant joined into the SQL text.
         If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_PROVEEDORES") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE TABLA_PROVEEDORES SET CONDICION_IVA = " & TIPOS_CONDICION_IVA_EMPRESA.CONSUMIDOR_FINAL & " WHERE CONDICION_IVA IS NULL", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE TABLA_PROVEEDORES SET CONDICION_IVA = " & TIPOS_CONDICION_IVA_EMPRESA.CONSUMIDOR_FINAL & " WHERE CONDICION_IVA IS NULL", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "TABLA_PROVEEDORES", VERSION, FECHA_VERSION)
@@ -31,8 +31,8 @@ Module VERSION1036
         ' Same NULL-only default for COMPRAS_FACTURAS.
         If oGT_TABLAS.SELECT_VERSION(trs, "COMPRAS_FACTURAS") < VERSION Then
             'Agregado
-            Using commnad As New SqlClient.SqlCommand("UPDATE COMPRAS_FACTURAS SET CONDICION_IVA = " & TIPOS_CONDICION_IVA_EMPRESA.CONSUMIDOR_FINAL & " WHERE CONDICION_IVA IS NULL", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("UPDATE COMPRAS_FACTURAS SET CONDICION_IVA = " & TIPOS_CONDICION_IVA_EMPRESA.CONSUMIDOR_FINAL & " WHERE CONDICION_IVA IS NULL", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
 
             oGT_TABLAS.UPDATE(trs, "COMPRAS_FACTURAS", VERSION, FECHA_VERSION)

@@ -8,8 +8,8 @@ Module VERSION1037
 
         If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_ACTIVIDADES") < VERSION Then
             ' The percentage values are lost with the column; nothing in this step keeps them.
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE TABLA_ACTIVIDADES DROP COLUMN PORCENTAJE_IIBB_EXENTO", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE TABLA_ACTIVIDADES DROP COLUMN PORCENTAJE_IIBB_EXENTO", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
             oGT_TABLAS.UPDATE(trs, "TABLA_ACTIVIDADES", VERSION, FECHA_VERSION)
         End If

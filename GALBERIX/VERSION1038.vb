@@ -11,36 +11,36 @@ Module VERSION1038
         Dim DESCRIPCION__VERSION As String = "Elimina campo % alicuota exentos."
 
         If oGT_TABLAS.SELECT_VERSION(trs, "PUNTOS_VENTAS_CIERRES_Z") < VERSION Then
-            Using commnad As New SqlClient.SqlCommand("EXEC SP_RENAME 'PUNTOS_VENTAS_CIERRES_Z.ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF','ANTERIOR_ULTIMO_REGISTRO'", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("EXEC SP_RENAME 'PUNTOS_VENTAS_CIERRES_Z.ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF','ANTERIOR_ULTIMO_REGISTRO'", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
-            Using commnad As New SqlClient.SqlCommand("EXEC SP_RENAME 'PUNTOS_VENTAS_CIERRES_Z.REGISTRO_ULTIMO_TIQUE_CF','ULTIMO_REGISTRO'", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("EXEC SP_RENAME 'PUNTOS_VENTAS_CIERRES_Z.REGISTRO_ULTIMO_TIQUE_CF','ULTIMO_REGISTRO'", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
             ' Both indexes use the new column names, so they must be created after the two renames
             ' above.
-            Using commnad As New SqlClient.SqlCommand("CREATE INDEX IX_PUNTOS_VENTAS_CIERRES_Z_ANTERIOR_ULTIMO_REGISTRO ON PUNTOS_VENTAS_CIERRES_Z (REGISTRO_CUIT, ANTERIOR_ULTIMO_REGISTRO)", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("CREATE INDEX IX_PUNTOS_VENTAS_CIERRES_Z_ANTERIOR_ULTIMO_REGISTRO ON PUNTOS_VENTAS_CIERRES_Z (REGISTRO_CUIT, ANTERIOR_ULTIMO_REGISTRO)", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
-            Using commnad As New SqlClient.SqlCommand("CREATE INDEX IX_PUNTOS_VENTAS_CIERRES_Z_ULTIMO_REGISTRO ON PUNTOS_VENTAS_CIERRES_Z (REGISTRO_CUIT, ULTIMO_REGISTRO)", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("CREATE INDEX IX_PUNTOS_VENTAS_CIERRES_Z_ULTIMO_REGISTRO ON PUNTOS_VENTAS_CIERRES_Z (REGISTRO_CUIT, ULTIMO_REGISTRO)", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
             oGT_TABLAS.UPDATE(trs, "PUNTOS_VENTAS_CIERRES_Z", VERSION, FECHA_VERSION)
         End If
 
         If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_PUNTOS_VENTA") < VERSION Then
-            Using commnad As New SqlClient.SqlCommand("EXEC SP_RENAME 'TABLA_PUNTOS_VENTA.ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF','ANTERIOR_ULTIMO_REGISTRO'", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("EXEC SP_RENAME 'TABLA_PUNTOS_VENTA.ANTERIOR_REGISTRO_ULTIMO_TIQUE_CF','ANTERIOR_ULTIMO_REGISTRO'", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
-            Using commnad As New SqlClient.SqlCommand("EXEC SP_RENAME 'TABLA_PUNTOS_VENTA.REGISTRO_ULTIMO_TIQUE_CF','ULTIMO_REGISTRO'", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("EXEC SP_RENAME 'TABLA_PUNTOS_VENTA.REGISTRO_ULTIMO_TIQUE_CF','ULTIMO_REGISTRO'", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
             ' The two _1001 columns are dropped with their data; nothing here copies them first.
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE TABLA_PUNTOS_VENTA DROP COLUMN REGISTRO_ULTIMO_TIQUE_1001", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE TABLA_PUNTOS_VENTA DROP COLUMN REGISTRO_ULTIMO_TIQUE_1001", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
-            Using commnad As New SqlClient.SqlCommand("ALTER TABLE TABLA_PUNTOS_VENTA DROP COLUMN ANTERIOR_REGISTRO_ULTIMO_TIQUE_1001", trs.Connection, trs)
-                commnad.ExecuteNonQuery()
+            Using command As New SqlClient.SqlCommand("ALTER TABLE TABLA_PUNTOS_VENTA DROP COLUMN ANTERIOR_REGISTRO_ULTIMO_TIQUE_1001", trs.Connection, trs)
+                command.ExecuteNonQuery()
             End Using
             oGT_TABLAS.UPDATE(trs, "TABLA_PUNTOS_VENTA", VERSION, FECHA_VERSION)
         End If
