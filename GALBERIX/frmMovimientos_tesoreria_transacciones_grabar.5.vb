@@ -129,7 +129,7 @@ Partial Public Class frmMovimientos_tesoreria_transacciones_grabar
 
         ' Type 99 is the type the messages call SIN IDENTIFICAR, and it must not be given a
         ' document number.
-        If CType(txtTipo_documento.SelectedValue, Short) = 99 And CType(txtNumero_documento.Text, String) <> "" Then
+        If CType(txtTipo_documento.SelectedValue, Short) = 99 And txtNumero_documento.Text <> "" Then
             MostrarError("Indicó el número de documento y al mismo tiempo estableción el tipo de documento SIN IDENTIFICAR.", "MOVIMIENTOS > ASIENTOS DE TESORERIA > Grabar", "", Nothing)
             Exit Sub
         End If
