@@ -360,7 +360,7 @@ Partial Public Class frmListados_movimientos_compras_materia_prima
         If oDatos <> "" Then
 
             txtCodigo_materia_prima.Text = oDatos
-            txtDescripcion.Text = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(CType(oDatos, String), Nothing)
+            txtDescripcion.Text = oTABLA_ITEMS_VENTA.SELECT_DESCRIPCION(oDatos, Nothing)
 
             ' Focus the code box and send TAB so that focus leaves it as if the user had typed the
             ' code and tabbed out. SendKeys goes to whichever window is active.

@@ -187,7 +187,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
                             row_ITEMS.UNIDAD_MEDIDA = .txtUnidad_medida.Text
                             row_ITEMS.TIPO_PORCENTAJE_IVA = Byte.Parse(.txtTipo_porcentaje_iva.Text)
                             row_ITEMS.PORCENTAJE_IVA = .PORCENTAJE_IVA
-                            row_ITEMS.PORCENTAJE_IMPUESTO_INTERNO = oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(CType(codigo_par, String))
+                            row_ITEMS.PORCENTAJE_IMPUESTO_INTERNO = oTABLA_ITEMS_VENTA.SELECT_PORCENTAJE_IMPUESTO_INTERNO(codigo_par)
                             row_ITEMS.IMPUESTO_INTERNO_FIJO = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_INTERNO_FIJO(codigo_par)
                             row_ITEMS.IMPUESTO_ICLYGN = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_ICLYGN(codigo_par)
                             row_ITEMS.IMPUESTO_TH = oTABLA_ITEMS_VENTA.SELECT_IMPUESTO_TH(codigo_par)
