@@ -420,16 +420,16 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                    codigo, _
                    Nombre, _
                    unidad_medida, _
-                   CDec(cantidad), _
-                   CDec(precio_neto_con_impuestos), _
-                   CDec(porcentaje_bonificacion), _
-                   CDec(Importe_sin_bonificacion_ni_iva), _
+                   cantidad, _
+                   precio_neto_con_impuestos, _
+                   porcentaje_bonificacion, _
+                   Importe_sin_bonificacion_ni_iva, _
                    TIPO_PORCENTAJE_IVA, _
-                   CDec(Importe_bonificacion_comercial), _
-                   CDec(PORCENTAJE_IMPUESTO_INTERNO), _
-                   CDec(IMPUESTO_INTERNO_FIJO), _
-                   CDec(IMPUESTO_ICLYGN), _
-                   CDec(IMPUESTO_TH), _
+                   Importe_bonificacion_comercial, _
+                   PORCENTAJE_IMPUESTO_INTERNO, _
+                   IMPUESTO_INTERNO_FIJO, _
+                   IMPUESTO_ICLYGN, _
+                   IMPUESTO_TH, _
                    PARAMETRO_TIPO_ACTIVIDAD, _
                    codigo_lista_precios, _
                    precise)
