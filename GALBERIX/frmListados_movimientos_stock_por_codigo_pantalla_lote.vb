@@ -134,9 +134,9 @@ Public Class frmListados_movimientos_stock_por_codigo_pantalla_lote
 
         Next
 
-        Me.txtStock_inicial.Text = Format(CDec(ITEM_TOTAL_STOCK_INICIAL), "###,###,##0.00")
-        Me.txtTotal_ingreso.Text = Format(CDec(ITEM_TOTAL_CANTIDAD_INGRESO), "#,###,##0.00")
-        Me.txtTotal_egreso.Text = Format(CDec(ITEM_TOTAL_CANTIDAD_EGRESO), "#,###,##0.00")
+        Me.txtStock_inicial.Text = Format(ITEM_TOTAL_STOCK_INICIAL, "###,###,##0.00")
+        Me.txtTotal_ingreso.Text = Format(ITEM_TOTAL_CANTIDAD_INGRESO, "#,###,##0.00")
+        Me.txtTotal_egreso.Text = Format(ITEM_TOTAL_CANTIDAD_EGRESO, "#,###,##0.00")
         ' Closing total is rebuilt from the summed columns; it matches the sum of STOCK_FINAL
         ' because each row uses the same formula.
         Me.txtStock_final.Text = Format(CDec(ITEM_TOTAL_STOCK_INICIAL + ITEM_TOTAL_CANTIDAD_INGRESO - ITEM_TOTAL_CANTIDAD_EGRESO), "#,###,##0.00")

@@ -204,7 +204,7 @@ Public Class oMovimientos_ventas_facturas_totaliza
                     fila_impuesto.ALICUOTA = 13.5
                     fila_impuesto.PORCENTAJE_IVA = 27
                     fila_impuesto.BASE_IMPONIBLE = Module2.Redondeo(base_renglon27, 2)
-                    fila_impuesto.IMPORTE = CDec(percepcion_renglon27)
+                    fila_impuesto.IMPORTE = percepcion_renglon27
                     fila_impuesto.CODIGO_REGIMEN = ""
                     dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.AddVENTAS_FACTURAS_IMPUESTOSRow(fila_impuesto)
                 End If
@@ -234,7 +234,7 @@ Public Class oMovimientos_ventas_facturas_totaliza
                     fila_impuesto.BASE_IMPONIBLE = Module2.Redondeo(base_renglon27, 2)
                     fila_impuesto.ALICUOTA = 10.5
                     fila_impuesto.PORCENTAJE_IVA = 21
-                    fila_impuesto.IMPORTE = CDec(percepcion_renglon27)
+                    fila_impuesto.IMPORTE = percepcion_renglon27
                     fila_impuesto.CODIGO_REGIMEN = ""
                     dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.AddVENTAS_FACTURAS_IMPUESTOSRow(fila_impuesto)
                 End If
@@ -261,7 +261,7 @@ Public Class oMovimientos_ventas_facturas_totaliza
                     fila_impuesto.BASE_IMPONIBLE = Module2.Redondeo(base_renglon27, 2)
                     fila_impuesto.ALICUOTA = 5.25
                     fila_impuesto.PORCENTAJE_IVA = 10.5
-                    fila_impuesto.IMPORTE = CDec(percepcion_renglon27)
+                    fila_impuesto.IMPORTE = percepcion_renglon27
                     fila_impuesto.CODIGO_REGIMEN = ""
                     dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.AddVENTAS_FACTURAS_IMPUESTOSRow(fila_impuesto)
                 End If
