@@ -165,7 +165,7 @@ Public Class oMovimientos_ventas_facturas_imprimir_printer_rollo_fe_c_pd
 
         ' Each page redraws the logo and header above, then continues the item list from
         ' currentItemIndex.
-        Do While CInt(currentItemIndex) < dtVENTAS_FACTURAS_ITEMS.Rows.Count
+        Do While currentItemIndex < dtVENTAS_FACTURAS_ITEMS.Rows.Count
             Dim item As DataRow = dtVENTAS_FACTURAS_ITEMS.Rows(currentItemIndex)
 
             ' Room for three lines of the normal font is reserved before an item is drawn; if it
