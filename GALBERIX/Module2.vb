@@ -316,15 +316,11 @@ Module Module2
     End Function
 
     Public Function SeparadorDecimalWindows() As String
-        Dim point As String
-        point = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
-        Return point
+        Return System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
     End Function
 
     Public Function SeparadorMillares() As String
-        Dim coma As String
-        coma = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator
-        Return coma
+        Return System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator
     End Function
 
     Public Function GetMesPeriodo(ByVal periodo As String) As Int16
