@@ -1078,11 +1078,7 @@ Public Class oDDJJF2002
     ''' names sort by period.
     ''' </summary>
     Public Shared Function NOMBRE_ARCHIVO2002_PDF(ByVal periodo As String) As String
-        Dim nombre_de_archivo As String
-
-        nombre_de_archivo = "F2002_" & Format(GetAnioPeriodo(periodo), "0000") & "-" & Format(GetMesPeriodo(periodo), "00") & ".pdf"
-
-        Return nombre_de_archivo
+        Return "F2002_" & Format(GetAnioPeriodo(periodo), "0000") & "-" & Format(GetMesPeriodo(periodo), "00") & ".pdf"
 
     End Function
 
