@@ -620,15 +620,13 @@ Public Class oListados_movimientos_DDJJ_SF160
    ''' </summary>
    Private Shared Function FormatoConPuntoDecimal(ByVal texto As String) As String
       Dim DECIMAL_SEPARATOR As String = System.Globalization.CultureInfo.CurrentCulture.NumberFormat().NumberDecimalSeparator
-      Dim RESULT As String
       Dim AUX As String
       ' Reemplazo separador decimal por punto
       AUX = texto
       If InStr(AUX, DECIMAL_SEPARATOR) <> 0 Then
          AUX = Replace(AUX, DECIMAL_SEPARATOR, ".")
       End If
-      RESULT = AUX
-      Return RESULT
+      Return AUX
    End Function
 
 
