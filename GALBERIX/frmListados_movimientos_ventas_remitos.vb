@@ -169,13 +169,13 @@ Public Class frmListados_movimientos_ventas_remitos
                     Exit Sub
                 End If
 
-                Dim TdClientes As New DataSetListados_movimientos_ventas_remitos.CLIENTESDataTable
+                Dim dtClientes As New DataSetListados_movimientos_ventas_remitos.CLIENTESDataTable
 
                 Dim Item As ListViewItem
                 For Each Item In lvClientes.CheckedItems
 
                     Dim rw As DataSetListados_movimientos_ventas_remitos.CLIENTESRow
-                    rw = TdClientes.NewCLIENTESRow
+                    rw = dtClientes.NewCLIENTESRow
 
                     rw.NOMBRE = Item.SubItems.Item(1).Text
                     rw.TIPO_DOCUMENTO = Short.Parse(Item.SubItems.Item(2).Text)
@@ -183,13 +183,13 @@ Public Class frmListados_movimientos_ventas_remitos
                     rw.NUMERO_DOCUMENTO = Item.SubItems.Item(4).Text
                     If Item.SubItems.Item(5).Text <> "" Then rw.NUMERO = Integer.Parse(Item.SubItems.Item(5).Text)
 
-                    TdClientes.Rows.Add(rw)
+                    dtClientes.Rows.Add(rw)
 
                 Next
 
                 With frmListados_movimientos_ventas_remitos_pantalla_por_cliente
 
-                    .parametro_dtClientes = TdClientes
+                    .parametro_dtClientes = dtClientes
                     .PARAMETRO_SQL = FiltroSelect
                     .fecha_desde = DateTime.Parse(txtFecha_desde.Text)
                     .fecha_hasta = DateTime.Parse(txtFecha_hasta.Text)
