@@ -445,8 +445,8 @@ Partial Public Class frmMenu
 
 
             If item.GetType Is GetType(System.Windows.Forms.ToolStripMenuItem) Then
-                If DirectCast(item, System.Windows.Forms.ToolStripMenuItem).HasDropDownItems = True Then
-                    For Each itemDrop In DirectCast(item, System.Windows.Forms.ToolStripMenuItem).DropDownItems
+                If item.HasDropDownItems = True Then
+                    For Each itemDrop In item.DropDownItems
 
                         If itemDrop.GetType Is GetType(System.Windows.Forms.ToolStripMenuItem) Then
 
@@ -475,8 +475,8 @@ Partial Public Class frmMenu
         For Each item As System.Windows.Forms.ToolStripMenuItem In MenuPrincipalStrip.Items
 
             If item.GetType Is GetType(System.Windows.Forms.ToolStripMenuItem) Then
-                If DirectCast(item, System.Windows.Forms.ToolStripMenuItem).HasDropDownItems = True Then
-                    For Each itemDrop In DirectCast(item, System.Windows.Forms.ToolStripMenuItem).DropDownItems
+                If item.HasDropDownItems = True Then
+                    For Each itemDrop In item.DropDownItems
 
                         If itemDrop.GetType Is GetType(System.Windows.Forms.ToolStripMenuItem) Then
 
