@@ -297,7 +297,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
 
         ElseIf e.KeyCode = Keys.F3 Then
             ' The search moves focus away, so the scanner box takes it back for the next scan.
-            BuscarItemVentaToolStripButton1_Click(CType(sender, Object), e)
+            BuscarItemVentaToolStripButton1_Click(sender, e)
             txtEscaner.Focus()
 
         ElseIf e.KeyCode = Keys.F10 Then
@@ -309,17 +309,17 @@ Partial Public Class frmMovimientos_ventas_facturas_B
             ' F10 finishes the document with the first visible action, in this order: fiscal
             ' printer, CAE request, then save.
             If Me.cmdImprimirImpresoraFiscal.Visible = True Then
-                cmdImprimirImpresoraFiscal_Click(CType(sender, Object), e)
+                cmdImprimirImpresoraFiscal_Click(sender, e)
             ElseIf Me.cmdSolicitarCAE.Visible = True Then
-                cmdSolicitarCAE_Click(CType(sender, Object), e)
+                cmdSolicitarCAE_Click(sender, e)
             ElseIf Me.cmdGrabarTipo1001.Visible = True Then
-                cmdGrabarTipo1001_Click(CType(sender, Object), e)
+                cmdGrabarTipo1001_Click(sender, e)
             End If
 
         ElseIf e.KeyCode = Keys.Escape Then
             ' cancelar
             e.Handled = True
-            cmdCancelar_Click(CType(sender, Object), e)
+            cmdCancelar_Click(sender, e)
 
         ElseIf e.KeyCode = Keys.Tab Then
             ' Tab is marked handled.
