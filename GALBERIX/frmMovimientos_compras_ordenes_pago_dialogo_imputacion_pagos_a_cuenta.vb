@@ -88,7 +88,7 @@ Public Class frmMovimientos_compras_ordenes_pago_dialogo_imputacion_pagos_a_cuen
             dr.Item("registro") = CLng(Int64.Parse(luego.SubItems(1).Text))
             ' Formatting and parsing both use the current culture, so the text round-trips; for
             ' example, 1234.5 shows as "1,234.50" and parses back to 1234.50.
-            dr.Item("importe") = CDec(Decimal.Parse(luego.SubItems(5).Text))
+            dr.Item("importe") = Decimal.Parse(luego.SubItems(5).Text)
             Me.dtSeleccion.Rows.Add(dr)
         Next
 

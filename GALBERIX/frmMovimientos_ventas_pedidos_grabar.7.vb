@@ -22,7 +22,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
             ' If the text after "*" does not parse, the previous quantity stays, and the box is
             ' cleared all the same.
             If Decimal.TryParse(ReemplazoPuntoDecimalConSeparadorDecimalWindows(txtEscaner.Text.Substring(1, txtEscaner.Text.Length - 1)), expected_cantidad) Then
-                CantidadEscaner2ToolStripStatusLabel.Text = CStr(Format(Redondeo(expected_cantidad, mVariablesGlobales.DECIMALES_CANTIDAD), mVariablesGlobales.FORMATO_CANTIDAD))
+                CantidadEscaner2ToolStripStatusLabel.Text = Format(Redondeo(expected_cantidad, mVariablesGlobales.DECIMALES_CANTIDAD), mVariablesGlobales.FORMATO_CANTIDAD)
             End If
 
             txtEscaner.Text = ""
@@ -394,7 +394,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
 
 
         '****************************************************************************************************************
-        CantidadEscaner2ToolStripStatusLabel.Text = CStr(Format(dato_cantidad, mVariablesGlobales.FORMATO_CANTIDAD))
+        CantidadEscaner2ToolStripStatusLabel.Text = Format(dato_cantidad, mVariablesGlobales.FORMATO_CANTIDAD)
         txtDescripcion.Text = descripcion
 
         ADD_ITEM(codigo_item, descripcion, fila.Item("TIPO_UNIDAD_MEDIDA"), fila.Item("UNIDAD_MEDIDA").ToString, dato_cantidad, PRECIO_NETO, PRECIO_FINAL, tipo_porcentaje_iva, Redondeo(PRECIO_NETO * dato_cantidad, 2), porcentaje_impuesto_interno, impuesto_interno_fijo, iclygn, TH, TIPO_ITEM_STOCK, txtCodigo_lista_precios.SelectedValue, oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(codigo_item, txtCodigo_lista_precios.SelectedValue))

@@ -406,7 +406,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
 
         ' txtTipo_moneda must hold a number from 0 to 255, or CByte throws before the balance is
         ' shown.
-        ResumenCuentaToolStripStatusLabel2.Text = CStr(Format(CDbl(SELECT_CTACTE_SALDO(NUMERO_cliente, Date.MinValue, Date.MinValue, True, True, CType(CByte(txtTipo_moneda.Text), TiposMonedaENUM))), "###,###,##0.00"))
+        ResumenCuentaToolStripStatusLabel2.Text = Format(CDbl(SELECT_CTACTE_SALDO(NUMERO_cliente, Date.MinValue, Date.MinValue, True, True, CType(CByte(txtTipo_moneda.Text), TiposMonedaENUM))), "###,###,##0.00")
     End Sub
 #Region "Limpiar pantalla"
     ''' <summary>
