@@ -103,7 +103,7 @@ Public Class frmListados_movimientos_compras_resumen_deuda_pantalla_por_proveedo
         ' The total row is not yet in dt, so it is never added to itself.
         For Each oRowTotales In dt
             For i = 5 To dt.Columns.Count - 1
-                oRow.Item(i) = CDec(CDec(oRow.Item(i)) + CDec(oRowTotales.Item(i)))
+                oRow.Item(i) = CDec(oRow.Item(i)) + CDec(oRowTotales.Item(i))
             Next
         Next
         dt.AddPROVEEDORESRow(oRow)

@@ -658,18 +658,18 @@ Public Class oDDJJRG3685
 
                     ' Purchase amounts are multiplied by the sign of the voucher type.
                     ' IMPORTE_IVA_COMISION is copied without it.
-                    P_dr.IMPORTE_TOTAL = CDec(CDec(dt.Rows(I).Item("IMPORTE_TOTAL")) * SIGNO)
-                    P_dr.IMPORTE_CONCEPTOS_NO_GRAVADOS = CDec(CDec(dt.Rows(I).Item("IMPORTE_NO_GRAVADO")) * SIGNO)
+                    P_dr.IMPORTE_TOTAL = CDec(dt.Rows(I).Item("IMPORTE_TOTAL")) * SIGNO
+                    P_dr.IMPORTE_CONCEPTOS_NO_GRAVADOS = CDec(dt.Rows(I).Item("IMPORTE_NO_GRAVADO")) * SIGNO
 
 
-                    P_dr.IMPORTE_EXENTO = CDec(CDec(dt.Rows(I).Item("IMPORTE_EXENTO")) * SIGNO)
-                    P_dr.PERCEPCION_IVA = CDec(CDec(dt.Rows(I).Item("IMPORTE_PERCEPCION_IVA")) * SIGNO)
-                    P_dr.PERCEPCION_IMPUESTO_NACIONAL = CDec(CDec(dt.Rows(I).Item("IMPORTE_PERCEPCION_NACIONAL")) * SIGNO)
-                    P_dr.PERCEPCION_INGRESOS_BRUTOS = CDec(CDec(dt.Rows(I).Item("IMPORTE_PERCEPCION_IIBB")) * SIGNO)
+                    P_dr.IMPORTE_EXENTO = CDec(dt.Rows(I).Item("IMPORTE_EXENTO")) * SIGNO
+                    P_dr.PERCEPCION_IVA = CDec(dt.Rows(I).Item("IMPORTE_PERCEPCION_IVA")) * SIGNO
+                    P_dr.PERCEPCION_IMPUESTO_NACIONAL = CDec(dt.Rows(I).Item("IMPORTE_PERCEPCION_NACIONAL")) * SIGNO
+                    P_dr.PERCEPCION_INGRESOS_BRUTOS = CDec(dt.Rows(I).Item("IMPORTE_PERCEPCION_IIBB")) * SIGNO
 
                     'agregar importe_pago_a_cuenta_iva a la percepcion municipal
                     'más el importe_percepcion_municipal
-                    P_dr.PERCEPCION_IMPUESTO_MUNICIPAL = CDec(CDec(CDec(dt.Rows(I).Item("IMPORTE_PERCEPCION_MUNICIPAL")) + CDec(dt.Rows(I).Item("importe_pago_a_cuenta_iva"))) * SIGNO)
+                    P_dr.PERCEPCION_IMPUESTO_MUNICIPAL = CDec(CDec(dt.Rows(I).Item("IMPORTE_PERCEPCION_MUNICIPAL")) + CDec(dt.Rows(I).Item("importe_pago_a_cuenta_iva"))) * SIGNO
 
                     P_dr.IMPUESTOS_INTERNOS = ((CDec(dt.Rows(I).Item("IMPORTE_IMPUESTOS_INTERNOS")) + CDec(dt.Rows(I).Item("IMPORTE_IMPUESTO_ICLYGN")) + CDec(dt.Rows(I).Item("IMPORTE_IMPUESTO_TH")))) * SIGNO
 
@@ -678,9 +678,9 @@ Public Class oDDJJRG3685
                     P_dr.CANTIDAD_ALICUITAS_IVA = 0
 
                     P_dr.CODIGO_OPERACION = ""
-                    P_dr.CREDITO_FISCAL_COMPUTABLE = CDec(CDec(dt.Rows(I).Item("IMPORTE_IVA_COMPUTABLE")) * SIGNO)
+                    P_dr.CREDITO_FISCAL_COMPUTABLE = CDec(dt.Rows(I).Item("IMPORTE_IVA_COMPUTABLE")) * SIGNO
 
-                    P_dr.OTROS_TRIBUTOS = CDec(CDec(dt.Rows(I).Item("IMPORTE_OTROS_TRIBUTOS")) * SIGNO)
+                    P_dr.OTROS_TRIBUTOS = CDec(dt.Rows(I).Item("IMPORTE_OTROS_TRIBUTOS")) * SIGNO
 
                     P_dr.CUIT_EMISIOR_CORREDOR = dt.Rows(I).Item("CUIT_CORREDOR").ToString
                     P_dr.DENOMINACION_EMISIOR_CORREDOR = dt.Rows(I).Item("DENOMINACION_CORREDOR").ToString

@@ -230,7 +230,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_comprobante_ctacte
         ' The amount owed is the total minus the cash part, for example 1500.00 - 500.00 prints
         ' "Importe: 1000.00". The words below use the same difference, so change both together.
         oPrinter.Print("Importe: " & Format(CDec(drowVENTAS_FACTURAS("IMPORTE_TOTAL")) - CDec(drowVENTAS_FACTURAS("IMPORTE_CONTADO")), "0.00"))
-        Dim strDes As String = "Son pesos: " & Module2.MontoLetras((CDec(CDec(drowVENTAS_FACTURAS("IMPORTE_TOTAL")) - CDec(drowVENTAS_FACTURAS("IMPORTE_CONTADO"))))) & ".--"
+        Dim strDes As String = "Son pesos: " & Module2.MontoLetras((CDec(drowVENTAS_FACTURAS("IMPORTE_TOTAL")) - CDec(drowVENTAS_FACTURAS("IMPORTE_CONTADO")))) & ".--"
         PosY = PosY + 1.0!
 
         oPrinter.CurrentX = 1.0!
