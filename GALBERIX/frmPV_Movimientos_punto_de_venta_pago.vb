@@ -35,7 +35,7 @@ Public Class frmPV_Movimientos_punto_de_venta_pago
         ' on top.
         MEDIORow.CODIGO = 1
         MEDIORow.DESCRIPCION = oTABLA_MEDIOS_PAGO.SELECT_DESCRIPCION(1)
-        MEDIORow.TIPO_MEDIO_PAGO = 1
+        MEDIORow.TIPO_MEDIO_PAGO = TiposMedioPagoENUM.Efectivo
         MEDIORow.IMPORTE_TOTAL = 0
         dsPuntos_venta_tique.MEDIOS_PAGO.AddMEDIOS_PAGORow(MEDIORow)
         RENGLON_IMPUTACION = 1
