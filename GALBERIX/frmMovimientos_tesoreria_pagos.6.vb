@@ -204,7 +204,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         row.DESCRIPCION_CUENTA = oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(CShort(.txtCodigo_cuenta.SelectedValue))
                         row.IMPORTE_DEBE = 0
                         row.IMPORTE_HABER = Decimal.Parse(.txtImporte.Text)
-                        row.ESTADO_CONCILIACION = 2
+                        row.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
                         row.RENGLON = RENGLON_IMPUTACION
                         rowTEgr.NOMBRE_BANCO = .txtCodigo_banco.Text
                         rowTEgr.CODIGO_BANCO = .txtCodigo_banco.SelectedValue.ToString
@@ -235,7 +235,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         row.DESCRIPCION_CUENTA = oTABLA_CUENTAS_TESORERIA.SELECT_DESCRIPCION(CShort(.txtCodigo_cuenta.SelectedValue))
                         row.IMPORTE_DEBE = 0
                         row.IMPORTE_HABER = Decimal.Parse(.txtImporte.Text)
-                        row.ESTADO_CONCILIACION = 2
+                        row.ESTADO_CONCILIACION = Fenix_Datos_GT.mTiposGeneral.TiposEstadoConciliacionENUM.NO_CONCILIADO
                         row.RENGLON = RENGLON_IMPUTACION
                         rowDEgr.NOMBRE_BANCO = .txtCodigo_banco.Text
                         rowDEgr.CODIGO_BANCO = .txtCodigo_banco.SelectedValue.ToString
