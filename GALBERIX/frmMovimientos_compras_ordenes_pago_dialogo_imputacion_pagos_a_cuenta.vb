@@ -85,7 +85,7 @@ Public Class frmMovimientos_compras_ordenes_pago_dialogo_imputacion_pagos_a_cuen
 
         For Each lvi As ListViewItem In Me.lv.CheckedItems
             Dim dr As DataRow = Me.dtSeleccion.NewRow
-            dr.Item("registro") = CLng(Int64.Parse(lvi.SubItems(1).Text))
+            dr.Item("registro") = Int64.Parse(lvi.SubItems(1).Text)
             ' Formatting and parsing both use the current culture, so the text round-trips; for
             ' example, 1234.5 shows as "1,234.50" and parses back to 1234.50.
             dr.Item("importe") = Decimal.Parse(lvi.SubItems(5).Text)
