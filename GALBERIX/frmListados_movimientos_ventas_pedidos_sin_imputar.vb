@@ -69,12 +69,12 @@ Public Class frmListados_movimientos_ventas_pedidos_sin_imputar
         With frmListados_movimientos_ventas_pedidos_sin_imputar_detallado_pantalla
             Dim tablaCliente As New DataSetListados_movimientos_ventas_pedidos_sin_imputar.REGISTROS_TABLA_CLIENTESDataTable
 
-            For Each script As ListViewItem In lvClientes.CheckedItems
+            For Each lvi As ListViewItem In lvClientes.CheckedItems
                 Dim loDr As DataSetListados_movimientos_ventas_pedidos_sin_imputar.REGISTROS_TABLA_CLIENTESRow = tablaCliente.NewREGISTROS_TABLA_CLIENTESRow
                 ' Long.Parse throws if the number column is not numeric. This column is filled
                 ' from TABLA_CLIENTES.NUMERO.
-                loDr.NUMERO = Long.Parse(script.SubItems(1).Text)
-                loDr.NOMBRE = script.SubItems(2).Text
+                loDr.NUMERO = Long.Parse(lvi.SubItems(1).Text)
+                loDr.NOMBRE = lvi.SubItems(2).Text
                 tablaCliente.Rows.Add(loDr)
             Next
 
@@ -129,10 +129,10 @@ Public Class frmListados_movimientos_ventas_pedidos_sin_imputar
 
         Dim tablaCliente As New DataSetListados_movimientos_ventas_pedidos_sin_imputar.REGISTROS_TABLA_CLIENTESDataTable
 
-        For Each script As ListViewItem In lvClientes.CheckedItems
+        For Each lvi As ListViewItem In lvClientes.CheckedItems
             Dim loDr As DataSetListados_movimientos_ventas_pedidos_sin_imputar.REGISTROS_TABLA_CLIENTESRow = tablaCliente.NewREGISTROS_TABLA_CLIENTESRow
-            loDr.NUMERO = Long.Parse(script.SubItems(1).Text)
-            loDr.NOMBRE = script.SubItems(2).Text
+            loDr.NUMERO = Long.Parse(lvi.SubItems(1).Text)
+            loDr.NOMBRE = lvi.SubItems(2).Text
             tablaCliente.Rows.Add(loDr)
         Next
 
