@@ -157,15 +157,15 @@ Public Class frmMovimientos_stock_transacciones_ajuste_automatico
             Else
                 Using oConexion As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Int32.MinValue))
                     oConexion.Open()
-                    Dim oTransacion As SqlTransaction = oConexion.BeginTransaction
-                    oTABLA_ITEMS_VENTA_ALMACENES.INSERT(oTransacion,
+                    Dim oTransaccion As SqlTransaction = oConexion.BeginTransaction
+                    oTABLA_ITEMS_VENTA_ALMACENES.INSERT(oTransaccion,
                                                         txtCodigo.Text,
                                                         vNumero_almacen,
                                                         0,
                                                         0,
                                                         DateTime.Parse(Me.txtFecha_recuento.Text),
                                                         Date.Now)
-                    oTransacion.Commit()
+                    oTransaccion.Commit()
                 End Using
             End If
         End If
