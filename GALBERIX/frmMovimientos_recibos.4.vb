@@ -39,12 +39,12 @@ Partial Public Class frmMovimientos_recibos
 
         ' InputBox returns an empty string when cancelled, which the next line treats as abort.
         ' The suggested value is 0.
-        Dim CIERE_CAJA As String = InputBox("INGRESE EL Nº DE CIERRE", "ATENCION", "0")
-        If CIERE_CAJA = "" Then Exit Sub
+        Dim CIERRE_CAJA As String = InputBox("INGRESE EL Nº DE CIERRE", "ATENCION", "0")
+        If CIERRE_CAJA = "" Then Exit Sub
         Dim i As Integer = 0
         ' Only whole numbers are accepted. Text such as "12a" is rejected before any connection is
         ' opened.
-        If Not Integer.TryParse(CIERE_CAJA, i) Then
+        If Not Integer.TryParse(CIERRE_CAJA, i) Then
             oMessageBox.MostrarError("Número inválido.", "MOVIMIENTOS > RECIBOS > Modificar número de cierre de caja.", "", Nothing)
             Exit Sub
         End If
