@@ -51,10 +51,10 @@ Public Class frmMovimientos_ventas_pedidos_eventos1
                 ' A false cancelado means the dialog was accepted.
                 If .cancelado = False Then
                     Dim RENGLON As Short
-                    Using CONEXXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                        CONEXXION.Open()
+                    Using CONEXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                        CONEXION.Open()
                         Dim TRANSACCION As SqlClient.SqlTransaction
-                        TRANSACCION = CONEXXION.BeginTransaction
+                        TRANSACCION = CONEXION.BeginTransaction
 
                         ' INSERT returns the RENGLON of the new row, which is used to select it
                         ' after the reload. If it throws, disposing the connection rolls back the
@@ -64,7 +64,7 @@ Public Class frmMovimientos_ventas_pedidos_eventos1
                         ' connection with an open transaction and no Transaction set fails.
                         TRANSACCION.Commit()
 
-                        Using AD As New SqlClient.SqlDataAdapter(SQL, CONEXXION)
+                        Using AD As New SqlClient.SqlDataAdapter(SQL, CONEXION)
                             AD.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                             AD.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
                             AD.Fill(dt)
@@ -94,10 +94,10 @@ Public Class frmMovimientos_ventas_pedidos_eventos1
         Dim RENGLON As Short
         RENGLON = dgEventos.CurrentRow.Cells(dgcRenglon.Name).Value
 
-        Using CONEXXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            CONEXXION.Open()
+        Using CONEXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            CONEXION.Open()
             Dim TRANSACCION As SqlClient.SqlTransaction
-            TRANSACCION = CONEXXION.BeginTransaction
+            TRANSACCION = CONEXION.BeginTransaction
 
             DELETE(TRANSACCION, PARAMETRO_NUMERO_LOCAL, PARAMETRO_REGISTRO, RENGLON)
             TRANSACCION.Commit()
@@ -124,15 +124,15 @@ Public Class frmMovimientos_ventas_pedidos_eventos1
 
             .ShowDialog()
             If .cancelado = False Then
-                Using CONEXXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-                    CONEXXION.Open()
+                Using CONEXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                    CONEXION.Open()
                     Dim TRANSACCION As SqlClient.SqlTransaction
-                    TRANSACCION = CONEXXION.BeginTransaction
+                    TRANSACCION = CONEXION.BeginTransaction
 
                     oVENTAS_PEDIDOS_EVENTOS.UPDATE(TRANSACCION, PARAMETRO_NUMERO_LOCAL, PARAMETRO_REGISTRO, RENGLON, Date.Parse(.txtFecha.Text), .txtDetalle.Text)
                     TRANSACCION.Commit()
 
-                    Using AD As New SqlClient.SqlDataAdapter(SQL, CONEXXION)
+                    Using AD As New SqlClient.SqlDataAdapter(SQL, CONEXION)
                         AD.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                         AD.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
                         AD.Fill(dt)
