@@ -347,7 +347,7 @@ Public Class oORDENES_PAGO
     End Function
 
     ''' <summary>The net the order's own income-tax withholding recorded under the regime (left out when the order is rewritten).</summary>
-    Public Shared Function SELECT_IMPORTE_PAGOS_NETO_FACTRUA_ORDEN_PAGO_RETENCION_GANANCIAS(ByVal registro As Integer, ByVal codigo_regimen As Short) As Decimal
+    Public Shared Function SELECT_IMPORTE_PAGOS_NETO_FACTURA_ORDEN_PAGO_RETENCION_GANANCIAS(ByVal registro As Integer, ByVal codigo_regimen As Short) As Decimal
         Return SUMA_GANANCIAS("IMPORTE_NETO", " AND ORDENES_PAGO.REGISTRO = @REGISTRO", "@CODIGO_REGIMEN", codigo_regimen, "@REGISTRO", registro)
     End Function
 

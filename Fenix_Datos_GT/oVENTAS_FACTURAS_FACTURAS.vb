@@ -16,7 +16,7 @@ Public Class oVENTAS_FACTURAS_FACTURAS
     End Sub
 
     ''' <summary>Number of vouchers whose lines refer to this one; without incluir_anulados, void vouchers are not counted.</summary>
-    Public Shared Function SELECT_COUNT_REGISTRO_FACTRUA(ByVal numero_local As Integer, ByVal registro As Integer, ByVal incluir_anulados As Boolean) As Integer
+    Public Shared Function SELECT_COUNT_REGISTRO_FACTURA(ByVal numero_local As Integer, ByVal registro As Integer, ByVal incluir_anulados As Boolean) As Integer
         Return CInt(ESCALAR_VENTAS("SELECT COUNT(DISTINCT VENTAS_FACTURAS_FACTURAS.REGISTRO) FROM VENTAS_FACTURAS_FACTURAS INNER JOIN VENTAS_FACTURAS ON VENTAS_FACTURAS.REGISTRO_CUIT = VENTAS_FACTURAS_FACTURAS.REGISTRO_CUIT " &
                                    "AND VENTAS_FACTURAS.NUMERO_LOCAL = VENTAS_FACTURAS_FACTURAS.NUMERO_LOCAL AND VENTAS_FACTURAS.REGISTRO = VENTAS_FACTURAS_FACTURAS.REGISTRO " &
                                    "WHERE VENTAS_FACTURAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND VENTAS_FACTURAS_FACTURAS.NUMERO_LOCAL_FACTURA = @NUMERO_LOCAL AND VENTAS_FACTURAS_FACTURAS.REGISTRO_FACTURA = @REGISTRO" &

@@ -540,7 +540,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         ' The month's net payments for the regime, minus the amount the second
                         ' query returns for this movement's record. For example, 500,000.00 for
                         ' the month less 120,000.00 stored for this record shows 380,000.00.
-                        Dim importe_pagos_neto_mes As Decimal = Fenix_Datos_GT.oORDENES_PAGO.SELECT_PAGOS_NETO_FACTURAS_MES_POR_REGIMEN_RETENCION_GANANCIAS(Me.PARAMETRO_TIPO_DOCUMENTO, Me.PARAMETRO_NUMERO_DOCUMENTO, Me.PARAMETRO_FECHA, codigo_regimen) - Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_PAGOS_NETO_FACTRUA_ORDEN_PAGO_RETENCION_GANANCIAS(Me.PARAMETRO_REGISTRO_MOVIMIENTO, codigo_regimen)
+                        Dim importe_pagos_neto_mes As Decimal = Fenix_Datos_GT.oORDENES_PAGO.SELECT_PAGOS_NETO_FACTURAS_MES_POR_REGIMEN_RETENCION_GANANCIAS(Me.PARAMETRO_TIPO_DOCUMENTO, Me.PARAMETRO_NUMERO_DOCUMENTO, Me.PARAMETRO_FECHA, codigo_regimen) - Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_PAGOS_NETO_FACTURA_ORDEN_PAGO_RETENCION_GANANCIAS(Me.PARAMETRO_REGISTRO_MOVIMIENTO, codigo_regimen)
                         ' The same pattern applies to retentions already made in the month and
                         ' year of PARAMETRO_FECHA, minus those the second query returns for this
                         ' movement's record.

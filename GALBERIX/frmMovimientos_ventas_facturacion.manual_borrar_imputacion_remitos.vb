@@ -281,7 +281,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                 Exit For
             End If
 
-            If oVENTAS_FACTURAS_FACTURAS.SELECT_COUNT_REGISTRO_FACTRUA(numero_local, registro, True) > 0 Then
+            If oVENTAS_FACTURAS_FACTURAS.SELECT_COUNT_REGISTRO_FACTURA(numero_local, registro, True) > 0 Then
                 oMessageBox.MostrarError("El comprobante " & LACTURA & " " & Format(PV, "00000") & "-" & Format(NUMERO, "00000000") & " está referenciado en Notas de Crédito.", "MOVIMIENTOS > VENTAS > FACTURACION > Borrar", "", Nothing)
                 Exit For
             End If
