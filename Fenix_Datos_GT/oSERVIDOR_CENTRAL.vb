@@ -58,7 +58,7 @@ Public Class oSERVIDOR_CENTRAL_TABLA_CUITS
         Return If(v Is DBNull.Value, CByte(0), CByte(v))
     End Function
 
-    Public Shared Function SELECT_TIPO_DATO_CODIGO_PESALBES(ByVal registro_cuit As Integer) As Byte
+    Public Shared Function SELECT_TIPO_DATO_CODIGO_PESABLES(ByVal registro_cuit As Integer) As Byte
         Dim v As Object = CAMPO(registro_cuit, "TIPO_DATO_CODIGO_PESALBES")
         Return If(v Is DBNull.Value, CByte(0), CByte(v))
     End Function

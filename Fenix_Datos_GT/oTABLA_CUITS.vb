@@ -376,7 +376,7 @@ Public Class oTABLA_CUITS
         Return CStr(v)
     End Function
 
-    Public Shared Function SELECT_TIPO_DATO_CODIGO_PESALBES(ByVal registro_cuit As Integer) As Byte
+    Public Shared Function SELECT_TIPO_DATO_CODIGO_PESABLES(ByVal registro_cuit As Integer) As Byte
         Dim v As Object = CAMPO(registro_cuit, "TIPO_DATO_CODIGO_PESABLES")
         If v Is DBNull.Value Then Return CByte(0)
         Return CByte(v)
@@ -715,7 +715,7 @@ Public Class oTABLA_CUITS
         ACTUALIZAR_CAMPO(registro_cuit, "VENTA_CUENTA_CORRIENTE_LIMITADA", valor)
     End Sub
 
-    Public Shared Sub UPDATE_TIPO_DATO_CODIGO_PESALBES(ByVal registro_cuit As Integer, ByVal valor As Byte)
+    Public Shared Sub UPDATE_TIPO_DATO_CODIGO_PESABLES(ByVal registro_cuit As Integer, ByVal valor As Byte)
         ACTUALIZAR_CAMPO(registro_cuit, "TIPO_DATO_CODIGO_PESABLES", valor)
     End Sub
 

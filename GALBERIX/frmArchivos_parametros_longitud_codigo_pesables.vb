@@ -9,7 +9,7 @@ Public Class frmArchivos_parametros_longitud_codigo_pesables
     Private Sub frmArchivos_parametros_longitud_codigo_pesables_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         txtPrefijo_codigo_pesables.Text = oTABLA_CUITS.SELECT_PREFIJO_CODIGO_PESABLES(mDB.REGISTRO_CUIT)
         txtLongitud_codigo_pesables.Text = oTABLA_CUITS.SELECT_LONGITUD_CODIGO_PESABLES(mDB.REGISTRO_CUIT).ToString
-        txtTipo_dato_codigo_pesables.Text = oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT).ToString
+        txtTipo_dato_codigo_pesables.Text = oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT).ToString
         txtDecimales_codigos_pesables.Text = oTABLA_CUITS.SELECT_DECIMALES_CODIGOS_PESABLES(mDB.REGISTRO_CUIT).ToString
     End Sub
 
@@ -34,7 +34,7 @@ Public Class frmArchivos_parametros_longitud_codigo_pesables
         End If
         oTABLA_CUITS.UPDATE_PREFIJO_CODIGO_PESABLES(mDB.REGISTRO_CUIT, txtPrefijo_codigo_pesables.Text.Trim)
         oTABLA_CUITS.UPDATE_LONGITUD_CODIGO_PESABLES(mDB.REGISTRO_CUIT, v_longitud_codigo_pesables)
-        oTABLA_CUITS.UPDATE_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT, v_tipo_dato_codigo_pesalbes)
+        oTABLA_CUITS.UPDATE_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT, v_tipo_dato_codigo_pesalbes)
         oTABLA_CUITS.UPDATE_DECIMALES_CODIGOS_PESABLES(mDB.REGISTRO_CUIT, v_decimales_codigos_pesables)
         MessageBox.Show("Los datos han sido grabados.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         CANCELADO = False

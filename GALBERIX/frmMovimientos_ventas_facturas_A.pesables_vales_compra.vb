@@ -130,7 +130,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
             ' If the CUIT setting is 1 or the item's barcode type is PRECIO, the embedded digits
             ' are an amount in cents; otherwise they are a weight in grams.
-            If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 1 Or tipo_codigo_barra = TiposCodigoBarraENUM.PRECIO Then
+            If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT) = 1 Or tipo_codigo_barra = TiposCodigoBarraENUM.PRECIO Then
 
                 ' Moves the amount from the item's VAT rate to the customer's rate. Example:
                 ' digits 12100 at 21% for both give 121.00 / 1.21 * 1.21 = 121.00; with a 0% sale

@@ -143,7 +143,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
 
             ' Because this is Or rather than OrElse, the per-CUIT lookup always runs, even for
             ' PESABLE_POR_PRECIO items.
-            If Fenix_Datos_GT.oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = Fenix_Datos_GT.mTiposGeneral.TiposTipoDatoCodigoPesablesENUM.IMPORTE_TOTAL_DE_VENTA_YA_CONTIENE_LOS_IVAS Or TIPO_CODIGO_BARRA = Fenix_Datos_GT.mTiposGeneral.TiposCodigoBarraENUM.PESABLE_POR_PRECIO Then
+            If Fenix_Datos_GT.oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(Fenix_Datos_GT.mDB.REGISTRO_CUIT) = Fenix_Datos_GT.mTiposGeneral.TiposTipoDatoCodigoPesablesENUM.IMPORTE_TOTAL_DE_VENTA_YA_CONTIENE_LOS_IVAS Or TIPO_CODIGO_BARRA = Fenix_Datos_GT.mTiposGeneral.TiposCodigoBarraENUM.PESABLE_POR_PRECIO Then
 
                 ' The barcode amount is in hundredths and already carries the item's own IVA. It
                 ' is stripped and the applied rate added: 12345 with 21% original and 10.5%

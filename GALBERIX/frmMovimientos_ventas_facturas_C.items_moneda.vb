@@ -118,7 +118,7 @@ Partial Public Class frmMovimientos_ventas_facturas_C
         ' Amount mode applies when the CUIT setting is 1 or the item's barcode type is
         ' PESABLES_IMPORTE_CON_COMA. Otherwise the field is a weight. VB Or evaluates both sides,
         ' so the CUIT query always runs.
-        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 1 _
+        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT) = 1 _
            Or tipoCodigoBarraEnum = mTiposGeneral.TiposCodigoBarraENUM.PESABLES_IMPORTE_CON_COMA Then
 
             ' The last two digits are hundredths: 1250 becomes 12.50.

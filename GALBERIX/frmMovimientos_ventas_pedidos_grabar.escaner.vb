@@ -320,7 +320,7 @@ Partial Public Class frmMovimientos_ventas_pedidos_grabar
             Return False
         End If
         'TOMO PRECIO COMO TOTAL QUEDE PRECIO UNITARIO y calculo la unidad.
-        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = mTiposGeneral.TiposCodigoPesablesENUM.PRECIO Or tipo_codigo_barra = TiposCodigoBarraENUM.BARRAS_PRODUCTOS Then
+        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT) = mTiposGeneral.TiposCodigoPesablesENUM.PRECIO Or tipo_codigo_barra = TiposCodigoBarraENUM.BARRAS_PRODUCTOS Then
             ' The label total carries the item's own VAT rate, so it is divided out and the
             ' customer's rate applied instead. For example, a label of 121.00 with item VAT 21 and
             ' customer VAT 10.5 gives 121 / 1.21 = 100, then 100 * 1.105 = 110.50.

@@ -120,7 +120,7 @@ Partial Public Class frmMovimientos_ventas_presupuestos_grabar
         End If
 
         'COMPRUEBA SI LOS DATOS ESTAN EN PRECIO O CANTIDAD
-        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 1 Or TIPO_CODIGO_BARRA = mTiposGeneral.TiposCodigoBarraENUM.Barras_Pesables_con_Precio Then
+        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT) = 1 Or TIPO_CODIGO_BARRA = mTiposGeneral.TiposCodigoBarraENUM.Barras_Pesables_con_Precio Then
 
             'AGREGADO 22/08/2019...................................................
             IMPORTE_NETO_TOTAL = ((IMPTE_PESABLES / 100) / (1 + (PORCENTAJE_IVA / 100))) * (1 + (PORCENTAJE_IMPUESTO_INTERNO / 100))

@@ -573,7 +573,7 @@ Partial Public Class frmMovimientos_ventas_remitos_grabar
         Else
           ' In this branch the barcode carries a money amount. In the other branch it carries a
           ' weight.
-          If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(REGISTRO_CUIT) = 1 Or TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.Unidades Then
+          If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(REGISTRO_CUIT) = 1 Or TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.Unidades Then
 
             'Calculo las unidades por lo que me pide el cliente
             '(CORRECCION: 02/04/2019

@@ -145,7 +145,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
 
         ' Setting 1 means the value field is a total amount. Branches 1 and 2 repeat the same
         ' calculation, so any change must be made in both.
-        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 1 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_pesable Then 'VALOR IMPORTE TOTAL
+        If oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT) = 1 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_pesable Then 'VALOR IMPORTE TOTAL
 
             Dim Importe_neto As Decimal
 
@@ -197,7 +197,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                 Exit Sub
             End If
 
-        ElseIf oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 1 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_interno Then 'VALOR_IMPORTE_TOTAL
+        ElseIf oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT) = 1 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_interno Then 'VALOR_IMPORTE_TOTAL
             'en este caso tomamos el perteneciente al item
             PRECIO = oTABLA_ITEMS_VENTA_PRECIOS.SELECT_PRECIO(CODIGO, Integer.Parse(Me.txtCodigo_lista_precios.Text))
             Dim Importe_neto As Decimal
@@ -237,7 +237,7 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
                 MessageBox.Show("La cantidad no puede ser cero.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
-        ElseIf oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESALBES(mDB.REGISTRO_CUIT) = 2 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_interno Then
+        ElseIf oTABLA_CUITS.SELECT_TIPO_DATO_CODIGO_PESABLES(mDB.REGISTRO_CUIT) = 2 And TIPO_CODIGO_BARRA = TiposCodigoBarraENUM.EAN13_codigo_interno Then
             ' Setting 2 takes the value field as the quantity with no decimal scaling. The tiered
             ' price for that quantity comes first, and the unit list price is the fallback.
             CANTIDAD = VALOR_IMPORTE_TOTAL
