@@ -1747,9 +1747,9 @@ Public Class ClassEpson
             Select Case _condicion_iva_vendedor
                 Case TIPOS.TiposIFCondicionIvaEmpresasEnum.Inscripto
                     ResultFacIva = "I"
-                Case TIPOS.TiposIFCondicionIvaEmpresasEnum.ResposableNoInscripto
+                Case TIPOS.TiposIFCondicionIvaEmpresasEnum.ResponsableNoInscripto
                     ResultFacIva = "R"
-                Case TIPOS.TiposIFCondicionIvaEmpresasEnum.NoResposable
+                Case TIPOS.TiposIFCondicionIvaEmpresasEnum.NoResponsable
                     ResultFacIva = "N"
                 Case TIPOS.TiposIFCondicionIvaEmpresasEnum.Exento
                     ResultFacIva = "E"

@@ -1213,9 +1213,9 @@ Public Class ClassHASAR_NT_DLL
     ''' All four taxed rates map to Gravado, and the rate itself travels separately as
     ''' porcentaje_iva. Values not listed return the enum's zero value.
     ''' </summary>
-    Private Shared Function CondicionIVA(ByVal tipo_porcenaje_iva As TiposPorcentajeIvaENUM) As HasarImpresoraFiscalRG3561.CondicionesIVA
+    Private Shared Function CondicionIVA(ByVal tipo_porcentaje_iva As TiposPorcentajeIvaENUM) As HasarImpresoraFiscalRG3561.CondicionesIVA
 
-        Select Case (tipo_porcenaje_iva)
+        Select Case (tipo_porcentaje_iva)
             Case TiposPorcentajeIvaENUM.IVA_GRABADO_21, TiposPorcentajeIvaENUM.IVA_GRABADO_17, TiposPorcentajeIvaENUM.IVA_GRABADO_10_5, TiposPorcentajeIvaENUM.IVA_GRABADO_27
 
                 Return HasarImpresoraFiscalRG3561.CondicionesIVA.Gravado

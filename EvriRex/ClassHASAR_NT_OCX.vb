@@ -18,7 +18,7 @@ Partial Public Class ClassHASAR_NT_OCX
     Private respImprimirPago As HasarArgentina.RespuestaImprimirPago
     Private respImprimirAjuste As HasarArgentina.RespuestaImprimirAjuste
     Private respDatosInicializacion As HasarArgentina.RespuestaConsultarDatosInicializacion
-    Private respConultarEstado As HasarArgentina.RespuestaConsultarEstado
+    Private respConsultarEstado As HasarArgentina.RespuestaConsultarEstado
     Private respConsultarFechaHora As HasarArgentina.RespuestaConsultarFechaHora
     Private respConsultarSubtotal As HasarArgentina.RespuestaConsultarSubtotal
     Private respCerrarDocumento As HasarArgentina.RespuestaCerrarDocumento
@@ -151,30 +151,30 @@ Partial Public Class ClassHASAR_NT_OCX
         AbortarSiHayError = False
         ' All four last-number methods send the same NoDocumento status request and return its
         ' NumeroUltimoComprobante, whatever letter or document kind their names carry.
-        respConultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
-        Dim numero As Integer = respConultarEstado.NumeroUltimoComprobante()
+        respConsultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
+        Dim numero As Integer = respConsultarEstado.NumeroUltimoComprobante()
         Return numero
     End Function
 
     Public Overrides Function EnviarUltimoNumeroComprobanteA() As Integer
         GrabarArchivoLogComando("EnviarUltimoNumeroComprobanteA()")
         AbortarSiHayError = False
-        respConultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
-        Return respConultarEstado.NumeroUltimoComprobante()
+        respConsultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
+        Return respConsultarEstado.NumeroUltimoComprobante()
     End Function
 
     Public Overrides Function EnviarUltimoNumeroNotaCreditoA() As Integer
         GrabarArchivoLogComando("EnviarUltimoNumeroNotaCreditoA()")
         AbortarSiHayError = False
-        respConultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
-        Return respConultarEstado.NumeroUltimoComprobante()
+        respConsultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
+        Return respConsultarEstado.NumeroUltimoComprobante()
     End Function
 
     Public Overrides Function EnviarUltimoNumeroNotaCreditoBC() As Integer
         GrabarArchivoLogComando("EnviarUltimoNumeroNotaCreditoBC()")
         AbortarSiHayError = False
-        respConultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
-        Return respConultarEstado.NumeroUltimoComprobante()
+        respConsultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
+        Return respConsultarEstado.NumeroUltimoComprobante()
     End Function
 
     ''' <summary>
@@ -1171,8 +1171,8 @@ Partial Public Class ClassHASAR_NT_OCX
     ''' All four taxed rates collapse to Gravado, and the rate itself is sent separately in
     ''' porcentaje_iva. A value not listed returns the default value of the enum.
     ''' </summary>
-    Private Shared Function CondicionIVA(tipo_porcenaje_iva As Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM) As HasarArgentina.CondicionesIVA
-        Select Case tipo_porcenaje_iva
+    Private Shared Function CondicionIVA(tipo_porcentaje_iva As Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM) As HasarArgentina.CondicionesIVA
+        Select Case tipo_porcentaje_iva
             Case Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM.Grabado10
                 Return HasarArgentina.CondicionesIVA.Gravado
             Case Fenix_Datos_GT.mTiposGeneral.TiposPorcentajeIvaENUM.Grabado21

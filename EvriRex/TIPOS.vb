@@ -32,8 +32,8 @@ Public Module TIPOS
         PequenioEventualSocial = 7
         MonotributoSocial = 8
         IvaLiberadoLey19640 = 9
-        ResposableNoInscripto = 10
-        NoResposable = 11
+        ResponsableNoInscripto = 10
+        NoResponsable = 11
     End Enum
 
     ''' <summary>
