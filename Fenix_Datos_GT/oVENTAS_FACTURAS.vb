@@ -576,7 +576,7 @@ Public Class oVENTAS_FACTURAS
     End Sub
 
     ''' <summary>Marks or unmarks the voucher as a bad debt.</summary>
-    Public Shared Sub UPDATE_INCBOBRABLE(ByVal trs As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal incobrable As Boolean)
+    Public Shared Sub UPDATE_INCOBRABLE(ByVal trs As SqlClient.SqlTransaction, ByVal numero_local As Integer, ByVal registro As Integer, ByVal incobrable As Boolean)
         A(trs, "INCOBRABLE", numero_local, registro, incobrable)
     End Sub
 

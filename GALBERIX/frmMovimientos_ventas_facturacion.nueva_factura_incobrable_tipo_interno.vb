@@ -259,7 +259,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                         DBConnect.Open()
                         Dim DbTran As SqlClient.SqlTransaction
                         DbTran = DBConnect.BeginTransaction
-                        oVENTAS_FACTURAS.UPDATE_INCBOBRABLE(DbTran, NUMERO_LOCAL, REGISTRO, True)
+                        oVENTAS_FACTURAS.UPDATE_INCOBRABLE(DbTran, NUMERO_LOCAL, REGISTRO, True)
                         DbTran.Commit()
                     End Using
                     ' The grid cell is set in place so the row matches the stored flag without a
@@ -298,7 +298,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                     DBConnect.Open()
                     Dim DbTran As SqlClient.SqlTransaction
                     DbTran = DBConnect.BeginTransaction
-                    oVENTAS_FACTURAS.UPDATE_INCBOBRABLE(DbTran, NUMERO_LOCAL, REGISTRO, False)
+                    oVENTAS_FACTURAS.UPDATE_INCOBRABLE(DbTran, NUMERO_LOCAL, REGISTRO, False)
                     DbTran.Commit()
                 End Using
                 dg.CurrentRow.Cells("dgcIncobrable").Value = False
