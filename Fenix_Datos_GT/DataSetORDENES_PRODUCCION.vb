@@ -1,4 +1,4 @@
-''' <summary>Typed DataSet with the materials a production order needs (ORDENES_PRODUCCION_ITEMS), filled by oORDENES_PRODUCCION.CACULAR_ORDENES_PRODUCCION_ITEMS and written by its INSERT/UPDATE.</summary>
+''' <summary>Typed DataSet with the materials a production order needs (ORDENES_PRODUCCION_ITEMS), filled by oORDENES_PRODUCCION.CALCULAR_ORDENES_PRODUCCION_ITEMS and written by its INSERT/UPDATE.</summary>
 Public Class DataSetORDENES_PRODUCCION
     Inherits DataSet
 

@@ -19,7 +19,7 @@ Public Class oORDENES_PRODUCCION
     ''' Fills ds with the materials that making cantidad of the item takes: for each component of
     ''' its structure, the component's quantity per unit times cantidad, needed by fecha_inicio.
     ''' </summary>
-    Public Shared Sub CACULAR_ORDENES_PRODUCCION_ITEMS(ByVal codigo As String, ByVal cantidad As Decimal, ByVal fecha_inicio As Date, ByVal ds As DataSetORDENES_PRODUCCION)
+    Public Shared Sub CALCULAR_ORDENES_PRODUCCION_ITEMS(ByVal codigo As String, ByVal cantidad As Decimal, ByVal fecha_inicio As Date, ByVal ds As DataSetORDENES_PRODUCCION)
         Dim t As DataTable = mDatosSQL.TABLA(Nothing, "SELECT E.CODIGO_MATERIA_PRIMA, E.CANTIDAD, I.DESCRIPCION, I.UNIDAD_MEDIDA FROM TABLA_ITEMS_VENTA_ESTRUCTURA E LEFT JOIN TABLA_ITEMS_VENTA I ON I.REGISTRO_CUIT = E.REGISTRO_CUIT AND I.CODIGO = E.CODIGO_MATERIA_PRIMA WHERE E.REGISTRO_CUIT = @REGISTRO_CUIT AND E.CODIGO = @CODIGO ORDER BY E.CODIGO_MATERIA_PRIMA",
                                                 "@REGISTRO_CUIT", mDB.REGISTRO_CUIT, "@CODIGO", codigo)
         ds.ORDENES_PRODUCCION_ITEMS.Clear()

@@ -85,7 +85,7 @@ Public Class frmMovimientos_ordenes_produccion
                 End If
 
                 Dim dsORDENES_PRODUCCION As New DataSetORDENES_PRODUCCION
-                oORDENES_PRODUCCION.CACULAR_ORDENES_PRODUCCION_ITEMS(.txtCodigo.Text, Decimal.Parse(.txtCantidad.Text), Date.Parse(.txtFecha_inicio.Text), dsORDENES_PRODUCCION)
+                oORDENES_PRODUCCION.CALCULAR_ORDENES_PRODUCCION_ITEMS(.txtCodigo.Text, Decimal.Parse(.txtCantidad.Text), Date.Parse(.txtFecha_inicio.Text), dsORDENES_PRODUCCION)
                 Using oConx As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
                     oConx.Open()
                     Dim myT As SqlTransaction
@@ -225,7 +225,7 @@ Public Class frmMovimientos_ordenes_produccion
                 End If
 
                 Dim dsORDENES_PRODUCCION As New DataSetORDENES_PRODUCCION
-                oORDENES_PRODUCCION.CACULAR_ORDENES_PRODUCCION_ITEMS(.txtCodigo.Text, Decimal.Parse(.txtCantidad.Text), Date.Parse(.txtFecha_inicio.Text), dsORDENES_PRODUCCION)
+                oORDENES_PRODUCCION.CALCULAR_ORDENES_PRODUCCION_ITEMS(.txtCodigo.Text, Decimal.Parse(.txtCantidad.Text), Date.Parse(.txtFecha_inicio.Text), dsORDENES_PRODUCCION)
                 Using oConx As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER)
                     oConx.Open()
                     Dim myT As SqlTransaction
