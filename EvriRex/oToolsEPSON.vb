@@ -53,7 +53,7 @@ Public Class oToolsEPSON
         Catch ex As Exception
 
         End Try
-        RETORNO_COMANDO = mInterdaceEpsonNT.DescargarPeriodoPendiente(Path)
+        RETORNO_COMANDO = mInterfaceEpsonNT.DescargarPeriodoPendiente(Path)
         If RETORNO_COMANDO <> 0 Then GrabarArchivoLogInterface("Comando", DescripcionError(), "Conectar()")
     End Sub
 
@@ -72,7 +72,7 @@ Public Class oToolsEPSON
         STRING_RESPUESTA = ""
         Dim idAux_ByRef As Integer
         Dim estado_ByRef As Integer
-        RETORNO_COMANDO = mInterdaceEpsonNT.ConsultarEstado(idAux_ByRef, estado_ByRef)
+        RETORNO_COMANDO = mInterfaceEpsonNT.ConsultarEstado(idAux_ByRef, estado_ByRef)
         If RETORNO_COMANDO <> 0 Then Return
         Select Case TipoConsulta
             Case 1003

@@ -1,5 +1,5 @@
 ' Stand-in for the Epson second-generation fiscal printer library (the native EpsonFiscalInterface
-' functions that EvriRex's mInterdaceEpsonNT declares), a device that can't be had. Each function
+' functions that EvriRex's mInterfaceEpsonNT declares), a device that can't be had. Each function
 ' works on the printer state kept in ImpresoraFiscalSimulada and returns 0 when accepted, else an
 ' error code whose text ConsultarDescripcionDeError gives.
 Imports System.Text

@@ -4,7 +4,7 @@ Imports EpsonFiscalInterface
 ''' The functions of the Epson second-generation fiscal library that oEpson_NT and oToolsEPSON call.
 ''' Each one hands the call to the library's interface and returns its result code (0 = accepted).
 ''' </summary>
-Friend Module mInterdaceEpsonNT
+Friend Module mInterfaceEpsonNT
 
     Public Function ConfigurarPuerto(puerto As String) As Integer
         Return InterfazEpson.ConfigurarPuerto(puerto)
