@@ -33,7 +33,7 @@ Public Class ClassHASAR_NT_DLL
     Dim respImprimirPago As HasarImpresoraFiscalRG3561.RespuestaImprimirPago
     Dim respImprimirAjuste As HasarImpresoraFiscalRG3561.RespuestaImprimirAjuste
     Dim respDatosInicializacion As HasarImpresoraFiscalRG3561.RespuestaConsultarDatosInicializacion
-    Dim respConultarEstado As HasarImpresoraFiscalRG3561.RespuestaConsultarEstado
+    Dim respConsultarEstado As HasarImpresoraFiscalRG3561.RespuestaConsultarEstado
     Dim respConsultarFechaHora As HasarImpresoraFiscalRG3561.RespuestaConsultarFechaHora
     Dim respConsultarSubtotal As HasarImpresoraFiscalRG3561.RespuestaConsultarSubtotal
     Dim respCerrarDocumento As HasarImpresoraFiscalRG3561.RespuestaCerrarDocumento
@@ -202,9 +202,9 @@ Public Class ClassHASAR_NT_DLL
         GrabarArchivoLogComando("EnviarUltimoNumeroComprobanteBC()")
 
         AbortarSiHayError = False
-        respConultarEstado = pHasar.ConsultarEstado()
+        respConsultarEstado = pHasar.ConsultarEstado()
 
-        Dim numero_comprobante As Integer = (respConultarEstado.getNumeroUltimoComprobante())
+        Dim numero_comprobante As Integer = (respConsultarEstado.getNumeroUltimoComprobante())
         Return numero_comprobante
 
     End Function
@@ -213,8 +213,8 @@ Public Class ClassHASAR_NT_DLL
         GrabarArchivoLogComando("EnviarUltimoNumeroComprobanteA()")
 
         AbortarSiHayError = False
-        respConultarEstado = pHasar.ConsultarEstado()
-        Return CInt(respConultarEstado.getNumeroUltimoComprobante())
+        respConsultarEstado = pHasar.ConsultarEstado()
+        Return CInt(respConsultarEstado.getNumeroUltimoComprobante())
 
     End Function
 
@@ -222,16 +222,16 @@ Public Class ClassHASAR_NT_DLL
         GrabarArchivoLogComando("EnviarUltimoNumeroNotaCreditoA()")
 
         AbortarSiHayError = False
-        respConultarEstado = pHasar.ConsultarEstado()
-        Return CInt(respConultarEstado.getNumeroUltimoComprobante())
+        respConsultarEstado = pHasar.ConsultarEstado()
+        Return CInt(respConsultarEstado.getNumeroUltimoComprobante())
 
     End Function
     Public Overrides Function EnviarUltimoNumeroNotaCreditoBC() As Integer
         GrabarArchivoLogComando("EnviarUltimoNumeroNotaCreditoBC()")
 
         AbortarSiHayError = False
-        respConultarEstado = pHasar.ConsultarEstado()
-        Return CInt(respConultarEstado.getNumeroUltimoComprobante())
+        respConsultarEstado = pHasar.ConsultarEstado()
+        Return CInt(respConsultarEstado.getNumeroUltimoComprobante())
 
     End Function
 
