@@ -204,8 +204,7 @@ Public Class ClassHASAR_NT_DLL
         AbortarSiHayError = False
         respConsultarEstado = pHasar.ConsultarEstado()
 
-        Dim numero_comprobante As Integer = (respConsultarEstado.getNumeroUltimoComprobante())
-        Return numero_comprobante
+        Return respConsultarEstado.getNumeroUltimoComprobante()
 
     End Function
 

@@ -152,8 +152,7 @@ Partial Public Class ClassHASAR_NT_OCX
         ' All four last-number methods send the same NoDocumento status request and return its
         ' NumeroUltimoComprobante, whatever letter or document kind their names carry.
         respConsultarEstado = pHasar.ConsultarEstado(HasarArgentina.TiposComprobante.NoDocumento)
-        Dim numero As Integer = respConsultarEstado.NumeroUltimoComprobante()
-        Return numero
+        Return respConsultarEstado.NumeroUltimoComprobante()
     End Function
 
     Public Overrides Function EnviarUltimoNumeroComprobanteA() As Integer

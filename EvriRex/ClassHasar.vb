@@ -226,8 +226,7 @@ Public Class ClassHasar
     End Function
 
     Public Overrides Function EnviarUltimoComprobanteFueCancelado() As Boolean
-        Dim resultado As Boolean = pHasar.UltimoDocumentoFueCancelado
-        Return resultado
+        Return pHasar.UltimoDocumentoFueCancelado
     End Function
 
     ''' <summary>

@@ -662,9 +662,7 @@ Public Class oConfiguracionLocal
     Public Shared Property USUARIO() As String
 
         Get
-            Dim vusuario As String = XmlConfiguracion.SelectSingleNode("//USUARIO").InnerText
-
-            Return vusuario
+            Return XmlConfiguracion.SelectSingleNode("//USUARIO").InnerText
         End Get
         Set(ByVal value As String)
             XmlConfiguracion.SelectSingleNode("//USUARIO").InnerText = value.ToString
