@@ -104,11 +104,6 @@ Public Class PurchasesAndExtrasTests
             Next
         End Sub
 
-        ''' <summary>A dialog seen again (hidden and shown anew) may be answered again.</summary>
-        Public Sub Olvidar(f As Form)
-            atendidos.Remove(f)
-        End Sub
-
         Public Sub Dispose() Implements IDisposable.Dispose
             Reloj.Dispose()
         End Sub
