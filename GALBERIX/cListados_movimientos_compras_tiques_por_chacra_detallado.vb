@@ -30,7 +30,7 @@ Public Class cListados_movimientos_compras_tiques_por_chacra_detallado
             ' This must equal the manifest name of the embedded report, which is the namespace GT
             ' plus the file name. Renaming the .rpt or the namespace without updating this string
             ' makes loading fail at run time.
-            Return "GT.cListados_movimientos_compras_tiques_por_chacra_detallado.rpt"
+            Return "GALBERIX.cListados_movimientos_compras_tiques_por_chacra_detallado.rpt"
         End Get
         Set(value As String)
             ' Do nothing

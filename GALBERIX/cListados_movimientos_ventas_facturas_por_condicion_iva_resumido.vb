@@ -36,7 +36,7 @@ Public Class cListados_movimientos_ventas_facturas_por_condicion_iva_resumido
         Get
             ' Must equal the namespace plus the .rpt file name, because the report is loaded from
             ' the embedded resource under this name; renaming either breaks loading.
-            Return "GT.cListados_movimientos_ventas_facturas_por_condicion_iva_resumido.rpt"
+            Return "GALBERIX.cListados_movimientos_ventas_facturas_por_condicion_iva_resumido.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

@@ -40,7 +40,7 @@ Public Class cListados_movimientos_ventas_facturas_por_establecimiento_resumido
                 ' Must equal the embedded resource name, including the GT namespace prefix.
                 ' Renaming the class, the namespace or the .rpt file without the rest leaves the
                 ' layout unloadable.
-                Return "GT.cListados_movimientos_ventas_facturas_por_establecimiento_resumido.rpt"
+                Return "GALBERIX.cListados_movimientos_ventas_facturas_por_establecimiento_resumido.rpt"
             End Get
             Set
                 ' Do nothing

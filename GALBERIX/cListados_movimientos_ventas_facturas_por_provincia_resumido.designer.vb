@@ -27,7 +27,7 @@ Public Class cListados_movimientos_ventas_facturas_por_provincia_resumido
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.cListados_movimientos_ventas_facturas_por_provincia_resumido.rpt"
+            Return "GALBERIX.cListados_movimientos_ventas_facturas_por_provincia_resumido.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

@@ -42,7 +42,7 @@ Public Class cListados_movimientos_ventas_facturas_por_punto_venta_detallado
                 ' Must equal the embedded resource name, including the GT namespace prefix.
                 ' Renaming the class, the namespace or the .rpt file without the others leaves the
                 ' layout unloadable.
-                Return "GT.cListados_movimientos_ventas_facturas_por_punto_venta_detallado.rpt"
+                Return "GALBERIX.cListados_movimientos_ventas_facturas_por_punto_venta_detallado.rpt"
             End Get
             Set
                 ' Do nothing

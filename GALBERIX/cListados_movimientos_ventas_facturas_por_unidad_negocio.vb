@@ -40,7 +40,7 @@ Public Class cListados_movimientos_ventas_facturas_por_unidad_negocio
                 ' Must equal the embedded resource name, including the GT namespace prefix.
                 ' Changing the class, the namespace or the .rpt file name on its own leaves the
                 ' layout unloadable.
-                Return "GT.cListados_movimientos_ventas_facturas_por_unidad_negocio.rpt"
+                Return "GALBERIX.cListados_movimientos_ventas_facturas_por_unidad_negocio.rpt"
             End Get
             Set
                 ' Do nothing

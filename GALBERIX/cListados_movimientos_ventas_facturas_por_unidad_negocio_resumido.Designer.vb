@@ -28,7 +28,7 @@ End Property
 
 Public Overrides Property FullResourceName() As String
 Get
-Return "GT.cListados_movimientos_ventas_facturas_por_unidad_negocio_resumido.rpt"
+Return "GALBERIX.cListados_movimientos_ventas_facturas_por_unidad_negocio_resumido.rpt"
 End Get
 Set
 'Do nothing

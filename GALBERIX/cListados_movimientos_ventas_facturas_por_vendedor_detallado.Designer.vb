@@ -28,7 +28,7 @@ End Property
 
 Public Overrides Property FullResourceName() As String
 Get
-Return "GT.cListados_movimientos_ventas_facturas_por_vendedor_detallado.rpt"
+Return "GALBERIX.cListados_movimientos_ventas_facturas_por_vendedor_detallado.rpt"
 End Get
 Set
 'Do nothing

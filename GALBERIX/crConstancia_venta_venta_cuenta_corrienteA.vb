@@ -35,7 +35,7 @@ Public Class crConstancia_venta_venta_cuenta_corrienteA
     ''' </summary>
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crConstancia_venta_venta_cuenta_corrienteA.rpt"
+            Return "GALBERIX.crConstancia_venta_venta_cuenta_corrienteA.rpt"
         End Get
         Set(ByVal value As String)
             ' não faz nada

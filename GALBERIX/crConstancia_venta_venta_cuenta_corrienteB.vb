@@ -35,7 +35,7 @@ Public Class crConstancia_venta_venta_cuenta_corrienteB
     ''' </summary>
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crConstancia_venta_venta_cuenta_corrienteB.rpt"
+            Return "GALBERIX.crConstancia_venta_venta_cuenta_corrienteB.rpt"
         End Get
         Set(ByVal value As String)
             ' não faz nada

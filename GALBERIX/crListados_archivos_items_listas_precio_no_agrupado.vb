@@ -29,7 +29,7 @@ Public Class crListados_archivos_items_listas_precio_no_agrupado
             ' Must equal the manifest resource name, which is the namespace GT plus the file name,
             ' or the report cannot be loaded from the assembly. Renaming the .rpt or moving it to
             ' another namespace means changing both this and ResourceName.
-            Return "GT.crListados_archivos_items_listas_precio_no_agrupado.rpt"
+            Return "GALBERIX.crListados_archivos_items_listas_precio_no_agrupado.rpt"
         End Get
         Set
             ' Do nothing

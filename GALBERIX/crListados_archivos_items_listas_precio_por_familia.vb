@@ -35,7 +35,7 @@ Public Class crListados_archivos_items_listas_precio_por_familia
   ''' </summary>
   Public Overrides Property FullResourceName() As String
     Get
-      Return "GT.crListados_archivos_items_listas_precio_por_familia.rpt"
+      Return "GALBERIX.crListados_archivos_items_listas_precio_por_familia.rpt"
     End Get
     Set(ByVal value As String)
       ' Do nothing

@@ -27,7 +27,7 @@ Public Class crListados_archivos_items_venta_sin_agrupar
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_archivos_items_venta_sin_agrupar.rpt"
+            Return "GALBERIX.crListados_archivos_items_venta_sin_agrupar.rpt"
         End Get
         Set
             'Do nothing

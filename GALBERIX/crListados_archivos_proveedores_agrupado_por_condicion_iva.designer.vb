@@ -30,7 +30,7 @@ Public Class crListados_archivos_proveedores_agrupado_por_condicion_iva
     
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_archivos_proveedores_agrupado_por_condicion_iva.rpt"
+            Return "GALBERIX.crListados_archivos_proveedores_agrupado_por_condicion_iva.rpt"
         End Get
         Set
             'Do nothing

@@ -30,7 +30,7 @@ Public Class crListados_archivos_proveedores_agrupado_por_provincia
     
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_archivos_proveedores_agrupado_por_provincia.rpt"
+            Return "GALBERIX.crListados_archivos_proveedores_agrupado_por_provincia.rpt"
         End Get
         Set
             'Do nothing

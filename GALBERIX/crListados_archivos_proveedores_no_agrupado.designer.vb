@@ -30,7 +30,7 @@ Public Class crListados_archivos_proveedores_no_agrupado
     
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_archivos_proveedores_no_agrupado.rpt"
+            Return "GALBERIX.crListados_archivos_proveedores_no_agrupado.rpt"
         End Get
         Set
             'Do nothing

@@ -34,7 +34,7 @@ Public Class crListados_ddjj_agentes_iva
         Get
             ' This must match the embedded resource name, namespace "GT" plus file name. Renaming
             ' or moving the .rpt without changing this breaks report loading.
-            Return "GT.crListados_ddjj_agentes_iva.rpt"
+            Return "GALBERIX.crListados_ddjj_agentes_iva.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

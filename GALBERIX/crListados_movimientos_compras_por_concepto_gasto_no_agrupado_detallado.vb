@@ -40,7 +40,7 @@ Public Class crListados_movimientos_compras_por_concepto_gasto_no_agrupado_detal
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_compras_por_concepto_gasto_no_agrupado_detallado.rpt"
+            Return "GALBERIX.crListados_movimientos_compras_por_concepto_gasto_no_agrupado_detallado.rpt"
         End Get
         Set
             'Do nothing

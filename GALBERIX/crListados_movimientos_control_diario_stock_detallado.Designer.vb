@@ -25,7 +25,7 @@ Public Class crListados_movimientos_control_diario_stock_detallado
     
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_control_diario_stock_detallado.rpt"
+            Return "GALBERIX.crListados_movimientos_control_diario_stock_detallado.rpt"
         End Get
         Set
             'Do nothing

@@ -38,7 +38,7 @@ Public Class crListados_movimientos_remitos_internos_por_item_no_agrupado_resumi
 		Get
 			' Must equal the embedded resource name, GT namespace prefix included, because the
 			' report is loaded by this name.
-			Return "GT.crListados_movimientos_remitos_internos_por_item_no_agrupado_resumido.rpt"
+			Return "GALBERIX.crListados_movimientos_remitos_internos_por_item_no_agrupado_resumido.rpt"
 		End Get
 		Set(ByVal value As String)
 			' Do nothing

@@ -39,7 +39,7 @@ Public Class crListados_movimientos_remitos_por_item_establecimiento_detallado
     ''' </summary>
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_remitos_por_item_establecimiento_detallado.rpt"
+            Return "GALBERIX.crListados_movimientos_remitos_por_item_establecimiento_detallado.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

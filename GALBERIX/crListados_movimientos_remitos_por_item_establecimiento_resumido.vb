@@ -38,7 +38,7 @@ Public Class crListados_movimientos_remitos_por_item_establecimiento_resumido
     ''' </summary>
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_remitos_por_item_establecimiento_resumido.rpt"
+            Return "GALBERIX.crListados_movimientos_remitos_por_item_establecimiento_resumido.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

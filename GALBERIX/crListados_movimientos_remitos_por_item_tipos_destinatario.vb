@@ -38,7 +38,7 @@ Public Class crListados_movimientos_remitos_por_item_tipos_destinatario
     ''' </summary>
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_remitos_por_item_tipos_destinatario.rpt"
+            Return "GALBERIX.crListados_movimientos_remitos_por_item_tipos_destinatario.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

@@ -26,7 +26,7 @@ Public Class crListados_movimientos_stock_por_codigo
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_stock_por_codigo.rpt"
+            Return "GALBERIX.crListados_movimientos_stock_por_codigo.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

@@ -27,7 +27,7 @@ Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_stock_por_codigo_lotes_resumido.rpt"
+            Return "GALBERIX.crListados_movimientos_stock_por_codigo_lotes_resumido.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

@@ -32,7 +32,7 @@ Public Class crListados_movimientos_ventas_control_facturas_recibos
     
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_ventas_control_facturas_recibos.rpt"
+            Return "GALBERIX.crListados_movimientos_ventas_control_facturas_recibos.rpt"
         End Get
         Set
             'Do nothing

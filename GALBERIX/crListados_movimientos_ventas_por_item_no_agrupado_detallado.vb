@@ -35,7 +35,7 @@ Public Class crListados_movimientos_ventas_por_item_no_agrupado_detallado
         ' The report layout is loaded through this name, so it has to match the embedded .rpt
         ' resource, GT prefix included. Renaming the class file, the .rpt or the GT namespace
         ' means updating both names here.
-        Return "GT.crListados_movimientos_ventas_por_item_no_agrupado_detallado.rpt"
+        Return "GALBERIX.crListados_movimientos_ventas_por_item_no_agrupado_detallado.rpt"
     End Get
     Set(ByVal value As String)
         ' Do nothing

@@ -33,7 +33,7 @@ Public Class crListados_movimientos_ventas_por_item_no_agrupado_resumido
     Get
         ' The layout is loaded through this name, so it has to match the embedded .rpt resource,
         ' GT prefix included. Renaming the file or the namespace means changing it here as well.
-        Return "GT.crListados_movimientos_ventas_por_item_no_agrupado_resumido.rpt"
+        Return "GALBERIX.crListados_movimientos_ventas_por_item_no_agrupado_resumido.rpt"
     End Get
     Set(ByVal value As String)
         ' Do nothing

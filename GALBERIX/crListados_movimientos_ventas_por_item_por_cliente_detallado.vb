@@ -37,7 +37,7 @@ Public Class crListados_movimientos_ventas_por_item_por_cliente_detallado
         ' The layout is loaded through this name, so it has to match the embedded .rpt resource,
         ' GT prefix included. Renaming the file or the GT namespace without updating it leaves the
         ' report with no layout to load.
-        Return "GT.crListados_movimientos_ventas_por_item_por_cliente_detallado.rpt"
+        Return "GALBERIX.crListados_movimientos_ventas_por_item_por_cliente_detallado.rpt"
     End Get
     Set(ByVal value As String)
         ' Do nothing

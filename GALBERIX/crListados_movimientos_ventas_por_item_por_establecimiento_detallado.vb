@@ -41,7 +41,7 @@ Public Class crListados_movimientos_ventas_por_item_por_establecimiento_detallad
     ''' </summary>
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_ventas_por_item_por_establecimiento_detallado.rpt"
+            Return "GALBERIX.crListados_movimientos_ventas_por_item_por_establecimiento_detallado.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

@@ -42,7 +42,7 @@ Public Class crListados_movimientos_ventas_por_item_por_punto_venta_detallado
     ''' </summary>
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_ventas_por_item_por_punto_venta_detallado.rpt"
+            Return "GALBERIX.crListados_movimientos_ventas_por_item_por_punto_venta_detallado.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

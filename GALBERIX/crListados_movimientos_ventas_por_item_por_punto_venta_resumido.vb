@@ -44,7 +44,7 @@ Public Class crListados_movimientos_ventas_por_item_por_punto_venta_resumido
     ''' </summary>
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crListados_movimientos_ventas_por_item_por_punto_venta_resumido.rpt"
+            Return "GALBERIX.crListados_movimientos_ventas_por_item_por_punto_venta_resumido.rpt"
         End Get
         Set(ByVal value As String)
             ' Do nothing

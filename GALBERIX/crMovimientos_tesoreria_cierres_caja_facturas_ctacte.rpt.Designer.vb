@@ -27,7 +27,7 @@ Public Class crMovimientos_tesoreria_cierres_caja_facturas_ctacte
     
     Public Overrides Property FullResourceName() As String
         Get
-            Return "GT.crMovimientos_tesoreria_cierres_caja_facturas_ctacte.rpt"
+            Return "GALBERIX.crMovimientos_tesoreria_cierres_caja_facturas_ctacte.rpt"
         End Get
         Set
             'Do nothing

@@ -36,7 +36,7 @@ Public Class crMovimientos_tesoreria_cierres_caja_resumen
    ''' </summary>
    Public Overrides Property FullResourceName() As String
       Get
-         Return "GT.crMovimientos_tesoreria_cierres_caja_resumen.rpt"
+         Return "GALBERIX.crMovimientos_tesoreria_cierres_caja_resumen.rpt"
       End Get
       Set(ByVal value As String)
          ' Do nothing

@@ -38,7 +38,7 @@ Public Class crORDEN_DE_PAGO_CERTIFICADO_IIBB
         Get
             ' Includes the GT root namespace. If the project namespace or the file location
             ' changes, the resource name changes too and the report no longer loads.
-            Return "GT.crORDEN_DE_PAGO_CERTIFICADO_IIBB.rpt"
+            Return "GALBERIX.crORDEN_DE_PAGO_CERTIFICADO_IIBB.rpt"
         End Get
         Set
             'Do nothing

@@ -38,7 +38,7 @@ Public Class crORDEN_DE_PAGO_CERTIFICADO_IVA
         Get
             ' Must equal the root namespace plus the .rpt file name, or the embedded resource is
             ' not found.
-            Return "GT.crORDEN_DE_PAGO_CERTIFICADO_IVA.rpt"
+            Return "GALBERIX.crORDEN_DE_PAGO_CERTIFICADO_IVA.rpt"
         End Get
         Set
             'Do nothing

@@ -37,7 +37,7 @@ Public Class crReciboX
      Public Overrides Property FullResourceName() As String
         
              Get
-                Return "GT.crReciboX.rpt"
+                Return "GALBERIX.crReciboX.rpt"
                 End Get
        
              Set
