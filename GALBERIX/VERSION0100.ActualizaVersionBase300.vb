@@ -557,7 +557,7 @@ Partial Public Module VERSION0100
         Using oCommand As New SqlClient.SqlCommand("ALTER TABLE TABLA_ITEMS_VENTA ADD TIPO_IMPRESION_TIQUE TINYINT", trs.Connection, trs)
             oCommand.ExecuteScalar()
         End Using
-        Using oCommand As New SqlClient.SqlCommand("UPDATE TABLA_ITEMS_VENTA SET TIPO_IMPRESION_TIQUE = " & Fenix_Datos_GT.mTiposGeneral.TiposTipoActualizacionPrecioVenta.ACTUALIZACION_MANUAL, trs.Connection, trs)
+        Using oCommand As New SqlClient.SqlCommand("UPDATE TABLA_ITEMS_VENTA SET TIPO_IMPRESION_TIQUE = " & Fenix_Datos_GT.mTiposGeneral.TiposImpresionTiqueItemVentaENUM.TIQUE_NORMAL_CODIGO, trs.Connection, trs)
             oCommand.ExecuteScalar()
         End Using
         Using oCommand As New SqlClient.SqlCommand("ALTER TABLE TABLA_ITEMS_VENTA ADD DESCRIPCION_COMPLEMENTARIA NVARCHAR(50)", trs.Connection, trs)

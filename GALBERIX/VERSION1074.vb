@@ -19,9 +19,17 @@ Module VERSION1074
         End If
 
         If oGT_TABLAS.SELECT_VERSION(trs, "TABLA_IMPUTACIONES_CONTABLES_COMPRAS") < cVersionBase Then
-            ' Adds the OTROS_AJUSTES imputation with Nothing as its second value. The guard keeps
-            ' it from being added twice.
-            oTABLA_IMPUTACIONES_CONTABLES_COMPRAS.INSERT(trs, mTiposGeneral.TiposImputacionContableComprasENUM.OTROS_AJUSTES, Nothing)
+            ' Adds the OTROS_AJUSTES imputation with Nothing as its second value for every CUIT in
+            ' TABLA_CUITS. The guard keeps it from being added twice.
+            Using Adapter As New SqlClient.SqlDataAdapter("SELECT REGISTRO FROM TABLA_CUITS", trs.Connection)
+                Adapter.SelectCommand.Transaction = trs
+                Dim Tabla As New DataTable
+                Adapter.Fill(Tabla)
+                For Each Fila As DataRow In Tabla.Rows
+                    mDB.REGISTRO_CUIT = Fila("REGISTRO")
+                    oTABLA_IMPUTACIONES_CONTABLES_COMPRAS.INSERT(trs, mTiposGeneral.TiposImputacionContableComprasENUM.OTROS_AJUSTES, Nothing)
+                Next
+            End Using
             oGT_TABLAS.UPDATE(trs, "TABLA_IMPUTACIONES_CONTABLES_COMPRAS", cVersionBase, dFechaVersion)
         End If
 

@@ -421,6 +421,30 @@ Public Class NewDatabaseTests
         End Using
     End Sub
 
+    ' A database older than 1074 with two companies: step 1074 gives every company the OTROS_AJUSTES
+    ' imputation.
+    <Fact>
+    Public Sub Una_base_anterior_a_1074_pasa_el_paso_1074()
+        Using cajero As New PointOfSaleTests.Cajero()
+            Dim registro = PrimerArranque(cajero, 0)
+            PointOfSaleTests.Ejecutar(
+                "INSERT INTO TABLA_CUITS (REGISTRO, CUIT, DECIMALES_CANTIDAD, DECIMALES_PRECIO, FE_TIPO_WEBSERVICE, ACTIVO) VALUES (@R + 1, '30999999997', 2, 2, 1, 1)",
+                "DELETE FROM TABLA_IMPUTACIONES_CONTABLES_COMPRAS WHERE TIPO = " & CInt(TiposImputacionContableComprasENUM.OTROS_AJUSTES),
+                "UPDATE GT_TABLAS SET VERSION = 1073 WHERE TABLA = 'TABLA_IMPUTACIONES_CONTABLES_COMPRAS'")
+
+            Using cnn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cnn.Open()
+                Dim trs = cnn.BeginTransaction()
+                GALBERIX.VERSION1074.ActualizaVersionBase1074(trs)
+                trs.Commit()
+            End Using
+
+            For Each cuit In {registro, registro + 1}
+                Assert.Equal(1, PointOfSaleTests.Leer("SELECT * FROM TABLA_IMPUTACIONES_CONTABLES_COMPRAS WHERE REGISTRO_CUIT = @P0 AND TIPO = @P1", cuit, CInt(TiposImputacionContableComprasENUM.OTROS_AJUSTES)).Rows.Count)
+            Next
+        End Using
+    End Sub
+
     ' Nuevo and Modificar of the stock entries and Nuevo of the purchase receptions ask for these rights
     ' on their own modules.
     <Fact>
