@@ -38,8 +38,8 @@ Partial Public Class frmMenu
     End Sub
 
     ''' <summary>
-    ''' Sets the surcharge to 0 and TIPO_CUENTA_CORRIENTE to 2 on every client of the current
-    ''' REGISTRO_CUIT.
+    ''' Sets the surcharge to 0 on every client of the current REGISTRO_CUIT, leaving
+    ''' TIPO_CUENTA_CORRIENTE as it is.
     ''' </summary>
     Private Sub HerramientasBrimeRexDeshacerRecargoCilentesToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasBrimeRexDeshacerRecargoCilentesToolStripMenuItem7.Click
 
@@ -49,7 +49,7 @@ Partial Public Class frmMenu
         Using oc As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oc.Open()
             Dim tx = oc.BeginTransaction()
-            Using ord As New SqlCommand("UPDATE TABLA_CLIENTES SET PORCENTAJE_RECARGO_CTACTE = 0, TIPO_CUENTA_CORRIENTE = 2, F_MODI = GETDATE() WHERE REGISTRO_CUIT = @REGISTRO_CUIT", tx.Connection, tx)
+            Using ord As New SqlCommand("UPDATE TABLA_CLIENTES SET PORCENTAJE_RECARGO_CTACTE = 0, F_MODI = GETDATE() WHERE REGISTRO_CUIT = @REGISTRO_CUIT", tx.Connection, tx)
                 ord.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 regs = ord.ExecuteNonQuery()
             End Using

@@ -298,10 +298,10 @@ Partial Public Class frmMovimientos_ventas_facturacion
                             End If
 
                             Dim TIPO_COMPROBANTE As Int16 = oVENTAS_FACTURAS.SELECT_TIPO_COMPROBANTE(NUMERO_LOCAL, REGISTRO)
-                            ' Only comprobante type 108 gets past this check. Any other type in
-                            ' the selection stops the whole operation before the update pass opens
-                            ' its transaction.
-                            If TIPO_COMPROBANTE < 108 Or TIPO_COMPROBANTE > 108 Then
+                            ' Only the FCE types 108 to 116 (invoices, ND and NC of A, B and C) get
+                            ' past this check. Any other type in the selection stops the whole
+                            ' operation before the update pass opens its transaction.
+                            If TIPO_COMPROBANTE < 108 Or TIPO_COMPROBANTE > 116 Then
                                 Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Uno o más comprobantes no son Facturas, NC o ND de Crédito. No se hará ningún cambio.", "MOVIMIENTOS > REMITOS > Modificar")
                                 Exit Sub
                             End If

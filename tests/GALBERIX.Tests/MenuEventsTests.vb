@@ -205,6 +205,60 @@ Public Class MenuEventsTests
     End Sub
 
     <Fact>
+    Public Sub Deshacer_recargo_BrimeRex_pone_el_recargo_en_cero_sin_tocar_el_tipo_de_cuenta_corriente()
+        Using respondedor As New Respondedor()
+            Using menu = MenuDetrasDeLaLicencia()
+                PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, CODIGO_LISTA_PRECIOS, TIPO_CUENTA_CORRIENTE, PORCENTAJE_RECARGO_CTACTE) " &
+                                          "VALUES (@R, 31, 'CLIENTE ILIMITADO', 1, 80, '30711111111', 'BELGRANO', 'POSADAS', 914, 2, 1, 1, 5)")
+                ' The prompt, answered Yes, promises to leave the account type untouched.
+                menu.HerramientasBrimeRexDeshacerRecargoCilentesToolStripMenuItem7.PerformClick()
+                Dim cliente = PointOfSaleTests.Leer("SELECT TIPO_CUENTA_CORRIENTE, PORCENTAJE_RECARGO_CTACTE FROM TABLA_CLIENTES WHERE REGISTRO_CUIT = @R AND NUMERO = 31").Rows(0)
+                Assert.Equal(0D, CDec(cliente("PORCENTAJE_RECARGO_CTACTE")))
+                Assert.Equal(1, CInt(cliente("TIPO_CUENTA_CORRIENTE")))
+                menu.Close()
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Estado_de_factura_de_credito_se_actualiza_en_notas_de_credito_y_debito_FCE()
+        Using cajero As New PointOfSaleTests.Cajero()
+            cajero.Acciones("frmLogin") = Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Aceptar").PerformClick()
+            Using menu = MenuDetrasDeLaLicencia()
+                ' NOTA DE CREDITO FCE A (110) and NOTA DE DEBITO FCE B (112).
+                Dim registros As New List(Of Integer)
+                Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                    cn.Open()
+                    Dim trs = cn.BeginTransaction()
+                    For Each tipo In {110, 112}
+                        registros.Add(Fenix_Datos_GT.oVENTAS_FACTURAS.INSERT(trs, 1, 1, Date.Today, CShort(tipo), If(tipo = 110, "A", "B"), 3, tipo, tipo, 10, 1, 80, "30711111111", "CLIENTE 10", "", "", "", "", "POSADAS", "3300", 914, "", CInt(Fenix_Datos_GT.mTiposGeneral.CondicionVentaENUM.Cuenta_corriente), 1,
+                                                                              importe_gravado:=100D, importe_iva:=21D, importe_total:=121D, tipo_moneda:=CInt(Fenix_Datos_GT.mTiposGeneral.TiposMonedaENUM.PESOS), cotizacion_moneda:=1D, version:="test"))
+                    Next
+                    trs.Commit()
+                End Using
+                GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+                ' The state picked is the list's first, CONCILIADO.
+                cajero.Acciones("frmBuscar_tipo_estado_factura_credito") = Sub(f) PointOfSaleTests.Tecla(f, Keys.F12)
+                For Each registro In registros
+                    Using frm As New GALBERIX.frmMovimientos_ventas_facturacion()
+                        frm.Show()
+                        Dim fila = frm.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(frm.dgcRegistro.Index).Value) = registro)
+                        Dim numeroLocal = CByte(fila.Cells(frm.dgcNumero_local.Index).Value)
+                        frm.dg.ClearSelection()
+                        frm.dg.CurrentCell = fila.Cells(frm.dgcRegistro.Index)
+                        fila.Selected = True
+                        ' Under Mono the grid's Rows.Remove leaves the bound row in dtREGISTROS, so the
+                        ' reload after the commit may throw; the state is read from the database.
+                        Record.Exception(Sub() frm.FCEActualizarEstadoToolStripMenuItem.PerformClick())
+                        Assert.Equal(Fenix_Datos_GT.mTiposGeneral.TiposEstadoFacturasCreditoENUM.CONCILIADO, Fenix_Datos_GT.oVENTAS_FACTURAS.SELECT_TIPO_ESTADO_FACTURA_CREDITO(numeroLocal, registro))
+                    End Using
+                Next
+                menu.Close()
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Convenio_multilateral_abre_el_listado_del_nodo_para_el_periodo()
         Using respondedor As New Respondedor()
             Using menu = MenuDetrasDeLaLicencia()
