@@ -67,7 +67,11 @@ Public Class frmMovimientos_compras_recepcion_control_facturacion
                 & "COMPRAS_RECEPCION_ITEMS.UNIDAD_MEDIDA_COMPRA, " _
                 & "COMPRAS_RECEPCION_ITEMS.CANTIDAD_ACEPTADO, " _
                 & "COMPRAS_RECEPCION_ITEMS.CANTIDAD_RECHAZADO, " _
-                & "COMPRAS_RECEPCION_ITEMS.CANTIDAD_FACTURADO " _
+                & "COMPRAS_RECEPCION_ITEMS.CANTIDAD_FACTURADO, " _
+                & "COMPRAS_RECEPCION_ITEMS.LETRA_FACTURA, " _
+                & "COMPRAS_RECEPCION_ITEMS.NUMERO1_FACTURA, " _
+                & "COMPRAS_RECEPCION_ITEMS.NUMERO2_FACTURA, " _
+                & "COMPRAS_RECEPCION_ITEMS.OBSERVACIONES " _
                 & "FROM COMPRAS_RECEPCION_ITEMS " _
                 & "WHERE COMPRAS_RECEPCION_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT AND COMPRAS_RECEPCION_ITEMS.REGISTRO = @REGISTRO AND COMPRAS_RECEPCION_ITEMS.CODIGO <>''"
             'Ejecuto consulta
@@ -114,9 +118,6 @@ Public Class frmMovimientos_compras_recepcion_control_facturacion
             For Each oItem As DataSetMovimientos_compras_recepcion_compra.ITEMSRow In dsMovimientos_compras_recepcion_items.ITEMS
 
                 If oItem.RowState = DataRowState.Modified Then
-                    ' AcceptChanges makes the row Unchanged before its update runs, so a second
-                    ' click on Grabar skips it even if this save does not commit.
-                    oItem.AcceptChanges()
 
                     Dim v1 As Int16
                     If Not oItem.IsNUMERO1_FACTURANull Then
@@ -148,6 +149,9 @@ Public Class frmMovimientos_compras_recepcion_control_facturacion
             ' All rows commit together. An exception before this line skips the commit, and
             ' disposing the connection rolls the transaction back.
             oTrans.Commit()
+            ' Rows become Unchanged only once saved, so after a failed save a second click on
+            ' Grabar still writes them.
+            dsMovimientos_compras_recepcion_items.ITEMS.AcceptChanges()
 
         End Using
 

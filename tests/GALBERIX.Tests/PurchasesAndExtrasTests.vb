@@ -203,6 +203,50 @@ Public Class PurchasesAndExtrasTests
     End Sub
 
     ''' <summary>
+    ''' Movimientos > Compras > Recepción de compra > Cantidad facturada: 2 of the 5 accepted FLETE of reception 1,
+    ''' invoiced on A 0003-00000120, are saved, and the line keeps its invoice and its remark.
+    ''' </summary>
+    <Fact>
+    Public Sub ControlDeFacturacion_CantidadFacturada_SeGrabaYConservaLaFactura()
+        Ejecutar("INSERT INTO COMPRAS_RECEPCION (REGISTRO_CUIT, REGISTRO, TIPO_COMPROBANTE, FECHA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, ANULADO) VALUES (1, 1, 1, '20240105', 2, 345, 40, 0)",
+                 "INSERT INTO COMPRAS_RECEPCION_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD_ACEPTADO, LETRA_FACTURA, NUMERO1_FACTURA, NUMERO2_FACTURA, OBSERVACIONES) VALUES (1, 1, 1, 'G01', 'FLETE', 5, 'A', 3, 120, 'PARCIAL')")
+        Using respondedor As New Respondedor(), control As New GALBERIX.frmMovimientos_compras_recepcion_control_facturacion()
+            control.PARAMETRO_REGISTRO = 1
+            control.Show()
+            Dim fila = CType(control.dg.Rows(0).DataBoundItem, DataRowView)
+            fila("CANTIDAD_FACTURADO") = 2D
+            fila.EndEdit()
+            control.cmdGrabar.PerformClick()
+            Assert.Equal("El registro ha sido grabado.", String.Join(" | ", respondedor.Mensajes))
+        End Using
+        Assert.Equal(2D, CDec(Leer("SELECT CANTIDAD_FACTURADO FROM COMPRAS_RECEPCION_ITEMS WHERE REGISTRO_CUIT = 1 AND REGISTRO = 1 AND RENGLON = 1")))
+        Assert.Equal("A 3-120 PARCIAL", CStr(Leer("SELECT LETRA_FACTURA + ' ' + CAST(NUMERO1_FACTURA AS NVARCHAR(10)) + '-' + CAST(NUMERO2_FACTURA AS NVARCHAR(10)) + ' ' + OBSERVACIONES FROM COMPRAS_RECEPCION_ITEMS WHERE REGISTRO_CUIT = 1 AND REGISTRO = 1 AND RENGLON = 1")))
+    End Sub
+
+    ''' <summary>
+    ''' The same screen, when the server refuses the update (a constraint the test adds, then drops): the save throws,
+    ''' and a second Grabar still writes the 2 invoiced rather than reporting no changes.
+    ''' </summary>
+    <Fact>
+    Public Sub ControlDeFacturacion_GrabarQueFalla_SeReintentaConLaCantidadPendiente()
+        Ejecutar("INSERT INTO COMPRAS_RECEPCION (REGISTRO_CUIT, REGISTRO, TIPO_COMPROBANTE, FECHA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, ANULADO) VALUES (1, 1, 1, '20240105', 2, 345, 40, 0)",
+                 "INSERT INTO COMPRAS_RECEPCION_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, CODIGO, DESCRIPCION, CANTIDAD_ACEPTADO, LETRA_FACTURA, OBSERVACIONES) VALUES (1, 1, 1, 'G01', 'FLETE', 5, '', '')",
+                 "ALTER TABLE COMPRAS_RECEPCION_ITEMS ADD CONSTRAINT CK_PRUEBA_FACTURADO CHECK (CANTIDAD_FACTURADO < 2)")
+        Using respondedor As New Respondedor(), control As New GALBERIX.frmMovimientos_compras_recepcion_control_facturacion()
+            control.PARAMETRO_REGISTRO = 1
+            control.Show()
+            Dim fila = CType(control.dg.Rows(0).DataBoundItem, DataRowView)
+            fila("CANTIDAD_FACTURADO") = 2D
+            fila.EndEdit()
+            Assert.ThrowsAny(Of Exception)(Sub() control.cmdGrabar.PerformClick())
+            Ejecutar("ALTER TABLE COMPRAS_RECEPCION_ITEMS DROP CONSTRAINT CK_PRUEBA_FACTURADO")
+            control.cmdGrabar.PerformClick()
+            Assert.Equal("El registro ha sido grabado.", String.Join(" | ", respondedor.Mensajes))
+        End Using
+        Assert.Equal(2D, CDec(Leer("SELECT CANTIDAD_FACTURADO FROM COMPRAS_RECEPCION_ITEMS WHERE REGISTRO_CUIT = 1 AND REGISTRO = 1 AND RENGLON = 1")))
+    End Sub
+
+    ''' <summary>
     ''' A new database has the bank list, so the cheque received on Asientos de tesorería offers Banco de la Nación
     ''' by its code; the raw-material price kinds and the purchase settlement's voucher type (68, with the tax
     ''' authority's code the settlement and the F404 file read) are there too.
