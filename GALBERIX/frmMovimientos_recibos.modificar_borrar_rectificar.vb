@@ -321,6 +321,9 @@ Partial Public Class frmMovimientos_recibos
                             RetencionPracticadaGanancias.importe_retencion_acumulada_mes = dr("IMPORTE_RETENCIONES_MES")
                             RetencionPracticadaGanancias.importe_neto_orden_pago = dr("IMPORTE_NETO")
                             RetencionPracticadaGanancias.porcentaje = dr("PORCENTAJE")
+                            RetencionPracticadaGanancias.importe_retencion = dr("IMPORTE_RETENCION")
+                            RetencionPracticadaGanancias.importe_no_imponible = dr("IMPORTE_NO_IMPONIBLE")
+                            RetencionPracticadaGanancias.concepto_retencion = dr("CONCEPTO_RETENCION").ToString
                             RetencionPracticadaGanancias.importe_retenido = dr("IMPORTE_RETENIDO")
                             RetencionPracticadaGanancias.numero_certificado = dr("NUMERO_CERTIFICADO")
                             RetencionPracticadaGanancias.codigo_regimen = dr("CODIGO_REGIMEN")
@@ -373,8 +376,8 @@ Partial Public Class frmMovimientos_recibos
                     .PARAMETRO_FECHA = oRECIBOS.SELECT_FECHA(REGISTRO)
                     .ShowDialog()
                     If Not .CANCELADO Then
-                        ' Only the dataset is read back from this dialog.
                         DtsAT = .PARAMETRO_DATASET_ASIENTOS_TESORERIA
+                        RetencionPracticadaGanancias = .PARAMETRO_RETENCION_PRACTICADA_GANANCIAS
                         .Dispose()
                     Else
                         .Dispose()
@@ -413,7 +416,7 @@ Partial Public Class frmMovimientos_recibos
                     oRECIBOS.SELECT_DESCRIPCION(REGISTRO), _
                     oRECIBOS.SELECT_IMPORTE_TOTAL(REGISTRO), oRECIBOS.SELECT_TIPO_MONEDA(REGISTRO), oRECIBOS.SELECT_COTIZACION_MONEDA(REGISTRO), _
                     NumeroCaja, NumeroCierreCaja, _
-                    DtsAT, RetencionSufridaIVA)
+                    DtsAT, RetencionSufridaIVA, RetencionPracticadaGanancias)
 
 
                 oRECIBOS.UPDATE_NUMERO_CAJA(oTrans, REGISTRO, NumeroCaja)

@@ -45,6 +45,66 @@ Public Class CustomerStatementCurrentAccountTests
         Xunit.Assert.Empty(cajero.Mensajes)
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Recibos X, Rectificar pago of a receipt of today whose total is negative (-1,000.00, the payments
+    ''' dialog) and whose entry pays 1,000.00 in cash with a practiced Ganancias retention: the rewritten entry keeps it.
+    ''' </summary>
+    <Xunit.Fact>
+    Public Sub Rectificar_pago_de_un_recibo_negativo_conserva_su_retencion_de_ganancias()
+        Fenix_Datos_GT.mDB.P_NUMERO_LOCAL = 1
+        PointOfSaleTests.Estacion("GTRRG", cajero)
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CAJAS (REGISTRO_CUIT, NUMERO, DESCRIPCION, NUMERO_CIERRE, NUMERO_LOCAL) VALUES (@R, 1, 'CAJA 1', 1, 1)",
+                                  "INSERT INTO TABLA_CUENTAS_TESORERIA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO, ARQUEA_SALDO, TIPO_MONEDA) VALUES (@R, 1, 'CAJA', 1, 1, 1)",
+                                  "INSERT INTO TABLA_MEDIOS_PAGO (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_MEDIO_PAGO, COBROS, PAGOS, CODIGO_CUENTA_TESORERIA, TIPO_MONEDA, NOMBRE, ADMITE_VUELTO) VALUES (@R, 1, 'EFECTIVO', 1, 1, 1, 1, 1, 'EFECTIVO', 1)",
+                                  "INSERT INTO TABLA_CAJAS_MEDIOS_PAGO (REGISTRO_CUIT, NUMERO, CODIGO) VALUES (@R, 1, 1)",
+                                  "INSERT INTO TABLA_CLIENTES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CONDICION_VENTA) VALUES (@R, 42, 'CLIENTE 42', 1, 80, '20123456786', 2)")
+        Dim pagos As New Fenix_Datos_GT.DataSetASIENTOS_TESORERIA
+        Dim linea = pagos.ASIENTOS_TESORERIA_IMPUTACIONES.NewASIENTOS_TESORERIA_IMPUTACIONESRow()
+        linea.RENGLON = 1 : linea.CODIGO_CUENTA = 1 : linea.TIPO_MEDIO_PAGO = 1 : linea.CODIGO_MEDIO_PAGO = 1
+        linea.IMPORTE_DEBE = 0D : linea.IMPORTE_HABER = 1000D : linea.TIPO_MONEDA = 1 : linea.TIPO_CAMBIO = 1D
+        pagos.ASIENTOS_TESORERIA_IMPUTACIONES.AddASIENTOS_TESORERIA_IMPUTACIONESRow(linea)
+        Dim ganancias As New Fenix_Datos_GT.mTiposGeneral.TRetencionPracticadaGanancias
+        ganancias.fecha = Today : ganancias.codigo_regimen = 116 : ganancias.numero_certificado = 7 : ganancias.importe_neto_orden_pago = 1000D
+        ganancias.porcentaje = 10D : ganancias.importe_retencion = 100D : ganancias.importe_retenido = 100D : ganancias.concepto_retencion = "HONORARIOS"
+        Dim recibo As Integer
+        Using cn As New SqlClient.SqlConnection(Fenix_Datos_GT.mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            recibo = Fenix_Datos_GT.oRECIBOS.INSERT(trs, 1, Today, 9, 1, "", 42, "CLIENTE 42", 80, "20123456786", "", "", "", "", "POSADAS", "3300", 914, "", 0D, 0D, 0D, -1000D, 0D, 0D,
+                                                    -1000D, 0D, 0D, 0D, 1, 1D, 1, 1, 0, "", New Fenix_Datos_GT.DataSetVENTAS_RECIBOS, Nothing)
+            Fenix_Datos_GT.oASIENTOS_TESORERIA.INSERT(trs, Fenix_Datos_GT.mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, 1, recibo, Short.MinValue, Today, "REC", "X", 9, 1, 42, Integer.MinValue,
+                                                      80, "20123456786", "CLIENTE 42", "", -1000D, 1, 1D, 1, 1, pagos, Nothing, ganancias)
+            trs.Commit()
+        End Using
+        GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+        cajero.Acciones("frmBuscar_numero_cajas") =
+            Sub(f)
+                Dim b = CType(f, GALBERIX.frmBuscar_numero_cajas)
+                b.lv.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text = "1").Selected = True
+                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b.lv, {EventArgs.Empty})
+            End Sub
+        cajero.Acciones("frmMovimientos_tesoreria_pagos") = Sub(f) CType(f, GALBERIX.frmMovimientos_tesoreria_pagos).cmdAceptar.PerformClick()
+        Using lista As New GALBERIX.frmMovimientos_recibos()
+            lista.Show()
+            lista.FiltroHoyToolStripMenuItem.PerformClick()
+            Dim fila = lista.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells(lista.dgcRegistro.Index).Value) = recibo)
+            lista.dg.CurrentCell = fila.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+            ' Mono's DataGridView takes a bound row off the grid only, so the list's reload of the saved receipt meets the row it still holds.
+            Try
+                lista.RectificarPagoToolStripMenuItem.PerformClick()
+            Catch ex As ConstraintException
+            End Try
+        End Using
+        Xunit.Assert.Contains("frmMovimientos_tesoreria_pagos", cajero.Vistos)
+        Dim asiento = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(Fenix_Datos_GT.mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, 1, recibo)
+        Dim retencion = PointOfSaleTests.Leer("SELECT CODIGO_REGIMEN, IMPORTE_RETENCION, IMPORTE_RETENIDO, CONCEPTO_RETENCION FROM ASIENTOS_TESORERIA_RETENCION_PRACTICADA_GANANCIAS WHERE REGISTRO_CUIT = @R AND NUMERO_LOCAL = 1 AND REGISTRO = @P0", asiento)
+        Xunit.Assert.Equal(1, retencion.Rows.Count)
+        Xunit.Assert.Equal(116, CInt(retencion.Rows(0)("CODIGO_REGIMEN")))
+        Xunit.Assert.Equal(100D, CDec(retencion.Rows(0)("IMPORTE_RETENCION")))
+        Xunit.Assert.Equal(100D, CDec(retencion.Rows(0)("IMPORTE_RETENIDO")))
+        Xunit.Assert.Equal("HONORARIOS", retencion.Rows(0)("CONCEPTO_RETENCION").ToString())
+    End Sub
+
     <Xunit.Fact>
     Public Sub Remitos_sin_facturar_con_una_fecha_invalida_avisa_en_lugar_de_caer()
         Fenix_Datos_GT.mDB.P_NUMERO_LOCAL = 1
