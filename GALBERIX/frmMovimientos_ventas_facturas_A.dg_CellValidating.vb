@@ -147,10 +147,13 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                             ' DN items are passed to Redondeo with 4 decimals whatever the
                             ' configured quantity decimals are; all other items use
                             ' DECIMALES_CANTIDAD.
-                            If TIPO_IMPRESION_ITEM_VENTA = TiposImpresionTiqueItemVentaENUM.DN Then
+                            If TIPO_IMPRESION_ITEM_VENTA = TiposImpresionTiqueItemVentaENUM.DN AndAlso PRECIO_NETO <> 0 Then
                                 Cantidad = Redondeo(IMPORTE_TOTAL / PRECIO_NETO, 4)
-                            Else
+                            ElseIf PRECIO_NETO <> 0 Then
                                 Cantidad = Redondeo(IMPORTE_TOTAL / PRECIO_NETO, mVariablesGlobales.DECIMALES_CANTIDAD)
+                            Else
+                                Cantidad = 1
+                                dr.Cells(dgcPrecio_neto.Name).Value = Format(IMPORTE_TOTAL, mDB.FORMATO_NUMERICO_SIMPLE(mVariablesGlobales.DECIMALES_PRECIO))
                             End If
 
                             ' Cantidad.ToString uses the current culture rather than the numeric
@@ -277,7 +280,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
                             Dim TIPO_IMPRESION_ITEM_VENTA As Fenix_Datos_GT.mTiposGeneral.TiposImpresionTiqueItemVentaENUM = oTABLA_ITEMS_VENTA.SELECT_TIPO_IMPRESION_ITEM(CODIGO_ITEM)
                             Dim Cantidad As Decimal
 
-                            If TIPO_IMPRESION_ITEM_VENTA = TiposImpresionTiqueItemVentaENUM.DN Then
+                            If TIPO_IMPRESION_ITEM_VENTA = TiposImpresionTiqueItemVentaENUM.DN AndAlso PRECIO_FINAL <> 0 Then
                                 Cantidad = Redondeo(IMPORTE_TOTAL / PRECIO_FINAL, 4)
                             ElseIf PRECIO_FINAL <> 0 Then
                                 Cantidad = Redondeo(IMPORTE_TOTAL / PRECIO_FINAL, mVariablesGlobales.DECIMALES_CANTIDAD)

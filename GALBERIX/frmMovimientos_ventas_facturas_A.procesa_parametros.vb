@@ -498,16 +498,14 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
                             ' Every imputation row carries the order register, and RENGLON_PEDIDO
                             ' keeps the order's own line number.
+                            .NUMERO_LOCAL_PEDIDO = 0
                             .REGISTRO_PEDIDO = PARAMETRO_REGISTRO_PEDIDO
                             .RENGLON_PEDIDO = CShort(drFila("RENGLON"))
                             .CODIGO = drFila("CODIGO").ToString
                             .DESCRIPCION = drFila("DESCRIPCION").ToString
                             .TIPO_UNIDAD_MEDIDA = CShort(drFila("TIPO_UNIDAD_MEDIDA"))
                             .UNIDAD_MEDIDA = drFila("UNIDAD_MEDIDA").ToString
-                            ' CShort rounds fractional quantities to the nearest even whole number
-                            ' on ties. A quantity outside the Short range throws
-                            ' OverflowException.
-                            .CANTIDAD = CShort(drFila("CANTIDAD"))
+                            .CANTIDAD = CDec(drFila("CANTIDAD"))
                             .TIPO_ITEM_STOCK = drFila("TIPO_ITEM_STOCK").ToString
 
                             _ds.IMPUTACIONES_PEDIDOS.AddIMPUTACIONES_PEDIDOSRow(drImputacion)

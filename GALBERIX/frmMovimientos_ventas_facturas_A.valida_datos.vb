@@ -228,10 +228,14 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
         'Solo admite facturas de crédito como comprobante asociado
         If PARAMETRO_TIPO_COMPROBANTE = TiposComprobanteENUM.FACTURA_CREDITO_VENTA_CREDITO_FISCAL_C Then
-            ' A type C credit invoice may reference at most one document, and that document must
+            ' A type C credit invoice must reference exactly one document, and that document must
             ' exist in sales invoices.
             If dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Count > 1 Then
                 oMessageBox.MostrarError("No puede emitir Notas de crédito de más de una factura de crédito.", "MOVIMIENTOS > FACTURACION.", "", Nothing)
+                VALIDA_DATOS = False
+                Exit Function
+            ElseIf dsVENTAS_FACTURAS.VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.Count = 0 Then
+                oMessageBox.MostrarError("Toda nota de crédito debe tener comprobantes asociados.", "Validación de datos en emisión de Facturas A.", "Utilice el botón Comprobantes asociados para referenciar una factura.", Nothing)
                 VALIDA_DATOS = False
                 Exit Function
             End If

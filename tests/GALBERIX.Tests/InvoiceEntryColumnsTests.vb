@@ -9,11 +9,12 @@ Imports ZenlaNix
 ' chooses it in the invoice list and opens the dialog from its menu, as a user would.
 <Collection("mDB")>
 Public Class InvoiceEntryColumnsTests
+    Implements IClassFixture(Of AfipServicesFixture)
     Implements IDisposable
 
     Private ReadOnly cajero As New PointOfSaleTests.Cajero()
 
-    Public Sub New()
+    Public Sub New(fixture As AfipServicesFixture)
         mDB.P_NUMERO_LOCAL = 1
         PointOfSaleTests.Estacion("GTIEC", cajero)
         oConfiguracionLocal.INTERFAZ_MDI = False
@@ -192,6 +193,70 @@ Public Class InvoiceEntryColumnsTests
             Assert.Equal({"VIN"}, PointOfSaleTests.Celdas(f.dg, f.dgcCodigo))
             Assert.Equal(8D, CDec(f.dg.Rows(0).Cells(f.dgcPorcentaje_impuesto_interno.Index).Value))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Order 1 of today by an occasional VAT-registered customer for this quantity of cheese (QUE, by
+    ''' the kilo), listed on price list 1 at this price; the invoice A screen opened to invoice it.
+    ''' </summary>
+    Private Shared Function Factura_A_del_pedido(cantidad As String, precio As String) As GALBERIX.frmMovimientos_ventas_facturas_A
+        For Each orden In {"INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA GENERAL')",
+                           "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA, PORCENTAJE_IMPUESTO_INTERNO, IMPUESTO_INTERNO_FIJO, IMPUESTO_ICLYGN, IMPUESTO_TH, ITEM_VENTA, ACTIVO) VALUES (@R, 'QUE', 'QUESO', 7, 'KG', 2, 0, 0, 0, 0, 1, 1)",
+                           "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'QUE', 1, " & precio & ")",
+                           "INSERT INTO VENTAS_PEDIDOS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, FECHA, NUMERO1, NUMERO2, NOMBRE, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, CONDICION_IVA, CALLE, LOCALIDAD, CODIGO_PROVINCIA, CONDICION_VENTA, PORCENTAJE_DESCUENTO, IMPORTE_TOTAL, ANULADO) " &
+                           "VALUES (@R, 1, 1, '" & Format(Date.Today, "yyyyMMdd") & "', 9, 1, 'CLIENTE SA', 1, '30711111111', 1, 'BELGRANO', 'POSADAS', 914, 1, 0, 0, 0)",
+                           "INSERT INTO VENTAS_PEDIDOS_ITEMS (REGISTRO_CUIT, NUMERO_LOCAL, REGISTRO, RENGLON, CODIGO, DESCRIPCION, TIPO_UNIDAD_MEDIDA, UNIDAD_MEDIDA, TIPO_ITEM_STOCK, CANTIDAD, CANTIDAD_IMPUTADO, CANTIDAD_ANULADO) " &
+                           "VALUES (@R, 1, 1, 1, 'QUE', 'QUESO', 7, 'KG', '', " & cantidad & ", 0, 0)"}
+            PointOfSaleTests.Ejecutar(orden)
+        Next
+        GALBERIX.Module1.GLOBAL_CURRENT_PROCESS_ID = Process.GetCurrentProcess().Id
+        Dim f = Factura_A_nueva()
+        f.PARAMETRO_REGISTRO_PEDIDO = 1
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Factura_de_un_pedido_por_peso_lleva_la_cantidad_fraccionaria_del_pedido()
+        Using f = Factura_A_del_pedido("2.5", "100")
+            f.Show()
+            Application.DoEvents()
+            Assert.Equal({2.5D}, f.dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDec(r.Cells(f.dgcCantidad.Index).Value)).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Un_total_neto_tipeado_en_un_renglon_de_precio_cero_lo_toma_como_precio_de_una_unidad()
+        ' The order's cheese is listed at 0; with net and final prices both editable, a net total of 250 is typed.
+        oConfiguracionLocalEmpresa.TIPO_PRECIO_VENTA_MANUAL_FACTURA_A = TiposPrecioManualVentaENUM.PrecioPrincipMasFinal
+        Using f = Factura_A_del_pedido("2", "0")
+            f.Show()
+            Application.DoEvents()
+            ' Mono raises CellValueChanged for every value set on a bound cell, and the screen's handler sets
+            ' again the value it reads there: it would call itself without end, so it is left out.
+            RemoveHandler f.dg.CellValueChanged, CType([Delegate].CreateDelegate(GetType(DataGridViewCellEventHandler), f, "dg_CellValueChanged"), DataGridViewCellEventHandler)
+            Dim fila = f.dg.Rows(0)
+            f.dg.CurrentCell = fila.Cells(f.dgcImporte_total_neto.Index)
+            f.dg.BeginEdit(True)
+            f.dg.EditingControl.Text = "250"
+            f.dg.CurrentCell = fila.Cells(f.dgcCodigo.Index)
+            Assert.Equal(1D, CDec(fila.Cells(f.dgcCantidad.Index).Value))
+            Assert.Equal(250D, CDec(fila.Cells(f.dgcPrecio_neto.Index).Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Factura_de_credito_C_sin_comprobantes_asociados_avisa_en_vez_de_fallar()
+        ' The company's CUIT and CBU; the customer's CUIT is checked in the tax authority's register when asked.
+        PointOfSaleTests.Ejecutar("UPDATE TABLA_CUITS SET CUIT = '20111111112', NUMERO_CBU = '0110599520000001234567' WHERE REGISTRO = @R")
+        GALBERIX.oWSPadronA5.URL = AfipServicesFixture.BASE & "/sr-padron/webservices/personaServiceA5"
+        GALBERIX.oWSPadronA5.Init()
+        Using f = Factura_A_del_pedido("2", "100")
+            f.PARAMETRO_TIPO_COMPROBANTE = CShort(TiposComprobanteENUM.FACTURA_CREDITO_VENTA_CREDITO_FISCAL_C)
+            f.Show()
+            Application.DoEvents()
+            f.cmdImprimirImpresoraFiscal.PerformClick()
+        End Using
+        Assert.Contains(cajero.Mensajes, Function(m) m.Contains("Validación de datos en emisión de Facturas A."))
     End Sub
 
 End Class
