@@ -144,6 +144,11 @@ Public Class frmArchivos_compras_materia_prima_cuadrilleros
 
     Private Sub ModificarToolStripButton_Click(sender As Object, e As EventArgs) Handles ModificarToolStripButton.Click
 
+        If (oSeguridad.MODIFICAR(mDB.USUARIO, "GESTION", "ARCHIVOS", "ITEMS DE VENTA")) Then
+        Else
+            Exit Sub
+        End If
+
         If dg.CurrentRow Is Nothing Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub

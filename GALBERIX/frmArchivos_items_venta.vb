@@ -809,10 +809,10 @@ Public Class frmArchivos_items_venta
         f.Dispose()
     End Sub
 
-    Private Sub RefrescarFila()
-        Dim CODIGO As String = dg.CurrentRow.Cells(dgcCodigo.Name).Value.ToString
+    Private Sub RefrescarFila(Optional ByVal CODIGO_NUEVO As String = Nothing)
+        Dim CODIGO As String = If(CODIGO_NUEVO, dg.CurrentRow.Cells(dgcCodigo.Name).Value.ToString)
 
-        dg.Rows.Remove(dg.CurrentRow)
+        dtITEMS.Rows.Remove(CType(dg.CurrentRow.DataBoundItem, DataRowView).Row)
 
 
         Dim SQL As String = oTABLA_ITEMS_VENTA_PRECIOS.get_SQL(NUMERO_ALMACEN, NUMERO_PROVEEDOR) & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = @REGISTRO_CUIT AND TABLA_LISTAS_PRECIOS.CODIGO = @CODIGO_LISTA_PRECIOS AND TABLA_ITEMS_VENTA.CODIGO = @CODIGO"
@@ -846,7 +846,7 @@ Public Class frmArchivos_items_venta
                 .txtCodigo_nuevo.Text = ""
                 .ShowDialog()
 
-                RefrescarFila()
+                If oTABLA_ITEMS_VENTA.EXISTE(CODIGO) Then RefrescarFila() Else RefrescarFila(.txtCodigo_nuevo.Text)
 
                 .Dispose()
             End With

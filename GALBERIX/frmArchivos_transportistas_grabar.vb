@@ -244,6 +244,7 @@ Public Class frmArchivos_transportistas_grabar
                         Fenix_Datos_GT.oTABLA_TRANSPORTISTAS.UPDATE(tmpTRN, Int32.Parse(txtNumero.Text), txtNombre.Text, txtCUIT.Text, CType(CByte(txtTipo_condicion_iva.SelectedValue), Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM), txtDomicilio.Text, txtLocalidad.Text, txtCP.Text, tmpCodigo_provincia, txtTe.Text, txtMail.Text)
                     End If
 
+                    tmpTRN.Commit()
                 End Using
 
                 MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

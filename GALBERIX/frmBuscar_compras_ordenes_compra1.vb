@@ -204,11 +204,11 @@ Public Class frmBuscar_compras_ordenes_compra1
 
     Private Sub cmdBuscarCliente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuscarProveedor.Click
         Dim NUMERO_CLIENTE As Integer
-        NUMERO_CLIENTE = oBuscar_cliente.Buscar
+        NUMERO_CLIENTE = oBuscar_proveedor.Buscar
         ' For an Integer, Nothing is 0, so a result of 0 leaves the supplier fields unchanged.
         If NUMERO_CLIENTE <> Nothing Then
             txtNumero_proveedor.Text = NUMERO_CLIENTE.ToString
-            txtNombre_proveedor.Text = Fenix_Datos_GT.oTABLA_CLIENTES.SELECT_NOMBRE(NUMERO_CLIENTE)
+            txtNombre_proveedor.Text = Fenix_Datos_GT.oTABLA_PROVEEDORES.SELECT_NOMBRE(NUMERO_CLIENTE)
         End If
     End Sub
 

@@ -264,6 +264,14 @@ Public Class frmBuscar_items_venta_con_precio1
 
             End If
             '=======================================================
+            If txtTipo_actualizacion_precio.SelectedValue IsNot DBNull.Value Then
+
+                ' The type is kept per price row, so, as the sale price dates below, this needs
+                ' TABLA_ITEMS_VENTA_PRECIOS in the caller's query.
+                SQL_WHERE = SQL_WHERE + " AND TABLA_ITEMS_VENTA_PRECIOS.TIPO_ACTUALIZACION_PRECIO = " + txtTipo_actualizacion_precio.SelectedValue.ToString
+
+            End If
+            '=======================================================
             If txtFecha_precio_venta_desde.Text <> "  /  /" Then
 
                 ' This refers to TABLA_ITEMS_VENTA_PRECIOS, so the caller's query must have that

@@ -146,4 +146,115 @@ Public Class MasterFilesTests
             Assert.Equal(0, oBuscar_proveedor.Buscar())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Editing_a_raw_material_crew_cost_needs_the_right_to_modify_sales_items()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTMF", cajero)
+            PointOfSaleTests.Ejecutar("INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, ACTIVO) VALUES (@R, 'HV', 'HOJA VERDE', 1)",
+                                      "INSERT INTO TABLA_ITEMS_VENTA_CUADRILLEROS (REGISTRO_CUIT, CODIGO, NUMERO_PROVEEDOR, NUMERO_CUADRILLERO, PRECIO) VALUES (@R, 'HV', 1, 1, 10)",
+                                      "UPDATE SEGURIDAD_PERMISOS SET MODIFICAR = 0 WHERE MODULO = 'ITEMS DE VENTA'")
+            Using f As New GALBERIX.frmArchivos_compras_materia_prima_cuadrilleros()
+                f.PARAMETRO_CODIGO_MATERIA_PRIMA = "HV"
+                f.Show()
+                Application.DoEvents()
+                f.ModificarToolStripButton.PerformClick()
+            End Using
+            ' the refusal of the permission check, as Nuevo and Borrar give it, and no edit dialog
+            Assert.Contains(cajero.Mensajes, Function(m) m.EndsWith("SEGURIDAD > GESTION"))
+            Assert.DoesNotContain("frmArchivos_compras_materia_prima_cuadrilleros_grabar", cajero.Vistos)
+        End Using
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    <Fact>
+    Public Sub Changing_an_item_code_shows_the_item_under_its_new_code()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTMF", cajero)
+            PointOfSaleTests.Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA 1')",
+                                      "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, ACTIVO) VALUES (@R, 'ALF', 'ALFAJOR', 1), (@R, 'GAS', 'GASEOSA', 1)",
+                                      "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO) VALUES (@R, 'ALF', 1, 100), (@R, 'GAS', 1, 50)")
+            cajero.Acciones("frmHerramientasCambiarCodigoItem") =
+                Sub(f)
+                    Dim cambio = DirectCast(f, GALBERIX.frmHerramientasCambiarCodigoItem)
+                    cambio.txtCodigo_nuevo.Text = "GAS2"
+                    cambio.cmdAceptar.PerformClick()
+                End Sub
+            Using frm As New GALBERIX.frmArchivos_items_venta()
+                frm.Show()
+                Application.DoEvents()
+                frm.dg.CurrentCell = frm.dg.Rows(1).Cells(frm.dgcCodigo.Index)
+                frm.CambiarElCódigoToolStripMenuItem.PerformClick()
+                Assert.Equal({"ALF", "GAS2"}, PointOfSaleTests.Celdas(frm.dg, "CODIGO"))
+            End Using
+        End Using
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    <Fact>
+    Public Sub The_item_search_keeps_only_the_price_update_type_picked()
+        Using cajero As New PointOfSaleTests.Cajero()
+            PointOfSaleTests.Estacion("GTMF", cajero)
+            PointOfSaleTests.Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA 1')",
+                                      "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 1), (@R, 'ALF', 'ALFAJOR', 1)",
+                                      "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO, TIPO_ACTUALIZACION_PRECIO) VALUES (@R, 'GAS', 1, 50, 1), (@R, 'ALF', 1, 100, 2)")
+            cajero.Acciones("frmBuscar_items_venta_con_precio1") =
+                Sub(f)
+                    Dim buscar = DirectCast(f, GALBERIX.frmBuscar_items_venta_con_precio1)
+                    buscar.txtTipo_actualizacion_precio.SelectedIndex = buscar.txtTipo_actualizacion_precio.Items.Cast(Of DataRowView)().ToList().FindIndex(Function(r) Not IsDBNull(r("TIPO")) AndAlso CInt(r("TIPO")) = 2)
+                    buscar.cmdAceptar.PerformClick()
+                End Sub
+            Using frm As New GALBERIX.frmArchivos_items_venta()
+                frm.Show()
+                Application.DoEvents()
+                frm.BuscarToolStripButton.PerformClick()
+                Assert.Equal({"ALF"}, PointOfSaleTests.Celdas(frm.dg, "CODIGO"))
+            End Using
+        End Using
+        oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
+    End Sub
+
+    <Fact>
+    Public Sub A_carrier_saved_on_its_screen_is_stored()
+        Using cn As New SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            oTABLA_TRANSPORTISTAS.CREATE(trs)
+            trs.Commit()
+        End Using
+        Dim mensajes As New List(Of String)
+        Using alta As New frmArchivos_transportistas_grabar
+            alta.txtNumero.Text = "1"
+            alta.Show()
+            Application.DoEvents()
+            alta.txtNombre.Text = "FLETES DEL ALTO"
+            alta.txtCUIT.Text = "20111111112"
+            alta.txtTipo_condicion_iva.SelectedValue = CByte(1)
+            alta.txtCodigo_provincia.SelectedValue = CByte(14)
+            Using Atender(Of Form)(Nothing, mensajes)
+                alta.cmdGrabar.PerformClick()
+            End Using
+            Assert.False(alta.CANCELADO, "not saved: " & String.Join(" / ", mensajes))
+        End Using
+        Assert.Equal("FLETES DEL ALTO", oTABLA_TRANSPORTISTAS.SELECT_NOMBRE(1))
+    End Sub
+
+    <Fact>
+    Public Sub The_purchase_order_search_looks_the_supplier_up_among_suppliers()
+        Using cajero As New PointOfSaleTests.Cajero()
+            cajero.Acciones("frmBuscar_proveedor") =
+                Sub(f)
+                    Dim buscar = DirectCast(f, frmBuscar_proveedor)
+                    buscar.txtBuscar.Text = "acopio"
+                    buscar.cmdAceptar.PerformClick()
+                End Sub
+            Using f As New frmBuscar_compras_ordenes_compra1
+                f.Show()
+                Application.DoEvents()
+                f.cmdBuscarProveedor.PerformClick()
+                Assert.Equal("1", f.txtNumero_proveedor.Text)
+                Assert.Equal("ACOPIO DEL SUR SA", f.txtNombre_proveedor.Text)
+            End Using
+        End Using
+    End Sub
 End Class
