@@ -165,7 +165,7 @@ Partial Public Class frmMovimientos_recibos
                 oTrans.Commit()
             End Using
 
-            dg.Rows.Remove(dg.SelectedRows.Item(0))
+            dtREGISTROS.Rows.Remove(CType(dg.SelectedRows.Item(0).DataBoundItem, DataRowView).Row)
             Contador += 1
         Next
 
@@ -426,7 +426,7 @@ Partial Public Class frmMovimientos_recibos
 
             ' The receipt row is removed and read again from the database, so the grid shows the
             ' saved cash box.
-            dg.Rows.Remove(dg.CurrentRow)
+            dtREGISTROS.Rows.Remove(CType(dg.CurrentRow.DataBoundItem, DataRowView).Row)
             ' Same as in the delete path: the removed row must leave dtREGISTROS before the fresh
             ' copy is imported and TOTALIZA runs.
             dtREGISTROS.AcceptChanges()

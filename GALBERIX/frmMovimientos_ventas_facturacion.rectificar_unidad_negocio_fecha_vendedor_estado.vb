@@ -57,9 +57,9 @@ Partial Public Class frmMovimientos_ventas_facturacion
                             Adpt.Fill(dtTEMP)
 
                             'Agregar a bs
-                            Me.dg.Rows.Remove(Me.dg.CurrentRow)
-                            ' Removing the bound grid row deletes its DataRow. AcceptChanges drops
-                            ' the deleted row from dtREGISTROS before the refreshed copy is added.
+                            Me.dtREGISTROS.Rows.Remove(CType(Me.dg.CurrentRow.DataBoundItem, DataRowView).Row)
+                            ' The row leaves dtREGISTROS, and so the grid, before the refreshed
+                            ' copy is added.
                             Me.dtREGISTROS.AcceptChanges()
                             ' The refreshed row is copied from a table that holds exactly one row.
                             ' It arrives Unchanged because Fill accepts changes by default, so it
@@ -182,7 +182,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                         With Me.dg.SelectedRows(0)
                             NUM_LOC = CType(.Cells(Me.dgcNumero_local.Name).Value, Byte)
                             REG = CType(.Cells(Me.dgcRegistro.Name).Value, Integer)
-                            Me.dg.Rows.Remove(Me.dg.SelectedRows(0))
+                            Me.dtREGISTROS.Rows.Remove(CType(Me.dg.SelectedRows(0).DataBoundItem, DataRowView).Row)
                         End With
 
                         ' Reloads one invoice per pass with the same key filter used for the
@@ -248,7 +248,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                             Adpt.Fill(dtTEMP)
 
                             'Agregar a bs
-                            Me.dg.Rows.Remove(Me.dg.CurrentRow)
+                            Me.dtREGISTROS.Rows.Remove(CType(Me.dg.CurrentRow.DataBoundItem, DataRowView).Row)
                             Me.dtREGISTROS.AcceptChanges()
                             Me.dtREGISTROS.ImportRow(dtTEMP.Rows(0))
                             Me.bsREGISTROS.Position = Me.bsREGISTROS.Find("CLAVE_UNICA", dtTEMP.Rows(0)("CLAVE_UNICA"))
@@ -335,7 +335,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                             REGISTRO = CType(DRow.Cells(Me.dgcRegistro.Name).Value, Integer)
 
                             'Borrar fila
-                            Me.dg.Rows.Remove(Me.dg.SelectedRows(0))
+                            Me.dtREGISTROS.Rows.Remove(CType(Me.dg.SelectedRows(0).DataBoundItem, DataRowView).Row)
 
                             ' Reload after commit: the grid shows the state as stored in the
                             ' database, not a local edit.
@@ -418,7 +418,7 @@ Partial Public Class frmMovimientos_ventas_facturacion
                     Dim REG As Integer = CType(Me.dg.SelectedRows(0).Cells(Me.dgcRegistro.Name).Value, Integer)
 
                     'ELIMINAR FILA
-                    Me.dg.Rows.Remove(Me.dg.SelectedRows(0))
+                    Me.dtREGISTROS.Rows.Remove(CType(Me.dg.SelectedRows(0).DataBoundItem, DataRowView).Row)
 
                     'INSERTAR REGISTRO
                     Dim SQL_STRING As String = oVENTAS_FACTURAS.SQL & " WHERE VENTAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND VENTAS_FACTURAS.NUMERO_LOCAL = @NUMERO_LOCAL AND VENTAS_FACTURAS.REGISTRO = @REGISTRO"

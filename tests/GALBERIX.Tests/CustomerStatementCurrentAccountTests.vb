@@ -89,11 +89,7 @@ Public Class CustomerStatementCurrentAccountTests
             lista.FiltroHoyToolStripMenuItem.PerformClick()
             Dim fila = lista.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells(lista.dgcRegistro.Index).Value) = recibo)
             lista.dg.CurrentCell = fila.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-            ' Mono's DataGridView takes a bound row off the grid only, so the list's reload of the saved receipt meets the row it still holds.
-            Try
-                lista.RectificarPagoToolStripMenuItem.PerformClick()
-            Catch ex As ConstraintException
-            End Try
+            lista.RectificarPagoToolStripMenuItem.PerformClick()
         End Using
         Xunit.Assert.Contains("frmMovimientos_tesoreria_pagos", cajero.Vistos)
         Dim asiento = Fenix_Datos_GT.oASIENTOS_TESORERIA.SELECT_REGISTRO(Fenix_Datos_GT.mTiposGeneral.TiposMovimientosTesoreriaENUM.RECIBOS, 1, recibo)

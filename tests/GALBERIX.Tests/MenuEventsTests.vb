@@ -247,9 +247,7 @@ Public Class MenuEventsTests
                         frm.dg.ClearSelection()
                         frm.dg.CurrentCell = fila.Cells(frm.dgcRegistro.Index)
                         fila.Selected = True
-                        ' Under Mono the grid's Rows.Remove leaves the bound row in dtREGISTROS, so the
-                        ' reload after the commit may throw; the state is read from the database.
-                        Record.Exception(Sub() frm.FCEActualizarEstadoToolStripMenuItem.PerformClick())
+                        frm.FCEActualizarEstadoToolStripMenuItem.PerformClick()
                         Assert.Equal(Fenix_Datos_GT.mTiposGeneral.TiposEstadoFacturasCreditoENUM.CONCILIADO, Fenix_Datos_GT.oVENTAS_FACTURAS.SELECT_TIPO_ESTADO_FACTURA_CREDITO(numeroLocal, registro))
                     End Using
                 Next

@@ -356,12 +356,7 @@ Public Class TreasuryEntriesTests
 
                 Dim fila = lista.dg.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells(lista.dgcRegistro.Index).Value) = recibo)
                 lista.dg.CurrentCell = fila.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                ' Mono's DataGridView takes a bound row off the grid only (Windows deletes its data row too), so the
-                ' list's reload of the saved receipt meets the row it still holds; what was saved is read below.
-                Try
-                    lista.RectificarPagoToolStripMenuItem.PerformClick()
-                Catch ex As ConstraintException
-                End Try
+                lista.RectificarPagoToolStripMenuItem.PerformClick()
             End Using
 
             ' Rectificar pago rewrote the receipt's own entry: still one, in box 2, with the same cash.
