@@ -556,8 +556,9 @@ Public Class frmArchivos_ventas_actualizacion_precios
                 Me.Cursor = Cursors.WaitCursor
                 Using cn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER())
                     cn.Open()
-                    Dim SQL As String = oTABLA_ITEMS_VENTA.SQL & " WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & .SQL_WHERE
+                    Dim SQL As String = oTABLA_ITEMS_VENTA.SQL & " LEFT JOIN TABLA_ITEMS_VENTA_PRECIOS ON TABLA_ITEMS_VENTA_PRECIOS.REGISTRO_CUIT = TABLA_ITEMS_VENTA.REGISTRO_CUIT AND TABLA_ITEMS_VENTA_PRECIOS.CODIGO = TABLA_ITEMS_VENTA.CODIGO AND TABLA_ITEMS_VENTA_PRECIOS.CODIGO_LISTA_PRECIOS = @CODIGO_LISTA_PRECIOS WHERE TABLA_ITEMS_VENTA.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND " & .SQL_WHERE
                     Using da As New SqlClient.SqlDataAdapter(SQL, cn)
+                        da.SelectCommand.Parameters.AddWithValue("@CODIGO_LISTA_PRECIOS", CODIGO_LISTA_PRINCIPAL)
                         Dim dt As New DataTable
                         da.Fill(dt)
                         ToolStripProgressBar1.Visible = True

@@ -196,7 +196,7 @@ Public Class MasterFilesTests
         Using cajero As New PointOfSaleTests.Cajero()
             PointOfSaleTests.Estacion("GTMF", cajero)
             PointOfSaleTests.Ejecutar("INSERT INTO TABLA_LISTAS_PRECIOS (REGISTRO_CUIT, CODIGO, DESCRIPCION) VALUES (@R, 1, 'LISTA 1')",
-                                      "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, ACTIVO) VALUES (@R, 'GAS', 'GASEOSA', 1), (@R, 'ALF', 'ALFAJOR', 1)",
+                                      "INSERT INTO TABLA_ITEMS_VENTA (REGISTRO_CUIT, CODIGO, DESCRIPCION, ACTIVO, PRECIO_COSTO) VALUES (@R, 'GAS', 'GASEOSA', 1, 0), (@R, 'ALF', 'ALFAJOR', 1, 0)",
                                       "INSERT INTO TABLA_ITEMS_VENTA_PRECIOS (REGISTRO_CUIT, CODIGO, CODIGO_LISTA_PRECIOS, PRECIO, TIPO_ACTUALIZACION_PRECIO) VALUES (@R, 'GAS', 1, 50, 1), (@R, 'ALF', 1, 100, 2)")
             cajero.Acciones("frmBuscar_items_venta_con_precio1") =
                 Sub(f)
@@ -209,6 +209,13 @@ Public Class MasterFilesTests
                 Application.DoEvents()
                 frm.BuscarToolStripButton.PerformClick()
                 Assert.Equal({"ALF"}, PointOfSaleTests.Celdas(frm.dg, "CODIGO"))
+            End Using
+            ' The price update screen takes the same search.
+            Using frm As New GALBERIX.frmArchivos_ventas_actualizacion_precios()
+                frm.Show()
+                Application.DoEvents()
+                frm.BuscarParametrosDeItemToolStripMenuItem.PerformClick()
+                Assert.Equal({"ALF"}, PointOfSaleTests.Celdas(frm.dg, "CODIGO").Where(Function(c) c <> "").ToArray())
             End Using
         End Using
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
