@@ -324,9 +324,8 @@ Partial Public Class frmMovimientos_ventas_facturas_B
 
 #Region "Grabar"
     ''' <summary>
-    ''' The header and the point-of-sale last record commit together in one transaction. The
-    ''' purchase vouchers are updated after that commit, and the invoice counter commits later in
-    ''' its own transaction.
+    ''' The number taken from the invoice counter, the header and the point-of-sale last record
+    ''' commit together in one transaction. The purchase vouchers are updated after that commit.
     ''' </summary>
     Private Sub GRABAR_FACTURA_1001()
         Dim numero_cliente As Integer
@@ -368,8 +367,17 @@ Partial Public Class frmMovimientos_ventas_facturas_B
             cn.Open()
 
             ' If INSERT or UPDATE_ULTIMO_REGISTRO throws before Commit, disposing the connection
-            ' rolls back the uncommitted transaction.
+            ' rolls back the uncommitted transaction, the counter's advance with it.
             Dim ta As SqlClient.SqlTransaction = cn.BeginTransaction
+
+            ' The new number is the counter advanced by one inside this transaction, which holds the
+            ' point of sale's row until the commit: an overlapping save waits and takes the next one.
+            Using cm As New SqlClient.SqlCommand("UPDATE TABLA_PUNTOS_VENTA SET CONTADOR_FACTURAS_" & CInt(PARAMETRO_TIPO_COMPROBANTE) & " = CONTADOR_FACTURAS_" & CInt(PARAMETRO_TIPO_COMPROBANTE) & " + 1 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO; " &
+                                                 "SELECT CONTADOR_FACTURAS_" & CInt(PARAMETRO_TIPO_COMPROBANTE) & " FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", cn, ta)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                cm.Parameters.AddWithValue("@NUMERO", PARAMETRO_PUNTO_VENTA)
+                NUMERO2 = CInt(cm.ExecuteScalar)
+            End Using
 
             'insertar encabezado de factura de venta
             REGISTRO_VENTAS_FACTURAS_GRABADO = oVENTAS_FACTURAS.INSERT(ta,
@@ -460,30 +468,13 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         If dsASIENTOS_TESORERIA.ASIENTOS_TESORERIA_VALES_COMPRA.Count > 0 Then
             ActualizarImporteUsadoValesCompra()
         End If
-
-        'actualiza ultimo numero de comprobante
-        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cn.Open()
-
-            Dim ta As SqlClient.SqlTransaction = cn.BeginTransaction
-
-            oTABLA_PUNTOS_VENTA.UPDATE_CONTADOR_FACTURAS(ta,
-                                                        PARAMETRO_PUNTO_VENTA,
-                                                        CType(PARAMETRO_TIPO_COMPROBANTE, Short),
-                                                        NUMERO2)
-
-            ta.Commit()
-        End Using
     End Sub
 #End Region
 
 #Region "Eventos"
     Private Sub cmdGrabarTipo1001_Click(sender As System.Object, e As System.EventArgs) Handles cmdGrabarTipo1001.Click
         If VALIDA_DATOS() Then
-            ' The new number is the stored counter plus one, read before saving. It is used as
-            ' both the from and the to number of the header and is written back to the counter
-            ' after the save.
-            NUMERO2 = oTABLA_PUNTOS_VENTA.SELECT_CONTADOR_FACTURAS(PARAMETRO_PUNTO_VENTA, CType(PARAMETRO_TIPO_COMPROBANTE, Integer)) + 1
+            ' The save takes the new number, used as both the from and the to number of the header.
             FECHA = Date.Today
 
             'grabar encabezado

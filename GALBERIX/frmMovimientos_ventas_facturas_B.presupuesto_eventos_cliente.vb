@@ -277,9 +277,9 @@ Partial Public Class frmMovimientos_ventas_facturas_B
         End Using
 
         'asigna condicion de venta y porcentaje de descuento de la tabla de clientes 
-        If oTIPOS_COMPROBANTE.SELECT_SIGNO(PARAMETRO_TIPO_COMPROBANTE) <> -1 And PARAMETRO_REGISTRO_PEDIDO = 0 And PARAMETRO_REGISTRO_PRESUPUESTO = 0 Then
+        If oTIPOS_COMPROBANTE.SELECT_SIGNO(PARAMETRO_TIPO_COMPROBANTE) <> -1 And (PARAMETRO_REGISTRO_PEDIDO = 0 Or PARAMETRO_REGISTRO_PEDIDO = Integer.MinValue) And (PARAMETRO_REGISTRO_PRESUPUESTO = 0 Or PARAMETRO_REGISTRO_PRESUPUESTO = Integer.MinValue) Then
             txtTipo_condicion_venta.SelectedValue = oTABLA_CLIENTES.SELECT_CONDICION_VENTA(NUMERO_CLIENTE)
-            txtImporte_descuento.Text = Format(oTABLA_CLIENTES.SELECT_PORCENTAJE_DESCUENTO(NUMERO_CLIENTE), "###,###,##0.00")
+            txtPorcentaje_descuento.Text = Format(oTABLA_CLIENTES.SELECT_PORCENTAJE_DESCUENTO(NUMERO_CLIENTE), "###,###,##0.00")
         End If
 
         'totaliza
