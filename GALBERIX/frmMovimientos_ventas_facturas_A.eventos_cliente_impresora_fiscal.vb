@@ -298,7 +298,7 @@ Partial Public Class frmMovimientos_ventas_facturas_A
 
             ' The customer's default sale condition and discount are applied only when the
             ' document sign is not -1 and it was not opened from a pedido or presupuesto.
-            If Not oTIPOS_COMPROBANTE.SELECT_SIGNO(PARAMETRO_TIPO_COMPROBANTE) = -1 And PARAMETRO_REGISTRO_PEDIDO = 0 And PARAMETRO_REGISTRO_PRESUPUESTO = 0 Then
+            If Not oTIPOS_COMPROBANTE.SELECT_SIGNO(PARAMETRO_TIPO_COMPROBANTE) = -1 And (PARAMETRO_REGISTRO_PEDIDO = 0 Or PARAMETRO_REGISTRO_PEDIDO = Integer.MinValue) And (PARAMETRO_REGISTRO_PRESUPUESTO = 0 Or PARAMETRO_REGISTRO_PRESUPUESTO = Integer.MinValue) Then
 
                 txtTipo_condicion_venta.SelectedValue = oTABLA_CLIENTES.SELECT_CONDICION_VENTA(NUMERO_CLIENTE)
                 txtPorcentaje_descuento.Text = Format(oTABLA_CLIENTES.SELECT_PORCENTAJE_DESCUENTO(NUMERO_CLIENTE), "###,###,##0.00")

@@ -5,7 +5,7 @@ Imports Xunit
 Imports ZenlaNix
 
 ' Sales invoices A and B entered on their screens, on a station made by PointOfSaleTests.Estacion:
-' a registered customer's discount on a new invoice B, the number of an internal voucher 1001 saved
+' a registered customer's discount on a new invoice A or B, the number of an internal voucher 1001 saved
 ' while another save at the same point of sale is under way, and a final total typed on a line of a
 ' DN item listed at zero on invoice A.
 <Collection("mDB")>
@@ -102,6 +102,34 @@ Public Class SalesFindsTests
             Assert.Equal(Format(10D, "###,###,##0.00"), f.txtPorcentaje_descuento.Text)
             ' 10 % of the 121 that the item comes to with its VAT.
             Assert.Equal(Format(12.1D, "###,###,##0.00"), f.txtImporte_descuento.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub El_descuento_del_cliente_registrado_va_al_porcentaje_de_descuento_de_la_factura_A()
+        Using f As New GALBERIX.frmMovimientos_ventas_facturas_A With {
+            .PARAMETRO_TIPO_COMPROBANTE = CShort(TiposComprobanteENUM.FACTURA_A),
+            .PARAMETRO_PUNTO_VENTA = PUNTO_VENTA,
+            .PARAMETRO_NUMERO_CAJA = 1,
+            .PARAMETRO_NUMERO_ALMACEN = Short.MinValue,
+            .PARAMETRO_NUMERO_VENDEDOR = 1,
+            .PARAMETRO_TIPO_FORMA_EMISION = TiposFormaEmisionFacturaENUM.FacturaManualNoFiscal,
+            .PARAMETRO_CODIGO_LISTA_PRECIOS = 1,
+            .PARAMETRO_TIPO_CONTROL_ENTREGA = TiposControlEntregaFacturaVentaENUM.ENTREGAN_FACTURA,
+            .PARAMETRO_NUMERO_LOCAL_NC = 0,
+            .PARAMETRO_REGISTRO_FACTURA_NC = Integer.MinValue,
+            .PARAMETRO_REGISTRO_PRESUPUESTO = Integer.MinValue,
+            .PARAMETRO_REGISTRO_PEDIDO = Integer.MinValue,
+            .PARAMETRO_NUMERO_UNIDAD_NEGOCIO = 1,
+            .PARAMETRO_NUMERO_ESTABLECIMIENTO = 1}
+            f.dg.AllowUserToAddRows = False
+            f.Show()
+            Application.DoEvents()
+            f.txtNumero_cliente.Focus()
+            f.txtNumero_cliente.Text = "10"
+            f.txtEscaner.Focus()
+            Assert.Equal("JUAN PEREZ", f.txtNombre.Text)
+            Assert.Equal(Format(10D, "###,###,##0.00"), f.txtPorcentaje_descuento.Text)
         End Using
     End Sub
 
