@@ -300,7 +300,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                                                      " FROM ORDENES_PAGO" & _
                                                      " WHERE ORDENES_PAGO.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & _
                                                      " AND ORDENES_PAGO.NUMERO_PROVEEDOR = " & Long.Parse(txtNumero_proveedor.Text) & _
-                                                     " AND ORDENES_PAGO.FECHA < '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'"
+                                                     " AND ORDENES_PAGO.ANULADO = 0 AND ORDENES_PAGO.FECHA < '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'"
 
             Using oComand As New SqlClient.SqlCommand(consulta_OP_FACTURAS_sum, oSQLServerConnection)
                 Dim oDatareader1 As SqlClient.SqlDataReader = oComand.ExecuteReader
@@ -312,7 +312,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                     End If
 
                     If Not IsDBNull(oDatareader1("sum_pagos_a_cuenta")) Then
-                        Dim importe_pagos_a_cuenta_anterior As Decimal = CDec(oDatareader1("sum_pagos_a_cuenta"))
+                        dImporte_pagos_a_cuenta_anterior = CDec(oDatareader1("sum_pagos_a_cuenta"))
                     End If
 
                 End If

@@ -67,7 +67,7 @@ Public Class oListadosComprasResumenCuenta
             End Using
 
             'PAGOS A CUENTA
-            sql = "SELECT SUM(IMPORTE_PAGO_A_CUENTA - IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA) FROM ORDENES_PAGO WHERE ORDENES_PAGO.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND ORDENES_PAGO.NUMERO_PROVEEDOR = " & numero_proveedor & " AND ORDENES_PAGO.FECHA < '" & Format(fecha_desde, "yyyyMMdd") & "'"
+            sql = "SELECT SUM(IMPORTE_PAGO_A_CUENTA - IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA) FROM ORDENES_PAGO WHERE ORDENES_PAGO.REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & " AND ORDENES_PAGO.NUMERO_PROVEEDOR = " & numero_proveedor & " AND ORDENES_PAGO.ANULADO = 0 AND ORDENES_PAGO.FECHA < '" & Format(fecha_desde, "yyyyMMdd") & "'"
             Using command As New SqlClient.SqlCommand(sql, cnn)
                 Dim dr As SqlClient.SqlDataReader = command.ExecuteReader
                 If dr.Read Then

@@ -268,6 +268,7 @@ Public Class oListados_movimientos_tesoreria_mayor
         )
 
         rpt.Database.Tables("CUENTAS").SetDataSource(ds.CUENTAS)
+        rpt.Database.Tables("REGISTROS_ASIENTOS_TESORERIA_IMPUTACIONES").SetDataSource(ds.REGISTROS_ASIENTOS_TESORERIA_IMPUTACIONES)
 
         rpt.VerifyDatabase()
 
