@@ -197,9 +197,9 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
         Try
             SqlServerConn.Open()
 
-            Dim strQuery As String = "SELECT SUM(IMPORTE_TOTAL) FROM TIQUES_BASCULA" & _
+            Dim strQuery As String = "SELECT SUM(IMPORTE_TOTAL_CUADRILLERO) FROM TIQUES_BASCULA" & _
             " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & _
-            " AND TIPO_COSECHADOR = " & TiposDeComprobante.PROVEEDOR_ & _
+            " AND ANULADO = 0 AND TIPO_COSECHADOR = " & TiposDeComprobante.PROVEEDOR_ & _
             " AND NUMERO_CUADRILLERO = " & txtNumero_cuadrillero.Text & _
             " AND TIPO_COSTO_CUADRILLERO = " & TiposCostoCuadrillero.TONELADA_COSECHADA & _
             " AND FECHA < '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'"
@@ -560,7 +560,7 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
         " FROM TIQUES_BASCULA" & _
         " LEFT JOIN TABLA_ITEMS_VENTA ON TABLA_ITEMS_VENTA.REGISTRO_CUIT = TIQUES_BASCULA.REGISTRO_CUIT AND TABLA_ITEMS_VENTA.CODIGO = TIQUES_BASCULA.CODIGO_MATERIA_PRIMA" & _
         " WHERE TIQUES_BASCULA.REGISTRO_CUIT = " & REGISTRO_CUIT & _
-        " AND TIQUES_BASCULA.TIPO_COSECHADOR = " & TiposDeComprobante.PROVEEDOR_ & _
+        " AND TIQUES_BASCULA.ANULADO = 0 AND TIQUES_BASCULA.TIPO_COSECHADOR = " & TiposDeComprobante.PROVEEDOR_ & _
         " AND TIQUES_BASCULA.NUMERO_CUADRILLERO = " & Int64.Parse(txtNumero_cuadrillero.Text) & _
         " AND TIPO_COSTO_CUADRILLERO = " & TiposCostoCuadrillero.TONELADA_COSECHADA & _
         " AND TIQUES_BASCULA.FECHA >= '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'" & _

@@ -90,4 +90,40 @@ Public Class StatementFindsTests
         Assert.Contains("PAGO DE LUZ", detallado)
     End Sub
 
+    ''' <summary>A ticket of producer 20 harvested by crew 5 at so much a ton.</summary>
+    Private Shared Sub Tique(registro As Integer, fecha As String, importe As Decimal, importe_cuadrillero As Decimal, anulado As Integer)
+        PointOfSaleTests.Ejecutar("INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, PESO_NETO2, TIPO_COSECHADOR, NUMERO_CUADRILLERO, TIPO_COSTO_CUADRILLERO, IMPORTE_TOTAL, IMPORTE_TOTAL_CUADRILLERO, ANULADO) " &
+                                  "VALUES (@R, " & registro & ", '" & fecha & "', 1, " & registro & ", 1, 20, 1000, 1, 5, 1, " & importe & ", " & importe_cuadrillero & ", " & anulado & ")")
+    End Sub
+
+    Private Function Cuadrillero() As GALBERIX.frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrilleros
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_CUADRILLEROS (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 5, 'CUADRILLERO 5')")
+        Dim frm As New GALBERIX.frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrilleros()
+        frm.Show()
+        frm.txtNumero_cuadrillero.Text = "5"
+        frm.txtFecha_desde.Text = "01/01/2026"
+        frm.txtFecha_hasta.Text = "12/12/2026"
+        frm.MostrarToolStripButton.PerformClick()
+        Assert.Empty(cajero.Mensajes)
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub Crew_statement_opening_balance_sums_the_crews_amount_of_earlier_tickets()
+        Tique(1, "20251215", 5000D, 400D, 0)
+        Using frm = Cuadrillero()
+            Assert.Equal(Format(400D, "#,###,##0.00"), frm.txtImporte_saldo.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Crew_statement_leaves_out_cancelled_tickets()
+        Tique(1, "20251215", 5000D, 400D, 1)
+        Tique(2, "20260310", 5000D, 400D, 1)
+        Using frm = Cuadrillero()
+            Assert.Equal(1, frm.dg.Rows.Count)
+            Assert.Equal(Format(0D, "#,###,##0.00"), frm.txtImporte_saldo.Text)
+        End Using
+    End Sub
+
 End Class
