@@ -255,6 +255,16 @@ Public Class frmListados_movimientos_ventas_facturas_sin_remitir
 
     End Sub
 
+    Private Sub txtFecha_desde_TextChanged(sender As Object, e As EventArgs) Handles txtFecha_desde.TextChanged
+        ' Any edit to a date empties the list, so a checked selection never goes with a date range
+        ' other than the one it was loaded for.
+        lvClientes.Items.Clear()
+    End Sub
+
+    Private Sub txtFecha_hasta_TextChanged(sender As Object, e As EventArgs) Handles txtFecha_hasta.TextChanged
+        lvClientes.Items.Clear()
+    End Sub
+
 
     '-----------
     Private Sub dtpDesde_CloseUp(sender As Object, e As EventArgs) Handles dtpFecha_desde.CloseUp

@@ -544,7 +544,7 @@ Partial Public Class frmMovimientos_tesoreria_pagos
                         ' The same pattern applies to retentions already made in the month and
                         ' year of PARAMETRO_FECHA, minus those the second query returns for this
                         ' movement's record.
-                        Dim importe_retencion_acumulada_mes As Decimal = Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_RETENCION_GANANCIAS_MES(Me.PARAMETRO_TIPO_DOCUMENTO, Me.PARAMETRO_NUMERO_DOCUMENTO, Me.PARAMETRO_FECHA.Year, Me.PARAMETRO_FECHA.Month, codigo_regimen) - Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_RETENCION_GANANCIAS_ORDEN_PAGO(Me.PARAMETRO_REGISTRO_MOVIMIENTO, Me.PARAMETRO_CODIGO_REGIMEN_RETENCION_GANANCIAS)
+                        Dim importe_retencion_acumulada_mes As Decimal = Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_RETENCION_GANANCIAS_MES(Me.PARAMETRO_TIPO_DOCUMENTO, Me.PARAMETRO_NUMERO_DOCUMENTO, Me.PARAMETRO_FECHA.Year, Me.PARAMETRO_FECHA.Month, codigo_regimen) - Fenix_Datos_GT.oORDENES_PAGO.SELECT_IMPORTE_RETENCION_GANANCIAS_ORDEN_PAGO(Me.PARAMETRO_REGISTRO_MOVIMIENTO, codigo_regimen)
                         Dim porcentaje As Decimal = Fenix_Datos_GT.oTABLA_MEDIOS_PAGO_RETENCION_GANANCIAS.SELECT_PORCENTAJE(codigo_medio_pago)
                         Dim importe_neto As Decimal = 0
 
