@@ -171,6 +171,7 @@ Public Class frmArchivos_transportistas_grabar
                 Dim DR As SqlClient.SqlDataReader = tmpCom.ExecuteReader
                 DR.Read()
 
+                txtNumero.Text = PARAMETRO_NUMERO.ToString
                 txtNombre.Text = DR("NOMBRE").ToString
                 txtCUIT.Text = DR("cuit").ToString
                 txtTipo_condicion_iva.SelectedValue = DR("TIPO_CONDICION_IVA")
@@ -241,7 +242,7 @@ Public Class frmArchivos_transportistas_grabar
                         ' The number is parsed again from the same text that filled TNumero.
                         Fenix_Datos_GT.oTABLA_TRANSPORTISTAS.INSERT(tmpTRN, Int32.Parse(txtNumero.Text), txtNombre.Text, txtCUIT.Text, CType(CByte(txtTipo_condicion_iva.SelectedValue), Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM), txtDomicilio.Text, txtLocalidad.Text, txtCP.Text, tmpCodigo_provincia, txtTe.Text, txtMail.Text)
                     Else
-                        Fenix_Datos_GT.oTABLA_TRANSPORTISTAS.UPDATE(tmpTRN, Int32.Parse(txtNumero.Text), txtNombre.Text, txtCUIT.Text, CType(CByte(txtTipo_condicion_iva.SelectedValue), Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM), txtDomicilio.Text, txtLocalidad.Text, txtCP.Text, tmpCodigo_provincia, txtTe.Text, txtMail.Text)
+                        Fenix_Datos_GT.oTABLA_TRANSPORTISTAS.UPDATE(tmpTRN, CInt(PARAMETRO_NUMERO), txtNombre.Text, txtCUIT.Text, CType(CByte(txtTipo_condicion_iva.SelectedValue), Fenix_Datos_GT.mTiposGeneral.TiposCondicionIvaEmpresasENUM), txtDomicilio.Text, txtLocalidad.Text, txtCP.Text, tmpCodigo_provincia, txtTe.Text, txtMail.Text)
                     End If
 
                     tmpTRN.Commit()

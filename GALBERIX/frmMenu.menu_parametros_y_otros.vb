@@ -266,11 +266,11 @@ Partial Public Class frmMenu
         ' Access here depends on membership in the SUPERVISORES group, not on an INGRESO
         ' permission.
         If Not EXISTE(USUARIO, "SUPERVISORES") Then
-            oMessageBox.MostrarError("Acceso solo para usuarios SUPERVISORES", "HERRAMIENTAS > ESPECIALES CLIENTES > JALNEVIK DIEGO > Establecer el código de lista de pecios inicial 0.", "", Nothing)
+            oMessageBox.MostrarError("Acceso solo para usuarios SUPERVISORES", "HERRAMIENTAS > ESPECIALES CLIENTES > JALNEVIK DIEGO > Establecer el código de lista de pecios inicial 1.", "", Nothing)
             Exit Sub
         End If
 
-        If MessageBox.Show("Está seguro que quiere ejecutar establecer el código de lista de precios cero para campos nulos?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
+        If MessageBox.Show("Está seguro que quiere ejecutar establecer el código de lista de precios 1 para campos nulos?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
 
         Using oc As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oc.Open()
@@ -281,7 +281,7 @@ Partial Public Class frmMenu
             End Using
         End Using
 
-        oMessageBox.MostrarInformacion("Proceso concluido." & vbCrLf & "El sistema será cerrado, vuelva a ingresar.", "HERRAMIENTAS > ESPECIALES CLIENTES > JALNEVIK DIEGO > Establecer el código de lista de pecios inicial 0.")
+        oMessageBox.MostrarInformacion("Proceso concluido." & vbCrLf & "El sistema será cerrado, vuelva a ingresar.", "HERRAMIENTAS > ESPECIALES CLIENTES > JALNEVIK DIEGO > Establecer el código de lista de pecios inicial 1.")
     End Sub
 
     Private Sub HerramientasFingerprintToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasFingerprintToolStripMenuItem1.Click
