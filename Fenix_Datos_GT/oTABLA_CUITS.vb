@@ -454,6 +454,12 @@ Public Class oTABLA_CUITS
         Return CStr(v)
     End Function
 
+    Public Shared Function SELECT_ALIAS_CBU(ByVal registro_cuit As Integer) As String
+        Dim v As Object = CAMPO(registro_cuit, "ALIAS_CBU")
+        If v Is DBNull.Value Then Return ""
+        Return CStr(v)
+    End Function
+
     Public Shared Function SELECT_LEYENDA_OBLIGADA_FACTURA_A(ByVal registro_cuit As Integer) As String
         Dim v As Object = CAMPO(registro_cuit, "LEYENDA_OBLIGADA_FACTURA_A")
         If v Is DBNull.Value Then Return ""

@@ -110,22 +110,20 @@ Partial Public Class frmPV_Movimientos_punto_de_venta
             End If
 
             Try
-                If oConfiguracionLocalEmpresa.IMPRIMIR_TIQUES_OTROS_CUENTA_CORRIENTE Then
-                    ' A format number outside 1 to 5 matches no Case, so nothing prints and no
-                    ' error is shown.
-                    Select Case oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_X_CONSUMIDOR_FINAL
-                        Case 1
-                            oMovimientos_ventas_facturas_imprimir_crystal_facturaX.ImprimirA4NormalCrystal(P_NUMERO_LOCAL, REGISTRO)
-                        Case 2
-                            oMovimientos_ventas_facturas_imprimir_facturaX_printer_object_A4.ImprimirA4EcoVerticalPrinterObject(P_NUMERO_LOCAL, REGISTRO, impresora)
-                        Case 3
-                            oMovimientos_ventas_facturas_imprimir_crystal_facturaX.ImprimirA4SinMembreteCrystal(P_NUMERO_LOCAL, REGISTRO)
-                        Case 4
-                            oMovimientos_ventas_facturas_imprimir_printer_rollo_facturaX.ImprimirTiqueRolloConEncabezadoRolloAncho(P_NUMERO_LOCAL, REGISTRO, impresora)
-                        Case 5
-                            oMovimientos_ventas_facturas_imprimir_printer_rollo_facturaX.ImprimirTiqueRolloAnchoSinMebrete(P_NUMERO_LOCAL, REGISTRO, impresora)
-                    End Select
-                End If
+                ' A format number outside 1 to 5 matches no Case, so nothing prints and no
+                ' error is shown.
+                Select Case oConfiguracionLocalEmpresa.FORMATO_IMPRESION_FACTURA_X_CONSUMIDOR_FINAL
+                    Case 1
+                        oMovimientos_ventas_facturas_imprimir_crystal_facturaX.ImprimirA4NormalCrystal(P_NUMERO_LOCAL, REGISTRO)
+                    Case 2
+                        oMovimientos_ventas_facturas_imprimir_facturaX_printer_object_A4.ImprimirA4EcoVerticalPrinterObject(P_NUMERO_LOCAL, REGISTRO, impresora)
+                    Case 3
+                        oMovimientos_ventas_facturas_imprimir_crystal_facturaX.ImprimirA4SinMembreteCrystal(P_NUMERO_LOCAL, REGISTRO)
+                    Case 4
+                        oMovimientos_ventas_facturas_imprimir_printer_rollo_facturaX.ImprimirTiqueRolloConEncabezadoRolloAncho(P_NUMERO_LOCAL, REGISTRO, impresora)
+                    Case 5
+                        oMovimientos_ventas_facturas_imprimir_printer_rollo_facturaX.ImprimirTiqueRolloAnchoSinMebrete(P_NUMERO_LOCAL, REGISTRO, impresora)
+                End Select
             Catch ex As Exception
                 oMessageBox.MostrarExepcion("No fue posible imprimir el comprobante X en cuenta corriente.", "MOVIMIENTOS > PUNTOS DE VENTA > TIQUES > Grabar", ex, "Imprima el tique desde Facturación una vez resueldo el problema en windows.")
             End Try

@@ -270,7 +270,7 @@ Class oMovimientos_ventas_facturas_imprimir_factura_electronica_crystal_A4
             TIPO_COMPROBANTE = 109 Or TIPO_COMPROBANTE = 112 Or TIPO_COMPROBANTE = 115 Or _
             TIPO_COMPROBANTE = 110 Or TIPO_COMPROBANTE = 113 Or TIPO_COMPROBANTE = 116 Then
             reporte.SetParameterValue("NUMERO_CBU", oTABLA_CUITS.SELECT_NUMERO_CBU(REGISTRO_CUIT))
-            reporte.SetParameterValue("ALIAS_CBU", oTABLA_CUITS.SELECT_NUMERO_CBU(REGISTRO_CUIT))
+            reporte.SetParameterValue("ALIAS_CBU", oTABLA_CUITS.SELECT_ALIAS_CBU(REGISTRO_CUIT))
         Else
             reporte.SetParameterValue("NUMERO_CBU", "")
             reporte.SetParameterValue("ALIAS_CBU", "")

@@ -109,7 +109,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_comprobante_ctacte
 
         PosY = 0.0!
 
-        ' Width in characters. "Hora: hh:mm:ss" is 14 characters, hence AnchoTotal - 14 below to
+        ' Width in characters. "Hora: HH:mm:ss" is 14 characters, hence AnchoTotal - 14 below to
         ' end it at the right edge.
         Dim AnchoTotal As Single = oPrinter.ScaleWidth
 
@@ -151,7 +151,7 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_comprobante_ctacte
         ' One dash per character column spans the whole rescaled width.
         oPrinter.Print(New String("-"c, CInt(oPrinter.ScaleWidth)))
 
-        PosY = 7.0!
+        PosY = 8.0!
 
         oPrinter.CurrentX = 1.0!
         oPrinter.CurrentY = PosY
@@ -159,26 +159,26 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_comprobante_ctacte
         oPrinter.Print("Nº CPTE: " & Format(CInt(drowVENTAS_FACTURAS("NUMERO1")), "00000") & " - " & Format(CInt(drowVENTAS_FACTURAS("NUMERO2")), "00000000"))
 
         oPrinter.CurrentX = 1.0!
-        oPrinter.CurrentY = 7.0!
+        oPrinter.CurrentY = 9.0!
         oPrinter.Print("Fecha: " & Format(CDate(drowVENTAS_FACTURAS("FECHA")), "dd/MM/yyyy"))
 
         oPrinter.CurrentX = AnchoTotal - 14.0!
-        oPrinter.CurrentY = 7.0!
-        oPrinter.Print("Hora: " & Format(CDate(drowVENTAS_FACTURAS("FECHA")), "hh:mm:ss"))
+        oPrinter.CurrentY = 9.0!
+        oPrinter.Print("Hora: " & Format(CDate(drowVENTAS_FACTURAS("F_ALTA")), "HH:mm:ss"))
 
         oPrinter.FontName = "Calibri"
 
         oPrinter.CurrentX = 1.0!
-        oPrinter.CurrentY = 8.0!
+        oPrinter.CurrentY = 10.0!
         oPrinter.Print(drowVENTAS_FACTURAS("NOMBRE"))
 
         oPrinter.CurrentX = 1.0!
-        oPrinter.CurrentY = 9.0!
+        oPrinter.CurrentY = 11.0!
         oPrinter.Print(oTIPOS_DOCUMENTO.SELECT_DESCRIPCION(CType(drowVENTAS_FACTURAS("TIPO_DOCUMENTO"), Short)) & " " & drowVENTAS_FACTURAS("NUMERO_DOCUMENTO").ToString)
         oPrinter.FontName = "Courier New"
 
         oPrinter.CurrentX = 1.0!
-        oPrinter.CurrentY = 10.0!
+        oPrinter.CurrentY = 12.0!
         oPrinter.Print(New String("-"c, CInt(oPrinter.ScaleWidth)))
 
         '----------------lineas de items encabezado
@@ -186,11 +186,11 @@ Class oMovimientos_ventas_facturas_imprimir_printer_rollo_comprobante_ctacte
         oPrinter.FontBold = True
 
         oPrinter.CurrentX = 1.0!
-        oPrinter.CurrentY = 11.0!
+        oPrinter.CurrentY = 13.0!
         oPrinter.Print(New String("-"c, CInt(oPrinter.ScaleWidth)))
         oPrinter.FontBold = False
         oPrinter.FontName = "Calibri"
-        PosY = 11.0!
+        PosY = 13.0!
 
         PosY = PosY + 1.0!
 
