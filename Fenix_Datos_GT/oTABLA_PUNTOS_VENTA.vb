@@ -135,6 +135,18 @@ Public Class oTABLA_PUNTOS_VENTA
         ASIGNA(trs, COLUMNA_CONTADOR(tipo_comprobante), numero, ultimo_numero)
     End Sub
 
+    ''' <summary>Advances the voucher type's counter by one inside trs and returns the new number. The row
+    ''' stays held until trs ends, so an overlapping save waits and takes the next number.</summary>
+    Public Shared Function AVANZA_CONTADOR_FACTURAS(ByVal trs As SqlClient.SqlTransaction, ByVal numero As Integer, ByVal tipo_comprobante As Integer) As Integer
+        Dim columna As String = COLUMNA_CONTADOR(tipo_comprobante)
+        Using cmd As New SqlClient.SqlCommand("UPDATE TABLA_PUNTOS_VENTA SET " & columna & " = " & columna & " + 1 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO; " &
+                                              "SELECT " & columna & " FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", trs.Connection, trs)
+            cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+            cmd.Parameters.AddWithValue("@NUMERO", numero)
+            Return CInt(cmd.ExecuteScalar)
+        End Using
+    End Function
+
     Public Shared Function SELECT_CONTADOR_RECIBO(ByVal numero As Integer) As Integer
         Return ENTERO("NUMERO_RECIBO", numero)
     End Function

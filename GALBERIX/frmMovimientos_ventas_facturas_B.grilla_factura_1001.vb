@@ -372,12 +372,7 @@ Partial Public Class frmMovimientos_ventas_facturas_B
 
             ' The new number is the counter advanced by one inside this transaction, which holds the
             ' point of sale's row until the commit: an overlapping save waits and takes the next one.
-            Using cm As New SqlClient.SqlCommand("UPDATE TABLA_PUNTOS_VENTA SET CONTADOR_FACTURAS_" & CInt(PARAMETRO_TIPO_COMPROBANTE) & " = CONTADOR_FACTURAS_" & CInt(PARAMETRO_TIPO_COMPROBANTE) & " + 1 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO; " &
-                                                 "SELECT CONTADOR_FACTURAS_" & CInt(PARAMETRO_TIPO_COMPROBANTE) & " FROM TABLA_PUNTOS_VENTA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO", cn, ta)
-                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                cm.Parameters.AddWithValue("@NUMERO", PARAMETRO_PUNTO_VENTA)
-                NUMERO2 = CInt(cm.ExecuteScalar)
-            End Using
+            NUMERO2 = oTABLA_PUNTOS_VENTA.AVANZA_CONTADOR_FACTURAS(ta, PARAMETRO_PUNTO_VENTA, CInt(PARAMETRO_TIPO_COMPROBANTE))
 
             'insertar encabezado de factura de venta
             REGISTRO_VENTAS_FACTURAS_GRABADO = oVENTAS_FACTURAS.INSERT(ta,
