@@ -295,7 +295,7 @@ Public Class ClassHASAR_NT_DLL
 
 
         If numero < 11 Then
-            zona = HasarImpresoraFiscalRG3561.ZonasDeLineasDeUsuario.PieDeCupon
+            zona = HasarImpresoraFiscalRG3561.ZonasDeLineasDeUsuario.Encabezado
             linea = numero
         Else
             zona = HasarImpresoraFiscalRG3561.ZonasDeLineasDeUsuario.PieDeCupon
@@ -321,7 +321,7 @@ Public Class ClassHASAR_NT_DLL
         atributos.setBorradoTexto(False)
 
         If numero < 11 Then
-            zona = HasarImpresoraFiscalRG3561.ZonasDeLineasDeUsuario.PieDeCupon
+            zona = HasarImpresoraFiscalRG3561.ZonasDeLineasDeUsuario.Encabezado
             linea = numero
 
         Else
@@ -619,6 +619,11 @@ Public Class ClassHASAR_NT_DLL
                     If oMessageBox.MostrarErrorReintentoSiNo("Error en el comando EnviarImprimirRenglonFactura." & vbCrLf & vbCrLf & "Excepción: " & ex.Message & vbCrLf & "Descripción error: " & DescripcionErroresEstados(), "EnviarImprimirRenglonFactura", MessageBoxDefaultButton.Button2) = DialogResult.No Then
                         Return False
                     End If
+                Else
+                    ' An exception with no state flag set (e.g. a time-out) still leaves the item
+                    ' unconfirmed, so the error is shown and False returned.
+                    oMessageBox.MostrarExepcion("Error en el comando EnviarImprimirRenglonFactura.", "EnviarImprimirRenglonFactura", ex)
+                    Return False
                 End If
 
             End Try
