@@ -230,11 +230,11 @@ Partial Public Class ClassHASAR_NT_OCX
         AbortarSiHayError = False
         Dim attributos As HasarArgentina.AtributosDeTexto
         attributos.BorradoTexto = 1
-        ' Numbers up to 10 are used as given and higher numbers are shifted down by 10, so 12
-        ' clears zone 2, and 1 and 11 both reach zone 1. Clearing sends empty text with
-        ' BorradoTexto set to 1.
+        ' Numbers up to 10 are header lines used as given; higher numbers are footer lines shifted
+        ' down by 10, so 12 clears footer line 2. Clearing sends empty text with BorradoTexto set
+        ' to 1.
         If numero < 11 Then
-            pHasar.ConfigurarZona(numero, attributos, "", HasarArgentina.TiposDeEstacion.EstacionPorDefecto, HasarArgentina.ZonasDeLineasDeUsuario.Zona1Cola)
+            pHasar.ConfigurarZona(numero, attributos, "", HasarArgentina.TiposDeEstacion.EstacionPorDefecto, HasarArgentina.ZonasDeLineasDeUsuario.Zona1Encabezado)
         Else
             pHasar.ConfigurarZona(numero - 10, attributos, "", HasarArgentina.TiposDeEstacion.EstacionPorDefecto, HasarArgentina.ZonasDeLineasDeUsuario.Zona1Cola)
         End If
@@ -247,9 +247,9 @@ Partial Public Class ClassHASAR_NT_OCX
         ' A Structure declared with Dim starts with every field at its default value, so the text
         ' is written with no attributes set.
         Dim attributos As HasarArgentina.AtributosDeTexto
-        ' Same zone mapping as EnviarBorrarDatosfijos, so 15 writes to zone 5.
+        ' Same zone mapping as EnviarBorrarDatosfijos, so 15 writes to footer line 5.
         If numero < 11 Then
-            pHasar.ConfigurarZona(numero, attributos, texto, HasarArgentina.TiposDeEstacion.EstacionPorDefecto, HasarArgentina.ZonasDeLineasDeUsuario.Zona1Cola)
+            pHasar.ConfigurarZona(numero, attributos, texto, HasarArgentina.TiposDeEstacion.EstacionPorDefecto, HasarArgentina.ZonasDeLineasDeUsuario.Zona1Encabezado)
         Else
             pHasar.ConfigurarZona(numero - 10, attributos, texto, HasarArgentina.TiposDeEstacion.EstacionPorDefecto, HasarArgentina.ZonasDeLineasDeUsuario.Zona1Cola)
         End If

@@ -32,6 +32,14 @@ Public Class HasarFindsTests
         Assert.Equal("SUCURSAL CENTRO", lineas(ENCABEZADO_1))
         d.EnviarBorrarDatosfijos(1)
         Assert.Equal("VENDEDOR: XX", lineas(PIE_1))
+        ' The OCX driver numbers them the same way.
+        Dim o As New ClassHASAR_NT_OCX("127.0.0.1", 1642, 9600, 20, 40, 40, 40, True, IO.Path.GetTempPath())
+        o.Comenzar()
+        o.EnviarPonerDatosFijo(11, "VENDEDOR: XX")
+        o.EnviarPonerDatosFijo(1, "SUCURSAL CENTRO")
+        lineas = ControladorFiscal.Obtener("HASAR2G:127.0.0.1:1642").Lineas
+        Assert.Equal("VENDEDOR: XX", lineas(PIE_1))
+        Assert.Equal("SUCURSAL CENTRO", lineas(ENCABEZADO_1))
     End Sub
 
     ''' <summary>
