@@ -222,6 +222,29 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
 
             End Using
 
+            'Restamos las órdenes de pago del cuadrillero anteriores al período
+            strQuery = "SELECT SUM(IMPORTE_PAGO_A_CUENTA) FROM ORDENES_PAGO" & _
+            " WHERE ORDENES_PAGO.REGISTRO_CUIT = @REGISTRO_CUIT" & _
+            " AND ORDENES_PAGO.TIPO_FORMA_EMISION = " & FormaEmisionComprobante.PREIMPRESO & _
+            " AND EXISTS (SELECT ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS.* FROM ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS" & _
+            " INNER JOIN TIQUES_BASCULA ON TIQUES_BASCULA.REGISTRO_CUIT = ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS.REGISTRO_CUIT AND TIQUES_BASCULA.REGISTRO = ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS.REGISTRO_TIQUE_BASCULA" & _
+            " WHERE TIQUES_BASCULA.REGISTRO_CUIT = ORDENES_PAGO.REGISTRO_CUIT" & _
+            " AND TIQUES_BASCULA.NUMERO_CUADRILLERO = @NUMERO_CUADRILLERO" & _
+            " AND ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS.REGISTRO_CUIT = ORDENES_PAGO.REGISTRO_CUIT" & _
+            " AND ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS.REGISTRO = ORDENES_PAGO.REGISTRO)" & _
+            " AND ORDENES_PAGO.ANULADO = 0" & _
+            " AND ORDENES_PAGO.FECHA < @FECHA_DESDE"
+
+            Using Command As New SqlClient.SqlCommand(strQuery, SqlServerConn)
+
+                Command.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                Command.Parameters.AddWithValue("@NUMERO_CUADRILLERO", Integer.Parse(txtNumero_cuadrillero.Text))
+                Command.Parameters.AddWithValue("@FECHA_DESDE", fecha.Date)
+                Dim pagos As Object = Command.ExecuteScalar
+                If Not IsDBNull(pagos) Then importe_saldo_inicial -= CDec(pagos)
+
+            End Using
+
             drw.RENGLON = 0
             drw.FECHA = DateSerial(fecha.Year, fecha.Month, fecha.Day - 1)
             drw.NUMERO_COMPROBANTE = ""
@@ -235,8 +258,8 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
                 importe_saldo = importe_saldo_inicial
             Else
                 drw.IMPORTE_HABER = -importe_saldo_inicial
-                drw.SALDO_ACUMULADO = -importe_saldo_inicial
-                importe_saldo = -importe_saldo_inicial
+                drw.SALDO_ACUMULADO = importe_saldo_inicial
+                importe_saldo = importe_saldo_inicial
             End If
 
             dtResumen_cuenta.Rows.Add(drw)
@@ -564,7 +587,8 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
         " AND TIQUES_BASCULA.NUMERO_CUADRILLERO = " & Int64.Parse(txtNumero_cuadrillero.Text) & _
         " AND TIPO_COSTO_CUADRILLERO = " & TiposCostoCuadrillero.TONELADA_COSECHADA & _
         " AND TIQUES_BASCULA.FECHA >= '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'" & _
-        " AND TIQUES_BASCULA.FECHA <= '" & Format(CDate(txtFecha_hasta.Text), "yyyyMMdd") & "'"
+        " AND TIQUES_BASCULA.FECHA <= '" & Format(CDate(txtFecha_hasta.Text), "yyyyMMdd") & "'" & _
+        " ORDER BY TIQUES_BASCULA.FECHA"
 
     End Function
 
@@ -588,7 +612,8 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_cuadrille
         " AND ORDENES_PAGO.ANULADO = 0" & _
         " AND ORDENES_PAGO.FECHA >= '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'" & _
         " AND ORDENES_PAGO.FECHA <= '" & Format(CDate(txtFecha_hasta.Text), "yyyyMMdd") & "'" & _
-        " AND (ORDENES_PAGO.IMPORTE_FACTURAS <> 0 OR ORDENES_PAGO.IMPORTE_PAGO_A_CUENTA <> 0 OR ORDENES_PAGO.IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA <> 0)"
+        " AND (ORDENES_PAGO.IMPORTE_FACTURAS <> 0 OR ORDENES_PAGO.IMPORTE_PAGO_A_CUENTA <> 0 OR ORDENES_PAGO.IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA <> 0)" & _
+        " ORDER BY ORDENES_PAGO.FECHA"
 
     End Function
 
