@@ -150,6 +150,8 @@ Public Class oMovimientos_produccion_prm
                             ' and demand.
                             oSTOCK.CANTIDAD_INGRESO = oSTOCK.CANTIDAD_INGRESO + mCantidadOrdenesProduccion + mCantidadOrdenesCompra + oPRM.CANTIDAD_PLANIFICADA : oSTOCK.CANTIDAD_EGRESO += oPRM.CANTIDAD_PEDIDOS
                         End While
+                        ' With no demand in the cycle no row is added, but the window's orders still carry over.
+                        If Not oDR.HasRows Then oSTOCK.CANTIDAD_INGRESO += mCantidadOrdenesProduccion + mCantidadOrdenesCompra
                         oDR.Close()
                     End Using
 
@@ -163,11 +165,12 @@ Public Class oMovimientos_produccion_prm
 
     End Sub
 
-    Private Shared Sub PRM_MATERIALES(f1 As Date, codigo_maestro As String)
+    Private Shared Sub PRM_MATERIALES(f1 As Date, codigo_maestro As String, Optional planificada_antes As Decimal = 0)
 
         Dim oMaestro As DataSetMovimientos_produccion_prm.PRMRow = oMovimientos_produccion_prm.dsPRM.PRM.FindByF1CODIGO(f1, codigo_maestro)
-        ' A parent with no row in this cycle has nothing planned.
-        Dim cantidad_planificada As Decimal = If(oMaestro Is Nothing, Decimal.Zero, oMaestro.CANTIDAD_PLANIFICADA)
+        ' A parent with no row in this cycle has nothing planned. A parent met again in the cycle passes
+        ' only what its plan grew, since its materials already hold the need of its earlier plan.
+        Dim cantidad_planificada As Decimal = If(oMaestro Is Nothing, Decimal.Zero, oMaestro.CANTIDAD_PLANIFICADA) - planificada_antes
 
         Dim oEstructura As New DataTable
         Using oConn As New SqlClient.SqlConnection(mDB.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -201,6 +204,7 @@ Public Class oMovimientos_produccion_prm
             Dim oSTOCK As DataSetMovimientos_produccion_prm.STOCKRow = dsPRM.STOCK.FindByCODIGO(codigo_material)
 
             ' From here oMaestro is the material's own row in this cycle.
+            Dim mPlanificadaAntes As Decimal = Decimal.Zero
             oMaestro = dsPRM.PRM.FindByF1CODIGO(f1, codigo_material)
             If oMaestro Is Nothing Then
                 oMaestro = dsPRM.PRM.NewPRMRow
@@ -210,6 +214,11 @@ Public Class oMovimientos_produccion_prm
                 oMaestro.CANTIDAD_ORDENES = mCantidadOrdenesProduccion + mCantidadOrdenesCompra
                 oMaestro.CANTIDAD_PEDIDOS = Decimal.Zero
                 dsPRM.PRM.AddPRMRow(oMaestro)
+            Else
+                ' A material met again in this cycle takes back from the running totals what its row
+                ' added before, so that the line below counts its orders, plan and demand once.
+                mPlanificadaAntes = oMaestro.CANTIDAD_PLANIFICADA
+                oSTOCK.CANTIDAD_INGRESO = oSTOCK.CANTIDAD_INGRESO - mCantidadOrdenesProduccion - mCantidadOrdenesCompra - mPlanificadaAntes : oSTOCK.CANTIDAD_EGRESO -= oMaestro.CANTIDAD_PEDIDOS
             End If
 
             oMaestro.CANTIDAD_PEDIDOS += mCantidadNecesaria
@@ -237,7 +246,7 @@ Public Class oMovimientos_produccion_prm
 
             ' This recurses through each material's own structure, so the structure must not
             ' contain a cycle or it never ends.
-            PRM_MATERIALES(f1, codigo_material)
+            PRM_MATERIALES(f1, codigo_material, mPlanificadaAntes)
 
         Next
 
