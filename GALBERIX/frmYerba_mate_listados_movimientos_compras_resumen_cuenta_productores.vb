@@ -362,6 +362,8 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
             Using dataAdapterMovimientosResumen_1_facturas As New SqlClient.SqlDataAdapter(QUERY_COMPRAS_FACTURAS, oSQLServerConnection)
                 dataAdapterMovimientosResumen_1_facturas.Fill(dtFacturas)
             End Using
+            ' The merge below needs both kinds in one date order.
+            dtFacturas = New DataView(dtFacturas, "", "FECHA_CONTABLE", DataViewRowState.CurrentRows).ToTable()
 
             Using dataAdapterMovimientosResumen_2 As New SqlClient.SqlDataAdapter(QUERY_ORDENES_PAGO, oSQLServerConnection)
                 dataAdapterMovimientosResumen_2.Fill(dtOrdenesPago)
@@ -853,7 +855,8 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                                " AND TIQUES_BASCULA.ANULADO = 0 AND TIQUES_BASCULA.TIPO_PRODUCTOR = " & TiposProductor.COMUN & _
                                " AND TIQUES_BASCULA.NUMERO_PROVEEDOR = " & Long.Parse(txtNumero_proveedor.Text) & _
                                " AND TIQUES_BASCULA.FECHA >= '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'" & _
-                               " AND TIQUES_BASCULA.FECHA <= '" & Format(CDate(txtFecha_hasta.Text), "yyyyMMdd") & "'"
+                               " AND TIQUES_BASCULA.FECHA <= '" & Format(CDate(txtFecha_hasta.Text), "yyyyMMdd") & "'" & _
+                               " ORDER BY TIQUES_BASCULA.FECHA, TIQUES_BASCULA.F_ALTA"
 
     End Function
 
@@ -892,7 +895,8 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                            " AND ORDENES_PAGO.NUMERO_PROVEEDOR = " & Long.Parse(txtNumero_proveedor.Text) & _
                            " AND ORDENES_PAGO.ANULADO = 0 AND ORDENES_PAGO.FECHA >= '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'" & _
                            " AND ORDENES_PAGO.FECHA <= '" & Format(CDate(txtFecha_hasta.Text), "yyyyMMdd") & "'" & _
-                           " AND (ORDENES_PAGO.IMPORTE_FACTURAS <> 0 OR ORDENES_PAGO.IMPORTE_PAGO_A_CUENTA <> 0 OR ORDENES_PAGO.IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA <> 0)"
+                           " AND (ORDENES_PAGO.IMPORTE_FACTURAS <> 0 OR ORDENES_PAGO.IMPORTE_PAGO_A_CUENTA <> 0 OR ORDENES_PAGO.IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA <> 0)" & _
+                           " ORDER BY ORDENES_PAGO.FECHA, ORDENES_PAGO.F_ALTA"
 
     End Function
 
