@@ -10,8 +10,10 @@ Partial Public Class frmMenu
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Sets PORCENTAJE_RECARGO_CTACTE to 5 and stamps F_MODI on every client row of the current
-    ''' REGISTRO_CUIT, then reports how many rows changed.
+    ''' Sets PORCENTAJE_RECARGO_CTACTE to 5, enables the current account (TIPO_CUENTA_CORRIENTE
+    ''' LIMITE, the type the point of sale admits; with no credit amount no limit is checked) and
+    ''' stamps F_MODI on every client row of the current REGISTRO_CUIT, then reports how many rows
+    ''' changed.
     ''' </summary>
     Private Sub HerramientasBrimeRexEstablecerRecargoCilentesToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasBrimeRexEstablecerRecargoCilentesToolStripMenuItem7.Click
 
@@ -24,7 +26,8 @@ Partial Public Class frmMenu
             Dim tx = oc.BeginTransaction()
             ' The only filter is REGISTRO_CUIT, so every client of the current company is updated,
             ' whatever its current surcharge.
-            Using ord As New SqlCommand("UPDATE TABLA_CLIENTES SET PORCENTAJE_RECARGO_CTACTE = 5, F_MODI = GETDATE() WHERE REGISTRO_CUIT = @REGISTRO_CUIT", tx.Connection, tx)
+            Using ord As New SqlCommand("UPDATE TABLA_CLIENTES SET PORCENTAJE_RECARGO_CTACTE = 5, TIPO_CUENTA_CORRIENTE = @TIPO_CUENTA_CORRIENTE, F_MODI = GETDATE() WHERE REGISTRO_CUIT = @REGISTRO_CUIT", tx.Connection, tx)
+                ord.Parameters.AddWithValue("@TIPO_CUENTA_CORRIENTE", mTiposGeneral.TiposCuentaCorrienteENUM.LIMITE)
                 ord.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 ' ExecuteNonQuery returns the affected row count; 0 means the company has no
                 ' clients.

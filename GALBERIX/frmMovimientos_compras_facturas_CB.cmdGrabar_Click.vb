@@ -414,21 +414,23 @@ Partial Public Class frmMovimientos_compras_facturas_CB
                 Using oConnection As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER(Int32.MinValue)) 'SIN LA LINEA USING LAS TRANSACTION NO VALEN
                     oConnection.Open()
                     Dim oTransaction As SqlTransaction = oConnection.BeginTransaction()
+                    Dim iRegistro As Integer = PARAMETRO_REGISTRO
 
                     If PARAMETRO_REGISTRO = 0 Then 'alta
-                        ' INSERT returns the new record number, which replaces the 0 so the cost
-                        ' destination and the price updates below refer to the invoice just
-                        ' created.
-                        PARAMETRO_REGISTRO = oCOMPRAS_FACTURAS.INSERT(oTransaction, TiposFormaEmisionFacturaCompraENUM.NoExportacion, dFechaMovimiento, dFechaContable, CShort(txtTipo_comprobante.SelectedValue), oTIPOS_COMPROBANTE.SELECT_LETRA(CShort(txtTipo_comprobante.SelectedValue)), Integer.Parse(txtNumero1.Text), Integer.Parse(txtNumero2.Text), iCodigoCliente, CByte(txtCondicion_iva.SelectedValue), CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text, txtNombre.Text, CShort(txtCodigo_jurisdiccion.SelectedValue), txtNumero_insciibb.Text, txtCondicion_venta.SelectedValue, FECHA_VENCE, Decimal.Parse(txtImporte_subtotal.Text), 0, 0, 0, 0, 0, 0, 0, 0, 0, imp_percepcion_iibb, 0, 0, imp_otros_tributos, Decimal.Parse(txtImporte_total.Text), Decimal.Parse(txtImporte_pagado.Text), Int16.MinValue, txtDescripcion.Text, PARAMETRO_TIPO_CONTROL_ENTREGA, PARAMETRO_NUMERO_ALMACEN, "", Date.MinValue, iTipoAduana, txtCodigo_destinacion.Text, txtNumero_despacho.Text, CUIT_CORREDOR, DENOMINACION_CORREDOR, IMPORTE_IVA_COMISION, oTABLA_CUITS.SELECT_HABILITAR_REGISTRO_COSTOS(mDB.REGISTRO_CUIT), dsCOMPRAS_FACTURAS, Nothing)
+                        ' INSERT returns the new record number, which the cost destination uses.
+                        ' It replaces the 0 only after the commit, for the price updates below and
+                        ' later saves, so a save that rolls back leaves 0 and inserts again.
+                        iRegistro = oCOMPRAS_FACTURAS.INSERT(oTransaction, TiposFormaEmisionFacturaCompraENUM.NoExportacion, dFechaMovimiento, dFechaContable, CShort(txtTipo_comprobante.SelectedValue), oTIPOS_COMPROBANTE.SELECT_LETRA(CShort(txtTipo_comprobante.SelectedValue)), Integer.Parse(txtNumero1.Text), Integer.Parse(txtNumero2.Text), iCodigoCliente, CByte(txtCondicion_iva.SelectedValue), CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text, txtNombre.Text, CShort(txtCodigo_jurisdiccion.SelectedValue), txtNumero_insciibb.Text, txtCondicion_venta.SelectedValue, FECHA_VENCE, Decimal.Parse(txtImporte_subtotal.Text), 0, 0, 0, 0, 0, 0, 0, 0, 0, imp_percepcion_iibb, 0, 0, imp_otros_tributos, Decimal.Parse(txtImporte_total.Text), Decimal.Parse(txtImporte_pagado.Text), Int16.MinValue, txtDescripcion.Text, PARAMETRO_TIPO_CONTROL_ENTREGA, PARAMETRO_NUMERO_ALMACEN, "", Date.MinValue, iTipoAduana, txtCodigo_destinacion.Text, txtNumero_despacho.Text, CUIT_CORREDOR, DENOMINACION_CORREDOR, IMPORTE_IVA_COMISION, oTABLA_CUITS.SELECT_HABILITAR_REGISTRO_COSTOS(mDB.REGISTRO_CUIT), dsCOMPRAS_FACTURAS, Nothing)
                     Else 'modificación
                         oCOMPRAS_FACTURAS.UPDATE(oTransaction, PARAMETRO_REGISTRO, TiposFormaEmisionFacturaCompraENUM.NoExportacion, dFechaMovimiento, dFechaContable, CShort(txtTipo_comprobante.SelectedValue), oTIPOS_COMPROBANTE.SELECT_LETRA(CShort(txtTipo_comprobante.SelectedValue)), Integer.Parse(txtNumero1.Text), Integer.Parse(txtNumero2.Text), iCodigoCliente, CByte(txtCondicion_iva.SelectedValue), CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text, txtNombre.Text, CShort(txtCodigo_jurisdiccion.SelectedValue), txtNumero_insciibb.Text, txtCondicion_venta.SelectedValue, FECHA_VENCE, Decimal.Parse(txtImporte_subtotal.Text), 0, 0, 0, 0, 0, 0, 0, 0, 0, imp_percepcion_iibb, 0, 0, imp_otros_tributos, Decimal.Parse(txtImporte_total.Text), Decimal.Parse(txtImporte_pagado.Text), Int16.MinValue, txtDescripcion.Text, PARAMETRO_TIPO_CONTROL_ENTREGA, PARAMETRO_NUMERO_ALMACEN, "", Date.MinValue, iTipoAduana, txtCodigo_destinacion.Text, txtNumero_despacho.Text, CUIT_CORREDOR, DENOMINACION_CORREDOR, IMPORTE_IVA_COMISION, oTABLA_CUITS.SELECT_HABILITAR_REGISTRO_COSTOS(mDB.REGISTRO_CUIT), dsCOMPRAS_FACTURAS)
                     End If
 
                     If REGISTRO_CENTRO_COSTO <> Int32.MinValue Then
-                        oCOMPRAS_FACTURAS.INSERT_ASIENTOS_COSTOS_DESTINOS(oTransaction, PARAMETRO_REGISTRO, REGISTRO_CENTRO_COSTO)
+                        oCOMPRAS_FACTURAS.INSERT_ASIENTOS_COSTOS_DESTINOS(oTransaction, iRegistro, REGISTRO_CENTRO_COSTO)
                     End If
 
                     oTransaction.Commit()
+                    PARAMETRO_REGISTRO = iRegistro
                 End Using
 
                 ' These price updates run after the commit and outside the transaction, so a
