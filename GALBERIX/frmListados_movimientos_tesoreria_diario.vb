@@ -207,7 +207,9 @@ Public Class frmListados_movimientos_tesoreria_diario
                 BIEN = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.ERROR)
             End Try
+            Dim xl = wb.Application
             wb.Close()
+            xl.Quit() 'la aplicacion Excel creada para el libro no queda abierta
             wb = Nothing
             If BIEN Then
                 Process.Start(NOMBRE_ARCHIVO)
@@ -240,7 +242,9 @@ Public Class frmListados_movimientos_tesoreria_diario
                 BIEN = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.ERROR)
             End Try
+            Dim xl = wb.Application
             wb.Close()
+            xl.Quit() 'la aplicacion Excel creada para el libro no queda abierta
             wb = Nothing
             If BIEN Then
                 Process.Start(NOMBRE_ARCHIVO)
@@ -273,7 +277,9 @@ Public Class frmListados_movimientos_tesoreria_diario
                 BIEN = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.ERROR)
             End Try
+            Dim xl = wb.Application
             wb.Close()
+            xl.Quit() 'la aplicacion Excel creada para el libro no queda abierta
             wb = Nothing
             If BIEN Then
                 Process.Start(NOMBRE_ARCHIVO)

@@ -408,6 +408,10 @@ Partial Public Class frmListados_movimientos_ventas_por_item
                 ImprimirPorUnidadNegocio()
             Case TabPageEstablecimiento.Name
                 ImprimirPorEstablecimiento()
+            ' There is no print layout by warehouse; the user is told so, as on the filters tab.
+            Case TabPageAlmacen.Name
+                oMessageBox.MostrarError("No hay listado impreso por almacén. Use la salida por pantalla o Excel.",
+                        "LISTADOS > MOVIMIENTOS > VENTAS POR ITEM", "", Nothing)
             Case TabPageTipoPorcentajeIVA.Name
                 ImprimirPorTipoPorcentajeIVA()
             Case TabPageTipoComprobante.Name

@@ -173,8 +173,9 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
                 End If
 
                 Dim tabla_items As New DataTable
-                Using da As New SqlClient.SqlDataAdapter("SELECT * FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", cn)
+                Using da As New SqlClient.SqlDataAdapter("SELECT * FROM VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO", cn)
                     da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", CInt(DR("NUMERO_LOCAL")))
                     da.SelectCommand.Parameters.AddWithValue("@REGISTRO", CInt(DR("REGISTRO")))
                     da.Fill(tabla_items)
                 End Using
@@ -525,8 +526,9 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
                 ' Groups are keyed on both columns. A group with the IIBB jurisdiction set always
                 ' takes the IIBB branch below, even if a municipal jurisdiction is also present.
                 ' Groups with both columns null produce no record.
-                Using da As New SqlClient.SqlDataAdapter("SELECT TIPO_JURISDICCION_IIBB, JURISDICCION_MUNICIPAL, SUM(IMPORTE) AS SUM_IMPORTE FROM VENTAS_FACTURAS_IMPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO GROUP BY TIPO_JURISDICCION_IIBB, JURISDICCION_MUNICIPAL", cn)
+                Using da As New SqlClient.SqlDataAdapter("SELECT TIPO_JURISDICCION_IIBB, JURISDICCION_MUNICIPAL, SUM(IMPORTE) AS SUM_IMPORTE FROM VENTAS_FACTURAS_IMPUESTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_LOCAL = @NUMERO_LOCAL AND REGISTRO = @REGISTRO GROUP BY TIPO_JURISDICCION_IIBB, JURISDICCION_MUNICIPAL", cn)
                     da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", mDB.REGISTRO_CUIT)
+                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_LOCAL", C.NUMERO_LOCAL)
                     da.SelectCommand.Parameters.AddWithValue("@REGISTRO", C.REGISTRO)
                     da.Fill(tabla_impuestos)
                 End Using
@@ -591,12 +593,12 @@ Public Class oListados_regimen_almacenamiento_duplicados_RG3685
                 Else
                     otras_percep.Write(Format(R.CODIGO_JURISDICCION_INGRESOS_BRUTOS, "00"))
                 End If
-                ' "0.00" sets no minimum width, so the length of this field follows the amount.
-                otras_percep.Write(SinSeparadorDecimal(Format(R.IMPORTE_PERCEPCION_INGRESOS_BRUTOS, "0.00")))
+                ' Amounts are 15 digits with two decimals, as in the header file.
+                otras_percep.Write(SinSeparadorDecimal(Format(R.IMPORTE_PERCEPCION_INGRESOS_BRUTOS, "0000000000000.00")))
                 ' The municipal jurisdiction is padded on the right with spaces and cut to 40
                 ' characters.
                 otras_percep.Write(Left(R.JURISDICCION_PERCEPCION_MUNICIPAL & Space(40), 40))
-                otras_percep.WriteLine(SinSeparadorDecimal(Format(R.IMPORTE_PERCEPCION_MUNICIPAL, "0.00")))
+                otras_percep.WriteLine(SinSeparadorDecimal(Format(R.IMPORTE_PERCEPCION_MUNICIPAL, "0000000000000.00")))
 
             Next
             End Using
