@@ -5,7 +5,7 @@ Imports ZenlaNix
 ' The producer's account statement on a database created by frmBase_datos_crear: its rows come in date order
 ' whatever order its tickets, invoices and payment orders were entered in.
 <Collection("mDB")>
-Public Class ProducerStatementExportFindsTests
+Public Class ProducerStatementFindsTests
     Implements IDisposable
 
     Private ReadOnly cajero As New PointOfSaleTests.Cajero()
