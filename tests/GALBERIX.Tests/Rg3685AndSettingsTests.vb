@@ -86,8 +86,8 @@ Public Class Rg3685AndSettingsTests
         ' The credit note (last: its type, 11, sorts after 6) returns its unit.
         Assert.Contains("-000000100000", archivo("DuplicadoDetalle")(2))
         ' Its municipal perception: after date, type and point of sale, its number 3, a two-digit "00" for
-        ' no IIBB jurisdiction, the IIBB amount "000" and the municipality.
-        Assert.Equal("0000000300000POSADAS", archivo("DuplicadoOtrasPercep").Single().Substring(15, 20))
+        ' no IIBB jurisdiction, the IIBB amount in 15 digits and the municipality.
+        Assert.Equal("00000003" & "00" & New String("0"c, 15) & "POSADAS", archivo("DuplicadoOtrasPercep").Single().Substring(15, 32))
     End Sub
 
     <Fact>
