@@ -600,11 +600,13 @@ Partial Public Class frmMovimientos_compras_facturas_A
                             cn.Open()
                             Dim tr As SqlClient.SqlTransaction
                             tr = cn.BeginTransaction
+                            Dim iRegistro As Integer = PARAMETRO_REGISTRO
                             If PARAMETRO_REGISTRO = 0 Then
-                                ' INSERT returns the new record number. It is stored in
-                                ' PARAMETRO_REGISTRO so that the cost destination, the price
-                                ' updates and any later save use that record.
-                                PARAMETRO_REGISTRO = oCOMPRAS_FACTURAS.INSERT(tr, CType(1, Fenix_Datos_GT.Module2.TiposFormaEmisionFacturaCompraENUM),
+                                ' INSERT returns the new record number, which the cost destination
+                                ' uses. It is stored in PARAMETRO_REGISTRO only after the commit, for
+                                ' the price updates and any later save, so a save that rolls back
+                                ' leaves 0 and inserts again.
+                                iRegistro = oCOMPRAS_FACTURAS.INSERT(tr, CType(1, Fenix_Datos_GT.Module2.TiposFormaEmisionFacturaCompraENUM),
                                             FECHA_COMPROBANTE, FECHA_CONTABLE, CShort(txtTipo_comprobante.SelectedValue),
                                             oTIPOS_COMPROBANTE.SELECT_LETRA(CShort(txtTipo_comprobante.SelectedValue)),
                                     Integer.Parse(txtNumero1.Text), Integer.Parse(txtNumero2.Text), NUMERO_PROVEEDOR,
@@ -678,10 +680,11 @@ Partial Public Class frmMovimientos_compras_facturas_A
                             ' Integer.MinValue means no cost centre, so no destination row is
                             ' written.
                             If REGISTRO_CENTRO_COSTO <> Integer.MinValue Then
-                                oCOMPRAS_FACTURAS.INSERT_ASIENTOS_COSTOS_DESTINOS(tr, PARAMETRO_REGISTRO, REGISTRO_CENTRO_COSTO)
+                                oCOMPRAS_FACTURAS.INSERT_ASIENTOS_COSTOS_DESTINOS(tr, iRegistro, REGISTRO_CENTRO_COSTO)
                             End If
 
                             tr.Commit()
+                            PARAMETRO_REGISTRO = iRegistro
                         End Using
 
 

@@ -1,7 +1,7 @@
 Imports Fenix_Datos_GT
 Imports Xunit
 
-' Herramientas > BrimeRex > Establecer recargo de 5%, the save of a purchase voucher B/C whose cost
+' Herramientas > BrimeRex > Establecer recargo de 5%, the save of a purchase voucher A or B/C whose cost
 ' destination fails, and the weighbridge tickets of a purchase credit note, each through its screen on
 ' a station made by PointOfSaleTests.Estacion; dialogs are answered by PointOfSaleTests.Cajero.
 <Collection("mDB")>
@@ -45,19 +45,42 @@ Public Class PurchaseAndToolsFindsTests
     ''' </summary>
     <Fact>
     Public Sub Factura_CB_que_no_graba_el_destino_de_costo_se_inserta_al_reintentar()
+        Using factura As New GALBERIX.frmMovimientos_compras_facturas_CB()
+            Grabar_dos_veces(factura, 6, mTiposGeneral.TiposComprobanteENUM.FACTURA_C, factura.AgregarConceptoGastoToolStripButton1)
+        End Using
+    End Sub
+
+    ''' <summary>The same for an invoice A of a registered responsible supplier, with no CAE.</summary>
+    <Fact>
+    Public Sub Factura_A_que_no_graba_el_destino_de_costo_se_inserta_al_reintentar()
+        cajero.Acciones("frmMovimientos_ventas_facturas_manual_dialogo_CAE") = Sub(f) CType(f, GALBERIX.frmMovimientos_ventas_facturas_manual_dialogo_CAE).cmdGrabar.PerformClick()
+        Using factura As New GALBERIX.frmMovimientos_compras_facturas_A()
+            Grabar_dos_veces(factura, 1, mTiposGeneral.TiposComprobanteENUM.FACTURA_A, factura.AgregarItemGastosToolStripButton1)
+        End Using
+    End Sub
+
+    ''' <summary>A control of the screen by its name, late bound.</summary>
+    Private Shared Function Campo(f As Control, nombre As String) As Object
+        Return f.Controls.Find(nombre, True)(0)
+    End Function
+
+    ''' <summary>
+    ''' Invoice 3-123 of supplier 1 (IVA condition <paramref name="condicionIva"/>) for freight of 100,
+    ''' saved with cost centre 10, which fails, then again with the destination skipped.
+    ''' </summary>
+    Private Sub Grabar_dos_veces(factura As Object, condicionIva As Integer, tipo As Short, agregar As ToolStripButton)
         PointOfSaleTests.Ejecutar(
-            "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NUMERO_INSCIIBB, CODIGO_PROVINCIA, CONDICION_VENTA) VALUES (@R, 1, 'FLETES DEL SUR', 6, 1, '20111111112', '', 914, 1)",
-            "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA) VALUES (@R, 'FLETE', 'FLETES', 'UN')",
+            "INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE, CONDICION_IVA, TIPO_DOCUMENTO, NUMERO_DOCUMENTO, NUMERO_INSCIIBB, CODIGO_PROVINCIA, CONDICION_VENTA) VALUES (@R, 1, 'FLETES DEL SUR', " & condicionIva & ", 1, '20111111112', '', 914, 1)",
+            "INSERT INTO TABLA_CONCEPTOS_GASTOS (REGISTRO_CUIT, CODIGO, DESCRIPCION, UNIDAD_MEDIDA, TIPO_PORCENTAJE_IVA) VALUES (@R, 'FLETE', 'FLETES', 'UN', 2)",
             "INSERT INTO TABLA_CENTROS_COSTO (REGISTRO, REGISTRO_CUIT, CODIGO, DESCRIPCION, IMPUTABLE) VALUES (1, @R, '10', 'PLANTA', 1)",
             "UPDATE TABLA_CUITS SET HABILITA_REGISTRO_COSTOS = 1, SOLICITAR_DESTINO_COSTO_FACTURA_COMPRA = 1 WHERE REGISTRO = @R",
             "DROP TABLE ASIENTOS_COSTOS_DESTINOS")
-        cajero.Acciones("frmMovimientos_compras_facturas_CB_item_gasto") =
+        cajero.Acciones(factura.GetType().Name & "_item_gasto") =
             Sub(f)
-                Dim item = CType(f, GALBERIX.frmMovimientos_compras_facturas_CB_item_gasto)
-                item.txtCodigo.Text = "FLETE"
-                Salir(item.txtCodigo)
-                item.txtPrecio.Text = "100"
-                item.cmdAceptar.PerformClick()
+                Campo(f, "txtCodigo").Text = "FLETE"
+                Salir(Campo(f, "txtCodigo"))
+                Campo(f, "txtPrecio").Text = "100"
+                Campo(f, "cmdAceptar").PerformClick()
             End Sub
         ' Centre 10 the first time; skipped on the retry.
         Dim destinos As New Queue(Of String)({"10", ""})
@@ -67,24 +90,22 @@ Public Class PurchaseAndToolsFindsTests
                 destino.txtCodigo_centro_costos.Text = destinos.Dequeue()
                 If destino.txtCodigo_centro_costos.Text = "" Then destino.cmdIgnorar.PerformClick() Else destino.cmdAceptar.PerformClick()
             End Sub
-        Using factura As New GALBERIX.frmMovimientos_compras_facturas_CB()
-            factura.PARAMETRO_REGISTRO = 0
-            factura.PARAMETRO_TIPO_CONTROL_ENTREGA = mTiposGeneral.TiposControlEntregaFacturaCompraENUM.FACTURA
-            factura.Show()
-            factura.txtTipo_comprobante.SelectedValue = CShort(mTiposGeneral.TiposComprobanteENUM.FACTURA_C)
-            factura.txtFecha.Text = Format(Today, "dd/MM/yyyy")
-            factura.txtFecha_contable.Text = Format(Today, "dd/MM/yyyy")
-            factura.txtNumero1.Text = "0003"
-            factura.txtNumero2.Text = "00000123"
-            factura.opProveedor_registrado.Checked = True
-            factura.txtNumero_proveedor.Text = "1"
-            Salir(factura.txtNumero_proveedor)
-            factura.AgregarConceptoGastoToolStripButton1.PerformClick()
-            factura.Enabled = True
-            Assert.ThrowsAny(Of Exception)(Sub() factura.cmdGrabar.PerformClick())
-            factura.Enabled = True
-            factura.cmdGrabar.PerformClick()
-        End Using
+        factura.PARAMETRO_REGISTRO = 0
+        factura.PARAMETRO_TIPO_CONTROL_ENTREGA = mTiposGeneral.TiposControlEntregaFacturaCompraENUM.FACTURA
+        factura.Show()
+        Campo(factura, "txtTipo_comprobante").SelectedValue = tipo
+        Campo(factura, "txtFecha").Text = Format(Today, "dd/MM/yyyy")
+        Campo(factura, "txtFecha_contable").Text = Format(Today, "dd/MM/yyyy")
+        Campo(factura, "txtNumero1").Text = "0003"
+        Campo(factura, "txtNumero2").Text = "00000123"
+        Campo(factura, "opProveedor_registrado").Checked = True
+        Campo(factura, "txtNumero_proveedor").Text = "1"
+        Salir(Campo(factura, "txtNumero_proveedor"))
+        agregar.PerformClick()
+        factura.Enabled = True
+        Assert.ThrowsAny(Of Exception)(Sub() Campo(factura, "cmdGrabar").PerformClick())
+        factura.Enabled = True
+        Campo(factura, "cmdGrabar").PerformClick()
         Assert.Equal(1, PointOfSaleTests.Leer("SELECT REGISTRO FROM COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @R AND NUMERO1 = 3 AND NUMERO2 = 123").Rows.Count)
         Assert.Empty(destinos)
     End Sub
