@@ -65,13 +65,15 @@ Public Class TdsConnection
                     ' RESETCONNECTION: a pooled connection is reused
                     session.Reset((status And &H10) <> 0)
                 End If
-                ' while a request runs, bytes from the client can only be an attention: cancel the statement
+                ' while a request runs, an attention from the client cancels the statement; the check looks at the
+                ' packet type, since a tick that comes after the answer may already see the client's next request
                 Dim watch As Threading.Timer = Nothing
                 If session IsNot Nothing AndAlso (type = 1 OrElse type = 3) Then
                     session.Cancelled = False
                     watch = New Threading.Timer(Sub()
                                                     Try
-                                                        If client.Available > 0 Then session.Cancel()
+                                                        Dim first(0) As Byte
+                                                        If client.Available > 0 AndAlso client.Client.Receive(first, 0, 1, SocketFlags.Peek) = 1 AndAlso first(0) = 6 Then session.Cancel()
                                                     Catch
                                                     End Try
                                                 End Sub, Nothing, 100, 100)
