@@ -72,7 +72,7 @@ Public Class CodeKeysTests
     End Sub
 
     ''' <summary>The focus leaving a control, as the program's handlers of LostFocus expect it.</summary>
-    Private Shared Sub Salir(c As Control)
+    Friend Shared Sub Salir(c As Control)
         GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 

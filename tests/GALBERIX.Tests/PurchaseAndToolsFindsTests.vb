@@ -21,10 +21,6 @@ Public Class PurchaseAndToolsFindsTests
         oDatosLicencia.FECHA_VENCE_LICENCIA_VARIABLE = Date.MinValue
     End Sub
 
-    Private Shared Sub Salir(c As Control)
-        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>The tool, confirmed, gives a client with no account type the 5% and the current account.</summary>
     <Fact>
     Public Sub Establecer_recargo_habilita_la_cuenta_corriente()
@@ -78,7 +74,7 @@ Public Class PurchaseAndToolsFindsTests
         cajero.Acciones(factura.GetType().Name & "_item_gasto") =
             Sub(f)
                 Campo(f, "txtCodigo").Text = "FLETE"
-                Salir(Campo(f, "txtCodigo"))
+                CodeKeysTests.Salir(Campo(f, "txtCodigo"))
                 Campo(f, "txtPrecio").Text = "100"
                 Campo(f, "cmdAceptar").PerformClick()
             End Sub
@@ -100,7 +96,7 @@ Public Class PurchaseAndToolsFindsTests
         Campo(factura, "txtNumero2").Text = "00000123"
         Campo(factura, "opProveedor_registrado").Checked = True
         Campo(factura, "txtNumero_proveedor").Text = "1"
-        Salir(Campo(factura, "txtNumero_proveedor"))
+        CodeKeysTests.Salir(Campo(factura, "txtNumero_proveedor"))
         agregar.PerformClick()
         factura.Enabled = True
         Assert.ThrowsAny(Of Exception)(Sub() Campo(factura, "cmdGrabar").PerformClick())
