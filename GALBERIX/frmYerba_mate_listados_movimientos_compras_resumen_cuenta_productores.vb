@@ -253,7 +253,6 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                                              " WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & _
                                              " AND COMPRAS_FACTURAS.ANULADO = 0 AND COMPRAS_FACTURAS.TIPO_FORMA_EMISION <> " & Tipos_forma_emision.PRODUCTOR & _
                                              " AND NUMERO_PROVEEDOR = " & Long.Parse(txtNumero_proveedor.Text) & _
-                                             " AND CONDICION_VENTA = " & Tipos_condiciones_venta.CONTADO & _
                                              " AND FECHA_CONTABLE < '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'"
 
             Using oComand As New SqlClient.SqlCommand(consultaFacturas, oSQLServerConnection)
@@ -278,7 +277,6 @@ Public Class frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productor
                                                   " WHERE REGISTRO_CUIT = " & mDB.REGISTRO_CUIT & _
                                                   " AND COMPRAS_FACTURAS.ANULADO = 0 AND COMPRAS_FACTURAS.TIPO_FORMA_EMISION = " & Tipos_forma_emision.PRODUCTOR & _
                                                   " AND NUMERO_PROVEEDOR = " & Long.Parse(txtNumero_proveedor.Text) & _
-                                                  " AND CONDICION_VENTA = " & Tipos_condiciones_venta.CONTADO & _
                                                   " AND FECHA_CONTABLE < '" & Format(CDate(txtFecha_desde.Text), "yyyyMMdd") & "'"
 
             Using oComand As New SqlClient.SqlCommand(consultaLiquidaciones, oSQLServerConnection)

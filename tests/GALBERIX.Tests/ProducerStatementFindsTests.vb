@@ -46,4 +46,21 @@ Public Class ProducerStatementFindsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Opening_balance_counts_liquidation_and_invoice_on_credit_before_the_start()
+        ' A liquidation (its VAT, 15) and an ordinary invoice (120), both on credit and dated before the start.
+        PointOfSaleTests.Ejecutar("INSERT INTO TABLA_PROVEEDORES (REGISTRO_CUIT, NUMERO, NOMBRE) VALUES (@R, 21, 'PRODUCTOR 21')",
+                                  "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, TIPO_COMPROBANTE, NUMERO1, NUMERO2, FECHA, FECHA_CONTABLE, NUMERO_PROVEEDOR, CONDICION_VENTA, TIPO_FORMA_EMISION, IMPORTE_TOTAL, IMPORTE_IVA, ANULADO) VALUES (@R, 1, 1, 1, 1, '20260105', '20260105', 21, 2, 4, 165, 15, 0)",
+                                  "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, TIPO_COMPROBANTE, NUMERO1, NUMERO2, FECHA, FECHA_CONTABLE, NUMERO_PROVEEDOR, CONDICION_VENTA, TIPO_FORMA_EMISION, IMPORTE_TOTAL, ANULADO) VALUES (@R, 2, 1, 1, 2, '20260107', '20260107', 21, 2, 1, 120, 0)")
+        Using frm As New GALBERIX.frmYerba_mate_listados_movimientos_compras_resumen_cuenta_productores()
+            frm.Show()
+            frm.txtNumero_proveedor.Text = "21"
+            frm.txtFecha_desde.Text = "02/02/2026"
+            frm.txtFecha_hasta.Text = "12/12/2026"
+            frm.MostrarToolStripButton.PerformClick()
+            Assert.Empty(cajero.Mensajes)
+            Assert.Equal(Format(135D, "#,###,##0.00"), PointOfSaleTests.Celdas(frm.dg, "IMPORTE_DEBE")(0))
+        End Using
+    End Sub
+
 End Class
