@@ -820,7 +820,6 @@ Public Class frmMovimientos_tesoreria_cobros
                         drtarjeta_debito.NOMBRE = .txtNombre.Text
                         drtarjeta_debito.NUMERO_CUPON = .txtNumero_cupon.Text
                         drtarjeta_debito.IMPORTE = Decimal.Parse(.txtImporte.Text)
-                        Me.CANCELADO = False
                     End If
                     .Dispose()
                End With
@@ -845,7 +844,6 @@ Public Class frmMovimientos_tesoreria_cobros
                         drtarjeta_debito.NOMBRE = .txtNombre.Text
                         drtarjeta_debito.NUMERO_CUPON = .txtNumero_cupon.Text
                         drtarjeta_debito.IMPORTE = Decimal.Parse(.txtImporte.Text)
-                        Me.CANCELADO = False
                     End If
                     .Dispose()
                 End With

@@ -439,6 +439,47 @@ Public Class TreasuryEntriesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The collection dialog of a receipt: a debit-card coupon added, its line edited and the card dialog
+    ''' accepted, then the dialog closed by its close box: the caller sees it cancelled.
+    ''' </summary>
+    <Fact>
+    Public Sub Cobros_con_una_tarjeta_modificada_y_cerrados_sin_aceptar_quedan_cancelados()
+        Using cajero As New Cajero()
+            Estacion("GTCT", cajero)
+            Caja()
+            cajero.Acciones("frmMovimientos_tesoreria_cobros") =
+                Sub(f)
+                    Dim c = CType(f, GALBERIX.frmMovimientos_tesoreria_cobros)
+                    c.lv.Items(1).Selected = True
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.lv, {EventArgs.Empty})
+                    c.Enabled = True
+                    c.dg.CurrentCell = c.dg.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(x) x.Visible)
+                    c.ModificarToolStripButton1.PerformClick()
+                    c.Enabled = True
+                    c.Close()
+                End Sub
+            cajero.Acciones("frmMovimientos_valores_ingresos_tarjeta") =
+                Sub(f)
+                    Dim t = CType(f, GALBERIX.frmMovimientos_valores_ingresos_tarjeta)
+                    t.txtNumero_cupon.Text = "4321"
+                    t.txtImporte.Text = "500"
+                    t.cmdAceptar.PerformClick()
+                End Sub
+
+            Using cobros As New GALBERIX.frmMovimientos_tesoreria_cobros()
+                cobros.PARAMETRO_NUMERO_CAJA = 1
+                cobros.PARAMETRO_TIPO_MOVIMIENTO = TiposMovimientosTesoreriaENUM.RECIBOS
+                cobros.PARAMETRO_NUMERO_LOCAL_MOVIMIENTO = 1
+                cobros.PARAMETRO_TOTAL_COMPROBANTE = 500D
+                cobros.PARAMETRO_ASIENTOS_TESORERIA = New DataSetASIENTOS_TESORERIA
+                cobros.ShowDialog()
+                Assert.Equal(2, cajero.Vistos.FindAll(Function(v) v = "frmMovimientos_valores_ingresos_tarjeta").Count)
+                Assert.True(cobros.CANCELADO)
+            End Using
+        End Using
+    End Sub
+
     ''' <summary>A date as the screens' date boxes take it in the station's culture.</summary>
     Private Shared Function Fecha(d As Date) As String
         Return d.ToString(If(Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.StartsWith("M"), "MM/dd/yyyy", "dd/MM/yyyy"))
