@@ -2,9 +2,9 @@ Imports Fenix_Datos_GT
 Imports Xunit
 Imports ZenlaNix
 
-' The producers' and suppliers' account statements start from an opening row that sums what came before
-' the start date; the treasury ledger's detailed report lists each account's entry lines. On a database
-' created by frmBase_datos_crear.
+' The producers', suppliers' and crew leaders' account statements start from an opening row that sums what came
+' before the start date, and list their movements in date order; the treasury ledger's detailed report lists each
+' account's entry lines. On a database created by frmBase_datos_crear.
 <Collection("mDB")>
 Public Class StatementFindsTests
     Implements IDisposable
@@ -54,6 +54,32 @@ Public Class StatementFindsTests
         Orden(1, 1000D, 0D, 1)
         Using frm = Productor()
             Assert.Equal(Format(0D, "#,###,##0.00"), frm.txtImporte_saldo.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Producer_statement_opening_balance_counts_liquidation_and_invoice_on_credit_before_the_start()
+        ' A liquidation (its VAT, 15) and an ordinary invoice (120), both on credit and dated before the start.
+        PointOfSaleTests.Ejecutar("INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, TIPO_COMPROBANTE, NUMERO1, NUMERO2, FECHA, FECHA_CONTABLE, NUMERO_PROVEEDOR, CONDICION_VENTA, TIPO_FORMA_EMISION, IMPORTE_TOTAL, IMPORTE_IVA, ANULADO) VALUES (@R, 1, 1, 1, 1, '20251205', '20251205', 20, 2, 4, 165, 15, 0)",
+                                  "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, TIPO_COMPROBANTE, NUMERO1, NUMERO2, FECHA, FECHA_CONTABLE, NUMERO_PROVEEDOR, CONDICION_VENTA, TIPO_FORMA_EMISION, IMPORTE_TOTAL, ANULADO) VALUES (@R, 2, 1, 1, 2, '20251207', '20251207', 20, 2, 1, 120, 0)")
+        Using frm = Productor()
+            Assert.Equal(Format(135D, "#,###,##0.00"), PointOfSaleTests.Celdas(frm.dg, "IMPORTE_DEBE")(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Producer_statement_lists_back_dated_tickets_and_payment_orders_in_date_order()
+        ' Each second ticket and payment order is entered later but dated earlier; the producer's liquidation is read before
+        ' the ordinary invoice dated earlier.
+        PointOfSaleTests.Ejecutar("INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, PESO_NETO2, IMPORTE_TOTAL) VALUES (@R, 1, '20260320', 1, 1, 1, 20, 1000, 100)",
+                                  "INSERT INTO TIQUES_BASCULA (REGISTRO_CUIT, REGISTRO, FECHA, NUMERO_BASCULA, NUMERO_TIQUE, TIPO_PRODUCTOR, NUMERO_PROVEEDOR, PESO_NETO2, IMPORTE_TOTAL) VALUES (@R, 2, '20260310', 1, 2, 1, 20, 1000, 200)",
+                                  "INSERT INTO ORDENES_PAGO (REGISTRO_CUIT, REGISTRO, TIPO_FORMA_EMISION, FECHA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, DESCRIPCION, IMPORTE_FACTURAS, IMPORTE_PAGO_A_CUENTA, IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA, IMPORTE_TOTAL, ANULADO, F_ALTA) VALUES (@R, 1, 3, '20260325', 1, 1, 20, 'PRODUCTOR 20', 'OP', 50, 0, 0, 50, 0, '20260325')",
+                                  "INSERT INTO ORDENES_PAGO (REGISTRO_CUIT, REGISTRO, TIPO_FORMA_EMISION, FECHA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, DESCRIPCION, IMPORTE_FACTURAS, IMPORTE_PAGO_A_CUENTA, IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA, IMPORTE_TOTAL, ANULADO, F_ALTA) VALUES (@R, 2, 3, '20260305', 1, 2, 20, 'PRODUCTOR 20', 'OP', 30, 0, 0, 30, 0, '20260326')",
+                                  "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, TIPO_COMPROBANTE, NUMERO1, NUMERO2, FECHA, FECHA_CONTABLE, NUMERO_PROVEEDOR, CONDICION_VENTA, TIPO_FORMA_EMISION, IMPORTE_TOTAL, IMPORTE_IVA, ANULADO) VALUES (@R, 1, 1, 1, 1, '20260315', '20260315', 20, 1, 4, 110, 10, 0)",
+                                  "INSERT INTO COMPRAS_FACTURAS (REGISTRO_CUIT, REGISTRO, TIPO_COMPROBANTE, NUMERO1, NUMERO2, FECHA, FECHA_CONTABLE, NUMERO_PROVEEDOR, CONDICION_VENTA, TIPO_FORMA_EMISION, IMPORTE_TOTAL, ANULADO) VALUES (@R, 2, 1, 1, 2, '20260307', '20260307', 20, 1, 1, 40, 0)")
+        Using frm = Productor()
+            Assert.Equal({#12/31/2025#, #3/5/2026#, #3/7/2026#, #3/10/2026#, #3/15/2026#, #3/20/2026#, #3/25/2026#}.Select(Function(d) Format(d, "d")),
+                         PointOfSaleTests.Celdas(frm.dg, "FECHA"))
         End Using
     End Sub
 
@@ -123,6 +149,30 @@ Public Class StatementFindsTests
         Using frm = Cuadrillero()
             Assert.Equal(1, frm.dg.Rows.Count)
             Assert.Equal(Format(0D, "#,###,##0.00"), frm.txtImporte_saldo.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Crew_statement_opening_balance_nets_earlier_crew_payment_orders_and_carries_its_sign()
+        ' ticket 400 and crew order 1 paying 1000 before the start; ticket 100 in the period
+        Tique(1, "20251210", 0D, 400D, 0)
+        Tique(2, "20260310", 0D, 100D, 0)
+        PointOfSaleTests.Ejecutar("INSERT INTO ORDENES_PAGO (REGISTRO_CUIT, REGISTRO, TIPO_FORMA_EMISION, FECHA, NUMERO1, NUMERO2, NUMERO_PROVEEDOR, NOMBRE, DESCRIPCION, IMPORTE_FACTURAS, IMPORTE_PAGO_A_CUENTA, IMPORTE_IMPUTACIONES_PAGOS_A_CUENTA, IMPORTE_TOTAL, ANULADO) " &
+                                  "VALUES (@R, 1, 3, '20251215', 1, 1, 20, 'PRODUCTOR 20', 'COSECHA', 0, 1000, 0, 1000, 0)",
+                                  "INSERT INTO ORDENES_PAGO_TIQUES_BASCULA_CUADRILLEROS (REGISTRO_CUIT, REGISTRO, REGISTRO_TIQUE_BASCULA, IMPORTE) VALUES (@R, 1, 1, 1000)")
+        Using frm = Cuadrillero()
+            Assert.Equal(Format(600D, "#,###,##0.00"), PointOfSaleTests.Celdas(frm.dg, "IMPORTE_HABER")(0))
+            Assert.Equal(Format(-500D, "#,###,##0.00"), frm.txtImporte_saldo.Text)
+            Assert.Equal(Format(-500D, "#,###,##0.00"), PointOfSaleTests.Celdas(frm.dg, "SALDO ACUMULADO")(1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Crew_statement_lists_tickets_in_date_order_though_entered_out_of_it()
+        Tique(1, "20260320", 0D, 100D, 0)
+        Tique(2, "20260310", 0D, 200D, 0)
+        Using frm = Cuadrillero()
+            Assert.Equal({Format(0D, "#,###,##0.00"), Format(200D, "#,###,##0.00"), Format(300D, "#,###,##0.00")}, PointOfSaleTests.Celdas(frm.dg, "SALDO ACUMULADO"))
         End Using
     End Sub
 
